@@ -1,0 +1,39 @@
+Public Class Fund
+    'BOC 3223
+
+#Region "Constructors"
+
+    Public Sub New()
+        percentage = 0
+    End Sub
+
+    Public Sub New(ByVal ft As Enums.FundType, ByVal fp As Int32)
+        type = ft
+        percentage = fp
+    End Sub
+
+#End Region
+
+#Region "Properties"
+
+    Public Property name() As String
+
+    Public Property percentage() As Int32
+
+    Public Property type() As Enums.FundType
+
+    'EOC 3223
+
+#End Region
+
+    'BOC-3223
+    Public Function Clone() As Fund
+        ' Shallow copy. name, percentage and type are a string and value types, so the clone
+        ' shares no state that can change.
+        Dim Clonefund As Fund = Me.MemberwiseClone()
+        Return Clonefund
+    End Function
+    'EOC-3223
+
+
+End Class

@@ -1,0 +1,17 @@
+Namespace Printing
+
+	''' <summary>
+	''' ToPDF to ToWindow take 0 to 2; ToPrinter is 5, so 3 and 4 are undefined.
+	''' </summary>
+	Public Enum OutputType
+		
+        ToPDF
+		
+		ToDOC
+		
+		ToWindow
+		
+		ToPrinter=5
+	End Enum
+	
+End Namespace

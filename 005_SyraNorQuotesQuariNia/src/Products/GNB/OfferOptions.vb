@@ -1,0 +1,13 @@
+Namespace Products.GNB
+
+    ''' <summary>
+    ''' StandardOption is 0, plus three offer options with values 1 to 3.
+    ''' </summary>
+    Public Enum OfferOptions
+        StandardOption
+        OfferOption1
+        OfferOption2
+        OfferOption3
+    End Enum
+
+End Namespace

@@ -1,0 +1,14 @@
+Namespace Products.GNP
+
+	''' <summary>
+	''' Explicit 0 and 1, so numeric values stay fixed if members are reordered.
+	''' </summary>
+	Public Enum GrowthRateGroupType
+
+		GrossRates=0
+		
+		NetRates=1
+
+	End Enum
+
+End Namespace

@@ -1,0 +1,17 @@
+Namespace Products.RLS
+
+	''' <summary>
+	''' Four options, 0 to 3; the BUS and GFV enums define only three.
+	''' </summary>
+	Public Enum OfferOptions
+
+        StandardOption
+		
+		OfferOption1
+		
+        OfferOption2
+		
+		OfferOption3
+	End Enum
+
+End Namespace

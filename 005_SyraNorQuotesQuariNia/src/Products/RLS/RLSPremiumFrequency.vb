@@ -1,0 +1,16 @@
+Namespace Products.RLS
+
+    ''' <summary>
+    ''' Implicit 0 to 3, in the same order as the product Frequency enums.
+    ''' </summary>
+    Public Enum RLSPremiumFrequency
+        
+        Monthly
+        
+        Quarterly
+        
+        Half_Yearly
+        
+        Yearly
+    End Enum
+End Namespace

@@ -1,0 +1,43 @@
+Imports System.Diagnostics
+Imports System.Reflection
+
+Namespace Validation
+
+    Public Class ValidationMessage
+        
+        Public Property RelatesTo() As String
+        
+        Public Property Code() As Integer
+        
+        Public Property DisplayText() As String
+        
+        Public Property Severity() As ErrorSeverity
+        
+        Public Property MethodName() As String
+        
+        ''' <summary>
+        ''' Leaves MethodName unset; only the four-argument constructor fills it from the stack.
+        ''' </summary>
+        Public Sub New()
+        End Sub
+
+
+        
+        Public Sub New(ByVal relatesTo As String, ByVal code As Integer, ByVal displayText As String, _
+                       ByVal Severity As ErrorSeverity)
+            
+            Me.RelatesTo = relatesTo
+            Me.Code = code
+            Me.DisplayText = displayText
+            Me.Severity = Severity
+
+            
+            ' Frame 1 is whoever called this constructor, so MethodName records that caller's
+            ' Type.Method.
+            Dim st As StackTrace = New StackTrace
+            MethodName = st.GetFrame(1).GetMethod.ReflectedType.Name & "." & st.GetFrame(1).GetMethod.Name
+
+        End Sub
+    End Class
+
+End Namespace

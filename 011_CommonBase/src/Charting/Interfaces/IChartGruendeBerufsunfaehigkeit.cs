@@ -1,0 +1,8 @@
+namespace Common_Base.Charting.Interfaces {
+    public interface IChartGruendeBerufsunfaehigkeit {
+        /// <summary>
+        /// Takes no input; the chart supplies its own data.
+        /// </summary>
+        void setData();
+    }
+}

@@ -1,0 +1,12 @@
+namespace Common_Base.Types.Chart.Enums {
+
+    /// <summary>
+    /// Grafikdimension
+    /// </summary>
+    public enum ChartDimension {
+        /// <summary> 2D-Grafik </summary>
+        D2,
+        /// <summary> 3D-Grafik </summary>
+        D3
+    }
+}

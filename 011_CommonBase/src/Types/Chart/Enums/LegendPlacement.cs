@@ -1,0 +1,18 @@
+namespace Common_Base.Types.Chart.Enums {
+
+    /// <summary>
+    /// Positionierung der Legende relativ zum Balken- oder Kreisdiagramm
+    /// </summary>
+    public enum LegendPlacement {
+        /// <summary> Keine Legende </summary>
+        NONE,
+        /// <summary> Unterhalb des Diagramms </summary>
+        BOTTOM,
+        /// <summary> Rechts neben der des Diagramm </summary>
+        RIGHT,
+        /// <summary> Links neben der des Diagramm </summary>
+        LEFT,
+        /// <summary> Oberhalb des Diagramms </summary>
+        TOP
+    }
+}

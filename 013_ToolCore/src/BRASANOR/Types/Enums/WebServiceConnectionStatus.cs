@@ -1,0 +1,10 @@
+namespace Tool_Core.BRASANOR.Types.Enums {
+    /// <summary>
+    /// The outcome of the last web service call; only SUCCESS means that results can be read.
+    /// </summary>
+    public enum WebServiceConnectionStatus {
+        SUCCESS,
+        CONNECTION_FAILURE,
+        TIMEOUT
+    };
+}

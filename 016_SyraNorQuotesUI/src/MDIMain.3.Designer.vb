@@ -1,0 +1,54 @@
+Partial Class MDIMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents _itmSportfragebogenSub_1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _itmSportfragebogenSub_2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _itmSportfragebogenSub_3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _itmSportfragebogenSub_4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _itmSportfragebogenSub_8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _itmSportfragebogenSub_9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _itmSportfragebogen_3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents itmRisikoprufung As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPDFFiles As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBrokerCommissionVP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBrokerCommissionNP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBrokerCommissionDP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBrokerCommissionHP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBrokerCommissionKP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBrokerCommissionLAP5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBrokerCommissionLAP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTrailerDash As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuBrokerCommissionKBP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTrailerDash1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuBrokerCommissionSAB As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBrokerCommissionGroup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBrokerCommissionSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSettingsEditBroker As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSettingsDeleteBroker As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSettingsChangeBroker As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSettingsDash2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSettingsEditClient As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSettingsDeleteClient As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGRPBasis As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuGNR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuGRPbAV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuGNBUkasse As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuGNBDZ As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGNBDV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGRPPrivat As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGNP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGFP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFKP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGIR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSKV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGFV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProductsHeader As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelpContact As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelpVersion As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents imgCompanyLogos As System.Windows.Forms.ImageList
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents cmdNewPolicy As System.Windows.Forms.ToolStripButton
+End Class

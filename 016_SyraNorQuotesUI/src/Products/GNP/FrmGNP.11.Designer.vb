@@ -1,0 +1,6 @@
+Namespace Products.GNP
+Partial Class FrmGNP
+    Inherits SyraNor.Quotes.UI.BaseClasses.QuoteForm
+
+End Class
+End Namespace

@@ -1,0 +1,10 @@
+Namespace WOP
+
+''' <summary>
+''' One age and the rate value for that age.
+''' </summary>
+Public Class Rate
+    Public Age As Integer
+    Public Value As Decimal
+End Class
+End Namespace

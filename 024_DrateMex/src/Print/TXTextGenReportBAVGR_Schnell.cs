@@ -1,0 +1,355 @@
+using System;
+using Common_Base;
+using Common_Base.Config;
+using Common_Base.Enums;
+using Common_Base_Calc.Types.Enums;
+using EvraRia.Collection;
+using EvraRia.Collection.Interfaces;
+using EvraRia.Util;
+using EvnoTo.BIO.Model.SzenarioDaten;
+using EvnoTo.Common;
+using EvnoTo.Model.Basic;
+using EvnoTo.Model.SzenarioDaten.BAVGR;
+using EvnoTo.Service.Consulting.BAVGR;
+using EvnoTo.Service.Input.Impl;
+using EvnoTo.Service.Output;
+using Tool_Core.BAVGR2.Model.SzenarioDaten;
+using SyraNor.Quotes.QuariNia.Benefits;
+using SyraNor.Quotes.QuariNia.Contacts;
+using SyraNor.Quotes.QuariNia.Enums;
+using Tool_Core.BAVGR2.Types;
+using Tool_Print.BAVGR2.Print;
+
+namespace DrateMex.Print
+{
+	public class TXTextGenReportBAVGR_Schnell : TXTextGenReport_Schnell
+	{
+		private VIPA vipa;
+
+		public TXTextGenReportBAVGR_Schnell(VIPA vipa, ReportArtBAVGR2 reportArtBAVGR2)
+			: base(vipa, reportArtBAVGR2)
+		{
+			this.vipa = vipa;
+		}
+
+		protected override void ErsetzeTextvariablen()
+		{
+			base.ErsetzeTextvariablen();
+			BAVGRSzenarioCL szenario = (BAVGRSzenarioCL)getKunde().getSzenario();
+			// The section between these markers stays in the report only when the person uses the
+			// combination of route 1 and route 2.
+			hideTxCTextConditional("<varKombination2BAVWegeStart>", "<varKombination2BAVWegeEnde>", szenario.getPersonBAVGR(getVIPA()).getBAVGR2Variante() != BAVGR2Variante.KOMBINATION_WEG_1_UND_WEG_2);
+			IOutputBAVLeistung result = szenario.calculateLeistungen(getKunde(), getVIPA(), 1);
+			// Starts as an empty result so that, with one proposal, no second calculation runs and
+			// the route-sum step below is never reached.
+			IOutputBAVLeistung result2 = new OutputBAVLeistung();
+			setLeistungen("V1", result);
+			setVorgaben("V1", szenario);
+			if (szenario.getPersonBAVGR(getVIPA()).getAnzahlVorschlaege() > 1)
+			{
+				result2 = szenario.calculateLeistungen(getKunde(), getVIPA(), 2);
+				setLeistungen("V2", result2);
+				setVorgaben("V2", szenario);
+				bool flag = false;
+				if (szenario.getPersonBAVGR(getVIPA()).getBAVGR2Variante() == BAVGR2Variante.KOMBINATION_WEG_1_UND_WEG_2)
+				{
+					TarifObjectVALBEREL tarifObjectVALBEREL = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL2();
+					// The disability-or-waiver section is shown if either route qualifies. The
+					// product-variant check only counts for route 2 in the combination variant,
+					// and a product variant with no value never qualifies.
+					flag = (tarifObjectVALBEREL.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObjectVALBEREL.getProduktVariante().HasValue && (tarifObjectVALBEREL.getHatBU() || tarifObjectVALBEREL.isBeitragsBefreiungBU()));
+				}
+				TarifObjectVALBEREL tarifObjectVALBEREL2 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
+				bool flag2 = tarifObjectVALBEREL2.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObjectVALBEREL2.getProduktVariante().HasValue && (tarifObjectVALBEREL2.getHatBU() || tarifObjectVALBEREL2.isBeitragsBefreiungBU());
+				bool value = flag2 || flag;
+				hideTxCTextConditional("<varBURenteOderBeitragsbefreiungGewuenschtJaStart>", "<varBURenteOderBeitragsbefreiungGewuenschtJaEnde>", !value);
+			}
+			else
+			{
+				TarifObjectVALBEREL tarifObjectVALBEREL3 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
+				bool flag2 = tarifObjectVALBEREL3.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObjectVALBEREL3.getProduktVariante().HasValue && (tarifObjectVALBEREL3.getHatBU() || tarifObjectVALBEREL3.isBeitragsBefreiungBU());
+				hideTxCTextConditional("<varBURenteOderBeitragsbefreiungGewuenschtJaStart>", "<varBURenteOderBeitragsbefreiungGewuenschtJaEnde>", !flag2);
+			}
+			// Proposal counts of 1, 2 and more than 2 each set the disability-pension section
+			// separately; exactly one of the three blocks below runs for any count from 1 upward.
+			if (szenario.getPersonBAVGR(getVIPA()).getAnzahlVorschlaege() > 2)
+			{
+				TarifObjectVALBEREL tarifObjectVALBEREL4 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
+				TarifObjectVALBEREL tarifObjectVALBEREL5 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL2();
+				if (szenario.getPersonBAVGR(getVIPA()).getBAVGR2Variante() != BAVGR2Variante.KOMBINATION_WEG_1_UND_WEG_2)
+				{
+					result = szenario.calculateLeistungen(getKunde(), getVIPA(), 3);
+				}
+				else
+				{
+					// With the combination of both routes and three proposals, V3 shows the sum of
+					// the V1 and V2 results rather than a third calculation, and its settings are
+					// taken from tarif object 2 because setVorgaben maps every proposal other than
+					// V1 to route 2.
+					result = szenario.berechneSummeAus2Wegen(result, result2);
+					setVorgaben("V2", szenario);
+				}
+				// From three proposals on, the section is shown if either of the first two tarif
+				// objects includes a disability pension; a third tarif object is not consulted
+				// here.
+				bool flag3 = tarifObjectVALBEREL4.getHatBU() || tarifObjectVALBEREL5.getHatBU();
+				hideTxCTextConditional("<varBURenteGewuenschtJaStart>", "<varBURenteGewuenschtJaEnde>", !flag3);
+				setLeistungen("V3", result);
+				setVorgaben("V3", szenario);
+			}
+			if (szenario.getPersonBAVGR(getVIPA()).getAnzahlVorschlaege() == 2)
+			{
+				TarifObjectVALBEREL tarifObjectVALBEREL6 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
+				TarifObjectVALBEREL tarifObjectVALBEREL7 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL2();
+				bool flag4 = tarifObjectVALBEREL6.getHatBU() || tarifObjectVALBEREL7.getHatBU();
+				hideTxCTextConditional("<varBURenteGewuenschtJaStart>", "<varBURenteGewuenschtJaEnde>", !flag4);
+				setVorgaben("V2", szenario);
+			}
+			if (szenario.getPersonBAVGR(getVIPA()).getAnzahlVorschlaege() == 1)
+			{
+				TarifObjectVALBEREL tarifObjectVALBEREL8 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
+				bool hatBU = tarifObjectVALBEREL8.getHatBU();
+				hideTxCTextConditional("<varBURenteGewuenschtJaStart>", "<varBURenteGewuenschtJaEnde>", !hatBU);
+			}
+			// Defaults to non-smoker, so a person not marked as a smoker is always printed as
+			// "Nichtraucher".
+			string text = "Nichtraucher";
+			if (getKunde().getPerson(vipa).isRaucher())
+			{
+				text = "Raucher";
+			}
+			setTxCTextIfExists("<varRaucherstatus>", text);
+		}
+
+		/// <summary>
+		/// Only "V1" reads tarif object 1 and route 1; every other proposal name, including "V3",
+		/// reads tarif object 2 and route 2.
+		/// </summary>
+		private void setVorgaben(string vorschlag, BAVGRSzenarioCL bavgrSzenarioCl)
+		{
+			TarifObjectVALBEREL tarifObject;
+			string text;
+			Rententyp rententyp;
+
+			if (vorschlag == "V1")
+			{
+				tarifObject = bavgrSzenarioCl.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
+				rententyp = bavgrSzenarioCl.getPersonBAVGR(getVIPA()).getAusgewaehlterWeg(1);
+				text = ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege()
+					.getText(bavgrSzenarioCl.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL(1).getProduktVariante(),
+						bavgrSzenarioCl.getPersonBAVGR(getVIPA()).getAusgewaehlterWeg(1));
+			}
+			else
+			{
+				tarifObject = bavgrSzenarioCl.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL2();
+				rententyp = bavgrSzenarioCl.getPersonBAVGR(getVIPA()).getAusgewaehlterWeg(2);
+				text = ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege()
+					.getText(bavgrSzenarioCl.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL(2).getProduktVariante(),
+						bavgrSzenarioCl.getPersonBAVGR(getVIPA()).getAusgewaehlterWeg(2));
+			}
+			setTxCTextIfExists("<varTarif_{" + vorschlag + "}>", text);
+			// The entered start date is first passed through getValidVersicherungsbeginn, so the
+			// printed date may differ from the stored one.
+			setTxCTextIfExists("<varVersicherungsbeginn_{" + vorschlag + "}>", tarifObject.getValidVersicherungsbeginn(tarifObject.getVersicherungsbeginn()).toShortDateString());
+			// listJN holds copies of the calculation-system texts, with the group tariff labelled
+			// "Gruppentarif / DP". The shared entries get the short label "DP", which only the
+			// REVOLUTIONAER branch prints.
+			IListJN<KeyValuePairJN<Enum, string>> availableEnumsWithText = EnumTextPairProvider.getAvailableEnumsWithText(typeof(Partsurrender));
+			IListJN<KeyValuePairJN<Enum, string>> listJN = new ListJN<KeyValuePairJN<Enum, string>>();
+			foreach (KeyValuePairJN<Enum, string> item in availableEnumsWithText)
+			{
+				KeyValuePairJN<Enum, string> keyValuePairJN = new KeyValuePairJN<Enum, string>(item.Key, item.Value);
+				if ((Partsurrender)(object)keyValuePairJN.Key == Partsurrender.GruppentarifDP)
+				{
+					keyValuePairJN.Value = "Gruppentarif / DP";
+					item.Value = "DP";
+				}
+				listJN.add(keyValuePairJN);
+			}
+			Partsurrender partsurrender = tarifObject.getPartsurrender();
+			if (tarifObject.getProduktVariante() == ProduktVariante.REVOLUTIONAER)
+			{
+				foreach (KeyValuePairJN<Enum, string> item2 in availableEnumsWithText)
+				{
+					if (partsurrender == (Partsurrender)(object)item2.Key)
+					{
+						setTxCTextIfExists("<varBerechnungssystem_{" + vorschlag + "}>", item2.Value.Trim());
+					}
+				}
+			}
+			else
+			{
+				foreach (KeyValuePairJN<Enum, string> item3 in listJN)
+				{
+					if (partsurrender == (Partsurrender)(object)item3.Key)
+					{
+						setTxCTextIfExists("<varBerechnungssystem_{" + vorschlag + "}>", item3.Value.Trim());
+					}
+				}
+			}
+			string variablenname = "<varRentenBeginnAlter_{" + vorschlag + "}>";
+			int value = getKunde().getGrunddatenOutputs().getRentenbeginnAlter(getVIPA());
+			setTxCTextIfExists(variablenname, value.ToString());
+			string variablenname2 = "<varWertentwicklung_{" + vorschlag + "}>";
+			// Both the true and false texts are the same general growth rate with one decimal
+			// place, so the product-variant condition does not change the output.
+			setTxCTextConditional(variablenname2, tarifObject.getProduktVariante() == ProduktVariante.REVOLUTIONAER, FormatJN.ProzentWertN1(tarifObject.getWertentwicklung().getWertentwicklungAllgemein()), FormatJN.ProzentWertN1(tarifObject.getWertentwicklung().getWertentwicklungAllgemein()));
+			string variablenname3 = "<varRentengarantiezeit_{" + vorschlag + "}>";
+			int value2 = tarifObject.getValideRentengarantiezeit(getKunde().getGrunddatenOutputs().getRentenbeginnAlter(getVIPA()));
+			setTxCTextIfExists(variablenname3, value2.ToString());
+			decimal validBeitragsdynamik = tarifObject.getValideBeitragsdynamik(rententyp);
+			setTxCTextIfExists("<varBeitragsdynamik_{" + vorschlag + "}>", FormatJN.ProzentWert(validBeitragsdynamik));
+			// A contribution increase of exactly 0.0175 (1.75 %) gets the suffix " (nach BBG)";
+			// any other rate, including zero, gets no suffix.
+			setTxCTextIfExists("<varTextDynamikBBG_{" + vorschlag + "}>", (validBeitragsdynamik == 0.0175m) ? " (nach BBG)" : string.Empty);
+			setTxCTextConditional("<varBeitragsbefreiungBeiBU_{" + vorschlag + "}>", tarifObject.isBeitragsBefreiungBU(), "Ja", "Nein");
+			if (vorschlag == "V3")
+			{
+				TarifObjectVALBEREL tarifObjectVALBEREL = bavgrSzenarioCl.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL(3);
+				setTxCTextConditional("<varBeitragsbefreiungBU_{" + vorschlag + "}>", tarifObjectVALBEREL.isBeitragsBefreiungBU(), "ja", "nein");
+			}
+			// This write follows the V3 block above and uses the same placeholder, so for V3 the
+			// printed value comes from tarif object 2, not tarif object 3.
+			setTxCTextConditional("<varBeitragsbefreiungBU_{" + vorschlag + "}>", tarifObject.isBeitragsBefreiungBU(), "ja", "nein");
+			setTxCTextConditional("<varBURenteGewuenscht_{" + vorschlag + "}>", tarifObject.getHatBU(), "ja", "nein");
+			hideTxCTextConditional("<varBURenteGewuenschtJaStart_{" + vorschlag + "}>", "<varBURenteGewuenschtJaEnde_{" + vorschlag + "}>", !tarifObject.getHatBU());
+			setTxCTextIfExists("<varbAVBUBeruf_{" + vorschlag + "}>", tarifObject.getBerufKey());
+			foreach (KeyValuePairJN<Enum, string> item4 in EnumTextPairProvider.getAvailableEnumsWithText(typeof(Contact_Enums.EducationLevels)))
+			{
+				if (tarifObject.getEducationLevel() == (Contact_Enums.EducationLevels)(object)item4.Key)
+				{
+					setTxCTextIfExists("<varbAVBUBildungsabschluss_{" + vorschlag + "}>", item4.Value);
+					break;
+				}
+			}
+			foreach (KeyValuePairJN<Enum, string> item5 in EnumTextPairProvider.getAvailableEnumsWithText(typeof(Contact_Enums.DeskworkAllocation)))
+			{
+				if (tarifObject.getDeskWorkAllocation() == (Contact_Enums.DeskworkAllocation)(object)item5.Key)
+				{
+					setTxCTextIfExists("<varbAVBUAnteilBuerotaetigkeit_{" + vorschlag + "}>", item5.Value);
+					break;
+				}
+			}
+			// Any indexation value not listed below keeps the default "keine".
+			string value3 = "keine";
+			switch (tarifObject.getWOPIndexation())
+			{
+				case WOPIndexation.BBG:
+					value3 = "BBG";
+					break;
+				case WOPIndexation.fivePercent:
+					value3 = "5 %";
+					break;
+				case WOPIndexation.none:
+					value3 = "keine";
+					break;
+				case WOPIndexation.onePercent:
+					value3 = "1 %";
+					break;
+				case WOPIndexation.sevenPercent:
+					value3 = "7 %";
+					break;
+				case WOPIndexation.tenPercent:
+					value3 = "10 %";
+					break;
+				case WOPIndexation.threePercent:
+					value3 = "3 %";
+					break;
+			}
+			setTxCTextIfExists("<varbAVBUErhoehungHauptvertragLeistungsfall_{" + vorschlag + "}>", value3);
+			// The amount is converted to double and then to decimal before it is formatted as
+			// euros.
+			setTxCTextIfExists("<varbAVBUMonatsrente_{" + vorschlag + "}>", FormatJN.EUROWertLong((decimal)(double)tarifObject.getAmountBU()));
+			string variablenname4 = "<varbAVBULeistungsdauer_{" + vorschlag + "}>";
+			value = getKunde().getGrunddatenOutputs().getRentenbeginnAlter(vipa);
+			setTxCTextIfExists(variablenname4, value.ToString());
+			string variablenname5 = "<varbAVBUVersicehrugnsdauer_{" + vorschlag + "}>";
+			int value4 = getVersicherungsalter(tarifObject);
+			setTxCTextIfExists(variablenname5, value4.ToString());
+			// Starts empty, so a waiting period not listed below leaves the placeholder blank. The
+			// same holds for the two indexation switches that follow.
+			string value5 = "";
+			switch (tarifObject.getDeferredPeriod())
+			{
+				case DeferredPeriod.none:
+					value5 = "keine";
+					break;
+				case DeferredPeriod.threeMonths:
+					value5 = "3 Monate";
+					break;
+				case DeferredPeriod.sixMonths:
+					value5 = "6 Monate";
+					break;
+			}
+			setTxCTextIfExists("<varbAVBUKarenzzeit_{" + vorschlag + "}>", value5);
+			string value6 = "";
+			switch (tarifObject.getPreClaimIndexation())
+			{
+				case PreClaimIndexation.sixPercent:
+					// The enum member is named sixPercent, but the text written for it is "5 %".
+					value6 = "5 %";
+					break;
+				case PreClaimIndexation.none:
+					value6 = "keine";
+					break;
+				case PreClaimIndexation.one_and_aHalfPercent:
+					value6 = "1,5 %";
+					break;
+				case PreClaimIndexation.onePercent:
+					value6 = "1 %";
+					break;
+				case PreClaimIndexation.three_and_aHalfPercent:
+					value6 = "3,5 %";
+					break;
+				case PreClaimIndexation.two_and_aHalfPercent:
+					value6 = "2,5 %";
+					break;
+			}
+			setTxCTextIfExists("<varbAVBUErhoehungVorLeistungsfall_{" + vorschlag + "}>", value6);
+			string value7 = "";
+			switch (tarifObject.getPostClaimEscalation())
+			{
+				case PostClaimEscalation.none:
+					value7 = "keine";
+					break;
+				case PostClaimEscalation.onePercent:
+					value7 = "1 %";
+					break;
+				case PostClaimEscalation.threePercent:
+					value7 = "3 %";
+					break;
+			}
+			setTxCTextIfExists("<varbAVBUErhoehungNachLeistungsfall_{" + vorschlag + "}>", value7);
+			bool flag4 = tarifObject.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObject.getProduktVariante().HasValue && (tarifObject.getHatBU() || tarifObject.isBeitragsBefreiungBU());
+			hideTxCTextConditional("<varBURenteOderBeitragsbefreiungGewuenschtJaStart_{" + vorschlag + "}>", "<varBURenteOderBeitragsbefreiungGewuenschtJaEnde_{" + vorschlag + "}>", !flag4);
+		}
+
+		/// <summary>
+		/// The insured age is the smallest of 67, the age limit for the person's occupation and the
+		/// retirement start age. For example, with an occupation limit of 65 and a start age of 63
+		/// the result is 63.
+		/// </summary>
+		public int getVersicherungsalter(TarifObjectVALBEREL tarifObjectValberel)
+		{
+			OccupationList occupationList = new OccupationList();
+			string berufKey = tarifObjectValberel.getBerufKey();
+			// A new OccupationList is created on every call, and the occupation is looked up by
+			// the tarif's occupation key.
+			return Math.Min(Math.Min(67, occupationList.getOccupationBU(berufKey).Altersgrenze), getKunde().getGrunddatenOutputs().getRentenbeginnAlter(vipa));
+		}
+
+		/// <summary>
+		/// Both guaranteed and possible pensions are annual values divided by 12 to print monthly
+		/// amounts. For example, 6,000 becomes 500. Capital payouts and the disability pension are
+		/// printed unchanged.
+		/// </summary>
+		private void setLeistungen(string vorschlag, IOutputBAVLeistung outputBavLeistung)
+		{
+			setTxCTextIfExists("<varGarantierteKapitalauszahlung_{" + vorschlag + "}>", FormatJN.EUROWertLong(outputBavLeistung.getGarantierteKapitalauszahlung()));
+			setTxCTextIfExists("<varGarantierteRente_{" + vorschlag + "}>", FormatJN.EUROWertLong(outputBavLeistung.getGarantierteRente() / new decimal(12)));
+			setTxCTextIfExists("<varMoeglicheKapitalauszahlung_{" + vorschlag + "}>", FormatJN.EUROWertLong(outputBavLeistung.getKapitalauszahlung()));
+			setTxCTextIfExists("<varMoeglicheRente_{" + vorschlag + "}>", FormatJN.EUROWertLong(outputBavLeistung.getRente() / new decimal(12)));
+			setTxCTextIfExists("<varBURente_{" + vorschlag + "}>", FormatJN.EUROWertLong(outputBavLeistung.getBURente()));
+		}
+	}
+}

@@ -1,0 +1,13 @@
+namespace Common_Base_Calc.Types.Enums
+{
+    /// <summary>
+    /// Same members and values as SteuerMerkmal, so the two can be cast by number.
+    /// </summary>
+    public enum SVMerkmal
+    {
+        L = 0,
+        F = 1,
+        P = 2,
+        W = 3
+    }
+}

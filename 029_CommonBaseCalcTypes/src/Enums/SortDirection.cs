@@ -1,0 +1,11 @@
+namespace Common_Base_Calc.Types.Enums
+{
+    /// <summary>
+    /// The second member is spelled DESCENDIG; code must use that spelling.
+    /// </summary>
+    public enum SortDirection
+    {
+        ASCENDING = 0,
+        DESCENDIG = 1
+    }
+}

@@ -1,0 +1,12 @@
+namespace Common_Base_Calc.Types.Enums
+{
+    /// <summary>
+    /// Covers direct, indirect and no subsidy eligibility.
+    /// </summary>
+    public enum StatusFoerderfaehig
+    {
+        UNMITTELBAR = 0,
+        MITTELBAR = 1,
+        NICHTFOERDERFAEHIG = 2
+    }
+}

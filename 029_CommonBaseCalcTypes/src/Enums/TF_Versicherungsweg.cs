@@ -1,0 +1,12 @@
+namespace Common_Base_Calc.Types.Enums
+{
+    /// <summary>
+    /// ALLEWEGE is the choice that covers both other channels.
+    /// </summary>
+    public enum TF_Versicherungsweg
+    {
+        DIREKT = 0,
+        BERATER = 1,
+        ALLEWEGE = 2
+    }
+}

@@ -1,0 +1,14 @@
+namespace Common_Base_Calc.Types.Enums
+{
+    /// <summary>
+    /// The background modes print or save without an edit dialog.
+    /// </summary>
+    public enum UIDialogMode
+    {
+        NEW = 0,
+        EDIT = 1,
+        DELETE = 2,
+        PRINTINBACKGROUND = 3,
+        SAVEINBACKGROUND = 4
+    }
+}

@@ -1,0 +1,11 @@
+namespace Common_Base_Calc.Types.Enums
+{
+    /// <summary>
+    /// Sets whether a coverage need is given as a percentage or in euros.
+    /// </summary>
+    public enum VorgabeAbsicherungsbedarf
+    {
+        InProzent = 0,
+        InEuro = 1
+    }
+}

@@ -1,0 +1,564 @@
+using EvraRia.Util;
+using Common_Base_Calc.Types.Enums;
+using Common_Base_Calc.Types.Personendaten.Interfaces;
+using ZaldeNor.Steuer.Input;
+using ZaldeNor.Steuer.Input.Kernparameter;
+using ZaldeNor.Steuer.Output;
+using ZaldeNor.Steuer.ST2016;
+using System;
+namespace Common_Core.Model.Adapter.Steuer
+{
+    /// <summary>
+    /// Computes all results once in the constructor; getOutput and getOutputAbgeltungSteuer only
+    /// return them. The calculation writes into the passed input object (church tax, child benefit,
+    /// child allowance, flat tax), so that object is changed afterwards.
+    /// </summary>
+    public class SteuerService2016 : ISteuerService
+    {
+        private readonly IInputSteuer input;
+
+        private readonly IKernparameterST kernparameter;
+
+        private readonly OutputAbgeltungSteuer outputAbgeltungSteuer;
+
+        private OutputSteuer output;
+
+        public SteuerService2016(IInputSteuer input1)
+        {
+            input = input1;
+            output = new OutputSteuer();
+            outputAbgeltungSteuer = new OutputAbgeltungSteuer();
+            kernparameter = KernparameterST.getKernparameter(2016);
+            calculate();
+        }
+
+        public IOutputSteuer getOutput()
+        {
+            return output;
+        }
+
+        public IOutputAbgeltungSteuer getOutputAbgeltungSteuer()
+        {
+            return outputAbgeltungSteuer;
+        }
+
+        private void calculate()
+        {
+            // The flat capital-income tax is computed first so its amount is on the input before
+            // any tariff comparison below.
+            if (input.getEinkuenfteKapital() > 0m)
+            {
+                CalculatorAbgeltungsteuer calculatorAbgeltungsteuer = new CalculatorAbgeltungsteuer(input, outputAbgeltungSteuer);
+                calculatorAbgeltungsteuer.calculate();
+                input.setAbgeltungsteuer(outputAbgeltungSteuer.getAbgeltungsteuer());
+            }
+
+            var flag = false;
+            decimal num = 0m;
+            var abgeltungssteuertarif = Abgeltungssteuertarif.REGELSTEUER;
+            var zVEBekannt = input.isZVEBekannt();
+            // For married filers church tax applies if either partner is liable; single filers
+            // depend only on the first person.
+            var flag2 = input.getPersonVI().isKirchensteuerpflichtig();
+            if (input.isVerheiratet())
+            {
+                flag2 = input.getPersonVI().isKirchensteuerpflichtig() || input.getPersonPA().isKirchensteuerpflichtig();
+            }
+
+            // Church tax is deductible and therefore lowers the income tax it is computed from, so
+            // the loop repeats until two rounds differ by less than 1. Each round feeds the
+            // previous church tax back into the input.
+            decimal num2;
+            do
+            {
+                num2 = 0m;
+                // Taxable income is recomputed each round rather than taken as given; the caller's
+                // setting is restored after the loop.
+                input.setZVEBekannt(false);
+                if (input.getEinkuenfteKapital() > 0m)
+                {
+                    var outputSteuer = berechne(Abgeltungssteuertarif.REGELSTEUER);
+                    var outputSteuer2 = berechne(Abgeltungssteuertarif.ABGELTUNGSSTEUER);
+                    // On a tie the flat-tax variant wins, because only a strictly higher flat-tax
+                    // result picks the regular tariff.
+                    if (outputSteuer2.getJahressteuer() > outputSteuer.getJahressteuer())
+                    {
+                        output = outputSteuer;
+                        abgeltungssteuertarif = Abgeltungssteuertarif.REGELSTEUER;
+                        if (flag2)
+                        {
+                            num2 = ermittleKirchensteuer(Abgeltungssteuertarif.REGELSTEUER, output.isRiester());
+                        }
+                    }
+                    else
+                    {
+                        output = outputSteuer2;
+                        if (flag2)
+                        {
+                            num2 = ermittleKirchensteuer(Abgeltungssteuertarif.ABGELTUNGSSTEUER, output.isRiester());
+                        }
+
+                        abgeltungssteuertarif = Abgeltungssteuertarif.ABGELTUNGSSTEUER;
+                    }
+                }
+                else
+                {
+                    abgeltungssteuertarif = Abgeltungssteuertarif.REGELSTEUER;
+                    output = berechne(Abgeltungssteuertarif.REGELSTEUER);
+                    if (flag2)
+                    {
+                        num2 = ermittleKirchensteuer(Abgeltungssteuertarif.REGELSTEUER, output.isRiester());
+                    }
+                }
+
+                // Stops once church tax changes by less than 1 between rounds. The first round
+                // compares against 0, so zero church tax ends the loop at once.
+                if (Math.Abs(num2 - num) < 1m)
+                {
+                    flag = true;
+                }
+
+                num = num2;
+                input.setKirchensteuer(num);
+            } while (!flag);
+
+            outputAbgeltungSteuer.setAbgeltungssteuertarif(abgeltungssteuertarif);
+            input.setZVEBekannt(zVEBekannt);
+            // The church tax share is kept from the loop result, before the final recomputation
+            // below, and later feeds the marginal church tax rate.
+            var kISTAnteilig = output.getKISTAnteilig();
+            if (abgeltungssteuertarif == Abgeltungssteuertarif.ABGELTUNGSSTEUER)
+            {
+                // Under the flat tax the church tax already charged on capital income is added, so
+                // the final pass sees the total.
+                input.setKirchensteuer(input.getKirchensteuer() + outputAbgeltungSteuer.getAbgeltungsteuerKIST());
+            }
+
+            // Final pass using the chosen tariff, with the caller's taxable-income setting back in
+            // place.
+            output = berechne(abgeltungssteuertarif);
+            if (flag2)
+            {
+                num = ermittleKirchensteuer(abgeltungssteuertarif, output.isRiester());
+                output.setKirchensteuer(num);
+            }
+
+            output.setKindergeld(getSummeKindergeld(input.getKindergeldberechigteKinder().size()));
+            // The surcharge on capital income is added only when the flat tax was chosen, matching
+            // the church tax handling above.
+            var num3 = ermittleSoli(abgeltungssteuertarif);
+            output.setSolidaritaetszuschlag(num3);
+            if (abgeltungssteuertarif == Abgeltungssteuertarif.ABGELTUNGSSTEUER)
+            {
+                output.setSolidaritaetszuschlag(output.getSolidaritaetszuschlag() + outputAbgeltungSteuer.getAbgeltungsteuerSOLI());
+            }
+
+            if (flag2)
+            {
+                ermittleKirchenGrenzsteuersatz(kISTAnteilig);
+            }
+
+            ermittleDurschschnittsSteuersatz();
+            output.setAbgeltungsteuersatz(ermittleAbgeltungsteuersatz());
+        }
+
+        private decimal ermittleAbgeltungsteuersatz()
+        {
+            var abschlagsSteuersatzEinkommensteuer = getAbschlagsSteuersatzEinkommensteuer(VIPA.V);
+            var abschlagsSteuersatzGesamt = getAbschlagsSteuersatzGesamt(VIPA.V, abschlagsSteuersatzEinkommensteuer);
+
+            if (input.isVerheiratet())
+            {
+                var abschlagsSteuersatzEinkommensteuer2 = getAbschlagsSteuersatzEinkommensteuer(VIPA.P);
+                var abschlagsSteuersatzGesamt2 = getAbschlagsSteuersatzGesamt(VIPA.P, abschlagsSteuersatzEinkommensteuer2);
+                // For married filers the result is the plain mean of both partners' rates, not
+                // weighted by income.
+                return MathUtilsJN.round((abschlagsSteuersatzGesamt + abschlagsSteuersatzGesamt2) / 2m, 4);
+            }
+
+            return MathUtilsJN.round(abschlagsSteuersatzGesamt, 4);
+        }
+
+        private decimal getAbschlagsSteuersatzGesamt(VIPA vipa, decimal abschlagsSteuersatzEinkommensteuer)
+        {
+            if (input.getPerson(vipa).isKirchensteuerpflichtig())
+            {
+                return abschlagsSteuersatzEinkommensteuer * (1m + kernparameter.getSolidaritaetszuschlagSatz() + kernparameter.getKirchensteuerSatz(input.getPerson(vipa).getBundesland()));
+            }
+
+            return abschlagsSteuersatzEinkommensteuer * (1m + kernparameter.getSolidaritaetszuschlagSatz());
+        }
+
+        /// <summary>
+        /// With church tax the flat rate is 1/(4 + church rate) because church tax reduces the
+        /// base. At a 9% rate this gives 1/4.09 ≈ 0.2445; without church tax it is 0.25.
+        /// </summary>
+        private decimal getAbschlagsSteuersatzEinkommensteuer(VIPA vipa)
+        {
+            if (input.getPerson(vipa).isKirchensteuerpflichtig())
+            {
+                return 1m / (4m + kernparameter.getKirchensteuerSatz(input.getPerson(vipa).getBundesland()));
+            }
+
+            return 0.25m;
+        }
+
+        private void ermittleDurschschnittsSteuersatz()
+        {
+            var num = output.getJahressteuer() + output.getKirchensteuer() + output.getSolidaritaetszuschlag();
+            // Divides by regular plus flat-tax income. When both are zero the rate stays equal to
+            // the summed taxes, which are then expected to be zero.
+            if (output.getZVEinkommen() + outputAbgeltungSteuer.getEinkommenAST() != 0m)
+            {
+                num /= output.getZVEinkommen() + outputAbgeltungSteuer.getEinkommenAST();
+            }
+
+            output.setDurschschnittSteuersatz(MathUtilsJN.round(num, 4));
+        }
+
+        /// <summary>
+        /// When a Riester contribution exists, both variants are computed and the cheaper kept. A
+        /// tie keeps the Riester variant, and its flag is set.
+        /// </summary>
+        private OutputSteuer berechne(Abgeltungssteuertarif abgeltungssteuertarif)
+        {
+            var flag = false;
+            OutputSteuer result;
+            var num = input.getPersonVI().getRiesterbeitrag();
+            if (input.isVerheiratet())
+            {
+                num += input.getPersonPA().getRiesterbeitrag();
+            }
+
+            if (num > 0m)
+            {
+                var outputSteuer = berechneII(abgeltungssteuertarif, riester: true);
+                var outputSteuer2 = berechneII(abgeltungssteuertarif, riester: false);
+                if (outputSteuer.getJahressteuer() > outputSteuer2.getJahressteuer())
+                {
+                    result = outputSteuer2;
+                }
+                else
+                {
+                    flag = true;
+                    result = outputSteuer;
+                }
+            }
+            else
+            {
+                result = berechneII(abgeltungssteuertarif, riester: false);
+            }
+            result.setRiester(flag);
+            return result;
+        }
+
+        /// <summary>
+        /// Compares child benefit with child allowances child by child. Child i+1 receives the
+        /// allowance only if its tax saving exceeds the benefit it gives up; the first child that
+        /// fails stops the loop, so later children keep the benefit.
+        /// </summary>
+        private OutputSteuer berechneII(Abgeltungssteuertarif abgeltungssteuertarif, bool riester)
+        {
+            // Resets both child values so the first run gives the tax without any child relief.
+            input.setKindergeld(0m);
+            input.setKinderfreibetrag(0m);
+            var outputSteuer = new OutputSteuer();
+            var calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, riester, verb: true);
+            calculatorSteuer.calculate();
+            if (input.getKindergeldberechigteKinder().size() > 0)
+            {
+                var kindergeldberechigteKinder = input.getKindergeldberechigteKinder();
+                var size = input.getKindergeldberechigteKinder().size();
+                var jahressteuer = outputSteuer.getJahressteuer();
+                var num = 0;
+                var num2 = getSummeKindergeld(size);
+                var num3 = num2;
+                for (var i = 0;
+                     i < kindergeldberechigteKinder.size();
+                     i++)
+                {
+                    num = i + 1;
+                    input.setKinderfreibetrag(getKinderfreibetraege(num));
+                    calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, riester, verb: true);
+                    calculatorSteuer.calculate();
+                    var jahressteuer2 = outputSteuer.getJahressteuer();
+                    var num4 = num2 - getSummeKindergeld(num);
+                    // Compares tax less benefit with and without this child's allowance. If the
+                    // allowance is not strictly better, the count steps back to the last child
+                    // that gained.
+                    if (jahressteuer - num3 <= jahressteuer2 - num4)
+                    {
+                        num--;
+                        break;
+                    }
+
+                    jahressteuer = jahressteuer2;
+                    num3 = num4;
+                }
+
+                // Benefit is set for the same count as allowances, then the tax is computed once
+                // more with that split.
+                input.setKindergeld(getSummeKindergeld(num));
+                input.setKinderfreibetrag(getKinderfreibetraege(num));
+                // The final run overwrites outputSteuer, so the returned figures match the chosen
+                // split.
+                calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, riester, verb: true);
+                calculatorSteuer.calculate();
+            }
+
+            return outputSteuer;
+        }
+
+        /// <summary>
+        /// Sums child benefit for the first anzahlKinder children in list order. Children 1–2 use
+        /// level 1, child 3 level 2, and later children level 3, each scaled by the child's
+        /// allowance factors. Zero yields 0.
+        /// </summary>
+        private decimal getSummeKindergeld(int anzahlKinder)
+        {
+            var num = 0;
+            var num2 = 0m;
+            foreach (var item in input.getKindergeldberechigteKinder())
+            {
+                if (num >= anzahlKinder)
+                {
+                    continue;
+                }
+                if (num < 2)
+                {
+                    num2 += kernparameter.getKindergeldStufe1() * item.getSummeKinderfreibetragFaktoren();
+                }
+                else if (num == 2)
+                {
+                    num2 += kernparameter.getKindergeldStufe2() * item.getSummeKinderfreibetragFaktoren();
+                }
+                else
+                {
+                    num2 += kernparameter.getKindergeldStufe3() * item.getSummeKinderfreibetragFaktoren();
+                }
+                num++;
+            }
+
+            return num2;
+        }
+
+        /// <summary>
+        /// Sums the child allowance for the first anzahlKinder children in list order, each scaled
+        /// by its factors. The counter keeps rising past the limit, so later children add nothing.
+        /// </summary>
+        private decimal getKinderfreibetraege(int anzahlKinder)
+        {
+            var num = 0m;
+            var num2 = 0;
+            foreach (var item in input.getKindergeldberechigteKinder())
+            {
+                if (num2 < anzahlKinder)
+                {
+                    num += kernparameter.getKinderfreibetrag() * item.getSummeKinderfreibetragFaktoren();
+                }
+                num2++;
+            }
+
+            return num;
+        }
+
+        /// <summary>
+        /// Church tax is always based on income tax with the full child allowances, no benefit
+        /// offset and no flat tax. Those input values are swapped out here and restored before
+        /// return.
+        /// </summary>
+        private decimal ermittleKirchensteuer(Abgeltungssteuertarif abgeltungssteuertarif, bool mitRiester)
+        {
+            var num = 0m;
+            var abgeltungsteuer = input.getAbgeltungsteuer();
+            input.setAbgeltungsteuer(0m);
+            var kinderfreibetrag = input.getKinderfreibetrag();
+            input.setKinderfreibetrag(getKinderfreibetraege(input.getKindergeldberechigteKinder().size()));
+            var kindergeld = input.getKindergeld();
+            input.setKindergeld(0m);
+            var outputSteuer = new OutputSteuer();
+            var calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, mitRiester, verb: true);
+            calculatorSteuer.calculate();
+            decimal num2 = 0m;
+            // Both partners liable: the first person's state rate applies to the full joint tax.
+            var kirchensteuerSatz = kernparameter.getKirchensteuerSatz(input.getPersonVI().getBundesland());
+            if (input.isVerheiratet())
+            {
+                if (input.getPersonVI().isKirchensteuerpflichtig() && input.getPersonPA().isKirchensteuerpflichtig())
+                {
+                    num = outputSteuer.getJahressteuer() * kirchensteuerSatz;
+                    num2 = kirchensteuerSatz;
+                }
+                else
+                {
+                    var kirchensteuerSatz2 = kernparameter.getKirchensteuerSatz(input.getPersonPA().getBundesland());
+                    // One partner liable: the tax is split by the ratio of two separate income tax
+                    // runs on each partner's income sum. Two share values are used: the runs'
+                    // share, and a branch based on income sums.
+                    if (input.getPersonVI().getBundesland() != Bundesland.HH || !input.getPersonVI().getBundesland().HasValue)
+                    {
+                        var zVEBekannt = input.isZVEBekannt();
+                        var zVEBekanntWert = input.getZVEBekanntWert();
+                        var kirchensteuer = input.getKirchensteuer();
+                        // Church tax is zeroed for the separate runs so it does not lower the tax
+                        // used for the split; it is restored after.
+                        input.setKirchensteuer(0m);
+                        input.setZVEBekannt(verb: true);
+                        input.setZVEBekanntWert(outputSteuer.getSummeEinkuenfteVI());
+                        var outputSteuer2 = new OutputSteuer();
+                        calculatorSteuer = new CalculatorSteuer(input, outputSteuer2, abgeltungssteuertarif, riester: false, verb: false);
+                        calculatorSteuer.calculate();
+                        var outputSteuer3 = new OutputSteuer();
+                        input.setZVEBekanntWert(outputSteuer.getSummeEinkuenftePA());
+                        calculatorSteuer = new CalculatorSteuer(input, outputSteuer3, abgeltungssteuertarif, riester: false, verb: false);
+                        calculatorSteuer.calculate();
+                        input.setZVEBekannt(zVEBekannt);
+                        input.setZVEBekanntWert(zVEBekanntWert);
+                        input.setKirchensteuer(kirchensteuer);
+                        if (!input.getPersonVI().isKirchensteuerpflichtig() && input.getPersonPA().isKirchensteuerpflichtig())
+                        {
+                            if (outputSteuer2.getJahressteuer() + outputSteuer3.getJahressteuer() != 0m)
+                            {
+                                // The share is rounded to 4 places and the tax share floored
+                                // before applying the rate. For example, 6000 against 4000 gives
+                                // 0.6; 0.6 × 10000 = 6000, and at 9% this yields 540.
+                                var num3 = MathUtilsJN.round(outputSteuer3.getJahressteuer() / (outputSteuer2.getJahressteuer() + outputSteuer3.getJahressteuer()), 4);
+                                num2 = kirchensteuerSatz2 * num3;
+                                // If both separate taxes are zero, church tax stays 0 and the
+                                // share rate stays 0.
+                                var num4 = Math.Floor(outputSteuer.getJahressteuer() * num3);
+                                num = num4 * kirchensteuerSatz2;
+                            }
+                        }
+                        else if (outputSteuer2.getJahressteuer() + outputSteuer3.getJahressteuer() != 0m)
+                        {
+                            var num5 = MathUtilsJN.round(outputSteuer2.getJahressteuer() / (outputSteuer2.getJahressteuer() + outputSteuer3.getJahressteuer()), 4);
+                            num2 = kirchensteuerSatz * num5;
+                            var num6 = Math.Floor(outputSteuer.getJahressteuer() * num5);
+                            num = num6 * kirchensteuerSatz;
+                        }
+                    }
+                    else if (!input.getPersonVI().isKirchensteuerpflichtig() && input.getPersonPA().isKirchensteuerpflichtig())
+                    {
+                        if (outputSteuer.getSummeEinkuenfteVI() + output.getSummeEinkuenftePA() != 0m)
+                        {
+                            var num7 = MathUtilsJN.round(outputSteuer.getSummeEinkuenftePA() / (outputSteuer.getSummeEinkuenfteVI() + output.getSummeEinkuenftePA()), 4);
+                            num2 = kirchensteuerSatz2 * num7;
+                            var num8 = Math.Floor(outputSteuer.getJahressteuer() * num7);
+                            num = num8 * kirchensteuerSatz2;
+                        }
+                    }
+                    else if (outputSteuer.getSummeEinkuenfteVI() + output.getSummeEinkuenftePA() != 0m)
+                    {
+                        var num9 = MathUtilsJN.round(outputSteuer.getSummeEinkuenfteVI() / (outputSteuer.getSummeEinkuenfteVI() + output.getSummeEinkuenftePA()), 4);
+                        num2 = kirchensteuerSatz * num9;
+                        var num10 = Math.Floor(outputSteuer.getJahressteuer() * num9);
+                        num = num10 * kirchensteuerSatz;
+                    }
+                }
+            }
+            else
+            {
+                num = outputSteuer.getJahressteuer() * kirchensteuerSatz;
+                num2 = kirchensteuerSatz;
+            }
+
+            // The effective rate relative to joint income tax is stored for the marginal
+            // church-tax calculation.
+            output.setKISTAnteilig(num2);
+            input.setAbgeltungsteuer(abgeltungsteuer);
+            input.setKinderfreibetrag(kinderfreibetrag);
+            input.setKindergeld(kindergeld);
+            return num;
+        }
+
+        private void ermittleKirchenGrenzsteuersatz(decimal kistAnteilig)
+        {
+            var num = 0;
+            var num2 = 0m;
+            // If church tax is not a special expense, the share rate is the marginal rate
+            // unchanged.
+            if (!input.isKirchensteuerIstSonderausgabe())
+            {
+                output.setGrenzsteuersatzKirchensteuer(kistAnteilig);
+                return;
+            }
+
+            if (!input.isVerheiratet() && !input.getPersonVI().isKirchensteuerpflichtig())
+            {
+                output.setGrenzsteuersatzKirchensteuer(0m);
+                return;
+            }
+
+            var num3 = kistAnteilig;
+            // Fixed-point iteration, at most 5 steps, to 4 decimal places. Deductibility reduces
+            // the rate by income tax plus surcharge plus church rate times the income tax marginal
+            // rate.
+            for (; MathUtilsJN.round(num2, 4) != MathUtilsJN.round(num3, 4) && num < 5; num++)
+            {
+                num2 = MathUtilsJN.round(num3, 4);
+                num3 = kistAnteilig * (1m - output.getGrenzsteuersatzEinkommensteuer() * (1m + output.getGrenzsteuersatzSoli() + num2));
+            }
+
+            output.setGrenzsteuersatzKirchensteuer(MathUtilsJN.round(num3, 4));
+        }
+
+        private decimal ermittleSoli(Abgeltungssteuertarif abgeltungssteuertarif)
+        {
+            // The surcharge base is income tax with full child allowances and no flat tax. These
+            // input values are not restored afterwards.
+            input.setAbgeltungsteuer(0m);
+            input.setKindergeld(0m);
+            input.setKinderfreibetrag(getKinderfreibetraege(input.getKindergeldberechigteKinder().size()));
+            var outputSteuer = new OutputSteuer();
+            var calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, output.isRiester(), verb: true);
+            calculatorSteuer.calculate();
+            // The exemption threshold is doubled for married filers.
+            var num = kernparameter.getSolidaritaetszuschlagFreibetragsgrenze();
+            if (input.isVerheiratet())
+            {
+                num *= 2m;
+            }
+
+            // Phase-in: 20% of tax above the threshold, capped at the full rate. For example, with
+            // threshold 972 and tax 1500, 105.6 is compared with 1500 × rate.
+            var num2 = Math.Max(outputSteuer.getJahressteuer() - num, 0m) * 0.2m;
+            var num3 = outputSteuer.getJahressteuer() * kernparameter.getSolidaritaetszuschlagSatz();
+            var num4 = Math.Min(num2, num3);
+            ermittleSoliGrenzsteuersatz(outputSteuer.getZVEinkommen());
+            return MathUtilsJN.roundOff(num4);
+        }
+
+        /// <summary>
+        /// Linear marginal rate between the lower and upper income limits; the income is halved for
+        /// married filers.
+        /// </summary>
+        private void ermittleSoliGrenzsteuersatz(decimal zuverstEink)
+        {
+            var untereZuversteuerndeEinkommenSoliFreigrenze = kernparameter.getUntereZuversteuerndeEinkommenSoliFreigrenze();
+            var obereZuversteuerndeEinkommenSoliFreigrenze = kernparameter.getObereZuversteuerndeEinkommenSoliFreigrenze();
+            decimal num;
+            var num2 = zuverstEink;
+            if (input.isVerheiratet())
+            {
+                num2 /= 2m;
+            }
+
+            num2 = Math.Floor(num2 - input.getErhoehungGrundfreibetrag());
+            if (num2 <= untereZuversteuerndeEinkommenSoliFreigrenze)
+            {
+                num = 0m;
+            }
+            else if (num2 > untereZuversteuerndeEinkommenSoliFreigrenze && num2 <= obereZuversteuerndeEinkommenSoliFreigrenze)
+            {
+                num = Math.Min((num2 - untereZuversteuerndeEinkommenSoliFreigrenze) / (obereZuversteuerndeEinkommenSoliFreigrenze - untereZuversteuerndeEinkommenSoliFreigrenze), 1m) * kernparameter.getSolidaritaetszuschlagSatz();
+            }
+            else
+            {
+                num = kernparameter.getSolidaritaetszuschlagSatz();
+            }
+
+            output.setGrenzsteuersatzSoli(MathUtilsJN.round(num, 4));
+        }
+    }
+}

@@ -1,0 +1,14 @@
+Namespace Enumerators
+Public Enum CommissionOptions
+    VP = 1
+    VP78 = 2
+    NP = 3
+    DP = 4
+    DPLAP = 5
+    HP = 6
+    LAP = 7
+    LAP5 = 8
+    KP = 9
+    SAB = 10
+End Enum
+End Namespace

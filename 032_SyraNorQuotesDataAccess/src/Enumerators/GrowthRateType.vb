@@ -1,0 +1,6 @@
+Namespace Enumerators
+Public Enum GrowthRateType
+    GrossGrowthRate
+    NetGrowthRate
+End Enum
+End Namespace

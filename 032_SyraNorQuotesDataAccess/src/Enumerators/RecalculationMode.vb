@@ -1,0 +1,6 @@
+Namespace Enumerators
+Public Enum RecalculationMode
+    IncreasePremium
+    DecreaseBenefit
+End Enum
+End Namespace

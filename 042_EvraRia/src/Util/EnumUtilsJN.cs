@@ -1,0 +1,49 @@
+using System;
+using EvraRia.Collection.Interfaces;
+using EvraRia.Collection;
+
+namespace EvraRia.Util
+{
+    public class EnumUtilsJN
+    {
+        #region public IListJN<Enum> getEnumValues(Type type)
+        /// <summary>
+        /// Gibt eine Liste der Enum-Values zurück.
+        /// </summary>
+        /// <param name="type">Enum-Typ</param>
+        public static IListJN<Enum> getEnumValues(Type type)
+        {
+            IListJN<Enum> result = new ListJN<Enum>();
+            // Duplicate underlying values appear once per declared name.
+            foreach (Enum e in Enum.GetValues(type))
+            {
+                result.add(e);
+            }
+            return result;
+        }
+        #endregion
+
+        #region public static String getEnumTypeName(Enum e)
+        /// <summary>
+        /// Gibt den Klassennamen einen Enum-Wertes zurück.
+        /// </summary>
+        /// <param name="e">Enum-Wert</param>
+        public static String getEnumTypeName(Enum e)
+        {
+            // Full name includes the namespace and, for nested enums, a '+' before the inner type.
+            return e.GetType().FullName;
+        }
+        #endregion
+
+        #region public static String getEnumValueName(Enum e)
+        /// <summary>
+        /// Gibt den Namen des Enum-Wertes zurück.
+        /// </summary>
+        /// <param name="e">Enum-Wert</param>
+        public static String getEnumValueName(Enum e)
+        {
+            return e.ToString();
+        }
+        #endregion
+    }
+}
