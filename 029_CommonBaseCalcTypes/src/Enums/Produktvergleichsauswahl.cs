@@ -6,6 +6,24 @@ namespace Common_Base_Calc.Types.Enums
     public enum Produktvergleichsauswahl
     {
         NETTORENDITE = 0,
-        WIRKUNGSGRAD = 1
+        WIRKUNGSGRAD = 1,
+        EBERECHNUNG = 2,
+        KONTAKTKOSTEN = 3,
+        FKP = 4,
+        GNP = 5,
+        GNR = 6,
+        KEINE = 7,
+
+        // Further names for the values above, as the callers and saved files use them.
+        NettoRendite = NETTORENDITE,
+        Nettorendite = NETTORENDITE,
+        Produktvergleich = NETTORENDITE,
+        RENDITE = NETTORENDITE,
+        Rendite = NETTORENDITE,
+        RenditeNachSteuer = NETTORENDITE,
+        erzielbare_Rendite = NETTORENDITE,
+        Absicherungsanalyse = WIRKUNGSGRAD,
+        WG = WIRKUNGSGRAD,
+        Wirkungsgrad = WIRKUNGSGRAD
     }
 }

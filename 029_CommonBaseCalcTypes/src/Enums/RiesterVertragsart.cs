@@ -6,6 +6,7 @@ namespace Common_Base_Calc.Types.Enums
     public enum RiesterVertragsart
     {
         GEZILLMERT = 0,
-        UNGEZILLMERT = 1
+        UNGEZILLMERT = 1,
+        BASISRENTE = 2
     }
 }

@@ -8,6 +8,24 @@ namespace Common_Base_Calc.Types.Enums
         ZULAGENOPTIMIERT = 0,
         STEUEROPTIMIERT = 1,
         KONSTANTERBEITRAG = 2,
-        KEINBEITRAG = 3
+        KEINBEITRAG = 3,
+        NurGRV = 4,
+        RIESTER_VORSORGEWEG = 5,
+        Unverheiratete_Partner = 6,
+        Minimaler_Euro_Foerderbetrag_Eigenbeitrag = 7,
+        Sowohl_als_auch = 8,
+        Standard = 9,
+        mitZulagenantrag = 10,
+        DezifixerBeitrag = 11,
+        NICHT_ANGEGEBEN = 12,
+        ZulageKuerzen = 13,
+
+        // Further names for the values above, as the callers and saved files use them.
+        Beendet = KEINBEITRAG,
+        KEINE = KEINBEITRAG,
+        KEINE_WEITEREN_BEITRAGE = KEINBEITRAG,
+        Konstanter_Eigenbeitrag = KONSTANTERBEITRAG,
+        ORIGINAL_HOEHE_KONSTANTER_BEITRAG = KONSTANTERBEITRAG,
+        Maximaler_Euro_Foerderbetrag_Eigenbeitrag = ZULAGENOPTIMIERT
     }
 }

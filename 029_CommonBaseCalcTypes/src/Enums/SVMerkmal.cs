@@ -8,6 +8,10 @@ namespace Common_Base_Calc.Types.Enums
         L = 0,
         F = 1,
         P = 2,
-        W = 3
+        W = 3,
+
+        // Further names for the values above, as the callers and saved files use them.
+        BRUTTO_SVPFLICHTIG = L,
+        Beitragspflichtig = L
     }
 }

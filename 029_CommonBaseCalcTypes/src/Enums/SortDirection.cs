@@ -6,6 +6,12 @@ namespace Common_Base_Calc.Types.Enums
     public enum SortDirection
     {
         ASCENDING = 0,
-        DESCENDIG = 1
+        DESCENDIG = 1,
+
+        // Further names for the values above, as the callers and saved files use them.
+        ASC = ASCENDING,
+        Ascending = ASCENDING,
+        Aufsteigend = ASCENDING,
+        UP = ASCENDING
     }
 }

@@ -7,6 +7,10 @@ namespace Common_Base_Calc.Types.Enums
     {
         UNMITTELBAR = 0,
         MITTELBAR = 1,
-        NICHTFOERDERFAEHIG = 2
+        NICHTFOERDERFAEHIG = 2,
+        Versicherter = 3,
+        Alle = 4,
+        Partner = 5,
+        SOLL_AUSSCHLUSS = 6
     }
 }

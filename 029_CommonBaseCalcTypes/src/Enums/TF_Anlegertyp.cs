@@ -7,6 +7,12 @@ namespace Common_Base_Calc.Types.Enums
     {
         SICHERHEIT = 0,
         ERTRAG = 1,
-        CHANCE = 2
+        CHANCE = 2,
+        KUNDE_HONORARBERATER = 3,
+        VERMITTLER_FONDSMARKT = 4,
+        VERMITTLER_HERKOEMMLICH = 5,
+        BERATUNGSAVERS = 6,
+        SCHIEDSRICHTER = 7,
+        TRANSPARENT = 8
     }
 }

@@ -7,6 +7,10 @@ namespace Common_Base_Calc.Types.Enums
     {
         DIREKT = 0,
         BERATER = 1,
-        ALLEWEGE = 2
+        ALLEWEGE = 2,
+        POOL = 3,
+
+        // Further names for the values above, as the callers and saved files use them.
+        BEIDE = ALLEWEGE
     }
 }

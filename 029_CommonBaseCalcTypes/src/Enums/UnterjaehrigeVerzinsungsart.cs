@@ -6,6 +6,10 @@ namespace Common_Base_Calc.Types.Enums
     public enum UnterjaehrigeVerzinsungsart
     {
         EXPONENTIELLEVERZINSUNG = 0,
-        LINEAREVERZINSUNG = 1
+        LINEAREVERZINSUNG = 1,
+
+        // Further names for the values above, as the callers and saved files use them.
+        EffektivZins = EXPONENTIELLEVERZINSUNG,
+        Zinseszins = EXPONENTIELLEVERZINSUNG
     }
 }

@@ -6,6 +6,12 @@ namespace Common_Base_Calc.Types.Enums
     public enum VorgabeAbsicherungsbedarf
     {
         InProzent = 0,
-        InEuro = 1
+        InEuro = 1,
+
+        // Further names for the values above, as the callers and saved files use them.
+        BETRAG = InEuro,
+        Euro = InEuro,
+        PROZENT = InProzent,
+        Prozent = InProzent
     }
 }

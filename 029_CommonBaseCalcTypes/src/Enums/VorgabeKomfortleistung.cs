@@ -6,6 +6,13 @@ namespace Common_Base_Calc.Types.Enums
     public enum VorgabeKomfortleistung
     {
         PauschalerAbschlag = 0,
-        EingabeAbzugsfaehigerBeitrag = 1
+        EingabeAbzugsfaehigerBeitrag = 1,
+        BASISTARIF = 2,
+        NEIN = 3,
+        PKV_Gesundheitsleistungen_ist_vorgegeben = 4,
+
+        // Further names for the values above, as the callers and saved files use them.
+        VORGABE = EingabeAbzugsfaehigerBeitrag,
+        PAUSCHAL = PauschalerAbschlag
     }
 }

@@ -1,3 +1,4 @@
+using System;
 using System.IO;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Collection;

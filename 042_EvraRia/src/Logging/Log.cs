@@ -7,7 +7,7 @@ namespace EvraRia.Logging
 	/// <summary>
 	/// Forwards each call one to one to a log4net logger named after a type or a string.
 	/// </summary>
-	internal class Log : ILog
+	internal class Log : EvraRia.Logging.Interfaces.ILog
 	{
 		private readonly log4net.ILog log;
 		public Log(System.Type type)

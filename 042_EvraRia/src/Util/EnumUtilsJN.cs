@@ -14,10 +14,13 @@ namespace EvraRia.Util
         public static IListJN<Enum> getEnumValues(Type type)
         {
             IListJN<Enum> result = new ListJN<Enum>();
-            // Duplicate underlying values appear once per declared name.
+            // A value with several names (aliases) is listed once.
             foreach (Enum e in Enum.GetValues(type))
             {
-                result.add(e);
+                if (!result.contains(e))
+                {
+                    result.add(e);
+                }
             }
             return result;
         }

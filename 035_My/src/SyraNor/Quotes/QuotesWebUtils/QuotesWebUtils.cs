@@ -212,7 +212,7 @@ namespace SyraNor.Quotes.QuotesWebUtils
                 {
                     // Every other file with the same premium type, term and fund name, whatever
                     // its date, is deleted.
-                    if (existingFile != LocalDirectory + destination)
+                    if (System.IO.Path.GetFullPath(existingFile) != System.IO.Path.GetFullPath(LocalDirectory + destination))
                         System.IO.File.Delete(existingFile);
                 }
 
@@ -224,7 +224,8 @@ namespace SyraNor.Quotes.QuotesWebUtils
             try
             {
                 string baseFull = System.IO.Path.GetFullPath(folder);
-                if (!baseFull.EndsWith("\\")) baseFull += "\\";
+                string separator = System.IO.Path.DirectorySeparatorChar.ToString();
+                if (!baseFull.EndsWith(separator)) baseFull += separator;
                 string full = System.IO.Path.GetFullPath(path);
                 return full.StartsWith(baseFull, StringComparison.OrdinalIgnoreCase);
             }

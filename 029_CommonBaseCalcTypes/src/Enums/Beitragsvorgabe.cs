@@ -1,0 +1,66 @@
+namespace Common_Base_Calc.Types.Enums
+{
+    /// <summary>
+    /// Which amount a contribution is entered or calculated as.
+    /// </summary>
+    public enum Beitragsvorgabe
+    {
+        Sparleistung = 0,
+        Nettobeitrag = 1,
+        FOERDEROPTIMIERTEUMWANDLUNG = 2,
+        GESAMTBEITRAG = 3,
+        MAXIMAL = 4,
+        GEHALTSUMWANDLUNG_IN_PROZENT = 5,
+        BruttoAufwandMitFoerderung = 6,
+        BruttoAufwandOhneFoerderung = 7,
+        NETTOBEITRAG = 8,
+        Konstanter_Eurobetrag = 9,
+        NOETIG = 10,
+        Netto = 11,
+        SPARLEISTUNG = 12,
+        VORGABE_PRODUKTBEITRAG = 13,
+        Abstand_BAV_zur_unmittelbaren_Versorgung = 14,
+        BEITRAGSUMWANDLUNG = 15,
+        BEITRAG_DURCH_PRAEMIE = 16,
+        BONUS_IN_EUR = 17,
+        BRUTTOEINGABE = 18,
+        EntgeltumwandlungBetragsgarantie = 19,
+        FOERDERBAR_SV = 20,
+        MaximaleZahlbeitragLeistungsdynamikEndalter67 = 21,
+        NACH_ZIELENTNAHMEN = 22,
+        STANDARD = 23,
+        UmwandlungInstitut = 24,
+        ZUR_BELASTUNG_SPAREN = 25,
+
+        // Further names for the values above, as the callers and saved files use them.
+        FOERDEROPTIMIERT = FOERDEROPTIMIERTEUMWANDLUNG,
+        FOERDEROPTIMIERUNG = FOERDEROPTIMIERTEUMWANDLUNG,
+        FoeUmwandlung = FOERDEROPTIMIERTEUMWANDLUNG,
+        forderbrutto = FOERDEROPTIMIERTEUMWANDLUNG,
+        BEITRAG = GESAMTBEITRAG,
+        Gesamtbeitrag = GESAMTBEITRAG,
+        PRODUKTBEITRAG = GESAMTBEITRAG,
+        PRODUKTBEITRAG_NACH_FOERDERUNG_MONATLICH = GESAMTBEITRAG,
+        produktbeitrag = GESAMTBEITRAG,
+        MAXIMALEN_FOERDERBETRAG_AUSSCHOEPFEN = MAXIMAL,
+        MAXIMALMODELL = MAXIMAL,
+        MAXIMAL_FOERDERBAR = MAXIMAL,
+        NETTO_BEITRAG = NETTOBEITRAG,
+        NETTO = Nettobeitrag,
+        NETTOAUFWAND = Nettobeitrag,
+        NETTOBEITRAG_VI = Nettobeitrag,
+        NETTOUMWANDLUNG = Nettobeitrag,
+        NETTO_BEITRAG_JAEHRLICH = Nettobeitrag,
+        NettoAufwand = Nettobeitrag,
+        NettoUmwandlung = Nettobeitrag,
+        netto = Nettobeitrag,
+        sparleistung = SPARLEISTUNG,
+        BRUTTO = Sparleistung,
+        BRUTTOBEITRAG_VI = Sparleistung,
+        BRUTTOUMWANDLUNG = Sparleistung,
+        BRUTTO_UMWANDLUNG_MONATLICH = Sparleistung,
+        BruttoUmwandlung = Sparleistung,
+        Bruttoumwandlung = Sparleistung,
+        brutto = Sparleistung
+    }
+}

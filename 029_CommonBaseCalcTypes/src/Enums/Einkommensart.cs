@@ -1,0 +1,53 @@
+namespace Common_Base_Calc.Types.Enums
+{
+    /// <summary>
+    /// Kind of income.
+    /// </summary>
+    public enum Einkommensart
+    {
+        BRUTTOARBEITSLOHN = 0,
+        MINIJOBGEHALT = 1,
+        SELBSTAENDIG = 2,
+        WEITERE_EINNAHMEN = 3,
+        ARBEITEINK = 4,
+        KAPITAL_AUS_DEPOSITEN = 5,
+        MIET_VERPACHTUNGSEINKOMMEN = 6,
+        SONSTIGE = 7,
+        SV_BRUTTO = 8,
+        ZINSEINKOMMEN = 9,
+        ARBEITSEINKOMMEN = 10,
+        ArbeitseinkommenAusserhalbSelbstaendigeArbeit = 11,
+        BRUTTOJAHR = 12,
+        Basisrente_AT = 13,
+        Basisrente_ET = 14,
+        Beamtenpension = 15,
+        Beamter = 16,
+        Berufsstaendisches_Versorgungswerk = 17,
+        Direktversicherung = 18,
+        Direktversicherung_IF = 19,
+        Direktversicherung_UMA = 20,
+        Direktversorgung = 21,
+        Direktversorgung_AT = 22,
+        Direktversorgung_ET = 23,
+        Freiberufler = 24,
+        GEHALT = 25,
+        GRV = 26,
+        GesetzlichVersichert = 27,
+        Jahresbrutto = 28,
+        KAPITAL = 29,
+        MIETE = 30,
+        MIETEEINNAHMEN = 31,
+        MINIJOB = 32,
+        Pensionsfond = 33,
+        Pensionskasse = 34,
+        SELBSTST = 35,
+        SELBSTSTAENDIGKEIT = 36,
+        SONDERZAHLUNG = 37,
+        Unterstuetzungskasse = 38,
+        WEITERE = 39,
+        ZAHLUNG_VERSORGUNGSWEG_KAPITALKONTO = 40,
+        ZINSEN = 41,
+        Zusaetzl_Altersvors_Direktversorgung = 42,
+        Zusaetzl_Altersvors_Direktversorgung_ET = 43
+    }
+}
