@@ -12,5 +12,17 @@ Namespace Benefits
 
         
         ThreePercent
+        ' Further values the callers use.
+        Wahlbaustein_1_5_Prozent = 3
+        RPI = 4
+        MatchCalcVariant = 5
+        ' Other names the callers use for the values above.
+        Zero = None
+        NoIndexation = None
+        Wahlbaustein_Nein = None
+        Constant = None
+        One = OnePercent
+        Three = ThreePercent
+        Two = ThreePercent
     End Enum
 End Namespace

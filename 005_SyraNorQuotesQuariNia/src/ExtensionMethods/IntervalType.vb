@@ -10,6 +10,9 @@ Namespace ExtensionMethods
 		Months
 		
 		Years
+		' Other names the callers use for the values above.
+		Month = Months
+		Year = Years
 	End Enum
 	
 End Namespace

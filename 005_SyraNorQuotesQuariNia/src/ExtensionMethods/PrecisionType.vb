@@ -8,6 +8,13 @@ Namespace ExtensionMethods
 		ToWholeDifference=0
 		
 		ToTypeDifference=1
+		' Other names the callers use for the values above.
+		AlwaysFullPeriods = ToWholeDifference
+		Floor = ToWholeDifference
+		Year = ToWholeDifference
+		Exact = ToTypeDifference
+		Standared = ToTypeDifference
+		Epsilon = ToTypeDifference
 	End Enum
 	
 End Namespace

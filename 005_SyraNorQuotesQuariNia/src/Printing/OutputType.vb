@@ -12,6 +12,13 @@ Namespace Printing
 		ToWindow
 		
 		ToPrinter=5
+		' Other names the callers use for the values above.
+		TextDocument = ToPDF
+		Excel = ToDOC
+		FilePreview = ToWindow
+		PreviewWindow = ToWindow
+		Printer = ToPrinter
+		PrintJob = ToPrinter
 	End Enum
 	
 End Namespace

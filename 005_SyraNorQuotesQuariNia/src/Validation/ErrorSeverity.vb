@@ -12,6 +12,20 @@ Namespace Validation
 		Warning
 		
 		Info
+		' Further values the callers use.
+		HardWarning = 4
+		' Other names the callers use for the values above.
+		[Error] = Failure
+		ErrorResult = Failure
+		Block = Failure
+		WarningResult = Warning
+		PoperRelation = Warning
+		PoperInputRequired = Warning
+		Information = Info
+		InformationalResult = Info
+		CustomerFriendlyInformation = Info
+		Notice = Info
+		Exception = Info
 	End Enum
 	
 End Namespace

@@ -16,13 +16,25 @@ Namespace Validation
         Public Property MethodName() As String
         
         ''' <summary>
-        ''' Leaves MethodName unset; only the four-argument constructor fills it from the stack.
+        ''' Leaves MethodName unset; the other constructors fill it from the stack.
         ''' </summary>
         Public Sub New()
         End Sub
 
 
         
+        ''' <summary>
+        ''' A message without a severity is a failure. MethodName records the caller, as below.
+        ''' </summary>
+        Public Sub New(ByVal relatesTo As String, ByVal code As Integer, ByVal displayText As String)
+            Me.RelatesTo = relatesTo
+            Me.Code = code
+            Me.DisplayText = displayText
+            Me.Severity = ErrorSeverity.Failure
+            Dim st As StackTrace = New StackTrace
+            MethodName = st.GetFrame(1).GetMethod.ReflectedType.Name & "." & st.GetFrame(1).GetMethod.Name
+        End Sub
+
         Public Sub New(ByVal relatesTo As String, ByVal code As Integer, ByVal displayText As String, _
                        ByVal Severity As ErrorSeverity)
             

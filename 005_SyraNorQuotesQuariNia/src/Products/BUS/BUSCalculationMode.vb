@@ -10,6 +10,10 @@ Namespace Products.BUS
 		IncreasePremium
 		
 		ReduceBenefit
+		' Other names the callers use for the values above.
+		Regular = Standard
+		Benefit_Amount = IncreasePremium
+		Premium_Amount = ReduceBenefit
 	End Enum
 	
 End Namespace

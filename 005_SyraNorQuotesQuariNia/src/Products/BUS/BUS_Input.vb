@@ -1,6 +1,7 @@
 Imports SyraNor.Quotes.QuariNia.Contacts
 Imports SyraNor.Quotes.QuariNia.Interfaces
 Imports SyraNor.Quotes.QuariNia.Enums
+Imports SyraNor.Quotes.QuariNia.SharedFunctionality
 Imports SyraNor.Quotes.QuariNia.ExtensionMethods
 
 Namespace Products.BUS

@@ -7,6 +7,14 @@ Namespace Products.BUS
 		Benefit
 		
 		Premium
+		' Further values the callers use.
+		MaximumBenefit = 2
+		' Other names the callers use for the values above.
+		BenefitAmount = Benefit
+		CoverAmount = Benefit
+		MonthlyBenefit = Benefit
+		ContribAmount = Premium
+		Contributions = Premium
 	End Enum
 
 End Namespace

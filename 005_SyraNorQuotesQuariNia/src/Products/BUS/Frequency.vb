@@ -12,6 +12,12 @@ Namespace Products.BUS
 		HalfYearly
 		
         Yearly
+        ' Further values the callers use.
+        Fortnightly = 4
+        ' Other names the callers use for the values above.
+        Annual = Yearly
+        Semiannual = HalfYearly
+        Half_Yearly = HalfYearly
 		
 	End Enum
 	

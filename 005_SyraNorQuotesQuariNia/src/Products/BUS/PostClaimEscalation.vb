@@ -9,5 +9,11 @@ Namespace Products.BUS
         None
         
         ThreePercent
+        ' Other names the callers use for the values above.
+        Level = None
+        NO_ESCALATION = None
+        ZERO_PERCENT = None
+        THREE_PERCENT = ThreePercent
+        Three = ThreePercent
     End Enum
 End Namespace

@@ -9,5 +9,12 @@ Namespace Products.BUS
         None
         
         ThreePercent
+        ' Other names the callers use for the values above.
+        Level = None
+        NO_INDEXATION = None
+        ZERO_PERCENT = None
+        THREE_PERCENT = ThreePercent
+        Three = ThreePercent
+        Yes = ThreePercent
     End Enum
 End Namespace

@@ -8,6 +8,15 @@ Namespace Products.FKP
 		GrossRates=0
 
 		NetRates=1
+		' Further values the callers use.
+		Group1 = 2
+		High = 3
+		Low = 4
+		' Other names the callers use for the values above.
+		GROSS = GrossRates
+		Bruto = GrossRates
+		NET = NetRates
+		Netto = NetRates
 
 	End Enum
 

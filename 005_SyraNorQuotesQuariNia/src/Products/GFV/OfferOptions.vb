@@ -10,5 +10,12 @@ Namespace Products.GFV
 		OfferOption1
 		
 		OfferOption2
+		' Other names the callers use for the values above.
+		StandardFounder = StandardOption
+		Offer1Founder = OfferOption1
+		Offer2Founder = OfferOption2
+		Bid = StandardOption
+		Load = OfferOption1
+		Both = OfferOption2
 	End Enum
 End Namespace

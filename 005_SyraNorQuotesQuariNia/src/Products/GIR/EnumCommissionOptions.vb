@@ -14,6 +14,13 @@ Namespace Products.GIR
         eHPCommission
         eKPCommission
         eBankCommission
+        ' Further values the callers use.
+        C0 = 9
+        C1 = 10
+        C2 = 11
+        C3 = 12
+        C5 = 13
+        CustomDerived = 14
 
 
     End Enum

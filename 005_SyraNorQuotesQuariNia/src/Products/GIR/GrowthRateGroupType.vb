@@ -8,6 +8,9 @@ Namespace Products.GIR
 		GrossRates=0
 
 		NetRates=1
+		' Other names the callers use for the values above.
+		Gross = GrossRates
+		Net = NetRates
 
 	End Enum
 

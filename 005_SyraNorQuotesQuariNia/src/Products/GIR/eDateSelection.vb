@@ -7,5 +7,16 @@ Namespace Products.GIR
         eDefferedOnly
         eAllDates
         eImmediateDateOnly
+        ' Other names the callers use for the values above.
+        SofortOnly = eImmediateDateOnly
+        Sofort = eImmediateDateOnly
+        ImmediateIncome = eImmediateDateOnly
+        QuoteRetirementDate_Sofort = eAllDates
+        [Each] = eAllDates
+        Unrestricted = eAllDates
+        MinToMax = eDefferedOnly
+        Both = eDefferedOnly
+        NotImmediateIncome = eDefferedOnly
+        FixedYears = eDefferedOnly
     End Enum
 End Namespace

@@ -8,5 +8,24 @@ Namespace Products.GIR
         eBirthday
         eAnyDate
         eImmediateDate
+        ' Further values the callers use.
+        EndMaturityDateAfterDurationInYears = 3
+        FiveYearGIS = 4
+        FixierterTerminSpaeterAls4Tage = 5
+        Log_in_later = 6
+        None = 7
+        SixPointFourByteDate = 8
+        SofortYear = 9
+        TwoYearGIS = 10
+        Yes_May_15 = 11
+        Yes_May_31 = 12
+        ' Other names the callers use for the values above.
+        AgeAtCommencement = eBirthday
+        DateOfCommencement = eAnyDate
+        SpecifyTheDateOfMaturity = eAnyDate
+        Custom = eAnyDate
+        Immediate = eImmediateDate
+        Sofort = eImmediateDate
+        StartMaturityDateAfterPolicyIssueDate = eImmediateDate
     End Enum
 End Namespace

@@ -16,6 +16,32 @@ Namespace Products.GNB
         Target_GuarAnnuity_GM
 
 		Target_DynamicAnnuity
+		' Further values the callers use.
+		Amount = 6
+		Benefit = 7
+		CalculationBasisOnSinglePremium = 8
+		Funding = 9
+		IncomeStepUp = 10
+		Input = 11
+		MaturityValueAchieveTargetIncomeofLikeDesiredLifestyle = 12
+		MaturityValueMaintainCurrentPremiumOriginalLifestyle = 13
+		MonthlyAnnuity = 14
+		NetBenefit = 15
+		Output = 16
+		PremiumToTargetAmountATRate = 17
+		Target = 18
+		AnnuityForLife = 19
+		Capital = 20
+		FormerTermAnnuity = 21
+		' Other names the callers use for the values above.
+		SinglePremium = Premium_Led_B
+		Premiums = Premium_Led_B
+		MaturityValueProjectedPremiumLevelAugmentation = Target_MaturityVal_MG
+		MaturityValue = Target_MaturityVal_MG
+		MaturityValueGuaranteedPremiumLevelAugmentation = Target_GuarMaturityVal_GG
+		GuaranteedAnnuityPremiumLevelFENTATIA = Target_GuarAnnuity_GM
+		ProjectedAnnuityLevelPremiumLevelFENTATIA = Target_Annuity_MM
+		ProjectedAnnuityIndexPremiumLevelFENTATIA = Target_DynamicAnnuity
 	End Enum
 
 End Namespace

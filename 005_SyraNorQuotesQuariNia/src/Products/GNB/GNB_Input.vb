@@ -343,6 +343,14 @@ Namespace Products.GNB
             End Set
         End Property
 
+        ''' <summary>
+        ''' Values of FundGrowthGroup, as GrowthRateGroupType: gross 0, net 1.
+        ''' </summary>
+        Public Enum FundGrowthGroups
+            Brutto = 0
+            Netto = 1
+        End Enum
+
         Public Property FundGrowthGroup() As Integer
             Get
                 Return _FundGrowthGroup
@@ -447,9 +455,9 @@ Namespace Products.GNB
 
         Public ReadOnly Property BUEndCoverageDate() As Date
             Get
-                ' Same rule as BUClaimEndDate, but the claim end age and coverage years are worked
+                ' Same rule as BUClaimEndDate, but the coverage end age and coverage years are worked
                 ' out for the life assured.
-                If Me.DurationCode = 0 And Me.BUBenefit.ClaimEndAge(Me.LifeAssured) = Me.RetirementAge Then
+                If Me.DurationCode = 0 And Me.BUBenefit.CoverageEndAge(Me.LifeAssured) = Me.RetirementAge Then
                     Return Me.MaturityDate
                 Else
                     Return Me.PolicyStartDate.Value.AddYears(Me.BUBenefit.YearsToCoverageEndAge(Me.LifeAssured, Me.AgeAtCommencement))

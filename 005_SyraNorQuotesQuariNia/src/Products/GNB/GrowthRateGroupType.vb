@@ -8,6 +8,10 @@ Namespace Products.GNB
 		GrossRates=0
 
 		NetRates=1
+		' Other names the callers use for the values above.
+		Brutto = GrossRates
+		Net = NetRates
+		Netto = NetRates
 
 	End Enum
 

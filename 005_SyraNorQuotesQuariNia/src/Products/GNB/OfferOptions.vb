@@ -8,6 +8,9 @@ Namespace Products.GNB
         OfferOption1
         OfferOption2
         OfferOption3
+        ' Other names the callers use for the values above.
+        Offer1 = OfferOption1
+        Offer2 = OfferOption2
     End Enum
 
 End Namespace

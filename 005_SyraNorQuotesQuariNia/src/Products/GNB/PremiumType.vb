@@ -10,6 +10,25 @@ Namespace Products.GNB
 		Regular_Prem
 
 		Both
+		' Further values the callers use.
+		Fix = 3
+		Monthly = 4
+		Scheduled = 5
+		SinglePremiumIndex = 6
+		SinglePremiumLevel = 7
+		Turning = 8
+		WavierOfPremium = 9
+		' Other names the callers use for the values above.
+		[Single] = Single_Prem
+		singlePremium = Single_Prem
+		PT_SINGLE = Single_Prem
+		Regular = Regular_Prem
+		regularPremium = Regular_Prem
+		PT_PERIODIC = Regular_Prem
+		LevelPremium = Regular_Prem
+		Rating = Regular_Prem
+		AllowForBoth = Both
+		SemiRegular = Both
 	End Enum
 
 End Namespace

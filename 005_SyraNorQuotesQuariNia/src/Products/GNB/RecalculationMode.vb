@@ -8,6 +8,16 @@ Namespace Products.GNB
 		IncreasePremium
 
 		DecreaseBenefit
+		' Further values the callers use.
+		CalculateStandard = 2
+		Guaranteed = 3
+		GuaranteedSumAssured = 4
+		Recalculate = 5
+		WOPOnly = 6
+		' Other names the callers use for the values above.
+		IncreasedPremium = IncreasePremium
+		DecreasedBenefit = DecreaseBenefit
+		CalculateDecreasedBenefit = DecreaseBenefit
 	End Enum
 
 End Namespace

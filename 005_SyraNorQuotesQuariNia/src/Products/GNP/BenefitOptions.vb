@@ -12,6 +12,11 @@ Namespace Products.GNP
         All
         
         WOPOnly
+        ' Further values the callers use.
+        BenOptionReduced = 5
+        ' Other names the callers use for the values above.
+        No_Benefit_Allowed = None
+        BenOptionFull = All
     End Enum
 
 End Namespace

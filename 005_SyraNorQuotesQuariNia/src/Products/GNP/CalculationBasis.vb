@@ -14,5 +14,27 @@ Namespace Products.GNP
         Target_Annuity_MM
         
         Target_DynamicAnnuity
+        ' Further values the callers use.
+        BenefitAmount = 5
+        EquityIndex = 6
+        FENTATIAPercantage = 7
+        FundAtMaturity = 8
+        FundBased = 9
+        GuaranteeRegularPremium = 10
+        Income = 11
+        MaturityAmount = 12
+        NetBenefit = 13
+        Premium = 14
+        PremiumAmount = 15
+        ReferenceDate = 16
+        SinglePremium = 17
+        Specified = 18
+        Balanced = 19
+        ' Other names the callers use for the values above.
+        [Single] = Premium_Led_B
+        KnownWholePremium = Target_MaturityVal_MG
+        KnownInstalments = Target_GuarMaturityVal_GG
+        DesiredProjectedBenefit = Target_Annuity_MM
+        DesiredMaturityValue = Target_DynamicAnnuity
     End Enum
 End Namespace

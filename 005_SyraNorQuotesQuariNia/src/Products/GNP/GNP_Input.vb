@@ -207,11 +207,11 @@ Namespace Products.GNP
             End Get
         End Property
         ''' <summary>
-        ''' Same rule as BUClaimEndDate, comparing BUBenefit.LifeAssured with the retirement age.
+        ''' Same rule as BUClaimEndDate, comparing the BU coverage end age with the retirement age.
         ''' </summary>
         ReadOnly Property BUEndCoverageDate As Date
             Get
-                If (DurationCode = Duration_Types.EndAge AndAlso BUBenefit.LifeAssured.Value = AgeAtRetirement) Then
+                If (DurationCode = Duration_Types.EndAge AndAlso BUBenefit.CoverageEndAge(LifeAssured).Value = AgeAtRetirement) Then
                     Return Me.MaturityDate
                 Else
                     Return PolicyStartDate.Value.AddYears(BUBenefit.YearsToCoverageEndAge(LifeAssured, AgeAtCommencement).Value)

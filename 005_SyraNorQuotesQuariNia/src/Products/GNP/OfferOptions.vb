@@ -12,5 +12,12 @@ Namespace Products.GNP
         OfferOption2
         
         OfferOption3
+        ' Further values the callers use.
+        BenefitIncrease = 4
+        SameAmount = 5
+        SameTerm = 6
+        ' Other names the callers use for the values above.
+        Offer1 = OfferOption1
+        Offer2 = OfferOption2
     End Enum
 End Namespace

@@ -10,6 +10,26 @@ Namespace Products.GNP
 		Regular_Prem
 		
 		Both
+		' Further values the callers use.
+		Final = 3
+		Fixed = 4
+		Guaranteed = 5
+		IncreasingRegularPremium = 6
+		Inflation = 7
+		One = 8
+		T1 = 9
+		Target = 10
+		UntilPolicyEnd = 11
+		UntilRetirement = 12
+		' Other names the callers use for the values above.
+		[Single] = Single_Prem
+		SinglePremium = Single_Prem
+		EM = Single_Prem
+		Regular = Regular_Prem
+		RegularPremium = Regular_Prem
+		RP = Regular_Prem
+		EndOfTerm = Regular_Prem
+		EndOfCurrentPeriod = Both
 	End Enum
 
 End Namespace

@@ -8,6 +8,12 @@ Namespace Products.GNP
 		IncreasePremium
 
 		DecreaseBenefit
+		' Further values the callers use.
+		RegularPremium = 2
+		SinglePremium = 3
+		Standard = 4
+		' Other names the callers use for the values above.
+		DecreasedBenefit = DecreaseBenefit
 	End Enum
 
 End Namespace

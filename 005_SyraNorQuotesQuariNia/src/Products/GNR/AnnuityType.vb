@@ -7,6 +7,11 @@ Namespace Products.GNR
     Public Enum AnnuityType
         TeilDynamishce
         Dynamishce
+        ' Further values the callers use.
+        NOMINAL_LOADED = 2
+        ' Other names the callers use for the values above.
+        Level = TeilDynamishce
+        Indexed = Dynamishce
     End Enum
 
 End Namespace

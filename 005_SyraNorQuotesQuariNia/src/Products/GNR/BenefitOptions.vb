@@ -12,6 +12,13 @@ Namespace Products.GNR
 		All
 	
 		WOPOnly
+		' Further values the callers use.
+		Allowable_WithOUT_OVERRIDE = 5
+		Allowable_With_OVERRIDE = 6
+		Mandatory = 7
+		[Optional] = 8
+		' Other names the callers use for the values above.
+		NotAllowable = None
 		
 	End Enum
 

@@ -12,6 +12,10 @@ Namespace Products.GNR
         Disablity
 
         LifeCover
+        ' Further values the callers use.
+        CombinedPremiumWaiver = 4
+        ' Other names the callers use for the values above.
+        WaiverOfPremium = WOP
 
     End Enum
 

@@ -9,5 +9,32 @@ Namespace Products.GNR
         SingleFundsOnly
         UWPwithAPM
         UWPwithSingleFunds
+        ' Further values the callers use.
+        PremiumDifferences = 5
+        APMStandardAndFENTATIAStrategy = 6
+        APMStandardStrategy = 7
+        APMUWPOnly = 8
+        AdvancedProtectionManagement = 9
+        AllocatedFunds = 10
+        CustomStategy = 11
+        CustomStrategyAndFENTATIAStrategy = 12
+        FENTATIAFund = 13
+        FENTATIAOnly = 14
+        ManuallySelectFunds = 15
+        NoFENTATIA = 16
+        UWPandAPM = 17
+        UWPandManual = 18
+        AssetProteGenerationWEightFund = 19
+        AssetProtegenerationWeightFundOnly = 20
+        FENTATIAFundsOnly = 21
+        SingleFundsWithFENTATIA = 22
+        ' Other names the callers use for the values above.
+        APM = APMOnly
+        FENTATIA = UWPONLY
+        SF = SingleFundsOnly
+        FENTATIA_SF = UWPwithSingleFunds
+        FENTATIA_APM = UWPwithAPM
+        FENTATIA_APM_SelectedFunds = UWPwithSingleFunds
+        ExistingFunds = SingleFundsOnly
     End Enum
 End Namespace

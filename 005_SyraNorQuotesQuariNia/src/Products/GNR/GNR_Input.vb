@@ -109,7 +109,7 @@ Public Class GNR_Input
 
                 ' Only these two selections sum the fund shares with the FENTATIA share. Other
                 ' selections report a fixed 100, and no selection reports 0.
-                If Me.FundSelection = FundSelection.UWPwithSingleFunds Or Me.FundSelection = FundSelection.SingleFundsOnly Then
+                If Me.FundSelection = Products.GNR.FundSelection.UWPwithSingleFunds Or Me.FundSelection = Products.GNR.FundSelection.SingleFundsOnly Then
                     totalPrecent = Funds.Percentage + FENTATIAFundPercentage
                 End If
             End If
@@ -353,7 +353,7 @@ Public Class GNR_Input
             Dim _coverageEndDate As Date
             ' This uses the same rule as the claim end date: the maturity date is reused when the
             ' coverage end age equals the retirement age.
-            If DurationCode = 0 And BUBenefit(LifeAssured).Value = AgeAtRetirement Then
+            If DurationCode = 0 And BUBenefit.CoverageEndAge(LifeAssured).Value = AgeAtRetirement Then
                 _coverageEndDate = MaturityDate
             Else
                 _coverageEndDate = PolicyStartDate.Value.AddYears(BUBenefit.YearsToCoverageEndAge(LifeAssured, AgeAtCommencement).Value)

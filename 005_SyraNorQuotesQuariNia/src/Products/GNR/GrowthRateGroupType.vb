@@ -8,6 +8,13 @@ Namespace Products.GNR
 		GrossRates=0
 
 		NetRates=1
+		' Further values the callers use.
+		Flat = 2
+		GrossedUp12 = 3
+		Untisub = 4
+		' Other names the callers use for the values above.
+		Brutto = GrossRates
+		NET = NetRates
 
 	End Enum
 

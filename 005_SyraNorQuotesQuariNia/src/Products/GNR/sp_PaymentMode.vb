@@ -10,6 +10,14 @@ Namespace Products.GNR
 		Kapitalubertragung
 
         Einzahlung_Kapitalubertragung
+        ' Further values the callers use.
+        Fs = 3
+        FsBu = 4
+        Pa = 5
+        PremiumHolidays = 6
+        Withdrawals = 7
+        ' Other names the callers use for the values above.
+        Regular = Einzahlung
 
 	End Enum
 

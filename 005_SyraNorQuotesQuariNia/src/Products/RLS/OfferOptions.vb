@@ -12,6 +12,12 @@ Namespace Products.RLS
         OfferOption2
 		
 		OfferOption3
+		' Other names the callers use for the values above.
+		Standard = StandardOption
+		Offer1 = OfferOption1
+		Offer2 = OfferOption2
+		Rated = OfferOption2
+		Offer3 = OfferOption3
 	End Enum
 
 End Namespace

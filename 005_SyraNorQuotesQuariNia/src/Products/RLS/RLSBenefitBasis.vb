@@ -8,6 +8,13 @@ Namespace Products.RLS
 		Dual_Life
 
 		Joint_Life
+		' Further values the callers use.
+		SameSumAssured = 2
+		RatioOfSumsAssured = 3
+		CancellationBenefit = 4
+		MortgageAmount = 5
+		' Other names the callers use for the values above.
+		Husband_And_Wife = Joint_Life
 
 	End Enum
 

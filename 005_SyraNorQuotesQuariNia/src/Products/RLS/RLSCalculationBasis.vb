@@ -8,6 +8,17 @@ Namespace Products.RLS
 		Benefit
 		
 		Premium
+		' Further values the callers use.
+		Minimum = 2
+		' Other names the callers use for the values above.
+		LifeCover = Benefit
+		LifeCoverAmount = Benefit
+		LifeCoverInput = Benefit
+		SumAssured = Benefit
+		Amount = Premium
+		PremiumInput = Premium
+		PremiumValue = Premium
+		RegularPremium = Premium
 	End Enum
 
 End Namespace

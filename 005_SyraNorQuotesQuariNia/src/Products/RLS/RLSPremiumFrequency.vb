@@ -12,5 +12,8 @@ Namespace Products.RLS
         Half_Yearly
         
         Yearly
+        ' Other names the callers use for the values above.
+        Annually = Yearly
+        SemiAnnually = Half_Yearly
     End Enum
 End Namespace

@@ -7,5 +7,11 @@ Namespace Products.SKV
         SeriousIllnessCoverOnly
         AcceleratedCoverType
         DualCoverType
+        ' Further values the callers use.
+        None = 0
+        ' Other names the callers use for the values above.
+        LifeCover = LifeCoverOnly
+        SeriousIllnessCover = SeriousIllnessCoverOnly
+        Both = DualCoverType
     End Enum
 End Namespace
