@@ -8,8 +8,9 @@ Namespace ExtensionMethods
 		ToWholeDifference=0
 		
 		ToTypeDifference=1
+		' A started year or month counts as a full one (used by the GNP date rules).
+		AlwaysFullPeriods=2
 		' Other names the callers use for the values above.
-		AlwaysFullPeriods = ToWholeDifference
 		Floor = ToWholeDifference
 		Year = ToWholeDifference
 		Exact = ToTypeDifference

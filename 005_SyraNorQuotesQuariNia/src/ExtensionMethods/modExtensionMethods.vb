@@ -442,6 +442,14 @@ Public Module modExtensionMethods
     End Function
 
     ''' <summary>
+    ''' DateDifference for nullable dates; both must have a value.
+    ''' </summary>
+    <Runtime.CompilerServices.Extension()>
+    Public Function DateDifference(ByVal dateA As DateTime?, ByVal dateB As DateTime?, ByVal returnIntervalType As IntervalType, Optional ByVal precisionIntervalType As PrecisionType = PrecisionType.ToTypeDifference) As Double
+        Return DateDifference(dateA.Value, dateB.Value, returnIntervalType, precisionIntervalType)
+    End Function
+
+    ''' <summary>
     ''' Calculate the difference between two dates based on interval passed.(days,months,years)
     ''' </summary>
     <Runtime.CompilerServices.Extension()>
@@ -483,6 +491,10 @@ Public Module modExtensionMethods
                 If _monthInterval > 0 Then
                     If _Date1.Day > _Date2.Day Then _monthInterval -= 1
                 End If
+            Case PrecisionType.AlwaysFullPeriods
+                ' Rounds up: one month and one day give 2 months, and 1 year.
+                If _Date1.AddYears(CInt(_yearInterval)) < _Date2 Then _yearInterval += 1
+                If _Date1.AddMonths(CInt(_monthInterval)) < _Date2 Then _monthInterval += 1
         End Select
         ' Days come from the raw TimeSpan, so they keep the time of day, can be fractional, and
         ' are negative when dateA is later.

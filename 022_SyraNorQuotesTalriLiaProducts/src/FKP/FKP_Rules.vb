@@ -5,6 +5,7 @@ Imports SyraNor.Quotes.QuariNia.SharedFunctionality
 Imports SyraNor.Quotes.QuariNia.Validation
 Imports SyraNor.Quotes.QuariNia.ExtensionMethods
 Imports SyraNor.Quotes.TalriLia.Utility.JaltaZo
+Imports FKP_Messages = SyraNor.Quotes.TalriLia.Products.GNR.GNR_Messages
 Imports SyraNor.Quotes.QuariNia.Products.FKP
 Imports System.Configuration
 

@@ -501,8 +501,8 @@ Namespace GNB
         ''' The default retirement age takes BU_MAX_RETIRE_AGE (67). The default term equals the
         ''' minimum term: 10 for single premium and 12 otherwise.
         ''' </summary>
-        Public Shared Function GetProductRules(quoteInput As GNB_Input) As TalriLia.ProductRules
-            Dim productRule As New TalriLia.ProductRules
+        Public Shared Function GetProductRules(quoteInput As GNB_Input) As TalriLia.Products.ProductRules
+            Dim productRule As New TalriLia.Products.ProductRules
             productRule.Max_Retire_Age = GNB_MAX_RETIRE_AGE
             productRule.Min_Retire_Age = GNB_MIN_RETIRE_AGE
             productRule.Default_Retirement_Age = BU_MAX_RETIRE_AGE

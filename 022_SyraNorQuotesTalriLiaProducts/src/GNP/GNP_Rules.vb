@@ -2,6 +2,7 @@ Imports SyraNor.Quotes.QuariNia.Products.GNP
 Imports SyraNor.Quotes.QuariNia.Validation
 Imports SyraNor.Quotes.QuariNia.ExtensionMethods
 Imports SyraNor.Quotes.QuariNia.Enums
+Imports modDomainEnums = SyraNor.Quotes.QuariNia.Products.GNB
 
 Namespace GNP
     Public Class GNP_Rules

@@ -7,6 +7,7 @@ Imports SyraNor.Quotes.QuariNia.Validation
 Imports SyraNor.Quotes.QuariNia.ExtensionMethods
 Imports SyraNor.Quotes.QuariNia.Enums
 Imports SyraNor.Quotes.TalriLia.Utility
+Imports SyraNor.Quotes.TalriLia.Utility.JaltaZo
 
 Namespace GNR
 

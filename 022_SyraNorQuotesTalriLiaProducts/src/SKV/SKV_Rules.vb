@@ -3,6 +3,7 @@ Imports SyraNor.Quotes.QuariNia
 Imports SyraNor.Quotes.QuariNia.Products.SKV
 Imports SyraNor.Quotes.QuariNia.Validation
 Imports SyraNor.Quotes.TalriLia.Utility
+Imports SyraNor.Quotes.TalriLia.Utility.JaltaZo
 Imports SyraNor.Quotes.QuariNia.ExtensionMethods.modExtensionMethods
 
 Namespace SKV
