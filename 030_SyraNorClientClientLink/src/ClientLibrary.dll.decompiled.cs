@@ -128,15 +128,23 @@ namespace SyraNor.Client.ClientLink.Configuration
 					// error but matches no branch below.
 					environment = (Environment)Enum.Parse(typeof(Environment), text.ToString());
 				}
-				// DEV_CL_INTERNAL, or any value outside the five handled branches, leaves Security
-				// and ClientLinkService null, so Build() then throws a NullReferenceException.
+				// Any value outside the six handled branches leaves Security and ClientLinkService
+				// null, so Build() then throws a NullReferenceException.
 				SetConfigurationByEnvironment(environment);
 			}
 		}
 
 		private void SetConfigurationByEnvironment(Environment environment)
 		{
-			if (environment == Environment.FIT_CL_INTERNAL)
+			// The development environment takes both endpoints from the settings and logs in
+			// with a username and password.
+			if (environment == Environment.DEV_CL_INTERNAL)
+			{
+				System.Collections.Specialized.NameValueCollection settings = System.Configuration.ConfigurationManager.AppSettings;
+				Security = new SecurityConfiguration(settings["SecurityTokenServiceEndpoint"], settings["ClientLinkUsername"], settings["ClientLinkPassword"]);
+				ClientLinkService = new ClientLinkServiceConfiguration(settings["ClientLinkServiceEndpoint"], "urn:getClientLink");
+			}
+			else if (environment == Environment.FIT_CL_INTERNAL)
 			{
 				SecurityConfiguration security = new SecurityConfiguration("http://fit-gateway.insurer.example/ElveRoSecurityTokenService/2.2.0.1.0/SecurityTokenService.svc/X509CertificateLogin", Util.CertificateUtil.GetCertificate("Security.Certs.UAT.valberel_uat.p12"));
 				ClientLinkServiceConfiguration clientLinkService = new ClientLinkServiceConfiguration("http://fit-gateway.insurer.example/ClientLinkService/1.0.0.0.0/ClientLink.svc", "urn:getClientLink");
@@ -484,7 +492,8 @@ namespace SyraNor.Client.ClientLink
 		UAT_CL_INTERNAL,
 		PROD_CL_INTERNAL,
 		UAT,
-		PROD
+		PROD,
+		Production = PROD
 	}
 	public interface ISyraNorClient
 	{

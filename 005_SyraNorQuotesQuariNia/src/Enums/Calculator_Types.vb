@@ -56,8 +56,6 @@ Namespace Enums
         RetirementPlanner = 54
         RetirementPlanner06 = 55
         RetirementPlannerV06 = 56
-        RevisingLifeCoverWithPremiumInput = 57
-        RevisingLifeCoverWithCoverInput = 58
         ' Other names the callers use for the values above.
         GFV_OLD = GFV
         GNB_Pensionszusage = GNB_PZ
@@ -100,6 +98,8 @@ Namespace Enums
         LCL_29_RLS_V1 = RLS_Optimal
         RLD = RLS_Optimal
         CLPP_ECO_LIFE = RLS_Optimal
+        RevisingLifeCoverWithPremiumInput = RLS_Komfort
+        RevisingLifeCoverWithCoverInput = RLS_Optimal
         BanquiersPlus = BUS
         Broker_Untrained_Salaried = BUS
         GFV_Master = GFP

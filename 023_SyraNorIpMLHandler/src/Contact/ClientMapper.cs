@@ -17,7 +17,7 @@ namespace SyraNor.IpML.Handler.Contact
         /// A person policy owner wins; only when none exists is the company policy owner used, and
         /// a missing company leaves the client unchanged.
         /// </summary>
-        public static void PopulatePolicyOwner(IpML ipml, Client policyOwner)
+        public static void PopulatePolicyOwner(this IpML ipml, Client policyOwner)
         {
             var ipmlPerson = IpMLUtils.GetPersonPolicyOwner(ipml);
 
@@ -32,7 +32,7 @@ namespace SyraNor.IpML.Handler.Contact
             }
         }
 
-        public static void PersonToClient(Person person, Client client)
+        public static void PersonToClient(this Person person, Client client)
         {
             if (person != null)
             {
@@ -80,7 +80,7 @@ namespace SyraNor.IpML.Handler.Contact
         /// Sets the applicant reference to the client reference. A client titled "Firma" is written
         /// as a company, which matches the title CompanyToClient assigns on import.
         /// </summary>
-        public static void SetApplicant(IpML ipml, Client client)
+        public static void SetApplicant(this IpML ipml, Client client)
         {
             if (client != null)
             {
@@ -103,7 +103,7 @@ namespace SyraNor.IpML.Handler.Contact
         /// <summary>
         /// Adds the life assured entry and its person, both keyed by the client reference.
         /// </summary>
-        public static void SetLifeAssured(IpML ipml, Client client, Constants.ST_LifeAssuredType type)
+        public static void SetLifeAssured(this IpML ipml, Client client, Constants.ST_LifeAssuredType type)
         {
             if (client != null)
             {

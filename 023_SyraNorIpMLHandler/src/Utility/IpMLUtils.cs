@@ -18,7 +18,7 @@ namespace SyraNor.IpML.Handler.Utility
         /// The policy owner is resolved through applicant.href against person ids. Returns null
         /// when there is no applicant or no match; ipml.person must not be null.
         /// </summary>
-        public static Person GetPersonPolicyOwner(IpML ipml)
+        public static Person GetPersonPolicyOwner(this IpML ipml)
         {
             Applicant policyOwner = ipml.applicant;
             return ipml.person.FirstOrDefault(p => policyOwner is not null && p.id == policyOwner.href);
@@ -28,13 +28,13 @@ namespace SyraNor.IpML.Handler.Utility
         /// The same lookup as for a person, but against companies; an applicant normally resolves
         /// in only one of the two lists.
         /// </summary>
-        public static Company GetCompanyPolicyOwner(IpML ipml)
+        public static Company GetCompanyPolicyOwner(this IpML ipml)
         {
             Applicant policyOwner = ipml.applicant;
             return ipml.company.FirstOrDefault(p => policyOwner is not null && p.id == policyOwner.href);
         }
 
-        public static Person GetFirstLife(IpML ipml)
+        public static Person GetFirstLife(this IpML ipml)
         {
             // The first lifeAssured of type LifeAssured1 is chosen, then its href is matched to a
             // person id.
@@ -42,7 +42,7 @@ namespace SyraNor.IpML.Handler.Utility
             return ipml.person.FirstOrDefault(p => firstLife is not null && p.id == firstLife.href);
         }
 
-        public static Person GetSecondLife(IpML ipml)
+        public static Person GetSecondLife(this IpML ipml)
         {
             // Works like GetFirstLife, but for the LifeAssured2 entry. Returns null for a
             // single-life quote.
@@ -50,19 +50,19 @@ namespace SyraNor.IpML.Handler.Utility
             return ipml.person.FirstOrDefault(p => secondLife is not null && p.id == secondLife.href);
         }
 
-        public static Premium GetPremium(IpML ipml, ST_ProductPremiumType premiumType)
+        public static Premium GetPremium(this IpML ipml, ST_ProductPremiumType premiumType)
         {
             // Returns the first premium of the given type, or null. product.premium must not be
             // null.
             return ipml.product.premium.FirstOrDefault(p => premiumType.NameIs(p.type));
         }
 
-        public static Income GetIncome(IpML ipml, ST_ProductIncomeType incomeType)
+        public static Income GetIncome(this IpML ipml, ST_ProductIncomeType incomeType)
         {
             return ipml.product.income.FirstOrDefault(p => incomeType.NameIs(p.type));
         }
 
-        public static MaturityValue GetMaturityValue(IpML ipml, ST_ProductMaturityValueType maturityValueType)
+        public static MaturityValue GetMaturityValue(this IpML ipml, ST_ProductMaturityValueType maturityValueType)
         {
             return ipml.product.maturityValue.FirstOrDefault(p => maturityValueType.NameIs(p.type));
         }
@@ -71,7 +71,7 @@ namespace SyraNor.IpML.Handler.Utility
         /// Returns null when the product has no benefits. When several lives hold the same type,
         /// the first one in array order is returned.
         /// </summary>
-        public static Benefit GetBenefit(IpML ipml, Enum benefitType)
+        public static Benefit GetBenefit(this IpML ipml, Enum benefitType)
         {
             Benefit benefit = null;
 
@@ -85,7 +85,7 @@ namespace SyraNor.IpML.Handler.Utility
         /// Restricts the match to the benefit whose life assured href equals the person's id. A
         /// null person gives null.
         /// </summary>
-        public static Benefit GetBenefit(IpML ipml, Enum benefitType, Person person)
+        public static Benefit GetBenefit(this IpML ipml, Enum benefitType, Person person)
         {
             Benefit benefit = null;
 
@@ -95,7 +95,7 @@ namespace SyraNor.IpML.Handler.Utility
             return benefit;
         }
 
-        public static decimal GetBenefitRatio(Benefit benefit)
+        public static decimal GetBenefitRatio(this Benefit benefit)
         {
             // Returns 0 when the benefit or its benefitData is absent.
             decimal ratio = 0;
@@ -111,7 +111,7 @@ namespace SyraNor.IpML.Handler.Utility
         /// Returns null rather than 0 when no claim end age is stored, so callers can tell "unset"
         /// from a value.
         /// </summary>
-        public static int? GetBenefitRequestedBenefitEndAge(Benefit benefit)
+        public static int? GetBenefitRequestedBenefitEndAge(this Benefit benefit)
         {
             int? maxAge = null;
 
@@ -126,7 +126,7 @@ namespace SyraNor.IpML.Handler.Utility
             return maxAge;
         }
 
-        public static int GetWOPIndexationRate(Benefit benefit)
+        public static int GetWOPIndexationRate(this Benefit benefit)
         {
             int indexation = 0;
 
@@ -145,7 +145,7 @@ namespace SyraNor.IpML.Handler.Utility
         /// This and the following amount getters return 0 for a missing object or a missing amount,
         /// so an absent value and a zero value read the same.
         /// </summary>
-        public static decimal GetBenefitAmount(Benefit benefit)
+        public static decimal GetBenefitAmount(this Benefit benefit)
         {
             decimal amount = 0;
             if (benefit is not null && benefit.amount is not null)
@@ -155,7 +155,7 @@ namespace SyraNor.IpML.Handler.Utility
             return amount;
         }
 
-        public static decimal GetPremiumAmount(Premium premium)
+        public static decimal GetPremiumAmount(this Premium premium)
         {
             decimal amount = 0;
             if (premium is not null && premium.amount is not null)
@@ -165,7 +165,7 @@ namespace SyraNor.IpML.Handler.Utility
             return amount;
         }
 
-        public static decimal GetIncomeAmount(Income income)
+        public static decimal GetIncomeAmount(this Income income)
         {
             decimal amount = 0;
             if (income is not null && income.amount is not null)
@@ -175,7 +175,7 @@ namespace SyraNor.IpML.Handler.Utility
             return amount;
         }
 
-        public static decimal GetMaturityValueAmount(MaturityValue maturityValue)
+        public static decimal GetMaturityValueAmount(this MaturityValue maturityValue)
         {
             decimal amount = 0;
             if (maturityValue is not null && maturityValue.amount is not null)
@@ -189,24 +189,24 @@ namespace SyraNor.IpML.Handler.Utility
         /// The broker is resolved by href in the person list and the brokerage in the company list;
         /// each returns null if unset or unmatched.
         /// </summary>
-        public static Person GetBroker(IpML ipml)
+        public static Person GetBroker(this IpML ipml)
         {
             return ipml.person.FirstOrDefault(p => ipml.broker is not null && p.id == ipml.broker.href);
         }
 
-        public static Company GetBrokerage(IpML ipml)
+        public static Company GetBrokerage(this IpML ipml)
         {
             return ipml.company.FirstOrDefault(p => ipml.brokerage is not null && p.id == ipml.brokerage.href);
         }
 
-        public static Section GetSection(IpML ipml, ST_ApplicationSectionId sectionId)
+        public static Section GetSection(this IpML ipml, ST_ApplicationSectionId sectionId)
         {
             // Returns the first section with the given id. When isUnique was false on insert,
             // later duplicates are not reachable here.
             return ipml.application.FirstOrDefault(s => sectionId.NameIs(s.id));
         }
 
-        public static void AddPremium(IpML ipml, ST_ProductPremiumType premiumType, ST_Frequency? frequency, decimal? amount)
+        public static void AddPremium(this IpML ipml, ST_ProductPremiumType premiumType, ST_Frequency? frequency, decimal? amount = null)
         {
             Premium newPremium = new Premium();
             newPremium.type = premiumType.EnumName();
@@ -255,8 +255,8 @@ namespace SyraNor.IpML.Handler.Utility
         /// Builds a benefit from the arguments and upserts it by type and life. A replacement drops
         /// all fields of the old benefit that are not supplied again.
         /// </summary>
-        public static void AddBenefit(IpML ipml, ST_ProductBenefitType benefitType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
-            decimal? amount, bool selected, bool outputSelected, int? termYears, int? retirementAge, string frequency, decimal? ratio, 
+        public static void AddBenefit(this IpML ipml, ST_ProductBenefitType benefitType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
+            decimal? amount = null, bool selected = false, bool outputSelected = false, int? termYears = null, int? retirementAge = null, string frequency = null, decimal? ratio = null, 
             int? claimEndAge = null, int? wopIndexation = null)
         {
             Benefit newBenefit = new Benefit();
@@ -365,7 +365,7 @@ namespace SyraNor.IpML.Handler.Utility
         }
 
         //non E10, add benefit without claimEndAge and Indexation
-        public static void AddBenefit(IpML ipml, ST_ProductBenefitType benefitType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
+        public static void AddBenefit(this IpML ipml, ST_ProductBenefitType benefitType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
             decimal amount, bool selected, bool outputSelected)
         {
             // Delegates with no term, retirement age, frequency, ratio, claim end age or
@@ -374,7 +374,7 @@ namespace SyraNor.IpML.Handler.Utility
         }
 
         //non E10, add benefit without ratio, selected and outputSelected = false     
-        public static void AddBenefit(IpML ipml, ST_ProductBenefitType benefitType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
+        public static void AddBenefit(this IpML ipml, ST_ProductBenefitType benefitType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
             decimal amount)
         {
             // Delegates as unselected, and selected is not output.
@@ -382,14 +382,14 @@ namespace SyraNor.IpML.Handler.Utility
         }
 
         //non E10, add benefit with termYears
-        public static void AddBenefit(IpML ipml, ST_ProductBenefitType benefitType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
+        public static void AddBenefit(this IpML ipml, ST_ProductBenefitType benefitType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
             decimal amount, int termYears)
         {
             AddBenefit(ipml, benefitType, lifeAssuredId, lifeAssuredType, amount, false, false, termYears, null, null, null, null);
         }
 
         //non E10, add benefit with frequency
-        public static void AddBenefit(IpML ipml, ST_ProductBenefitType benefitType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
+        public static void AddBenefit(this IpML ipml, ST_ProductBenefitType benefitType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
             decimal amount, string frequency)
         {
             AddBenefit(ipml, benefitType, lifeAssuredId, lifeAssuredType, amount, false, false, null, null, frequency, null, null);
@@ -398,7 +398,7 @@ namespace SyraNor.IpML.Handler.Utility
         /// <summary>
         /// Builds a maturity value and upserts it by type and life assured href.
         /// </summary>
-        public static void AddMaturityValue(IpML ipml, ST_ProductMaturityValueType matValueType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
+        public static void AddMaturityValue(this IpML ipml, ST_ProductMaturityValueType matValueType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
             decimal amount, bool outputRate, double rate)
         {
             MaturityValue newMatValue = new MaturityValue();
@@ -446,7 +446,7 @@ namespace SyraNor.IpML.Handler.Utility
         }
 
         //non E10, add maturity value with rate = 0
-        public static void AddMaturityValue(IpML ipml, ST_ProductMaturityValueType matValueType, string lifeAssuredId,
+        public static void AddMaturityValue(this IpML ipml, ST_ProductMaturityValueType matValueType, string lifeAssuredId,
             ST_LifeAssuredType lifeAssuredType, decimal amount)
         {
             AddMaturityValue(ipml, matValueType, lifeAssuredId, lifeAssuredType, amount, false, 0);
@@ -456,7 +456,7 @@ namespace SyraNor.IpML.Handler.Utility
         /// Builds an income and upserts it by type and life assured href. dates is stored as given,
         /// and null leaves it unset.
         /// </summary>
-        public static void AddIncome(IpML ipml, ST_ProductIncomeType incomeType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
+        public static void AddIncome(this IpML ipml, ST_ProductIncomeType incomeType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
             decimal amount, bool outputFrequency, ST_Frequency frequency, Date[] dates)
         {
             Income newIncome = new Income();
@@ -504,14 +504,14 @@ namespace SyraNor.IpML.Handler.Utility
         }
 
         //non IR, add Income without Dates settings
-        public static void AddIncome(IpML ipml, ST_ProductIncomeType incomeType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
+        public static void AddIncome(this IpML ipml, ST_ProductIncomeType incomeType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
             decimal amount, bool outputFrequency, ST_Frequency frequency)
         {
             AddIncome(ipml, incomeType, lifeAssuredId, lifeAssuredType, amount, outputFrequency, frequency, null);
         }
 
         //IR, add Income without Frequency and Dates settings
-        public static void AddIncome(IpML ipml, ST_ProductIncomeType incomeType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
+        public static void AddIncome(this IpML ipml, ST_ProductIncomeType incomeType, string lifeAssuredId, ST_LifeAssuredType lifeAssuredType,
             decimal amount)
         {
             // The literal 0 converts implicitly to ST_Frequency, but outputFrequency is false
@@ -519,7 +519,7 @@ namespace SyraNor.IpML.Handler.Utility
             AddIncome(ipml, incomeType, lifeAssuredId, lifeAssuredType, amount, false, 0);
         }
 
-        public static void AddMessages(IpML ipml, List<HeaderMessage> messages, bool overwrite)
+        public static void AddMessages(this IpML ipml, List<HeaderMessage> messages, bool overwrite)
         {
             // Overwrite clears existing messages even when the new list is null or empty, leaving
             // the header with no messages.
@@ -559,7 +559,7 @@ namespace SyraNor.IpML.Handler.Utility
         /// <summary>
         /// Quotation data is keyed by id, so the last value set for an id wins.
         /// </summary>
-        public static void AddQuotationData(IpML ipml, ST_QuotationDataId dataId, object dataValue)
+        public static void AddQuotationData(this IpML ipml, ST_QuotationDataId dataId, object dataValue)
         {
             KeyValue newQuoteData = new KeyValue();
             newQuoteData.id = dataId.EnumName();
@@ -594,7 +594,7 @@ namespace SyraNor.IpML.Handler.Utility
             }
         }
 
-        public static void AddApplicationSection(IpML ipml, Section newSection, bool isUnique)
+        public static void AddApplicationSection(this IpML ipml, Section newSection, bool isUnique)
         {
             int sectionCount = 0;
             bool isAdd = true;
@@ -632,7 +632,7 @@ namespace SyraNor.IpML.Handler.Utility
         /// <summary>
         /// Does nothing when there is no header.
         /// </summary>
-        public static void SetHeaderStatus(IpML ipml, ST_HeaderStatus status)
+        public static void SetHeaderStatus(this IpML ipml, ST_HeaderStatus status)
         {
             if (ipml.header is not null)
             {
@@ -640,7 +640,7 @@ namespace SyraNor.IpML.Handler.Utility
             }
         }
 
-        public static void AddHeader(IpML ipml, string initiatorId, string recipientId)
+        public static void AddHeader(this IpML ipml, string initiatorId, string recipientId)
         {
             Header header = new Header();
             // Each header gets a fresh GUID in the hyphenated "D" form, and its timestamp uses
@@ -654,7 +654,7 @@ namespace SyraNor.IpML.Handler.Utility
             ipml.header = header;
         }
 
-        public static void AddPerson(IpML ipml, Person person)
+        public static void AddPerson(this IpML ipml, Person person)
         {
             // A null person is ignored. Otherwise a person with the same id replaces the existing
             // one in place, and a new person is appended at the end.
@@ -690,7 +690,7 @@ namespace SyraNor.IpML.Handler.Utility
             }
         }
 
-        public static void AddCompany(IpML ipml, Company company)
+        public static void AddCompany(this IpML ipml, Company company)
         {
             // A null company is ignored. Matching is by id, with in-place replacement or appending
             // at the end.
@@ -726,7 +726,7 @@ namespace SyraNor.IpML.Handler.Utility
             }
         }
 
-        public static void AddLifeAssured(IpML ipml, LifeAssured lifeAssured)
+        public static void AddLifeAssured(this IpML ipml, LifeAssured lifeAssured)
         {
             if (lifeAssured is not null)
             {

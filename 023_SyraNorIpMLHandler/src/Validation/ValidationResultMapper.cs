@@ -14,7 +14,7 @@ namespace SyraNor.IpML.Handler.Validation
       /// <summary>
       /// Writes validation results
       /// </summary>
-      public static void WriteValidationResults(IQuote quote, Domain.IpML ipml)
+      public static void WriteValidationResults(this IQuote quote, Domain.IpML ipml)
       {
       // map validation messages to ipml
       var ipmlMessages = new List<HeaderMessage>();

@@ -3,8 +3,6 @@ using System.Linq;
 
 using SyraNor.IpML.Domain;
 using SyraNor.IpML.Handler.Contact;
-using SyraNor.IpML.Handler.Exceptions;
-using SyraNor.IpML.Handler.Notification;
 using SyraNor.IpML.Handler.Utility;
 using SyraNor.IpML.Handler.Validation;
 using SyraNor.Quotes.QuariNia.Enums;
@@ -12,8 +10,6 @@ using SyraNor.Quotes.QuariNia.Products.FKP;
 using SyraNor.IpML.Constants;
 using SyraNor.IpML.Handler.Extension;
 using SyraNor.Quotes.QuariNia;
-using SyraNor.IpML.Handler.FilePath;
-using SyraNor.IpML.Handler.Consolidation.QuoteConsolidation;
 
 namespace SyraNor.IpML.Handler.Products.FKP
 {

@@ -265,9 +265,9 @@ namespace SyraNor.IpML.Handler.Products.GNB
             {
                 // Premiums are written back according to the requested premium type, and "both"
                 // writes regular and single premiums.
-                if (quote.Input.PremiumType == PremiumType.regularPremium || quote.Input.PremiumType == PremiumType.both)
+                if (quote.Input.PremiumType == PremiumType.regularPremium || quote.Input.PremiumType == PremiumType.Both)
                     ipml.AddPremium(ST_ProductPremiumType.GNB_PremiumRegular, GetIpmlPremiumFrequency(quote.Input.PremiumFrequency), quote.Output.RegularPremium);
-                if (quote.Input.PremiumType == PremiumType.singlePremium || quote.Input.PremiumType == PremiumType.both)
+                if (quote.Input.PremiumType == PremiumType.singlePremium || quote.Input.PremiumType == PremiumType.Both)
                     ipml.AddPremium(ST_ProductPremiumType.GNB_PremiumSingle, null, quote.Output.SinglePremium);
 
                 // Only the aggregated maturity value carries the fund growth percent, rebuilt from
@@ -285,16 +285,16 @@ namespace SyraNor.IpML.Handler.Products.GNB
                 ipml.AddIncome(ST_ProductIncomeType.GNB_IncomeProj, quote.Input.LifeAssured.ClientReference, ST_LifeAssuredType.neither, quote.Output.Projected_AnnuityIndex_PremiumLevel);
                 
                 ipml.AddBenefit(ST_ProductBenefitType.GNB_WOP, quote.Input.LifeAssured.ClientReference, ST_LifeAssuredType.neither, quote.Output.Bus_WOP_Prem, quote.Output.WOPBenefit.HasBenefit,
-                    optional: true,
-                    indexation: CommonMapper.GetWOPIndexationValue(quote.Input.WOPBenefit.IndexationRate)
+                    outputSelected: true,
+                    wopIndexation: CommonMapper.GetWOPIndexationValue(quote.Input.WOPBenefit.IndexationRate)
                     );
 
                 // The sum assured is converted to decimal for IpML. End age and claim length come
                 // from the input, not the output.
                 ipml.AddBenefit(ST_ProductBenefitType.BU, quote.Input.LifeAssured.ClientReference, ST_LifeAssuredType.neither, (decimal)quote.Output.BUBenefit.SumAssured, quote.Output.BUBenefit.HasBenefit,
-                    optional: true,
-                    endAge: quote.Input.BUBenefit.CoverageEndAge(quote.Input.LifeAssured),
-                    lengthOfClaimPayments: quote.Input.BUBenefit.ClaimEndAge); // length of claim payment
+                    outputSelected: true,
+                    retirementAge: quote.Input.BUBenefit.CoverageEndAge(quote.Input.LifeAssured),
+                    claimEndAge: quote.Input.BUBenefit.ClaimEndAge); // length of claim payment
 
                 ipml.AddQuotationData(ST_QuotationDataId.isRecalculationmode, quote.Output.IsRecalculationInvoked);
                 //Guaranteed Annuity factor
@@ -385,7 +385,7 @@ namespace SyraNor.IpML.Handler.Products.GNB
             }
             else if (ST_QuotationDataPremiumType.both.NameIs(premiumTypeName))
             {
-                premiumCode = PremiumType.both;
+                premiumCode = PremiumType.Both;
             }
             else
             {

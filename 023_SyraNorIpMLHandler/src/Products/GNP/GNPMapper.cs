@@ -8,6 +8,7 @@ using SyraNor.IpML.Handler.Extension;
 using SyraNor.Quotes.QuariNia;
 using SyraNor.Quotes.QuariNia.Enums;
 using SyraNor.Quotes.QuariNia.Products.GNP;
+using CalculationBasis = SyraNor.Quotes.QuariNia.Products.GNP.CalculationBasis;
 
 namespace SyraNor.IpML.Handler.Products.GNP
 {

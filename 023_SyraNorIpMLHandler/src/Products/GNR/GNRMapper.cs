@@ -7,6 +7,7 @@ using SyraNor.IpML.Handler.Utility;
 using SyraNor.IpML.Handler.Extension;
 using SyraNor.Quotes.QuariNia.Enums;
 using SyraNor.Quotes.QuariNia.Products.GNR;
+using CalculationBasis = SyraNor.Quotes.QuariNia.Products.GNR.CalculationBasis;
 using SyraNor.Quotes.TalriLia.Products.GNR;
 using SyraNor.IpML.Handler.Validation;
 
@@ -273,7 +274,7 @@ namespace SyraNor.IpML.Handler.Products.GNR
 				{
 						// The regular premium is written only when the input premium type includes
 						// a regular premium.
-						if(quote.Input.PremiumType == SyraNor.Quotes.QuariNia.Products.GNR.PremiumType.REGULAR ||
+						if(quote.Input.PremiumType == SyraNor.Quotes.QuariNia.Products.GNR.PremiumType.Regular ||
 						quote.Input.PremiumType == SyraNor.Quotes.QuariNia.Products.GNR.PremiumType.REGULAR_AND_SINGLE)
 						{
 							ipml.AddPremium(VALBEREL_Constants.ST_ProductPremiumType.Regular,
@@ -283,7 +284,7 @@ namespace SyraNor.IpML.Handler.Products.GNR
 
 						// The single premium is written only when the input premium type includes
 						// a single premium. It carries no frequency.
-						if(quote.Input.PremiumType == SyraNor.Quotes.QuariNia.Products.GNR.PremiumType.SINGLE ||
+						if(quote.Input.PremiumType == SyraNor.Quotes.QuariNia.Products.GNR.PremiumType.Single ||
 						quote.Input.PremiumType == SyraNor.Quotes.QuariNia.Products.GNR.PremiumType.REGULAR_AND_SINGLE)
 						{
 							ipml.AddPremium(VALBEREL_Constants.ST_ProductPremiumType.Single,
@@ -395,7 +396,7 @@ namespace SyraNor.IpML.Handler.Products.GNR
 												quote.Output.BUBenefit.HasBenefit,
 												true,
 												null,
-												quote.Input.BUBenefit.get_CoverageEndAge(quote.Input.LifeAssured),
+												quote.Input.BUBenefit.CoverageEndAge(quote.Input.LifeAssured),
 												null,
 												null,
 												quote.Input.BUBenefit.ClaimEndAge);
@@ -476,11 +477,11 @@ namespace SyraNor.IpML.Handler.Products.GNR
         /// </summary>
         static CalculationBasis GetGnrCalculationBasis(string calculationBasisName)
         {
-            CalculationBasis _calcBasisCode = CalculationBasis.PREMIUM;
+            CalculationBasis _calcBasisCode = CalculationBasis.Premium;
 
             if (VALBEREL_Constants.ST_ProductCalculationBasisType.FundGrowthPercentage.NameIs(calculationBasisName))
             {
-                _calcBasisCode = CalculationBasis.PREMIUM;
+                _calcBasisCode = CalculationBasis.Premium;
             }
             else if (VALBEREL_Constants.ST_ProductCalculationBasisType.RegularPremium.NameIs(calculationBasisName))
             {
@@ -518,16 +519,16 @@ namespace SyraNor.IpML.Handler.Products.GNR
         /// </summary>
         static PremiumType GetPremiumTypeCode(string premiumTypeName)
         {
-            PremiumType _premiumTypeCode = PremiumType.REGULAR;
+            PremiumType _premiumTypeCode = PremiumType.Regular;
 
             if (VALBEREL_Constants.ST_QuotationDataPremiumType.REGULAR.NameIs(premiumTypeName))
             {
-                _premiumTypeCode = PremiumType.REGULAR;
+                _premiumTypeCode = PremiumType.Regular;
 
             }
             else if (VALBEREL_Constants.ST_QuotationDataPremiumType.SINGLE.NameIs(premiumTypeName))
             {
-                _premiumTypeCode = PremiumType.SINGLE;
+                _premiumTypeCode = PremiumType.Single;
 
             }
             else if (VALBEREL_Constants.ST_QuotationDataPremiumType.REGULAR_AND_SINGLE.NameIs(premiumTypeName))

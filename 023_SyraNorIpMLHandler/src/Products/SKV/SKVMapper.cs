@@ -177,8 +177,8 @@ namespace SyraNor.IpML.Handler.Products.SKV
                 ipml.AddBenefit(ST_ProductBenefitType.CALCULATED_CI, quote.Input.LifeAssured1.ClientReference, ST_LifeAssuredType.LIFE1, quote.Output.Life1SumAssuredSeriousIllness);
                 // GetIpmlBenefitFlag throws for any flag other than 0 or 1, which aborts the whole
                 // write-back.
-                ipml.AddBenefit(ST_ProductBenefitType.CALCULATED_CDB, quote.Input.LifeAssured1.ClientReference, ST_LifeAssuredType.LIFE1, quote.Output.Life1SumAssuredCDB, selected: GetIpmlBenefitFlag(quote.Input.Life1CDB), updateColumnsToDisplay: true);
-                ipml.AddBenefit(ST_ProductBenefitType.CALCULATED_LLDB, quote.Input.LifeAssured1.ClientReference, ST_LifeAssuredType.LIFE1, quote.Output.Life1SumAssuredLLDB, selected: GetIpmlBenefitFlag(quote.Input.Life1LLDB), updateColumnsToDisplay: true);
+                ipml.AddBenefit(ST_ProductBenefitType.CALCULATED_CDB, quote.Input.LifeAssured1.ClientReference, ST_LifeAssuredType.LIFE1, quote.Output.Life1SumAssuredCDB, selected: GetIpmlBenefitFlag(quote.Input.Life1CDB), outputSelected: true);
+                ipml.AddBenefit(ST_ProductBenefitType.CALCULATED_LLDB, quote.Input.LifeAssured1.ClientReference, ST_LifeAssuredType.LIFE1, quote.Output.Life1SumAssuredLLDB, selected: GetIpmlBenefitFlag(quote.Input.Life1LLDB), outputSelected: true);
 
                 // Life 2 results are added only for dual-life quotes. Single-life documents get no
                 // LIFE2 entries.
@@ -186,13 +186,13 @@ namespace SyraNor.IpML.Handler.Products.SKV
                 {
                     ipml.AddBenefit(ST_ProductBenefitType.CALCULATED_DD, quote.Input.LifeAssured2.ClientReference, ST_LifeAssuredType.LIFE2, quote.Output.Life2SumAssuredLifeCover);
                     ipml.AddBenefit(ST_ProductBenefitType.CALCULATED_CI, quote.Input.LifeAssured2.ClientReference, ST_LifeAssuredType.LIFE2, quote.Output.Life2SumAssuredSeriousIllness);
-                    ipml.AddBenefit(ST_ProductBenefitType.CALCULATED_CDB, quote.Input.LifeAssured2.ClientReference, ST_LifeAssuredType.LIFE2, quote.Output.Life2SumAssuredCDB, selected: GetIpmlBenefitFlag(quote.Input.Life2CDB), updateColumnsToDisplay: true);
-                    ipml.AddBenefit(ST_ProductBenefitType.CALCULATED_LLDB, quote.Input.LifeAssured2.ClientReference, ST_LifeAssuredType.LIFE2, quote.Output.Life2SumAssuredLLDB, selected: GetIpmlBenefitFlag(quote.Input.Life2LLDB), updateColumnsToDisplay: true);
+                    ipml.AddBenefit(ST_ProductBenefitType.CALCULATED_CDB, quote.Input.LifeAssured2.ClientReference, ST_LifeAssuredType.LIFE2, quote.Output.Life2SumAssuredCDB, selected: GetIpmlBenefitFlag(quote.Input.Life2CDB), outputSelected: true);
+                    ipml.AddBenefit(ST_ProductBenefitType.CALCULATED_LLDB, quote.Input.LifeAssured2.ClientReference, ST_LifeAssuredType.LIFE2, quote.Output.Life2SumAssuredLLDB, selected: GetIpmlBenefitFlag(quote.Input.Life2LLDB), outputSelected: true);
                 }
 
                 // Waiver of premium is recorded against life 1 only, with amount 0. Only its
                 // selected flag carries meaning.
-                ipml.AddBenefit(ST_ProductBenefitType.CALCULATED_WOP, quote.Input.LifeAssured1.ClientReference, ST_LifeAssuredType.LIFE1, 0, selected: GetIpmlBenefitFlag(quote.Input.Life1WOP), updateColumnsToDisplay: true);
+                ipml.AddBenefit(ST_ProductBenefitType.CALCULATED_WOP, quote.Input.LifeAssured1.ClientReference, ST_LifeAssuredType.LIFE1, 0, selected: GetIpmlBenefitFlag(quote.Input.Life1WOP), outputSelected: true);
 
                 // Policy Duration
                 if(quote.Output.MinPremiumWholeOfLifeCheck || quote.Output.WOLBothCheck)
@@ -287,9 +287,9 @@ namespace SyraNor.IpML.Handler.Products.SKV
             // Life1 benefits
             ipml.AddBenefit(ST_ProductBenefitType.DD, quote.Input.LifeAssured1.ClientReference, ST_LifeAssuredType.LIFE1, quote.Input.Life1SumAssuredLifeCover, ratio: quote.Input.Life1LifeCoverRatio.NullForZero());
             ipml.AddBenefit(ST_ProductBenefitType.CI, quote.Input.LifeAssured1.ClientReference, ST_LifeAssuredType.LIFE1, quote.Input.Life1SumAssuredSeriousIllness, ratio: quote.Input.Life1SeriousIllnessRatio.NullForZero());
-            ipml.AddBenefit(ST_ProductBenefitType.CDB, quote.Input.LifeAssured1.ClientReference, ST_LifeAssuredType.LIFE1, quote.Input.Life1SumAssuredCDB.NullForZero(), selected: quote.Input.HasLife1CDB, updateColumnsToDisplay: true);
-            ipml.AddBenefit(ST_ProductBenefitType.LLDB, quote.Input.LifeAssured1.ClientReference, ST_LifeAssuredType.LIFE1, selected: quote.Input.HasLLDBLife1, updateColumnsToDisplay: true);
-            ipml.AddBenefit(ST_ProductBenefitType.WOP, quote.Input.LifeAssured1.ClientReference, ST_LifeAssuredType.LIFE1, selected: GetIpmlBenefitFlag(quote.Input.Life1WOP), updateColumnsToDisplay: true);
+            ipml.AddBenefit(ST_ProductBenefitType.CDB, quote.Input.LifeAssured1.ClientReference, ST_LifeAssuredType.LIFE1, quote.Input.Life1SumAssuredCDB.NullForZero(), selected: quote.Input.HasLife1CDB, outputSelected: true);
+            ipml.AddBenefit(ST_ProductBenefitType.LLDB, quote.Input.LifeAssured1.ClientReference, ST_LifeAssuredType.LIFE1, selected: quote.Input.HasLLDBLife1, outputSelected: true);
+            ipml.AddBenefit(ST_ProductBenefitType.WOP, quote.Input.LifeAssured1.ClientReference, ST_LifeAssuredType.LIFE1, selected: GetIpmlBenefitFlag(quote.Input.Life1WOP), outputSelected: true);
 
             // Quotation Data
             ipml.AddQuotationData(ST_QuotationDataId.SKV_INDEXATION_RATE, GetIpmlIndexationRate(quote.Input.IndexationRateCode));
@@ -304,8 +304,8 @@ namespace SyraNor.IpML.Handler.Products.SKV
                 // Life2 Benefits
                 ipml.AddBenefit(ST_ProductBenefitType.DD, quote.Input.LifeAssured2.ClientReference, ST_LifeAssuredType.LIFE2, quote.Input.Life2SumAssuredLifeCover, ratio: quote.Input.Life2LifeCoverRatio.NullForZero());
                 ipml.AddBenefit(ST_ProductBenefitType.CI, quote.Input.LifeAssured2.ClientReference, ST_LifeAssuredType.LIFE2, quote.Input.Life2SumAssuredSeriousIllness, ratio: quote.Input.Life2SeriousIllnessRatio.NullForZero());
-                ipml.AddBenefit(ST_ProductBenefitType.CDB, quote.Input.LifeAssured2.ClientReference, ST_LifeAssuredType.LIFE2, quote.Input.Life2SumAssuredCDB.NullForZero(), selected: quote.Input.HasLife2CDB, updateColumnsToDisplay: true);
-                ipml.AddBenefit(ST_ProductBenefitType.LLDB, quote.Input.LifeAssured2.ClientReference, ST_LifeAssuredType.LIFE2, selected: quote.Input.HasLLDBLife2, updateColumnsToDisplay: true);
+                ipml.AddBenefit(ST_ProductBenefitType.CDB, quote.Input.LifeAssured2.ClientReference, ST_LifeAssuredType.LIFE2, quote.Input.Life2SumAssuredCDB.NullForZero(), selected: quote.Input.HasLife2CDB, outputSelected: true);
+                ipml.AddBenefit(ST_ProductBenefitType.LLDB, quote.Input.LifeAssured2.ClientReference, ST_LifeAssuredType.LIFE2, selected: quote.Input.HasLLDBLife2, outputSelected: true);
 
                 // Quotation Data
                 ipml.AddQuotationData(ST_QuotationDataId.SKV_LIFE_2_COVER_OPTION, GetIpmlCoverOption(quote.Input.Life2CoverOption).EnumName());
