@@ -249,6 +249,10 @@ namespace Infragistics.UltraChart.Resources.Appearance
         public int SeriesSpacing { get; set; } = 1;
     }
 
+    public class ColumnChart3DAppearance : ColumnChartAppearance
+    {
+    }
+
     public class BarChartAppearance
     {
         public int BarSpacing { get; set; }

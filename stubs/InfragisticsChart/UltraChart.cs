@@ -44,8 +44,8 @@ namespace Infragistics.Win.UltraWinChart
         public View3DAppearance Transform3D { get; set; } = new View3DAppearance();
         public BorderAppearance Border { get; } = new BorderAppearance();
         public EffectsAppearance Effects { get; } = new EffectsAppearance();
-        public ColumnChartAppearance ColumnChart { get; } = new ColumnChartAppearance();
-        public ColumnChartAppearance ColumnChart3D { get; } = new ColumnChartAppearance();
+        public ColumnChartAppearance ColumnChart { get; } = new ColumnChart3DAppearance();
+        public ColumnChart3DAppearance ColumnChart3D { get; } = new ColumnChart3DAppearance();
         public BarChartAppearance BarChart { get; } = new BarChartAppearance();
         public LineChartAppearance LineChart { get; } = new LineChartAppearance();
         public AreaChartAppearance AreaChart { get; } = new AreaChartAppearance();

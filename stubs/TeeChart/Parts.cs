@@ -167,8 +167,8 @@ namespace Steema.TeeChart
         public int Chart3DPercent { get; set; } = 15;
         public int Elevation { get; set; }
         public int Rotation { get; set; }
-        public float ElevationFloat { get; set; }
-        public float RotationFloat { get; set; }
+        public double ElevationFloat { get; set; }
+        public double RotationFloat { get; set; }
         public int Perspective { get; set; }
         public bool Orthogonal { get; set; } = true;
         public int Zoom { get; set; } = 100;

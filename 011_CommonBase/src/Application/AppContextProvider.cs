@@ -3,18 +3,11 @@ namespace Common_Base.Application
 	using System;
 	using System.Windows.Forms;
 
-	using Common_Base.Types.Listen.Enums;
-	using Common_Base.Types.Image.Icon.Enums;
-	using Common_Base.GUI.Enums;
 	using Common_Base.Application.Interfaces;
 	using Common_Base.Config;
-	using EvraRia.Tabs;
-	using EvraRia.Controls;
 	using System.Drawing.Drawing2D;
-	using EvraRia.Controls.Title;
 	using EvraRia.Util;
 	using Common_Base_Calc.Types.Enums;
-	using Common_Base.GUI.Images;
 
 	/**
 	 * Der AppContextProvider ist statische Klasse, die den AppContext bereit stellt.

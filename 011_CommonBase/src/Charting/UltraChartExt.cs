@@ -11,9 +11,7 @@ namespace Common_Base.Charting
 	using Infragistics.Win.UltraWinChart;
 	using Infragistics.UltraChart.Data;
 
-	using Common_Base.Charting.Input;
 	using Common_Base.Types.Chart.Enums;
-	using Common_Base.Util;
 	using Common_Base.Charting.Interfaces;
 	using EvraRia.Collection;
 	using EvraRia.Collection.Interfaces;

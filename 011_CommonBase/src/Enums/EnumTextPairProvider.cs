@@ -9,7 +9,7 @@ using EvraRia.Util;
 
 namespace Common_Base.Enums
 {
-  public class EnumTextPairProvider
+  public static class EnumTextPairProvider
   {
     private static readonly IMapJN<System.Enum, EnumTextPair> RESOLVED = new MapJN<System.Enum, EnumTextPair>();
     private static readonly IListJN<System.Enum> NOT_RESOLVABLE = new ListJN<System.Enum>();
@@ -54,7 +54,7 @@ namespace Common_Base.Enums
     /// <returns>
     /// null, wenn kein Mapping vorhanden ist. Dann sollte der Enum-Wert verwendet werden.
     /// </returns>
-    public static EnumTextPair getEnumTextPair(System.Enum e)
+    public static EnumTextPair getEnumTextPair(this System.Enum e)
     {
       if (NOT_RESOLVABLE.contains(e))
       {//nicht vorhanden

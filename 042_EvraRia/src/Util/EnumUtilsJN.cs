@@ -45,6 +45,15 @@ namespace EvraRia.Util
         /// <param name="e">Enum-Wert</param>
         public static String getEnumValueName(Enum e)
         {
+            // A value with several names (aliases) gives its first declared name, the one
+            // XmlSerializer writes; ToString may pick any of them.
+            foreach (System.Reflection.FieldInfo field in e.GetType().GetFields(System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.Static))
+            {
+                if (e.Equals(field.GetValue(null)))
+                {
+                    return field.Name;
+                }
+            }
             return e.ToString();
         }
         #endregion

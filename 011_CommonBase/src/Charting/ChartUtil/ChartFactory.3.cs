@@ -3,10 +3,8 @@ using Common_Base.VisualStyle.Util;
 using Common_Base_Calc.Types.Finance;
 using EvraRia.Collection.Interfaces;
 using Steema.TeeChart;
-using Steema.TeeChart.Enums;
 using Steema.TeeChart.Styles;
 using Common_Base.Types.Chart.Enums;
-using Shape = Steema.TeeChart.Drawing.Shape;
 using Common_Base.Print;
 using Common_Base.Types.Charting.Interfaces;
 
@@ -81,7 +79,7 @@ namespace Common_Base.Charting.ChartUtil
             }
             s2.Marks.Style = MarksStyles.Percent;
             s2.Marks.Callout.Draw3D = false;
-            PrintSettings instance = PrintSettings.getInstance();
+            var instance = PrintSettings.getInstance();
             // Hatch patterns are switched on only when the print colour setting is
             // black-and-white. In colour mode the series keeps its default.
             if (instance.getGrafikfarbe() == GraphicsColor.SCHWARZWEISS)

@@ -8,11 +8,6 @@ using Common_Base.Application;
 using Common_Base.Types.Finance;
 using EvraRia.Collection;
 using Common_Base_Calc.Types.Finance;
-using Common_Base_Calc.Calc;
-using Common_Base.Log;
-using Common_Base.Collection;
-using Common_Base.Date;
-using Common_Base.Util;
 using System.Drawing.Drawing2D;
 
 namespace Common_Base.Charting.ChartUtil

@@ -8,6 +8,7 @@ using System.Drawing;
 using Steema.TeeChart.Styles;
 using System.Windows.Forms;
 using EvraRia.Collection.Interfaces;
+using Common_Base.Types;
 using Common_Base.Types.Finance;
 using Common_Base_Calc.Types.Finance;
 using Steema.TeeChart.Drawing;

@@ -3,11 +3,8 @@ using System.Drawing;
 using System.Drawing.Drawing2D;
 using EvraRia.Collection.Interfaces;
 using Steema.TeeChart.Drawing;
-using Steema.TeeChart.LegendUtils;
-using Steema.TeeChart.Printing;
 using Steema.TeeChart.Styles;
 using Steema.TeeChart;
-using EvraRia.Types.Number;
 using EvraRia.Collection;
 using Common_Base_Calc.Types.Finance;
 

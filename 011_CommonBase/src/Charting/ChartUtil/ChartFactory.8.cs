@@ -7,12 +7,8 @@ using Infragistics.UltraChart.Shared.Styles;
 using Infragistics.UltraChart.Data.Series;
 using Infragistics.UltraChart.Data;
 
-using Infragistics.UltraChart.Core.Layers;
-using Infragistics.UltraChart.Core.Primitives;
 using Infragistics.UltraChart.Resources.Appearance;
-using Infragistics.UltraChart.Data.Grid;
 
-using Infragistics.UltraChart.Shared.Annotations;
 
 
 
@@ -302,22 +298,22 @@ namespace Common_Base.Charting.ChartUtil
         }
 
         /// <summary>
-        /// Forwards chart mouse-enter to the ChartMouseEnter listeners, keeping the chart as
+        /// Forwards chart mouse-enter to the RaiseMouseEnter listeners, keeping the chart as
         /// sender. The null check skips the call when nobody has subscribed.
         /// </summary>
         private static void MouseEnter(Object sender, System.EventArgs e)
         {
-            if (ChartMouseEnter != null)
+            if (_RaiseMouseEnterEvent != null)
             {
-                ChartMouseEnter(sender, e);
+                _RaiseMouseEnterEvent(sender, e);
             }
         }
 
         private static void MouseLeave(Object sender, System.EventArgs e)
         {
-            if (ChartMouseLeave != null)
+            if (_RaiseMouseLeaveEvent != null)
             {
-                ChartMouseLeave(sender, e);
+                _RaiseMouseLeaveEvent(sender, e);
             }
         }
 
@@ -443,5 +439,39 @@ namespace Common_Base.Charting.ChartUtil
             return a;
         }
 
+
+        /// <summary>
+        /// Turns the palette and skin colours of a bound chart into greys of the same brightness,
+        /// for black-and-white print.
+        /// </summary>
+        public static void SetChartColorBlackWhite(UltraChart chart)
+        {
+            Color[] palette = chart.ColorModel.CustomPalette;
+            if (palette != null)
+            {
+                Color[] grey = new Color[palette.Length];
+                for (int i = 0; i < palette.Length; i++)
+                {
+                    grey[i] = toGrey(palette[i]);
+                }
+                chart.ColorModel.CustomPalette = grey;
+            }
+            foreach (PaintElement pe in chart.ColorModel.Skin.PEs)
+            {
+                pe.Fill = toGrey(pe.Fill);
+                pe.FillStopColor = toGrey(pe.FillStopColor);
+            }
+        }
+
+        private static Color toGrey(Color color)
+        {
+            if (color.IsEmpty)
+            {
+                return color;
+            }
+            int value = (int)Math.Round(0.299 * color.R + 0.587 * color.G + 0.114 * color.B);
+            return Color.FromArgb(color.A, value, value, value);
+        }
     }
+
 }

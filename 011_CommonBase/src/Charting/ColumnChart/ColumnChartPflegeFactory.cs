@@ -6,7 +6,6 @@ using System.Drawing;
 using Infragistics.UltraChart.Shared.Styles;
 using Infragistics.UltraChart.Resources.Appearance;
 using Common_Base.Charting.ColumnChart;
-using Infragistics.UltraChart.Layout;
 using Infragistics.Win.UltraWinChart;
 using Infragistics.UltraChart.Resources;
 
@@ -249,7 +248,7 @@ namespace Common_Base.Charting.ColumnChart
             // When blackWhite is set, the colours passed in are overridden.
             if (blackWhite)
             {
-                SetChartColorBlackWhite(chart);
+                ChartUtil.ChartFactory.SetChartColorBlackWhite(chart);
             }
 
 

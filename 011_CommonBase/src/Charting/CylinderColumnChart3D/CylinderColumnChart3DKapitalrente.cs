@@ -7,7 +7,6 @@ using Infragistics.UltraChart.Shared.Styles;
 
 using Common_Base.Charting.Interfaces;
 using Common_Base.Config;
-using Common_Base.Types.Configuration;
 using Common_Base_Calc.Types.Enums;
 
 

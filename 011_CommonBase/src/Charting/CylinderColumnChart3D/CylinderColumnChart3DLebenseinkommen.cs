@@ -4,7 +4,6 @@ using System.Data;
 using Infragistics.UltraChart.Shared.Styles;
 
 using Common_Base.Charting.Interfaces;
-using Common_Base.Types.Configuration;
 using Common_Base.Application;
 using Common_Base.Config;
 

@@ -1,8 +1,6 @@
 using System.Data;
 using System.ComponentModel;
-using Infragistics.UltraChart.Core.Primitives;
 using Infragistics.UltraChart.Shared.Styles;
-using Common_Base.Language;
 using Common_Base.Charting.Interfaces;
 using Common_Base.Config;
 

@@ -1,7 +1,5 @@
 using System.Data;
-using Common_Base.Language;
 using System.ComponentModel;
-using Infragistics.UltraChart.Core.Primitives;
 using Common_Base.Charting.Interfaces;
 using Common_Base.Config;
 

@@ -6,7 +6,6 @@ using EvraRia.Collection.Interfaces;
 using Common_Base.Charting.SplineAreaChart3D;
 using Common_Base.Charting.Interfaces;
 using Common_Base_Calc.Types.Finance;
-using Common_Base.Language;
 using Common_Base.Config;
 
 namespace Common_Base.Charting.SplineAreaChart3D

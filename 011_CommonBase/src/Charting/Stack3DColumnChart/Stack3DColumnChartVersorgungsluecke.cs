@@ -1,7 +1,6 @@
 using System.ComponentModel;
 using System.Data;
 using Common_Base.Charting.Interfaces;
-using Common_Base.Language;
 
 using EvraRia.Collection.Interfaces;
 using Common_Base_Calc.Types.Finance;

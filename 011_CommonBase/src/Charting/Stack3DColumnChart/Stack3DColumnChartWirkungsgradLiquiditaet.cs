@@ -3,7 +3,6 @@ using System.Data;
 using Common_Base.Charting.CylinderStackColumnChart3D;
 using Common_Base.Charting.Interfaces;
 using Common_Base.Config;
-using Common_Base.Language;
 using Infragistics.UltraChart.Shared.Styles;
 using Infragistics.UltraChart.Resources.Appearance;
 using System.Drawing;

@@ -2,12 +2,9 @@ using System;
 using System.Data;
 
 using Infragistics.UltraChart.Data;
-using Infragistics.UltraChart.Core.Primitives;
-using Infragistics.UltraChart.Core;
 using Infragistics.UltraChart.Resources.Appearance;
 using Infragistics.UltraChart.Shared.Styles;
 using Infragistics.UltraChart.Data.Series;
-using Infragistics.UltraChart.Core.Layers;
 
 using EvraRia.Collection.Interfaces;
 

@@ -10,8 +10,6 @@ namespace Common_Base.Config.Entities
 
     using Common_Base_Calc.Types.Enums;
 
-    using EvraRia.Collections;
-    using EvraRia.Exceptions;
     using EvraRia.IO;
     using EvraRia.Logging;
     using EvraRia.Util;

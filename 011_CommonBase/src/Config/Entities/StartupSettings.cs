@@ -1,11 +1,12 @@
 using System;
 
+using Common_Base.Config.Entities.Interfaces;
 using EvraRia.Util;
 
 namespace Common_Base.Config.Entities
 {
     [global::System.Serializable]
-    public class StartupSettings : ICloneable
+    public class StartupSettings : IStartupSettings, ICloneable
     {
         /// <summary>
         /// True until set otherwise, so a settings object created without loaded data is treated as

@@ -1,18 +1,13 @@
 using System;
 
-using EvraRia.Properties;
 using EvraRia.Util;
 
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
-using Common_Base.Util;
 using Common_Base;
 
-using Common.Util.ExceptionHandling;
 
 using Common_Base_Calc.Types.Enums;
-using Common_Base_Calc.Types.Statically;
-using Common_Base_Calc.Types.Statically.TypeTable;
 
 namespace Common_Base.Config.Entities.Types
 {

@@ -1,11 +1,7 @@
-using EvraRia.Properties;
 using EvraRia.Util;
 
-using Common_Base.Config.Entities.Enums;
 
 using Common_Base_Calc.Types.Enums;
-using Common_Base_Calc.Types.Statically;
-using Common_Base_Calc.Types.Statically.TypeTable;
 
 namespace Common_Base.Config.Entities.Types
 {

@@ -2,7 +2,6 @@ using System;
 
 using Common_Base_Calc.Types.Enums;
 
-using Common_Base.Environment;
 
 namespace Common_Base.Config.Entities.Types
 {

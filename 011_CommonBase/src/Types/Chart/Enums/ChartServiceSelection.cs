@@ -15,6 +15,21 @@ namespace Common_Base.Types.Chart.Enums {
         /// <summary>
         /// Values beyond DEFAULT choose a charting library explicitly.
         /// </summary>
-        KRYSALIS
+        KRYSALIS,
+        /// <summary> Teechart (wie TEECHART) </summary>
+        TeeChart = TEECHART,
+        /// <summary> Ultrachart (wie ULTRACHART) </summary>
+        UltraChart = ULTRACHART,
+        /// <summary> Infragistics Ultrachart (wie ULTRACHART) </summary>
+        Infragistics = ULTRACHART,
+        /// <summary>
+        /// Charts of the chart factory named by what they show; the Ultrachart factory draws them.
+        /// </summary>
+        ChartingFactory = ULTRACHART,
+        KVNR_Balken = ULTRACHART,
+        Renditevergleich = ULTRACHART,
+        BeitragssaetzeKVPV = ULTRACHART,
+        LineChart = ULTRACHART,
+        Rentenanpassung = ULTRACHART
     }
 }

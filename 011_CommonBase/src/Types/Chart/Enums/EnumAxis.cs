@@ -9,6 +9,11 @@ namespace Common_Base.Types.Chart.Enums {
         /// <summary> Achse B 3D od. Y 2D </summary>
         AchseY,
         /// <summary> 3D-Achse C </summary>
-        AchseZ
+        AchseZ,
+        /// <summary> Namen der Aufrufer für dieselben Achsen </summary>
+        X = AchseX,
+        Y = AchseY,
+        Z = AchseZ,
+        VerticalLeft = AchseY
     }
 }

@@ -9,6 +9,14 @@ namespace Common_Base.Types.Chart.Enums {
         /// <summary> Darstellung des Labels in Prozent </summary>
         PERCENT,
         /// <summary> Darstellung des Labels als Zahl </summary>
-        NUMBER
+        NUMBER,
+        /// <summary> ohne Beschriftungsformat </summary>
+        NONE,
+        /// <summary> Namen der Aufrufer für dieselben Formate </summary>
+        Currency = EURO,
+        PROZENT_WERT = PERCENT,
+        VALUE = NUMBER,
+        NORMAL = NUMBER,
+        AS_IS = NUMBER
     }
 }

@@ -13,6 +13,14 @@ namespace Common_Base.Types.Chart.Enums {
         /// <summary> Links neben der des Diagramm </summary>
         LEFT,
         /// <summary> Oberhalb des Diagramms </summary>
-        TOP
+        TOP,
+        /// <summary> Namen der Aufrufer für dieselben Plätze </summary>
+        None = NONE,
+        Bottom = BOTTOM,
+        bottom = BOTTOM,
+        BELOW = BOTTOM,
+        Top = TOP,
+        OUTSIDE_BUT_RIGHT_TOP = RIGHT,
+        BETWEEN = RIGHT
     }
 }

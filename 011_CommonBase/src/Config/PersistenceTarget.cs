@@ -1,0 +1,11 @@
+namespace Common_Base.Config
+{
+    /// <summary>
+    /// Where the customer data is kept.
+    /// </summary>
+    public enum PersistenceTarget
+    {
+        LOCAL,
+        XMLFILE
+    }
+}

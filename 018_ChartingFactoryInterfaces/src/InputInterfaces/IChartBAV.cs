@@ -1,0 +1,9 @@
+namespace ChartingFactory.Interfaces.InputInterfaces
+{
+    /// <summary>
+    /// Interface für Betriebliche Altersversorgung; die Daten kommen als Data Table (setData).
+    /// </summary>
+    public interface IChartBAV : IChartBase
+    {
+    }
+}
