@@ -215,11 +215,11 @@ Public Class Rates
 
         Select Case Product
 
-            Case GF_Types.GFV.ToString
+            Case NameOf(GF_Types.GFV)
 
                 ProductType = GF_Types.GFV
 
-            Case GF_Types.GFP.ToString
+            Case NameOf(GF_Types.GFP)
 
                 ProductType = GF_Types.GFP
 

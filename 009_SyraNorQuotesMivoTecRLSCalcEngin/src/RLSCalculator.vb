@@ -909,9 +909,9 @@ Public Class RLSCalculator
 
         ' Only RLO and RLS set a model code; any other ProductID leaves it empty.
         Select Case ProductID
-            Case Products.ProductEnum.RLO
+            Case Enumerators.RLSProductID.RLO
                 modelCode = "K"
-            Case Products.ProductEnum.RLS
+            Case Enumerators.RLSProductID.RLS
                 modelCode = "X"
         End Select
 
@@ -1030,9 +1030,9 @@ Public Class RLSCalculator
         ' Products other than RLO and RLS get 0, so their initial costs are 0. For RLS, any
         ' commission code other than BrokerLevel0 takes the higher rate.
         Select Case ProductID
-            Case Products.ProductEnum.RLO
+            Case Enumerators.RLSProductID.RLO
                 initialRate = INITIAL_RATE_RLK
-            Case Products.ProductEnum.RLS
+            Case Enumerators.RLSProductID.RLS
                 If BrokerCommissionCode = CommissionOptions.BrokerLevel0 Then
                     initialRate = INITIAL_RATE_RLO_KP
                 Else
@@ -1447,7 +1447,7 @@ Public Class RLSCalculator
         ' ignores commission. RLS splits by BrokerLevel100 and BrokerLevel0, and any other
         ' commission code returns an empty string, as does any IndexationRate other than 0, 3
         ' or 5.
-        If ProductID = Products.ProductEnum.RLO Then
+        If ProductID = Enumerators.RLSProductID.RLO Then
 
             'covergae mix flags                                                                  indexation factor    
             '          A =  "LEVEL" RLO EXCLUSIV flag - no commission in case of Life0 and 100% in case of Life100                   (0%)
@@ -1480,7 +1480,7 @@ Public Class RLSCalculator
                 End Select
             End If
 
-        ElseIf ProductID = Products.ProductEnum.RLS Then
+        ElseIf ProductID = Enumerators.RLSProductID.RLS Then
             If BrokerCommissionCode = CommissionOptions.BrokerLevel100 Then
                 'covergae mix flags                                                                  indexation factor
                 '          A = RLO EXCLUSIV LEVEL flag - no commission in case of Life0 and 100% in case of Life100                 (0%)
@@ -1572,7 +1572,7 @@ Public Class RLSCalculator
         ' The code set depends on IsSecondLife and BenefitBasis, not on which life is being
         ' coded. On a joint-life quote both lives get codes from the same set and differ only
         ' by motorcyclist status.
-        If ProductID = Products.ProductEnum.RLO Then
+        If ProductID = Enumerators.RLSProductID.RLO Then
 
             ' life mix flags                                                                  indexation factor    
             '          E = RLO EXCLUSIV Motorcyclists LEVEL flag                                           (0%)
@@ -1636,7 +1636,7 @@ Public Class RLSCalculator
                 End If
             End If
 
-        ElseIf ProductID = Products.ProductEnum.RLS Then
+        ElseIf ProductID = Enumerators.RLSProductID.RLS Then
             'life mix flags                                                                  indexation factor    
             '      E = RLS EXCLUSIV Motorcyclists LEVEL flag                                             (0%)
             '      F = RLS EXCLUSIV Motorcyclists 3% INDEXED flag                        (3%)

@@ -31,6 +31,9 @@ Public Class ClsRdRates
     Enum eSmokerStatus
         eNonSmoker = 0
         eSmoker = 1
+        ' Other names the callers use for the values above.
+        NonSmoker = eNonSmoker
+        Smoker = eSmoker
     End Enum
 #End Region
 #Region "Properties"

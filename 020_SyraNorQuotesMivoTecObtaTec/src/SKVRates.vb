@@ -23,7 +23,7 @@ Public Class SKVRates
     ''' <summary>
     ''' Age is the array index, not a row position.
     ''' </summary>
-    Default ReadOnly Property Item(ByVal Age As Integer) As ClsRateSKV
+    Default ReadOnly Property SKVRates(ByVal Age As Integer) As ClsRateSKV
         Get
             Return objSKVRate(Age)
         End Get

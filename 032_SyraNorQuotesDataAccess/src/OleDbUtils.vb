@@ -458,15 +458,15 @@ Public NotInheritable Class OleDbUtils
 
 
         Select Case BenefitString
-            Case BenefitType.BU.ToString
+            Case NameOf(BenefitType.BU)
                 ReadAsBenefitType = BenefitType.BU
-            Case BenefitType.CI.ToString
+            Case NameOf(BenefitType.CI)
                 ReadAsBenefitType = BenefitType.CI
-            Case BenefitType.DB.ToString
+            Case NameOf(BenefitType.DB)
                 ReadAsBenefitType = BenefitType.DB
-            Case BenefitType.LC.ToString
+            Case NameOf(BenefitType.LC)
                 ReadAsBenefitType = BenefitType.LC
-            Case BenefitType.WOP.ToString
+            Case NameOf(BenefitType.WOP)
                 ReadAsBenefitType = BenefitType.WOP
         End Select
 
@@ -478,25 +478,25 @@ Public NotInheritable Class OleDbUtils
 
     Public Shared Function ReadAsCommissionOption(ByVal CommissionString As String) As CommissionOptions
         Select Case CommissionString
-            Case CommissionOptions.VP.ToString
+            Case NameOf(CommissionOptions.VP)
                 ReadAsCommissionOption = CommissionOptions.VP
-            Case CommissionOptions.VP78.ToString
+            Case NameOf(CommissionOptions.VP78)
                 ReadAsCommissionOption = CommissionOptions.VP78
-            Case CommissionOptions.DP.ToString
+            Case NameOf(CommissionOptions.DP)
                 ReadAsCommissionOption = CommissionOptions.DP
-            Case CommissionOptions.DPLAP.ToString
+            Case NameOf(CommissionOptions.DPLAP)
                 ReadAsCommissionOption = CommissionOptions.DPLAP
-            Case CommissionOptions.HP.ToString
+            Case NameOf(CommissionOptions.HP)
                 ReadAsCommissionOption = CommissionOptions.HP
-            Case CommissionOptions.KP.ToString
+            Case NameOf(CommissionOptions.KP)
                 ReadAsCommissionOption = CommissionOptions.KP
-            Case CommissionOptions.LAP.ToString
+            Case NameOf(CommissionOptions.LAP)
                 ReadAsCommissionOption = CommissionOptions.LAP
-            Case CommissionOptions.LAP5.ToString
+            Case NameOf(CommissionOptions.LAP5)
                 ReadAsCommissionOption = CommissionOptions.LAP5
-            Case CommissionOptions.NP.ToString
+            Case NameOf(CommissionOptions.NP)
                 ReadAsCommissionOption = CommissionOptions.NP
-            Case CommissionOptions.SAB.ToString
+            Case NameOf(CommissionOptions.SAB)
                 ReadAsCommissionOption = CommissionOptions.SAB
         End Select
     End Function

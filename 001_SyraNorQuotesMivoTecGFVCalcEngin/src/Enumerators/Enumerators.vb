@@ -43,6 +43,21 @@ Namespace Enumerators
 	Public Enum GF_Types
 		GFV = 1
 		GFP = 31
+		' Other names the callers use for the values above.
+		GF_GFV = GFV
+		grp_fin_Value = GFV
+		GF_SHF = GFP
+		grp_fin_Proceed = GFP
+	End Enum
+
+	''' <summary>
+	''' Months per payment, the unit of GFVCalculator.iFrequency.
+	''' </summary>
+	Public Enum eFreq
+		Monthly = GFVCalculator.FREQ_MONTHLY
+		Quarterly = GFVCalculator.FREQ_QUARTERLY
+		SemiAnnual = GFVCalculator.FREQ_HALFYEARLY
+		Annual = GFVCalculator.FREQ_YEARLY
 	End Enum
 
 

@@ -1,11 +1,11 @@
 Namespace BU
 
 ''' <summary>
-''' Plain public fields with no checks; f is Decimal, not Double.
+''' Plain public fields with no checks; Rate is Decimal, not Double.
 ''' </summary>
 Public Class Rate
     Public Age As Integer
-    Public f As Decimal
+    Public Rate As Decimal
 
 End Class
 

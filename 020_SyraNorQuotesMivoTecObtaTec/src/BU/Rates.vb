@@ -25,7 +25,7 @@ Public Class Rates
         objNewMember = New Rate
         objNewMember.Rate = Rate
         objNewMember.Age = Age
-        colRates.Add(objNewMember)
+        Rates.Add(objNewMember)
         Add = objNewMember
         objNewMember = Nothing
     End Function
@@ -65,7 +65,7 @@ Public Class Rates
         Dim dfactor As Decimal
         Dim drRates As DataRow()
         ' Cleared first so the selection holds only this call's rows.
-        colRates.Clear()
+        Rates.Clear()
         If Tablename = "BU_Rider" Then
             dfactor = GetAdjustmentFactor(OccupationalClass)
             drRates = nonRurupRates.Select(sFilterExpression)
@@ -186,12 +186,12 @@ Public Class Rates
     ''' <summary>
     ''' Public, so callers can read the selection directly. Filter empties it on every call.
     ''' </summary>
-    Public colRates As List(Of Rate)
+    Public Rates As List(Of Rate)
 #End Region
 
 #Region " Class Overridable Functions "
     Public Sub New()
-        colRates = New List(Of Rate)
+        Rates = New List(Of Rate)
     End Sub
 #End Region
 
@@ -201,7 +201,7 @@ Public Class Rates
     ''' </summary>
     Default Public ReadOnly Property Item(ByVal vntIndexKey As Integer) As Rate
         Get
-            Return colRates(vntIndexKey)
+            Return Rates(vntIndexKey)
         End Get
     End Property
 #End Region
@@ -209,7 +209,7 @@ Public Class Rates
 #Region "Properties"
     Public ReadOnly Property Count() As Integer
         Get
-            Count = colRates.Count
+            Count = Rates.Count
         End Get
     End Property
 #End Region

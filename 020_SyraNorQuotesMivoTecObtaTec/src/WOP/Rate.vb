@@ -5,6 +5,6 @@ Namespace WOP
 ''' </summary>
 Public Class Rate
     Public Age As Integer
-    Public Value As Decimal
+    Public Rate As Decimal
 End Class
 End Namespace

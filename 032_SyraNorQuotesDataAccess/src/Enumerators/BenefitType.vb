@@ -5,5 +5,8 @@ Public Enum BenefitType
     DB = 3
     LC = 4
     WOP = 5
+    ' Other names the engines use for the values above.
+    CriticalIllness_Calibr = CI
+    WOP_Flex = WOP
 End Enum
 End Namespace
