@@ -1,5 +1,5 @@
 Imports SyraNor.Quotes.MivoTec.ObtaTec
-Imports SyraNor.Quotes.MivoTec.VALBERELDataAccess
+Imports SyraNor.Quotes.DataAccess
 Imports log4net
 Imports System.Windows.Forms
 
@@ -25,7 +25,7 @@ Public Class Calculator
     End Property
     Public ReadOnly Property PolicyAdminFee() As Double
         Get
-            Return Rates.AnnualPolicyFee()
+            Return Rates.AnnualPolicyFee
         End Get
     End Property
     Public ReadOnly Property MonthlyAdminFee() As Double
@@ -168,7 +168,7 @@ Public Class Calculator
 
                 'CR0910: Benefit base calculations
                 If ((lYear <= dTimeToDeferral + 1) And (lYear > 1)) Then
-                    dTimeline(lYear) = SharedFunctionality.MaxDouble(dTimeline(0) * (1 + (Rates.DeferralBonusRate() * (lYear - 1))), SharedFunctionality.MaxDouble(dTimeline(0) * (1 + 0.5 * (lMonthlyCharge(lYear) - dTimeline(0)) / dTimeline(0)), dTimeline(lYear - 1)))
+                    dTimeline(lYear) = SharedFunctionality.MaxDouble(dTimeline(0) * (1 + (Rates.DeferralBonusRate * (lYear - 1))), SharedFunctionality.MaxDouble(dTimeline(0) * (1 + 0.5 * (lMonthlyCharge(lYear) - dTimeline(0)) / dTimeline(0)), dTimeline(lYear - 1)))
                 Else
                     ' Year 1 and the years after deferral drop the bonus roll-up but keep the
                     ' ratchet. Both branches divide by dTimeline(0), so a zero initial fund value
@@ -189,7 +189,7 @@ Public Class Calculator
                     lMonthlyCharge(lYear) = lMonthlyCharge(lYear) - (dMonthlyUnitCharge * dTimeline(lYear))
                     ' The admin fee rises yearly with policy fee inflation. For example, 5 a month
                     ' at 3% is 5 × 1.03² ≈ 5.30 in year 3.
-                    lMonthlyCharge(lYear) = lMonthlyCharge(lYear) - (dReg_Income * Math.Pow((1 + Rates.PolicyFeeInflation()), (lYear - 1)))
+                    lMonthlyCharge(lYear) = lMonthlyCharge(lYear) - (dReg_Income * Math.Pow((1 + Rates.PolicyFeeInflation), (lYear - 1)))
                     lRegIncomeYearly(lYear) = 0
                     ' Income is paid only after the deferral months, every N months, where N is
                     ' the frequency's numeric value. For example, with 24 months of deferral and N
@@ -229,9 +229,9 @@ Public Class Calculator
                     ' the unit charge and the trailer fee. A negative deferral matches neither
                     ' branch and adds nothing.
                     If dTimeToDeferral > 0 Then
-                        lFundSum_FMC(lYear) = lSPremSharePolFee_FMC(lMonthNoYearEndBase) + lFundSum_FMC(lYear) + dReg_Income * Math.Pow((1 + Rates.PolicyFeeInflation()), (lYear - 1)) + dMonthlyUnitCharge * dTimeline(lYear) + lSurrPenaltyAmt(lYear)
+                        lFundSum_FMC(lYear) = lSPremSharePolFee_FMC(lMonthNoYearEndBase) + lFundSum_FMC(lYear) + dReg_Income * Math.Pow((1 + Rates.PolicyFeeInflation), (lYear - 1)) + dMonthlyUnitCharge * dTimeline(lYear) + lSurrPenaltyAmt(lYear)
                     ElseIf dTimeToDeferral = 0 Then
-                        lFundSum_FMC(lYear) = lSPremSharePolFee_FMC(lMonthNoYearEndBase) + lFundSum_FMC(lYear) + dReg_Income * Math.Pow((1 + Rates.PolicyFeeInflation()), (lYear - 1)) + dMonthlyUnitCharge * dTimeline(lYear) + lSurrPenaltyAmt(lYear)
+                        lFundSum_FMC(lYear) = lSPremSharePolFee_FMC(lMonthNoYearEndBase) + lFundSum_FMC(lYear) + dReg_Income * Math.Pow((1 + Rates.PolicyFeeInflation), (lYear - 1)) + dMonthlyUnitCharge * dTimeline(lYear) + lSurrPenaltyAmt(lYear)
                     End If
                     ' Totals the income paid in this year. It is reported as dSP_RegIncomeInYear.
                     lMgmtFeeData(lYear) = lMgmtFeeData(lYear) + lRegIncomeYearly(lMonthNoYearEndBase)
@@ -395,7 +395,7 @@ Public Class Calculator
         _quote.GrossGrowthRate = GrowthRates.GetGrowthRate(_quote.GrowthRateIndex).GrossRate(_rates.GetSP_FundMgmtFee(_quote))
         _quote.NetGrowthRate = GrowthRates.GetGrowthRate(_quote.GrowthRateIndex).NetRate(_rates.GetSP_FundMgmtFee(_quote))
 
-        annualfactorNom = 1 + deferralyear * Rates.DeferralBonusRate()
+        annualfactorNom = 1 + deferralyear * Rates.DeferralBonusRate
 
 
         If _quote.SelectedTermPensionTarget = 0 Then
@@ -1025,17 +1025,17 @@ Public Class Calculator
         End If
 
         Select Case _quote.InitialCommissionPercentage
-            Case Enumerators.CommissionOptions.ZERO_COMMISSION
+            Case Quotes.DataAccess.Enumerators.CommissionOptions.ZERO_COMMISSION
                 Comm = "K"
-            Case Enumerators.CommissionOptions.COMM_LOC_0_15_IC
+            Case Quotes.DataAccess.Enumerators.CommissionOptions.COMM_LOC_0_15_IC
                 Comm = IIf(IsTrailer, "J", "E")
-            Case Enumerators.CommissionOptions.COMM_LOC_0_35_IC
+            Case Quotes.DataAccess.Enumerators.CommissionOptions.COMM_LOC_0_35_IC
                 Comm = IIf(IsTrailer, "I", "D")
-            Case Enumerators.CommissionOptions.COMM_LOC_0_5_IC
+            Case Quotes.DataAccess.Enumerators.CommissionOptions.COMM_LOC_0_5_IC
                 Comm = IIf(IsTrailer, "H", "C")
-            Case Enumerators.CommissionOptions.COMM_LOC_1_0_IC
+            Case Quotes.DataAccess.Enumerators.CommissionOptions.COMM_LOC_1_0_IC
                 Comm = IIf(IsTrailer, "G", "B")
-            Case Enumerators.CommissionOptions.COMM_LOC_1_5_IC
+            Case Quotes.DataAccess.Enumerators.CommissionOptions.COMM_LOC_1_5_IC
                 Comm = IIf(IsTrailer, "F", "A")
         End Select
         ' The product code is "V", the cover type, the commission letter, then "6". For example,

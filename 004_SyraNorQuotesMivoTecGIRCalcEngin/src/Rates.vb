@@ -195,12 +195,18 @@ Public Class Rates
     End Sub
 
     ''' <summary>
-    ''' The column is chosen by the commission option's enum name, so GIR_DeallocationRate needs
-    ''' a column named after each option. With several rows the last row's value wins.
+    ''' The column is the one named after the commission option, so GIR_DeallocationRate needs
+    ''' a column for each option. It is found by value, as an option with several names may print
+    ''' as any of them. With several rows the last row's value wins.
     ''' </summary>
     Private Shared Sub FilterDeallocationRate(ByVal quote As Quote)
+        Dim column As String = quote.InitialCommissionPercentage.ToString()
+        For Each col As DataColumn In dtDeallocationRates.Columns
+            If [Enum].IsDefined(GetType(DO_Enums.CommissionOptions), col.ColumnName) AndAlso
+                [Enum].Parse(GetType(DO_Enums.CommissionOptions), col.ColumnName) = quote.InitialCommissionPercentage Then column = col.ColumnName
+        Next
         For Each objRow As DataRow In dtDeallocationRates.Rows
-            GIRCalcEngine.Rates.DeallotcationRate = Do_.OleDbUtils.ReadAsDouble(objRow(quote.InitialCommissionPercentage.ToString()))
+            GIRCalcEngine.Rates.DeallotcationRate = Do_.OleDbUtils.ReadAsDouble(objRow(column))
         Next
     End Sub
 

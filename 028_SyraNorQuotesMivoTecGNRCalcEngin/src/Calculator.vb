@@ -674,7 +674,7 @@ Public Class Calculator
 
             ' × 100 turns the ratio into a percent; the three properties that follow do the
             ' same.
-            MaxRenewalCostOverPremuium1to10 = EffectiveRateResult.RenewalCostOverPremium(1, 10) * 100
+            MaxRenewalCostOverPremuium1to10 = EffectiveRateResult.RenewalCostOverPremium.MaxValue(1, 10) * 100
 
         End Get
     End Property
@@ -683,7 +683,7 @@ Public Class Calculator
 
         Get
 
-            MaxRenewalCostOverPremuium11on = EffectiveRateResult.RenewalCostOverPremium(11, DefaultResult.RenewalCostOverPremium.Count) * 100
+            MaxRenewalCostOverPremuium11on = EffectiveRateResult.RenewalCostOverPremium.MaxValue(11, DefaultResult.RenewalCostOverPremium.Count) * 100
 
         End Get
     End Property
@@ -692,7 +692,7 @@ Public Class Calculator
 
         Get
 
-            MaxInitailCostOverPremium1to5 = DefaultResult.initalCostsOverPremium(0, 4) * 100
+            MaxInitailCostOverPremium1to5 = DefaultResult.initalCostsOverPremium.MaxValue(0, 4) * 100
 
         End Get
     End Property
@@ -701,7 +701,7 @@ Public Class Calculator
 
         Get
 
-            MaxInitailCostOverPremium6on = DefaultResult.initalCostsOverPremium(5, DefaultResult.initalCostsOverPremium.Count) * 100
+            MaxInitailCostOverPremium6on = DefaultResult.initalCostsOverPremium.MaxValue(5, DefaultResult.initalCostsOverPremium.Count) * 100
 
         End Get
 
@@ -2114,7 +2114,7 @@ Public Class Calculator
         Dim FentatiaFundValue As ResultSet = New ResultSet
         Dim iYear, iPolicyYears, iMonthInd As Integer
 
-        iPolicyYears = quote.PolicyTerm()
+        iPolicyYears = quote.PolicyTerm
         iPolicyMonths = quote.PolicyTermInMonths()
 
         ' Annual rates are turned into monthly ones as (1 + r)^(1/12) - 1, so 6% a year is
@@ -2962,10 +2962,10 @@ Public Class Calculator
 
         End If
 
-        result.RP_Tranche_ByYear.ValueElement(0) = quote.RegularPremium() 'Current Year'
-        result.RP_Total_ByYear.ValueElement(0) = quote.RegularPremium() 'Current Year'
+        result.RP_Tranche_ByYear.ValueElement(0) = quote.RegularPremium 'Current Year'
+        result.RP_Total_ByYear.ValueElement(0) = quote.RegularPremium 'Current Year'
         result.BU_SumAssured_ByYear.ValueElement(0) = quote.Benefits.BU_SumAssured
-        For Yearcounter = 1 To quote.PolicyTerm()
+        For Yearcounter = 1 To quote.PolicyTerm
 
             If Yearcounter <= BU_SumAssuredMapped And Yearcounter < quote.PremiumTerm Then
 

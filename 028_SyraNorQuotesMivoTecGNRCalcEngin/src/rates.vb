@@ -596,7 +596,7 @@ Public Class Rates
             objcoverageCobes.IndexationRate = DataAccess.OleDbUtils.ReadAsInt32(dr.Item("IndexationRate"))
             ' Only "R" maps to regular premiums. Every other value, including an empty one, maps
             ' to single premium.
-            objcoverageCobes.PremiumType = IIf(DataAccess.OleDbUtils.ReadAsString(dr.Item("PremiumType")) = "R", Enumerators.PremiumType.Regularpremiums, Enumerators.PremiumType.SP)
+            objcoverageCobes.PremiumType = IIf(DataAccess.OleDbUtils.ReadAsString(dr.Item("PremiumType")) = "R", Enumerators.PremiumType.RegularPremium, Enumerators.PremiumType.SinglePremium)
             objcoverageCobes.TextValue = DataAccess.OleDbUtils.ReadAsString(dr.Item("Cobe"))
             CoverageCobesList.Add(objcoverageCobes)
         Next

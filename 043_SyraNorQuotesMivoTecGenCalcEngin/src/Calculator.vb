@@ -628,13 +628,13 @@ Public Class Calculator
         Get
             ' Result for the default growth rate; valid only after CalculateResults has filled
             ' _Results.
-            Return _Results.res(SyraNor.Quotes.MivoTec.GenCalcEngine.GrowthRates.DefaultGrowthRateIndex)
+            Return _Results.res(GrowthRates.DefaultGrowthRateIndex)
         End Get
     End Property
 
     Private ReadOnly Property GuaranteedResult() As Result
         Get
-            Return _Results.res(SyraNor.Quotes.MivoTec.GenCalcEngine.GrowthRates.GuaranteedGrowthRateIndex)
+            Return _Results.res(GrowthRates.GuaranteedGrowthRateIndex)
         End Get
     End Property
 

@@ -551,11 +551,11 @@ Public Class Rates
                FilterDeallocationRates(_quote.CommissionOption)
                ' Rider tables are filtered only when the rider is selected.
                If _quote.Benefits.HasBU Then
-                   BURates.Filter(CType(_quote.Client.OccupationClass, ObtaTec.BU.BUOccupationalGroup), _quote.Benefits.BU_DeferredPeriod, _quote.Benefits.BU_PostClaimEscalation, _quote.Client.SmokerStatus = Enumerators.SmokerStatusType.NON_SMOKER, _quote.Benefits.BU_StartAge, _quote.Benefits.BU_EndAge, _quote.Benefits.BU_ClaimEndAge, "BU_Rider")
+                   BURates.Filter(CType(_quote.Client.OccupationClass, ObtaTec.BU.BUOccupationalGroup), CType(_quote.Benefits.BU_DeferredPeriod, ObtaTec.BU.DeferredPeriod), CType(_quote.Benefits.BU_PostClaimEscalation, ObtaTec.BU.PostClaimEscalation), _quote.Client.SmokerStatus = Enumerators.SmokerStatusType.NON_SMOKER, _quote.Benefits.BU_StartAge, _quote.Benefits.BU_EndAge, _quote.Benefits.BU_ClaimEndAge, "BU_Rider")
                End If
 			If _quote.Benefits.HasWOP Then
                    ' The age passed is one less than AgeNext.
-                   WOPRates.Filter(CType(_quote.Client.OccupationClass, ObtaTec.WOP.OccupationalGroup), _quote.Benefits.WOP_Indexation, _quote.Client.SmokerStatus = Enumerators.SmokerStatusType.NON_SMOKER, _quote.Client.AgeNext - 1, _quote.WOPEndAge, _quote.WOPClaimEndAge, "WOP_Rider")
+                   WOPRates.Filter(CType(_quote.Client.OccupationClass, ObtaTec.WOP.OccupationalGroup), CType(_quote.Benefits.WOP_Indexation, ObtaTec.WOP.Indexation), _quote.Client.SmokerStatus = Enumerators.SmokerStatusType.NON_SMOKER, _quote.Client.AgeNext - 1, _quote.WOPEndAge, _quote.WOPClaimEndAge, "WOP_Rider")
                End If
 
                AssignAnnuityInterestRate(_quote)
@@ -687,8 +687,8 @@ Public Class Rates
 
                objCoverageCobe.CommissionOption = DataAccess.OleDbUtils.ReadAsCommissionOption(CType(drRow("CommissionOptionEnum"), String))
                objCoverageCobe.IndexationRate = CType(drRow("IndexationRate"), String)
-               ' Any PremiumType other than "S" maps to L.
-               objCoverageCobe.PremiumType = CType(IIf(CType(drRow("PremiumType"), String) = "S", CType(PremiumTypeEnum.S, Integer), CType(PremiumTypeEnum.L, Integer)), PremiumTypeEnum)
+               ' Any PremiumType other than "S" maps to RegularPremium.
+               objCoverageCobe.PremiumType = CType(IIf(CType(drRow("PremiumType"), String) = "S", CType(PremiumTypeEnum.SinglePremium, Integer), CType(PremiumTypeEnum.RegularPremium, Integer)), PremiumTypeEnum)
                objCoverageCobe.TextValue = CType(drRow("Cobe"), String)
                objCoverageCobe.Product = ReadAsProductType(CType(drRow("Product"), String))
                CoverageCobesList.Add(objCoverageCobe)

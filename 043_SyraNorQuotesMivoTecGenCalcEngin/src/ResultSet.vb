@@ -40,7 +40,7 @@ Friend Class ResultSet
     End Property
 
     'This property is used to return vector/column element value at a specific index
-    Public Property ValueElement(ByVal index As Integer) As Double
+    Default Public Property ValueElement(ByVal index As Integer) As Double
         Get
             'Initialize variable
             Dim Data = 0.0

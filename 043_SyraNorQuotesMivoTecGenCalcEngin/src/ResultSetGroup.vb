@@ -5,7 +5,7 @@ Friend Class ResultSetGroup
     Private _Resultset As New List(Of ResultSet) ' When initializing, count is zero
 
     'This property is used to return result vector/column at a specific index
-    Public Property ResultSet(ByVal index As Integer) As ResultSet
+    Default Public Property ResultSet(ByVal index As Integer) As ResultSet
         Get
             'Check if resultset vector/ column exists
             While _Resultset.Count <= index

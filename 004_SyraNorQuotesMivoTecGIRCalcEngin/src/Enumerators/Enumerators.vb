@@ -14,6 +14,11 @@ Namespace Enumerators
         eQuaterly = 3
         eHalfYearly = 6
         eYearly = 12
+        ' Other names the quote handler uses for the values above.
+        Monthly = eMonthly
+        Quarterly = eQuaterly
+        SemiAnnual = eHalfYearly
+        Annual = eYearly
     End Enum
 
     Public Enum eDeferralOption
@@ -44,6 +49,9 @@ Namespace Enumerators
     Public Enum ePKnown
         ePremiumKnown
         eTargetSinglePremium
+        ' Other names the quote handler uses for the values above.
+        pKnown = ePremiumKnown
+        pUnKnown = eTargetSinglePremium
     End Enum
     Friend Enum ContributionType
         SINGLE_KNOWN

@@ -4,7 +4,6 @@ using ZaldeNor.Calc_Base_Versorgungswege.Rechner;
 using ZaldeNor.Calc_Financial;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Finance;
-using Common_Base_Calc.Types.Security;
 using Common_Base_Calc.Util;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;

@@ -11,6 +11,9 @@ Namespace Enumerators
         ''' </summary>
         Smoker = -1
         NON_SMOKER = 0
+        ' Other names the quote handler uses for the values above.
+        StandardSmoker = Smoker
+        NonSmoker = NON_SMOKER
     End Enum
 
     ''' <summary>
@@ -84,6 +87,16 @@ Namespace Enumerators
         FivePercent = 4
         SevenPercent = 5
         TenPercent = 6
+    End Enum
+
+    ''' <summary>
+    ''' The annuity a target amount is for (Calculator.TargetWhat): 1 the guaranteed annuity on the
+    ''' basic mortality table, 2 the projected level annuity; other values (3) the projected indexed
+    ''' annuity, and 0 a maturity value.
+    ''' </summary>
+    Friend Enum ClsEnumTargetWhat
+        enumtranspolann = 1
+        enumTransGtdAnn = 2
     End Enum
 
     Public Enum enumContributionsType As Integer

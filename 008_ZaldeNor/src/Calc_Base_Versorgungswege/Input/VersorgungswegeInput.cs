@@ -3,7 +3,6 @@ using ZaldeNor.Calc_Base_Versorgungswege.Input.Types;
 using ZaldeNor.Calc_Base_Versorgungswege.OutPut.Types;
 using Common_Base_Calc.Util;
 using Common_Base_Calc.Types.Enums;
-using Common_Base_Calc.Constants;
 using EvraRia.Collection.Interfaces;
 using Common_Base_Calc.Types.Finance;
 using Common_Base_Calc.Types.Personendaten.Interfaces;

@@ -1,7 +1,6 @@
 using ZaldeNor.Calc_Base_Versorgungswege;
 using ZaldeNor.Calc_Base_Versorgungswege.Input;
 using ZaldeNor.Calc_Base_Versorgungswege.OutPut;
-using ZaldeNor.Calc_Fonds.OutPut.Types;
 
 namespace ZaldeNor.Calc_Kapitalanlagen.OutPut
 {

@@ -1,4 +1,5 @@
 using ZaldeNor.Calc_Base_Versorgungswege.Input;
+using Kernparameter = ZaldeNor.Calc_Base_Versorgungswege.Input.Kernparameter;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Util;
 

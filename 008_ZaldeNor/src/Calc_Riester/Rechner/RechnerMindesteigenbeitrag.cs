@@ -1,5 +1,6 @@
 using System;
 using ZaldeNor.Calc_Base_Versorgungswege.Input;
+using Kernparameter = ZaldeNor.Calc_Base_Versorgungswege.Input.Kernparameter;
 using ZaldeNor.Calc_Base_Versorgungswege.Input.Types;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Util;

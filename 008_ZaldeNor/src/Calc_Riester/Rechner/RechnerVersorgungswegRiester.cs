@@ -5,12 +5,12 @@ using Common_Base_Calc.Util;
 using System;
 using System.Linq;
 using ZaldeNor.Calc_Base_Versorgungswege.Input;
+using Kernparameter = ZaldeNor.Calc_Base_Versorgungswege.Input.Kernparameter;
 using ZaldeNor.Calc_Base_Versorgungswege.Input.Types;
 using ZaldeNor.Calc_Base_Versorgungswege.OutPut;
 using Common_Base_Calc.Types.Finance;
 using Common_Base_Calc.Types.Enums;
 using ZaldeNor.Calc_Base_Versorgungswege.Input.Kernparameter;
-using Common_Base_Calc.Types.Output;
 using EvraRia.Util;
 
 namespace ZaldeNor.Calc_Riester.Rechner
@@ -265,12 +265,12 @@ namespace ZaldeNor.Calc_Riester.Rechner
                 decimal eigenbeitragsanteil = 1 - zulagenanteil - sonderausgabenabzugsanteil;
 
                 decimal personenbeitrag = getGesamtFoerderung(bruttobeitrag, nettobeitrag);
-                Ansparphase ansparphaseJahr = new Ansparphase(_jahr: i,_bruttoSparbeitrag: bruttobeitrag,_maxFoerderung: sparleistungMaxmimalFoerderbar, _steuerliFoerderung: steuerersparnisJahrI,
-                _gesamtfoerderungAnteilig: gesamtfoerderung, _zulage: zulageJahrI, _eigenanteil: nettobeitrag, _eigenbeitrag: eigenbeitragJahrI, _relativeFoerderung: relativeFoerderung, _kostenanteilProzent: 0,
-                _garantiebetrag: 0,_zusatzRente: 0, _endkapitalNachAnsparphase: nettoBeitragBarwert, _zulagenanteil: zulagenanteil, _sonderausgabenabzugsanteil: sonderausgabenabzugsanteil, 
-                _eigenbeitragsanteil: eigenbeitragsanteil,_personenbeitrag: personenbeitrag, _gekuerzterKapitalwert: 0, 
-                _finanzstrategie: 0, _kapitalwertKapitalmarktzins: 0, _beitragsdauerInMonaten: sparleistungFoerderfaehig, _anzahlMonateMitBeitrag:anzahlMonateMitBeitrag, _rententyp: Rententyp.Riester_oder_Basisrente,
-                _rentenauszahlungJahr: 0, _gefoerderterAnteilAuszahlungJahr: 0, _nichtGefoerderterAnteilAuszahlungJahr: 0, _nettorenteNachSV: 0, _architekturNichtGefoerderterTeiles: 0, _architekturGefoerderterTeil: 0, _architekturDurchschnittswert: 0);
+                // The allowance is the product's other subsidy, the own contribution the net
+                // contribution before the tax saving, and the eligible saving the tax-deductible one.
+                Ansparphase ansparphaseJahr = new Ansparphase(i, bruttobeitrag, sparleistungMaxmimalFoerderbar, steuerersparnisJahrI, gesamtfoerderung, zulageJahrI, nettobeitrag, eigenbeitragJahrI,
+                        relativeFoerderung, new decimal(0), new decimal(0), nettoBeitragBarwert, zulagenanteil, sonderausgabenabzugsanteil, eigenbeitragsanteil, personenbeitrag, new decimal(0),
+                        new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0),
+                        sparleistungFoerderfaehig, anzahlMonateMitBeitrag, Rententyp.Riester_oder_Basisrente, new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0));
                 // Savings must be computed before the year is added to the output.
                 berechneErsparnis(ansparphaseJahr);
                 getMyOutputVersorgung().getAnsparphase().add(ansparphaseJahr);

@@ -1,6 +1,7 @@
 using System;
 using System.Linq;
 using ZaldeNor.Calc_Base_Versorgungswege.Input;
+using Kernparameter = ZaldeNor.Calc_Base_Versorgungswege.Input.Kernparameter;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Util;
 using ZaldeNor.Calc_Base_Versorgungswege.Input.Kernparameter;

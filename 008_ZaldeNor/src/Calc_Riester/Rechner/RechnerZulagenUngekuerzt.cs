@@ -1,6 +1,5 @@
 using ZaldeNor.Calc_Base_Versorgungswege.Input;
 using ZaldeNor.Calc_Base_Versorgungswege.Input.Types;
-using ZaldeNor.Calc_Base_Versorgungswege.Input.Types.Util;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Personendaten.Interfaces;
 using Common_Base_Calc.Util;

@@ -115,30 +115,30 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
                 {
                     output.getSparleistungMaximalFoerderbarAlleJahre().add(
                             new Common_Base_Calc.Types.Finance.BetragDatum(
-                                value:
+                                
                                     ansparphaseAktuell
                                         .getSparleistungMaximalFoerderbar(),
-                                date: ansparphaseAktuell.getEinzahlungsjahr()
+                                ansparphaseAktuell.getEinzahlungsjahr()
                                 ));
                     
                     output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().add(
-                            new Common_Base_Calc.Types.Finance.BetragDatum(value: ansparphaseAktuell.getSparleistung(),
-                                date: ansparphaseAktuell.getEinzahlungsjahr()));
+                            new Common_Base_Calc.Types.Finance.BetragDatum(ansparphaseAktuell.getSparleistung(),
+                                ansparphaseAktuell.getEinzahlungsjahr()));
                     output.getVorlaeufigeSteuerersparnisAlleJahre().add(
-                            new Common_Base_Calc.Types.Finance.BetragDatum(value: ansparphaseAktuell.getSteuerersparnis(),
-                                date: ansparphaseAktuell.getEinzahlungsjahr()));
+                            new Common_Base_Calc.Types.Finance.BetragDatum(ansparphaseAktuell.getSteuerersparnis(),
+                                ansparphaseAktuell.getEinzahlungsjahr()));
                     output.getVorlaeufigeZulagen().add(
                             new Common_Base_Calc.Types.Finance.BetragDatum(
-                                value: ansparphaseAktuell.getSonstigeFoerderung(),
-                                date: ansparphaseAktuell.getEinzahlungsjahr()));
+                                ansparphaseAktuell.getSonstigeFoerderung(),
+                                ansparphaseAktuell.getEinzahlungsjahr()));
                     output.getVorlaeufigerEigenbeitragAlleJahre().add(
                             new Common_Base_Calc.Types.Finance.BetragDatum(
-                                value: ansparphaseAktuell.getNettobeitragVorSteuerersparnis(),
-                                date: ansparphaseAktuell.getEinzahlungsjahr()));
+                                ansparphaseAktuell.getNettobeitragVorSteuerersparnis(),
+                                ansparphaseAktuell.getEinzahlungsjahr()));
                     output.getVorlaeufigerNettobeitragAlleJahre().add(
                             new Common_Base_Calc.Types.Finance.BetragDatum(
-                                value: ansparphaseAktuell.getNettobeitrag(),
-                                date: ansparphaseAktuell.getEinzahlungsjahr()));
+                                ansparphaseAktuell.getNettobeitrag(),
+                                ansparphaseAktuell.getEinzahlungsjahr()));
                 }
 
                 // ANSPRUNGPHASE WOHN-RIESTER:
@@ -152,8 +152,8 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
                             .getAlleJahre()
                             .get(i).getKapitalwert();
                     output.getRiesterRentenVertrag().getEigenkapitalwertAnsparAlleJahre().add(
-                            new Common_Base_Calc.Types.Finance.BetragDatum(value: kapitalwert,
-                                date: ansparphaseAktuell.getEinzahlungsjahr()));
+                            new Common_Base_Calc.Types.Finance.BetragDatum(kapitalwert,
+                                ansparphaseAktuell.getEinzahlungsjahr()));
                 }
             }
 
@@ -203,9 +203,9 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
                         // The first savings year has no previous year to draw from, so zero rows
                         // are added. This keeps the lists the same length as the savings list.
                         output.getZulagenAnsparphaseAlleJahre().add(
-                            new Common_Base_Calc.Types.Finance.BetragDatum(value: 0, date: input.getAnsparStartjahr()));
+                            new Common_Base_Calc.Types.Finance.BetragDatum(0, input.getAnsparStartjahr()));
                         output.getSteuerersparnisAnsparphaseAlleJahre().add(
-                            new Common_Base_Calc.Types.Finance.BetragDatum(value: 0, date: input.getAnsparStartjahr()));
+                            new Common_Base_Calc.Types.Finance.BetragDatum(0, input.getAnsparStartjahr()));
                     }
                     else
                     {
@@ -273,21 +273,21 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
             {
                 output.setEigenkapitalwertWiederanlageSteuerersparnisAlleJahre(
                     Calc_Financial.FinancialRechner.getEndKapitalwertEinerZahlungsreiheAlleJahre(
-                        beginn: input.getAnsparStartjahr(),
-                        ende: output.getAnsparEndjahr(),
-                        geldflussListe: output.getSteuerersparnisAnsparphaseAlleJahre(),
-                        zinssatz: input.getZinsWiederanlageSteuerersparnis(),
-                        guthabenbindung: false, guthabenbindungRatenzahlung: 0, guthabenbindungKontostand: 0,
-                        guthabenbindungKontostandAlternativesWohneigentum: false,
-                        guthabenbindungRatenzahlungAlternativesWohneigentum: 0,
-                        guthabenbindungKontostandAlternativesWohneigentumAlternativeRenditeAbsolut: 0,
-                        produktklasse: 5, verrechnungAnfang: true,
-                        zahlungsweise: Common_Base_Calc.Types.Enums.Zahlungsweise.Jahresende,
-                        anzahlPerioden: Calc_Financial.FinancialRechner.getAnzahlPerioden(
+                        input.getAnsparStartjahr(),
+                        output.getAnsparEndjahr(),
+                        output.getSteuerersparnisAnsparphaseAlleJahre(),
+                        input.getZinsWiederanlageSteuerersparnis(),
+                        false, 0, 0,
+                        false,
+                        0,
+                        0,
+                        5, true,
+                        Common_Base_Calc.Types.Enums.Zahlungsweise.Jahresende,
+                        Calc_Financial.FinancialRechner.getAnzahlPerioden(
                             Common_Base_Calc.Types.Enums.Zahlungsweise.Jahresende),
-                        zusaetzlicheEinzahlungInJedemZahlungszeitraumBetrag: 0,
-                        zusaetzlicheEinzahlungInJedemZahlungszeitraumAnteil: 0,
-                        verrechnungZusaetzlicheEinzahlungVonAnfang: false, ignoriereRabatt: true));
+                        0,
+                        0,
+                        false, true));
                 eigenkapitalwertWiederanlageSteuerersparnisAnsparEndjahr =
                     output.getEigenkapitalwertWiederanlageSteuerersparnisAlleJahre()
                         .getKapitalwertEndjahr();
@@ -306,8 +306,8 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
                 for (var i = input.getAnsparStartjahr().getYear(); i <= output.getAnsparEndjahr().getYear(); i++)
                 {
                     output.getEigenkapitalwertWiederanlageSteuerersparnisAlleJahre().getAlleJahre().add(
-                        new Common_Base_Calc.Types.Finance.EndKapitalwertEinerZahlungsreihe(jahr: i, zinssatz: 0,
-                            kapitalwertEndjahr: 0, summeErtrag: 0));
+                        new Common_Base_Calc.Types.Finance.EndKapitalwertEinerZahlungsreihe(i, 0,
+                            0, 0));
                 }
             }
             output.setEigenkapitalwertWiederanlageSteuerersparnisAnsparEndjahr(
@@ -427,20 +427,20 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
                 decimal zuteilungsquote = 0.00M;
                 Calc_Financial.Types.OutputEndKapitalwertEinerZahlungsreihe outputEndKapitalwert =
                     Calc_Financial.FinancialRechner.getEndKapitalwertEinerZahlungsreiheAlleJahre(
-                        beginn: input.getAnsparStartjahr(), ende: output.getAnsparEndjahr(),
-                        geldflussListe: bausparvertrag.getSparleistungAnsparphaseAlleJahre(),
-                        zinssatz: input.getZinsAnsparphaseBausparvertrag(), guthabenbindung: false,
-                        guthabenbindungRatenzahlung: 0, guthabenbindungKontostand: 0,
-                        guthabenbindungKontostandAlternativesWohneigentum: true,
-                        guthabenbindungRatenzahlungAlternativesWohneigentum: abschlussgebuehr,
-                        guthabenbindungKontostandAlternativesWohneigentumAlternativeRenditeAbsolut: 0,
-                        produktklasse: anzahlVerteiljahreBausparvertrag, verrechnungAnfang: false,
-                        zahlungsweise: Common_Base_Calc.Types.Enums.Zahlungsweise.Jahresanfang,
-                        anzahlPerioden: Calc_Financial.FinancialRechner.getAnzahlPerioden(
+                        input.getAnsparStartjahr(), output.getAnsparEndjahr(),
+                        bausparvertrag.getSparleistungAnsparphaseAlleJahre(),
+                        input.getZinsAnsparphaseBausparvertrag(), false,
+                        0, 0,
+                        true,
+                        abschlussgebuehr,
+                        0,
+                        anzahlVerteiljahreBausparvertrag, false,
+                        Common_Base_Calc.Types.Enums.Zahlungsweise.Jahresanfang,
+                        Calc_Financial.FinancialRechner.getAnzahlPerioden(
                             Common_Base_Calc.Types.Enums.Zahlungsweise.Jahresanfang),
-                        zusaetzlicheEinzahlungInJedemZahlungszeitraumBetrag: 0,
-                        zusaetzlicheEinzahlungInJedemZahlungszeitraumAnteil: 0,
-                        verrechnungZusaetzlicheEinzahlungVonAnfang: true, ignoriereRabatt: false);
+                        0,
+                        0,
+                        true, false);
                 ausgabeAllejahre = outputEndKapitalwert.getAlleJahre();
                 bausparendguthaben = outputEndKapitalwert.getKapitalwertEndjahr();
                 zinsbonus = outputEndKapitalwert.getSummeZinsen();
@@ -498,8 +498,8 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
                 }
                 bausparvertrag.getEigenkapitalwertAnsparAlleJahre().add(
                     new Common_Base_Calc.Types.Finance.BetragDatum(
-                        value: eigenkapitalwertBausparvertragAnsparAlleJahre,
-                        date: ausgabeAllejahre.get(i).getJahr()));
+                        eigenkapitalwertBausparvertragAnsparAlleJahre,
+                        ausgabeAllejahre.get(i).getJahr()));
             }
             if (input.getAnsparDauer() == 0)
             {
@@ -557,12 +557,12 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
                 //und dann Wiederanlage der Steuerersparnis
                 output.getBausparvertragMitRiester().getAngespartesEigenkapitalAlleJahre().add(
                     new Common_Base_Calc.Types.Finance.BetragDatum(
-                        value: output.getBausparvertragMitRiester().getEigenkapitalwertAnsparAlleJahre()
+                        output.getBausparvertragMitRiester().getEigenkapitalwertAnsparAlleJahre()
                                    .get(j)
                                    .getBetragswert() + output.getEigenkapitalwertWiederanlageSteuerersparnisAlleJahre()
                                    .getAlleJahre()
                                    .get(j).getKapitalwert(),
-                        date: output.getBausparvertragMitRiester().getEigenkapitalwertAnsparAlleJahre().get(j)
+                        output.getBausparvertragMitRiester().getEigenkapitalwertAnsparAlleJahre().get(j)
                             .getJahr()));
                 //getEigenkapitalwertAnsparAlleJahre trifft nur auf Option 1 - möglichst lange Besparung des WR-Vertrages zu (Auszahlung vom Riestervertrag
                 //eine Lücke könnte aber zwischen Beendigung des WR-Riestervertrages und Zuteilung im Bausparvertrag entstehen, deshalb wird entweder
@@ -570,12 +570,12 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
                 // -- Annahme bis hier her, dass immer nur entweder die Steuerersparnis oder Zulage angesetzt werden!!
                 output.getRiesterRentenVertrag().getAngespartesEigenkapitalAlleJahre().add(
                     new Common_Base_Calc.Types.Finance.BetragDatum(
-                        value: output.getRiesterRentenVertrag().getEigenkapitalwertAnsparAlleJahre()
+                        output.getRiesterRentenVertrag().getEigenkapitalwertAnsparAlleJahre()
                                    .get(j)
                                    .getBetragswert() + output.getEigenkapitalwertWiederanlageSteuerersparnisAlleJahre()
                                    .getAlleJahre()
                                    .get(j).getKapitalwert(),
-                        date: output.getRiesterRentenVertrag().getEigenkapitalwertAnsparAlleJahre().get(j)
+                        output.getRiesterRentenVertrag().getEigenkapitalwertAnsparAlleJahre().get(j)
                             .getJahr()));
             }
             //Foerderung wird in Darlehensphase auf Bauspardarlehen oder (unverzinsten) Riesterkredit angerechnet
@@ -583,55 +583,55 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
             {
                 output.getRiesterRentenVertrag().setAngespartesEigenkapitalAnsparEndjahr(
                     new Common_Base_Calc.Types.Finance.BetragDatum(
-                        value: output.getRiesterRentenVertrag()
+                        output.getRiesterRentenVertrag()
                                    .getAngespartesEigenkapitalAlleJahre().get(
                                        output.getRiesterRentenVertrag().getAngespartesEigenkapitalAlleJahre().size() - 1)
                                    .getBetragswert() + output.getRiesterRentenVertrag().getZinsbonus(),
-                        date: output.getRiesterRentenVertrag().getAngespartesEigenkapitalAlleJahre().get(
+                        output.getRiesterRentenVertrag().getAngespartesEigenkapitalAlleJahre().get(
                             output.getRiesterRentenVertrag().getAngespartesEigenkapitalAlleJahre().size() - 1)
                             .getJahr()));
             }
             else
             {
                 output.getRiesterRentenVertrag().setAngespartesEigenkapitalAnsparEndjahr(
-                    new Common_Base_Calc.Types.Finance.BetragDatum(value: 0, date: input.getAnsparStartjahr()));
+                    new Common_Base_Calc.Types.Finance.BetragDatum(0, input.getAnsparStartjahr()));
             }
 
             if (output.getBausparvertragMitRiester().getAngespartesEigenkapitalAlleJahre().size() > 0)
             {
                 output.getBausparvertragMitRiester().setAngespartesEigenkapitalAnsparEndjahr(
                     new Common_Base_Calc.Types.Finance.BetragDatum(
-                        value: output.getBausparvertragMitRiester()
+                        output.getBausparvertragMitRiester()
                                    .getAngespartesEigenkapitalAlleJahre().get(
                                        output.getBausparvertragMitRiester().getAngespartesEigenkapitalAlleJahre()
                                            .size() - 1).getBetragswert() +
                                output.getBausparvertragMitRiester().getZinsbonus(),
-                        date: output.getBausparvertragMitRiester().getAngespartesEigenkapitalAlleJahre().get(
+                        output.getBausparvertragMitRiester().getAngespartesEigenkapitalAlleJahre().get(
                             output.getBausparvertragMitRiester().getAngespartesEigenkapitalAlleJahre().size() - 1)
                             .getJahr()));
             }
             else
             {
                 output.getBausparvertragMitRiester().setAngespartesEigenkapitalAnsparEndjahr(
-                    new Common_Base_Calc.Types.Finance.BetragDatum(value: 0, date: input.getAnsparStartjahr()));
+                    new Common_Base_Calc.Types.Finance.BetragDatum(0, input.getAnsparStartjahr()));
             }
             if (output.getBausparvertragOhneRiester().getAngespartesEigenkapitalAlleJahre().size() > 0)
             {
                 output.getBausparvertragOhneRiester().setAngespartesEigenkapitalAnsparEndjahr(
                     new Common_Base_Calc.Types.Finance.BetragDatum(
-                        value: output.getBausparvertragOhneRiester()
+                        output.getBausparvertragOhneRiester()
                                    .getAngespartesEigenkapitalAlleJahre().get(
                                        output.getBausparvertragOhneRiester().getAngespartesEigenkapitalAlleJahre()
                                            .size() - 1).getBetragswert() +
                                output.getBausparvertragOhneRiester().getZinsbonus(),
-                        date: output.getBausparvertragOhneRiester().getAngespartesEigenkapitalAlleJahre().get(
+                        output.getBausparvertragOhneRiester().getAngespartesEigenkapitalAlleJahre().get(
                             output.getBausparvertragOhneRiester().getAngespartesEigenkapitalAlleJahre().size() - 1)
                             .getJahr()));
             }
             else
             {
                 output.getBausparvertragOhneRiester().setAngespartesEigenkapitalAnsparEndjahr(
-                    new Common_Base_Calc.Types.Finance.BetragDatum(value: 0, date: input.getAnsparStartjahr()));
+                    new Common_Base_Calc.Types.Finance.BetragDatum(0, input.getAnsparStartjahr()));
             }
         }
 

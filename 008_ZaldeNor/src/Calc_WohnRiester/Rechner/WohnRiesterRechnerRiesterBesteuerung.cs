@@ -95,12 +95,12 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 
                     // Only savings years inside the loan period count. If none fall inside it, the
                     // list stays empty, and the tax step then fails on reading the last entry.
-                    if (vertrag.getSparleistungDarlehensphaseAlleJahre()[i].getJahr() >= output.getDarlehensStartjahr().getYear()
-                            && vertrag.getSparleistungDarlehensphaseAlleJahre()[i].getJahr() <= output.getDarlehensEndjahr().getYear())
+                    if (vertrag.getSparleistungDarlehensphaseAlleJahre().get(i).getJahr() >= output.getDarlehensStartjahr().getYear()
+                            && vertrag.getSparleistungDarlehensphaseAlleJahre().get(i).getJahr() <= output.getDarlehensEndjahr().getYear())
                     {
 
                         decimal stand = default(decimal);
-                        if (vertrag.getSparleistungDarlehensphaseAlleJahre()[i].getJahr() == output.getDarlehensStartjahr().getYear())
+                        if (vertrag.getSparleistungDarlehensphaseAlleJahre().get(i).getJahr() == output.getDarlehensStartjahr().getYear())
                         {
                             // The first loan year starts from the saved capital. Every later year
                             // starts from the previous projected balance, so the entries must run
@@ -109,11 +109,11 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
                         }
                         else
                         {
-                            stand = wohnfoerderkontoAlleJahre[wohnfoerderkontoAlleJahre.size() - 1].getBetragswert();
+                            stand = wohnfoerderkontoAlleJahre.get(wohnfoerderkontoAlleJahre.size() - 1).getBetragswert();
                         }
                         // The year's payment is added before growth. For example, (10000 + 500) *
                         // 1.02 = 10710.
-                        wohnfoerderkontoAlleJahre.add(new BetragDatum((stand + vertrag.getSparleistungDarlehensphaseAlleJahre()[i].getBetragswert()) * (1 + HOCHRECHNUNGSZINS_WOHNFOERDERKONTO), vertrag.getSparleistungDarlehensphaseAlleJahre()[i].getJahr()));
+                        wohnfoerderkontoAlleJahre.add(new BetragDatum((stand + vertrag.getSparleistungDarlehensphaseAlleJahre().get(i).getBetragswert()) * (1 + HOCHRECHNUNGSZINS_WOHNFOERDERKONTO), vertrag.getSparleistungDarlehensphaseAlleJahre().get(i).getJahr()));
                     }
                 }
             }
@@ -136,7 +136,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
                 {
                     // Every year adds the first preliminary savings amount of the pension contract
                     // as a fixed yearly sum.
-                    decimal eigenkapitalSparleistungRenteJetzt = output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre()[0].getBetragswert();
+                    decimal eigenkapitalSparleistungRenteJetzt = output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(0).getBetragswert();
                     decimal eigenkapitalSparleistungBausparJetzt;
                     // With no saving phase, nothing accrues before the financing loan starts. In
                     // its first year the account opens with the subsidised share of the
@@ -156,7 +156,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
                         {
                             // In these branches the previous entry is read. The start-year
                             // branches above come first, so an entry is already present by then.
-                            eigenkapitalSparleistungBausparJetzt = wohnfoerderkontoAlleJahre[wohnfoerderkontoAlleJahre.size() - 1].getBetragswert();
+                            eigenkapitalSparleistungBausparJetzt = wohnfoerderkontoAlleJahre.get(wohnfoerderkontoAlleJahre.size() - 1).getBetragswert();
                         }
                     }
                     else
@@ -167,7 +167,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
                         }
                         else
                         {
-                            eigenkapitalSparleistungBausparJetzt = wohnfoerderkontoAlleJahre[wohnfoerderkontoAlleJahre.size() - 1].getBetragswert();
+                            eigenkapitalSparleistungBausparJetzt = wohnfoerderkontoAlleJahre.get(wohnfoerderkontoAlleJahre.size() - 1).getBetragswert();
                         }
                     }
 
@@ -213,7 +213,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
             // With a gap of 3 years the factor is 1.02^3 ≈ 1.0612. A negative gap gives a factor
             // below 1.
             decimal wohnfoerderkontoMitHochrechnung = (decimal)Math.Pow(1 + (double)HOCHRECHNUNGSZINS_WOHNFOERDERKONTO, zeitraumEndeFoerderung);
-            decimal riesterBetragBesteuerung = vertrag.getStandWohnfoerderkontoAlleJahre()[vertrag.getStandWohnfoerderkontoAlleJahre().size() - 1].getBetragswert() * wohnfoerderkontoMitHochrechnung;
+            decimal riesterBetragBesteuerung = vertrag.getStandWohnfoerderkontoAlleJahre().get(vertrag.getStandWohnfoerderkontoAlleJahre().size() - 1).getBetragswert() * wohnfoerderkontoMitHochrechnung;
             // The grown balance is spread evenly over the taxation years. For example, 60000 over
             // 20 years gives 3000 per year.
             decimal zuVersteuernderJahresbetrag = riesterBetragBesteuerung / (decimal)besteuerungsDauer;

@@ -1,6 +1,5 @@
 using ZaldeNor.Calc_Base_Versorgungswege.Input;
 using ZaldeNor.Calc_Base_Versorgungswege.OutPut;
-using ZaldeNor.Calc_bAV.Calculi;
 
 namespace ZaldeNor.Calc_bAV.Output
 {

@@ -1,7 +1,6 @@
 using System;
 using ZaldeNor.Lebenserwartung.Input;
 using ZaldeNor.Lebenserwartung.Output;
-using Common_Base_Calc.Types.Annex.Sterbetaf;
 using Common_Base_Calc.Types.Enums;
 using EvraRia.Util;
 

@@ -1,5 +1,4 @@
 using System;
-using Common_Base_Calc.Types.Constants;
 using Common_Base_Calc.Types.Enums;
 
 namespace ZaldeNor.Lohnsteuer.Input

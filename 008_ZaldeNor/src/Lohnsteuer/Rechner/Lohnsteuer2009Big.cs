@@ -923,7 +923,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 
         public void mapInput()
         {
-            ILohnsteuerInput vI = getInput();
+            LohnsteuerInputInternal vI = getInput();
             AJAHR = vI.AJAHR;
             ALTER1 = vI.ALTER1;
             JFREIB = vI.JFREIB;

@@ -1,7 +1,6 @@
 using System;
 using ZaldeNor.Lohnsteuer.Base;
 using EvraRia.Util;
-using Common_Base_Calc.Exception;
 using ZaldeNor.Lohnsteuer.Input;
 using ZaldeNor.Lohnsteuer.Output;
 

@@ -13,6 +13,17 @@ namespace ZaldeNor.Sozialversicherung.Input
     /// </summary>
     public enum VersicherungsstatusAVRV
     {
-        FREIWILLIG, PFLICHT, FREI
+        FREIWILLIG, PFLICHT, FREI,
+
+        // Further names for the values above, as the callers use them.
+        FREIWILLIG_VERSICHERT = FREIWILLIG,
+        FREI_WAEHLBAR = FREIWILLIG,
+        GE = PFLICHT,
+        IST_PFLICHTVERSICHERT = PFLICHT,
+        VOLL = PFLICHT,
+        BEFREIT = FREI,
+        ENTFREIT = FREI,
+        FR = FREI,
+        NICHT_VERSICHERT = FREI
     }
 }

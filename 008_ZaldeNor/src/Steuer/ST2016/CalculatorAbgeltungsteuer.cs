@@ -6,7 +6,6 @@ using ZaldeNor.Steuer.Output;
 
 using Common_Base_Calc.Types.Enums;
 
-using EvraRia.Steuer.Inputbeans;
 using EvraRia.Util;
 
 namespace ZaldeNor.Steuer.ST2016

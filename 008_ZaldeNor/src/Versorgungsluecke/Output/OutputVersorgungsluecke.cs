@@ -1,5 +1,4 @@
 using Common_Base_Calc.Types.Finance;
-using Common_Base_Calc.Types.Output.Interfaces;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 using System;

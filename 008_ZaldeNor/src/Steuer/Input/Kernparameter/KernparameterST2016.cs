@@ -1,11 +1,8 @@
-using ZaldeNor.Fachklassen.Enums;
-using ZaldeNor.Steuer.Core;
 
 using Common_Base_Calc.Types.Enums;
 
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
-using EvraRia.Compare;
 
 namespace ZaldeNor.Steuer.Input.Kernparameter
 {

@@ -1,6 +1,5 @@
 namespace ZaldeNor.Steuer.Input.Kernparameter
 {
-   using Common_Base_Calc.Kalkulation.Input.Kernparameter;
    using Common_Base_Calc.Types.Enums;
    using EvraRia.Collection;
    using EvraRia.Collection.Interfaces;

@@ -1,0 +1,474 @@
+using System.Data;
+using Common_Base_Calc.Types.Enums;
+using Common_Base_Calc.Types.Finance;
+using Common_Base_Calc.Types.Personendaten.Interfaces;
+using EvraRia.Collection;
+using EvraRia.Collection.Interfaces;
+using EvraRia.Util;
+using Xunit;
+using ZaldeNor.Biometrie.Input;
+using ZaldeNor.Biometrie.Output;
+using ZaldeNor.Biometrie.Rechner;
+using ZaldeNor.Breakevenalter;
+using ZaldeNor.Calc_Pflege;
+using ZaldeNor.Calc_Pflege.Input;
+using ZaldeNor.Calc_Pflege.Input.KernParameter;
+using ZaldeNor.Tariffinder.Input;
+using ZaldeNor.Tariffinder.Output;
+using ZaldeNor.Tariffinder.Rechner;
+using ZaldeNor.Vorsorgeersparnis.Input;
+using ZaldeNor.Vorsorgeersparnis.Output;
+using ZaldeNor.Vorsorgeersparnis.Rechner;
+using ZaldeNor.Zeitdaten.Input;
+using ZaldeNor.Zeitdaten.Output;
+using ZaldeNor.Zeitdaten.Rechner;
+using ZaldeNor.ZukuenftigeErsparnisAltEinkG;
+
+namespace ZaldeNor.Tests
+{
+    public class ZeitdatenTests
+    {
+        /// <summary>
+        /// Contributions from April 2020 to a payout in October 2050 (366 months): as contract years
+        /// the last one starts in April 2050 with 6 months (2 quarterly payments); as calendar years
+        /// 2020 has 9 months, 2050 has 9 and 29 years lie between.
+        /// </summary>
+        [Theory]
+        [InlineData(SetzungAnsparjahre.GANZEANSPARJAHRE, Zahlungsweise.VIERTELJAEHRLICH, 4, 31, 30, 2020, 4, 2)]
+        [InlineData(SetzungAnsparjahre.GEBROCHENEANSPARJAHRE, Zahlungsweise.MONATLICH, 1, 31, 29, 2021, 9, 9)]
+        public void AnsparjahreVomBeitragsbeginnBisZurAuszahlung(SetzungAnsparjahre setzung, Zahlungsweise zahlungsweise,
+            int monatStartEndjahr, int jahre, int ganzeJahre, int erstesVollesJahr, int zahlungenStartjahr, int zahlungenEndjahr)
+        {
+            IOutputZeitdaten output = new OutputZeitdaten();
+            new CalculatorZeitdaten(new Zeitdaten(setzung, zahlungsweise), output).calculate();
+
+            Assert.Equal(new DateTimeJN(2050, monatStartEndjahr, 1).getDateTime(), output.getStartdatumAnsparphaseEndjahr().getDateTime());
+            Assert.Equal(jahre, output.getAnzahlJahreAnsparphase());
+            Assert.Equal(ganzeJahre, output.getAnzahlGanzeJahreAnsparphase());
+            Assert.Equal(erstesVollesJahr, output.getErstesVollesJahreAnsparphase());
+            Assert.Equal(zahlungenStartjahr, output.getAnzahlZahlungenStartjahr());
+            Assert.Equal(zahlungenEndjahr, output.getAnzahlZahlungenEndjahr());
+        }
+
+        private sealed class Zeitdaten : IInputZeitdaten
+        {
+            private readonly SetzungAnsparjahre setzung;
+            private readonly Zahlungsweise zahlungsweise;
+
+            public Zeitdaten(SetzungAnsparjahre setzung, Zahlungsweise zahlungsweise)
+            {
+                this.setzung = setzung;
+                this.zahlungsweise = zahlungsweise;
+            }
+
+            public SetzungAnsparjahre getSetzungAnsparjahre() => setzung;
+
+            public DateTimeJN getAuszahlungsBeginndatum() => new DateTimeJN(2050, 10, 1);
+
+            public DateTimeJN getBeitragsBeginndatum() => new DateTimeJN(2020, 4, 1);
+
+            public Zahlungsweise getZahlungsweise() => zahlungsweise;
+        }
+    }
+
+    public class VorsorgeersparnisTests
+    {
+        [Fact]
+        public void RenteNachErtragsanteilUndNachKohortenanteil()
+        {
+            // 20000 pension at 65: 10% health and care, yield share 18% before and cohort share 80%
+            // after the AltEinkG, taxed at 20%.
+            IOutputDatenVorsorgeersparnis output = new OutputDatenVorsorgeersparnis();
+            new CalculatorVorsorgeersparnis(new Eingabe(), output).calculate();
+
+            Assert.Equal(2000m, output.getSozialversicherungGesetzlicheAltersrente());
+            Assert.Equal(3600m, output.getSteuerpflichtigeGesetzlicheAltersrente_VorAltEinkG());
+            Assert.Equal(16000m, output.getSteuerpflichtigeGesetzlicheAltersrente_NachAltEinkG());
+            Assert.Equal(720m, output.getSteuerBelastungGesetzlicheAltersrente_VorAltEinkG());
+            Assert.Equal(17280m, output.getNettorenteGesetzlicheAltersrente_VorAltEinkG());
+            Assert.Equal(14800m, output.getNettorenteGesetzlicheAltersrente_NachAltEinkG());
+        }
+
+        private sealed class Eingabe : IInputVorsorgeersparnis
+        {
+            public decimal getGesetzlicheAltersrente() => 20000m;
+
+            public decimal getSatzKrankenPflegeVersicherung() => 0.1m;
+
+            public decimal getKohortensteuerSatz() => 0.8m;
+
+            public decimal getSteuersatzImAlter() => 0.2m;
+
+            public int getAlterGewuenschterRenteneintrittGRV() => 65;
+
+            public bool isVerheiratet() => false;
+        }
+    }
+
+    public class ZukuenftigeErsparnisAltEinkGTests
+    {
+        [Fact]
+        public void ErsparnisAufDenAufwendungenUeberDemBasisjahr()
+        {
+            var output = new Ausgabe();
+            new CalculatorZukuenftigeErsparnisAltEinkG(new Eingabe(), output).calculate();
+
+            // 4000 against 2500 at 30% saves 450; a year below the base year saves nothing.
+            Assert.Equal(450m, output.Jahre.get(0).getBetragswert());
+            Assert.Equal(2022, output.Jahre.get(1).getJahr());
+            Assert.Equal(0m, output.Jahre.get(1).getBetragswert());
+            Assert.Equal(450m, output.Summe);
+            Assert.Equal(225m, output.Durchschnitt);
+        }
+
+        private sealed class Eingabe : IInputZukuenftigeErsparnisAltEinkG
+        {
+            public decimal getGrenzsteuersatzAnsparphase() => 0.3m;
+
+            public decimal getAbzugsfaehigenAltersvorsorgeaufwendungenBasisjahr() => 2500m;
+
+            public IListJN<BetragDatum> getAbzugsfaehigenAltersvorsorgeaufwendungenAlleJahre()
+            {
+                IListJN<BetragDatum> liste = new ListJN<BetragDatum>();
+                liste.add(new BetragDatum(4000m, 2021));
+                liste.add(new BetragDatum(2000m, 2022));
+                return liste;
+            }
+        }
+
+        private sealed class Ausgabe : IOutputZukuenftigeErsparnisAltEinkG
+        {
+            public IListJN<BetragDatum> Jahre;
+            public decimal Summe, Durchschnitt;
+
+            public void setErsparnisAltEinkGAlleJahre(IListJN<BetragDatum> ersparnisAltEinkGAlleJahre) => Jahre = ersparnisAltEinkGAlleJahre;
+
+            public void setSummeErsparnisAltEinkG(decimal summeErsparnisAltEinkG) => Summe = summeErsparnisAltEinkG;
+
+            public void setDurchschnittErsparnisAltEinkG(decimal durchschnittErsparnisAltEinkG) => Durchschnitt = durchschnittErsparnisAltEinkG;
+        }
+    }
+
+    public class BiometrieTests
+    {
+        [Fact]
+        public void LueckenNachBedarfRentenUndBestehenderAbsicherung()
+        {
+            IOutputBiometrie output = new OutputBiometrie();
+            new CalculatorBiometrie(new Eingabe(), output).calculate();
+
+            // Need 60% of 30000; partial and full reduced-earning pensions and existing covers
+            // come off stage by stage.
+            Assert.Equal(18000m, output.getBuBedarf());
+            Assert.Equal(15000m, output.getLueckeBU());
+            Assert.Equal(10000m, output.getLueckeTeilweiseEU());
+            Assert.Equal(5500m, output.getLueckeVolleEU());
+            // Survivors: 12000 given, 0.4 of income; gap 6000 for 12 years is 72000, rounded up
+            // to 80000, plus loan 50000 less cover 30000.
+            Assert.Equal(0.4m, output.getHibliBedarfProzent());
+            Assert.Equal(6000m, output.getHibliLuecke());
+            Assert.Equal(80000m, output.getHibliNoetigesKapitalLuecke());
+            Assert.Equal(100000m, output.getHibliEmpfohleneVersicherungssumme());
+        }
+
+        private sealed class Eingabe : IInputBiometrie
+        {
+            public decimal getTeilweiseErwerbsminderungsrente() => 4000m;
+
+            public decimal getVolleErwerbsminderungsrente() => 8000m;
+
+            public decimal getRentenhoeheWitwenrente() => 5000m;
+
+            public decimal getRentenhoeheHalbwaisenrente() => 1000m;
+
+            public decimal getNettoArbeitseinkommen() => 30000m;
+
+            public decimal getBestehendeAbsicherungBU() => 3000m;
+
+            public decimal getBestehendeAbsicherungEU() => 1000m;
+
+            public decimal getBestehendeAbsicherungGrundfaehigkeit() => 500m;
+
+            public VorgabeAbsicherungsbedarf getBUVorgabeAbsicherungsbedarf() => VorgabeAbsicherungsbedarf.Prozent;
+
+            public decimal getBuBedarfProzent() => 0.6m;
+
+            public decimal getBuBedarf() => 0m;
+
+            public VorgabeAbsicherungsbedarf getHibliVorgabeAbsicherungsbedarf() => VorgabeAbsicherungsbedarf.InEuro;
+
+            public decimal getHibliBedarfProzent() => 0m;
+
+            public decimal getHibliBedarf() => 12000m;
+
+            public decimal getHibliZeitraumDeckungLuecke() => 12m;
+
+            public decimal getHibliKredit() => 50000m;
+
+            public decimal getHibliBestehendeAbsicherung() => 30000m;
+        }
+    }
+
+    public class BreakEvenAlterTests
+    {
+        [Fact]
+        public void ErstesJahrInDemDieNettorentenDieBeitraegeErreichen()
+        {
+            var output = new Ausgabe();
+            new CalculatorBreakEvenAlter(new Eingabe(), output).calculate();
+
+            // Born 1975, 1000 net a year from 2042 against 2500 paid in: reached in 2044 at 69.
+            Assert.False(output.NichtErreicht);
+            Assert.Equal(69, output.Alter);
+            Assert.Equal(3, output.AnzahlJahre);
+            Assert.Equal(3000m, output.RentenSumme);
+            Assert.Equal(3600m, output.BruttoSumme);
+            Assert.Equal(600m, output.BelastungSumme);
+            Assert.Equal(4, output.Nettorenten.size());
+            Assert.Equal(67, output.Nettorenten.get(0).getKey());
+        }
+
+        private sealed class Eingabe : IInputBreakEvenAlter
+        {
+            public int getGeburtsjahr() => 1975;
+
+            public int getRentenbeginnjahr() => 2042;
+
+            public decimal getNettoBeitraegeAlleJahre() => 2500m;
+
+            public IListJN<Leistungsphase> getLeistungsphase()
+            {
+                IListJN<Leistungsphase> liste = new ListJN<Leistungsphase>();
+                for (int jahr = 2042; jahr <= 2045; jahr++)
+                {
+                    liste.add(new Leistungsphase(jahr, 1200m, 100m, 100m, 0m, 1000m, 0m, 0m, 0m, 0m, 0m, 0m));
+                }
+                return liste;
+            }
+        }
+
+        private sealed class Ausgabe : IOutputBreakEvenAlter
+        {
+            public IListJN<KeyValuePairJN<int, decimal>> Nettorenten;
+            public bool NichtErreicht;
+            public int Alter, AnzahlJahre;
+            public decimal RentenSumme, BruttoSumme, BelastungSumme;
+
+            public void setNettoBeitraegeAlleJahre(decimal value)
+            {
+            }
+
+            public void setNettorenteAlleJahre(IListJN<KeyValuePairJN<int, decimal>> value) => Nettorenten = value;
+
+            public void setBreakEvenNichtErreicht(bool value) => NichtErreicht = value;
+
+            public void setBreakEvenAlter(int value) => Alter = value;
+
+            public void setBreakEvenAnzahlJahre(int value) => AnzahlJahre = value;
+
+            public void setBreakEvenRentenSumme(decimal value) => RentenSumme = value;
+
+            public void setBreakEvenBruttoRentenSumme(decimal value) => BruttoSumme = value;
+
+            public void setBreakEvenSteuerSozialversicherungsbelastungSumme(decimal value) => BelastungSumme = value;
+        }
+    }
+
+    public class PflegesituationTests
+    {
+        [Fact]
+        public void PflegelueckeAusEigenenKostenUndGesetzlicherLeistung()
+        {
+            // Costs entered as 3000 a month; the statutory residential benefit 2015 for care
+            // level II is 1330 euros, private cover 500 in force and 300 planned.
+            var gesamt = new Gesamt();
+            new CalculatorPflegesituation(new Eingabe(gesamt)).calculatePflegesituation();
+            IPflegesituation stufe2 = gesamt.getSituationPflegestufe(Pflegestufe.PflegestufeII);
+
+            Assert.Equal(1330m, stufe2.getLeistungenGesetzlichePflegeversicherung());
+            Assert.Equal(1830m, stufe2.getEinnahmenGesamtBestand());
+            Assert.Equal(1170m, stufe2.getPflegelueckeBestand());
+            Assert.Equal(870m, stufe2.getPflegelueckeUmsetzung());
+            Assert.Equal(1170m * 12 * 4, stufe2.getPflegelueckeUeberPflegedauer());
+        }
+
+        private sealed class Eingabe : IInputPflegesituation
+        {
+            private readonly IPflegesituationGesamt gesamt;
+
+            public Eingabe(IPflegesituationGesamt gesamt)
+            {
+                this.gesamt = gesamt;
+            }
+
+            public int getYear() => 2015;
+
+            public Bundesland getBundesland() => Bundesland.BAYERN;
+
+            public IPflegesituationGesamt getPflegesituationGesamt() => gesamt;
+
+            public KernParameterPflege getKernParameterPflege() => new KernParameterPflege();
+        }
+
+        private sealed class Gesamt : IPflegesituationGesamt
+        {
+            private IPflegesituation stufe1 = new Situation(), stufe2 = new Situation(), stufe3 = new Situation();
+            private VorgabePflegesituation vorgabe = VorgabePflegesituation.INDIVIDUELL;
+            private int dauer = 4;
+
+            public VorgabePflegesituation getVorgabePflegesituation() => vorgabe;
+
+            public void setVorgabePflegesituation(VorgabePflegesituation vorgabePflegesituation) => vorgabe = vorgabePflegesituation;
+
+            public int getPflegedauerJahre() => dauer;
+
+            public void setPflegedauerJahre(int pflegedauerJahre) => dauer = pflegedauerJahre;
+
+            public IPflegesituation getSituationPflegestufe(Pflegestufe pflegestufe) =>
+                pflegestufe == Pflegestufe.PflegestufeI ? stufe1 : pflegestufe == Pflegestufe.PflegestufeII ? stufe2 : stufe3;
+
+            public void setSituationPflegestufe(IPflegesituation pflegesituation, Pflegestufe pflegestufe)
+            {
+            }
+
+            public IPflegesituation getSituationPflegestufeI() => stufe1;
+
+            public void setSituationPflegestufeI(IPflegesituation situationPflegestufeI) => stufe1 = situationPflegestufeI;
+
+            public IPflegesituation getSituationPflegestufeII() => stufe2;
+
+            public void setSituationPflegestufeII(IPflegesituation situationPflegestufeII) => stufe2 = situationPflegestufeII;
+
+            public IPflegesituation getSituationPflegestufeIII() => stufe3;
+
+            public void setSituationPflegestufeIII(IPflegesituation situationPflegestufeIII) => stufe3 = situationPflegestufeIII;
+
+            public IListJN<IPflegesituation> getSituationPflegestufeAll() => null;
+
+            public Bundesland? getBundeslandPflege() => null;
+
+            public void setBundeslandPflege(Bundesland? bundeslandPflege)
+            {
+            }
+        }
+
+        private sealed class Situation : IPflegesituation
+        {
+            private decimal gesamtkosten = 3000m, privatBestand = 500m, privatUmsetzung = 300m;
+            private decimal kosten, verpflegung, investition, gesetzlich, sonstige, einnahmenBestand, einnahmenUmsetzung;
+            private decimal lueckeBestand, lueckeUmsetzung, lueckeDauer;
+
+            public decimal getPflegekosten() => kosten;
+            public void setPflegekosten(decimal pflegekosten) => kosten = pflegekosten;
+            public decimal getKostenVerpflegungUnterkunft() => verpflegung;
+            public void setKostenVerpflegungUnterkunft(decimal kostenVerpflegungUnterkunft) => verpflegung = kostenVerpflegungUnterkunft;
+            public decimal getInvestitionskosten() => investition;
+            public void setInvestitionskosten(decimal investitionskosten) => investition = investitionskosten;
+            public decimal getGesamtkostenPflege() => gesamtkosten;
+            public void setGesamtkostenPflege(decimal gesamtkostenPflege) => gesamtkosten = gesamtkostenPflege;
+            public decimal getLeistungenGesetzlichePflegeversicherung() => gesetzlich;
+            public void setLeistungenGesetzlichePflegeversicherung(decimal leistungenGesetzlichePflegeversicherung) => gesetzlich = leistungenGesetzlichePflegeversicherung;
+            public decimal getLeistungenPrivatePflegeversicherungBestand() => privatBestand;
+            public void setLeistungenPrivatePflegeversicherungBestand(decimal leistungenPrivatePflegeversicherungBestand) => privatBestand = leistungenPrivatePflegeversicherungBestand;
+            public decimal getLeistungenPrivatePflegeversicherungUmsetzung() => privatUmsetzung;
+            public void setLeistungenPrivatePflegeversicherungUmsetzung(decimal leistungenPrivatePflegeversicherungUmsetzung) => privatUmsetzung = leistungenPrivatePflegeversicherungUmsetzung;
+            public decimal getSonstigeEinnahmen() => sonstige;
+            public void setSonstigeEinnahmen(decimal sonstigeEinnahmen) => sonstige = sonstigeEinnahmen;
+            public decimal getEinnahmenGesamtBestand() => einnahmenBestand;
+            public void setEinnahmenGesamtBestand(decimal einnahmenGesamtBestand) => einnahmenBestand = einnahmenGesamtBestand;
+            public decimal getEinnahmenGesamtUmsetzung() => einnahmenUmsetzung;
+            public void setEinnahmenGesamtUmsetzung(decimal einnahmenGesamtUmsetzung) => einnahmenUmsetzung = einnahmenGesamtUmsetzung;
+            public decimal getPflegelueckeBestand() => lueckeBestand;
+            public void setPflegelueckeBestand(decimal pflegelueckeBestand) => lueckeBestand = pflegelueckeBestand;
+            public decimal getPflegelueckeUmsetzung() => lueckeUmsetzung;
+            public void setPflegelueckeUmsetzung(decimal pflegelueckeUmsetzung) => lueckeUmsetzung = pflegelueckeUmsetzung;
+            public decimal getPflegelueckeUeberPflegedauer() => lueckeDauer;
+            public void setPflegelueckeUeberPflegedauer(decimal pflegelueckeUeberPflegedauer) => lueckeDauer = pflegelueckeUeberPflegedauer;
+        }
+    }
+
+    public class TarifFinderTests
+    {
+        [Fact]
+        public void TarifeDerGattungUndDesWegesNachGewichteterNoteGereiht()
+        {
+            var output = new OutputTarifFinder();
+            new CalculatorTarifFinder(new Eingabe(), output).calculate();
+
+            // Classic basic-pension tariffs sold through advisers or all channels; the fund tariff
+            // and the direct-only tariff drop out. Lower weighted grades rank first.
+            Assert.Equal(2, output.getTarifListe().size());
+            Assert.Equal("Tarif B", output.getTarifListe().get(0).getTarifBezeichnung());
+            Assert.Equal(1.5m, output.getTarifListe().get(0).getNoteGesamt());
+            Assert.Equal(1m, output.getTarifListe().get(0).getRang());
+            Assert.Equal("Firma Eins", output.getTarifListe().get(1).getUnternehmen());
+            Assert.Equal(2m, output.getTarifListe().get(1).getRang());
+            Assert.Equal(4, output.getMaxAnzahlTarife());
+        }
+
+        /// <summary>
+        /// The tariff data set the finder reads: companies with a flag per pension kind, and one
+        /// tariff table per kind related to them by company key.
+        /// </summary>
+        private static DataSet Tarife()
+        {
+            var ds = new DataSet();
+            DataTable firma = ds.Tables.Add("Firma");
+            firma.Columns.Add("Firmenschluessel", typeof(int));
+            firma.Columns.Add("Unternehmen", typeof(string));
+            firma.Columns.Add("Homepagelink", typeof(string));
+            firma.Columns.Add("BasisrenteInAuswahl", typeof(bool));
+            firma.Rows.Add(1, "Firma Eins", "", true);
+            firma.Rows.Add(2, "Firma Zwei", "", true);
+            DataTable tarif = ds.Tables.Add("BasisrenteTarif");
+            tarif.Columns.Add("Tarif", typeof(int));
+            tarif.Columns.Add("Firmenschluessel", typeof(int));
+            tarif.Columns.Add("TarifBezeichnung", typeof(string));
+            tarif.Columns.Add("Gattung", typeof(string));
+            tarif.Columns.Add("Versicherungsweg", typeof(string));
+            foreach (string spalte in new[] { "NoteFlexibilitaet", "NoteSicherheit", "NoteTransparenz", "NoteRendite", "NoteGesamt" })
+            {
+                tarif.Columns.Add(spalte, typeof(decimal));
+            }
+            foreach (string spalte in new[] { "Siegeldateibezeichnung", "LinkBezeichnung", "Link" })
+            {
+                tarif.Columns.Add(spalte, typeof(string));
+            }
+            tarif.Rows.Add(1, 1, "Tarif A", "KLASSISCH", "BERATER", 2m, 2m, 2m, 2m, 2m, "", "", "");
+            tarif.Rows.Add(2, 2, "Tarif B", "KLASSISCH", "ALLEWEGE", 1m, 1m, 2m, 2m, 1.5m, "", "", "");
+            tarif.Rows.Add(3, 2, "Tarif C", "FMB", "BERATER", 1m, 1m, 1m, 1m, 1m, "", "", "");
+            tarif.Rows.Add(4, 2, "Tarif D", "KLASSISCH", "DIREKT", 1m, 1m, 1m, 1m, 1m, "", "", "");
+            ds.Relations.Add("FirmenschluesselBasisRel", firma.Columns["Firmenschluessel"], tarif.Columns["Firmenschluessel"]);
+            return ds;
+        }
+
+        private sealed class Eingabe : IInputTarifFinder
+        {
+            private readonly DataSet tarife = Tarife();
+
+            public TF_Versicherungsweg getVersicherungsweg() => TF_Versicherungsweg.BERATER;
+
+            public TF_Anlegertyp getAnlegertyp() => TF_Anlegertyp.VERMITTLER_HERKOEMMLICH;
+
+            public bool isErwerbEigenheim() => false;
+
+            public int getZeitErwerbEigenheim() => 0;
+
+            public decimal getGewichtungFlexibilitaet() => 0.25m;
+
+            public decimal getGewichtungSicherheit() => 0.25m;
+
+            public decimal getGewichtungTransparenz() => 0.25m;
+
+            public decimal getGewichtungBruttorendite() => 0.25m;
+
+            public DataSet getTarife() => tarife;
+
+            public int getAnzahlTarife() => 5;
+
+            public Rententyp getRentenArt() => Rententyp.BASISRENTE;
+
+            public bool isBerechneBOLZ() => false;
+        }
+    }
+}
