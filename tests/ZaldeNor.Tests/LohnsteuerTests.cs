@@ -106,8 +106,8 @@ namespace ZaldeNor.Tests
         [InlineData("2020", 45000, 6, 1232700, 67798)]
         public void JahresLohnsteuerFolgtDemTarifDesJahres(string rechner, int brutto, int klasse, int lohnsteuer, int soli)
         {
-            // The input passes MONATLICH on as the flow chart's yearly pay period (LZZ 1).
-            var ausgabe = Berechne(rechner, new LohnsteuerEingabe(brutto, Klasse(klasse), Zahlungsweise.MONATLICH));
+            // The input passes JAEHRLICH on as the flow chart's yearly pay period (LZZ 1).
+            var ausgabe = Berechne(rechner, new LohnsteuerEingabe(brutto, Klasse(klasse), Zahlungsweise.JAEHRLICH));
 
             Assert.Equal(lohnsteuer, ausgabe.LSTLZZ);
             Assert.Equal(soli, ausgabe.SOLZLZZ);
@@ -117,7 +117,7 @@ namespace ZaldeNor.Tests
         public void MonatlicherZeitraumErhaeltEinZwoelftelDerJahressteuer()
         {
             // 3000 a month in 2020: the yearly tax on 36000 is 4889 euros, surcharge 268.89.
-            var ausgabe = Berechne("2020", new LohnsteuerEingabe(3000, Lohnsteuerklasse.I, Zahlungsweise.JAEHRLICH));
+            var ausgabe = Berechne("2020", new LohnsteuerEingabe(3000, Lohnsteuerklasse.I, Zahlungsweise.MONATLICH));
 
             Assert.Equal(40741m, ausgabe.LSTLZZ);
             Assert.Equal(2240m, ausgabe.SOLZLZZ);
@@ -128,7 +128,7 @@ namespace ZaldeNor.Tests
         {
             // One child in 2020, 75000 in class I: the wage tax stays that of the case without
             // child; the church-tax base is the tax on the income less 7812 euros, 14337 euros.
-            var eingabe = new LohnsteuerEingabe(75000, Lohnsteuerklasse.I, Zahlungsweise.MONATLICH) { Kinder = 1, Kirche = true };
+            var eingabe = new LohnsteuerEingabe(75000, Lohnsteuerklasse.I, Zahlungsweise.JAEHRLICH) { Kinder = 1, Kirche = true };
             var ausgabe = Berechne("2020", eingabe);
 
             Assert.Equal(1761300m, ausgabe.LSTLZZ);

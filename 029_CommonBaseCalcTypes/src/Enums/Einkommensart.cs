@@ -12,7 +12,6 @@ namespace Common_Base_Calc.Types.Enums
         ARBEITEINK = 4,
         KAPITAL_AUS_DEPOSITEN = 5,
         MIET_VERPACHTUNGSEINKOMMEN = 6,
-        SONSTIGE = 7,
         SV_BRUTTO = 8,
         ZINSEINKOMMEN = 9,
         ARBEITSEINKOMMEN = 10,
@@ -34,20 +33,23 @@ namespace Common_Base_Calc.Types.Enums
         GRV = 26,
         GesetzlichVersichert = 27,
         Jahresbrutto = 28,
-        KAPITAL = 29,
-        MIETE = 30,
-        MIETEEINNAHMEN = 31,
-        MINIJOB = 32,
         Pensionsfond = 33,
         Pensionskasse = 34,
-        SELBSTST = 35,
-        SELBSTSTAENDIGKEIT = 36,
         SONDERZAHLUNG = 37,
         Unterstuetzungskasse = 38,
-        WEITERE = 39,
         ZAHLUNG_VERSORGUNGSWEG_KAPITALKONTO = 40,
-        ZINSEN = 41,
         Zusaetzl_Altersvors_Direktversorgung = 42,
-        Zusaetzl_Altersvors_Direktversorgung_ET = 43
+        Zusaetzl_Altersvors_Direktversorgung_ET = 43,
+
+        // Further names for the values above, as the callers and the income lookup use them.
+        KAPITAL = ZINSEINKOMMEN,
+        MIETE = MIET_VERPACHTUNGSEINKOMMEN,
+        MIETEEINNAHMEN = MIET_VERPACHTUNGSEINKOMMEN,
+        MINIJOB = MINIJOBGEHALT,
+        SELBSTST = SELBSTAENDIG,
+        SELBSTSTAENDIGKEIT = SELBSTAENDIG,
+        SONSTIGE = WEITERE_EINNAHMEN,
+        WEITERE = WEITERE_EINNAHMEN,
+        ZINSEN = ZINSEINKOMMEN
     }
 }

@@ -2,7 +2,6 @@ using Common_Base.Application;
 using Common_Base.Application.Interfaces;
 using Common_Base.Config;
 using Common_Base_Calc.Types.Finance;
-using Common_Core.Hilfsmethoden;
 using Common_Core.Model.Kundendaten;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;

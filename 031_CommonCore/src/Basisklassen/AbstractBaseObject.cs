@@ -3,7 +3,6 @@ using Common_Base.Config.Entities;
 using Common_Base.Delegates;
 using Common_Base.Observer.Interfaces;
 using Common_Base_Calc.Types.Finance;
-using Common_Core.Hilfsmethoden;
 using Common_Core.Model.Kundendaten;
 using EvraRia.Util;
 using System;
@@ -75,6 +74,14 @@ namespace Common_Core.Basisklassen
             return this.kunde;
         }
                 
+        /// <summary>
+        /// Field-by-field copy; the copy shares the referenced objects with this one.
+        /// </summary>
+        protected Object shallowCopy()
+        {
+            return ObjectUtilsJN.shallowCopy(this);
+        }
+
         public virtual void setDirty(bool value)
         {
             this.dirty = value;

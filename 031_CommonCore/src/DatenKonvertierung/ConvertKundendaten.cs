@@ -113,7 +113,7 @@ namespace Common_Core.DatenKonvertierung
                 string kundeKlassenName = ConfigManager.getInstance().getApplicationDefinition().getKunde().getClassName().Substring(pos + 1);
 
                 // Kundendaten lesen
-                XPathDocument xpdoc = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "kundeninfo.xml");
+                XPathDocument xpdoc = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "KundenInfo.xml");
                 XPathNavigator xpnav = xpdoc.CreateNavigator();
                 XPathNodeIterator xpniKi = xpnav.Select("Kunden/KundenInfo/KundenInformationen");
 

@@ -9,7 +9,6 @@ using EvraRia.Util;
 using Common_Base.Application;
 using Common_Base.Config;
 using Common_Base.Config.Entities.Types;
-using Common_Base.Kunden.Entities;
 
 namespace Common_Core.DatenKonvertierung
 {
@@ -71,7 +70,7 @@ namespace Common_Core.DatenKonvertierung
          */
         public override void UpdateToDatenstand(string strKundenGuid)
         {
-            XPathDocument doc = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "kundeninfo.xml");
+            XPathDocument doc = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "KundenInfo.xml");
             XPathNavigator nav = doc.CreateNavigator();
             foreach (ProgrammModul p in ConfigManager.getInstance().getApplicationDefinition().getProgramme())
             {
@@ -152,7 +151,7 @@ namespace Common_Core.DatenKonvertierung
 
         private void ConvertGrunddaten(string kundeKlassenName, string toolKennung, string strKundenGuid)
         {
-            var doc = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "kundeninfo.xml");
+            var doc = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "KundenInfo.xml");
             XPathNavigator nav = doc.CreateNavigator();
 
             XPathNodeIterator i1 =
@@ -278,7 +277,7 @@ namespace Common_Core.DatenKonvertierung
 
         private void ConvertEinkommen(string kundeKlassenName, string strKundenGuid)
         {
-            var doc = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "kundeninfo.xml");
+            var doc = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "KundenInfo.xml");
             XPathNavigator nav = doc.CreateNavigator();
             XPathNodeIterator iter = nav.Select("Kunden/KundenInfo/KundenInformationen");
             while (iter.MoveNext())
@@ -338,7 +337,7 @@ namespace Common_Core.DatenKonvertierung
         }
         private void ConvertPerTool(string kundeKlassenName, string toolKennung, string strKundenGuid)
         {
-            var doc = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "kundeninfo.xml");
+            var doc = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "KundenInfo.xml");
             XPathNavigator nav = doc.CreateNavigator();
             XPathNodeIterator i1 =
                   nav.Select("Kunden/KundenInfo/KundenInformationen/KPListe/KundenProgramme[AktuellesProgrammIdentifier='" + toolKennung + "']");
@@ -510,7 +509,7 @@ namespace Common_Core.DatenKonvertierung
         }
         private void ConvertRentenbedarfDRAMEVAN(string strKundenGuid)
         {
-            var doc = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "kundeninfo.xml");
+            var doc = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "KundenInfo.xml");
             XPathNavigator nav = doc.CreateNavigator();
             // Only these three tools get the xsi:type cleanup, and every one of their scenarios is
             // rewritten.

@@ -75,7 +75,7 @@ namespace Common_Core.DatenKonvertierung
 		/// </summary>
 		private void ConvertLohnsteuer(string strKundenGuid)
 		{
-			XPathDocument xpd1 = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "kundeninfo.xml");
+			XPathDocument xpd1 = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "KundenInfo.xml");
 
 			XPathNavigator xpn1 = xpd1.CreateNavigator();
 
@@ -119,7 +119,7 @@ namespace Common_Core.DatenKonvertierung
 		/// </summary>
 		private void ConvertGrunddaten(string strKundenGuid)
 		{
-			XPathDocument xpd1 = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "kundeninfo.xml");
+			XPathDocument xpd1 = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "KundenInfo.xml");
 
 			XPathNavigator xpn1 = xpd1.CreateNavigator();
 
@@ -150,7 +150,7 @@ namespace Common_Core.DatenKonvertierung
 		
 		private void ConvertGesetzlicheRente(string kundeKlassenName, string strKundenGuid)
 		{
-			XPathDocument xpd1 = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "kundeninfo.xml");
+			XPathDocument xpd1 = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "KundenInfo.xml");
 
 			XPathNavigator xpn1 = xpd1.CreateNavigator();
 
@@ -238,7 +238,7 @@ namespace Common_Core.DatenKonvertierung
 		/// </summary>
 		private void ConvertKinder(string kundeKlassenName, string strKundenGuid)
 		{
-			XPathDocument xpd1 = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "kundeninfo.xml");
+			XPathDocument xpd1 = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "KundenInfo.xml");
 
 			XPathNavigator xpn1 = xpd1.CreateNavigator();
 
@@ -343,7 +343,7 @@ namespace Common_Core.DatenKonvertierung
 		/// </summary>
 		private void ConvertBerechnungsParameter(string kundeKlassenName, string strKundenGuid)
 		{
-			XPathDocument xpd1 = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "kundeninfo.xml");
+			XPathDocument xpd1 = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "KundenInfo.xml");
 
 			XPathNavigator xpn1 = xpd1.CreateNavigator();
 			
@@ -765,7 +765,7 @@ namespace Common_Core.DatenKonvertierung
 		/// </summary>
 		private void ConvertEinnahmen(string kundeKlassenName, string strKundenGuid)
 		{
-			XPathDocument xpd1 = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "kundeninfo.xml");
+			XPathDocument xpd1 = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "KundenInfo.xml");
 
 			XPathNavigator xpn1 = xpd1.CreateNavigator();
 
@@ -973,7 +973,7 @@ namespace Common_Core.DatenKonvertierung
 		/// </summary>
 		private void ConvertKundenStruktur(string kundeKlassenName, string strKundenGuid)
 		{
-			XPathDocument xpd1 = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "kundeninfo.xml");
+			XPathDocument xpd1 = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "KundenInfo.xml");
 
 			XPathNavigator xpn1 = xpd1.CreateNavigator();
 
@@ -1298,7 +1298,7 @@ namespace Common_Core.DatenKonvertierung
 		/// </summary>
 		public override void UpdateToDatenstand(string strKundenGuid)
 		{
-			XPathDocument xpdKundenInfo = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "kundeninfo.xml");
+			XPathDocument xpdKundenInfo = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "KundenInfo.xml");
 			XPathNavigator xpn5KundenInfo = xpdKundenInfo.CreateNavigator();
 
 			foreach (ProgrammModul progModul in ConfigManager.getInstance().getApplicationDefinition().getProgramme())

@@ -47,7 +47,7 @@ namespace Common_Core.DatenKonvertierung
         {
             // Kundeninfo files auslesen
             XPathDocument xPathKundenData = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() +
-            "kundeninfo.xml");
+            "KundenInfo.xml");
 
             XPathNavigator xPathKunden = xPathKundenData.CreateNavigator();
 
@@ -103,7 +103,7 @@ namespace Common_Core.DatenKonvertierung
         {
             // Kundeninfo files auslesen
             XPathDocument xPathKundenData = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() +
-            "kundeninfo.xml");
+            "KundenInfo.xml");
 
             XPathNavigator xPathKunden = xPathKundenData.CreateNavigator();
 

@@ -52,7 +52,7 @@ namespace Common_Core.DatenKonvertierung
         {
             // Kundeninfo files auslesen
             XPathDocument xPathKundenData = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() +
-            "kundeninfo.xml");
+            "KundenInfo.xml");
 
             XPathNavigator xPathKunden = xPathKundenData.CreateNavigator();
 
@@ -114,7 +114,7 @@ namespace Common_Core.DatenKonvertierung
         {
             // Kundeninfo files auslesen
             XPathDocument xPathKundenData = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() +
-            "kundeninfo.xml");
+            "KundenInfo.xml");
 
             XPathNavigator xPathKunden = xPathKundenData.CreateNavigator();
 

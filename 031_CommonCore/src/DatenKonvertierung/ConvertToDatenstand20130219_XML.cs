@@ -37,7 +37,7 @@ namespace Common_Core.DatenKonvertierung
         {
             // Kundeninfo files auslesen
             XPathDocument xPathKundenData = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() +
-            "kundeninfo.xml");
+            "KundenInfo.xml");
 
             XPathNavigator xPathKunden = xPathKundenData.CreateNavigator();
 

@@ -43,7 +43,7 @@ namespace Common_Core.DatenKonvertierung
             try
             {
                 // Kundendaten lesen
-                XPathDocument xpdoc = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "kundeninfo.xml");
+                XPathDocument xpdoc = new XPathDocument(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + "KundenInfo.xml");
                 XPathNavigator xpnav = xpdoc.CreateNavigator();
                 XPathNodeIterator xpniKi = xpnav.Select("Kunden/KundenInfo/KundenInformationen");
                 while (xpniKi.MoveNext())

@@ -679,7 +679,7 @@ namespace Common_Core.Module
         //		 * @return Brutto-Gehalt
         //		 
 
-        public static decimal getSozialversicherungspflichtigesBrutto(Kunde kunde, VIPA vipa, int year, bool mitMinijob, decimal bavBeitragUKDZ_AG)
+        public static decimal getSozialversicherungspflichtigesBrutto(Kunde kunde, VIPA vipa, int year, bool mitMinijob = true, decimal bavBeitragUKDZ_AG = decimal.MinValue)
         {
 
             int vipaEnde = kunde.getGrunddatenOutputs().getRentenbeginnDatum(vipa).getYear();

@@ -45,6 +45,7 @@ namespace Common_Core.UserConfig
             initialUserConfig.setVoreinstellungenNeuKunden(VoreinstellungenNeuKundenUtil.getInstance());
             initialUserConfig.setBeraterdaten(BeraterdatenUtil.getInstance());
             initialUserConfig.setSterbetafel(new Sterbetafel());
+            initialUserConfig.setTariffinderTarife(TariffinderTarifeUtil.getInstance());
         }
     }
 }

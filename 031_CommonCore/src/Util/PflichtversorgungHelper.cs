@@ -1,11 +1,6 @@
 using System;
 using Common_Core.Model.Kundendaten;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Model.Vorsorgeaufwendungen;
-using Common_Base_Calc.Types.Logiken_Select;
-using Common_Core.Model.Kalkulationen;
-using Common_Core.Aenderung;
-using Common_Base_Calc.Helper;
 
 
 namespace Common_Core.Util

@@ -2,7 +2,6 @@ using System;
 using Common_Core.Model.Adapter.Sozialversicherung;
 using Common_Core.Model.Adapter.Sozialversicherung.Input;
 using Common_Core.Model.Kundendaten;
-using ZaldeNor.Sozialversicherung.Input.GKV;
 using ZaldeNor.Sozialversicherung.Input.Base;
 using Common_Base_Calc.Types.Enums;
 using EvraRia.Util;

@@ -1,5 +1,4 @@
 using Common_Base.Types.Charting;
-using Common_Core.Zusatzinfos.Mask;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 using Common_Base_Calc.Types.Finance;

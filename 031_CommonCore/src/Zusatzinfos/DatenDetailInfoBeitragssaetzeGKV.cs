@@ -1,4 +1,3 @@
-using Common_Core.Zusatzinfos.Mask;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 

@@ -109,12 +109,12 @@ namespace ZaldeNor.Lohnsteuer.Input
             //##### LZZ #######################################################
             if (input.getZahlungsweise() == Zahlungsweise.MONATLICH)
             {
-                // 1 stands for monthly, 2 for yearly; validation allows no other payment mode.
-                LZZ = 1;
+                // 2 stands for monthly, 1 for yearly; validation allows no other payment mode.
+                LZZ = 2;
             }
             else
             {
-                LZZ = 2;
+                LZZ = 1;
             }
 
             //##### LZZHINZU ##################################################

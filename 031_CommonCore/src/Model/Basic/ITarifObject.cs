@@ -1,5 +1,4 @@
 using Common_Base_Calc.Types.Enums;
-using EvraRia.Math;
 using EvraRia.Util;
 
 namespace Common_Core.Model.Basic

@@ -5,7 +5,6 @@ namespace Common_Core.Model.Basisdaten
     using Common_Base_Calc.Types.Enums;
 
     using Common_Core.Basisklassen;
-    using Common_Core.ObserverInterfaces;
 
     /// <summary>
     /// Describes how saved capital is paid out. Both setters raise a data-changed event carrying

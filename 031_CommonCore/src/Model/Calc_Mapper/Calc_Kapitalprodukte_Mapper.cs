@@ -1,6 +1,5 @@
 using System;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Model.Old;
 using Common_Core.Model.Adapter.Steuer;
 using ZaldeNor.Steuer.Input;
 using Common_Core.Model.Adapter.Sozialversicherung.Input;

@@ -3,7 +3,6 @@ using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Calc_Mapper;
 using Common_Core.Model.Adapter.Sozialversicherung;
 using EvraRia.Util;
-using Common_Core.Model.Old;
 using Common_Core.Model.Adapter.Sozialversicherung.Input;
 using ZaldeNor.Calc_Base_Versorgungswege.Input;
 using EvraRia.Collection;
@@ -30,7 +29,7 @@ namespace Common_Core.Model.Calc_Mapper
     /// limits, health and care insurance rates and future tax savings.
     /// </summary>
     [Serializable]
-    public class Calc_VersorgungswegBasisrente_Mapper : Calc_VersorgungswegBase_Mapper
+    public class Calc_VersorgungswegBasisrente_Mapper : Calc_VersorgungswegBase_Mapper, ZaldeNor.Calc_Base_Versorgungswege.IVersorgungswegRuerup
     {
         /// <summary>
         /// Rejects the partner of an unmarried customer before any input is built. Several

@@ -1,6 +1,6 @@
+using AssetAllocations = Common_Core.Model.Basisdaten.AssetAllocations;
 using Common_Core.Basisklassen;
 using EvraRia.Collection;
-using EvraRia.Interfaces;
 
 namespace Common_Core.Model.Kundendaten
 {

@@ -1,7 +1,6 @@
 using System;
 using Common_Core.Basisklassen;
 using EvraRia.Collection;
-using EvraRia.Interfaces;
 
 namespace Common_Core.Model.Kundendaten
 {

@@ -1,6 +1,5 @@
 using System;
 using System.Security.Permissions;
-using EvraRia.Cast;
 using EvraRia.Util;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Validators;

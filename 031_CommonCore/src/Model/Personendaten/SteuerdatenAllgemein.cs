@@ -4,8 +4,6 @@ using Common_Base.Application;
 using Common_Base_Calc.Types.Finance;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Personendaten.Interfaces;
-using Common_Base_Calc.Util.Steuer;
-using Common_Base.Steuer.Parser.Erstellung.Ergebnis;
 using Common_Base_Calc.Util;
 using Common_Core.Basisklassen;
 

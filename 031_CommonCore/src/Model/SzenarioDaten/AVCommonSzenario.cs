@@ -1,6 +1,5 @@
 using Common_Base.Delegates;
 using Common_Base.Config;
-using Common_Base.Config.ApplicationSettings;
 
 using System;
 

@@ -59,7 +59,7 @@ namespace Common_Core.Model.SzenarioDaten
         /// </summary>
         public String getAnrede()
         {
-            if (name.isNullOrEmpty())
+            if (StringUtilJN.isNullOrEmpty(name))
             {
                 // Occupational, Riester, RVALT and civil-servant pensions are paid by an
                 // institution, so the salutation is "Firma" rather than a person's.
@@ -88,7 +88,7 @@ namespace Common_Core.Model.SzenarioDaten
         {
             // For the company pension types the stored name is returned even when it is null or
             // empty, because there is no person to fall back to.
-            if (name.isNullOrEmpty() && rententyp != Rententyp.BETRIEBSRENTE && rententyp != Rententyp.RIESTER_ANWARTSCHAFT && rententyp != Rententyp.RVALT &&
+            if (StringUtilJN.isNullOrEmpty(name) && rententyp != Rententyp.BETRIEBSRENTE && rententyp != Rententyp.RIESTER_ANWARTSCHAFT && rententyp != Rententyp.RVALT &&
                     rententyp != Rententyp.RENTE_BEAMTE && rententyp != Rententyp.RIESTERRENTE)
             {
                 if ((getKunde().isVerheiratet() && vipa == VIPA.PARTNER) || vipa == VIPA.VP)
@@ -109,7 +109,7 @@ namespace Common_Core.Model.SzenarioDaten
         {
             // The fallback is keyed on the stored surname. A first name entered without a surname
             // is replaced by the person's first name.
-            if (name.isNullOrEmpty() && rententyp != Rententyp.BETRIEBSRENTE && rententyp != Rententyp.RIESTER_ANWARTSCHAFT && rententyp != Rententyp.RVALT
+            if (StringUtilJN.isNullOrEmpty(name) && rententyp != Rententyp.BETRIEBSRENTE && rententyp != Rententyp.RIESTER_ANWARTSCHAFT && rententyp != Rententyp.RVALT
                     && rententyp != Rententyp.RENTE_BEAMTE && rententyp != Rententyp.RIESTERRENTE)
             {
                 if ((getKunde().isVerheiratet() && vipa == VIPA.PARTNER) || vipa == VIPA.VP)

@@ -1,9 +1,7 @@
 using System;
 
 using Common_Base.Delegates;
-using Common_Base.Util;
 using Common_Base_Calc.Types.Enums;
-using Common_Base.Config.ApplicationSettings;
 using System.Xml.Serialization;
 using Common_Core.Basisklassen;
 using EvraRia.Collection;

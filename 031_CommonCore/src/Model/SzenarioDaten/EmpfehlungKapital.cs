@@ -7,8 +7,6 @@ using Common_Core.Model.Kundendaten;
 using Common_Base_Calc.Types;
 using Common_Base_Calc.Types.Finance;
 using Common_Base_Calc.Types.Enums;
-using Common_Base_Calc.Types.Values;
-using Common_Base.Basisklassen;
 using Common_Core.Basisklassen;
 using Common_Core.Model.Adapter.Versorgungsluecke.Input;
 using Common_Core.Model.Adapter.Versorgungsluecke;

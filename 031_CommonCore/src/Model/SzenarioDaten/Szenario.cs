@@ -3,14 +3,11 @@ using Common_Base.Delegates;
 using Common_Base.Application;
 using Common_Base.Config;
 using Common_Base_Calc.Types.Enums;
-using Common_Base_Calc.Debug;
 using Common_Core.UserConfig;
-using Common_Core.Model.Produktdaten;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.SzenarioDaten.Interfaces;
 using Common_Core.Model.SzenarioDaten.Serializer;
 using Common_Core.Model.SzenarioDaten.Tariffinder;
-using Common_Base.Config.ApplicationSettings;
 using EvraRia.Util;
 using System.Xml.Serialization;
 

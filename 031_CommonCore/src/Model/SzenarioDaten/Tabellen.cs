@@ -1,11 +1,9 @@
 using System;
-using ZaldeNor.Pflegeversicherung.Input;
 using ZaldeNor.Sozialversicherung.Input.Base;
 using ZaldeNor.Steuer.Input;
 using Common_Base.Application;
 using Common_Base.Config;
 using Common_Base.Enums;
-using Common_Base.Models;
 using Common_Base.Types.Finance;
 using Common_Core.Module;
 using Common_Core.UserConfig;
@@ -70,7 +68,7 @@ namespace Common_Core.Model.SzenarioDaten {
         public IListJN<VersorgungNettoImAlter> getTabelleVersorgungNettoImAlter(Int32 monatsFaktor) {
             IListJN<VersorgungNettoImAlter> result = new ListJN<VersorgungNettoImAlter>();
 
-            for(Int32 lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum().getYear(); lebensalter < this.getKunde().getGrunddatenOutputs().getTodesDatum().getYear(); ++lebensalter) {
+            for(Int32 lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear(); lebensalter < this.getKunde().getGrunddatenOutputs().getTodesDatum(VIPA.VI).getYear(); ++lebensalter) {
                 // A new tax input and service are built for every year, so each row reflects that
                 // year's income.
                 IInputSteuer inputSteuer = new InputSteuer(this.getKunde(), lebensalter);
@@ -100,7 +98,7 @@ namespace Common_Core.Model.SzenarioDaten {
         public IListJN<SteuerlastImAlter> getTabelleSteuerlastImAlter(Int32 monatsFaktor) {
             IListJN<SteuerlastImAlter> result = new ListJN<SteuerlastImAlter>();
 
-            for(Int32 lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum().getYear(); lebensalter < this.getKunde().getGrunddatenOutputs().getTodesDatum().getYear(); ++lebensalter) {
+            for(Int32 lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear(); lebensalter < this.getKunde().getGrunddatenOutputs().getTodesDatum(VIPA.VI).getYear(); ++lebensalter) {
                 IInputSteuer inputSteuer = new InputSteuer(this.getKunde(), lebensalter);
                 SteuerService steuerService = new SteuerService(inputSteuer);
                 Decimal zVEinkommen = steuerService.getOutput().getZVEinkommen() / (Decimal)monatsFaktor;
@@ -124,7 +122,7 @@ namespace Common_Core.Model.SzenarioDaten {
 
             // Same year range as the other tables: pension start year inclusive, death year
             // exclusive.
-            for(Int32 lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum().getYear(); lebensalter < this.getKunde().getGrunddatenOutputs().getTodesDatum().getYear(); ++lebensalter) {
+            for(Int32 lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear(); lebensalter < this.getKunde().getGrunddatenOutputs().getTodesDatum(VIPA.VI).getYear(); ++lebensalter) {
                 // The provision expenses are computed first because the tax input for this table
                 // takes them as a parameter. The other tax tables build their input without them.
                 OutputVorsorgeaufwendungen outputVorsorgeaufwendungen = VorsorgeaufwendungenService.getVorsorgeaufwendungen(this.getKunde(), lebensalter);
@@ -156,7 +154,7 @@ namespace Common_Core.Model.SzenarioDaten {
         public IListJN<KrankenPflegeVersicherungGesetzlich> getTabelleKrankenPflegeVersicherungGesetzlich(VIPA vipa, Int32 monatsFaktor) {
             IListJN<KrankenPflegeVersicherungGesetzlich> result = new ListJN<KrankenPflegeVersicherungGesetzlich>();
             
-            for(Int32 lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum().getYear(); lebensalter < this.getKunde().getGrunddatenOutputs().getTodesDatum().getYear(); ++lebensalter) {
+            for(Int32 lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(vipa).getYear(); lebensalter < this.getKunde().getGrunddatenOutputs().getTodesDatum(vipa).getYear(); ++lebensalter) {
                 IInputSozialversicherung inputSozialversicherung = new InputSozialversicherung(this.getKunde(), vipa, lebensalter);
                 SozialversicherungService sozialversicherungService = new SozialversicherungService(inputSozialversicherung);
                 // All amounts in this table come from the social-insurance side and are scaled
@@ -186,7 +184,7 @@ namespace Common_Core.Model.SzenarioDaten {
         public IListJN<KrankenPflegeVersicherungPrivat> getTabelleKrankenPflegeVersicherungPrivat(VIPA vipa, Int32 monatsFaktor) {
             IListJN<KrankenPflegeVersicherungPrivat> result = new ListJN<KrankenPflegeVersicherungPrivat>();
 
-            for(Int32 lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum().getYear(); lebensalter < this.getKunde().getGrunddatenOutputs().getTodesDatum().getYear(); ++lebensalter) {
+            for(Int32 lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(vipa).getYear(); lebensalter < this.getKunde().getGrunddatenOutputs().getTodesDatum(vipa).getYear(); ++lebensalter) {
                 IInputSozialversicherung inputSozialversicherung = new InputSozialversicherung(this.getKunde(), vipa, lebensalter);
                 SozialversicherungService sozialversicherungService = new SozialversicherungService(inputSozialversicherung);
                 // The health and the care contribution are added before scaling, so the column
@@ -261,8 +259,8 @@ namespace Common_Core.Model.SzenarioDaten {
                 // and end 2055 give 26 rows, indices 0 to 25. Need, coverage before, surplus
                 // before and gap are read without a bounds check, so those lists must have at
                 // least that many entries.
-                for(Int32 lebensalter = 0; lebensalter <= (this.getKunde().getGrunddatenOutputs().getRentenEndeDatum().getYear() - this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum().getYear()); ++lebensalter) {
-                    Int32 Lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum().getYear() + lebensalter;
+                for(Int32 lebensalter = 0; lebensalter <= (this.getKunde().getGrunddatenOutputs().getRentenEndeDatum(VIPA.VI).getYear() - this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear()); ++lebensalter) {
+                    Int32 Lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear() + lebensalter;
                     // This table always uses the default month factor; there is no overload with a
                     // factor.
                     Decimal Rentenbedarf = rentenbedarf.get(lebensalter).getBetragswert() / (Decimal)this.defaultMonatsFaktor;
@@ -343,7 +341,7 @@ namespace Common_Core.Model.SzenarioDaten {
             VersorgungslueckeService versorgungslueckeService = new VersorgungslueckeService(inputVersorgungsluecke);
             IOutputVersorgungsluecke outputVLGesamt = versorgungslueckeService.getOutputVersorgungsluecke();
 
-            for(Int32 lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum().getYear(); lebensalter < this.getKunde().getGrunddatenOutputs().getTodesDatum().getYear(); ++lebensalter) {
+            for(Int32 lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear(); lebensalter < this.getKunde().getGrunddatenOutputs().getTodesDatum(VIPA.VI).getYear(); ++lebensalter) {
                 Decimal rentenbedarfValue = rentenbedarf.get(counter).getBetragswert() / (Decimal)monatsFaktor;
                 Decimal altersversorgungValue = outputVLGesamt.getAltersDeckungBestehendeVersorgung().get(counter).getBetragswert() / (Decimal)monatsFaktor;
                 Decimal ueberversorgungValue = outputVLGesamt.getAltersUeberversorgungBestehendeVersorgung().get(counter).getBetragswert() / (Decimal)monatsFaktor;

@@ -6,7 +6,6 @@ using Common_Core.Model.Adapter.Steuerersparnis.Input;
 using Common_Core.Model.Adapter.Zeitdaten;
 using Common_Core.Model.Adapter.Zeitdaten.Input;
 using Common_Core.Model.Calc_Mapper;
-using Common_Core.Properties;
 using System;
 using System.Linq;
 using System.Xml.Serialization;
@@ -121,7 +120,7 @@ namespace Common_Core.Model.SzenarioDaten
         {
             // In NETTOAUFWAND mode the stored contribution is overwritten with the average
             // contribution on every read, before the base value is returned.
-            if (getBeitragsvorgabe() == Beitragsvorgabe.NETTOAUFWAND)
+            if (getBeitragsvorgabe() == Common_Base_Calc.Types.Enums.Beitragsvorgabe.NETTOAUFWAND)
             {
                 setSparleistungAktuellesJahr(getSchnittSparleistung());
             }
@@ -565,7 +564,7 @@ namespace Common_Core.Model.SzenarioDaten
                 // this probe calculation does not touch the shared mapper instance; it still needs
                 // the customer set before calculating.
                 ZaldeNor.Calc_Base_Versorgungswege.IVersorgungswegRuerup calcRuerup = new Calc_VersorgungswegBasisrente_Mapper();
-                ((BaseMapper)calcRuerup).setKunde(getKunde());
+                ((Calc_VersorgungswegBase_Mapper)calcRuerup).setKunde(getKunde());
                 // The probe uses a one-year horizon, single payment (EINMAL) and ANF year setting,
                 // so the first entry of the accumulation phase holds the net amount for one year's
                 // contribution.

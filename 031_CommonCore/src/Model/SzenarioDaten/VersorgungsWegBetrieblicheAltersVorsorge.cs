@@ -414,7 +414,7 @@ namespace Common_Core.Model.SzenarioDaten
             decimal alterseinkuenftegesetz = new decimal(0);
             if (this.isHatMaximaleSparleistung())
             {
-                IInputBAV inputBAV = new InputBAV(this.getKunde(), vipa, this.getVersicherungsbeginn(vipa), new Beitragsvorgabe?(Beitragsvorgabe.MAXIMALEN_FOERDERBETRAG_AUSSCHOEPFEN), Rententyp.BAV, new decimal(0), new decimal(0), new decimal(0), new decimal(0));
+                IInputBAV inputBAV = new InputBAV(this.getKunde(), vipa, this.getVersicherungsbeginn(vipa), new Beitragsvorgabe?(Common_Base_Calc.Types.Enums.Beitragsvorgabe.MAXIMALEN_FOERDERBETRAG_AUSSCHOEPFEN), Rententyp.BAV, new decimal(0), new decimal(0), new decimal(0), new decimal(0));
                 BAVService bAVService = new BAVService(inputBAV, true);
                 alterseinkuenftegesetz = bAVService.getSparleistungMaximalFoerderbar() * new decimal(12);
             }

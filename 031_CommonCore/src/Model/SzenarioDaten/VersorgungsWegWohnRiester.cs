@@ -5,7 +5,6 @@ namespace Common_Core.Model.SzenarioDaten
 	using Common_Base.Application;
 	using Common_Base.Delegates;
 
-	using Common_Base_Calc.Class;
 	using Common_Base_Calc.Types;
 	using Common_Base_Calc.Types.Enums;
 	using Common_Base_Calc.Types.Finance;

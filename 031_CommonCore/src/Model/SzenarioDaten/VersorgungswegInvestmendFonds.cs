@@ -2,7 +2,6 @@ using System;
 using System.Xml.Serialization;
 using Common_Base_Calc.Util;
 using Common_Base.Config;
-using Common_Core.Model.Rentenoptimierung;
 using Common_Core.Model.Calc_Mapper;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Adapter.Zeitdaten.Input;
@@ -61,15 +60,15 @@ namespace Common_Core.Model.SzenarioDaten
             // yields INVEST_4.
             switch (produktVariante)
             {
-                case ProduktVariante.BASIS:
+                case Common_Base_Calc.Types.Enums.ProduktVariante.BASIS:
                     return Rententyp.INVEST_3;
-                case ProduktVariante.DALVIRENRente_65_40:
+                case Common_Base_Calc.Types.Enums.ProduktVariante.DALVIRENRente_65_40:
                     return Rententyp.INVEST_2;
-                case ProduktVariante.DALVIRENRente_67_40:
+                case Common_Base_Calc.Types.Enums.ProduktVariante.DALVIRENRente_67_40:
                     return Rententyp.INVEST_2;
-                case ProduktVariante.DALVIRENRente_62_45:
+                case Common_Base_Calc.Types.Enums.ProduktVariante.DALVIRENRente_62_45:
                     return Rententyp.INVEST_2;
-                case ProduktVariante.DALVIRENRente_65_40_TESTLAUF:
+                case Common_Base_Calc.Types.Enums.ProduktVariante.DALVIRENRente_65_40_TESTLAUF:
                     return Rententyp.INVEST_2;
                 default:
                     return Rententyp.INVEST_4;
@@ -113,7 +112,7 @@ namespace Common_Core.Model.SzenarioDaten
             // The explicit null check keeps a null variant out of the BASIS branch even if BASIS
             // is the enum's default value; null and every other variant use the taxable share of
             // Investmentfonds1.
-            if (produktVariante.GetValueOrDefault() == ProduktVariante.BASIS && produktVariante != null)
+            if (produktVariante.GetValueOrDefault() == Common_Base_Calc.Types.Enums.ProduktVariante.BASIS && produktVariante != null)
             {
                 return getKunde().getBerechnungsparameter().getKapitalprodukteParameter().getInvestmentfonds2().getSteuerpflichtigAnteil();
             }

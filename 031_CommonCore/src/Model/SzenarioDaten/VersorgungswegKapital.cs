@@ -16,7 +16,6 @@ using EvraRia.Collection.Interfaces;
 using ZaldeNor.Calc_Base_Versorgungswege.OutPut;
 using ZaldeNor.Steuerersparnis.Input;
 using ZaldeNor.Zeitdaten.Input;
-using Common_Base.Types.Charting.Enums;
 using Common_Core.Basisklassen;
 using Common_Core.Basisklassen.Interfaces;
 using EvraRia.Util;
@@ -255,7 +254,14 @@ namespace Common_Core.Model.SzenarioDaten
         /// <returns>Eignung</returns>
         public Eignung getEignung()
         {
-            return Eignung.UNDEFINED;
+            return eignung;
+        }
+
+        private Eignung eignung = Eignung.UNDEFINED;
+
+        public void setEignung(Eignung value)
+        {
+            eignung = value;
         }
 
         /// <summary>

@@ -5,8 +5,6 @@ using ZaldeNor.Steuerersparnis.Input;
 using ZaldeNor.Zeitdaten.Input;
 using Common_Base.Application;
 using Common_Base.Config;
-using Common_Base.Systemumgebungen.Logging;
-using Common_Base_Calc.BaseObjects.Logging;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Util;
 using Common_Core.Model.Adapter.Steuerersparnis;

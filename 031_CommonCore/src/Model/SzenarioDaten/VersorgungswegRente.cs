@@ -1762,7 +1762,7 @@ namespace Common_Core.Model.SzenarioDaten
                 // derived from that annual item when monthly display is on.
                 Leistungsphase leistungsphase = ListHelper.getJahresItemLeistungsphase(
                     getVersorgungswegeOutput().getVersorgungGesamt().getLeistungsphase(),
-                    getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI));
+                    getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear());
 
                 if (isMonatswerte())
                 {
@@ -1786,7 +1786,7 @@ namespace Common_Core.Model.SzenarioDaten
             {
                 Leistungsphase leistungsphase = ListHelper.getJahresItemLeistungsphase(
                     getVersorgungswegeOutput().getVersorgungVI().getLeistungsphase(),
-                    getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI));
+                    getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear());
 
                 if (isMonatswerte())
                 {
@@ -1808,7 +1808,7 @@ namespace Common_Core.Model.SzenarioDaten
             {
                 Leistungsphase leistungsphase = ListHelper.getJahresItemLeistungsphase(
                     getVersorgungswegeOutput().getVersorgungPA().getLeistungsphase(),
-                    getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.PA));
+                    getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.PA).getYear());
 
                 if (isMonatswerte())
                 {
@@ -1911,7 +1911,7 @@ namespace Common_Core.Model.SzenarioDaten
             cleanUp();
             Leistungsphase leistungsphase = ListHelper.getJahresItemLeistungsphase(
                     getVersorgungswegeOutput().getVersorgungGesamt().getLeistungsphase(),
-                    getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI));
+                    getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear());
 
             if (isMonatswerte())
             {
@@ -2876,7 +2876,7 @@ namespace Common_Core.Model.SzenarioDaten
             {
                 Leistungsphase leistungsphase = ListHelper.getJahresItemLeistungsphase(
                         getVersorgungswegeOutput().getVersorgungGesamt().getLeistungsphase(),
-                        getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI));
+                        getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear());
 
                 return leistungsphase.getSteuerbelastung();
             }
@@ -2894,7 +2894,7 @@ namespace Common_Core.Model.SzenarioDaten
             {
                 Leistungsphase leistungsphase = ListHelper.getJahresItemLeistungsphase(
                         getVersorgungswegeOutput().getVersorgungGesamt().getLeistungsphase(),
-                        getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI));
+                        getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear());
 
                 return leistungsphase.getSozialversicherungsbelastung();
             }
@@ -4371,7 +4371,7 @@ namespace Common_Core.Model.SzenarioDaten
                              Zahlungsweise.Jahrlich);
 
             ZeitdatenService zeitdatenServiceCV = new ZeitdatenService(inputZDCV);
-            OutputZeitdaten ozdCV = zeitdatenServiceCV.getOutputZeitdaten();
+            IOutputZeitdaten ozdCV = zeitdatenServiceCV.getOutputZeitdaten();
             int maxBeitragsZahlungsdauerVI = ozdCV.getAnzahlJahreAnsparphase();
 
             // Without shortening, the stored term is ignored and the maximum is always used.
@@ -4431,7 +4431,7 @@ namespace Common_Core.Model.SzenarioDaten
                 getSetzungAnsparjahre(), Zahlungsweise.Jahrlich);
 
             ZeitdatenService zeitdatenServiceCP = new ZeitdatenService(inputZDCP);
-            OutputZeitdaten ozdCP = zeitdatenServiceCP.getOutputZeitdaten();
+            IOutputZeitdaten ozdCP = zeitdatenServiceCP.getOutputZeitdaten();
             int maxBeitragsZahlungsdauerPA = ozdCP.getAnzahlJahreAnsparphase();
             if (!isBeitragsZahlungsdauerKuerzenPA())
             {

@@ -49,7 +49,7 @@ namespace Common_Core.UserConfig.Util
         public static int determineCommonBeraterdatenVersion()
         {
             int version = -1;
-            String dataPath = ConfigManager.getInstance().getApplicationSettings().getApplicationPath() + "CommonApplicationData\\Berater\\Beraterdaten.xml";
+            String dataPath = ConfigManager.getInstance().getApplicationSettings().getApplicationPath() + "CommonApplicationData" + FileUtilJN.SEPARATOR + "Berater" + FileUtilJN.SEPARATOR + "Beraterdaten.xml";
             if (FileUtilJN.existsFile(dataPath))
             {
                 XmlReaderSettings readerSettings = new XmlReaderSettings();
@@ -76,7 +76,7 @@ namespace Common_Core.UserConfig.Util
         {
             XmlDocument neueBeraterdaten = new XmlDocument();
             neueBeraterdaten.XmlResolver = null;
-            neueBeraterdaten.Load(ConfigManager.getInstance().getApplicationSettings().getApplicationPath() + "CommonApplicationData\\Berater\\Beraterdaten.xml");
+            neueBeraterdaten.Load(ConfigManager.getInstance().getApplicationSettings().getApplicationPath() + "CommonApplicationData" + FileUtilJN.SEPARATOR + "Berater" + FileUtilJN.SEPARATOR + "Beraterdaten.xml");
 
             XmlDocument eigeneBeraterdaten = new XmlDocument();
             eigeneBeraterdaten.XmlResolver = null;

@@ -1,3 +1,4 @@
+using Ruhestandsbedarf = Common_Core.Model.SzenarioDaten.Ruhestandsbedarf;
 using Common_Base.Types.Chart;
 using Common_Base.Types.Chart.Enums;
 using Common_Base.Types.Chart.Types;

@@ -142,10 +142,10 @@ namespace ZaldeNor.Steuer.Input.Kernparameter
         {
             if (bundesland != Bundesland.BAYERN && bundesland != Bundesland.BADEN_WUERTTEMBERG)
             {
-                return (decimal)0.08;
+                return (decimal)0.09;
             }
 
-            return (decimal)0.09;
+            return (decimal)0.08;
         }
 
         /// <summary>

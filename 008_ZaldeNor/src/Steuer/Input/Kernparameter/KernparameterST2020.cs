@@ -143,10 +143,10 @@ namespace ZaldeNor.Steuer.Input.Kernparameter
         {
             if (!bundesland.Equals(Bundesland.BAYERN) && !bundesland.Equals(Bundesland.BADEN_WUERTTEMBERG))
             {
-                return 0.08m;
+                return 0.09m;
             }
 
-            return 0.09m;
+            return 0.08m;
         }
 
         /// <summary>

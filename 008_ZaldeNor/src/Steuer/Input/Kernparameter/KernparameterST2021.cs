@@ -136,9 +136,9 @@ namespace ZaldeNor.Steuer.Input.Kernparameter
         public decimal getKirchensteuerSatz(Bundesland? bundesland)
         {
             if (bundesland != Bundesland.BAYERN && bundesland != Bundesland.BADEN_WUERTEMBERG)
-                return 0.08m;
+                return 0.09m;
 
-            return 0.09m;
+            return 0.08m;
         }
 
 

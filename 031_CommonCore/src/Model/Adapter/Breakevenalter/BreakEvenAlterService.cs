@@ -76,8 +76,8 @@ namespace Common_Core.Model.Adapter.Breakevenalter
         {
             // Only calendar years are kept, so the break-even age is worked out at whole-year
             // precision.
-            geburtsjahr = kunde.getPerson(vipa).getGeburtsdatum().Year;
-            rentenbeginnjahr = versorgungsweg.getRentenbeginnJahr().Year;
+            geburtsjahr = kunde.getPerson(vipa).getGeburtsdatum().getYear();
+            rentenbeginnjahr = versorgungsweg.getRentenbeginnJahr().getYear();
             nettoBeitraegeAlleJahre = versorgungsweg.getNettoBeitraege();
             // The list is held by reference, so changes to the route's benefit phase show up here.
             leistungsphase = versorgungsweg.getVersorgungsweg().getVersorgungGesamt().getLeistungsphase();

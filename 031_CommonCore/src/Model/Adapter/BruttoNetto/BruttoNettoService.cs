@@ -103,7 +103,7 @@ namespace Common_Core.Model.Adapter.BruttoNetto
 
         private decimal BerechneSozialversicherung()
         {
-            IInputSozialversicherung inputSozialversicherung = new InputSozialversicherung_BruttoNetto(input.getBerechnungsdatum().Year, output.getBrutto(), input.getBundesland(), input.getGeburtsdatum().Year,
+            IInputSozialversicherung inputSozialversicherung = new InputSozialversicherung_BruttoNetto(input.getBerechnungsdatum().getYear(), output.getBrutto(), input.getBundesland(), input.getGeburtsdatum().getYear(),
                     input.getStatusKrankenversicherung(), input.getBerufsgruppe(), input.getPflichtversorgung(), input.isKinder(), input.getBeitragKVPV(), input.getSteuerklasse());
             SozialversicherungService sozService = new SozialversicherungService(inputSozialversicherung);
 

@@ -1,24 +1,16 @@
 using System;
-using Common_Base.Lang;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Module;
 using EvraRia.Util;
 using Common_Core.Model.Kundendaten;
-using Common_Core.Model.BaseData.CommonKernparameter;
 using Common_Core.Model.Personendaten;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 using Common_Base_Calc.Util;
-using Common_Core.Model.Personendaten.Lohndaten.Abzuege;
 using Common_Core.UserConfig;
-using Common_Core.Model.Personendaten.Sozialversicherungsdaten;
-using Common_Core.Model.Personendaten.Kindergeld;
 using Common_Base_Calc.Types.Personendaten.Interfaces;
 using Common_Base_Calc.Types.Finance;
-using Common_Base_Calc.Constants;
-using Common_Core.Model.Comparator;
 using ZaldeNor.Lohnsteuer.Input;
-using ZaldeNor.Lohnsteuer.Util;
 using ZaldeNor.Steuer.Input.Kernparameter;
 using ZaldeNor.Sozialversicherung.Input.Base;
 
@@ -39,8 +31,8 @@ namespace Common_Core.Model.Adapter.Lohnsteuer
         private decimal absetzbarerBeitragKPV;
         private decimal bruttoeinkommen;
         /// <summary>
-        /// For monthly payment, annual values are divided by 1 here and the monthly limit is scaled
-        /// by 12. For yearly payment, the constructor swaps these values.
+        /// For yearly payment, annual values are divided by 1 here and the monthly limit is scaled
+        /// by 12. For monthly payment, the constructor swaps these values.
         /// </summary>
         int faktor = 1;
         int faktorInvert = 12;
@@ -60,7 +52,7 @@ namespace Common_Core.Model.Adapter.Lohnsteuer
             zahlungsweise = zahlungsweise1;
             useDefaultBrutto = useDefaultBrutto1;
 
-            if (zahlungsweise.Equals(Zahlungsweise.JAEHRLICH))
+            if (zahlungsweise.Equals(Zahlungsweise.MONATLICH))
             {
                 faktor = 12;
                 faktorInvert = 1;

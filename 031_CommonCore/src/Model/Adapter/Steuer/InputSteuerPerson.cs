@@ -5,7 +5,7 @@ using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Finance;
 using Common_Core.Model.Kundendaten;
-using Common_Core.Model.Personendaten.Grunddaten;
+using Common_Core.Model.Personendaten;
 using Common_Core.Model.Personendaten.Versorgungssituation;
 using Common_Core.Module;
 using EvraRia.Collection;

@@ -64,7 +64,7 @@ namespace Common_Core.Model.Adapter.Steuer
             // Remembered because every run inside the loop forces a known taxable income off; it
             // is put back after the loop.
             bool zveIsKnown = input.isZVEBekannt();
-            Abgeltungssteuertarif abgeltungssteuertarif;
+            Abgeltungssteuertarif abgeltungssteuertarif = Abgeltungssteuertarif.OHNE_ABZUEGE;
             bool mitKirchensteuer = input.getPersonVI().isKirchensteuerpflichtig();
             // For a married couple church tax applies if either partner pays it, not only the
             // first person.

@@ -263,7 +263,7 @@ namespace Common_Core.Model.Adapter.Steuer
             input.setKindergeld(0m);
             input.setKinderfreibetrag(0m);
             var outputSteuer = new OutputSteuer();
-            var calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, riester, verb: true);
+            var calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, riester, true);
             calculatorSteuer.calculate();
             if (input.getKindergeldberechigteKinder().size() > 0)
             {
@@ -279,7 +279,7 @@ namespace Common_Core.Model.Adapter.Steuer
                 {
                     num = i + 1;
                     input.setKinderfreibetrag(getKinderfreibetraege(num));
-                    calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, riester, verb: true);
+                    calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, riester, true);
                     calculatorSteuer.calculate();
                     var jahressteuer2 = outputSteuer.getJahressteuer();
                     var num4 = num2 - getSummeKindergeld(num);
@@ -302,7 +302,7 @@ namespace Common_Core.Model.Adapter.Steuer
                 input.setKinderfreibetrag(getKinderfreibetraege(num));
                 // The final run overwrites outputSteuer, so the returned figures match the chosen
                 // split.
-                calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, riester, verb: true);
+                calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, riester, true);
                 calculatorSteuer.calculate();
             }
 
@@ -377,7 +377,7 @@ namespace Common_Core.Model.Adapter.Steuer
             var kindergeld = input.getKindergeld();
             input.setKindergeld(0m);
             var outputSteuer = new OutputSteuer();
-            var calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, mitRiester, verb: true);
+            var calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, mitRiester, true);
             calculatorSteuer.calculate();
             decimal num2 = 0m;
             // Both partners liable: the first person's state rate applies to the full joint tax.
@@ -403,14 +403,14 @@ namespace Common_Core.Model.Adapter.Steuer
                         // Church tax is zeroed for the separate runs so it does not lower the tax
                         // used for the split; it is restored after.
                         input.setKirchensteuer(0m);
-                        input.setZVEBekannt(verb: true);
+                        input.setZVEBekannt(true);
                         input.setZVEBekanntWert(outputSteuer.getSummeEinkuenfteVI());
                         var outputSteuer2 = new OutputSteuer();
-                        calculatorSteuer = new CalculatorSteuer(input, outputSteuer2, abgeltungssteuertarif, riester: false, verb: false);
+                        calculatorSteuer = new CalculatorSteuer(input, outputSteuer2, abgeltungssteuertarif, false, false);
                         calculatorSteuer.calculate();
                         var outputSteuer3 = new OutputSteuer();
                         input.setZVEBekanntWert(outputSteuer.getSummeEinkuenftePA());
-                        calculatorSteuer = new CalculatorSteuer(input, outputSteuer3, abgeltungssteuertarif, riester: false, verb: false);
+                        calculatorSteuer = new CalculatorSteuer(input, outputSteuer3, abgeltungssteuertarif, false, false);
                         calculatorSteuer.calculate();
                         input.setZVEBekannt(zVEBekannt);
                         input.setZVEBekanntWert(zVEBekanntWert);
@@ -511,7 +511,7 @@ namespace Common_Core.Model.Adapter.Steuer
             input.setKindergeld(0m);
             input.setKinderfreibetrag(getKinderfreibetraege(input.getKindergeldberechigteKinder().size()));
             var outputSteuer = new OutputSteuer();
-            var calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, output.isRiester(), verb: true);
+            var calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, output.isRiester(), true);
             calculatorSteuer.calculate();
             // The exemption threshold is doubled for married filers.
             var num = kernparameter.getSolidaritaetszuschlagFreibetragsgrenze();

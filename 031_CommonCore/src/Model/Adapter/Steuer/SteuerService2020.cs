@@ -1,5 +1,4 @@
 namespace Common_Core.Model.Adapter.Steuer {
-    using common;
     using System;
     using ZaldeNor.Steuer.Input;
     using ZaldeNor.Steuer.Input.Kernparameter;
@@ -9,7 +8,6 @@ namespace Common_Core.Model.Adapter.Steuer {
     using Common_Base_Calc.Types.Personendaten.Interfaces;
     using EvraRia.Collection.Interfaces;
     using EvraRia.Util;
-    using Common_Core.Steuer;
 
     public class SteuerService2020 : ISteuerService {
         private readonly IInputSteuer input;

@@ -1,5 +1,4 @@
 using System;
-using ZaldeNor.Pflegeversicherung.Statusnormal.ArbeitnehmerArbeitgeber;
 
 using ZaldeNor.Vorsorgeaufwendungen.AD2004;
 

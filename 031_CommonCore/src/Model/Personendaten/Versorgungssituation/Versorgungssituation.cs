@@ -5,7 +5,6 @@ using EvraRia.Collection.Interfaces;
 using Common_Base.Delegates;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Basisdaten;
-using Common_Core.Model.Personendaten.Kunden;
 using Common_Core.Basisklassen;
 using Common_Core.Util;
 

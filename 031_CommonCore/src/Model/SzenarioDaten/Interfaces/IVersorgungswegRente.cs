@@ -1,7 +1,6 @@
 using ZaldeNor.Calc_Base_Versorgungswege.OutPut;
 using Common_Base;
 using Common_Base.Delegates;
-using Common_Base_Calc.Input;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Finance;
 using Common_Core.Model.Kundendaten;

@@ -1,12 +1,9 @@
 using EvraRia.Util;
-using EvraRia.Collections;
 using System;
 using Common_Base;
 using Common_Base.Application;
 using Common_Core.Basisklassen;
 using Common_Base_Calc.Types.Enums;
-using Common_Base.Higher_Types.Container;
-using Common_Core.Model.SzenarioDaten.Sonstiges;
 
 namespace Common_Core.Model.SzenarioDaten.Tariffinder
 {

@@ -1,9 +1,7 @@
 using System;
 using ZaldeNor.Sozialversicherung.Input.Base;
 using Common_Base.Application;
-using Common_Base.Beitrag.Enum;
 using Common_Base.Config;
-using Common_Base.Finance;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Finance;
 using Common_Core.Model.Adapter.Lohnsteuer;

@@ -1,4 +1,3 @@
-using Common_Core.Model.Calc.BAV.Output;
 
 namespace Common_Core.Model.Adapter.BAV.Output {
     /// <summary>OutputBAV_Umwandlung</summary>

@@ -57,7 +57,7 @@ namespace Common_Core.Model.Adapter.BAV.Rechner
             // Wage tax is only computed above the mini-job limit of the calculation year; at or
             // below it the tax total stays zero.
             if (steuerBrutto > KernparameterSV
-                .getKernparameter(inputBAV.getBerechnungsDatum().Year)
+                .getKernparameter(inputBAV.getBerechnungsDatum().getYear())
                 .getMinijobgrenze())
             {
                 ILohnsteuerInput inputLst = inputBAV.getInputLohnsteuer();

@@ -5,7 +5,6 @@ using Common_Base_Calc.Util;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.Personendaten.Versorgungssituation;
 using Common_Base.Application;
-using Common_Base.Db.Connection;
 using Common_Base.Enums;
 using ZaldeNor.Sozialversicherung.Input;
 using ZaldeNor.Sozialversicherung.Input.Base;

@@ -1,5 +1,3 @@
-using Common_Core.Model.BaseData.Interfaces;
-using Common_Core.Model.Comparator;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.Personendaten;
 using Common_Core.Module;
@@ -10,7 +8,6 @@ using EvraRia.Util;
 using Common_Base_Calc.Types.Finance;
 using Common_Base_Calc.Types.Personendaten.Interfaces;
 using Common_Base_Calc.Util;
-using Common_Base_Calc.Constants;
 using Common_Core.Model.Personendaten.Versorgungssituation;
 using Common_Core.UserConfig;
 using ZaldeNor.Sozialversicherung.Input.Base;

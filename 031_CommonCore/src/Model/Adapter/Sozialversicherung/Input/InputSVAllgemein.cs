@@ -1,12 +1,9 @@
 using EvraRia.Util;
-using Common_Core.Model.BaseData;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Module;
 using Common_Base_Calc.Types;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Util;
-using Common_Base_Calc.Constants;
-using Common_Core.Model.Personendaten.Lohndaten.Einnahmepositionen;
 using Common_Core.UserConfig;
 
 namespace Common_Core.Model.Adapter.Sozialversicherung.Input

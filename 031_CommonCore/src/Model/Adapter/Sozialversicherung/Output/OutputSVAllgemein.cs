@@ -1,7 +1,6 @@
 using EvraRia.Util;
 using Common_Base.Application;
 using Common_Core.UserConfig;
-using Common_Core.Model.BaseData;
 using Common_Base_Calc.Types;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Util;

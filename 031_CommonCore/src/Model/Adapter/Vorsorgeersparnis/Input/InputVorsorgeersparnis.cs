@@ -1,5 +1,4 @@
 using ZaldeNor.GRV.Input;
-using ZaldeNor.Pflegeversicherung.Statusnormal.ArbeitnehmerArbeitgeber;
 using ZaldeNor.Steuer.Input;
 using ZaldeNor.Vorsorgeersparnis.Input;
 using Common_Base.Application;
