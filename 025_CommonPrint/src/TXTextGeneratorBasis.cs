@@ -7,7 +7,6 @@ using TXTextControl;
 using Infragistics.Win.UltraWinChart;
 
 using Common_Base.Application;
-using Common_Base.Common;
 using Common_Base.Config;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types;

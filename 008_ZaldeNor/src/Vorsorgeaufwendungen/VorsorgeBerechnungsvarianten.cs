@@ -8,6 +8,7 @@ namespace ZaldeNor.Vorsorgeaufwendungen {
         // Further names for the values above, as the callers use them: without and with the
         // basic pension in the best-of check, and the basic pension taken once without a check.
         OHNE_BASISRENTE = VARIANTE1,
+        OhneBasisrente = VARIANTE1,
         MIT_BASISRENTE = VARIANTE2,
         mitBasisrenten = VARIANTE2,
         MIT_BASISRENTE_NUR_EINMAL = VARIANTEALT,

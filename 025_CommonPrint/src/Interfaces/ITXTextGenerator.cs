@@ -2,7 +2,6 @@ using System;
 using System.Windows.Forms;
 using EvraRia.Util;
 using TXTextControl;
-using TXTextControl.DocumentServer;
 
 namespace Common_Print.Interfaces
 {

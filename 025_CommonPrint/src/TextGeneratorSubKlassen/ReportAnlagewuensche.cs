@@ -2,7 +2,7 @@ using Common_Base_Calc.Types;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.SzenarioDaten;
-using Common_Core.Model.SzenarioDaten.Anlagewuensche;
+using static Common_Core.Model.SzenarioDaten.Anlagewuensche;
 using Common_Core.Util;
 using Common_Print.Components.Schichtenmodell;
 using Common_Print.TextGenerators;

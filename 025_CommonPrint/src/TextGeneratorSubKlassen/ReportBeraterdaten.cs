@@ -1,19 +1,10 @@
 using System;
-using Common_Base.Types.TX_Text;
 using Common_Base.Enums;
 using Common_Base.Types;
-using Common_Base.Types.TXText;
-using Common_Base.Misc;
 using Common_Print.TextGenerators;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Beraterdaten;
 using Common_Core.UserConfig;
-using Common_Core.Model.Beraterdaten.Mehrfachagent;
-using Common_Core.Model.Beraterdaten.Versicherungsvertreter;
-using Common_Core.Model.Beraterdaten.Versicherungsvertreter341;
-using Common_Core.Model.Beraterdaten.Versicherungsberater;
-using Common_Core.Model.Beraterdaten.Ausschliesslichkeitsvertreter;
-using Common_Core.Model.Beraterdaten.Makler;
 
 namespace Common_Print.TextGeneratorSubKlassen
 {

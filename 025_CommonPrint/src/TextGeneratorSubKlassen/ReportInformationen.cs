@@ -12,8 +12,6 @@ using Common_Base.Application;
 using Common_Base.Enums;
 using Common_Base_Calc.Types.Finance;
 using Common_Base_Calc.Types.Enums;
-using Common_Base.Exceptions;
-using Common_Base.Util.Windows;
 using ZaldeNor.Sozialversicherung.Input.Base;
 using ZaldeNor.GRV.Input;
 using Common_Core.Model.Adapter.GRV.Input;

@@ -6,7 +6,6 @@ using Common_Core.Model.Adapter.Sozialversicherung.Input;
 using Common_Core.Model.Adapter.Steuer;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.Personendaten;
-using Common_Core.Model.Personendaten.Einnahmen;
 using Common_Core.Model.Personendaten.Versorgungssituation;
 using Common_Core.Module;
 using EvraRia.Util;

@@ -4,7 +4,6 @@ using Common_Base.Enums;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Personendaten.Interfaces;
 using Common_Core.Model.Personendaten;
-using Common_Core.Model.Personendaten.Einnahmen;
 using Common_Core.Model.Personendaten.Versorgungssituation;
 using Common_Core.Module;
 using EvraRia.Util;

@@ -13,10 +13,6 @@ using ZaldeNor.Versorgungsluecke.Input;
 using ZaldeNor.Versorgungsluecke.Output;
 using Common_Core.Model.Adapter.Versorgungsluecke;
 using Common_Core.Model.Adapter.Versorgungsluecke.Input;
-using ZaldeNor.Rentenbedarf.Input;
-using Common_Core.Model.Adapter.Rentenbedarf;
-using Common_Core.Model.Adapter.Rentenbedarf.Input;
-using ZaldeNor.Rentenbedarf.Output;
 using Common_Core.Model.SzenarioDaten;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Util;
@@ -28,7 +24,6 @@ using EvraRia.Collection.Interfaces;
 using EvraRia.Util;
 using Common_Base_Calc.Types.Finance;
 using Common_Core.Model.Adapter.Steuer;
-using Common_Core.Model.Adapter.Steuer.Input;
     
 #endregion
 

@@ -8,7 +8,6 @@ using Common_Base.Config;
 using Common_Base.Enums;
 using Common_Base.Types.Finance;
 using Common_Core.Model.Adapter.Steuerersparnis.Input;
-using Common_Core.Model.Adapter.Steuerersparnis.Output;
 using Common_Core.Model.Adapter.Steuerersparnis;
 using Common_Core.Model.Adapter.Sozialversicherung.Input;
 using Common_Core.Model.Adapter.Sozialversicherung.Output;

@@ -27,7 +27,6 @@ using ZaldeNor.Sozialversicherung.Output;
 using Infragistics.Win;
 using Infragistics.Win.UltraWinChart;
 using System.Drawing;
-using Common_Core.Model.Berechnungsparameter;
 
 #endregion
 
@@ -64,7 +63,7 @@ namespace Common_Print.TextGenerators
             // with setKunde takes precedence.
             if (kunde == null)
             {
-                IAppContextData ac = AppContextProvider.getApplicationContext();
+                IAppContextData ac = (IAppContextData)AppContextProvider.getApplicationContext();
                 kunde = ac.getKunde();
             }
 
@@ -496,7 +495,7 @@ namespace Common_Print.TextGenerators
                 };
                 chart.setData(weg.getNettoBeitraegeProzent(vipa), weg.getZinsenProzent(vipa), weg.getSteuerErsparnisProzent(vipa), sonstigeFoerderung, legendeTexte,
                     weg.getArbeitgeberFoerderungProzent(vipa), hatAGZuschuss, true);
-                chart.setReportChart(PrintSettings.getInstance().getGrafikfarbe() == GraphicsColor.BLACK);
+                chart.setReportChart(PrintSettings.getInstance().getGrafikfarbe() == GraphicsColor.FARBE);
 
                 // An invisible chart is replaced by an empty image, so the placeholder is cleared
                 // and not left with template text.
@@ -997,7 +996,7 @@ namespace Common_Print.TextGenerators
                 // off.
                 chart.setData(weg.getNettoBeitraegeProzent(vipa), weg.getZinsenProzent(vipa), weg.getSteuerErsparnisProzent(vipa), weg.getSonstigeFoerderung(vipa), legendeTexte, 0,
                     false, true);
-                chart.setReportChart(PrintSettings.getInstance().getGrafikfarbe() == GraphicsColor.BLACK);
+                chart.setReportChart(PrintSettings.getInstance().getGrafikfarbe() == GraphicsColor.FARBE);
 
                 if (chart.Visible)
                 {

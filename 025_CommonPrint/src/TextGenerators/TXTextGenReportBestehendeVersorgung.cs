@@ -40,7 +40,7 @@ namespace Common_Print.TextGenerators
                 // The partner table is only generated and shown for married customers.
                 if (getKunde().isVerheiratet())
                 {
-                    generateVersorgungschicht(VIPA.PERSON, "1");
+                    generateVersorgungschicht(VIPA.PA, "1");
                 }
                 hideTxCTextConditional("<var1SchichtPAStart>", "<var1SchichtPAEnde>", !getKunde().isVerheiratet());
             }
@@ -53,7 +53,7 @@ namespace Common_Print.TextGenerators
                 generateVersorgungschicht(VIPA.VERSORGUNG, "2");
                 if (getKunde().isVerheiratet())
                 {
-                    generateVersorgungschicht(VIPA.PERSON, "2");
+                    generateVersorgungschicht(VIPA.PA, "2");
                 }
                 hideTxCTextConditional("<var2SchichtPAStart>", "<var2SchichtPAEnde>", !getKunde().isVerheiratet());
             }
@@ -66,7 +66,7 @@ namespace Common_Print.TextGenerators
                 generateVersorgungschicht(VIPA.VERSORGUNG, "3");
                 if (getKunde().isVerheiratet())
                 {
-                    generateVersorgungschicht(VIPA.PERSON, "3");
+                    generateVersorgungschicht(VIPA.PA, "3");
                 }
                 hideTxCTextConditional("<var3SchichtPAStart>", "<var3SchichtPAEnde>", !getKunde().isVerheiratet());
             }

@@ -69,7 +69,14 @@ namespace Common_Core.Model.SzenarioDaten
             /// uses JA and NEIN, and the rest use SEHR_WICHTIG and WENIGER_WICHTIG. NICHT_GESETZT
             /// means unanswered.
             /// </summary>
-            RENTE, KAPITAL, SEHR_WICHTIG, WENIGER_WICHTIG, JA, NEIN, NICHT_GESETZT, RENTEUNDKAPITAL
+            RENTE, KAPITAL, SEHR_WICHTIG, WENIGER_WICHTIG, JA, NEIN, NICHT_GESETZT, RENTEUNDKAPITAL,
+
+            // Further names for the values above, as the report (025 ReportAnlagewuensche) uses them.
+            AUSZAHLUNG_IN_RENTE = RENTE,
+            AUSZAHLUNG_IN_KAPITAL = KAPITAL,
+            AUSZAHLUNG_IN_RENTE_UND_KAPITAL = RENTEUNDKAPITAL,
+            FOERDERUNG_WICHTIGER_ALS_FLEXIBILITAET = JA,
+            FOERDERUNG_NICHT_WICHTIGER_ALS_FLEXIBILITAET = NEIN
         }
 
         #region Getter/Setter
