@@ -78,7 +78,7 @@ Friend NotInheritable Class FKP_Handler
             .GuaranteedPeriod = quoteInput.GuaranteedPeriod
             .AgeOrTerm = quoteInput.DurationCode 'see namespace for use of shorts as enums.
             .RetAge = quoteInput.RetirementAgeOrTerm.ToString()
-            .Fundgrowth = quoteInput.FundGrowthRateText.PercentToDecimal.ToDouble
+            .Fundgrowth = Decimal.ToDouble(quoteInput.FundGrowthRateText.PercentToDecimal)
             .GrowthSelection = CType(quoteInput.FundGrowthGroup, Integer)
             .SPremTopUp1Mth = quoteInput.SinglePremiumTopUp1Mth.ToString()
             .SPremTopUp1 = quoteInput.SinglePremiumTopUp1.ToString()

@@ -5,6 +5,7 @@ Imports Rules = SyraNor.Quotes.TalriLia.Products.GFV
 Imports System.IO
 Imports SyraNor.Quotes.QuariNia.Products.GFV
 Imports SyraNor.Quotes.QuariNia.Enums
+Imports PremiumFrequency = SyraNor.Quotes.QuariNia.Enums.eFrequency
 Imports SyraNor.Quotes.QuariNia.Printing
 Imports SyraNor.Quotes.QuariNia.Contacts
 Imports SyraNor.Quotes.QuariNia.Settings

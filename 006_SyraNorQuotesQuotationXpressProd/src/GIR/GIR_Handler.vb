@@ -32,7 +32,7 @@ Namespace GIR
             ' Limits apply only to a premium basis with an entered amount. Otherwise both limits
             ' are 0.
             If quoteInput.CalculationBasis = eCalculationBasis.Premium AndAlso quoteInput.CalculationBasisAmount > 0 Then
-                Dim quoteCalculator As Calculator = GIR_Handler.GetCalculator(settings)
+                Dim quoteCalculator As MivoTec.GIRCalcEngine.Calculator = GIR_Handler.GetCalculator(settings)
                 ' The input is changed in place. The basis is switched to Period for the probe
                 ' runs and put back after both runs.
                 Dim quoteBasis = quoteInput.CalculationBasis 'Save the current calculation basis and temporary get the deferred period results
@@ -71,14 +71,14 @@ Namespace GIR
         End Sub
 
         Public Shared Function Calculate(ByVal quoteInput As GIR_Input, ByVal settings As ConfigSettings) As GIR_Quote
-            Dim valberelCalculator As Calculator = GIR_Handler.GetCalculator(settings)
+            Dim valberelCalculator As MivoTec.GIRCalcEngine.Calculator = GIR_Handler.GetCalculator(settings)
 
             Return GIR_Handler.Calculate(valberelCalculator, quoteInput, settings)
         End Function
 
         Public Shared Function Print(ByVal quoteInput As GIR_Input, ByVal brokerData As Broker, ByVal printInfo As PrintOptions, ByVal settings As ConfigSettings) As GIR_PrintOutput
             Dim quoteResults As New GIR_PrintOutput
-            Dim valberelCalculator As Calculator = GIR_Handler.GetCalculator(settings)
+            Dim valberelCalculator As MivoTec.GIRCalcEngine.Calculator = GIR_Handler.GetCalculator(settings)
             Dim quote As GIR_Quote = GIR_Handler.Calculate(valberelCalculator, quoteInput, settings)
 
             ' Merging of product and fund PDFs is turned off for Log_in_later before any printing.
@@ -119,7 +119,7 @@ Namespace GIR
 
 #Region "Private Shared Methods"
 
-        Private Shared Sub SetupCalculator(ByVal quoteCalculator As Calculator, ByVal quoteInput As GIR_Input)
+        Private Shared Sub SetupCalculator(ByVal quoteCalculator As MivoTec.GIRCalcEngine.Calculator, ByVal quoteInput As GIR_Input)
             'Probably check what input we get and initialize the calc
             quoteCalculator.NumberAge = quoteInput.LifeAssured.DateOfBirth.Value.ToString("dd-MM-yyyy")
             quoteCalculator.FundSelected = quoteInput.FundId
@@ -159,10 +159,10 @@ Namespace GIR
             quoteCalculator.IsGuaranteed = True
             quoteCalculator.IsRurup = False
             quoteCalculator.IsTrailer = quoteInput.IsTrailer
-            quoteCalculator.InitialCommissionPercentage = quoteInput.BrokerCommissionCode
+            quoteCalculator.InitialCommissionPercentage = GetInitialCommission(quoteInput.BrokerCommissionCode)
         End Sub
 
-        Private Shared Function GetQuoteOutput(ByVal quoteCalculator As Calculator, ByVal quoteInput As GIR_Input) As GIR_Output
+        Private Shared Function GetQuoteOutput(ByVal quoteCalculator As MivoTec.GIRCalcEngine.Calculator, ByVal quoteInput As GIR_Input) As GIR_Output
             'Grab the calculated data
             'Pass it over to the UI
             Dim quoteOutput As New GIR_Output
@@ -193,7 +193,7 @@ Namespace GIR
             Return quoteOutput
         End Function
 
-        Private Shared Function Calculate(ByVal quoteCalculator As Calculator, ByVal quoteInput As GIR_Input, ByVal settings As ConfigSettings) As GIR_Quote
+        Private Shared Function Calculate(ByVal quoteCalculator As MivoTec.GIRCalcEngine.Calculator, ByVal quoteInput As GIR_Input, ByVal settings As ConfigSettings) As GIR_Quote
             Dim quote As New GIR_Quote
             Dim proccedWithCalculation As Boolean = True
             Dim fourkPerMinPremium As Double
@@ -227,14 +227,36 @@ Namespace GIR
             Return quote
         End Function
 
-        Private Shared Function GetCalculator(ByVal settings As ConfigSettings) As Calculator
-            Dim calculator As New Calculator
+        Private Shared Function GetCalculator(ByVal settings As ConfigSettings) As MivoTec.GIRCalcEngine.Calculator
+            Dim calculator As New MivoTec.GIRCalcEngine.Calculator
             calculator.RatesDBName = Path.GetFileName(settings.RatesDatabaseFile)
             calculator.RatesDBPath = Path.GetDirectoryName(settings.RatesDatabaseFile)
 
             calculator.RatesDBPassword = "RATES_DB_PASSWORD_PLACEHOLDER"
 
             Return calculator
+        End Function
+
+        ''' <summary>
+        ''' The engine prices GIR by its initial-commission levels (1.5, 1.0, 0.5, 0.35 and 0.15 of
+        ''' the premium, or none), which the screen offers, highest first, as VP, NP, DP, HP and the
+        ''' bank option SAB. KP (no commission) and any other code pass on unchanged.
+        ''' </summary>
+        Private Shared Function GetInitialCommission(ByVal code As QuariNia.Enums.CommissionOptions) As DataAccess.Enumerators.CommissionOptions
+            Select Case code
+                Case QuariNia.Enums.CommissionOptions.VP
+                    Return DataAccess.Enumerators.CommissionOptions.COMM_LOC_1_5_IC
+                Case QuariNia.Enums.CommissionOptions.NP
+                    Return DataAccess.Enumerators.CommissionOptions.COMM_LOC_1_0_IC
+                Case QuariNia.Enums.CommissionOptions.DP
+                    Return DataAccess.Enumerators.CommissionOptions.COMM_LOC_0_5_IC
+                Case QuariNia.Enums.CommissionOptions.HP
+                    Return DataAccess.Enumerators.CommissionOptions.COMM_LOC_0_35_IC
+                Case QuariNia.Enums.CommissionOptions.SAB
+                    Return DataAccess.Enumerators.CommissionOptions.COMM_LOC_0_15_IC
+                Case Else
+                    Return CType(code, DataAccess.Enumerators.CommissionOptions)
+            End Select
         End Function
 
         Private Shared Function PremiumRound(ByVal premium As Double) As Double

@@ -30,7 +30,7 @@ Namespace GNB
         '
         '*********************************************************************
         Public Shared Function Calculate(ByVal quoteInput As GNB_Input, ByVal settings As ConfigSettings) As GNB_Quote  '40154
-            Dim quoteCalculator As Calculator = GetCalculator(settings)
+            Dim quoteCalculator As MivoTec.GenCalcEngine.Calculator = GetCalculator(settings)
             Return Calculate(quoteCalculator, quoteInput, settings)
         End Function
 
@@ -43,7 +43,7 @@ Namespace GNB
         Public Shared Function Print(ByVal quoteInput As GNB_Input, ByVal brokerData As Broker, ByVal printInfo As PrintOptions, ByVal settings As ConfigSettings) As GNB_PrintOutput
             Dim quoteOutput As New GNB_PrintOutput
 
-            Dim quoteCalculator As Calculator = GetCalculator(settings)
+            Dim quoteCalculator As MivoTec.GenCalcEngine.Calculator = GetCalculator(settings)
             ' Print reuses this calculator for PrintQuoteGNB, so the printed figures come from the
             ' same engine run as the returned quote.
             Dim quote As GNB_Quote = Calculate(quoteCalculator, quoteInput, settings)
@@ -66,7 +66,7 @@ Namespace GNB
             Return quoteOutput
         End Function
 
-        Private Shared Sub SetupCalculator(ByVal quoteCalculator As Calculator, ByVal quoteInput As GNB_Input)
+        Private Shared Sub SetupCalculator(ByVal quoteCalculator As MivoTec.GenCalcEngine.Calculator, ByVal quoteInput As GNB_Input)
             quoteCalculator.ProductType = quoteInput.ProductId
             ' The engine takes dates as "dd-MM-yyyy" text. Date of birth and start date must be
             ' set, because .Value is read unconditionally.
@@ -167,7 +167,7 @@ Namespace GNB
             End If
         End Sub
 
-        Private Shared Function GetQuoteOutput(ByVal quoteCalculator As Calculator, ByVal quoteInput As GNB_Input) As GNB_Output
+        Private Shared Function GetQuoteOutput(ByVal quoteCalculator As MivoTec.GenCalcEngine.Calculator, ByVal quoteInput As GNB_Input) As GNB_Output
             Dim quoteOutput As New GNB_Output
             ' FundGrowthRate is used directly as the growth-rate index into the projected result
             ' arrays.
@@ -233,7 +233,7 @@ Namespace GNB
         ''' Validation runs only when business rules are on. The engine runs only for valid input,
         ''' so Output stays unset when the input is rejected.
         ''' </summary>
-        Private Shared Function Calculate(ByVal quoteCalculator As Calculator,
+        Private Shared Function Calculate(ByVal quoteCalculator As MivoTec.GenCalcEngine.Calculator,
                                             ByVal quoteInput As GNB_Input,
                                             ByVal settings As ConfigSettings) As GNB_Quote
             Dim quote As New GNB_Quote
@@ -246,9 +246,8 @@ Namespace GNB
                 isValid = quote.InputValidationResult.IsValid
             End If
 
-            ' This combination is blocked even with business rules off. The check compares the
-            ' enum name as text, so renaming the TenPercent member silently disables it.
-            If isValid AndAlso quoteInput.WOPBenefit.IndexationRate.ToString = "TenPercent" AndAlso quoteInput.LifeAssured.OccupationDetails.OccupationClass = 10 Then
+            ' This combination is blocked even with business rules off.
+            If isValid AndAlso quoteInput.WOPBenefit.IndexationRate = QuariNia.Enums.WOPIndexation.TenPercent AndAlso quoteInput.LifeAssured.OccupationDetails.OccupationClass = 10 Then
                 Dim str_errmsg As String = "Aus technischen Gründen steht dieser Service zur Zeit nicht zur Verfügung.<br> Bitte versuchen Sie es zu einem späteren Zeitpunkt noch einmal. Wir bedanken uns für Ihr Verständnis.10-10"
                 quote.InputValidationResult.IsValid = False
                 ' The message is attached to the PolicyStartDate field with code 111.
@@ -273,8 +272,8 @@ Namespace GNB
             Return quote
         End Function
 
-        Private Shared Function GetCalculator(ByVal settings As ConfigSettings) As Calculator
-            Dim quoteCalculator As New Calculator()
+        Private Shared Function GetCalculator(ByVal settings As ConfigSettings) As MivoTec.GenCalcEngine.Calculator
+            Dim quoteCalculator As New MivoTec.GenCalcEngine.Calculator()
             ' The rates database path is split into a file name and a directory, because the
             ' engine takes them separately.
             quoteCalculator.RatesDBName = IO.Path.GetFileName(settings.RatesDatabaseFile)

@@ -349,10 +349,9 @@ Namespace GNP
         runCalculator = quote.InputValidationResult.IsValid
       End If
 
-      ' The WOP indexation is compared by enum name, so renaming that member stops this
-      ' combination with occupation class 10 from being rejected. The rejection is reported
-      ' against PolicyStartDate with code 111.
-      If runCalculator AndAlso quoteInput.WOPBenefit.IndexationRate.ToString = "TenPercent" AndAlso quoteInput.LifeAssured.OccupationDetails.OccupationClass = 10 Then
+      ' Ten percent WOP indexation with occupation class 10 is rejected, reported against
+      ' PolicyStartDate with code 111.
+      If runCalculator AndAlso quoteInput.WOPBenefit.IndexationRate = QuariNia.Enums.WOPIndexation.TenPercent AndAlso quoteInput.LifeAssured.OccupationDetails.OccupationClass = 10 Then
         Dim strMessage As String = "Aus technischen Gründen steht dieser Service zur Zeit nicht zur Verfügung.<br> Bitte versuchen Sie es zu einem späteren Zeitpunkt noch einmal. Wir bedanken uns für Ihr Verständnis.10-10"
         quote.InputValidationResult.IsValid = False
         quote.InputValidationResult.Messages.Add(New QuariNia.Validation.ValidationMessage("PolicyStartDate", 111, strMessage, QuariNia.Validation.ErrorSeverity.Error))

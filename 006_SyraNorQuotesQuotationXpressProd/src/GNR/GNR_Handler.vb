@@ -28,7 +28,7 @@ Namespace GNR
         ''' The returned quote carries validation results only when ApplyBusinessRules is set.
         ''' </summary>
         Public Shared Function Calculate(ByVal quoteInput As GNR_Input, ByVal settings As ConfigSettings) As GNR_Quote
-            Dim quoteCalculator As Calculator = GetCalculator(settings)
+            Dim quoteCalculator As MivoTec.GNRCalcEngine.Calculator = GetCalculator(settings)
             Return Calculate(quoteCalculator, quoteInput, settings)
         End Function
 
@@ -41,7 +41,7 @@ Namespace GNR
         Public Shared Function Print(ByVal quoteInput As GNR_Input, ByVal brokerData As Broker, ByVal printInfo As PrintOptions, ByVal settings As ConfigSettings) As GNR_PrintOutput
             Dim printOut As New GNR_PrintOutput
 
-            Dim quoteCalculator As Calculator = GetCalculator(settings)
+            Dim quoteCalculator As MivoTec.GNRCalcEngine.Calculator = GetCalculator(settings)
             ' The same calculator is passed to the print engine after it has run, so printing
             ' works from the state of this calculation.
             Dim quoteOutput As GNR_Quote = Calculate(quoteCalculator, quoteInput, settings)
@@ -192,7 +192,7 @@ Namespace GNR
 
         End Sub
 
-        Private Shared Function GetQuoteOutput(ByVal quoteCalculator As Calculator, ByVal quoteInput As GNR_Input) As GNR_Output
+        Private Shared Function GetQuoteOutput(ByVal quoteCalculator As MivoTec.GNRCalcEngine.Calculator, ByVal quoteInput As GNR_Input) As GNR_Output
             Dim quoteOutput As New GNR_Output
 
             ' CShort rounds to the nearest whole number, with halves going to even. It throws
@@ -294,7 +294,7 @@ Namespace GNR
         ''' When input validation fails, the engine is not set up or run and Output is left unset.
         ''' OutputValidationResult is set only when rules apply and the input passed.
         ''' </summary>
-        Private Shared Function Calculate(ByVal quoteCalculator As Calculator, ByVal quoteInput As GNR_Input, ByVal settings As ConfigSettings) As GNR_Quote
+        Private Shared Function Calculate(ByVal quoteCalculator As MivoTec.GNRCalcEngine.Calculator, ByVal quoteInput As GNR_Input, ByVal settings As ConfigSettings) As GNR_Quote
             Dim quoteOutput As New GNR_Quote
 
             Dim isInputValid As Boolean = True

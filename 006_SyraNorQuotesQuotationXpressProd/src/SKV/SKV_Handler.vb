@@ -45,7 +45,7 @@ Namespace SKV
     Public Shared Function Calculate(ByVal quoteInput As SKV_Input, ByVal settings As ConfigSettings) As SKV_Quote
 
       ' Create VALBEREL Calculator instance and setup configured settings
-      Dim quoteCalculator As Calculator = GetCalculator(settings)
+      Dim quoteCalculator As MivoTec.SKVCalcEngine.Calculator = GetCalculator(settings)
 
       ' Perform the calculation
       Return Calculate(quoteCalculator, quoteInput, settings)
@@ -71,7 +71,7 @@ Namespace SKV
       Dim printOutput As New SKV_PrintOutput
 
       ' Create VALBEREL Calculator instance and setup configured settings
-      Dim quoteCalculator As Calculator = GetCalculator(settings)
+      Dim quoteCalculator As MivoTec.SKVCalcEngine.Calculator = GetCalculator(settings)
 
       ' Perform the calculation
       Dim quote As SKV_Quote = Calculate(quoteCalculator, quoteInput, settings)
@@ -127,7 +127,7 @@ Namespace SKV
     ''' <remarks>
     ''' </remarks>
     ''' -----------------------------------------------------------------------------
-    Private Shared Sub SetupCalculator(ByVal quoteCalculator As Calculator, ByVal quoteInput As SKV_Input)
+    Private Shared Sub SetupCalculator(ByVal quoteCalculator As MivoTec.SKVCalcEngine.Calculator, ByVal quoteInput As SKV_Input)
 
       If quoteInput.IsDualLife Then
         quoteCalculator.lifeind = 1
@@ -170,11 +170,11 @@ Namespace SKV
       End If
 
       If quoteInput.LifeAssured2.Gender = "0" Then
-        ' The engine field for life 2 is written here from life 2's gender, with "0" mapping to 1
-        ' and anything else to 0.
-        quoteCalculator.sex1 = 1
+        ' The engine's sex2 stores the opposite of what it is given, so "0" is sent as 1 and life
+        ' 2 is held as 0, as life 1 is.
+        quoteCalculator.sex2 = 1
       Else
-        quoteCalculator.sex1 = 0
+        quoteCalculator.sex2 = 0
       End If
 
       If quoteInput.LifeAssured2.IsNonSmoker Then
@@ -202,7 +202,7 @@ Namespace SKV
 
       ' Only commission code "KP" sets PartSurrs to "12". Every other code sends "0". The engine
       ' takes this value as a string.
-      If quoteInput.BrokerCommissionCode.ToString() = "KP" Then
+      If quoteInput.BrokerCommissionCode = QuariNia.Enums.CommissionOptions.KP Then
         quoteCalculator.PartSurrs = "12"
       Else
         quoteCalculator.PartSurrs = "0"
@@ -305,7 +305,7 @@ Namespace SKV
     ''' <remarks>
     ''' </remarks>
     ''' -----------------------------------------------------------------------------
-    Private Shared Function GetQuoteOutput(ByVal quoteCalculator As Calculator) As SKV_Output
+    Private Shared Function GetQuoteOutput(ByVal quoteCalculator As MivoTec.SKVCalcEngine.Calculator) As SKV_Output
 
       Dim quoteOutput As New SKV_Output
 
@@ -368,7 +368,7 @@ Namespace SKV
     ''' <remarks>
     ''' </remarks>
     ''' -----------------------------------------------------------------------------
-    Private Shared Function Calculate(ByVal quoteCalculator As Calculator, ByVal quoteInput As SKV_Input, ByVal settings As ConfigSettings) As SKV_Quote
+    Private Shared Function Calculate(ByVal quoteCalculator As MivoTec.SKVCalcEngine.Calculator, ByVal quoteInput As SKV_Input, ByVal settings As ConfigSettings) As SKV_Quote
 
       ' Starts True so that, with business rules off, the calculation always runs, and neither
       ' validation result is assigned.
@@ -453,11 +453,11 @@ Namespace SKV
     ''' <remarks>
     ''' </remarks>
     ''' -----------------------------------------------------------------------------
-    Private Shared Function GetCalculator(ByVal settings As ConfigSettings) As Calculator
+    Private Shared Function GetCalculator(ByVal settings As ConfigSettings) As MivoTec.SKVCalcEngine.Calculator
 
       ' A new engine instance per call means no inputs or results carry over from one quote to the
       ' next.
-      Dim newCalculator As New Calculator
+      Dim newCalculator As New MivoTec.SKVCalcEngine.Calculator
 
       ' Setup rates database
       newCalculator.RatesDBName = IO.Path.GetFileName(settings.RatesDatabaseFile)

@@ -5,6 +5,7 @@ Option Explicit On
 Imports modUtils = SyraNor.Quotes.BelveRa.modUtils
 Imports modExtensionMethods = SyraNor.Quotes.QuariNia.ExtensionMethods.modExtensionMethods
 Imports mdlEnumerators = SyraNor.Quotes.MivoTec.GFVCalcEngine.Enumerators
+Imports OfferOptions = SyraNor.Quotes.QuariNia.Products.GFV.OfferOptions
 
 Imports SyraNor.Quotes.QuariNia.Products.GFV
 Imports SyraNor.Quotes.QuariNia.Contacts

@@ -7,6 +7,8 @@ Imports SyraNor.Quotes.QuariNia.ExtensionMethods
 Imports SyraNor.Quotes.QuariNia.Printing
 Imports SyraNor.Quotes.QuariNia.Products.GNP
 Imports SyraNor.Quotes.QuariNia.ValueTypes
+Imports AgeOrTerm = SyraNor.Quotes.QuariNia.Constants.Duration_Types
+Imports FundGrowthGroup = SyraNor.Quotes.QuariNia.Products.GNP.GrowthRateGroupType
 Imports SyraNor.Quotes.BelveRa.Products.GNP.Reports
 Imports SyraNor.Quotes.BelveRa.Products.BUS
 

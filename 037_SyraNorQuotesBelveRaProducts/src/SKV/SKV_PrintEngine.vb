@@ -3,7 +3,7 @@ Imports SyraNor.Quotes.QuariNia
 Imports SyraNor.Quotes.QuariNia.Contacts
 Imports SyraNor.Quotes.QuariNia.ExtensionMethods.modExtensionMethods
 Imports SyraNor.Quotes.QuariNia.Printing
-Imports modUtils = SyraNor.Quotes.BelveRa.Utilities.modUtils
+Imports modUtils = SyraNor.Quotes.BelveRa.modUtils
 
 Imports SyraNor.Quotes.BelveRa.Resources
 Imports SyraNor.Quotes.QuariNia.Products.SKV

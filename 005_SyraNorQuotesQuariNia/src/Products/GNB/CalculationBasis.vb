@@ -19,7 +19,6 @@ Namespace Products.GNB
 		' Further values the callers use.
 		Amount = 6
 		Benefit = 7
-		CalculationBasisOnSinglePremium = 8
 		Funding = 9
 		IncomeStepUp = 10
 		Input = 11
@@ -36,6 +35,7 @@ Namespace Products.GNB
 		' Other names the callers use for the values above.
 		SinglePremium = Premium_Led_B
 		Premiums = Premium_Led_B
+		CalculationBasisOnSinglePremium = Premium_Led_B
 		MaturityValueProjectedPremiumLevelAugmentation = Target_MaturityVal_MG
 		MaturityValue = Target_MaturityVal_MG
 		MaturityValueGuaranteedPremiumLevelAugmentation = Target_GuarMaturityVal_GG

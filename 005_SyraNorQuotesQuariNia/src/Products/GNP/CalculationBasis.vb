@@ -25,13 +25,13 @@ Namespace Products.GNP
         MaturityAmount = 12
         NetBenefit = 13
         Premium = 14
-        PremiumAmount = 15
         ReferenceDate = 16
         SinglePremium = 17
         Specified = 18
         Balanced = 19
         ' Other names the callers use for the values above.
         [Single] = Premium_Led_B
+        PremiumAmount = Premium_Led_B
         KnownWholePremium = Target_MaturityVal_MG
         KnownInstalments = Target_GuarMaturityVal_GG
         DesiredProjectedBenefit = Target_Annuity_MM

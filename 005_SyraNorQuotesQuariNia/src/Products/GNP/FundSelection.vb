@@ -38,12 +38,10 @@ Namespace Products.GNP
         UWPandManual = 24
         UniversalWithdrawalPension = 25
         VL = 26
-        Blended = 27
         ConventionalFixed = 28
         CustomerSelectedFunds = 29
         FENTATIAFundsWithAPM = 30
         FENTATIAFundsWithCustomerSelectedFunds = 31
-        MultipleBlended = 32
         UnitizedFixed = 33
         ' Other names the callers use for the values above.
         APM = APMOnly
@@ -56,6 +54,8 @@ Namespace Products.GNP
         SingleFunds = SingleFundsOnly
         Custom = SingleFundsOnly
         UWPwithSingleFund = UWPwithSingleFunds
+        Blended = SingleFundsOnly
+        MultipleBlended = UWPwithSingleFunds
         FentatiaCustom = UWPwithSingleFunds
         MinimumRentenGarantieFond = UWPONLY
         MinimumRentenGarantieFondANDAPM = UWPwithAPM

@@ -30,6 +30,8 @@ Namespace Products.GNP
 		RP = Regular_Prem
 		EndOfTerm = Regular_Prem
 		EndOfCurrentPeriod = Both
+		Einmalbeitrag = Single_Prem
+		Laufendebeitraege = Regular_Prem
 	End Enum
 
 End Namespace

@@ -15,7 +15,7 @@ Namespace Products.RLS
 		LifeCoverAmount = Benefit
 		LifeCoverInput = Benefit
 		SumAssured = Benefit
-		Amount = Premium
+		Amount = Benefit
 		PremiumInput = Premium
 		PremiumValue = Premium
 		RegularPremium = Premium

@@ -43,6 +43,8 @@ Imports System.Text
 Imports iTextSharp.text.pdf
 Imports iTextSharp.text
 Imports GnpFundSelection = SyraNor.Quotes.QuariNia.Products.GNP.FundSelection
+Imports Fund = SyraNor.Quotes.QuariNia.Fund
+Imports PremiumType = SyraNor.Quotes.QuariNia.Products.GNP.PremiumType
 
 
 Namespace Global.SyraNor.Quotes.BelveRa
@@ -151,7 +153,7 @@ Namespace Global.SyraNor.Quotes.BelveRa
                 ' This runs even when printing throws, so every call logs its elapsed
                 ' milliseconds. The label adds two comma-separated fields, giving e.g. "Perfstats
                 ' : TOTAL_PRINT_TIME, GNP_P, <method>, 812".
-                log.Info(String.Format("Perfstats : {0}, {1}, {2}, {3}", "TOTAL_PRINT_TIME, GNP_P",
+                log.Info(String.Format("Perfstats : {0}, {1}, {2}", "TOTAL_PRINT_TIME, GNP_P",
                     MethodBase.GetCurrentMethod().ToString(), elapsedTimer.ElapsedMilliseconds))
                 log.Debug("Exit: " & MethodBase.GetCurrentMethod().ToString())
             End Try
@@ -187,7 +189,7 @@ Namespace Global.SyraNor.Quotes.BelveRa
                 Return gnrPrintOut
             Finally
                 elapsedTimer.Stop()
-                log.Info(String.Format("Perfstats : {0}, {1}, {2}, {3}", "TOTAL_PRINT_TIME, GNR",
+                log.Info(String.Format("Perfstats : {0}, {1}, {2}", "TOTAL_PRINT_TIME, GNR",
                     MethodBase.GetCurrentMethod().ToString(), elapsedTimer.ElapsedMilliseconds))
 
                 log.Debug("Exit: " & MethodBase.GetCurrentMethod().ToString())
@@ -221,7 +223,7 @@ Namespace Global.SyraNor.Quotes.BelveRa
                 Return gnbPrintOut
             Finally
                 elapsedTimer.Stop()
-                log.Info(String.Format("Perfstats : {0}, {1}, {2}, {3}", "TOTAL_PRINT_TIME, GNB",
+                log.Info(String.Format("Perfstats : {0}, {1}, {2}", "TOTAL_PRINT_TIME, GNB",
                     MethodBase.GetCurrentMethod().ToString(), elapsedTimer.ElapsedMilliseconds))
                 log.Debug("Exit: " & MethodBase.GetCurrentMethod().ToString())
             End Try
@@ -254,7 +256,7 @@ Namespace Global.SyraNor.Quotes.BelveRa
                 Return busPrintOut
             Finally
                 elapsedTimer.Stop()
-                log.Info(String.Format("Perfstats : {0}, {1}, {2}, {3}", "TOTAL_PRINT_TIME, BUS",
+                log.Info(String.Format("Perfstats : {0}, {1}, {2}", "TOTAL_PRINT_TIME, BUS",
                     MethodBase.GetCurrentMethod().ToString(), elapsedTimer.ElapsedMilliseconds))
                 log.Debug("Exit: " & MethodBase.GetCurrentMethod().ToString())
             End Try
@@ -325,7 +327,7 @@ Namespace Global.SyraNor.Quotes.BelveRa
 
             Finally
                 elapsedTimer.Stop()
-                log.Info(String.Format("Perfstats : {0}, {1}, {2}, {3}", "TOTAL_PRINT_TIME, FKP",
+                log.Info(String.Format("Perfstats : {0}, {1}, {2}", "TOTAL_PRINT_TIME, FKP",
                     MethodBase.GetCurrentMethod().ToString(), elapsedTimer.ElapsedMilliseconds))
                 log.Debug("Exit: " & MethodBase.GetCurrentMethod().ToString())
             End Try
@@ -404,7 +406,7 @@ Namespace Global.SyraNor.Quotes.BelveRa
 
             Finally
                 elapsedTimer.Stop()
-                log.Info(String.Format("Perfstats : {0}, {1}, {2}, {3}", "TOTAL_PRINT_TIME, GIR",
+                log.Info(String.Format("Perfstats : {0}, {1}, {2}", "TOTAL_PRINT_TIME, GIR",
                     MethodBase.GetCurrentMethod().ToString(), elapsedTimer.ElapsedMilliseconds))
                 log.Debug("Exit: " & MethodBase.GetCurrentMethod().ToString())
             End Try
@@ -437,7 +439,7 @@ Namespace Global.SyraNor.Quotes.BelveRa
                 Return rlsPrintOut
             Finally
                 elapsedTimer.Stop()
-                log.Info(String.Format("Perfstats : {0}, {1}, {2}, {3}", "TOTAL_PRINT_TIME, RLS",
+                log.Info(String.Format("Perfstats : {0}, {1}, {2}", "TOTAL_PRINT_TIME, RLS",
                     MethodBase.GetCurrentMethod().ToString(), elapsedTimer.ElapsedMilliseconds))
                 log.Debug("Exit: " & MethodBase.GetCurrentMethod().ToString())
             End Try
@@ -465,7 +467,7 @@ Namespace Global.SyraNor.Quotes.BelveRa
                 Return skvPrintOut
             Finally
                 elapsedTimer.Stop()
-                log.Info(String.Format("Perfstats : {0}, {1}, {2}, {3}", "TOTAL_PRINT_TIME, SKV",
+                log.Info(String.Format("Perfstats : {0}, {1}, {2}", "TOTAL_PRINT_TIME, SKV",
                     MethodBase.GetCurrentMethod().ToString(), elapsedTimer.ElapsedMilliseconds))
                 log.Debug("Exit: " & MethodBase.GetCurrentMethod().ToString())
             End Try
@@ -497,7 +499,7 @@ Namespace Global.SyraNor.Quotes.BelveRa
                 Return gfvPrintOut
             Finally
                 elapsedTimer.Stop()
-                log.Info(String.Format("Perfstats : {0}, {1}, {2}, {3}", "TOTAL_PRINT_TIME, GFV/GFP",
+                log.Info(String.Format("Perfstats : {0}, {1}, {2}", "TOTAL_PRINT_TIME, GFV/GFP",
                     MethodBase.GetCurrentMethod().ToString(), elapsedTimer.ElapsedMilliseconds))
                 log.Debug("Exit: " & MethodBase.GetCurrentMethod().ToString())
             End Try
