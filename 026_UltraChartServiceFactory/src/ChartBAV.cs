@@ -3,7 +3,6 @@ namespace UltraChartService.Factory {
     
     using ChartingFactory.Interfaces.InputInterfaces;
     using Common_Base.Config;
-    using Infragistics.UltraChart.Hosting;
     using Infragistics.UltraChart.Resources.Appearance;
     using Infragistics.UltraChart.Resources;
     using Infragistics.UltraChart.Shared.Events;
@@ -11,7 +10,6 @@ namespace UltraChartService.Factory {
     using EvraRia.Collection.Interfaces;
     using EvraRia.Collection;
     using UltraChartService.Factory.SpecificCharts;
-    using UltraChartService.Factory.Charts.Util;
     
     /// <summary>
     /// 3D stacked cylinders with euro-formatted values and a five-colour palette taken from the

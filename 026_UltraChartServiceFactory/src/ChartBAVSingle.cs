@@ -4,14 +4,12 @@ namespace UltraChartService.Factory {
     using UltraChartService.Factory.SpecificCharts;
     using ChartingFactory.Interfaces.InputInterfaces;
     using Common_Base.Config;
-    using Infragistics.UltraChart.Hosting;
     using Infragistics.UltraChart.Resources.Appearance;
     using Infragistics.UltraChart.Resources;
     using Infragistics.UltraChart.Shared.Events;
     using Infragistics.UltraChart.Shared.Styles;
     using EvraRia.Collection.Interfaces;
     using EvraRia.Collection;
-    using UltraChartService.Factory.Charts.Util;
     
     /// <summary>
     /// Same configuration as ChartBAV, including the five-colour palette and the re-enabled

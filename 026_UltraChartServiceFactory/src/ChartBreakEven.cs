@@ -7,7 +7,6 @@ using Infragistics.UltraChart.Shared.Styles;
 using Infragistics.UltraChart.Resources.Appearance;
 using Infragistics.UltraChart.Data.Series;
 using UltraChartService.Factory.SpecificCharts;
-using Infragistics.UltraChart.Core.Layers;
 using Common_Base.Config;
 using Infragistics.UltraChart.Data;
 
@@ -40,8 +39,6 @@ namespace UltraChartService.Factory
             ColumnChartAppearance columnProperties = new ColumnChartAppearance();
             columnProperties.ColumnSpacing = 1;
             columnLayer.ChartTypeAppearance = columnProperties;
-
-            base.CompositeChart.ChartLayers.Add(columnLayer);
 
             //Line
             ChartLayerAppearance lineLayer = new ChartLayerAppearance();

@@ -86,7 +86,8 @@ namespace UltraChartService.Factory
 
 
                 // Only the colours of the remaining columns are added, keeping the colours in the
-                // same order as the columns.
+                // same order as the columns; the colours of an earlier setData are dropped first.
+                base.ColorModel.Skin.PEs.Clear();
                 base.ColorModel.Skin.PEs.AddRange(paintElements.ToArray());
 
             }

@@ -3,8 +3,6 @@ using UltraChartService.Factory.SpecificCharts;
 using System.Drawing;
 using System.Data;
 
-using Infragistics.UltraChart.Core;
-using Infragistics.UltraChart.Core.Primitives;
 using Infragistics.UltraChart.Resources;
 using Infragistics.UltraChart.Resources.Appearance;
 using Infragistics.UltraChart.Shared;

@@ -2,8 +2,6 @@ using System;
 using System.Data;
 using UltraChartService.Factory.SpecificCharts;
 
-using Infragistics.UltraChart.Core;
-using Infragistics.UltraChart.Core.Primitives;
 using Infragistics.UltraChart.Resources;
 using Infragistics.UltraChart.Resources.Appearance;
 using Infragistics.UltraChart.Shared;

@@ -1,7 +1,6 @@
 using System.Drawing;
 
 using Infragistics.UltraChart.Shared.Styles;
-using Infragistics.UltraChart.Core.Layers;
 using Infragistics.UltraChart.Resources.Appearance;
 using UltraChartService.Factory.Charts.BaseCharts;
 

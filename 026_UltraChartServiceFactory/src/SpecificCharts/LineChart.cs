@@ -1,7 +1,6 @@
 namespace UltraChartService.Factory.SpecificCharts {
     using UltraChartService.Factory.Charts.TypeCharts;
     using Infragistics.UltraChart.Shared.Styles;
-    using Common_Base.Param;
     using Infragistics.UltraChart.Resources.Appearance;
     using Infragistics.UltraChart.Shared.Events;
 

@@ -88,7 +88,7 @@ namespace EvraRia.Drawing
             return this.colorValue;
         }
 
-        public object toColor()
+        public Color toColor()
         {
             return getColorValue();
         }

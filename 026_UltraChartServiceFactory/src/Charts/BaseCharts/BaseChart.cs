@@ -13,7 +13,6 @@ namespace UltraChartService.Factory.Charts.BaseCharts {
     using Infragistics.Win.UltraWinChart;
     using Infragistics.UltraChart.Resources;
     using Common_Base.Config;
-    using UltraChartService.Factory.Charts.Util;
 
     /// <summary>
     /// Base control for all printout charts: subclasses override setChart to layer their settings

@@ -1,7 +1,6 @@
 namespace UltraChartService.Factory.Charts.SpecificCharts {
     using UltraChartService.Factory.Charts.TypeCharts;
     using Infragistics.UltraChart.Shared.Styles;
-    using Common_Base.Param;
     using System.Windows.Forms;
     using Infragistics.UltraChart.Resources.Appearance;
 
