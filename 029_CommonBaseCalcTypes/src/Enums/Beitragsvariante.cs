@@ -8,7 +8,6 @@ namespace Common_Base_Calc.Types.Enums
         EINMALBEITRAG = 0,
         LAUFEND = 1,
         EINMALBEITRAG_UND_LAUFENDE_EINZAHLUNG = 2,
-        Regelbeitrag = 3,
         SinglePremium = 4,
         AUSWAHL_EINMALBEITRAG = 5,
         BEITRAGSWUNSCH = 6,
@@ -58,6 +57,7 @@ namespace Common_Base_Calc.Types.Enums
         MONTLICH_UND_EINMALIG = EINMALBEITRAG_UND_LAUFENDE_EINZAHLUNG,
         BEITRAGSZAHLUNG = LAUFEND,
         NUR_MONATLICHE_BEITRAEGE = LAUFEND,
+        Regelbeitrag = LAUFEND,
         Sparphase = LAUFEND,
         VARIANTE_LAUFENDER_BEITRAG = LAUFEND
     }

@@ -36,7 +36,16 @@ namespace BriroBex.Common
             UWPLAUFZEITEINMAL,
             BU_RENTENBEGINN,
             BU_MINBEITRAG_BEFREIUNGBU,
-            BU_MINBEITRAG_BU
+            BU_MINBEITRAG_BU,
+            // Any failed check, when the caller does not say which.
+            QUITE_ERROR,
+            // Further names for the values above, as the callers use them.
+            KEIN_ERROR = OK,
+            NOERROR = OK,
+            NO_ERROR = OK,
+            None = OK,
+            STATUS_SUCCESS = OK,
+            VALIDITY_IVSTAGE1 = QUITE_ERROR
         }
 
         private const string GNR_ALTER = "Der Interessent ist älter als 70 Jahre.";

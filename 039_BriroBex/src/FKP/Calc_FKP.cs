@@ -21,7 +21,7 @@ namespace BriroBex.FKP
         /// Never throws; any failure is logged at debug level and an empty or partly filled output
         /// is returned, so callers must check Quote or PrintFileName themselves.
         /// </summary>
-        public static FKP_PrintOutput berechne_FKP(FKP_Input input, OfferParameter printParam)
+        public static FKP_PrintOutput berechne_FKP(FKP_Input input, OfferParameter printParam = null)
         {
             FKP_PrintOutput printOutput = new FKP_PrintOutput();
             try
@@ -49,9 +49,9 @@ namespace BriroBex.FKP
                     else
                     {
                         options.IsMergingProdFundPdfs = true;//Merge prod with specified funds on creation
-                        // Fund PDFs are always read from this fixed machine path, whatever the
-                        // caller set before.
-                        options.FundDocsPath = @"C:\ProgramData\SyraNor\Berechnungssoftware\FundPdfs";
+                        // Fund PDFs are always read from the program's FundPdfs folder, whatever
+                        // the caller set before.
+                        options.FundDocsPath = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FundPdfs");
                     }
                     #endregion
 

@@ -67,7 +67,7 @@ namespace BriroBex.GIR
                         printOptions.IsMergingProdFundPdfs = true;
                         // DoIt searches this folder for product and fund PDFs; it must exist or
                         // Directory.GetFiles throws.
-                        printOptions.FundDocsPath = @"C:\ProgramData\SyraNor\Berechnungssoftware\FundPdfs";
+                        printOptions.FundDocsPath = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FundPdfs");
 
                         //Do the fund specific merging and get the final PDF
                         var finalPdfPath = DoIt(input, offerParameter.getBroker(), offerParameter.getPrintOptions(), TorleTo.getConfigSettings());

@@ -43,7 +43,7 @@ namespace BriroBex.GNP
                     else
                     {
                         options.IsMergingProdFundPdfs = true;//Merge prod with specified funds on creation
-                        options.FundDocsPath = @"C:\ProgramData\SyraNor\Berechnungssoftware\FundPdfs";
+                        options.FundDocsPath = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FundPdfs");
                     }
                     #endregion
 
@@ -96,7 +96,7 @@ namespace BriroBex.GNP
                     else
                     {
                         options.IsMergingProdFundPdfs = true;//Merge prod with specified funds on creation
-                        options.FundDocsPath = @"C:\ProgramData\SyraNor\Berechnungssoftware\FundPdfs";
+                        options.FundDocsPath = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FundPdfs");
                     }
                     #endregion
 

@@ -3,8 +3,6 @@ using SyraNor.Quotes.QuotationXpress;
 using SyraNor.Quotes.QuariNia;
 using SyraNor.Quotes.QuariNia.Enums;
 using SyraNor.Quotes.QuariNia.Contacts;
-using SyraNor.Quotes.QuariNia.SyraNor_Classes;
-using SyraNor.Quotes.QuariNia.Products.GRP;
 using SyraNor.Quotes.QuariNia.Settings;
 using SyraNor.Quotes.QuariNia.Printing;
 using SyraNor.Quotes.QuariNia.Products;
