@@ -35,3 +35,5 @@ INSERT INTO GFV_SKV_OccupationList VALUES (101, 'Angestellte(r) im Büro', 1, 'A
 INSERT INTO GFV_SKV_OccupationList VALUES (102, 'Verkäufer(in)', 1, 'A', 2);
 INSERT INTO GFV_SKV_OccupationList VALUES (103, 'Handwerker(in)', 2, 'B', 3);
 INSERT INTO GFV_SKV_OccupationList VALUES (409, 'Sonstige', 2, 'NA', 4);
+-- The SKV and GFV screens put persons under 18 on this entry (SKV_Labels/GFV_Labels.Student).
+INSERT INTO GFV_SKV_OccupationList VALUES (104, 'Schüler(in)/Student(in)', 1, 'A', 5);

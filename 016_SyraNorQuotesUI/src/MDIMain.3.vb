@@ -739,6 +739,10 @@ Partial Friend Class MDIMain
         CloseMainForm()
     End Sub
 
+    Private Sub cmdUpdateFundDocs_Click(sender As Object, e As EventArgs) Handles cmdUpdateFundDocs.Click
+        UpdateFundDocs()
+    End Sub
+
     Private Sub cmdTransferToOnline_Click(sender As Object, e As EventArgs) Handles cmdTransferToOnline.Click
         TransferToOnline()
     End Sub

@@ -5,7 +5,7 @@ Friend Class frmClientDelete
 	Inherits System.Windows.Forms.Form
 
 
-    Private _clients As List(Of Client)
+    Private _clients As List(Of QuariNia.Contacts.Client)
 
     Public Property CurrentClientId As Int32
     Public Property MainForm As MDIMain
@@ -17,7 +17,7 @@ Friend Class frmClientDelete
     End Sub
 
     Private Sub PopulateListView()
-        Dim client As Client
+        Dim client As QuariNia.Contacts.Client
         Dim blnMatched As Boolean = True
         Dim strClient As String = txtClient.Text.Trim
         Dim item As ListViewItem

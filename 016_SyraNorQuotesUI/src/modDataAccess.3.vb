@@ -227,16 +227,16 @@ Partial Module modDataAccess
     ''' holds exactly three entries in this order: the client, the first insured and the second
     ''' insured.
     ''' </summary>
-    Public Function ClientsGet(ByVal clientId As Integer) As List(Of Client)
-        Dim clients As New List(Of Client)
+    Public Function ClientsGet(ByVal clientId As Integer) As List(Of QuariNia.Contacts.Client)
+        Dim clients As New List(Of QuariNia.Contacts.Client)
         If clientId > 0 Then
             Dim sql As String = "SELECT * FROM Client WHERE ClientId = " & clientId.ToString
             Dim dtrClient As OleDbDataReader = OleDbUtils.ExecuteReader(DataConn, sql)
             ' Only the first matching row is read.
             If dtrClient.HasRows AndAlso dtrClient.Read() Then
-                Dim clntDtls As New Client
-                Dim insRepDtls As New Client
-                Dim energeticInsRepDtls As New Client
+                Dim clntDtls As New QuariNia.Contacts.Client
+                Dim insRepDtls As New QuariNia.Contacts.Client
+                Dim energeticInsRepDtls As New QuariNia.Contacts.Client
                 clntDtls.ClientId = OleDbUtils.ReadAsInt32(dtrClient.Item("ClientId"))
                 clntDtls.Addresse = OleDbUtils.ReadAsString(dtrClient.Item("Addresse"))
                 clntDtls.Title = OleDbUtils.ReadAsString(dtrClient.Item("Title"))

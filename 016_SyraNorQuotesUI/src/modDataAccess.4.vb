@@ -323,17 +323,17 @@ Partial Friend Module modDataAccess
         Return _RetVal
     End Function
 
-    Public Function GetDeskWorkAllocationPercents() As List(Of DeskWorkAllocation)
-        Dim _RetVal As New List(Of DeskWorkAllocation)
+    Public Function GetDeskWorkAllocationPercents() As List(Of Lookups.DeskWorkAllocation)
+        Dim _RetVal As New List(Of Lookups.DeskWorkAllocation)
 
-        Dim nextItem As DeskWorkAllocation
+        Dim nextItem As Lookups.DeskWorkAllocation
 
         ' Same OrderId ordering and per-row IsDefault as the education list.
         Dim sqlString As String = "SELECT * FROM [DeskWorkAllocation] ORDER BY [OrderId];"
         Dim dataReader As OleDbDataReader = ExecuteReader(ResourceConn, sqlString)
         If dataReader.HasRows Then
             Do While dataReader.Read
-                nextItem = New DeskWorkAllocation
+                nextItem = New Lookups.DeskWorkAllocation
                 With nextItem
                     .Id.SetValue(ReadAsInt32(dataReader("DeskWorkAllocationId")))
                     .Description = ReadAsString(dataReader("Description"))
@@ -471,9 +471,9 @@ Partial Friend Module modDataAccess
     ''' Matches the name exactly after doubling apostrophes; for example Alpha's plan is sent as
     ''' Alpha''s plan. All brokers' quotes are returned. Excluded ProductIds never appear.
     ''' </summary>
-    Public Function QuotesGetByName(ByVal quoteName As String) As List(Of QuoteInput)
-        Dim nextQuote As QuoteInput
-        Dim _RetVal As New List(Of QuoteInput)
+    Public Function QuotesGetByName(ByVal quoteName As String) As List(Of Products.QuoteInput)
+        Dim nextQuote As Products.QuoteInput
+        Dim _RetVal As New List(Of Products.QuoteInput)
 
         ' Setup the SQL
         Dim sqlStr As String = "SELECT QuoteRef, BrokerId, ClientId, QuoteName, QuoteDescript, CommencementDate, ProductId " & _
@@ -484,7 +484,7 @@ Partial Friend Module modDataAccess
         If QuoteDataReader.HasRows Then
             Do While QuoteDataReader.Read()
                 ' Read the records into the list
-                nextQuote = New QuoteInput
+                nextQuote = New Products.QuoteInput
                 With nextQuote
                     .QuoteRef = ReadAsInt32(QuoteDataReader("QuoteRef"))
                     .BrokerId = ReadAsInt32(QuoteDataReader("BrokerId"))

@@ -170,7 +170,7 @@ Partial Module modDataAccess
 
         If quoteInput IsNot Nothing Then
             QuoteRefGet(quoteId, quoteInput)
-            Dim oClientsList As List(Of Client) = ClientsGet(quoteInput.ClientId)
+            Dim oClientsList As List(Of QuariNia.Contacts.Client) = ClientsGet(quoteInput.ClientId)
             ' The list order matches the order ClientsSave receives them: owner, first life,
             ' second life. Fewer than three entries throws ArgumentOutOfRangeException.
             quoteInput.PolicyOwner = oClientsList(0)

@@ -14,9 +14,9 @@ Partial Module modDataAccess
     ''' Loads a GNR quote by its QuoteRef. Returns Nothing when no row matches, and then no client
     ''' lookup is done.
     ''' </summary>
-    Public Function GNR_QuoteGet(ByVal quoteId As Integer) As Products.GNR.GNR_Input
+    Public Function GNR_QuoteGet(ByVal quoteId As Integer) As QuariNia.Products.GNR.GNR_Input
 
-        Dim quoteInput As Products.GNR.GNR_Input = Nothing
+        Dim quoteInput As QuariNia.Products.GNR.GNR_Input = Nothing
 
         ' The outer join keeps the quote row when no benefit row is linked. Only the first
         ' matching row is read.
@@ -24,7 +24,7 @@ Partial Module modDataAccess
                                                                                 " WHERE QuoteRef = " & quoteId.ToString())
         If reader.HasRows Then
             If reader.Read() Then
-                quoteInput = New Products.GNR.GNR_Input()
+                quoteInput = New QuariNia.Products.GNR.GNR_Input()
                 quoteInput.FENTATIAFundPercentage = ReadAsInt32(reader("FENTATIAPercent"))
                 quoteInput.GuaranteedPeriod = ReadAsInt32(reader("GuaranteePeriod"))
                 quoteInput.WOPBenefit.PercentAdd = ReadAsInt32(reader("WOPPerc"))
@@ -50,7 +50,7 @@ Partial Module modDataAccess
                 quoteInput.APMFundPercentage = ReadAsInt32(reader("APMpercent"))
                 quoteInput.FundGrowthRateType = ReadAsInt32(reader("FundGrowthRateType"))
                 quoteInput.FundSelection = ReadAsInt32(reader("FundSelection"))
-                quoteInput.AnnuityType = CType(ReadAsInt32(reader("AnnuityType")), Products.GNR.AnnuityType)
+                quoteInput.AnnuityType = CType(ReadAsInt32(reader("AnnuityType")), QuariNia.Products.GNR.AnnuityType)
                 GetBUBenefit(quoteInput.BUBenefit, reader)
                 quoteInput.Funds = GetFunds(quoteId)
             End If
@@ -64,7 +64,7 @@ Partial Module modDataAccess
             QuoteRefGet(quoteId, quoteInput)
             ' At least two clients are needed: index 0 is the policy owner and index 1 the life
             ' assured. Fewer raises ArgumentOutOfRangeException.
-            Dim clients As List(Of Client) = ClientsGet(quoteInput.ClientId)
+            Dim clients As List(Of QuariNia.Contacts.Client) = ClientsGet(quoteInput.ClientId)
             quoteInput.PolicyOwner = clients(0)
             quoteInput.LifeAssured = clients(1)
         End If
@@ -81,7 +81,7 @@ Partial Module modDataAccess
     ''' A QuoteRef of 0 marks a new quote, which is inserted into GENBusiness. Any other value
     ''' updates the row with that QuoteRef.
     ''' </summary>
-    Public Sub GNB_QuoteSave(ByVal quoteInput As Products.GNB.GNB_Input)
+    Public Sub GNB_QuoteSave(ByVal quoteInput As QuariNia.Products.GNB.GNB_Input)
 
         ' Taken before QuoteRefSave, since QuoteRef is read again after that call as the key of
         ' the inserted row.
@@ -163,9 +163,9 @@ Partial Module modDataAccess
     ''' Loads a GNB quote by its QuoteRef for the given product. Returns Nothing when no row
     ''' matches, and then no client lookup is done.
     ''' </summary>
-    Public Function GNB_QuoteGet(ByVal quoteId As Integer, ByVal productId As Calculator_Types) As Products.GNB.GNB_Input
+    Public Function GNB_QuoteGet(ByVal quoteId As Integer, ByVal productId As Calculator_Types) As QuariNia.Products.GNB.GNB_Input
 
-        Dim quoteInput As Products.GNB.GNB_Input = Nothing
+        Dim quoteInput As QuariNia.Products.GNB.GNB_Input = Nothing
 
         ' The outer join keeps the quote row when no benefit row is linked. Only the first
         ' matching row is read.
@@ -173,7 +173,7 @@ Partial Module modDataAccess
                                                                                 " WHERE QuoteRef = " & quoteId.ToString())
         If reader.HasRows Then
             If reader.Read() Then
-                quoteInput = New Products.GNB.GNB_Input(productId)
+                quoteInput = New QuariNia.Products.GNB.GNB_Input(productId)
                 quoteInput.PremiumType.SetValue(ReadAsInt32(reader("QuoteOption")))
                 quoteInput.CalculationBasis.SetValue(ReadAsInt32(reader("CalcBasedOnOption")))
                 quoteInput.CalculationBasisAmount = CDec(ReadAsDecimal(reader("CalcBasedOnValueRet")))
@@ -208,7 +208,7 @@ Partial Module modDataAccess
             QuoteRefGet(quoteId, quoteInput)
             ' At least two clients are needed: index 0 is the policy owner and index 1 the life
             ' assured. Fewer raises ArgumentOutOfRangeException.
-            Dim clients As List(Of Client) = ClientsGet(quoteInput.ClientId)
+            Dim clients As List(Of QuariNia.Contacts.Client) = ClientsGet(quoteInput.ClientId)
             quoteInput.PolicyOwner = clients(0)
             quoteInput.LifeAssured = clients(1)
         End If

@@ -220,7 +220,7 @@ Partial Module modDataAccess
             ' next line.
             QuoteRefGet(quoteId, quote)
 
-            Dim clients As List(Of Client) = ClientsGet(quote.ClientId)
+            Dim clients As List(Of QuariNia.Contacts.Client) = ClientsGet(quote.ClientId)
             ' ClientsGet must return the policy owner at index 0 and the life assured at index 1,
             ' the same order they are passed to ClientsSave. A list with fewer than two clients
             ' throws ArgumentOutOfRangeException here.
@@ -274,7 +274,7 @@ Partial Module modDataAccess
         If quote IsNot Nothing Then
             QuoteRefGet(quoteId, quote)
 
-            Dim clients As List(Of Client) = ClientsGet(quote.ClientId)
+            Dim clients As List(Of QuariNia.Contacts.Client) = ClientsGet(quote.ClientId)
             quote.PolicyOwner = clients(0)
             quote.LifeAssured = clients(1)
         End If

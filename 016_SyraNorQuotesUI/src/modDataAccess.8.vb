@@ -73,7 +73,7 @@ Partial Module modDataAccess
             ' QuoteRefGet must run before ClientsGet, because the client lookup is keyed on
             ' quote.ClientId, which this table's row does not fill in.
             QuoteRefGet(quoteId, quote)
-            Dim clients As List(Of Client) = ClientsGet(quote.ClientId)
+            Dim clients As List(Of QuariNia.Contacts.Client) = ClientsGet(quote.ClientId)
             ' Clients come back in the order they were saved: index 0 is the policy owner and
             ' 1 the life assured; a shorter list throws ArgumentOutOfRangeException.
             quote.PolicyOwner = clients(0)
@@ -170,7 +170,7 @@ Partial Module modDataAccess
         If quote IsNot Nothing Then
             QuoteRefGet(quoteId, quote)
 
-            Dim clients As List(Of Client) = ClientsGet(quote.ClientId)
+            Dim clients As List(Of QuariNia.Contacts.Client) = ClientsGet(quote.ClientId)
             quote.PolicyOwner = clients(0)
             quote.LifeAssured = clients(1)
             ' Set after the client assignment above, since that assignment replaces the
@@ -296,7 +296,7 @@ Partial Module modDataAccess
 
         If quote IsNot Nothing Then
             QuoteRefGet(quoteId, quote)
-            Dim clients As List(Of Client) = ClientsGet(quote.ClientId)
+            Dim clients As List(Of QuariNia.Contacts.Client) = ClientsGet(quote.ClientId)
             quote.PolicyOwner = clients(0)
             quote.LifeAssured1 = clients(1)
             If quote.IsSecondLife Then

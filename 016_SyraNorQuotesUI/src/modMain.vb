@@ -104,7 +104,7 @@ Module modMain
 
     End Sub
 
-    Private Sub UpdateFundDocs()
+    Friend Sub UpdateFundDocs()
 
         Dim LocalDirectory As String = ConfigurationManager.AppSettings("FundPdfRoot")
         Dim Portal As String = ConfigurationManager.AppSettings("WebXMLPath")

@@ -510,6 +510,7 @@ Module modSharedFunctionality
     ''' The label is cleared first, so a disabled field shows nothing. The first FromOle value marks
     ''' an empty result, the second a shown one.
     ''' </summary>
+    <System.Runtime.CompilerServices.Extension()>
     Friend Sub FormatResultField(ByRef label As System.Windows.Forms.Label, ByVal Result As String, ByVal blCurr As Boolean, ByVal blShowZero As Boolean)
 
         label.Text = String.Empty
@@ -548,6 +549,7 @@ Module modSharedFunctionality
     ''' </summary>
     ''' <param name="blCurr">Currency format with .00 decimals</param>
     ''' <param name="blShowZero">show Zero Values in the result</param>
+    <System.Runtime.CompilerServices.Extension()>
     Friend Sub FormatResultFieldWithDecimals(ByRef label As System.Windows.Forms.Label, ByVal Result As String, ByVal blCurr As Boolean, ByVal blShowZero As Boolean)
         Dim ResultFRC As String = "#,###,###,##0.00 €"
 

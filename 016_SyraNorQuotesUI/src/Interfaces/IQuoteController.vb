@@ -20,13 +20,13 @@ Namespace Interfaces
         ''' identity and parties, but only the implementing controller sets them.
         ''' </summary>
         ReadOnly Property ProductDisplayName() As String
-        ReadOnly Property PolicyOwner() As Client
-        ReadOnly Property LifeAssured_1() As Client
+        ReadOnly Property PolicyOwner() As QuariNia.Contacts.Client
+        ReadOnly Property LifeAssured_1() As QuariNia.Contacts.Client
         ''' <summary>
         ''' The second life assured is a separate member from the first, so callers should not
         ''' assume it holds a client for every product.
         ''' </summary>
-        ReadOnly Property LifeAssured_2() As Client
+        ReadOnly Property LifeAssured_2() As QuariNia.Contacts.Client
 
 
         ''' <summary>

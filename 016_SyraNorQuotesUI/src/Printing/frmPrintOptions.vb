@@ -103,7 +103,7 @@ Friend Class frmPrintOptions
     Private Sub CloseForPrint()
         SelectedPrinter = cboPrinters.Text
         ' The mask "99" allows at most two digits, so the text is empty or 0 to 99.
-        NumberOfCopies = modExtensionMethods.ToInt16(numCopies.Text)
+        NumberOfCopies = QuariNia.ExtensionMethods.modExtensionMethods.ToInt16(numCopies.Text)
         PrintBroker = chkBrokerData.Checked
         ' DialogResult is set before Close so that ShowDialog returns OK to the caller.
         Me.DialogResult = Windows.Forms.DialogResult.OK

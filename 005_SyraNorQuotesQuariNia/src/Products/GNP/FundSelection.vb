@@ -19,10 +19,7 @@ Namespace Products.GNP
         AdvisorDefinedFENTATIA = 5
         AllocateFundSelection = 6
         AllocatedFunds = 7
-        Anageb_Partizipation = 8
         BothSelectedFundAPMOnly = 9
-        CombinedUWPandAPM = 10
-        DefaultFundFENTATIADefaultAll = 11
         DualF = 12
         DualR = 13
         FENTATIAFunds = 14
@@ -32,16 +29,9 @@ Namespace Products.GNP
         Funds = 18
         ManuallySelectFunds = 19
         [Partial] = 20
-        SelectedFundsFENTATIADefaultAll = 21
-        SelectedFundsFENTATIAFund10020 = 22
-        SpecifiedPercentageFENTATIA = 23
         UWPandManual = 24
-        UniversalWithdrawalPension = 25
         VL = 26
         ConventionalFixed = 28
-        CustomerSelectedFunds = 29
-        FENTATIAFundsWithAPM = 30
-        FENTATIAFundsWithCustomerSelectedFunds = 31
         UnitizedFixed = 33
         ' Other names the callers use for the values above.
         APM = APMOnly
@@ -61,6 +51,16 @@ Namespace Products.GNP
         MinimumRentenGarantieFondANDAPM = UWPwithAPM
         MinimumRentenGarantieFondANDSelectedFunds = UWPwithSingleFunds
         SelectedFunds = SingleFundsOnly
+        SpecifiedPercentageFENTATIA = UWPONLY
+        SelectedFundsFENTATIADefaultAll = APMOnly
+        CombinedUWPandAPM = UWPwithAPM
+        DefaultFundFENTATIADefaultAll = SingleFundsOnly
+        SelectedFundsFENTATIAFund10020 = UWPwithSingleFunds
+        UniversalWithdrawalPension = UWPONLY
+        Anageb_Partizipation = APMOnly
+        CustomerSelectedFunds = SingleFundsOnly
+        FENTATIAFundsWithAPM = UWPwithAPM
+        FENTATIAFundsWithCustomerSelectedFunds = UWPwithSingleFunds
     End Enum
 
 End Namespace

@@ -48,7 +48,7 @@ Friend Class BUS_Controller
         End Get
     End Property
 
-    Public ReadOnly Property LifeAssured_1() As Client Implements IQuoteController.LifeAssured_1
+    Public ReadOnly Property LifeAssured_1() As QuariNia.Contacts.Client Implements IQuoteController.LifeAssured_1
         Get
             If _quoteForm Is Nothing Then
                 Return Nothing
@@ -58,7 +58,7 @@ Friend Class BUS_Controller
         End Get
     End Property
 
-    Public ReadOnly Property LifeAssured_2() As Client Implements IQuoteController.LifeAssured_2
+    Public ReadOnly Property LifeAssured_2() As QuariNia.Contacts.Client Implements IQuoteController.LifeAssured_2
         Get
             ' This product has no second life assured.
             Return Nothing

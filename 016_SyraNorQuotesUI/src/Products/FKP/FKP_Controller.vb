@@ -42,7 +42,7 @@ Namespace Products.FKP
             End Get
         End Property
 
-        Public ReadOnly Property PolicyOwner As Client Implements Interfaces.IQuoteController.PolicyOwner
+        Public ReadOnly Property PolicyOwner As QuariNia.Contacts.Client Implements Interfaces.IQuoteController.PolicyOwner
             Get
                 ' Nothing before the form is shown and after it is closed.
                 If _quoteForm Is Nothing Then Return Nothing
@@ -50,14 +50,14 @@ Namespace Products.FKP
             End Get
         End Property
 
-        Public ReadOnly Property LifeAssured_1 As Client Implements Interfaces.IQuoteController.LifeAssured_1
+        Public ReadOnly Property LifeAssured_1 As QuariNia.Contacts.Client Implements Interfaces.IQuoteController.LifeAssured_1
             Get
                 If _quoteForm Is Nothing Then Return Nothing
                 Return _quoteForm.StartInputData.LifeAssured
             End Get
         End Property
 
-        Public ReadOnly Property LifeAssured_2 As Client Implements Interfaces.IQuoteController.LifeAssured_2
+        Public ReadOnly Property LifeAssured_2 As QuariNia.Contacts.Client Implements Interfaces.IQuoteController.LifeAssured_2
             Get
                 ' Always Nothing for this product.
                 Return Nothing

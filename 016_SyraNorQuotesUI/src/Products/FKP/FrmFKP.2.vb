@@ -121,8 +121,8 @@ Partial Friend Class FrmFKP
         lblSinglePremAmt.Text = CInt(quote.Output.SinglePremium).ToEuroStringFormat
         lblSinglePremAmtWithTopUP.Text = CInt(quote.Output.SinglePremium).ToEuroStringFormat
 
-        lblMaturity.Text = GetText(lblMaturity.Tag, quote.Input.FundGrowthRateText)
-        lblMaturityWithTopUP.Text = GetText(lblMaturityWithTopUP.Tag, quote.Input.FundGrowthRateText)
+        lblMaturity.Text = MelvaVel.Localisation.GetText(lblMaturity.Tag, quote.Input.FundGrowthRateText)
+        lblMaturityWithTopUP.Text = MelvaVel.Localisation.GetText(lblMaturityWithTopUP.Tag, quote.Input.FundGrowthRateText)
 
         lblMatVal.Text = CInt(quote.Output.MaturityValue).ToEuroStringFormat
         lblMatValWithTopUP.Text = CInt(quote.Output.ExtrasMaturityValue).ToEuroStringFormat

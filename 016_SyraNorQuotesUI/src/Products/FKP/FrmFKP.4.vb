@@ -298,12 +298,12 @@ Partial Friend Class FrmFKP
             With cmbFundGrowthGroup.Items
                 .Clear()
                 Select Case quoteinput.FundGrowthRateType
-                    Case GrowthRateGroupType.High
+                    Case GrowthRateGroupType.GrossRates
                         .Add("2; 4;" & " 6; 8%")
                         .Add("0; 3; 5; 7%")
 
 
-                    Case GrowthRateGroupType.Low
+                    Case GrowthRateGroupType.NetRates
                         .Add("0; 3; 6; 9%")
                         .Add("2; 4; 6; 8%")
                 End Select
@@ -318,7 +318,7 @@ Partial Friend Class FrmFKP
             With cmbFundGrowthRate.Items
                 .Clear()
                 Select Case quoteinput.FundGrowthRateType
-                    Case GrowthRateGroupType.High
+                    Case GrowthRateGroupType.GrossRates
                         Select Case oldgrouprateindex
                             Case 0 '"2; 4; 6; 8%"
                                 .Add("2%")
@@ -334,7 +334,7 @@ Partial Friend Class FrmFKP
                                 MidpointRate = CStr(5) & "%"
                         End Select
 
-                    Case GrowthRateGroupType.Low
+                    Case GrowthRateGroupType.NetRates
                         Select Case oldgrouprateindex
                             Case 0 '"0; 3; 6; 9%"
                                 .Add("0%")

@@ -51,7 +51,7 @@ Friend Class GFV_Controller
         End Get
     End Property
 
-    Public ReadOnly Property PolicyOwner As Client Implements IQuoteController.PolicyOwner
+    Public ReadOnly Property PolicyOwner As QuariNia.Contacts.Client Implements IQuoteController.PolicyOwner
         Get
             If _quoteForm Is Nothing Then
                 Return Nothing
@@ -61,7 +61,7 @@ Friend Class GFV_Controller
         End Get
     End Property
 
-    Public ReadOnly Property LifeAssured_1 As Client Implements IQuoteController.LifeAssured_1
+    Public ReadOnly Property LifeAssured_1 As QuariNia.Contacts.Client Implements IQuoteController.LifeAssured_1
         Get
             If _quoteForm Is Nothing Then
                 Return Nothing
@@ -71,7 +71,7 @@ Friend Class GFV_Controller
         End Get
     End Property
 
-    Public ReadOnly Property LifeAssured_2 As Client Implements IQuoteController.LifeAssured_2
+    Public ReadOnly Property LifeAssured_2 As QuariNia.Contacts.Client Implements IQuoteController.LifeAssured_2
         Get
             ' This product quotes a single life, so the second life assured is always Nothing.
             Return Nothing
@@ -140,7 +140,7 @@ Friend Class GFV_Controller
             End If
         Else 'calculator-error - display them
             ' Input errors are shown even when DisplayMessages is False.
-            ShowResult(quoteOutput.InputValidationResult, , , 1)
+            ShowResult(quoteOutput.InputValidationResult, 0, 0, 1)
         End If
         _quoteForm.SuppressEvents = False
 
@@ -161,19 +161,19 @@ Friend Class GFV_Controller
             If printForm.PrintStandardOffer Then
                 ' The same input object is reused for every offer, so each block sets
                 ' CalculationOffer again before printing.
-                quoteInput.CalculationOffer = OfferOptions.StandardFounder
+                quoteInput.CalculationOffer = QuariNia.Products.GFV.OfferOptions.StandardFounder
                 CallPrint(quoteInput, broker, printOptions)
             End If
             If printForm.PrintOffer1 Then
                 ' Only the first offer printed uses the chosen output file name; later offers
                 ' print with it cleared.
                 If Not String.IsNullOrEmpty(printOptions.OutputFileName) Then printOptions.OutputFileName = String.Empty
-                quoteInput.CalculationOffer = OfferOptions.Offer1Founder
+                quoteInput.CalculationOffer = QuariNia.Products.GFV.OfferOptions.Offer1Founder
                 CallPrint(quoteInput, broker, printOptions)
             End If
             If printForm.PrintOffer2 Then
                 If Not String.IsNullOrEmpty(printOptions.OutputFileName) Then printOptions.OutputFileName = String.Empty
-                quoteInput.CalculationOffer = OfferOptions.Offer2Founder
+                quoteInput.CalculationOffer = QuariNia.Products.GFV.OfferOptions.Offer2Founder
                 CallPrint(quoteInput, broker, printOptions)
             End If
 
@@ -272,7 +272,7 @@ Friend Class GFV_Controller
             ' From here on a valid input returns True whether or not a save took place.
             success = True    'bypass the validation problems
         Else
-            ShowResult(result, , , 1)
+            ShowResult(result, 0, 0, 1)
         End If
         Return success
 

@@ -67,7 +67,7 @@ Namespace Products.GIR
             End Get
         End Property
 
-        Public ReadOnly Property PolicyOwner() As Client Implements IQuoteController.PolicyOwner
+        Public ReadOnly Property PolicyOwner() As QuariNia.Contacts.Client Implements IQuoteController.PolicyOwner
             Get
                 ' Returns Nothing before ShowQuoteForm and after CloseQuoteForm, since both leave
                 ' no form attached.
@@ -79,7 +79,7 @@ Namespace Products.GIR
             End Get
         End Property
 
-        Public ReadOnly Property LifeAssured_1() As Client Implements IQuoteController.LifeAssured_1
+        Public ReadOnly Property LifeAssured_1() As QuariNia.Contacts.Client Implements IQuoteController.LifeAssured_1
             Get
                 If _quoteForm Is Nothing Then
                     Return Nothing
@@ -92,7 +92,7 @@ Namespace Products.GIR
         ''' <summary>
         ''' This product quotes a single life, so there is never a second life assured.
         ''' </summary>
-        Public ReadOnly Property LifeAssured_2() As Client Implements IQuoteController.LifeAssured_2
+        Public ReadOnly Property LifeAssured_2() As QuariNia.Contacts.Client Implements IQuoteController.LifeAssured_2
             Get
                 Return Nothing
             End Get
@@ -375,7 +375,7 @@ Namespace Products.GIR
                 If IsDate(inputData.LifeAssured.DateOfBirth) And (IsDate(inputData.PolicyStartDate)) Then
                     GetPremiumLimits(inputData, minPremium, maxPremium) 'This is required for min premium constraints
 
-                    If GIR_Rules.IsValidQuoteInput(input:=inputData, minPremium:=minPremium, maxPremium:=maxPremium).IsValid Then
+                    If GIR_Rules.IsValidQuoteInput(quoteInput:=inputData, minPremium:=minPremium, maxPremium:=maxPremium).IsValid Then
 
                         If inputData.IsEqual(_quoteForm.StartInputData) = False Then
                             Dim sMsg As String = modSharedFunctionality.GetLabelForTag(506)
@@ -432,7 +432,7 @@ Namespace Products.GIR
             Dim maxPremium As Double = 0
 
             GetPremiumLimits(currentInput, minPremium, maxPremium)
-            validationResult = GIR_Rules.IsValidQuoteInput(input:=currentInput, minPremium:=minPremium, maxPremium:=maxPremium)
+            validationResult = GIR_Rules.IsValidQuoteInput(quoteInput:=currentInput, minPremium:=minPremium, maxPremium:=maxPremium)
 
 
             If validationResult.IsValid Then

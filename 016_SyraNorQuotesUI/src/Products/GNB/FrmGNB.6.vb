@@ -106,19 +106,19 @@ Partial Friend Class FrmGNB
 
         End If
 
-        ' With both premium types, the basis is locked to the first entry and Benefit. The checks
-        ' at the next two blocks then treat it as Benefit.
+        ' With both premium types, the basis is locked to the first entry. The checks
+        ' at the next two blocks then treat it as that entry.
         If quoteInput.PremiumType = DomainGNB.PremiumType.AllowForBoth Then
             cmbCalculationBasis.Enabled = False
             cmbCalculationBasis.SelectedIndex = 0
-            quoteInput.CalculationBasis = DomainGNB.CalculationBasis.Benefit
+            quoteInput.CalculationBasis = DomainGNB.CalculationBasis.Premium_Led_B
         Else
             cmbCalculationBasis.Enabled = True
         End If
 
         ' A single premium quoted on Benefit takes no basis amount, so the field is cleared and
         ' zeroed rather than left stale.
-        If quoteInput.PremiumType = DomainGNB.PremiumType.SinglePremium AndAlso quoteInput.CalculationBasis = DomainGNB.CalculationBasis.Benefit Then
+        If quoteInput.PremiumType = DomainGNB.PremiumType.SinglePremium AndAlso quoteInput.CalculationBasis = DomainGNB.CalculationBasis.Premium_Led_B Then
             txtCalculationBasisAmount.Enabled = False
             txtCalculationBasisAmount.Text = String.Empty
             quoteInput.CalculationBasisAmount = 0
@@ -132,9 +132,9 @@ Partial Friend Class FrmGNB
             cmbPremiumFrequency.Enabled = True
         End If
 
-        ' This relies on enum order: every calculation basis ordered after Benefit disables and
+        ' This relies on enum order: every calculation basis after the first entry disables and
         ' zeroes the single premium field.
-        If quoteInput.PremiumType = DomainGNB.PremiumType.RegularPremium OrElse quoteInput.CalculationBasis > DomainGNB.CalculationBasis.Benefit Then
+        If quoteInput.PremiumType = DomainGNB.PremiumType.RegularPremium OrElse quoteInput.CalculationBasis > DomainGNB.CalculationBasis.Premium_Led_B Then
             txtSinglePremium.Enabled = False
             txtSinglePremium.Text = String.Empty
             quoteInput.SinglePremium = 0
@@ -335,7 +335,7 @@ Partial Friend Class FrmGNB
 
         Select Case quoteInput.CalculationBasis
 
-            Case DomainGNB.CalculationBasis.Benefit
+            Case DomainGNB.CalculationBasis.Premium_Led_B
 
                 'apply the 8% accelerated growth if necessary
                 If cmbFundGrowthRate.Items.Count = 3 And quoteInput.FundGrowthRateType = DomainGNB.GrowthRateGroupType.Netto Then

@@ -3,6 +3,7 @@ Option Compare Text
 Imports SyraNor.Quotes.UI.Lookups
 Imports SyraNor.Quotes.QuariNia.Validation
 Imports SyraNor.Quotes.QuariNia.Products.GNB
+Imports SyraNor.Quotes.QuariNia.SharedFunctionality
 
 Namespace Products.GNB
 
@@ -90,7 +91,7 @@ Partial Friend Class FrmGNB
     Private Sub optQuote_Leave() Handles Frame1.Leave
         If SuppressEvents Then Exit Sub
 
-        If optBothPremiumTypes.Checked = True Then ShowInfo(GetText(15667))
+        If optBothPremiumTypes.Checked = True Then ShowInfo(MelvaVel.Localisation.GetText(15667))
     End Sub
 
     Private Sub cmbCalculationBasis_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbCalculationBasis.SelectedIndexChanged

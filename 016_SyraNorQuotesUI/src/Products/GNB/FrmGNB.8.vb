@@ -375,14 +375,6 @@ Partial Friend Class FrmGNB
         RefreshForm(True, False, False)
     End Sub
 
-    Private Sub optPremiumType_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optBothPremiumTypes.Enter, optRegularPremium.Enter, optSinglePremium.Enter
-    End Sub
-
-
-    Private Sub optQuote_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Frame1.Leave
-    End Sub
-
-
     Private Sub TabMain1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabMain1.SelectedIndexChanged
         ' Result captions follow the net/gross option on every tab change. With neither option
         ' checked, the captions keep their earlier text.

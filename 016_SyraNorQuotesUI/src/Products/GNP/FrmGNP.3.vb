@@ -12,21 +12,6 @@ Namespace Products.GNP
 Partial Class FrmGNP
     Inherits SyraNor.Quotes.UI.BaseClasses.QuoteForm
 
-#Region "Public Properties"
-
-    Property StartInputData As GNP_Input
-    Property LastCalculationInputData As GNP_Input
-
-#End Region
-
-#Region "Private Properties"
-
-    Private Property Occupations As List(Of Occupation)
-    Private Property Education As List(Of LevelOfEducation)
-    Private Property DeskWorkAllocation As List(Of DeskWorkAllocation)
-
-#End Region
-
 #Region "Public Methods"
 
     ''' <summary>

@@ -82,7 +82,7 @@ Partial Friend Class FrmGNP
         lblMaturityDecBen.Text = GetLabelForTag(lblMaturity.Tag.ToString.ToInt32(), cmbFundGrowthRate.Text)
 
         Select Case GetPremiumType()
-            Case FundGrowthPremiumType.SinglePremium
+            Case PremiumType.SinglePremium
                 fmeResultFundGrowth.Visible = True
                 lblPremiumDecBen.Visible = False
                 lblPremValDecBen.Visible = False
@@ -103,7 +103,7 @@ Partial Friend Class FrmGNP
                 ' of Input.HasBenefits.
                 fmeResultZusatzoptionen.Visible = True
 
-            Case FundGrowthPremiumType.RegularPremium
+            Case PremiumType.RegularPremium
                 lblSngPremDecBen.Visible = False
                 lblSinglePremAmtDecBen.Visible = False
                 lblPremiumDecBen.Visible = True
@@ -119,7 +119,7 @@ Partial Friend Class FrmGNP
                 End If
                 lblPremiumDecBen.Text = lblPremiumCaption
 
-            Case FundGrowthPremiumType.BothPremium
+            Case PremiumType.Both
                 lblPremiumDecBen.Visible = True
                 lblPremValDecBen.Visible = True
                 lblSngPremDecBen.Visible = True
@@ -225,7 +225,7 @@ Partial Friend Class FrmGNP
         lblMaturity.Text = GetLabelForTag(lblMaturity.Tag.ToString.ToInt32(), cmbFundGrowthRate.Text)
 
         Select Case GetPremiumType()
-            Case FundGrowthPremiumType.SinglePremium
+            Case PremiumType.SinglePremium
                 fmeResultFundGrowth.Visible = True
                 lblPremium.Visible = False
                 lblPremVal.Visible = False
@@ -237,7 +237,7 @@ Partial Friend Class FrmGNP
                 lblResult_DB_SumAssured.FormatResultField("", False, False)
                 lblResult_DB_Term.FormatResultField("", False, False)
 
-            Case FundGrowthPremiumType.RegularPremium
+            Case PremiumType.RegularPremium
                 fmeResultFundGrowth.Visible = True
                 lblSngPrem.Visible = False
                 lblSinglePremAmt.Visible = False
@@ -253,7 +253,7 @@ Partial Friend Class FrmGNP
                 End If
                 lblPremium.Text = lblPremiumCaption
 
-            Case FundGrowthPremiumType.BothPremium
+            Case PremiumType.Both
                 lblPremium.Visible = True
                 lblPremVal.Visible = True
                 lblSngPrem.Visible = True
@@ -320,7 +320,7 @@ Partial Friend Class FrmGNP
         Dim lblPremiumCaption As String = String.Empty
 
 
-        If GetPremiumType() <> FundGrowthPremiumType.BothPremium Then
+        If GetPremiumType() <> PremiumType.Both Then
 
             ShowTabPages(4, True)
             SSTab1.SelectedTab = _SSTab1_TabPage3
@@ -329,7 +329,7 @@ Partial Friend Class FrmGNP
             ' linger.
             Call ClearOffer1Results()
 
-            If GetPremiumType() = FundGrowthPremiumType.BothPremium Then
+            If GetPremiumType() = PremiumType.Both Then
 
                 _fmeLoading_ResultFundGrowth_0.Visible = False
                 MainForm.QuoteOutputCleared()
@@ -395,7 +395,7 @@ Partial Friend Class FrmGNP
 
             ' Regular premium shows rows 2 and 6 and hides the single-premium rows 3 and 7. Any
             ' other type shows row 3 and hides 2, 6 and 7.
-            If GetPremiumType() = FundGrowthPremiumType.RegularPremium Then
+            If GetPremiumType() = PremiumType.RegularPremium Then
 
                 _ctlLoadingLabel_3.Visible = False
                 _lblLoadingResult_3.Visible = False

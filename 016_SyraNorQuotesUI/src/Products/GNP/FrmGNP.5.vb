@@ -525,13 +525,5 @@ Partial Class FrmGNP
 
 #End Region
 
-#Region "Local Members"
-
-    Private Property Occupations As List(Of UI.Lookups.Occupation)
-    Private Property Education As List(Of UI.Lookups.LevelOfEducation)
-    Private Property DeskWorkAllocation As List(Of UI.Lookups.DeskWorkAllocation)
-
-#End Region
-
 End Class
 End Namespace

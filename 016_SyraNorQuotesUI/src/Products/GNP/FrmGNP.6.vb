@@ -50,14 +50,14 @@ Partial Friend Class FrmGNP
             Case PremiumType.Singlepremium
                 optSinglePremium.Checked = True
                 txtSinglePremium.Text = ""
-            Case PremiumType.Bothpremiums
+            Case PremiumType.Both
                 optBothPremiumTypes.Checked = True
         End Select
 
         Call SetDisplayBasedOnAgeAtEntry()
 
-        ' Only Maennlich selects index 0; every other gender value selects index 1.
-        If StartInputData.LifeAssured.Gender.ToInt32() = Gender.Maennlich Then
+        ' Only Male selects index 0; every other gender value selects index 1.
+        If StartInputData.LifeAssured.Gender.ToInt32() = QuariNia.ValueTypes.Gender.Male Then
             cmbGender.SelectedIndex = 0
         Else
             cmbGender.SelectedIndex = 1
@@ -121,9 +121,9 @@ Partial Friend Class FrmGNP
         PopulateFunds(StartInputData)
 
         Select Case StartInputData.FundGrowthRateType
-            Case GrowthRateGroupType.Netto
+            Case GrowthRateGroupType.NetRates
                 optNetto.Checked = True
-            Case GrowthRateGroupType.Brutto
+            Case GrowthRateGroupType.GrossRates
                 optBrutto.Checked = True
         End Select
 
@@ -294,6 +294,14 @@ Partial Friend Class FrmGNP
         MainForm.QuoteOutputCleared()
     End Sub
 
+    ''' <summary>
+    ''' The short form the FrmGNP.8 handlers call: an unforced refresh that resets the commission and
+    ''' the rider fields unless told otherwise.
+    ''' </summary>
+    Private Overloads Sub RefreshForm(Optional resetCommission As Boolean = True, Optional resetZusatzfields As Boolean = True)
+        RefreshForm(resetCommission, resetZusatzfields, False)
+    End Sub
+
     Protected Overrides Sub RefreshForm(resetCommission As Boolean, resetZusatzfields As Boolean, forceRefresh As Boolean)
         If SuppressEvents Then
             Return
@@ -373,14 +381,14 @@ Partial Friend Class FrmGNP
         ' itself when it is reselected.
         If objCombo.Text.ToInt16 > 0 Then TotalFunds -= 1
 
-        ' Once ten other funds already hold a share, FillFunds is called without an upper limit.
+        ' Once ten other funds already hold a share, only 0 is offered.
         If TotalFunds = 10 Then
-            objCombo.FillFunds()
+            objCombo.FillFunds(0, True)
         Else
             ' The largest share offered is 100 minus everything already assigned, plus this
             ' combo's own share. For example, 70 assigned in total with 20 of it here offers up to
             ' 50.
-            objCombo.FillFunds((100 - objInput.TotalPrecentOfAssignedFunds) + objCombo.Text.ToInt16)
+            objCombo.FillFunds((100 - objInput.TotalPrecentOfAssignedFunds) + objCombo.Text.ToInt16, True)
         End If
 
         'Set Acutal Value
@@ -668,7 +676,7 @@ Partial Friend Class FrmGNP
         ' An empty age label skips both branches, which also keeps the CShort conversion below off
         ' empty text.
         If Not String.IsNullOrEmpty(lblDisplayAgeAtCommencement.Text) Then
-            If cmbDurationCode.SelectedIndex = DurationTypeIndex.retirementaged Then
+            If cmbDurationCode.SelectedIndex = QuariNia.Constants.Duration_Types.EndAge Then
                 ' The retirement-age list is built only when both date fields parse as dates.
                 If IsDate(dtDateofBirth.Text) And
                     IsDate(dtPolicyStartDate.Text) Then
@@ -680,7 +688,7 @@ Partial Friend Class FrmGNP
                     ' If no retirement age fits the two dates, the duration type falls back to
                     ' term.
                     If cmbRetirementAgeOrTerm.Items.Count = 0 Then
-                        cmbDurationCode.SelectedIndex = DurationTypeIndex.term
+                        cmbDurationCode.SelectedIndex = QuariNia.Constants.Duration_Types.Term
                     End If
                 End If
             Else

@@ -26,10 +26,10 @@ Namespace Products.GNP
             Dim lowerLimit As Integer = GNP_Rules.GetMinimumLC_SumAssured(quoteinput)
             Dim upperLimit As Integer = GNP_Rules.GetMaximumLC_SumAssured(quoteinput)
 
-            ' The 5,000,000 ceiling is checked only when the calculation basis is SinglePremium.
+            ' The 5,000,000 ceiling is checked only for the premium-led calculation basis.
             ' Every other basis falls through to the min/max labels below.
             Select Case quoteinput.CalculationBasis
-                Case Is <> CalculationBasis.SinglePremium
+                Case Is <> CalculationBasis.Premium_Led_B
                 Case Else
                     strHiValue = Quotes.QuariNia.ExtensionMethods.modExtensionMethods.ToEuroStringFormat(5000000)
                     ' When the minimum sum assured is above the ceiling, no valid amount exists.
@@ -166,8 +166,8 @@ Namespace Products.GNP
                         Else
                             If quoteInput.CriticalIllnessBenefit.HasBenefit = True Then
                                 ' The critical illness overwrite checkbox is enabled only for the
-                                ' SinglePremium calculation basis.
-                                chkOverwriteCI.Enabled = (quoteInput.CalculationBasis = Quotes.QuariNia.Products.GNP.CalculationBasis.SinglePremium)
+                                ' premium-led calculation basis.
+                                chkOverwriteCI.Enabled = (quoteInput.CalculationBasis = Quotes.QuariNia.Products.GNP.CalculationBasis.Premium_Led_B)
                                 ' The overwrite text is cleared whenever overwriting is not
                                 ' allowed, even if the checkbox stays enabled.
                                 If quoteInput.CriticalIllnessBenefit.AllowToOverWrite = False Then
@@ -573,6 +573,9 @@ Namespace Products.GNP
             If SuppressEvents Then Exit Sub
 
             EnableBrokerCommissionOptions()
+            If GetQuoteInput.PremiumType = PremiumType.Both Then
+                modSharedFunctionality.ShowInfo(MelvaVel.Localisation.GetText(MelvaVel.Enums.MelvaVelEntry.BothEnabledWarning))
+            End If
         End Sub
 
 #End Region

@@ -619,12 +619,6 @@ Partial Friend Class FrmGNP
 
     End Sub
 
-    Private Sub optBothPremiumTypes_Validating(ByVal sender As Object, ByVal e As System.EventArgs) Handles optSinglePremium.Validating, optBothPremiumTypes.Validating
-        If GetQuoteInput.PremiumType = PremiumType.Both Then
-            modSharedFunctionality.ShowInfo(Localisation.GetText(Enums.MelvaVelEntry.BothEnabledWarning))
-        End If
-    End Sub
-
     ''' <summary>
     ''' This handler runs once for each option button whose Checked state changes, so a switch
     ''' normally runs it twice. The body ignores sender and looks only at which option is checked.

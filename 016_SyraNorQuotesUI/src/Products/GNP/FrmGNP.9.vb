@@ -1,6 +1,7 @@
 Option Compare Text
 
 Imports SyraNor.Quotes.TalriLia.Products.GNP
+Imports SyraNor.Quotes.TalriLia.Products.GNP.GNP_Rules
 Imports SyraNor.Quotes.QuariNia
 Imports SyraNor.Quotes.QuariNia.Products.GNP
 Imports SyraNor.Quotes.UI.BaseClasses

@@ -13,13 +13,13 @@ Partial Friend Class FrmGNP
     Private _dobChanged As Boolean
     Private _UI_Is_Updating As Boolean
 
-    Private Property StartInputData As SyraNor.Quotes.QuariNia.Products.GNP.GNP_Input
+    Public Property StartInputData As SyraNor.Quotes.QuariNia.Products.GNP.GNP_Input
 
     ''' <summary>
     ''' Like StartInputData, this is Nothing until first assigned, so reading it before then gives
     ''' Nothing.
     ''' </summary>
-    Private Property LastCalculationInputData As SyraNor.Quotes.QuariNia.Products.GNP.GNP_Input
+    Public Property LastCalculationInputData As SyraNor.Quotes.QuariNia.Products.GNP.GNP_Input
 
     ''' <summary>
     ''' These three lookup lists are Nothing until assigned, so reading one earlier needs a Nothing

@@ -33,7 +33,7 @@ Namespace Products.GNP
             End Get
         End Property
 
-        Public ReadOnly Property PolicyOwner() As Client Implements IQuoteController.PolicyOwner
+        Public ReadOnly Property PolicyOwner() As QuariNia.Contacts.Client Implements IQuoteController.PolicyOwner
             Get
                 ' Nothing is returned before the form is shown and after it has been closed.
                 If _quoteForm Is Nothing Then Return Nothing
@@ -41,14 +41,14 @@ Namespace Products.GNP
             End Get
         End Property
 
-        Public ReadOnly Property LifeAssured_1() As Client Implements IQuoteController.LifeAssured_1
+        Public ReadOnly Property LifeAssured_1() As QuariNia.Contacts.Client Implements IQuoteController.LifeAssured_1
             Get
                 If _quoteForm Is Nothing Then Return Nothing
                 Return _quoteForm.StartInputData.LifeAssured
             End Get
         End Property
 
-        Public ReadOnly Property LifeAssured_2() As Client Implements IQuoteController.LifeAssured_2
+        Public ReadOnly Property LifeAssured_2() As QuariNia.Contacts.Client Implements IQuoteController.LifeAssured_2
             Get
                 ' This product has a single life assured.
                 Return Nothing
@@ -394,7 +394,7 @@ Namespace Products.GNP
 
             quoteOffer1.Input.InflationRate = CStr(0)
             quoteOffer1.Input.CalculationBasis = CalculationBasis.FundAtMaturity
-            quoteOffer1.Input.CalculationOffer = OfferOptions.Offer1
+            quoteOffer1.Input.CalculationOffer = QuariNia.Products.GNP.OfferOptions.Offer1
             quoteOffer1.Input.IsRated = True
             Return quoteOffer1.Input
         End Function
@@ -402,7 +402,7 @@ Namespace Products.GNP
         Private Function GetRatedQuoteOffer2() As GNP_Input
             Dim quoteOffer2 As GNP_Quote = CallCalculate(GetStandardQuoteInput(_quoteForm.GetQuoteInput()))
             quoteOffer2.Input = _quoteForm.GetQuoteInput()
-            quoteOffer2.Input.CalculationOffer = OfferOptions.Offer2
+            quoteOffer2.Input.CalculationOffer = QuariNia.Products.GNP.OfferOptions.Offer2
             quoteOffer2.Input.IsRated = True
             If quoteOffer2.Input.LifeCoverBenefit.HasBenefit Then
                 ' Offer 2 removes the percentage loading from the standard sum assured. For
@@ -425,7 +425,7 @@ Namespace Products.GNP
 
             ' Offer 2 keeps the unrated regular premium as its basis, so only the benefits change.
             quoteOffer2.Input.CalculationBasisAmount = quoteOffer2.Output.RegularPremium
-            quoteOffer2.Input.CalculationBasis = CalculationBasis.Premium
+            quoteOffer2.Input.CalculationBasis = CalculationBasis.Premium_Led_B
             Return quoteOffer2.Input
         End Function
 

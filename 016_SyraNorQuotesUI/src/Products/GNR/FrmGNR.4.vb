@@ -8,6 +8,7 @@ Imports SyraNor.Quotes.QuariNia.Products
 Imports SyraNor.Quotes.QuariNia.Products.GNR
 Imports SyraNor.Quotes.QuariNia.SharedFunctionality
 Imports SyraNor.Quotes.TalriLia.Products.GNR
+Imports SyraNor.Quotes.TalriLia.Products.GNR.GNR_Rules
 Imports SyraNor.Quotes.UI.Lookups
 Imports SyraNor.Quotes.UI.Utils
 
@@ -295,7 +296,7 @@ Namespace Products.GNR
 
         Private Sub RefreshCalculationBasis()
             Dim quoteInput As GNR_Input = GetQuoteInput()
-            Dim resMgr As Resources.ResourceManager = GNR_ComboBoxes.ResourceManager
+            Dim resMgr As System.Resources.ResourceManager = GNR_ComboBoxes.ResourceManager
 
             cmbCalculationBasis.Items.Clear()
 

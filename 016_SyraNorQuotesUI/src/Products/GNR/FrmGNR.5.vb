@@ -257,7 +257,7 @@ Partial Friend Class FrmGNR
 
     Private Sub txtMonatsrente_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMonatsrente.Enter
         ' The monthly benefit is edited as a whole number.
-        Call DisplayMoneyMode(txtMonatsrente, DisplayType.AsInteger)
+        Call DisplayMoneyMode(txtMonatsrente, DisplayType.AsInteger, False)
         RefreshForm(True, False, False)
     End Sub
 
@@ -637,9 +637,9 @@ Partial Friend Class FrmGNR
         ' Calculation basis index 0 edits with decimals, and other indexes edit whole numbers.
         ' KeyPress and Leave follow the same index, so all three must change together.
         If cmbCalculationBasis.SelectedIndex = 0 Then
-            DisplayMoneyMode(txtSinglePremium, DisplayType.AsDouble)
+            DisplayMoneyMode(txtSinglePremium, DisplayType.AsDouble, False)
         Else
-            DisplayMoneyMode(txtSinglePremium, DisplayType.AsInteger)
+            DisplayMoneyMode(txtSinglePremium, DisplayType.AsInteger, False)
         End If
         MainForm.UpdateStatusMessage(GetLabelForTag(txtSinglePremium.Tag))
 	End Sub
@@ -825,9 +825,9 @@ Partial Friend Class FrmGNR
 
     Private Sub txtCalculationBasisAmount_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles txtCalculationBasisAmount.Enter
         If cmbCalculationBasis.SelectedIndex = 0 Then
-            DisplayMoneyMode(txtCalculationBasisAmount, DisplayType.AsDouble)
+            DisplayMoneyMode(txtCalculationBasisAmount, DisplayType.AsDouble, False)
         Else
-            DisplayMoneyMode(txtCalculationBasisAmount, DisplayType.AsInteger)
+            DisplayMoneyMode(txtCalculationBasisAmount, DisplayType.AsInteger, False)
         End If
         MainForm.UpdateStatusMessage(GetLabelForTag(txtCalculationBasisAmount.Tag))
     End Sub

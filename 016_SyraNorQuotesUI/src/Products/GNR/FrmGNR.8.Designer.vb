@@ -2046,7 +2046,6 @@ Partial Class FrmGNR
         '
         'optNetto
         '
-        Me.optNetto.Checked = True
         Me.optNetto.Location = New System.Drawing.Point(10, 12)
         Me.optNetto.Name = "optNetto"
         Me.optNetto.Size = New System.Drawing.Size(164, 32)

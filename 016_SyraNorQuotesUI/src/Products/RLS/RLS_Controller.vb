@@ -37,7 +37,7 @@ Friend Class RLS_Controller
         End Get
     End Property
 
-    Public ReadOnly Property PolicyOwner() As Client Implements Interfaces.IQuoteController.PolicyOwner
+    Public ReadOnly Property PolicyOwner() As QuariNia.Contacts.Client Implements Interfaces.IQuoteController.PolicyOwner
         Get
             If Me._quoteForm Is Nothing Then
                 Return Nothing
@@ -46,7 +46,7 @@ Friend Class RLS_Controller
         End Get
     End Property
 
-    Public ReadOnly Property LifeAssured_1() As Client Implements Interfaces.IQuoteController.LifeAssured_1
+    Public ReadOnly Property LifeAssured_1() As QuariNia.Contacts.Client Implements Interfaces.IQuoteController.LifeAssured_1
         Get
             If Me._quoteForm Is Nothing Then
                 Return Nothing
@@ -55,7 +55,7 @@ Friend Class RLS_Controller
         End Get
     End Property
 
-    Public ReadOnly Property LifeAssured_2() As Client Implements Interfaces.IQuoteController.LifeAssured_2
+    Public ReadOnly Property LifeAssured_2() As QuariNia.Contacts.Client Implements Interfaces.IQuoteController.LifeAssured_2
         Get
             If Me._quoteForm Is Nothing Then
                 Return Nothing

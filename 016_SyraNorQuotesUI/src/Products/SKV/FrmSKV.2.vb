@@ -39,7 +39,7 @@ Partial Friend Class FrmSKV
         quoteInput.PolicyStartDate = dtPolicyStartDate.Text.UIStringToNDate
         quoteInput.LifeAssured1.DateOfBirth = dtLifeAssured1DateOfBirth.Text.UIStringToNDate
 
-        ' The selected index itself is the gender code, so the item order loaded from Codes.GENDER
+        ' The selected index itself is the gender code, so the item order loaded from GCV.IdGender
         ' decides which code is sent.
         quoteInput.LifeAssured1.Gender = cmbLifeAssured1Gender.SelectedIndex.ToString
         quoteInput.LifeAssured1.IsNonSmoker = chkLifeAssured1IsNonSmoker.Checked
@@ -457,20 +457,20 @@ Partial Friend Class FrmSKV
     Protected Overrides Sub FillCombos()
 
 
-        Call LoadCombo(cmbLifeAssured1Gender, Codes.GENDER)
-        Call LoadCombo(cmbLifeAssured2Gender, Codes.LIFEASSURED2GENDER)
-        Call LoadCombo(cmbPremiumFrequency, Codes.PREMIUMFREQUENCY)
-        Call LoadCombo(cmbIndexationRate, Codes.INDEXATIONRATECODE)
-        Call LoadCombo(cmbCalculationBasis, Codes.CALCULATIONBASIS)
-        Call LoadCombo(cmbLife1CoverOption, Codes.COVEROPTION)
-        Call LoadCombo(cmbLife2CoverOption, Codes.COVEROPTION)
-        Call LoadCombo(cmbLife1WOP, Codes.WOP)
-        Call LoadCombo(cmbLife1CDB, Codes.WOP)
-        Call LoadCombo(cmbLife2CDB, Codes.WOP)
+        Call LoadCombo(cmbLifeAssured1Gender, MelvaVel.GCV.IdGender)
+        Call LoadCombo(cmbLifeAssured2Gender, MelvaVel.GCV.IdGender2)
+        Call LoadCombo(cmbPremiumFrequency, MelvaVel.GCV.IdPremiumPayFreq)
+        Call LoadCombo(cmbIndexationRate, MelvaVel.GCV.IdSKVDynamicRate)
+        Call LoadCombo(cmbCalculationBasis, MelvaVel.GCV.IdSKVCalcOn)
+        Call LoadCombo(cmbLife1CoverOption, MelvaVel.GCV.IdCoverType)
+        Call LoadCombo(cmbLife2CoverOption, MelvaVel.GCV.IdCoverType)
+        Call LoadCombo(cmbLife1WOP, MelvaVel.GCV.IdPolicyRiders)
+        Call LoadCombo(cmbLife1CDB, MelvaVel.GCV.IdPolicyRiders)
+        Call LoadCombo(cmbLife2CDB, MelvaVel.GCV.IdPolicyRiders)
         LoadOccupations(cmbLife1Occupation)
         LoadOccupations(cmbLife2Occupation)
-        Call LoadCombo(cmbLife1LLDB, Codes.WOP)
-        Call LoadCombo(cmbLife2LLDB, Codes.WOP)
+        Call LoadCombo(cmbLife1LLDB, MelvaVel.GCV.IdPolicyRiders)
+        Call LoadCombo(cmbLife2LLDB, MelvaVel.GCV.IdPolicyRiders)
 
     End Sub
     ''' <summary>

@@ -36,7 +36,7 @@ Namespace Products.SKV
             'Set the form caption on the appropriate screen
             'i.e. selected quote, getname screen... etc.
             If (StartInputData.QuoteRef = 0) Then
-                Me.Text = GetLabelForTag(LabelTags.HEADER_TEXT)
+                Me.Text = GetLabelForTag(6302)
             Else
                 Me.Text = String.Concat(StartInputData.QuoteName, " - ", StartInputData.QuoteDescription)
             End If

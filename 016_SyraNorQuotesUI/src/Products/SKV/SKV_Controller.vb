@@ -36,7 +36,7 @@ Friend Class SKV_Controller
         End Get
     End Property
 
-    Public ReadOnly Property PolicyOwner() As Client Implements IQuoteController.PolicyOwner
+    Public ReadOnly Property PolicyOwner() As QuariNia.Contacts.Client Implements IQuoteController.PolicyOwner
         Get
             ' Nothing before ShowQuoteForm and after CloseQuoteForm, which releases the form.
             If _quoteForm Is Nothing Then
@@ -47,7 +47,7 @@ Friend Class SKV_Controller
         End Get
     End Property
 
-    Public ReadOnly Property LifeAssured_1() As Client Implements IQuoteController.LifeAssured_1
+    Public ReadOnly Property LifeAssured_1() As QuariNia.Contacts.Client Implements IQuoteController.LifeAssured_1
         Get
             If _quoteForm Is Nothing Then
                 Return Nothing
@@ -57,7 +57,7 @@ Friend Class SKV_Controller
         End Get
     End Property
 
-    Public ReadOnly Property LifeAssured_2() As Client Implements IQuoteController.LifeAssured_2
+    Public ReadOnly Property LifeAssured_2() As QuariNia.Contacts.Client Implements IQuoteController.LifeAssured_2
         Get
             Return _quoteForm.StartInputData.LifeAssured2
         End Get
