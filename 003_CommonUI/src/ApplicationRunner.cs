@@ -63,7 +63,7 @@ namespace Common_UI
             {
                 // The context has to exist before ConfigManager and the data conversion run,
                 // because later code checks for it.
-                AppContextProvider.setApplicationContext(new AppContext());
+                AppContextProvider.setApplicationContext(new Common_Core.ApplicationContext.AppContext());
 
                 // The configuration directory is resolved relative to the working directory.
                 ConfigManager.init(@"..\conf", false);

@@ -179,6 +179,8 @@ Public Class [Text3D]
         Small = 1
         Medium = 2
         Large = 3
+        ' Further names, as 003 ButtonNavigation sets them.
+        TargatFloor = Standard
     End Enum
 
     Enum eAnimationMode
@@ -194,11 +196,15 @@ Public Class [Text3D]
         None = 0
         Clock = 1          'im Uhrzeigersinn
         ClockReverse = 2   ' gegen den Uhrzeigersinn
+        ' Further names, as 003 ButtonNavigation sets them.
+        rtTxtNone = None
     End Enum
 
     Enum eRotationType
         None = 0
         Center = 1         'beginnt um die Buttonmitte
+        ' Further names, as 003 ButtonNavigation sets them.
+        rtNone = None
     End Enum
 
     Enum eEffectFill
@@ -207,12 +213,16 @@ Public Class [Text3D]
         GradientShadowColor = 2
         ShadowHatchBrush = 3
         ShadowTextureBrush = 4
+        ' Further names, as 003 ButtonNavigation sets them.
+        effNone = None
     End Enum
 
     Enum eBackStyle
         ColorOrImage
         LinearGradientColor
         PathGradientColor
+        ' Further names, as 003 ButtonNavigation sets them.
+        bsGradientRect = LinearGradientColor
     End Enum
 
     Enum eBackPathGradient
@@ -230,6 +240,9 @@ Public Class [Text3D]
         RoundedBottomButton = 11
         RoundedLeftButton = 12
         RoundedRightButton = 13
+        ' Further names, as 003 ButtonNavigation sets them.
+        btVertical = Pyramid
+        btUpperleftCornerToLowerEdges = Pyramid
     End Enum
 
     Enum eCenterpoint
@@ -242,6 +255,8 @@ Public Class [Text3D]
         BottomLeft = 6
         BottomCenter = 7
         BottomRight = 8
+        ' Further names, as 003 ButtonNavigation sets them.
+        cpDown = BottomCenter
     End Enum
 
     Enum eFrameLineWidth
@@ -259,6 +274,8 @@ Public Class [Text3D]
         Pixel8 = 8
         Pixel9 = 9
         Pixel10 = 10
+        ' Further names, as 003 ButtonNavigation sets them.
+        eflw0 = Pixel0
     End Enum
 
     Enum eFrameStyle
@@ -287,6 +304,9 @@ Public Class [Text3D]
         RoundedBottomButton = 22
         RoundedLeftButton = 23
         RoundedRightButton = 24
+        ' Further names, as 003 ButtonNavigation sets them.
+        frRoundedBorderFrameEx = RoundedButton
+        frOpenFrameBevelEx = Simple3D
     End Enum
 
     Enum eSpecialColorType
@@ -301,12 +321,16 @@ Public Class [Text3D]
         FocusScaleMedium = 8
         FocusScaleLarge = 9
         FocusScaleMaximum = 10
+        ' Further names, as 003 ButtonNavigation sets them.
+        stColorCorrection = Rainbow
     End Enum
 
     Enum enAuswahlStatus
         Enabled = 0
         Disabled = 1
         Selected = 2
+        ' Further names, as 003 ButtonNavigation sets them.
+        asSelected = Selected
     End Enum
 
     Enum eWideMode
@@ -315,6 +339,8 @@ Public Class [Text3D]
         Medium = 2
         Large = 3
         Maximum = 4
+        ' Further names, as 003 ButtonNavigation sets them.
+        wdDownMode = Standard
     End Enum
 
     Enum eSpecialEffect
@@ -325,6 +351,8 @@ Public Class [Text3D]
         StretchRight = 4
         StretchBottom = 5
         StretchClient = 6
+        ' Further names, as 003 ButtonNavigation sets them.
+        seNone = None
     End Enum
 
     Enum eBrushType
@@ -332,6 +360,8 @@ Public Class [Text3D]
         GradientColor = 1
         HatchBrush = 2
         TextureBrush = 3
+        ' Further names, as 003 ButtonNavigation sets them.
+        btGradient = GradientColor
     End Enum
 
     Public Shadows Enum eTextAlignment
@@ -344,6 +374,9 @@ Public Class [Text3D]
         BottomLeft = 6
         BottomCenter = 7
         BottomRight = 8
+        ' Further names, as 003 ButtonNavigation sets them.
+        taLeftBottom = BottomLeft
+        taCenterMiddle = MiddleCenter
     End Enum
 
     Enum eArcMode
@@ -352,6 +385,8 @@ Public Class [Text3D]
         SmallTop
         SmallBottom
         SmallTopBottom
+        ' Further names, as 003 ButtonNavigation sets them.
+        arcEllipse = Top
     End Enum
 
     Enum eMirrorEffects
@@ -359,6 +394,8 @@ Public Class [Text3D]
         Horizontal = 1
         Vertical = 2
         HoricontalVertical = 3
+        ' Further names, as 003 ButtonNavigation sets them.
+        meNone = None
     End Enum
 
     Enum eMode3D
@@ -376,6 +413,8 @@ Public Class [Text3D]
         ShadowBottomByFontSize
         None
         UserDefined
+        ' Further names, as 003 ButtonNavigation sets them.
+        Focus = None
     End Enum
 
     Enum eNailAlignment
@@ -387,6 +426,8 @@ Public Class [Text3D]
         BottomRightCorner
         EveryCorner
         EverySide
+        ' Further names, as 003 ButtonNavigation sets them.
+        naLeftBottom = BottomLeftCorner
     End Enum
 
     Enum eHotModePictureStyle
@@ -400,6 +441,8 @@ Public Class [Text3D]
         ZoomIn6 = 6
         ZoomIn8 = 8
         ZoomIn10 = 10
+        ' Further names, as 003 ButtonNavigation sets them.
+        htColorRotation = Picture
     End Enum
 
 
@@ -408,6 +451,8 @@ Public Class [Text3D]
         Minimum = 1
         Medium = 2
         Maximum = 3
+        ' Further names, as 003 ButtonNavigation sets them.
+        piTrnspar_100 = None
     End Enum
 
     ''' <summary>
@@ -432,6 +477,8 @@ Public Class [Text3D]
         Darker6 = 14
         Darker7 = 15
         Darker8 = 16
+        ' Further names, as 003 ButtonNavigation sets them.
+        gmNone = None
     End Enum
 
     Enum ePictureShadowStyle
@@ -444,6 +491,8 @@ Public Class [Text3D]
         UpperRight2 = 6
         BottomLeft2 = 7
         BottomRight2 = 8
+        ' Further names, as 003 ButtonNavigation sets them.
+        psNone = None
     End Enum
 
 #End Region
@@ -594,6 +643,8 @@ Public Class [Text3D]
         Gradient = 1
         Brush = 2
         Image = 3
+        ' Further names, as 003 ButtonNavigation sets them.
+        fsInside = Color
     End Enum
 
     <Category("Erweiterte Effekte"), Description("Füllvariationen für einfache Rahmen um Sonderfiguren")> _

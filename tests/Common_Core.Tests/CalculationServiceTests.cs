@@ -62,7 +62,8 @@ namespace Common_Core.Tests
             // Only the wage counts, less the 1,000 allowance for work expenses.
             Assert.Equal(47000m, steuer.getSummeEinkuenfteVI());
             decimal zve = steuer.getZVEinkommen();
-            Assert.InRange(zve, 40000m, 47000m);
+            // Less about 8,000 of pension, health and care contributions and the church tax paid.
+            Assert.InRange(zve, 36000m, 39000m);
             // Income tax 2020 between 14,533 and 57,051: (212.02 z + 2,397) z + 972.79.
             decimal z = (zve - 14532m) / 10000m;
             Assert.Equal(Math.Floor((212.02m * z + 2397m) * z + 972.79m), steuer.getJahressteuer());
@@ -71,16 +72,35 @@ namespace Common_Core.Tests
         }
 
         [Fact]
-        public void SozialversicherungServiceGivesTheEmployeeShares2020()
+        public void AnEmployeePaysAllFourContributionsAndTheWageTax2020()
         {
             Kunde kunde = fixture.NeuerKunde();
-            kunde.getInteressent().setBerufsgruppe(Berufsgruppe.ARBEITER);
             SozialversicherungService sv = new SozialversicherungService(new InputSozialversicherung(kunde, VIPA.VI, 2020));
 
-            // 1.2 % unemployment and 7.3 % + 0.55 % health insurance of 4,000 a month.
+            // Employee shares of 4,000 a month: unemployment 1.2 %, pension 9.3 %, health 7.3 % +
+            // 0.55 %, care 1.525 % + 0.25 % without children.
             Assert.Equal(48.00m, sv.getOutputAV().getBeitragAN());
+            Assert.Equal(372.00m, sv.getOutputRV().getBeitragAN());
             Assert.Equal(314.00m, sv.getOutputGKV().getBeitragAN());
+            Assert.Equal(71.00m, sv.getOutputPV().getBeitragAN());
             Assert.Equal(sv.getOutputAV().getBeitragAN(), sv.getOutputAV().getBeitragAG());
+
+            OutputLohnsteuer lohnsteuer = new LohnsteuerService(new InputLohnsteuer(kunde, VIPA.VI, new DateTimeJN(2020, 3, 1), Zahlungsweise.MONATLICH, true)).getOutputLohnsteuer();
+            Assert.Equal(LohnsteuerMonat2020(0.01775m) * 100m, lohnsteuer.getLSTLZZ());
+        }
+
+        /// <summary>
+        /// Wage tax of a month of 4,000 in 2020, class I, statutory pension and health insurance,
+        /// after the published program flow: the Vorsorgepauschale is the pension part (80 % of
+        /// 9.3 %) plus health (7.55 %) and care of 48,000, rounded up; less 1,000 work expenses
+        /// and 36 special expenses this gives the taxable income for the 2020 tariff.
+        /// </summary>
+        private static decimal LohnsteuerMonat2020(decimal pflegeSatzAN)
+        {
+            decimal vsp = Math.Ceiling(48000m * 0.8m * 0.093m + 48000m * (0.0755m + pflegeSatzAN));
+            decimal z = (48000m - 1036m - vsp - 14532m) / 10000m;
+            decimal jahressteuer = Math.Floor((212.02m * z + 2397m) * z + 972.79m);
+            return Math.Floor(jahressteuer * 100m / 12m) / 100m;
         }
 
         [Fact]
@@ -102,19 +122,20 @@ namespace Common_Core.Tests
         {
             IInputBruttoNetto input = new InputBruttoNetto(new DateTimeJN(2020, 1, 1), Zahlungsweise.MONATLICH, 4000m,
                 Bundesland.BaWue, 1m, true, 0m, Lohnsteuerklasse.I, 0m, 0m, new DateTimeJN(1980, 1, 1),
-                Krankenversicherung.KV, Berufsgruppe.ARBEITNEHMER_VOLLZEIT, Pflichtversorgung.Gesetzliche_Rentenversicherung,
+                Krankenversicherung.KV, Berufsgruppe.ARBEITNEHMER_VOLLZEIT, Pflichtversorgung.NURGESETZLICHRENTENVERSICHERT,
                 true, BerechnungsOptionBruttoNetto.Netto, 0m);
             IOutputBruttoNetto netto = new BruttoNettoService(input).getOutput();
 
             Assert.Equal(4000m, netto.getBrutto());
-            Assert.InRange(netto.getLohnsteuer(), 400m, 1000m);
+            // With children the care rate is 1.525 %.
+            Assert.Equal(LohnsteuerMonat2020(0.01525m), netto.getLohnsteuer());
             Assert.Equal(netto.getBrutto() - netto.getLohnsteuer() - netto.getSolidaritaetszuschlag() - netto.getKirchensteuer()
                 - netto.getKVPV() - netto.getRV() - netto.getAV(), netto.getNetto());
 
             // The other way round a target net is met by searching the gross.
             IInputBruttoNetto ziel = new InputBruttoNetto(new DateTimeJN(2020, 1, 1), Zahlungsweise.MONATLICH, netto.getNetto(),
                 Bundesland.BaWue, 1m, true, 0m, Lohnsteuerklasse.I, 0m, 0m, new DateTimeJN(1980, 1, 1),
-                Krankenversicherung.KV, Berufsgruppe.ARBEITNEHMER_VOLLZEIT, Pflichtversorgung.Gesetzliche_Rentenversicherung,
+                Krankenversicherung.KV, Berufsgruppe.ARBEITNEHMER_VOLLZEIT, Pflichtversorgung.NURGESETZLICHRENTENVERSICHERT,
                 true, BerechnungsOptionBruttoNetto.Brutto, 0m);
             Assert.InRange(new BruttoNettoService(ziel).getOutput().getBrutto(), 3999m, 4001m);
         }
@@ -142,7 +163,7 @@ namespace Common_Core.Tests
             GesetzlicheRente rente = new GesetzlicheRente(VersorgungswegType.GRV_ALTERSRENTE);
             rente.setKunde(kunde);
             rente.setVipa(VIPA.VI);
-            rente.setVorgabeGesetzlicheRente(VorgabeGesetzlicheRente.ERGEBNIS);
+            rente.setVorgabeGesetzlicheRente(VorgabeGesetzlicheRente.RENTENINFORMATION);
             rente.setBekannteGesetzlicheRegelaltersrente(1500m);
 
             IOutputGRV grv = new GRVService(new InputGRV(kunde, VIPA.VI, rente)).getOutputGRV();
@@ -208,14 +229,17 @@ namespace Common_Core.Tests
         }
 
         [Fact]
-        public void VorsorgeaufwendungenServiceCapsOtherContributionsOfAnEmployee()
+        public void VorsorgeaufwendungenServiceDeductsPensionAndBasicHealthAndCare()
         {
             Kunde kunde = fixture.NeuerKunde();
             OutputVorsorgeaufwendungen aufwendungen = VorsorgeaufwendungenService.getVorsorgeaufwendungen(kunde, 2020);
 
-            // Employees deduct other contributions up to 1,900 (rules since 2010) or 1,500 (2009).
-            Assert.Equal(1900m, aufwendungen.getVorsorgeaufwendungen());
-            Assert.Equal(1500m, aufwendungen.getIngesamtAbzugsfaehig2009());
+            // Pension: 90 % of both shares (8,928) rounded up, less the employer's 4,464. Health
+            // less 4 % for sick pay and care exceed the 1,900 cap on other contributions and count
+            // in full; under the 2009 rules other contributions stop at 1,500.
+            decimal rente = Math.Ceiling(0.9m * 8928m) - 4464m;
+            Assert.Equal(rente + Math.Ceiling(3768m * 0.96m + 852m), aufwendungen.getVorsorgeaufwendungen());
+            Assert.Equal(rente + 1500m, aufwendungen.getIngesamtAbzugsfaehig2009());
         }
 
         [Fact]

@@ -5,6 +5,7 @@ using Common_Base.Config;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.SzenarioDaten.Interfaces;
 using Common_Core.UserConfig;
+using Common_Core.Util;
 using Common_Base_Calc.Types.Enums;
 using EvraRia.Util;
 using Xunit;
@@ -63,8 +64,9 @@ namespace Common_Core.Tests
             kunde.getInteressent().setVorname("Erika");
             kunde.getInteressent().setGeschlecht(Geschlecht.Mensch_weiblich);
             kunde.getInteressent().setGeburtsdatum(new DateTimeJN(1980, 5, 17));
-            kunde.getInteressent().setBerufsgruppe(Berufsgruppe.ANGESTELLTE);
-            kunde.getInteressent().setPflichtversorgung(Pflichtversorgung.Gesetzliche_Rentenversicherung);
+            // As the person screen sets them: the job group, then the scheme it preselects for it.
+            kunde.getInteressent().setBerufsgruppe(Berufsgruppe.ARBEITNEHMER_ANGESTELLTER);
+            kunde.getInteressent().setPflichtversorgung(PflichtversorgungHelper.getDefaultPflichtversorgungNachBerufsgruppe(Berufsgruppe.ARBEITNEHMER_ANGESTELLTER));
             kunde.getInteressent().getEinnahmen().setBruttoMonatsGehalt(4000m, 12m);
             kunde.setAktuellesProgramm(ConfigManager.getInstance().getApplicationDefinition().getProgrammModul("AV"));
 

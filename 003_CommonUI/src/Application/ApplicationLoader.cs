@@ -22,7 +22,6 @@ using Common_UI.LizenzCheck;
 using Common_UI.Updatemanager;
 
 using Common_Base_Calc.Types.Enums;
-using Common_Base_Calc.Types.Helpers;
 
 using Common_Core.UserConfig;
 using Common_Core.UserConfig.Util;
@@ -30,9 +29,6 @@ using Common_Core.UserConfig.Util;
 using Common_Core.ApplicationContext;
 
 using Common_UI.Util;
-using Common_UI.LizenzCheck.Util;
-using Common_Core.Util.Helpers;
-using Common_Base_Calc.Helpers;
 
 namespace Common_UI.Application
 {

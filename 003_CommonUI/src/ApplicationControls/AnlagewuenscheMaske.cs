@@ -1,14 +1,11 @@
 using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Basisklassen;
-using Common_Core.Model.CalculationValues;
 using Common_Core.Model.SzenarioDaten;
-using Common_Core.Performance;
 using Common_Core.UserConfig;
 using Common_Core.Util;
 using Common_Print.Components.VorsorgeHaus;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ApplicationImplementation.Zadi;
 using Common_UI.ApplicationFrames;
 using Common_UI.Components.Schichtenmodell;
 using Infragistics.Win;
@@ -612,7 +609,7 @@ namespace Common_UI.ApplicationControls
 			// The recommendation is marked dirty after every dialog close, even when nothing was
 			// changed or the dialog was cancelled. This way dependent results are always
 			// recomputed.
-			aVCommonSzenario.getEmpfehlungRentenProdukte().setDirty(dirty: true);
+			aVCommonSzenario.getEmpfehlungRentenProdukte().setDirty(true);
 		}
 
 		private void btnDetailauswertung_Click(object sender, System.EventArgs e)

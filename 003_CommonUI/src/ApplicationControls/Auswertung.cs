@@ -6,7 +6,6 @@ using System.Windows.Forms;
 
 using Infragistics.Win;
 using Infragistics.Win.UltraWinEditors;
-using Infragistics.Win.Printing;
 using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinChart;
 
@@ -14,29 +13,19 @@ using Common_Base;
 using Common_Base.Application;
 using Common_Base.Config;
 using Common_Base.Enums;
-using Common_Base.Types.Chart.Interfaces;
 using Common_Base.Types.Chart.Enums;
-using Common_Base.Helper;
-using Common_Base.Flexibles_Berechnungsmodul;
 using Common_Base_Calc.Types;
 using Common_Base_Calc.Types.Enums;
 
-using Common_Core.DataManagement;
 using Common_Core.UserConfig;
-using Common_Core.Application;
 
 using Common_Print;
-using Common_Print.Tables;
 using Common_Print.Interfaces;
 
-using EvraRia.Printing;
 using Common_Base.Print;
-using JN_Common.Util;
 
 using Common_UI.ApplicationImplementation;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.GuiHelper;
-using Common_UI.Dialogs;
 using Common_UI.ApplicationFrames;
 using Common_UI.ButtonControls;
 
@@ -282,7 +271,7 @@ namespace Common_UI.ApplicationControls
 		
 					// Lets pending paint messages run so the check dialog has closed on screen
 					// before the preview opens.
-					Application.DoEvents();
+					System.Windows.Forms.Application.DoEvents();
 					DokumentenAnsichtDOC doc = new DokumentenAnsichtDOC("Analyse", TextGenerator, DocumentName, true, true);
 					doc.ShowDialog(this);
 				}

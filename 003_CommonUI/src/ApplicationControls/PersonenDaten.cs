@@ -16,9 +16,7 @@ using Common_Base.Config;
 using Common_Base.Application;
 using Common_UI.ApplicationFrames;
 using Common_UI.ApplicationImplementation;
-using Common_UI.ErrorProvider;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ApplicationImplementation.Controller;
 
 using Common_UI.Kinder;
 

@@ -8,7 +8,6 @@ using Common_Core.UserConfig.Util;
 
 using Common_Base.Application;
 using Common_Base.Config;
-using Common_Base.Config.Application;
 
 namespace Common_UI.ApplicationFrames
 {

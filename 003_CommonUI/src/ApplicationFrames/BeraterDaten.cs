@@ -9,7 +9,6 @@ using Common_Core.UserConfig.Util;
 
 using Common_Base.Application;
 using Common_Base.Config;
-using Common_Base.Config.Application;
 
 namespace Common_UI.ApplicationFrames
 {
@@ -126,7 +125,7 @@ namespace Common_UI.ApplicationFrames
                         + "* Allgemein" + System.Environment.NewLine
                         + "* Status" + System.Environment.NewLine + System.Environment.NewLine
                         + "Möchten Sie trotzdem fortfahren?"
-                        , "Hinweis", true, vButtons);
+                        , "Hinweis", true, vButtons[0], vButtons[1]);
                     DialogResult vDR = vBox.ShowDialog();
 
                     // The dialog stays open unless the message box returns OK; any other result

@@ -6,7 +6,6 @@ using Common_UI.ButtonControls;
 using Common_Print.TextGenerators;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.UserConfig;
-using Common_Core.Int_Layer;
 
 namespace Common_UI.ApplicationFrames
 {

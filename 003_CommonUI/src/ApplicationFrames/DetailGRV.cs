@@ -7,27 +7,16 @@ using Common_UI.ApplicationImplementation.Base;
 using Infragistics.Win.UltraWinEditors;
 using Infragistics.Win.UltraWinGrid;
 using Infragistics.Win;
-using Common_Base.Module;
 using Common_Base;
 using Common_Base_Calc;
 using Common_Core;
 using Common_Core.Module;
-using Common_Core.Enums;
-using Common_Core.Comparer;
-using Common_Core.Tables.Calc.GRV.ClientTables;
-using Common_Core.Module.OutputsModule;
 using Common_UI.ApplicationImplementation;
 using Common_UI.ButtonControls;
 using Common_UI.Components.Input;
 using ZaldeNor.GRV;
 using ZaldeNor.GRV.Input;
 using ZaldeNor.GRV.Output;
-using ZaldeNor.LEB.Input;
-using ZaldeNor.LEB.Output;
-using ZaldeNor.VVG.Input;
-using ZaldeNor.VVG.Output;
-using ZaldeNor.PVO.Input;
-using ZaldeNor.PVO.Output;
 using Infragistics.Win.Misc;
 
 namespace Common_UI.ApplicationFrames

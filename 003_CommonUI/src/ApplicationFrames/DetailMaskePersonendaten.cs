@@ -3,14 +3,11 @@ using System.Windows.Forms;
 using Infragistics.Win.UltraWinGrid;
 using Common_UI.ApplicationImplementation.Base;
 using Infragistics.Win;
-using Common_Core.Model.GUIDataModel;
 using Infragistics.Win.UltraWinEditors;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Model.Kundendaten.Beruf;
 using Common_Core.Model.Kundendaten;
 using EvraRia.Util;
 using Common_Core.ApplicationContext;
-using Common_Base.Interfaces;
 using Common_Base.Application;
 using Infragistics.Win.Misc;
 

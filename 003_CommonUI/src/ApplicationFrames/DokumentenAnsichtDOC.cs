@@ -1,6 +1,5 @@
 using Common_Base;
 using Common_Base.Application;
-using Common_Base.Interfaces;
 using Common_Base_Calc.Types.Enums;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.CustomControls;

@@ -5,7 +5,6 @@ using System.ComponentModel;
 using System.Drawing;
 using Infragistics.Win.UltraWinGrid;
 using Infragistics.Win.UltraWinTabControl;
-using Common_UI.Controls.BaseControls.Rechner;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.CustomControls;
 using Common_Base.Application;

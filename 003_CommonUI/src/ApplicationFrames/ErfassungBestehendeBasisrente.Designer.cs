@@ -41,7 +41,7 @@ namespace Common_UI.ApplicationFrames {
         /// the contents of this method with the code editor.
         /// </summary>
         private void InitializeComponent() {
-            this.schichtenBasis1 = new Common_UI.Vorsorgeaufwendungen.SchichtenBasisVorsorge();
+            this.schichtenBasis1 = new Common_UI.Versorgungssituation.SchichtenBasisVorsorge();
             this.pnlHeader.SuspendLayout();
             this.SuspendLayout();
             // 
@@ -97,6 +97,6 @@ namespace Common_UI.ApplicationFrames {
 
         #endregion
 
-        public Common_UI.Vorsorgeaufwendungen.SchichtenBasisVorsorge schichtenBasis1;
+        public Common_UI.Versorgungssituation.SchichtenBasisVorsorge schichtenBasis1;
     }
 }

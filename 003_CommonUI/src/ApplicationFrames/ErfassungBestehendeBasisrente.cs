@@ -8,7 +8,6 @@ using EvraRia.Collection;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Kundendaten;
 using Common_UI.ApplicationImplementation.Base;
-using Common_Base_Calc.Types.Modul.Rechnen.Einkommen;
 
 namespace Common_UI.ApplicationFrames {
     public partial class ErfassungBestehendeBasisrente : UIDetailmasken {

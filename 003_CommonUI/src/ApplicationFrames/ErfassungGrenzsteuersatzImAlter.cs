@@ -4,11 +4,9 @@ using System.ComponentModel;
 using System.Drawing;
 using Infragistics.Win;
 using Infragistics.Win.Misc;
-using Common_UI.Controls.BaseControls.Rechner;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.Components.Input;
 using Common_Core.Util;
-using Common_Base.Util;
 
 namespace Common_UI.ApplicationFrames
 {

@@ -1,5 +1,3 @@
-using Common_Base.Attributes;
-using Common_UI.Themes;
 namespace Common_UI.ApplicationFrames
 {
     partial class ErfassungLebenserwartung

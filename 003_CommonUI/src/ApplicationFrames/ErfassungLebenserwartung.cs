@@ -1,9 +1,7 @@
 using System;
 using System.Windows.Forms;
 
-using Common_Base.Attributes;
 using Common_Base.Application;
-using Common_UI.Themes;
 using Common_Base_Calc.Types.Enums;
 
 namespace Common_UI.ApplicationFrames

@@ -6,7 +6,6 @@ using System.Windows.Forms;
 using Infragistics.Win;
 using Infragistics.Win.Misc;
 
-using Common_Core.Model.Adapter.Common.Output;
 using Common_Core.Model.Adapter.Sozialversicherung.Input;
 
 using Common_Base.Enums;

@@ -14,6 +14,7 @@ using Common_Base.Enums;
 
 using Common_Core.Model.SzenarioDaten;
 using ZaldeNor.Calc_Base_Versorgungswege.Input;
+using Kernparameter = ZaldeNor.Calc_Base_Versorgungswege.Input.Kernparameter;
 
 namespace Common_UI.ApplicationFrames
 {
@@ -242,7 +243,7 @@ namespace Common_UI.ApplicationFrames
         {
             cmbProduktVariante.DisplayMember = "Value";
             cmbProduktVariante.ValueMember = "Key";
-            cmbProduktVariante.DataSource = EnumTextPairProvider.getDisplayItems<ProduktVariante>(ProduktVariante.RENTE, ProduktVariante.KAPITAL);
+            cmbProduktVariante.DataSource = EnumTextPairProvider.getDisplayItems<ProduktVariante>(new[] { ProduktVariante.RENTE, ProduktVariante.KAPITAL });
             cmbProduktVariante.Value = riesterRente.getProduktVariante();
         }
 

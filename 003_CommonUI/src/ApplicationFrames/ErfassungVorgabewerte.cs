@@ -3,9 +3,7 @@ using System.Windows.Forms;
 using Common_UI.ApplicationImplementation.Base;
 using Common_Base_Calc.Types.Enums;
 using Common_Core;
-using Common_Base_Calc.StatischeMethodenUndKonstantenUndEnums;
 using Common_Core.Model.SzenarioDaten;
-using Common_Base_Calc.Types.ErgebnisklassenStruct;
 
 namespace Common_UI.ApplicationFrames
 {

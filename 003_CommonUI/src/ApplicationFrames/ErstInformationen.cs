@@ -16,7 +16,7 @@ namespace Common_UI.ApplicationFrames
     {
         #region Felder
 
-        private Beraterdaten mBeraterdaten;
+        private Common_Core.Model.Beraterdaten.Beraterdaten mBeraterdaten;
 
         #endregion
 

@@ -15,7 +15,7 @@ namespace Common_UI.ApplicationFrames
     public class InfoChancenRisiken : UIDetailmasken
     {
         #region Instanzvariablen
-        private readonly AllgemeingueltigeEinstellungen allgemeingueltigeEinstellungen;
+        private readonly Common_Core.Model.Einstellungen.AllgemeingueltigeEinstellungen allgemeingueltigeEinstellungen;
         #endregion
 
         #region Konstruktoren

@@ -12,7 +12,6 @@ using Steema.TeeChart.Styles;
 using Common_UI.Components.Input;
 using Common_Base_Calc.Types.Enums;
 
-using Common_Core.Resource;
 
 using Common_Core.Model.Adapter.Vorsorgeersparnis;
 using Common_Core.Model.Adapter.Vorsorgeersparnis.Input;

@@ -4,17 +4,10 @@ using System.Windows.Forms;
 using Infragistics.Win;
 using Infragistics.Win.Misc;
 
-using Common_Base_Calc.Calculation;
 using Common_Base_Calc.Types.Enums;
-using Common_Base_Calc.Types.Helper;
-using Common_Base_Calc.Types.Modul.Rechnen.Einkommen;
-using Common_Base_Calc.Types.Modul.Rechnen;
 
 using EvraRia.Collection;
 
-using Common_Core.Controllers.Rechner;
-using Common_Core.Model.Bestand;
-using Common_Core.Model.Vorsorgeaufwendungen;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.Adapter.Steuer;
 

@@ -2,25 +2,13 @@ using System;
 using System.Drawing;
 using System.Windows.Forms;
 using Common_UI.LizenzCheck.Interface;
-using Common_UI.Factory.FormFactory;
-using Common_Core.Constants;
 using Common_Core.Util;
 using Common_Core.UserConfig;
 using Common_Core.UserConfig.Util;
 using Common_Base.Application;
-using Common_Base.Calculation;
-using Common_Base.Calculation.Util;
 using Common_Base.Config;
-using Common_Base.Core;
-using Common_Base.Debug;
-using Common_Base.Globals;
-using Common_Base.Util;
-using EvraRia.Globals;
 using EvraRia.IO;
 using EvraRia.Util;
-using Common_UI.Constants;
-using Common_UI.Print;
-using Common_UI.Print.Interface;
 using Common_UI.Util;
 
 namespace Common_UI.ApplicationFrames

@@ -136,17 +136,17 @@ namespace Common_UI.ApplicationFrames
 
             // The age checks run after the settings check, so a panel can be hidden by
             // configuration or by retirement age.
-            if(Kunde.getGrunddatenOutputs().getRentenbeginnAlter() < Kunde.getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterRiester())
+            if(Kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.VI) < Kunde.getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterRiester())
             {
                 pnlRiester.Visible = false;
             }
-            if (Kunde.getGrunddatenOutputs().getRentenbeginnAlter() < Kunde.getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBasisrente())
+            if (Kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.VI) < Kunde.getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBasisrente())
             {
                 pnlBasis.Visible = false;
             }                       
             // Both BAV rows are hidden only when the client is below the earliest subsidised BAV
             // age and the spouse does not reach it either.
-            if((Kunde.getGrunddatenOutputs().getRentenbeginnAlter() < Kunde.getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBAV()) && !istEhegatteRentenbeginn60())
+            if((Kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.VI) < Kunde.getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBAV()) && !istEhegatteRentenbeginn60())
             {
                 pnlBAV_DVPKPF.Visible = false;
                 pnlBAV_UKDZ.Visible = false;

@@ -8,7 +8,6 @@ namespace Common_UI.ApplicationFrames {
     using Common_Base.Config.Entities.Types;
 
     using Common_Core.UserConfig;
-    using Common_Core.UserConfig.Types;
     using Common_Core.UserConfig.Util;
     using Common_Core.Util;
 

@@ -1,7 +1,6 @@
 using System;
 using System.Windows.Forms;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.Components.Forms;
 using Common_UI.Util;
 using Infragistics.Win.UltraWinEditors;
 using Common_Core.UserConfig;

@@ -3,7 +3,6 @@ using System.Drawing;
 using System.Windows.Forms;
 using Common_Base.Application;
 using Common_Base.Config;
-using Common_Base.ExceptionHandling;
 using Common_Core.Util;
 using Common_UI.Util;
 using Infragistics.Win;

@@ -1,14 +1,9 @@
 using System;
 using System.Windows.Forms;
 using Common_Base.Application;
-using Common_Base.Calculation.Util;
 using Common_Base.Config;
-using Common_Core.Const;
-using Common_Core.HilfsClassen;
 using Common_Core.Model.Basisdaten;
 using Common_Core.Model.Einstellungen;
-using Common_Core.Model.Versicherung.Renten.DV;
-using Common_Core.Util.Print;
 using Common_Core.UserConfig;
 using Common_Core.UserConfig.Util;
 using EvraRia.Util;

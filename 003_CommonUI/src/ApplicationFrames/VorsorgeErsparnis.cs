@@ -3,7 +3,6 @@ using System.Windows.Forms;
 using System.ComponentModel;
 using System.Drawing;
 using Infragistics.Win.Misc;
-using Common_UI.Controls.BaseControls.Rechner;
 using Common_UI.ApplicationImplementation.Base;
 
 

@@ -3,10 +3,6 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using Common_UI.ApplicationImplementation.Base;
-using Common_Base.ControlDelegates.Infrag;
-using Common_Base.ControlDelegates;
-using Common_Base.Util;
-using Common_UI.ApplicationImplementation.DataCheck;
 using Common_Core.Model.SzenarioDaten;
 using Common_Core.Util;
 

@@ -4,7 +4,6 @@ using Common_Base.Application;
 using Common_Base.Config;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Beraterdaten;
-using Registry=EvraRia.Registry;
 using Common_UI.ApplicationImplementation.Base;
 
 namespace Common_UI.Beraterdaten

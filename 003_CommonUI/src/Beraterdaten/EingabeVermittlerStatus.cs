@@ -5,7 +5,6 @@ using System.Drawing;
 using System.Windows.Forms;
 using Common_Base.Application;
 using Common_Base.Config;
-using Common_Base.Infobox;
 using Common_Base_Calc.Types.Enums;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.ButtonControls;

@@ -11,6 +11,7 @@ using Common_Base.Enums;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Personendaten.Interfaces;
 using Common_Core.Util;
+using Common_UI.Util;
 
 namespace Common_UI.CustomControls
 {
@@ -149,7 +150,7 @@ namespace Common_UI.CustomControls
                     pnlNationalitaet.Visible = false;
                 }
 
-                List<KeyValuePairJN<Enum, string>> anreden = EnumTextPairProvider.getAvailableEnumsWithText(typeof(Anrede));
+                EvraRia.Collection.Interfaces.IListJN<KeyValuePairJN<Enum, string>> anreden = EnumTextPairProvider.getAvailableEnumsWithText(typeof(Anrede));
                 foreach (KeyValuePairJN<Enum, string> anrede in anreden)
                 {
                     cbBankAnrede.Items.Add(anrede.Value);

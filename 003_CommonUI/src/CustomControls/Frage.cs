@@ -4,7 +4,6 @@ using System.Windows.Forms;
 using Infragistics.Win.UltraWinMaskedEdit;
 using Common_Core.Util.Fragen;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ApplicationImplementation.Interfaces;
 
 namespace Common_UI.CustomControls
 {

@@ -5,7 +5,6 @@ using System.Windows.Forms;
 using Common_Base.Application;
 using Common_Base.Enums;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.DataObjects.Dialog;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 using Common_UI.ApplicationFrames;

@@ -5,12 +5,7 @@ using System.IO;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
 using Common_Base.Application;
-using Common_Base.Calculation;
-using Common_Base.Events;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ApplicationImplementation.Interfaces;
-using Common_UI.CustomControls.CustomControls_Base;
-using Common_UI.ApplicationImplementation.Beraterfunktionen;
 using Common_UI.Util;
 using ICSharpCode.SharpZipLib.Zip;
 

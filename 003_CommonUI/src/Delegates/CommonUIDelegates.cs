@@ -1,10 +1,7 @@
 using Common_Base.Config.Entities;
 using Common_Base.Config.Entities.Types;
-using Common_Base.Model.Szenario;
-using Common_Base.Util.Auswertung;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.CustomControls;
-using Common_Base.Model.Szenario.Types.StructHilfsklasse;
 using EvraRia.Collection.Interfaces;
 
 namespace Common_UI.Delegates

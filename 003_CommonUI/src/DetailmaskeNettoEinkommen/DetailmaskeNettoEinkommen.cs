@@ -1,6 +1,5 @@
 using System;
 using System.Windows.Forms;
-using Common_Base.Localisation;
 using Common_Core.Module;
 using Common_Core.Model.Adapter.Steuer;
 using ZaldeNor.Steuer.Input;

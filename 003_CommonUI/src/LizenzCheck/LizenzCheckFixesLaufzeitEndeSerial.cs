@@ -3,8 +3,6 @@ using System.Windows.Forms;
 using Common_Base.Application;
 using Common_Base.Config;
 using Common_Base.Config.Entities;
-using Common_Base.Hilfstabellen;
-using Common_Base.Manager;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.UserConfig;
 using Common_UI.LizenzCheck.Interface;

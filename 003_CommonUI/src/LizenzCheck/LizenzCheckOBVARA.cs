@@ -1,8 +1,6 @@
 using Common_Base.Application;
 using Common_Base.Config;
-using Common_Base.Hilfstabellen;
 using Common_Base.Lizenz;
-using Common_Base.Manager;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.UserConfig;
 using EvraRia.IO;

@@ -7,7 +7,6 @@ namespace Common_UI.Mainframe
     using Common_Base.Config.Entities.Types;
     using Common_Base.Config.Util;
     using Common_Base_Calc.Types.Enums;
-    using Common_Base.Util;
     using Common_Core.ApplicationContext;
     using Common_Core.Model.Beraterdaten;
     using Common_Core.Model.Kundendaten;

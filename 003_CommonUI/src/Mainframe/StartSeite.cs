@@ -2,7 +2,6 @@ using System;
 using System.ComponentModel;
 using System.Windows.Forms;
 using Common_Base.Application;
-using Common_Base.Calc_Base;
 using Common_Base.Config;
 using Common_Base.Config.Entities.Types;
 using Common_Core.Model.Beraterdaten;

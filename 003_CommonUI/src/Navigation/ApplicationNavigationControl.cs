@@ -12,7 +12,6 @@ using Common_Base.Delegates;
 using Common_Base.Config;
 using Common_Base.Config.Entities;
 using Common_Base.Config.Entities.Interfaces;
-using Common_Base.Config.Entities.Styles;
 using Common_Base.Config.Entities.Types;
 
 using Infragistics.Win.UltraWinEditors;

@@ -11,23 +11,17 @@ using System.Drawing.Text;
 
 using System.Windows.Forms;
 
-using Common_Application;
 
 using Common_Base.Config;
 
 using Common_Base.Config.Entities;
 
-using Common_Base.Config.Entities.Applikationen;
 
-using Common_Base.Config.Entities.Applikationen.settings;
 
-using Common_Base.Config.Entities.DocElements;
 
 using Common_Base.Config.Entities.Types;
 
-using Common_Base.Config.Entities.Validators;
 
-using Common_Base.Util;
 
 using EvraRia.Collection;
 
@@ -37,21 +31,15 @@ using Common_UI.Application.Interfaces;
 
 using Common_UI.ApplicationImplementation.Base;
 
-using Common_UI.ApplicationImplementation.Formular;
 
-using Common_UI.ApplicationImplementation.Formular.Drucken;
 
-using Common_UI.ApplicationImplementation.Formular.Exceptions;
 
 using Common_UI.Delegates;
 
-using Common_UI.UI.BaseControls;
 
-using Common_UI.UI.Bookmarks;
 
 using Common_UI.Util;
 
-using Common_UI.Util.HtmlElementCreator;
 
 using Infragistics.Win.Misc;
 

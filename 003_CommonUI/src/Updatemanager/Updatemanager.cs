@@ -6,7 +6,6 @@ using System.Xml;
 using Common_Base.Config;
 using Common_Base.Application;
 
-using Common_UI.Updatemanager.OnlineUpdate;
 using Common_UI.Util;
 using EvraRia.Util;
 using System.Diagnostics;

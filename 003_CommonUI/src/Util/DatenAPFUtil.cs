@@ -11,7 +11,7 @@ namespace Common_UI.Util
 /// </summary>
 public class DatenAPFUtil
 {
-	public static string getDatenAPF(Beraterdaten beraterdaten, Kunde kunde)
+	public static string getDatenAPF(Common_Core.Model.Beraterdaten.Beraterdaten beraterdaten, Kunde kunde)
 	{
 		// Any salutation other than HERR is mapped to WEIBLICH.
 		Geschlecht geschlechtBerater = beraterdaten.Berater.getAnrede() == Anrede.HERR ? Geschlecht.MAENNLICH : Geschlecht.WEIBLICH;

@@ -2,7 +2,6 @@ using System;
 using System.Diagnostics;
 using Common_Base.Application;
 using System.IO;
-using Common_Phg2_CSharp.Application;
 using Common_Base.Config;
 using ICSharpCode.SharpZipLib.Zip;
 

@@ -8,7 +8,6 @@ using Common_Base.Application.Interfaces;
 using Common_Core.Model.Kundendaten;
 using Common_Core.UserConfig;
 using Common_Base_Calc.Types.Enums;
-using Common_Base.Application.Util;
 using Common_Core.UserConfig.Util;
 
 namespace Common_UI.Util

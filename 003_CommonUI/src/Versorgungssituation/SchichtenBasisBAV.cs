@@ -1,5 +1,4 @@
 using Common_Base.Enums;
-using Common_Base.Interfaces;
 using Common_Core.Model.Personendaten.Versorgungssituation;
 using Common_Core.Util;
 using EvraRia.Collection;

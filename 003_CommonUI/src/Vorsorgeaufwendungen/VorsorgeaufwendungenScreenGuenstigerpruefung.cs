@@ -1,14 +1,9 @@
 using System;
 using Common_Base.Application;
-using Common_Base.DefaultValue;
-using Common_Base.Interfaces;
 using Common_Base_Calc.Types;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Finance;
-using Common_Core.Interfaces;
-using Common_Core.Model.Adapter.Base;
 using Common_Core.Model.Adapter.Vorsorgeaufwendungen;
-using Common_Core.Model.KundeAnalysis;
 using Common_Core.Util;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
@@ -16,7 +11,6 @@ using Common_Base_Calc.Util;
 using Common_UI.ApplicationImplementation.Base;
 using Common_Print;
 using Common_Print.TextGenerators;
-using Common_UI.ApplicationImplementation.TwoLevelCBHandling;
 using Common_UI.ApplicationFrames;
 
 namespace Common_UI.Vorsorgeaufwendungen

@@ -1,15 +1,9 @@
 using System;
 using System.ComponentModel;
 using Common_Base_Calc.Util;
-using Common_Base_Calc.Util.Jungfunktion;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.ApplicationFrames;
-using Common_UI.ClassWrapper;
 using Common_UI.Delegates;
-using Common_Base.Enumerationen;
-using Common_Base.Model.Szenario.Types.StructHilfsklasse;
-using Common_Base_Calc.Interface;
-using Common_Base_Calc.Model;
 using Common_Base_Calc.Types.Finance;
 using Common_UI.Vorsorgeaufwendungen.CustomControls;
 using Common_Base_Calc.Types.Enums;
@@ -17,22 +11,13 @@ using Common_Base.Config.Entities.Types;
 using Common_Base.Config.Entities;
 using Common_Print.TextGenerators;
 using Common_Base.Application;
-using Common_Core.Application.Model.Application_Common_Core;
-using Common_Core.Application.TextHandling;
 using Common_Core.Model.Adapter.Vorsorgeaufwendungen;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 using Common_UI.Auswertung.Interfaces;
-using Common_UI.Budget.ComboBoxes;
 using Common_UI.ButtonControls;
-using Common_UI.CommonDialogs;
-using Common_UI.CustomControls.Interface;
-using Common_UI.CustomControls.TableLayoutPanels;
-using Common_UI.UserControls;
 using Infragistics.Win.UltraWinGrid;
 using Common_Print.Interfaces;
-using Common_UI.Uebersichten.Investstrategie_RisikoUserControl.Anleihensimulation;
-using Common_UI.Uebersichten.Investstrategie_RisikoUserControl.Anlagestrategie_Diagramm;
 using Infragistics.Win;
 using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinChart;
@@ -123,7 +108,7 @@ namespace Common_UI.Vorsorgeaufwendungen
         {
             // Years run from the calculation year up to but excluding the year of death; e.g.
             // calculation 2020, death 2023 gives 2020, 2021, 2022.
-            for(int i = AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear(); i < Kunde.getGrunddatenOutputs().getTodesDatum().getYear(); i ++)
+            for(int i = AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear(); i < Kunde.getGrunddatenOutputs().getTodesDatum(VIPA.VI).getYear(); i ++)
             {
                 cbBetrachtungsjahr.Items.Add(i);
             }
@@ -205,8 +190,8 @@ namespace Common_UI.Vorsorgeaufwendungen
         {
             // The printed document uses the same year as the screen, so it matches what is shown.
             ITXTextGenerator textGenerator = new TxTextGenVorsorgeaufwendungen(inputVorsorgeaufwendungen, this.Titel,
-                isSER, isVER, getAktJahr(), true);
-            DokumentenAnsichtDOC da = new DokumentenAnsichtDOC(this.Titel, textGenerator, true);
+                isSER, isVER, getAktJahr(), true, true);
+            DokumentenAnsichtDOC da = new DokumentenAnsichtDOC(this.Titel, textGenerator, true, false);
             
             // File name is surname, first name, "Guenstigerpruefung", plus "Sparleistung" only for
             // VER contributions.

@@ -10,12 +10,12 @@ namespace Common_Base_Calc.Types.Enums
         HALTER_PKV = 2,
         nicht_gesetzlich_versichert = 3,
         HAUPTBERUFLICH_EV = 4,
-        KEINE = 5,
 
         // Further names for the values above, as the callers and saved files use them.
         G = GESETZLICH,
         GKV = GESETZLICH,
         Gesetzlich = GESETZLICH,
+        KEINE = GESETZLICH,
         KV = GESETZLICH,
         gKV = GESETZLICH,
         gesetzlich = GESETZLICH,

@@ -11,8 +11,10 @@ namespace Common_Base_Calc.Types.Enums
         KUNDE_HONORARBERATER = 3,
         VERMITTLER_FONDSMARKT = 4,
         VERMITTLER_HERKOEMMLICH = 5,
-        BERATUNGSAVERS = 6,
-        SCHIEDSRICHTER = 7,
-        TRANSPARENT = 8
+
+        // Further names for the values above, as the callers use them.
+        SCHIEDSRICHTER = KUNDE_HONORARBERATER,
+        BERATUNGSAVERS = VERMITTLER_FONDSMARKT,
+        TRANSPARENT = VERMITTLER_HERKOEMMLICH
     }
 }

@@ -12,16 +12,10 @@ namespace Common_Base_Calc.Types.Enums
         FAMILIE = 4,
         PKV = 5,
         FREI = 6,
-        FreiwilligesArbeitseinkommenMindestbeitrag = 7,
-        FreiwilligesRentenMindestbeitrag = 8,
         GKV = 9,
-        GKV_SELBST = 10,
-        FamilienversicherungAnteilZahlenUnabhaengig = 11,
-        GKV_FAMILIE = 12,
         PRIVATVERSICHERT = 13,
         AUSLAENDER = 14,
         AushilfReduzBeitragssatz = 15,
-        BESCHAEFTIGUNG_ALLE_VERSICHERUNGSTEIGE = 16,
         FREIWILLIG_KVDR = 17,
         Femdrente = 18,
         FreiwilligGeringerBeitrag = 19,
@@ -29,10 +23,8 @@ namespace Common_Base_Calc.Types.Enums
         GELEGENTLICH_PFLICHTVERSICHERT = 21,
         GERINGFUEGIG_BESCHAEFTIGT = 22,
         GESETZLICH_VERSICHERT = 23,
-        GKV_LANDWIRTE = 24,
         Gleitzone = 25,
         HauptberuflichSelbstaendiger = 26,
-        IST_ANST = 27,
         KIND = 28,
         KVDR2 = 29,
         KVDRBeider = 30,
@@ -85,6 +77,16 @@ namespace Common_Base_Calc.Types.Enums
         PflichtversichertArbeitnehmer = PFLICHT,
         Pflichtversicherung = PFLICHT,
         VERSICHERUNGSPFLICHT = PFLICHT,
-        PrivatVersichert = PRIVATVERSICHERT
+        PrivatVersichert = PRIVATVERSICHERT,
+
+        // Names used by 013 Tool_Core (BAVArbG, BAVGR2, BKV, KVNR) for the values above.
+        BESCHAEFTIGUNG_ALLE_VERSICHERUNGSTEIGE = PFLICHT,
+        GKV_SELBST = PFLICHT,
+        IST_ANST = PFLICHT,
+        FreiwilligesArbeitseinkommenMindestbeitrag = FREIWILLIG,
+        FamilienversicherungAnteilZahlenUnabhaengig = FAMILIE,
+        FreiwilligesRentenMindestbeitrag = KVDR,
+        GKV_FAMILIE = KVDR,
+        GKV_LANDWIRTE = KVDR
     }
 }

@@ -9,12 +9,12 @@ namespace Common_Base_Calc.Types.Enums
         RENTENINFORMATION = 1,
         INDIVIDUELL = 2,
         NICHT_VORHANDEN = 3,
-        Rentenlaufzeit = 4,
-        ZAHLAUF_BEKANNT = 5,
-        ERGEBNIS = 6,
-        GesetzlicheRentenberechnung = 7,
 
         // Further names for the values above, as the callers and saved files use them.
-        INDIVIDUEL = INDIVIDUELL
+        GesetzlicheRentenberechnung = BERECHNUNG,
+        INDIVIDUEL = INDIVIDUELL,
+        Rentenlaufzeit = INDIVIDUELL,
+        ZAHLAUF_BEKANNT = INDIVIDUELL,
+        ERGEBNIS = RENTENINFORMATION
     }
 }

@@ -186,6 +186,16 @@ namespace Infragistics.Win.UltraWinEditors
             CheckValueChanged();
         }
 
+        /// <summary>
+        /// Mono connects a bound list only when the binding context changes; an editor bound before
+        /// it is placed on a form whose context exists already would stay unconnected.
+        /// </summary>
+        protected override void OnParentChanged(EventArgs e)
+        {
+            base.OnParentChanged(e);
+            if (DataSource != null) OnBindingContextChanged(EventArgs.Empty);
+        }
+
         protected override void OnTextChanged(EventArgs e)
         {
             base.OnTextChanged(e);

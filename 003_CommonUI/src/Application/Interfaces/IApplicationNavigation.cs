@@ -1,7 +1,5 @@
 using Common_Base.Config.Entities;
 using Common_UI.CustomControls;
-using Common_UI.CustomControls.UserContols;
-using Common_Core.Application.Interfaces;
 
 namespace Common_UI.Application.Interfaces
 {

@@ -1,6 +1,4 @@
 using Common_Base.Config.Entities.Types;
-using Common_UI.Application.ValidatorBase;
-using Common_UI.CustomControls.Interface;
 using Common_UI.ApplicationImplementation.Base;
 
 namespace Common_UI.Application.Interfaces

@@ -1,13 +1,8 @@
 using Common_Base.Config.Entities;
 using Common_Base.Config.Entities.Types;
-using Common_Base.Model.Szenario;
-using Common_Base.Util.Auswertung;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.CustomControls;
-using Common_UI.CustomControls.UserContols;
-using Common_Core.Application.Interfaces;
 using EvraRia.Collection.Interfaces;
-using Common_UI.Application.DataCheck;
 
 namespace Common_UI.Application.Interfaces
 {

@@ -1,6 +1,4 @@
 using Common_UI.CustomControls;
-using Common_UI.CustomControls.UserContols;
-using Common_Core.Application.Interfaces;
 
 namespace Common_UI.Application.Interfaces
 {

@@ -1,8 +1,5 @@
 using Common_Base.Enums;
-using Common_Base.Util;
-using Common_Base_Calc.Model.Abstract;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Enums;
 using Common_Core.Model.Personendaten.Versorgungssituation;
 using EvraRia.Util;
 using Common_UI.ApplicationImplementation.Base;

@@ -5,8 +5,6 @@ using Infragistics.Win.Misc;
 
 using Common_Base.Application;
 using Common_Core.Basisklassen;
-using Common_Core.Model.Personendaten.Abstract;
-using Common_Core.Model.Personendaten.Charakteristika;
 using Common_Core.Model.Personendaten.Versorgungssituation;
 using Common_Base.Enums;
 using Common_Base_Calc.Types.Enums;

@@ -3,7 +3,6 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using Common_Base.Application;
-using Common_Base_Calc.Interfaces;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.Personendaten.Versorgungssituation;

@@ -122,9 +122,9 @@ namespace Common_UI.ApplicationFrames.Rechentools
             IListJN<KeyValuePair<DateTimeJN, string>> yearList = new ListJN<KeyValuePair<DateTimeJN, string>>();
             yearList.add(new KeyValuePair<DateTimeJN, string>(new DateTimeJN(2014, 1, 1), "2014"));
             yearList.add(new KeyValuePair<DateTimeJN, string>(new DateTimeJN(2015, 1, 1), "2015"));
-            cbJahr.DataSource = yearList;
             cbJahr.DisplayMember = "Value";
             cbJahr.ValueMember = "Key";
+            cbJahr.DataSource = yearList;
             // The last entry in the list is preselected, so a newly added year becomes the
             // default.
             selectedJahr = yearList.get(yearList.size() - 1);
@@ -266,7 +266,7 @@ namespace Common_UI.ApplicationFrames.Rechentools
             // The stored gebJahr has to be restored after the list is rebuilt. If it falls outside
             // the new range, the combo value may not match any item.
             this.cbGebjahr.Value = gebJahr;
-            this.cbJahr.Value = selectedJahr;
+            this.cbJahr.Value = selectedJahr.Key;
             this.cbVerguetung.Value = this.berechnungsOption;
             // kinderfrei is compared by value against the decimal items added in the constructor.
             // A value that is not in the list, such as a step other than 0.5, gives index -1.
@@ -411,8 +411,9 @@ namespace Common_UI.ApplicationFrames.Rechentools
 
         private void cbJahr_SelectedIndexChanged(object sender, EventArgs e)
         {
-            this.selectedJahr = (KeyValuePair<DateTimeJN, string>) this.cbJahr.Value;
-            this.jahr = selectedJahr.Key;
+            // The list's value member is the key, the year's date.
+            this.jahr = (DateTimeJN) this.cbJahr.Value;
+            this.selectedJahr = new KeyValuePair<DateTimeJN, string>(jahr, this.cbJahr.Text);
             fillGUI();
         }
 

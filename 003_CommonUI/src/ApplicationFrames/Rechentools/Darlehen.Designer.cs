@@ -278,7 +278,7 @@ namespace Common_UI.ApplicationFrames.Rechentools
             // chartingContainer1
             // 
             this.chartingContainer1.BackColor = System.Drawing.SystemColors.Highlight;
-            this.chartingContainer1.ChartType = Common_Base.Types.Chart.Enums.ChartServiceSelection.TeeChart;
+            this.chartingContainer1.ChartType = Common_Base.Types.Chart.Enums.ChartServiceSelection.UltraChart;
             this.chartingContainer1.Location = new System.Drawing.Point(0, 0);
             this.chartingContainer1.Name = "chartingContainer1";
             this.chartingContainer1.Size = new System.Drawing.Size(545, 233);

@@ -8,19 +8,13 @@ using Infragistics.Win.UltraWinGrid;
 
 using ZaldeNor.Calc_Financial.Rechner;
 using ZaldeNor.Calc_Financial.Types;
-using Common_Base.CommonTypes.Base;
 using Common_Base_Calc.Types.Enums;
 using Common_Base.Enums;
-using Common_Base.Types.BaseTypes;
 using Common_Base.Types.Chart.Enums;
-using Common_Core.Types;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.Components.Charting.Input;
 using Common_UI.Components.Input;
-using Common_UI.ApplicationImplementation.Types;
-using Common_UI.InputValidator.EditorClasses.Input;
 using ChartingFactory.Interfaces.InputInterfaces;
 using Common_UI.Components.Charting;
 
@@ -161,17 +155,20 @@ namespace Common_UI.ApplicationFrames.Rechentools
             return table;
         }
 
+        /// <summary>
+        /// One stacked column per year of the schedule: repayment and interest, which add up to
+        /// the year's annuity.
+        /// </summary>
         public void updateChart()
         {
             DataTable dt = new DataTable();
-            dt.Columns.Add("TODO1", typeof(decimal));
-            dt.Columns.Add("TODO2", typeof(decimal));
-            dt.Columns.Add("TODO3", typeof(decimal));
-            dt.Columns.Add("TODO4", typeof(decimal));
+            dt.Columns.Add("Jahr", typeof(string));
+            dt.Columns.Add("Tilgung", typeof(decimal));
+            dt.Columns.Add("Zinsen", typeof(decimal));
 
             foreach (OutputDarlehensrechner l in outputDarlehensrechner)
             {
-                dt.Rows.Add(1, 2, 3, 4 );
+                dt.Rows.Add(l.Jahr.ToString(), l.Tilgung, l.Zinsen);
             }
 
             chart1.setData(dt);

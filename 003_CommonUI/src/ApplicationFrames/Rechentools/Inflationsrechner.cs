@@ -6,11 +6,9 @@ using System.Data;
 using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
-using Steema.TeeChart.Tools;
 using Steema.TeeChart.Styles;
 using Steema.TeeChart;
 using Steema.TeeChart.Drawing;
-using Steema.TeeChart.Dialogs;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Collection;
 

@@ -6,7 +6,6 @@ using System.Windows.Forms;
 using Infragistics.Win.Misc;
 
 using Common_Base;
-using Common_Base.Base.Util;
 using Common_Base.Charting.ChartUtil;
 using Common_Base_Calc.Types.Enums;
 

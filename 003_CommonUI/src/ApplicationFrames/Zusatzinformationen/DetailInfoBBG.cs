@@ -1,6 +1,5 @@
 using System;
 using System.Windows.Forms;
-using Common_Core.Constants;
 using Common_Core.Zusatzinfos;
 using Common_Base.Charting.ChartUtil;
 

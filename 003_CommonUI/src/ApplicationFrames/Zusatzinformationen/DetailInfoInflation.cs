@@ -3,12 +3,8 @@ using Infragistics.Win.Misc;
 using ChartingFactory.Interfaces;
 using Common_Core.Zusatzinfos;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.Language;
 using Steema.TeeChart.Export;
-using Steema.TeeChart.Tools;
 using System.Windows.Forms;
-using Common_UI.List;
-using Common_Base.BaseUI;
 
 namespace Common_UI.ApplicationFrames.Zusatzinformationen {
     /// <summary>

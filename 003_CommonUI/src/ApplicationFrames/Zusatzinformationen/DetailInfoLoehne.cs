@@ -1,13 +1,8 @@
 using System;
 using Infragistics.Win.Misc;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.Language;
-using Common_UI.List;
 using Common_Core.Zusatzinfos;
 using Common_Base.Charting.ChartUtil;
-using Common_UI.Charting.Charts;
-using Common_Base.BaseUI;
-using Common_Base.BaseUI.Exporting;
 
 namespace Common_UI.ApplicationFrames.Zusatzinformationen {
     /// <summary>

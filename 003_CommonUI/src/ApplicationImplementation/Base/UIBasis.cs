@@ -14,7 +14,6 @@ using Common_UI.Application.Interfaces;
 using Common_UI.Delegates;
 using Common_UI.Util;
 using Common_UI.VisualStyle;
-using Common_Core.Model.Log;
 using Common_UI.ApplicationFrames;
 using Infragistics.Win.Misc;
 using Common_Base.Config;
@@ -49,7 +48,7 @@ namespace Common_UI.ApplicationImplementation.Base
                 {
                     // Loaded lazily from the application context on first access and cached; a
                     // customer set through setKunde takes precedence.
-                    kunde = AppContextProvider.getApplicationContext().getKunde();
+                    kunde = ((Common_Core.ApplicationContext.IAppContextData)AppContextProvider.getApplicationContext()).getKunde();
                 }
 
                 return kunde;
@@ -200,7 +199,7 @@ namespace Common_UI.ApplicationImplementation.Base
         {
             //Sicherstellen dass oftes neu Registrieren nicht zu mehrfachem Aufruf von DataUpdated führt, falls auf einer UI Seite mehrfach init aufgerufen wird
             if (isRegistered)     
-                AppContextProvider.getApplicationContext().getKunde().DataChangedEvent -= new DataChanged(DataUpdated); 
+                ((Common_Core.ApplicationContext.IAppContextData)AppContextProvider.getApplicationContext()).getKunde().DataChangedEvent -= new DataChanged(DataUpdated); 
             // The handler is added through the Kunde property, which may hold an object set by
             // setKunde, while the removal above always uses the context's customer; the two must
             // be the same object for re-registration to avoid duplicate DataUpdated calls.

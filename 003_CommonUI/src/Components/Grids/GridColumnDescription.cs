@@ -22,7 +22,12 @@ namespace Common_UI.Components.Grids
 			AUTO,
 			LEFT,
 			RIGHT,
-			CENTER
+			CENTER,
+
+			// Further names for the values above, as the module screens use them.
+			Left = LEFT,
+			Right = RIGHT,
+			Center = CENTER
 		}
 
 		/**
@@ -114,6 +119,22 @@ namespace Common_UI.Components.Grids
 			// explicitly.
 			columnname = columnname1;
 			nullable = nullable1;
+		}
+
+		/**
+		 * constructor for a visible column without format.
+		 */
+		public GridColumnDescription(string caption1, Type valueType1, int width1)
+			: this(caption1, valueType1, width1, string.Empty, true)
+		{
+		}
+
+		/**
+		 * constructor for a visible column.
+		 */
+		public GridColumnDescription(string caption1, Type valueType1, int width1, string format1)
+			: this(caption1, valueType1, width1, format1, true)
+		{
 		}
 
 		/**

@@ -551,7 +551,7 @@ namespace Common_UI.Components.Grids
                     }
 
                     bspBand.Columns[i].ValueList = valueList;
-                    bspBand.Columns[i].Style = ColumnStyle.DropDownList;
+                    bspBand.Columns[i].Style = Infragistics.Win.UltraWinGrid.ColumnStyle.DropDownList;
                     bspBand.Columns[i].ButtonDisplayStyle = ButtonDisplayStyle.Always;
                 }
             }

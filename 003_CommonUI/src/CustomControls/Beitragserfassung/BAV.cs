@@ -17,7 +17,6 @@ using ZaldeNor.Zeitdaten.Input;
 using ZaldeNor.Zeitdaten.Output;
 using Common_Core.Model.Adapter.Zeitdaten;
 using Common_Core.Model.Adapter.Zeitdaten.Input;
-using ZaldeNor.Zeitdaten.Calc;
 using Common_Base.Config;
 
 namespace Common_UI.CustomControls.Beitragserfassung

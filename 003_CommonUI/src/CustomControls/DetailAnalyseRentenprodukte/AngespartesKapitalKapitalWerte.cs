@@ -1,11 +1,8 @@
 using Common_Base.Application;
 using Common_Base.Charting.PieChart3D;
-using Common_Base.Utils;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.SzenarioDaten;
-using EvraRia.Utils;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.Utils.Utils_GUI;
 using Infragistics.Win.Misc;
 using System;
 using System.ComponentModel;

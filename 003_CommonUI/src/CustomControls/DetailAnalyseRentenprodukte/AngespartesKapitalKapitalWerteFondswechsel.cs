@@ -8,12 +8,10 @@ using Common_UI.Components.Input;
 using Common_UI.ApplicationImplementation.Base;
 using Infragistics.Win.UltraWinChart;
 
-using Common_UI.VerarbeitungActions;
 using Common_Base;
 using Common_Base_Calc;
 using Common_Base_Calc.Types.Enums;
 using Common_Base.Application;
-using Common_UI.Common;
 using Common_Core.Model;
 using Common_Core.Model.SzenarioDaten;
 using Common_Base.Charting.PieChart3D;

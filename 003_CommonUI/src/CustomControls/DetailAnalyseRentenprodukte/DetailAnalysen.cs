@@ -13,7 +13,6 @@ using Infragistics.Win;
 using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinTabControl;
 using Common_Base.Print;
-using Common_Base.Calculation;
 using Common_UI.ButtonControls;
 using Common_UI.ApplicationFrames;
 using Common_UI.ApplicationImplementation.Base;

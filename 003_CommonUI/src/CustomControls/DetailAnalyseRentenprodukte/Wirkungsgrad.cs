@@ -10,9 +10,7 @@ namespace Common_UI.CustomControls.DetailAnalyseRentenprodukte
 	using System.ComponentModel;
 	using System.Drawing;
 	using System.Windows.Forms;
-	using Common_Base_Calc.Kunden;
 	using Common_Core.Model.SzenarioDaten;
-    using EvraRia.Fonds;
     using EvraRia.Util;
 	using Infragistics.Win;
 

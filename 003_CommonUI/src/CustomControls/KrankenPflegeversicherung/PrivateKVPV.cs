@@ -1,5 +1,4 @@
 using System;
-using Common_Base.Model.Types.ParseableTypes;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Adapter.Sozialversicherung.Input;
 using Common_Core.Model.Adapter.Sozialversicherung.Output;

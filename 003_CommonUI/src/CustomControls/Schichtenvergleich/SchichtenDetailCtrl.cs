@@ -78,10 +78,10 @@ namespace Common_UI.CustomControls.Schichtenvergleich
             }
             switch (anlagewuensche.getFrage2())
             {
-                case Anlagewuensche.STATUS.Ja:
+                case Anlagewuensche.STATUS.SehrWichtig:
                     lblFrage2.Text = "Der Kapitalrückfluss im Todesfall ist Ihnen sehr wichtig.";
                     break;
-                case Anlagewuensche.STATUS.Nein:
+                case Anlagewuensche.STATUS.WenigerWichtig:
                     lblFrage2.Text = "Der Kapitalrückfluss im Todesfall ist Ihnen weniger wichtig.";
                     break;
                 default:
@@ -90,10 +90,10 @@ namespace Common_UI.CustomControls.Schichtenvergleich
             }
             switch (anlagewuensche.getFrage3())
             {
-                case Anlagewuensche.STATUS.Ja:
+                case Anlagewuensche.STATUS.SehrWichtig:
                     lblFrage3.Text = "Die Vererbbarkeit außerhalb des Familienkreises ist Ihnen sehr wichtig.";
                     break;
-                case Anlagewuensche.STATUS.Nein:
+                case Anlagewuensche.STATUS.WenigerWichtig:
                     lblFrage3.Text = "Die Vererbbarkeit außerhalb des Familienkreises ist Ihnen weniger wichtig.";
                     break;
                 default:
@@ -102,10 +102,10 @@ namespace Common_UI.CustomControls.Schichtenvergleich
             }
             switch (anlagewuensche.getFrage4())
             {
-                case Anlagewuensche.STATUS.Ja:
+                case Anlagewuensche.STATUS.SehrWichtig:
                     lblFrage4.Text = "Die freie Verfügbarkeit des Geldes ist Ihnen sehr wichtig.";
                     break;
-                case Anlagewuensche.STATUS.Nein:
+                case Anlagewuensche.STATUS.WenigerWichtig:
                     lblFrage4.Text = "Die freie Verfügbarkeit des Geldes ist Ihnen weniger wichtig.";
                     break;
                 default:
@@ -114,24 +114,23 @@ namespace Common_UI.CustomControls.Schichtenvergleich
             }
             switch (anlagewuensche.getFrage5())
             {
-                case Anlagewuensche.STATUS.Ja:
+                case Anlagewuensche.STATUS.SehrWichtig:
                     lblFrage5.Text = "Der Schutz der Altersvorsorge vor Hartz IV ist Ihnen sehr wichtig.";
                     break;
-                case Anlagewuensche.STATUS.Nein:
+                case Anlagewuensche.STATUS.WenigerWichtig:
                     lblFrage5.Text = "Der Schutz der Altersvorsorge vor Hartz IV ist Ihnen weniger wichtig.";
                     break;
                 default:
                     lblFrage5.Text = "Frage ist unbeantwortet, keine Empfehlung möglich.";
                     break;
             }
-            // Question 6 is answered with FOERDERUNG or FLEXIBILITAET rather than Ja/Nein, so a Ja
-            // or Nein status here would show as unanswered.
+            // Question 6 is answered with Ja or Nein, the others with SehrWichtig or WenigerWichtig.
             switch (anlagewuensche.getFrage6())
             {   
-                case Anlagewuensche.STATUS.FOERDERUNG:
+                case Anlagewuensche.STATUS.Ja:
                     lblFrage6.Text = "Ihnen sind staatliche Förderungen wichtiger als Flexibilität.";
                     break;
-                case Anlagewuensche.STATUS.FLEXIBILITAET:
+                case Anlagewuensche.STATUS.Nein:
                     lblFrage6.Text = "Ihnen sind staatliche Förderungen nicht wichtiger als Flexibilität.";
                     break;
                 default:
@@ -142,10 +141,10 @@ namespace Common_UI.CustomControls.Schichtenvergleich
             // rather than being fixed here.
             switch (anlagewuensche.getFrage7())
             {
-                case Anlagewuensche.STATUS.Ja:
+                case Anlagewuensche.STATUS.SehrWichtig:
                     lblFrage7.Text = anlagewuensche.getText_SCHICHTENVERGLEICH_FRAGE7_SEHRWICHTIG();
                     break;
-                case Anlagewuensche.STATUS.Nein:
+                case Anlagewuensche.STATUS.WenigerWichtig:
                     lblFrage7.Text = anlagewuensche.getText_SCHICHTENVERGLEICH_FRAGE7_WENIGERWICHTIG();
                     break;
                 default:

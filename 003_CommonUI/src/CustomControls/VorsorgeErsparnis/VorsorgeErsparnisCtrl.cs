@@ -13,7 +13,6 @@ using Common_Core.Zusatzinfos;
 using Common_Core.Model.Adapter.Vorsorgeaufwendungen;
 using Common_UI.Vorsorgeaufwendungen;
 using Common_Base_Calc.Types.Enums;
-using Common_UI.Persoenlich;
 using Common_Base_Calc.Util;
 using Common_Core.Util;
 

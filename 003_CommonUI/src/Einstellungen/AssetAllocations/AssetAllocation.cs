@@ -2,8 +2,6 @@ using System;
 using Common_Core.Model.Basisdaten.AssetAllocations;
 using Common_Base_Calc.Types.Enums;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ApplicationImplementation.Frames;
-using Common_UI.ApplicationImplementation.Navigation;
 using System.Drawing;
 
 namespace Common_UI.Einstellungen.AssetAllocations

@@ -3,20 +3,11 @@ using System.ComponentModel;
 using System.Windows.Forms;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.ApplicationFrames.Zusatzinformationen;
-using EvraRia.Einstellungen.Parameter.Calc;
-using Common_Base.einstellungen.kernparameter;
 using ZaldeNor.GRV.Input;
 using ZaldeNor.Sozialversicherung.Input.Base;
 using Common_Core.Util;
-using ZaldeNor.ChartingFactories.Factory;
-using Common_Core.Controls;
-using ZaldeNor.Charting.Models.Input;
-using Common_Core.Export_Util;
-using EvraRia.Einstellungen.Parameter.Calc.KernparameterSozalversicherungKomponenten;
-using Common_Core.Charting.Chart;
 using Common_Base.Application;
 using Common_UI.Components.Input;
-using Common_Core.Logic;	
 
 namespace Common_UI.Einstellungen.GesetzlicheVorgaben
 {

@@ -1,9 +1,6 @@
 using Common_Base;
 using Common_Base.Application;
 using Common_Base.Config;
-using Common_Base.Config.UI;
-using Common_Base.Config.UI.Rechnungsziele;
-using Common_Base.UI;
 using Common_Core.Model.Basisdaten;
 using Infragistics.Win.UltraWinEditors;
 using System.ComponentModel;

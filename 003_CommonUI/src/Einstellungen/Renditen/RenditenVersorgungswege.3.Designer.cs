@@ -8,9 +8,7 @@ using Infragistics.Win.UltraWinGrid;
 using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinEditors;
 using Infragistics.Win.UltraWinMaskedEdit;
-using Infragistics.Win.UltraWinToolTip;
 using Infragistics.Win.UltraWinTabControl;
-using Infragistics.Win.UltraWinTabs;
 using Common_UI.Components;
 using Common_UI.Components.Input;
 

@@ -3,10 +3,7 @@
 using System;
 using System.Windows.Forms;
 using EvraRia;
-using EvraRia.DataManagement;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ApplicationImplementation.Classes;
-using Common_UI.ApplicationImplementation.Interfaces;
 
 #endregion
 

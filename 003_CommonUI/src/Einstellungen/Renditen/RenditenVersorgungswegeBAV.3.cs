@@ -20,7 +20,7 @@ namespace Common_UI.Einstellungen.Renditen
 		{
 			// The model is written before fillGUI runs. In the reverse order the refresh would
 			// read the old value back into the editor and the user's entry would be lost.
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante1().setBruttorendite((decimal) this.neRenditeDZProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante1().setBruttorendite((decimal) this.neRenditeDZProduktvariante1.Value);
 				
 			// Redraws the whole panel from the model, not just this field. Every handler below
 			// ends this way, so a value that depends on another stays current after each single
@@ -34,7 +34,7 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neRenditeDZProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante2().setBruttorendite((decimal) this.neRenditeDZProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante2().setBruttorendite((decimal) this.neRenditeDZProduktvariante2.Value);
 				
 			fillGUI();
 		}
@@ -45,7 +45,7 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neRenditeDZProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante3().setBruttorendite((decimal) this.neRenditeDZProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante3().setBruttorendite((decimal) this.neRenditeDZProduktvariante3.Value);
 				
 			fillGUI();
 		}
@@ -59,21 +59,21 @@ namespace Common_UI.Einstellungen.Renditen
 		{
 			// Only Verwaltungskosten is set, so the other values of this variant keep whatever the
 			// model already holds.
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante1().setVerwaltungskosten((decimal) this.neVerwaltungskostenBAVProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante1().setVerwaltungskosten((decimal) this.neVerwaltungskostenBAVProduktvariante1.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerwaltungskostenBAVProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante2().setVerwaltungskosten((decimal) this.neVerwaltungskostenBAVProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante2().setVerwaltungskosten((decimal) this.neVerwaltungskostenBAVProduktvariante2.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerwaltungskostenBAVProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante3().setVerwaltungskosten((decimal) this.neVerwaltungskostenBAVProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante3().setVerwaltungskosten((decimal) this.neVerwaltungskostenBAVProduktvariante3.Value);
 				
 			fillGUI();
 		}
@@ -85,21 +85,21 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neVerwaltungskostenPKProduktvariante1_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante1().setVerwaltungskosten((decimal) this.neVerwaltungskostenPKProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante1().setVerwaltungskosten((decimal) this.neVerwaltungskostenPKProduktvariante1.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerwaltungskostenPKProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante2().setVerwaltungskosten((decimal) this.neVerwaltungskostenPKProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante2().setVerwaltungskosten((decimal) this.neVerwaltungskostenPKProduktvariante2.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerwaltungskostenPKProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante3().setVerwaltungskosten((decimal) this.neVerwaltungskostenPKProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante3().setVerwaltungskosten((decimal) this.neVerwaltungskostenPKProduktvariante3.Value);
 				
 			fillGUI();
 		}
@@ -110,21 +110,21 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neVerwaltungskostenPFProduktvariante1_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante1().setVerwaltungskosten((decimal) this.neVerwaltungskostenPFProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante1().setVerwaltungskosten((decimal) this.neVerwaltungskostenPFProduktvariante1.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerwaltungskostenPFProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante2().setVerwaltungskosten((decimal) this.neVerwaltungskostenPFProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante2().setVerwaltungskosten((decimal) this.neVerwaltungskostenPFProduktvariante2.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerwaltungskostenPFProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante3().setVerwaltungskosten((decimal) this.neVerwaltungskostenPFProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante3().setVerwaltungskosten((decimal) this.neVerwaltungskostenPFProduktvariante3.Value);
 				
 			fillGUI();
 		}
@@ -134,21 +134,21 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neVerwaltungskostenUKProduktvariante1_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante1().setVerwaltungskosten((decimal) this.neVerwaltungskostenUKProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante1().setVerwaltungskosten((decimal) this.neVerwaltungskostenUKProduktvariante1.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerwaltungskostenUKProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante2().setVerwaltungskosten((decimal) this.neVerwaltungskostenUKProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante2().setVerwaltungskosten((decimal) this.neVerwaltungskostenUKProduktvariante2.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerwaltungskostenUKProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante3().setVerwaltungskosten((decimal) this.neVerwaltungskostenUKProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante3().setVerwaltungskosten((decimal) this.neVerwaltungskostenUKProduktvariante3.Value);
 				
 			fillGUI();
 		}
@@ -159,21 +159,21 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neVerwaltungskostenDZProduktvariante1_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante1().setVerwaltungskosten((decimal) this.neVerwaltungskostenDZProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante1().setVerwaltungskosten((decimal) this.neVerwaltungskostenDZProduktvariante1.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerwaltungskostenDZProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante2().setVerwaltungskosten((decimal) this.neVerwaltungskostenDZProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante2().setVerwaltungskosten((decimal) this.neVerwaltungskostenDZProduktvariante2.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerwaltungskostenDZProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante3().setVerwaltungskosten((decimal) this.neVerwaltungskostenDZProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante3().setVerwaltungskosten((decimal) this.neVerwaltungskostenDZProduktvariante3.Value);
 				
 			fillGUI();
 		}
@@ -188,21 +188,21 @@ namespace Common_UI.Einstellungen.Renditen
 		{
 			// Stored as a decimal, so the editor must be decimal-typed for the unboxing cast to
 			// succeed.
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante1().setAbschlusskosten((decimal) this.neAbschlusskostenBAVProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante1().setAbschlusskosten((decimal) this.neAbschlusskostenBAVProduktvariante1.Value);
 				
 			fillGUI();
 		}
 		
 		private void neAbschlusskostenBAVProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante2().setAbschlusskosten((decimal) this.neAbschlusskostenBAVProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante2().setAbschlusskosten((decimal) this.neAbschlusskostenBAVProduktvariante2.Value);
 				
 			fillGUI();
 		}
 		
 		private void neAbschlusskostenBAVProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante3().setAbschlusskosten((decimal) this.neAbschlusskostenBAVProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante3().setAbschlusskosten((decimal) this.neAbschlusskostenBAVProduktvariante3.Value);
 				
 			fillGUI();
 		}
@@ -214,21 +214,21 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neAbschlusskostenPKProduktvariante1_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante1().setAbschlusskosten((decimal) this.neAbschlusskostenPKProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante1().setAbschlusskosten((decimal) this.neAbschlusskostenPKProduktvariante1.Value);
 				
 			fillGUI();
 		}
 		
 		private void neAbschlusskostenPKProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante2().setAbschlusskosten((decimal) this.neAbschlusskostenPKProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante2().setAbschlusskosten((decimal) this.neAbschlusskostenPKProduktvariante2.Value);
 				
 			fillGUI();
 		}
 		
 		private void neAbschlusskostenPKProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante3().setAbschlusskosten((decimal) this.neAbschlusskostenPKProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante3().setAbschlusskosten((decimal) this.neAbschlusskostenPKProduktvariante3.Value);
 				
 			fillGUI();
 		}
@@ -240,21 +240,21 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neAbschlusskostenPFProduktvariante1_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante1().setAbschlusskosten((decimal) this.neAbschlusskostenPFProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante1().setAbschlusskosten((decimal) this.neAbschlusskostenPFProduktvariante1.Value);
 				
 			fillGUI();
 		}
 		
 		private void neAbschlusskostenPFProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante2().setAbschlusskosten((decimal) this.neAbschlusskostenPFProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante2().setAbschlusskosten((decimal) this.neAbschlusskostenPFProduktvariante2.Value);
 				
 			fillGUI();
 		}
 		
 		private void neAbschlusskostenPFProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante3().setAbschlusskosten((decimal) this.neAbschlusskostenPFProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante3().setAbschlusskosten((decimal) this.neAbschlusskostenPFProduktvariante3.Value);
 				
 			fillGUI();
 		}
@@ -266,21 +266,21 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neAbschlusskostenUKProduktvariante1_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante1().setAbschlusskosten((decimal) this.neAbschlusskostenUKProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante1().setAbschlusskosten((decimal) this.neAbschlusskostenUKProduktvariante1.Value);
 				
 			fillGUI();
 		}
 		
 		private void neAbschlusskostenUKProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante2().setAbschlusskosten((decimal) this.neAbschlusskostenUKProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante2().setAbschlusskosten((decimal) this.neAbschlusskostenUKProduktvariante2.Value);
 				
 			fillGUI();
 		}
 		
 		private void neAbschlusskostenUKProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante3().setAbschlusskosten((decimal) this.neAbschlusskostenUKProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante3().setAbschlusskosten((decimal) this.neAbschlusskostenUKProduktvariante3.Value);
 				
 			fillGUI();
 		}
@@ -292,21 +292,21 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neAbschlusskostenDZProduktvariante1_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante1().setAbschlusskosten((decimal) this.neAbschlusskostenDZProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante1().setAbschlusskosten((decimal) this.neAbschlusskostenDZProduktvariante1.Value);
 				
 			fillGUI();
 		}
 		
 		private void neAbschlusskostenDZProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante2().setAbschlusskosten((decimal) this.neAbschlusskostenDZProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante2().setAbschlusskosten((decimal) this.neAbschlusskostenDZProduktvariante2.Value);
 				
 			fillGUI();
 		}
 		
 		private void neAbschlusskostenDZProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante3().setAbschlusskosten((decimal) this.neAbschlusskostenDZProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante3().setAbschlusskosten((decimal) this.neAbschlusskostenDZProduktvariante3.Value);
 				
 			fillGUI();
 		}
@@ -322,21 +322,21 @@ namespace Common_UI.Einstellungen.Renditen
 		{
 			// The setter receives a whole number, so the spreading is kept as a count rather than
 			// a rate.
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante1().setVerteilung((int) this.neVerteilungBAVProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante1().setVerteilung((int) this.neVerteilungBAVProduktvariante1.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerteilungBAVProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante2().setVerteilung((int) this.neVerteilungBAVProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante2().setVerteilung((int) this.neVerteilungBAVProduktvariante2.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerteilungBAVProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante3().setVerteilung((int) this.neVerteilungBAVProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante3().setVerteilung((int) this.neVerteilungBAVProduktvariante3.Value);
 				
 			fillGUI();
 		}
@@ -348,21 +348,21 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neVerteilungPKProduktvariante1_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante1().setVerteilung((int) this.neVerteilungPKProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante1().setVerteilung((int) this.neVerteilungPKProduktvariante1.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerteilungPKProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante2().setVerteilung((int) this.neVerteilungPKProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante2().setVerteilung((int) this.neVerteilungPKProduktvariante2.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerteilungPKProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante3().setVerteilung((int) this.neVerteilungPKProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante3().setVerteilung((int) this.neVerteilungPKProduktvariante3.Value);
 				
 			fillGUI();
 		}
@@ -374,21 +374,21 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neVerteilungPFProduktvariante1_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante1().setVerteilung((int) this.neVerteilungPFProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante1().setVerteilung((int) this.neVerteilungPFProduktvariante1.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerteilungPFProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante2().setVerteilung((int) this.neVerteilungPFProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante2().setVerteilung((int) this.neVerteilungPFProduktvariante2.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerteilungPFProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante3().setVerteilung((int) this.neVerteilungPFProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante3().setVerteilung((int) this.neVerteilungPFProduktvariante3.Value);
 				
 			fillGUI();
 		}
@@ -400,21 +400,21 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neVerteilungUKProduktvariante1_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante1().setVerteilung((int) this.neVerteilungUKProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante1().setVerteilung((int) this.neVerteilungUKProduktvariante1.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerteilungUKProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante2().setVerteilung((int) this.neVerteilungUKProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante2().setVerteilung((int) this.neVerteilungUKProduktvariante2.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerteilungUKProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante3().setVerteilung((int) this.neVerteilungUKProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante3().setVerteilung((int) this.neVerteilungUKProduktvariante3.Value);
 				
 			fillGUI();
 		}
@@ -426,21 +426,21 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neVerteilungDZProduktvariante1_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante1().setVerteilung((int) this.neVerteilungDZProduktvariante1.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante1().setVerteilung((int) this.neVerteilungDZProduktvariante1.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerteilungDZProduktvariante2_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante2().setVerteilung((int) this.neVerteilungDZProduktvariante2.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante2().setVerteilung((int) this.neVerteilungDZProduktvariante2.Value);
 				
 			fillGUI();
 		}
 		
 		private void neVerteilungDZProduktvariante3_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante3().setVerteilung((int) this.neVerteilungDZProduktvariante3.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante3().setVerteilung((int) this.neVerteilungDZProduktvariante3.Value);
 			
 			fillGUI();
 		}
@@ -501,7 +501,7 @@ namespace Common_UI.Einstellungen.Renditen
 		private void neRenditeBAVProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
 			// Variant 4 of the DV route. A value entered here never affects variants 1 to 3.
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante4().setBruttorendite((decimal) this.neRenditeBAVProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante4().setBruttorendite((decimal) this.neRenditeBAVProduktvariante4.Value);
 			
 			fillGUI();
 		}
@@ -510,7 +510,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verwaltungskosten
 		private void neVerwaltungskostenBAVProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante4().setVerwaltungskosten((decimal) this.neVerwaltungskostenBAVProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante4().setVerwaltungskosten((decimal) this.neVerwaltungskostenBAVProduktvariante4.Value);
 			
 			fillGUI();
 		}
@@ -519,7 +519,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Abschlusskosten
 		private void neAbschlusskostenBAVProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante4().setAbschlusskosten((decimal) this.neAbschlusskostenBAVProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante4().setAbschlusskosten((decimal) this.neAbschlusskostenBAVProduktvariante4.Value);
 			
 			fillGUI();
 		}
@@ -531,7 +531,7 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neVerteilungBAVProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante4().setVerteilung((int) this.neVerteilungBAVProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante4().setVerteilung((int) this.neVerteilungBAVProduktvariante4.Value);
 				
 			fillGUI();
 		}
@@ -548,7 +548,7 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neRenditeBAVProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante5().setBruttorendite((decimal) this.neRenditeBAVProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante5().setBruttorendite((decimal) this.neRenditeBAVProduktvariante5.Value);
 			
 			fillGUI();
 		}
@@ -557,7 +557,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verwaltungskosten
 		private void neVerwaltungskostenBAVProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante5().setVerwaltungskosten((decimal) this.neVerwaltungskostenBAVProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante5().setVerwaltungskosten((decimal) this.neVerwaltungskostenBAVProduktvariante5.Value);
 			
 			fillGUI();
 		}
@@ -566,7 +566,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Abschlusskosten
 		private void neAbschlusskostenBAVProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante5().setAbschlusskosten((decimal) this.neAbschlusskostenBAVProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante5().setAbschlusskosten((decimal) this.neAbschlusskostenBAVProduktvariante5.Value);
 			
 			fillGUI();
 		}
@@ -575,7 +575,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verteilung
 		private void neVerteilungBAVProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante5().setVerteilung((int) this.neVerteilungBAVProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DV().getVariante5().setVerteilung((int) this.neVerteilungBAVProduktvariante5.Value);
 				
 			fillGUI();
 		}
@@ -592,7 +592,7 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neRenditePKProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante4().setBruttorendite((decimal) this.neRenditePKProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante4().setBruttorendite((decimal) this.neRenditePKProduktvariante4.Value);
 			
 			fillGUI();
 		}
@@ -601,7 +601,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verwaltungskosten
 		private void neVerwaltungskostenPKProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante4().setVerwaltungskosten((decimal) this.neVerwaltungskostenPKProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante4().setVerwaltungskosten((decimal) this.neVerwaltungskostenPKProduktvariante4.Value);
 			
 			fillGUI();
 		}
@@ -610,7 +610,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Abschlusskosten
 		private void neAbschlusskostenPKProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante4().setAbschlusskosten((decimal) this.neAbschlusskostenPKProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante4().setAbschlusskosten((decimal) this.neAbschlusskostenPKProduktvariante4.Value);
 			
 			fillGUI();
 		}
@@ -619,7 +619,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verteilung
 		private void neVerteilungPKProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante4().setVerteilung((int) this.neVerteilungPKProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante4().setVerteilung((int) this.neVerteilungPKProduktvariante4.Value);
 				
 			fillGUI();
 		}
@@ -636,7 +636,7 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neRenditePKProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante5().setBruttorendite((decimal) this.neRenditePKProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante5().setBruttorendite((decimal) this.neRenditePKProduktvariante5.Value);
 			
 			fillGUI();
 		}
@@ -645,7 +645,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verwaltungskosten
 		private void neVerwaltungskostenPKProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante5().setVerwaltungskosten((decimal) this.neVerwaltungskostenPKProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante5().setVerwaltungskosten((decimal) this.neVerwaltungskostenPKProduktvariante5.Value);
 			
 			fillGUI();
 		}
@@ -654,7 +654,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Abschlusskosten
 		private void neAbschlusskostenPKProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante5().setAbschlusskosten((decimal) this.neAbschlusskostenPKProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante5().setAbschlusskosten((decimal) this.neAbschlusskostenPKProduktvariante5.Value);
 			
 			fillGUI();
 		}
@@ -663,7 +663,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verteilung
 		private void neVerteilungPKProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante5().setVerteilung((int) this.neVerteilungPKProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PK().getVariante5().setVerteilung((int) this.neVerteilungPKProduktvariante5.Value);
 				
 			fillGUI();
 		}
@@ -680,7 +680,7 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neRenditePFProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante4().setBruttorendite((decimal) this.neRenditePFProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante4().setBruttorendite((decimal) this.neRenditePFProduktvariante4.Value);
 			
 			fillGUI();
 		}
@@ -689,7 +689,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verwaltungskosten
 		private void neVerwaltungskostenPFProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante4().setVerwaltungskosten((decimal) this.neVerwaltungskostenPFProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante4().setVerwaltungskosten((decimal) this.neVerwaltungskostenPFProduktvariante4.Value);
 			
 			fillGUI();
 		}
@@ -698,7 +698,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Abschlusskosten
 		private void neAbschlusskostenPFProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante4().setAbschlusskosten((decimal) this.neAbschlusskostenPFProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante4().setAbschlusskosten((decimal) this.neAbschlusskostenPFProduktvariante4.Value);
 			
 			fillGUI();
 		}
@@ -707,7 +707,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verteilung
 		private void neVerteilungPFProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante4().setVerteilung((int) this.neVerteilungPFProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante4().setVerteilung((int) this.neVerteilungPFProduktvariante4.Value);
 				
 			fillGUI();
 		}
@@ -724,7 +724,7 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neRenditePFProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante5().setBruttorendite((decimal) this.neRenditePFProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante5().setBruttorendite((decimal) this.neRenditePFProduktvariante5.Value);
 			
 			fillGUI();
 		}
@@ -733,7 +733,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verwaltungskosten
 		private void neVerwaltungskostenPFProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante5().setVerwaltungskosten((decimal) this.neVerwaltungskostenPFProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante5().setVerwaltungskosten((decimal) this.neVerwaltungskostenPFProduktvariante5.Value);
 			
 			fillGUI();
 		}
@@ -742,7 +742,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Abschlusskosten
 		private void neAbschlusskostenPFProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante5().setAbschlusskosten((decimal) this.neAbschlusskostenPFProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante5().setAbschlusskosten((decimal) this.neAbschlusskostenPFProduktvariante5.Value);
 			
 			fillGUI();
 		}
@@ -751,7 +751,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verteilung
 		private void neVerteilungPFProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante5().setVerteilung((int) this.neVerteilungPFProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_PF().getVariante5().setVerteilung((int) this.neVerteilungPFProduktvariante5.Value);
 				
 			fillGUI();
 		}
@@ -768,7 +768,7 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neRenditeUKProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante4().setBruttorendite((decimal) this.neRenditeUKProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante4().setBruttorendite((decimal) this.neRenditeUKProduktvariante4.Value);
 			
 			fillGUI();
 		}
@@ -777,7 +777,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verwaltungskosten
 		private void neVerwaltungskostenUKProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante4().setVerwaltungskosten((decimal) this.neVerwaltungskostenUKProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante4().setVerwaltungskosten((decimal) this.neVerwaltungskostenUKProduktvariante4.Value);
 			
 			fillGUI();
 		}
@@ -786,7 +786,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Abschlusskosten
 		private void neAbschlusskostenUKProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante4().setAbschlusskosten((decimal) this.neAbschlusskostenUKProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante4().setAbschlusskosten((decimal) this.neAbschlusskostenUKProduktvariante4.Value);
 			
 			fillGUI();
 		}
@@ -795,7 +795,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verteilung
 		private void neVerteilungUKProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante4().setVerteilung((int) this.neVerteilungUKProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante4().setVerteilung((int) this.neVerteilungUKProduktvariante4.Value);
 				
 			fillGUI();
 		}
@@ -812,7 +812,7 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neRenditeUKProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante5().setBruttorendite((decimal) this.neRenditeUKProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante5().setBruttorendite((decimal) this.neRenditeUKProduktvariante5.Value);
 			
 			fillGUI();
 		}
@@ -821,7 +821,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verwaltungskosten
 		private void neVerwaltungskostenUKProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante5().setVerwaltungskosten((decimal) this.neVerwaltungskostenUKProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante5().setVerwaltungskosten((decimal) this.neVerwaltungskostenUKProduktvariante5.Value);
 			
 			fillGUI();
 		}
@@ -830,7 +830,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Abschlusskosten
 		private void neAbschlusskostenUKProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante5().setAbschlusskosten((decimal) this.neAbschlusskostenUKProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante5().setAbschlusskosten((decimal) this.neAbschlusskostenUKProduktvariante5.Value);
 			
 			fillGUI();
 		}
@@ -839,7 +839,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verteilung
 		private void neVerteilungUKProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante5().setVerteilung((int) this.neVerteilungUKProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_UK().getVariante5().setVerteilung((int) this.neVerteilungUKProduktvariante5.Value);
 				
 			fillGUI();
 		}
@@ -856,7 +856,7 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neRenditeDZProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante4().setBruttorendite((decimal) this.neRenditeDZProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante4().setBruttorendite((decimal) this.neRenditeDZProduktvariante4.Value);
 			
 			fillGUI();
 		}
@@ -865,7 +865,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verwaltungskosten
 		private void neVerwaltungskostenDZProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante4().setVerwaltungskosten((decimal) this.neVerwaltungskostenDZProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante4().setVerwaltungskosten((decimal) this.neVerwaltungskostenDZProduktvariante4.Value);
 			
 			fillGUI();
 		}
@@ -874,7 +874,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Abschlusskosten
 		private void neAbschlusskostenDZProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante4().setAbschlusskosten((decimal) this.neAbschlusskostenDZProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante4().setAbschlusskosten((decimal) this.neAbschlusskostenDZProduktvariante4.Value);
 			
 			fillGUI();
 		}
@@ -883,7 +883,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verteilung
 		private void neVerteilungDZProduktvariante4_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante4().setVerteilung((int) this.neVerteilungDZProduktvariante4.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante4().setVerteilung((int) this.neVerteilungDZProduktvariante4.Value);
 				
 			fillGUI();
 		}
@@ -900,7 +900,7 @@ namespace Common_UI.Einstellungen.Renditen
 		/// </summary>
 		private void neRenditeDZProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante5().setBruttorendite((decimal) this.neRenditeDZProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante5().setBruttorendite((decimal) this.neRenditeDZProduktvariante5.Value);
 			
 			fillGUI();
 		}
@@ -909,7 +909,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verwaltungskosten
 		private void neVerwaltungskostenDZProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante5().setVerwaltungskosten((decimal) this.neVerwaltungskostenDZProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante5().setVerwaltungskosten((decimal) this.neVerwaltungskostenDZProduktvariante5.Value);
 			
 			fillGUI();
 		}
@@ -918,7 +918,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Abschlusskosten
 		private void neAbschlusskostenDZProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante5().setAbschlusskosten((decimal) this.neAbschlusskostenDZProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante5().setAbschlusskosten((decimal) this.neAbschlusskostenDZProduktvariante5.Value);
 			
 			fillGUI();
 		}
@@ -927,7 +927,7 @@ namespace Common_UI.Einstellungen.Renditen
 		#region Verteilung
 		private void neVerteilungDZProduktvariante5_Validated(object sender, System.EventArgs e)
 		{
-			base.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante5().setVerteilung((int) this.neVerteilungDZProduktvariante5.Value);
+			this.getRenditen().getRentenprodukteParameter().getBAV_DZ().getVariante5().setVerteilung((int) this.neVerteilungDZProduktvariante5.Value);
 				
 			fillGUI();
 		}

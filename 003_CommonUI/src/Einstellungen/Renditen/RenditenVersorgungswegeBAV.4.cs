@@ -1,18 +1,10 @@
 using System;
 using System.Windows.Forms;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.Basics;
 using Common_UI.Components;
 using Common_UI.ApplicationImplementation;
-using Common_Base.GlobalApplication;
-using Common_Base.DataLayer;
-using Common_Base.DataLayer.Benefits;
-using Common_Base.DataLayer.Einstellungen;
 using Infragistics.Win.UltraWinGrid;
-using Common_Base.DataLayer.LegacyK;
-using Common_Base.DataLayer.FrontSystem;
 using Infragistics.Win;
-using Common_Base.DataLayer.BasesClasses;
 
 namespace Common_UI.Einstellungen.Renditen
 {

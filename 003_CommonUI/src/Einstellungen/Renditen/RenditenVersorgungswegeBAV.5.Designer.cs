@@ -4,14 +4,12 @@ namespace Common_UI.Einstellungen.Renditen
 {
     using System;
     using Infragistics.Win.UltraWinEditors;
-    using Infragistics.Win.Printing;
     using Infragistics.Win;
     using Infragistics.Win.UltraWinTabControl;
     using Infragistics.Win.Misc;
     using Infragistics.Win.UltraWinGrid;
     using Infragistics.Win.UltraWinMaskedEdit;
     using Infragistics.Win.UltraWinChart;
-    using Infragistics.Win.UltraWinToolTip;
 
     public partial class RenditenVersorgungswegeBAV : Common_UI.ApplicationImplementation.Base.UIBasisControl
     {

@@ -1,7 +1,6 @@
 using System.ComponentModel;
 using System.Windows.Forms;
 using Infragistics.Win;
-using Common_UI.CustomControls.Abstract;
 using ZaldeNor.Vorsorgeaufwendungen.Base;
 using Common_Core;
 using Common_Core.Model.Adapter.Vorsorgeaufwendungen;

@@ -1,7 +1,5 @@
 using System.Windows.Forms;
-using ZaldeNor.BasisEingaben;
 using ZaldeNor.Vorsorgeaufwendungen.AD2010;
-using Common_Base.UI;
 using Common_Core.Model.Adapter.Vorsorgeaufwendungen;
 namespace Common_UI.Vorsorgeaufwendungen.CustomControls
 {

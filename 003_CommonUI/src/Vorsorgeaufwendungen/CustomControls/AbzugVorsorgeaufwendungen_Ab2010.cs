@@ -3,7 +3,6 @@ using System.ComponentModel;
 using System.Windows.Forms;
 using Infragistics.Win;
 using Common_UI.Components.Input;
-using Common_UI.CustomControls.Abstract;
 using ZaldeNor.Vorsorgeaufwendungen.Base;
 using Common_Core;
 using Common_Core.Model.Adapter.Vorsorgeaufwendungen;

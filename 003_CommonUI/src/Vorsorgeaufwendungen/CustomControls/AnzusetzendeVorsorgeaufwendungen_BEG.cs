@@ -2,8 +2,6 @@ using System;
 using System.ComponentModel;
 using System.Windows.Forms;
 using Common_UI.ApplicationImplementation.Base;
-using ZaldeNor.CommonLogik.EAK.Calc;
-using EvraRia.Formatter;
 using Common_UI.Util;
 using Infragistics.Win.UltraWinEditors;
 using Infragistics.Win.UltraWinTabControl;

@@ -2,7 +2,6 @@ using Common_UI.ApplicationImplementation.Base;
 using ZaldeNor.Vorsorgeaufwendungen.AD2010;
 using ZaldeNor.Vorsorgeaufwendungen.Base;
 using Common_Core.Model.Adapter.Vorsorgeaufwendungen;
-using Common_UI.ApplicationImplementation.Vorsorgeaufwendungen;
 using Common_Base.Config;
 
 namespace Common_UI.Vorsorgeaufwendungen.CustomControls

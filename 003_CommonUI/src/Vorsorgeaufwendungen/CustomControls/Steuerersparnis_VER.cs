@@ -1,10 +1,8 @@
-using Common_Base.Language;
 using Common_Core.Model.Adapter.Vorsorgeaufwendungen;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.ButtonControls;
 using Common_UI.Components;
 using Common_UI.Components.Input;
-using Common_UI.InfoBox;
 using Infragistics.Win.Misc;
 using System;
 using System.ComponentModel;

@@ -24,6 +24,20 @@ namespace ZaldeNor.Sozialversicherung.Input
         BEFREIT = FREI,
         ENTFREIT = FREI,
         FR = FREI,
-        NICHT_VERSICHERT = FREI
+        NICHT_VERSICHERT = FREI,
+
+        // Names used by 013 Tool_Core (BAVArbG, BAVGR2, BKV, VALNENO).
+        FreiwilligGMBerechtigt = FREIWILLIG,
+        ANGESTELLTER = PFLICHT,
+        ARBEITNEHMERANTEIL = PFLICHT,
+        BESCHAEFTIGUNG = PFLICHT,
+        IST_INBAV = PFLICHT,
+        MINIJOB = PFLICHT,
+        SOZIALVERSICHERUNGSPFLICHTIG = PFLICHT,
+        SVPflichtigeBeschaeftigung = PFLICHT,
+        AnderenVersorgungssystem = FREI,
+        KEINE_ZAHLUNG = FREI,
+        RENTNER = FREI,
+        SOZIALVERSICHERUNGSFREI = FREI
     }
 }

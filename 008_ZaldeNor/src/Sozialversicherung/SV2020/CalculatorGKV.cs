@@ -26,9 +26,8 @@ namespace ZaldeNor.Sozialversicherung.SV2020
             {
                 switch (input.getVersicherungsstatus())
                 {
-                    // Family-insured members are routed through the voluntary-member calculation,
-                    // with the gross amount passed through unchanged.
-                    case VersicherungsstatusGKVPV.Familienversichert:
+                    // Voluntary members, with the gross amount passed through unchanged.
+                    case VersicherungsstatusGKVPV.FREIWILLIG:
                         output.setBruttoAN(input.getSVBrutto());
                         berechneFreiwillig();
                         break;

@@ -39,7 +39,7 @@ namespace ZaldeNor.Sozialversicherung.SV2020
                         output.setBruttoAN(input.getSVBrutto());
                         berechneFreiwillig();
                         break;
-                    case VersicherungsstatusGKVPV.MINIJOB_HAUSHALT:
+                    case VersicherungsstatusGKVPV.PFLICHT:
                         // Zero gross pay produces all-zero contributions and rates, without
                         // calling the calculation.
                         if (input.getSVBrutto() == 0)
@@ -65,13 +65,13 @@ namespace ZaldeNor.Sozialversicherung.SV2020
                             berechnePflichtversichert(true);
                         }
                         break;
-                    case VersicherungsstatusGKVPV.MINIJOB:
-                    case VersicherungsstatusGKVPV.MIDIJOB:
+                    case VersicherungsstatusGKVPV.KVDR:
+                    case VersicherungsstatusGKVPV.PVDR:
                         output.setBruttoAN(input.getSVBrutto());
                         berechneKVDR();
                         break;
-                    // Compulsorily insured pensioners get zero contributions and rates here.
-                    case VersicherungsstatusGKVPV.RENTNER:
+                    // Members free of care insurance get zero contributions and rates here.
+                    case VersicherungsstatusGKVPV.FREI:
                         output.setBeitragAN(0);
                         output.setBeitragAG(0);
                         output.setBeitragGesamt(0);

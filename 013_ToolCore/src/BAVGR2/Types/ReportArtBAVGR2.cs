@@ -7,6 +7,15 @@ namespace Tool_Core.BAVGR2.Types
     {
         GEHALT,
         SCHNELL,
-        AGSICHT
+        AGSICHT,
+
+        // Further names for the values above, as the screens and reports (012, 024, 033) use them.
+        VOLLSTAENDIGE_DOKUMENTATION = GEHALT,
+        SICHT_AN = GEHALT,
+        AetnaRI = GEHALT,
+        Undef = GEHALT,
+        ALTERNATIVE_1 = SCHNELL,
+        AetnaRI_Schnell = SCHNELL,
+        ALTERNATIVE_2 = AGSICHT
     }
 }

@@ -1,4 +1,3 @@
-using Common_Base_Calc.Types.Excel;
 namespace Tool_Core.BKV.Generator {
 
 	/**

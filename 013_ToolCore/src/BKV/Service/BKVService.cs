@@ -8,7 +8,6 @@ using Tool_Core.BKV.Service.Output;
 using Tool_Core.BKV.Model.Types;
 using Common_Base_Calc.Types.Enums;
 using Tool_Core.BKV.Service.Lohnsteuer;
-using Common_Core.Model.Base;
 using Common_Core.Model.Adapter.Lohnsteuer;
 using EvraRia.Util;
 using ZaldeNor.Steuer.Input.Kernparameter;

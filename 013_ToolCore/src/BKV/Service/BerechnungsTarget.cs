@@ -7,6 +7,11 @@ namespace Tool_Core.BKV.Service {
         /// <summary>
         /// Each target chooses its own result set from getOutput.
         /// </summary>
-        NORMAL, NETTO, ESTG
+        NORMAL, NETTO, ESTG,
+
+        // Further names for the values above, as the print (033) uses them.
+        BKV = NORMAL,
+        NETTOLOHN = NETTO,
+        PAUSCHAL = ESTG
     }
 }

@@ -13,7 +13,8 @@ namespace Tool_Core.BRASANOR.Calc
     {
         public enum Darlehensart
         {
-            FESTDARLEHEN, ANNUITAETENDARLEHEN
+            FESTDARLEHEN, ANNUITAETENDARLEHEN,
+            Annuitaetendarlehen = ANNUITAETENDARLEHEN
         }
 
         /// <summary>

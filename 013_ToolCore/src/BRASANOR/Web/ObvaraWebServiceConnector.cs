@@ -1,5 +1,4 @@
 using Common_Base.Application;
-using Common_Base_Calc.Types.BasisDaten;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Finance;
 using Common_Core.ApplicationContext;

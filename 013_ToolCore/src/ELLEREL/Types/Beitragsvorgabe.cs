@@ -7,6 +7,12 @@ namespace Tool_Core.ELLEREL.Types {
         NoetigerSparbeitrag,
         MaximalerSparbeitrag,
         IndividuellerBruttobeitrag,
-        IndividuellerNettobeitrag
+        IndividuellerNettobeitrag,
+
+        // The needed contribution under the name the calculation (ELLERELDaten) uses.
+        DurchschnittsberechnungNach2025 = NoetigerSparbeitrag,
+
+        // An entered euro amount under the name the print (033) uses.
+        EURO = IndividuellerBruttobeitrag
     }
 }

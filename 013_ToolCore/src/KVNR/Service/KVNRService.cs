@@ -2,15 +2,10 @@ using Common_Core.Model.Kundendaten;
 
 using Tool_Core.KVNR.Types.Enums;
 
-using Common_Core.Model.Sozialversicherung.Input;
 
-using Common_Core.Model.Adapter.Steuer.Input;
 
-using Common_Core.Model.Adapter.Steuer.Output;
 
-using Common_Core.Util.SteuerUtils;
 
-using Common_Base.Builder.Steuer;
 
 using Common_Core.Model.Adapter.Sozialversicherung;
 
@@ -20,7 +15,6 @@ using Tool_Core.KVNR.Service.Input.Sozialversicherung;
 
 using Common_Core.Model.Adapter.Sozialversicherung.Input;
 
-using Tool_Core.KVNR.Service.Params;
 
 using Common_Core.Model.Adapter.Vorsorgeaufwendungen;
 
@@ -30,7 +24,6 @@ using Tool_Core.KVNR.Service.Output;
 
 using Common_Core.Model.Adapter.Steuer;
 
-using Common_Core.Types.Beratungskomponenten;
 
 
 
@@ -109,12 +102,12 @@ namespace Tool_Core.KVNR.Service
 
            PersonenDatenKVNR personenKVNR = szenario.getPersonendatenKVNR(vipa);
 
-           KVNRDaten kvnrDaten = personenKVNR.getKVNRDaten()[indexSituation];
+           KVNRDaten kvnrDaten = personenKVNR.getKVNRDaten().get(indexSituation);
 
 
 
            // The partner data always comes from the current situation, index 0.
-           KVNRDaten kvnrDatenPA = personenKVNR.getKVNRDaten()[0];
+           KVNRDaten kvnrDatenPA = personenKVNR.getKVNRDaten().get(0);
 
 
 
@@ -136,9 +129,9 @@ namespace Tool_Core.KVNR.Service
 
                        {
 
-                           kvnrDatenVI = szenario.getPersonenDatenKVNR_VI().getKVNRDaten()[indexSituationVI];
+                           kvnrDatenVI = szenario.getPersonenDatenKVNR_VI().getKVNRDaten().get(indexSituationVI);
 
-                           kvnrDatenVIindex0 = szenario.getPersonenDatenKVNR_VI().getKVNRDaten()[0];                          
+                           kvnrDatenVIindex0 = szenario.getPersonenDatenKVNR_VI().getKVNRDaten().get(0);                          
 
                        }
 
@@ -148,9 +141,9 @@ namespace Tool_Core.KVNR.Service
 
                            // For a married primary person, the counterpart is always the partner's
                            // current data, whatever the situation.
-                           kvnrDatenVI = szenario.getPersonenDatenKVNR_PA().getKVNRDaten()[0];
+                           kvnrDatenVI = szenario.getPersonenDatenKVNR_PA().getKVNRDaten().get(0);
 
-                           kvnrDatenVIindex0 = szenario.getPersonenDatenKVNR_PA().getKVNRDaten()[0];                          
+                           kvnrDatenVIindex0 = szenario.getPersonenDatenKVNR_PA().getKVNRDaten().get(0);                          
 
                        }
 
@@ -172,9 +165,9 @@ namespace Tool_Core.KVNR.Service
 
                            indexSituationPA = 1;
 
-                           kvnrDatenVI = szenario.getPersonenDatenKVNR_VI().getKVNRDaten()[indexSituationVI];                          
+                           kvnrDatenVI = szenario.getPersonenDatenKVNR_VI().getKVNRDaten().get(indexSituationVI);                          
 
-                           kvnrDatenVIindex0 = szenario.getPersonenDatenKVNR_VI().getKVNRDaten()[0];       
+                           kvnrDatenVIindex0 = szenario.getPersonenDatenKVNR_VI().getKVNRDaten().get(0);       
 
                        }
 
@@ -190,9 +183,9 @@ namespace Tool_Core.KVNR.Service
 
                            {
 
-                               kvnrDatenVI = szenario.getPersonenDatenKVNR_PA().getKVNRDaten()[0];
+                               kvnrDatenVI = szenario.getPersonenDatenKVNR_PA().getKVNRDaten().get(0);
 
-                               kvnrDatenVIindex0 = szenario.getPersonenDatenKVNR_PA().getKVNRDaten()[0];                              
+                               kvnrDatenVIindex0 = szenario.getPersonenDatenKVNR_PA().getKVNRDaten().get(0);                              
 
                            }
 
@@ -214,9 +207,9 @@ namespace Tool_Core.KVNR.Service
 
                            indexSituationPA = 2;
 
-                           kvnrDatenVI = szenario.getPersonenDatenKVNR_VI().getKVNRDaten()[indexSituationVI];                          
+                           kvnrDatenVI = szenario.getPersonenDatenKVNR_VI().getKVNRDaten().get(indexSituationVI);                          
 
-                           kvnrDatenVIindex0 = szenario.getPersonenDatenKVNR_VI().getKVNRDaten()[0];
+                           kvnrDatenVIindex0 = szenario.getPersonenDatenKVNR_VI().getKVNRDaten().get(0);
 
                        }
 
@@ -230,9 +223,9 @@ namespace Tool_Core.KVNR.Service
 
                            {
 
-                               kvnrDatenVI = szenario.getPersonenDatenKVNR_PA().getKVNRDaten()[0];
+                               kvnrDatenVI = szenario.getPersonenDatenKVNR_PA().getKVNRDaten().get(0);
 
-                               kvnrDatenVIindex0 = szenario.getPersonenDatenKVNR_PA().getKVNRDaten()[0];                             
+                               kvnrDatenVIindex0 = szenario.getPersonenDatenKVNR_PA().getKVNRDaten().get(0);                             
 
                            }
 
@@ -422,9 +415,9 @@ namespace Tool_Core.KVNR.Service
 
            PersonenDatenKVNR personenKVNR = szenario.getPersonendatenKVNR(vipa);
 
-           KVNRDaten kvnrDaten = personenKVNR.getKVNRDaten()[indexSituation];
+           KVNRDaten kvnrDaten = personenKVNR.getKVNRDaten().get(indexSituation);
 
-           KVNRDaten kvnrDatenVIindex0 = personenKVNR.getKVNRDaten()[0];
+           KVNRDaten kvnrDatenVIindex0 = personenKVNR.getKVNRDaten().get(0);
 
            KVNRDaten kvnrDatenVI = null;
 
@@ -441,8 +434,8 @@ namespace Tool_Core.KVNR.Service
            {
                // Married couples start from the partner's current data. A partner proposal below
                // overrides it.
-               kvnrDatenPA = szenario.getPersonenDatenKVNR_PA().getKVNRDaten()[0];                              
-               kvnrDatenPAindex0 = szenario.getPersonenDatenKVNR_PA().getKVNRDaten()[0];                              
+               kvnrDatenPA = szenario.getPersonenDatenKVNR_PA().getKVNRDaten().get(0);                              
+               kvnrDatenPAindex0 = szenario.getPersonenDatenKVNR_PA().getKVNRDaten().get(0);                              
            }
 
 
@@ -457,8 +450,8 @@ namespace Tool_Core.KVNR.Service
                            indexSituationVI = getIndexVI(szenario.getPersonenDatenKVNR_VI().getAuswahlSituation());
                            indexSituationPA = 1;
 
-                           kvnrDatenPA = szenario.getPersonenDatenKVNR_PA().getKVNRDaten()[indexSituationPA];
-                           kvnrDatenPAindex0 = szenario.getPersonenDatenKVNR_PA().getKVNRDaten()[0];
+                           kvnrDatenPA = szenario.getPersonenDatenKVNR_PA().getKVNRDaten().get(indexSituationPA);
+                           kvnrDatenPAindex0 = szenario.getPersonenDatenKVNR_PA().getKVNRDaten().get(0);
                        }
                        else
                        {
@@ -477,8 +470,8 @@ namespace Tool_Core.KVNR.Service
                             indexSituationVI = getIndexVI(szenario.getPersonenDatenKVNR_VI().getAuswahlSituation());
                             indexSituationPA = 2;
 
-                            kvnrDatenPA = szenario.getPersonenDatenKVNR_PA().getKVNRDaten()[indexSituationPA];
-                           kvnrDatenPAindex0 = szenario.getPersonenDatenKVNR_PA().getKVNRDaten()[0];
+                            kvnrDatenPA = szenario.getPersonenDatenKVNR_PA().getKVNRDaten().get(indexSituationPA);
+                           kvnrDatenPAindex0 = szenario.getPersonenDatenKVNR_PA().getKVNRDaten().get(0);
                         }
                         else
                         {
@@ -489,7 +482,7 @@ namespace Tool_Core.KVNR.Service
             }
                // Always calculated for the primary person, even when vipa is PARTNER. The partner
                // is added below, so the expenses cover the couple.
-               kvnrDatenVI = szenario.getPersonenDatenKVNR_VI().getKVNRDaten()[indexSituationVI];                          
+               kvnrDatenVI = szenario.getPersonenDatenKVNR_VI().getKVNRDaten().get(indexSituationVI);                          
             SozialversicherungServiceKVNR sozialServiceVI = berechneSV(kunde, VIPA.PRIMARY, kvnrDatenVI, kinderoption,
                                                                     szenario.getPersonenDatenKVNR_VI().getKinderauswahl(), indexSituationVI,
                                                                     kvnrDatenPA, kvnrDatenVIindex0, kvnrDatenPAindex0);

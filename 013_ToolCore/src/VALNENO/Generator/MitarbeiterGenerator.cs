@@ -934,7 +934,7 @@ namespace Tool_Core.VALNENO.Generator
         /// Text with decimals, e.g. "65.5", throws and is recorded. A double cell is rounded to the
         /// nearest integer by Convert.ToInt32.
         /// </summary>
-        protected int? getIntegerValue(object value, string errorField)
+        protected int? getIntegerValue(object value, string errorField = null)
         {
             try
             {

@@ -48,9 +48,9 @@ namespace Tool_Core.WELDEBEX.Service
 
                PersonenDatenKVNR personenKVNR = s.getPersonendatenKVNR(vipa);
 
-               KVNRDaten kvnrDaten = personenKVNR.getKVNRDaten()[indexSituation];
+               KVNRDaten kvnrDaten = personenKVNR.getKVNRDaten().get(indexSituation);
 
-               KVNRDaten kvnrDatenVIindex0 = personenKVNR.getKVNRDaten()[0];
+               KVNRDaten kvnrDatenVIindex0 = personenKVNR.getKVNRDaten().get(0);
 
                KVNRDaten kvnrDatenPA= null;
 
@@ -72,7 +72,7 @@ namespace Tool_Core.WELDEBEX.Service
 
                    {
 
-                       kvnrDatenPA = s.getPersonenDatenKVNR_PA().getKVNRDaten()[0];
+                       kvnrDatenPA = s.getPersonenDatenKVNR_PA().getKVNRDaten().get(0);
 
                    }
 

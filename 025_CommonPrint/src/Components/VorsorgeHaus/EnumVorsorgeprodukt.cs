@@ -9,6 +9,19 @@ namespace Common_Print.Components.VorsorgeHaus
         Basisrente,         //1
         BetrieblicheAltersversorgung,   //2
         RiesterRente,                   //3
-        PrivateVersorgung               //4
+        PrivateVersorgung,              //4
+
+        // Further names, as the layer model on the wishes screen (003 Schichtenmodell,
+        // AnlagewuenscheMaske) uses them. Investment products have no layer of their own: like the
+        // statutory pension they get a fixed rating there, so they share its unrated layer.
+        basisRente = Basisrente,
+        AnlagewuenscheBasisrente = Basisrente,
+        betrieblicheAltersvorsorge = BetrieblicheAltersversorgung,
+        AnlagewuenscheBetrieblicheAltersversorgung = BetrieblicheAltersversorgung,
+        riesterRente = RiesterRente,
+        AnlagewuenscheRiester = RiesterRente,
+        privateRente = PrivateVersorgung,
+        AnlagewuenschePrivateVorsorge = PrivateVersorgung,
+        investment = GesetzlicheRente
     }
 }

@@ -76,7 +76,24 @@ namespace Common_Core.Model.SzenarioDaten
             AUSZAHLUNG_IN_KAPITAL = KAPITAL,
             AUSZAHLUNG_IN_RENTE_UND_KAPITAL = RENTEUNDKAPITAL,
             FOERDERUNG_WICHTIGER_ALS_FLEXIBILITAET = JA,
-            FOERDERUNG_NICHT_WICHTIGER_ALS_FLEXIBILITAET = NEIN
+            FOERDERUNG_NICHT_WICHTIGER_ALS_FLEXIBILITAET = NEIN,
+
+            // Further names, as the wishes screen (003 AnlagewuenscheMaske) uses them.
+            nichtBeantwortet = NICHT_GESETZT,
+            Rente = RENTE,
+            Kapital = KAPITAL,
+            RenteUndKapital = RENTEUNDKAPITAL,
+            SehrWichtig = SEHR_WICHTIG,
+            WenigerWichtig = WENIGER_WICHTIG,
+            Ja = JA,
+            Nein = NEIN,
+
+            // The two answers of each question as the FenleBex report (033) names its radio images:
+            // questions 1-6 are answered JA/NEIN there, question 7 SEHR_WICHTIG/WENIGER_WICHTIG.
+            NIEDRIGE_TOTALVERLUST_MOEGLICH = JA,
+            MEDIUM_TEILVERLUST_MOEGLICH = NEIN,
+            LEBENSLANGER_ERHALT_WICHTIG = SEHR_WICHTIG,
+            MAXIMALE_AUSZHALUNGSLEISTUNG_WICHTIG = WENIGER_WICHTIG
         }
 
         #region Getter/Setter

@@ -11,8 +11,6 @@ using Common_Core.Model.SzenarioDaten;
 using Common_Core.UserConfig;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
-using EvraRia.JNString.Util;
-using Common_Base.Tag.Util;
 using Tool_Core.ALVOVIA.Model.SzenarioDaten;
 
 using ZaldeNor.Sozialversicherung.SV2019;
@@ -203,9 +201,9 @@ namespace Tool_Core.ALVOVIA.Model.SzenarioDaten
             }
 
 
-            // The shared status field is overwritten, so after both calls it holds the voluntary
-            // status.
-            calc(VersicherungsstatusGKVPV.PFLICHTVERSICHERT, outputPflichtversichert);
+            // Compulsory insurance of pensioners (KVdR), then voluntary insurance. The shared
+            // status field is overwritten, so after both calls it holds the voluntary status.
+            calc(VersicherungsstatusGKVPV.KVDR, outputPflichtversichert);
             calc(VersicherungsstatusGKVPV.FREIWILLIG_VERSICHERT, outputFreiwilligVersichert);
 
             this.sumBeitragspflichtigeEinnPflicht = this.rente + this.renteLAK + this.svBrutto
@@ -431,6 +429,15 @@ namespace Tool_Core.ALVOVIA.Model.SzenarioDaten
                                                                                         UserConfigManager.getInstance().getVoreinstellungenNeuKunden().getAllgemeineDaten().getSteigerungBBGGRVOst(),
                                                                                         UserConfigManager.getInstance().getVoreinstellungenNeuKunden().getAllgemeineDaten().getSteigerungBezugsgroesseGKVWest());
             return kpsv.getBezugsgroesseKVPV(this.getBundesland());
+        }
+
+        /// <summary>
+        /// As 031 InputGKVPV: the monthly income plus the given pension against one seventh of the
+        /// monthly reference value, the limit inclusive.
+        /// </summary>
+        public bool isEinnahmenUnterhalbBezugsgroesse(decimal rente)
+        {
+            return this.sumBeitragspflichtigeEinnPflicht + this.sonstigeBezuege + rente <= getBezugsgroesseGKVPV() / 7;
         }
 
         public decimal getBBGGRV()

@@ -1,18 +1,14 @@
 using System;
 using Common_Base.Application;
 using Common_Base.Delegates;
-using Common_Base.Listeners;
-using Common_Base_Calc.Constants;
 using Common_Base_Calc.Types;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Einstellungen;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.SzenarioDaten;
-using Common_Core.Out.Result;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Util;
-using Common_Base.Sprache;
 
 namespace Tool_Core.ASt.Model.SzenarioDaten
 {

@@ -1,7 +1,6 @@
 using System;
 using Common_Base.Config;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Logger;
 using Common_Base.Delegates;
 
 
@@ -300,7 +299,7 @@ namespace Tool_Core.ASt.Model.SzenarioDaten
             //sonstige Basisdaten:
             if (!this.versorgungsWegBasisrente.isIgnore() && !this.versorgungsWegBasisrente.isBeitragDurchUserGeaendert())
             {                
-                this.versorgungsWegBasisrente.setValues(this.getNoetigeSparrate(versorgungsWegBasisrente), globalesProdukt);
+                this.versorgungsWegBasisrente.setValues(this.getNoetigeSparrate(versorgungsWegBasisrente), globalesProdukt, false);
             }
 
             if (!this.versorgungswegKlassischeRente.isIgnore())
@@ -308,7 +307,7 @@ namespace Tool_Core.ASt.Model.SzenarioDaten
                 if (!this.versorgungswegKlassischeRente.isBeitragDurchUserGeaendert())
                 {
                     this.versorgungswegKlassischeRente.setValues(false, Beitragsvorgabe.Konstanter_Eurobetrag,
-                        this.getNoetigeSparrate(this.versorgungswegKlassischeRente), dynamisierung_BRINONO, globalesProduktPrivateRente);
+                        this.getNoetigeSparrate(this.versorgungswegKlassischeRente), dynamisierung_BRINONO, globalesProduktPrivateRente, false);
                 }
                 
                 // The capital variant is refreshed only inside the classic-pension check. If the
@@ -316,7 +315,7 @@ namespace Tool_Core.ASt.Model.SzenarioDaten
                 if (!this.versorgungswegKlassischeRenteKapital.isBeitragDurchUserGeaendert())
                 {
                     this.versorgungswegKlassischeRenteKapital.setValues(false, Beitragsvorgabe.Konstanter_Eurobetrag,
-                        this.getNoetigeSparrate(this.versorgungswegKlassischeRenteKapital), dynamisierung_BRINONO, globalesProduktPrivateRente);
+                        this.getNoetigeSparrate(this.versorgungswegKlassischeRenteKapital), dynamisierung_BRINONO, globalesProduktPrivateRente, false);
                 }
             }
 

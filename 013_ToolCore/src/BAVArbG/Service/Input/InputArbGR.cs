@@ -3,8 +3,6 @@ using System.Linq;
 using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Kundendaten;
-using Common_Core.Model.Persistence.ModelPersistence.BAV;
-using Common_Core.Model.Persistence.PersistenceBAV;
 using Common_Core.Model.Adapter.ArbGR.Input;
 using EvraRia.Util;
 using Common_Core.Model.Adapter.BAV.Input;

@@ -1,6 +1,5 @@
 using System;
 using Common_Core.Model.SzenarioDaten;
-using Common_Core.Model.Produktempfehlung;
 using Common_Core.Model.Einstellungen;
 using Tool_Core.BAVCheck.Model.SzenarioDaten;
 

@@ -196,7 +196,7 @@ namespace Tool_Core.BAVGR2.Model.SzenarioDaten
 		/// net contribution with zero amounts. For proposals 1 and up, getBAVVorschlag(vorschlag)
 		/// supplies the contribution type and amounts.
 		/// </summary>
-		public IOutputBAV berechneBAV(Kunde kunde, VIPA vipa, int vorschlag, IOutputBAV outputBav, Boolean berechneMaxSteuerfoerderbar)
+		public IOutputBAV berechneBAV(Kunde kunde, VIPA vipa, int vorschlag, IOutputBAV outputBav = null, Boolean berechneMaxSteuerfoerderbar = false)
 		{
 			Beitragsvorgabe?	beitragsvorgabe = null;
 			Rententyp rententyp = this.getPersonBAVGR(vipa).getAusgewaehlterWeg1();

@@ -8,6 +8,12 @@ namespace Tool_Core.BKV.Model.Types {
         /// Full financing or partial financing of the BKV variant.
         /// </summary>
         VOLLFINANZIERUNG,
-        TEILFINANZIERUNG
+        TEILFINANZIERUNG,
+
+        // Further names of full financing, as the callers use them: the employer bears the whole
+        // premium and the employee nothing.
+        VOLL = VOLLFINANZIERUNG,
+        Eigenanteil = VOLLFINANZIERUNG,
+        Einzelentgeltumwandlung = VOLLFINANZIERUNG
     }
 }

@@ -11,6 +11,13 @@ namespace Tool_Core.BKV.Model.Types {
         BKV1,
         BKV2,
         BKV3,
-        BKV4
+        BKV4,
+
+        // The tariff names the print (033) uses.
+        CHECK = BKVPro,
+        START = BKV1,
+        BASIS = BKV2,
+        COMFORT = BKV3,
+        PREMIUM = BKV4
     }
 }

@@ -1,6 +1,7 @@
 using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Basisklassen;
+using Common_Core.Model.Kundendaten;
 using System;
 
 namespace Tool_Core.BRASANOR.Model.SzenarioDaten {

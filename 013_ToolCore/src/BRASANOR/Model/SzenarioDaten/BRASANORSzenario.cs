@@ -34,6 +34,7 @@ namespace Tool_Core.BRASANOR.Model.SzenarioDaten {
             darlehensangaben = new Darlehensangaben();
             brasanorEinkommensdaten = new BRASANOREinkommensdaten();
             rentenversicherung = new Rentenversicherung();
+            rentenversicherungFuerGesamtkapital = new Rentenversicherung();
             festdarlehenUndVersicherung = new FestDarlehenUndVersicherung();
             istNeuerKunde = true;
         }
@@ -59,6 +60,7 @@ namespace Tool_Core.BRASANOR.Model.SzenarioDaten {
             darlehensangaben.setKunde(getKunde());
             brasanorEinkommensdaten.setKunde(getKunde());
             rentenversicherung.setKunde(getKunde());
+            rentenversicherungFuerGesamtkapital.setKunde(getKunde());
             festdarlehenUndVersicherung.setKunde(getKunde());
             istNeuerKunde = true;
             // If no individual rate for the capital payout has been entered and today's rate is

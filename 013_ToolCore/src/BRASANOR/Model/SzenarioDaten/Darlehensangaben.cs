@@ -2,7 +2,6 @@ using System;
 
 using Common_Base.Application;
 using Common_Core.Basisklassen;
-using Common_Base.Util;
 
 using EvraRia.Util;
 using Common_Core.Model.Kundendaten;

@@ -8,6 +8,7 @@ using EvraRia.Collection.Interfaces;
 using EvraRia.Util;
 
 using Common_Base_Calc.Types.Enums;
+using Tool_Core.BRASANOR.Types.Enums;
 
 namespace Tool_Core.BRASANOR.Model.SzenarioDaten
 {

@@ -8,12 +8,8 @@ using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Finance;
 using Common_Core.Basisklassen;
-using Common_Core.Model.Adapter.PersonenDaten;
 using Common_Core.Model.Adapter.Steuer;
-using Common_Core.Model.Interfaces;
 using Common_Core.Util;
-using Common_Core.Types;
-using Common_Core.Types.Enums;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Util;
@@ -198,7 +194,11 @@ namespace Tool_Core.BRASANOR.Model.SzenarioDaten {
         public decimal getUeberschussRVNachSteuern() { return getPrognostiziertesKapitalVersicherungNachSteuern() - getSzenario().getDarlehensangaben().getDarlehensbetrag(); }
 
 
-        public enum StatusBerechnung { ERFOLGREICH, NICHT_ERFOLGREICH, VERBINDUNG_FEHLGESCHLAGEN, LESEFEHLER_FILE_REQUEST_XML, ERRORCODE }
+        public enum StatusBerechnung { ERFOLGREICH, NICHT_ERFOLGREICH, VERBINDUNG_FEHLGESCHLAGEN, LESEFEHLER_FILE_REQUEST_XML, ERRORCODE,
+            // Further names for the values above, as the screens (012, 038) use them.
+            BerechnungOk = ERFOLGREICH, Initial = ERFOLGREICH, FehlerInBerechnung = NICHT_ERFOLGREICH, ErrorBerechnung = NICHT_ERFOLGREICH,
+            LoesungImpossible = NICHT_ERFOLGREICH, KeineNetzverbindung = VERBINDUNG_FEHLGESCHLAGEN, UngueltigeEingabe = LESEFEHLER_FILE_REQUEST_XML,
+            ErrorPrivateCosts = ERRORCODE }
 
 
         public void setBerechnungsStatus(StatusBerechnung value) { statusBerechnung = value; }

@@ -10,6 +10,9 @@ namespace Tool_Core.BRASANOR.Types.Enums {
         prognostiziertesGesamtkapital85,
         prognostiziertesGesamtkapital80,
         prognostiziertesGesamtkapital70,
-        garantiertesGesamtkapital
+        garantiertesGesamtkapital,
+
+        // The guaranteed capital under the name the print (033) uses: no forecast risk, so no shortfall.
+        RISIKOE = garantiertesGesamtkapital
     }
 }

@@ -72,6 +72,15 @@ namespace Tool_Core.BRASANOR.Types.Enums
         /// Add new tariffs at the end, because stored or serialized values may depend on the member
         /// order.
         /// </summary>
-        AXA_RVS3ALVI1CLASSIC
+        AXA_RVS3ALVI1CLASSIC,
+
+        // The classic pension of the customer variant (027, 038).
+        KlassikRente,
+
+        // Further names for the values above, as the customer variant (027, 038) uses them.
+        VALBEREL_BSP = KlassikRente,
+        VALBEREL_GNP = CL_GNP_FENTATIA100,
+        VALBEREL_GNPMITZUSATZ = CL_GNP_FENTATIA0,
+        Freier_Fonds = CL_GNP_FENTATIA0
     }
 }

@@ -5,6 +5,8 @@ namespace Tool_Core.BRASANOR.Types.Enums {
     public enum WebServiceConnectionStatus {
         SUCCESS,
         CONNECTION_FAILURE,
-        TIMEOUT
+        TIMEOUT,
+        // Set by the customer's local connector (027) before a calculation.
+        Undefined
     };
 }

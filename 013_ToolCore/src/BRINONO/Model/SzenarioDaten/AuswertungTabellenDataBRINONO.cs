@@ -1,7 +1,6 @@
 using Common_Core.Model.SzenarioDaten;
 using Common_Base.Delegates;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Logger;
 using System.Xml.Serialization;
 using Common_Core.Basisklassen;
 

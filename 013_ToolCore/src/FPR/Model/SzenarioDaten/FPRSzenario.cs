@@ -3,16 +3,12 @@ using ZaldeNor.Sozialversicherung;
 using ZaldeNor.Sozialversicherung.Input;
 using ZaldeNor.Steuer.Output;
 using Common_Base.Application;
-using Common_Base_Calc.Constants;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Model.Adapter.Sparen;
 using Common_Core.Model.Adapter.Steuer;
 using Common_Core.Model.Einstellungen;
 using Common_Core.Model.SzenarioDaten;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
-using EvraRia.Collection.Util;
-using Tool_Core.FPR.NettorentenRechner;
 using Tool_Core.FPR.Types.Enums;
 
 namespace Tool_Core.FPR.Model.SzenarioDaten
@@ -264,7 +260,7 @@ namespace Tool_Core.FPR.Model.SzenarioDaten
 
             int geburtsjahr = getKunde().getInteressent().getGeburtsdatum().getYear();
 
-            ParameterRechnerNettorente vsg = this.versorgungsWegBasisrente.getVersorgungswegeOutput().getVersorgungGesamt();
+            ZaldeNor.Calc_Base_Versorgungswege.OutPut.Types.Versorgungsweg vsg = this.versorgungsWegBasisrente.getVersorgungswegeOutput().getVersorgungGesamt();
             foreach (var lp in vsg.getLeistungsphase())
             {
                 summeBruttorente += lp.getBruttorente();

@@ -9,6 +9,12 @@ namespace Tool_Core.FPR.Types.Enums {
         /// These match the UKR Renditevorgabe but are a separate type, so the two cannot be
         /// swapped.
         /// </summary>
-        SPARPRODUKT, INDIVIDUELL
+        SPARPRODUKT, INDIVIDUELL,
+
+        // Further names for the values above, as the callers use them.
+        Berechnung = SPARPRODUKT,
+        GESAMTRENDITE = SPARPRODUKT,
+        Individuell = INDIVIDUELL,
+        INDIVIDUELLE_RENDITEVORGABE = INDIVIDUELL
     }
 }

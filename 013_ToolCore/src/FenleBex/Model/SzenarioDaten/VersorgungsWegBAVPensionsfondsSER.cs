@@ -1,9 +1,7 @@
-using Common_Base.Base.Interfaces;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Finance;
 using Common_Core.Model.SzenarioDaten;
 
-using EvraRia.Logic.DBConnection.FenleBex;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Collection;
 

@@ -1,19 +1,13 @@
-using Common_Base.Base.Interfaces;
 using Common_Base.Config;
-using Common_Base.Tools;
 
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Finance;
 using Common_Core.Model;
-using Common_Core.Model.Berater;
 using Common_Core.Model.SzenarioDaten;
 
-using EvraRia.Logic.DBConnection.FenleBex;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Collection;
 
-using Tool_Core.ZaldeNor;
-using Tool_Core.FenleBex.Tools;
 
 namespace Tool_Core.FenleBex.Model.SzenarioDaten
 {

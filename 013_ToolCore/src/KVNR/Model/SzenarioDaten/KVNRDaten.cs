@@ -2,8 +2,6 @@ namespace Tool_Core.KVNR.Model.SzenarioDaten
 {
     using ZaldeNor.Sozialversicherung.Input.Base;
     using Common_Base.Application;
-    using Common_Base.Resources.KeyResources;
-    using Common_Base.Util;
     using Common_Core.Basisklassen;
     using Common_Core.Model.Kundendaten;
     using Common_Core.Util;

@@ -423,7 +423,7 @@ namespace Tool_Core.KVNR.Model.SzenarioDaten
 			/// </summary>
 			/// <param name="index">current index</param>
 			/// <returns>generated label string</returns>
-			public string GenerateLabelString(int index, bool wrapText)
+			public string GenerateLabelString(int index, bool wrapText = false)
 			{
 			    KVNRDaten kvnrDaten = this.getKVNRDaten().get(index);
 			

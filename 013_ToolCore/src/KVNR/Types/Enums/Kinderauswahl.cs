@@ -4,6 +4,14 @@ namespace Tool_Core.KVNR.Types.Enums {
         /// <summary>
         /// With children or without children; this takes part in the KVNR calculation.
         /// </summary>
-        MITKINDER, OHNEKINDER
+        MITKINDER, OHNEKINDER,
+
+        // Further names for the values above, as the callers use them.
+        A = MITKINDER,
+        JA = MITKINDER,
+        MIT_KINDER = MITKINDER,
+        MITKINDEROPTION = MITKINDER,
+        PKV = MITKINDER,
+        OHNE_KINDER = OHNEKINDER
     }
 }

@@ -5,6 +5,11 @@ namespace Tool_Core.KVNR.Types.Enums {
     public enum Vorschlag {
         NONE,
         ONE,
-        TWO
+        TWO,
+
+        // Further names for the values above, as the screens (012) use them.
+        KEIN_VORSCHLAG = NONE,
+        VORSCHLAG_1 = ONE,
+        VORSCHLAG_2 = TWO
     }
 }

@@ -1,4 +1,3 @@
-using ZaldeNor.Renteninformationen.Rentenuebersicht;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Util;

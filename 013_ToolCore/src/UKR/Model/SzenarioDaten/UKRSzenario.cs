@@ -3,7 +3,6 @@ using Common_Core.Model.Adapter.BAV.Input;
 using Common_Core.Model.Einstellungen;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.SzenarioDaten;
-using Common_Core.UserConfig.TransferData;
 using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
 using System.Xml.Serialization;

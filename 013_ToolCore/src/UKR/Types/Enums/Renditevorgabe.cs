@@ -9,6 +9,11 @@ namespace Tool_Core.UKR.Types.Enums {
         /// INDIVIDUELL takes the pre-tax yield entered by the user; SPARPRODUKT takes it from a
         /// savings product.
         /// </summary>
-        SPARPRODUKT, INDIVIDUELL
+        SPARPRODUKT, INDIVIDUELL,
+
+        // Further names for the values above, as the callers use them.
+        eingegeben = SPARPRODUKT,
+        SparproduktNoetig = SPARPRODUKT,
+        Individuell = INDIVIDUELL
     }
 }

@@ -17,8 +17,6 @@ using EvraRia.Collection.Interfaces;
 using EvraRia.Util;
 using Tool_Core.VALNENO.Model.Interfaces;
 using Tool_Core.VALNENO.Model.Types;
-using Common_Base_Calc.Types.Service;
-using Common_Base.Util;
 namespace Tool_Core.VALNENO.Model.Szenariodaten
 {
     /// <summary>

@@ -1,7 +1,6 @@
 using Common_Base_Calc.Types.Enums;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
-using EvraRia.JAXB.Annotations.Core;
 using EvraRia.Util;
 using System;
 using System.Xml.Serialization;

@@ -1,6 +1,5 @@
 namespace Tool_Core.VALNENO.Model.Szenariodaten {
     using Common_Base.Application;
-    using Common_Base.Types.Enums;
     using Common_Base_Calc.Types.Enums;
     using Common_Base_Calc.Types.Personendaten.Interfaces;
     using Common_Core.Model.Kundendaten;
@@ -14,7 +13,6 @@ namespace Tool_Core.VALNENO.Model.Szenariodaten {
     using Tool_Core.VALNENO.Application;
     using Tool_Core.BAVGR2.Model.SzenarioDaten;
     using Tool_Core.VALNENO.Model.Interfaces;
-    using Tool_Core.VALNENO.Model.Szenariodaten.SzenarioDateneingabe;
 
     /// <summary>
     /// Das Szenario für den bAV-Kollektiv-Angebots-Rechner

@@ -6,6 +6,12 @@ namespace Tool_Core.VALNENO.Model.Types {
     public enum Kampagnenauswahl {
         KEINEAUSWAHL,
         SCHNELLKAMPAGNE,
-        DETAILLIERTEKAMPAGNE
+        DETAILLIERTEKAMPAGNE,
+
+        // Further names for the values above, as the screens (012, 024) use them.
+        MANUELLE_KAMPAGNE = KEINEAUSWAHL,
+        Schnellkampagne = SCHNELLKAMPAGNE,
+        Vorbelegung = SCHNELLKAMPAGNE,
+        FABEKA = SCHNELLKAMPAGNE
     }
 }

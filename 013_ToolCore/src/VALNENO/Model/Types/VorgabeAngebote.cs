@@ -9,6 +9,11 @@ namespace Tool_Core.VALNENO.Model.Types {
         /// <summary>
         /// Each proposal goes with its own V1 to V3 values on the employee.
         /// </summary>
-        VORSCHLAG1, VORSCHLAG2, VORSCHLAG3
+        VORSCHLAG1, VORSCHLAG2, VORSCHLAG3,
+
+        // Further names for the values above, as the callers (012, 024, 036) use them.
+        V1 = VORSCHLAG1, V2 = VORSCHLAG2, V3 = VORSCHLAG3,
+        Vorschlag1 = VORSCHLAG1, Vorschlag2 = VORSCHLAG2, Vorschlag3 = VORSCHLAG3,
+        VORGABE120 = VORSCHLAG1, VORGABE180 = VORSCHLAG2, VORGABE240 = VORSCHLAG3
     }
 }

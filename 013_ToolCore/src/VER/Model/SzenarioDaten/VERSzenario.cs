@@ -5,14 +5,10 @@ using Common_Core.Model.Adapter.BAV.Input;
 using Common_Core.Model.Einstellungen;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.SzenarioDaten;
-using Common_Core.Model.SzenarioDaten.VER.Types.Enums;
-using Common_Core.UserConfig.TransferData;
 using EvraRia.Util;
 using Common_Base_Calc.Types.Enums;
-using ZaldeNor.BAV.Input.Base.BAV;
 using System.Xml.Serialization;
 using System;
-using Tool_Core.VER.UIData;
 
 namespace Tool_Core.VER.Model.SzenarioDaten
 {

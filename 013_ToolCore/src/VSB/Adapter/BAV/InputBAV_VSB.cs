@@ -3,8 +3,6 @@ using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
 using EvraRia.Util;
 using Common_Core.Model.Kundendaten;
-using Common_Core.AppZustand;
-using Tool_Core.BAV.Adapter;
 using Tool_Core.BAVGR2.Adapter.BAV;
 using Tool_Core.VSB.Model.Szenariodaten;
 
@@ -23,7 +21,7 @@ namespace Tool_Core.VSB.Adapter.BAV
             Kunde kunde1,
             VIPA vipa1,
             DateTimeJN berechnungsdatum1,
-            Beitragsvorgabe beitragsvorgabe1,
+            Beitragsvorgabe? beitragsvorgabe1,
             Rententyp rententyp1,
             decimal produktbeitragVorgegeben1,
             decimal nettoVorgegeben1,

@@ -1,7 +1,6 @@
 using System;
 using System.Linq;
 using ZaldeNor.Sozialversicherung.Input.Base;
-using ZaldeNor.Sozialversicherung.Input.SV;
 using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Module;
@@ -27,11 +26,11 @@ namespace Tool_Core.VSB.Model.Szenariodaten
         private decimal agZuschussKumuliert;
         private decimal agZuschussKumuliertOhneGehaltserhoehung;
 
-        protected InputBAV_BAVGR getInputBAV(
+        protected override InputBAV_BAVGR getInputBAV(
             Kunde kunde,
             VIPA vipa,
             DateTimeJN dateTimeJN,
-            Beitragsvorgabe beitragsvorgabe,
+            Beitragsvorgabe? beitragsvorgabe,
             Rententyp rententyp,
             decimal produktbeitrag,
             decimal nettobeitrag,

@@ -2,7 +2,6 @@ using Common_Base_Calc.Types.Enums;
 
 using EvraRia.Collection;
 
-using Common_Core.Model.Sozialversicherung.Input;
 
 
 

@@ -9,6 +9,13 @@ namespace Tool_Core.WELDEBEX.Model.SzenarioDaten {
         HALLESCHE_KS = 2,
         HALLESCHE_PRIMO_Z = 3,
         HALLESCHE_PRIMO_Z_PLUS = 4,
-        HALLESCHE_MAS = 5
+        HALLESCHE_MAS = 5,
+
+        // The same tariffs under the names the tariff factors (WELDEBEXTarifValues) use.
+        DALDERO_NK = 1,
+        DALDERO_KS = 2,
+        DALDERO_PRIMO_Z = 3,
+        DALDERO_PRIMO_Z_PLUS = 4,
+        DALDERO_MAS = 5
     }
 }

@@ -1,4 +1,3 @@
-using Common_Core.Model.Kundendaten.ReferenzModelle;
 
 namespace Tool_Core.WRR.Model.SzenarioDaten
 {

@@ -1,5 +1,4 @@
 using System;
-using Common_Core.Jahr;
 using Common_Base_Calc.Types.Enums;
 using Common_Base.Types.Finance;
 using EvraRia.Collection.Interfaces;
@@ -9,7 +8,6 @@ using Common_Core.Model.Einstellungen;
 using Common_Base_Calc.Util;
 using Common_Base.Delegates;
 using Tool_Core.WRR.Types;
-using Common_Core.Calc;
 using System.Xml.Serialization;
 
 

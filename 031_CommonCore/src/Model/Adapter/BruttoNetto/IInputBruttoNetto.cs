@@ -58,6 +58,12 @@ namespace Common_Core.Model.Adapter.BruttoNetto
     public enum BerechnungsOptionBruttoNetto
     {
         Brutto,
-        Netto
+        Netto,
+
+        // As the gross/net calculator (003 Brutto_Netto) names them: with the pay included in the
+        // entered gross the service computes the net (Netto); with the pay added on top of the
+        // entered net it searches the gross (Brutto).
+        VERGUETUNG_BRUTTO_INCLUDIERT = Netto,
+        VERGUETUNG_BRUTTO_ZUZUEGLICH = Brutto
     }
 }

@@ -216,8 +216,8 @@ namespace Common_Core.Model.Adapter.Lohnsteuer
         {
             if (kunde.getPerson(vipa).getSozialversicherungsdaten().getStatusKrankenversicherung().Equals(Krankenversicherung.KEINE))
                 return 0;
-            // Self-employed, civil servants and managing directors give 1. Every other insured
-            // person gives 2. Persons with no health insurance give 0, which was checked above.
+            // Statutory cover (KEINE: no private insurance) gave 0 above. Of the privately
+            // insured, self-employed, civil servants and managing directors give 1, all others 2.
             return (kunde.getPerson(vipa).getBerufsgruppe() == Berufsgruppe.SELBSTAENDIG || kunde.getPerson(vipa).getBerufsgruppe() == Berufsgruppe.BEAMTER || kunde.getPerson(vipa).getBerufsgruppe() == Berufsgruppe.GF_VORSTAND) ? 1 : 2;
         }
 

@@ -92,7 +92,7 @@ namespace Tool_Core.BAVArbG.Service.Input.BAV
         /// </summary>
         public DateTimeJN getBerechnungsDatum()
         {
-            Common_Base.Application.AppContext applicationContext = AppContextProvider.getApplicationContext();
+            Common_Base.Application.Interfaces.IAppContext applicationContext = AppContextProvider.getApplicationContext();
             return applicationContext.getBerechnungsdatum();
         }
 

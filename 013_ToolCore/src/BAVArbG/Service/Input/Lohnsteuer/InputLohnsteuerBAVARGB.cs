@@ -1,16 +1,8 @@
 using ZaldeNor.Lohnsteuer.Input;
 using Common_Base.Config;
-using Common_Base.Persistence.FileUtil;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Model.Adapter.Lohnsteuer.Input;
-using Common_Core.Model.Abrechnung;
 using Common_Core.Model.Kundendaten;
-using Common_Core.Model.Util;
 using Common_Core.Util;
-using Common_Core.Model.Persistence.ModelPersistence.Kundendaten;
-using Common_Core.Model.Persistence.Persistence;
-using Common_Core.Model.Persistence.PersistenceAbrechnung;
-using Common_Core.Model.Persistence.PersistenceKundendaten;
 using EvraRia.Util;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Collection;

@@ -1,11 +1,8 @@
 using ZaldeNor.Sozialversicherung.Input;
 using ZaldeNor.Sozialversicherung.Input.Base;
 using Common_Core.Model.Kundendaten;
-using ZaldeNor.Sozialversicherung.Input.Datum;
 using Common_Core.UserConfig;
-using ZaldeNor.Sozialversicherung.Input.Mitversicherungsgrenzen;
 using Common_Core.Util;
-using Common_Core.Model.Util;
 using System.Diagnostics.Contracts;
 
 namespace Tool_Core.BAVArbG.Service.Input.Sozialversicherung

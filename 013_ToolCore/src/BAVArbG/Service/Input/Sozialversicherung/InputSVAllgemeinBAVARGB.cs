@@ -2,11 +2,8 @@ using Common_Core.Model.Kundendaten;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.UserConfig;
 using Common_Base_Calc.Types.Interfaces;
-using ZaldeNor.Sozialversicherung.Utilities;
 using ZaldeNor.Sozialversicherung.Input;
 using ZaldeNor.Sozialversicherung.Input.Base;
-using Common_Core.BAV.Versorgung.Utilities;
-using Common_Core.BAV.Basis;
 
 namespace Tool_Core.BAVArbG.Service.Input.Sozialversicherung
 {

@@ -1,7 +1,6 @@
 using Common_Core.Model.Kundendaten;
 using ZaldeNor.Sozialversicherung.Input;
 using ZaldeNor.Sozialversicherung.Input.Base;
-using Common_Core.Model.Basisklassen;
 using Common_Core.Model.Adapter.Sozialversicherung.Input;
 using Common_Base_Calc.Types.Enums;
 

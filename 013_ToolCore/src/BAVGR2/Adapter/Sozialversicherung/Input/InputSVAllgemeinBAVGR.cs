@@ -2,7 +2,6 @@ namespace Tool_Core.BAVGR2.Adapter.Sozialversicherung.Input
 {
 	using ZaldeNor.Sozialversicherung.Input;
 
-	using Common_Base_Calc.Types.Converter;
 	using Common_Base_Calc.Types;
 	using Common_Base_Calc.Types.Enums;
 

@@ -4,7 +4,6 @@
 using ZaldeNor.Sozialversicherung.Input;
 using ZaldeNor.Sozialversicherung.Input.Base;
 using Common_Base_Calc.Types.Enums;
-using Common_Base_Calc.Types.Value;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Module;
 using Common_Core.UserConfig;

@@ -4,10 +4,8 @@ namespace Tool_Core.BAVGR2.Adapter.Sozialversicherung.Input
 
 	using ZaldeNor.Sozialversicherung.Input;
 
-	using Common_Base.Util;
 
 	using Common_Base_Calc.Types;
-	using Common_Base_Calc.Types.Converter;
 	using Common_Base_Calc.Types.Enums;
 
 	using Common_Core.Model.Kundendaten;

@@ -2,7 +2,6 @@ using ZaldeNor.Sozialversicherung.Input;
 using ZaldeNor.Sozialversicherung.Input.Base;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Util;
-using Common_Core.Model.Adapter.Sozialversicherung.Cache;
 using Common_Core.Model.Kundendaten;
 using EvraRia.Util;
 using Tool_Core.KVNR.Model.SzenarioDaten;

@@ -1,12 +1,9 @@
 using ZaldeNor.Sozialversicherung.Input;
 using ZaldeNor.Sozialversicherung.Input.Base;
-using Common_Base_Calc.Bundle;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Util;
-using Common_Core.Model.Adapter.Sozialversicherung.Cache;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Module;
-using Common_Core.Types.Enums;
 using EvraRia.Util;
 using Tool_Core.KVNR.Model.SzenarioDaten;
 using Tool_Core.KVNR.Types.Enums;

@@ -1,11 +1,8 @@
 using ZaldeNor.Sozialversicherung.Input;
-using Common_Base_Calc.Bundle;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Model.Adapter.Sozialversicherung.Cache;
 using Common_Core.Model.Adapter.Sozialversicherung.Input;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Module;
-using Common_Core.Types.Enums;
 using Tool_Core.KVNR.Model.SzenarioDaten;
 using Tool_Core.KVNR.Types.Enums;
 using ZaldeNor.Sozialversicherung.Input.Base;

@@ -1,10 +1,7 @@
-using ZaldeNor.Util;
-using Common_Base.Common;
 using Common_Base_Calc.Types.Finance;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Util;
-using Tool_Core.UKR.Types.Finance;
 
 namespace Tool_Core.UKR.Model.Adapter.BreakEven
 {

@@ -1,5 +1,4 @@
 using Common_Base_Calc.Types;
-using Common_Base_Calc.Types.Output.Person;
 using Common_Core.Model.Kundendaten;
 
 namespace Tool_Core.UKR.Model.Adapter.KapitalAuszahlung {

@@ -1,7 +1,5 @@
-using ZaldeNor.Attribute;
 using ZaldeNor.Steuer.Input;
 using Common_Base.Application;
-using Common_Base_Calc.Types.Common;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Util;
 using Common_Core.Basisklassen;
@@ -15,7 +13,6 @@ using Common_Core.Module;
 using EvraRia.Util;
 using System;
 using Tool_Core.UKR.Model.Adapter.KapitalAuszahlung.Sozialversicherung;
-using Tool_Core.UKR.Types.Versorgungssituation;
 
 namespace Tool_Core.UKR.Model.Adapter.KapitalAuszahlung
 {

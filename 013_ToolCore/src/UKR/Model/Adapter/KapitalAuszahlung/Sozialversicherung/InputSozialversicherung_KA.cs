@@ -32,10 +32,10 @@ namespace Tool_Core.UKR.Model.Adapter.KapitalAuszahlung.Sozialversicherung
                 // the partner run, then rebuilt below.
                 inputGKV = new InputGKV_KapitalAuszahlung(getKunde(), getVIPA(), getYear(), 0, bavbeitragUKDZ_AG, 0, kapital);
 
-                var bavBeitragUKDZ_AG_P = ModulBAV.getBAVBeitragUKDZ_AG(getKunde(), getVIPA().invert(), getYear());
+                var bavBeitragUKDZ_AG_P = ModulBAV.getBAVBeitragUKDZ_AG(getKunde(), CommonUtils.invert(getVIPA()), getYear());
                 // The partner also gets the capital added, with the main person's gross as partner
                 // income.
-                IInputGKVPV gkvPartner = new InputGKV_KapitalAuszahlung(getKunde(), getVIPA().invert(), getYear(), 0, bavBeitragUKDZ_AG_P, 
+                IInputGKVPV gkvPartner = new InputGKV_KapitalAuszahlung(getKunde(), CommonUtils.invert(getVIPA()), getYear(), 0, bavBeitragUKDZ_AG_P, 
                     inputGKV.getSVBrutto(), kapital);
 
                 inputPV = new InputPV_KapitalAuszahlung(getKunde(), getVIPA(), getYear(), 0, bavbeitragUKDZ_AG, 
@@ -50,7 +50,7 @@ namespace Tool_Core.UKR.Model.Adapter.KapitalAuszahlung.Sozialversicherung
                 // main person's private-insurance input.
                 if (gkvPartner.getVersicherungsstatus() == VersicherungsstatusGKVPV.PrivatVersichert)
                 {
-                    IInputPKV inputPKVPartner = new InputPKV(getKunde(), getVIPA().invert(), getYear(), 0, 0, bavBeitragUKDZ_AG_P);
+                    IInputPKV inputPKVPartner = new InputPKV(getKunde(), CommonUtils.invert(getVIPA()), getYear(), 0, 0, bavBeitragUKDZ_AG_P);
 
                     inputPKV_MitPartner = new InputPKV(getKunde(), getVIPA(), getYear(), 
                         inputPKVPartner.getBeitragKV(), inputPKVPartner.getBeitragPV(), bavbeitragUKDZ_AG);
