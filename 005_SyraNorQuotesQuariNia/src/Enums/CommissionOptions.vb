@@ -89,7 +89,6 @@ Namespace Enums
 		OnePointZeroZero = 70
 		Option10 = 71
 		Option2 = 72
-		Plan = 73
 		[Select] = 74
 		SetZero = 75
 		Standard = 76
@@ -128,6 +127,7 @@ Namespace Enums
 		Commission_KP = KP
 		Commission_SAB = SAB
 		GIRTrailerCommissionOption = Trailer
+		Plan = VP
 	End Enum
 	
 End Namespace

@@ -1,8 +1,4 @@
-using EvnoTo.Model.Adapter.Steuer;
-using EvnoTo.Model.Beratungsdaten.Kunde;
-using ZaldeNor.Produkt.Input;
 using ZaldeNor.Zeitdaten.Output;
-using Common_Base_Calc.Types.Beratungsdaten.Evaluation.Projektionszins;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Finance;
 using Common_Base_Calc.Types.Interfaces;
@@ -10,19 +6,15 @@ using Common_Base_Calc.Types.Personendaten;
 using Common_Base_Calc.Types.Personendaten.Interfaces;
 using Common_Core.Model.Adapter.Steuer;
 using System;
-using Common_Core.Model.Szenariodaten.Rendite;
-using Common_Base_Calc.Types.Evaluation;
-using ZaldeNor.Produktbausteine;
 using ZaldeNor.Calc_Base_Versorgungswege.OutPut;
 using ZaldeNor.Calc_Base_Versorgungswege.Input;
 using ZaldeNor.Steuer.Input;
-using ZaldeNor.Calc_Base_Versorgungswege.FENTATIAUeberschusssummenalternative;
-using Common_Base_Calc.Types.Evaluation.Projektionszins;
-using Common_Base_Calc.Types.Evaluation.Input;
 using ZaldeNor.Calc_Kapitalanlagen.OutPut;
 using ZaldeNor.Calc_Financial.Types;
 using System.Collections.Generic;
 using EvraRia.Collection;
+using EvraRia.Collection.Interfaces;
+using EvnoTo.Model.SzenarioDaten;
 using EvraRia.Util;
 using SyraNor.Quotes.QuariNia;
 using SyraNor.Quotes.QuariNia.Products.GNP;
@@ -128,7 +120,7 @@ namespace EvnoTo.Calc_Mapper
                             {
                                 // The quote engine counts policy years from 1, so year index i
                                 // maps to policy year i + 1.
-                                input.getPersonVI().getSparleistungAlleJahre().add(new BetragDatum(calcGNPResultOutput.Quote.Output.get_FinalRegularPremium((short)(i + 1)), versicherungsbeginn.getYear() + i));
+                                input.getPersonVI().getSparleistungAlleJahre().add(new BetragDatum(calcGNPResultOutput.Quote.Output[(short)(i + 1)], versicherungsbeginn.getYear() + i));
                             }
                             else
                             {
@@ -138,7 +130,7 @@ namespace EvnoTo.Calc_Mapper
                             case ProduktVariante.FKP_GAR:
                             if (calcFKPResultOutput.Quote != null && calcFKPResultOutput.Quote.OutputValidationResult.IsValid == true)
                             {
-                                input.getPersonVI().getSparleistungAlleJahre().add(new BetragDatum(calcFKPResultOutput.Quote.Output.get_FinalRegularPremium((short)(i + 1)), versicherungsbeginn.getYear() + i));
+                                input.getPersonVI().getSparleistungAlleJahre().add(new BetragDatum(calcFKPResultOutput.Quote.Output[(short)(i + 1)], versicherungsbeginn.getYear() + i));
                             }
                             else
                             {
@@ -512,27 +504,27 @@ namespace EvnoTo.Calc_Mapper
         {
             if (getKunde().getSzenario().GetType() == typeof(EvnoTo.Model.SzenarioDaten.DRAMEVAN.ZenveLin))
             {
-                Renditefaktoren rendite = ((EvnoTo.Model.SzenarioDaten.DRAMEVAN.ZenveLin)getKunde().getSzenario()).getWertentwicklung();
+                Wertentwicklung rendite = ((EvnoTo.Model.SzenarioDaten.DRAMEVAN.ZenveLin)getKunde().getSzenario()).getWertentwicklung();
                 return rendite.getWertentwicklungAllgemein();
             }
             else if (getKunde().getSzenario().GetType() == typeof(EvnoTo.Model.SzenarioDaten.BAVCheck.BrabeTo))
             {
-                Renditefaktoren rendite = ((EvnoTo.Model.SzenarioDaten.BAVCheck.BrabeTo)getKunde().getSzenario()).getWertentwicklung();
+                Wertentwicklung rendite = ((EvnoTo.Model.SzenarioDaten.BAVCheck.BrabeTo)getKunde().getSzenario()).getWertentwicklung();
                 return rendite.getWertentwicklungAllgemein();
             }
             else if (getKunde().getSzenario().GetType() == typeof(EvnoTo.Model.SzenarioDaten.RRP.RuerupSzenarioCL))
             {
-                Renditefaktoren rendite = ((EvnoTo.Model.SzenarioDaten.RRP.RuerupSzenarioCL)getKunde().getSzenario()).getWertentwicklung();
+                Wertentwicklung rendite = ((EvnoTo.Model.SzenarioDaten.RRP.RuerupSzenarioCL)getKunde().getSzenario()).getWertentwicklung();
                 return rendite.getWertentwicklungAllgemein();
             }
             else if (getKunde().getSzenario().GetType() == typeof(EvnoTo.Model.SzenarioDaten.FenleBex.JalteBex))
             {
-                Renditefaktoren rendite = ((EvnoTo.Model.SzenarioDaten.FenleBex.JalteBex)getKunde().getSzenario()).getWertentwicklung();
+                Wertentwicklung rendite = ((EvnoTo.Model.SzenarioDaten.FenleBex.JalteBex)getKunde().getSzenario()).getWertentwicklung();
                 return rendite.getWertentwicklungAllgemein();
             }
             else if (getKunde().getSzenario().GetType() == typeof(EvnoTo.Model.SzenarioDaten.ASt.AStRechnerSzenarioCL))
             {
-                Renditefaktoren rendite = ((EvnoTo.Model.SzenarioDaten.ASt.AStRechnerSzenarioCL)getKunde().getSzenario()).getWertentwicklung();
+                Wertentwicklung rendite = ((EvnoTo.Model.SzenarioDaten.ASt.AStRechnerSzenarioCL)getKunde().getSzenario()).getWertentwicklung();
                 return rendite.getWertentwicklungAllgemein();
             }
             else

@@ -1,7 +1,6 @@
 using System;
 using System.Linq;
 using SyraNor.Quotes.QuariNia;
-using SyraNor.Quotes.QuariNia.Products.RP;
 using SyraNor.Quotes.QuariNia.Enums;
 using SyraNor.Quotes.QuariNia.Products;
 using Common_Base_Calc.Types.Enums;
@@ -89,7 +88,7 @@ namespace EvnoTo.Calc_Mapper
                         if (printResultViVerheiratet.Quote != null && printResultViVerheiratet.Quote.OutputValidationResult.IsValid)
                         {
                             
-                            input.getPersonVI().getSparleistungAlleJahre().add(new BetragDatum(printResultViVerheiratet.Quote.Output.get_FinalRegularPremium(((short)(i + 1))), versicherungsBeginnVI.getYear() + i));
+                            input.getPersonVI().getSparleistungAlleJahre().add(new BetragDatum(printResultViVerheiratet.Quote.Output[((short)(i + 1))], versicherungsBeginnVI.getYear() + i));
                         } 
                         else
                         {
@@ -143,7 +142,7 @@ namespace EvnoTo.Calc_Mapper
                         {
                             if (printResultPaVerheiratet.Quote != null && printResultPaVerheiratet.Quote.OutputValidationResult.IsValid)
                             {
-                                input.getPersonPA().getSparleistungAlleJahre().add(new BetragDatum(printResultPaVerheiratet.Quote.Output.get_FinalRegularPremium(((short)(i + 1))), versicherungsBeginnPA.getYear() + i));
+                                input.getPersonPA().getSparleistungAlleJahre().add(new BetragDatum(printResultPaVerheiratet.Quote.Output[((short)(i + 1))], versicherungsBeginnPA.getYear() + i));
                             }
                             else
                             {

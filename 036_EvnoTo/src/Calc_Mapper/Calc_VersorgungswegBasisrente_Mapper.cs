@@ -5,25 +5,19 @@ using ZaldeNor.Calc_Base_Versorgungswege.Input;
 using Common_Base_Calc.Types.Finance;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
-using ZaldeNor.Calc_Renten.Input;
 using ZaldeNor.Calc_Renten.OutPut;
-using Common_Base_Calc.Types.KundeObjekte.SzenarioData;
 using ZaldeNor.Calc_Financial.Types;
 using ZaldeNor.Calc_Base_Versorgungswege.OutPut;
 using Common_Core.Model.Calc_Mapper;
 using SyraNor.Quotes.QuariNia.Products.GNR;
 using BriroBex.GNR;
-using EvnoTo.Model.Produkte.CL;
 using SyraNor.Quotes.QuariNia;
 using BriroBex.Common;
-using SyraNor.Quotes.QuariNia.Products.GNR.DataSources;
 using ZaldeNor.Zeitdaten.Output;
 using EvnoTo.Util;
 using EvnoTo.Model.SzenarioDaten;
 using EvnoTo.Model.SzenarioDaten.DRAMEVAN;
 using SyraNor.Quotes.QuariNia.Contacts;
-using Common_Core.Model.KundeObjekte;
-using SyraNor.Quotes.QuariNia.VariousQuote.DataSource;
 using EvnoTo.Common;
 
 namespace EvnoTo.Calc_Mapper
@@ -144,7 +138,7 @@ namespace EvnoTo.Calc_Mapper
                     {
                         if (gnr.Quote != null && gnr.Quote.OutputValidationResult.IsValid)
                         {
-                            einmalEinzahlungenAlleJahre.add(new BetragDatum(MathUtilsJN.roundDefault(gnr.Quote.Output.get_FinalRegularPremium((short)(i + 1))),
+                            einmalEinzahlungenAlleJahre.add(new BetragDatum(MathUtilsJN.roundDefault(gnr.Quote.Output[(short)(i + 1)]),
                                                                             versicherungsbeginn.getYear() + i));
                         }
                         else {

@@ -10,7 +10,7 @@ using EvnoTo.Model.SzenarioDaten.RRP;
 using EvnoTo.Model.SzenarioDaten.FenleBex;
 using SyraNor.Quotes.QuariNia;
 using SyraNor.Quotes.QuariNia.Contacts;
-using SyraNor.Quotes.QuariNia.Contacts.Contact_Enums;
+using static SyraNor.Quotes.QuariNia.Contacts.Contact_Enums;
 using SyraNor.Quotes.QuariNia.Products.FKP;
 using SyraNor.Quotes.QuariNia.Products.GNP;
 using ZaldeNor.Calc_Base_Versorgungswege.Input;
@@ -184,7 +184,7 @@ namespace EvnoTo.Calc_Mapper
                                 {
                                     // The engine counts policy years from 1, so index ii maps to
                                     // year ii + 1.
-                                    apiDRAMEVANData.getPersonVI().getSparleistungAlleJahre().add(new BetragDatum(gnpPrintOutput.Quote.Output.get_FinalRegularPremium((short)(ii + 1)), versicherungsbeginn.getYear() + ii));
+                                    apiDRAMEVANData.getPersonVI().getSparleistungAlleJahre().add(new BetragDatum(gnpPrintOutput.Quote.Output[(short)(ii + 1)], versicherungsbeginn.getYear() + ii));
                                 }
                                 else
                                 {
@@ -198,7 +198,7 @@ namespace EvnoTo.Calc_Mapper
                             {
                                 if (fkpPrintOutput.Quote != null && fkpPrintOutput.Quote.OutputValidationResult.IsValid)
                                 {
-                                    apiDRAMEVANData.getPersonVI().getSparleistungAlleJahre().add(new BetragDatum(fkpPrintOutput.Quote.Output.get_FinalRegularPremium((short)(ii + 1)), versicherungsbeginn.getYear() + ii));
+                                    apiDRAMEVANData.getPersonVI().getSparleistungAlleJahre().add(new BetragDatum(fkpPrintOutput.Quote.Output[(short)(ii + 1)], versicherungsbeginn.getYear() + ii));
                                 }
                                 else
                                 {
@@ -323,7 +323,7 @@ namespace EvnoTo.Calc_Mapper
             GNP_Input GNPData = new GNP_Input();
             // The quote is based on the regular premium amount; a single premium is passed
             // separately further down.
-            GNPData.CalculationBasis = CalculationBasis.RegularPremiumAmount; //calculationBasis
+            GNPData.CalculationBasis = SyraNor.Quotes.QuariNia.Products.GNP.CalculationBasis.RegularPremiumAmount; //calculationBasis
 
             //calculationBasisAmount from sparleistung & zahlungsweise
             switch (zahlungsweise)
@@ -332,13 +332,13 @@ namespace EvnoTo.Calc_Mapper
                     // A yearly savings amount is split into 12 and rounded to cents, half away
                     // from zero, so 1000 becomes 83.33.
                     GNPData.CalculationBasisAmount = Math.Round(sparleistung.getBetragswert() / 12, 2, MidpointRounding.AwayFromZero);
-                    GNPData.PremiumFrequency = (int)PremiumFrequency.Monthly;
+                    GNPData.PremiumFrequency = (int)SyraNor.Quotes.QuariNia.Products.GNP.PremiumFrequency.Monthly;
                     break;
                 // Payment modes other than monthly and yearly leave the amount and frequency at
                 // their defaults.
                 case Zahlungsweise.jaehrlich:
                     GNPData.CalculationBasisAmount = Math.Round(sparleistung.getBetragswert(), 2, MidpointRounding.AwayFromZero);
-                    GNPData.PremiumFrequency = (int)PremiumFrequency.Yearly;
+                    GNPData.PremiumFrequency = (int)SyraNor.Quotes.QuariNia.Products.GNP.PremiumFrequency.Yearly;
                     break;
             }
 
@@ -349,12 +349,12 @@ namespace EvnoTo.Calc_Mapper
             {
                 GNPData.FENTATIACheck = true;
                 GNPData.FENTATIAFundPercentage = 100;
-                GNPData.FundSelection = FundSelection.Fentatia;
+                GNPData.FundSelection = SyraNor.Quotes.QuariNia.Products.GNP.FundSelection.FENTATIA;
             }
             else if (ValberelFund.isAPM(fendeDorsCode) && fentatiaAnteil == 0)
             {
                 GNPData.APMFundPercentage = 100;
-                GNPData.FundSelection = FundSelection.Apm;
+                GNPData.FundSelection = SyraNor.Quotes.QuariNia.Products.GNP.FundSelection.APM;
             }
             else if (ValberelFund.isAPM(fendeDorsCode) && fentatiaAnteil > 0)
             {
@@ -364,7 +364,7 @@ namespace EvnoTo.Calc_Mapper
                 GNPData.FENTATIACheck = true;
                 GNPData.FENTATIAFundPercentage = fentatiaPercentage;
                 GNPData.APMFundPercentage = apmPercentage;
-                GNPData.FundSelection = FundSelection.FentatiaApm;
+                GNPData.FundSelection = SyraNor.Quotes.QuariNia.Products.GNP.FundSelection.FentatiaApm;
             }
             else
             {
@@ -387,7 +387,7 @@ namespace EvnoTo.Calc_Mapper
                 {
                     if (fentatiaAnteil == 0)
                     {
-                        GNPData.FundSelection = FundSelection.Custom;
+                        GNPData.FundSelection = SyraNor.Quotes.QuariNia.Products.GNP.FundSelection.Custom;
                         GNPData.Funds.Add(new Fund(ValberelFund.getFundType(fendeDorsCode), 100));
                     }
                     else
@@ -397,7 +397,7 @@ namespace EvnoTo.Calc_Mapper
                         int remainingPercentage = 100 - fentatiaPercentage;
                         GNPData.FENTATIACheck = true;
                         GNPData.FENTATIAFundPercentage = fentatiaPercentage;
-                        GNPData.FundSelection = FundSelection.FentatiaCustom;
+                        GNPData.FundSelection = SyraNor.Quotes.QuariNia.Products.GNP.FundSelection.FentatiaCustom;
                         GNPData.Funds.Add(new Fund(ValberelFund.getFundType(fendeDorsCode), remainingPercentage));
                     }
                 }
@@ -415,13 +415,13 @@ namespace EvnoTo.Calc_Mapper
 
                     if (fentatiaAnteil == 0)
                     {
-                        GNPData.FundSelection = FundSelection.Custom;
+                        GNPData.FundSelection = SyraNor.Quotes.QuariNia.Products.GNP.FundSelection.Custom;
                     }
                     else
                     {
                         GNPData.FENTATIACheck = true;
                         GNPData.FENTATIAFundPercentage = fentatiaPercentage;
-                        GNPData.FundSelection = FundSelection.FentatiaCustom;
+                        GNPData.FundSelection = SyraNor.Quotes.QuariNia.Products.GNP.FundSelection.FentatiaCustom;
                     }
                 }
             }
@@ -553,12 +553,12 @@ namespace EvnoTo.Calc_Mapper
             {
                 FKPData.FENTATIACheck = true;
                 FKPData.FENTATIAFundPercentage = 100;
-                FKPData.FundSelection = SyraNor.Quotes.QuariNia.Products.FKP.FundSelection.Fentatia;
+                FKPData.FundSelection = SyraNor.Quotes.QuariNia.Products.FKP.FundSelection.FENTATIA;
             }
             else if (ValberelFund.isAPM(fendeDorsCode) && fentatiaAnteil == 0)
             {
                 FKPData.APMFundPercentage = 100;
-                FKPData.FundSelection = SyraNor.Quotes.QuariNia.Products.FKP.FundSelection.Apm;
+                FKPData.FundSelection = SyraNor.Quotes.QuariNia.Products.FKP.FundSelection.APM;
             }
             else if (ValberelFund.isAPM(fendeDorsCode) && fentatiaAnteil > 0)
             {

@@ -1,6 +1,5 @@
 using Common_Base.Config;
 using EvraRia.IO;
-using EvraRia.XML;
 using EvnoTo.Model.Einstellungen;
 using System.IO;
 using System;

@@ -36,7 +36,14 @@ namespace EvnoTo.Service
 
        private void calculateSingleVorschlag(IInputBAVLeistung input, OfferParameter offerParameter, IOutputBAVLeistung outputBav)
        {
-           ErmittleGNB.Calculate(input, offerParameter, outputBav);
+           if (isGRP(input.getProduktVariante()))
+           {
+               ErmittleGRP.Calculate(input, offerParameter, outputBav);
+           }
+           else
+           {
+               ErmittleGNB.Calculate(input, offerParameter, outputBav);
+           }
        }
 
        /// <summary>

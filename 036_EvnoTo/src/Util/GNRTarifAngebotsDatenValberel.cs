@@ -57,7 +57,7 @@ namespace EvnoTo.Util
                     // Fund rows 0..3 give the four rows of fundValues.
                     for (short i = 1; i <= beitragsMaxIdx; i++)
                     {
-                        finalRegularPremium[i-1] = valberelAngebot.Output.get_FinalRegularPremium(i);
+                        finalRegularPremium[i-1] = valberelAngebot.Output[i];
                         for (short fi = 0; fi <= 3; fi++)
                         {
                             fundValues[fi, i-1] = valberelAngebot.Output.get_FundValues(fi, i);

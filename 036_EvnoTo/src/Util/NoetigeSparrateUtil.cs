@@ -16,11 +16,7 @@ using EvraRia.Util;
 using Common_Base_Calc.Types.Personendaten.Interfaces;
 using ZaldeNor.Zeitdaten;
 using Common_Core.Model.Adapter.Zeitdaten;
-using Common_Core.Model.Types.Enums;
 using Common_Base.Config;
-using Common_Base_Calc.Types.Personendaten.Enums;
-using EvraRia.String;
-using Common_Core.Types.Enums;
 using EvnoTo.Model.Types.Enums;
 
 namespace EvnoTo.Util
@@ -318,7 +314,7 @@ namespace EvnoTo.Util
             {
                 gnr_Input.FENTATIACheck = true;
                 gnr_Input.FENTATIAFundPercentage = 100;
-                gnr_Input.FundSelection = SyraNor.Quotes.QuariNia.Products.GNR.FundSelection.UWPonly;
+                gnr_Input.FundSelection = SyraNor.Quotes.QuariNia.Products.GNR.FundSelection.UWPONLY;
             }
             else if (ValberelFund.isAPM(strFund) && p == 0.0m)
             {
@@ -560,7 +556,7 @@ namespace EvnoTo.Util
             {
                 gnp_Input.FENTATIACheck = true;
                 gnp_Input.FENTATIAFundPercentage = 100;
-                gnp_Input.FundSelection = SyraNor.Quotes.QuariNia.Products.GNP.FundSelection.UWPonly;
+                gnp_Input.FundSelection = SyraNor.Quotes.QuariNia.Products.GNP.FundSelection.UWPONLY;
             }
             else if (ValberelFund.isAPM(strFund) && p == 0.0m)
             {

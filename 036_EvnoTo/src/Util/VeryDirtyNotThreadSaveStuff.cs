@@ -1,4 +1,3 @@
-using Tools.ExceptionHandling;
 
 using SyraNor.Quotes.QuariNia.Products.GNR;
 

@@ -2,7 +2,7 @@ namespace EvraRia.Util
 {
 	public static class FormatJN
 	{
-		public static string EUROWert(decimal inputVal) {
+		public static string EUROWert(this decimal inputVal) {
 			return EUROWert(inputVal, "€");
 		}
 
@@ -12,7 +12,7 @@ namespace EvraRia.Util
 			return string.Format("{0:#,##0 " + strEURO + "}", MathUtilsJN.round(inputVal, 0));
 		}
 
-		public static string EUROWertLongRound(decimal inputVal) {
+		public static string EUROWertLongRound(this decimal inputVal) {
 			return EUROWertLongRound(inputVal, "€");
 		}
 
@@ -21,7 +21,7 @@ namespace EvraRia.Util
 			return string.Format("{0:#,##0.00 " + strEURO + "}", MathUtilsJN.round(inputVal, 0));
 		}
 
-		public static string EUROWertLong(decimal inputVal) {
+		public static string EUROWertLong(this decimal inputVal) {
 			return EUROWertLong(inputVal, "€");
 		}
 
@@ -33,13 +33,13 @@ namespace EvraRia.Util
 			return string.Format("{0:#,##0.00}", MathUtilsJN.round(inputVal, 2));
 		}
 
-		public static string ProzentWert(decimal inputVal) {
+		public static string ProzentWert(this decimal inputVal) {
 			// The % specifier multiplies by 100. Rounding to 4 places first keeps the shown value
 			// in step with rounding half away from zero, so 0.12345 gives "12.35 %".
 			return string.Format("{0:#,##0.00 %}", MathUtilsJN.round(inputVal, 4));
 		}
 
-		public static string ProzentWertN1(decimal inputVal) {
+		public static string ProzentWertN1(this decimal inputVal) {
 			// These formats do not pre-round, so string.Format applies its own rounding.
 			return string.Format("{0:#,##0.# %}", inputVal);
 		}

@@ -9,7 +9,7 @@ namespace EvraRia.Util
 		 * @param value der zu rundende Wert
 		 * @return der gerundete Wert
 		 */
-		public static decimal roundDefault(decimal value)
+		public static decimal roundDefault(this decimal value)
 		{
 			return Math.Round(value, 2, MidpointRounding.AwayFromZero);
 		}

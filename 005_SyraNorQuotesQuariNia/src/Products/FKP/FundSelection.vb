@@ -29,5 +29,8 @@ Namespace Products.FKP
         IndividualFunds = SingleFundsOnly
         UWPAPM = UWPwithAPM
         FENTATIA = UWPONLY
+        FentatiaApm = UWPwithAPM
+        Custom = SingleFundsOnly
+        FentatiaCustom = UWPwithSingleFunds
     End Enum
 End Namespace

@@ -15,7 +15,6 @@ Namespace Products.GNP
         
         Target_DynamicAnnuity
         ' Further values the callers use.
-        BenefitAmount = 5
         EquityIndex = 6
         FENTATIAPercantage = 7
         FundAtMaturity = 8
@@ -24,7 +23,6 @@ Namespace Products.GNP
         Income = 11
         MaturityAmount = 12
         NetBenefit = 13
-        Premium = 14
         ReferenceDate = 16
         SinglePremium = 17
         Specified = 18
@@ -36,5 +34,8 @@ Namespace Products.GNP
         KnownInstalments = Target_GuarMaturityVal_GG
         DesiredProjectedBenefit = Target_Annuity_MM
         DesiredMaturityValue = Target_DynamicAnnuity
+        RegularPremiumAmount = Premium_Led_B
+        Premium = Premium_Led_B
+        BenefitAmount = Target_MaturityVal_MG
     End Enum
 End Namespace

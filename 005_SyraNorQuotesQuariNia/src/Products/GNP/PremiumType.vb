@@ -11,12 +11,10 @@ Namespace Products.GNP
 		
 		Both
 		' Further values the callers use.
-		Final = 3
 		Fixed = 4
 		Guaranteed = 5
 		IncreasingRegularPremium = 6
 		Inflation = 7
-		One = 8
 		T1 = 9
 		Target = 10
 		UntilPolicyEnd = 11
@@ -32,6 +30,8 @@ Namespace Products.GNP
 		EndOfCurrentPeriod = Both
 		Einmalbeitrag = Single_Prem
 		Laufendebeitraege = Regular_Prem
+		Final = EndOfCurrentPeriod
+		One = EndOfTerm
 	End Enum
 
 End Namespace

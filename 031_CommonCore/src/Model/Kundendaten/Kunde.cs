@@ -16,6 +16,7 @@ using Common_Base_Calc.Types.Enums;
 using Common_Base.Config;
 using Common_Base_Calc.Types.Personendaten.Comparer;
 using Common_Base_Calc.Types.Personendaten.Interfaces;
+using Common_Core.Basisklassen.Interfaces;
 
 namespace Common_Core.Model.Kundendaten
 {
@@ -26,7 +27,7 @@ namespace Common_Core.Model.Kundendaten
     /// [17.02.2016] - Created;
     /// </verlauf>
     [Serializable()]
-    public class Kunde
+    public class Kunde : IBaseKunde
     {
         /// <summary>
         /// Combined multicast delegate of all listeners; changed only through the lock-free

@@ -1,5 +1,5 @@
 using EvnoTo.BIO.Model.SzenarioDaten;
-using EvnoTo.BIO.Model.SzenarioDaten.OccupationList;
+using static EvnoTo.BIO.Model.SzenarioDaten.OccupationList;
 using SyraNor.Quotes.QuariNia.Contacts;
 using SyraNor.Quotes.QuariNia.Enums;
 using SyraNor.Quotes.QuariNia.Products.BUS;

@@ -10,7 +10,7 @@ using EvnoTo.Common;
 using EvnoTo.Model.SzenarioDaten;
 using SyraNor.Quotes.QuariNia.Enums;
 using SyraNor.Quotes.QuariNia.Benefits;
-using SyraNor.Quotes.QuariNia.Contacts.Contact_Enums;
+using static SyraNor.Quotes.QuariNia.Contacts.Contact_Enums;
 
 namespace EvnoTo.Model.Basic {
     /// <summary>

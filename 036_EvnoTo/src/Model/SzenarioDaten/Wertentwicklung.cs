@@ -1,4 +1,3 @@
-using Common_Core.Model.Produkt;
 using System;
 
 namespace EvnoTo.Model.SzenarioDaten

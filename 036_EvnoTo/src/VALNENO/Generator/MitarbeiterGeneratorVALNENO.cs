@@ -4,14 +4,13 @@ using EvnoTo.VALNENO.Model.Szenariodaten;
 using Common_Base.Application;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Collection;
+using EvraRia.Util;
 using Tool_Core.VALNENO.Generator;
 using Common_Core.Model.Kundendaten;
 using EvnoTo.Common;
 using Common_Base_Calc.Types;
 using Common_Base_Calc.Util;
 using Common_Base.Config;
-using Common_Base_Calc.Types.Rente.BDV;
-using Common_Base_Calc.Rente;
 
 namespace EvnoTo.VALNENO.Generator
 {

@@ -1,5 +1,6 @@
 using System;
 using EvnoTo.VALNENO.Service.Input;
+using ZaldeNor.Zeitdaten.Input;
 using ZaldeNor.Zeitdaten.Output;
 using SyraNor.Quotes.QuariNia.Validation;
 using EvnoTo.Common;
@@ -9,7 +10,6 @@ using Common_Core.Model.Adapter.Zeitdaten;
 using BriroBex.GNB;
 using SyraNor.Quotes.QuariNia.Products.GNB;
 using BriroBex.GRP;
-using SyraNor.Quotes.QuariNia.RequestResponse;
 using Tool_Core.VALNENO.Service;
 using EvnoTo.VALNENO.Service.Output;
 using Common_Base_Calc.Types.Enums;

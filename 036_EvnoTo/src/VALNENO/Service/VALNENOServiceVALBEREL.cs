@@ -1,5 +1,4 @@
 using EvnoTo.VALNENO.Model.Szenariodaten;
-using EvnoTo.VALNENO.Model.Types;
 using EvnoTo.VALNENO.Service.Output;
 using EvnoTo.Common;
 using EvnoTo.Model.SzenarioDaten.BAVGR;

@@ -1,8 +1,5 @@
 using System;
-using EvnoTo.BIO.Model.Absicherung;
 using EvnoTo.BIO.Types.Enum;
-using ZaldeNor.Basis.Types;
-using EvnoTo.BIO.Model.Datenuebertragung;
 using Common_Core;
 using Common_Core.Util;
 using Common_Base.Application;

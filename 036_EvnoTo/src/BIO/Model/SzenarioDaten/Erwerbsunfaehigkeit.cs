@@ -54,7 +54,7 @@ namespace EvnoTo.BIO.Model.SzenarioDaten
             decimal ret = absicherungBUS + bestehendeAbsicherung + getBestehendeAbsicherungGFV();
             // Without a statutory pension the pension arguments are never used and only the three
             // cover sources are summed.
-            if (!this.getKunde().getVersorgungssituation().hatGesetzlicheAltersrente())
+            if (!this.getKunde().getVersorgungssituation().hatGesetzlicheAltersrente(Common_Base_Calc.Types.Enums.VIPA.VI))
             {
                 //Die Erwerbsminderungsrente kann nur dann bei der Absicherung berücksichtigt werden, wenn bereits Rentenbezug besteht
                 return ret;

@@ -5,8 +5,8 @@ using Common_Base_Calc.Types.Enums;
 using Common_Core.Basisklassen;
 using Common_Core.Model.Adapter.Sozialversicherung;
 using Common_Core.Model.Adapter.Sozialversicherung.Input;
-using Common_Core.Model.Interfaces.Sozialversicherung.Output;
 using Common_Core.Module;
+using Common_Core.Model.Adapter.Sozialversicherung.Output;
 using EvraRia.Util;
 
 namespace EvnoTo.BIO.Model.SzenarioDaten
@@ -31,7 +31,7 @@ namespace EvnoTo.BIO.Model.SzenarioDaten
                 // service does with a negative value is decided there.
                 var inputKrankengeld = new InputKrankengeld(getKunde(), VIPA.P1, berechnungsdatum.getYear(), ModulEinkommen.getNettoLohnNachLohnsteuer(getKunde(), VIPA.P1, berechnungsdatum), new decimal(-1));
                 var krankengeldService = new KrankengeldService(inputKrankengeld);
-                IOutputKrankengeld krankengeld = krankengeldService.getOutputKrankengeld();
+                OutputKrankengeld krankengeld = krankengeldService.getOutputKrankengeld();
                 return krankengeld.getNettoKrankengeld();
             }
             return gesetzlKrankengeldNettoAktuellesJahrEingegeben;

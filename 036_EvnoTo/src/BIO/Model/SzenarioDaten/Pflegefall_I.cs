@@ -1,6 +1,5 @@
 using System;
 using Common_Base.Application;
-using ZaldeNor.Pflege.Ausgabe;
 using Common_Core.Basisklassen;
 
 namespace EvnoTo.BIO.Model.SzenarioDaten

@@ -3,9 +3,7 @@ using System.Collections.Generic;
 using EvnoTo.BIO.Model.SzenarioDaten;
 using Common_Core;
 using Common_Core.Module;
-using ZaldeNor.Steuer.Output.Einkommensteuer;
 using ZaldeNor.Steuer.Input.Kernparameter;
-using Common_Core.Util.Types.Enum;
 
 namespace EvnoTo.BIO.Model.Szenariodaten
 {

@@ -2,10 +2,6 @@ using System;
 using Common_Core.Module;
 using ZaldeNor.Steuer.Input.Kernparameter;
 using Common_Base.Application;
-using ZaldeNor.Steuer.Calculation;
-using ZaldeNor.Steuer.Output.Einkommensteuer;
-using EvnoTo.BIO.Model.Datenuebertragung;
-using Common_Core.Util.Types.Enum;
 
 namespace EvnoTo.BIO.Model.SzenarioDaten
 {

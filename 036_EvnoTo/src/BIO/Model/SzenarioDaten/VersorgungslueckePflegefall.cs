@@ -1,6 +1,5 @@
 using Common_Base.Application;
 using Common_Base.Types;
-using Common_Base_Calc.Konstanten;
 using Common_Core.Basisklassen;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;

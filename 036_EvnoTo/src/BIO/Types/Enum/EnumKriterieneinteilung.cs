@@ -19,6 +19,9 @@ namespace EvnoTo.BIO.Types.Enum
         GefaehrlicheHobbys,
         BeruflichesRisiko,
         SelbststaendigFreiberufler,
-        Raucher
+        Raucher,
+
+        // Further names for the values above, as the callers use them.
+        GefaehrlicheHobbies = GefaehrlicheHobbys
     }
 }

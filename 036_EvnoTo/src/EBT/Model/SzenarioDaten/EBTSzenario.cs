@@ -147,8 +147,8 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
             this.investmentDataGNP = new EvnoTo.INVEST.Model.Szenariodaten.InvestmentData();
             // Each InvestmentData gets its product here, so the FKP and GNP instances stay apart
             // even though they share one type.
-            this.investmentDataFKP.setProduktauswahl(Produktauswahl.FKP);
-            this.investmentDataGNP.setProduktauswahl(Produktauswahl.GNP);
+            this.investmentDataFKP.setProduktauswahl(EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.FKP);
+            this.investmentDataGNP.setProduktauswahl(EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.GNP);
 
             this.investmentFragen = new EvnoTo.INVEST.Model.Szenariodaten.InvestmentFragen();
         }
@@ -371,7 +371,7 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
             // The age is taken at the FKP start date. All three products are checked against that
             // one age.
             int alter = this.getKunde().getInteressent().getAlterExakt(this.getVersorgungswegCLFKP().getVersicherungsbeginn());
-            int ralter = this.getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL();
+            int ralter = this.getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(VIPA.VI);
 
             // GIR
             vorgabenErrorGIR = this.versorgungswegPRIDEREN.getErrorText(aep, ralter, alter);

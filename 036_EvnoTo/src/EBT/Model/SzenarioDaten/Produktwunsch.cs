@@ -51,14 +51,14 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
 			// Answer texts map to statuses; the text is the displayed label and the status selects
 			// which point table applies.
 			AntwortenWichtigWengigerWichtig = new ListJN<KeyValuePair<string, ProduktwunschStatus>>();
-			AntwortenWichtigWengigerWichtig.Add(new KeyValuePair<string, ProduktwunschStatus>("wichtig", ProduktwunschStatus.SEHR_WICHTIG));
-			AntwortenWichtigWengigerWichtig.Add(new KeyValuePair<string, ProduktwunschStatus>("unwichtig", ProduktwunschStatus.WENIGER_WICHTIG));
+			AntwortenWichtigWengigerWichtig.add(new KeyValuePair<string, ProduktwunschStatus>("wichtig", ProduktwunschStatus.SEHR_WICHTIG));
+			AntwortenWichtigWengigerWichtig.add(new KeyValuePair<string, ProduktwunschStatus>("unwichtig", ProduktwunschStatus.WENIGER_WICHTIG));
 
 			AntwortenRenteKapital = new ListJN<KeyValuePair<string, ProduktwunschStatus>>();
 			// Used only for the second-to-last question, which asks about flexibility against a
 			// capital guarantee instead of importance.
-			AntwortenRenteKapital.Add(new KeyValuePair<string, ProduktwunschStatus>("ja", ProduktwunschStatus.FLEXIBILITAET));
-			AntwortenRenteKapital.Add(new KeyValuePair<string, ProduktwunschStatus>("nein", ProduktwunschStatus.KAPITALGARANTIE));
+			AntwortenRenteKapital.add(new KeyValuePair<string, ProduktwunschStatus>("ja", ProduktwunschStatus.FLEXIBILITAET));
+			AntwortenRenteKapital.add(new KeyValuePair<string, ProduktwunschStatus>("nein", ProduktwunschStatus.KAPITALGARANTIE));
 
 			Punkteverteilung punkte;
 

@@ -8,14 +8,12 @@ using System;
 using Common_Base_Calc.Util;
 using Common_Core.Basisklassen;
 using ZaldeNor.Zeitdaten.Output;
-using BriroBex.Common.ValidityCheck;
+using static BriroBex.Common.ValidityCheck;
 using ZaldeNor.Zeitdaten.Input;
 using Common_Core.Model.Adapter.Zeitdaten.Input;
 using Common_Core.Model.Adapter.Zeitdaten;
-using Common_Core.Model.Adapter.Zeitdaten.Output;
 using Common_Base_Calc.Types.Personendaten.Interfaces;
 using Common_Core.Model.Kundendaten;
-using SyraNor.Quotes.QuariNia.Common.Types;
 using Common_Base.Application;
 using EvnoTo.EBT.Model.Interfaces;
 using EvnoTo.INVEST.Model.Types.Enums;
@@ -344,7 +342,7 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
         public DateTimeJN getRentenbeginnDatumVALBEREL()
         {
             DateTimeJN gebrutstag = base.getKunde().getInteressent().getGeburtsdatum();
-            DateTimeJN result = gebrutstag.addYears(base.getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL());
+            DateTimeJN result = gebrutstag.addYears(base.getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(VIPA.VI));
             DateTimeJN erg = new DateTimeJN(result.getYear(), result.getMonth(), 1);
             
             if (result.getDay() > 1)
@@ -455,7 +453,7 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
         {
             // Checks the current premium against the retirement age and the exact age at the
             // insurance start. Only NOERROR counts as valid.
-            int wert = (int) this.validate(this.anlagebetrag, this.getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(),
+            int wert = (int) this.validate(this.anlagebetrag, this.getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(VIPA.VI),
                                     this.getKunde().getInteressent().getAlterExakt(this.getVersicherungsbeginn()));
             if (wert == (int)VALIDITYERROR.NOERROR)
             {

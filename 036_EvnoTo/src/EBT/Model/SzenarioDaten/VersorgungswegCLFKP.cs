@@ -7,8 +7,6 @@ using EvraRia.Util;
 using BriroBex.Common;
 using BriroBex.FKP;
 using SyraNor.Quotes.QuariNia.Products.FKP;
-using SyraNor.Quotes.QuariNia.Clients;
-using SyraNor.Quotes.QuariNia.Common;
 using EvnoTo.Common;
 using EvnoTo.Util;
 
@@ -45,7 +43,7 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
             input.LifeAssured = fillClient(getVersicherungsbeginn());
             input.PolicyOwner = fillClient(getVersicherungsbeginn());
             input.PolicyStartDate = getVersicherungsbeginn().getDateTime();
-            input.RetirementAgeOrTerm = getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL();
+            input.RetirementAgeOrTerm = getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(VIPA.VI);
             input.SinglePremium = EvraRia.Util.MathUtilsJN.round(getAnlagebetrag(), 0);
 
             // The FENTATIA share is fixed at 0 here, matching getAnteilFENTATIA, so only the APM and fund
@@ -137,9 +135,9 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
 
         public override ValidityCheck.VALIDITYERROR validate(decimal einmalbeitrag, int rentenbeginn, int alter)
         {
-            return ValidityCheck.CheckFKP(einmalbeitrag, rentenbeginn, alter, anlageOhneVersicherung: 0.0m,
-                                          istEinmalbeitragreduziert: false,
-                                          anzahlAnsparjahre: getZeitdaten().getAnzahlGanzeJahreAnsparphase());
+            return ValidityCheck.CheckFKP(einmalbeitrag, rentenbeginn, alter, 0.0m,
+                                          false,
+                                          getZeitdaten().getAnzahlGanzeJahreAnsparphase());
         }
 
 

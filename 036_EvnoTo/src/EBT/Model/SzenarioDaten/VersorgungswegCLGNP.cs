@@ -7,9 +7,7 @@ using EvraRia.Collection.Interfaces;
 using EvraRia.Util;
 using BriroBex.Common;
 using BriroBex.GNP;
-using SyraNor.Quotes.QuariNia.Clients;
 using SyraNor.Quotes.QuariNia.Products.GNP;
-using SyraNor.Quotes.QuariNia.Common;
 using EvnoTo.Common;
 using EvnoTo.Util;
 
@@ -37,7 +35,7 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
             input.PolicyOwner = fillClient(getVersicherungsbeginn());
             input.PolicyStartDate = getVersicherungsbeginn().getDateTime();
             input.PremiumType = PremiumType.Single;
-            input.RetirementAgeOrTerm = getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL();
+            input.RetirementAgeOrTerm = getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(VIPA.VI);
             input.SinglePremium = EvraRia.Util.MathUtilsJN.round(getAnlagebetrag(), 0);
 
             // getAnteilFENTATIA is a percentage, so 50 gives 0.5; only exactly 100 selects the pure FENTATIA
@@ -135,7 +133,7 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
                 setRente(output.Quote.Output.Projected_AnnuityIndex_PremiumIndex * 12);
                 setKapital(output.Quote.Output.MaturityValue);
                 // The result of GetTerm is not used.
-                AgeCalculations.GetTerm(0, getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(), getKunde().getInteressent().getGeburtsdatum(), getVersicherungsbeginn());
+                AgeCalculations.GetTerm(0, getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(VIPA.VI), getKunde().getInteressent().getGeburtsdatum(), getVersicherungsbeginn());
                 setAblaufleistungGarantie(output.Quote.Output.FundRateFENTATIAGuar);
                 setRenteGarantie(output.Quote.Output.GuaranteedAnnuity_PremiumIndex * 12);
             }
@@ -144,7 +142,7 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
         public override ValidityCheck.VALIDITYERROR validate(decimal einmalbeitrag, int rentenbeginn, int alter)
         {
             return ValidityCheck.CheckGNP(0.0m, einmalbeitrag, rentenbeginn, alter,
-                Beitragsvariante.EINMALBEITRAG, anlageOhneVersicherung: 0.0m, istEinmalbeitragreduziert: false, anzahlAnsparjahre: getZeitdaten().getAnzahlGanzeJahreAnsparphase());
+                Beitragsvariante.EINMALBEITRAG, 0.0m, false, getZeitdaten().getAnzahlGanzeJahreAnsparphase());
         }
 
 

@@ -4,6 +4,7 @@ using SyraNor.Quotes.QuariNia.Products.GIR;
 using BriroBex.Common;
 using BriroBex.GIR;
 using System;
+using Common_Base_Calc.Types.Enums;
 
 namespace EvnoTo.EBT.Model.SzenarioDaten
 {
@@ -70,11 +71,11 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
                 input.Sofort = eMaturityDateOption.FixierterTerminSpaeterAls4Tage;
                 // For a deferred annuity the retirement date is the birth date plus the retirement
                 // age.
-                input.QuoteRetirementDate = getKunde().getInteressent().getGeburtsdatum().addYears(getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL()).getDateTime();
+                input.QuoteRetirementDate = getKunde().getInteressent().getGeburtsdatum().addYears(getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(VIPA.VI)).getDateTime();
             }
 
             //Calculate the offer
-            GIR_PrintOutput output = Calc_GIR.berechne_GIR(input, getCustomerParameter());
+            GIR_PrintOutput output = Calc_GIR.berechne_GIR(input, (OfferParameter)getCustomerParameter());
 
             double rendite = (double)(getRendite() * 100);
             int rat = CLHelper.getIndexOfRenditeGIRGroup1(rendite);
@@ -83,7 +84,7 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
             {
                 // Example: retirement age 65 and exact age 50 at policy start give 65 - 50 - 1 =
                 // 14 years of deferral.
-                jahreAnsparphase = getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL() - getKunde().getInteressent().getAlterExakt(getVersicherungsbeginn()) - 1;
+                jahreAnsparphase = getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(VIPA.VI) - getKunde().getInteressent().getAlterExakt(getVersicherungsbeginn()) - 1;
                 // When the policy starts on the birthday, one more year is counted, giving 15 in
                 // the example above.
                 if (getKunde().getInteressent().getGeburtsdatum().getMonth() == getVersicherungsbeginn().getMonth() &&
@@ -111,7 +112,7 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
             else
             {
                 // The capital is the surrender value at the end of the deferral phase.
-                setKapital(output.Quote.Output.get_SurrenderValues((short)rat, (short)jahreAnsparphase));
+                setKapital(output.Quote.Output[(short)rat, (short)jahreAnsparphase]);
             }
 
             // The initial payment is monthly, so it is multiplied by 12 to give a yearly
@@ -216,7 +217,7 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
             else
             {
                 int monatBeginn = getVersicherungsbeginn().getMonth();
-                int monatGeburtsdatum = getKunde().getPerson().getGeburtsdatum().getMonth();
+                int monatGeburtsdatum = getKunde().getPerson(VIPA.VI).getGeburtsdatum().getMonth();
                 // Example: a start in March and a birthday in May give 3 - 5 + 12 = 10 months. The
                 // same month as the birthday gives 12.
                 Decimal anzahlMonate = monatBeginn - monatGeburtsdatum;

@@ -1,5 +1,4 @@
 using EvnoTo.INVEST.Model.Types.Enums;
-using Common.Util;
 using Common_Core.Util.Fragen;
 using System.Xml;
 using System.Xml.Serialization;

@@ -1,5 +1,4 @@
 using Common_Core.Util.Fragen;
-using Common.Util;
 using Common_Core.Model.Kundendaten;
 using EvnoTo.INVEST.Model.Types.Enums;
 

@@ -120,7 +120,7 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
             // Number of whole years in the saving phase up to the pension start date.
             int AnzahlGanzeJahreAnsparphase = zeitdatenService.getOutputZeitdaten().getAnzahlGanzeJahreAnsparphase();
 
-            if (investmentData.getProduktauswahl() == Produktauswahl.GNR)
+            if (investmentData.getProduktauswahl() == EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.GNR)
             {
                 int iAlter = this.getKunde().getInteressent().getAlterExakt(Berechnungsdatum);
 

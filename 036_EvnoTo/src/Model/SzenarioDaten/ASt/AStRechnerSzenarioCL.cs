@@ -1,6 +1,4 @@
 using System;
-using EvnoTo.Model.Kunde;
-using EvnoTo.Model.SzenarioDaten.Versorgungsempfehlung;
 using Common_Base.Delegates;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.SzenarioDaten;

@@ -4,8 +4,6 @@ using Tool_Core.BAVCheck.Model.SzenarioDaten;
 using EvnoTo.Model.Types.Enums;
 using Common_Base.Delegates;
 using EvnoTo.Service;
-using Common_Core.Enums;
-using Common_Core.Model.Enums;
 using Common_Core.Model.SzenarioDaten;
 using Common_Base_Calc.Types.Enums;
 using EvnoTo.Common.IF;

@@ -1,6 +1,5 @@
 using Common_Core.Model.SzenarioDaten;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Service;
 using EvnoTo.Service;
 using EvnoTo.Model.Basic;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
@@ -8,8 +7,6 @@ using Common_Core.Model.Kundendaten;
 using EvnoTo.Service.Output;
 using EvnoTo.Service.Input;
 using Common_Core.Model.Adapter.BAV.Output;
-using EvnoTo.Model.SzenarioDaten.Rechner;
-using EvnoTo.Service.Adapter;
 using WOPIndexation = SyraNor.Quotes.QuariNia.Enums.WOPIndexation;
 using PostClaimEscalation = SyraNor.Quotes.QuariNia.Benefits.PostClaimEscalation;
 

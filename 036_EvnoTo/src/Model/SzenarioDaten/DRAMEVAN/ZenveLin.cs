@@ -12,8 +12,6 @@ using EvnoTo.Model.Types.Enums;
 using EvnoTo.Service;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
-using Common_Core.Types.SzenarioDaten;
-using Common_Core.Types.KundenDaten;
 using Common_Base.Delegates;
 
 namespace EvnoTo.Model.SzenarioDaten.DRAMEVAN
@@ -287,9 +285,9 @@ namespace EvnoTo.Model.SzenarioDaten.DRAMEVAN
 
             // The two investment data sets differ only in the product choice they are given here.
             this.investmentDataGNR = new InvestmentData();
-            this.investmentDataGNR.setProduktauswahl(Produktauswahl.GNR);
+            this.investmentDataGNR.setProduktauswahl(EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.GNR);
             this.investmentDataXRP = new InvestmentData();
-            this.investmentDataXRP.setProduktauswahl(Produktauswahl.GNP);
+            this.investmentDataXRP.setProduktauswahl(EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.GNP);
             this.investmentFragen = new InvestmentFragen();
         }
 

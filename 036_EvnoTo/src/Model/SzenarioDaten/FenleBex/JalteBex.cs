@@ -5,7 +5,6 @@ using Common_Base;
 using Common_Base_Calc.Types;
 using Common_Base_Calc.Types.Finance;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Model.Produkt;
 using Common_Core.Model.SzenarioDaten;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Util;

@@ -1,5 +1,4 @@
 using EvnoTo.BIO.Model.SzenarioDaten;
-using Common_Core.Model.Punkteverteilung;
 
 namespace EvnoTo.ROPT.Model.Szenariodaten
 {

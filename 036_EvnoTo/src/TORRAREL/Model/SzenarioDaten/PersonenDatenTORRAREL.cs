@@ -2,15 +2,13 @@ using Common_Core.Basisklassen;
 using Common_Core.Model.Kundendaten;
 
 using Common_Base;
+using Delegates = Common_Base.Delegates;
 
 using EvraRia.Collection;
 using EvraRia.Util;
 using EvraRia.Collection.Interfaces;
 
-using Tools;
-using Tools.ExceptionHandling;
 
-using LanguageStrings = Common_Core.Util.LanguageStrings;
 using Common_Base_Calc.Types.Enums;
 
 namespace EvnoTo.TORRAREL.Model.SzenarioDaten

@@ -5,7 +5,6 @@ using Common_Base.Delegates;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.SzenarioDaten;
 using EvraRia.Util;
-using Tool_Core.Core;
 
 using CommonBaseCalcUtil = Common_Base_Calc.Util.CommonUtils;
 using DateUtil = Common_Base_Calc.Util.DateUtil;

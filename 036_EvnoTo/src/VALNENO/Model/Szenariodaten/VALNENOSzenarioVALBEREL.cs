@@ -6,8 +6,6 @@ using Common_Base_Calc.Types.Enums;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 using Common_Base_Calc.Types;
-using Common_Base_Calc.Rente;
-using Common_Base.Config.Settings;
 using Common_Core.Model.Kundendaten;
 using Tool_Core.VALNENO.Model.Szenariodaten;
 using EvnoTo.Model.SzenarioDaten.BAVGR;
@@ -15,9 +13,7 @@ using Common_Base.Config;
 using EvnoTo.Model.Basic;
 using Tool_Core.VALNENO.Service.Input;
 using Tool_Core.VALNENO.Model.Interfaces;
-using EvnoTo.Service.Policy;
 using EvraRia.Util;
-using EvnoTo.Service.Policy.BAVGR;
 using EvnoTo.Common;
 
 /**

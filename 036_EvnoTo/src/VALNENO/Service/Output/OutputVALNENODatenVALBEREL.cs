@@ -1,5 +1,4 @@
 using System;
-using Common_Core.Model.Calc_Results.Types;
 using Tool_Core.VALNENO.Service.Output;
 
 namespace EvnoTo.VALNENO.Service.Output

@@ -3,7 +3,6 @@ using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Basisklassen;
 using EvnoTo.BIO.Types.Enum;
-using Common_Core.Kunde;
 using EvraRia.Util;
 
 namespace EvnoTo.BIO.Model.SzenarioDaten.Risikofragen

@@ -2,7 +2,7 @@ using System;
 
 using SyraNor.Quotes.QuariNia.Products.BUS;
 using SyraNor.Quotes.QuariNia.Enums;
-using SyraNor.Quotes.QuariNia.Contacts.Contact_Enums;
+using static SyraNor.Quotes.QuariNia.Contacts.Contact_Enums;
 using Common_Base_Calc.Types.Enums;
 
 using EvnoTo.BIO.Model.SzenarioDaten;

@@ -3,6 +3,7 @@ using Common_Core.Model.Kundendaten;
 using Common_Core.Model.SzenarioDaten;
 using Common_Base.Application;
 using EvraRia.Util;
+using Common_Base_Calc.Types.Enums;
 using EvnoTo.BIO.Calc_Mapper;
 using EvnoTo.BIO.Model.SzenarioDaten;
 using EvnoTo.BIO.Types.Enum;

@@ -3,18 +3,14 @@ using EvnoTo.BIO.Model.SzenarioDaten;
 using Common_Core.Module;
 using SyraNor.Quotes.QuariNia;
 using Common_Core;
-using EvnoTo.BIO.Model.Datenuebertragung;
 using SyraNor.Quotes.QuariNia.Products.SKV;
 using SyraNor.Quotes.QuariNia.Products;
 using EvnoTo.BIO.Calc_Mapper;
 using Common_Base.Application;
 using ZaldeNor.Steuer.Input.Kernparameter;
 using Common_Core.Basisklassen;
-using Common_Core.Module.ModulXmlExportBeratungsbogen;
 using Common_Base_Calc.Types.Enums;
-using Common_Base_Calc.Types.Enums.Direkteingaben;
-using Common_Core.Util.Types.Enum;
-using Common_Core.Module.ModulEinkommen;
+using static Common_Core.Module.ModulEinkommen;
 using Common_Core.Util;
 
 namespace EvnoTo.BIO.Model.Szenariodaten.VALBEREL

@@ -2,7 +2,6 @@ using Common_Base.Application;
 using EvraRia.Util;
 using Common_Core.Basisklassen;
 using Common_Base.Config;
-using Common_Base_Calc.Contract.Calc;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Util;
 using ZaldeNor.Steuer.Input.Kernparameter;

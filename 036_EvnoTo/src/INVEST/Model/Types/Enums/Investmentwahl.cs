@@ -16,6 +16,10 @@ namespace EvnoTo.INVEST.Model.Types.Enums
 
         APM = 2,
 
-        FENTATIA100 = 3
+        FENTATIA100 = 3,
+
+        // Further names for the values above, as the callers use them.
+        NONE = NICHTGEWAEHLT,
+        EP = EFA
     }
 }
