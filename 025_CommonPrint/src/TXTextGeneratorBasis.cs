@@ -279,7 +279,7 @@ namespace Common_Print
             String variable,
             Boolean? condition,
             String ifText,
-            String elseText
+            String elseText = ""
         )
         {
             Boolean ifCondition = true;

@@ -142,7 +142,7 @@ namespace Steema.TeeChart
                     {
                         // In stacked bars, points with a colour of their own become one layer per colour.
                         Color[] slotColors = drawnCategories.Select(x => PointColor(series, x, color)).ToArray();
-                        Color[] layers = pane.BarSettings.Type == BarType.Stack ? slotColors.Distinct().ToArray() : new[] { color };
+                        Color[] layers = pane.BarSettings.Type == BarType.Stack && slotColors.Length > 0 ? slotColors.Distinct().ToArray() : new[] { color };
                         curve = null;
                         foreach (Color layer in layers)
                         {

@@ -6,7 +6,7 @@ using System.IO;
 
 namespace Common_Print.Util
 {
-	public class ImageUtil
+	public static class ImageUtil
 	{
 		#region Methoden
 		/// <summary>
@@ -69,7 +69,7 @@ namespace Common_Print.Util
 		/// </summary>
 		/// <param name="imageIn">Bild, welches konvertiert werden soll</param>
 		/// <param name="imageFormat">Format fuer die Konvertierung</param>
-		public static Byte[] ImageToByteArray(Image imageIn, ImageFormat imageFormat)
+		public static Byte[] ImageToByteArray(this Image imageIn, ImageFormat imageFormat)
 		{
 			Byte[] byteArrayOut;
 			using (MemoryStream memStream = new MemoryStream())

@@ -3,21 +3,17 @@ using Common_Base;
 using Common_Base.Charting;
 using Common_Base.Charting.ChartUtil;
 using Common_Base.Charting.PieChart3D;
-using Common_Base.Charting.UltraChartUtil;
 using Common_Base.Config;
 using Common_Base.Print;
 using Common_Base.Types.Chart.Enums;
 using Common_Base.Types.Finance;
-using Common_Base.Util;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Finance;
 using Common_Base_Calc.Util;
 using Common_Core;
 using Common_Core.Model.Adapter.Steuer;
-using Common_Core.Model.Sortierung;
 using Common_Core.Model.SzenarioDaten;
 using Common_Core.Model.SzenarioDaten.Interfaces;
-using Common_Core.Print.Love;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Util;
@@ -149,7 +145,7 @@ namespace Tool_Print.ASt.Print
             if (investmentweg.getVersorgungswegeKapital().size() > 0)
             {
                 this.setTxCTextConditional("<varthesaurierendernichtthesaurierender>",
-                    investmentweg.getVersorgungswegeKapital()[0].isThesErtragJaNein(), "thesaurierender", "nicht thesaurierender");
+                    investmentweg.getVersorgungswegeKapital().get(0).isThesErtragJaNein(), "thesaurierender", "nicht thesaurierender");
             }
             else
             {
@@ -242,8 +238,8 @@ namespace Tool_Print.ASt.Print
                 // empty.
                 for (int i = 0; i < vwRente.getVersorgungsweg().getVersorgungVI().getKapitalwerte().getKapitalWertVorEndSteuerabschlagAlleJahre().getAlleJahre().size(); i++)
                 {
-                    BetragDatum datum = new BetragDatum(vwRente.getVersorgungsweg().getVersorgungVI().getKapitalwerte().getKapitalWertVorEndSteuerabschlagAlleJahre().getAlleJahre()[i].getKapitalwert(),
-                                                        vwRente.getVersorgungsweg().getVersorgungVI().getKapitalwerte().getKapitalWertVorEndSteuerabschlagAlleJahre().getAlleJahre()[i].getJahr());
+                    BetragDatum datum = new BetragDatum(vwRente.getVersorgungsweg().getVersorgungVI().getKapitalwerte().getKapitalWertVorEndSteuerabschlagAlleJahre().getAlleJahre().get(i).getKapitalwert(),
+                                                        vwRente.getVersorgungsweg().getVersorgungVI().getKapitalwerte().getKapitalWertVorEndSteuerabschlagAlleJahre().getAlleJahre().get(i).getJahr());
                     kapitalVorEndSteuerabschlagAlleJahre.add(datum);
                 }
             }
@@ -252,8 +248,8 @@ namespace Tool_Print.ASt.Print
                 gesamtsteuerbelastung = new ListJN<BetragDatum>();
                 for (int i = 0; i < vwRente.getVersorgungsweg().getVersorgungVI().getKapitalwerte().getKapitalwertAlleJahre().getAlleJahre().size(); i++)
                 {
-                    BetragDatum datum = new BetragDatum(vwRente.getVersorgungsweg().getVersorgungVI().getKapitalwerte().getKapitalwertAlleJahre().getAlleJahre()[i].getKapitalwert(),
-                                                        vwRente.getVersorgungsweg().getVersorgungVI().getKapitalwerte().getKapitalwertAlleJahre().getAlleJahre()[i].getJahr());
+                    BetragDatum datum = new BetragDatum(vwRente.getVersorgungsweg().getVersorgungVI().getKapitalwerte().getKapitalwertAlleJahre().getAlleJahre().get(i).getKapitalwert(),
+                                                        vwRente.getVersorgungsweg().getVersorgungVI().getKapitalwerte().getKapitalwertAlleJahre().getAlleJahre().get(i).getJahr());
                     kapitalVorEndSteuerabschlagAlleJahre.add(datum);
                 }
             }
@@ -441,7 +437,7 @@ namespace Tool_Print.ASt.Print
             // payout phase.
             VersorgungswegeOutput output = weg.getVersorgungswegKapital(anzahlFondswechsel).getVersorgungsweg();
             // Takes the first year of the payout phase. An empty phase list has no entry here.
-            Leistungsphase phase = output.getVersorgungGesamt().getLeistungsphase()[0];
+            Leistungsphase phase = output.getVersorgungGesamt().getLeistungsphase().get(0);
 
             // Yearly phase amounts are divided by 12 for monthly display. Example: 6000 a year
             // prints as 500.
@@ -492,7 +488,7 @@ namespace Tool_Print.ASt.Print
             // passed below is 0 as well.
             if (rente.getNettobeitragAlleJahre().size() > 0)
             {
-                nettobeitrag = rente.getNettobeitragAlleJahre()[0].getBetragswert();
+                nettobeitrag = rente.getNettobeitragAlleJahre().get(0).getBetragswert();
             }
 
             szenario.getBreakEvenAlter().setVersorgungswegRente(rente);

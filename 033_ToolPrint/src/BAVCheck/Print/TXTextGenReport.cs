@@ -1,6 +1,5 @@
 using System;
 using System.Drawing;
-using Common_Base.Calc;
 using Common_Base.Charting;
 using Common_Base.Charting.CylinderColumnChart3D;
 using Common_Base.Config;

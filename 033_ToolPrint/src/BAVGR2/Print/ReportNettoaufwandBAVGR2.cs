@@ -1,30 +1,12 @@
-using Common_Base.Presentation;
-using Common_Base.Presentation.Kennzahlen;
-using Common_Base.Presentation.NumericTextBox;
 using Common_Base.Types.Chart;
 using Common_Base.Types.Chart.Enums;
-using Common_Base.Types.Enums;
-using Common_Base.Types.Kennzahlen;
-using Common_Base.Types.Misc;
-using Common_Base.Util;
-using Common_Base_Calc.Calculations.BAVGR;
-using Common_Base_Calc.Calculations.Rente;
-using Common_Base_Calc.Data;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Util;
 using EvraRia.Util;
-using Common_Print.Common;
 using Common_Print.TextGenerators;
-using Common_Core.Controller;
 using Common_Core.Model.Adapter.BAV.Output;
-using Common_Core.Model.BAV;
-using Common_Core.Model.Person;
-using Common_Core.Model.Print;
 using Common_Core.Util;
-using Tool_Core.BAVGR2.Model.Kunde;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
-using Tool_Print.BAVGR2.Common;
-using Tool_Core.BAVGR2.Model.PrintData.BAVGR;
 using Infragistics.Win.UltraWinChart;
 using System;
 using System.Windows.Forms;
@@ -33,8 +15,6 @@ using UltraChartService.Factory;
 using ChartingFactory.Interfaces;
 using System.Data;
 using ChartingFactory.Interfaces.InputInterfaces;
-using ChartingFactory.Interfaces.Types;
-using Tool_Print.BAVGR2.Charting;
 
 namespace Tool_Print.BAVGR2.Print
 {

@@ -7,24 +7,16 @@ using Common_Core;
 using EvraRia;
 using EvraRia.Util;
 using Common_Print;
-using Common_Print.TextElements;
 using Common_Print.TextGenerators;
-using Common_Core.Logic;
 using Common_Core.Model;
-using Common_Core.Model.Adapter.BV.Input;
-using Common_Core.Model.Adapter.BV.Output;
-using Common_Core.CalcImpl;
-using Common_Core.Model.Calc.BasisObject.EZE;
 using Common_Core.Model.Adapter.BAV.Output;
 using Common_Core.Model.Adapter.BAV.Input;
-using Tool_Core.BAVGR2.Logik;
 using Tool_Core;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
 using Common_Base_Calc.Types;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Personendaten.Interfaces;
 using Common_Core.Module;
-using Common_Core.ObjectCalc;
 
 namespace Tool_Print.BAVGR2.Print
 {

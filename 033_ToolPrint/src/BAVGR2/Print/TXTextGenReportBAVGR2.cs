@@ -8,7 +8,6 @@ using EvraRia.Util;
 using Tool_Core.BAVGR2.Model;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
 using Tool_Core.BAVGR2.Types;
-using Tool_Core.Utils.Path;
 using Common_Base.Enums;
 using Common_Base.Application;
 

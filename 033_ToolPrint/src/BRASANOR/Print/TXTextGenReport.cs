@@ -4,18 +4,13 @@ using System.Reflection;
 
 using Common_Base.Config;
 using Common_Base.Enums;
-using Common_Base.Types.Enums;
-using Common_Base.Util;
 using Common_Base.Charting.ChartUtil;
 using EvraRia.Util;
 using Common_Print.TextGenerators;
-using Tool_Core.Model;
 using Tool_Core.BRASANOR.Calc.Types;
 using Tool_Core.BRASANOR.Model.SzenarioDaten;
-using Tool_Core.BRASANOR.Enums;
 using Tool_Core.BRASANOR.Types.Enums;
 using Tool_Core.BRASANOR.Util;
-using Common_Base_Calc.Utils;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Util;
 

@@ -2,20 +2,11 @@ using System.Windows.Forms;
 
 using Common_Print.TextGenerators;
 
-using Common_Base.Print.Standard;
 
-using Common_Base.TableElements;
-using Common_Base.TableElements.Printable;
-using Common_Base.Data.Report.Tabellen;
 
-using Common_Base.Calc.Tabellen;
 
-using Common_Base.Enum;
-using Tool_Print.BRINONO.Printables;
 
-using EvraRia.Spacers;
 
-using Common_Core.Runtime;
 
 namespace Tool_Print.BRINONO.Print
 {

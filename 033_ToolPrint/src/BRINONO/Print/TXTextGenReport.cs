@@ -1,11 +1,9 @@
 using System;
 using System.Collections.Generic;
-using Common_Base.Types.Exceptions;
 using Common_Print.TextGenerators;
 using Tool_Core.BRINONO.Model.SzenarioDaten;
 using Common_Base_Calc.Types.Finance;
 using EvraRia.Collection.Interfaces;
-using Common_Base.Types.Steuer;
 using Steema.TeeChart;
 using Common_Base.Charting.ChartUtil;
 using EvraRia.Collection;
@@ -16,40 +14,23 @@ using Common_Core.Model.SzenarioDaten;
 using Common_Core.Model.Adapter.Versorgungsluecke;
 using Common_Core.Model.Adapter.Versorgungsluecke.Input;
 using ZaldeNor.Versorgungsluecke.Input;
-using Tool_Core.BRINONO.Logic.VersorgungsluckeUtil;
 using Common_Core.Module;
 using ZaldeNor.Steuer.Input;
-using Common_Base_Calc.Types.Kunde;
-using Common_Base_Calc.Types.Wohnen;
-using Common_Base_Calc.Types.Vermoegensanlage;
 using Common_Base.Types;
 using Common_Base.Types.Finance;
 using System.Resources;
 using Common_Base.Config;
-using Common_Base.Config.ConfigDetail.Applicationsettings;
 using Common_Base.Charting.BarChart3D;
 using Common_Base.Charting.CylinderColumnChart3D;
 using Common_Print.Util;
 using System.Drawing.Imaging;
 using System.Drawing;
-using Common_Print.Calc.Energieverbrauch;
 using Common_Base.VisualStyle.Util;
 using Common_Base.Charting;
 using Common_Base.Types.Charting.Interfaces;
 using Common_Base.Types.Chart.Enums;
-using Common_Print.Comparer.Sparquote;
-using Common_Print.Comparer;
-using Common_Print.Calc.Altersvorsorge;
 using Common_Base.Print;
 using EvraRia.Util;
-using Common_Print.Print.Report;
-using Common_Base_Calc.Module;
-using Common_Core.Model.Adapter.Energieverbrauch;
-using Common_Core.Model.Adapter.Altersvorsorge;
-using Common_Print.Util.ReportHeader;
-using static Common_Print.Comparer.ComparerBasis;
-using Common_Base.Types.Calculating;
-using Tool_Core.BRINONO.Logic.VersorgungswegeClasses;
 
 namespace Tool_Print.BRINONO.Print
 {
@@ -116,8 +97,8 @@ namespace Tool_Print.BRINONO.Print
             IListJN<BetragDatum> herkunftVersorgungSozVers = new ListJN<BetragDatum>();
             // One value per calendar year from pension start up to, but not including, the year of
             // death. If both fall in the same year, the chart gets no data.
-            for (int i = getKunde().getGrunddatenOutputs().getRentenbeginnDatum().getYear();
-                 i < getKunde().getGrunddatenOutputs().getTodesDatum().getYear(); i++)
+            for (int i = getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear();
+                 i < getKunde().getGrunddatenOutputs().getTodesDatum(VIPA.VI).getYear(); i++)
             {
                 IInputSteuer inputSteuer = new InputSteuer(getKunde(), i); //Versorgung nach Eintritt Rente Steuer
                 SteuerService serviceSteuer = new SteuerService(inputSteuer);
@@ -248,8 +229,8 @@ namespace Tool_Print.BRINONO.Print
             barChart3d.Width = 600;
             barChart3d.Height = 300;
             barChart3d.setData(chartDaten, false, szenario.getProduktauswahl());
-            // The chart is drawn in report style only when black-and-white print graphics are set.
-            barChart3d.setReportChart(Common_Base.Print.PrintSettings.getInstance().getGrafikfarbe() == GraphicsColor.Schwarzweiss);
+            // setReportChart takes "with colour": grey only when black-and-white print graphics are set.
+            barChart3d.setReportChart(Common_Base.Print.PrintSettings.getInstance().getGrafikfarbe() == GraphicsColor.FARBE);
             setTxCGrafikIfExists("<IMAGE_RENDITEVERGLEICH>", ImageUtil.ImageToByteArray(barChart3d.Image, System.Drawing.Imaging.ImageFormat.Jpeg));
 
             //Text

@@ -6,17 +6,12 @@ using EvraRia.Collection.Interfaces;
 using EvraRia.Collection;
 using Common_Print.TextGenerators;
 using Common_Print.Util;
-using EvraRia.BaseUtils;
 using EvraRia.Util;
 using System.Windows.Forms;
 using Tool_Core.DRAMEVAN.Model.Szenariodaten;
 using Common_Base.Types.Finance;
 using Common_Print.Util;
-using ZaldeNor.Rente;
-using ZaldeNor.Entnahmeplan;
-using ZaldeNor.Entnahmeplan.Input;
 using ZaldeNor.Sozialversicherung.Input.Base;
-using ZaldeNor.Steuerberechnung.Kapitalertragsteuer.Input;
 using ZaldeNor.Versorgungsluecke.Input;
 using Common_Base.Types.Chart;
 

@@ -7,7 +7,6 @@ using EvraRia.Collection.Interfaces;
 using EvraRia.Collection;
 using Common_Print.TextGenerators;
 using Common_Print.Util;
-using EvraRia.BaseUtils;
 using EvraRia.Util;
 using System.Windows.Forms;
 using System.Drawing;
@@ -17,7 +16,6 @@ using Common_Base_Calc.Types.Finance;
 using Common_Base.Charting.CylinderColumnChart3D;
 using Common_Print.Util;
 using Common_Base;
-using Common_Base.Charting.PieChart;
 using Common_Base.Config;
 using Common_Base.Types.Chart;
 using Common_Base.Types.Charting;
@@ -130,7 +128,7 @@ namespace Tool_Print.DRAMEVAN.Print
 
             // The chart itself is drawn from the scenario's stored table, not from either service
             // output above; exported at 700 x 300 with the legend on the right.
-            Steema.TeeChart.Chart chart = ChartUtil.ChartFactory.createVersorgungslueckeNachUmsetzungChart(tabelleVersorgungsLueckeNachUmsetzung);
+            Steema.TeeChart.Chart chart = ChartFactory.createVersorgungslueckeNachUmsetzungChart(tabelleVersorgungsLueckeNachUmsetzung);
             byte[] img = TeeChartUtil.exportChart(chart, 700, 300, LegendPlacement.RIGHT);
             setTxCGrafikIfExists("<IMAGE_NEUEVERSORGUNGSSITUATION>", img);
         }

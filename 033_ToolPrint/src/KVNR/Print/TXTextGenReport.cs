@@ -1,20 +1,14 @@
 using System;
 
-using Common_Base.AllgemeineDaten.Waehrung;
 using Common_Base_Calc.Types.Enums;
 using Common_Base.Types.Chart.Enums;
 using Common_Base.Config;
 using Common_Base.Print;
-using Common_Base.Types.Enums;
 using Common_Base.Enums;
-using Common_Base.Util;
 using Common_Base.Types;
-using Common_Base.Print.Tables;
-using Common_Base.Types.Print;
 
 using Common_Print.TextGenerators;
 
-using EvraRia.Types.Enums;
 using EvraRia.Util;
 
 using Tool_Core.KVNR.Types.Enums;

@@ -18,7 +18,7 @@ namespace Tool_Print.RRP.Print
             // InvalidCastException.
             setVersorgungsWegBasisrente(
                     ((RuerupSzenario)getKunde().getSzenario()).getVersorgungsWegBasisrente());
-            setVersorgungswegKlassischeRente((VersorgungswegRente)
+            setVersorgungswegKlassischeRente(
                     ((RuerupSzenario)getKunde().getSzenario()).getVersorgungswegKlassischeRente());
         }
 

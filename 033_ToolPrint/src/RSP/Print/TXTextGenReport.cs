@@ -1,22 +1,15 @@
-using Common_Base.AllgemeineDaten.Waehrung;
 using Common_Base_Calc.Types.Enums;
 using Common_Base.Types.Chart.Enums;
 using Common_Base.Config;
 using Common_Base.Print;
-using Common_Base.Types.Enums;
 using Common_Base.Enums;
-using Common_Base.Util;
 
 using Common_Print.TextGenerators;
 
-using EvraRia.Types.Enums;
-using EvraRia.Types;
 using EvraRia.Util;
 
 using Tool_Core.RSP.Model;
 using Tool_Core.RSP.Model.SzenarioDaten;
-using Tool_Core.RSP.Service.Output;
-using Tool_Core.RSP.Types.Enums;
 
 using ChartingFactory;
 using ChartingFactory.Interfaces.InputInterfaces;

@@ -1,19 +1,12 @@
 using System.Windows.Forms;
-using Common_Base.Types.Versorgungswege.Enums;
-using Common_Base.Model.Projekte;
 using Common_Base.Config;
 using Common_Base.Print;
-using Common_Base.Util;
 using Common_Core.Model.SzenarioDaten;
-using Common_Core.Model.GrunddatenDaten;
 using Common_Core.Util;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
-using EvraRia.Print.EntireReport;
-using EvraRia.Print.SectionsOfReport.TableSections.UltraGrid;
 using EvraRia.Util;
 using Tool_Core.Riester.Model.SzenarioDaten;
-using EvraRia.Print.SectionsOfReport.TableSections.Excel;
 using Common_Print.TextGenerators;
 
 namespace Tool_Print.TELRIDEX.Print

@@ -257,8 +257,8 @@ namespace Tool_Print.TELRIDEX.Print
             graphic.Height = 225;
             graphic.setData(versorgungswegRiester.getNettoBeitraegeProzent(vipa), versorgungswegRiester.getZinsenProzent(vipa), versorgungswegRiester.getSteuerErsparnisProzent(vipa),
                 versorgungswegRiester.getSonstigeFoerderung(vipa), legendLabels, 0, false, true);
-            // Black-and-white print settings switch the chart to its report rendering.
-            graphic.setReportChart(PrintSettings.getInstance().getGrafikfarbe() == GraphicsColor.Schwarz_Weiß);
+            // setReportChart takes "with colour": grey only when black-and-white print graphics are set.
+            graphic.setReportChart(PrintSettings.getInstance().getGrafikfarbe() == GraphicsColor.FARBE);
             // An invisible chart yields an empty array instead of an image. Callers receive zero
             // bytes rather than null.
             if (!graphic.Visible)

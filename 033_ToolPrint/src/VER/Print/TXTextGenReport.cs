@@ -2,26 +2,16 @@ using System;
 
 using Common_Base.Config;
 using Common_Base.Enums;
-using Common_Base.Export;
-using Common_Base.Types.Print;
-using Common_Base.Types.Enums;
-using Common_Base.Types.Enums.VersorgungsluckenSzenario;
-using Common_Base.Util;
 using Common_Base.Charting.ChartUtil;
-using Common_Base.Utils;
 using Common_Core;
 using EvraRia.Util;
 using Common_Print.TextGenerators;
-using Tool_Core.Model;
 using Common_Base.Print;
 
-using Common_Base_Calc.Utils;
 using Common_Base_Calc.Types.Enums;
-using Common_Base_Calc.Types.BenoetigteVersorgung;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 using Tool_Core.VER.Model.SzenarioDaten;
-using Tool_Core.VER.Util;
 
 namespace Tool_Print.VER.Print
 {

@@ -3,7 +3,6 @@ using System.Data.SqlClient;
 
 using Common_Base.Config;
 
-using Common_Base.Utilties;
 using Common_Base.Print;
 using Common_Base.Types.Finance;
 
@@ -11,40 +10,23 @@ using Common_Base_Calc.Util;
 using Common_Base_Calc.Types;
 using Common_Base_Calc.Types.Enums;
 
-using Tool_Core.Service;
-using Tool_Core.WRR.Types.Export;
 using Tool_Core.WRR.Model;
-using Tool_Core.WRR.Model.Basis;
-using Tool_Core.WRR.Model.Berechnung;
-using Tool_Core.WRR.UtilitiesUI;
-using Tool_Core.WRR.Util.ExcelImport;
-using Tool_Core.WRR.Controller.BackupController;
-using Tool_Core.WRR.Model.KundenDaten;
 using Tool_Core.WRR.Model.SzenarioDaten;
-using Tool_Core.DBConnection;
 
 using System.Windows.Forms;
 using EvraRia.Util;
 using EvraRia.Collection.Interfaces;
-using Tool_Core.Types.Export;
 using Common_Base.Charting.ChartUtil;
 using Infragistics.Win.UltraWinChart;
-using Common_Base.Types.Excel;
-using Common_Base.Util;
 
-using Common_Base.Charting.Chart;
-using Common_Base.Charting.Chart.BarChart;
 
-using Tool_Core.Export;
 using Common_Print.TextGenerators;
 using Common_Base.Types.Chart;
 using Common_Base.Types.Chart.Enums;
-using Common_Base.Print.DataSources;
 using Common_Core.Util;
 using Common_Core.UserConfig;
 using Common_Core.Model.SzenarioDaten;
 using Tool_Print.WRR.Util;
-using Tool_Print.WRR.Util.DataSources;
 
 namespace Tool_Print.WRR.Print
 {
