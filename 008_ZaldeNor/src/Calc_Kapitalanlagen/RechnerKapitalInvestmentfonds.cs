@@ -865,7 +865,7 @@ namespace ZaldeNor.Calc_Kapitalanlagen
             // Assumes one record per year starting at the contribution year, as built by
             // initErtragInvestmentfonds.
             return versorgungsweg.getKapitalwerte().getErtragInvestmentfondsAlleJahre().get(
-                    ListHelperBC.getAktJahrAsIndex(jahr, getInput().getPersonendaten(getVipa()).getBeitragsbeginn().getYear()));
+                    ListHelperBC.getAktJahrAsIndex(getInput().getPersonendaten(getVipa()).getBeitragsbeginn().getYear(), jahr));
         }
 
         // Ende private Methoden

@@ -7,24 +7,14 @@ using Common_Core.Model.SzenarioDaten;
 
 using Common_Print;
 using Common_Print.Interfaces;
-using Common_Print.ReportEngine;
 using Common_Base;
 using Common_Base.Application;
-using Common_Base_Calc.Model.GrunddatenDaten;
-using Common_Base_Calc.Model.VersicherungsSparte;
-using Common_Base_Calc.Model.VersichertenDaten;
-using Common_Base_Calc.Model.ProdukteDaten;
 using Common_Base_Calc.Types;
 using Common_Base_Calc.Types.Enums;
 
 using Common_UI.Auswertung;
-using Common_UI.DataBinding;
-using Common_UI.GlobalUtilities;
 
 using Tool_Core.ASt.Model.SzenarioDaten;
-using Tool_UI.ASt.Print.Auswertung;
-using Tool_UI.ASt.Print.ViewerStruct;
-using IxsaNor;
 using DrateMex.CustomControls;
 using DrateMex.Print;
 

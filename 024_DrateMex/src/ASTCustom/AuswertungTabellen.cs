@@ -1,20 +1,12 @@
 using Common_Base;
 using Common_Base.Application;
-using Common_Base_Calc.Model.GrunddatenDaten;
 
 using Common_Core.Model.SzenarioDaten;
 
 using Common_UI.Auswertung;
-using Common_UI.DataBinding;
-using Common_Base_Calc.Model.VersicherungsSparte;
-using Common_Base_Calc.Model.VersichertenDaten;
-using Common_Base_Calc.Model.ProdukteDaten;
 using Common_Base_Calc.Types;
 using Common_Base_Calc.Types.Enums;
-using Tool_UI.ASt.Print.Auswertung;
 using Tool_UI.ASt.Auswertung;
-using Common_UI.GlobalUtilities;
-using Common_Core.Model.Interface;
 using Tool_Core.ASt.Model.SzenarioDaten;
 
 

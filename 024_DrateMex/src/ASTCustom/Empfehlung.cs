@@ -19,7 +19,6 @@ using EvnoTo.Model.Types.Enums;
 using DrateMex.Common;
 using Tool_Core.ASt.Model.SzenarioDaten;
 using Tool_UI.ASt.ApplicationFrames;
-using EvnoTo.Logiken.Enums;
 using Infragistics.Win.UltraWinEditors;
 
 namespace DrateMex.ASTCustom

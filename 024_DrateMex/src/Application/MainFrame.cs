@@ -596,7 +596,7 @@ namespace DrateMex.Application
             }
             else
             {
-                uebersicht = new BRINONOKundenUebersicht();
+                uebersicht = new KundenUebersicht();
             }
 
             var r = uebersicht.ShowDialog();
@@ -623,7 +623,7 @@ namespace DrateMex.Application
                 }
                 else
                 {
-                    var ausgewaehlteKunden = ((BRINONOKundenUebersicht)uebersicht).AusgewaehlterKunde;
+                    var ausgewaehlteKunden = ((KundenUebersicht)uebersicht).AusgewaehlterKunde;
                     this.doRequestLoad(ausgewaehlteKunden, false);
                 }
             }

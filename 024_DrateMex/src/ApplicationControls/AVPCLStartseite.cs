@@ -6,21 +6,17 @@ using Infragistics.Win.UltraWinGrid;
 using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinEditors;
 
-using EvnoTo.Types.Entities.Enum;
 
 using Common_UI.Application.Interfaces;
 using Common_UI.Delegates;
-using Common_UI.Events;
 using Common_UI.Util;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ApplicationImplementation.Controls;
 using Common_UI.ApplicationFrames;
 
 using Common_Base.Config;
 using Common_Base.Config.Entities;
 using Common_Base.Config.Entities.Types;
 
-using Common_Core.Util.PrintDocument;
 using Common_Core.Util;
 using DrateMex.Properties;
 

@@ -6,12 +6,9 @@ namespace DrateMex.ApplicationControls {
     using Infragistics.Win.Misc;
     using Infragistics.Win.UltraWinEditors;
 
-    using Common_UI.Tool;
     using Common_UI.ApplicationImplementation.Base;
-    using Common_Base.Patterns.Command;
     using Common_Base_Calc.Types.Enums;
     using Common_Core.Model;
-    using Common_Core.Model.KundenDaten;
     using Common_Core.Model.SzenarioDaten;
 
     public class AnlageWuenscheVALBEREL : UIBasis {
@@ -123,9 +120,9 @@ namespace DrateMex.ApplicationControls {
         /// </summary>
         private void setRadioButtonStatusRenteKapitalRenteUndKapital(Anlagewuensche.STATUS frage, RadioButton rdbFrage1, RadioButton rdbFrage2, RadioButton rdbFrage3) {
 
-            rdbFrage1.Checked = frage == Anlagewuensche.STATUS.FRAGE_1_RENTE;
-            rdbFrage2.Checked = frage == Anlagewuensche.STATUS.FRAGE_1_RENTE_UND_KAPITAL;
-            rdbFrage3.Checked = frage == Anlagewuensche.STATUS.FRAGE_1_KAPITAL;
+            rdbFrage1.Checked = frage == Anlagewuensche.STATUS.RENTE;
+            rdbFrage2.Checked = frage == Anlagewuensche.STATUS.RENTEUNDKAPITAL;
+            rdbFrage3.Checked = frage == Anlagewuensche.STATUS.KAPITAL;
         }
 
         /// <summary>
@@ -189,16 +186,16 @@ namespace DrateMex.ApplicationControls {
             }
 
             if (rdbFrage1_1.Checked) {
-                anlagewuensche.setFrage1(Anlagewuensche.STATUS.FRAGE_1_RENTE);
+                anlagewuensche.setFrage1(Anlagewuensche.STATUS.RENTE);
             }
             else if (rdbFrage1_2.Checked) {
-                anlagewuensche.setFrage1(Anlagewuensche.STATUS.FRAGE_1_RENTE_UND_KAPITAL);
+                anlagewuensche.setFrage1(Anlagewuensche.STATUS.RENTEUNDKAPITAL);
             }
             else if (rdbFrage1_3.Checked) {
-                anlagewuensche.setFrage1(Anlagewuensche.STATUS.FRAGE_1_KAPITAL);
+                anlagewuensche.setFrage1(Anlagewuensche.STATUS.KAPITAL);
             }
             else {
-                anlagewuensche.setFrage1(Anlagewuensche.STATUS.NICHT_BEANTWORTET_FRAGE);
+                anlagewuensche.setFrage1(Anlagewuensche.STATUS.NICHT_GESETZT);
             }
 
             Reset.Enabled = true;
@@ -218,7 +215,7 @@ namespace DrateMex.ApplicationControls {
                 anlagewuensche.setFrage2(Anlagewuensche.STATUS.WENIGER_WICHTIG);
             }
             else {
-                anlagewuensche.setFrage2(Anlagewuensche.STATUS.NICHT_BEANTWORTET_FRAGE);
+                anlagewuensche.setFrage2(Anlagewuensche.STATUS.NICHT_GESETZT);
             }
 
             // Any change made by the user makes Reset available.
@@ -237,7 +234,7 @@ namespace DrateMex.ApplicationControls {
                 anlagewuensche.setFrage3(Anlagewuensche.STATUS.WENIGER_WICHTIG);
             }
             else {
-                anlagewuensche.setFrage3(Anlagewuensche.STATUS.NICHT_BEANTWORTET_FRAGE);
+                anlagewuensche.setFrage3(Anlagewuensche.STATUS.NICHT_GESETZT);
             }
 
             Reset.Enabled = true;
@@ -255,7 +252,7 @@ namespace DrateMex.ApplicationControls {
                 anlagewuensche.setFrage4(Anlagewuensche.STATUS.WENIGER_WICHTIG);
             }
             else {
-                anlagewuensche.setFrage4(Anlagewuensche.STATUS.NICHT_BEANTWORTET_FRAGE);
+                anlagewuensche.setFrage4(Anlagewuensche.STATUS.NICHT_GESETZT);
             }
 
             Reset.Enabled = true;
@@ -273,7 +270,7 @@ namespace DrateMex.ApplicationControls {
                 anlagewuensche.setFrage5(Anlagewuensche.STATUS.WENIGER_WICHTIG);
             }
             else {
-                anlagewuensche.setFrage5(Anlagewuensche.STATUS.NICHT_BEANTWORTET_FRAGE);
+                anlagewuensche.setFrage5(Anlagewuensche.STATUS.NICHT_GESETZT);
             }
 
             Reset.Enabled = true;
@@ -291,7 +288,7 @@ namespace DrateMex.ApplicationControls {
                 anlagewuensche.setFrage6(Anlagewuensche.STATUS.NEIN);
             }
             else {
-                anlagewuensche.setFrage6(Anlagewuensche.STATUS.NICHT_BEANTWORTET_FRAGE);
+                anlagewuensche.setFrage6(Anlagewuensche.STATUS.NICHT_GESETZT);
             }
 
             Reset.Enabled = true;
@@ -309,7 +306,7 @@ namespace DrateMex.ApplicationControls {
                 anlagewuensche.setFrage7(Anlagewuensche.STATUS.WENIGER_WICHTIG);
             }
             else {
-                anlagewuensche.setFrage7(Anlagewuensche.STATUS.NICHT_BEANTWORTET_FRAGE);
+                anlagewuensche.setFrage7(Anlagewuensche.STATUS.NICHT_GESETZT);
             }
 
             Reset.Enabled = true;
@@ -324,13 +321,13 @@ namespace DrateMex.ApplicationControls {
         private void Reset_Click(object sender, EventArgs e) {
             resetMode = true;
 
-            anlagewuensche.setFrage1(Anlagewuensche.STATUS.NICHT_BEANTWORTET_FRAGE);
-            anlagewuensche.setFrage2(Anlagewuensche.STATUS.NICHT_BEANTWORTET_FRAGE);
-            anlagewuensche.setFrage3(Anlagewuensche.STATUS.NICHT_BEANTWORTET_FRAGE);
-            anlagewuensche.setFrage4(Anlagewuensche.STATUS.NICHT_BEANTWORTET_FRAGE);
-            anlagewuensche.setFrage5(Anlagewuensche.STATUS.NICHT_BEANTWORTET_FRAGE);
-            anlagewuensche.setFrage6(Anlagewuensche.STATUS.NICHT_BEANTWORTET_FRAGE);
-            anlagewuensche.setFrage7(Anlagewuensche.STATUS.NICHT_BEANTWORTET_FRAGE);
+            anlagewuensche.setFrage1(Anlagewuensche.STATUS.NICHT_GESETZT);
+            anlagewuensche.setFrage2(Anlagewuensche.STATUS.NICHT_GESETZT);
+            anlagewuensche.setFrage3(Anlagewuensche.STATUS.NICHT_GESETZT);
+            anlagewuensche.setFrage4(Anlagewuensche.STATUS.NICHT_GESETZT);
+            anlagewuensche.setFrage5(Anlagewuensche.STATUS.NICHT_GESETZT);
+            anlagewuensche.setFrage6(Anlagewuensche.STATUS.NICHT_GESETZT);
+            anlagewuensche.setFrage7(Anlagewuensche.STATUS.NICHT_GESETZT);
             // The strategy is reset together with the answers, so no strategy stays in place that
             // was based on the cleared answers.
             anlagewuensche.setAnlagestrategie(Anlagestrategie.keine);

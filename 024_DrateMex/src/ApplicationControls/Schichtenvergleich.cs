@@ -124,12 +124,12 @@ namespace DrateMex.ApplicationControls
 
             schichtenmodell1.SetGesetzlicheRenteText(Kunde.getInteressent().getPflichtversorgung());
 
-            schichtenmodell1.SetEignung(anlagewuensche.getPrivateVersorgung(), EnumVorsorgeprodukt.PRIV);
-            schichtenmodell1.SetEignung(anlagewuensche.getRiesterRente(), EnumVorsorgeprodukt.RIESTER);
-            schichtenmodell1.SetEignung(anlagewuensche.getBetrieblichAlterversorgung(), EnumVorsorgeprodukt.BAV);
-            schichtenmodell1.SetEignung(anlagewuensche.getBasisrente(), EnumVorsorgeprodukt.BASIS);
-            // UNDEFINED is always shown as having no information.
-            schichtenmodell1.SetEignung(Eignung.KEINE_ANGABEN, EnumVorsorgeprodukt.UNDEFINED);
+            schichtenmodell1.SetEignung(anlagewuensche.getPrivateVersorgung(), EnumVorsorgeprodukt.PrivateVersorgung);
+            schichtenmodell1.SetEignung(anlagewuensche.getRiesterRente(), EnumVorsorgeprodukt.RiesterRente);
+            schichtenmodell1.SetEignung(anlagewuensche.getBetrieblichAlterversorgung(), EnumVorsorgeprodukt.BetrieblicheAltersversorgung);
+            schichtenmodell1.SetEignung(anlagewuensche.getBasisrente(), EnumVorsorgeprodukt.Basisrente);
+            // The unrated layer is always shown as having no information.
+            schichtenmodell1.SetEignung(Eignung.KEINE_ANGABEN, EnumVorsorgeprodukt.GesetzlicheRente);
 
             // Without a Riester recommendation, the second layer is drawn as one block and the
             // Riester details are hidden.

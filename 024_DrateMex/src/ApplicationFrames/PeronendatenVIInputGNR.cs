@@ -2,7 +2,6 @@ using System;
 using System.Collections.Generic;
 using System.Windows.Forms;
 
-using Common_Base.Application.Factory;
 using Common_Base.Config;
 using Common_Base.Config.Entities.Interfaces;
 using EvraRia.Collection;

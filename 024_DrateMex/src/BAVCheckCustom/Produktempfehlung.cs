@@ -3,8 +3,6 @@ using System.Drawing;
 using System.Windows.Forms;
 using DrateMex.CustomControls;
 using Common_UI.ApplicationImplementation.Base;
-using DrateMex.CustomReports.BAV;
-using Common_UI.Tool;
 using EvnoTo.Model.SzenarioDaten.BAVCheck;
 using Common_UI.CustomControls;
 

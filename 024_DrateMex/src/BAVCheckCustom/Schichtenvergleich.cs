@@ -44,13 +44,13 @@ namespace DrateMex.BAVCheckCustom
 
             this.schichtenmodell1.SetGesetzlicheRenteText(this.Kunde.getInteressent().getPflichtversorgung());
 
-            this.schichtenmodell1.SetEignung(anlagenwuensche.getPrivateVersorgung(), EnumVorsorgeprodukt.PRIVATE_VERSORGUNG);
-            this.schichtenmodell1.SetEignung(anlagenwuensche.getRiesterRente(), EnumVorsorgeprodukt.RIESTER);
-            this.schichtenmodell1.SetEignung(anlagenwuensche.getBetrieblichAlterversorgung(), EnumVorsorgeprodukt.BAV);
-            this.schichtenmodell1.SetEignung(anlagenwuensche.getBasisrente(), EnumVorsorgeprodukt.BASISRENTE);
+            this.schichtenmodell1.SetEignung(anlagenwuensche.getPrivateVersorgung(), EnumVorsorgeprodukt.PrivateVersorgung);
+            this.schichtenmodell1.SetEignung(anlagenwuensche.getRiesterRente(), EnumVorsorgeprodukt.RiesterRente);
+            this.schichtenmodell1.SetEignung(anlagenwuensche.getBetrieblichAlterversorgung(), EnumVorsorgeprodukt.BetrieblicheAltersversorgung);
+            this.schichtenmodell1.SetEignung(anlagenwuensche.getBasisrente(), EnumVorsorgeprodukt.Basisrente);
             // Statutory pension has no investor-wish answer here, so it is always shown as
             // suitable.
-            this.schichtenmodell1.SetEignung(Eignung.Geeignet, EnumVorsorgeprodukt.GESETZLICHE_RENTE);
+            this.schichtenmodell1.SetEignung(Eignung.Geeignet, EnumVorsorgeprodukt.GesetzlicheRente);
 
             this.pcbUngeeignet.Image = ResourceHelper.getResourceImage("KastenRot.png");
             this.pcbBedingtgeeignet.Image = ResourceHelper.getResourceImage("KastenGelb.png");

@@ -248,7 +248,7 @@ namespace DrateMex.BAVCheckCustom
 
             switch (firstProductline.Key)
             {
-                case Produktlinie.Sonstige:
+                case Produktlinie.PRODUKTLINIE1:
                     chkDirektzusage.Text = "Garantierter Rentenplan bAV PZ";
                     chkUnterstuetzungskasse.Text = "Garantierter Rentenplan bAV UK";
                     chkBAVDirektversicherung.Text = "Garantierter Rentenplan bAV DV";
@@ -261,7 +261,7 @@ namespace DrateMex.BAVCheckCustom
                     pcbKlassischeRente.Image = Ampeleignung.getAmpel(empfehlung.getEignungGRPprivat());
                     pcbBasisrente.Image = Ampeleignung.getAmpel(empfehlung.getEignungGRPbasis());
                     break;
-                case Produktlinie.Produktlinie1:
+                case Produktlinie.PRODUKTLINIE2:
                     chkDirektzusage.Text = "GENERATION business PZ";
                     chkUnterstuetzungskasse.Text = "GENERATION business UK";
                     chkBAVDirektversicherung.Text = "GENERATION business DV";
@@ -272,7 +272,7 @@ namespace DrateMex.BAVCheckCustom
                     pcbKlassischeRente.Image = Ampeleignung.getAmpel(empfehlung.getEignungGNP());
                     pcbBasisrente.Image = Ampeleignung.getAmpel(empfehlung.getEignungGNRProduktlinie2());
                     break;
-                case Produktlinie.Produktlinie2:
+                case Produktlinie.PRODUKTLINIE3:
                     chkDirektzusage.Text = "GENERATION business PZ";
                     chkUnterstuetzungskasse.Text = "GENERATION business UK";
                     chkBAVDirektversicherung.Text = "GENERATION business DV";
@@ -283,7 +283,7 @@ namespace DrateMex.BAVCheckCustom
                     pcbKlassischeRente.Image = Ampeleignung.getAmpel(empfehlung.getEignungXRPProduktlinie3());
                     pcbBasisrente.Image = Ampeleignung.getAmpel(empfehlung.getEignungGNRProduktlinie3());
                     break;
-                case Produktlinie.Produktlinie3:
+                case Produktlinie.PRODUKTLINIE4:
                     chkDirektzusage.Text = "GENERATION business PZ";
                     chkUnterstuetzungskasse.Text = "GENERATION business UK";
                     chkBAVDirektversicherung.Text = "GENERATION business DV";

@@ -9,21 +9,18 @@ using System.Windows.Forms;
 using Common_Base.Application;
 using Common_Base.Config;
 using Common_Base.Print;
-using Common_Base.Util;
 
 using Common_Base_Calc.Types.Enums;
 
 using Common_Core.Model.Adapter.BAV.Output;
 using Common_Core.Model.Basic;
 using Common_Core.Model.SzenarioDaten;
-using Common_Core.Service;
 using Common_Core.Util;
 
 using Common_Print.Interfaces;
 
 using Common_UI.ApplicationFrames;
 using Common_UI.ButtonControls;
-using Common_UI.Faelligkeit.Form;
 
 using EvnoTo.Model.Basic;
 using EvnoTo.Model.SzenarioDaten.BAVGR;
@@ -335,9 +332,9 @@ namespace DrateMex.BAVGRCustom
                 {
                     // The name has the form surname_firstname_program_calculationdate, for example
                     // "Muster_Anna_Programmname_" followed by the short date string.
-                    this.DocumentName = this.Kunde.getPerson(vipa).getName() + "_" + this.Kunde.getPerson(vipa).getVorname() + "_" + this.Kunde.getAktuellesProgramm().getProgrammName() + "_" + ApplicationContextSingle.getInstance().getBerechnungsdatum().ToShortDateString();
+                    this.DocumentName = this.Kunde.getPerson(vipa).getName() + "_" + this.Kunde.getPerson(vipa).getVorname() + "_" + this.Kunde.getAktuellesProgramm().getProgrammName() + "_" + AppContextProvider.getApplicationContext().getBerechnungsdatum().toShortDateString();
                     // Pending window messages are handled here before the modal report view opens.
-                    Application.DoEvents();
+                    System.Windows.Forms.Application.DoEvents();
 
                     DokumentenAnsichtDOC uiBera = new DokumentenAnsichtDOC("Analyse", this.TextGenerator, this.DocumentName, true, true);
                     uiBera.ShowDialog(this);
@@ -363,7 +360,7 @@ namespace DrateMex.BAVGRCustom
             PrintSettings.getInstance().setGrafikfarbe((Common_Base.Types.Chart.Enums.GraphicsColor)this.cbDruckGrafiken.Value);
 
             TXTextGenReportBAVGR_Schnell txGenReport = new TXTextGenReportBAVGR_Schnell(vipa, ReportArtBAVGR2.AetnaRI_Schnell);
-            this.DocumentName = this.Kunde.getPerson(vipa).getName() + "_" + this.Kunde.getPerson(vipa).getVorname() + "_" + this.Kunde.getAktuellesProgramm().getProgrammName() + "_" + ApplicationContextSingle.getInstance().getBerechnungsdatum().ToShortDateString();
+            this.DocumentName = this.Kunde.getPerson(vipa).getName() + "_" + this.Kunde.getPerson(vipa).getVorname() + "_" + this.Kunde.getAktuellesProgramm().getProgrammName() + "_" + AppContextProvider.getApplicationContext().getBerechnungsdatum().toShortDateString();
             DokumentenAnsichtDOC uiBera = new DokumentenAnsichtDOC("Analyse", txGenReport, this.DocumentName, true, true);
             uiBera.ShowDialog(this);
         }

@@ -5,47 +5,28 @@ using System.Linq;
 using System.Windows.Forms;
 
 using Common_Base_Calc.Types.Enums;
-using Common_Base_Calc.Types.Tools;
 using Common_Base.Enums;
-using Common_Base.ErrorHandling;
 
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.InteractionTracker;
-using Common_UI.Printwrapper.Base;
-using Common_UI.Print;
-using Common_UI.ApplicationImplementation.Tooltip;
 
 using Common_Core;
-using EvnoTo.UserExtensionData;
-using EvnoTo.MoneyMath;
-using EvnoTo.InterestMath;
 using EvnoTo.Model.Basic;
-using EvnoTo.Model.LebenBUBAV;
 using EvnoTo.BIO.Model.SzenarioDaten;
 using Common_Core.Model.Basic;
 using Common_Core.Model.Kundendaten;
 
 
-using ZaldeNor.CL;
-using ZaldeNor.CL.Processors;
 
 using Infragistics.Win.UltraWinGrid;
 using Infragistics.Win.UltraWinEditors;
-using Infragistics.Win.Printing;
 using Infragistics.Shared;
-using exRollUpLib;
 
-using EvraRia.JNThread;
 using EvraRia.Logging;
 using EvraRia.Util;
 using EvraRia.Collection;
 
-using Common_Print.Settings;
-using Common_Print.Interface;
-using Common_Print.Custom;
 
 using SyraNor.Quotes.QuariNia;
-using Common_Base_Calc.Types.Timeline;
 using SyraNor.Quotes.QuariNia.Benefits;
 using SyraNor.Quotes.QuariNia.Contacts;
 using SyraNor.Quotes.QuariNia.Enums;
@@ -106,7 +87,7 @@ namespace DrateMex.BAVGRCustom
 
             // Dynamik
             List<KeyValuePairJN<Enum, string>> dynList = new List<KeyValuePairJN<Enum, string>>();
-            dynList.Add(new KeyValuePairJN<Enum, string>(WOPIndexation.NONE, "keine"));
+            dynList.Add(new KeyValuePairJN<Enum, string>(WOPIndexation.None, "keine"));
             dynList.Add(new KeyValuePairJN<Enum, string>(WOPIndexation.ONE, "1 %"));
             // A premium dynamic of exactly 1.75 % offers only BBG beyond "keine" and "1 %". All
             // higher steps exclude it.
@@ -131,7 +112,7 @@ namespace DrateMex.BAVGRCustom
             this.cbErhoehungLeistungsfall.DataSource = dynList;
 
             List<KeyValuePairJN<Enum, string>> preIndList = new List<KeyValuePairJN<Enum, string>>();
-            preIndList.Add(new KeyValuePairJN<Enum, string>(PreClaimIndexation.NONE, "keine"));
+            preIndList.Add(new KeyValuePairJN<Enum, string>(PreClaimIndexation.None, "keine"));
             preIndList.Add(new KeyValuePairJN<Enum, string>(PreClaimIndexation.ONE, "1 %"));
             preIndList.Add(new KeyValuePairJN<Enum, string>(PreClaimIndexation.ONE_AND_A_HALF, "1,5 %"));
             preIndList.Add(new KeyValuePairJN<Enum, string>(PreClaimIndexation.TWO_AND_A_HALF, "2,5 %"));
@@ -145,10 +126,10 @@ namespace DrateMex.BAVGRCustom
             // "keine" is offered after a claim only for these two pension types.
             if (rt == Rententyp.NEWBU || rt == Rententyp.NEWBAVBU)
             {                
-                postIndList.Add(new KeyValuePairJN<Enum, string>(PostClaimEscalation.NONE, "keine"));
+                postIndList.Add(new KeyValuePairJN<Enum, string>(PostClaimEscalation.None, "keine"));
             }
-            postIndList.Add(new KeyValuePairJN<Enum, string>(PostClaimEscalation.ONE, "1 %"));
-            postIndList.Add(new KeyValuePairJN<Enum, string>(PostClaimEscalation.THREE, "3 %"));            
+            postIndList.Add(new KeyValuePairJN<Enum, string>(PostClaimEscalation.One, "1 %"));
+            postIndList.Add(new KeyValuePairJN<Enum, string>(PostClaimEscalation.Three, "3 %"));            
 
             cbErhNachLstg.Items.Clear();           
             cbErhNachLstg.DataSource = postIndList;

@@ -1,24 +1,11 @@
-using Tool_Core.BAVGR2.Model.Kunde;
-using Common_Core.Model.Szenario.BAVGR;
-using Common_Core.Service.Berechnung;
-using Common_Core.Service.Berechnung.BAVGR;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Model.Szenario;
-using Common_UI.Export;
-using Tool_UI.Controls;
-using Tool_UI.Controls.UserControls;
 using Common_Core.Model.Basic;
-using Common_Core.Model.Kunde;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.Exceptions;
 using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinTabControl;
-using Infragistics.Win.UltraWinToolTip;
-using Common_Print.Base.Xml;
-using Common_Print.Base;
 using Tool_UI.Properties;
 
 namespace DrateMex.BAVGRCustom

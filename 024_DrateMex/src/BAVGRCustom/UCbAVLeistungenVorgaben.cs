@@ -290,7 +290,7 @@ namespace DrateMex.BAVGRCustom
             if (produktVariante == ProduktVariante.KLASSISCH
                 && tarifObjectValberel.getPartsurrender() == Partsurrender.DP)
             {
-                tarifObjectValberel.setPartsurrender(Partsurrender.RALLNORM);
+                tarifObjectValberel.setPartsurrender(Partsurrender.VP);
             }
             
             fireUpdateGUI();

@@ -1,6 +1,5 @@
 using Common_Base_Calc.Types.Enums;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.Custom.Controls;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
 
 namespace DrateMex.BAVGRCustom

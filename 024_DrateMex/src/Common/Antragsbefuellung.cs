@@ -1,12 +1,12 @@
 using System.Collections.Generic;
+using static EvnoTo.BIO.Model.SzenarioDaten.OccupationList;
 using EvnoTo.BIO.Model.Szenariodaten.VALBEREL;
 using EvnoTo.BIO.Model.SzenarioDaten;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.SzenarioDaten;
 using BriroBex.Common;
-using EvnoTo.BIO.Model.SzenarioDaten.OccupationList;
 using SyraNor.Quotes.QuariNia.Contacts;
-using SyraNor.Quotes.QuariNia.Contacts.Contact_Enums;
+using static SyraNor.Quotes.QuariNia.Contacts.Contact_Enums;
 using Common_Base_Calc.Types.Personendaten.Interfaces;
 using Common_Base_Calc.Types.Enums;
 

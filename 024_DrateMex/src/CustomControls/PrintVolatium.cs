@@ -9,7 +9,6 @@ using Common_Core.Model.SzenarioDaten;
 using DrateMex.Common;
 using Common_Core.Util;
 using Common_Base_Calc.Types.Enums;
-using EvraRia.Enums;
 
 namespace DrateMex.CustomControls
 {

@@ -4,18 +4,13 @@ using System.Drawing;
 using System.Windows.Forms;
 using Microsoft.Win32;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.GenericControls;
-using Common_Core.Model.KundenDaten;
 using EvnoTo.Model.SzenarioDaten;
 using Common_Core.Util;
-using EvnoTo.Model.SzenarioDaten.ERG;
 using EvnoTo.Model.SzenarioDaten.DRAMEVAN;
-using Common_Core.Model.StartDaten.BeraterDaten;
 using Common_UI.Util;
 using Infragistics.Win.UltraWinTabControl;
 using Infragistics.Win.UltraWinChart;
 using Infragistics.Win.Misc;
-using Tool_UI.CustomControls.HelpTextManager;
 using Common_Base_Calc.Types.Enums;
 
 namespace DrateMex.CustomControls

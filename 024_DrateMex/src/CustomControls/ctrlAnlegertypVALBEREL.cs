@@ -6,14 +6,10 @@ using System.Windows.Forms;
 
 
 using EvnoTo.Model.Types.Enums;
-using EvnoTo.Application;
-using EvnoTo.Model.FondsDaten;
-using EvnoTo.Constants;
 using EvnoTo.Model.SzenarioDaten;
 
 using BaseUIPrint.Util;
 using Common_Core.Util;
-using Common_Base.Application.Basis;
 using Common_Base.Application;
 using Common_UI.ApplicationImplementation.Base;
 using EvnoTo.Util;
@@ -194,8 +190,8 @@ namespace DrateMex.CustomControls
         private void setImageProduktLinie()
         {
 
-            Produktempfehlung.eEignung res1 = this.produktempfehlung.getEignungProduktlinie(Produktlinie.GNR);
-            Produktempfehlung.eEignung res2 = this.produktempfehlung.getEignungProduktlinie(Produktlinie.GRP);
+            Common_Base_Calc.Types.Enums.Eignung res1 = this.produktempfehlung.getEignungProduktlinie(Produktlinie.PRODUKTLINIE1);
+            Common_Base_Calc.Types.Enums.Eignung res2 = this.produktempfehlung.getEignungProduktlinie(Produktlinie.PRODUKTLINIE2);
 
 
             this.lblGNRAnteilProduktlinie2.Appearance.Image = Ampeleignung.getAmpel(this.produktempfehlung.getEignungGNRProduktlinie2());
@@ -208,8 +204,8 @@ namespace DrateMex.CustomControls
 
 
 
-            Produktempfehlung.eEignung res3 = this.produktempfehlung.getEignungProduktlinie(Produktlinie.XRP);
-            Produktempfehlung.eEignung res4 = this.produktempfehlung.getEignungProduktlinie(Produktlinie.CPA);
+            Common_Base_Calc.Types.Enums.Eignung res3 = this.produktempfehlung.getEignungProduktlinie(Produktlinie.PRODUKTLINIE3);
+            Common_Base_Calc.Types.Enums.Eignung res4 = this.produktempfehlung.getEignungProduktlinie(Produktlinie.PRODUKTLINIE4);
 
 
 

@@ -324,11 +324,11 @@ namespace DrateMex.DRAMEVANCustom
             // and the rate becomes 0.
             decimal neu = ConvertToDecimal(cbWertentwicklung.Value.ToString());
             VersorgungsLueckeVALBEREL vorgabe = (VersorgungsLueckeVALBEREL)szenario.getVersorgungsluecke();
-            decimal old = ((Szenario)szenario).getWertentwicklung().getWertentwicklungAllgemein();
+            decimal old = ((EvnoTo.Common.IF.IWertentwicklung)szenario).getWertentwicklung().getWertentwicklungAllgemein();
             // The rate goes to the coverage-gap data through the "ohne Change" setter and to the
             // scenario through the normal setter. Only the scenario write uses the normal setter.
             vorgabe.getWertentwicklung().setWertentwicklungAllgemeinOhneChange(neu);
-            ((Szenario)szenario).getWertentwicklung().setWertentwicklungAllgemein(neu);
+            ((EvnoTo.Common.IF.IWertentwicklung)szenario).getWertentwicklung().setWertentwicklungAllgemein(neu);
 
             // Dirty flags are raised only on a real change. Choosing the same rate again therefore
             // triggers no recalculation of the gap or of the listed products.

@@ -92,12 +92,12 @@ namespace DrateMex.DRAMEVANCustom
                                     // Prognosis and MinInvest can both be true: a fund share of
                                     // 0.6 is above 0 and below 1; only a share of exactly 0 or 1
                                     // makes one of them false.
-                                    bPrognoseGNR = (szenario.getInvestmentDataGNR().getInvestmentwahl() == Investmentwahl.EmpfehlungMindestens) && item.getAnteilFENTATIAFonds() > 0;
-                                    bPrognoseGNRMinInvest = (szenario.getInvestmentDataGNR().getInvestmentwahl() == Investmentwahl.EmpfehlungMindestens) && item.getAnteilFENTATIAFonds() < 1;
+                                    bPrognoseGNR = (szenario.getInvestmentDataGNR().getInvestmentwahl() == Investmentwahl.FENTATIA100) && item.getAnteilFENTATIAFonds() > 0;
+                                    bPrognoseGNRMinInvest = (szenario.getInvestmentDataGNR().getInvestmentwahl() == Investmentwahl.FENTATIA100) && item.getAnteilFENTATIAFonds() < 1;
                                     // Fund data is taken either when funds are chosen or when the
                                     // recommendation-minimum strategy applies, even with no funds
                                     // selected.
-                                    bAvcGNR = (szenario.getInvestmentDataGNR().getFondsSelected().size() > 0 || szenario.getInvestmentDataGNR().getInvestmentwahl() == Investmentwahl.EmpfehlungMindestens);
+                                    bAvcGNR = (szenario.getInvestmentDataGNR().getFondsSelected().size() > 0 || szenario.getInvestmentDataGNR().getInvestmentwahl() == Investmentwahl.FENTATIA100);
                                     break;
                                 case ProduktVariante.XRP:
                                     bPureXRP = true;
@@ -114,9 +114,9 @@ namespace DrateMex.DRAMEVANCustom
                                 case ProduktVariante.GNR:
                                     break;
                                 case ProduktVariante.XRP:
-                                    bPrognoseXRP = (szenario.getInvestmentDataXRP().getInvestmentwahl() == Investmentwahl.EmpfehlungMindestens) && item.getAnteilFENTATIAFonds() > 0;
-                                    bPrognoseXRPMinInvest = (szenario.getInvestmentDataXRP().getInvestmentwahl() == Investmentwahl.EmpfehlungMindestens) && item.getAnteilFENTATIAFonds() < 1;
-                                    bAvcXRP = (szenario.getInvestmentDataXRP().getFondsSelected().size() > 0 || szenario.getInvestmentDataXRP().getInvestmentwahl() == Investmentwahl.EmpfehlungMindestens);
+                                    bPrognoseXRP = (szenario.getInvestmentDataXRP().getInvestmentwahl() == Investmentwahl.FENTATIA100) && item.getAnteilFENTATIAFonds() > 0;
+                                    bPrognoseXRPMinInvest = (szenario.getInvestmentDataXRP().getInvestmentwahl() == Investmentwahl.FENTATIA100) && item.getAnteilFENTATIAFonds() < 1;
+                                    bAvcXRP = (szenario.getInvestmentDataXRP().getFondsSelected().size() > 0 || szenario.getInvestmentDataXRP().getInvestmentwahl() == Investmentwahl.FENTATIA100);
                                     break;
 
                                 case ProduktVariante.PureXRP:

@@ -14,6 +14,7 @@ using System.Collections.Generic;
 using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
+using Common_UI.Versorgungssituation;
 namespace DrateMex.DRAMEVANCustom
 {
     /// <summary>
@@ -119,7 +120,14 @@ namespace DrateMex.DRAMEVANCustom
         /// </summary>
         private void btnNeu_Click(object sender, EventArgs e)
         {
-            AuswahlVersorgungsweg versorgungsweg = new AuswahlVersorgungsweg();
+            // The picker offers the kinds of income the switch below takes in.
+            AuswahlVersorgungsweg versorgungsweg = new AuswahlVersorgungsweg(new ListJN<VersorgungswegType>(new[] {
+                VersorgungswegType.GESETZLICHE_RENTE, VersorgungswegType.DIREKTVERSICHERUNG, VersorgungswegType.PENSIONSFONDS,
+                VersorgungswegType.RENTENVERSICHERUNG_9_1_2_EINMALEINLAGE, VersorgungswegType.ARBEITGEBER_PENSIONSKASSE,
+                VersorgungswegType.RIESTERPOLICE, VersorgungswegType.PRIVATE_RENTE_OHNE_ZULAGE, VersorgungswegType.KRANKENTAGEGELDVERSICHERUNG,
+                VersorgungswegType.KONTOERLOESE, VersorgungswegType.BAV_AGLZ, VersorgungswegType.BAV_LZA, VersorgungswegType.SONSTIGE_EINMALZAHLUNG,
+                VersorgungswegType.EINMALBEITRAG, VersorgungswegType.KRANKENZUSATZ, VersorgungswegType.PFLEGEZUSATZ,
+                VersorgungswegType.KAPITAL_DV40B, VersorgungswegType.LANDWIRTSCHAFTLICHE_ALTERSVERSICHERUNG }), "Versorgung erfassen", null);
             if (versorgungsweg.ShowDialog((IWin32Window)this) != DialogResult.OK)
                 return;
             switch (versorgungsweg.VersorgungswegGewaehlt)

@@ -13,7 +13,6 @@ using Common_UI.ButtonControls;
 using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
 using EvraRia.Collection.Interfaces;
-using Common_Core.UI;
 using Common_Base.Config.Entities.Interfaces;
 
 

@@ -1,10 +1,8 @@
 using System.Windows.Forms;
 using EvnoTo.Model.SzenarioDaten.DRAMEVAN;
-using Common_Base.Control;
 using Common_Base_Calc.Types.Enums;
 using Common_UI.ApplicationImplementation;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.Extension;
 using DrateMex.CustomControls;
 
 namespace DrateMex.DRAMEVANCustom

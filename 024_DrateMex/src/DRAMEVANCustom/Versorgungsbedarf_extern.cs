@@ -1,15 +1,11 @@
 using System;
 using System.Windows.Forms;
 using Tool_UI.DRAMEVAN.ApplicationControls;
-using EvnoTo.Ldp;
-using Tool_UI.DRAMEVAN.ApplicationControls.Dialogs;
 using DrateMex.ApplicationFrames;
 using Common_UI.Mainframe;
-using EvnoTo.ApplicationImplementation;
 using EvnoTo.Model.SzenarioDaten.DRAMEVAN;
 using Common_Base.Config;
 using Common_UI.ApplicationImplementation.Base;
-using DrateMex.ApplicationPresentation.Base;
 using EvnoTo.Model.SzenarioDaten;
 
 namespace DrateMex.DRAMEVANCustom

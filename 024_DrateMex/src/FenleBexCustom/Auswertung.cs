@@ -2,27 +2,22 @@ using ZaldeNor.Steuerersparnis.Input;
 using ZaldeNor.Steuerersparnis.Output;
 using Common_Base.Config;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Config.ModelClassLoader;
 using Common_Core.Model;
 using Common_Core.Model.Adapter.Steuerersparnis;
 using Common_Core.Model.Adapter.Steuerersparnis.Input;
 using Common_Core.Model.Adapter.Zeitdaten;
 using Common_Core.Model.Adapter.Zeitdaten.Input;
 using Common_Core.Model.SzenarioDaten;
-using Common_Core.Model.SzenarioDaten.FenleBex;
 using Common_Print.Interfaces;
 using Tool_Core.FenleBex.Model.SzenarioDaten;
 using Tool_UI.FenleBex.ApplicationControls;
 using EvnoTo;
 using ZaldeNor.Zeitdaten.Input;
 using Common_Base_Calc.Util;
-using Common_Base.BaseServices;
-using Tool_UI.Interfaces;
 using EvnoTo.Model.SzenarioDaten.FenleBex;
 using DrateMex.Print;
 using DrateMex.CustomControls;
 using Infragistics.Win.UltraWinTabControl;
-using Common_Print.Templates.Reports;
 
 namespace DrateMex.FenleBexCustom
 {

@@ -1,7 +1,6 @@
 using System;
 using Common_UI.ApplicationFrames;
 using DrateMex.ApplicationFrames.Beitragserfassung;
-using Tool_UI.FenleBex.Forms;
 using Tool_UI.FenleBex.CustomControls.Nettoaufwand;
 using EvnoTo.Model.SzenarioDaten.FenleBex;
 using Common_Base_Calc.Types.Enums;

@@ -1,7 +1,6 @@
 using System;
 using Infragistics.Win.Misc;
 using Tool_UI.FenleBex.CustomControls;
-using Tool_UI.FenleBex.Forms;
 using EvnoTo.Model.SzenarioDaten.FenleBex;
 using Common_Base_Calc.Types.Enums;
 using DrateMex.ApplicationFrames.Beitragserfassung;

@@ -1,8 +1,7 @@
 using System;
 using System.Collections.Generic;
 using EvnoTo.INVEST.Model.Szenariodaten;
-using Common_UI.ApplicationImplementation.Interfaces;
-using EvnoTo.INVEST.Model.Szenariodaten.InvestmentFragen;
+using static EvnoTo.INVEST.Model.Szenariodaten.InvestmentFragen;
 
 namespace DrateMex.INVEST
 {
@@ -33,48 +32,48 @@ namespace DrateMex.INVEST
             Dictionary<Enum, string> DictSingleAW = new Dictionary<Enum, string>();
             // Undefined maps to an empty text, so an unanswered question shows a blank entry
             // instead of failing the lookup.
-            DictSingleAW.Add(AntwortenFrageAlter.Undefined, string.Empty);
-            DictSingleAW.Add(AntwortenFrageAlter.bis25, "bis 25 Jahre");
-            DictSingleAW.Add(AntwortenFrageAlter.bis35, "26-35 Jahre");
-            DictSingleAW.Add(AntwortenFrageAlter.bis45, "36-45 Jahre");
-            DictSingleAW.Add(AntwortenFrageAlter.bis55, "46-55 Jahre");
-            DictSingleAW.Add(AntwortenFrageAlter.bis65, "56-65 Jahre");
-            DictSingleAW.Add(AntwortenFrageAlter.bis75, "66-75 Jahre");
-            DictSingleAW.Add(AntwortenFrageAlter.bis85, "76-85 Jahre");
-            DictSingleAW.Add(AntwortenFrageAlter.ueber85, "über 85 Jahre");
+            DictSingleAW.Add(AntwortenFrageAlter.AWLEER, string.Empty);
+            DictSingleAW.Add(AntwortenFrageAlter.AW1, "bis 25 Jahre");
+            DictSingleAW.Add(AntwortenFrageAlter.AW2, "26-35 Jahre");
+            DictSingleAW.Add(AntwortenFrageAlter.AW3, "36-45 Jahre");
+            DictSingleAW.Add(AntwortenFrageAlter.AW4, "46-55 Jahre");
+            DictSingleAW.Add(AntwortenFrageAlter.AW5, "56-65 Jahre");
+            DictSingleAW.Add(AntwortenFrageAlter.AW6, "66-75 Jahre");
+            DictSingleAW.Add(AntwortenFrageAlter.AW7, "76-85 Jahre");
+            DictSingleAW.Add(AntwortenFrageAlter.AW8, "über 85 Jahre");
 
             pAntwortTexte.Add(typeof(AntwortenFrageAlter), DictSingleAW);
             #endregion
 
             #region AntwortenFrage15
             DictSingleAW = new Dictionary<Enum, string>();
-            DictSingleAW.Add(AntwortenFrage15.Undefined, string.Empty);
-            DictSingleAW.Add(AntwortenFrage15.Antwort10, "stimmt");
-            DictSingleAW.Add(AntwortenFrage15.Antwort20, "stimmt teilweise");
-            DictSingleAW.Add(AntwortenFrage15.Antwort30, "stimmt nicht");
+            DictSingleAW.Add(AntwortenFrage15.AWLEER, string.Empty);
+            DictSingleAW.Add(AntwortenFrage15.AW1, "stimmt");
+            DictSingleAW.Add(AntwortenFrage15.AW2, "stimmt teilweise");
+            DictSingleAW.Add(AntwortenFrage15.AW3, "stimmt nicht");
 
             pAntwortTexte.Add(typeof(AntwortenFrage15), DictSingleAW);
             #endregion
 
             #region AntwortenFrage16
             DictSingleAW = new Dictionary<Enum, string>();
-            DictSingleAW.Add(AntwortenFrage16.Undefined, string.Empty);
+            DictSingleAW.Add(AntwortenFrage16.AWLEER, string.Empty);
             // The values here run in the reverse order of AntwortenFrage15: Antwort30 is "stimmt"
             // and Antwort10 is "stimmt nicht". The texts belong to the enum values, not to their
             // position in the list.
-            DictSingleAW.Add(AntwortenFrage16.Antwort30, "stimmt");
-            DictSingleAW.Add(AntwortenFrage16.Antwort20, "stimmt teilweise");
-            DictSingleAW.Add(AntwortenFrage16.Antwort10, "stimmt nicht");
+            DictSingleAW.Add(AntwortenFrage16.AW1, "stimmt");
+            DictSingleAW.Add(AntwortenFrage16.AW2, "stimmt teilweise");
+            DictSingleAW.Add(AntwortenFrage16.AW3, "stimmt nicht");
 
             pAntwortTexte.Add(typeof(AntwortenFrage16), DictSingleAW);
             #endregion
 
             #region AntwortenFrage17
             DictSingleAW = new Dictionary<Enum, string>();
-            DictSingleAW.Add(AntwortenFrage17.Undefined, string.Empty);
-            DictSingleAW.Add(AntwortenFrage17.Antwort0, "gleich ist");
-            DictSingleAW.Add(AntwortenFrage17.Antwort10, "etwas höher ist");
-            DictSingleAW.Add(AntwortenFrage17.Antwort20, "höher ist");
+            DictSingleAW.Add(AntwortenFrage17.AWLEER, string.Empty);
+            DictSingleAW.Add(AntwortenFrage17.AW1, "gleich ist");
+            DictSingleAW.Add(AntwortenFrage17.AW2, "etwas höher ist");
+            DictSingleAW.Add(AntwortenFrage17.AW3, "höher ist");
 
             pAntwortTexte.Add(typeof(AntwortenFrage17), DictSingleAW);
             #endregion

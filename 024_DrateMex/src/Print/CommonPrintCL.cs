@@ -3,40 +3,26 @@ using System;
 using EvnoTo.Common.IF;
 
 using Common_Base.Application;
-using Common_Base.Applicationdata;
-using Common_Base.Util.Converter;
-using Common_Base.Objektstatus;
 
 
-using Common_Print.Kernel.Print.IFs;
-using Common_Print.Word.ConversionFromTXTtoReport;
-using Common_Print.Word.NamedStrings;
 
 
 using Infragistics.Win.UltraWinChart;
 
 
 
-using Tool_Print.Util;
 using Common_Core.Util;
 using Common_Core.Model.SzenarioDaten;
 using Common_Core.Model.Kundendaten;
-using Common_Base.Types.Enums;
 using Common_Print;
 
 using Infragistics.Win.UltraWinChart;
 using Infragistics.UltraChart.Shared.Styles;
-using Common_Base.Charting.BarMit1Boxplot;
 using EvraRia.Util;
 
-using Common_Base.Charting.ColumnStackChart;
 using Common_Base.Charting;
 using Infragistics.UltraChart.Resources.Appearance;
-using Common_Core.ITFE_Calc;
-using Common_Core.Util.ALVGlobalTXTHelper;
-using Common_Base.Charting.ColumnChart.ColumnStack2PChart;
 using Common_Base.Print;
-using Common_Base.Charting.FactorChart;
 using Common_Base.Types.Chart.Enums;
 using Common_Base.Charting.ChartUtil;
 using Common_Base_Calc.Types.Enums;

@@ -1,7 +1,6 @@
 namespace DrateMex.Print
 {
 	using EvnoTo.Model.SzenarioDaten;
-	using Common_Base.Types.Enums;
 	using Common_Base_Calc.Types.Enums;
 	using Common_Base.Enums;
 	using Common_Core.Util;
@@ -44,16 +43,16 @@ namespace DrateMex.Print
 			{
 				switch ((Produktlinie)i)
 				{
-				    case Produktlinie.basis:
+				    case Produktlinie.PRODUKTLINIE1:
 						textGenReportBasis.setTxCTextIfExists(produktlinieBezeichungIDPrefix + (i + 1) + ">", "Produkt mit hoher Garantierente");
 						break;
-				    case Produktlinie.spar:
+				    case Produktlinie.PRODUKTLINIE2:
 						textGenReportBasis.setTxCTextIfExists(produktlinieBezeichungIDPrefix + (i + 1) + ">", "Garantieprodukt mit hoher möglicher Rente");
 						break;
-				    case Produktlinie.privat:
+				    case Produktlinie.PRODUKTLINIE3:
 						textGenReportBasis.setTxCTextIfExists(produktlinieBezeichungIDPrefix + (i + 1) + ">", "Ertragsorientiertes Produkt mit teilweiser Garantie");
 						break;
-				    case Produktlinie.rendite:
+				    case Produktlinie.PRODUKTLINIE4:
 						textGenReportBasis.setTxCTextIfExists(produktlinieBezeichungIDPrefix + (i + 1) + ">", "Renditestarkes Produkt ohne Garantien");
 						break;
 				}
@@ -72,22 +71,22 @@ namespace DrateMex.Print
 			// names change.
 			switch (bestesProdukt)
 			{
-				case Produktlinie.basis:
+				case Produktlinie.PRODUKTLINIE1:
 					textGenReportBasis.setTxCTextIfExists("<varBestesVALBERELProduktSchicht1>", "Garantierter Rentenplan basis");
 					textGenReportBasis.setTxCTextIfExists("<varBestesVALBERELProduktSchicht2>", "Garantierter Rentenplan bAV");
 					textGenReportBasis.setTxCTextIfExists("<varBestesVALBERELProduktSchicht3>", "Garantierter Rentenplan privat");
 					break;
-				case Produktlinie.spar:
+				case Produktlinie.PRODUKTLINIE2:
 					textGenReportBasis.setTxCTextIfExists("<varBestesVALBERELProduktSchicht1>", "GENERATION basic plus (100% FENTATIA-Fonds)");
 					textGenReportBasis.setTxCTextIfExists("<varBestesVALBERELProduktSchicht2>", "GENERATION business");
 					textGenReportBasis.setTxCTextIfExists("<varBestesVALBERELProduktSchicht3>", "GENERATION private plus (100% FENTATIA-Fonds)");
 					break;
-				case Produktlinie.privat:
+				case Produktlinie.PRODUKTLINIE3:
 					textGenReportBasis.setTxCTextIfExists("<varBestesVALBERELProduktSchicht1>", "GENERATION basic plus (50% FENTATIA-Fonds)");
 					textGenReportBasis.setTxCTextIfExists("<varBestesVALBERELProduktSchicht2>", "GENERATION business");
 					textGenReportBasis.setTxCTextIfExists("<varBestesVALBERELProduktSchicht3>", "GENERATION private plus (50% FENTATIA-Fonds)");
 					break;
-				case Produktlinie.rendite:
+				case Produktlinie.PRODUKTLINIE4:
 					textGenReportBasis.setTxCTextIfExists("<varBestesVALBERELProduktSchicht1>", "GENERATION basic plus (0% FENTATIA-Fonds)");
 					textGenReportBasis.setTxCTextIfExists("<varBestesVALBERELProduktSchicht2>", "GENERATION business");
 					textGenReportBasis.setTxCTextIfExists("<varBestesVALBERELProduktSchicht3>", "GENERATION private plus (0% FENTATIA-Fonds)");

@@ -15,7 +15,6 @@ using Common_Core.Util;
 using Tool_Core.ASt.Model;
 using DrateMex.Print;
 using Tool_Core.ASt;
-using Tool_Core.Model.Kunde;
 
 namespace DrateMex.Print
 {
@@ -163,8 +162,8 @@ namespace DrateMex.Print
             EntnahmeplanItem item = ListHelper.getJahresEntnahmeplanItem(aSzenario.getBreakEvenAlter().getEntnahmeplan(), getKunde().getGrunddatenOutputs().getTodesDatum(VIPA.VI).getYear() - 1);
             item.getKapital();
 
-            Produkt productRente = aSzenario.getBreakEvenAlter().getVersorgungswegRente().getProdukt();
-            Produkt productKapital = aSzenario.getBreakEvenAlter().getVersorgungsWegInvestmentfonds().getProdukt();
+            string productRente = aSzenario.getBreakEvenAlter().getVersorgungswegRente().getProdukt();
+            string productKapital = aSzenario.getBreakEvenAlter().getVersorgungsWegInvestmentfonds().getProdukt();
 
             IListJN<object[]> entnahmeplanVW1 = new ListJN<object[]>();
             for (int p = 0; p < aSzenario.getBreakEvenAlter().getEntnahmeplan().size(); p++)

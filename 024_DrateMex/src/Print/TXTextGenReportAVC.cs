@@ -2,20 +2,15 @@ namespace DrateMex.Print
 {
     using Common_Base;
     using Common_Base.Charting.CylinderColumnChart3D;
-    using Common_Base.Output;
     using Common_Base.Print;
     using Common_Base.Types.Chart.Enums;
     using Common_Base.Types.Charting.Interfaces;
-    using Common_Base_Calc.Common.Interfaces;
     using Common_Base_Calc.Types.Enums;
-    using Common_Base.Util;
     using Common_Core.Model.SzenarioDaten;
     using Common_Core.Util;
     using EvraRia.Collection;
     using EvraRia.Collection.Interfaces;
     using Common_Print.Util;
-    using EvnoTo.Model.Kundendaten.DRAMEVAN;
-    using EvnoTo.Model.Produktempfehlung;
     using EvnoTo.Model.SzenarioDaten.DRAMEVAN;
     using EvnoTo.INVEST;
     using EvnoTo.INVEST.Model.Types.Enums;
@@ -81,7 +76,7 @@ namespace DrateMex.Print
 
                 // The note is only added when an investment strategy is chosen and the selected
                 // fund shares sum to exactly 1.
-                if (szenario.getInvestmentDataGNR().getInvestmentwahl() == Investmentwahl.INVESTMENTSTRATEGIE && szenario.getInvestmentDataGNR().getSummeAnteileSelectedFonds() == 1)
+                if (szenario.getInvestmentDataGNR().getInvestmentwahl() == Investmentwahl.APM && szenario.getInvestmentDataGNR().getSummeAnteileSelectedFonds() == 1)
                 {
                     setTxCTextIfExists("<varTextFreierFondsBasisrente>", ", Einzelfondsauswahl entsprechend Investmentstrategie");                   
                 }
@@ -137,9 +132,9 @@ namespace DrateMex.Print
 
                 hideTxCTextConditional("<varGRPGNPInvestmentstrategieAnzeigeStart>", "<varGRPGNPInvestmentstrategieAnzeigeEnde>", szenario.getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRente().getProduktVariante() != ProduktVariante.RENTENGARANT && szenario.getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRente().getProduktVariante() != ProduktVariante.RENTENGARANT_ABKOMMEN);
                 //Investmentstrategie ja/nein, GNP
-                hideTxCTextConditional("<varGNPInvestmentstrategieAnzeigeStart>", "<varGNPInvestmentstrategieAnzeigeEnde>", szenario.getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRente().getProduktVariante() != ProduktVariante.GNP || szenario.getInvestmentDataXRP().getInvestmentwahl() == Investmentwahl.FREI);
+                hideTxCTextConditional("<varGNPInvestmentstrategieAnzeigeStart>", "<varGNPInvestmentstrategieAnzeigeEnde>", szenario.getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRente().getProduktVariante() != ProduktVariante.GNP || szenario.getInvestmentDataXRP().getInvestmentwahl() == Investmentwahl.EFA);
                 //Investmentstrategie ja/nein, GNR
-                hideTxCTextConditional("<varGNRInvestmentstrategieAnzeigeStart>", "<varGNRInvestmentstrategieAnzeigeEnde>", szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBasisrente().getProduktVariante() != ProduktVariante.RENTENGARANT || szenario.getInvestmentDataGNR().getInvestmentwahl() == Investmentwahl.FREI);
+                hideTxCTextConditional("<varGNRInvestmentstrategieAnzeigeStart>", "<varGNRInvestmentstrategieAnzeigeEnde>", szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBasisrente().getProduktVariante() != ProduktVariante.RENTENGARANT || szenario.getInvestmentDataGNR().getInvestmentwahl() == Investmentwahl.EFA);
                 //Investmentstrategie ja/nein, GNR+GRP
                 hideTxCTextConditional("<varGNRGRPInvestmentstrategieAnzeigeStart>", "<varGNRGRPInvestmentstrategieAnzeigeEnde>", szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBasisrente().getProduktVariante() != ProduktVariante.GNP);
 

@@ -1,8 +1,6 @@
 using System;
-using Common_Base.Calc;
 using Common_Base.Charting;
 using Common_Base.Charting.CylinderColumnChart3D;
-using Common_Base.LookUp;
 using Common_Base.Print;
 using Common_Base.Types.Charting.Interfaces;
 using Common_Base_Calc.Types.Enums;

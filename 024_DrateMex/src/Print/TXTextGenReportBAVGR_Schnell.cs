@@ -10,8 +10,6 @@ using EvnoTo.BIO.Model.SzenarioDaten;
 using EvnoTo.Common;
 using EvnoTo.Model.Basic;
 using EvnoTo.Model.SzenarioDaten.BAVGR;
-using EvnoTo.Service.Consulting.BAVGR;
-using EvnoTo.Service.Input.Impl;
 using EvnoTo.Service.Output;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
 using SyraNor.Quotes.QuariNia.Benefits;
@@ -159,7 +157,7 @@ namespace DrateMex.Print
 			foreach (KeyValuePairJN<Enum, string> item in availableEnumsWithText)
 			{
 				KeyValuePairJN<Enum, string> keyValuePairJN = new KeyValuePairJN<Enum, string>(item.Key, item.Value);
-				if ((Partsurrender)(object)keyValuePairJN.Key == Partsurrender.GruppentarifDP)
+				if ((Partsurrender)(object)keyValuePairJN.Key == Partsurrender.DP)
 				{
 					keyValuePairJN.Value = "Gruppentarif / DP";
 					item.Value = "DP";
@@ -237,22 +235,22 @@ namespace DrateMex.Print
 				case WOPIndexation.BBG:
 					value3 = "BBG";
 					break;
-				case WOPIndexation.fivePercent:
+				case WOPIndexation.FivePercent:
 					value3 = "5 %";
 					break;
-				case WOPIndexation.none:
+				case WOPIndexation.None:
 					value3 = "keine";
 					break;
-				case WOPIndexation.onePercent:
+				case WOPIndexation.OnePercent:
 					value3 = "1 %";
 					break;
-				case WOPIndexation.sevenPercent:
+				case WOPIndexation.SevenPercent:
 					value3 = "7 %";
 					break;
-				case WOPIndexation.tenPercent:
+				case WOPIndexation.TenPercent:
 					value3 = "10 %";
 					break;
-				case WOPIndexation.threePercent:
+				case WOPIndexation.ThreePercent:
 					value3 = "3 %";
 					break;
 			}
@@ -271,13 +269,13 @@ namespace DrateMex.Print
 			string value5 = "";
 			switch (tarifObject.getDeferredPeriod())
 			{
-				case DeferredPeriod.none:
+				case DeferredPeriod.None:
 					value5 = "keine";
 					break;
-				case DeferredPeriod.threeMonths:
+				case DeferredPeriod.ThreeMonths:
 					value5 = "3 Monate";
 					break;
-				case DeferredPeriod.sixMonths:
+				case DeferredPeriod.SixMonths:
 					value5 = "6 Monate";
 					break;
 			}
@@ -289,13 +287,13 @@ namespace DrateMex.Print
 					// The enum member is named sixPercent, but the text written for it is "5 %".
 					value6 = "5 %";
 					break;
-				case PreClaimIndexation.none:
+				case PreClaimIndexation.None:
 					value6 = "keine";
 					break;
 				case PreClaimIndexation.one_and_aHalfPercent:
 					value6 = "1,5 %";
 					break;
-				case PreClaimIndexation.onePercent:
+				case PreClaimIndexation.OnePercent:
 					value6 = "1 %";
 					break;
 				case PreClaimIndexation.three_and_aHalfPercent:
@@ -309,13 +307,13 @@ namespace DrateMex.Print
 			string value7 = "";
 			switch (tarifObject.getPostClaimEscalation())
 			{
-				case PostClaimEscalation.none:
+				case PostClaimEscalation.None:
 					value7 = "keine";
 					break;
-				case PostClaimEscalation.onePercent:
+				case PostClaimEscalation.OnePercent:
 					value7 = "1 %";
 					break;
-				case PostClaimEscalation.threePercent:
+				case PostClaimEscalation.ThreePercent:
 					value7 = "3 %";
 					break;
 			}

@@ -1,10 +1,8 @@
 namespace DrateMex.Print
 {
-	using EvnoTo.INVEST.Model.RentenbezogeneFragen;
 	using EvnoTo.INVEST.Model.Szenariodaten;
 	using EvnoTo.INVEST.Model.Types.Enums;
 	using Common_Base.Config;
-	using Common_Base.Types.Enums;
 	using Common_Base_Calc.Types.Enums;
 	using Common_Core.Util;
 	using Common_Print;
@@ -34,7 +32,7 @@ namespace DrateMex.Print
 
 			// The block between the GNRXRP start and end markers is hidden when the private
 			// product is selected.
-			hideTxCTextConditional("<varGNRXRPStart>", "<varGNRXRPEnde>", investsz.getInvestmentData().getProduktauswahl() == Produktauswahl.privat);
+			hideTxCTextConditional("<varGNRXRPStart>", "<varGNRXRPEnde>", investsz.getInvestmentData().getProduktauswahl() == Produktauswahl.GNP);
 			report.printData(null, true, investsz.getInvestmentFragen(), investsz.getInvestmentData(), false, false);
 			report.printAntwortTexte(investsz.getInvestmentFragen());
 		}

@@ -1,13 +1,7 @@
 using System.Windows.Forms;
-using Common_Base.Debug;
 using Common_Base.Config;
-using Common_Core.Print;
-using Common_Core.Base;
-using Common_Core.Model.KundenDaten;
 using EvraRia.Util;
-using DrateMex.Todo;
 using Common_Core.Model.SzenarioDaten;
-using Common_Core.Base.AV.Print;
 using Common_Print.TextGenerators;
 using EvnoTo.Util;
 using System.Text;

@@ -6,7 +6,6 @@ using Infragistics.Win.Layout;
 using Infragistics.Win;
 using Infragistics.Win.UltraWinGrid;
 using Common_UI.Util;
-using Common_Core.Util.Exceptions;
 using Common_Base_Calc.Util;
 
 namespace DrateMex.Util

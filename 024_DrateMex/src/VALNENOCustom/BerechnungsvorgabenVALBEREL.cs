@@ -5,7 +5,6 @@ using System.Windows.Forms;
 using Common_Base.Application;
 using Common_Base.Config;
 using Common_Base.Config.Entities.Types;
-using Common_Base.Cons;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Util;
 using EvraRia.Collection;
@@ -29,6 +28,8 @@ namespace DrateMex.VALNENOCustom
     /// </summary>
     public class BerechnungsvorgabenVALBEREL : Tool_UI.VALNENO.ApplicationFrames.Berechnungsvorgaben
     {
+        private static class GlobalConsts { public const string PROZENT = "%"; }
+
         private readonly MitarbeitergruppeVALBEREL mitarbeitergruppeVALBEREL;
         private IContainer components;
         private UltraComboEditor cbWertentwicklungGRP;
@@ -90,7 +91,7 @@ namespace DrateMex.VALNENOCustom
                 // shows. The copy is changed too but is never used afterwards.
                 KeyValuePairJN<Enum, string> tempVarOriginalValue = new KeyValuePairJN<Enum, string>(berechnungssystem.Key, berechnungssystem.Value);
                 Enum original = tempVarOriginalValue.Key;
-                if (object.Equals(original, Partsurrender.GTD_PGR))
+                if (object.Equals(original, Partsurrender.DP))
                 {
 
                     tempVarOriginalValue.Value = "DP";

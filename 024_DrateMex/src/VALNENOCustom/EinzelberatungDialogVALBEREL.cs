@@ -3,9 +3,7 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 
-using Common_UI.ApplicationImplementation.InputValidation;
 
-using Tool_Core.VALNENO.Resources;
 using Tool_Core.VALNENO.Model;
 
 using Common_Core.Model.Basic;
@@ -18,27 +16,17 @@ using Common_Base;
 using Common_Base.Enums;
 using Common_Base.Application;
 
-using ZaldeNor.VALNENO.VerifySzenario;
 
-using Tool_UI.VALNENO.Model;
 using Tool_UI.VALNENO.ApplicationFrames;
-using Tool_UI.BusinessObjects;
 
-using Tool_UI.Common.ApplicationFrames;
 
-using Common_Print.Types.Enums.Settings;
-using Common_Base_Calc.Model.Results;
 using EvnoTo.Model.SzenarioDaten.BAVGR;
-using EvnoTo.Model.SzenarioDaten.GR;
 using EvnoTo.Service.Input;
 using Common_UI.ApplicationImplementation.Base;
-using EvnoTo.Service.AVMain.Calculation;
 using Common_Base_Calc.Types.Enums;
 using EvnoTo.Model.Basic;
 using EvnoTo.VALNENO.Model.Szenariodaten;
 using EvnoTo.Model.SzenarioDaten;
-using BaseUIPrint.Dialogs;
-using ZaldeNor.VALNENO.ON;
 
 namespace DrateMex.VALNENOCustom
 {
@@ -174,6 +162,12 @@ namespace DrateMex.VALNENOCustom
             this.setFirststart(false);
         }
 
+        /// <summary>The employee of the single advice is the customer's main person.</summary>
+        private VIPA getVipaBetExternal()
+        {
+            return VIPA.VIPA_0;
+        }
+
         protected override void OnFormClosing(FormClosingEventArgs e)
         {
             // Only OK writes the tariff options back; cancelling leaves the employee unchanged.
@@ -181,7 +175,7 @@ namespace DrateMex.VALNENOCustom
             {
                 
                 // The cast throws InvalidCastException if the scenario is not a BAVGRSzenarioCL.
-                PersonCLVI personK = ((BAVGRSzenarioCL)this.getKundeValneno().getSzenario()).getPersonBAVGRCLVI();
+                PersonBAVGRCL personK = ((BAVGRSzenarioCL)this.getKundeValneno().getSzenario()).getPersonBAVGRCLVI();
 
                 TarifObjectVALBEREL tarifObjectVALBEREL_Selected = personK.getTarifObjectVALBEREL1();
 

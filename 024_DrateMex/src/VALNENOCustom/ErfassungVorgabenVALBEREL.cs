@@ -10,16 +10,9 @@ using Infragistics.Win;
 
 using Common_UI.Components;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ApplicationImplementation.Manager;
-using Common_UI.UIElements;
-using Common_UI.Utils;
-using Common_UI.Controls.Base;
-using Common_UI.UIConstants;
 
 using Common_Base;
 using Common_Base.Application;
-using Common_Base.Docs.Manager;
-using Common_Base.IO;
 using Common_Base.Enums;
 
 using Common_Base_Calc;
@@ -29,31 +22,16 @@ using EvraRia;
 using EvraRia.Util;
 
 using Common_Core;
-using Common_Core.Types.Calculation;
-using Common_Core.Fehlerhandling;
-using Common_Core.VALNENO.Calculation.Lebenserwartung;
-using Common_Core.VALNENO.Model.Kontraktdaten;
-using Common_Core.VALNENO.Model.Szenariodaten;
-using Common_Core.VALNENO.Model.Datenblatt;
-using Common_Core.VALNENO.BL;
-using Common_Core.VALNENO.Model.Datenblatt.Bestandteile;
 
-using Common_Core.VALNENO.Model.Arrays;
 
 using Tool_Core.VALNENO.Model.Szenariodaten;
 using Tool_Core.VALNENO.Model.Types;
 
 using EvnoTo;
-using EvnoTo.BL;
 
 using ZaldeNor;
 
 using EvnoTo.VALNENO.Model.Szenariodaten;
-using EvnoTo.VALNENO.BL;
-using EvnoTo.VALNENO.Model.Datenblatt;
-using EvnoTo.VALNENO.BL.Datenblatt;
-using EvnoTo.VALNENO.Model.Kontraktdaten;
-using EvnoTo.VALNENO.Calculation;
 using Tool_UI.VALNENO.ApplicationFrames;
 
 using DrateMex.CustomControls.Beitragserfassung;

@@ -3,8 +3,6 @@ using System.Windows.Forms;
 
 using EvnoTo.VALNENO.Model.Szenariodaten;
 
-using Common_UI.WinForm;
-using Common_UI.WinForm.Components;
 using Infragistics.Win.FormattedLinkLabel;
 using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinGrid;

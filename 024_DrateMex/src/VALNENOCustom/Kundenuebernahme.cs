@@ -1,16 +1,13 @@
 using System;
 using System.ComponentModel;
 using System.Windows.Forms;
-using EvnoTo.VALNENO.Application;
 using EvnoTo.VALNENO.Model.Szenariodaten;
 using Common_Base.Application;
 using Common_Base.Config;
-using Common_Core.Exceptions;
 using Common_Core.Model.Kundendaten;
 using EvraRia.Collection;
 using Tool_Core.VALNENO.Application;
 using Tool_Core.VALNENO.Model.Szenariodaten;
-using Tool_UI.VALNENO.ResourceManagers;
 
 namespace DrateMex.VALNENOCustom
 {
@@ -65,7 +62,7 @@ namespace DrateMex.VALNENOCustom
                 return;
             // The bar maximum counts only employees marked for transfer, but DoWork reports
             // progress for every employee it reaches, so Value can run past this count.
-            var t = mitarbeitergruppe.getMitarbeiter().FindAll((m) => m.isUebertragung());
+            var t = System.Linq.Enumerable.ToList(System.Linq.Enumerable.Where(mitarbeitergruppe.getMitarbeiter(), (m) => m.isUebertragung()));
 
             progressBar1.Maximum = t.Count;
             label2.Text = @"Mitarbeiter " + progressBar1.Value + " von " + progressBar1.Maximum + " übernommen.";

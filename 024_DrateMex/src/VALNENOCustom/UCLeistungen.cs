@@ -3,7 +3,6 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using Infragistics.Win.Misc;
-using Common_Core.Service.Datenbank.Basic;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
 using Tool_Core.VALNENO.Model.Szenariodaten;
 using Tool_Core.VALNENO.Service;
@@ -12,25 +11,17 @@ using Tool_Core.VALNENO.Model.Types;
 using EvnoTo.VALNENO.Service;
 using EvnoTo.VALNENO.Service.Output;
 using EvnoTo.Model.SzenarioDaten.BAVGR;
-using Common_Core.Service.Daten;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.Adapter.BAV.Output;
 using EvnoTo.Service;
-using Common_UI.AWLCode.support;
 using Common_UI.ApplicationImplementation.Base;
 using EvnoTo.Service.Input;
 using BriroBex.Common;
-using Tool_Core.Common;
 using Common_Base_Calc.Types.Personendaten.Lohndaten;
 using Common_Core.Model.Basic;
-using Common_Base.Common;
 using Common_Base_Calc.Types.Enums;
 using EvnoTo.Model.Basic;
-using EvnoTo.Model.Basic.TarifOptionenBAVGRCL.PerspExperte;
 using EvnoTo.Common;
-using Common_Core.Service.Datenbank;
-using Common_UI.ApplicationImplementation.Basic;
-using Common_UI.LogicalDesign.Company.Components;
 
 namespace DrateMex.VALNENOCustom
 {

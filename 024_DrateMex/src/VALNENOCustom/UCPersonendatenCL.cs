@@ -1,10 +1,10 @@
 using System.ComponentModel;
+using Tool_UI.VALNENO.CustomControls;
 using System.Drawing;
 using System.Windows.Forms;
 using EvraRia.Util;
 using Common_Core.Model.Kundendaten;
 using Common_Base_Calc.Types.Enums;
-using Tool_UI.VALNENO.CustomControls;
 using Common_Core.Model.Personendaten;
 
 /// <summary>

@@ -6,7 +6,6 @@ using System.Windows.Forms;
 using Common_UI.ApplicationImplementation.Base;
 using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
-using DrateMex.Customcontrols.Widgets;
 using SyraNor.Quotes.QuariNia;
 using Common_Core.Model.Basic;
 using Common_Core.Model.Kundendaten;
@@ -15,7 +14,6 @@ using Common_Base.Config;
 using EvnoTo.Model.SzenarioDaten.BAVGR;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
 using EvnoTo.Model.Basic;
-using Tool_UI.ConfigEditor.BAVGRCustom;
 using DrateMex.CustomControls.Beitragserfassung;
 using DrateMex.BAVGRCustom;
 using EvnoTo.Common;
@@ -79,7 +77,7 @@ namespace DrateMex.VALNENOCustom
             foreach (KeyValuePairJN<Enum, string> partsurrenderKVP in availablePartsurrenders)
             {
                 editedPartsurrenderKVP = new KeyValuePairJN<Enum, string>(partsurrenderKVP.Key, partsurrenderKVP.Value);
-                if ((Partsurrender)editedPartsurrenderKVP.Key == Partsurrender.StaatlichgeförderterPSparplanEinmaligDP)
+                if ((Partsurrender)editedPartsurrenderKVP.Key == Partsurrender.DP)
                 {
                     editedPartsurrenderKVP.Value = "DP";
                     partsurrenderKVP.Value = "Gruppentarif / DP";
@@ -252,27 +250,27 @@ namespace DrateMex.VALNENOCustom
             if (beitragsdynamik == +0.0000m)
             {
                 tarifObjectValberel.setPreClaimIndexation(PreClaimIndexation.Zero__pct);
-                tarifObjectValberel.setWOPIndexation(SyraNor.Quotes.QuariNia.Enums.WOPIndexation.NONE);
+                tarifObjectValberel.setWOPIndexation(SyraNor.Quotes.QuariNia.Enums.WOPIndexation.None);
             }
             else if (beitragsdynamik == +0.0300m)
             {
                 tarifObjectValberel.setPreClaimIndexation(PreClaimIndexation.Three__pct);
-                tarifObjectValberel.setWOPIndexation(SyraNor.Quotes.QuariNia.Enums.WOPIndexation.NONE);
+                tarifObjectValberel.setWOPIndexation(SyraNor.Quotes.QuariNia.Enums.WOPIndexation.None);
             }
             else if (beitragsdynamik == +0.0500m)
             {
                 tarifObjectValberel.setPreClaimIndexation(PreClaimIndexation.Five__pct);
-                tarifObjectValberel.setWOPIndexation(SyraNor.Quotes.QuariNia.Enums.WOPIndexation.NONE);
+                tarifObjectValberel.setWOPIndexation(SyraNor.Quotes.QuariNia.Enums.WOPIndexation.None);
             }
             else if (beitragsdynamik == +0.0700m)
             {
                 tarifObjectValberel.setPreClaimIndexation(PreClaimIndexation.Seven__pct);
-                tarifObjectValberel.setWOPIndexation(SyraNor.Quotes.QuariNia.Enums.WOPIndexation.NONE);
+                tarifObjectValberel.setWOPIndexation(SyraNor.Quotes.QuariNia.Enums.WOPIndexation.None);
             }
             else if (beitragsdynamik == +0.1000m)
             {
                 tarifObjectValberel.setPreClaimIndexation(PreClaimIndexation.Ten__pct);
-                tarifObjectValberel.setWOPIndexation(SyraNor.Quotes.QuariNia.Enums.WOPIndexation.NONE);
+                tarifObjectValberel.setWOPIndexation(SyraNor.Quotes.QuariNia.Enums.WOPIndexation.None);
             }
             else if (beitragsdynamik == +0.0175m)
             {
@@ -302,9 +300,9 @@ namespace DrateMex.VALNENOCustom
             tarifObjectValberel.setHatBU(false);
             // A step-up variant cannot keep the DP part-surrender setting, so it is reset to no
             // steering.
-            if (value == ProduktVariante.GENERATION_STEP_UP && tarifObjectValberel.getPartsurrender() == Partsurrender.StaatlichgeförderterPSparplanEinmaligDP)
+            if (value == ProduktVariante.GENERATION_STEP_UP && tarifObjectValberel.getPartsurrender() == Partsurrender.DP)
             {
-                tarifObjectValberel.setPartsurrender(Partsurrender.KeineSteuerungvonBetrieblichenPSparanteilen);
+                tarifObjectValberel.setPartsurrender(Partsurrender.VP);
             }
 
 

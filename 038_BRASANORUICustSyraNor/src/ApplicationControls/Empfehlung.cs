@@ -5,45 +5,10 @@ using System.Security;
 using System.Windows.Forms;
 
 using Common_Core;
-using Common_Core.Authorization;
-using Common_Core.Berater;
-using Common_Core.CRM;
-using Common_Core.CRM.Protocol;
-using Common_Core.Hilfen;
-using Common_Core.JN.BaseData.Kunde.ContactData;
-using Common_Core.JN.BaseData.Person;
-using Common_Core.Language;
-using Common_Core.Ressources;
-using Common_Core.Serializer.BaseDataObjects;
-using Common_Core.Serializer.BaseDataObjects.AdminData;
-using Common_Core.Serializer.BaseDataObjects.Applications;
-using Common_Core.Serializer.BaseDataObjects.Applications.AVM;
-using Common_Core.Serializer.BaseDataObjects.Applications.BRASANOR;
-using Common_Core.Serializer.BaseDataObjects.JN.AVM;
-using Common_Core.Serializer.BaseDataObjects.JN.BRASANOR;
-using Common_Core.Serializer.BaseDataObjects.JN.Unwrapper;
-using Common_Core.Serializer.BaseDataObjects.KundenbetreuungKommunikation;
-using Common_Core.Serializer.BaseDataObjects.Produkt;
-using Common_Core.Serializer.BaseDataObjects.ReferenceList;
-using Common_Core.Serializer.BaseDataObjects.ReferenceList.JN.BRASANOR;
-using Common_Core.Serializer.BaseDataObjects.ReferenceList.BRASANOR;
-using Common_Core.Serializer.BaseDataObjects.BRASANOR;
-using Common_Core.Serializer.BaseDataObjects.BRASANOR.Enum;
 
 using Common_UI.ApplicationImplementation;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.Controls;
-using Common_UI.Controls.KundenSuche;
-using Common_UI.EventHandling;
-using Common_UI.ExceptionHandling;
-using Common_UI.JNExtensions;
-using Common_UI.List;
-using Common_UI.Table;
-using Common_UI.Tool.PrintHandler;
-using Common_UI.Tool.PrintHandler.Printer;
 
-using Tool_Core.NetLog;
-using Tool_Core.Parameter;
 
 using BRASANOR_Core_CustSyraNor.Model.SzenarioDaten;
 using Tool_Core.BRASANOR.Model.SzenarioDaten;

@@ -67,10 +67,13 @@ namespace BRASANOR_UI_CustSyraNor.ApplicationControls
             registerKeyEventHandler(this);
             customInitialisation();
             // The fund list is bound after the other setup, and its handler ignores changes until
-            // a scenario is loaded because updating or a null value returns early.
+            // a scenario is loaded because updating or a null value returns early. Binding may
+            // select the first fund at once, so updating is set around it.
+            updating = true;
             this.ddlFreierFond.DataSource = new BindingSource(ValberelFund.getFunds(Produktauswahl.Rentenversicherung), null);
             this.ddlFreierFond.ValueMember = "Key";
             this.ddlFreierFond.DisplayMember = "Value";
+            updating = false;
         }
 
         private void customInitialisation()

@@ -1,8 +1,6 @@
 using System;
 
 using Common_Base.Enums;
-using Common_Base.Exceptions;
-using Common_Base.Printing;
 using EvraRia.Util;
 using EvraRia.Collection.Interfaces;
 using Common_Base.Print;

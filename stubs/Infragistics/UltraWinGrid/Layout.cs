@@ -564,7 +564,12 @@ namespace Infragistics.Win.UltraWinGrid
             if (v == null || v.DataGridView == null) return;
             UltraGrid grid = (UltraGrid)v.DataGridView;
             v.Visible = !hidden;
-            if (width > 0 && v.Width != width) v.Width = width;
+            if (width > 0 && v.Width != width)
+            {
+                // A grid column may be narrower than the view's default minimum (the view needs 2).
+                if (width < v.MinimumWidth) v.MinimumWidth = Math.Max(2, width);
+                v.Width = Math.Max(width, v.MinimumWidth);
+            }
             v.HeaderText = Header.Caption;
             if (Header.VisiblePosition >= 0 && Header.VisiblePosition < grid.Columns.Count) v.DisplayIndex = Header.VisiblePosition;
             string fmt = format;

@@ -73,6 +73,9 @@ namespace Infragistics.Win.UltraWinEditors
         private bool readOnly;
         private object lastValue;
         private ValueList valueList;
+        private bool connecting;
+        private bool hasPending;
+        private object pendingValue;
 
         public event EventHandler ValueChanged;
 
@@ -134,11 +137,26 @@ namespace Infragistics.Win.UltraWinEditors
             set { enabled = value; base.Enabled = value && !readOnly; }
         }
 
+        /// <summary>
+        /// A bound editor not yet placed on a form has no items: choosing its first item is left to
+        /// the binding, which selects it when it connects.
+        /// </summary>
+        public new int SelectedIndex
+        {
+            get { return base.SelectedIndex; }
+            set
+            {
+                if (value == 0 && DataSource != null && DataManager == null) return;
+                base.SelectedIndex = value;
+            }
+        }
+
         /// <summary>The selected item's value (from the data source's value member when bound); the text when no item is selected.</summary>
         public object Value
         {
             get
             {
+                if (DataSource != null && DataManager == null && hasPending) return pendingValue;
                 if (DataSource != null) return SelectedIndex < 0 ? null : SelectedValue;
                 if (SelectedIndex >= 0) return ValueListItemsCollection.ToItem(base.Items[SelectedIndex]).DataValue;
                 if (base.DropDownStyle == ComboBoxStyle.DropDownList || string.IsNullOrEmpty(Text)) return null;
@@ -147,6 +165,14 @@ namespace Infragistics.Win.UltraWinEditors
             set
             {
                 if (value is DBNull) value = null;
+                if (DataSource != null && DataManager == null)
+                {
+                    // Not connected to its list yet: the value is chosen when the binding connects.
+                    pendingValue = value;
+                    hasPending = true;
+                    lastValue = value;
+                    return;
+                }
                 if (DataSource != null)
                 {
                     if (value == null) SelectedIndex = -1;
@@ -196,6 +222,30 @@ namespace Infragistics.Win.UltraWinEditors
             if (DataSource != null) OnBindingContextChanged(EventArgs.Empty);
         }
 
+        /// <summary>
+        /// Connecting to the list selects the value set before (or none); like the real editor's
+        /// binding this raises no ValueChanged.
+        /// </summary>
+        protected override void OnBindingContextChanged(EventArgs e)
+        {
+            connecting = true;
+            try
+            {
+                base.OnBindingContextChanged(e);
+                if (hasPending && DataManager != null)
+                {
+                    hasPending = false;
+                    if (pendingValue == null) SelectedIndex = -1;
+                    else SelectedValue = pendingValue;
+                }
+            }
+            finally
+            {
+                connecting = false;
+                lastValue = Value;
+            }
+        }
+
         protected override void OnTextChanged(EventArgs e)
         {
             base.OnTextChanged(e);
@@ -209,6 +259,7 @@ namespace Infragistics.Win.UltraWinEditors
 
         private void CheckValueChanged()
         {
+            if (connecting) return;
             object value = Value;
             if (Equals(value, lastValue)) return;
             lastValue = value;

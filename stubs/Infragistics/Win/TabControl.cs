@@ -111,7 +111,7 @@ namespace Infragistics.Win.UltraWinTabControl
 
         public int Count { get { return tabs.Count; } }
         public UltraTab this[int index] { get { return tabs[index]; } }
-        public UltraTab this[string key] { get { return tabs.Find(t => t.Key == key); } }
+        public UltraTab this[string key] { get { return tabs.Find(t => string.Equals(t.Key, key, StringComparison.OrdinalIgnoreCase)); } }
 
         public UltraTab Add() { return Add(null, null); }
         public UltraTab Add(string key) { return Add(key, key); }
@@ -179,6 +179,7 @@ namespace Infragistics.Win.UltraWinTabControl
         private UltraTab selectedTab;
         private int syncing;
         private bool initializing;
+        private bool endingInit;
 
         public event SelectedTabChangedEventHandler SelectedTabChanged;
 
@@ -197,7 +198,7 @@ namespace Infragistics.Win.UltraWinTabControl
         public DefaultableBoolean UseOsThemes { get; set; }
         public bool UseAppStyling { get; set; }
         public int MinTabWidth { get; set; }
-        public int TabPageMargins { get; set; }
+        public Infragistics.Win.Misc.Margins TabPageMargins { get; } = new Infragistics.Win.Misc.Margins();
 
         public UltraTabSharedControlsPage SharedControlsPage
         {
@@ -284,7 +285,7 @@ namespace Infragistics.Win.UltraWinTabControl
         {
             UltraTab previous = selectedTab;
             selectedTab = now;
-            OnSelectedTabChanged(new SelectedTabChangedEventArgs(now, previous));
+            if (!endingInit) OnSelectedTabChanged(new SelectedTabChangedEventArgs(now, previous));
         }
 
         protected virtual void OnSelectedTabChanged(SelectedTabChangedEventArgs e)
@@ -294,10 +295,12 @@ namespace Infragistics.Win.UltraWinTabControl
 
         public void BeginInit() { initializing = true; }
 
+        /// <summary>The selection made by initialisation raises no SelectedTabChanged.</summary>
         public void EndInit()
         {
             initializing = false;
-            SyncPages();
+            endingInit = true;
+            try { SyncPages(); } finally { endingInit = false; }
         }
 
         /// <summary>Controls collection that keeps tab pages (and the shared page) aside until their tab shows them.</summary>
@@ -321,6 +324,13 @@ namespace Infragistics.Win.UltraWinTabControl
                     return;
                 }
                 base.Add(value);
+            }
+
+            /// <summary>A page kept aside has no place among the shown children to change.</summary>
+            public override void SetChildIndex(Control child, int newIndex)
+            {
+                if (child is UltraTabPageControl && !Contains(child)) return;
+                base.SetChildIndex(child, newIndex);
             }
         }
     }

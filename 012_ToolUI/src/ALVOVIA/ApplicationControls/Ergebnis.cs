@@ -7,14 +7,17 @@ using Infragistics.Excel;
 using Infragistics.Win;
 using Infragistics.Win.UltraWinEditors;
 using Infragistics.Shared;
-using Tool_UI.ALVOVIA.Charts;
 using Tool_Core.ALVOVIA.Model.SzenarioDaten;
+using Common_Base_Calc.Types.Enums;
+using EvraRia.Collection;
+using EvraRia.Collection.Interfaces;
 
 namespace Tool_UI.ALVOVIA.ApplicationControls
 {
     /// <summary>
-    /// Results page; it holds no controls and only takes part in the shared update and validation
-    /// cycle.
+    /// Results page: the monthly health and care contributions in old age, compulsory (KVdR) and
+    /// voluntary side by side, with the income they are levied on, and the status that applies to
+    /// the client by the answers on the personal data page.
     /// </summary>
     public class Ergebnis : UIBasis
     {
@@ -24,6 +27,8 @@ namespace Tool_UI.ALVOVIA.ApplicationControls
         /// </summary>
         private bool firstStart;
         private System.ComponentModel.IContainer components;
+        private Label lblStatus;
+        private MainGrid gridErgebnis;
 
         public Ergebnis()
         {
@@ -42,6 +47,8 @@ namespace Tool_UI.ALVOVIA.ApplicationControls
 
             this.setUpdating(true);
 
+            this.fillErgebnis();
+
             this.checkValidation();
 
             this.setFirstStart(false);
@@ -57,6 +64,31 @@ namespace Tool_UI.ALVOVIA.ApplicationControls
             valSumm.setIsValid(true);
 
             return valSumm;
+        }
+
+        private void fillErgebnis()
+        {
+            ALVOVIASzenario szenario = (ALVOVIASzenario)Kunde.getSzenario();
+            szenario.berechneAlles();
+            CalcOutput pflicht = szenario.getOutputGKVPVPflichtversichert();
+            CalcOutput freiwillig = szenario.getOutputGKVPVFreiwilligVersichert();
+
+            bool istPflichtversichert = Kunde.getPerson(VIPA.VI).getSozialversicherungsdaten().isAnspruecheGesetzlicheAltersrente()
+                && Kunde.getPerson(VIPA.VI).getSozialversicherungsdaten().isErfuellungVorversicherungszeit();
+            lblStatus.Text = "Versicherungsstatus im Alter: " + (istPflichtversichert ? "pflichtversichert" : "freiwillig versichert");
+
+            IListJN<GridColumnDescription> columns = new ListJN<GridColumnDescription>();
+            columns.add(new GridColumnDescription("pro Monat", typeof(string), 260));
+            columns.add(new GridColumnDescription("pflichtversichert", typeof(decimal), 140, "C2"));
+            columns.add(new GridColumnDescription("freiwillig versichert", typeof(decimal), 140, "C2"));
+
+            IListJN<object[]> values = new ListJN<object[]>();
+            values.add(new object[] { "beitragspflichtige Einnahmen", szenario.getSumBeitragspflichtigeEinnPflicht(), szenario.getSumBeitragspflichtigeEinnFreiwillig() });
+            values.add(new object[] { "beitragsfreie Einnahmen", 0m, szenario.getSumBeitragsfreieEinnFreiwillig() });
+            values.add(new object[] { "Gesamtbeitrag KV/PV", pflicht.getGesamtbeitrag(), freiwillig.getGesamtbeitrag() });
+            values.add(new object[] { "Anteil Rentenversicherungsträger", pflicht.getAnteilRVTraeger(), freiwillig.getAnteilRVTraeger() });
+            values.add(new object[] { "Eigenanteil", pflicht.getEigenanteil(), freiwillig.getEigenanteil() });
+            gridErgebnis.setData(columns, values);
         }
 
         #region getter / setter
@@ -105,6 +137,14 @@ namespace Tool_UI.ALVOVIA.ApplicationControls
         private void InitializeComponent()
         {
             this.components = new System.ComponentModel.Container();
+            this.lblStatus = new Label();
+            this.gridErgebnis = new MainGrid();
+            this.lblStatus.Location = new Point(10, 10);
+            this.lblStatus.Size = new Size(540, 22);
+            this.gridErgebnis.Location = new Point(10, 40);
+            this.gridErgebnis.Size = new Size(545, 160);
+            this.Controls.Add(this.lblStatus);
+            this.Controls.Add(this.gridErgebnis);
             this.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font;
         }
 

@@ -234,13 +234,7 @@ namespace Tool_UI.ALVOVIA.ApplicationControls {
 			rdbVorversicherungJa.Checked = Kunde.getPerson(VIPA.VI).getSozialversicherungsdaten().isErfuellungVorversicherungszeit();
 			rdbVorversicherungNein.Checked = !Kunde.getPerson(VIPA.VI).getSozialversicherungsdaten().isErfuellungVorversicherungszeit();
 
-			// The person counts as "pflichtversichert" only if both the pension entitlement and
-			// the prior-insurance period are "ja". Any other combination shows "freiwillig
-			// versichert".
-			if (rdbAnspruchGRVJa.Checked && rdbVorversicherungJa.Checked)
-				lblErgebnis.Text = "pflichtversichert";
-			else
-				lblErgebnis.Text = "freiwillig versichert";
+			fillGUI();
 		} // protected virtual void fillKundenDaten()
 
 		
@@ -610,6 +604,13 @@ namespace Tool_UI.ALVOVIA.ApplicationControls {
 
 		private void fillGUI()
 		{
+			// The person counts as "pflichtversichert" only if both the pension entitlement and
+			// the prior-insurance period are "ja". Any other combination shows "freiwillig
+			// versichert".
+			if (rdbAnspruchGRVJa.Checked && rdbVorversicherungJa.Checked)
+				lblErgebnis.Text = "pflichtversichert";
+			else
+				lblErgebnis.Text = "freiwillig versichert";
 		}
 
 		#endregion

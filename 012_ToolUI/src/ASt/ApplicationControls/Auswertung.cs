@@ -10,7 +10,6 @@ using Common_Base_Calc.Types.Enums;
 
 using Tool_Core.ASt.Model;
 using Tool_Core.ASt.Model.SzenarioDaten;
-using Tool_Print = Tool_Print.ASt.Print;
 
 namespace Tool_UI.ASt.ApplicationControls
 {
@@ -147,17 +146,17 @@ namespace Tool_UI.ASt.ApplicationControls
                 // start and pension start, the count is cut to that year span minus one. Example:
                 // start 2020, pension 2035 gives a span of 15, so a count of 20 becomes 14; a
                 // count of exactly 15 is left as it is.
-                if (szenario.getAnzahlFondswechsel() > szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegRentenFonds().getRentenbeginnJahr().Year - szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegRentenFonds().getBeitragsbeginn().Year)
+                if (szenario.getAnzahlFondswechsel() > szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegRentenFonds().getRentenbeginnJahr().getYear() - szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegRentenFonds().getBeitragsbeginn().getYear())
                 {
-                    szenario.setAnzahlFondswechsel((szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegRentenFonds().getRentenbeginnJahr().Year - szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegRentenFonds().getBeitragsbeginn().Year) - 1);
+                    szenario.setAnzahlFondswechsel((szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegRentenFonds().getRentenbeginnJahr().getYear() - szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegRentenFonds().getBeitragsbeginn().getYear()) - 1);
                 }
             }
             else
             {
                 varInvestmentfonds = szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegAktienFonds().getProdukt();
-                if (szenario.getAnzahlFondswechsel() > szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegAktienFonds().getRentenbeginnJahr().Year - szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegAktienFonds().getBeitragsbeginn().Year)
+                if (szenario.getAnzahlFondswechsel() > szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegAktienFonds().getRentenbeginnJahr().getYear() - szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegAktienFonds().getBeitragsbeginn().getYear())
                 {
-                    szenario.setAnzahlFondswechsel((szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegAktienFonds().getRentenbeginnJahr().Year - szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegAktienFonds().getBeitragsbeginn().Year) - 1);
+                    szenario.setAnzahlFondswechsel((szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegAktienFonds().getRentenbeginnJahr().getYear() - szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegAktienFonds().getBeitragsbeginn().getYear()) - 1);
                 }
             }
             // The fund labels use the literal token <varInvestmentfonds> instead of {0}; as with
@@ -186,9 +185,9 @@ namespace Tool_UI.ASt.ApplicationControls
             base.getPrintSettingsDetailsFromGroupbox(grpInformation);
         }
 
-        private Tool_Print.TXTextGenReport getTXTextGenReport()
+        private Tool_Print.ASt.Print.TXTextGenReport getTXTextGenReport()
         {
-            return new Tool_Print.TXTextGenReport();
+            return new Tool_Print.ASt.Print.TXTextGenReport();
         }
 
         private void Beratungsdatum_Validated(object sender, EventArgs e)

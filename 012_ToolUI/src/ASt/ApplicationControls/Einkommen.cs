@@ -2,8 +2,6 @@ using System;
 using System.ComponentModel;
 using System.Windows.Forms;
 using Infragistics.Win.Misc;
-using Tool_Core.Import.EA;
-using Tool_Core.ASt.Model.Szenario;
 using Common_UI.ApplicationFrames;
 using Common_Core.Util;
 using Common_UI.ButtonControls;

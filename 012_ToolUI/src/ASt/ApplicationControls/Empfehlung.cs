@@ -6,9 +6,6 @@ using System.Drawing;
 using System.Windows.Forms;
 
 using Common_Base.Application;
-using Common_Base.Utils;
-using Common_Core.Interfaces;
-using Common_Core.Model.Kunde.Interfaces;
 using Common_UI.ApplicationFrames;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.ButtonControls;
@@ -16,7 +13,6 @@ using Tool_UI.ASt.ApplicationFrames;
 using Common_Base.Enums;
 using Tool_Core.ASt.Model.SzenarioDaten;
 using Infragistics.Win.UltraWinTabControl;
-using Tool_Core.ASt.Model.Kunde;
 using Steema.TeeChart;
 using Common_Base.Charting.ChartUtil;
 using Common_Core.Model.SzenarioDaten;
@@ -305,7 +301,7 @@ namespace Tool_UI.ASt.ApplicationControls
                     {
                         //Jahr in Klammern (11) entspricht Versicherungsende
                         int datumDesVversicherungsendes = rente.getVersorgungsweg().getVersorgungVI().getKapitalwerte().getKapitalWertVorEndSteuerabschlagAlleJahre().getAlleJahre().get(i).getJahr();
-                        double ende = rente.getVersorgungsweg().getVersorgungVI().getKapitalwerte().getKapitalwertRentenBeginnJahr();
+                        decimal ende = rente.getVersorgungsweg().getVersorgungVI().getKapitalwerte().getKapitalwertRentenBeginnJahr();
 
                         BetragDatum datum = new BetragDatum(ende, datumDesVversicherungsendes);
                         listVerlaufswerte.add(datum);

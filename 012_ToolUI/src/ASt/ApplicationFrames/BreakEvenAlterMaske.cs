@@ -115,14 +115,14 @@ namespace Tool_UI.ASt.ApplicationFrames
 			// The order of these columns must match the order of the values in each row built
 			// below.
 			IListJN<GridColumnDescription> columns = new ListJN<GridColumnDescription>();
-			columns.add(new GridColumnDescription("Jahr", typeof(int), 50, string.Empty, true, false, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Center));
-			columns.add(new GridColumnDescription("Ausgabeaufschlag", typeof(decimal), 112, "C2", true, false, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Center));
-			columns.add(new GridColumnDescription("Fondskapital", typeof(decimal), 114, "C2", true, false, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Center));
-			columns.add(new GridColumnDescription("Ausschüttung", typeof(decimal), 80, "C2", true, false, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Center));
-			columns.add(new GridColumnDescription("Steuerbelastung", typeof(decimal), 104, "C2", true, false, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Center));
-			columns.add(new GridColumnDescription("KV/PV", typeof(decimal), 70, "C2", true, false, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Center));
-			columns.add(new GridColumnDescription("Entnahme", typeof(decimal), 80, "C2", true, false, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Center));
-			columns.add(new GridColumnDescription("Nettorente " + szenario.getBreakEvenAlter().getVersorgungswegRente().getProdukt() + " pro Jahr", typeof(decimal), 197, "C2", true, false, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Center));
+			columns.add(new GridColumnDescription("Jahr", typeof(int), 50, string.Empty, true, false, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.CENTER));
+			columns.add(new GridColumnDescription("Ausgabeaufschlag", typeof(decimal), 112, "C2", true, false, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.CENTER));
+			columns.add(new GridColumnDescription("Fondskapital", typeof(decimal), 114, "C2", true, false, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.CENTER));
+			columns.add(new GridColumnDescription("Ausschüttung", typeof(decimal), 80, "C2", true, false, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.CENTER));
+			columns.add(new GridColumnDescription("Steuerbelastung", typeof(decimal), 104, "C2", true, false, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.CENTER));
+			columns.add(new GridColumnDescription("KV/PV", typeof(decimal), 70, "C2", true, false, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.CENTER));
+			columns.add(new GridColumnDescription("Entnahme", typeof(decimal), 80, "C2", true, false, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.CENTER));
+			columns.add(new GridColumnDescription("Nettorente " + szenario.getBreakEvenAlter().getVersorgungswegRente().getProdukt() + " pro Jahr", typeof(decimal), 197, "C2", true, false, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.CENTER));
 
 			IListJN<object[]> rows = new ListJN<object[]>();
 

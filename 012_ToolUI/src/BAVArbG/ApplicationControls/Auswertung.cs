@@ -1,8 +1,5 @@
 namespace Tool_UI.BAVArbG.ApplicationControls
 {
-    using Common.CoreLib;
-    using Common.Globals;
-    using Common.Print;
     using Common_UI.ApplicationControls;
     using Common_UI.CustomControls;
     using Infragistics.Win;
@@ -13,10 +10,7 @@ namespace Tool_UI.BAVArbG.ApplicationControls
     using System;
     using System.Drawing;
     using System.Windows.Forms;
-    using Tool_Core.BAVArbG.Core;
-    using Tool_Core.BAVArbG.ProductClasses;
     using Tool_Print.BAVArbG.Print;
-    using Transfer_Interface;
 
     /// <summary>
     /// Auswertung

@@ -1,15 +1,7 @@
 using System;
 using System.Windows.Forms;
 using Tool_Core;
-using Tool_Core.BAVArbG.Common;
-using Tool_Core.BAVArbG.MenueAufrufe;
-using Tool_Core.BAVArbG.Model.Input;
-using Tool_Core.BAVArbG.Model.Output;
 using Tool_Core.BAVArbG.Model.SzenarioDaten;
-using Tool_Core.BAVArbG.Tabellen;
-using Tool_UI.Base;
-using Tool_UI.Base.Controls;
-using Tool_UI.Base.OberflaechenMapper;
 
 namespace Tool_UI.BAVArbG.ApplicationFrames
 {

@@ -3,32 +3,12 @@ using System.Drawing;
 using System.Windows.Forms;
 using Infragistics.Win;
 using Common_Core.Model;
-using Common_UI.Utils;
 using Infragistics.Win.UltraWinGrid;
-using Common_UI.Print;
-using Common_UI.Print.EVAPrint;
-using Tool_UI.BAVCheck.ApplicationControls.PrintControls;
-using Tool_UI.BAVCheck.ApplicationControls.Diagrams;
-using Common_Core.Interfaces;
 using Common_UI;
-using Tool_Core.BAVCheck.Model.KundenDaten;
-using Tool_Core.BAVCheck.Calculator.Beratung.CalculatorAnalytics;
-using Common_Core.Basics;
-using Common_UI.ModelData;
-using Tool_Core.BAVCheck.Tools;
-using Tool_Core.BAVCheck.Model.SzenarioDaten.AnlageSchemata;
-using Common_UI.Message;
 using Tool_Core.BAVCheck.Model.SzenarioDaten;
-using Tool_Core.Basics;
-using Tool_Core.BAVCheck.Calculator.Beratung.CalculatorSobo;
 using Infragistics.Win.UltraWinTabControl;
-using Tool_UI.ApplicationControls.ProtokollControls;
-using Tool_Core.BAVCheck.Beratung.Protokoll.Vorschlaege;
 using Infragistics.Win.Misc;
-using Tool_Core.Tools;
 using Common_Base_Calc.Types.Enums;
-using Tool_UI.Utils;
-using Common_Base_Calc.Produkt;
 
 namespace Tool_UI.BAVCheck.ApplicationControls
 {

@@ -2,7 +2,6 @@ using System;
 using System.Windows.Forms;
 
 
-using Common_UI.Info;
 using Common_UI.ApplicationControls;
 
 using Common_Core.Util;
@@ -14,11 +13,7 @@ using Common_Core.Model.Adapter.Tariffinder;
 using Common_Core.Model.Adapter.Tariffinder.Input;
 using Common_Core.UserConfig;
 using Common_Print.Interfaces;
-using Common_Print.PrintDocumentCreator.DocumentTextGenerator;
-using Common_Core.Informations;
 using Tool_Print.BAVCheck.Print;
-using Common_Core.Report;
-using Common_Base.I18N;
 using Tool_UI.BAVCheck.Auswertung;
 using Common_Base.Application;
 using System.Drawing;

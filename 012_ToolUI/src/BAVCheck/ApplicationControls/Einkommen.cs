@@ -58,14 +58,14 @@ namespace Tool_UI.BAVCheck.ApplicationControls {
             }
             // A stored age that is not in the list leaves Value null, which the next block
             // handles.
-            this.cbRentenbeginn.Value = this.Kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.NONE);
+            this.cbRentenbeginn.Value = this.Kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.VI);
 
             // The stored age is reset to the plan maximum, then read back through the outputs, so
             // the shown value is whatever those outputs return.
             if (this.cbRentenbeginn.Value == null) {
                 //Rentenbeginn liegt außerhalb der gültigen Altersangabe und wird auf den letzten gültigen Wert gesetzt
                 this.Kunde.getInteressent().getGrunddaten().setRentenbeginnAlter(this.Kunde.getAktuellesProgramm().getMaximalesRentenbeginnalter());
-                this.cbRentenbeginn.Value = this.Kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.NONE);
+                this.cbRentenbeginn.Value = this.Kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.VI);
             }
 
         }
@@ -91,7 +91,7 @@ namespace Tool_UI.BAVCheck.ApplicationControls {
                 if(!this.Kunde.getEhegatte().getGrunddaten().isRentenbeginnGeaendert()) {
                     // The spouse takes the value read back from the outputs, not the raw combo
                     // value.
-                    this.Kunde.getEhegatte().getGrunddaten().setRentenbeginnAlter(this.Kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.NONE));
+                    this.Kunde.getEhegatte().getGrunddaten().setRentenbeginnAlter(this.Kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.VI));
                 }
             }
               

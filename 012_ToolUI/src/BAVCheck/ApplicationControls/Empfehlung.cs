@@ -6,16 +6,12 @@ using Common_Base.Config;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Collection;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Types.Enums;
 using Common_Core.Util;
-using Common_Core.Types;
 using Common_Base.Types.Charting.Interfaces;
 using Common_Base.Application;
 using Common_Base.Enums;
 using Infragistics.Win.UltraWinEditors;
 using Infragistics.Win.Misc;
-using Common_UI.ComponentCreatorClasses.Interfaces;
-using Common_UI.ComponentCreatorClasses;
 using Common_UI.ButtonControls;
 using Common_UI.CustomControls.VorsorgeProdukte;
 

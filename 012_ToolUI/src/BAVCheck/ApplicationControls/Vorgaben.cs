@@ -11,7 +11,6 @@ using Infragistics.Win.UltraWinDataSource;
 
 using System.Collections.Generic;
 
-using Common_Base.Collection.Implementation;
 
 namespace Tool_UI.BAVCheck.ApplicationControls
 {

@@ -1,11 +1,7 @@
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Basisklassen.Interfaces;
-using Common_Core.Model.Adapter.Nettoplaner;
 using Common_Core.Model.Einstellungen;
-using Common_Core.Model.Encapsulation;
-using Common_Core.Model.EntitySyncher;
 using Common_Core.Model.Kundendaten;
-using Common_Core.Model.Nettoplaner;
 using Common_Core.UserConfig;
 namespace Tool_UI.BAVGR2.Application
 {

@@ -187,7 +187,7 @@ namespace Tool_UI.BAVGR2.ApplicationControls
             + "_" + this.Kunde.getAktuellesProgramm().getProgrammName() + "_"
             + Common_Base.Application.AppContextProvider.getApplicationContext().getBerechnungsdatum().toShortDateString();
 
-          Application.DoEvents();
+          System.Windows.Forms.Application.DoEvents();
           DokumentenAnsichtDOC docView = new DokumentenAnsichtDOC("Analyse", this.TextGenerator, this.DocumentName, true, true);
 
           docView.ShowDialog(this);

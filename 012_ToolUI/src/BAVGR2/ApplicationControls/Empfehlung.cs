@@ -1,8 +1,6 @@
 using BaseUIPrint;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Kunden;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ApplicationImplementation.PrintView;
 using Infragistics.Win;
 using Infragistics.Win.UltraWinGrid;
 using Infragistics.Win.UltraWinTabControl;

@@ -2,7 +2,6 @@ using System;
 using System.Windows.Forms;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Personendaten.Interfaces;
-using Common_Base.Calculations.Helpers;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
 using Common_Base.Config;
 using Common_UI.ApplicationImplementation.Base;

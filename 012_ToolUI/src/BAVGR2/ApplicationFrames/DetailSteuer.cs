@@ -2,7 +2,6 @@ using System;
 using System.Windows.Forms;
 
 using Common_Core.Model.Adapter.BAV.Output;
-using Common_Core.Controller;
 
 namespace Tool_UI.BAVGR2.ApplicationFrames
 {

@@ -7,14 +7,7 @@ using System.Windows.Forms;
 using Infragistics.Win;
 using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinGrid;
-using Common_Core.Logic.Kundendaten;
-using BaseUI.Container.ApplicationFrames;
-using Common_Core.Logic.KundenSpeicher;
-using ToolBase.Container.ApplicationFrames;
-using ToolBase.Container;
 using System.Reflection;
-using BaseUI.Input.InputManager.Fields;
-using Common_Base.Wpf;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
 using Common_Core.Model.Kundendaten;
 using EvraRia.Collection;
@@ -26,6 +19,7 @@ using Common_Base.Enums;
 using Common_Base_Calc.Types.Personendaten.Interfaces;
 using Common_Base_Calc.Types.Personendaten.Lohndaten;
 using EvraRia.Collection.Interfaces;
+using EvraRia.Util;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.Components.Grids;
 using Common_UI.ButtonControls;
@@ -575,7 +569,7 @@ namespace Tool_UI.BAVGR2.ApplicationFrames
                 dictBAV.Add(weg, weg.getEnumTextPair().getText());
             }
 
-            columnsDescription.add(new GridColumnDescription("Bestehende bAV", typeof(Enum), 380, String.Empty, true, true, dictBAV, "bestehendeBAV", false, GridColumnDescription.TextAlignment.Left));
+            columnsDescription.add(new GridColumnDescription("Bestehende bAV", typeof(Enum), 380, String.Empty, true, true, dictBAV, "bestehendeBAV", false, GridColumnDescription.TextAlignment.LEFT));
             columnsDescription.add(new GridColumnDescription("Arbeitgeberbeitrag", typeof(decimal), 150, "C2", true, true, "arbeitgeberbeitrag", false));
             columnsDescription.add(new GridColumnDescription("Arbeitnehmerbeitrag", typeof(decimal), 150, "C2", true, true, "arbeitnehmerbeitrag", false));
             // The id column has width 0 and keeps the link between a grid row and its stored way.
@@ -591,19 +585,19 @@ namespace Tool_UI.BAVGR2.ApplicationFrames
 
 
             Dictionary<object, string> dictSteuerMerkmal = new Dictionary<object, string>();
-            foreach (SteuerMerkmal weg in SteuerMerkmal.GetValues(typeof(SteuerMerkmal)))
+            foreach (SteuerMerkmal weg in EnumUtilsJN.getEnumValues(typeof(SteuerMerkmal)))
             {
                 dictSteuerMerkmal.Add(weg, weg.getEnumTextPair().getText());
             }
 
             Dictionary<object, string> dictSVMerkmal = new Dictionary<object, string>();
-            foreach (SVMerkmal weg in SVMerkmal.GetValues(typeof(SVMerkmal)))
+            foreach (SVMerkmal weg in EnumUtilsJN.getEnumValues(typeof(SVMerkmal)))
             {
                 dictSVMerkmal.Add(weg, weg.getEnumTextPair().getText());
             }
 
             Dictionary<object, string> dictLohnMerkmal = new Dictionary<object, string>();
-            foreach (LohnGesamtMerkmal weg in LohnGesamtMerkmal.GetValues(typeof(LohnGesamtMerkmal)))
+            foreach (LohnGesamtMerkmal weg in EnumUtilsJN.getEnumValues(typeof(LohnGesamtMerkmal)))
             {
                 dictLohnMerkmal.Add(weg, weg.getEnumTextPair().getText());
             }
@@ -616,11 +610,11 @@ namespace Tool_UI.BAVGR2.ApplicationFrames
                 sonstigeBruttobezuege = "VL-Arbeitgeberbeitrag und sonstige  Brutto-Bezüge";
             }
             columnsDescription.add(new GridColumnDescription(sonstigeBruttobezuege, typeof(string), 380, String.Empty,
-                true, true, GridColumnDescription.TextAlignment.Left, "sonstigeBruttobezuege", false, GridColumnDescription.TextAlignment.Left));
+                true, true, GridColumnDescription.TextAlignment.LEFT, "sonstigeBruttobezuege", false, GridColumnDescription.TextAlignment.LEFT));
             columnsDescription.add(new GridColumnDescription("Betrag", typeof(decimal), 150, "C2", true, true, "betrag", false));
-            columnsDescription.add(new GridColumnDescription("St", typeof(Enum), 50, String.Empty, true, true, dictSteuerMerkmal, "st", false, GridColumnDescription.TextAlignment.Center));
-            columnsDescription.add(new GridColumnDescription("SV", typeof(Enum), 50, String.Empty, true, true, dictSVMerkmal, "sv", false, GridColumnDescription.TextAlignment.Center));
-            columnsDescription.add(new GridColumnDescription("GB", typeof(Enum), 50, String.Empty, true, true, dictLohnMerkmal, "gb", false, GridColumnDescription.TextAlignment.Center));
+            columnsDescription.add(new GridColumnDescription("St", typeof(Enum), 50, String.Empty, true, true, dictSteuerMerkmal, "st", false, GridColumnDescription.TextAlignment.CENTER));
+            columnsDescription.add(new GridColumnDescription("SV", typeof(Enum), 50, String.Empty, true, true, dictSVMerkmal, "sv", false, GridColumnDescription.TextAlignment.CENTER));
+            columnsDescription.add(new GridColumnDescription("GB", typeof(Enum), 50, String.Empty, true, true, dictLohnMerkmal, "gb", false, GridColumnDescription.TextAlignment.CENTER));
             columnsDescription.add(new GridColumnDescription(String.Empty, typeof(bool), 0, String.Empty, false, "generated", false));
 
             return columnsDescription;
@@ -631,15 +625,15 @@ namespace Tool_UI.BAVGR2.ApplicationFrames
             IListJN<GridColumnDescription> columnsDescription = new ListJN<GridColumnDescription>();
 
             Dictionary<object, string> dictBeAbzug = new Dictionary<object, string>();
-            foreach (NettoBeAbzugMerkmal weg in NettoBeAbzugMerkmal.GetValues(typeof(NettoBeAbzugMerkmal)))
+            foreach (NettoBeAbzugMerkmal weg in EnumUtilsJN.getEnumValues(typeof(NettoBeAbzugMerkmal)))
             {
                 dictBeAbzug.Add(weg, weg.getEnumTextPair().getText());
             }
 
             columnsDescription.add(new GridColumnDescription("Netto-Bezüge und -Abzüge", typeof(string), 380, String.Empty,
-                true, true, GridColumnDescription.TextAlignment.Left, "nettobeabzuege", false, GridColumnDescription.TextAlignment.Left));
+                true, true, GridColumnDescription.TextAlignment.LEFT, "nettobeabzuege", false, GridColumnDescription.TextAlignment.LEFT));
             columnsDescription.add(new GridColumnDescription("Betrag", typeof(decimal), 150, "C2", true, true, "betrag", false));
-            columnsDescription.add(new GridColumnDescription("Be-/Abzug", typeof(Enum), 150, String.Empty, true, true, dictBeAbzug, "beAbzug", false, GridColumnDescription.TextAlignment.Center));
+            columnsDescription.add(new GridColumnDescription("Be-/Abzug", typeof(Enum), 150, String.Empty, true, true, dictBeAbzug, "beAbzug", false, GridColumnDescription.TextAlignment.CENTER));
             columnsDescription.add(new GridColumnDescription(String.Empty, typeof(bool), 0, String.Empty,false, "generated", false));
 
             return columnsDescription;

@@ -1,15 +1,9 @@
 using System;
 using System.Windows.Forms;
-using Tool_UI.BAVGR2.Columns;
 using Common_Base_Calc.Types.Enums;
 using Common_Base.Config.Entities;
 using Common_Base.Config;
-using Common_UI.ApplicationController.EventArgs;
-using Common_Base.Text.Entities;
-using Common_Base.Print.Entities;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
-using Tool_Core.BAVGR2.Application;
-using Common_Base.Versions.Rools.Selektoren;
 
 namespace Tool_UI.BAVGR2.ApplicationFrames
 {

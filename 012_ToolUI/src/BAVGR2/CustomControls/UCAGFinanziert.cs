@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.Windows.Forms;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
 using Common_UI.Application.Interfaces;
-using Common_UI.ApplicationController.EventArgs;
 using Common_Base_Calc.Types.Enums;
 
 namespace Tool_UI.BAVGR2.CustomControls

@@ -5,7 +5,6 @@ using Common_Base.Config.Entities.Interfaces;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Adapter.BAV.Input;
 using Common_Core.Model.Kundendaten;
-using Common_Core.Model.Person;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Util;

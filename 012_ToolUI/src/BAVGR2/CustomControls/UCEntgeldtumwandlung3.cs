@@ -4,20 +4,16 @@ using System.ComponentModel;
 using System.Windows.Forms;
 using Common_Base.Config;
 using Common_Base.Config.Entities.Interfaces;
-using Common_Base.Util;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Adapter.BAV.Output;
 using Common_Core.Model.Kundendaten;
 using Common_UI.Application.Interfaces;
 using Common_UI.ApplicationFrames;
-using Common_UI.ApplicationImplementation.Interfaces;
 using Common_UI.ButtonControls;
-using Common_UI.Event;
 using Infragistics.Win;
 using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinEditors;
 using Infragistics.Win.UltraWinGrid;
-using Tool_Core.BAVGR2.Controller;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
 using Tool_UI.BAVGR2.ApplicationFrames;
 using EvraRia.Collection.Interfaces;
@@ -26,7 +22,6 @@ using EvraRia.Util;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.Components.Input;
 using Infragistics.Win.UltraWinMaskedEdit;
-using EvraRia.Format;
 
 namespace Tool_UI.BAVGR2.CustomControls
 {

@@ -1,29 +1,18 @@
 using Common_Base;
 using Common_Base.Config.Entities.Interfaces;
-using Common_Base.Hilfe;
-using Common_Base.Reflection.Util;
 using Common_Base.Types.Chart;
 using Common_Base.Types.Chart.Enums;
-using Common_Base.Types.ConfigEntity.Defaults;
-using Common_Base.Types.File.Enums;
-using Common_Base.Types.Function.Enums;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Adapter.BAV.Output;
 using Common_Core.Model.Kundendaten;
 using System;
-using Common_Core.Model.Adapter.Migration.Output;
 
-using ZaldeNor.Types.Enums;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.Components.Charting;
 using Common_UI.Delegates;
-using Common_UI.Defaults;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
 
 using ChartingFactory;
-using ChartingFactory.Implementation.Exporter;
-using ChartingFactory.Implementation.Functions;
-using ChartingFactory.Implementation.Validators;
 using ChartingFactory.Interfaces;
 using ChartingFactory.Interfaces.InputInterfaces;
 

@@ -2,13 +2,9 @@ using System;
 using System.Windows.Forms;
 using Infragistics.Win;
 using Common_UI.Components.Input;
-using Common_UI.Components.Control;
-using Common_UI.ApplicationImplementation.Settings;
 using Common_Core.Model.Adapter.BAV.Output;
 using Common_UI.ApplicationImplementation.Base;
-using Common_Core.Util.Exception;
 using Infragistics.Win.Misc;
-using Common_UI.Components.Layout;
 using Infragistics.Win.UltraWinMaskedEdit;
 
 namespace Tool_UI.BAVGR2.CustomControls

@@ -2,7 +2,6 @@ using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Adapter.BAV.Output;
 using Common_Core.Model.Kundendaten;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.Components.Others;
 using System.Windows.Forms;
 
 namespace Tool_UI.BAVGR2.CustomControls

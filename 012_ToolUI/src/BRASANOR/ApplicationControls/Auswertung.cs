@@ -8,16 +8,10 @@ using Infragistics.Win.UltraWinTabControl;
 using Infragistics.Win.UltraWinChart;
 
 using EvraRia;
-using Common_UI.Cache;
-using Common_UI.Exceptions;
-using Common_UI.Message;
-using Common_UI.Wrapper;
 
 using Common_Core.Util;
-using Common_Core.Enums.Report;
 using Common_UI.CustomControls;
 using Common_Print.Interfaces;
-using Tool_Core.Enums;
 
 namespace Tool_UI.BRASANOR.ApplicationControls
 {

@@ -2,17 +2,9 @@ using System;
 using System.Windows.Forms;
 using Infragistics.Win;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.Attributes.Business;
-using Common_UI.UserMessages;
-using EvraRia.Enums;
 using EvraRia.Util;
-using Common_UI.UserMessages.MessageTypes;
 using Common_UI.Components.Input;
 using Tool_Core.BRASANOR.Model.SzenarioDaten;
-using Tool_Core.BRASANOR.Model.SzenarioDaten.Daten.Beitraege;
-using Tool_Core.BRASANOR.Model.SzenarioDaten.Daten.Darlehensangaben;
-using Tool_Core.BRASANOR.Model.SzenarioDaten.Daten.Versicherungen;
-using Tool_Core.BRASANOR.Model.SzenarioDaten.Daten.Allgemein;
 using Tool_UI.BRASANOR.ApplicationFrames;
 
 namespace Tool_UI.BRASANOR.ApplicationControls

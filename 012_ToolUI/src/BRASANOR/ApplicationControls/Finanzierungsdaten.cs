@@ -56,7 +56,8 @@ namespace Tool_UI.BRASANOR.ApplicationControls
             // The cast assumes the customer's scenario is a BRASANORSzenario; any other type throws an
             // InvalidCastException here.
             szenario = ((BRASANORSzenario)Kunde.getSzenario());
-
+            // Term and amount follow the client's age before the loan is shown and calculated.
+            szenario.checkDarlehensbetrag();
 
             fillDarlehensAngaben();
 

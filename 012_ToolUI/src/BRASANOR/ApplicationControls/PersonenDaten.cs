@@ -7,13 +7,9 @@ using Infragistics.Win.UltraWinEditors;
 using Common_Base;
 using Common_Base.Application;
 using Common_Base.Config;
-using Common_Base_Calc.Berechnung;
-using Common_Base_Calc.Types.ConstantsTypes;
 using Common_Base_Calc.Types.Enums;
 using Common_Base.Enums;
 using Common_Base.Types;
-using Common_Base.Util;
-using Common_Base.Util.TypePair;
 
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.Util;
@@ -24,16 +20,10 @@ using EvraRia.Collection;
 using EvraRia.IO;
 using EvraRia.Util;
 
-using Tool_Core.BRASANOR.Calc.Kunde;
-using Tool_Core.BRASANOR.Model.KundenDaten;
 using Tool_Core.BRASANOR.Model.SzenarioDaten;
 
-using ZaldeNor.Rules.Validators;
-using ZaldeNor.Rules.Constraints;
-using ZaldeNor.Rules.Predefined;
 
 using Infragistics.Win.UltraWinMaskedEdit;
-using Tool_Core.BRASANOR.Model.EingabeDaten;
 
 namespace Tool_UI.BRASANOR.ApplicationControls
 {

@@ -6,7 +6,7 @@ using Common_UI.ApplicationImplementation.Base;
 using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinEditors;
 using Tool_Core.BRASANOR.Model.SzenarioDaten;
-using Tool_Core.BRASANOR.Model.SzenarioDaten.Rentenversicherung;
+using static Tool_Core.BRASANOR.Model.SzenarioDaten.Rentenversicherung;
 using Tool_Core.BRASANOR.Types.Enums;
 using Tool_UI.BRASANOR.ApplicationFrames;
 using Common_Base.Application;

@@ -6,15 +6,8 @@ using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinGrid;
 using Infragistics.Win.UltraWinEditors;
 using Infragistics.Win.UltraWinTabControl;
-using TeeChart;
-using Tool_UI.BRASANOR.ToolBase;
-using BaseUIPrint.Printing;
-using Tool_Core.Interfaces;
 using Tool_Core.BRASANOR.Model;
 using Tool_Core.BRASANOR.Model.SzenarioDaten;
-using Tool_Core.BRASANOR.Model.SzenarioDaten.BRASANOREinkommensdaten;
-using Tool_Core.BRASANOR.Model.SzenarioDaten.BRASANOREinkommensdaten.Vermoegensauszahlungen;
-using Tool_Core.Print;
 namespace Tool_UI.BRASANOR.ApplicationFrames
 {
 	/// <summary>

@@ -12,7 +12,6 @@ using EvraRia.Collection.Interfaces;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.Components.Grids;
 using Common_UI.Components.Input;
-using Common_UI.Interface;
 using Tool_Core.BRASANOR.Calc.Types;
 using Tool_Core.BRASANOR.Model.SzenarioDaten;
 
@@ -98,11 +97,11 @@ namespace Tool_UI.BRASANOR.ApplicationFrames
             IListJN<GridColumnDescription> gridKolumnsDescription = new ListJN<GridColumnDescription>();
             // The Jahr column is int and has no format string. The money columns use the "C2"
             // currency format with two decimals.
-            gridKolumnsDescription.add(new GridColumnDescription("Jahr", typeof(int), 44, string.Empty, true, false, GridColumnDescription.TextAlignment.Center));
-            gridKolumnsDescription.add(new GridColumnDescription("Tilgung", typeof(decimal), 75, "C2", true, false, GridColumnDescription.TextAlignment.Center));
-            gridKolumnsDescription.add(new GridColumnDescription("Zinsen", typeof(decimal), 76, "C2", true, false, GridColumnDescription.TextAlignment.Center));
-            gridKolumnsDescription.add(new GridColumnDescription("Steuerabzug", typeof(decimal), 92, "C2", true, false, GridColumnDescription.TextAlignment.Center));
-            gridKolumnsDescription.add(new GridColumnDescription("Nettoaufwand", typeof(decimal), 87, "C2", true, false, GridColumnDescription.TextAlignment.Center));
+            gridKolumnsDescription.add(new GridColumnDescription("Jahr", typeof(int), 44, string.Empty, true, false, GridColumnDescription.TextAlignment.CENTER));
+            gridKolumnsDescription.add(new GridColumnDescription("Tilgung", typeof(decimal), 75, "C2", true, false, GridColumnDescription.TextAlignment.CENTER));
+            gridKolumnsDescription.add(new GridColumnDescription("Zinsen", typeof(decimal), 76, "C2", true, false, GridColumnDescription.TextAlignment.CENTER));
+            gridKolumnsDescription.add(new GridColumnDescription("Steuerabzug", typeof(decimal), 92, "C2", true, false, GridColumnDescription.TextAlignment.CENTER));
+            gridKolumnsDescription.add(new GridColumnDescription("Nettoaufwand", typeof(decimal), 87, "C2", true, false, GridColumnDescription.TextAlignment.CENTER));
 
             //DATA
             IListJN<Object[]> valuesForEachJahr = new ListJN<Object[]>();
@@ -128,11 +127,11 @@ namespace Tool_UI.BRASANOR.ApplicationFrames
         private void fillGridFestDarlehen()
         {
             IListJN<GridColumnDescription> gridColumnsDescriptionDar = new ListJN<GridColumnDescription>();
-            gridColumnsDescriptionDar.add(new GridColumnDescription("Jahr", typeof(int), 36, string.Empty, true, false, GridColumnDescription.TextAlignment.Center));
-            gridColumnsDescriptionDar.add(new GridColumnDescription("Vers. Beitrag", typeof(decimal), 85, "C2", true, false, GridColumnDescription.TextAlignment.Center));
-            gridColumnsDescriptionDar.add(new GridColumnDescription("Zinsen", typeof(decimal), 85, "C2", true, false, GridColumnDescription.TextAlignment.Center));
-            gridColumnsDescriptionDar.add(new GridColumnDescription("Steuerabzug", typeof(decimal), 85, "C2", true, false, GridColumnDescription.TextAlignment.Center));
-            gridColumnsDescriptionDar.add(new GridColumnDescription("Nettoaufwand", typeof(decimal), 85, "C2", true, false, GridColumnDescription.TextAlignment.Center));
+            gridColumnsDescriptionDar.add(new GridColumnDescription("Jahr", typeof(int), 36, string.Empty, true, false, GridColumnDescription.TextAlignment.CENTER));
+            gridColumnsDescriptionDar.add(new GridColumnDescription("Vers. Beitrag", typeof(decimal), 85, "C2", true, false, GridColumnDescription.TextAlignment.CENTER));
+            gridColumnsDescriptionDar.add(new GridColumnDescription("Zinsen", typeof(decimal), 85, "C2", true, false, GridColumnDescription.TextAlignment.CENTER));
+            gridColumnsDescriptionDar.add(new GridColumnDescription("Steuerabzug", typeof(decimal), 85, "C2", true, false, GridColumnDescription.TextAlignment.CENTER));
+            gridColumnsDescriptionDar.add(new GridColumnDescription("Nettoaufwand", typeof(decimal), 85, "C2", true, false, GridColumnDescription.TextAlignment.CENTER));
             //Auswertung Titel
             string nameForMinOrMehrraufwand = "Minderaufwand (+)";
             // The header of the last column is chosen once from the two overall net-cost totals,
@@ -142,7 +141,7 @@ namespace Tool_UI.BRASANOR.ApplicationFrames
             {
                 nameForMinOrMehrraufwand = "Mehraufwand (-)";
             }
-            gridColumnsDescriptionDar.add(new GridColumnDescription(nameForMinOrMehrraufwand, typeof(decimal), 110, "C2", true, false, GridColumnDescription.TextAlignment.Center));
+            gridColumnsDescriptionDar.add(new GridColumnDescription(nameForMinOrMehrraufwand, typeof(decimal), 110, "C2", true, false, GridColumnDescription.TextAlignment.CENTER));
 
             //DATA
             IListJN<Object[]> valuesForEachJahr = new ListJN<Object[]>();

@@ -3,9 +3,7 @@ using Tool_Core.BRINONO.Model;
 using Common_Base.Application;
 using Common_Base.Config;
 using Common_Base_Calc.Types.Enums;
-using Common_Print.Factories;
 using Common_UI;
-using Common_UI.Controls;
 using EvraRia.Util;
 using Common_Core.UserConfig;
 using Common_Print;
@@ -21,23 +19,12 @@ using Common_Core.Model.SzenarioDaten;
 using Common_Core.Model.Adapter.Tariffinder;
 using ZaldeNor.Tariffinder.Input;
 using Common_Core.Model.Adapter.Tariffinder.Input;
-using ZaldeNor.Tariffinder.Dao;
-using ChartingFactory.Charting;
 using System.Collections.Generic;
 using Common_UI.ApplicationControls;
-using Tool_UI.Common.ApplicationControls;
 using Infragistics.Win.UltraWinTabControl;
-using Tool_Print.BRINONO.TXTextControl;
-using Tool_Print.BRINONO.Print.GenDaten;
-using Tool_Print.BRINONO.Print.WorkingDocuments;
-using Common_Print.Help.TXTextControl.Factories;
-using Tool_Print.BRINONO.Layout;
 using TXTextControl;
 using ZaldeNor;
-using Common_Base.Application.Extension;
 using Common_Base_Calc.Types;
-using Common_Base_Calc.Interface.Logiken;
-using Common_Core.Model.SzenarioDaten.Versicherungsbeitrag.Strategy;
 
 namespace Tool_UI.BRINONO.ApplicationControls
 {

@@ -6,11 +6,8 @@ namespace Tool_UI.BRINONO.ApplicationControls
     using Common_Base;
     using Common_Base.Application;
     using Common_Base_Calc.Types.Enums;
-    using Common_Core.Model.Databases;
-    using Common_Core.Model.Person;
     using Common_Core.Model.SzenarioDaten;
     using Common_Core.Module;
-    using Common_Core.Shared.Globals;
     using Common_UI.ApplicationFrames;
     using Common_UI.ApplicationFrames.Zusatzinformationen;
     using Common_UI.ApplicationImplementation.Base;
@@ -263,7 +260,7 @@ namespace Tool_UI.BRINONO.ApplicationControls
 
         private void cbRentenbeginn_SelectedIndexChanged(object sender, EventArgs e)
         {
-            Grunddaten personGD = this.Kunde.getInteressent().getGrunddaten();
+            Common_Base_Calc.Types.Personendaten.Interfaces.IGrunddaten personGD = this.Kunde.getInteressent().getGrunddaten();
             // The cast fails if the combo box has no value, for example when its item list is
             // empty.
             personGD.setRentenbeginnAlter((int)this.cbRentenbeginn.Value);

@@ -22,10 +22,8 @@ using EvraRia.Collection.Interfaces;
 using EvraRia.Util;
 using Common_Base.Charting;
 using Steema.TeeChart;
-using Steema.TeeChart.Tools;
 using Common_UI.ApplicationFrames;
 using Common_Core.Model;
-using Infragistics.Documents.Excel;
 using Common_UI.Components.Grids;
 using Common_Core.Model.SzenarioDaten;
 using Common_Print.TextGenerators;
@@ -118,7 +116,7 @@ namespace Tool_UI.BRINONO.ApplicationControls
             else
             {
                 this.ultraTabControl1.Tabs["uTabLuecke"].Visible = true;
-                chartVersorgungsluecke.Chart = ChartUtil.ChartFactory.createVersorgungslueckeChart(outputVersorgungslueck.getAltersversorgungsLuecke(), outputVersorgungslueck.getAltersDeckungBestehendeVersorgung(), outputVersorgungslueck.getAltersUeberversorgungBestehendeVersorgung(), true, outputVersorgungslueck.isHatAltersversorgungsLuecke(), outputVersorgungslueck.isHatAltersDeckungBestehendeVersorgung(), outputVersorgungslueck.isHatAltersUeberversorgungBestehendeVersorgung());
+                chartVersorgungsluecke.Chart = Common_Base.Charting.ChartUtil.ChartFactory.createVersorgungslueckeChart(outputVersorgungslueck.getAltersversorgungsLuecke(), outputVersorgungslueck.getAltersDeckungBestehendeVersorgung(), outputVersorgungslueck.getAltersUeberversorgungBestehendeVersorgung(), true, outputVersorgungslueck.isHatAltersversorgungsLuecke(), outputVersorgungslueck.isHatAltersDeckungBestehendeVersorgung(), outputVersorgungslueck.isHatAltersUeberversorgungBestehendeVersorgung());
                 chartVersorgungsluecke.Chart.Legend.Alignment = LegendAlignments.Bottom;
                 chartVersorgungsluecke.Refresh();
             }

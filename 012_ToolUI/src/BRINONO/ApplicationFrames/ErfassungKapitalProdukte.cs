@@ -5,8 +5,6 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using Common_Base.Application;
-using Common_Base.Application.MandantSpecific;
-using Common_Core.Component;
 using Common_Core.Model.Basisdaten.AssetAllocations;
 using EvraRia.Util;
 using Common_UI.ApplicationFrames;

@@ -3,17 +3,11 @@ using System;
 using System.Windows.Forms;
 
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ApplicationImplementation.Masken;
 using Common_UI.Components.Input;
 
-using Common_Core.Extensions;
-using Common_Core.Model.SzenarioDaten.AktuellePlanung;
 using Common_Core.Model.SzenarioDaten.Ruhestandsbedarf;
 
-using Common_Core.Enumerations;
-using Common_Core.Enumerations.Ruhestandbedarf;
 using Common_Core.Model.SzenarioDaten;
-using Common_UI.ApplicationImplementation.Desktop;
 
 
 namespace Tool_UI.BRINONO.ApplicationFrames {

@@ -5,27 +5,14 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 
-using Common_Core.DBAccess;
-using Common_Core.Info;
-using Common_Core.DBAccess.WWerte;
 using Common_Base;
-using Common_Base.DBFelder;
-using Common_Base.Interfaces;
 using Common_UI;
 using Common_Core.Module;
-using Tool_Core.KFZAllg;
 
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ProductData;
-using Common_Base.UIFelder;
 
-using Kernel;
 using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinEditors;
-using Tool_Core.Kunde.Szenario.Modul;
-using Common_Core.StaticFunctions;
-using Tool_UI.GenericStaticFunctions;
-using Common_Core.DBAccess.Z_Wert;
 
 #endregion Using Directives
 

@@ -6,68 +6,20 @@ using Infragistics.Win.UltraWinGrid;
 using Common_UI.Components.Grids;
 using Common_UI.Application.Interfaces;
 using Common_Base.Application;
-using Common_Base.Ressources;
 using Common_Base_Calc.Types.Enums;
 using Common_Base;
-using Common_Base_Calc.Application.Interfaces;
 using Common_UI.ApplicationImplementation.Base;
 using Tool_UI.BRINONO.ApplicationFrames;
-using Common_Base.Utilities;
-using Common_UI.UtilFrames.UI;
 using EvraRia.Collection.Interfaces;
 using Common_Core.Basisklassen;
-using ZaldeNor.BRINONO;
 using Common_Core.Util;
-using Common_Base_Calc.Application;
 using EvraRia.Collection;
-using Common_Core.Model.Advisor;
 using Common_Core.Model.Basisdaten;
-using Common_Core.Model.Basisdaten.FondsPortfolio;
-using Common_Core.Model.Basisdaten.Grunddaten;
-using Common_Core.Model.Basisdaten.Produktklassen;
-using Common_Core.Model.Basisdaten.Produktklassen.Interfaces;
-using Common_Core.Model.Basisdaten.Produktklassen.Produkte;
-using Common_Core.Model.Basisdaten.Produktklassen.Versorgungswege;
-using Common_Core.Model.Basisdaten.Risiko.Interfaces;
-using Common_Core.Model.Basisdaten.Risiko.Risiken;
-using Common_Core.Model.Basisdaten.Rollen;
-using Common_Core.Model.Basisdaten.Stammdaten;
-using Common_Core.Model.Comparables;
-using Common_Core.Model.Kunde;
-using Common_Core.Model.Kunde.AnlagewuenscheBRINONO;
-using Common_Core.Model.Kunde.Interfaces;
-using Common_Core.Model.Szenario;
 using Common_Core.Model.SzenarioDaten;
-using Common_Core.Model.SzenarioDaten.Versorgungsluecken;
-using Tool_UI.BRINONO.ApplicationFrames.Uebergangsberatung;
-using Common_Core.Model.Basisdaten.OptimalReport;
-using Common_Core.Model.Basisdaten.Videoberatung;
 using EvraRia.Util;
 using Common_Core.Model.Basisdaten.AssetAllocations;
-using Common_Core.Model.Kunde.Interviewzusatzdaten;
-using Common_Core.Model.SzenarioDaten.Versorgungsluecken.CashFlow.CfDUeberschuss;
-using Common_Core.Model.SzenarioDaten.Versorgungsluecken.CashFlow.CfDBanksparplan;
-using Common_Core.Model.SzenarioDaten.Versorgungsluecken.CashFlow.CfDRenteFondsAufBankenkonto;
-using Common_Core.Model.SzenarioDaten.Versorgungsluecken.CashFlow.CfDApartForm;
-using Common_Core.Model.SzenarioDaten.Versorgungsluecken.CashFlow.CfDKapitalEinmalanlagenFondsKLV;
-using Common_Core.Model.SzenarioDaten.Versorgungsluecken.CashFlow.CfDKapitalEinzelanlagenWPOpFoAnI;
-using Common_Core.Model.SzenarioDaten.Versorgungsluecken.CashFlow.CfDKapitalNichtVersorgungsfaehigeFFBoSoAnI;
-using Common_Core.Model.SzenarioDaten.Versorgungsluecken.CashFlow.CfDKapitalNichtVersorgungsfaehigeKLV;
-using Common_Core.Model.SzenarioDaten.Versorgungsluecken.CashFlow.CfDKapitalVPAns;
-using Common_Core.Model.SzenarioDaten.Versorgungsluecken.CashFlow.CfDRestschuld;
-using Common_Core.Model.SzenarioDaten.Versorgungsluecken.CashFlow.CfDRenteFondsUeberKapital;
-using Common_Core.Model.SzenarioDaten.Versorgungsluecken.CashFlow.CfDRenteKlV;
-using Common_Core.Model.SzenarioDaten.Versorgungsluecken.CashFlow.CfDRenteWPOpFoAnI;
-using Common_Core.Model.SzenarioDaten.Versorgungsluecken.CashFlow.CfDRenteSofortLV;
-using ZaldeNor.Versorgungsluecke.CashFlowDarstellungslogik;
-using Common_Print.Components.FlexReport;
 using Common_Print;
-using Common_UI.UtilFrames;
-using BaseUIPrint.Base;
 using System.Drawing.Printing;
-using EvraRia.Pattern;
-using Common_Core.Model.Kunde.Finanzplanung;
-using Tool_Core.Util;
 
 namespace Tool_UI.BRINONO.CustomControls
 {
@@ -175,9 +127,9 @@ namespace Tool_UI.BRINONO.CustomControls
       // Without a customer the pension headers carry no year.
       if(Kunde != null)
       {
-        bruttorenten = "Bruttorente\np.M. " + Kunde.getGrunddatenOutputs().getRentenbeginnDatum().getYear();
+        bruttorenten = "Bruttorente\np.M. " + Kunde.getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear();
 
-        nettorenten = "Nettorente\np.M. " + Kunde.getGrunddatenOutputs().getRentenbeginnDatum().getYear();
+        nettorenten = "Nettorente\np.M. " + Kunde.getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear();
       }
       bool isAssetallocationEditable = true;
       bool isOverrideassetallocationEditable = false;
@@ -278,7 +230,7 @@ namespace Tool_UI.BRINONO.CustomControls
         if (umsetzung == true) 
         {
           beitrag = this.empfehlung.getSummeIstBeitragKapitalprodukteAktuellesJahr();
-          int rentenbeginnjahr = this.empfehlung.getVersorgungsWegAktienFonds().getRentenbeginnJahr();
+          DateTimeJN rentenbeginnjahr = this.empfehlung.getVersorgungsWegAktienFonds().getRentenbeginnJahr();
 
           // In implementation mode no current asset is passed (null) and the flag after the
           // user-changed state is false; the recommended branch passes the asset built from the
@@ -295,7 +247,7 @@ namespace Tool_UI.BRINONO.CustomControls
           asset.setAnteilOffeneImmobilienfonds(this.empfehlung.getVersorgungsWegImmobilienFonds().getAssetAllocation());
           asset.setAnteilLebensversicherung(this.empfehlung.getVersorgungsWegKlassischeLebensversicherung().getAssetAllocation());
           beitrag = empfehlung.getSummeBeitragKapitalprodukteAktuellesJahr();
-          int rentenbeginnjahr = this.empfehlung.getVersorgungsWegAktienFonds().getRentenbeginnJahr();
+          DateTimeJN rentenbeginnjahr = this.empfehlung.getVersorgungsWegAktienFonds().getRentenbeginnJahr();
           
 
           frmKapitalprodukt = new ErfassungKapitalProdukte(beitrag, beitragsdynamik, this.empfehlung.getVersorgungsWegAktienFonds().getBeitragsZahlungsdauer(), asset, soll, this.empfehlung.isAssetAllocationDurchBenutzerGeaendert(), true, rentenbeginnjahr, this.empfehlung.getVersorgungsWegAktienFonds().isBeitragsZahlungsdauerKuerzen());

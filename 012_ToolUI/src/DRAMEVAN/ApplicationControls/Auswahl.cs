@@ -1,7 +1,6 @@
 namespace Tool_UI.DRAMEVAN.ApplicationControls
 {
 
-    using Common_UI.ApplicationControlsExt;
 
     using Infragistics.Win.Misc;
     using Infragistics.Win.UltraWinEditors;

@@ -83,18 +83,18 @@ namespace Tool_UI.DRAMEVAN.ApplicationControls
         {
             IListJN<GridColumnDescription> columnInfo = new ListJN<GridColumnDescription>();
 
-            columnInfo.add(new GridColumnDescription("Jahr", typeof(int), 44, string.Empty, true, GridColumnDescription.TextAlignment.Right,
-                null, false, GridColumnDescription.TextAlignment.Left));
+            columnInfo.add(new GridColumnDescription("Jahr", typeof(int), 44, string.Empty, true, GridColumnDescription.TextAlignment.RIGHT,
+                null, false, GridColumnDescription.TextAlignment.LEFT));
 
             // "C2" formats amounts as currency with two decimals using the current culture.
-            columnInfo.add(new GridColumnDescription("Rentenbedarf", typeof(decimal), 92, "C2", true, GridColumnDescription.TextAlignment.Right,
-                null, false, GridColumnDescription.TextAlignment.Left));
-            columnInfo.add(new GridColumnDescription("Deckung mit bestehender Nettoversorgung", typeof(decimal), 243, "C2", true, GridColumnDescription.TextAlignment.Right,
-                null, false, GridColumnDescription.TextAlignment.Left));
-            columnInfo.add(new GridColumnDescription("bestehende Nettoüberversorgung", typeof(decimal), 263, "C2", true, GridColumnDescription.TextAlignment.Right,
-                null, false, GridColumnDescription.TextAlignment.Left));
-            columnInfo.add(new GridColumnDescription("Versorgungslücke", typeof(decimal), 114, "C2", true, GridColumnDescription.TextAlignment.Right,
-                null, false, GridColumnDescription.TextAlignment.Left));
+            columnInfo.add(new GridColumnDescription("Rentenbedarf", typeof(decimal), 92, "C2", true, GridColumnDescription.TextAlignment.RIGHT,
+                null, false, GridColumnDescription.TextAlignment.LEFT));
+            columnInfo.add(new GridColumnDescription("Deckung mit bestehender Nettoversorgung", typeof(decimal), 243, "C2", true, GridColumnDescription.TextAlignment.RIGHT,
+                null, false, GridColumnDescription.TextAlignment.LEFT));
+            columnInfo.add(new GridColumnDescription("bestehende Nettoüberversorgung", typeof(decimal), 263, "C2", true, GridColumnDescription.TextAlignment.RIGHT,
+                null, false, GridColumnDescription.TextAlignment.LEFT));
+            columnInfo.add(new GridColumnDescription("Versorgungslücke", typeof(decimal), 114, "C2", true, GridColumnDescription.TextAlignment.RIGHT,
+                null, false, GridColumnDescription.TextAlignment.LEFT));
 
             IListJN<object[]> data = new ListJN<object[]>();
 

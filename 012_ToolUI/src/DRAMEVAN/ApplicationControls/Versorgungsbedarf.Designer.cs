@@ -8,7 +8,6 @@ using Infragistics.Win.UltraWinEditors;
 using Infragistics.Win.Misc;
 using Common_UI.Components.Input;
 using Common_UI.ButtonControls;
-using Common_UI.Grids;
 using Common_Base.Application;
 using Common_Base.Config;
 using Common_Core.Model.SzenarioDaten;
@@ -19,7 +18,6 @@ using Common_Base_Calc.Types.Enums;
 
 using ZaldeNor.Steuer.Input.Kernparameter;
 using Common_UI.ApplicationFrames;
-using ChartSpace;
 
 
 

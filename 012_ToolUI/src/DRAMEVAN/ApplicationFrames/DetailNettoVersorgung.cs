@@ -3,39 +3,24 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using ZaldeNor.Steuer.Input;
-using ZaldeNor.Steuer.InputOutputCalculator;
 using Common_Base;
 using Common_Base.Application;
-using Common_Base.Calculation;
 using Common_Base.Enums;
 using Common_Base_Calc.Types.Enums;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.Calculation;
 using Common_UI.Components;
 using Common_UI.Components.Grids;
-using Common_UI.Validation;
 using Infragistics.Win.UltraWinChart;
 using Infragistics.Win.UltraWinGrid;
-using Infragistics.Win.UltraWinToolTip;
-using Infragistics.Win.Printing;
-using Tool_UI.Util;
-using Tool_UI.DRAMEVAN.ApplicationFrames.Common;
-using Common_UI.ApplicationImplementation.Util.Export;
 using Common_Core.Model.Personendaten;
-using Tool_Core.VersUIAnzeige;
 using Common_Core.Model.Personendaten.Versorgungssituation;
-using Tool_Core.Derived;
 using Common_Core;
 using Common_Core.Module;
 using Common_Core.Util;
-using Tool_Core.Util;
-using Common_UI.ApplicationImplementation.Print;
 using Common_Core.Model.Adapter.Steuer;
-using ZaldeNor.Util;
 using Common_Base.Types;
-using Common_Base.Types.Enums;
 using Common_UI.ApplicationImplementation;
 
 namespace Tool_UI.DRAMEVAN.ApplicationFrames
@@ -131,12 +116,12 @@ namespace Tool_UI.DRAMEVAN.ApplicationFrames
 
             IListJN<GridColumnDescription> columnList = new ListJN<GridColumnDescription>();
 
-            columnList.add(new GridColumnDescription("Art", typeof(string), 133, string.Empty, true, GridColumnDescription.TextAlignment.Left, null, false, GridColumnDescription.TextAlignment.Left));
-            columnList.add(new GridColumnDescription("Bezeichnung", typeof(string), 134, string.Empty, true, GridColumnDescription.TextAlignment.Left, null, false, GridColumnDescription.TextAlignment.Left));
+            columnList.add(new GridColumnDescription("Art", typeof(string), 133, string.Empty, true, GridColumnDescription.TextAlignment.LEFT, null, false, GridColumnDescription.TextAlignment.LEFT));
+            columnList.add(new GridColumnDescription("Bezeichnung", typeof(string), 134, string.Empty, true, GridColumnDescription.TextAlignment.LEFT, null, false, GridColumnDescription.TextAlignment.LEFT));
             columnList.add(new GridColumnDescription("Kapitalleistung", typeof(decimal), 86, "C2", true, null, false));
             columnList.add(new GridColumnDescription("Kapital zu Rentenbeginn", typeof(decimal), 139, "C2", true, null, false));
             columnList.add(new GridColumnDescription("Rente pro Monat", typeof(decimal), 97, "C2", true, null, false));
-            columnList.add(new GridColumnDescription("Zuordnung", typeof(string), 66, string.Empty, true, GridColumnDescription.TextAlignment.Left, null, false, GridColumnDescription.TextAlignment.Left));
+            columnList.add(new GridColumnDescription("Zuordnung", typeof(string), 66, string.Empty, true, GridColumnDescription.TextAlignment.LEFT, null, false, GridColumnDescription.TextAlignment.LEFT));
 
             IListJN<Object[]> rows = new ListJN<object[]>();
 

@@ -83,7 +83,7 @@ namespace Tool_UI.DRAMEVAN.ApplicationFrames
 			new Kapitalverrentung(base.Kunde).ShowDialog();
 			// Marked dirty whatever the annuity dialog returned, because it may have changed the
 			// client's data; the tabs are then rebuilt from the model.
-			base.Kunde.getBerechnungsparameter().setDirty(dirty: true);
+			base.Kunde.getBerechnungsparameter().setDirty(true);
 			fillGUI();
 		}
 

@@ -12,7 +12,6 @@ using Common_UI;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.ButtonControls;
 using Common_UI.Interfaces;
-using Tool_Core.ELLEREL.Common;
 using Tool_Core.ELLEREL.Model.SzenarioDaten;
 using Tool_Core.ELLEREL.Types;
 using Common_Base_Calc.Types.Enums;
@@ -51,6 +50,7 @@ namespace Tool_UI.ELLEREL.ApplicationControls {
         protected Infragistics.Win.Misc.UltraLabel lblAusfinanzierungsfaktorNK;
         public Common_UI.ButtonControls.DetailButton btnDetailHoechstbeitragBasisversorgung;
         public Common_UI.ButtonControls.DetailButton detailButtonProduktanalysen;
+        public Common_UI.ButtonControls.DetailButton detailButtonBeitraegeAnsparphase;
         protected Common_UI.ButtonControls.CalcButton btnVerzoegerteAusfinanzierung;
         protected Common_UI.ButtonControls.InfoButton btnInfoAusfinanzierung;
 
@@ -80,6 +80,7 @@ namespace Tool_UI.ELLEREL.ApplicationControls {
             this.lblJahresBruttoVI = new Infragistics.Win.Misc.UltraLabel();
             this.groupBox1 = new Infragistics.Win.Misc.UltraGroupBox();
             this.detailButtonProduktanalysen = new Common_UI.ButtonControls.DetailButton();
+            this.detailButtonBeitraegeAnsparphase = new Common_UI.ButtonControls.DetailButton();
             this.btnDetailHoechstbeitragBasisversorgung = new Common_UI.ButtonControls.DetailButton();
             this.neSummeSteuerersparnis = new Common_UI.Components.Input.CurrencyInput();
             this.label8 = new Infragistics.Win.Misc.UltraLabel();
@@ -207,6 +208,7 @@ namespace Tool_UI.ELLEREL.ApplicationControls {
             // groupBox1
             // 
             this.groupBox1.Controls.Add(this.detailButtonProduktanalysen);
+            this.groupBox1.Controls.Add(this.detailButtonBeitraegeAnsparphase);
             this.groupBox1.Controls.Add(this.btnDetailHoechstbeitragBasisversorgung);
             this.groupBox1.Controls.Add(this.neSummeSteuerersparnis);
             this.groupBox1.Controls.Add(this.label8);
@@ -241,6 +243,16 @@ namespace Tool_UI.ELLEREL.ApplicationControls {
             this.detailButtonProduktanalysen.TabStop = false;
             this.detailButtonProduktanalysen.Tag = "detailButton";
             this.detailButtonProduktanalysen.Click += new System.EventHandler(this.detailButtonProduktanalysen_Click);
+            // 
+            // detailButtonBeitraegeAnsparphase
+            // 
+            this.detailButtonBeitraegeAnsparphase.Anchor = ((System.Windows.Forms.AnchorStyles)((System.Windows.Forms.AnchorStyles.Top | System.Windows.Forms.AnchorStyles.Right)));
+            this.detailButtonBeitraegeAnsparphase.Location = new System.Drawing.Point(518, 168);
+            this.detailButtonBeitraegeAnsparphase.Name = "detailButtonBeitraegeAnsparphase";
+            this.detailButtonBeitraegeAnsparphase.Size = new System.Drawing.Size(22, 22);
+            this.detailButtonBeitraegeAnsparphase.TabStop = false;
+            this.detailButtonBeitraegeAnsparphase.Tag = "detailButton";
+            this.detailButtonBeitraegeAnsparphase.Click += new System.EventHandler(this.detailButtonBeitraegeAnsparphase_Click);
             // 
             // btnDetailHoechstbeitragBasisversorgung
             // 

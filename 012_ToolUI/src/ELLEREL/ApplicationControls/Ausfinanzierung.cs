@@ -1,7 +1,6 @@
 using System;
 using System.Collections.Generic;
 using Infragistics.Win.Misc;
-using Tool_Core.ELLEREL.Common;
 using Tool_Core.ELLEREL.Model.SzenarioDaten;
 using Tool_Core.ELLEREL.Types;
 using Common_Base.Enums;
@@ -20,6 +19,7 @@ using EvraRia.Collection.Interfaces;
 
 
 namespace Tool_UI.ELLEREL.ApplicationControls {
+    using Beitragsvorgabe = Tool_Core.ELLEREL.Types.Beitragsvorgabe;
     public partial class Ausfinanzierung : UIBasis {
 
         private ELLERELSzenario szenario;
@@ -161,7 +161,7 @@ namespace Tool_UI.ELLEREL.ApplicationControls {
         }
 
         private void btnDetailHoechstbeitragBasisversorgung_Click(object sender, EventArgs e) {
-            var infHH = new InfoBasisrenteHoechstBeitrag((VersorgungswegRente)this.szenario.getELLERELDaten().getBasisrenteELLEREL(), "InfoKuerzungsbetrag", true, string.Empty);
+            var infHH = new InfoBasisrenteHoechstBeitragELLEREL((VersorgungswegRente)this.szenario.getELLERELDaten().getBasisrenteELLEREL(), "InfoKuerzungsbetrag", true);
             infHH.ShowDialog();
         }
 
@@ -212,6 +212,15 @@ namespace Tool_UI.ELLEREL.ApplicationControls {
             detailAnalyse.ShowDialog(this);
             // A form shown with ShowDialog is not disposed when it closes, so it is disposed here.
             detailAnalyse.Dispose();
+        }
+
+        /// <summary>
+        /// The contributions, tax savings and subsidy of the Basisrente year by year up to the
+        /// pension start, behind the tax saving shown on this screen.
+        /// </summary>
+        private void detailButtonBeitraegeAnsparphase_Click(object sender, EventArgs e)
+        {
+            new InfoBeitraegeAnsparphase().ShowDialog(this);
         }
 
         private void btnInfoAusfinanzierung_Click(object sender, EventArgs e)

@@ -3,28 +3,19 @@ using System.Drawing;
 using System.Windows.Forms;
 using System.ComponentModel;
 using Infragistics.Win.Misc;
-using Infragistics.Win.UltraWinToolbars;
 using Common_Print;
 using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
-using Tool_Core.ELLEREL.Types.Enums;
 using Infragistics.Win;
 using Common_Base_Calc.Types;
-using Common_Core.ApplicationModel;
 using Common_Core.Util;
 using System.Runtime.CompilerServices;
 using ChartingFactory;
-using ChartingFactory.Enums;
 using Common_Print.Interfaces;
-using Common_Base.Util;
 using System.Resources;
 using Common_Base_Calc;
-using Common_Core.Journal;
 using Infragistics.Win.UltraWinEditors;
 using Infragistics.Win.UltraWinGrid;
-using Common_Print.Productize;
-using Tool_Print.ELLEREL.Elements;
-using Tool_Core.Print.Elements;
 
 namespace Tool_UI.ELLEREL.ApplicationControls
 {
@@ -59,7 +50,7 @@ namespace Tool_UI.ELLEREL.ApplicationControls
             this.DocumentName = Kunde.getInteressent().getName() + "_" + Kunde.getInteressent().getVorname() + "Nebenkosten-Rechner";
             TextGenerator = getTXTextGenReport();
 
-            Beratungsdatum.Value = AppContextProvider.getApplicationContext().getBerechnungsdatum();
+            Beratungsdatum.Value = AppContextProvider.getApplicationContext().getBerechnungsdatum().getDateTime();
             // Compares calendar years only, so a start in January two years on counts as two years
             // away even if fewer months remain; whole years stay whole, e.g. 2025 minus 2023 gives
             // 2 and enables the option.

@@ -4,23 +4,13 @@ using System.Drawing;
 using System.Windows.Forms;
 using Common_Base.Charting.PieChart3D;
 using Common_Base.Config.Entities.Interfaces;
-using Common_Base.UtilityClasses;
-using Common_Base.Modell.Expressions;
-using Common_Base.Modell.Types;
-using Common_Base.Modell.Vertrag.Grunddaten;
-using Common_Base.UserControls;
 using Common_Core.Model.SzenarioDaten;
 using Common_UI.ApplicationFrames;
 using Common_UI.ApplicationImplementation.Base;
 using Tool_Core.FPR.Model.SzenarioDaten;
-using Common_Base.Charting.PieChart;
-using Common_Base.Beratungsprozess;
 using Infragistics.UltraChart.Data;
-using Common_Base.Modell.SzenarioLogik;
 using Common_Base_Calc.Types.Enums;
-using Common_UI.Properties;
 using Common_Base.Application;
-using Common_UI.Utility;
 using Tool_UI.FPR.CustomControls;
 
 namespace Tool_UI.FPR.ApplicationControls

@@ -4,7 +4,6 @@ using System.Windows.Forms;
 using Tool_Core.FPR;
 using Tool_Core.FPR.Model;
 using Common_UI.Components;
-using Common_UI.Components.GridManager;
 using Tool_Core.FPR.Model.SzenarioDaten;
 
 namespace Tool_UI.FPR.ApplicationControls

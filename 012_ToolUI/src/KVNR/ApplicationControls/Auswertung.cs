@@ -1,8 +1,5 @@
 using System;
 using Common_UI.ApplicationImplementation.Base;
-using Common_Base.Calculation;
-using Tool_Core.KVNR.Model.Szenario;
-using Common_UI.ApplicationImplementation.Interfaces;
 using Infragistics.Win.UltraWinTabControl;
 using Tool_Print.KVNR.Print;
 using Tool_Core.KVNR.Model.SzenarioDaten;
@@ -38,7 +35,7 @@ namespace Tool_UI.KVNR.ApplicationControls
         {
             // Lets pending window messages run before the base initialisation; other handlers can
             // fire here.
-            Application.DoEvents();
+            System.Windows.Forms.Application.DoEvents();
             base.initAuswertung();
         }
 

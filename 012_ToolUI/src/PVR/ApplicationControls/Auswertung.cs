@@ -1,15 +1,8 @@
 using System.Windows.Forms;
 using Common_Base.Application;
-using Tool_Core.PVR.Constants;
-using Tool_Core.PVR.CoreData;
-using Tool_Core.PVR.ViewModel;
-using Common_UI.ComponentUtil;
-using Tool_Core.Parameter.Model;
 using System;
-using Common_Print.Beratungsprotokoll;
 using Tool_Print.PVR.Print;
 using Common_Print.Interfaces;
-using Tool_Core.PVR.ViewModel.Base;
 using EvraRia.Util;
 
 namespace Tool_UI.PVR.ApplicationControls

@@ -3,9 +3,6 @@ using System.Windows.Forms;
 
 using Common_Base.Config;
 using Common_Base.Application;
-using Common_Core.Types;
-using Common_UI.Dokument;
-using Common_UI.Dokument.Preview.ApplicationControls;
 using Common_Base_Calc.Types.Enums;
 using Common_Print.Interfaces;
 using EvraRia.Util;

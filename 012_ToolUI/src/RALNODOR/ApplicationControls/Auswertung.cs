@@ -29,7 +29,7 @@ namespace Tool_UI.RALNODOR.ApplicationControls
         {
             // Pending window messages are processed before the base initialisation runs, so other
             // event handlers can run re-entrantly at this point.
-            Application.DoEvents();
+            System.Windows.Forms.Application.DoEvents();
             base.initAuswertung();
         }
 

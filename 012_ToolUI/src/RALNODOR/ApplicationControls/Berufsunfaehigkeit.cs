@@ -2,21 +2,11 @@ using System;
 using System.Collections.Generic;
 using System.Windows.Forms;
 using System.Drawing;
-using Tool_Core.RALNODOR.Calculation;
-using Tool_UI.RALNODOR.Controls;
 using Common_UI.ApplicationImplementation.Base;
 using Common_Base.Charting;
 using Common_Base;
-using Common_UI.ApplicationInterfaces.Base;
-using Common_Base.Localization;
-using Common_UI.Tools;
-using Common_UI.DataControls;
 using TXTextControl;
-using Tool_Core.Information_Properties;
-using Common_UI.ControlInterface;
-using Common_UI.ClientControlInterface;
 using Common_UI.ButtonControls;
-using Common_UI.ControlInterface.Controls;
 
 
 namespace Tool_UI.RALNODOR.ApplicationControls

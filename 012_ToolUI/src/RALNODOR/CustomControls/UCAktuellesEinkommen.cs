@@ -1,7 +1,6 @@
     using System;
     using System.Windows.Forms;
     using Common_UI.Components.Input;
-    using Common_UI.functions;
     using Common_Base_Calc.Types.Enums;
     using Common_Core.Module;
     using Common_UI.ApplicationFrames;

@@ -4,7 +4,6 @@ using Infragistics.Win.UltraWinEditors;
 using Common_UI.ApplicationFrames;
 using Common_Core.Util;
 using Common_Base.Application;
-using Common_Core.Administration;
 
 namespace Tool_UI.RRP.ApplicationControls
 {
@@ -42,13 +41,13 @@ namespace Tool_UI.RRP.ApplicationControls
 			{
 				cbRentenbeginn.Items.Add(index);
 			}
-			cbRentenbeginn.Value = Kunde.getGrunddatenOutputs().getRentenbeginnAlter();
+			cbRentenbeginn.Value = Kunde.getGrunddatenOutputs().getRentenbeginnAlter(Common_Base_Calc.Types.Enums.VIPA.VI);
 			// A stored age outside the offered range leaves no selection, so the programme maximum
 			// is written back and shown instead.
 			if (cbRentenbeginn.Value == null)
 			{
 				Kunde.getInteressent().getGrunddaten().setRentenbeginnAlter(Kunde.getAktuellesProgramm().getMaximalesRentenbeginnalter());
-				cbRentenbeginn.Value = Kunde.getGrunddatenOutputs().getRentenbeginnAlter();
+				cbRentenbeginn.Value = Kunde.getGrunddatenOutputs().getRentenbeginnAlter(Common_Base_Calc.Types.Enums.VIPA.VI);
 			}
 			neGrenzsteuersatzAnsparphase.Value = SteuerUtil.getGrenzsteuersatzGesamtHeute(Kunde);
 			neGrenzsteuersatzLeistungsphase.Value = SteuerUtil.getGrenzsteuersatzGesamtImAlter(Kunde, null);
@@ -62,7 +61,7 @@ namespace Tool_UI.RRP.ApplicationControls
 			// The spouse follows the client's start age only until the spouse's own age has been
 			// changed.
 			if (Kunde.isVerheiratet() && !Kunde.getEhegatte().getGrunddaten().isRentenbeginnGeaendert())
-				Kunde.getEhegatte().getGrunddaten().setRentenbeginnAlter(Kunde.getGrunddatenOutputs().getRentenbeginnAlter());
+				Kunde.getEhegatte().getGrunddaten().setRentenbeginnAlter(Kunde.getGrunddatenOutputs().getRentenbeginnAlter(Common_Base_Calc.Types.Enums.VIPA.VI));
 		}
 
 		private void btnRechnerSteuersatzLeistungsphase_Click(object sender, System.EventArgs e)

@@ -160,8 +160,8 @@ namespace Tool_UI.RRP.ApplicationControls
 	        // retirement year, so the two pairs of columns can show different years.
 	        lblBruttobeitrag.Text = "Bruttobeitrag p.M. " + versorgungsWegBasisrente.getVersicherungsbeginnVI().getYear();
 	        lblNettobeitrag.Text = "Nettobeitrag p.M. " + versorgungsWegBasisrente.getVersicherungsbeginnVI().getYear();
-	        lblBruttoRente.Text = "Bruttorente p.M. " + Kunde.getGrunddatenOutputs().getRentenbeginnDatum().getYear();
-	        lblNettorente.Text = "Nettorente p.M. " + Kunde.getGrunddatenOutputs().getRentenbeginnDatum().getYear();
+	        lblBruttoRente.Text = "Bruttorente p.M. " + Kunde.getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear();
+	        lblNettorente.Text = "Nettorente p.M. " + Kunde.getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear();
 
                 // Under KONTAKTKOSTEN the column shows the after-tax yield; for every other
                 // selection it shows the efficiency ratio. The same rule is applied to the private

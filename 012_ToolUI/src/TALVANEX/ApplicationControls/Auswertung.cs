@@ -19,7 +19,7 @@ namespace Tool_UI.TALVANEX.ApplicationControls
 		{
 			// Pending window messages are processed before the base initialization, so the screen
 			// can repaint first.
-			Application.DoEvents();
+			System.Windows.Forms.Application.DoEvents();
 			base.initAuswertung();
 		}
 

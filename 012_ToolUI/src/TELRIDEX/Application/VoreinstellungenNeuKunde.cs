@@ -1,14 +1,10 @@
 using Common_Base_Calc.Types.Enums;
 using Common_Base.Config;
-using Common_Base.Session;
-using Common_Core.Configuration.Faktenbox;
 using Common_Core.Model.Basisdaten;
 using Common_Core.Model.Einstellungen;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.SzenarioDaten;
 using Common_Core.UserConfig;
-using Common_Base_Calc.Helper;
-using Common_Core.Basisklassen.Implementations;
 using Common_Core.Basisklassen.Interfaces;
 
 namespace Tool_UI.TELRIDEX.Application

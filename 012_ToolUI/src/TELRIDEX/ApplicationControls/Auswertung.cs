@@ -8,15 +8,9 @@ using Common_Core.Model.SzenarioDaten;
 using Common_Core.UserConfig;
 using Common_Core.Util;
 using Common_Base.Application;
-using Common_Base.Verwaltung;
 using Common_Base.Config;
 using Common_Base_Calc.Types.Enums;
-using Common_Base_Calc.Functions;
-using Common_Base_Calc.Context;
-using Common_Print.Printbuilder;
 using Common_Print.Interfaces;
-using Common_Print.Constants;
-using Common_Print.Enums;
 using EvraRia.Util;
 
 using Tool_Core.Riester.Model.SzenarioDaten;

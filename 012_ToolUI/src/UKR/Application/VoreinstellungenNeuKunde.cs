@@ -6,7 +6,6 @@ using Common_Core.UserConfig;
 using Common_Core.Model.Basisdaten;
 using Common_Base_Calc.Types.Enums;
 using Tool_Core.UKR.Model.SzenarioDaten;
-using Tool_Core.UKR.Model.Kundendaten;
 
 namespace Tool_UI.UKR.Application
 {

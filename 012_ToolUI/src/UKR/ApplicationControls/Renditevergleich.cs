@@ -1,9 +1,7 @@
 using System;
 using System.Windows.Forms;
 using Common_Base.Application;
-using Common_Base.Config.Provider;
 using Common_Base.Enums;
-using Common_Base.Types.Config.Enums;
 
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Adapter.Steuer;

@@ -4,7 +4,6 @@ using System.Windows.Forms;
 using Common_Base.Application;
 using Common_Base.Config;
 using Common_Base.Config.Entities.Types;
-using Common_Core.Types.Interfaces;
 using Common_Core.Util;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;

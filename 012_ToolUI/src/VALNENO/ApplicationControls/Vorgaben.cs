@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.Drawing;
 using System.Windows.Forms;
 using Common_Base.Application;
-using Common_Base.Calculations;
 using Common_UI.ApplicationFrames;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.ButtonControls;
@@ -15,7 +14,6 @@ using Common_Core.Util;
 using Tool_UI.VALNENO.ApplicationFrames;
 using EvraRia.Logging;
 using EvraRia.Logging.Interfaces;
-using Common_Base.Collection;
 using Common_Base.Config;
 using Common_Base.Config.Entities.Types;
 using Common_Base_Calc.Types.Enums;
@@ -175,8 +173,8 @@ namespace Tool_UI.VALNENO.ApplicationControls
             IListJN<GridColumnDescription> gridDescription = new ListJN<GridColumnDescription>();
             // Width 0 hides the ID column while keeping it as the lookup key in cell 0.
             gridDescription.add(new GridColumnDescription("ID", typeof(string), 0, string.Empty, false, null, false));
-            gridDescription.add(new GridColumnDescription("Mitarbeitergruppe", typeof(string), 216, string.Empty, true, GridColumnDescription.TextAlignment.Left, null, false, GridColumnDescription.TextAlignment.Left));
-            gridDescription.add(new GridColumnDescription("Durchführungsweg", typeof(string), 260, string.Empty, true, GridColumnDescription.TextAlignment.Left, null, false, GridColumnDescription.TextAlignment.Left));
+            gridDescription.add(new GridColumnDescription("Mitarbeitergruppe", typeof(string), 216, string.Empty, true, GridColumnDescription.TextAlignment.LEFT, null, false, GridColumnDescription.TextAlignment.LEFT));
+            gridDescription.add(new GridColumnDescription("Durchführungsweg", typeof(string), 260, string.Empty, true, GridColumnDescription.TextAlignment.LEFT, null, false, GridColumnDescription.TextAlignment.LEFT));
             gridDescription.add(new GridColumnDescription("Anzahl Mitarbeiter", typeof(Int32), 120, string.Empty, true, null, false));
             gridDescription.add(new GridColumnDescription("importiert am", typeof(DateTime), 100, "d", true, null, false));
 

@@ -6,7 +6,6 @@ using System.IO;
 using System.Windows.Forms;
 using Common_Base.Application;
 using Common_Base.Config;
-using Common_Base.Exception;
 using Common_Print.Util;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Collection;

@@ -9,9 +9,7 @@ using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
 using EvraRia.Collection.Interfaces;
 using EvraRia.Util;
-using Common_UI.BaseExceptions;
 using Common_UI.Util;
-using Tool_Core.VALNENO.Model.Berechnungen;
 
 namespace Tool_UI.VALNENO.ApplicationFrames {
     /// <summary>

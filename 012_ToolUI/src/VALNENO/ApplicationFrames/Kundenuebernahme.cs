@@ -90,7 +90,7 @@ namespace Tool_UI.VALNENO.ApplicationFrames
             }
             base.OnLoad(e);
 
-            List<Mitarbeiter> uebernahmeMA = getMitarbeitergruppe().getMitarbeiter().FindAll(delegate(Mitarbeiter m) { return m.isUebertragung(); });
+            List<Mitarbeiter> uebernahmeMA = ((List<Mitarbeiter>)getMitarbeitergruppe().getMitarbeiter()).FindAll(delegate(Mitarbeiter m) { return m.isUebertragung(); });
             // Counts only flagged employees and ignores the search filter. Increment never moves
             // Value past Maximum.
             this.progressBar1.Maximum = uebernahmeMA.Count;

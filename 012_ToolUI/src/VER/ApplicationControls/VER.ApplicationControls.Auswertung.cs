@@ -2,20 +2,15 @@ using System;
 using System.Drawing;
 using System.Windows.Forms;
 
-using Common_Core.XML;
 using Common_UI.ApplicationControls;
 using Common_UI.CustomControls;
 using Common_Base_Calc.Types;
 using Common_Base_Calc;
 using ZaldeNor;
-using ZaldeNor.VER;
 using Tool_Print.VER.Print;
 using Common_Print.Interfaces;
 using Common_Base.Application;
 using Common_Base.Config;
-using Common_Base_Calc.XMLHelper;
-using Common_Core.Objekte.Base;
-using EvraRia.DateTime;
 using EvraRia.Util;
 namespace Tool_UI.VER.ApplicationControls
 {

@@ -3,19 +3,13 @@ using System.Drawing;
 
 using Infragistics.Win.UltraWinGrid;
 using Infragistics.Win.UltraWinEditors;
-using Infragistics.Win.Printing;
 using Infragistics.Win.UltraWinChart;
 using Infragistics.Win;
 using Infragistics.Shared;
-using Infragistics.Win.GlobalPrintManager;
 
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.CustomControls;
-using Common_UI.Controller;
-using Common_Base_Calc.XMLHelper;
 using Common_Base.Application;
-using Common_Base.Util;
-using Common_Core.XML;
 using Common_UI.CustomControls.VorsorgeErsparnis;
 
 namespace Tool_UI.VER.ApplicationControls

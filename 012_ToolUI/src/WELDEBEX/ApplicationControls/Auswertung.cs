@@ -1,4 +1,3 @@
-using Common_Core.Konstanten;
 using Common_Core.Util;
 using Common_Print.Interfaces;
 using Common_UI.ApplicationControls;

@@ -4,16 +4,8 @@ using System.Windows.Forms;
 using Tool_Core.WELDEBEX.Model.SzenarioDaten;
 using Tool_UI.WELDEBEX.ApplicationFrames;
 using System.Data.OleDb;
-using Tool_Core.Util;
-using Tool_UI.ApplicationControls;
-using Tool_UI.ApplicationFrames;
-using Tool_Core.KVT.Model;
 using Common_Base_Calc.Types.Enums;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ExceptionHandler;
-using Tool_Core.KVG.Model.SzenarioDaten;
-using Tool_Core.KVT.Model.SzenarioDaten;
-using Tool_Core.KVS.Model.SzenarioDaten;
 
 
 

@@ -1,7 +1,5 @@
 using System;
 using System.Windows.Forms;
-using Common_Core.columns;
-using Common_Core.Enum;
 using Common_Core.Model.SzenarioDaten;
 using Common_Core.UserConfig;
 using Common_Core.Util;
@@ -14,7 +12,6 @@ using Tool_UI.WRR.ApplicationFrames;
 using Common_Base.Enums;
 using EvraRia.Collection;
 using Common_Base_Calc.Types.Enums;
-using Common_UI.ApplicationImplementation.Util;
 using Common_UI.ButtonControls;
 using Common_UI.Components.Input;
 using Infragistics.Shared;

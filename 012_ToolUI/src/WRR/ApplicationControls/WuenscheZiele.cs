@@ -1,7 +1,5 @@
 using Common_Base_Calc.Types.Enums;
-using Common_Core.CoreStatus;
 using Tool_Core.WRR.Model.SzenarioDaten;
-using Tool_Core.WRR.Model.VersorgungsWege;
 using Tool_Print.WRR.Util;
 using System;
 

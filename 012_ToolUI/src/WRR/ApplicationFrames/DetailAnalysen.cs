@@ -361,15 +361,15 @@ namespace Tool_UI.WRR.ApplicationFrames
             // Blank caption under "Maximaler Beitrag". This column has no total but must keep its
             // width so the later totals stay aligned.
             columns.add(new GridColumnDescription(string.Empty, typeof(string), 121, string.Empty, true, null, false));
-            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeSparleistung(), "€"), typeof(string), 88, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
-            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeZulagen(), "€"), typeof(string), 65, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
-            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeEigenbeitrag(), "€"), typeof(string), 89, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
-            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeSteuerersparnis(), "€"), typeof(string), 106, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
-            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.setSummeNettobeitrag(), "€"), typeof(string), 87, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
+            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeSparleistung(), "€"), typeof(string), 88, string.Empty, true, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.RIGHT));
+            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeZulagen(), "€"), typeof(string), 65, string.Empty, true, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.RIGHT));
+            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeEigenbeitrag(), "€"), typeof(string), 89, string.Empty, true, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.RIGHT));
+            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeSteuerersparnis(), "€"), typeof(string), 106, string.Empty, true, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.RIGHT));
+            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.setSummeNettobeitrag(), "€"), typeof(string), 87, string.Empty, true, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.RIGHT));
             // Blank placeholder under "Kapital", which has no total.
             columns.add(new GridColumnDescription(string.Empty, typeof(string), 111, string.Empty, true, null, false));
 
-            fgAnsparphaseSummen.setData(columns);
+            fgAnsparphaseSummen.setData(columns, new ListJN<Object[]>());
         }
 
 
@@ -385,19 +385,19 @@ namespace Tool_UI.WRR.ApplicationFrames
             columns.add(new GridColumnDescription("Summe", typeof(string), 50, string.Empty, true, null, false));
             // The building-savings loan total uses the same visibility test as the grid column
             // above it. Otherwise the totals would shift by one column.
-            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getBauspardarlehen(), "€"), typeof(string), 124, string.Empty, (vertragsArt != WohnRiesterVertragsart.Mit_Riester_Mit_Entnahme && szenario.getVersorgungsWegWohnRiester().getAnsparDauer() != 0), GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
-            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeZinslastBauspardarlehen(), "€"), typeof(string), 122, string.Empty, (vertragsArt != WohnRiesterVertragsart.Mit_Riester_Mit_Entnahme && szenario.getVersorgungsWegWohnRiester().getAnsparDauer() != 0), GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
-            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getBankdarlehen(), "€"), typeof(string), 105, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
-            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeZinslastBankdarlehen(), "€"), typeof(string), 105, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
-            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeSparleistungDarlehensphase(), "€"), typeof(string), 99, string.Empty, vertragsArt != WohnRiesterVertragsart.Ohne_Riester, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
-            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeRiesterFoerderungDarlehensphase(), "€"), typeof(string), 116, string.Empty, vertragsArt != WohnRiesterVertragsart.Ohne_Riester, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
-            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeEigenerFinanzierungsaufwandDarlehensphase(), "€"), typeof(string), 96, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
+            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getBauspardarlehen(), "€"), typeof(string), 124, string.Empty, (vertragsArt != WohnRiesterVertragsart.Mit_Riester_Mit_Entnahme && szenario.getVersorgungsWegWohnRiester().getAnsparDauer() != 0), GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.RIGHT));
+            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeZinslastBauspardarlehen(), "€"), typeof(string), 122, string.Empty, (vertragsArt != WohnRiesterVertragsart.Mit_Riester_Mit_Entnahme && szenario.getVersorgungsWegWohnRiester().getAnsparDauer() != 0), GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.RIGHT));
+            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getBankdarlehen(), "€"), typeof(string), 105, string.Empty, true, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.RIGHT));
+            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeZinslastBankdarlehen(), "€"), typeof(string), 105, string.Empty, true, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.RIGHT));
+            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeSparleistungDarlehensphase(), "€"), typeof(string), 99, string.Empty, vertragsArt != WohnRiesterVertragsart.Ohne_Riester, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.RIGHT));
+            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeRiesterFoerderungDarlehensphase(), "€"), typeof(string), 116, string.Empty, vertragsArt != WohnRiesterVertragsart.Ohne_Riester, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.RIGHT));
+            columns.add(new GridColumnDescription(FormatJN.EUROWertLong(summen.getSummeEigenerFinanzierungsaufwandDarlehensphase(), "€"), typeof(string), 96, string.Empty, true, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.RIGHT));
             // Blank under "Wohnförderkonto". An account balance has no meaningful sum. The width
             // only keeps the row aligned.
-            columns.add(new GridColumnDescription(string.Empty, typeof(string), 120, "C2", vertragsArt != WohnRiesterVertragsart.Ohne_Riester, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
+            columns.add(new GridColumnDescription(string.Empty, typeof(string), 120, "C2", vertragsArt != WohnRiesterVertragsart.Ohne_Riester, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.RIGHT));
                     
 
-            fgDarlehensphaseSummen.setData(columns);
+            fgDarlehensphaseSummen.setData(columns, new ListJN<Object[]>());
         }
 
         /// <summary>
@@ -416,15 +416,15 @@ namespace Tool_UI.WRR.ApplicationFrames
             // Ohne_Riester.
             if (vertragsArt == WohnRiesterVertragsart.Mit_Riester_Mit_Entnahme)
             {
-                columns.add(new GridColumnDescription(FormatJN.EUROWertLong(szenario.getVersorgungsWegWohnRiester().getSummeRiesterSteuerAbgezinst_RiesterRentenVertrag(), "€"), typeof(string), 200, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
+                columns.add(new GridColumnDescription(FormatJN.EUROWertLong(szenario.getVersorgungsWegWohnRiester().getSummeRiesterSteuerAbgezinst_RiesterRentenVertrag(), "€"), typeof(string), 200, string.Empty, true, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.RIGHT));
 
             }
             else
             {
-                columns.add(new GridColumnDescription(FormatJN.EUROWertLong(szenario.getVersorgungsWegWohnRiester().getSummeRiesterSteuerAbgezinst_BausparvertragMitRiester(), "€"), typeof(string), 200, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
+                columns.add(new GridColumnDescription(FormatJN.EUROWertLong(szenario.getVersorgungsWegWohnRiester().getSummeRiesterSteuerAbgezinst_BausparvertragMitRiester(), "€"), typeof(string), 200, string.Empty, true, GridColumnDescription.TextAlignment.RIGHT, null, false, GridColumnDescription.TextAlignment.RIGHT));
             }
 
-            fgRentenphaseSummen.setData(columns);
+            fgRentenphaseSummen.setData(columns, new ListJN<Object[]>());
 
         }
 

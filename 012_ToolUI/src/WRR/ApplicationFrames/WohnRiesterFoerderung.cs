@@ -1,6 +1,5 @@
 using System;
 using System.Windows.Forms;
-using Common_UI.Resources;
 using Common_UI.ApplicationImplementation.Base;
 
 namespace Tool_UI.WRR.ApplicationFrames

@@ -1,7 +1,6 @@
 using Common_Base.Application;
 using Common_Base.Config;
 using Common_Base.Enums;
-using Common_Base.Vertrag;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.SzenarioDaten;
 using EvraRia.Collection;

@@ -9,7 +9,6 @@ using Common_Base_Calc.Types.Enums;
 using Common_Base.Config;
 using Common_Core.Model.SzenarioDaten;
 using Common_UI.ApplicationImplementation;
-using Common_Base.Tools;
 using EvnoTo.Model.Types.Enums;
 using Infragistics.Win.UltraWinGrid;
 using DrateMex.ApplicationFrames.Beitragserfassung;
@@ -86,19 +85,19 @@ namespace DrateMex.ApplicationFrames.Beitragserfassung
                 String text;
                 switch (produktlinie)
                 {
-                    case Produktlinie.IndexVorsorgeRente:
+                    case Produktlinie.PRODUKTLINIE1:
                         text = ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege().getText(ProduktVariante.GARANTIE_MONATSRENTE, Rententyp.PRIVATERENTE);
                         enumTextPairListBeitragsProduktVariante.add(new KeyValuePairJN<Enum, string>(ProduktVariante.GARANTIE_MONATSRENTE, text));
                         cbProduktVariante.Enabled = false;
                         break;
-                    case Produktlinie.AktienVorsorgeRente:
+                    case Produktlinie.PRODUKTLINIE_AST_FKP:
                         text = ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege().getText(ProduktVariante.FONDS_SPLIT, Rententyp.PRIVATERENTE);
                         enumTextPairListBeitragsProduktVariante.add(new KeyValuePairJN<Enum, string>(ProduktVariante.FONDS_SPLIT, text));
                         cbProduktVariante.Enabled = true;
                         break;
-                    case Produktlinie.Comfort:
-                    case Produktlinie.RenditeOpti:
-                    case Produktlinie.Success:
+                    case Produktlinie.PRODUKTLINIE2:
+                    case Produktlinie.PRODUKTLINIE3:
+                    case Produktlinie.PRODUKTLINIE4:
                         text = ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege().getText(ProduktVariante.FONDS_SPLIT, Rententyp.PRIVATERENTE);
                         enumTextPairListBeitragsProduktVariante.add(new KeyValuePairJN<Enum, string>(ProduktVariante.FONDS_SPLIT, text));
                         cbProduktVariante.Enabled = false;
@@ -110,7 +109,7 @@ namespace DrateMex.ApplicationFrames.Beitragserfassung
                             enumTextPairListBeitragsProduktVariante.add(new KeyValuePairJN<Enum, string>(ProduktVariante.FONDS_GARANTIE, text));
                             cbProduktVariante.Enabled = true;
                         }
-                        if (produktlinie == Produktlinie.Success)
+                        if (produktlinie == Produktlinie.PRODUKTLINIE4)
                         {
                             cbBeitragsvariante.Enabled = false;
                         }
@@ -142,7 +141,7 @@ namespace DrateMex.ApplicationFrames.Beitragserfassung
 
             // Shown once at construction; the value is not refreshed while the dialog is open.
             lblRentenbeginnalter.Text = String.Format("{0} Jahre",
-                                                      Kunde.getGrunddatenOutputs().getRentenbeginnAlter());
+                                                      Kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.VI));
             lblVersicherungsbeginn.Text = this.rente.getVersicherungsbeginnVI().toShortDateString();
 
             // Must run before fillGUI, since fillGUI clears firststart and later handlers then
@@ -252,7 +251,7 @@ namespace DrateMex.ApplicationFrames.Beitragserfassung
                 // until age 85. Example: retirement at 67 gives 85 - 67 = 18, so 0..18; retirement
                 // at 60 gives 25, capped to 23. At 85 or older only 0 remains, and above 85 the
                 // list is empty.
-                int bisJahre = Math.Min(85 - Kunde.getGrunddatenOutputs().getRentenbeginnAlter(), 23);
+                int bisJahre = Math.Min(85 - Kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.VI), 23);
                 for (int i = 0; i <= bisJahre; i++)
                 {
                     cbRentengarantiezeit.Items.Add(i);

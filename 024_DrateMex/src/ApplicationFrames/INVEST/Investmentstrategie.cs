@@ -121,7 +121,7 @@ namespace DrateMex.ApplicationFrames.INVEST
             // Prüfen, ob Eingaben noch gehen
 
             // pruefe Individuelle Wahl
-            if (investmentData.getInvestmentwahl() == Investmentwahl.INDIVIDUELL)
+            if (investmentData.getInvestmentwahl() == Investmentwahl.EFA)
             {
                 if (investmentData.getSummeAnteileSelectedFonds() != 1)
                 {

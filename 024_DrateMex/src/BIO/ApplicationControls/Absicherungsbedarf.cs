@@ -208,131 +208,131 @@ namespace DrateMex.BIO.ApplicationControls {
         private void SetPfeile()
         {
             // ** Familiäre Situation **
-            pbFamiliaereSituationSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.FamiliäreSituation, EnumRisikoKategorie.SKV));
-            pbFamiliaereSituationUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.FamiliäreSituation, EnumRisikoKategorie.Unfall));
-            pbFamiliaereSituationGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.FamiliäreSituation, EnumRisikoKategorie.GFV));
-            pbFamiliaereSituationBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.FamiliäreSituation, EnumRisikoKategorie.BuEu));
-            pbFamiliaereSituationKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.FamiliäreSituation, EnumRisikoKategorie.KTG));
-            pbFamiliaereSituationPflegefall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.FamiliäreSituation, EnumRisikoKategorie.Pflege));
-            pbFamiliaereSituationRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.FamiliäreSituation, EnumRisikoKategorie.RiLV));
+            pbFamiliaereSituationSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.FamiliaereSituation, EnumRisikoKategorie.SCHWEREKRANKHEITEN));
+            pbFamiliaereSituationUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.FamiliaereSituation, EnumRisikoKategorie.UNFALL));
+            pbFamiliaereSituationGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.FamiliaereSituation, EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN));
+            pbFamiliaereSituationBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.FamiliaereSituation, EnumRisikoKategorie.BERUFSUNFAEHIGKEIT));
+            pbFamiliaereSituationKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.FamiliaereSituation, EnumRisikoKategorie.KRANKENTAGEGELD));
+            pbFamiliaereSituationPflegefall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.FamiliaereSituation, EnumRisikoKategorie.PFLEGEFALL));
+            pbFamiliaereSituationRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.FamiliaereSituation, EnumRisikoKategorie.RLS));
 
             // ** Einkommen **
-            pbEinkommenSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Einkommen, EnumRisikoKategorie.SKV));
-            pbEinkommenUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Einkommen, EnumRisikoKategorie.Unfall));
-            pbEinkommenGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Einkommen, EnumRisikoKategorie.GFV));
-            pbEinkommenBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Einkommen, EnumRisikoKategorie.BuEu));
-            pbEinkommenKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Einkommen, EnumRisikoKategorie.KTG));
-            pbEinkommenPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Einkommen, EnumRisikoKategorie.Pflege));
-            pbEinkommenRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Einkommen, EnumRisikoKategorie.RiLV));
+            pbEinkommenSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Einkommen, EnumRisikoKategorie.SCHWEREKRANKHEITEN));
+            pbEinkommenUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Einkommen, EnumRisikoKategorie.UNFALL));
+            pbEinkommenGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Einkommen, EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN));
+            pbEinkommenBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Einkommen, EnumRisikoKategorie.BERUFSUNFAEHIGKEIT));
+            pbEinkommenKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Einkommen, EnumRisikoKategorie.KRANKENTAGEGELD));
+            pbEinkommenPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Einkommen, EnumRisikoKategorie.PFLEGEFALL));
+            pbEinkommenRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Einkommen, EnumRisikoKategorie.RLS));
 
             // ** Wohneigentum **
-            pbWohneigentumSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Wohneigentum, EnumRisikoKategorie.SKV));
-            pbWohneigentumUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Wohneigentum, EnumRisikoKategorie.Unfall));
-            pbWohneigentumGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Wohneigentum, EnumRisikoKategorie.GFV));
-            pbWohneigentumBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Wohneigentum, EnumRisikoKategorie.BuEu));
-            pbWohneigentumKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Wohneigentum, EnumRisikoKategorie.KTG));
-            pbWohneigentumPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Wohneigentum, EnumRisikoKategorie.Pflege));
-            pbWohneigentumRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Wohneigentum, EnumRisikoKategorie.RiLV));
+            pbWohneigentumSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Wohneigentum, EnumRisikoKategorie.SCHWEREKRANKHEITEN));
+            pbWohneigentumUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Wohneigentum, EnumRisikoKategorie.UNFALL));
+            pbWohneigentumGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Wohneigentum, EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN));
+            pbWohneigentumBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Wohneigentum, EnumRisikoKategorie.BERUFSUNFAEHIGKEIT));
+            pbWohneigentumKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Wohneigentum, EnumRisikoKategorie.KRANKENTAGEGELD));
+            pbWohneigentumPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Wohneigentum, EnumRisikoKategorie.PFLEGEFALL));
+            pbWohneigentumRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Wohneigentum, EnumRisikoKategorie.RLS));
 
             // ** Verdienstsituation **
-            pbVerdienstsituationSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Verdienstsituation, EnumRisikoKategorie.SKV));
-            pbVerdienstsituationUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Verdienstsituation, EnumRisikoKategorie.Unfall));
-            pbVerdienstsituationGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Verdienstsituation, EnumRisikoKategorie.GFV));
-            pbVerdienstsituationBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Verdienstsituation, EnumRisikoKategorie.BuEu));
-            pbVerdienstsituationKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Verdienstsituation, EnumRisikoKategorie.KTG));
-            pbVerdienstsituationPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Verdienstsituation, EnumRisikoKategorie.Pflege));
-            pbVerdienstsituationRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Verdienstsituation, EnumRisikoKategorie.RiLV));
+            pbVerdienstsituationSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Verdienstsituation, EnumRisikoKategorie.SCHWEREKRANKHEITEN));
+            pbVerdienstsituationUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Verdienstsituation, EnumRisikoKategorie.UNFALL));
+            pbVerdienstsituationGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Verdienstsituation, EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN));
+            pbVerdienstsituationBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Verdienstsituation, EnumRisikoKategorie.BERUFSUNFAEHIGKEIT));
+            pbVerdienstsituationKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Verdienstsituation, EnumRisikoKategorie.KRANKENTAGEGELD));
+            pbVerdienstsituationPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Verdienstsituation, EnumRisikoKategorie.PFLEGEFALL));
+            pbVerdienstsituationRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Verdienstsituation, EnumRisikoKategorie.RLS));
 
             // ** Vermögenssituation **
-            pbVermoegenssituationSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Vermögenssituation, EnumRisikoKategorie.SKV));
-            pbVermoegenssituationUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Vermögenssituation, EnumRisikoKategorie.Unfall));
-            pbVermoegenssituationGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Vermögenssituation, EnumRisikoKategorie.GFV));
-            pbVermoegenssituationBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Vermögenssituation, EnumRisikoKategorie.BuEu));
-            pbVermoegenssituationKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Vermögenssituation, EnumRisikoKategorie.KTG));
-            pbVermoegenssituationPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Vermögenssituation, EnumRisikoKategorie.Pflege));
-            pbVermoegenssituationRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Vermögenssituation, EnumRisikoKategorie.RiLV));
+            pbVermoegenssituationSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Vermoegenssituation, EnumRisikoKategorie.SCHWEREKRANKHEITEN));
+            pbVermoegenssituationUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Vermoegenssituation, EnumRisikoKategorie.UNFALL));
+            pbVermoegenssituationGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Vermoegenssituation, EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN));
+            pbVermoegenssituationBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Vermoegenssituation, EnumRisikoKategorie.BERUFSUNFAEHIGKEIT));
+            pbVermoegenssituationKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Vermoegenssituation, EnumRisikoKategorie.KRANKENTAGEGELD));
+            pbVermoegenssituationPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Vermoegenssituation, EnumRisikoKategorie.PFLEGEFALL));
+            pbVermoegenssituationRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Vermoegenssituation, EnumRisikoKategorie.RLS));
 
             // ** Gefährliche Hobbys **
-            pbGefaehrlicheHoobysSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.HobbysRisikosport, EnumRisikoKategorie.SKV));
-            pbGefaehrlicheHoobysUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.HobbysRisikosport, EnumRisikoKategorie.Unfall));
-            pbGefaehrlicheHoobysGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.HobbysRisikosport, EnumRisikoKategorie.GFV));
-            pbGefaehrlicheHoobysBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.HobbysRisikosport, EnumRisikoKategorie.BuEu));
-            pbGefaehrlicheHoobysKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.HobbysRisikosport, EnumRisikoKategorie.KTG));
-            pbGefaehrlicheHoobysPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.HobbysRisikosport, EnumRisikoKategorie.Pflege));
-            pbGefaehrlicheHoobysRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.HobbysRisikosport, EnumRisikoKategorie.RiLV));
+            pbGefaehrlicheHoobysSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.GefaehrlicheHobbys, EnumRisikoKategorie.SCHWEREKRANKHEITEN));
+            pbGefaehrlicheHoobysUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.GefaehrlicheHobbys, EnumRisikoKategorie.UNFALL));
+            pbGefaehrlicheHoobysGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.GefaehrlicheHobbys, EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN));
+            pbGefaehrlicheHoobysBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.GefaehrlicheHobbys, EnumRisikoKategorie.BERUFSUNFAEHIGKEIT));
+            pbGefaehrlicheHoobysKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.GefaehrlicheHobbys, EnumRisikoKategorie.KRANKENTAGEGELD));
+            pbGefaehrlicheHoobysPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.GefaehrlicheHobbys, EnumRisikoKategorie.PFLEGEFALL));
+            pbGefaehrlicheHoobysRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.GefaehrlicheHobbys, EnumRisikoKategorie.RLS));
 
             // ** Berufliches Risiko **
-            pbBeruflichesRisikoSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.BeruflichesRisiko, EnumRisikoKategorie.SKV));
-            pbBeruflichesRisikoUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.BeruflichesRisiko, EnumRisikoKategorie.Unfall));
-            pbBeruflichesRisikoGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.BeruflichesRisiko, EnumRisikoKategorie.GFV));
-            pbBeruflichesRisikoBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.BeruflichesRisiko, EnumRisikoKategorie.BuEu));
-            pbBeruflichesRisikoKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.BeruflichesRisiko, EnumRisikoKategorie.KTG));
-            pbBeruflichesRisikoPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.BeruflichesRisiko, EnumRisikoKategorie.Pflege));
-            pbBeruflichesRisikoRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.BeruflichesRisiko, EnumRisikoKategorie.RiLV));          
+            pbBeruflichesRisikoSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.BeruflichesRisiko, EnumRisikoKategorie.SCHWEREKRANKHEITEN));
+            pbBeruflichesRisikoUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.BeruflichesRisiko, EnumRisikoKategorie.UNFALL));
+            pbBeruflichesRisikoGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.BeruflichesRisiko, EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN));
+            pbBeruflichesRisikoBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.BeruflichesRisiko, EnumRisikoKategorie.BERUFSUNFAEHIGKEIT));
+            pbBeruflichesRisikoKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.BeruflichesRisiko, EnumRisikoKategorie.KRANKENTAGEGELD));
+            pbBeruflichesRisikoPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.BeruflichesRisiko, EnumRisikoKategorie.PFLEGEFALL));
+            pbBeruflichesRisikoRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.BeruflichesRisiko, EnumRisikoKategorie.RLS));          
 
             // ** Selbstständigkeit **
-            pbSelbststaendigSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.SelbststaendigkeitBuEu, EnumRisikoKategorie.SKV));
-            pbSelbststaendigUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.SelbststaendigkeitBuEu, EnumRisikoKategorie.Unfall));
-            pbSelbststaendigGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.SelbststaendigkeitBuEu, EnumRisikoKategorie.GFV));
-            pbSelbststaendigBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.SelbststaendigkeitBuEu, EnumRisikoKategorie.BuEu));
-            pbSelbststaendigKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.SelbststaendigkeitBuEu, EnumRisikoKategorie.KTG));
-            pbSelbststaendigPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.SelbststaendigkeitBuEu, EnumRisikoKategorie.Pflege));
-            pbSelbststaendigRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.SelbststaendigkeitBuEu, EnumRisikoKategorie.RiLV));
+            pbSelbststaendigSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.SelbststaendigFreiberufler, EnumRisikoKategorie.SCHWEREKRANKHEITEN));
+            pbSelbststaendigUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.SelbststaendigFreiberufler, EnumRisikoKategorie.UNFALL));
+            pbSelbststaendigGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.SelbststaendigFreiberufler, EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN));
+            pbSelbststaendigBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.SelbststaendigFreiberufler, EnumRisikoKategorie.BERUFSUNFAEHIGKEIT));
+            pbSelbststaendigKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.SelbststaendigFreiberufler, EnumRisikoKategorie.KRANKENTAGEGELD));
+            pbSelbststaendigPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.SelbststaendigFreiberufler, EnumRisikoKategorie.PFLEGEFALL));
+            pbSelbststaendigRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.SelbststaendigFreiberufler, EnumRisikoKategorie.RLS));
 
             // ** Raucher/BMI **
-            pbRaucherSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.AnalyseRaucher_bzw_BMI, EnumRisikoKategorie.SKV));
-            pbRaucherUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.AnalyseRaucher_bzw_BMI, EnumRisikoKategorie.Unfall));
-            pbRaucherGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.AnalyseRaucher_bzw_BMI, EnumRisikoKategorie.GFV));
-            pbRaucherBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.AnalyseRaucher_bzw_BMI, EnumRisikoKategorie.BuEu));
-            pbRaucherKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.AnalyseRaucher_bzw_BMI, EnumRisikoKategorie.KTG));
-            pbRaucherPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.AnalyseRaucher_bzw_BMI, EnumRisikoKategorie.Pflege));
-            pbRaucherRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.AnalyseRaucher_bzw_BMI, EnumRisikoKategorie.RiLV));
+            pbRaucherSKV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Raucher, EnumRisikoKategorie.SCHWEREKRANKHEITEN));
+            pbRaucherUnfall.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Raucher, EnumRisikoKategorie.UNFALL));
+            pbRaucherGFV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Raucher, EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN));
+            pbRaucherBuEu.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Raucher, EnumRisikoKategorie.BERUFSUNFAEHIGKEIT));
+            pbRaucherKTG.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Raucher, EnumRisikoKategorie.KRANKENTAGEGELD));
+            pbRaucherPflege.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Raucher, EnumRisikoKategorie.PFLEGEFALL));
+            pbRaucherRiLV.Image = getPfeil(szenario.getPunkteverteilung().getPunkte(EnumKriterieneinteilung.Raucher, EnumRisikoKategorie.RLS));
 
             // **  Ampeln  **
             // * Eignung *
             Ampel ampel = szenario.getPunkteverteilung().getEignung()
-                .get(EnumRisikoKategorie.SKV);
+                .get((int)EnumRisikoKategorie.SCHWEREKRANKHEITEN);
             pbSKV.Image = getPfeil(ampel);
             // Greying only ever happens here and is never undone in this class. If the same
             // instance receives DataUpdated again, the criterion rows reassign every picture box
             // first, so a column only stays grey while its cover is still rated nichtsinnvoll.
-            if (ampel == Ampel.nichtsinnvoll) {
+            if (ampel == Ampel.Grau) {
                 setPanelGrau(pnlSKV);
             }
             ampel = szenario.getPunkteverteilung().getEignung()
-                .get(EnumRisikoKategorie.Unfall);
+                .get((int)EnumRisikoKategorie.UNFALL);
             pbUnfall.Image = getPfeil(ampel);
-            if (ampel == Ampel.nichtsinnvoll) {
+            if (ampel == Ampel.Grau) {
                 setPanelGrau(pnlUnfall);
             }
             ampel = szenario.getPunkteverteilung().getEignung()
-                .get(EnumRisikoKategorie.GFV);
+                .get((int)EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN);
             pbGFV.Image = getPfeil(ampel);
-            if (ampel == Ampel.nichtsinnvoll) {
+            if (ampel == Ampel.Grau) {
                 setPanelGrau(pnlGFV);
             }
             ampel = szenario.getPunkteverteilung().getEignung()
-                .get(EnumRisikoKategorie.BuEu);
+                .get((int)EnumRisikoKategorie.BERUFSUNFAEHIGKEIT);
             pbBuEu.Image = getPfeil(ampel);
-            if (ampel == Ampel.nichtsinnvoll) {
+            if (ampel == Ampel.Grau) {
                 setPanelGrau(pnlBUEU);
             }
             ampel = szenario.getPunkteverteilung().getEignung()
-                .get(EnumRisikoKategorie.KTG);
+                .get((int)EnumRisikoKategorie.KRANKENTAGEGELD);
             pbKTG.Image = getPfeil(ampel);
-            if (ampel == Ampel.nichtsinnvoll) {
+            if (ampel == Ampel.Grau) {
                 setPanelGrau(pnlKTG);
             }
             ampel = szenario.getPunkteverteilung().getEignung()
-                .get(EnumRisikoKategorie.Pflege);
+                .get((int)EnumRisikoKategorie.PFLEGEFALL);
             pbPflege.Image = getPfeil(ampel);
-            if (ampel == Ampel.nichtsinnvoll) {
+            if (ampel == Ampel.Grau) {
                 setPanelGrau(pnlPflege);
             }
             ampel = szenario.getPunkteverteilung().getEignung()
-                .get(EnumRisikoKategorie.RiLV);
+                .get((int)EnumRisikoKategorie.RLS);
             pbRiLV.Image = getPfeil(ampel);
-            if (ampel == Ampel.nichtsinnvoll) {
+            if (ampel == Ampel.Grau) {
                 // The RiLV cover has its arrows in pnlTod, so this pairing has to stay in step
                 // with the column the designer file places the RiLV picture boxes in.
                 setPanelGrau(pnlTod);
@@ -348,7 +348,7 @@ namespace DrateMex.BIO.ApplicationControls {
             // only ever hold picture boxes; adding a label or any other control here makes the
             // cast throw an InvalidCastException when that cover is greyed out.
             foreach (Control ctrl in panel.ClientArea.Controls) {
-                ((UltraPictureBox)ctrl).Image = getPfeil(Ampel.nichtsinnvoll);
+                ((UltraPictureBox)ctrl).Image = getPfeil(Ampel.Grau);
             }
 
         }
@@ -383,10 +383,10 @@ namespace DrateMex.BIO.ApplicationControls {
         {
             switch (ampel)
             {
-                case Ampel.schwarz: return ResourceHelper.getResourceImage("PfeilDunkelRot.png");
-                case Ampel.rot: return ResourceHelper.getResourceImage("PfeilRot.png");
-                case Ampel.gelb: return ResourceHelper.getResourceImage("PfeilGelb.png");
-                case Ampel.gruen: return ResourceHelper.getResourceImage("PfeilGruen.png");
+                case Ampel.DunkelRot: return ResourceHelper.getResourceImage("PfeilDunkelRot.png");
+                case Ampel.Rot: return ResourceHelper.getResourceImage("PfeilRot.png");
+                case Ampel.Gelb: return ResourceHelper.getResourceImage("PfeilGelb.png");
+                case Ampel.Gruen: return ResourceHelper.getResourceImage("PfeilGruen.png");
                 default: return ResourceHelper.getResourceImage("KreisGrau.png");
             }
         }

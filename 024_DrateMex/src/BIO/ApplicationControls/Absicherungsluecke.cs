@@ -44,7 +44,7 @@ namespace DrateMex.BIO.ApplicationControls
 
         public void fillGUI()
         {
-            IInputGRV inputGRV = new InputGRV(Kunde, VIPA.isEmpty);
+            IInputGRV inputGRV = new InputGRV(Kunde, VIPA.VI);
             IOutputGRV outputGRV = new GRVService(inputGRV).getOutputGRV();
 
             volleErwerbsminderungsrente = outputGRV.getVolleErwerbsminderungsrente();
@@ -61,12 +61,12 @@ namespace DrateMex.BIO.ApplicationControls
                     ultraTabControl1.Tabs["utabKrankengeldAbsicherung"].Visible = false;
                 }
 
-                if (szenario.getPunkteverteilung().getEignung().get(0) == Ampel.inaktiv)
+                if (szenario.getPunkteverteilung().getEignung().get(0) == Ampel.Grau)
                 {
                     ultraTabControl1.Tabs["utabSKV"].Visible = false;
                 }
 
-                if (szenario.getPunkteverteilung().getEignung().get(6) == Ampel.inaktiv)
+                if (szenario.getPunkteverteilung().getEignung().get(6) == Ampel.Grau)
                 {
                     // "utabRLS" is the key of the death tab (utabTodesfall), not a tab of its own.
                     ultraTabControl1.Tabs["utabRLS"].Visible = false;
@@ -74,7 +74,7 @@ namespace DrateMex.BIO.ApplicationControls
 
                 // The work-capacity tab is hidden only when all three of these entries are
                 // inactive.
-                if (szenario.getPunkteverteilung().getEignung().get(2) == Ampel.inaktiv && szenario.getPunkteverteilung().getEignung().get(3) == Ampel.inaktiv && szenario.getPunkteverteilung().getEignung().get(7) == Ampel.inaktiv)
+                if (szenario.getPunkteverteilung().getEignung().get(2) == Ampel.Grau && szenario.getPunkteverteilung().getEignung().get(3) == Ampel.Grau && szenario.getPunkteverteilung().getEignung().get(7) == Ampel.Grau)
                 {
                     ultraTabControl1.Tabs["utabBUEU"].Visible = false;
                 }

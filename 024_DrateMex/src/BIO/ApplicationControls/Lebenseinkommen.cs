@@ -2,33 +2,17 @@ using System;
 using System.Data;
 using System.Drawing;
 using System.Windows.Forms;
-using EvnoTo.BIO.GUIProvider;
 using EvnoTo.BIO.Model.SzenarioDaten;
-using EvnoTo.BIO.Provider.AppContext;
-using EvnoTo.BIO.Provider.Quote;
-using EvnoTo.BIO.Provider.Produktvarianten;
-using EvnoTo.BIO.Provider.SKV;
-using EvnoTo.BIO.Provider.Szenario;
 using EvnoTo.BIO.Types.Enum;
-using EvnoTo.BIO.Types.Exception;
-using EvnoTo.BIO.GUIProvider.Grid;
 using DrateMex.BIO.ApplicationFrames;
 using DrateMex.BIO.ApplicationFrames.Lebenseinkommen;
 using Common_Base.Application;
-using Common_Base.AppContext;
-using Common_Base.AppContext.AppConfig;
-using Common_Base.AppUI.Constants;
-using Common_Base.Model.Produktvarianten.Produktvarianten.Interfaces;
 using Common_Core.Module;
-using Common_Base.Application.AppContext;
 using Common_UI.ApplicationFrames.Zusatzinformationen;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ApplicationImplementation.Frame;
-using Common_UI.ApplicationImplementation.Provider.CalcButton;
 using Infragistics.Win.UltraWinGrid;
 using Common_Base.Charting;
 using Common_Base.Charting.CylinderColumnChart3D;
-using Common_UI.ApplicationImplementation.RichTextControl;
 using Infragistics.UltraChart.Resources.Appearance;
 using Infragistics.UltraChart.Shared.Styles;
 using Infragistics.Win;
@@ -36,15 +20,14 @@ using Infragistics.Win.Misc;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Personendaten.Interfaces;
 using Common_UI.ButtonControls;
-using EvnoTo.BIO.Types.Exceptions;
 using Common_Base.Enums;
 using EvraRia.Collection;
 using Common_UI.ApplicationFrames;
 using Common_UI.Components.Input;
-using Common_UI.TooltipHelpProvider;
 using System.ComponentModel;
 using Infragistics.Win.Layout;
 using Infragistics.Win.UltraWinEditors;
+using Appearance = Infragistics.Win.Appearance;
 
 namespace DrateMex.BIO.ApplicationControls
 {
@@ -65,6 +48,9 @@ namespace DrateMex.BIO.ApplicationControls
 		#region Attributes
 
 		private BIOSzenario szenario;
+
+		// The risk check covers the prospect alone.
+		private VIPA VIPAIdentifier => VIPA.INTERESSENT;
 
 		private IContainer components;
 		private UltraGroupBox gBEinkommensverlust;
@@ -239,8 +225,8 @@ namespace DrateMex.BIO.ApplicationControls
 			// The comparison must run before the field is overwritten. It resets the scenario's
 			// default Absicherung when the current income differs from the value captured on the
 			// first fill.
-			checkEinkommenNeu(ModulEinkommen.getArbeitseinkommenAktuellesJahr(Kunde, VIPAIdentifier));
-			neJahresbruttoeinkommen.Value = ModulEinkommen.getArbeitseinkommenAktuellesJahr(Kunde, VIPAIdentifier);
+			checkEinkommenNeu(ModulEinkommen.getArbeitseinkommenAktuellesJahr(Kunde, VIPAIdentifier, false));
+			neJahresbruttoeinkommen.Value = ModulEinkommen.getArbeitseinkommenAktuellesJahr(Kunde, VIPAIdentifier, false);
 
 			if (berufsgruppe != Berufsgruppe.HausfrauMann_ohne_Aussenerwerb && berufsgruppe != Berufsgruppe.Selbststaendig && berufsgruppe != Berufsgruppe.Rentner)
 			{
@@ -533,7 +519,7 @@ namespace DrateMex.BIO.ApplicationControls
 
         private void neJahresbruttoeinkommen_Validated(object sender, EventArgs e)
 		{
-			ModulEinkommen.setEinkommen(Kunde.getInteressent(), neJahresbruttoeinkommen.Value);
+			ModulEinkommen.setEinkommen(Kunde.getInteressent(), neJahresbruttoeinkommen.Value, false);
 			fillGUI();
 		}
 

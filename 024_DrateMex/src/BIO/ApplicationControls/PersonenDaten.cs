@@ -5,7 +5,6 @@ using Common_UI.ApplicationControls;
 using Common_Base_Calc.Types.Enums;
 
 using EvnoTo.BIO.Model.SzenarioDaten;
-using Common_UI.Controls;
 using Infragistics.Win;
 
 namespace DrateMex.BIO.ApplicationControls

@@ -8,7 +8,6 @@ using Common_UI.ApplicationImplementation.Base;
 using Common_UI.ButtonControls;
 using Common_UI.Components.Input;
 using Common_Base.Enums;
-using Common_Core.Domain;
 using EvraRia.Collection;
 using EvraRia.Util;
 

@@ -55,9 +55,9 @@ namespace DrateMex.BIO.ApplicationControls
             // Indices 3, 2 and 7 are the BUS, GFV and EU traffic lights (see setBUS, setGFV,
             // setEU). The work-capacity overview stays usable while at least one of these three
             // risks is not grey.
-            detailArbeitskraft.Enabled = eignung.get(3) != Ampel.GRAU
-                                         || eignung.get(2) != Ampel.GRAU
-                                         || eignung.get(7) != Ampel.GRAU;
+            detailArbeitskraft.Enabled = eignung.get(3) != Ampel.Grau
+                                         || eignung.get(2) != Ampel.Grau
+                                         || eignung.get(7) != Ampel.Grau;
             setSKV();
             setUnfall();
             setBUS();
@@ -78,7 +78,7 @@ namespace DrateMex.BIO.ApplicationControls
             // 2 GFV, 3 BUS, 5 KTG, 6 RLS, 7 EU. Index 4 is not read on this screen. Changing the
             // order in that list silently swaps colours and hidden rows.
             vfSKV.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(0));
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(0) == Ampel.GRAU)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(0) == Ampel.Grau)
             {
                 // A grey light hides only the amounts; the title and colour dot stay visible.
                 // Nothing in this class sets Visible back to true, so a row hidden by one update
@@ -96,7 +96,7 @@ namespace DrateMex.BIO.ApplicationControls
             neUmgesetzteVersicherungssumme_Unfall.Value = szenario.getUmsetzungUnfall().getUmgesetzteVersicherungssumme();
             neAbsicherungslueckeNachUmsetzung_Unfall.Value = szenario.getUnfall().getAbsicherungslueckeNachUmsetzungCL();
             vfUnfall.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(1));
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(1) == Ampel.GRAU)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(1) == Ampel.Grau)
             {
                 pnlsub_Unfall.Visible = false;
             }
@@ -109,7 +109,7 @@ namespace DrateMex.BIO.ApplicationControls
             neUmgesetzteVersicherungssumme_BUS.Value = szenario.getBUS().getUmgesetzteVersicherungssummeGesamt();
             neAbsicherungslueckeNachUmsetzung_BUS.Value = szenario.getBUS().getAbsicherungslueckeNachUmsetzungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
             vfBUS.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(3));
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(3) == Ampel.GRAU)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(3) == Ampel.Grau)
             {
                 pnlsub_BUS.Visible = false;
             }
@@ -122,7 +122,7 @@ namespace DrateMex.BIO.ApplicationControls
             neUmgesetzteVersicherungssumme_GFV.Value = szenario.getGFV().getUmgesetzteVersicherungssummeGesamt();
             neAbsicherungslueckeNachUmsetzung_GFV.Value = szenario.getGFV().getAbsicherungslueckeNachUmsetzungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
             vfGFV.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(2));
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(2) == Ampel.GRAU)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(2) == Ampel.Grau)
             {
                 pnlsub_GFV.Visible = false;
             }
@@ -137,7 +137,7 @@ namespace DrateMex.BIO.ApplicationControls
             neUmgesetzteVersicherungssumme_EU.Value = szenario.getErwerbsunfaehigkeit().getUmgesetzteVersicherungssummeGesamt();
             neAbsicherungslueckeNachUmsetzung_EU.Value = szenario.getErwerbsunfaehigkeit().getAbsicherungslueckeNachUmsetzungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente);
             vfEU.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(7));
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(7) == Ampel.GRAU)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(7) == Ampel.Grau)
             {
                 pnlsub_EU.Visible = false;
             }
@@ -149,7 +149,7 @@ namespace DrateMex.BIO.ApplicationControls
             neBestehendeAbsicherunggesamt_PFI.Value = szenario.getPflegefall_I().getBestehendeAbsicherunggesamt();
             // The care implementation is cast to Umsetzung to reach its arranged sum. Any other
             // runtime type throws here.
-            neUmgesetzteVersicherungssumme_PFI.Value = ((Umsetzung)szenario.getUmsetzungPflegefallI()).getUmgesetzteVersicherungssumme();
+            neUmgesetzteVersicherungssumme_PFI.Value = ((EvnoTo.BIO.Model.SzenarioDaten.Umsetzung)szenario.getUmsetzungPflegefallI()).getUmgesetzteVersicherungssumme();
             neAbsicherungslueckeNachUmsetzung_PFI.Value = szenario.getPflegefall_I().getAbsicherungslueckeNachUmsetzung();
             // Care uses the separate care-level list, and its row is never hidden, whatever the
             // colour.
@@ -164,7 +164,7 @@ namespace DrateMex.BIO.ApplicationControls
             neUmgesetzteVersicherungssumme_KTG.Value = szenario.getUmsetzungKrankentagegeld().getUmgesetzteVersicherungssumme();
             neAbsicherungslueckeNachUmsetzung_KTG.Value = szenario.getKrankentagegeld().getAbsicherungslueckeNachUmsetzung();
             vfKTG.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(5));
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(5) == Ampel.GRAU)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(5) == Ampel.Grau)
             {
                 pnlsub_KTG.Visible = false;
             }
@@ -177,7 +177,7 @@ namespace DrateMex.BIO.ApplicationControls
             neUmgesetzteVersicherungssumme_RLS.Value = szenario.getRLS().getUmgesetzteVersicherungssummeGesamt();
             neAbsicherungslueckeNachUmsetzung_RLS.Value = szenario.getRLS().getAbsicherungslueckeNachUmsetzungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
             vfRLS.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(6));
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(6) == Ampel.GRAU)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(6) == Ampel.Grau)
             {
                 pnlsub_RLS.Visible = false;
             }

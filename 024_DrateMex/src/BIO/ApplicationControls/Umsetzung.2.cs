@@ -6,15 +6,12 @@ namespace DrateMex.BIO.ApplicationControls
     using System.Linq;
     using System.Windows.Forms;
     using Common_UI.ApplicationImplementation.Base;
-    using Common_UI.Components.Grid;
     using Common_UI.Components.Input;
     using Common_UI.ApplicationFrames;
-    using Common_UI.ApplicationCore;
     using EvnoTo.BIO;
     using Common_UI;
     using EvnoTo.BIO.Model.SzenarioDaten;
     using EvnoTo.BIO.Types.Enum;
-    using Common_Core.Helper;
     using Infragistics.Win.UltraWinEditors;
 
     public partial class Umsetzung : UIBasis
@@ -248,7 +245,7 @@ namespace DrateMex.BIO.ApplicationControls
                 // A red rating for the gap after existing cover asks the adviser to confirm;
                 // cancelling unticks the box, and because this runs inside the same handler the
                 // state passed on below is the unticked one.
-                if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get((int)DBEnums.En_SparteID.BUK) == Ampel.RED)
+                if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get((int)DBEnums.En_SparteID.BUK) == Ampel.Rot)
                 {
                     DrateMex.BIO.ApplicationFrames.HinweisUmsetzung hf = new DrateMex.BIO.ApplicationFrames.HinweisUmsetzung(null, string.Empty, volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
                     DialogResult res = hf.ShowDialog();
@@ -288,7 +285,7 @@ namespace DrateMex.BIO.ApplicationControls
             } 
             // doCheck is false because the limit check and the confirmation have already happened
             // above.
-            szenario.getSKV().setzeUmsetzung(chkSKV.Checked, updateWerte: true, doCheck: false, volleErwerbsminderungsrente: volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente: teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU: rentenhoeheteilweiseBU);
+            szenario.getSKV().setzeUmsetzung(chkSKV.Checked, true, false, volleErwerbsminderungsrente: volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente: teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU: rentenhoeheteilweiseBU);
         }
 
         private void chkEU_CheckedChanged(object sender, EventArgs e)
@@ -301,8 +298,8 @@ namespace DrateMex.BIO.ApplicationControls
             {
                 // Both the rating after existing cover and the rating after implementation are
                 // checked, as the other new covers may already close the disability gap.
-                if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get((int)DBEnums.En_SparteID.EVR) == Ampel.RED
-                    || szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get((int)DBEnums.En_SparteID.EVR) == Ampel.RED)
+                if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get((int)DBEnums.En_SparteID.EVR) == Ampel.Rot
+                    || szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get((int)DBEnums.En_SparteID.EVR) == Ampel.Rot)
                 {
                     string text = "Im Falle der Erwerbsunfähigkeit besteht unter Berücksichtigung der bestehenden und ggf. neu umgesetzten Absicherung (Berufs- und/oder Grundfähigkeitsrente) kein bzw. nur ein niedriger Absicherungsbedarf. Durch die Mindestrente der Erwerbsunfähigkeitsversicherung ergibt sich ggf. eine Überdeckung.\nMöchten Sie die Umsetzung dennoch tätigen?";
                     DrateMex.BIO.ApplicationFrames.HinweisUmsetzung hf = new DrateMex.BIO.ApplicationFrames.HinweisUmsetzung(null, text, volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
@@ -351,7 +348,7 @@ namespace DrateMex.BIO.ApplicationControls
                     }
                 }
             }
-            szenario.getGFV().setzeUmsetzung(chkGFV.Checked, updateWerte: true, doCheck: false, volleErwerbsminderungsrente: volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente: teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU: rentenhoeheteilweiseBU);
+            szenario.getGFV().setzeUmsetzung(chkGFV.Checked, true, false, volleErwerbsminderungsrente: volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente: teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU: rentenhoeheteilweiseBU);
         }
 
         private void chkKTG_CheckedChanged(object sender, EventArgs e)
@@ -360,7 +357,7 @@ namespace DrateMex.BIO.ApplicationControls
                 return;
             if (chkKTG.Checked)
             {
-                if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get((int)DBEnums.En_SparteID.KTG) == Ampel.RED)
+                if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get((int)DBEnums.En_SparteID.KTG) == Ampel.Rot)
                 {
                     DrateMex.BIO.ApplicationFrames.HinweisUmsetzung hf = new DrateMex.BIO.ApplicationFrames.HinweisUmsetzung(null, string.Empty, volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
                     DialogResult res = hf.ShowDialog();
@@ -382,7 +379,7 @@ namespace DrateMex.BIO.ApplicationControls
             if (chkPFI.Checked)
             {
                 // The check uses the rating for care level 1 under existing cover.
-                if (szenario.getAbwuenscheLuecke().getEignungPflegestufenNachBestehenderVersorgung().get((int)DBEnums.En_Pflegestufen.Stufe1PV) == Ampel.RED)
+                if (szenario.getAbwuenscheLuecke().getEignungPflegestufenNachBestehenderVersorgung().get((int)DBEnums.En_Pflegestufen.Stufe1PV) == Ampel.Rot)
                 {
                     DrateMex.BIO.ApplicationFrames.HinweisUmsetzung hf = new DrateMex.BIO.ApplicationFrames.HinweisUmsetzung(null, string.Empty, volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
                     DialogResult res = hf.ShowDialog();
@@ -417,7 +414,7 @@ namespace DrateMex.BIO.ApplicationControls
                     }
                 }
             }
-            szenario.getRLS().setzeUmsetzung(chkRLS.Checked, updateWerte: true, doCheck: false, volleErwerbsminderungsrente: volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente: teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU: rentenhoeheteilweiseBU);
+            szenario.getRLS().setzeUmsetzung(chkRLS.Checked, true, false, volleErwerbsminderungsrente: volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente: teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU: rentenhoeheteilweiseBU);
         }
 
         private void neUmgesetzteVersicherungssumme_SKV_Validated(object sender, EventArgs e)
@@ -493,7 +490,7 @@ namespace DrateMex.BIO.ApplicationControls
                     }
                 }
             }
-            szenario.getBUS().setzeUmsetzung(chkBUS.Checked, updateWerte: true, doCheck: false, volleErwerbsminderungsrente: volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente: teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU: rentenhoeheteilweiseBU);
+            szenario.getBUS().setzeUmsetzung(chkBUS.Checked, true, false, volleErwerbsminderungsrente: volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente: teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU: rentenhoeheteilweiseBU);
         }
 
         private void txtEU_Validated(object sender, EventArgs e)
@@ -553,13 +550,13 @@ namespace DrateMex.BIO.ApplicationControls
         private bool canStartBeitragsoptimierer()
         {
             int count = 0;
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get((int)DBEnums.En_SparteID.GFV) != Ampel.NONE)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get((int)DBEnums.En_SparteID.GFV) != Ampel.Grau)
                 count += 1;
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get((int)DBEnums.En_SparteID.SKV) != Ampel.NONE)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get((int)DBEnums.En_SparteID.SKV) != Ampel.Grau)
                 count += 1;
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get((int)DBEnums.En_SparteID.RLS) != Ampel.NONE)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get((int)DBEnums.En_SparteID.RLS) != Ampel.Grau)
                 count += 1;
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get((int)DBEnums.En_SparteID.BUS) != Ampel.NONE)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get((int)DBEnums.En_SparteID.BUS) != Ampel.Grau)
                 count += 1;
             return count > 0;
         }
@@ -601,7 +598,7 @@ namespace DrateMex.BIO.ApplicationControls
                         // Here updateWerte is false because the optimiser supplies the benefit
                         // itself through setLeistung just below, whereas the pension optimiser
                         // passes true.
-                        le.setzeUmsetzung(beit.Umsetzung, updateWerte: false, doCheck: false, volleErwerbsminderungsrente: volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente: teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU: rentenhoeheteilweiseBU);
+                        le.setzeUmsetzung(beit.Umsetzung, false, false, volleErwerbsminderungsrente: volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente: teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU: rentenhoeheteilweiseBU);
                         if (beit.Umsetzung)
                         {
                             le.setDefaultGeandert(true);
@@ -643,7 +640,7 @@ namespace DrateMex.BIO.ApplicationControls
                     }
                     if (le != null)
                     {
-                        le.setzeUmsetzung(beit.Umsetzung, updateWerte: true, doCheck: false, volleErwerbsminderungsrente: volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente: teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU: rentenhoeheteilweiseBU);
+                        le.setzeUmsetzung(beit.Umsetzung, true, false, volleErwerbsminderungsrente: volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente: teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU: rentenhoeheteilweiseBU);
                         if (beit.Umsetzung)
                         {
                             le.setDefaultGeandert(true);

@@ -4,10 +4,7 @@ using System.Windows.Forms;
 using EvnoTo;
 using EvnoTo.BIO.Model.Szenariodaten.VALBEREL;
 using EvnoTo.BIO.Model.SzenarioDaten;
-using EvnoTo.BIO.Model.SzenarioDaten.Leistungsbausteine;
 using EvnoTo.BIO.Types.Enum;
-using DrateMex.BIO.Handler;
-using DrateMex.BIO.Validations;
 using ZaldeNor.GRV.Input;
 using ZaldeNor.GRV.Output;
 using Common_Base.Application;
@@ -209,7 +206,7 @@ namespace DrateMex.BIO.ApplicationControls
             updating1 = true;
             // Re-read on every update so the screen always reflects the customer's current
             // scenario rather than a cached one.
-            szenario = Kunde.getSzenario();
+            szenario = (BIOSzenario)Kunde.getSzenario();
             fillGUI();
             checkValidation();
             updating1 = false;
@@ -242,13 +239,13 @@ namespace DrateMex.BIO.ApplicationControls
                 btnBeitragsoptimierer.Enabled = canStartBeitragsoptimierer();
                 // The detail button needs at least one of BU, GFV or EU to be checkable; it is
                 // disabled only when all three are NICHT_PRUEFBAR.
-                detailArbeitskraft.Enabled = szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.BU) != Ampel.NICHT_PRUEFBAR
-                                             || szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.GFV) != Ampel.NICHT_PRUEFBAR
-                                             || szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.EU) != Ampel.NICHT_PRUEFBAR;
+                detailArbeitskraft.Enabled = szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.BU) != Ampel.Grau
+                                             || szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.GFV) != Ampel.Grau
+                                             || szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.EU) != Ampel.Grau;
 
                 // Unlike the detail button, the pension optimizer needs both BU and GFV to be
                 // checkable; either one being NICHT_PRUEFBAR disables it.
-                if (this.szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.BU) == Ampel.NICHT_PRUEFBAR  || this.szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.GFV) == Ampel.NICHT_PRUEFBAR)
+                if (this.szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.BU) == Ampel.Grau  || this.szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.GFV) == Ampel.Grau)
                 {
                     btnRentenoptimierer.Enabled = false;
                 }
@@ -299,7 +296,7 @@ namespace DrateMex.BIO.ApplicationControls
 
             // Hiding happens after filling, so the controls still hold values even though the user
             // cannot see them.
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.SKV) == Ampel.NICHT_PRUEFBAR)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.SKV) == Ampel.Grau)
             {
                 pnlsub_SKV.Visible = false;
                 neOffeneAbsicherung_SKV.Visible = false;
@@ -325,7 +322,7 @@ namespace DrateMex.BIO.ApplicationControls
 
             vfUnfall.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(Bereich.UNFALL));
 
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.UNFALL) == Ampel.NICHT_PRUEFBAR)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.UNFALL) == Ampel.Grau)
             {
                 pnlsub_Unfall.Visible = false;
                 neOffeneAbsicherung_Unfall.Visible = false;
@@ -340,7 +337,7 @@ namespace DrateMex.BIO.ApplicationControls
             {
                 // The BUS optimizer depends on the GFV rating, and the GFV optimizer on the BU
                 // rating; each area's button is tied to the other area's checkability.
-                btnRentenoptimiererBUS.Enabled = !(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.GFV) == Ampel.NICHT_PRUEFBAR);
+                btnRentenoptimiererBUS.Enabled = !(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.GFV) == Ampel.Grau);
 
                 if (!szenario.getBUS().isBerechnung())
                 {
@@ -365,7 +362,7 @@ namespace DrateMex.BIO.ApplicationControls
             vfBUS.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(Bereich.BU));
 
             // BUS, GFV, EU and KTG also hide their label; SKV, Unfall and RLS keep theirs visible.
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.BU) == Ampel.NICHT_PRUEFBAR)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.BU) == Ampel.Grau)
             {
                 pnlsub_BUS.Visible = false;
                 neOffeneAbsicherung_BUS.Visible = false;
@@ -379,7 +376,7 @@ namespace DrateMex.BIO.ApplicationControls
             chkGFV.Checked = szenario.getGFV().isUmsetzen();
             if (szenario.getGFV().isUmsetzen())
             {
-                btnRentenoptimiererGFV.Enabled = !(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.BU) == Ampel.NICHT_PRUEFBAR);
+                btnRentenoptimiererGFV.Enabled = !(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.BU) == Ampel.Grau);
 
                 if (!szenario.getGFV().isBerechnung())
                 {
@@ -401,7 +398,7 @@ namespace DrateMex.BIO.ApplicationControls
             }
             vfGFV.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(Bereich.GFV));
 
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.GFV) == Ampel.NICHT_PRUEFBAR)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.GFV) == Ampel.Grau)
             {
                 pnlsub_GFV.Visible = false;
                 neOffeneAbsicherung_GFV.Visible = false;
@@ -429,7 +426,7 @@ namespace DrateMex.BIO.ApplicationControls
 
             vfEU.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(Bereich.EU));
 
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.EU) == Ampel.NICHT_PRUEFBAR)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.EU) == Ampel.Grau)
             {
                 pnlsub_EU.Visible = false;
                 neOffeneAbsicherung_EU.Visible = false;
@@ -472,7 +469,7 @@ namespace DrateMex.BIO.ApplicationControls
                 setControlsReadOnly(pnlsub_KTG, true);
             }
             vfKTG.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(Bereich.KTG));
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.KTG) == Ampel.NICHT_PRUEFBAR)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.KTG) == Ampel.Grau)
             {
                 pnlsub_KTG.Visible = false;
                 neOffeneAbsicherung_KTG.Visible = false;
@@ -504,7 +501,7 @@ namespace DrateMex.BIO.ApplicationControls
                 setControlsReadOnly(pnlsub_RLS, true);
             }
             vfRLS.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(Bereich.RLS));
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.RLS) == Ampel.NICHT_PRUEFBAR)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.RLS) == Ampel.Grau)
             {
                 pnlsub_RLS.Visible = false;
                 neOffeneAbsicherung_RLS.Visible = false;

@@ -66,19 +66,19 @@ namespace DrateMex.BIO.ApplicationFrames
             szenario = (BIOSzenario)Kunde.getSzenario();
             // Indices 0, 3, 2 and 6 of the suitability list map to SKV, BUS, GFV and RLS. A GRAU
             // entry leaves the product out. The add order here sets the row order.
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0) != Ampel.GRAU)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0) != Ampel.Grau)
             {
                 versicherungen.add(szenario.getSKV());
             }
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3) != Ampel.GRAU)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3) != Ampel.Grau)
             {
                 versicherungen.add(szenario.getBUS());
             }
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2) != Ampel.GRAU)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2) != Ampel.Grau)
             {
                 versicherungen.add(szenario.getGFV());
             }
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(6) != Ampel.GRAU)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(6) != Ampel.Grau)
             {
                 versicherungen.add(szenario.getRLS());
             }
@@ -189,7 +189,7 @@ namespace DrateMex.BIO.ApplicationFrames
             {
                 // Both radio buttons share this handler, so it runs for the one being unchecked as
                 // well. Reading rbProzent gives the same result each time.
-                data.DisplayMode = rbProzent.Checked ? DisplayModeBOPT.PROZENT : DisplayModeBOPT.BEITRAG;
+                data.DisplayMode = rbProzent.Checked ? DisplayModeBOPT.Percentage : DisplayModeBOPT.Absolute;
             }
             beitragsOptimum1.RefreshUI();
         }
@@ -273,16 +273,16 @@ namespace DrateMex.BIO.ApplicationFrames
             // Any other light, including GRAU, keeps the gray bar.
             switch (ampelAfter)
             {
-                case Ampel.GRUEN:
+                case Ampel.Gruen:
                     color = Color.LimeGreen;
                     break;
-                case Ampel.GELB:
+                case Ampel.Gelb:
                     color = Color.Yellow;
                     break;
-                case Ampel.ROT:
+                case Ampel.Rot:
                     color = Color.Red;
                     break;
-                case Ampel.SCHWARZ:
+                case Ampel.DunkelRot:
                     color = Color.DarkRed;
                     break;
             }

@@ -1,6 +1,5 @@
 using System;
 using System.Windows.Forms;
-using Common_Core.BaseControl;
 using EvraRia.Collection;
 using Common_UI.ApplicationImplementation.Base;
 using Infragistics.Win.UltraWinGrid;
@@ -29,9 +28,9 @@ namespace DrateMex.BIO.ApplicationFrames
             RisikoAngebote.add(new KeyValuePairJN<Enum, string>(EnumRisikoKategorie.KRANKENTAGEGELD, "Krankentagegeld"));
             RisikoAngebote.add(new KeyValuePairJN<Enum, string>(EnumRisikoKategorie.PFLEGEFALL, "Pflegefall"));
             RisikoAngebote.add(new KeyValuePairJN<Enum, string>(EnumRisikoKategorie.SCHWEREKRANKHEITEN, "Schwere Krankheiten"));
-            RisikoAngebote.add(new KeyValuePairJN<Enum, string>(EnumRisikoKategorie.TODESFALL, "Todesfall"));
+            RisikoAngebote.add(new KeyValuePairJN<Enum, string>(EnumRisikoKategorie.RLS, "Todesfall"));
             RisikoAngebote.add(new KeyValuePairJN<Enum, string>(EnumRisikoKategorie.UNFALL, "Unfall"));
-            RisikoAngebote.add(new KeyValuePairJN<Enum, string>(EnumRisikoKategorie.GRUNDFAEHIGKEIT, "Verlust von Grundfähigkeiten"));
+            RisikoAngebote.add(new KeyValuePairJN<Enum, string>(EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN, "Verlust von Grundfähigkeiten"));
 
             gridAbsicherungsbedarf.DataSource = RisikoAngebote;
         }
@@ -76,7 +75,7 @@ namespace DrateMex.BIO.ApplicationFrames
         {
             switch (enumRisikoKategorie)
             {
-                case EnumRisikoKategorie.TODESFALL:
+                case EnumRisikoKategorie.RLS:
                     Todesfall frmTodesfall = new Todesfall();
                     frmTodesfall.ShowDialog();
                     break;
@@ -100,7 +99,7 @@ namespace DrateMex.BIO.ApplicationFrames
                     Unfall frmUnfall = new Unfall();
                     frmUnfall.ShowDialog();
                     break;
-                case EnumRisikoKategorie.GRUNDFAEHIGKEIT:
+                case EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN:
                     Grundfaehigkeit frmGrundfaehigkeit = new Grundfaehigkeit();
                     frmGrundfaehigkeit.ShowDialog();
                     break;

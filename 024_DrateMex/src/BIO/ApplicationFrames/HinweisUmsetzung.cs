@@ -1,11 +1,8 @@
 using System;
 using System.Windows.Forms;
-using EvnoTo.BIO.Pool;
-using Common_Core.BaseControl;
 using EvraRia.Collection;
 using Common_UI.ApplicationImplementation.Base;
 using Infragistics.Win.UltraWinTabControl;
-using Common_Base_Calc.Interfaces;
 using EvnoTo.BIO.Model.SzenarioDaten;
 using SyraNor.Quotes.QuariNia.Enums;
 

@@ -28,6 +28,7 @@ using Common_UI.Components.Input;
 using Infragistics.Win;
 using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinMaskedEdit;
+using EvnoTo.BIO.Model.Szenariodaten;
 
 namespace DrateMex.BIO.ApplicationFrames
 {
@@ -48,7 +49,7 @@ namespace DrateMex.BIO.ApplicationFrames
 
         private readonly BeitragLeistungData fake = new BeitragLeistungData();
 
-        private readonly Ampel ampelAtStartup = Ampel.GRAU;
+        private readonly Ampel ampelAtStartup = Ampel.Grau;
 
         /// <summary>
         /// bOpt1 is set to disabled premium input here and again in OnLoad and SetUIControls.
@@ -62,7 +63,7 @@ namespace DrateMex.BIO.ApplicationFrames
             registerKeyEventHandler(this);
             btnLegendePfeileFarbe.Appearance.Image = ResourceHelper.getResourceImage("Buch.png");
 
-            szenario = Kunde.getSzenario();
+            szenario = (BIOSzenario)Kunde.getSzenario();
 
             IInputGRV inputGRV = new InputGRV(Kunde, Common_Base_Calc.Types.Enums.VIPA.PFK);
 
@@ -313,17 +314,17 @@ namespace DrateMex.BIO.ApplicationFrames
 
             switch (ampel)
             {
-                case Ampel.GRÜN:
+                case Ampel.Gruen:
                     sValue += "niedrig";
                     break;
-                case Ampel.GELB:
+                case Ampel.Gelb:
                     sValue += "mittel";
                     break;
-                case Ampel.ROT:
+                case Ampel.Rot:
                     sValue += "hoch";
                     break;
 
-                case Ampel.ROT_PLUS:
+                case Ampel.DunkelRot:
                     sValue += "sehr hoch";
                     break;
             }

@@ -1,4 +1,4 @@
-using Infragistics.Win.Misc;using System;using System.Collections.Generic;using System.ComponentModel;using System.Data;using System.Drawing;using System.Text;using System.Windows.Forms;using EvnoTo.BIO;using EvnoTo.BIO.Model;using EvnoTo.BIO.Model.SzenarioDaten;using EvnoTo.BIO.Types.Enum;using DrateMex.BIO.CustomControls;using Common_UI.Components.Buttons;using Common_UI.Components.Input;using Common_UI.FormAction;using Common_UI.FormAction.Parameter;using Common_UI.View;
+using Infragistics.Win.Misc;using System;using System.Collections.Generic;using System.ComponentModel;using System.Data;using System.Drawing;using System.Text;using System.Windows.Forms;using EvnoTo.BIO;using EvnoTo.BIO.Model;using EvnoTo.BIO.Model.SzenarioDaten;using EvnoTo.BIO.Types.Enum;using DrateMex.BIO.CustomControls;using Common_UI.Components.Input;
 namespace DrateMex.BIO.ApplicationFrames {
     
     /// <summary>
@@ -116,7 +116,7 @@ namespace DrateMex.BIO.ApplicationFrames {
             gesetzlErwerbsminRente = (this.rentenhoeheteilweiseBU / 12M);
             // Only the GFV and EU columns follow the selected kind: the full pension if it is
             // Volle_Erwerbsminderungsrente, the partial one otherwise.
-            if ((this.szenario.getArbeitskraftabsicherung().getErwerbsminderungsArt() == Erwebsminderungsrente.Volle_Erwerbsminderungsrente)) {
+            if ((this.szenario.getArbeitskraftabsicherung().getErwerbsminderungsArt() == Erwebsminderungsrente.volle)) {
                 gesetzlErwerbsminRente1 = (this.volleErwerbsminderungsrente / 12M);
             }
             else {

@@ -539,7 +539,7 @@ namespace DrateMex.BIO.CustomControls {
                 // Both halves of the top block stand for one risk, so a hit on either one gives
                 // the same value.
                 if (activeRectIdx == 0 || activeRectIdx == 4)
-                    risiko = BioRisiko.MM;
+                    risiko = BioRisiko.TODESFALL;
                 else
                 {
                     // This cast relies on BioRisiko values lining up with block indices 1-3 and
@@ -843,7 +843,7 @@ namespace DrateMex.BIO.CustomControls {
                     index = 0;
                 }
                 switch (dictionary[index]) {
-                    case Ampel.KeinAmpelstatus:
+                    case Ampel.Grau:
                         return farbeGrauActive;
                     case Ampel.Rot:
                         return farbeRotActive;
@@ -867,7 +867,7 @@ namespace DrateMex.BIO.CustomControls {
                 index = 0;
             }
             switch (dictionary[index]) {
-                case Ampel.KeinAmpelstatus:
+                case Ampel.Grau:
                     return farbeGrau;
                 case Ampel.Rot:
                     return farbeRot;

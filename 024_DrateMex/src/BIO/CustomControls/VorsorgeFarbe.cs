@@ -43,7 +43,7 @@ namespace DrateMex.BIO.CustomControls
                 case Ampel.Gruen: Image = Image = ResourceHelper.getResourceImage("PfeilGruen.png"); break;
                 case Ampel.Gelb: Image = Image = ResourceHelper.getResourceImage("PfeilGelb.png"); break;
                 case Ampel.Rot: Image = Image = ResourceHelper.getResourceImage("PfeilRot.png"); break;
-                case Ampel.Dunkelrot: Image = Image = ResourceHelper.getResourceImage("PfeilDunkelRot.png"); break;
+                case Ampel.DunkelRot: Image = Image = ResourceHelper.getResourceImage("PfeilDunkelRot.png"); break;
                 // Any other rating, including undefined enum values, shows the grey circle.
                 default: Image = Image = ResourceHelper.getResourceImage("KreisGrau.png"); break;
             }

@@ -1,7 +1,6 @@
 using System.Data;
 using System.Windows.Forms;
 using System.Drawing;
-using Infragistics.UltraChart.Core.Primitives;
 using Infragistics.UltraChart.Resources.Appearance;
 using Infragistics.UltraChart.Shared.Styles;
 using Infragistics.UltraChart.Resources;

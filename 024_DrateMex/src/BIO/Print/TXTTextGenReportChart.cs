@@ -20,7 +20,6 @@ using Common_Base.Charting.ColumnChart;
 using System.Drawing;
 using Common_Base.Charting.CylinderStackColumnChart3D;
 using Common_Base.Charting.ChartUtil;
-using Common_Base.Types.Enums;
 using Common_Base_Calc.Types.Enums;
 using Common_Base.Print;
 using Common_Base.Types.Chart.Enums;
@@ -222,7 +221,7 @@ namespace DrateMex.BIO.Print
             decimal grvEW;
             // Full or partial reduced earning capacity pension depending on the type chosen in the
             // scenario.
-            if (szenario.getArbeitskraftabsicherung().getErwerbsminderungsArt() == EvnoTo.BIO.Types.Enum.Erwebsminderungsrente.volleEM)
+            if (szenario.getArbeitskraftabsicherung().getErwerbsminderungsArt() == EvnoTo.BIO.Types.Enum.Erwebsminderungsrente.volle)
                 grvEW = grvService.getVolleErwerbsminderungsrente() / 12;
             else
                 grvEW = grvService.getTeilweiseErwerbsminderungsrente() / 12;

@@ -3,10 +3,8 @@ using System.Diagnostics.CodeAnalysis;
 using System.Drawing;
 using System.Drawing.Imaging;
 using System.IO;
-using EvnoTo.BIO.Model.Adapter;
 using EvnoTo.BIO.Model.SzenarioDaten;
 using EvnoTo.BIO.Model.Szenariodaten.VALBEREL;
-using EvnoTo.BIO.Model.Szenariodaten.VALBEREL.Basis;
 using EvnoTo.BIO.Types.Enum;
 using DrateMex.Util;
 using Common_Base.Charting;
@@ -59,15 +57,15 @@ namespace DrateMex.BIO.Print
             // field. Moving the helpers above this line would leave it null.
             szenario = (BIOSzenario)getKunde().getSzenario();
 
-            // Each ticked print setting shows its section (false = do not hide). The two-argument
-            // call is used for unticked settings.
+            // Each ticked print setting shows its section (false = do not hide); an unticked
+            // setting hides it (true).
             if (PrintSettingsDetail.getPrintSetting(PrintSettings.getInstance().getPrintSettingsDetailListe(), "chkAuswertung"))
             {
                 hideTxCTextConditional("<varAuswertungStart>", "<varAuswertungEnde>", false);
             }
             else
             {
-                hideTxCTextConditional("<varAuswertungStart>", "<varAuswertungEnde>");
+                hideTxCTextConditional("<varAuswertungStart>", "<varAuswertungEnde>", true);
             }
 
             if (PrintSettingsDetail.getPrintSetting(PrintSettings.getInstance().getPrintSettingsDetailListe(), "chkUmsetzung"))
@@ -76,7 +74,7 @@ namespace DrateMex.BIO.Print
             }
             else
             {
-                hideTxCTextConditional("<varAbsicherungsalternativenStart>", "<varAbsicherungsalternativenEnde>");
+                hideTxCTextConditional("<varAbsicherungsalternativenStart>", "<varAbsicherungsalternativenEnde>", true);
             }
 
             if (PrintSettingsDetail.getPrintSetting(PrintSettings.getInstance().getPrintSettingsDetailListe(), "chkAbsicherungsbedarf"))
@@ -85,7 +83,7 @@ namespace DrateMex.BIO.Print
             }
             else
             {
-                hideTxCTextConditional("<varAbsicherungsbedarfStart>", "<varAbsicherungsbedarfEnde>");
+                hideTxCTextConditional("<varAbsicherungsbedarfStart>", "<varAbsicherungsbedarfEnde>", true);
             }
 
             // This shared block is hidden only when neither term life nor sick pay is taken up.
@@ -180,13 +178,13 @@ namespace DrateMex.BIO.Print
             {
                 switch (szenario.getPunkteverteilung().getRisikofragen().getVerdienstsituation())
                 {
-                    case EnumVerdienstsituation.BEIDE_GLEICH:
+                    case EnumVerdienstsituation.Gleichverdiener:
                         setTxCTextIfExists("<varVerdienstsituation>", "beide verdienen in etwa gleich viel");
                         break;
-                    case EnumVerdienstsituation.MEHR_ALS_PARTNER:
+                    case EnumVerdienstsituation.Hauptverdiener:
                         setTxCTextIfExists("<varVerdienstsituation>", "Sie sind Hauptverdiener");
                         break;
-                    case EnumVerdienstsituation.WENIGER_ALS_PARTNER:
+                    case EnumVerdienstsituation.PartnerHauptverdiener:
                         setTxCTextIfExists("<varVerdienstsituation>", "Partner ist Hauptverdiener");
                         break;
                 }
@@ -218,7 +216,7 @@ namespace DrateMex.BIO.Print
             // The indexes into getEignung match the product sections below: 2 is GFV, 3 is BUS and
             // 7 is EU. Only when all three are GRAU is the whole block hidden and nothing else in
             // it filled.
-            if (szenario.getPunkteverteilung().getEignung().get(2) == Ampel.GRAU && szenario.getPunkteverteilung().getEignung().get(3) == Ampel.GRAU && szenario.getPunkteverteilung().getEignung().get(7) == Ampel.GRAU)
+            if (szenario.getPunkteverteilung().getEignung().get(2) == Ampel.Grau && szenario.getPunkteverteilung().getEignung().get(3) == Ampel.Grau && szenario.getPunkteverteilung().getEignung().get(7) == Ampel.Grau)
             {
                 hideTxCTextConditional("<varArbeitskraftabsicherungJaStart>", "<varArbeitskraftabsicherungJaEnde>", true);
                 return;
@@ -228,13 +226,13 @@ namespace DrateMex.BIO.Print
 
             setTxCTextIfExists("<varGewuenschteArbeitskraftabsicherung>", FormatJN.EUROWertLong(szenario.getArbeitskraftabsicherung().getGewuenschteArbeitskraftabsicherung()));
 
-            setTxCTextConditional("<varvolleteilweiseEMR>", szenario.getArbeitskraftabsicherung().getErwerbsminderungsArt() == Erwebsminderungsrente.TEILWEISE, "teilweise", "volle");
+            setTxCTextConditional("<varvolleteilweiseEMR>", szenario.getArbeitskraftabsicherung().getErwerbsminderungsArt() == Erwebsminderungsrente.teilweise, "teilweise", "volle");
 
             decimal erwerbsminderungsrente;
             // The pension output is annual, and the chosen kind (full or partial) is turned into a
             // monthly figure. Example: 14,400 a year gives 1,200 a month. Any value other than
             // VOLLE takes the partial pension.
-            if (((BIOSzenario)getKunde().getSzenario()).getArbeitskraftabsicherung().getErwerbsminderungsArt() == Erwebsminderungsrente.VOLLE)
+            if (((BIOSzenario)getKunde().getSzenario()).getArbeitskraftabsicherung().getErwerbsminderungsArt() == Erwebsminderungsrente.volle)
             {
                 erwerbsminderungsrente = volleErwerbsminderungsrente / 12;
             }
@@ -259,7 +257,7 @@ namespace DrateMex.BIO.Print
 
         private void setSKV(decimal volleErwerbsminderungsrente, decimal teilweiseErwerbsminderungsrente, decimal rentenhoeheteilweiseBU)
         {
-            hideTxCTextConditional("<varAbsicherungsbedarfNichtGrauSKVStart>", "<varAbsicherungsbedarfNichtGrauSKVEnde>", szenario.getPunkteverteilung().getEignung().get(0) == Ampel.GRAU);
+            hideTxCTextConditional("<varAbsicherungsbedarfNichtGrauSKVStart>", "<varAbsicherungsbedarfNichtGrauSKVEnde>", szenario.getPunkteverteilung().getEignung().get(0) == Ampel.Grau);
             // The premium-for-gap block is hidden when the open gap is below the product minimum,
             // because no policy below the minimum can be quoted.
             hideTxCTextConditional("<varBeitragAbsicherungslueckeSKVAnzeigenStart>", "<varBeitragAbsicherungslueckeSKVAnzeigenEnde>", szenario.getSKV().getMinLeistung() > szenario.getSKV().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU));
@@ -315,7 +313,7 @@ namespace DrateMex.BIO.Print
             setTxCTextIfExists("<varOffeneAbsicherungCLBUS>", FormatJN.EUROWertLong(szenario.getBUS().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU)));
 
             setTxCGrafikIfExists("<IMAGE_Pfeil_BUS_bestehend>", LoadImageInStream(getPfeil(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3))));
-            hideTxCTextConditional("<varAbsicherungsbedarfNichtGrauBUSStart>", "<varAbsicherungsbedarfNichtGrauBUSEnde>", szenario.getPunkteverteilung().getEignung().get(3) == Ampel.GRAU);
+            hideTxCTextConditional("<varAbsicherungsbedarfNichtGrauBUSStart>", "<varAbsicherungsbedarfNichtGrauBUSEnde>", szenario.getPunkteverteilung().getEignung().get(3) == Ampel.Grau);
 
             setTxCTextIfExists("<varBestehendeBUSAbsicherungGesamt>", FormatJN.EUROWertLong(szenario.getBUS().getBestehendeAbsicherungGesamt(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU)));
 
@@ -373,7 +371,7 @@ namespace DrateMex.BIO.Print
             setTxCTextIfExists("<varLebensjahrVersicherungsdauerBUS>", szenario.getBUS().getVersicherungsalter().ToString());
             setTxCTextIfExists("<varLebensjahrLeistungsdauerBUS>", szenario.getBUS().getEndalter().ToString());
 
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3) == Ampel.GRAU)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3) == Ampel.Grau)
             {
                 // When the existing cover is GRAU, the placeholder is cleared so no stale marker
                 // stays in the document.
@@ -417,7 +415,7 @@ namespace DrateMex.BIO.Print
             setTxCTextIfExists("<varOffeneAbsicherungCLGFV>", FormatJN.EUROWertLong(szenario.getGFV().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU)));
 
             setTxCGrafikIfExists("<IMAGE_Pfeil_GFV_bestehend>", LoadImageInStream(getPfeil(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2))));
-            hideTxCTextConditional("<varAbsicherungsbedarfNichtGrauGFVStart>", "<varAbsicherungsbedarfNichtGrauGFVEnde>", szenario.getPunkteverteilung().getEignung().get(2) == Ampel.GRAU);
+            hideTxCTextConditional("<varAbsicherungsbedarfNichtGrauGFVStart>", "<varAbsicherungsbedarfNichtGrauGFVEnde>", szenario.getPunkteverteilung().getEignung().get(2) == Ampel.Grau);
 
             setTxCTextIfExists("<varBestehendeGFVAbsicherungGesamt>", FormatJN.EUROWertLong(szenario.getGFV().getBestehendeAbsicherungGesamt(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU)));
 
@@ -466,19 +464,19 @@ namespace DrateMex.BIO.Print
             string endAlter = "0";
             switch (szenario.getGFV().getEndAlter())
             {
-                case EnumCessationAge.AGE_55:
+                case EnumCessationAge.CessationAge_55:
                     endAlter = "55";
                     break;
-                case EnumCessationAge.AGE_60:
+                case EnumCessationAge.CessationAge_60:
                     endAlter = "60";
                     break;
-                case EnumCessationAge.AGE_62:
+                case EnumCessationAge.CessationAge_62:
                     endAlter = "62";
                     break;
-                case EnumCessationAge.AGE_65:
+                case EnumCessationAge.CessationAge_65:
                     endAlter = "65";
                     break;
-                case EnumCessationAge.AGE_67:
+                case EnumCessationAge.CessationAge_67:
                     endAlter = "67";
                     break;
             }
@@ -509,7 +507,7 @@ namespace DrateMex.BIO.Print
             setTxCTextIfExists("<varOffeneAbsicherungCLEU>", FormatJN.EUROWertLong(szenario.getErwerbsunfaehigkeit().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente)));
 
             setTxCGrafikIfExists("<IMAGE_Pfeil_EU_bestehend>", LoadImageInStream(getPfeil(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(7))));
-            hideTxCTextConditional("<varAbsicherungsbedarfNichtGrauEUStart>", "<varAbsicherungsbedarfNichtGrauEUEnde>", szenario.getPunkteverteilung().getEignung().get(7) == Ampel.GRAU);
+            hideTxCTextConditional("<varAbsicherungsbedarfNichtGrauEUStart>", "<varAbsicherungsbedarfNichtGrauEUEnde>", szenario.getPunkteverteilung().getEignung().get(7) == Ampel.Grau);
 
             setTxCTextIfExists("<varBestehendeEUAbsicherungGesamt>", FormatJN.EUROWertLong(szenario.getErwerbsunfaehigkeit().getBestehendeAbsicherungGesamt(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente)));
 
@@ -583,7 +581,7 @@ namespace DrateMex.BIO.Print
 
         private void setRLS(decimal volleErwerbsminderungsrente, decimal teilweiseErwerbsminderungsrente, decimal rentenhoeheteilweiseBU)
         {
-            hideTxCTextConditional("<varAbsicherungsbedarfNichtGrauRLSStart>", "<varAbsicherungsbedarfNichtGrauRLSEnde>", szenario.getPunkteverteilung().getEignung().get(6) == Ampel.GRAU);
+            hideTxCTextConditional("<varAbsicherungsbedarfNichtGrauRLSStart>", "<varAbsicherungsbedarfNichtGrauRLSEnde>", szenario.getPunkteverteilung().getEignung().get(6) == Ampel.Grau);
             hideTxCTextConditional("<varBeitragAbsicherungslueckeRLSAnzeigenStart>", "<varBeitragAbsicherungslueckeRLSAnzeigenEnde>", (szenario.getRLS().getMinLeistung() > szenario.getRLS().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU)));
 
             setTxCTextIfExists("<varVersicherungsdauerRLS>", szenario.getRLS().getZiellaufzeit().ToString());
@@ -672,11 +670,11 @@ namespace DrateMex.BIO.Print
             AddPyramidenImage(imagePyramideNachUmsetzung, "<IMAGE_Pyramide_AbsicherungslueckeNachUmsetzung>");
             AddChart(TXTTextGenReportChart.setChartSKVRisken(), "<IMAGE_SKV_NEU-Erkrankungen>");
 
-            // The accident chart is built here at a fixed size in pixels. The report flag selects
-            // black-and-white rendering when that graphic colour is configured.
+            // The accident chart is built here at a fixed size in pixels. The report flag asks for
+            // colour when the colour graphic setting is configured.
             PieChart3DChartUnfall chartUnfallrisikenUebersicht = new PieChart3DChartUnfall { Width = 516, Height = 195 };
             chartUnfallrisikenUebersicht.setData();
-            chartUnfallrisikenUebersicht.setReportChart(PrintSettings.getInstance().getGrafikfarbe() == GraphicsColor.SCHWARZ_WEISS);
+            chartUnfallrisikenUebersicht.setReportChart(PrintSettings.getInstance().getGrafikfarbe() == GraphicsColor.FARBE);
             AddChart(chartUnfallrisikenUebersicht, "<IMAGE_Unfall_Statistik>");
 
             // The legend squares and arrows are filled separately from the per-product arrows, so
@@ -830,13 +828,13 @@ namespace DrateMex.BIO.Print
         {
             switch (ampel)
             {
-                case Ampel.GRUEN:
+                case Ampel.Gruen:
                     return ResourceHelper.getResourceImage("PfeilGruen.png");
-                case Ampel.GELB:
+                case Ampel.Gelb:
                     return ResourceHelper.getResourceImage("PfeilGelb.png");
-                case Ampel.ROT:
+                case Ampel.Rot:
                     return ResourceHelper.getResourceImage("PfeilRot.png");
-                case Ampel.DUNKELROT:
+                case Ampel.DunkelRot:
                     return ResourceHelper.getResourceImage("PfeilDunkelRot.png");
                 default:
                     return ResourceHelper.getResourceImage("KreisGrau.png");

@@ -203,19 +203,19 @@ namespace DrateMex.BIO.Print {
                 txt = "0";
                 // Cessation ages outside the listed members print "0".
                 switch (this.szenario.getGFV().getEndAlter()) {
-                    case EnumCessationAge.Age55:
+                    case EnumCessationAge.CessationAge_55:
                         txt = "55";
                         break;
-                    case EnumCessationAge.Age60:
+                    case EnumCessationAge.CessationAge_60:
                         txt = "60";
                         break;
-                    case EnumCessationAge.Age62:
+                    case EnumCessationAge.CessationAge_62:
                         txt = "62";
                         break;
-                    case EnumCessationAge.Age65:
+                    case EnumCessationAge.CessationAge_65:
                         txt = "65";
                         break;
-                    case EnumCessationAge.Age67:
+                    case EnumCessationAge.CessationAge_67:
                         txt = "67";
                         break;
                 }

@@ -7,7 +7,6 @@ using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Adapter.GRV;
 using Common_Core.Model.Adapter.GRV.Input;
 using Common_Print.TextGenerators;
-using EvnoTo.AVM;
 using EvnoTo.BIO;
 using EvnoTo.BIO.Model;
 using EvnoTo.BIO.Model.Szenariodaten.VALBEREL;
@@ -64,7 +63,7 @@ namespace DrateMex.BIO.Print
 			// InvalidCastException if the scenario is not a BIOSzenario.
 			szenario = (BIOSzenario) getKunde().getSzenario();
 
-			IInputGRV inputGRV = new InputGRV(getKunde(), getKunde().getVIOption());
+			IInputGRV inputGRV = new InputGRV(getKunde(), VIPA.VI);
 			GRVService grvService = new GRVService(inputGRV);
 
 			ZaldeNor.GRV.Output.IOutputGRV outputGRV = grvService.getOutputGRV();
@@ -119,10 +118,10 @@ namespace DrateMex.BIO.Print
 		{
 			setTxCTextIfExists("<varGewuenschteArbeitskraftabsicherung>", ((BIOSzenario)getKunde().getSzenario()).getArbeitskraftabsicherung().getGewuenschteArbeitskraftabsicherung().EUROWertLong());
 			// Only TEILWEISE prints "teilweise"; every other value prints "volle".
-			setTxCTextConditional("<varvolleteilweiseEMR>", ((BIOSzenario)getKunde().getSzenario()).getArbeitskraftabsicherung().getErwerbsminderungsArt() == Erwebsminderungsrente.TEILWEISE, "teilweise", "volle");
+			setTxCTextConditional("<varvolleteilweiseEMR>", ((BIOSzenario)getKunde().getSzenario()).getArbeitskraftabsicherung().getErwerbsminderungsArt() == Erwebsminderungsrente.teilweise, "teilweise", "volle");
 			// The full rate is chosen only for VOLLE; any other kind uses the partial rate. The
 			// yearly amount is shown per month, e.g. 12000 / 12 = 1000.
-			setTxCTextIfExists("<varVolleErwerbsminderungsrente_{VI}/TeilweiseErwerbsminderungsrente_{VI}>", ((BIOSzenario)getKunde().getSzenario()).getArbeitskraftabsicherung().getErwerbsminderungsArt() == Erwebsminderungsrente.VOLLE ? (volleErwerbsminderungsrente / 12).EUROWertLong() : (teilweiseErwerbsminderungsrente / 12).EUROWertLong());
+			setTxCTextIfExists("<varVolleErwerbsminderungsrente_{VI}/TeilweiseErwerbsminderungsrente_{VI}>", ((BIOSzenario)getKunde().getSzenario()).getArbeitskraftabsicherung().getErwerbsminderungsArt() == Erwebsminderungsrente.volle ? (volleErwerbsminderungsrente / 12).EUROWertLong() : (teilweiseErwerbsminderungsrente / 12).EUROWertLong());
 		}
 
 		private void setGFV(decimal volleErwerbsminderungsrente, decimal teilweiseErwerbsminderungsrente, decimal rentenhoeheteilweiseBU)
@@ -190,11 +189,11 @@ namespace DrateMex.BIO.Print
 				String endAlterString = "0";
 				switch (szenario.getGFV().getEndAlter())
 				{
-					case EnumCessationAge.AGE_55: endAlterString = "55"; break;
-					case EnumCessationAge.AGE_60: endAlterString = "60"; break;
-					case EnumCessationAge.AGE_62: endAlterString = "62"; break;
-					case EnumCessationAge.AGE_65: endAlterString = "65"; break;
-					case EnumCessationAge.AGE_67: endAlterString = "67"; break;
+					case EnumCessationAge.CessationAge_55: endAlterString = "55"; break;
+					case EnumCessationAge.CessationAge_60: endAlterString = "60"; break;
+					case EnumCessationAge.CessationAge_62: endAlterString = "62"; break;
+					case EnumCessationAge.CessationAge_65: endAlterString = "65"; break;
+					case EnumCessationAge.CessationAge_67: endAlterString = "67"; break;
 				}
 				setTxCTextIfExists("<varEndalterGFV>", endAlterString);
 			}

@@ -72,7 +72,7 @@ namespace DrateMex.BOPT.ApplicationControls {
             this.registerKeyEventHandler(this);
 
             //Der Angebots-Tab wird hinter den Report gesetzt.
-            this.utabCtrlAuswertung.Tabs["uTabAngebot"].Reposition(this.utabReport.Tab, RelativePosition.AfterTab);
+            this.utabCtrlAuswertung.Tabs["uTabAngebot"].Reposition(this.utabReport.Tab, Infragistics.Win.RelativePosition.AfterTab);
 
             // The cast assumes the customer's scenario is always a BIOSzenario; any other scenario
             // type makes the constructor throw an invalid cast exception.

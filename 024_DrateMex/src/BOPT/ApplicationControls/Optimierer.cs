@@ -46,16 +46,16 @@ namespace DrateMex.BOPT.ApplicationControls
             // Each building block is offered only when its suitability entry is not
             // UNBERUECKSICHTIGT; the list order SKV, BUS, GFV, RLS decides the row order in the
             // control.
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0) != Ampel.UNBERUECKSICHTIGT)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0) != Ampel.Grau)
                 versicherungen.add(szenario.getSKV());
 
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3) != Ampel.UNBERUECKSICHTIGT)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3) != Ampel.Grau)
                 versicherungen.add(szenario.getBUS());
 
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2) != Ampel.UNBERUECKSICHTIGT)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2) != Ampel.Grau)
                 versicherungen.add(szenario.getGFV());
 
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(6) != Ampel.UNBERUECKSICHTIGT)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(6) != Ampel.Grau)
                 versicherungen.add(szenario.getRLS());
 
             foreach (ILebensversicherungVALBEREL neu in versicherungen)
@@ -259,11 +259,11 @@ namespace DrateMex.BOPT.ApplicationControls
             {
                 if (rbProzent.Checked)
                 {
-                    data.DisplayMode = DisplayModeBOPT.PROZENT;
+                    data.DisplayMode = DisplayModeBOPT.Percentage;
                 }
                 else
                 {
-                    data.DisplayMode = DisplayModeBOPT.BETRAG;
+                    data.DisplayMode = DisplayModeBOPT.Absolute;
                 }
             }
 

@@ -1,4 +1,3 @@
-using EvraRia.Properties;
 
 namespace DrateMex.BOPT.ApplicationControls
 {

@@ -34,10 +34,10 @@ namespace DrateMex.BOPT.ApplicationControls
 			}
 
             //If nicht BUS and GFV and SKV and RLS then setze max Hochladeindex
-            if (((BIOSzenario) Kunde.getSzenario()).getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3) == EvnoTo.BIO.Types.Enum.Ampel.UNBERUECKSICHTIGT && 
-                ((BIOSzenario)Kunde.getSzenario()).getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2) == EvnoTo.BIO.Types.Enum.Ampel.UNBERUECKSICHTIGT &&
-                ((BIOSzenario)Kunde.getSzenario()).getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(6) == EvnoTo.BIO.Types.Enum.Ampel.UNBERUECKSICHTIGT &&
-                ((BIOSzenario)Kunde.getSzenario()).getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0) == EvnoTo.BIO.Types.Enum.Ampel.UNBERUECKSICHTIGT)
+            if (((BIOSzenario) Kunde.getSzenario()).getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3) == EvnoTo.BIO.Types.Enum.Ampel.Grau && 
+                ((BIOSzenario)Kunde.getSzenario()).getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2) == EvnoTo.BIO.Types.Enum.Ampel.Grau &&
+                ((BIOSzenario)Kunde.getSzenario()).getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(6) == EvnoTo.BIO.Types.Enum.Ampel.Grau &&
+                ((BIOSzenario)Kunde.getSzenario()).getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0) == EvnoTo.BIO.Types.Enum.Ampel.Grau)
             {
                 Kunde.getSzenario().setMaxValidNavigationIndex(1);
             }

@@ -91,13 +91,13 @@ namespace DrateMex.BOPT.ApplicationControls
                 // as the checks below show. Only when all four are Blackout is advice refused and
                 // the product group disabled.
                 if (getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3) ==
-                    Enum.Ampel.Blackout
+                    Enum.Ampel.Grau
                     && getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2) ==
-                    Enum.Ampel.Blackout
+                    Enum.Ampel.Grau
                     && getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(6) ==
-                    Enum.Ampel.Blackout
+                    Enum.Ampel.Grau
                     && getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0) ==
-                    Enum.Ampel.Blackout)
+                    Enum.Ampel.Grau)
                 {
                     lblHinweis.Visible = true;
                     lblHinweis.Text = "Leider ist in Ihrem Fall (Alter, Beruf) die Umsetzung " +
@@ -110,7 +110,7 @@ namespace DrateMex.BOPT.ApplicationControls
                     groupBox2.Enabled = true;
 
                     if (getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0) ==
-                        Enum.Ampel.Blackout)
+                        Enum.Ampel.Grau)
                     {
                         chkSKV.Enabled = false;
                     }
@@ -120,7 +120,7 @@ namespace DrateMex.BOPT.ApplicationControls
                     }
 
                     if (getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3) ==
-                        Enum.Ampel.Blackout)
+                        Enum.Ampel.Grau)
                     {
                         chkBUS.Enabled = false;
                     }
@@ -130,7 +130,7 @@ namespace DrateMex.BOPT.ApplicationControls
                     }
 
                     if (getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2) ==
-                        Enum.Ampel.Blackout)
+                        Enum.Ampel.Grau)
                     {
                         chkGFV.Enabled = false;
                     }
@@ -140,7 +140,7 @@ namespace DrateMex.BOPT.ApplicationControls
                     }
 
                     if (getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(6) ==
-                        Enum.Ampel.Blackout)
+                        Enum.Ampel.Grau)
                     {
                         chkRLS.Enabled = false;
                     }
@@ -241,10 +241,10 @@ namespace DrateMex.BOPT.ApplicationControls
                 result.setIsValid(false);            
             }
 
-            if (getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3) == Enum.Ampel.Blackout
-                && getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2) == Enum.Ampel.Blackout
-                && getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(6) == Enum.Ampel.Blackout
-                && getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0) == Enum.Ampel.Blackout)
+            if (getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3) == Enum.Ampel.Grau
+                && getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2) == Enum.Ampel.Grau
+                && getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(6) == Enum.Ampel.Grau
+                && getSzenario().getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0) == Enum.Ampel.Grau)
             {
                 result.setIsValid(false);                
             }

@@ -16,7 +16,7 @@ using EvnoTo.Model.SzenarioDaten.BAVCheck;
 using Tool_Core.BAVCheck.Model.SzenarioDaten;
 using Tool_Core.FenleBex.Model.SzenarioDaten;
 using System.Windows.Forms;
-namespace DrateMex.Cockpit.GNR
+namespace DrateMex.Common
 {
     /// <summary>
     /// Decides whether the net-value illustration report for a basic-pension recommendation can be

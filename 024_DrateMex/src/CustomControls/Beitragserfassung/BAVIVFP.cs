@@ -477,7 +477,7 @@ namespace DrateMex.CustomControls.Beitragserfassung
             this.pnlBeitragsvorgabe.ClientArea.SuspendLayout();
             this.pnlBeitragsvorgabe.SuspendLayout();
             this.cbBeitragsvorgabe.BeginInit();
-            this.bindingBeitragsvorgabe.BeginInit();
+            ((System.ComponentModel.ISupportInitialize)this.bindingBeitragsvorgabe).BeginInit();
             this.pnlBeitragProMonat.ClientArea.SuspendLayout();
             this.pnlBeitragProMonat.SuspendLayout();
             this.neBeitragProMonat.BeginInit();
@@ -915,7 +915,7 @@ namespace DrateMex.CustomControls.Beitragserfassung
             this.pnlBeitragsvorgabe.ClientArea.PerformLayout();
             this.pnlBeitragsvorgabe.ResumeLayout(false);
             this.cbBeitragsvorgabe.EndInit();
-            this.bindingBeitragsvorgabe.EndInit();
+            ((System.ComponentModel.ISupportInitialize)this.bindingBeitragsvorgabe).EndInit();
             this.pnlBeitragProMonat.ClientArea.ResumeLayout(false);
             this.pnlBeitragProMonat.ResumeLayout(false);
             this.neBeitragProMonat.EndInit();

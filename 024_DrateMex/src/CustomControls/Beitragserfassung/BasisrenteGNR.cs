@@ -2,10 +2,8 @@ using System;
 using System.Windows.Forms;
 using Common_Base.Application;
 using Common_Base.Config;
-using Common_Base.Constants;
 using Common_Base.Enums;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Model.Adapter.Guellt;
 using Common_Core.Model.Adapter.Vorsorgeaufwendungen;
 using Common_Core.Util;
 using EvraRia.Collection;
@@ -16,11 +14,9 @@ using Common_Core.Model.Adapter.Zeitdaten;
 using Common_Core.Model.Adapter.Zeitdaten.Input;
 using Common_UI.ApplicationFrames;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.Components.Filter;
 using Common_UI.Components.Input;
 using Common_UI.Vorsorgeaufwendungen;
 using BriroBex.Common;
-using Common_UI.CalculatorScreens;
 using Common_Base_Calc.Types;
 using EvnoTo.Common;
 
@@ -54,7 +50,7 @@ namespace DrateMex.CustomControls.Beitragserfassung
             }
             BeitragsdynamikStateHandler.fillCombo(cbBeitragsdynamik, false);
 
-            ddlFreierFond.DataSource = new System.Windows.Forms.BindingSource(ValberelFund.getFunds(EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.GÜNSTIG), null);
+            ddlFreierFond.DataSource = new System.Windows.Forms.BindingSource(ValberelFund.getFunds(EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.GNR), null);
             ddlFreierFond.ValueMember = "Key";
             ddlFreierFond.DisplayMember = "Value";
         }

@@ -4,7 +4,6 @@ using Common_Core.Model.Adapter.Zeitdaten;
 using Common_Base.Application;
 using Common_UI.ApplicationFrames;
 using Common_UI.Vorsorgeaufwendungen;
-using Common_Base.Shared;
 using Infragistics.Win.UltraWinEditors;
 using Common_Base.Config;
 using Common_Core.Model.Adapter.Vorsorgeaufwendungen;

@@ -13,7 +13,7 @@ namespace DrateMex.CustomControls.Beitragserfassung {
 			this.setVisualStyle();
 			// The combo binds to the fund list's Key/Value pairs: Key is stored via setFendeDor,
 			// Value is the displayed text.
-			this.ddlFreierFond.DataSource = new System.Windows.Forms.BindingSource(ValberelFund.getFunds(EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.Fondsprodukt), null);
+			this.ddlFreierFond.DataSource = new System.Windows.Forms.BindingSource(ValberelFund.getFunds(EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.FKP), null);
 			this.ddlFreierFond.ValueMember = "Key";
 			this.ddlFreierFond.DisplayMember = "Value";
 		}

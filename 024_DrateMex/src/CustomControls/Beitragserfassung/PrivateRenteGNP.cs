@@ -13,7 +13,6 @@ using EvraRia.Util;
 using Infragistics.Win;
 using Infragistics.Win.UltraWinEditors;
 using Common_Base.Config;
-using Common_Core.Model.Adapter.CalcIn;
 using Common_Base_Calc.Types.Enums;
 using BriroBex;
 
@@ -221,7 +220,7 @@ namespace DrateMex.CustomControls.Beitragserfassung
             this.neBeitragProMonat.TabStop = !this.neBeitragProMonat.ReadOnly;
             this.neEinmalbeitrag.TabStop = ! this.neEinmalbeitrag.ReadOnly;
 
-            this.lblHinweis.Text = Common.ValidityCheck.getErrorText(this.rente.getRententyp(), this.rente.getProduktVariante(), this.rente.getSparleistungAktuellesJahr(), this.rente.getEinmalBeitrag(), this.Kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.POLICE), this.Kunde.getInteressent().getAlterExakt(rente.getVersicherungsbeginnVI()), this.rente.getBeitragsvariante(), VIPA.POLICE, 0, false, this.Kunde.getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterPrivateRente(), this.aufschubdauer, this.anzahlZahlungenEndjahr, false, false);
+            this.lblHinweis.Text = BriroBex.Common.ValidityCheck.getErrorText(this.rente.getRententyp(), this.rente.getProduktVariante(), this.rente.getSparleistungAktuellesJahr(), this.rente.getEinmalBeitrag(), this.Kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.POLICE), this.Kunde.getInteressent().getAlterExakt(rente.getVersicherungsbeginnVI()), this.rente.getBeitragsvariante(), VIPA.POLICE, 0, false, this.Kunde.getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterPrivateRente(), this.aufschubdauer, this.anzahlZahlungenEndjahr, false, false);
             // The warning label is shown only when the validity check returns text, so an empty or
             // null result hides it and frees no layout space.
             this.lblHinweis.Visible = !StringUtilJN.isNullOrEmpty(this.lblHinweis.Text);

@@ -1,4 +1,3 @@
-using DrateMex.CustomControls.Beitragserfassung.Handler;
 using ZaldeNor.Zeitdaten.Input;
 using Common_Base.Config;
 using Common_Base_Calc.Types.Enums;

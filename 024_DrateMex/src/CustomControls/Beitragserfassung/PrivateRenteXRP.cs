@@ -1,5 +1,4 @@
 using DrateMex.Common;
-using Common.Util;
 using Common_Base.Config;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Adapter.Zeitdaten;
@@ -9,7 +8,6 @@ using EvraRia.Util;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.ButtonControls;
 using Common_UI.Util;
-using exControls.Util;
 using ZaldeNor.Zeitdaten.Input;
 using System;
 using System.ComponentModel;
@@ -84,7 +82,7 @@ namespace DrateMex.CustomControls.Beitragserfassung {
 
             // Binds the fund list as key/value pairs, so the combo Value is the key and the
             // display shows the value.
-            ddlFreierFond.DataSource = new BindingSource(ValberelFund.getFunds(Produktauswahl.bAdvice), null);
+            ddlFreierFond.DataSource = new BindingSource(ValberelFund.getFunds(Produktauswahl.GNP), null);
             ddlFreierFond.ValueMember = "Key";
             ddlFreierFond.DisplayMember = "Value";
 

@@ -7,7 +7,6 @@ using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinGrid;
 
 using Common_Base_Calc.Types.Enums;
-using Common_Core.DBase;
 using EvnoTo.INVEST.Model.Types.Enums;
 
 namespace DrateMex.CustomControls.INVEST
@@ -36,13 +35,13 @@ namespace DrateMex.CustomControls.INVEST
 
             switch( getInvestmentFragen().getAnlegertyp( true, getVersicherungsbeginn() ) )
             {
-                case Anlegertyp.Sicherheitsorientiert:
+                case Anlegertyp.SICHERHEITSORIENTIERT:
                     this.lblAPM.Text = "Das sicherheitsorientierte Anlageprofil zielt sowohl auf Kapitalerhalt als auch auf langfristiges Wachstum, " +
                                        "welches in erster Linie durch Wiederanlage der Erträge erreicht wird. Angelegt wird daher überwiegend in Fonds, " +
 						               "die zum größten Teil in festverzinsliche Wertpapiere, geldmarktnahe Anlagen und nur zu einem geringen Teil in internationale Aktien investieren."; 
                     // The APM product shows the pie chart image and every other product shows the
                     // curve image; the same rule repeats for each investor type.
-                    if (getInvestmentData().getProduktauswahl() == Produktauswahl.APM )
+                    if (getInvestmentData().getProduktauswahl() == Produktauswahl.GNP )
                     {
                         pcbAPM.Image = Common_Core.Util.ResourceHelper.getResourceImage("APM_Sicherheitsorientiert_Torte.jpg");
                     }
@@ -51,11 +50,11 @@ namespace DrateMex.CustomControls.INVEST
                         pcbAPM.Image = Common_Core.Util.ResourceHelper.getResourceImage("APM_Sicherheitsorientiert_Kurve.jpg");
                     }
                     break;
-                case Anlegertyp.Dynamisch:
+                case Anlegertyp.DYNAMISCH:
                     this.lblAPM.Text = "Das dynamische Anlageprofil zielt primär auf eine langfristige Wertsteigerung durch Kapitalwachstum ab. " +
                                        "Die hierfür gewählten Fonds sind überwiegend auf internationale Aktien ausgerichtet, die in ihrer Zusammensetzung und Verteilung auf den einzelnen Märkten " +
 						               "und zu unterschiedlichen Zeiten verschieden stark gewichtet sein können. Dabei werden von den Fonds kurzfristige Börsenschwankungen in Kauf genommen.";
-                     if (getInvestmentData().getProduktauswahl() == Produktauswahl.APM )
+                     if (getInvestmentData().getProduktauswahl() == Produktauswahl.GNP )
                      {
                          pcbAPM.Image = Common_Core.Util.ResourceHelper.getResourceImage("APM_Dynamisch_Torte.jpg");
                      }
@@ -64,11 +63,11 @@ namespace DrateMex.CustomControls.INVEST
                          pcbAPM.Image = Common_Core.Util.ResourceHelper.getResourceImage("APM_Dynamisch_Kurve.jpg");
                      }
                     break;
-                case Anlegertyp.Ausgewogen:
+                case Anlegertyp.AUSGEWOGEN:
                     this.lblAPM.Text = "Das ausgewogene Anlageprofil verfolgt als Ziel die langfristige Wertsteigerung durch Kapitalwachstum und Wiederanlage der Erträge. Angelegt wird " +
                                        "überwiegend in Fonds, die auf internationale Aktien und festverzinsliche Wertpapiere ausgerichtet sind. Hinzu kommen teilweise Investitionen " +
                                        "der Fonds in geldmarktnahe Anlagen, um auftretende Börsenschwankungen zu reduzieren."; 
-                    if (getInvestmentData().getProduktauswahl() == Produktauswahl.APM)
+                    if (getInvestmentData().getProduktauswahl() == Produktauswahl.GNP)
                     {
                         pcbAPM.Image = Common_Core.Util.ResourceHelper.getResourceImage("APM_Ausgewogen_Torte.jpg");
                     }
@@ -101,8 +100,8 @@ namespace DrateMex.CustomControls.INVEST
             // Tab hiding applies to every product choice except APM and a combination whose Rente
             // uses Beitragsvariante.S; when getRente() is null, the combination is not exempt and
             // the tabs are still checked.
-            if( getInvestmentData().getProduktauswahl() != Produktauswahl.APM &&
-                !(getInvestmentData().getProduktauswahl() == Produktauswahl.Kombination && getRente() != null && getRente().getBeitragsvariante() == Beitragsvariante.S) )
+            if( getInvestmentData().getProduktauswahl() != Produktauswahl.GNP &&
+                !(getInvestmentData().getProduktauswahl() == Produktauswahl.GNR && getRente() != null && getRente().getBeitragsvariante() == Beitragsvariante.S) )
             {
                 // A fund's tab stays visible only if it was already visible and the other fund's
                 // share is below 1; e.g. an APM share of 1 leaves nothing for FENTATIA, so the FENTATIA tab

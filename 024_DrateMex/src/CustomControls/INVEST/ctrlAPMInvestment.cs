@@ -12,7 +12,6 @@ using Common_UI.Components.Input;
 using Common_UI.ApplicationFrames;
 
 using Common_Core.Model;
-using Common_Core.Threading;
 using Common_Core.Util;
 using EvnoTo.INVEST;
 using Common_Core.Model.Kundendaten;
@@ -21,14 +20,8 @@ using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Adapter.Zeitdaten;
 using Common_Core.Model.Adapter.Zeitdaten.Input;
 using ZaldeNor.Zeitdaten.Input;
-using EvnoTo.INVEST.Export;
-using EvnoTo.INVEST.XmlSchemaV2.output;
-using EvnoTo.INVEST.Export.EBT;
-using Common_Core.Model.Adapter.Grunddaten;
 using EvnoTo.INVEST.Model.Szenariodaten;
-using Common_UI.ApplicationImplementation.Base.Events;
 using Common_UI.ButtonControls;
-using DrateMex.ExportOutputPDF;
 using Common_Core.Model.SzenarioDaten;
 using Common_UI.Util;
 using EvraRia.Util;
@@ -131,16 +124,16 @@ namespace DrateMex.CustomControls.INVEST
                     // Whole years of the savings phase run from the insurance start to the pension
                     // start, counted with yearly payments. Rürup (RURUP) needs at least 10 of them
                     // and an entry age of at most 68.
-                    IInputZeitdaten inputZeitdaten = new InputZeitdaten(versicherungsbeginn, Kunde.getGrunddatenOutputs().getRentenbeginnDatum(), Common_Base.Config.ConfigManager.getInstance().getApplicationSettings().getSetzungAnsparjahre(), Zahlungsweise.JAEHRLICH);
+                    IInputZeitdaten inputZeitdaten = new InputZeitdaten(versicherungsbeginn, Kunde.getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI), Common_Base.Config.ConfigManager.getInstance().getApplicationSettings().getSetzungAnsparjahre(), Zahlungsweise.JAEHRLICH);
                     ZeitdatenService zeitdatenService = new ZeitdatenService(inputZeitdaten);
 
                     int anzahlGanzeJahreAnsparphase = zeitdatenService.getOutputZeitdaten().getAnzahlGanzeJahreAnsparphase();
 
                     Produktauswahl produktauswahl = investmentData.getProduktauswahl();
              
-                    if (produktauswahl == Produktauswahl.RURUP || produktauswahl == Produktauswahl.FONDSBASIERT)
+                    if (produktauswahl == Produktauswahl.GNR || produktauswahl == Produktauswahl.FKP)
                     {
-                        if (produktauswahl == Produktauswahl.RURUP)
+                        if (produktauswahl == Produktauswahl.GNR)
                         {
                             int alter = Kunde.getInteressent().getAlterExakt(versicherungsbeginn);
                             if (anzahlGanzeJahreAnsparphase < 10 || alter > 68)
@@ -170,7 +163,7 @@ namespace DrateMex.CustomControls.INVEST
                         // A chance-oriented investor type with no individually chosen type locks
                         // the FENTATIA choice. Both buttons stay disabled, whatever the term and age
                         // checks decided.
-                        if (investmentFragen.getAnlegertyp(true, versicherungsbeginn) == Anlegertyp.CHANCENORIENTIERT && investmentFragen.getAnlegertypIndividuell() == null)
+                        if (investmentFragen.getAnlegertyp(true, versicherungsbeginn) == Anlegertyp.DYNAMISCH && investmentFragen.getAnlegertypIndividuell() == null)
                         {
                             rdbFENTATIAFondsJa.Enabled = false;
                             rdbFENTATIAFondsNein.Enabled = false;
@@ -197,7 +190,7 @@ namespace DrateMex.CustomControls.INVEST
 
                 this.naAPMAnteil.Value = investmentData.getAPMAnteil();
             }
-            else if (investmentData.getProduktauswahl() != Produktauswahl.FONDSBESPARRTE_RENTE && rente != null)
+            else if (investmentData.getProduktauswahl() != Produktauswahl.GNP && rente != null)
             {
                 this.neFENTATIAAnteil.Value = rente.getAnteilFENTATIAFonds();
                 this.rdbFENTATIAFondsJa.Checked = rente.isFENTATIAFondsVorhanden();
@@ -218,7 +211,7 @@ namespace DrateMex.CustomControls.INVEST
             grpInvestmentloesung.Visible = true;
             grpZusatzinformationen.Visible = true;
             bool showFENTATIA = false;
-            if (investmentData.getProduktauswahl() == Produktauswahl.FONDSBESPARRTE_RENTE)
+            if (investmentData.getProduktauswahl() == Produktauswahl.GNP)
             {
                 pcbAPM.Image = ResourceHelper.getResourceImage("APM_Torten.jpg");
                 pnlFENTATIA.Visible = false;
@@ -251,7 +244,7 @@ namespace DrateMex.CustomControls.INVEST
                         else
                             lblFENTATIAAnteil.Text = "empfohlener FENTATIA-Anteil in % des Beitrags";
                         
-                        if (investmentData.getProduktauswahl() == Produktauswahl.FONDSBASIERT)
+                        if (investmentData.getProduktauswahl() == Produktauswahl.FKP)
                         {
                             // In a fund-based product, a single premium or a missing pension path
                             // hides the FENTATIA panel and tab. It also drops the combination sentence
@@ -277,7 +270,7 @@ namespace DrateMex.CustomControls.INVEST
 
             }
 
-            if (investmentFragen.getAnlegertypIndividuell() == null &&  investmentFragen.calculateAnlagetyp(true, versicherungsbeginn) == Anlegertyp.CHANCENORIENTIERT)
+            if (investmentFragen.getAnlegertypIndividuell() == null &&  investmentFragen.calculateAnlagetyp(true, versicherungsbeginn) == Anlegertyp.DYNAMISCH)
                 lblInvestmentloesung.Text = "Eine Kapitalanlage kann im Rahmen des Automatischen Portfolio Managements (APM) erfolgen.";
             else
                 lblInvestmentloesung.Text = "Sie wünschen eine Ihrem Anlegertyp entsprechende Kapitalanlage. Diese erfolgt durch das Automatische Portfolio Management (APM).";

@@ -66,8 +66,8 @@ namespace DrateMex.CustomControls.INVEST
                 return;
             }
             //#4734 wenn oben noch nichts gewählt wurde, wird nichts angezeigt
-            if (Investmentwahl.UNDEFINIERT == investmentData.getInvestmentwahl()
-                && Produktauswahl.UNDEFINIERT == investmentData.getProduktauswahl())
+            if (Investmentwahl.NICHTGEWAEHLT == investmentData.getInvestmentwahl()
+                && Produktauswahl.NICHTGEWAEHLT == investmentData.getProduktauswahl())
             {
                 this.lblHinweis.Text = @"Zur Bestimmung der Anlegermentalität wählen Sie bitte ein Produkt und geben an, ob Sie Ihre Fonds selbst auswählen möchten oder ein Automatisches Portfolio Management durch SyraNor bevorzugen.";
                 this.grpAnleger.Visible = false;

@@ -48,13 +48,13 @@ namespace DrateMex.CustomControls.INVEST
             // stale text is not left.
             switch (investmentFragen.getAnlegertypIndividuell())
             {
-                case EvnoTo.INVEST.Model.Types.Enums.Anlegertyp.Dynamisch:
+                case EvnoTo.INVEST.Model.Types.Enums.Anlegertyp.DYNAMISCH:
                     anlegertypverschiedenheit = string.Format(anlegertypverschiedenheit, "dynamischen");
                     break;
-                case EvnoTo.INVEST.Model.Types.Enums.Anlegertyp.Sicherheit:
+                case EvnoTo.INVEST.Model.Types.Enums.Anlegertyp.SICHERHEITSORIENTIERT:
                     anlegertypverschiedenheit = string.Format(anlegertypverschiedenheit, "sicherheitsorientierten");
                     break;
-                case EvnoTo.INVEST.Model.Types.Enums.Anlegertyp.Wachstum:
+                case EvnoTo.INVEST.Model.Types.Enums.Anlegertyp.AUSGEWOGEN:
                     // Wachstum is shown to the customer as "ausgewogenen", not as growth.
                     anlegertypverschiedenheit = string.Format(anlegertypverschiedenheit, "ausgewogenen");
                     break;

@@ -8,16 +8,11 @@ using System.Windows.Forms;
 using EvnoTo.INVEST.Model;
 using EvnoTo.INVEST.Model.Szenariodaten;
 using EvnoTo.INVEST.Model.Types.Enums;
-using EvnoTo.Kalkulation.Logic;
-using EvnoTo.SzenarioDaten.Model;
-using DrateMex.UIControlExtensions;
 using ZaldeNor.Zeitdaten.Input;
 using Common_Base.Application;
 using Common_Base.Config;
-using Common_Base.Config.Entities.SubEntities;
 using Common_Base.Enums;
 using Common_Base_Calc.Types.Enums;
-using Common_Core.Kalkulation.Logic;
 using Common_Core.Model.Adapter.Zeitdaten;
 using Common_Core.Model.Adapter.Zeitdaten.Input;
 using Common_Core.Model.Beraterdaten;
@@ -89,33 +84,33 @@ namespace DrateMex.CustomControls.INVEST
             // attach to them through the Fondgruppe relation, so a fund whose group is missing
             // here has no parent row in the grid.
             DataRow row = dataSet_FendeDors.DataTableFondsChoosable.NewRow();
-            row["Fondgruppe"] = Fondgruppe.Sicherungsvermögen_und_Dynamik;
-            row["Fondgruppenbezeichnung"] = EnumTextPairProvider.getEnumTextPair(Fondgruppe.Sicherungsvermögen_und_Dynamik).getText();
+            row["Fondgruppe"] = Fondgruppe.MONEYMARKETFUNDS;
+            row["Fondgruppenbezeichnung"] = EnumTextPairProvider.getEnumTextPair(Fondgruppe.MONEYMARKETFUNDS).getText();
             dataSet_FendeDors.DataTableFondsChoosable.Rows.Add(row);
 
             row = dataSet_FendeDors.DataTableFondsChoosable.NewRow();
-            row["Fondgruppe"] = Fondgruppe.Dynamik_Sicherung;
-            row["Fondgruppenbezeichnung"] = EnumTextPairProvider.getEnumTextPair(Fondgruppe.Dynamik_Sicherung).getText();
+            row["Fondgruppe"] = Fondgruppe.PENSIONFUNDS;
+            row["Fondgruppenbezeichnung"] = EnumTextPairProvider.getEnumTextPair(Fondgruppe.PENSIONFUNDS).getText();
             dataSet_FendeDors.DataTableFondsChoosable.Rows.Add(row);
 
             row = dataSet_FendeDors.DataTableFondsChoosable.NewRow();
-            row["Fondgruppe"] = Fondgruppe.Sicherungsvermögen;
-            row["Fondgruppenbezeichnung"] = EnumTextPairProvider.getEnumTextPair(Fondgruppe.Sicherungsvermögen).getText();
+            row["Fondgruppe"] = Fondgruppe.UWPFUNDS;
+            row["Fondgruppenbezeichnung"] = EnumTextPairProvider.getEnumTextPair(Fondgruppe.UWPFUNDS).getText();
             dataSet_FendeDors.DataTableFondsChoosable.Rows.Add(row);
 
             row = dataSet_FendeDors.DataTableFondsChoosable.NewRow();
-            row["Fondgruppe"] = Fondgruppe.Solide_Rendite;
-            row["Fondgruppenbezeichnung"] = EnumTextPairProvider.getEnumTextPair(Fondgruppe.Solide_Rendite).getText();
+            row["Fondgruppe"] = Fondgruppe.BALANCEDFUNDS;
+            row["Fondgruppenbezeichnung"] = EnumTextPairProvider.getEnumTextPair(Fondgruppe.BALANCEDFUNDS).getText();
             dataSet_FendeDors.DataTableFondsChoosable.Rows.Add(row);
 
             row = dataSet_FendeDors.DataTableFondsChoosable.NewRow();
-            row["Fondgruppe"] = Fondgruppe.Chancen_plus_Stabilität;
-            row["Fondgruppenbezeichnung"] = EnumTextPairProvider.getEnumTextPair(Fondgruppe.Chancen_plus_Stabilität).getText();
+            row["Fondgruppe"] = Fondgruppe.INDEXFUNDS;
+            row["Fondgruppenbezeichnung"] = EnumTextPairProvider.getEnumTextPair(Fondgruppe.INDEXFUNDS).getText();
             dataSet_FendeDors.DataTableFondsChoosable.Rows.Add(row);
 
             row = dataSet_FendeDors.DataTableFondsChoosable.NewRow();
-            row["Fondgruppe"] = Fondgruppe.Wachstum;
-            row["Fondgruppenbezeichnung"] = EnumTextPairProvider.getEnumTextPair(Fondgruppe.Wachstum).getText();
+            row["Fondgruppe"] = Fondgruppe.EQUITYFUNDS;
+            row["Fondgruppenbezeichnung"] = EnumTextPairProvider.getEnumTextPair(Fondgruppe.EQUITYFUNDS).getText();
             dataSet_FendeDors.DataTableFondsChoosable.Rows.Add(row);
 
             // Double-clicking a row in the selection list removes that fund, the same as the
@@ -205,7 +200,7 @@ namespace DrateMex.CustomControls.INVEST
                 // Outside standalone mode with Standard or TVs, nothing is set here and the values
                 // from the previous refresh remain. For other products the values come from rente
                 // and are locked; if rente is null, only the editor becomes read-only.
-                if (investmentData.getProduktauswahl() != Produktauswahl.Standard && investmentData.getProduktauswahl() != Produktauswahl.TVs)
+                if (investmentData.getProduktauswahl() != Produktauswahl.FKP && investmentData.getProduktauswahl() != Produktauswahl.GIR)
                 { 
                     neFENTATIAAnteil.ReadOnly = true;
                     if (rente != null)
@@ -222,7 +217,7 @@ namespace DrateMex.CustomControls.INVEST
             // A read-only editor is dropped from the tab order so keyboard focus skips it.
             neFENTATIAAnteil.TabStop = !neFENTATIAAnteil.ReadOnly;
 
-            if (investmentData.getProduktauswahl() == Produktauswahl.Standard)
+            if (investmentData.getProduktauswahl() == Produktauswahl.FKP)
             {
                 pnlFENTATIA.Visible = false;
             }
@@ -249,7 +244,7 @@ namespace DrateMex.CustomControls.INVEST
                             lblFENTATIAAnteil.Text = "empfohlener FENTATIA-Anteil in % des Beitrags";
                         }
 
-                        if (investmentData.getProduktauswahl() == Produktauswahl.RentenOption)
+                        if (investmentData.getProduktauswahl() == Produktauswahl.GNP)
                         {
                             // With RentenOption, the panel is hidden when there is no rente or the
                             // contribution is a single premium, and shown only for other
@@ -276,11 +271,11 @@ namespace DrateMex.CustomControls.INVEST
                     // The length of the saving phase runs from the insurance start to the
                     // customer's pension start date, with monthly payments. Only the count of
                     // whole years is used below.
-                    IInputZeitdaten inputZeitdaten = new InputZeitdaten(versicherungsbeginn, base.Kunde.getGrunddatenOutputs().getRentenbeginnDatum(), ConfigManager.getInstance().getApplicationSettings().getSetzungAnsparjahre(), Zahlungsweise.monatlich);
+                    IInputZeitdaten inputZeitdaten = new InputZeitdaten(versicherungsbeginn, base.Kunde.getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI), ConfigManager.getInstance().getApplicationSettings().getSetzungAnsparjahre(), Zahlungsweise.monatlich);
                     ZeitdatenService zeitdatenService = new ZeitdatenService(inputZeitdaten);
                     int anzahlGanzeJahreAnsparphase = zeitdatenService.getOutputZeitdaten().getAnzahlGanzeJahreAnsparphase();
 
-                    if (investmentData.getProduktauswahl() == Produktauswahl.FENTATIA)
+                    if (investmentData.getProduktauswahl() == Produktauswahl.GNR)
                     {
                         int eintrittsAlter = base.Kunde.getInteressent().getAlterExakt(versicherungsbeginn);
                         // The age check is tested first, so when both conditions fail, the age
@@ -357,7 +352,7 @@ namespace DrateMex.CustomControls.INVEST
                     String empfehlungString = EnumTextPairProvider.getEnumTextPair(empfehlung).getText();
                     
                     // A recommendation of "keine" is shown as "0%" instead of its enum text.
-                    if (empfehlung == Empfehlung.keine)
+                    if (empfehlung == Empfehlung.PROZENT0)
                     {
                         empfehlungString = "0%";
                     }
@@ -387,19 +382,19 @@ namespace DrateMex.CustomControls.INVEST
                 
                 switch(empfehlung)
                 {
-                    case Empfehlung.keine:
+                    case Empfehlung.PROZENT0:
                         e.Row.Cells["EmpfehlungText"].Appearance.ForeColor = Color.FromArgb(0, 0, 0);
                         break;
-                    case Empfehlung.moderat:
+                    case Empfehlung.PROZENT50:
                         e.Row.Cells["EmpfehlungText"].Appearance.BackColor = Color.FromArgb(98, 182, 240);
                         break;
-                    case Empfehlung.leicht:
+                    case Empfehlung.PROZENT20:
                         e.Row.Cells["EmpfehlungText"].Appearance.BackColor = Color.FromArgb(0, 120, 187);
                         break;
-                    case Empfehlung.mittel:
+                    case Empfehlung.PROZENT70:
                         e.Row.Cells["EmpfehlungText"].Appearance.BackColor = Color.FromArgb(0, 70, 255);
                         break;
-                    case Empfehlung.hoch:
+                    case Empfehlung.PROZENT100:
                         e.Row.Cells["EmpfehlungText"].Appearance.BackColor = Color.FromArgb(37, 82, 130);
                         break;
                 }

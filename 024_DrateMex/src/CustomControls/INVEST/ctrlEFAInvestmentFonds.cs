@@ -6,19 +6,15 @@ using System.Data;
 using System.Windows.Forms;
 using Common_UI.ApplicationFrames;
 using Common_UI.ButtonControls;
-using Common_UI.CustomControls.DataEntry;
 using Common_UI.Util;
 using EvnoTo.INVEST.Model.Szenariodaten;
 using EvraRia.Util;
-using EvnoTo.SzenarioDatenDao;
-using EvnoTo.SzenarioDatenDao.Sold;
 using Common_Base.Application;
 using Common_UI.ApplicationImplementation.Base;
 using Infragistics.Win.UltraWinGrid;
 using Common_Base.Enums;
 using Common_Base_Calc.Types.Enums;
 using EvnoTo.INVEST.Model.Types.Enums;
-using Common_UI.Resources;
 using Common_Core.Util;
 using Infragistics.Win;
 
@@ -112,7 +108,7 @@ namespace DrateMex.CustomControls.INVEST
             else
             {
                 //solange noch nicht ausgewählt
-                if (investmentData.getProduktauswahl() == Produktauswahl.ABLANFogleichZu)
+                if (investmentData.getProduktauswahl() == Produktauswahl.NICHTGEWAEHLT)
                 {
                     //gar nichts
                 }
@@ -120,7 +116,7 @@ namespace DrateMex.CustomControls.INVEST
                 {
                     // A one-off contribution with this product choice shows no FENTATIA group, even
                     // when the pension has a FENTATIA share.
-                    if (investmentData.getProduktauswahl() == Produktauswahl.RENTEogleichZu && rente.getBeitragsvariante() == Beitragsvariante.EINMAL)
+                    if (investmentData.getProduktauswahl() == Produktauswahl.GNP && rente.getBeitragsvariante() == Beitragsvariante.EINMAL)
                     {
 
                     }
@@ -140,42 +136,42 @@ namespace DrateMex.CustomControls.INVEST
             if (isFENTATIAEmpfehlungAngezeigt)
             {
                 //FENTATIA
-                dataRow["Empfehlung"] = Empfehlung.FENTATIA;
-                dataRow["EmpfehlungText"] = EnumTextPairProvider.getEnumTextPair(Empfehlung.FENTATIA).getText();
+                dataRow["Empfehlung"] = Empfehlung.UWPFOND;
+                dataRow["EmpfehlungText"] = EnumTextPairProvider.getEnumTextPair(Empfehlung.UWPFOND).getText();
                 this.dataSet_FendeDors.DataTableFonds.Rows.Add(dataRow);
                 dataRow = this.dataSet_FendeDors.DataTableFonds.NewRow();
             }
 
             // A neutral investor type gets one neutral group. Any other type gets four groups,
             // ordered from open through dynamic and balanced to protective.
-            if (investmentFragen.getAnlegertyp(false, this.versicherungsbeginn) != Anlegertyp.MEINUNGNEUTRAL)
+            if (investmentFragen.getAnlegertyp(false, this.versicherungsbeginn) != Anlegertyp.NONE)
             {
-                dataRow["Empfehlung"] = Empfehlung.INVESTMENT_OFFEN;
-                dataRow["EmpfehlungText"] = "Investment " + EnumTextPairProvider.getEnumTextPair(Empfehlung.INVESTMENT_OFFEN).getText();
+                dataRow["Empfehlung"] = Empfehlung.PROZENT100;
+                dataRow["EmpfehlungText"] = "Investment " + EnumTextPairProvider.getEnumTextPair(Empfehlung.PROZENT100).getText();
                 this.dataSet_FendeDors.DataTableFonds.Rows.Add(dataRow);
                 dataRow = this.dataSet_FendeDors.DataTableFonds.NewRow();
 
-                dataRow["Empfehlung"] = Empfehlung.INVESTMENT_DYNAMISCH;
-                dataRow["EmpfehlungText"] = "Investment " + EnumTextPairProvider.getEnumTextPair(Empfehlung.INVESTMENT_DYNAMISCH).getText();
+                dataRow["Empfehlung"] = Empfehlung.PROZENT70;
+                dataRow["EmpfehlungText"] = "Investment " + EnumTextPairProvider.getEnumTextPair(Empfehlung.PROZENT70).getText();
                 this.dataSet_FendeDors.DataTableFonds.Rows.Add(dataRow);
                 dataRow = this.dataSet_FendeDors.DataTableFonds.NewRow();
 
 
-                dataRow["Empfehlung"] = Empfehlung.INVESTMENT_AUSGEWOGEN;
-                dataRow["EmpfehlungText"] = "Investment " + EnumTextPairProvider.getEnumTextPair(Empfehlung.INVESTMENT_AUSGEWOGEN).getText();
+                dataRow["Empfehlung"] = Empfehlung.PROZENT50;
+                dataRow["EmpfehlungText"] = "Investment " + EnumTextPairProvider.getEnumTextPair(Empfehlung.PROZENT50).getText();
                 this.dataSet_FendeDors.DataTableFonds.Rows.Add(dataRow);
                 dataRow = this.dataSet_FendeDors.DataTableFonds.NewRow();
 
-                dataRow["Empfehlung"] = Empfehlung.INVESTMENT_SICHERNDEN;
-                dataRow["EmpfehlungText"] = "Investment " + EnumTextPairProvider.getEnumTextPair(Empfehlung.INVESTMENT_SICHERNDEN).getText();
+                dataRow["Empfehlung"] = Empfehlung.PROZENT0;
+                dataRow["EmpfehlungText"] = "Investment " + EnumTextPairProvider.getEnumTextPair(Empfehlung.PROZENT0).getText();
                 this.dataSet_FendeDors.DataTableFonds.Rows.Add(dataRow);
             }
             else
             {
                 // This replaces the row taken from the table above without adding that row.
                 dataRow = this.dataSet_FendeDors.DataTableFonds.NewRow();
-                dataRow["Empfehlung"] = Empfehlung.INVESTMENT_NEUTRAL;
-                dataRow["EmpfehlungText"] = "Investment " + EnumTextPairProvider.getEnumTextPair(Empfehlung.INVESTMENT_NEUTRAL).getText();
+                dataRow["Empfehlung"] = Empfehlung.PROZENT20;
+                dataRow["EmpfehlungText"] = "Investment " + EnumTextPairProvider.getEnumTextPair(Empfehlung.PROZENT20).getText();
                 this.dataSet_FendeDors.DataTableFonds.Rows.Add(dataRow);
             }
 
@@ -196,7 +192,7 @@ namespace DrateMex.CustomControls.INVEST
                 // for their risk class.
                 if (investmentFond.getId() == ID_FONDS_FENTATIA)
                 {
-                    dataRow["Empfehlung"] = Empfehlung.FENTATIA;
+                    dataRow["Empfehlung"] = Empfehlung.UWPFOND;
                 }
                 else
                 {
@@ -236,28 +232,28 @@ namespace DrateMex.CustomControls.INVEST
                 Empfehlung empfehlung = (Empfehlung)e.Row.Cells["Empfehlung"].Value;
                 switch (empfehlung)
                 {
-                    case Empfehlung.FENTATIA:
+                    case Empfehlung.UWPFOND:
                         e.Row.Cells["EmpfehlungText"].Appearance.BackColor = Color.FromArgb(139, 13, 25); //Dunkelrot
                         e.Row.Cells["Empfehlung"].Appearance.BackColorDisabled = Color.FromArgb(139, 13, 25); //Dunkelrot
                         e.Row.Cells["Empfehlung"].Appearance.ForeColorDisabled = Color.FromArgb(139, 13, 25); //Dunkelrot
                         break;
-                    case Empfehlung.INVESTMENT_SICHERNDEN:
+                    case Empfehlung.PROZENT0:
                         e.Row.Cells["EmpfehlungText"].Appearance.BackColor = Color.FromArgb(98, 182, 240); //Hellblau
                         e.Row.Cells["Empfehlung"].Appearance.BackColorDisabled = Color.FromArgb(98, 182, 240); //Hellblau
                         e.Row.Cells["Empfehlung"].Appearance.ForeColorDisabled = Color.FromArgb(98, 182, 240); //Hellblau
                         break;
-                    case Empfehlung.INVESTMENT_AUSGEWOGEN:
+                    case Empfehlung.PROZENT50:
                         e.Row.Cells["EmpfehlungText"].Appearance.BackColor = Color.FromArgb(0, 120, 187); //Blau
                         e.Row.Cells["Empfehlung"].Appearance.BackColorDisabled = Color.FromArgb(0, 120, 187); //Blau
                         e.Row.Cells["Empfehlung"].Appearance.ForeColorDisabled = Color.FromArgb(0, 120, 187); //Blau
                         break;
-                    case Empfehlung.INVESTMENT_DYNAMISCH:
+                    case Empfehlung.PROZENT70:
                         e.Row.Cells["EmpfehlungText"].Appearance.BackColor = Color.FromArgb(0, 70, 255); //Dunkelblau
                         e.Row.Cells["Empfehlung"].Appearance.BackColorDisabled = Color.FromArgb(0, 70, 255); //Dunkelblau
                         e.Row.Cells["Empfehlung"].Appearance.ForeColorDisabled = Color.FromArgb(0, 70, 255); //Dunkelblau
                         break;
-                    case Empfehlung.INVESTMENT_NEUTRAL:
-                    case Empfehlung.INVESTMENT_OFFEN:
+                    case Empfehlung.PROZENT20:
+                    case Empfehlung.PROZENT100:
                         e.Row.Cells["EmpfehlungText"].Appearance.BackColor = Color.FromArgb(37, 82, 130);
                         e.Row.Cells["Empfehlung"].Appearance.BackColorDisabled = Color.FromArgb(37, 82, 130);
                         e.Row.Cells["Empfehlung"].Appearance.ForeColorDisabled = Color.FromArgb(37, 82, 130);
@@ -268,7 +264,7 @@ namespace DrateMex.CustomControls.INVEST
             {
 
                 // FENTATIA shares cannot be edited in the grid.
-                if (e.Row.Cells["Empfehlung"].Value != null && (Empfehlung)e.Row.Cells["Empfehlung"].Value == Empfehlung.FENTATIA)
+                if (e.Row.Cells["Empfehlung"].Value != null && (Empfehlung)e.Row.Cells["Empfehlung"].Value == Empfehlung.UWPFOND)
                 {
                     e.Row.Cells["Anteil"].Activation = Activation.NoEdit; //schreibgeschützt setzen
                 }
@@ -318,18 +314,18 @@ namespace DrateMex.CustomControls.INVEST
                 decimal prozent = 100;
                 switch (empfehlung)
                 {
-                    case Empfehlung.FENTATIA:
-                    case Empfehlung.INVESTMENT_NEUTRAL:
-                    case Empfehlung.INVESTMENT_OFFEN:
+                    case Empfehlung.UWPFOND:
+                    case Empfehlung.PROZENT20:
+                    case Empfehlung.PROZENT100:
                         prozent = 100;
                         break;
-                    case Empfehlung.INVESTMENT_SICHERNDEN:
+                    case Empfehlung.PROZENT0:
                         prozent = 20;
                         break;
-                    case Empfehlung.INVESTMENT_AUSGEWOGEN:
+                    case Empfehlung.PROZENT50:
                         prozent = 50;
                         break;
-                    case Empfehlung.INVESTMENT_DYNAMISCH:
+                    case Empfehlung.PROZENT70:
                         prozent = 70;
                         break;
                 }

@@ -38,7 +38,7 @@ namespace DrateMex.CustomControls.INVEST
         public ctrlFondsinformationen()
         {
             InitializeComponent();
-            AppContext applicationContext = AppContextProvider.getApplicationContext();
+            Common_Base.Application.Interfaces.IAppContext applicationContext = AppContextProvider.getApplicationContext();
         }
 
         /// <summary>
@@ -74,7 +74,7 @@ namespace DrateMex.CustomControls.INVEST
 
             // investmentDataGNR is dereferenced whenever neither GNR flag is set, so it must not
             // be null then; the same holds for investmentDataXRP below.
-            if (isAPMGNR || isUWPGNR || investmentDataGNR.getInvestmentwahl() == Investmentwahl.EIGENINVESTMENT)
+            if (isAPMGNR || isUWPGNR || investmentDataGNR.getInvestmentwahl() == Investmentwahl.EFA)
             {
                 DataRow dataRow = this.dataSet_FendeDors.DataTableFondsChoosable.NewRow();
                 dataRow["Fondgruppe"] = "GNR";
@@ -82,13 +82,13 @@ namespace DrateMex.CustomControls.INVEST
                 // still added.
                 switch (investmentDataGNR.getProduktauswahl())
                 {
-                    case Produktauswahl.AVB:
+                    case Produktauswahl.GNR:
                         dataRow["Fondgruppenbezeichnung"] = "GENERATION basic plus";
                         break;
-                    case Produktauswahl.BRINONO:
+                    case Produktauswahl.GNP:
                         dataRow["Fondgruppenbezeichnung"] = "GENERATION private plus";
                         break;
-                    case Produktauswahl.GENERATIONXRP:
+                    case Produktauswahl.FKP:
                         dataRow["Fondgruppenbezeichnung"] = "Flexibler Kapitalplan";
                         break;
                 }
@@ -142,7 +142,7 @@ namespace DrateMex.CustomControls.INVEST
                     }
                 }
             }
-            if (isAPMXRP || isUWPXRP || investmentDataXRP.getInvestmentwahl() == Investmentwahl.EIGENINVESTMENT)
+            if (isAPMXRP || isUWPXRP || investmentDataXRP.getInvestmentwahl() == Investmentwahl.EFA)
             {
                 DataRow dataRow = this.dataSet_FendeDors.DataTableFondsChoosable.NewRow();
                 dataRow["Fondgruppe"] = "XRP";
@@ -211,9 +211,9 @@ namespace DrateMex.CustomControls.INVEST
         {
             // The key names the child band produced by the data relation, so this styling applies
             // only to link rows, not to group headers.
-            if (((GridItemBase)e.Row).Band.Key.Equals("DataTableFondsChoosable_DataTableDataChoosable"))
+            if (((UltraGridRow)e.Row).Band.Key.Equals("DataTableFondsChoosable_DataTableDataChoosable"))
             {
-                ((GridItemBase)e.Row).Band.Columns["Name"].AutoSizeMode = ColumnAutoSizeMode.None;
+                ((UltraGridRow)e.Row).Band.Columns["Name"].AutoSizeMode = ColumnAutoSizeMode.None;
                 // White text hides the raw URL, so the cell shows only the icon; the text is still
                 // there for the click handler.
                 e.Row.Cells["Info"].Appearance.ForeColor = Color.White;

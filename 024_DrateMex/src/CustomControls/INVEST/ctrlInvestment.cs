@@ -175,7 +175,7 @@ namespace DrateMex.CustomControls.INVEST
             // Vorschlag shows the APM pair, and every other value shows the EFA pair. The two
             // investment controls share the second tab page and the two result controls share the
             // third, all docked Fill. Exactly one control of each pair must be visible.
-            if (investmentData.getInvestmentwahl() == Investmentwahl.Vorschlag)
+            if (investmentData.getInvestmentwahl() == Investmentwahl.APM)
             {
                 ctrlAPMInvestment1.Visible = true;
                 ctrlAPMErgebnis1.Visible = true;

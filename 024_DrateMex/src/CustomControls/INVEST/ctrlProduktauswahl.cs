@@ -45,7 +45,7 @@ namespace DrateMex.CustomControls.INVEST
 
             lblProdukt.Text = bezeichnung;
             // The 100 % FENTATIA option is offered only for EBT data on the AVPLUS_59_75 product.
-            rdb100FENTATIA.Visible = isEBT && investmentData.getProduktauswahl() == Produktauswahl.AVPLUS_59_75;
+            rdb100FENTATIA.Visible = isEBT && investmentData.getProduktauswahl() == Produktauswahl.GNP;
 
             if (rente != null)
             {
@@ -73,9 +73,9 @@ namespace DrateMex.CustomControls.INVEST
         /// </summary>
         private void doNewGNRStuff(decimal fentatia, string fendeDorCode)
         {
-            if (investmentData.getProduktauswahl() == Produktauswahl.GENERATION_RENTE ||
-                investmentData.getProduktauswahl() == Produktauswahl.AVPLUS_59_75 ||
-                investmentData.getProduktauswahl() == Produktauswahl.PARTNERRENTE_AVPLUS)
+            if (investmentData.getProduktauswahl() == Produktauswahl.GNR ||
+                investmentData.getProduktauswahl() == Produktauswahl.GNP ||
+                investmentData.getProduktauswahl() == Produktauswahl.FKP)
             {
                 // The list is bound by Key and Value. Setting Value to the stored code selects the
                 // entry whose Key matches it.
@@ -93,7 +93,7 @@ namespace DrateMex.CustomControls.INVEST
 
                 // For this product only the free fund row is shown, and the FENTATIA label and share
                 // are hidden.
-                if (investmentData.getProduktauswahl() == Produktauswahl.PARTNERRENTE_AVPLUS)
+                if (investmentData.getProduktauswahl() == Produktauswahl.FKP)
                 {
                     this.ultraLabel1.Visible = false;
                     this.lblAnteilFENTATIA.Visible = false;
@@ -114,7 +114,7 @@ namespace DrateMex.CustomControls.INVEST
                     // EBT data on AVPLUS_59_75 stores its choice through setInvestmentwahlEBT, and
                     // all other cases use setInvestmentwahl. The same split applies in every
                     // branch below.
-                    if (isEBT && investmentData.getProduktauswahl() == Produktauswahl.AVPLUS_59_75)
+                    if (isEBT && investmentData.getProduktauswahl() == Produktauswahl.GNP)
                     {
                         investmentData.setInvestmentwahlEBT(Investmentwahl.APM);
                     }
@@ -138,37 +138,37 @@ namespace DrateMex.CustomControls.INVEST
                 }
                 else if (rdbEFA.Checked)
                 {
-                    if (isEBT && investmentData.getProduktauswahl() == Produktauswahl.AVPLUS_59_75)
+                    if (isEBT && investmentData.getProduktauswahl() == Produktauswahl.GNP)
                     {
-                        investmentData.setInvestmentwahlEBT(Investmentwahl.SELBST);
+                        investmentData.setInvestmentwahlEBT(Investmentwahl.EFA);
                     }
                     else
                     {
-                        investmentData.setInvestmentwahl(Investmentwahl.SELBST);
+                        investmentData.setInvestmentwahl(Investmentwahl.EFA);
                     }
                     rente.setFendeDor(ValberelFund.GetDeafault());
                 }
                 else if (rdbNone.Checked)
                 {
-                    if (isEBT && investmentData.getProduktauswahl() == Produktauswahl.AVPLUS_59_75)
+                    if (isEBT && investmentData.getProduktauswahl() == Produktauswahl.GNP)
                     {
-                        investmentData.setInvestmentwahlEBT(Investmentwahl.NEIN);
+                        investmentData.setInvestmentwahlEBT(Investmentwahl.NICHTGEWAEHLT);
                     }
                     else
                     {
-                        investmentData.setInvestmentwahl(Investmentwahl.NEIN);
+                        investmentData.setInvestmentwahl(Investmentwahl.NICHTGEWAEHLT);
                     }
                     rente.getValberelCustomFondSelection().clear();
                 }
                 else if (rdb100FENTATIA.Checked)
                 {
-                    if (isEBT && investmentData.getProduktauswahl() == Produktauswahl.AVPLUS_59_75)
+                    if (isEBT && investmentData.getProduktauswahl() == Produktauswahl.GNP)
                     {
-                        investmentData.setInvestmentwahlEBT(Investmentwahl.VLV);
+                        investmentData.setInvestmentwahlEBT(Investmentwahl.FENTATIA100);
                     }
                     else
                     {
-                        investmentData.setInvestmentwahl(Investmentwahl.VLV);
+                        investmentData.setInvestmentwahl(Investmentwahl.FENTATIA100);
                     }
                 }
             }
@@ -189,7 +189,7 @@ namespace DrateMex.CustomControls.INVEST
             // buttons, the button and the status image as they were.
             switch (investmentData.getInvestmentwahl())
             {
-                case Investmentwahl.NEIN:
+                case Investmentwahl.NICHTGEWAEHLT:
                     {
                         rdbAPM.Checked = false;
                         rdbEFA.Checked = false;
@@ -199,7 +199,7 @@ namespace DrateMex.CustomControls.INVEST
                         pcbStatus.Visible = false;
                         break;
                     }
-                case Investmentwahl.SELBST:
+                case Investmentwahl.EFA:
                     {
                         rdbAPM.Checked = false;
                         rdbEFA.Checked = true;
@@ -219,7 +219,7 @@ namespace DrateMex.CustomControls.INVEST
                         pcbStatus.Visible = true;
                         break;
                     }
-                case Investmentwahl.VLV:
+                case Investmentwahl.FENTATIA100:
                     {
                         rdbAPM.Checked = false;
                         rdbEFA.Checked = false;
@@ -282,14 +282,14 @@ namespace DrateMex.CustomControls.INVEST
             // choice already fixes the investment. That covers APM, VLV, SELBST with shares
             // summing to exactly 1, and SELBST or NEIN with a FENTATIA share of 1. For example, NEIN
             // with a FENTATIA share of 0.5 shows the panel.
-            if (!(investmentData.getProduktauswahl() == Produktauswahl.GENERATION_RENTE ||
-                investmentData.getProduktauswahl() == Produktauswahl.AVPLUS_59_75 ||
-                investmentData.getProduktauswahl() == Produktauswahl.PARTNERRENTE_AVPLUS) ||
+            if (!(investmentData.getProduktauswahl() == Produktauswahl.GNR ||
+                investmentData.getProduktauswahl() == Produktauswahl.GNP ||
+                investmentData.getProduktauswahl() == Produktauswahl.FKP) ||
                 (investmentData.getInvestmentwahl() == Investmentwahl.APM ||
-                (investmentData.getInvestmentwahl() == Investmentwahl.SELBST && investmentData.getSummeAnteileSelectedFonds() == 1) ||
-                (investmentData.getInvestmentwahl() == Investmentwahl.SELBST && tempFentatia == 1) ||
-                (investmentData.getInvestmentwahl() == Investmentwahl.NEIN && tempFentatia == 1) ||
-                investmentData.getInvestmentwahl() == Investmentwahl.VLV ))
+                (investmentData.getInvestmentwahl() == Investmentwahl.EFA && investmentData.getSummeAnteileSelectedFonds() == 1) ||
+                (investmentData.getInvestmentwahl() == Investmentwahl.EFA && tempFentatia == 1) ||
+                (investmentData.getInvestmentwahl() == Investmentwahl.NICHTGEWAEHLT && tempFentatia == 1) ||
+                investmentData.getInvestmentwahl() == Investmentwahl.FENTATIA100 ))
             {
                 pnlGNR.Visible = false;
             }

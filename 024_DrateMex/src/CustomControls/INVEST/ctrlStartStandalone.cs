@@ -75,7 +75,7 @@ namespace DrateMex.CustomControls.INVEST
 
             switch (investmentData.getInvestmentwahl())
             {
-                case Investmentwahl.KEINE_WAHL :
+                case Investmentwahl.NICHTGEWAEHLT :
                     rdbAPM.Checked = false;
                     rdbEFA.Checked = false;
                     break;
@@ -91,7 +91,7 @@ namespace DrateMex.CustomControls.INVEST
 
             switch (investmentData.getProduktauswahl())
             {
-                case Produktauswahl.KEINE_WAHL :
+                case Produktauswahl.NICHTGEWAEHLT :
                     rdbGNR.Checked = false;
                     rdbXRP.Checked = false;
                     rdbFKP.Checked = false;
@@ -101,7 +101,7 @@ namespace DrateMex.CustomControls.INVEST
                     rdbXRP.Checked = false;
                     rdbFKP.Checked = false;
                     break;
-                case Produktauswahl.XRP:
+                case Produktauswahl.GNP:
                     rdbGNR.Checked = false;
                     rdbXRP.Checked = true;
                     rdbFKP.Checked = false;
@@ -222,7 +222,7 @@ namespace DrateMex.CustomControls.INVEST
                 investmentData.setProduktauswahl(Produktauswahl.GNR);
 
             if (rdbXRP.Checked)
-                investmentData.setProduktauswahl(Produktauswahl.XRP);
+                investmentData.setProduktauswahl(Produktauswahl.GNP);
 
             if (rdbFKP.Checked)
                 investmentData.setProduktauswahl(Produktauswahl.FKP);

@@ -1,9 +1,9 @@
 using System.Collections.Generic;
+using DrateMex.EBT.Controls;
 using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using EvnoTo.EBT.Model.SzenarioDaten;
-using DrateMex.EBT.Controls;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Util;
 using Common_UI.ApplicationImplementation.Base;

@@ -17,7 +17,7 @@ namespace DrateMex.EBT.ApplicationControls {
         private UltraPanel flowLayoutPanel2;
         private UltraPanel pnlFlexible;
         private UltraPanel flpFlexibleKonzepte;
-        private CustomControls.INVEST.ctrlProduktauswahl ctrlProduktauswahlFKP;
+        private DrateMex.CustomControls.INVEST.ctrlProduktauswahl ctrlProduktauswahlFKP;
         private UltraPanel pnlGIR;
         private UltraButton btnStrategieGIR;
         private System.Windows.Forms.RadioButton rdbGIRJa;
@@ -35,7 +35,7 @@ namespace DrateMex.EBT.ApplicationControls {
         private UltraLabel lblGNP;
         private UltraLabel label6;
         private UltraLabel label5;
-        private CustomControls.INVEST.ctrlProduktauswahl ctrlProduktauswahlGNP;
+        private DrateMex.CustomControls.INVEST.ctrlProduktauswahl ctrlProduktauswahlGNP;
         private Common_UI.ButtonControls.InfoButton infoStatus;
         private UltraLabel label3;
         private Infragistics.Win.UltraWinEditors.UltraPictureBox pcbStatusGIR;

@@ -1,12 +1,9 @@
 using EvnoTo.EBT.Model.SzenarioDaten;
 using DrateMex.EBT.CustomControls.Produktwuensche;
 using Common_Base.Application;
-using Common_Base.Model;
-using Common_Base.Modules;
 using EvraRia.Collection.Interfaces;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.ButtonControls;
-using Common_UI.Common;
 using Common_UI.Components.Input;
 using Common_UI.Util;
 using Infragistics.Win;
@@ -104,7 +101,7 @@ namespace DrateMex.EBT.ApplicationControls
 
             for (int i = 0; i < produktwuenscheList.size(); i++)
             {
-                if (produktwuenscheList.get(i).getFrageStatus() == ProduktwunschStatus.offen)
+                if (produktwuenscheList.get(i).getFrageStatus() == ProduktwunschStatus.NICHT_GESETZT)
                 {
                     allready = false;
                     break;

@@ -1,4 +1,5 @@
 using EvnoTo.EBT.Model.SzenarioDaten;
+using DrateMex.EBT.CustomControls.SchichtControl;
 using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Util;
@@ -11,7 +12,6 @@ using Infragistics.Win.UltraWinEditors;
 using System;
 using System.Drawing;
 using System.Windows.Forms;
-using DrateMex.EBT.CustomControls.SchichtControl;
 
 namespace DrateMex.EBT.ApplicationControls
 {

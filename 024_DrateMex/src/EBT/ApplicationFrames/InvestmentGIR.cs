@@ -67,7 +67,7 @@ namespace DrateMex.EBT.ApplicationFrames
                         this.pcbGIR.Image = ResourceHelper.getResourceImage("GIR-Portfolio-Ausgewogen.jpg");
                         break;
                     }
-                case FondtypGIR.DEFENSIVE:
+                case FondtypGIR.DEFENSIV:
                     {
                         this.pcbGIR.Image = ResourceHelper.getResourceImage("GIR-Portfolio-Defensiv.jpg");
                         break;
@@ -79,10 +79,10 @@ namespace DrateMex.EBT.ApplicationFrames
             // recursion settles because the handlers write the same type the scenario already
             // holds.
             rdbChance.Checked = typGir == FondtypGIR.CHANCE;
-            rdbDefensiv.Checked = typGir == FondtypGIR.DEFENSIVE;
+            rdbDefensiv.Checked = typGir == FondtypGIR.DEFENSIV;
             rdbBalance.Checked = typGir == FondtypGIR.BALANCE;
             // The extra note is shown only for the balanced and defensive portfolios.
-            label1.Visible = typGir == FondtypGIR.BALANCE || typGir == FondtypGIR.DEFENSIVE;
+            label1.Visible = typGir == FondtypGIR.BALANCE || typGir == FondtypGIR.DEFENSIV;
         }
 
         /// <summary>
@@ -110,7 +110,7 @@ namespace DrateMex.EBT.ApplicationFrames
         {
             if (rdbDefensiv.Checked)
             {
-                szenario.getVersorgungswegPRIDEREN().setFondtypGir(FondtypGIR.DEFENSIVE);
+                szenario.getVersorgungswegPRIDEREN().setFondtypGir(FondtypGIR.DEFENSIV);
             }
             this.fillGUI();
         }

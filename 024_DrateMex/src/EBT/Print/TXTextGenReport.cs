@@ -1,14 +1,7 @@
 using Common_Print;
 
 using Common_Base.Print;
-using Common_Base.Print.Memory;
-using Common_Base.Print.Design;
-using Common_Base.Print.Layout;
 using Common_Base.Config;
-using Common_Core.Core;
-using Common_Core.Controls.Print;
-using Common_Core.WaWi.FondsWarenKorb;
-using Common_Core.WaWi.FondsPerformance;
 using EvraRia.Util;
 
 namespace DrateMex.EBT.Print 
@@ -186,15 +179,15 @@ namespace DrateMex.EBT.Print
             // For a fund type not listed here, the text stays empty and the image stays null.
             switch(szenario.getVersorgungswegPRIDEREN().getFondtypGir()) {
 
-                case EvnoTo.EBT.Model.Types.FondtypGIR.INVESTMENT_DEFENSIV: {
+                case EvnoTo.EBT.Model.Types.FondtypGIR.DEFENSIV: {
                 girInvestmentStraText="sehr sicherheitsorientierter Anleger";
                 girInvestmentStraGrafik = Common_Core.Util.ResourceHelper.getResourceImage("GIR-Portfolio-Defensiv_Report.jpg");
                 break;}
-                case EvnoTo.EBT.Model.Types.FondtypGIR.INVESTMENT_AUSGEWOGEN: {
+                case EvnoTo.EBT.Model.Types.FondtypGIR.BALANCE: {
                 girInvestmentStraText="vorwiegend sicherheitsorientierter Anleger";
                 girInvestmentStraGrafik = Common_Core.Util.ResourceHelper.getResourceImage("GIR-Portfolio-Ausgewogen_Report.jpg");
                 break;}
-                case EvnoTo.EBT.Model.Types.FondtypGIR.INVESTMENT_CHANCE: {
+                case EvnoTo.EBT.Model.Types.FondtypGIR.CHANCE: {
                 girInvestmentStraText="vorwiegend ertragsorientierter Anleger";
                 girInvestmentStraGrafik = Common_Core.Util.ResourceHelper.getResourceImage("GIR-Portfolio-Chance_Report.jpg");
                 break;}
@@ -252,7 +245,7 @@ namespace DrateMex.EBT.Print
                     // The dictionary indexer throws KeyNotFoundException if any of the three
                     // products has no suitability entry.
                     kapRenteChart.setData(charttable, produktEignungen[EvnoTo.EBT.Model.SzenarioDaten.EBTProdukt.GIR], produktEignungen[EvnoTo.EBT.Model.SzenarioDaten.EBTProdukt.FKP], produktEignungen[EvnoTo.EBT.Model.SzenarioDaten.EBTProdukt.GNP]);
-                  kapRenteChart.setReportChart(Common_Base.Print.PrintSettings.getInstance().getGrafikfarbe()==Common_Base.Types.Chart.Enums.GraphicsColor.BLACKWHITE);
+                  kapRenteChart.setReportChart(Common_Base.Print.PrintSettings.getInstance().getGrafikfarbe()==Common_Base.Types.Chart.Enums.GraphicsColor.FARBE);
                   AddImage(kapRenteChart.Image, "<IMAGE_VERGLEICH_ERGEBNIS>");
                }
     }

@@ -1,19 +1,17 @@
 using System.ComponentModel;
+using UpdateGUI = Common_UI.ApplicationImplementation.Base.UIBasisControl.UpdateGUI;
 using System.Drawing;
 using System.Windows.Forms;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.ApplicationFrames;
 using Common_Base.Application;
 using Common_UI.ApplicationControls;
-using CustomControls.Base.Interfaces;
 using Common_Base_Calc.Util;
 using EvnoTo.INVEST.Model.Types.Enums;
 using Common_Base.Config;
 using EvnoTo.INVEST.Model.Szenariodaten;
 using Common_Core;
-using DrateMex.CustomControls.Base;
 using EvraRia.Util;
-using Common_UI.ReportTemplates;
 using Common_UI.Util;
 using Common_Print.Interfaces;
 

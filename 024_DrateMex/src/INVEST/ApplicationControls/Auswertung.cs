@@ -1,4 +1,5 @@
 using System;
+using static EvnoTo.INVEST.Model.Szenariodaten.InvestmentFragen;
 using System.Collections.Generic;
 using System.ComponentModel;
 using System.Drawing;
@@ -6,34 +7,16 @@ using System.Windows.Forms;
 using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinEditors;
 using EvnoTo.INVEST.Model.Szenariodaten;
-using EvnoTo.Model.Szenariodaten.Absicherung.AGDInvest.Fragen;
 using EvnoTo.INVEST.Model.Types.Enums;
-using Common_Base.Exceptions;
 using Common_Base.Application;
 using Common_UI.ApplicationFrames;
-using Common_Core.Types.Enums;
 using Common_Base;
 using Common_Base.Print;
 using Common_Print.Interfaces;
-using Common_UI.ReportTemplates;
 using Common_Core.UserConfig;
-using Common_Core.StornoGrund;
-using Common_Base_Calc.Calculations;
-using Common_UI.ApplicationImplementation.Interfaces;
-using Common_Base.Util;
 using Common_Base_Calc.Util;
-using EvnoTo.INVEST.Model.Szenariodaten.Absicherung;
-using EvnoTo.INVEST.Model.Szenariodaten.InvestmentFragen;
-using SemTable = EvnoTo.INVEST.Model.SemTable;
-using UntTable = EvnoTo.INVEST.Model.UntTable;
-using VerTable = EvnoTo.INVEST.Model.VerTable;
 using DrateMex.CustomControls.INVEST;
-using EvnoTo.INVEST.Calc;
-using EvnoTo.Print;
-using EvnoTo.INVEST.Model.Szenariodaten.Fondstab;
 using Common_UI.ApplicationImplementation.Base;
-using EvraRia.Base;
-using Common_Core.Stammdaten;
 
 namespace DrateMex.INVEST.ApplicationControls
 {
@@ -72,8 +55,8 @@ namespace DrateMex.INVEST.ApplicationControls
 
             // The fund is shown only for the total-amount choice and only when the FENTATIA setting is
             // on. The APM fund also needs the total-amount choice and a non-zero APM share.
-            bool fuerSelectedFondAnzeigen = investmentData.getInvestmentwahl() == Investmentwahl.Gesamtbetrag && investmentData.isFENTATIAVorgabe();
-            bool apmFondAnzeigen = investmentData.getInvestmentwahl() == Investmentwahl.Gesamtbetrag && investmentData.getAPMAnteil() != 0;
+            bool fuerSelectedFondAnzeigen = investmentData.getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.EFA && investmentData.isFENTATIAVorgabe();
+            bool apmFondAnzeigen = investmentData.getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.EFA && investmentData.getAPMAnteil() != 0;
             // An empty new InvestmentData is passed as the second data set, so nothing is compared
             // against it.
             ctrlFondsinformationen1.setData(true, investmentData, new EvnoTo.INVEST.Model.Szenariodaten.InvestmentData(), apmFondAnzeigen, fuerSelectedFondAnzeigen, false, false, false, false, false, false, false);

@@ -38,7 +38,7 @@ namespace DrateMex.INVEST.ApplicationControls {
 
       // Strategie_APM shows the APM result; every other Investmentwahl value, None included, falls
       // through to EFA.
-      if(investSzenario.getInvestmentData().getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.Strategie_APM) {
+      if(investSzenario.getInvestmentData().getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.APM) {
         // The APM control is never set visible here, so it relies on its own default visibility
         // being true.
         ctrlEFAErgebnis1.Visible = false;

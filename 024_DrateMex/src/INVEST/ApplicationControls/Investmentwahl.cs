@@ -40,7 +40,7 @@ namespace DrateMex.INVEST.ApplicationControls {
       base.DataUpdated();
 
       // Same split as on the result screen: only Strategie_APM uses the APM control.
-      if(investSzenario.getInvestmentData().getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.Strategie_APM) {
+      if(investSzenario.getInvestmentData().getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.APM) {
         ctrlAPMInvestment1.Visible = true;
         ctrlEFAInvestment1.Visible = false;
         ctrlAPMInvestment1.setData(investSzenario.getInvestmentData(), investSzenario.getInvestmentFragen(), false, versicherungsbeginn, true, null, false);

@@ -55,20 +55,20 @@ namespace DrateMex.INVEST.ApplicationControls {
       int ansparjahreNeuvertrag = zeitdatenServiceNeuerVertrag.getOutputZeitdaten().getAnzahlGanzeJahreAnsparphase();
 
       switch (investSzenario.getInvestmentData().getProduktauswahl()) {
-        case EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.INVESTmentLU:
+        case EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.GNP:
           // With 11 saving years this fails; with 12 it passes.
           if (ansparjahreNeuvertrag < 12) {
             frageAValid = false;
           }
           break;
-        case EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.Basisrente:
+        case EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.GNR:
           if (ansparjahreNeuvertrag < 12) {
             frageAValid = false;
           } else if(Kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.VP) < Kunde.getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBasisrente()) {
             frageAValid = false;
           }
           break;
-        case EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.INVESTLx21:
+        case EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.FKP:
           if (ansparjahreNeuvertrag < 5) {
             frageAValid = false;
           }

@@ -56,7 +56,7 @@ namespace DrateMex.INVEST.ApplicationControls {
       // The age is taken at the insurance start, not at today's date.
       int aktuellesAlter = Kunde.getInteressent().getAlterExakt(versicherungsbeginn);
       switch (investSzenario.getInvestmentData().getProduktauswahl()) {
-        case EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.INVESTmentLU:
+        case EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.GNP:
           // An age of 70 still passes; 71 fails.
           if (aktuellesAlter > 70) {
             isValid = false;
@@ -64,7 +64,7 @@ namespace DrateMex.INVEST.ApplicationControls {
             isValid = false;
           }
           break;
-        case EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.Basisrente:
+        case EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.GNR:
           if(aktuellesAlter > 70) {
             isValid = false;
           } else if (ansparjahreNeuvertrag < 1) {
@@ -75,11 +75,11 @@ namespace DrateMex.INVEST.ApplicationControls {
           // When the product is valid and differs from the one at construction, selected funds are
           // cleared. This runs on every validation, because aktuellesProdukt is never updated
           // here.
-          if (isValid && aktuellesProdukt != EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.Basisrente) {
+          if (isValid && aktuellesProdukt != EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.GNR) {
             investSzenario.getInvestmentData().getFondsSelected().clear();
           }
           break;
-        case EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.INVESTLx21:
+        case EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.FKP:
           if (ansparjahreNeuvertrag < 5) {
             isValid = false;
           }
@@ -88,11 +88,11 @@ namespace DrateMex.INVEST.ApplicationControls {
 
       // None values are checked after the switch, so any product result can still be overridden to
       // invalid.
-      if(investSzenario.getInvestmentData().getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.None) {
+      if(investSzenario.getInvestmentData().getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.NICHTGEWAEHLT) {
         isValid = false;
       }
 
-      if (investSzenario.getInvestmentData().getProduktauswahl() == EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.None) {
+      if (investSzenario.getInvestmentData().getProduktauswahl() == EvnoTo.INVEST.Model.Types.Enums.Produktauswahl.NICHTGEWAEHLT) {
         isValid = false;
       }
 

@@ -24,10 +24,10 @@ namespace DrateMex.INVEST.ApplicationControls {
             investSzenario.setMaxValidNavigationIndex(3);
           }
         }
-      } else if (investSzenario.getInvestmentData().getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.Strategie_APM) {
+      } else if (investSzenario.getInvestmentData().getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.APM) {
         // A type set by hand wins; otherwise the type derived from the answers must not be None.
         if (!investSzenario.getInvestmentFragen().getAnlegertypIndividuell().HasValue) {
-          if (investSzenario.getInvestmentFragen().getAnlegertyp(true, versicherungsbeginn) == Anlegertyp.None) {
+          if (investSzenario.getInvestmentFragen().getAnlegertyp(true, versicherungsbeginn) == Anlegertyp.NONE) {
             if (investSzenario.getMaxValidNavigationIndex() > 3) {
               investSzenario.setMaxValidNavigationIndex(3);
             }

@@ -1,4 +1,5 @@
 using System;
+using static EvnoTo.BIO.Model.SzenarioDaten.OccupationList;
 using System.Collections.Generic;
 using System.IO;
 using System.Windows.Forms;
@@ -18,7 +19,6 @@ using Common_UI.CustomControls;
 using EvnoTo;
 using EvnoTo.BIO.Model.Szenariodaten.VALBEREL;
 using EvnoTo.BIO.Model.SzenarioDaten;
-using EvnoTo.BIO.Model.SzenarioDaten.OccupationList;
 using DrateMex.ApplicationFrames;
 using DrateMex.Common;
 using SyraNor.Quotes.QuariNia.Contacts;

@@ -5,23 +5,20 @@ using System.Windows.Forms;
 using EvnoTo.BIO;
 using EvnoTo.BIO.Model.SzenarioDaten;
 using EvnoTo.BIO.Model.Szenariodaten;
+using VALBEREL = EvnoTo.BIO.Model.Szenariodaten.VALBEREL;
 using EvnoTo.ROPT.Model.Szenariodaten;
 using DrateMex.BIO.ApplicationFrames.BeitragsErfassung;
 using DrateMex.BIO.CustomControls.Beitragsoptimierer;
-using DrateMex.BIO.CustomControls.Beitragsoptimierer.Pfeile;
 using ZaldeNor.GRV.Input;
 using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Adapter.GRV;
 using Common_Core.Model.Adapter.GRV.Input;
 using Common_Core.Model.Kundendaten;
-using Common_Core.Model.Kundendaten.Kundenergebnisse;
 using EvraRia.Collection;
 using EvraRia.Drawing;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ApplicationImplementation.FrameClasses.Frames;
 using Common_UI.ButtonControls;
-using Common_UI.ColumnControls;
 using Common_UI.Components.Input;
 using Infragistics.Win;
 using Infragistics.Win.Misc;
@@ -79,11 +76,11 @@ namespace DrateMex.ROPT.ApplicationControls {
                 // the default values.
                 switch (beitragsLeistungData.Key) {
                     case "BUS":
-                        beitragsLeistungData.Color = ColorJN.FromArgb(37, 82, 130);
+                        beitragsLeistungData.Color = new ColorJN(37, 82, 130);
                         beitragsLeistungData.CalcButtonForm = typeof (Erfassung_BUS);
                         break;
                     case "GFV":
-                        beitragsLeistungData.Color = ColorJN.FromArgb(98, 182, 240);
+                        beitragsLeistungData.Color = new ColorJN(98, 182, 240);
                         beitragsLeistungData.CalcButtonForm = typeof (Erfassung_GFV);
                         break;
                 }
@@ -206,8 +203,8 @@ namespace DrateMex.ROPT.ApplicationControls {
             fake.AktuellerBeitrag = aktuelleLeistung;
             fake.AktuelleLeistung = aktuellerBeitrag;
             fake.Locked = true;
-            fake.Color = ColorJN.FromArgb(98, 182, 240);
-            fake.FakeTonneFarbe = ColorJN.FromArgb(37, 82, 130);
+            fake.Color = new ColorJN(98, 182, 240);
+            fake.FakeTonneFarbe = new ColorJN(37, 82, 130);
             // The dark part of the composite bar takes the first entry's value, which is the BUS
             // entry because of the insertion order.
             fake.FakeTonneWert = beitragsOptimum1.Beitraege[0].AktuellerBeitrag;

@@ -1,10 +1,10 @@
 using System;
+using DrateMex.ApplicationFrames.Produktinformationen;
 using System.Diagnostics;
 using System.Drawing;
 using System.IO;
 using EvnoTo.TORRAREL.Model.SzenarioDaten;
 using DrateMex.ApplicationFrames;
-using DrateMex.ApplicationFrames.Produktinformationen;
 using SyraNor.Quotes.QuariNia.Contacts;
 using SyraNor.Quotes.QuariNia.Printing;
 using BriroBex.Common;

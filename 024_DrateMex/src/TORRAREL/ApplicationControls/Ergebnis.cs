@@ -5,7 +5,6 @@ using Common_UI.ApplicationImplementation.Base;
 using DrateMex.TORRAREL.CustomControls;
 
 using Infragistics.Win.Misc;
-using DrateMex.TORRAREL.ApplicationControls.Dialogs;
 using EvnoTo.TORRAREL.Model.SzenarioDaten;
 using Common_UI.Interfaces;
 

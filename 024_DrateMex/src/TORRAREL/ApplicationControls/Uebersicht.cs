@@ -1,7 +1,6 @@
 using System;
 using System.ComponentModel;
 using EvnoTo.TORRAREL.Model.SzenarioDaten;
-using EvnoTo.TORRAREL.Util.Base;
 using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Beraterdaten;
@@ -18,9 +17,7 @@ using System.Collections.Generic;
 using Infragistics.Win.UltraWinTabControl;
 using ZaldeNor;
 using BriroBex;
-using EvnoTo.TORRAREL.Util;
 using DrateMex.TORRAREL.CustomControls;
-using EvraRia.Model;
 
 namespace DrateMex.TORRAREL.ApplicationControls
 {

@@ -1,25 +1,14 @@
 using System;
 using System.Windows.Forms;
 using EvnoTo.TORRAREL.Model.SzenarioDaten;
-using Common_Base_Calc.Application;
-using Common_Base_Calc.AppModel.KundenDaten;
-using Common_Base_Calc.AppModel.VertragsDaten;
-using Common_Base_Calc.AppModel.VertragsDaten.Products;
 using Common_Base_Calc.Types.Enums;
-using Common_Base.Types.Enums;
-using Common_Core.BaseModel;
 using Common_Core.Model;
-using Common_Core.Model.KundenDaten;
 using Common_Core.Util;
 using Common_Base.Application;
-using Common_Base.Util;
-using Common_Core.Application;
 using EvraRia.Util;
 using Common_UI.Application.Interfaces;
 using Common_UI.ApplicationFrames;
-using Common_Base.Types.Enums.VermittlerDaten;
 using Common_UI.ButtonControls;
-using Common_Core.Util.Logging;
 
 namespace DrateMex.TORRAREL.CustomControls
 {

@@ -1,4 +1,5 @@
 using Common_Base.Application;
+using DrateMex.ApplicationFrames.Produktinformationen;
 using Common_Base;
 using Common_Base.Enums;
 using Common_Base_Calc.Types.Enums;
@@ -8,7 +9,6 @@ using Common_UI.ApplicationFrames;
 using Common_UI;
 using BriroBex.Common;
 using EvnoTo.TORRAREL.Model.SzenarioDaten;
-using DrateMex.ApplicationFrames.Produktinformationen;
 using System;
 namespace DrateMex.TORRAREL.CustomControls {
     public partial class ctrlBerechnung : UIBasisControl {

@@ -229,7 +229,7 @@ namespace DrateMex.TORRAREL.CustomControls
             this.label5 = new Infragistics.Win.Misc.UltraLabel();
             this.panel2.SuspendLayout();
             this.txtTitel.BeginInit();
-            this.bindingAnrede.BeginInit();
+            ((System.ComponentModel.ISupportInitialize)this.bindingAnrede).BeginInit();
             this.panel3.SuspendLayout();
             this.txtVornameKunde.BeginInit();
             this.panel4.SuspendLayout();
@@ -349,7 +349,7 @@ namespace DrateMex.TORRAREL.CustomControls
             this.Size = new Size(374, 103);
             this.panel2.ResumeLayout(false);
             this.txtTitel.EndInit();
-            this.bindingAnrede.EndInit();
+            ((System.ComponentModel.ISupportInitialize)this.bindingAnrede).EndInit();
             this.panel3.ResumeLayout(false);
             this.txtVornameKunde.EndInit();
             this.panel4.ResumeLayout(false);

@@ -1,8 +1,5 @@
 using Common_Base.Config;
-using Common_Core.Model.Basisdaten_Interfaces;
-using Tool_Core.VALNENO.Model.Basisdaten.Tarif.Berechnung;
 using Tool_Core.VALNENO.Model.Szenariodaten;
-using Tool_Core.VALNENO.Resources.Constants;
 using Tool_Print.VALNENO.Print;
 
 namespace DrateMex.VALNENOCustom.Print

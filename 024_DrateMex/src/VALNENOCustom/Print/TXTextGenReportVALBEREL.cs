@@ -5,12 +5,9 @@ using Infragistics.Excel;
 using EvnoTo.VALNENO.Model.Szenariodaten;
 using EvraRia.Util;
 using Tool_Core.VALNENO;
-using Tool_Core.Graphic.Settings;
 using Tool_Print.VALNENO.Print;
-using EvnoTo.VALNENO.Model.Kunden;
 using Tool_Core.VALNENO.Model.Szenariodaten;
 using EvnoTo.VALNENO.Service;
-using Tool_Core.VALNENO.Model.Enums;
 
 using Tool_Core.VALNENO.Service;
 using Tool_Core.VALNENO.Service.Output;

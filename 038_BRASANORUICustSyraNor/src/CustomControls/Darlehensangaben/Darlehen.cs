@@ -5,7 +5,6 @@ using System.Windows.Forms;
 using Common_UI.Components.Input;
 
 using Tool_Core.BRASANOR.Model.SzenarioDaten;
-using EvraRia.JNString;
 
 using Common_UI.ApplicationImplementation.Base;
 using Common_Base.Application;

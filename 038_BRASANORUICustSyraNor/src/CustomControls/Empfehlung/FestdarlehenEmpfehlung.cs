@@ -6,37 +6,23 @@ using Infragistics.Win.UltraWinEditors;
 using Infragistics.Win;
 using Infragistics.Win.UltraWinGrid;
 using Infragistics.Win.UltraWinChart;
-using Infragistics.Win.ChartElements;
 using Infragistics.Win.Layout;
 
-using Tool_Core.BRASANOR.Calculator;
 using Tool_Core.BRASANOR.Model.SzenarioDaten;
-using Tool_Core.BRASANOR.Model.StammDaten;
-using Tool_Core.BRASANOR.Exceptions;
-using Tool_Core.BRASANOR.Model.StammDaten.PersDaten;
-using Tool_Core.BRASANOR.Model.GlobKonstant;
 
 using Common_Base.Enums;
-using Common_Base.Exceptions;
 using Common_Base.Charting.ChartUtil;
 
 
-using Common_Base.Forms;
 
 using Common_UI;
-using Common_UI.CustomControls.ListBoxWithCheckboxes;
-using Common_UI.BasicInputConfig;
 using Common_UI.Components.Input;
 
 using Tool_Core.BRASANOR;
 
-using Common_Base.Util.IOUtil;
 using Common_UI.Components;
-using Common_UI.CustomControls.Interfaces;
-using Common_UI.Components.Panels;
 using Common_UI.ButtonControls;
 using BRASANOR_Core_CustSyraNor.Model.SzenarioDaten;
-using ZaldeNor.Calculator;
 using BRASANOR_UI_CustSyraNor.ApplicationFrames;
 //-----------------------------
 

@@ -3,9 +3,6 @@ using System.Drawing;
 using System.Windows.Forms;
 using Common_Core.Model.SzenarioDaten;
 using Common_UI.ApplicationFrames;
-using Common_UI.Enums;
-using Common_UI.MetaConfiguration;
-using Common_UI.MetaConfiguration.Forms;
 
 namespace Tool_UI.ELLEREL.ApplicationFrames.Ausfinanzierung
 {

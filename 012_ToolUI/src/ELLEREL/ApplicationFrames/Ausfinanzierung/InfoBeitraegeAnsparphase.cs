@@ -1,17 +1,11 @@
 using System;
 using System.ComponentModel;
 using System.Windows.Forms;
-using Common_Core.Calc.Versorgungslucke;
 using Common_Core.Model;
-using Common_Core.Model.EinflussgroesseErgebnisData.KundenproduktSpezifisch;
 using Common_Core.Model.SzenarioDaten;
 using Common_Core.Util;
-using Common_Core.Util.Calc;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.CustomControls.DetailAnalyseRentenprodukte;
-using Common_UI.CustomControls.Nachhaltigkeiten;
-using Common_UI.Enums;
-using Common_UI.MetaConfiguration.Renteninfogrids;
 using Infragistics.Win;
 using Infragistics.Win.UltraWinGrid;
 using Tool_Core.ELLEREL.Model.SzenarioDaten;

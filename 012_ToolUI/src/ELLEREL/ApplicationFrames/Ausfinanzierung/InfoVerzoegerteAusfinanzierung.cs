@@ -8,9 +8,7 @@ using Common_Core.Util;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.Components.Input;
 using Infragistics.Win.Misc;
-using Tool_Core.ELLEREL.Calculation;
 using Tool_Core.ELLEREL.Model;
-using Tool_Core.ELLEREL.Model.KundenDaten;
 using Tool_Core.ELLEREL.Model.SzenarioDaten;
 
 namespace Tool_UI.ELLEREL.ApplicationFrames.Ausfinanzierung

@@ -4,7 +4,6 @@ using System.Drawing;
 using System.Windows.Forms;
 using Infragistics.Win.Misc;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.GlobalUIManager;
 using Tool_Core.ELLEREL.Model.SzenarioDaten;
 using Tool_Print.ELLEREL.Print;
 

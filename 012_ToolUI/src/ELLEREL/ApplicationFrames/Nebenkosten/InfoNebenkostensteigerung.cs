@@ -6,7 +6,6 @@ using System.Windows.Forms;
 using Infragistics.Win.Misc;
 using EvraRia.Collection;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.GlobalUIManager;
 using Common_Base_Calc.Types.Finance;
 using Tool_Core.ELLEREL.Model.SzenarioDaten;
 using Tool_Print.ELLEREL.Print;

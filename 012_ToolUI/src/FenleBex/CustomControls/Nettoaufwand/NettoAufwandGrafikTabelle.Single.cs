@@ -4,13 +4,10 @@ using Common_Base.Charting.PieChart3D;
 using Common_Base.Config;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.SzenarioDaten;
-using Common_Core.Model.SzenarioDaten.Enums;
 using Common_Base.Application;
 using Common_UI.ApplicationImplementation.Base;
 using Infragistics.Win.UltraWinChart;
-using Tool_Core.FenleBex.Model.Kunden;
 using Tool_Core.FenleBex.Model.SzenarioDaten;
-using Common_Base.Charting.BubbleChart;
 using Common_Base_Calc.Types;
 using Common_Base_Calc.Util;
 
@@ -138,7 +135,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
                     
 					
 					break;
-                case Rententyp.BetrieblicheAltersvorsorge:
+                case Rententyp.BAV_DIREKTVERSICHERUNG:
 
                     // Each product type below repeats the same lookup with its own getter: first
                     // reading the unparameterised path for its insurance start, then fetching the
@@ -159,7 +156,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
 
                     break;
                     
-                case Rententyp.BetrieblicheAltersvorsorgeDirektzusage:
+                case Rententyp.BAV_DIREKTZUSAGE:
                     versorgungswegRente = skd.getVersorgungsWegBAVDirektzusage(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)skd.getVersorgungsWegBAVDirektzusage()).getVersicherungsbeginnVI()),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(),
@@ -172,7 +169,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
                         realbeitrag = versorgungswegRente.getProzentRealbeitrag(ConfigManager.getInstance().getApplicationSettings().getBerechnungsBasis());
                     }
                     break;
-                case Rententyp.BetrieblicheAltersvorsorgePensionsfonds:
+                case Rententyp.BAV_PENSIONSFONDS:
                     versorgungswegRente = skd.getVersorgungsWegBAVPensionsfonds(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)skd.getVersorgungsWegBAVPensionsfonds()).getVersicherungsbeginnVI()),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(),
@@ -185,7 +182,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
                         realbeitrag = versorgungswegRente.getProzentRealbeitrag(ConfigManager.getInstance().getApplicationSettings().getBerechnungsBasis());
                     }
                     break;
-                case Rententyp.BetrieblicheAltersvorsorgePensionskasse:
+                case Rententyp.BAV_PENSIONSKASSE:
                     versorgungswegRente = skd.getVersorgungsWegBAVPensionskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)skd.getVersorgungsWegBAVPensionskasse()).getVersicherungsbeginnVI()),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(),
@@ -198,7 +195,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
                         realbeitrag = versorgungswegRente.getProzentRealbeitrag(ConfigManager.getInstance().getApplicationSettings().getBerechnungsBasis());
                     }
                     break;
-                case Rententyp.BetrieblicheAltersvorsorgeUnterstuetzungskasse:
+                case Rententyp.BAV_UNTERSTÜTZUNGSKASSE:
                     versorgungswegRente = skd.getVersorgungsWegBAVUnterstuetzungskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)skd.getVersorgungsWegBAVUnterstuetzungskasse()).getVersicherungsbeginnVI()),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(),

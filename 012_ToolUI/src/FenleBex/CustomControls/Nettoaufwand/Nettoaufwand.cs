@@ -149,7 +149,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
 			SuspendLayout();
 			switch (rententyp)
 			{
-			case Rententyp.BasisRenteLeibrente:
+			case Rententyp.BASISRENTE:
 				// The product's own insurance start picks the yearly savings entry that feeds the
 				// path. The call is made once without arguments to read that start date, then
 				// again with the derived values.
@@ -178,7 +178,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
 					btnInfoSteuerersparnis.Visible = false;
 				}
 				break;
-			case Rententyp.BetrieblicheAltersvorsorge:
+			case Rententyp.BAV_DIREKTVERSICHERUNG:
 				versorgungsWeg = szenario.getVersorgungsWegBetrieblicheAltersVorsorge(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt());
 				if (!versorgungsWeg.isIgnore())
 				{
@@ -216,7 +216,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
 					lblDurchfuehrungsweg.Text = string.Format("* Durchführungsweg: {0}", versorgungsWeg.getProdukt());
 				}
 				break;
-			case Rententyp.BAV_PR:
+			case Rententyp.BAV_PENSIONSFONDS:
 				versorgungsWeg = szenario.getVersorgungsWegBAVPensionsfonds(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBAVPensionsfonds().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt());
 				if (!versorgungsWeg.isIgnore())
 				{
@@ -252,7 +252,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
 					lblDurchfuehrungsweg.Text = string.Format("* Durchführungsweg: {0}", versorgungsWeg.getProdukt());
 				}
 				break;
-			case Rententyp.BAV_US:
+			case Rententyp.BAV_UNTERSTÜTZUNGSKASSE:
 				versorgungsWeg = szenario.getVersorgungsWegBAVUnterstuetzungskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBAVUnterstuetzungskasse().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt());
 				if (!versorgungsWeg.isIgnore())
 				{
@@ -537,13 +537,13 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
 		{
 			switch (rententyp)
 			{
-			case Rententyp.BasisRenteLeibrente:
+			case Rententyp.BASISRENTE:
 				openInfoBox("InfoBasisrenteNettoaufwand", "Bruttobeitrag Basisrente", "Info");
 				break;
-			case Rententyp.BetrieblicheAltersvorsorge:
-			case Rententyp.BAV_PR:
+			case Rententyp.BAV_DIREKTVERSICHERUNG:
+			case Rententyp.BAV_PENSIONSFONDS:
 			case Rententyp.BAV_PK:
-			case Rententyp.BAV_US:
+			case Rententyp.BAV_UNTERSTÜTZUNGSKASSE:
 			case Rententyp.BAV_Direktzusage:
 				openInfoBox("InfobAVNettoaufwand", "Bruttobeitrag Betriebliche Altersversorgung", "Info");
 				break;
@@ -584,22 +584,22 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
 				ErfassungRiester erfassungRiester = new ErfassungRiester(szenario.getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegRiester().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
 				erfassungRiester.ShowDialog(this);
 			}
-			else if (rententyp != Rententyp.Privat && rententyp != Rententyp.BasisRenteLeibrente)
+			else if (rententyp != Rententyp.Privat && rententyp != Rententyp.BASISRENTE)
 			{
 				// For every bAV type, the yearly savings value is looked up with the insurance
 				// start of the BetrieblicheAltersVorsorge path, even when rententyp is a different
 				// bAV type.
-				ErfassungBAV erfassungBAV = new ErfassungBAV(((FenleBexSzenario)base.Kunde.getSzenario()).getVersorgungsweg(rententyp, ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), showAllInputs: true, showAnnualInput: true);
+				ErfassungBAV erfassungBAV = new ErfassungBAV(((FenleBexSzenario)base.Kunde.getSzenario()).getVersorgungsweg(rententyp, ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true);
 				erfassungBAV.ShowDialog(this);
 			}
-			else if (rententyp == Rententyp.BasisRenteLeibrente)
+			else if (rententyp == Rententyp.BASISRENTE)
 			{
-				ErfassungBasisrente erfassungBasisrente = new ErfassungBasisrente(((FenleBexSzenario)base.Kunde.getSzenario()).getVersorgungsweg(Rententyp.BasisRenteLeibrente, ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), showStartkapital: true, showZuzahlung: true, showInvaliditaet: true, showHinterbliebenenRente: true, showDynamik: true, showAnnualInput: true, "InfoKuerzungsbetrag");
+				ErfassungBasisrente erfassungBasisrente = new ErfassungBasisrente(((FenleBexSzenario)base.Kunde.getSzenario()).getVersorgungsweg(Rententyp.BASISRENTE, ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true, true, true, true, true, "InfoKuerzungsbetrag");
 				erfassungBasisrente.ShowDialog(this);
 			}
 			else
 			{
-				ErfassungPrivateRente erfassungPrivateRente = new ErfassungPrivateRente(((FenleBexSzenario)base.Kunde.getSzenario()).getVersorgungsweg(Rententyp.Privat, ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungswegKlassischeRente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), showStartkapital: true, showRenteAnsparphase: true, showDynamik: true);
+				ErfassungPrivateRente erfassungPrivateRente = new ErfassungPrivateRente(((FenleBexSzenario)base.Kunde.getSzenario()).getVersorgungsweg(Rententyp.Privat, ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungswegKlassischeRente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true, true);
 				erfassungPrivateRente.ShowDialog(this);
 			}
 		}
@@ -615,10 +615,10 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
 			case Rententyp.Privat:
 				openInfoBox("InfoBoxSteuerersparnisPrivateRente", "Steuerersparnis private Rente", "Info");
 				break;
-			case Rententyp.BetrieblicheAltersvorsorge:
-			case Rententyp.BAV_PR:
+			case Rententyp.BAV_DIREKTVERSICHERUNG:
+			case Rententyp.BAV_PENSIONSFONDS:
 			case Rententyp.BAV_PK:
-			case Rententyp.BAV_US:
+			case Rententyp.BAV_UNTERSTÜTZUNGSKASSE:
 			case Rententyp.BAV_Direktzusage:
 				openInfoBox("InfoSozversFreiheitbAV", "Förderung bAV", "Info");
 				break;
@@ -645,11 +645,11 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
 			VersorgungswegRente versorgungRente = null;
 			switch (rententyp)
 			{
-			case Rententyp.BasisRenteLeibrente:
-			case Rententyp.BetrieblicheAltersvorsorge:
-			case Rententyp.BAV_PR:
+			case Rententyp.BASISRENTE:
+			case Rententyp.BAV_DIREKTVERSICHERUNG:
+			case Rententyp.BAV_PENSIONSFONDS:
 			case Rententyp.BAV_PK:
-			case Rententyp.BAV_US:
+			case Rententyp.BAV_UNTERSTÜTZUNGSKASSE:
 			case Rententyp.BAV_Direktzusage:
 			case Rententyp.Privat:
 				if (!versorgungsWeg.isIgnore())

@@ -8,7 +8,6 @@ using Common_Base.Config;
 using Common_Base_Calc.Types.Enums;
 using Common_UI.ApplicationImplementation.Base;
 using Common_UI.Util;
-using Tool_Core.KVNR.Model.Kunde;
 using Tool_Core.KVNR.Model.SzenarioDaten;
 using Tool_Core.KVNR.Service.Output;
 

@@ -3,9 +3,7 @@ using System.Windows.Forms;
 
 using Common_Base.Application;
 using Common_Base.Enums;
-using Common_Base.Util;
 using Common_Base.Config;
-using Common_Base.Exceptions;
 
 using Common_Base_Calc.Types.Enums;
 

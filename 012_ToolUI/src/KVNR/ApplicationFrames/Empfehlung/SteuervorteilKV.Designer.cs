@@ -316,7 +316,7 @@ namespace Tool_UI.KVNR.ApplicationFrames.Empfehlung
         #endregion
 
         private Infragistics.Win.Misc.UltraGroupBox gbBerechnungSteuervorteil;
-        private Common_UI.Components.Input.CurrencyInput naGesamtbeitragKVPV;
+        protected Common_UI.Components.Input.CurrencyInput naGesamtbeitragKVPV;
         private Infragistics.Win.Misc.UltraLabel label8;
         private Common_UI.Components.Input.CurrencyInput naNichtAbzugsfaehigeKV;
         private Infragistics.Win.Misc.UltraLabel label1;

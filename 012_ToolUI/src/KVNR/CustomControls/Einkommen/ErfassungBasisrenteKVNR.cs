@@ -4,7 +4,6 @@ using Common_UI.ApplicationImplementation.Base;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Kundendaten;
 using Common_Base.Enums;
-using Common_UI.Intrfaces;
 using Common_Core.UserConfig;
 using Common_UI.ApplicationFrames;
 using Tool_Core.KVNR.Service.Output;

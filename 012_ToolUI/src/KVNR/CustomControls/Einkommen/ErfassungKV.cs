@@ -5,19 +5,12 @@ using Common_Base.Enums;
 using Common_Base_Calc.Types.Enums;
 using Tool_Core.KVNR.Types.Enums;
 using Tool_Core.KVNR.Model;
-using Tool_Core.KVNR.Types.Model;
-using Tool_Core.Steuerberechnung;
-using Tool_Core.KVNR.Berechnung;
-using Tool_Core.Model.SteuerberechnungDaten;
-using Tool_Core.Sozialversicherungsberechnung;
-using Tool_Core.Model.SozialversicherungDaten;
 using Common_Core.Model.Kundendaten;
 using Tool_Core.KVNR.Service.Output;
 using Tool_UI.KVNR.CustomControls.Einkommen.KVSituationen;
 using Common_Core.UserConfig;
 using Common_Base.Application;
 using Tool_Core.KVNR.Model.SzenarioDaten;
-using Tool_Core.Helfer;
 
 namespace Tool_UI.KVNR.CustomControls.Einkommen
 {    

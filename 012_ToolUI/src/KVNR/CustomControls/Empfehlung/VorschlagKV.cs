@@ -91,7 +91,6 @@ namespace Tool_UI.KVNR.CustomControls.Empfehlung
                     switch (this.kvnrDaten.getVersicherungsSituation())
                     {
                         case VersicherungsSituation.GKV:
-                        case VersicherungsSituation.Rentenversicherung:
                             new SteuervorteilKV(this.outputKvnrService, grenzsteuersatz).ShowDialog();
                             break;
                         case VersicherungsSituation.PKV:

@@ -19,16 +19,10 @@ using Tool_Core.KVNR.Service.Input;
 
 using Common_Base_Calc.Types.Enums;
 
-using Tool_Print.WELDEBEX.Model;
 
-using Common_Core.Service.Einkommen.Output;
 using Common_UI.ButtonControls;
 using Common_Base.Application;
 
-using Float = Common_Base_Calc.Types.Primitives.Float;
-using Int = Common_Base_Calc.Types.Primitives.Int;
-using Common_Base_Calc.Types.Enums.KVNR;
-using Common_Core.Service.Calc;
 using Common_UI.Util;
 
 namespace Tool_UI.WELDEBEX.ApplicationFrames.Einkommen

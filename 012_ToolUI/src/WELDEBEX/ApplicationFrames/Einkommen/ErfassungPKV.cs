@@ -6,14 +6,7 @@ using System.Drawing;
 using System.ComponentModel;
 using Infragistics.Win.Misc;
 using Common_UI.Util;
-using Common_UI.Input.DataFilter;
-using Common_UI.Output.Value;
-using Tool_Core.Fonds.Services.configKVPVKinder;
-using Common_Base.Calc.Zahl;
-using Common_Base.Calc.Round;
-using Tool_Core.Fonds.Services.inputKVPVKinder;
 using Common_UI.Components.Input;
-using Common_UI.Components.Tabular;
 using Common_Base.Enums;
 using Common_Base.Config;
 using Common_Base.Application;
@@ -21,7 +14,6 @@ using Tool_Core.KVNR.Model.SzenarioDaten;
 using Common_Base_Calc.Types.Enums;
 using Common_Base;
 using Tool_Core.KVNR.Service.Output;
-using Tool_Core.KVNR.Model.PersonendatenKVNR;
 
 namespace Tool_UI.WELDEBEX.ApplicationFrames.Einkommen
 {

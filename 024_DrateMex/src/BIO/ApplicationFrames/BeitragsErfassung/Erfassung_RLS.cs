@@ -4,7 +4,6 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 
-using EvnoTo.BIO.Logik.DataGeneration.Calculator;
 using EvnoTo.BIO.Model;
 using EvnoTo.BIO.Model.Szenariodaten.VALBEREL;
 using EvnoTo.BIO.Model.SzenarioDaten;
@@ -12,11 +11,8 @@ using EvnoTo.BIO.Model.SzenarioDaten;
 using SyraNor.Quotes.QuariNia.Enums;
 
 using Common_Base.Application;
-using Common_Base.BO;
 
-using Common_Based.Exceptions;
 
-using Common_Core.ApplicationFrames.Exceptions;
 
 using EvraRia.Util;
 

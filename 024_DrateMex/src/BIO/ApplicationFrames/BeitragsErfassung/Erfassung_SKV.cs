@@ -10,19 +10,10 @@ using Common_Base.Application;
 using Common_UI.ApplicationFrames;
 using Infragistics.Win;
 using Infragistics.Win.Misc;
-using EvnoTo.BIO.Model.Szenariodaten.SB;
-using DrateMex.BIO.Commands;
-using Common_UI.ApplicationImplementation.Commands;
-using EvnoTo.BIO.Exceptions;
 using Common_UI.ApplicationImplementation.Base;
-using EvnoTo.BIO.Model.SzenarioDaten.RBB;
-using Common_Core.ExceptionHandling;
 using Common_UI.ButtonControls;
 using Common_UI.Components.Input;
 using EvnoTo.BIO.Model.Szenariodaten.VALBEREL;
-using EvnoTo.BIO.Model.Szenariodaten.GFV;
-using EvnoTo.Calc.Enums;
-using Common_Base.Commands.KeyHandler;
 
 namespace DrateMex.BIO.ApplicationFrames.BeitragsErfassung
 {

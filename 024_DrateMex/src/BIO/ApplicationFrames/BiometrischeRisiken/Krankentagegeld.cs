@@ -5,15 +5,9 @@ using System.Drawing;
 using System.Windows.Forms;
 
 using Common_Core.Util;
-using Common_Core.Types;
-using Common_Core.DataMatrix;
 using Common_UI.Util;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ApplicationImplementation.Forms;
-using Common_UI.ApplicationImplementation.Interfaces;
-using Common_UI.ApplicationImplementation.Delegations;
 
-using Tool_Core.CalcClasses.Projections.Finanzmathematik;
 
 using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinTabControl;
@@ -23,7 +17,6 @@ using Infragistics.UltraChart.Shared.Styles;
 using Common_Base.Charting;
 using Common_Base.Charting.LineChart3D;
 using Common_Base.Charting.PieChart3D;
-using Common_Base.Charting.AnimatedChart;
 using Common_Base.Types.Chart;
 using Common_Base.Types.Chart.Enums;
 using DrateMex.BIO.Print;

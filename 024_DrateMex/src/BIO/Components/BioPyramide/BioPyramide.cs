@@ -261,25 +261,25 @@ namespace DrateMex.BIO.Components.BioPyramide
                     // clicks until the dialog closes; categories not listed do nothing.
                     switch ((EnumRisikoKategorie)kategorie)
                     {
-                        case EnumRisikoKategorie.Berufsunfaeh:
+                        case EnumRisikoKategorie.BERUFSUNFAEHIGKEIT:
                             new Berufserwerbsunfaehigkeit(true, true).ShowDialog();
                             break;
-                        case EnumRisikoKategorie.Krankheit:
+                        case EnumRisikoKategorie.KRANKENTAGEGELD:
                             new Krankentagegeld().ShowDialog();
                             break;
-                        case EnumRisikoKategorie.Pflege:
+                        case EnumRisikoKategorie.PFLEGEFALL:
                             new Pflegefalls().ShowDialog();
                             break;
-                        case EnumRisikoKategorie.SchwereErkrankung:
+                        case EnumRisikoKategorie.SCHWEREKRANKHEITEN:
                             new SchwereKrankheiten().ShowDialog();
                             break;
-                        case EnumRisikoKategorie.Unfall:
+                        case EnumRisikoKategorie.UNFALL:
                             new Unfall().ShowDialog();
                             break;
-                        case EnumRisikoKategorie.Grundfaehigkeit:
+                        case EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN:
                             new Grundfaehigkeit().ShowDialog();
                             break;
-                        case EnumRisikoKategorie.Todesfall:
+                        case EnumRisikoKategorie.RLS:
                             new Todesfall().ShowDialog();
                             break;
                         default:

@@ -375,12 +375,12 @@ namespace DrateMex.BIO.Components.BioPyramide
             if (elements[6].getElementKategorien().get(0).getPathElement().IsVisible(x, y) ||
                 elements[6].getPathTiefe().IsVisible(x, y))
             {
-                return EnumRisikoKategorie.TOD;
+                return EnumRisikoKategorie.RLS;
             }
             if (elements[4].getElementKategorien().get(0).getPathElement().IsVisible(x, y) ||
                 elements[4].getPathTiefe().IsVisible(x, y))
             {
-                return EnumRisikoKategorie.PFLEGE;
+                return EnumRisikoKategorie.PFLEGEFALL;
             }
             if (elements[5].getElementKategorien().get(0).getPathElement().IsVisible(x, y) ||
                 elements[5].getPathTiefe().IsVisible(x, y))
@@ -390,22 +390,22 @@ namespace DrateMex.BIO.Components.BioPyramide
             if (elements[2].getElementKategorien().get(0).getPathElement().IsVisible(x, y) ||
                 elements[2].getPathTiefe().IsVisible(x, y))
             {
-                return EnumRisikoKategorie.GRUNDFAEHIGKEIT;
+                return EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN;
             }
             if (elements[3].getElementKategorien().get(0).getPathElement().IsVisible(x, y) ||
                 elements[3].getPathTiefe().IsVisible(x, y))
             {
-                return EnumRisikoKategorie.BERUFSUNFAEHIGKEIT_ERWERBSUNFAEHIGKEIT;
+                return EnumRisikoKategorie.BERUFSUNFAEHIGKEIT;
             }
             if (elements[0].getElementKategorien().get(0).getPathElement().IsVisible(x, y) ||
                 elements[0].getPathTiefe().IsVisible(x, y))
             {
-                return EnumRisikoKategorie.SCHWERE_KRANKHEIT;
+                return EnumRisikoKategorie.SCHWEREKRANKHEITEN;
             }
             if (elements[1].getElementKategorien().get(0).getPathElement().IsVisible(x, y) ||
                 elements[1].getPathTiefe().IsVisible(x, y))
             {
-                return EnumRisikoKategorie.UNFAELLE;
+                return EnumRisikoKategorie.UNFALL;
             }
             return null;
         }
@@ -750,19 +750,19 @@ namespace DrateMex.BIO.Components.BioPyramide
             Color c = getColorGrau();
             switch (a)
             {
-                case Ampel.GRUEN:
+                case Ampel.Gruen:
                     c = getColorGruen();
                     break;
-                case Ampel.GELB:
+                case Ampel.Gelb:
                     c = getColorGelb();
                     break;
-                case Ampel.ROT:
+                case Ampel.Rot:
                     c = getColorRot();
                     break;
-                case Ampel.DUNKELROT:
+                case Ampel.DunkelRot:
                     c = getColorDunkelRot();
                     break;
-                case Ampel.GRAU:
+                case Ampel.Grau:
                     c = getColorGrau();
                     break;
             }
@@ -779,13 +779,13 @@ namespace DrateMex.BIO.Components.BioPyramide
                 {
                     switch (k)
                     {
-                        case EnumRisikoKategorie.BERUFSUNFAEHIGKEIT_ERWERBSUNFAEHIGKEIT:
+                        case EnumRisikoKategorie.BERUFSUNFAEHIGKEIT:
                             elementKategorie = elements[(int)k].getElementKategorien().get(0);
-                            elements[(int)EnumRisikoKategorie.BERUFSUNFAEHIGKEIT_ERWERBSUNFAEHIGKEIT].getElementKategorien().get(0 + 1).setBackColor(c);
+                            elements[(int)EnumRisikoKategorie.BERUFSUNFAEHIGKEIT].getElementKategorien().get(0 + 1).setBackColor(c);
                             break;
-                        case EnumRisikoKategorie.VERTRAGSBEDINGUNG:
-                            elementKategorie = elements[(int)EnumRisikoKategorie.BERUFSUNFAEHIGKEIT_ERWERBSUNFAEHIGKEIT].getElementKategorien().get(0);
-                            elements[(int)EnumRisikoKategorie.BERUFSUNFAEHIGKEIT_ERWERBSUNFAEHIGKEIT].getElementKategorien().get(0).setBackColor(c);
+                        case EnumRisikoKategorie.ERWERBSUNFAEHIGKEIT:
+                            elementKategorie = elements[(int)EnumRisikoKategorie.BERUFSUNFAEHIGKEIT].getElementKategorien().get(0);
+                            elements[(int)EnumRisikoKategorie.BERUFSUNFAEHIGKEIT].getElementKategorien().get(0).setBackColor(c);
                            break;
                         default:
                             elementKategorie = elements[(int)k].getElementKategorien().get(0);
@@ -804,14 +804,14 @@ namespace DrateMex.BIO.Components.BioPyramide
             {
                 EnumPflegestufe p = (EnumPflegestufe)e;
 
-                // Only KEINE_PFLEGEBEDUERFTIGKEIT recolours the care block. Every other care level
+                // Only PflegeStufeI recolours the care block. Every other care level
                 // leaves it unchanged.
-                if (p != EnumPflegestufe.KEINE_PFLEGEBEDUERFTIGKEIT)
+                if (p != EnumPflegestufe.PflegeStufeI)
                 {
                     return;
                 }
 
-                elements[(int)EnumRisikoKategorie.PFLEGE].getElementKategorien().get(0).setBackColor(c);
+                elements[(int)EnumRisikoKategorie.PFLEGEFALL].getElementKategorien().get(0).setBackColor(c);
             }
         }
 
@@ -911,10 +911,10 @@ namespace DrateMex.BIO.Components.BioPyramide
             IListJN<ElementKategorie> elementKategorieUnfall = elements[1].getElementKategorien();
             IListJN<ElementKategorie> elementKategorieGrundfaehigkeit = elements[2].getElementKategorien();
             IListJN<ElementKategorie> elementKategorieSchwereKrankheit = elements[0].getElementKategorien();
-            IListJN<ElementKategorie> elementKategorieBerufUnfae = elements[(int)EnumRisikoKategorie.BERUFSUNFAEHIGKEIT_ERWERBSUNFAEHIGKEIT].getElementKategorien();
-            IListJN<ElementKategorie> elementKategoriePflege = elements[(int)EnumRisikoKategorie.PFLEGE].getElementKategorien();
+            IListJN<ElementKategorie> elementKategorieBerufUnfae = elements[(int)EnumRisikoKategorie.BERUFSUNFAEHIGKEIT].getElementKategorien();
+            IListJN<ElementKategorie> elementKategoriePflege = elements[(int)EnumRisikoKategorie.PFLEGEFALL].getElementKategorien();
             IListJN<ElementKategorie> elementKategorieKrankentagegeld = elements[(int)EnumRisikoKategorie.KRANKENTAGEGELD].getElementKategorien();
-            IListJN<ElementKategorie> elementKategorieTod = elements[(int)EnumRisikoKategorie.TOD].getElementKategorien();
+            IListJN<ElementKategorie> elementKategorieTod = elements[(int)EnumRisikoKategorie.RLS].getElementKategorien();
 
             elementKategorieUnfall.clear();
             elementKategorieGrundfaehigkeit.clear();

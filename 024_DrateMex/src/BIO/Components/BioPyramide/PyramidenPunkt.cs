@@ -3,10 +3,6 @@ using Infragistics.Win;
 using System.Windows.Forms;
 using Common_Base_Calc.Types.Enums;
 using System.Drawing.Drawing2D;
-using EvnoTo.Model.BIO;
-using Common_UI.CustomControls.Base;
-using DrateMex.ApplicationFrames.BIO;
-using Tool_UI.Tools.BERUF.DataSources;
 
 namespace DrateMex.BIO.Components.BioPyramide
 {
@@ -14,5 +10,9 @@ namespace DrateMex.BIO.Components.BioPyramide
     /// The four corners or quadrants of a polygon, named by their side and top or bottom position.
     /// </summary>
     public enum EnumPolygon { RechtsOben, RechtsUnten, LinksUnten, LinksOben }
-    public enum Modus { BIOMETRISCHERISIKEN, AMPELMODUSMEHRSCHICHTIG, AMPELMODUSEINSCHICHTIG }
+    /// <summary>
+    /// Display modes of the pyramid. In the biometric-risk mode (also named Berechnung) the risks
+    /// are clickable and open their information; the grey mode draws every element grey.
+    /// </summary>
+    public enum Modus { BIOMETRISCHERISIKEN, AMPELMODUSMEHRSCHICHTIG, AMPELMODUSEINSCHICHTIG, GRAUERMODUS, Berechnung = BIOMETRISCHERISIKEN }
 }

@@ -22,13 +22,13 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             // EnumRisikoKategorie; only these seven categories are passed, the first care level is
             // not set here.
             IListJN<Ampel> ampelverteilung = bioSzenario.getPunkteverteilung().getEignung();
-            bioPyramide.SetAmpel(EnumRisikoKategorie.ErwerbsundArbeitskraft, ampelverteilung.get((int)EnumRisikoKategorie.ErwerbsundArbeitskraft));
-            bioPyramide.SetAmpel(EnumRisikoKategorie.Krankenversicherung, ampelverteilung.get((int)EnumRisikoKategorie.Krankenversicherung));
-            bioPyramide.SetAmpel(EnumRisikoKategorie.Gesundheit, ampelverteilung.get((int)EnumRisikoKategorie.Gesundheit));
-            bioPyramide.SetAmpel(EnumRisikoKategorie.Pflege, ampelverteilung.get((int)EnumRisikoKategorie.Pflege));
-            bioPyramide.SetAmpel(EnumRisikoKategorie.Tod, ampelverteilung.get((int)EnumRisikoKategorie.Tod));
-            bioPyramide.SetAmpel(EnumRisikoKategorie.Ausserfamiliäreshaushaltseinkommen, ampelverteilung.get((int)EnumRisikoKategorie.Ausserfamiliäreshaushaltseinkommen));
-            bioPyramide.SetAmpel(EnumRisikoKategorie.Vermögenssicherung, ampelverteilung.get((int)EnumRisikoKategorie.Vermögenssicherung));
+            bioPyramide.SetAmpel(EnumRisikoKategorie.BERUFSUNFAEHIGKEIT, ampelverteilung.get((int)EnumRisikoKategorie.BERUFSUNFAEHIGKEIT));
+            bioPyramide.SetAmpel(EnumRisikoKategorie.KRANKENTAGEGELD, ampelverteilung.get((int)EnumRisikoKategorie.KRANKENTAGEGELD));
+            bioPyramide.SetAmpel(EnumRisikoKategorie.SCHWEREKRANKHEITEN, ampelverteilung.get((int)EnumRisikoKategorie.SCHWEREKRANKHEITEN));
+            bioPyramide.SetAmpel(EnumRisikoKategorie.PFLEGEFALL, ampelverteilung.get((int)EnumRisikoKategorie.PFLEGEFALL));
+            bioPyramide.SetAmpel(EnumRisikoKategorie.RLS, ampelverteilung.get((int)EnumRisikoKategorie.RLS));
+            bioPyramide.SetAmpel(EnumRisikoKategorie.UNFALL, ampelverteilung.get((int)EnumRisikoKategorie.UNFALL));
+            bioPyramide.SetAmpel(EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN, ampelverteilung.get((int)EnumRisikoKategorie.VERLUSTVONGRUNDFAEHIGKEITEN));
         }
 
         /// <summary>

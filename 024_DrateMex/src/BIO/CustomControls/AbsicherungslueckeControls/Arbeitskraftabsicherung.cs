@@ -10,33 +10,18 @@ using Infragistics.Win.UltraWinChart;
 
 using EvnoTo.BIO.Model.SzenarioDaten;
 using EvnoTo.BIO.Types.Enum;
-using EvnoTo.DB;
-using EvnoTo.Constant;
 using DrateMex.BIO.ApplicationFrames;
 using DrateMex.BIO.ApplicationFrames.BiometrischeRisiken;
-using DrateMex.BIO.Constant.About;
 using DrateMex.BIO.Print;
-using EvnoTo.Model.Produkte;
-using EvnoTo.BIO.Model.Produkte;
-using DrateMex.BIO.Tools;
 
 using Common_Base;
-using Common_Base.Constant;
-using Common_Base.Function;
-using Common_Base.Types.Enums;
 using Common_Base_Calc.Types.Enums;
 
 using Common_Core.Basisklassen;
-using Common_Core.DB;
-using Common_Core.Model.Berechnungsergebnisse;
-using Common_Core.Model.Stammdaten;
 using Common_Core.Module;
-using Common_Core.Register;
 using Common_UI.ApplicationFrames;
-using Common_UI.DB;
 using Infragistics.Win.UltraWinEditors;
 using EvnoTo.Model.Einstellungen;
-using ZaldeNor.GRV.Interface;
 using Common_Core.Model.Adapter.GRV;
 using Common_Core.Model.Adapter.GRV.Input;
 using ZaldeNor.GRV.Output;
@@ -149,7 +134,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             // Reads the type from the scenario, not from selectedErwerb, so the branch follows
             // what was last stored; on the first call the two agree because the combo was just set
             // from the scenario.
-            if (((BIOSzenario)this.Kunde.getSzenario()).getArbeitskraftabsicherung().getErwerbsminderungsArt() == Erwebsminderungsrente.VollErwerbsunfaehig)
+            if (((BIOSzenario)this.Kunde.getSzenario()).getArbeitskraftabsicherung().getErwerbsminderungsArt() == Erwebsminderungsrente.volle)
             {
                 erwerbsminRenteMonat = volleErwerbsminderungsrente / 12;
             }

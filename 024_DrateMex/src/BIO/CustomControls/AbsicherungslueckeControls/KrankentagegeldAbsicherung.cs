@@ -5,7 +5,6 @@ using System.Windows.Forms;
 using Infragistics.Win.Misc;
 using Common_Base.Charting;
 using Common_Base.Charting.CylinderStackColumnChart3D;
-using Common_Base_Calc.Calc;
 using Common_Base_Calc.Types.Enums;
 using Common_UI.ApplicationImplementation.Base;
 using EvnoTo.BIO.Model.SzenarioDaten;
@@ -165,7 +164,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
 
         private void infoButton1_Click(object sender, EventArgs e)
         {
-            Krankentagegeld k = new Krankentagegeld();
+            DrateMex.BIO.ApplicationFrames.BiometrischeRisiken.Krankentagegeld k = new DrateMex.BIO.ApplicationFrames.BiometrischeRisiken.Krankentagegeld();
             k.ShowDialog();
         }
 
@@ -218,11 +217,11 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             this.pnlEmpfAbSumme = new Infragistics.Win.Misc.UltraPanel();
             this.infoAbsicherungsbedarfStExistenzminimum = new Common_UI.ButtonControls.InfoButton();
             this.pnlRest = new Infragistics.Win.Misc.UltraPanel();
-            this.vfKTG = new DrateMex.VorsorgeFarbe();
+            this.vfKTG = new DrateMex.BIO.CustomControls.VorsorgeFarbe();
             this.lblDetailLaengereKrankheit = new Infragistics.Win.Misc.UltraLabel();
             this.btnDetailLaengereKrankheit = new Common_UI.ButtonControls.DetailButton();
             this.cylinderStackColumnChart3DKrankentagegeld1 = new Common_Base.Charting.CylinderStackColumnChart3D.CylinderStackColumnChart3DKrankentagegeld();
-            this.legende1 = new DrateMex.LegendePfeile();
+            this.legende1 = new DrateMex.BIO.CustomControls.LegendePfeile();
             ((System.ComponentModel.ISupportInitialize)(this.neLuecke)).BeginInit();
             ((System.ComponentModel.ISupportInitialize)(this.neBestehendeAbsicherung)).BeginInit();
             ((System.ComponentModel.ISupportInitialize)(this.neKrankengeldNetto)).BeginInit();

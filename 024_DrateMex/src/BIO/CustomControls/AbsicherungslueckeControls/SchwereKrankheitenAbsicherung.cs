@@ -284,8 +284,8 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             this.neNochOffeneAbsicherung = new Common_UI.Components.Input.CurrencyInput();
             this.label6 = new Infragistics.Win.Misc.UltraLabel();
             this.lblHinweis = new Infragistics.Win.Misc.UltraLabel();
-            this.vfSKV = new DrateMex.BIO.CustomControls.AbsicherungslueckeControls.VorsorgeFarbe();
-            this.legende1 = new DrateMex.BIO.CustomControls.AbsicherungslueckeControls.LegendePfeile();
+            this.vfSKV = new DrateMex.BIO.CustomControls.VorsorgeFarbe();
+            this.legende1 = new DrateMex.BIO.CustomControls.LegendePfeile();
             ((System.ComponentModel.ISupportInitialize)(this.neMinVersSumme)).BeginInit();
             ((System.ComponentModel.ISupportInitialize)(this.neAktuellerWert)).BeginInit();
             ((System.ComponentModel.ISupportInitialize)(this.neHoechstVersSumme)).BeginInit();

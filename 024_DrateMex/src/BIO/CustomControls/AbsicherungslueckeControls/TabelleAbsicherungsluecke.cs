@@ -176,9 +176,9 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             // basic abilities, 3 occupational disability, 5 sick pay, 6 death, 7 earning
             // incapacity. A wrong index shows another risk's light and hides the wrong row.
             vfSKV.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0));
-            // Ampel.NO hides only the three amount fields; the risk label and the light stay
+            // Ampel.Grau hides only the three amount fields; the risk label and the light stay
             // visible. This method never sets the panel visible again.
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0) == Ampel.NO)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0) == Ampel.Grau)
             {
                 pnlsub_SKV.Visible = false;
             }
@@ -190,7 +190,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             neBestehendeAbsicherunggesamt_Unfall.Value = szenario.getUnfall().getBestehendeAbsicherungCl();
             neOffeneAbsicherung_Unfall.Value = szenario.getUnfall().getOffeneAbsicherungCL();
             vfUnfall.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(1));
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(1) == Ampel.NO)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(1) == Ampel.Grau)
             {
                 pnlsub_Unfall.Visible = false;
             }
@@ -202,7 +202,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             neBestehendeAbsicherunggesamt_BUS.Value = szenario.getBUS().getBestehendeAbsicherungGesamt(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
             neOffeneAbsicherung_BUS.Value = szenario.getBUS().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
             vfBUS.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3));
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3) == Ampel.NO)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(3) == Ampel.Grau)
             {
                 pnlsub_BUS.Visible = false;
             }
@@ -214,7 +214,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             neBestehendeAbsicherunggesamt_GFV.Value = szenario.getGFV().getBestehendeAbsicherungGesamt(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
             neOffeneAbsicherung_GFV.Value = szenario.getGFV().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
             vfGFV.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2));
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2) == Ampel.NO)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2) == Ampel.Grau)
             {
                 pnlsub_GFV.Visible = false;
             }
@@ -228,7 +228,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             neBestehendeAbsicherunggesamt_EU.Value = szenario.getErwerbsunfaehigkeit().getBestehendeAbsicherungGesamt(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente);
             neOffeneAbsicherung_EU.Value = szenario.getErwerbsunfaehigkeit().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente);
             vfEU.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(7));
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(7) == Ampel.NO)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(7) == Ampel.Grau)
             {
                 pnlsub_EU.Visible = false;
             }
@@ -245,7 +245,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             // Long-term care reads its light from the separate care-level list, not from the gap
             // list used by the other rows. Index 0 there belongs to the first care level.
             vfPFI.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungPflegestufenNachBestehenderVersorgung().get(0));
-            if (szenario.getAbwuenscheLuecke().getEignungPflegestufenNachBestehenderVersorgung().get(0) == Ampel.NO)
+            if (szenario.getAbwuenscheLuecke().getEignungPflegestufenNachBestehenderVersorgung().get(0) == Ampel.Grau)
             {
                 pnlsub_PFI.Visible = false;
             }
@@ -259,7 +259,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             neBestehendeAbsicherunggesamt_KTG.Value = szenario.getKrankentagegeld().getBestehendeAbsicherunggesamt();
             neOffeneAbsicherung_KTG.Value = szenario.getKrankentagegeld().getOffeneAbsicherung();
             vfKTG.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(5));
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(5) == Ampel.NO)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(5) == Ampel.Grau)
             {
                 pnlsub_KTG.Visible = false;
             }
@@ -271,7 +271,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             neBestehendeAbsicherunggesamt_RLS.Value = szenario.getRLS().getBestehendeAbsicherungGesamt(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
             neOffeneAbsicherung_RLS.Value = szenario.getRLS().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
             vfRLS.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(6));
-            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(6) == Ampel.NO)
+            if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(6) == Ampel.Grau)
             {
                 pnlsub_RLS.Visible = false;
             }
@@ -326,7 +326,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             this.label4 = new Infragistics.Win.Misc.UltraLabel();
             this.label5 = new Infragistics.Win.Misc.UltraLabel();
             this.grpSKV = new Infragistics.Win.Misc.UltraGroupBox();
-            this.vfSKV = new DrateMex.BIO.CustomControls.AbsicherungslueckeControls.VorsorgeFarbe();
+            this.vfSKV = new DrateMex.BIO.CustomControls.VorsorgeFarbe();
             this.pnlsub_SKV = new Infragistics.Win.Misc.UltraPanel();
             this.neGewuenschteVersicherungssumme_SKV = new Common_UI.Components.Input.CurrencyInput();
             this.neOffeneAbsicherung_SKV = new Common_UI.Components.Input.CurrencyInput();
@@ -337,7 +337,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             this.neOffeneAbsicherung_Unfall = new Common_UI.Components.Input.CurrencyInput();
             this.neBestehendeAbsicherunggesamt_Unfall = new Common_UI.Components.Input.CurrencyInput();
             this.neGewuenschteVersicherungssumme_Unfall = new Common_UI.Components.Input.CurrencyInput();
-            this.vfUnfall = new DrateMex.BIO.CustomControls.AbsicherungslueckeControls.VorsorgeFarbe();
+            this.vfUnfall = new DrateMex.BIO.CustomControls.VorsorgeFarbe();
             this.label7 = new Infragistics.Win.Misc.UltraLabel();
             this.grpKrankentagegeld = new Infragistics.Win.Misc.UltraGroupBox();
             this.pnlsub_KTG = new Infragistics.Win.Misc.UltraPanel();
@@ -347,14 +347,14 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             this.neOffeneAbsicherung_KTG = new Common_UI.Components.Input.CurrencyInput();
             this.neBestehendeAbsicherunggesamt_KTG = new Common_UI.Components.Input.CurrencyInput();
             this.neGewuenschteVersicherungssumme_KTG = new Common_UI.Components.Input.CurrencyInput();
-            this.vfKTG = new DrateMex.BIO.CustomControls.AbsicherungslueckeControls.VorsorgeFarbe();
+            this.vfKTG = new DrateMex.BIO.CustomControls.VorsorgeFarbe();
             this.label8 = new Infragistics.Win.Misc.UltraLabel();
             this.grpRLS = new Infragistics.Win.Misc.UltraGroupBox();
             this.pnlsub_RLS = new Infragistics.Win.Misc.UltraPanel();
             this.neGewuenschteVersicherungssumme_RLS = new Common_UI.Components.Input.CurrencyInput();
             this.neOffeneAbsicherung_RLS = new Common_UI.Components.Input.CurrencyInput();
             this.neBestehendeAbsicherunggesamt_RLS = new Common_UI.Components.Input.CurrencyInput();
-            this.vfRLS = new DrateMex.BIO.CustomControls.AbsicherungslueckeControls.VorsorgeFarbe();
+            this.vfRLS = new DrateMex.BIO.CustomControls.VorsorgeFarbe();
             this.label9 = new Infragistics.Win.Misc.UltraLabel();
             this.grpBUS_GFV_EU = new Infragistics.Win.Misc.UltraGroupBox();
             this.label38 = new Infragistics.Win.Misc.UltraLabel();
@@ -366,10 +366,10 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             this.neOffeneAbsicherung_EU = new Common_UI.Components.Input.CurrencyInput();
             this.neBestehendeAbsicherunggesamt_EU = new Common_UI.Components.Input.CurrencyInput();
             this.neGewuenschteVersicherungssumme_EU = new Common_UI.Components.Input.CurrencyInput();
-            this.vfEU = new DrateMex.BIO.CustomControls.AbsicherungslueckeControls.VorsorgeFarbe();
+            this.vfEU = new DrateMex.BIO.CustomControls.VorsorgeFarbe();
             this.label12 = new Infragistics.Win.Misc.UltraLabel();
             this.pnlGFV = new Infragistics.Win.Misc.UltraPanel();
-            this.vfGFV = new DrateMex.BIO.CustomControls.AbsicherungslueckeControls.VorsorgeFarbe();
+            this.vfGFV = new DrateMex.BIO.CustomControls.VorsorgeFarbe();
             this.pnlsub_GFV = new Infragistics.Win.Misc.UltraPanel();
             this.label35 = new Infragistics.Win.Misc.UltraLabel();
             this.label24 = new Infragistics.Win.Misc.UltraLabel();
@@ -386,7 +386,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             this.neOffeneAbsicherung_BUS = new Common_UI.Components.Input.CurrencyInput();
             this.neBestehendeAbsicherunggesamt_BUS = new Common_UI.Components.Input.CurrencyInput();
             this.neGewuenschteVersicherungssumme_BUS = new Common_UI.Components.Input.CurrencyInput();
-            this.vfBUS = new DrateMex.BIO.CustomControls.AbsicherungslueckeControls.VorsorgeFarbe();
+            this.vfBUS = new DrateMex.BIO.CustomControls.VorsorgeFarbe();
             this.label10 = new Infragistics.Win.Misc.UltraLabel();
             this.grpPflege = new Infragistics.Win.Misc.UltraGroupBox();
             this.pnlPflegestufeI = new Infragistics.Win.Misc.UltraPanel();
@@ -398,7 +398,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             this.neOffeneAbsicherung_PFI = new Common_UI.Components.Input.CurrencyInput();
             this.neBestehendeAbsicherunggesamt_PFI = new Common_UI.Components.Input.CurrencyInput();
             this.neGewuenschteVersicherungssumme_PFI = new Common_UI.Components.Input.CurrencyInput();
-            this.vfPFI = new DrateMex.BIO.CustomControls.AbsicherungslueckeControls.VorsorgeFarbe();
+            this.vfPFI = new DrateMex.BIO.CustomControls.VorsorgeFarbe();
             this.btnLegende = new Infragistics.Win.Misc.UltraButton();
             this.label39 = new Infragistics.Win.Misc.UltraLabel();
             ((System.ComponentModel.ISupportInitialize)(this.grpSKV)).BeginInit();

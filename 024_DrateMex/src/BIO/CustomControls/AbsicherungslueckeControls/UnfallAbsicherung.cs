@@ -152,7 +152,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
 
         private void calcUnfall_Click(object sender, System.EventArgs e)
         {
-            Unfall unfall = new Unfall();
+            DrateMex.BIO.ApplicationFrames.BiometrischeRisiken.Unfall unfall = new DrateMex.BIO.ApplicationFrames.BiometrischeRisiken.Unfall();
             unfall.ShowDialog();
         }
     
@@ -252,8 +252,8 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             this.sbAktuellerWert = new System.Windows.Forms.HScrollBar();
             this.lblMaxWunschVersSumme = new Infragistics.Win.Misc.UltraLabel();
             this.lblMinWunschVersSumme = new Infragistics.Win.Misc.UltraLabel();
-            this.vfUnfall = new DrateMex.BIO.CustomControls.AbsicherungslueckeControls.VorsorgeFarbe();
-            this.legende1 = new DrateMex.BIO.CustomControls.AbsicherungslueckeControls.LegendePfeile();
+            this.vfUnfall = new DrateMex.BIO.CustomControls.VorsorgeFarbe();
+            this.legende1 = new DrateMex.BIO.CustomControls.LegendePfeile();
             ((System.ComponentModel.ISupportInitialize)(this.neVersSumme)).BeginInit();
             ((System.ComponentModel.ISupportInitialize)(this.neOffeneAbsicherung)).BeginInit();
             ((System.ComponentModel.ISupportInitialize)(this.neabzglAbsicherung)).BeginInit();

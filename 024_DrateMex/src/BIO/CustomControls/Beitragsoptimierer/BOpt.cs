@@ -483,7 +483,7 @@ namespace DrateMex.BIO.CustomControls.Beitragsoptimierer
             // Stored as a fraction of the cylinder maximum, e.g. 250 of 1000 becomes 0.25. It is 0
             // when the maximum is zero, to avoid dividing by zero.
             txtBeitragPercent.Value = cylinderMaxValue > 0 ? cylinderBeitrag.AktuellerBeitrag / cylinderMaxValue : 0;
-            if (cylinderBeitrag.DisplayMode == DisplayModeBOPT.Beitrag)
+            if (cylinderBeitrag.DisplayMode == DisplayModeBOPT.Absolute)
             {
                 txtBeitrag.Visible = true;
                 txtBeitragPercent.Visible = false;

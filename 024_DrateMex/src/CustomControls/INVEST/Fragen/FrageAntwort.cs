@@ -1,6 +1,5 @@
 using System.Windows.Forms;
 using EvnoTo.INVEST.Model.Szenariodaten;
-using EvnoTo.INVEST.Model.Szenariodaten.Interfaces;
 using EvraRia.Util;
 using Common_UI.ApplicationFrames;
 
@@ -57,28 +56,28 @@ namespace DrateMex.CustomControls.INVEST.Fragen
                     {
                         // Age bands map in order onto buttons 1 to 8; question 1 needs all eight
                         // buttons and versicherungsbeginn, which the age is computed against.
-                        case InvestmentFragen.AntwortenFrageAlter.Bis30:
+                        case InvestmentFragen.AntwortenFrageAlter.AW1:
                             rdbAW1.Checked = true;
                             break;
-                        case InvestmentFragen.AntwortenFrageAlter.Bis40:
+                        case InvestmentFragen.AntwortenFrageAlter.AW2:
                             rdbAW2.Checked = true;
                             break;
-                        case InvestmentFragen.AntwortenFrageAlter.Bis50:
+                        case InvestmentFragen.AntwortenFrageAlter.AW3:
                             rdbAW3.Checked = true;
                             break;
-                        case InvestmentFragen.AntwortenFrageAlter.Bis55:
+                        case InvestmentFragen.AntwortenFrageAlter.AW4:
                             rdbAW4.Checked = true;
                             break;
-                        case InvestmentFragen.AntwortenFrageAlter.Bis60:
+                        case InvestmentFragen.AntwortenFrageAlter.AW5:
                             rdbAW5.Checked = true;
                             break;
-                        case InvestmentFragen.AntwortenFrageAlter.Bis65:
+                        case InvestmentFragen.AntwortenFrageAlter.AW6:
                             rdbAW6.Checked = true;
                             break;
-                        case InvestmentFragen.AntwortenFrageAlter.Bis70:
+                        case InvestmentFragen.AntwortenFrageAlter.AW7:
                             rdbAW7.Checked = true;
                             break;
-                        case InvestmentFragen.AntwortenFrageAlter.Ueber70:
+                        case InvestmentFragen.AntwortenFrageAlter.AW8:
                             rdbAW8.Checked = true;
                             break;
                     }
@@ -119,14 +118,14 @@ namespace DrateMex.CustomControls.INVEST.Fragen
                 case 17:
                     switch (investmentFragen.getFrage17())
                     {
-                        // Question 17 starts at AW0, so button n stands for AW(n-1).
-                        case InvestmentFragen.AntwortenFrage17.AW0:
+                        // Button n stands for AWn, as for the other questions.
+                        case InvestmentFragen.AntwortenFrage17.AW1:
                             rdbAW1.Checked = true;
                             break;
-                        case InvestmentFragen.AntwortenFrage17.AW1:
+                        case InvestmentFragen.AntwortenFrage17.AW2:
                             rdbAW2.Checked = true;
                             break;
-                        case InvestmentFragen.AntwortenFrage17.AW2:
+                        case InvestmentFragen.AntwortenFrage17.AW3:
                             rdbAW3.Checked = true;
                             break;
                     }
@@ -168,7 +167,7 @@ namespace DrateMex.CustomControls.INVEST.Fragen
                 case 15:
                     // With no button checked the answer stays Unbekannt and is stored as such. If
                     // more than one is checked, the last check wins.
-                    var antwort15 = InvestmentFragen.AntwortenFrage15.Unbekannt;
+                    var antwort15 = InvestmentFragen.AntwortenFrage15.AWLEER;
                     if (rdbAW1.Checked)
                     {
                         antwort15 = InvestmentFragen.AntwortenFrage15.AW1;
@@ -184,7 +183,7 @@ namespace DrateMex.CustomControls.INVEST.Fragen
 
                     // Confirmation applies only when a known answer is being replaced; a first
                     // answer or the same answer is stored directly.
-                    if (antwort15 != investmentFragen.getFrage15() && investmentFragen.getFrage15() != InvestmentFragen.AntwortenFrage15.Unbekannt)
+                    if (antwort15 != investmentFragen.getFrage15() && investmentFragen.getFrage15() != InvestmentFragen.AntwortenFrage15.AWLEER)
                     {
                         if (showMessageBox(isStandalone, anzahlProdukte, investmentFragen.isDatenGeaendert()) == DialogResult.OK)
                         {
@@ -203,7 +202,7 @@ namespace DrateMex.CustomControls.INVEST.Fragen
                     }
                     break;
                 case 16:
-                    var antwort16 = InvestmentFragen.AntwortenFrage16.Unbekannt;
+                    var antwort16 = InvestmentFragen.AntwortenFrage16.AWLEER;
                     if (rdbAW1.Checked)
                     {
                         // Reverse mapping for question 16, matching fillAntwort.
@@ -218,7 +217,7 @@ namespace DrateMex.CustomControls.INVEST.Fragen
                         antwort16 = InvestmentFragen.AntwortenFrage16.AW1;
                     }
 
-                    if (antwort16 != investmentFragen.getFrage16() && investmentFragen.getFrage16() != InvestmentFragen.AntwortenFrage16.Unbekannt)
+                    if (antwort16 != investmentFragen.getFrage16() && investmentFragen.getFrage16() != InvestmentFragen.AntwortenFrage16.AWLEER)
                     {
                         if (showMessageBox(isStandalone, anzahlProdukte, investmentFragen.isDatenGeaendert()) == DialogResult.OK)
                         {
@@ -235,22 +234,22 @@ namespace DrateMex.CustomControls.INVEST.Fragen
                     }
                     break;
                 case 17:
-                    var antwort17 = InvestmentFragen.AntwortenFrage17.Unbekannt;
+                    var antwort17 = InvestmentFragen.AntwortenFrage17.AWLEER;
                     if (rdbAW1.Checked)
                     {
-                        // Button n becomes AW(n-1), matching fillAntwort.
-                        antwort17 = InvestmentFragen.AntwortenFrage17.AW0;
+                        // Button n becomes AWn, matching fillAntwort.
+                        antwort17 = InvestmentFragen.AntwortenFrage17.AW1;
                     }
                     if (rdbAW2.Checked)
                     {
-                        antwort17 = InvestmentFragen.AntwortenFrage17.AW1;
+                        antwort17 = InvestmentFragen.AntwortenFrage17.AW2;
                     }
                     if (rdbAW3.Checked)
                     {
-                        antwort17 = InvestmentFragen.AntwortenFrage17.AW2;
+                        antwort17 = InvestmentFragen.AntwortenFrage17.AW3;
                     }
 
-                    if (antwort17 != investmentFragen.getFrage17() && investmentFragen.getFrage17() != InvestmentFragen.AntwortenFrage17.Unbekannt)
+                    if (antwort17 != investmentFragen.getFrage17() && investmentFragen.getFrage17() != InvestmentFragen.AntwortenFrage17.AWLEER)
                     {
                         if (showMessageBox(isStandalone, anzahlProdukte, investmentFragen.isDatenGeaendert()) == DialogResult.OK)
                         {

@@ -86,7 +86,7 @@ namespace DrateMex.CustomControls.INVEST.Fragen {
                     // answers. A ninth answer would index past the radios array.
                     for (int i = 0, size = antworten.size(); i < size; i++)
                     {
-                        AntwortAnlegertyp a = antworten[i];
+                        AntwortAnlegertyp a = antworten.get(i);
                         radios[i].Visible = true;
                         // Checked is set while SuspendCheckedChangedEvent is raised, so restoring
                         // the stored answer stays apart from a user's choice.

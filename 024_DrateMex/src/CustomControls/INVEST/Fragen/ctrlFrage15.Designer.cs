@@ -32,19 +32,19 @@ namespace DrateMex.CustomControls.INVEST.Fragen
             this.grpFrage1 = new Infragistics.Win.Misc.UltraGroupBox();
             this.panel3 = new Infragistics.Win.Misc.UltraPanel();
             this.label3 = new Infragistics.Win.Misc.UltraLabel();
-            this.rdbAW_17_2 = new DrateMex.CustomControls.MyRadioButton();
-            this.rdbAW_17_3 = new DrateMex.CustomControls.MyRadioButton();
-            this.rdbAW_17_1 = new DrateMex.CustomControls.MyRadioButton();
+            this.rdbAW_17_2 = new MyRadioButton();
+            this.rdbAW_17_3 = new MyRadioButton();
+            this.rdbAW_17_1 = new MyRadioButton();
             this.panel2 = new Infragistics.Win.Misc.UltraPanel();
             this.label2 = new Infragistics.Win.Misc.UltraLabel();
-            this.rdbAW_16_2 = new DrateMex.CustomControls.MyRadioButton();
-            this.rdbAW_16_3 = new DrateMex.CustomControls.MyRadioButton();
-            this.rdbAW_16_1 = new DrateMex.CustomControls.MyRadioButton();
+            this.rdbAW_16_2 = new MyRadioButton();
+            this.rdbAW_16_3 = new MyRadioButton();
+            this.rdbAW_16_1 = new MyRadioButton();
             this.panel1 = new Infragistics.Win.Misc.UltraPanel();
             this.label1 = new Infragistics.Win.Misc.UltraLabel();
-            this.rdbAW_15_2 = new DrateMex.CustomControls.MyRadioButton();
-            this.rdbAW_15_3 = new DrateMex.CustomControls.MyRadioButton();
-            this.rdbAW_15_1 = new DrateMex.CustomControls.MyRadioButton();
+            this.rdbAW_15_2 = new MyRadioButton();
+            this.rdbAW_15_3 = new MyRadioButton();
+            this.rdbAW_15_1 = new MyRadioButton();
             this.grpFrage1.SuspendLayout();
             this.panel3.SuspendLayout();
             this.panel2.SuspendLayout();
@@ -237,20 +237,20 @@ namespace DrateMex.CustomControls.INVEST.Fragen
         #endregion
 
         private Infragistics.Win.Misc.UltraGroupBox grpFrage1;
-        private CustomControls.MyRadioButton rdbAW_15_3;
-        private CustomControls.MyRadioButton rdbAW_15_2;
-        private CustomControls.MyRadioButton rdbAW_15_1;
+        private MyRadioButton rdbAW_15_3;
+        private MyRadioButton rdbAW_15_2;
+        private MyRadioButton rdbAW_15_1;
         private Infragistics.Win.Misc.UltraPanel panel1;
         private Infragistics.Win.Misc.UltraPanel panel3;
         private Infragistics.Win.Misc.UltraLabel label3;
-        private CustomControls.MyRadioButton rdbAW_17_2;
-        private CustomControls.MyRadioButton rdbAW_17_3;
-        private CustomControls.MyRadioButton rdbAW_17_1;
+        private MyRadioButton rdbAW_17_2;
+        private MyRadioButton rdbAW_17_3;
+        private MyRadioButton rdbAW_17_1;
         private Infragistics.Win.Misc.UltraPanel panel2;
         private Infragistics.Win.Misc.UltraLabel label2;
-        private CustomControls.MyRadioButton rdbAW_16_2;
-        private CustomControls.MyRadioButton rdbAW_16_3;
-        private CustomControls.MyRadioButton rdbAW_16_1;
+        private MyRadioButton rdbAW_16_2;
+        private MyRadioButton rdbAW_16_3;
+        private MyRadioButton rdbAW_16_1;
         private Infragistics.Win.Misc.UltraLabel label1;
     }
 }

@@ -1,12 +1,8 @@
 using System;
 using System.Windows.Forms;
 using BriroBex;
-using Common_Base.Basics;
-using Common_Print.Print;
 using Common_UI.ApplicationImplementation;
 using Common_UI.ApplicationImplementation.Base;
-using Common_UI.ApplicationImplementation.Base.Control.Print;
-using EvnoTo.GuV;
 using EvnoTo.INVEST.Model.Szenariodaten;
 
 namespace DrateMex.CustomControls.INVEST.Fragen
@@ -31,19 +27,19 @@ namespace DrateMex.CustomControls.INVEST.Fragen
 
             // Catalogue texts replace the designer texts, so the answer wording is kept in one
             // shared place; the designer strings only show at design time.
-            rdbAW_15_1.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage15)][InvestmentFragen.AntwortenFrage15.Frage15Stimmt];
-            rdbAW_15_2.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage15)][InvestmentFragen.AntwortenFrage15.Frage15StimmtTeilweise];
-            rdbAW_15_3.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage15)][InvestmentFragen.AntwortenFrage15.Frage15StimmtNicht];
+            rdbAW_15_1.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage15)][InvestmentFragen.AntwortenFrage15.AW1];
+            rdbAW_15_2.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage15)][InvestmentFragen.AntwortenFrage15.AW2];
+            rdbAW_15_3.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage15)][InvestmentFragen.AntwortenFrage15.AW3];
 
             // For question 16 the first button shows the Frage16StimmtNicht text and the third the
             // Frage16Stimmt text, the opposite order to questions 15 and 17.
-            rdbAW_16_1.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage16)][InvestmentFragen.AntwortenFrage16.Frage16StimmtNicht];
-            rdbAW_16_2.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage16)][InvestmentFragen.AntwortenFrage16.Frage16StimmtTeilweise];
-            rdbAW_16_3.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage16)][InvestmentFragen.AntwortenFrage16.Frage16Stimmt];
+            rdbAW_16_1.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage16)][InvestmentFragen.AntwortenFrage16.AW3];
+            rdbAW_16_2.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage16)][InvestmentFragen.AntwortenFrage16.AW2];
+            rdbAW_16_3.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage16)][InvestmentFragen.AntwortenFrage16.AW1];
 
-            rdbAW_17_1.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage17)][InvestmentFragen.AntwortenFrage17.Frage17GleichIst];
-            rdbAW_17_2.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage17)][InvestmentFragen.AntwortenFrage17.Frage17EtwasHoeherIst];
-            rdbAW_17_3.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage17)][InvestmentFragen.AntwortenFrage17.Frage17HoeherIst];
+            rdbAW_17_1.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage17)][InvestmentFragen.AntwortenFrage17.AW1];
+            rdbAW_17_2.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage17)][InvestmentFragen.AntwortenFrage17.AW2];
+            rdbAW_17_3.Text = DrateMex.INVEST.AntwortTexte.getInstance().getAntwortTexte()[typeof(InvestmentFragen.AntwortenFrage17)][InvestmentFragen.AntwortenFrage17.AW3];
         }
 
         #endregion

@@ -27,7 +27,7 @@ namespace Tool_UI.KVNR.CustomControls.Einkommen.KVSituationen
         public SituationGKV()
         {
             InitializeComponent();
-            ApplicationContext context = AppContextProvider.getApplicationContext();
+            Common_Base.Application.Interfaces.IAppContext context = AppContextProvider.getApplicationContext();
 
         }
 

@@ -20,7 +20,7 @@ namespace Tool_UI.KVNR.CustomControls.Einkommen.KVSituationen
         public SituationGKVMitZusatzversicherung()
         {
             InitializeComponent();
-            ApplicationContext context = AppContextProvider.getApplicationContext();
+            Common_Base.Application.Interfaces.IAppContext context = AppContextProvider.getApplicationContext();
 
         }
 

@@ -25,7 +25,7 @@ namespace Tool_UI.KVNR.CustomControls.Einkommen.KVSituationen
         public SituationKV()
         {
             InitializeComponent();
-            ApplicationContext context = AppContextProvider.getApplicationContext();
+            Common_Base.Application.Interfaces.IAppContext context = AppContextProvider.getApplicationContext();
 
             // Without an application context, for example in the designer, the combo stays unbound
             // and the rest of construction is skipped.

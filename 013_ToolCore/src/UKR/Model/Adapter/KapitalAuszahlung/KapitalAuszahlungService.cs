@@ -57,14 +57,14 @@ namespace Tool_Core.UKR.Model.Adapter.KapitalAuszahlung
                     steuerService.getOutput().getSummeEinkuenftePA());
 
             var versorgungswegBestand = new VersorgungswegBestand(VersorgungswegType.arbeitgeberElternzeitBeamtenAvZ);
-            var ansparEnddatum = versorgungswegBestand.getAnsparEndDatum();
             // Data-change tracking is disabled so that setting up the temporary pension path does
             // not count as a customer edit; it must be enabled again right after.
             AppContextProvider.getApplicationContext().setDisableDataChange(true);
-            versorgungswegBestand.setVipa(VIPA.VIPA);
+            versorgungswegBestand.setVipa(VIPA.VI);
             versorgungswegBestand.setBruttorenteStartJahr(Math.Max(summeEinkuenfte, 0));
             versorgungswegBestand.setSteuerpflichtigerAnteil(1);
             versorgungswegBestand.setKunde(inputKapitalAuszahlung.getKunde());
+            var ansparEnddatum = versorgungswegBestand.getAnsparEndDatum();
             // Saving ends the year before the payout year, keeping the original month and day.
             versorgungswegBestand.setAnsparEndDatum(new DateTimeJN(inputKapitalAuszahlung.getYear() - 1,
                     ansparEnddatum.getMonth(), ansparEnddatum.getDay()));
@@ -78,7 +78,7 @@ namespace Tool_Core.UKR.Model.Adapter.KapitalAuszahlung
             var sozialversicherungService = new SozialversicherungService(inputSozialversicherung);
 
             inputSozialversicherung = new InputSozialversicherung(inputKapitalAuszahlung.getKunde(),
-                    VIPA.VIPA, inputKapitalAuszahlung.getYear());
+                    VIPA.VI, inputKapitalAuszahlung.getYear());
             var sozialversicherungServiceNoCapital = new SozialversicherungService(inputSozialversicherung);
 
             var vorsorgeaufwendungenMitKapital =

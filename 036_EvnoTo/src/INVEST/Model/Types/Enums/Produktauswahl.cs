@@ -18,6 +18,9 @@ namespace EvnoTo.INVEST.Model.Types.Enums
 
         FKP = 3,
         
-        GIR = 4
+        GIR = 4,
+
+        // The pension policy of the loan comparison (038), quoted by the GNP engine.
+        Rentenversicherung = GNP
     }
 }

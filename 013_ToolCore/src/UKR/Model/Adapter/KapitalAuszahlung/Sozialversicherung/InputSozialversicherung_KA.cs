@@ -18,7 +18,7 @@ namespace Tool_Core.UKR.Model.Adapter.KapitalAuszahlung.Sozialversicherung
         /// The capital argument here is already the monthly share, not the full capital.
         /// </summary>
         public InputSozialversicherung_KA(Kunde kunde, int year, decimal kapital) 
-            : base(kunde, VIPA.VIPA, year, 0)
+            : base(kunde, VIPA.VI, year, 0)
         {
              var bavbeitragUKDZ_AG = ModulBAV.getBAVBeitragUKDZ_AG(getKunde(), getVIPA(), getYear());
 
@@ -69,8 +69,8 @@ namespace Tool_Core.UKR.Model.Adapter.KapitalAuszahlung.Sozialversicherung
                 inputGKV = new InputGKV_KapitalAuszahlung(getKunde(), getVIPA(), getYear(), 0, bavbeitragUKDZ_AG, 0, kapital);
             }
 
-            inputBasisKV = new InputBasisKV(kunde, VIPA.VIPA, year);
-            inputUmlage = new InputUmlage(kunde, VIPA.VIPA, year, bavbeitragUKDZ_AG);
+            inputBasisKV = new InputBasisKV(kunde, VIPA.VI, year);
+            inputUmlage = new InputUmlage(kunde, VIPA.VI, year, bavbeitragUKDZ_AG);
         }
     }
 }
