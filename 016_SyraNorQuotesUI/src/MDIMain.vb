@@ -56,11 +56,12 @@ Partial Friend Class MDIMain
 
 #Region "LOGICAL DECLARATIONS"
     ''' <summary>
-    ''' Every field in this region starts as Nothing. For the String fields, VB's = operator and
+    ''' The application mode is read from the configuration when the form is made; every other field
+    ''' in this region starts as Nothing. For the String fields, VB's = operator and
     ''' String.IsNullOrEmpty treat Nothing as empty, but calling a member such as Length or Trim on
     ''' an unassigned one throws NullReferenceException.
     ''' </summary>
-    Private _appMode As String
+    Private _appMode As String = GetAppMode()
     ''' <summary>
     ''' Holds a single product selection form reference. Assigning a new form does not close or
     ''' dispose the one it replaces.

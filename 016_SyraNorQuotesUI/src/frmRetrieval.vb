@@ -27,6 +27,6 @@ Public Class frmRetrieval
         End Using
 
         ' Opens the saved file in the program Windows links to .txt files.
-        Process.Start(linkFile)
+        SystemToProcessFile(linkFile)
     End Sub
 End Class

@@ -49,8 +49,8 @@ Module modMain
 
             'cr227 set the thread culture European, even if the user's PC is not set to this
             Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
-            ' Only this thread is affected: on .NET Framework 4.0 the UpdateFundDocs worker
-            ' started below keeps the system culture.
+            ' Only this thread is affected; the UpdateFundDocs worker started below is given the
+            ' same culture, as it writes and reads back its last-checked date.
             Thread.CurrentThread.CurrentUICulture = New CultureInfo("de-DE")
 
             Initialisevars()
@@ -68,6 +68,7 @@ Module modMain
                     ' A background thread does not keep the process alive, so closing the app can
                     ' cut a download short.
                     workerThread.IsBackground = True
+                    workerThread.CurrentCulture = Thread.CurrentThread.CurrentCulture
                     workerThread.Start()
                 End If
 

@@ -22,6 +22,11 @@ Module modSharedFunctionality
         ' work as well as executables. Start throws when no program is registered.
         proc.StartInfo.UseShellExecute = True
         proc.StartInfo.FileName = FileToProcess
+        If System.Environment.OSVersion.Platform = PlatformID.Unix Then
+            ' Mono's shell start runs only programs: a document or address goes to the desktop's opener.
+            proc.StartInfo.FileName = "xdg-open"
+            proc.StartInfo.Arguments = """" & FileToProcess & """"
+        End If
         proc.StartInfo.WindowStyle = System.Diagnostics.ProcessWindowStyle.Normal
         proc.Start()
     End Sub
@@ -989,7 +994,7 @@ Module modSharedFunctionality
         ' The link opens in the default browser. The UI thread is then blocked for five seconds
         ' before the retrieval code goes to the clipboard. Clipboard access needs an STA thread,
         ' and SetText throws on an empty code.
-        System.Diagnostics.Process.Start(message.ClientLinkUrl)
+        SystemToProcessFile(message.ClientLinkUrl)
         System.Threading.Thread.Sleep(5000)
         System.Windows.Forms.Clipboard.SetText(message.RetrievalCode)
         ' Index 0 holds the retrieval code, index 1 the link.

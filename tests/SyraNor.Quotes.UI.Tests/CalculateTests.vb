@@ -13,10 +13,19 @@ Public Class CalculateTests
     Private Shared ReadOnly Settings As New ConfigSettings With {.ApplyBusinessRules = True, .IsRecalculating = True,
         .RatesDatabaseFile = Configuration.ConfigurationManager.AppSettings("RatesDatabaseFile")}
 
-    Private Shared ReadOnly NextMonth As String = Today.AddMonths(1).ToString("01-MM-yyyy")
+    Friend Shared ReadOnly NextMonth As String = Today.AddMonths(1).ToString("01-MM-yyyy")
+
+    ''' <summary>Inputs (control name, value) that give each of these products a result.</summary>
+    Friend Shared ReadOnly BUSInput As String() = {"dtPolicyStartDate", NextMonth, "dtDateOfBirth", "15-03-1980", "cmbOccupation", "#0",
+                                                "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "1000", "cmbPremiumFrequency", "#0"}
+    Friend Shared ReadOnly GFVInput As String() = {"dtPolicyStartDate", NextMonth, "dtDateOfBirth", "15-03-1980", "cmbGender", "#0",
+                                                "cmbOccupation", "#0", "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "1000", "cmbPremiumFrequency", "#0"}
+    Friend Shared ReadOnly SKVInput As String() = {"dtPolicyStartDate", NextMonth, "dtLifeAssured1DateOfBirth", "15-03-1980",
+                                                "cmbLifeAssured1Gender", "#0", "cmbLife1Occupation", "#0", "cmbCalculationBasis", "#0", "txtPolicyTerm", "20",
+                                                "cmbPremiumFrequency", "#0", "cmbLife1CoverOption", "#1", "txtLife1SumAssuredLifeCover", "100000"}
 
     ''' <summary>Opens the product's screen, enters the inputs (control name, value) and clicks Calculate.</summary>
-    Private Shared Function Calculate(productId As Calculator_Types, ParamArray inputs As String()) As Form
+    Friend Shared Function Calculate(productId As Calculator_Types, ParamArray inputs As String()) As Form
         Dim screen As Form = QuoteProgram.ShowQuote(productId)
         Assert.NotNull(screen)
         For i As Integer = 0 To inputs.Length - 1 Step 2
@@ -36,8 +45,7 @@ Public Class CalculateTests
     Public Sub BUS()
         QuoteProgram.Run(
             Sub()
-                Dim screen = Calculate(Calculator_Types.BUS, "dtPolicyStartDate", NextMonth, "dtDateOfBirth", "15-03-1980", "cmbOccupation", "#0",
-                                       "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "1000", "cmbPremiumFrequency", "#0")
+                Dim screen = Calculate(Calculator_Types.BUS, BUSInput)
                 Assert.Equal("FrmBUS", screen.GetType().Name)
                 Dim quote = Calculator.Calculate(Input(Of BUS.BUS_Input)(screen), Settings)
                 Assert.True(quote.Output.Premium > 0)
@@ -49,8 +57,7 @@ Public Class CalculateTests
     Public Sub GFV()
         QuoteProgram.Run(
             Sub()
-                Dim screen = Calculate(Calculator_Types.GFV, "dtPolicyStartDate", NextMonth, "dtDateOfBirth", "15-03-1980", "cmbGender", "#0",
-                                       "cmbOccupation", "#0", "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "1000", "cmbPremiumFrequency", "#0")
+                Dim screen = Calculate(Calculator_Types.GFV, GFVInput)
                 Assert.Equal("FrmGFV", screen.GetType().Name)
                 Dim quote = Calculator.Calculate(Input(Of GFV.GFV_Input)(screen), Settings)
                 Assert.True(quote.Output.NetFreqPremium > 0)
@@ -63,7 +70,7 @@ Public Class CalculateTests
         QuoteProgram.Run(
             Sub()
                 Dim screen = Calculate(Calculator_Types.GIR, "txtPolicyStartDate", NextMonth, "txtDateofBirth", "15-03-1960", "cmbGender", "#0",
-                                       "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "50000", "cmbFrequency", "#0", "cmbFunds", "#0")
+                                                "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "50000", "cmbFrequency", "#0", "cmbFunds", "#0")
                 Assert.Equal("FrmGIR", screen.GetType().Name)
                 Dim quote = Calculator.Calculate(Input(Of GIR.GIR_Input)(screen), Settings)
                 Assert.True(quote.Output.InitialPayment > 0)
@@ -76,8 +83,8 @@ Public Class CalculateTests
         QuoteProgram.Run(
             Sub()
                 Dim screen = Calculate(Calculator_Types.FKP, "dtPolicyStartDate", NextMonth, "dtDateofBirth", "15-03-1970", "cmbGender", "#0",
-                                       "txtSinglePremium", "20000", "cmbDurationCode", "#1", "cmbRetirementAgeOrTerm", "#5", "cmbFundGrowthRate", "#0",
-                                       "rbAPM", "x")
+                                                "txtSinglePremium", "20000", "cmbDurationCode", "#1", "cmbRetirementAgeOrTerm", "#5", "cmbFundGrowthRate", "#0",
+                                                "rbAPM", "x")
                 Assert.Equal("FrmFKP", screen.GetType().Name)
                 Dim quote = Calculator.Calculate(Input(Of FKP.FKP_Input)(screen), Settings)
                 Assert.True(quote.Output.MaturityValue > 0)
@@ -89,9 +96,7 @@ Public Class CalculateTests
     Public Sub SKV()
         QuoteProgram.Run(
             Sub()
-                Dim screen = Calculate(Calculator_Types.SKV, "dtPolicyStartDate", NextMonth, "dtLifeAssured1DateOfBirth", "15-03-1980",
-                                       "cmbLifeAssured1Gender", "#0", "cmbLife1Occupation", "#0", "cmbCalculationBasis", "#0", "txtPolicyTerm", "20",
-                                       "cmbPremiumFrequency", "#0", "cmbLife1CoverOption", "#1", "txtLife1SumAssuredLifeCover", "100000")
+                Dim screen = Calculate(Calculator_Types.SKV, SKVInput)
                 Assert.Equal("FrmSKV", screen.GetType().Name)
                 Dim quote = Calculator.Calculate(Input(Of SKV.SKV_Input)(screen), Settings)
                 Assert.True(quote.Output.Premium > 0)
@@ -104,8 +109,8 @@ Public Class CalculateTests
         QuoteProgram.Run(
             Sub()
                 Dim screen = Calculate(Calculator_Types.RLO, "dtPolicyStartDate", NextMonth, "dtLife1DateOfBirth", "15-03-1980", "cmbCalculationBasis", "#0",
-                                       "txtCalculationBasisAmount", "100000", "cmbPremiumFrequency", "#0", "cmbPolicyTerm", "#10",
-                                       "txtLife1SumAssuredLifeCover", "100000")
+                                                "txtCalculationBasisAmount", "100000", "cmbPremiumFrequency", "#0", "cmbPolicyTerm", "#10",
+                                                "txtLife1SumAssuredLifeCover", "100000")
                 Assert.Equal("FrmRLS", screen.GetType().Name)
                 Dim quote = Calculator.Calculate(Input(Of RLS.RLS_Input)(screen), Settings)
                 Assert.True(quote.Output.RegularPremium > 0)
@@ -118,8 +123,8 @@ Public Class CalculateTests
         QuoteProgram.Run(
             Sub()
                 Dim screen = Calculate(Calculator_Types.GNR, "dtPolicyStartDate", NextMonth, "dtDateofBirth", "15-03-1980", "cmbGender", "#0",
-                                       "txtVorname", "Erika", "txtNachname", "Muster", "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "100",
-                                       "cmbPremiumFrequency", "#0", "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "rbFENTATIA", "x", "cmbFundGrowthRate", "#0")
+                                                "txtVorname", "Erika", "txtNachname", "Muster", "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "100",
+                                                "cmbPremiumFrequency", "#0", "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "rbFENTATIA", "x", "cmbFundGrowthRate", "#0")
                 Assert.Equal("FrmGNR", screen.GetType().Name)
                 Dim quote = Calculator.Calculate(Input(Of GNR.GNR_Input)(screen), Settings)
                 Assert.True(quote.Output.MaturityValue > 0)
@@ -132,8 +137,8 @@ Public Class CalculateTests
         QuoteProgram.Run(
             Sub()
                 Dim screen = Calculate(Calculator_Types.GNB_DV, "dtPolicyStartDate", NextMonth, "dtDateOfBirth", "15-03-1980", "cmbGender", "#0",
-                                       "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "100", "cmbPremiumFrequency", "#0",
-                                       "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "cmbFundGrowthRate", "#0")
+                                                "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "100", "cmbPremiumFrequency", "#0",
+                                                "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "cmbFundGrowthRate", "#0")
                 Assert.Equal("FrmGNB", screen.GetType().Name)
                 Dim quote = Calculator.Calculate(Input(Of GNB.GNB_Input)(screen), Settings)
                 Assert.True(quote.Output.MaturityValue > 0)
@@ -146,8 +151,8 @@ Public Class CalculateTests
         QuoteProgram.Run(
             Sub()
                 Dim screen = Calculate(Calculator_Types.GNP, "dtPolicyStartDate", NextMonth, "dtDateofBirth", "15-03-1980", "cmbGender", "#0",
-                                       "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "100", "cmbPremiumFrequency", "#0",
-                                       "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "rbFENTATIA", "x", "cmbFundGrowthRate", "#0")
+                                                "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "100", "cmbPremiumFrequency", "#0",
+                                                "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "rbFENTATIA", "x", "cmbFundGrowthRate", "#0")
                 Assert.Equal("FrmGNP", screen.GetType().Name)
                 Dim quote = Calculator.Calculate(Input(Of GNP.GNP_Input)(screen), Settings)
                 Assert.True(quote.Output.MaturityValue > 0)

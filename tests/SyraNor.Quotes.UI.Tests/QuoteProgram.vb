@@ -1,12 +1,16 @@
+Imports System.Configuration
 Imports System.IO
 Imports System.Reflection
-Imports SyraNor.Quotes.QuariNia.Contacts
 Imports SyraNor.Quotes.QuariNia.Enums
 
+' One program runs for all tests, and a test's dialogs take the program's whole attention.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
-''' The quotes program as the tests drive it: its main window with a signed-on broker on a thread of
-''' its own, the databases where modDataAccess looks for them, and helpers that reach the controls of
-''' the open screen.
+''' The quotes program as the tests drive it, begun behind its expiry check as Main goes on from
+''' there: the databases installed where modDataAccess looks for them, the quotes database upgraded,
+''' the main window shown and a broker signed on, on a thread of its own. Dialogs are answered by a
+''' timer; documents and links the program hands to the desktop are noted instead of opened.
 ''' </summary>
 Public NotInheritable Class QuoteProgram
 
@@ -14,8 +18,13 @@ Public NotInheritable Class QuoteProgram
 
     Private Shared _main As Form
     Private Shared WithEvents _dialogWatch As Timer
+    Private Shared ReadOnly _answered As New HashSet(Of Form)
+    Private Shared ReadOnly _answers As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
 
-    ''' <summary>Texts of the dialogs that opened (each is answered "No" where it can be, else closed).</summary>
+    ''' <summary>The per-user folder (ApplicationData) of this run.</summary>
+    Public Shared ReadOnly UserFolder As String = Path.Combine(Path.GetTempPath(), "quotes-user-" & Guid.NewGuid().ToString("N"))
+
+    ''' <summary>Texts of the dialogs that opened without a scripted answer (each answered "No" where it can be, else closed).</summary>
     Public Shared ReadOnly Dialogs As New List(Of String)
 
     ''' <summary>
@@ -36,20 +45,33 @@ Public NotInheritable Class QuoteProgram
         ' Invoke runs the steps under the caller's culture, so the caller takes the one Main sets.
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
         Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("de-DE")
-        _main.Invoke(steps)
+        _main.Invoke(Sub()
+                         Dialogs.Clear()
+                         _answers.Clear()
+                         steps()
+                         Assert.True(_answers.Count = 0, "a dialog did not open: " & String.Join(", ", _answers.Select(Function(a) a.Key)))
+                     End Sub)
     End Sub
 
     Private Shared Sub RunMain(ready As Threading.ManualResetEvent)
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", UserFolder)
+        Environment.SetEnvironmentVariable("PATH", Opener() & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
         InstallDatabases()
         ' An exception in an event handler fails the test instead of waiting in a dialog.
         Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
         Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("de-DE")
-        _dialogWatch = New Timer With {.Interval = 300, .Enabled = True}
-        _main = CType(Activator.CreateInstance(Program.GetType("SyraNor.Quotes.UI.MDIMain")), Form)
-        Dim broker As New Broker With {.BrokerId = 1, .CompanyLine1 = "Testmakler GmbH", .Town = "Köln"}
-        _main.GetType().GetField("_currentBroker", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(_main, broker)
-        AddHandler _main.Shown, Sub() ready.Set()
+        _dialogWatch = New Timer With {.Interval = 200, .Enabled = True}
+        Program.GetType("SyraNor.Quotes.UI.modDataAccess").GetMethod("UpgradeDatabase").Invoke(Nothing, Nothing)
+        _main = CType(Activator.CreateInstance(Program.GetType("SyraNor.Quotes.UI.MDIMain"), True), Form)
+        Program.GetType("SyraNor.Quotes.UI.modMain").GetField("_MainForm", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, _main)
+        _main.WindowState = FormWindowState.Maximized
+        _main.Show()
+        ' The first sign-on finds no broker: one is added from the sign-on dialog.
+        Answer("frmSignOn", Sub(signOn) Click(signOn, "cmdAdd"))
+        Answer("frmBroker", Sub(broker) FillBroker(broker, "Testmakler GmbH", "Muster", "Köln"))
+        Invoke(_main, "SignOn")
+        ready.Set()
         Application.Run(_main)
     End Sub
 
@@ -60,25 +82,60 @@ Public NotInheritable Class QuoteProgram
     End Property
 
     ''' <summary>
+    ''' The next dialog of this kind (its type's name, e.g. frmOpen or MessageBoxForm) is handed to
+    ''' the action once it shows; dialogs of other kinds before it get the usual answer.
+    ''' </summary>
+    Public Shared Sub Answer(kind As String, action As Action(Of Form))
+        _answers.Enqueue(New KeyValuePair(Of String, Action(Of Form))(kind, action))
+    End Sub
+
+    ''' <summary>Answers the next message box with this button, e.g. Yes or Cancel.</summary>
+    Public Shared Sub Answer(button As String)
+        Answer("MessageBoxForm", Sub(box) Click(box, button))
+    End Sub
+
+    ''' <summary>
     ''' A dialog runs its own message loop, so this timer still ticks while one waits for a click:
-    ''' it notes the dialog's text and answers it.
+    ''' the newest dialog gets the next scripted answer, or has its text noted and is answered.
+    ''' The answer runs after the tick, so a dialog it opens is answered by a later tick.
     ''' </summary>
     Private Shared Sub AnswerDialogs(sender As Object, e As EventArgs) Handles _dialogWatch.Tick
-        For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If open.Modal Then
-                ' Mono's message box draws its text itself and keeps it in msgbox_text.
-                Dim message = open.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-                Dim text As String = If(message IsNot Nothing, CStr(message.GetValue(open)), String.Join(" ", AllControls(open).Select(Function(c) c.Text)))
-                Dialogs.Add(open.Text & ": " & text)
-                Dim no = AllControls(open).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "No" OrElse b.Text = "Nein")
-                If no IsNot Nothing Then no.PerformClick() Else open.Close()
-            End If
-        Next
+        Dim open As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not _answered.Contains(f))
+        If open Is Nothing Then Return
+        _answered.Add(open)
+        If _answers.Count > 0 AndAlso _answers.Peek().Key = open.GetType().Name Then
+            open.BeginInvoke(_answers.Dequeue().Value, open)
+        Else
+            Dialogs.Add(open.Text & ": " & DialogText(open))
+            Dim no = AllControls(open).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "No" OrElse b.Text = "Nein")
+            open.BeginInvoke(Sub() If no IsNot Nothing Then no.PerformClick() Else open.Close())
+        End If
     End Sub
+
+    ''' <summary>Mono's message box draws its text itself and keeps it in msgbox_text.</summary>
+    Public Shared Function DialogText(dialog As Form) As String
+        Dim message = dialog.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Return If(message IsNot Nothing, CStr(message.GetValue(dialog)), String.Join(" ", AllControls(dialog).Select(Function(c) c.Text)))
+    End Function
 
     Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
+
+    ''' <summary>Clicks a button of a dialog, found by name or by its text.</summary>
+    Public Shared Sub Click(dialog As Form, button As String)
+        Dim target = AllControls(dialog).OfType(Of IButtonControl).Cast(Of Control).First(Function(b) b.Name = button OrElse b.Text = button)
+        CType(target, IButtonControl).PerformClick()
+    End Sub
+
+    ''' <summary>Enters a broker in frmBroker as a user types it, and confirms.</summary>
+    Public Shared Sub FillBroker(dialog As Form, company As String, surname As String, town As String)
+        Enter(dialog, "txtCompLine1", company)
+        Enter(dialog, "txtSurName", surname)
+        Enter(dialog, "txtTown", town)
+        Enter(dialog, "txtStreet", "")
+        Click(dialog, "cmdOK")
+    End Sub
 
     ''' <summary>
     ''' Resources and rates are read from CommonApplicationData\SyraNorData, as an installation puts
@@ -94,11 +151,64 @@ Public NotInheritable Class QuoteProgram
         Next
     End Sub
 
+    ''' <summary>
+    ''' The desktop's opener (xdg-open) as the program finds it on the PATH: it notes what it is
+    ''' asked to open in the file Opened reads.
+    ''' </summary>
+    Private Shared Function Opener() As String
+        Dim folder As String = Path.Combine(UserFolder, "bin")
+        Directory.CreateDirectory(folder)
+        Dim script As String = Path.Combine(folder, "xdg-open")
+        File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & Path.Combine(UserFolder, "opened.txt") & """" & vbLf)
+        Process.Start("chmod", "+x """ & script & """").WaitForExit()
+        Return folder
+    End Function
+
+    ''' <summary>What the program has handed to the desktop to open, the latest last.</summary>
+    Public Shared Function Opened() As String
+        Dim file As String = Path.Combine(UserFolder, "opened.txt")
+        For i As Integer = 1 To 50
+            If IO.File.Exists(file) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Dim lines As String() = IO.File.ReadAllLines(file)
+        IO.File.Delete(file)
+        Return lines.Last()
+    End Function
+
+    ''' <summary>
+    ''' Changes a setting of the program's configuration as this run has read it. Mono reads the
+    ''' configuration file once (its RefreshSection does nothing), so the loaded one is changed.
+    ''' </summary>
+    Public Shared Sub Setting(key As String, value As String)
+        Dim system As Object = GetType(ConfigurationManager).GetProperty("ConfigurationSystem", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+        Dim loaded = CType(system.GetType().GetProperty("Configuration", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(system), Configuration)
+        loaded.AppSettings.Settings.Remove(key)
+        loaded.AppSettings.Settings.Add(key, value)
+    End Sub
+
     ''' <summary>Opens a product as the product menu does and returns its screen.</summary>
     Public Shared Function ShowQuote(productId As Calculator_Types) As Form
         Main.GetType().GetMethod("ShowQuote").Invoke(Main, New Object() {productId, 0})
         Application.DoEvents()
         Return Main.ActiveMdiChild
+    End Function
+
+    ''' <summary>Clicks an item of the main window's menu or tool bar, found by name.</summary>
+    Public Shared Sub MenuClick(name As String)
+        Dim target As ToolStripItem = Item(name)
+        Assert.True(target.Enabled, name & " is not enabled")
+        target.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Public Shared Function Item(name As String) As ToolStripItem
+        Dim items = Main.Controls.OfType(Of ToolStrip).SelectMany(Function(t) AllItems(t.Items))
+        Return items.First(Function(i) i.Name = name)
+    End Function
+
+    Private Shared Function AllItems(items As ToolStripItemCollection) As IEnumerable(Of ToolStripItem)
+        Return items.Cast(Of ToolStripItem).SelectMany(Function(i) {i}.Concat(If(TypeOf i Is ToolStripDropDownItem, AllItems(CType(i, ToolStripDropDownItem).DropDownItems), Enumerable.Empty(Of ToolStripItem))))
     End Function
 
     ''' <summary>
@@ -124,10 +234,7 @@ Public NotInheritable Class QuoteProgram
 
     ''' <summary>Clicks Calculate on the main window's tool bar.</summary>
     Public Shared Sub Calculate()
-        Dim button As ToolStripItem = Main.Controls.OfType(Of ToolStrip).SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)).First(Function(i) i.Name = "cmdCalculateQuote")
-        Assert.True(button.Enabled, "Calculate is not enabled")
-        button.PerformClick()
-        Application.DoEvents()
+        MenuClick("cmdCalculateQuote")
     End Sub
 
     ''' <summary>The amount a result label shows, e.g. "1.234,56 €".</summary>
@@ -137,6 +244,11 @@ Public NotInheritable Class QuoteProgram
 
     Public Shared Function Invoke(target As Object, method As String) As Object
         Return target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic, Nothing, Type.EmptyTypes, Nothing).Invoke(target, Nothing)
+    End Function
+
+    ''' <summary>Calls a member of one of the program's modules, e.g. modDataAccess.</summary>
+    Public Shared Function CallModule(moduleName As String, method As String, ParamArray args As Object()) As Object
+        Return Program.GetType("SyraNor.Quotes.UI." & moduleName).GetMethod(method, BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Nothing, args)
     End Function
 
     Public Shared Function Find(Of T As Control)(screen As Control, name As String) As T

@@ -11,11 +11,7 @@ Public Class Contact_Enums
         ' Further values the callers use.
         None = 0
         Bewerber = 5
-        ExceptionalRisk = 6
-        LightManualOrRetailOutlets = 7
         Median = 8
-        OfficeOrSales = 9
-        PriorityClassOrHazardous = 10
         VeryLowPhysically = 11
         Von25bis75Prozent = 12
         über75Prozent_ohneKundenkontakt = 13
@@ -24,6 +20,11 @@ Public Class Contact_Enums
         High = 16
         ' Other names the callers use for the values above.
         Empty = None
+        ' The four desk-work categories of the online exchange (BUSMapper), from mostly desk to mostly physical work.
+        OfficeOrSales = Allocation75To100
+        ExceptionalRisk = Allocation50To74
+        LightManualOrRetailOutlets = Allocation25To49
+        PriorityClassOrHazardous = Allocation0To24
         NA = None
         NotApplicable = None
         NotSpecified = None

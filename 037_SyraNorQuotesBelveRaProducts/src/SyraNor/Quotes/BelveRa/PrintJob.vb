@@ -608,7 +608,12 @@ Namespace Global.SyraNor.Quotes.BelveRa
         Private Sub ShowPreview(ByVal reportPath As String)
             ' Process.Start opens the file in whatever application the system associates with its
             ' extension and returns without waiting.
-            Process.Start(reportPath)
+            If System.Environment.OSVersion.Platform = PlatformID.Unix Then
+                ' Mono's shell start runs only programs: the document goes to the desktop's opener.
+                Process.Start("xdg-open", """" & reportPath & """")
+            Else
+                Process.Start(reportPath)
+            End If
         End Sub
 
         Private Function GetFundDocNames(ByVal quoteInput As GNP_Input, ByVal fundDocPath As String) As ArrayList
