@@ -76,6 +76,7 @@ namespace UltraChartService.Factory
             chartArea.Bounds = new Rectangle(0, 0, 70, 100);
 
             base.CompositeChart.Legends.Add(legend);
+            base.ColorModel.CustomPalette = new Color[] { ConfigManager.getInstance().getVisualStyle().getChartColorBLAU(), ConfigManager.getInstance().getVisualStyle().getChartColorWuZROT() };
         }
 
 

@@ -25,6 +25,7 @@ using Common_Core.Model.Kundendaten;
 using Common_Core.Model.Personendaten.Versorgungssituation;
 using Common_Base.Config;
 using Common_Core.UserConfig;
+using Common_Core.Util;
 using EvraRia.Util;
 using Xunit;
 using ZaldeNor.Biometrie.Output;
@@ -89,6 +90,37 @@ namespace Common_Core.Tests
             Assert.Equal(LohnsteuerMonat2020(0.01775m) * 100m, lohnsteuer.getLSTLZZ());
         }
 
+        [Theory]
+        [InlineData(2014)]
+        [InlineData(2015)]
+        [InlineData(2016)]
+        [InlineData(2017)]
+        [InlineData(2018)]
+        [InlineData(2019)]
+        public void EarlierYearsChargeHealthAndCareByMembership(int jahr)
+        {
+            // 4,000 a month: a compulsory member, health and care shared with the employer.
+            Kunde kunde = fixture.NeuerKunde();
+            SozialversicherungService pflicht = new SozialversicherungService(new InputSozialversicherung(kunde, VIPA.VI, jahr));
+            Assert.True(pflicht.getOutputGKV().getBeitragAN() > 0m && pflicht.getOutputGKV().getBeitragAG() > 0m);
+            Assert.True(pflicht.getOutputPV().getBeitragAN() > 0m && pflicht.getOutputPV().getBeitragAG() > 0m);
+
+            // 7,000 a month, above the ceiling: a voluntary member pays more health insurance.
+            kunde.getInteressent().getEinnahmen().setBruttoMonatsGehalt(7000m, 12m);
+            SozialversicherungService freiwillig = new SozialversicherungService(new InputSozialversicherung(kunde, VIPA.VI, jahr));
+            Assert.True(freiwillig.getOutputGKV().getBeitragAN() > pflicht.getOutputGKV().getBeitragAN());
+        }
+
+        [Fact]
+        public void ChangingTheJobGroupSetsTheHealthInsuranceOfTheNewGroup()
+        {
+            Kunde kunde = fixture.NeuerKunde();
+            BerufsgruppenHelper.resetNachBerufsgruppenwechsel(kunde, VIPA.VI, Berufsgruppe.ARBEITNEHMER_ANGESTELLTER);
+            Assert.Equal(Krankenversicherung.GESETZLICH, kunde.getInteressent().getSozialversicherungsdaten().getStatusKrankenversicherung());
+            BerufsgruppenHelper.resetNachBerufsgruppenwechsel(kunde, VIPA.VI, Berufsgruppe.BEAMTER);
+            Assert.Equal(Krankenversicherung.PRIVAT, kunde.getInteressent().getSozialversicherungsdaten().getStatusKrankenversicherung());
+        }
+
         /// <summary>
         /// Wage tax of a month of 4,000 in 2020, class I, statutory pension and health insurance,
         /// after the published program flow: the Vorsorgepauschale is the pension part (80 % of
@@ -120,14 +152,19 @@ namespace Common_Core.Tests
         [Fact]
         public void BruttoNettoServiceTakesTaxAndContributionsOffTheGross()
         {
+            // The job group and pension scheme the gross/net dialog starts with.
             IInputBruttoNetto input = new InputBruttoNetto(new DateTimeJN(2020, 1, 1), Zahlungsweise.MONATLICH, 4000m,
                 Bundesland.BaWue, 1m, true, 0m, Lohnsteuerklasse.I, 0m, 0m, new DateTimeJN(1980, 1, 1),
-                Krankenversicherung.KV, Berufsgruppe.ARBEITNEHMER_VOLLZEIT, Pflichtversorgung.NURGESETZLICHRENTENVERSICHERT,
+                Krankenversicherung.KV, Berufsgruppe.MITGLIEDSTAAT_EU_OHNE_KV_UND_PFLEGEVERS_PFLICHT_AG, Pflichtversorgung.GEWERBESTEUER,
                 true, BerechnungsOptionBruttoNetto.Netto, 0m);
             IOutputBruttoNetto netto = new BruttoNettoService(input).getOutput();
 
             Assert.Equal(4000m, netto.getBrutto());
-            // With children the care rate is 1.525 %.
+            // An employee pays all four contributions: unemployment 1.2 %, pension 9.3 %, health
+            // 7.85 % and care, with children, 1.525 %.
+            Assert.Equal(48.00m, netto.getAV());
+            Assert.Equal(372.00m, netto.getRV());
+            Assert.Equal(375.00m, netto.getKVPV());
             Assert.Equal(LohnsteuerMonat2020(0.01525m), netto.getLohnsteuer());
             Assert.Equal(netto.getBrutto() - netto.getLohnsteuer() - netto.getSolidaritaetszuschlag() - netto.getKirchensteuer()
                 - netto.getKVPV() - netto.getRV() - netto.getAV(), netto.getNetto());

@@ -68,6 +68,8 @@ namespace Common_UI.Tests
                         Assert.True(plan.get(i).Zinsen < plan.get(i - 1).Zinsen);
                     }
                 }
+                // Yearly payments: the last year's repayment clears the remaining debt (to cent roundings).
+                Assert.Equal(plan.get(9).Restbuchwert, plan.get(9).Tilgung, 0);
 
                 // The chart shows the schedule: per year the repayment and the interest.
                 Control container = UiFixture.Feld<Control>(dialog, "chartingContainer1");

@@ -39,6 +39,7 @@ namespace EvnoTo.Tests
             File.WriteAllText(Path.Combine(conf, "ApplicationSettings.xml"),
                 "<ApplicationSettings><CommonPathAbsolute>" + Root + "</CommonPathAbsolute><UseVersicherungsbeginn>true</UseVersicherungsbeginn>"
                 + Klasse("Klasse_Calc_VersorgungswegBasisrente_Mapper", "EvnoTo.Calc_Mapper.Calc_VersorgungswegBasisrente_Mapper", "EvnoTo.dll")
+                + Klasse("Klasse_Calc_VersorgungswegKlassRV_Mapper", "EvnoTo.Calc_Mapper.Calc_VersorgungswegKlassRV_Mapper", "EvnoTo.dll")
                 + "</ApplicationSettings>");
             File.WriteAllText(Path.Combine(conf, "ApplicationDefinition.xml"),
                 "<ApplicationDefinition><Programme>"

@@ -1,3 +1,4 @@
+using System;
 using System.IO;
 using System.Xml;
 using Common_Base.Application;
@@ -40,6 +41,31 @@ namespace EvnoTo.Tests
             // ... and back: the engine's projected pension is the scenario's pension.
             Assert.True(rente > 0m);
             Assert.Equal(quote.ProjectedAnnuityIndexPremiumIndex, rente);
+        }
+
+        [Fact]
+        public void ClassicPensionQuotesTheFundCombinationAtTheChosenGrowth()
+        {
+            RuerupSzenarioCL s = fixture.Oeffne<RuerupSzenarioCL>("RRP");
+            VersorgungswegKlassischeRente klassisch = s.getVersorgungswegKlassischeRente();
+            klassisch.setProduktVariante(ProduktVariante.Fondskombi);
+            klassisch.setEinmalBeitrag(10000m);
+            klassisch.setSparleistungAktuellesJahr(0m);
+            decimal[] kapital = new decimal[3];
+            decimal[] wachstum = { 0.03m, 0.04m, 0.06m };
+            for (int i = 0; i < 3; i++)
+            {
+                s.getWertentwicklung().setWertentwicklungAllgemein(wachstum[i]);
+                klassisch.berechneNeu();
+                kapital[i] = klassisch.getAngespartesKapitalVI();
+            }
+
+            // The engine grows the single premium at the chosen rate (3 % from one growth group,
+            // 4 and 6 % from the other): the same saving years explain both steps.
+            double jahre34 = Math.Log((double)(kapital[1] / kapital[0])) / Math.Log(1.04 / 1.03);
+            double jahre46 = Math.Log((double)(kapital[2] / kapital[1])) / Math.Log(1.06 / 1.04);
+            Assert.InRange(jahre34, 15, 30);
+            Assert.InRange(jahre46, jahre34 - 0.5, jahre34 + 0.5);
         }
 
         [Fact]

@@ -1,3 +1,4 @@
+using Common_Base.Config;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Adapter.ArbGR.Output;
 using Common_Core.Model.Adapter.BAV.Output;
@@ -6,6 +7,7 @@ using EvraRia.Util;
 using Tool_Core.BAVArbG.Model.SzenarioDaten;
 using Tool_Core.BAVCheck.Model.SzenarioDaten;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
+using Tool_Core.UKR.Model.Adapter.KapitalAuszahlung;
 using Tool_Core.UKR.Model.Adapter.RenditeVergleich;
 using Tool_Core.UKR.Model.SzenarioDaten;
 using Tool_Core.UKR.Types.Enums;
@@ -139,6 +141,39 @@ namespace Tool_Core.Tests
                 Assert.Equal(monatlich[i], d.getProduktbeitrag());
                 Assert.True(d.getSteuerersparnis() > 0);
                 Assert.Equal(d.getProduktbeitrag(), d.getNettoaufwand() + d.getSteuerersparnis() + d.getSVErsparnis());
+            }
+        }
+
+        [Fact]
+        public void UKRPaysTheSupportFundOutAsPensionOrLumpSum()
+        {
+            // The configuration offers the support fund route.
+            var wege = ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege();
+            wege.setVersorgungswegBAVUnterstuetzungskasseSupported(true);
+            try
+            {
+                UKRSzenario s = fixture.Oeffne<UKRSzenario>("UKR");
+                var uk = s.getVersorgungsWegBAVUnterstuetzungskasse();
+
+                // The preset 500 a month of gross conversion go into the fund and pay out as a
+                // pension with a yield after tax.
+                Assert.Equal(6000m, uk.getSparleistungAktuellesJahr());
+                Assert.True(uk.getNettorendite() > 0m);
+
+                // Paid out as a lump sum at pension start, the capital bears tax and, as the
+                // pensioner's company pension, health and care contributions.
+                decimal kapital = uk.getAngespartesKapitalVI();
+                var service = new KapitalAuszahlungService(new InputKapitalAuszahlung(s.getKunde(),
+                    s.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear(), kapital));
+                service.calculate();
+                IOutputKapitalAuszahlung o = service.getOutputKapitalAuszahlung();
+                Assert.True(o.getSteuer() > 0m);
+                Assert.True(o.getSozial() > 0m);
+                Assert.Equal(kapital - o.getSteuer() - o.getSozial(), o.getKapitalNetto());
+            }
+            finally
+            {
+                wege.setVersorgungswegBAVUnterstuetzungskasseSupported(false);
             }
         }
 

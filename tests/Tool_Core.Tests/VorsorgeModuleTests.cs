@@ -18,6 +18,7 @@ using Tool_Core.FPR.Types.Enums;
 using Tool_Core.PVR.Model.Szenariodaten;
 using Tool_Core.Riester.Model.SzenarioDaten;
 using Tool_Core.RisikoAnalyse.Model.Szenariodaten;
+using Tool_Core.WRR.Model.SzenarioDaten;
 using Tool_Core.Ruerup.Model.SzenarioDaten;
 using Xunit;
 
@@ -49,6 +50,26 @@ namespace Tool_Core.Tests
             s.setSelectedRentenprodukt(Rentenprodukt.Klassische_Rentenversicherung);
             Assert.Equal(300m, e.getVersorgungswegKlassischeRente().getNettobeitrag());
             Assert.Equal(3600m, e.getVersorgungsWegAktienFonds().getSparleistungAktuellesJahr());
+        }
+
+        [Fact]
+        public void AStFundLastsBeyondThePensionStartOnItsCapitalAfterTax()
+        {
+            AStRechnerSzenario s = fixture.Oeffne<AStRechnerSzenario>("ASt");
+            EmpfehlungRenteEinmalBeitrag e = s.getEmpfehlungRentenProdukteEinmalBeitrag();
+            VersorgungswegFondswechsel fonds = e.getVersorgungsWegAktienFonds();
+            Assert.True(fonds.getKapitalNachSteuer() > 0m);
+            Assert.True(fonds.getKapitalNachSteuer() < fonds.getKapitalVorSteuer());
+
+            // As the break-even dialog sets it up: the basic pension's net payments go into the
+            // chosen fund, whose capital after tax then pays the pension's net amounts.
+            VersorgungsWegBasisrente rente = e.getVersorgungsWegBasisrente();
+            BreakEvenAlter breakEven = s.getBreakEvenAlter();
+            breakEven.setVersorgungswegRente(rente);
+            breakEven.getVersorgungsWegInvestmentfonds().setValues(fonds.getRententyp(), rente.getNettobeitragAlleJahre(), s.AnzahlFondswechsel,
+                fonds.EndjahrFondswechsel, fonds.FondswechselJahreManuellVorgeben, 0m,
+                rente.getNettobeitragAlleJahre().get(0).getBetragswert() * rente.getVersorgungsweg().getVersorgungVI().getAnteilEinmalzahlungBeginnjahr(), true);
+            Assert.True(breakEven.getAlterKapitalwertLeistungsphaseNull() > s.getKunde().getGrunddatenOutputs().getRentenbeginnAlter(VIPA.VI));
         }
 
         [Fact]
@@ -108,17 +129,18 @@ namespace Tool_Core.Tests
         [Fact]
         public void FenleBexDerivesTheProductContributionsFromTheTaxSaving()
         {
+            // The default mode derives the contributions from the net cost.
             FenleBexSzenario s = fixture.Oeffne<FenleBexSzenario>("FenleBex");
-            s.getKunde().getBerechnungsparameter().getNettoaufwand().setNettoaufwandBerechnung(NettoaufwandBerechnung.NETTO_ZU_BRUTTO);
             var ersparnis = new SteuerersparnisService(new InputSteuerersparnis(s.getKunde())).getOutputSteuerersparnis();
             decimal gesamt = ListHelper.getJahresWertBetragDatum(ersparnis.getGesamtersparnis(), s.getVersorgungsWegBasisrente().getVersicherungsbeginnVI());
 
             var produkte = s.getRentenProdukteAlle(gesamt, ersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(),
                 ersparnis.getSteuerersparnisAlterseinkuenftegesetz(), ersparnis.getGesamtErsparnisSchnitt());
 
-            // The basic pension is derived up to the deductible maximum of 2020 (25,046) and costs
-            // less net than gross; the classic pension has no tax effect.
-            Assert.Equal(4, produkte.size());
+            // In this mode Riester is left out. The basic pension is derived up to the deductible
+            // maximum of 2020 (25,046) and costs less net than gross; the classic pension has no
+            // tax effect.
+            Assert.Equal(3, produkte.size());
             Assert.Contains(s.getVersorgungsWegBasisrente(), produkte);
             decimal basis = s.getVersorgungsWegBasisrente().getSparleistungAktuellesJahr();
             Assert.InRange(basis, 1m, 25046m);
@@ -126,6 +148,22 @@ namespace Tool_Core.Tests
             decimal klassisch = s.getVersorgungswegKlassischeRente().getSparleistungAktuellesJahr();
             Assert.True(klassisch > 0);
             Assert.Equal(klassisch, System.Math.Round(s.getVersorgungswegKlassischeRente().getNettobeitrag() * 12, 2));
+        }
+
+        [Fact]
+        public void WRRComparesHomeOwnershipWithAndWithoutRiester()
+        {
+            VersorgungsWegWohnRiester w = fixture.Oeffne<WRRSzenario>("WRR").getVersorgungsWegWohnRiester();
+            // As the person screen does: the purchase gets its minimum price.
+            w.init();
+            Assert.Equal(50000m, w.getImmobilienpreis());
+
+            // The Riester contract saves towards the subsidised maximum, and the subsidy lowers
+            // the loan needed and leaves an advantage.
+            decimal sparleistung = ListHelper.getJahresWertBetragDatum(w.getSparleistungAnsparphaseAlleJahre_BausparvertragMitRiester(), w.getAnsparStartJahr().getYear());
+            Assert.InRange(sparleistung, 1m, 2100m);
+            Assert.True(w.getDarlehenssumme_BausparvertragMitRiester() < w.getDarlehenssumme_BausparvertragOhneRiester());
+            Assert.True(w.getWohnRiesterVorteil_RiesterRentenVertrag() > 0m);
         }
 
         [Fact]

@@ -294,6 +294,12 @@ namespace UltraChartService.Tests
             Assert.Equal(new[] { Color.FromArgb(0, 0, 0, 0), Color.FromArgb(0, 127, 127, 127) },
                 control(skin).ColorModel.Skin.PEs.ConvertAll(pe => pe.Fill).ToArray());
             Assert.All(control(skin).ColorModel.Skin.PEs, pe => Assert.Equal(PaintElementType.SolidFill, pe.ElementType));
+
+            // The break-even chart of the FPR report: columns blue, line red.
+            IChartBreakEven breakEven = factory.getChartBreakEven();
+            breakEven.setData(breakEvenData(new decimal[] { 64, 68 }, new decimal[] { 8000, 16000 }, 12000));
+            Assert.NotEmpty(breakEven.getImage(false));
+            Assert.Equal(new[] { Color.FromArgb(0, 0, 0, 0), Color.FromArgb(0, 127, 127, 127) }, control(breakEven).ColorModel.CustomPalette);
         }
 
         /// <summary>003's information screens hand year lists to the line charts; each year becomes one row.</summary>

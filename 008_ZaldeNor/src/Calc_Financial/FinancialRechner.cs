@@ -954,7 +954,7 @@ namespace ZaldeNor.Calc_Financial
 
         public static int getAnzahlPerioden(Zahlungsweise zahlungsweise)
         {
-            if (zahlungsweise == Zahlungsweise.einmalig)
+            if (zahlungsweise == Zahlungsweise.einmalig || zahlungsweise == Zahlungsweise.JAEHRLICH)
             {
                 return 1;
             }

@@ -18,7 +18,6 @@ namespace Common_Base_Calc.Types.Enums
         NOETIG = 10,
         Netto = 11,
         SPARLEISTUNG = 12,
-        VORGABE_PRODUKTBEITRAG = 13,
         Abstand_BAV_zur_unmittelbaren_Versorgung = 14,
         BEITRAGSUMWANDLUNG = 15,
         BEITRAG_DURCH_PRAEMIE = 16,
@@ -60,6 +59,7 @@ namespace Common_Base_Calc.Types.Enums
         BRUTTOUMWANDLUNG = Sparleistung,
         BRUTTO_UMWANDLUNG_MONATLICH = Sparleistung,
         BruttoUmwandlung = Sparleistung,
+        VORGABE_PRODUKTBEITRAG = Sparleistung,
         Bruttoumwandlung = Sparleistung,
         brutto = Sparleistung
     }

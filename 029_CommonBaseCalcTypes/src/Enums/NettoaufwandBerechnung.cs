@@ -6,15 +6,18 @@ namespace Common_Base_Calc.Types.Enums
     public enum NettoaufwandBerechnung
     {
         NETTOAUFWAND = 0,
-        AKTUELLES_JAHR = 1,
-        Dynamisch = 2,
         BRUTTO_ZU_NETTO = 3,
-        Konstant = 4,
-        EIN_NETTOAUFWAND = 5,
-        FESTGELEGT = 6,
-        FIXIERT = 7,
-        INTERNE_BERECHNUNG = 8,
-        NETTO_ZU_BRUTTO = 9,
-        OHNE_NETTOAUFWAND = 10
+
+        // Further names for the two values above, as the callers use them: the contribution is
+        // derived from the net cost (growing with the tax saving), or kept constant.
+        AKTUELLES_JAHR = NETTOAUFWAND,
+        Dynamisch = NETTOAUFWAND,
+        EIN_NETTOAUFWAND = NETTOAUFWAND,
+        FESTGELEGT = NETTOAUFWAND,
+        INTERNE_BERECHNUNG = NETTOAUFWAND,
+        NETTO_ZU_BRUTTO = NETTOAUFWAND,
+        OHNE_NETTOAUFWAND = NETTOAUFWAND,
+        Konstant = BRUTTO_ZU_NETTO,
+        FIXIERT = BRUTTO_ZU_NETTO
     }
 }

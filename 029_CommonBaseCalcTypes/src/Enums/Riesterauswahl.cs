@@ -15,7 +15,6 @@ namespace Common_Base_Calc.Types.Enums
         Minimaler_Euro_Foerderbetrag_Eigenbeitrag = 7,
         Sowohl_als_auch = 8,
         Standard = 9,
-        mitZulagenantrag = 10,
         DezifixerBeitrag = 11,
         NICHT_ANGEGEBEN = 12,
         ZulageKuerzen = 13,
@@ -26,6 +25,7 @@ namespace Common_Base_Calc.Types.Enums
         KEINE_WEITEREN_BEITRAGE = KEINBEITRAG,
         Konstanter_Eigenbeitrag = KONSTANTERBEITRAG,
         ORIGINAL_HOEHE_KONSTANTER_BEITRAG = KONSTANTERBEITRAG,
-        Maximaler_Euro_Foerderbetrag_Eigenbeitrag = ZULAGENOPTIMIERT
+        Maximaler_Euro_Foerderbetrag_Eigenbeitrag = ZULAGENOPTIMIERT,
+        mitZulagenantrag = ZULAGENOPTIMIERT
     }
 }

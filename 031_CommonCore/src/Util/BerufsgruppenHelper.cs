@@ -19,9 +19,9 @@ namespace Common_Core.Util
             }
             kunde.setHasSetGGF(false);
 
-            // Only these two groups get statutory insurance; every other group, including unknown
-            // ones, is set to private.
-            if (berufsgruppe == Berufsgruppe.NA_SELBSTSTAENDIG || berufsgruppe == Berufsgruppe.NA_ARBEITER)
+            // Only the two employee groups get statutory insurance; every other group, including
+            // unknown ones, is set to private.
+            if (berufsgruppe == Berufsgruppe.NA_ANGESTELLTE || berufsgruppe == Berufsgruppe.NA_ARBEITER)
             {
                 kunde.getPerson(vipa).getSozialversicherungsdaten().setStatusKrankenversicherung(Krankenversicherung.gKV);
             }

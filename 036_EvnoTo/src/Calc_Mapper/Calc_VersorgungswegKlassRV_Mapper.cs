@@ -518,22 +518,22 @@ namespace EvnoTo.Calc_Mapper
             decimal wertentwicklung = getWertentwicklung(false);
 
             // A growth of 1% is raised to 2% before the group is chosen, so it is treated as a
-            // Group0 rate.
+            // Group1 rate.
             if (wertentwicklung == 0.01m)
             {
                 wertentwicklung = 0.02m;
             }
 
-            // Exactly 2, 4, 6 or 8% use the Group0 index table; every other rate uses Group1.
+            // Exactly 2, 4, 6 or 8% use the Group1 index table; every other rate uses Group0.
             if (wertentwicklung == 0.02m || wertentwicklung == 0.04m || wertentwicklung == 0.06m || wertentwicklung == 0.08m)
-            {
-                FKPData.FundGrowthGroup = (int)FundGrowthRateGroupType.Group0;
-                FKPData.FundGrowthRate = CLHelper.getIndexOfRenditeFKPGroup0((double)(wertentwicklung * 100));
-            }
-            else
             {
                 FKPData.FundGrowthGroup = (int)FundGrowthRateGroupType.Group1;
                 FKPData.FundGrowthRate = CLHelper.getIndexOfRenditeFKPGroup1((double)(wertentwicklung * 100));
+            }
+            else
+            {
+                FKPData.FundGrowthGroup = (int)FundGrowthRateGroupType.Group0;
+                FKPData.FundGrowthRate = CLHelper.getIndexOfRenditeFKPGroup0((double)(wertentwicklung * 100));
             }
 
             FKPData.FundGrowthRateText = wertentwicklung.ToString("0.#%");

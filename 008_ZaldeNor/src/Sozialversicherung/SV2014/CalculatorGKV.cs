@@ -25,7 +25,7 @@ namespace ZaldeNor.Sozialversicherung.SV2014
             {
                 switch (input.getVersicherungsstatus())
                 {
-                    case VersicherungsstatusGKVPV.PFLICHTVERSICHERT:
+                    case VersicherungsstatusGKVPV.FREIWILLIG:
                         output.setBruttoAN(input.getSVBrutto());
                         // Only gross pay above zero and not above the minor-job limit goes the
                         // compulsory route; zero pay or pay above the limit goes through the
@@ -39,7 +39,7 @@ namespace ZaldeNor.Sozialversicherung.SV2014
                             berechneFreiwillig();
                         }
                         break;
-                    case VersicherungsstatusGKVPV.PFLICHTVERSICHERTMITGLIEDSBEITRAGAG:
+                    case VersicherungsstatusGKVPV.Pflichtversichert:
                     case VersicherungsstatusGKVPV.PFLICHTVERSICHERTMITGLIEDSBEITRAGAGMINIJOB:
                         // Zero gross pay yields all-zero contributions and rates, and BruttoAN and
                         // BruttoAG are never set on this path.
@@ -68,7 +68,7 @@ namespace ZaldeNor.Sozialversicherung.SV2014
                             berechnePflichtversichert(false);
                         }
                         break;
-                    case VersicherungsstatusGKVPV.FREIWILLIG:
+                    case VersicherungsstatusGKVPV.KVdR:
                     case VersicherungsstatusGKVPV.PRIVATVERSICHERT:
                         output.setBruttoAN(input.getSVBrutto());
                         berechneKVDR();

@@ -41,7 +41,7 @@ namespace ZaldeNor.Sozialversicherung.SV2014
                         berechneFreiwillig();
                         break;
 
-                    case VersicherungsstatusGKVPV.PFL_INLAENDER:
+                    case VersicherungsstatusGKVPV.PFLICHT:
                         // A compulsory member with zero gross pays nothing, and the sliding-zone
                         // conversion below is skipped.
                         if (input.getSVBrutto() == 0)

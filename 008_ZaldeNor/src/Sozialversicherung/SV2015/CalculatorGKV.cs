@@ -22,7 +22,7 @@ namespace ZaldeNor.Sozialversicherung.SV2015
 
 				switch(berechnungsTyp)
 				{
-					case VersicherungsstatusGKVPV.PFLICHTVERSICHERT:
+					case VersicherungsstatusGKVPV.FREIWILLIG:
 						output.setBruttoAN(input.getSVBrutto());
 						// An SVBrutto of zero or above the mini-job limit goes to the voluntary
 						// branch, not the compulsory one.
@@ -35,7 +35,7 @@ namespace ZaldeNor.Sozialversicherung.SV2015
 							berechneFreiwillig();
 						}
 						break;
-					case VersicherungsstatusGKVPV.GELEGENTLICH_PFLICHTVERSICHERT:
+					case VersicherungsstatusGKVPV.Pflichtversichert:
 					case VersicherungsstatusGKVPV.GERINGFUEGIG_BESCHAEFTIGT:
 						// Zero earnings yield all-zero contributions and rates and skip the
 						// earnings-zone conversion.

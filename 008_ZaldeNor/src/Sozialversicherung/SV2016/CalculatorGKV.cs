@@ -31,8 +31,8 @@ namespace ZaldeNor.Sozialversicherung.SV2016
                   berechneFreiwillig();
                   break;
                case VersicherungsstatusGKVPV.PFLICHTVERSICHERT:
-               case VersicherungsstatusGKVPV.FAMILIENVERSICHERT:
-                  // Zero gross for mandatory or family insured zeroes all contributions and rates
+               case VersicherungsstatusGKVPV.AushilfReduzBeitragssatz:
+                  // Zero gross for compulsory members zeroes all contributions and rates
                   // but leaves the gross fields unset.
                   if (input.getSVBrutto() == decimal.Zero)
                   {
@@ -61,7 +61,7 @@ namespace ZaldeNor.Sozialversicherung.SV2016
                   berechnePflichtversichert(false);
 
                   break;
-               case VersicherungsstatusGKVPV.RENTNER_BIS_31_12_05:
+               case VersicherungsstatusGKVPV.KVdR:
                case VersicherungsstatusGKVPV.RENTNER_AB_01_01_06:
                   output.setBruttoAN(input.getSVBrutto());
                   berechneKVDR();

@@ -36,9 +36,9 @@ namespace ZaldeNor.Sozialversicherung.SV2017
                         berechneFreiwillig();
                         break;
                     case VersicherungsstatusGKVPV.PFLICHT:         //Pflichtversichert
-                    // Ordinary compulsory and KVdR compulsory members take the same employee-style
-                    // path, with the sliding zone and the trainee exception.
-                    case VersicherungsstatusGKVPV.PFLICHT_KVDR:    //Pflichtversicherung KVdR
+                    // Compulsory members take the employee-style path, with the sliding zone and
+                    // the trainee exception.
+                    case VersicherungsstatusGKVPV.AushilfReduzBeitragssatz:
                         //Bei 0 Euro brutto gibt es keine Beiträge und das Aufteilen erübrigt sich damit.
                         if (input.getSVBrutto() == 0)
                         {
@@ -65,7 +65,7 @@ namespace ZaldeNor.Sozialversicherung.SV2017
                         // calculation reads them from the output.
                         berechnePflichtversichert(false);
                         break;
-                    case VersicherungsstatusGKVPV.PFLICHT_PP2013:
+                    case VersicherungsstatusGKVPV.KVdR:
                     case VersicherungsstatusGKVPV.PFLICHT_PP1982:
                         // Both pensioner statuses skip the sliding-zone split and use the full
                         // gross as the employee base before the KVdR calculation.

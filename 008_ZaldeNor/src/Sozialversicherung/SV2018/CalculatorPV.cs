@@ -70,7 +70,7 @@ namespace ZaldeNor.Sozialversicherung.SV2018
 						}
 
 						break;
-					case VersicherungsstatusGKVPV.FAMVERSICHERT:
+					case VersicherungsstatusGKVPV.PVDR:
 					case VersicherungsstatusGKVPV.RENTNERKV:
 						this.output.setBruttoAN(this.input.getSVBrutto());
 						this.berechneKVDR();

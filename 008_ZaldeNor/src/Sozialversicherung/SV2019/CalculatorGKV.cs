@@ -22,9 +22,8 @@ namespace ZaldeNor.Sozialversicherung.SV2019
         public void calculate() {
             if (validateInput()) {
                 switch (input.getVersicherungsstatus()) {
-                    // No statutory membership means a voluntary member, so the employee carries
-                    // the whole contribution.
-                    case VersicherungsstatusGKVPV.KeineVersicherung:
+                    // A voluntary member carries the whole contribution.
+                    case VersicherungsstatusGKVPV.FREIWILLIG:
                         output.setBruttoAN(input.getSVBrutto());
                         berechneFreiwillig();
                         break;

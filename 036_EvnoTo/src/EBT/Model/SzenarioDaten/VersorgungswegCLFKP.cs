@@ -26,17 +26,17 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
             EBTSzenario szenario = (EBTSzenario)getKunde().getSzenario();
             FendeDorSync.SyncFonds(szenario.getInvestmentDataFKP(), subfonds);
 
-            // Exact rates of 2, 4, 6 and 8 percent use growth group 0 with its own index table;
-            // any other rate uses group 1.
+            // Exact rates of 2, 4, 6 and 8 percent use growth group 1 with its own index table;
+            // any other rate uses group 0.
             if (getRendite() == 0.02m || getRendite() == 0.04m || getRendite() == 0.06m || getRendite() == 0.08m)
-            {
-                input.FundGrowthGroup = 0;
-                input.FundGrowthRate = CLHelper.getIndexOfRenditeFKPGroup0((double)(getRendite() * 100));
-            }
-            else
             {
                 input.FundGrowthGroup = 1;
                 input.FundGrowthRate = CLHelper.getIndexOfRenditeFKPGroup1((double)(getRendite() * 100));
+            }
+            else
+            {
+                input.FundGrowthGroup = 0;
+                input.FundGrowthRate = CLHelper.getIndexOfRenditeFKPGroup0((double)(getRendite() * 100));
             }
 
             input.FundGrowthRateText = getRendite().ToString("0.#%");

@@ -40,38 +40,38 @@ namespace Common_Core.Model.Adapter.BruttoNetto.Sozialversicherung
 			switch (getBerufsgruppe())
 			{
 				case Berufsgruppe.AUSZUBILDENDE:
-					// Trainees are compulsorily insured only above the GKV contribution ceiling;
-					// at or below it they are voluntary.
+					// Trainees are compulsorily insured up to the GKV contribution ceiling and
+					// voluntary above it.
 					if (getSVBrutto() > getBBGGKV())
 					{
-						return VersicherungsstatusGKVPV.PFLICHTVERSICHERT;
+						return VersicherungsstatusGKVPV.FREIWILLIG;
 					}
 					else
 					{
-						return VersicherungsstatusGKVPV.FREIWILLIG;
+						return VersicherungsstatusGKVPV.PFLICHTVERSICHERT;
 					}
 
 				case Berufsgruppe.UNSTEUERBARE_LEISTUNGEN:
 				case Berufsgruppe.ARBEITSFOERDERUNGSKOSTENERSATZ:
 					if (getSVBrutto() > getBBGGKV())
 					{
-						return VersicherungsstatusGKVPV.PFLICHTVERSICHERT;
+						return VersicherungsstatusGKVPV.FREIWILLIG;
 					}
 					else
 					{
-						// Every path at an SV gross of 0 or less returns PFLICHTVERSICHERT,
-						// whatever getSonstige and getVBEZ return.
+						// Every path at an SV gross of 0 or less returns FREIWILLIG, whatever
+						// getSonstige and getVBEZ return.
 						if (getSVBrutto() > new decimal(0))
 						{
-							return VersicherungsstatusGKVPV.FREIWILLIG;
+							return VersicherungsstatusGKVPV.PFLICHTVERSICHERT;
 						}
 						else
 						{
 							if (getSonstige() > new decimal(0) || getVBEZ() > new decimal(0))
 							{
-								return VersicherungsstatusGKVPV.PFLICHTVERSICHERT;
+								return VersicherungsstatusGKVPV.FREIWILLIG;
 							}
-							return VersicherungsstatusGKVPV.PFLICHTVERSICHERT;
+							return VersicherungsstatusGKVPV.FREIWILLIG;
 						}
 					}
 				case Berufsgruppe.BUEHNEN_UND_ORCHESTERMITGLIEDER:
