@@ -11,8 +11,14 @@ namespace EvnoTo.Tests
         {
         }
 
-        [Fact]
-        public void LoanPlusPensionIsQuotedWithTheGnpEngine()
+        /// <summary>
+        /// Paid monthly or as one single premium: both the capital a premium buys and the premium a
+        /// payout needs are quoted.
+        /// </summary>
+        [Theory]
+        [InlineData(Zahlungsweise.MONATLICH)]
+        [InlineData(Zahlungsweise.EINMALZAHLUNG)]
+        public void LoanPlusPensionIsQuotedWithTheGnpEngine(Zahlungsweise zahlungsweise)
         {
             BRASANORSzenarioSyraNor s = fixture.Oeffne<BRASANORSzenarioSyraNor>("BRASANOR");
             Darlehensangaben d = s.getDarlehensangaben();
@@ -31,6 +37,7 @@ namespace EvnoTo.Tests
             // the engine projects for it.
             Rentenversicherung rv = s.getRentenversicherung();
             Assert.IsType<RentenversicherungCL>(rv);
+            rv.setZahlungsweise(zahlungsweise);
             Assert.Equal(Rentenversicherung.StatusBerechnung.ERFOLGREICH, rv.getBerechnungsStatus());
             Assert.True(rv.getNoetigeAblaufleistungVersicherung() > 100000m);
             Assert.True(rv.getSummeNoetigeBeitraegeVersicherung() > 0m);

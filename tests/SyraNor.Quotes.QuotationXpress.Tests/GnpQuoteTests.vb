@@ -42,6 +42,28 @@ Public Class GnpQuoteTests
     End Sub
 
     ''' <summary>
+    ''' A monthly regular premium led by a maturity value of 50000: the engine solves the premium
+    ''' that reaches it, paid in each of the 297 months to 65 (from 40 and 3 months).
+    ''' </summary>
+    <Fact>
+    Public Sub RegularPremiumIsSolvedForATargetMaturityValue()
+        Dim input = NewInput()
+        input.PremiumType = PremiumType.Regular_Prem
+        input.CalculationBasis = CalculationBasis.KnownWholePremium
+        input.CalculationBasisAmount = 50000
+        input.SinglePremium = 0
+        input.PremiumFrequency = PremiumFrequency.Monthly
+
+        Dim quote = QuotationXpress.Calculator.Calculate(input, Settings())
+
+        AssertValid(quote.InputValidationResult, quote.OutputValidationResult)
+        Assert.Equal(0D, quote.Output.SinglePremium)
+        Assert.True(quote.Output.RegularPremium > 0)
+        Assert.InRange(quote.Output.MaturityValue, 50000D, 50100D)
+        Assert.Equal(quote.Output.RegularPremium * 297, quote.Output.SumOfPremiums)
+    End Sub
+
+    ''' <summary>
     ''' The maturity value, 25775.09, is priced as a GIR single premium, without commission, for
     ''' the life assured at the age of 65 on the start date: 97% of it is invested and pays a
     ''' yearly income of about 4%.

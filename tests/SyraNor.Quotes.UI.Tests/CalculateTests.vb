@@ -23,6 +23,9 @@ Public Class CalculateTests
     Friend Shared ReadOnly SKVInput As String() = {"dtPolicyStartDate", NextMonth, "dtLifeAssured1DateOfBirth", "15-03-1980",
                                                 "cmbLifeAssured1Gender", "#0", "cmbLife1Occupation", "#0", "cmbCalculationBasis", "#0", "txtPolicyTerm", "20",
                                                 "cmbPremiumFrequency", "#0", "cmbLife1CoverOption", "#1", "txtLife1SumAssuredLifeCover", "100000"}
+    Friend Shared ReadOnly RLSInput As String() = {"dtPolicyStartDate", NextMonth, "dtLife1DateOfBirth", "15-03-1980", "cmbCalculationBasis", "#0",
+                                                "txtCalculationBasisAmount", "100000", "cmbPremiumFrequency", "#0", "cmbPolicyTerm", "#10",
+                                                "txtLife1SumAssuredLifeCover", "100000"}
 
     ''' <summary>Opens the product's screen, enters the inputs (control name, value) and clicks Calculate.</summary>
     Friend Shared Function Calculate(productId As Calculator_Types, ParamArray inputs As String()) As Form
@@ -108,9 +111,7 @@ Public Class CalculateTests
     Public Sub RLS()
         QuoteProgram.Run(
             Sub()
-                Dim screen = Calculate(Calculator_Types.RLO, "dtPolicyStartDate", NextMonth, "dtLife1DateOfBirth", "15-03-1980", "cmbCalculationBasis", "#0",
-                                                "txtCalculationBasisAmount", "100000", "cmbPremiumFrequency", "#0", "cmbPolicyTerm", "#10",
-                                                "txtLife1SumAssuredLifeCover", "100000")
+                Dim screen = Calculate(Calculator_Types.RLO, RLSInput)
                 Assert.Equal("FrmRLS", screen.GetType().Name)
                 Dim quote = Calculator.Calculate(Input(Of RLS.RLS_Input)(screen), Settings)
                 Assert.True(quote.Output.RegularPremium > 0)

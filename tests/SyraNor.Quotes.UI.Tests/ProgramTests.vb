@@ -109,6 +109,27 @@ Public Class ProgramTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Each product's screen opens with no message and closes (a GIR quote without its dates too)
+    ''' with at most the offer to save it: Mono checks the focused field as it activates a screen and
+    ''' every field as it closes one.
+    ''' </summary>
+    <Fact>
+    Public Sub ProductScreensOpenAndCloseWithoutAFieldsMessage()
+        QuoteProgram.Run(
+            Sub()
+                For Each product In {Calculator_Types.BUS, Calculator_Types.FKP, Calculator_Types.GFV, Calculator_Types.GIR, Calculator_Types.GNB_DV,
+                                     Calculator_Types.GNP, Calculator_Types.GNR, Calculator_Types.RLO, Calculator_Types.SKV}
+                    Home()
+                    QuoteProgram.Dialogs.Clear()
+                    QuoteProgram.ShowQuote(product)
+                    Assert.Empty(QuoteProgram.Dialogs)
+                    Home()
+                    Assert.All(QuoteProgram.Dialogs, Sub(d) Assert.EndsWith("vor dem Schließen speichern?", d))
+                Next
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub CommissionChoiceClearsTheResultAndChangesThePremium()
         QuoteProgram.Run(
@@ -228,8 +249,7 @@ Public Class ProgramTests
 
     ''' <summary>
     ''' The quote goes to the ClientLink stand-in on this machine; the link it answers is opened and
-    ''' leads to the quote as received, and the retrieval dialog shows code and link. (RLS is not
-    ''' among them: the exchange mapper knows none of the benefit bases its screen gives.)
+    ''' leads to the quote as received, and the retrieval dialog shows code and link.
     ''' </summary>
     <Fact>
     Public Sub TransferToOnlineSendsTheQuoteToClientLink()
@@ -238,7 +258,8 @@ Public Class ProgramTests
             QuoteProgram.Setting("ClientLinkServiceEndpoint", server.Url & "clientlink")
             For Each product In {New With {.Id = Calculator_Types.BUS, .Input = CalculateTests.BUSInput},
                                  New With {.Id = Calculator_Types.GFV, .Input = CalculateTests.GFVInput},
-                                 New With {.Id = Calculator_Types.SKV, .Input = CalculateTests.SKVInput}}
+                                 New With {.Id = Calculator_Types.SKV, .Input = CalculateTests.SKVInput},
+                                 New With {.Id = Calculator_Types.RLO, .Input = CalculateTests.RLSInput}}
                 Dim code As String = Nothing, link As String = Nothing
                 QuoteProgram.Run(
                     Sub()

@@ -97,6 +97,32 @@ Namespace BaseClasses
 
         End Function
 
+        ''' <summary>
+        ''' Mono checks the screen's focused field each time the main window activates the screen,
+        ''' three times as it is shown (Windows not at all), so the fields check nothing until it shows.
+        ''' </summary>
+        Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
+            Dim checking As List(Of Control) = Fields(Me).Where(Function(c) c.CausesValidation).ToList()
+            checking.ForEach(Sub(c) c.CausesValidation = False)
+            Try
+                MyBase.SetVisibleCore(value)
+            Finally
+                checking.ForEach(Sub(c) c.CausesValidation = True)
+            End Try
+        End Sub
+
+        Private Shared Function Fields(ByVal parent As Control) As IEnumerable(Of Control)
+            Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Fields(c)))
+        End Function
+
+        ''' <summary>
+        ''' Mono's Close checks every field of the screen (Windows only the focused one), with a
+        ''' message for each empty field of the quote being closed; closing checks none here.
+        ''' </summary>
+        Public Overrides Function ValidateChildren() As Boolean
+            Return True
+        End Function
+
 
     End Class
 

@@ -26,8 +26,10 @@ Namespace Products.GNP
 		Regular = Regular_Prem
 		RegularPremium = Regular_Prem
 		RP = Regular_Prem
-		EndOfTerm = Regular_Prem
-		EndOfCurrentPeriod = Both
+		' For a target the GNP handler has the engine solve a single premium (Pknown 2) for EndOfTerm
+		' and a regular one (Pknown 1) for EndOfCurrentPeriod.
+		EndOfTerm = Single_Prem
+		EndOfCurrentPeriod = Regular_Prem
 		Einmalbeitrag = Single_Prem
 		Laufendebeitraege = Regular_Prem
 		Final = EndOfCurrentPeriod

@@ -8,13 +8,13 @@ Namespace Products.RLS
 		Dual_Life
 
 		Joint_Life
-		' Further values the callers use.
-		SameSumAssured = 2
-		RatioOfSumsAssured = 3
-		CancellationBenefit = 4
-		MortgageAmount = 5
-		' Other names the callers use for the values above.
+		' Other names the callers use for the values above: the screen's ratio of sums assured and
+		' the exchange's ACB are Dual_Life, its same sum assured and the mortgage amount Joint_Life.
 		Husband_And_Wife = Joint_Life
+		SameSumAssured = Joint_Life
+		RatioOfSumsAssured = Dual_Life
+		CancellationBenefit = Dual_Life
+		MortgageAmount = Joint_Life
 
 	End Enum
 
