@@ -1,6 +1,8 @@
 using System;
 using System.Collections.Generic;
+using System.Configuration;
 using System.IO;
+using System.Reflection;
 using System.Net;
 using System.Xml.Linq;
 using ClientLinkService;
@@ -13,13 +15,22 @@ using Xunit;
 namespace SyraNor.Client.ClientLink.Tests
 {
     /// <summary>
-    /// Transfers a quote the way the quotes program does, with the settings it reads from its own
-    /// configuration file; runs in an application domain that has the given file.
+    /// Transfers a quote the way the quotes program does, with the settings it reads from its
+    /// configuration (written into this process's loaded application settings).
     /// </summary>
-    public class Transfer : MarshalByRefObject
+    public static class Transfer
     {
-        public string[] Run(IDictionary<string, IDictionary<string, object>> partnerInformation)
+        public static string[] WithSettings(IDictionary<string, string> settings, IDictionary<string, IDictionary<string, object>> partnerInformation = null)
         {
+            // Mono reads the configuration file once, so the loaded configuration is changed.
+            object system = typeof(ConfigurationManager).GetProperty("ConfigurationSystem", BindingFlags.Static | BindingFlags.NonPublic).GetValue(null);
+            var loaded = (System.Configuration.Configuration)system.GetType().GetProperty("Configuration", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(system);
+            loaded.AppSettings.Settings.Clear();
+            foreach (var setting in settings)
+            {
+                loaded.AppSettings.Settings.Add(setting.Key, setting.Value);
+            }
+
             var input = new GFV_Input(SyraNor.Quotes.QuariNia.Enums.Calculator_Types.GFV)
             {
                 PolicyStartDate = new DateTime(2025, 3, 1),
@@ -39,29 +50,6 @@ namespace SyraNor.Client.ClientLink.Tests
 
             ClientLinkResponse response = new ClientConfiguration().Build().GetClientLink("Berechnungssoftware", new GFV_Quote { Input = input }, broker, partnerInformation);
             return new[] { response.RetrievalCode, response.ClientLinkUrl };
-        }
-
-        public static string[] WithSettings(IDictionary<string, string> settings, IDictionary<string, IDictionary<string, object>> partnerInformation = null)
-        {
-            string directory = Path.GetDirectoryName(new Uri(typeof(Transfer).Assembly.CodeBase).LocalPath);
-            string configuration = Path.GetTempFileName();
-            var appSettings = new XElement("appSettings");
-            foreach (var setting in settings)
-            {
-                appSettings.Add(new XElement("add", new XAttribute("key", setting.Key), new XAttribute("value", setting.Value)));
-            }
-            new XElement("configuration", appSettings).Save(configuration);
-            AppDomain domain = AppDomain.CreateDomain("quotes", null, new AppDomainSetup { ApplicationBase = directory, ConfigurationFile = configuration });
-            try
-            {
-                var transfer = (Transfer)domain.CreateInstanceAndUnwrap(typeof(Transfer).Assembly.FullName, typeof(Transfer).FullName);
-                return transfer.Run(partnerInformation);
-            }
-            finally
-            {
-                AppDomain.Unload(domain);
-                File.Delete(configuration);
-            }
         }
     }
 
