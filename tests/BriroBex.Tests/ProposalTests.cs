@@ -1,6 +1,8 @@
 using System;
 using System.Collections.Generic;
+using System.Configuration;
 using System.IO;
+using System.Reflection;
 using System.Net;
 using System.Xml.Linq;
 using BriroBex.Common;
@@ -17,9 +19,9 @@ namespace BriroBex.Tests
 {
     /// <summary>
     /// Asks for a proposal the way the advisory program's risk modules do, with the settings the
-    /// program reads from its configuration file; runs in an application domain that has them.
+    /// program reads from its configuration (written into this process's loaded settings).
     /// </summary>
-    public class Proposal : MarshalByRefObject
+    public class Proposal
     {
         public string Run()
         {
@@ -49,24 +51,15 @@ namespace BriroBex.Tests
 
         public static string WithSettings(IDictionary<string, string> settings)
         {
-            string directory = AppDomain.CurrentDomain.BaseDirectory;
-            string configuration = Path.GetTempFileName();
-            XElement appSettings = new XElement("appSettings");
+            // Mono reads the configuration file once, so the loaded configuration is changed.
+            object system = typeof(ConfigurationManager).GetProperty("ConfigurationSystem", BindingFlags.Static | BindingFlags.NonPublic).GetValue(null);
+            var loaded = (System.Configuration.Configuration)system.GetType().GetProperty("Configuration", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(system);
             foreach (var setting in settings)
             {
-                appSettings.Add(new XElement("add", new XAttribute("key", setting.Key), new XAttribute("value", setting.Value)));
+                loaded.AppSettings.Settings.Remove(setting.Key);
+                loaded.AppSettings.Settings.Add(setting.Key, setting.Value);
             }
-            new XElement("configuration", appSettings).Save(configuration);
-            AppDomain domain = AppDomain.CreateDomain("advisory", null, new AppDomainSetup { ApplicationBase = directory, ConfigurationFile = configuration });
-            try
-            {
-                return ((Proposal)domain.CreateInstanceAndUnwrap(typeof(Proposal).Assembly.FullName, typeof(Proposal).FullName)).Run();
-            }
-            finally
-            {
-                AppDomain.Unload(domain);
-                File.Delete(configuration);
-            }
+            return new Proposal().Run();
         }
     }
 
