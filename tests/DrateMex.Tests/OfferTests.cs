@@ -2,6 +2,8 @@ using System.IO;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.SzenarioDaten;
 using DrateMex.CustomControls;
+using EvnoTo.Model.SzenarioDaten.ASt;
+using EvnoTo.Model.SzenarioDaten.BAVCheck;
 using EvnoTo.Model.SzenarioDaten.RRP;
 using EvraRia.Collection.Interfaces;
 using Xunit;
@@ -32,12 +34,39 @@ namespace DrateMex.Tests
             Assert.True(produkte.contains(s.getVersorgungsWegBasisrente()));
             Assert.True(produkte.contains(privat));
 
-            string pdf = PrintAngebot.druckeAngebot(s.getKunde(), privat, true);
+            PruefeAngebot(PrintAngebot.druckeAngebot(s.getKunde(), privat, true), "Final.pdf");
+        }
+
+        /// <summary>ASt's offer tab prints the basic pension's offer (GNR engine) with the fund category's growth rates.</summary>
+        [Fact]
+        public void AStOfferTabPrintsTheBasicPensionOffer()
+        {
+            AStRechnerSzenarioCL s = fixture.Oeffne<AStRechnerSzenarioCL>("ASt");
+            VersorgungsWegBasisrente basisrente = s.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegBasisrente();
+            Assert.True(PrintAngebot.getProdukte(s).contains(basisrente));
+
+            PruefeAngebot(PrintAngebot.druckeAngebot(s.getKunde(), basisrente, true), ".pdf");
+        }
+
+        /// <summary>BAVCheck's offer tab prints the direct insurance's offer (GNB engine).</summary>
+        [Fact]
+        public void BavCheckOfferTabPrintsTheDirectInsuranceOffer()
+        {
+            BrabeTo s = fixture.Oeffne<BrabeTo>("BAVCheck");
+            VersorgungswegRente direktversicherung = s.getEmpfehlungBAVProdukte().getVersorgungsWegBetrieblicheAltersVorsorge();
+            Assert.True(PrintAngebot.getProdukte(s).contains(direktversicherung));
+
+            PruefeAngebot(PrintAngebot.druckeAngebot(s.getKunde(), direktversicherung, true), ".pdf");
+        }
+
+        /// <summary>The offer is a PDF in the temp folder; it and its parts are removed afterwards.</summary>
+        private static void PruefeAngebot(string pdf, string endung)
+        {
             try
             {
                 Assert.NotNull(pdf);
                 Assert.StartsWith(Path.GetTempPath(), pdf);
-                Assert.EndsWith("Final.pdf", pdf);
+                Assert.EndsWith(endung, pdf);
                 Assert.StartsWith("%PDF", File.ReadAllText(pdf).Substring(0, 4));
             }
             finally

@@ -103,6 +103,25 @@ namespace Tool_Core.Tests
             Assert.True(riester.getBruttoRenteJahrI(rentenbeginn) > 0);
         }
 
+        /// <summary>
+        /// The tax-optimised contribution is the subsidised maximum (2,100 a year with the
+        /// allowances), the allowance-optimised one the minimum own contribution for the full
+        /// allowance, which a new contract starts with.
+        /// </summary>
+        [Fact]
+        public void RiesterContributionFollowsTheChosenStrategy()
+        {
+            RiesterSzenario s = fixture.Oeffne<RiesterSzenario>("Riester");
+            VersorgungsWegRiester riester = s.getVersorgungsWegRiester();
+            Assert.Equal(Riesterauswahl.ZULAGENOPTIMIERT, riester.getRiesterauswahl(VIPA.VI));
+            decimal zulagenoptimiert = riester.getBruttobeitrag();
+
+            riester.setRiesterauswahl(VIPA.VI, Riesterauswahl.STEUEROPTIMIERT);
+            decimal steueroptimiert = riester.getBruttobeitrag();
+            Assert.True(zulagenoptimiert > 0);
+            Assert.True(steueroptimiert > zulagenoptimiert);
+        }
+
         [Fact]
         public void FPRFindsBreakEvenAndTheYieldAfterTax()
         {

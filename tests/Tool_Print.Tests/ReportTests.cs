@@ -1,6 +1,10 @@
 using System.IO;
 using Common_Base_Calc.Types.Enums;
+using Common_Base_Calc.Types.Finance;
+using Common_Core.Model.SzenarioDaten;
 using EvraRia.Util;
+using Tool_Core.ASt.Model.SzenarioDaten;
+using Tool_Core.BRINONO.Model.SzenarioDaten;
 using Tool_Core.KVNR.Model.SzenarioDaten;
 using Tool_Core.KVNR.Service.Output;
 using TXTextControl;
@@ -19,25 +23,28 @@ namespace Tool_Print.Tests
             this.fixture = fixture;
         }
 
-        [Fact]
-        public void KVNRReportShowsTheCustomersHealthInsuranceFigures()
+        private string Bericht(Common_Print.TXTextGeneratorBasis generator, string name)
         {
-            KVNRSzenario szenario = fixture.Oeffne<KVNRSzenario>("KVNR");
-            string datei = fixture.Root + "KVNR.doc";
+            string datei = fixture.Root + name + ".doc";
             using (TextControl control = new TextControl())
             {
-                Tool_Print.KVNR.Print.TXTextGenReport generator = new Tool_Print.KVNR.Print.TXTextGenReport();
                 generator.setTxControl(control);
                 generator.starteTextgenerierung(new DateTimeJN(2020, 2, 14), true, true, true);
                 control.Save(datei, StreamType.MSWord);
             }
-
-            string text;
             using (TextControl gespeichert = new TextControl())
             {
                 gespeichert.Load(datei, StreamType.MSWord);
-                text = gespeichert.Text;
+                return gespeichert.Text;
             }
+        }
+
+        [Fact]
+        public void KVNRReportShowsTheCustomersHealthInsuranceFigures()
+        {
+            KVNRSzenario szenario = fixture.Oeffne<KVNRSzenario>("KVNR");
+            string text = Bericht(new Tool_Print.KVNR.Print.TXTextGenReport(), "KVNR");
+
             IOutputKVNRService aktuell = szenario.getPersonenDatenKVNR_VI().getOutputKVNRServices()[0];
             Assert.Contains("Musterfrau", text);
             // 4,000 a month: 9,120 a year statutory health and care insurance, 760 a month, and
@@ -53,6 +60,38 @@ namespace Tool_Print.Tests
             Assert.DoesNotContain("Privat versichert", text);
             Assert.DoesNotContain("Situation0_{VI}", text);
             Assert.DoesNotContain("Situation 0 PA", text);
+        }
+
+        /// <summary>
+        /// For a new customer the ASt report shows the fund route's first payout year (the route
+        /// runs its capital through the fund types' calculation into the payout phase).
+        /// </summary>
+        [Fact]
+        public void AStReportShowsTheFundRoutesPayout()
+        {
+            AStRechnerSzenario szenario = fixture.Oeffne<AStRechnerSzenario>("ASt");
+            string text = Bericht(new Tool_Print.ASt.Print.TXTextGenReport(), "ASt");
+
+            // The equity fund, as the report takes it unless the gap's product is the bond fund.
+            VersorgungswegFondswechsel fonds = szenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegAktienFonds();
+            Leistungsphase erstesJahr = fonds.getVersorgungswegKapital(fonds.getAnzahlFondswechsel()).getVersorgungsweg().getVersorgungGesamt().getLeistungsphase().get(0);
+            Assert.True(erstesJahr.getNettorente() > 0);
+            Assert.Contains("InvestmentfondsNettorente:\t" + FormatJN.EUROWert(erstesJahr.getNettorente() / 12M), text);
+        }
+
+        /// <summary>
+        /// For a new customer the BRINONO report lists the recommended products, and the
+        /// scenario's gap after implementation (which the report's chart draws) is calculated
+        /// with the capital products' fund types.
+        /// </summary>
+        [Fact]
+        public void BrinonoReportListsTheProductsAndTheGapAfterImplementation()
+        {
+            BRINONOSzenario szenario = fixture.Oeffne<BRINONOSzenario>("BRINONO");
+            string text = Bericht(new Tool_Print.BRINONO.Print.TXTextGenReport(), "BRINONO");
+
+            Assert.Contains("TabAuswProdukt:\tDirektversicherung", text);
+            Assert.NotEmpty(szenario.getTabellen().getTabelleVersorgungsLueckeNachUmsetzung());
         }
     }
 }

@@ -12,7 +12,6 @@ namespace Common_Base_Calc.Types.Enums
         NurGRV = 4,
         RIESTER_VORSORGEWEG = 5,
         Unverheiratete_Partner = 6,
-        Minimaler_Euro_Foerderbetrag_Eigenbeitrag = 7,
         Sowohl_als_auch = 8,
         Standard = 9,
         DezifixerBeitrag = 11,
@@ -25,7 +24,8 @@ namespace Common_Base_Calc.Types.Enums
         KEINE_WEITEREN_BEITRAGE = KEINBEITRAG,
         Konstanter_Eigenbeitrag = KONSTANTERBEITRAG,
         ORIGINAL_HOEHE_KONSTANTER_BEITRAG = KONSTANTERBEITRAG,
-        Maximaler_Euro_Foerderbetrag_Eigenbeitrag = ZULAGENOPTIMIERT,
+        Maximaler_Euro_Foerderbetrag_Eigenbeitrag = STEUEROPTIMIERT,
+        Minimaler_Euro_Foerderbetrag_Eigenbeitrag = ZULAGENOPTIMIERT,
         mitZulagenantrag = ZULAGENOPTIMIERT
     }
 }

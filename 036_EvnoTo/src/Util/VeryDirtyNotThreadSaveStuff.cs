@@ -123,21 +123,21 @@ namespace EvnoTo.Util
 
             switch (crk)
             {
-                case CRKCategory.Growth:
+                case CRKCategory.CRK_1:
                     // Each category yields four rates in ascending order, used as the fund values
                     // for the result documentation.
                     retVal = new decimal[] { 0.5m, 1, 1.5m, 2 };
                     break;
-                case CRKCategory.Defensive:
+                case CRKCategory.CRK_2:
                     retVal = new decimal[] { 1, 2, 3, 4 };
                     break;
-                case CRKCategory.Secure:
+                case CRKCategory.CRK_3:
                     retVal = new decimal[] { 0, 2, 4, 5 };
                     break;
-                case CRKCategory.Robust:
+                case CRKCategory.CRK_4:
                     retVal = new decimal[] { 0, 2, 5, 6 };
                     break;
-                case CRKCategory.Conservative:
+                case CRKCategory.CRK_5:
                     retVal = new decimal[] { -1, 2, 5, 7 };
                     break;
                 default:
@@ -149,27 +149,27 @@ namespace EvnoTo.Util
         {
             // Because of this default, a number outside 1 to 5 falls back to the Defensive rates;
             // for example 0 or 6 yields {1, 2, 3, 4} rather than null.
-            CRKCategory crk = CRKCategory.Defensive; // Hier nur, damit Variable eine Initialisierung hat.
+            CRKCategory crk = CRKCategory.CRK_2; // Hier nur, damit Variable eine Initialisierung hat.
             switch (crkCategory)
             {
                 case 1:
-                    crk = CRKCategory.Growth;
+                    crk = CRKCategory.CRK_1;
                     break;
 
                 case 2:
-                    crk = CRKCategory.Defensive;
+                    crk = CRKCategory.CRK_2;
                     break;
 
                 case 3:
-                    crk = CRKCategory.Secure;
+                    crk = CRKCategory.CRK_3;
                     break;
 
                 case 4:
-                    crk = CRKCategory.Robust;
+                    crk = CRKCategory.CRK_4;
                     break;
 
                 case 5:
-                    crk = CRKCategory.Conservative;
+                    crk = CRKCategory.CRK_5;
                     break; 
 
                 default:

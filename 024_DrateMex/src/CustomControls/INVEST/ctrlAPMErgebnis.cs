@@ -41,7 +41,7 @@ namespace DrateMex.CustomControls.INVEST
 						               "die zum größten Teil in festverzinsliche Wertpapiere, geldmarktnahe Anlagen und nur zu einem geringen Teil in internationale Aktien investieren."; 
                     // The APM product shows the pie chart image and every other product shows the
                     // curve image; the same rule repeats for each investor type.
-                    if (getInvestmentData().getProduktauswahl() == Produktauswahl.GNP )
+                    if (getInvestmentData().getProduktauswahl() == Produktauswahl.FKP )
                     {
                         pcbAPM.Image = Common_Core.Util.ResourceHelper.getResourceImage("APM_Sicherheitsorientiert_Torte.jpg");
                     }
@@ -54,7 +54,7 @@ namespace DrateMex.CustomControls.INVEST
                     this.lblAPM.Text = "Das dynamische Anlageprofil zielt primär auf eine langfristige Wertsteigerung durch Kapitalwachstum ab. " +
                                        "Die hierfür gewählten Fonds sind überwiegend auf internationale Aktien ausgerichtet, die in ihrer Zusammensetzung und Verteilung auf den einzelnen Märkten " +
 						               "und zu unterschiedlichen Zeiten verschieden stark gewichtet sein können. Dabei werden von den Fonds kurzfristige Börsenschwankungen in Kauf genommen.";
-                     if (getInvestmentData().getProduktauswahl() == Produktauswahl.GNP )
+                     if (getInvestmentData().getProduktauswahl() == Produktauswahl.FKP )
                      {
                          pcbAPM.Image = Common_Core.Util.ResourceHelper.getResourceImage("APM_Dynamisch_Torte.jpg");
                      }
@@ -67,7 +67,7 @@ namespace DrateMex.CustomControls.INVEST
                     this.lblAPM.Text = "Das ausgewogene Anlageprofil verfolgt als Ziel die langfristige Wertsteigerung durch Kapitalwachstum und Wiederanlage der Erträge. Angelegt wird " +
                                        "überwiegend in Fonds, die auf internationale Aktien und festverzinsliche Wertpapiere ausgerichtet sind. Hinzu kommen teilweise Investitionen " +
                                        "der Fonds in geldmarktnahe Anlagen, um auftretende Börsenschwankungen zu reduzieren."; 
-                    if (getInvestmentData().getProduktauswahl() == Produktauswahl.GNP)
+                    if (getInvestmentData().getProduktauswahl() == Produktauswahl.FKP)
                     {
                         pcbAPM.Image = Common_Core.Util.ResourceHelper.getResourceImage("APM_Ausgewogen_Torte.jpg");
                     }
@@ -100,7 +100,7 @@ namespace DrateMex.CustomControls.INVEST
             // Tab hiding applies to every product choice except APM and a combination whose Rente
             // uses Beitragsvariante.S; when getRente() is null, the combination is not exempt and
             // the tabs are still checked.
-            if( getInvestmentData().getProduktauswahl() != Produktauswahl.GNP &&
+            if( getInvestmentData().getProduktauswahl() != Produktauswahl.FKP &&
                 !(getInvestmentData().getProduktauswahl() == Produktauswahl.GNR && getRente() != null && getRente().getBeitragsvariante() == Beitragsvariante.S) )
             {
                 // A fund's tab stays visible only if it was already visible and the other fund's

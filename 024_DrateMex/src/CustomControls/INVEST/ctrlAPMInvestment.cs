@@ -131,7 +131,7 @@ namespace DrateMex.CustomControls.INVEST
 
                     Produktauswahl produktauswahl = investmentData.getProduktauswahl();
              
-                    if (produktauswahl == Produktauswahl.GNR || produktauswahl == Produktauswahl.FKP)
+                    if (produktauswahl == Produktauswahl.GNR || produktauswahl == Produktauswahl.GNP)
                     {
                         if (produktauswahl == Produktauswahl.GNR)
                         {
@@ -190,7 +190,7 @@ namespace DrateMex.CustomControls.INVEST
 
                 this.naAPMAnteil.Value = investmentData.getAPMAnteil();
             }
-            else if (investmentData.getProduktauswahl() != Produktauswahl.GNP && rente != null)
+            else if (investmentData.getProduktauswahl() != Produktauswahl.FKP && rente != null)
             {
                 this.neFENTATIAAnteil.Value = rente.getAnteilFENTATIAFonds();
                 this.rdbFENTATIAFondsJa.Checked = rente.isFENTATIAFondsVorhanden();
@@ -211,7 +211,7 @@ namespace DrateMex.CustomControls.INVEST
             grpInvestmentloesung.Visible = true;
             grpZusatzinformationen.Visible = true;
             bool showFENTATIA = false;
-            if (investmentData.getProduktauswahl() == Produktauswahl.GNP)
+            if (investmentData.getProduktauswahl() == Produktauswahl.FKP)
             {
                 pcbAPM.Image = ResourceHelper.getResourceImage("APM_Torten.jpg");
                 pnlFENTATIA.Visible = false;
@@ -244,7 +244,7 @@ namespace DrateMex.CustomControls.INVEST
                         else
                             lblFENTATIAAnteil.Text = "empfohlener FENTATIA-Anteil in % des Beitrags";
                         
-                        if (investmentData.getProduktauswahl() == Produktauswahl.FKP)
+                        if (investmentData.getProduktauswahl() == Produktauswahl.GNP)
                         {
                             // In a fund-based product, a single premium or a missing pension path
                             // hides the FENTATIA panel and tab. It also drops the combination sentence

@@ -385,10 +385,10 @@ namespace DrateMex.CustomControls.INVEST
                     case Empfehlung.PROZENT0:
                         e.Row.Cells["EmpfehlungText"].Appearance.ForeColor = Color.FromArgb(0, 0, 0);
                         break;
-                    case Empfehlung.PROZENT50:
+                    case Empfehlung.PROZENT20:
                         e.Row.Cells["EmpfehlungText"].Appearance.BackColor = Color.FromArgb(98, 182, 240);
                         break;
-                    case Empfehlung.PROZENT20:
+                    case Empfehlung.PROZENT50:
                         e.Row.Cells["EmpfehlungText"].Appearance.BackColor = Color.FromArgb(0, 120, 187);
                         break;
                     case Empfehlung.PROZENT70:

@@ -162,16 +162,16 @@ namespace DrateMex.CustomControls.INVEST
                 this.dataSet_FendeDors.DataTableFonds.Rows.Add(dataRow);
                 dataRow = this.dataSet_FendeDors.DataTableFonds.NewRow();
 
-                dataRow["Empfehlung"] = Empfehlung.PROZENT0;
-                dataRow["EmpfehlungText"] = "Investment " + EnumTextPairProvider.getEnumTextPair(Empfehlung.PROZENT0).getText();
+                dataRow["Empfehlung"] = Empfehlung.PROZENT20;
+                dataRow["EmpfehlungText"] = "Investment " + EnumTextPairProvider.getEnumTextPair(Empfehlung.PROZENT20).getText();
                 this.dataSet_FendeDors.DataTableFonds.Rows.Add(dataRow);
             }
             else
             {
                 // This replaces the row taken from the table above without adding that row.
                 dataRow = this.dataSet_FendeDors.DataTableFonds.NewRow();
-                dataRow["Empfehlung"] = Empfehlung.PROZENT20;
-                dataRow["EmpfehlungText"] = "Investment " + EnumTextPairProvider.getEnumTextPair(Empfehlung.PROZENT20).getText();
+                dataRow["Empfehlung"] = Empfehlung.PROZENT0;
+                dataRow["EmpfehlungText"] = "Investment " + EnumTextPairProvider.getEnumTextPair(Empfehlung.PROZENT0).getText();
                 this.dataSet_FendeDors.DataTableFonds.Rows.Add(dataRow);
             }
 
@@ -237,7 +237,7 @@ namespace DrateMex.CustomControls.INVEST
                         e.Row.Cells["Empfehlung"].Appearance.BackColorDisabled = Color.FromArgb(139, 13, 25); //Dunkelrot
                         e.Row.Cells["Empfehlung"].Appearance.ForeColorDisabled = Color.FromArgb(139, 13, 25); //Dunkelrot
                         break;
-                    case Empfehlung.PROZENT0:
+                    case Empfehlung.PROZENT20:
                         e.Row.Cells["EmpfehlungText"].Appearance.BackColor = Color.FromArgb(98, 182, 240); //Hellblau
                         e.Row.Cells["Empfehlung"].Appearance.BackColorDisabled = Color.FromArgb(98, 182, 240); //Hellblau
                         e.Row.Cells["Empfehlung"].Appearance.ForeColorDisabled = Color.FromArgb(98, 182, 240); //Hellblau
@@ -252,7 +252,7 @@ namespace DrateMex.CustomControls.INVEST
                         e.Row.Cells["Empfehlung"].Appearance.BackColorDisabled = Color.FromArgb(0, 70, 255); //Dunkelblau
                         e.Row.Cells["Empfehlung"].Appearance.ForeColorDisabled = Color.FromArgb(0, 70, 255); //Dunkelblau
                         break;
-                    case Empfehlung.PROZENT20:
+                    case Empfehlung.PROZENT0:
                     case Empfehlung.PROZENT100:
                         e.Row.Cells["EmpfehlungText"].Appearance.BackColor = Color.FromArgb(37, 82, 130);
                         e.Row.Cells["Empfehlung"].Appearance.BackColorDisabled = Color.FromArgb(37, 82, 130);
@@ -315,11 +315,11 @@ namespace DrateMex.CustomControls.INVEST
                 switch (empfehlung)
                 {
                     case Empfehlung.UWPFOND:
-                    case Empfehlung.PROZENT20:
+                    case Empfehlung.PROZENT0:
                     case Empfehlung.PROZENT100:
                         prozent = 100;
                         break;
-                    case Empfehlung.PROZENT0:
+                    case Empfehlung.PROZENT20:
                         prozent = 20;
                         break;
                     case Empfehlung.PROZENT50:

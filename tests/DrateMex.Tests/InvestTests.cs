@@ -1,0 +1,81 @@
+using System.Data;
+using System.Reflection;
+using DrateMex.CustomControls.INVEST;
+using EvnoTo.INVEST.Model.Szenariodaten;
+using EvnoTo.INVEST.Model.Types.Enums;
+using Xunit;
+
+namespace DrateMex.Tests
+{
+    /// <summary>The INVEST module's fund screens.</summary>
+    public class InvestTests : DrateMexTest
+    {
+        public InvestTests(DrateMexFixture fixture) : base(fixture)
+        {
+        }
+
+        /// <summary>
+        /// The list of the funds chosen by the customer shows each fund under the recommendation
+        /// row its risk class gets: for a neutral investor the one neutral row, for a
+        /// security-oriented one the rows from protective (at most 20 %) to open.
+        /// </summary>
+        [Fact]
+        public void ChosenFundsStandUnderTheirRecommendation()
+        {
+            INVESTSzenario s = fixture.Oeffne<INVESTSzenario>("INVEST");
+            InvestmentData daten = s.getInvestmentData();
+            // Every fund but the FENTATIA fund (no fund code), which has its own row only when preset.
+            foreach (FendeDor fonds in daten.getFondsVorhanden())
+            {
+                if (!string.IsNullOrEmpty(fonds.getFundCode()))
+                {
+                    daten.addInvestmentFond(fonds.getId());
+                }
+            }
+
+            foreach (Anlegertyp? anlegertyp in new Anlegertyp?[] { null, Anlegertyp.SICHERHEITSORIENTIERT })
+            {
+                s.getInvestmentFragen().setAnlegertypIndividuell(anlegertyp);
+                using (ctrlEFAInvestmentFonds liste = new ctrlEFAInvestmentFonds())
+                {
+                    liste.setData(daten, s.getInvestmentFragen(), fixture.Context.getBerechnungsdatum(), true, false, null, false);
+                    DataSet_FendeDors tabellen = (DataSet_FendeDors)typeof(ctrlEFAInvestmentFonds)
+                        .GetField("dataSet_FendeDors", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(liste);
+                    Assert.Equal(daten.getFondsSelected().size(), tabellen.DataTableData.Rows.Count);
+                    foreach (DataRow fonds in tabellen.DataTableData.Rows)
+                    {
+                        Assert.NotNull(fonds.GetParentRow("DataTableFonds_DataTableData"));
+                    }
+                }
+            }
+        }
+
+        /// <summary>
+        /// The APM screen offers the FENTATIA fund beside APM for the private pension (GNP), and
+        /// shows the pure fund product (FKP) without it.
+        /// </summary>
+        [Fact]
+        public void ApmScreenOffersFentatiaForThePrivatePensionOnly()
+        {
+            INVESTSzenario s = fixture.Oeffne<INVESTSzenario>("INVEST");
+            InvestmentData daten = s.getInvestmentData();
+            using (ctrlAPMInvestment apm = new ctrlAPMInvestment())
+            {
+                daten.setProduktauswahl(Produktauswahl.GNP);
+                apm.setData(daten, s.getInvestmentFragen(), false, fixture.Context.getBerechnungsdatum(), true, null, false);
+                Assert.True(Feld<Infragistics.Win.UltraWinTabControl.UltraTabControl>(apm, "ultraTabControl1").Tabs["fentatia"].Visible);
+            }
+            using (ctrlAPMInvestment apm = new ctrlAPMInvestment())
+            {
+                daten.setProduktauswahl(Produktauswahl.FKP);
+                apm.setData(daten, s.getInvestmentFragen(), false, fixture.Context.getBerechnungsdatum(), true, null, false);
+                Assert.False(Feld<Infragistics.Win.UltraWinTabControl.UltraTabControl>(apm, "ultraTabControl1").Tabs["fentatia"].Visible);
+            }
+        }
+
+        private static T Feld<T>(object o, string name)
+        {
+            return (T)o.GetType().GetField(name, BindingFlags.Instance | BindingFlags.NonPublic).GetValue(o);
+        }
+    }
+}
