@@ -41,14 +41,14 @@ namespace DrateMex.BIO.ApplicationControls
 		protected override void fillKundenDaten()
 		{
 			base.fillKundenDaten();
-			this.GeburtsdatumVI.Value = base.Kunde.getInteressent().getGeburtsdatum();
+			this.GeburtsdatumVI.Value = base.Kunde.getInteressent().getGeburtsdatum().getDateTime();
 		}
 
 		protected override void fillPartnerDaten()
 		{
 			base.fillPartnerDaten();
 			if (this.Kunde.isVerheiratet())
-				this.GeburtsdatumPA.Value = this.Kunde.getEhegatte().getGeburtsdatum();
+				this.GeburtsdatumPA.Value = this.Kunde.getEhegatte().getGeburtsdatum().getDateTime();
 		}
 
 		protected override void GeburtsdatumVI_Validated(object sender, EventArgs e)
@@ -64,7 +64,7 @@ namespace DrateMex.BIO.ApplicationControls
 			}
 			Kunde.getInteressent().setGeburtsdatum(GbdVIDateTime);
 			// Writes the stored date back so the field shows the validated value.
-			GeburtsdatumVI.Value = Kunde.getInteressent().getGeburtsdatum();
+			GeburtsdatumVI.Value = Kunde.getInteressent().getGeburtsdatum().getDateTime();
 
 			// Zwangausfüllen Schüler
 			if (Kunde.getInteressent().getAlter() <= 5)

@@ -69,7 +69,7 @@ namespace DrateMex.BOPT.ApplicationControls
         protected override void fillKundenDaten()
 		{
 			base.fillKundenDaten();
-            GeburtsdatumVI.Value = Kunde.getInteressent().getGeburtsdatum();
+            GeburtsdatumVI.Value = Kunde.getInteressent().getGeburtsdatum().getDateTime();
 		}
 
 		protected override void fillPartnerDaten()
@@ -77,7 +77,7 @@ namespace DrateMex.BOPT.ApplicationControls
             base.fillPartnerDaten();
             if (Kunde.isVerheiratet())
             {
-                GeburtsdatumPA.Value = Kunde.getEhegatte().getGeburtsdatum();
+                GeburtsdatumPA.Value = Kunde.getEhegatte().getGeburtsdatum().getDateTime();
             }
 		}
 
@@ -103,7 +103,7 @@ namespace DrateMex.BOPT.ApplicationControls
             // The stored date is written back into the field so the display shows the normalised
             // value.
             Kunde.getInteressent().setGeburtsdatum(date);
-            GeburtsdatumVI.Value = Kunde.getInteressent().getGeburtsdatum();
+            GeburtsdatumVI.Value = Kunde.getInteressent().getGeburtsdatum().getDateTime();
 
 
             //solange wird Berufsgruppe bearbeitet...

@@ -56,7 +56,7 @@ namespace DrateMex.ROPT.ApplicationControls
         {
             base.fillKundenDaten();
 
-            GeburtsdatumVI.Value = Kunde.getInteressent().getGeburtsdatum();
+            GeburtsdatumVI.Value = Kunde.getInteressent().getGeburtsdatum().getDateTime();
         }
 
         protected override void fillPartnerDaten()
@@ -65,7 +65,7 @@ namespace DrateMex.ROPT.ApplicationControls
 
             if (Kunde.isVerheiratet())
             {
-                GeburtsdatumPA.Value = Kunde.getEhegatte().getGeburtsdatum();
+                GeburtsdatumPA.Value = Kunde.getEhegatte().getGeburtsdatum().getDateTime();
             }
         }
 
@@ -85,7 +85,7 @@ namespace DrateMex.ROPT.ApplicationControls
 
             // Writes back the value as stored in the model, so the field shows the validated date
             // rather than the raw text.
-            GeburtsdatumVI.Value = Kunde.getInteressent().getGeburtsdatum();
+            GeburtsdatumVI.Value = Kunde.getInteressent().getGeburtsdatum().getDateTime();
 
             // At age five or below the occupation is forced to "Schüler".
             if (Kunde.getInteressent().getAlter() <= 5)

@@ -308,15 +308,24 @@ namespace Common_Core.UserConfig.Entities
       DataChangedEvent = null;
       if (isDataChangedEventNULL())
       {
-        DataChangedEvent += new DataChanged(dataChanged);
+        DataChangedEvent += dataChanged;
       }
     }
 
+    /// <summary>
+    /// Removes every copy of the handler; stops once a removal leaves the event unchanged, i.e.
+    /// the handler is no longer attached.
+    /// </summary>
     public void deregisterDataChangedEvent(DataChanged dataChanged)
     {
       while (!isDataChangedEventNULL())
       {
-        DataChangedEvent -= new DataChanged(dataChanged);
+        DataChanged vorher = DataChangedEvent;
+        DataChangedEvent -= dataChanged;
+        if (ReferenceEquals(vorher, DataChangedEvent))
+        {
+          break;
+        }
       }
     }
 
