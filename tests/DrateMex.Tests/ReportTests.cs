@@ -2,10 +2,12 @@ using System;
 using System.IO;
 using System.Linq;
 using System.Text.RegularExpressions;
+using Common_Base.Print;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.SzenarioDaten;
 using Common_Print.TextGenerators;
 using DrateMex.Print;
+using EvnoTo.EBT.Model.SzenarioDaten;
 using EvnoTo.INVEST.Model.Szenariodaten;
 using EvnoTo.Model.SzenarioDaten.ASt;
 using EvnoTo.Model.SzenarioDaten.BAVCheck;
@@ -14,6 +16,7 @@ using EvnoTo.Model.SzenarioDaten.DRAMEVAN;
 using EvnoTo.Model.SzenarioDaten.FenleBex;
 using EvnoTo.Model.SzenarioDaten.RRP;
 using EvnoTo.TORRAREL.Model.SzenarioDaten;
+using EvnoTo.Util;
 using EvnoTo.ROPT.Model.Szenariodaten;
 using EvraRia.Util;
 using Tool_Core.BAVGR2.Types;
@@ -59,6 +62,24 @@ namespace DrateMex.Tests
             Assert.True(basisrente.getAngespartesKapital() > 0);
             Assert.Contains("KapitalwertRentenbeginnBasisrente:\t" + FormatJN.EUROWert(basisrente.getAngespartesKapital()), text);
             Assert.Contains("BasisrenteBruttorente/12:\t" + FormatJN.EUROWert(basisrente.getBruttorente()), text);
+            // The default variant takes the quote's yearly premiums, so the gross-growth rows show
+            // the capital the quote gives for each growth rate.
+            Assert.True(VeryDirtyNotThreadSaveStuff.GnrBruttoKapital[3] > 0);
+            Assert.Contains("KapitalBasisrenteBruttowertentwicklung4:\t" + VeryDirtyNotThreadSaveStuff.GnrBruttoKapital[3].ToString("C2"), text);
+        }
+
+        /// <summary>
+        /// BAVCheck's report for a new customer: the products without a contribution are refused
+        /// by the validity check instead of the engine, and the basic pension shows its gross growth.
+        /// </summary>
+        [Fact]
+        public void BavCheckReportShowsTheBasicPensionsGrossGrowth()
+        {
+            fixture.Oeffne<BrabeTo>("BAVCheck");
+            string text = Bericht(new TXTextGenReportBAVCHECK(), "BAVCheck");
+
+            Assert.True(VeryDirtyNotThreadSaveStuff.GnrBruttoRenten[3] > 0);
+            Assert.Contains("BruttorenteBasisrenteBruttowertentwicklung4:\t" + VeryDirtyNotThreadSaveStuff.GnrBruttoRenten[3].ToString("C2"), text);
         }
 
         /// <summary>
@@ -88,6 +109,38 @@ namespace DrateMex.Tests
 
             Assert.True(s.getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorge().getBruttorente() > 0);
             Assert.Contains("TabAuswBruttorente:\t" + string.Join(Environment.NewLine, s.getEmpfehlungRentenProdukte().getRentenprodukteAsList().Select(p => FormatJN.EUROWert(p.getBruttorente()))), text);
+        }
+
+        /// <summary>
+        /// EBT's report for 50,000 to invest (as the defaults screen sets it on each product, with
+        /// every chapter chosen for printing) shows the capital of the GNP single-premium quote.
+        /// </summary>
+        [Fact]
+        public void EbtReportShowsTheGnpSinglePremiumQuote()
+        {
+            EBTSzenario s = fixture.Oeffne<EBTSzenario>("EBT");
+            ((VersorgungswegCL)s.getVersorgungswegCLFKP()).setAnlagebetrag(50000m);
+            ((VersorgungswegCL)s.getVersorgungswegPRIDEREN()).setAnlagebetrag(50000m);
+            ((VersorgungswegCL)s.getVersorgungswegCLGNP()).setAnlagebetrag(50000m);
+            PrintSettings.getInstance().getPrintSettingsDetailListe().clear();
+            foreach (string inhalt in new[] { "chkPersEinkommen", "chkVorgaben", "chkProduktwuensche", "chkBerechnung", "chkErgebnis", "chkHinweis", "chkInvestmentstrategie" })
+            {
+                PrintSettings.getInstance().getPrintSettingsDetailListe().add(new PrintSettingsDetail(inhalt, true));
+            }
+
+            string text;
+            try
+            {
+                text = Bericht(new DrateMex.EBT.Print.TXTextGenReport(), "EBT");
+            }
+            finally
+            {
+                PrintSettings.getInstance().getPrintSettingsDetailListe().clear();
+            }
+
+            VersorgungswegCL gnp = s.getVersorgungswegCLGNP();
+            Assert.True(gnp.getKapital() > 0);
+            Assert.Contains("AngespartesKapitalGNP:\t" + FormatJN.EUROWert(gnp.getKapital()), text);
         }
 
         [Fact]
@@ -128,6 +181,25 @@ namespace DrateMex.Tests
 
             Assert.Contains("Berechnungssystem V1:\tGruppentarif / DP", text);
             Assert.DoesNotContain("<varTarif_", text);
+        }
+
+        /// <summary>
+        /// For 100 a month converted into the default direct insurance, the quick overview shows the
+        /// guaranteed pension of the GNB quote.
+        /// </summary>
+        [Fact]
+        public void BavgrQuickReportShowsTheGuaranteedPension()
+        {
+            BAVGRSzenarioCL s = fixture.Oeffne<BAVGRSzenarioCL>("BAVGR2");
+            s.getKunde().getInteressent().setBerufsgruppe(Berufsgruppe.ArbeitnehmerSV);
+            s.getPersonBAVGR(VIPA.VI).getBAVVorschlag(1).setBeitragsvorgabe(Beitragsvorgabe.Bruttoumwandlung);
+            s.getPersonBAVGR(VIPA.VI).getBAVVorschlag(1).setBruttoumwandlung(100m);
+
+            string text = Bericht(new TXTextGenReportBAVGR_Schnell(VIPA.VI, ReportArtBAVGR2.AetnaRI_Schnell), "BAVGR2");
+
+            decimal garantiert = s.calculateLeistungen(s.getKunde(), VIPA.VI, 1).getGarantierteRente();
+            Assert.True(garantiert > 0);
+            Assert.Contains("GarantierteRente V1:\t" + FormatJN.EUROWertLong(garantiert / 12), text);
         }
 
         /// <summary>

@@ -36,6 +36,26 @@ Public Class GnbQuoteTests
         Assert.Equal("B3SA0", quote.Output.Cobe)
     End Sub
 
+    ''' <summary>
+    ''' A monthly regular premium led by a maturity value of 50000, as the screen sets a target for
+    ''' a regular premium: the engine solves the regular premium, not a single premium.
+    ''' </summary>
+    <Fact>
+    Public Sub RegularPremiumIsSolvedForATargetMaturityValue()
+        Dim input = NewInput()
+        input.PremiumType = PremiumType.Regular_Prem
+        input.CalculationBasis = CalculationBasis.Target_MaturityVal_MG
+        input.CalculationBasisAmount = 50000
+        input.SinglePremium = 0
+        input.PremiumFrequency = PremiumFrequency.Monthly
+
+        Dim quote = QuotationXpress.Calculator.Calculate(input, Settings())
+
+        AssertValid(quote.InputValidationResult, quote.OutputValidationResult)
+        Assert.Equal(0D, quote.Output.SinglePremium)
+        Assert.True(quote.Output.RegularPremium > 0)
+    End Sub
+
     <Fact>
     Public Sub TenPercentWaiverIndexationInOccupationClassTenIsRefused()
         Dim input = NewInput()

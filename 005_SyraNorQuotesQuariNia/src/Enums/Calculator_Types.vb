@@ -48,14 +48,6 @@ Namespace Enums
         SAL = 46
         GNB_LePP = 47
         GNB_LePP_Orig = 48
-        GNB_ARV_Fix = 49
-        GNB_ARV_Dyn = 50
-        Deferred_Guaranteed_Annuity = 51
-        Immediate_Guaranteed_Annuity = 52
-        Guaranteed_Return_of_Premium_Annuity = 53
-        RetirementPlanner = 54
-        RetirementPlanner06 = 55
-        RetirementPlannerV06 = 56
         ' Other names the callers use for the values above.
         GFV_OLD = GFV
         GNB_Pensionszusage = GNB_PZ
@@ -70,6 +62,14 @@ Namespace Enums
         GNB = GNB_DV
         BBG = GNB_DV
         GNB_BBG = GNB_DV
+        GNB_ARV_Fix = GNB_DV
+        GNB_ARV_Dyn = GNB_DV
+        Deferred_Guaranteed_Annuity = GNB_DV
+        Immediate_Guaranteed_Annuity = GNB_DV
+        Guaranteed_Return_of_Premium_Annuity = GNB_DV
+        RetirementPlanner = GNB_DV
+        RetirementPlanner06 = GNB_DV
+        RetirementPlannerV06 = GNB_DV
         GNB_Unterstützungskasse = GNB_UK
         GNB_UKasse = GNB_UK
         GNB_Kapital = GNB_UK

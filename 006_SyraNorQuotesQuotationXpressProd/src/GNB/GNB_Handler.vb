@@ -113,8 +113,8 @@ Namespace GNB
                 quoteCalculator.SPrem = CType(quoteInput.SinglePremium.ToString, Double)
                 quoteCalculator.RPrem = CType(quoteInput.CalculationBasisAmount.ToString, Double)
             Else
-                ' A premium type that is neither Regular nor SemiRegular leaves Pknown unset.
-                If quoteInput.PremiumType = PremiumType.Regular Then
+                ' A premium type that is neither Single nor SemiRegular leaves Pknown unset.
+                If quoteInput.PremiumType = PremiumType.Single Then
                     quoteCalculator.Pknown = 2
                 ElseIf quoteInput.PremiumType = PremiumType.SemiRegular Then
                     quoteCalculator.Pknown = 1

@@ -5,8 +5,8 @@ namespace Common_Base_Calc.Types.Enums
     /// </summary>
     public enum Beitragsvariante
     {
-        EINMALBEITRAG = 0,
-        LAUFEND = 1,
+        LAUFEND = 0,
+        EINMALBEITRAG = 1,
         EINMALBEITRAG_UND_LAUFENDE_EINZAHLUNG = 2,
         SinglePremium = 4,
         AUSWAHL_EINMALBEITRAG = 5,

@@ -284,8 +284,8 @@ namespace EvnoTo.Calc_Mapper
         private GNB_PrintOutput berechneGNB(Common_Base_Calc.Types.Enums.VIPA vipa, Common_Base_Calc.Types.Finance.Betrag sparleistung, Common_Base_Calc.Types.Enums.Zahlungsweise zahlungsweise, int beitragsZahlungsdauer, decimal einmalbeitrag, DateTimeJN versicherungsbeginn, Object customerParameter, bool beitragsZahlungsdauerKuerzen, VersorgungswegRente versorgungsweg)
         {
 
-            // The direct-insurance product (GNB_DV) is used for any pension type other than BAV_GNB and BAV_GP.
-            GNB_Input gnbInput = new GNB_Input(Calculator_Types.GNB_DV);
+            // RetirementPlanner is used for any pension type other than BAV_GNB and BAV_GP.
+            GNB_Input gnbInput = new GNB_Input(Calculator_Types.RetirementPlanner);
             switch(getRententyp())
             {
                 case Rententyp.BAV_GNB:

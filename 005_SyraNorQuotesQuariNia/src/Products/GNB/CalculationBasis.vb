@@ -27,7 +27,6 @@ Namespace Products.GNB
 		MonthlyAnnuity = 14
 		NetBenefit = 15
 		Output = 16
-		PremiumToTargetAmountATRate = 17
 		Target = 18
 		AnnuityForLife = 19
 		Capital = 20
@@ -36,6 +35,7 @@ Namespace Products.GNB
 		SinglePremium = Premium_Led_B
 		Premiums = Premium_Led_B
 		CalculationBasisOnSinglePremium = Premium_Led_B
+		PremiumToTargetAmountATRate = Premium_Led_B
 		MaturityValueProjectedPremiumLevelAugmentation = Target_MaturityVal_MG
 		MaturityValue = Target_MaturityVal_MG
 		MaturityValueGuaranteedPremiumLevelAugmentation = Target_GuarMaturityVal_GG

@@ -28,7 +28,7 @@ Namespace Products.GNB
 		LevelPremium = Regular_Prem
 		Rating = Regular_Prem
 		AllowForBoth = Both
-		SemiRegular = Both
+		SemiRegular = Regular_Prem
 	End Enum
 
 End Namespace

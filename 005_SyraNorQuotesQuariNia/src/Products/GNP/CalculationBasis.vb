@@ -23,7 +23,6 @@ Namespace Products.GNP
         Income = 11
         MaturityAmount = 12
         NetBenefit = 13
-        ReferenceDate = 16
         SinglePremium = 17
         Specified = 18
         Balanced = 19
@@ -36,6 +35,7 @@ Namespace Products.GNP
         DesiredMaturityValue = Target_DynamicAnnuity
         RegularPremiumAmount = Premium_Led_B
         Premium = Premium_Led_B
+        ReferenceDate = Premium_Led_B
         BenefitAmount = Target_MaturityVal_MG
     End Enum
 End Namespace
