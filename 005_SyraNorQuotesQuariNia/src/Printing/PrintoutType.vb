@@ -16,10 +16,10 @@ Namespace Printing
 		PrintOffer1 = 5
 		PrintForClient = 6
 		Email = 7
-		AccumulatedPDF = 8
 		ImmediateAnnuity = 9
 		' Other names the callers use for the values above.
 		Full = LongReport
+		AccumulatedPDF = LongReport
 		FullPrintout = LongReport
 		Fullversion = LongReport
 		Complete = LongReport
