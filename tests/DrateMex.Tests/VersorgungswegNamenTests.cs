@@ -1,0 +1,45 @@
+using Common_Base_Calc.Types.Enums;
+using Common_Core.Model.SzenarioDaten;
+using DrateMex.VALNENOCustom;
+using EvnoTo.Model.SzenarioDaten.FenleBex;
+using EvnoTo.VALNENO.Model.Szenariodaten;
+using EvraRia.Collection;
+using EvraRia.Collection.Interfaces;
+using Xunit;
+
+namespace DrateMex.Tests
+{
+    /// <summary>The names of the pension routes and products the screens show (screens: run under xvfb).</summary>
+    public class VersorgungswegNamenTests : DrateMexTest
+    {
+        public VersorgungswegNamenTests(DrateMexFixture fixture) : base(fixture)
+        {
+        }
+
+        /// <summary>The employee group dialog offers its three routes by name.</summary>
+        [Fact]
+        public void TheGroupDialogNamesItsRoutes()
+        {
+            fixture.Oeffne<VALNENOSzenarioVALBEREL>("VALNENO");
+            using (BerechnungsvorgabenVALBEREL dialog = new BerechnungsvorgabenVALBEREL(new MitarbeitergruppeVALBEREL(), false))
+            {
+                IListJN<KeyValuePairJN<Rententyp, string>> wege = (IListJN<KeyValuePairJN<Rententyp, string>>)dialog.cbTarifauswahl.DataSource;
+                Assert.Equal(3, wege.size());
+                foreach (KeyValuePairJN<Rententyp, string> weg in wege)
+                {
+                    Assert.StartsWith("Direktversicherung", weg.Value);
+                }
+            }
+        }
+
+        /// <summary>FenleBex's private pension, on the variant the module sets, is named as the private pension.</summary>
+        [Fact]
+        public void FenleBexNamesItsPrivatePension()
+        {
+            JalteBex s = fixture.Oeffne<JalteBex>("FenleBex");
+            VersorgungswegRente privat = (VersorgungswegRente)s.getVersorgungswegKlassischeRente();
+            Assert.Equal("private Rente", privat.getProdukt());
+            Assert.Equal("Privat", privat.getProduktShortName());
+        }
+    }
+}
