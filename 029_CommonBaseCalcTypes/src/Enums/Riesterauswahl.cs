@@ -13,10 +13,7 @@ namespace Common_Base_Calc.Types.Enums
         RIESTER_VORSORGEWEG = 5,
         Unverheiratete_Partner = 6,
         Sowohl_als_auch = 8,
-        Standard = 9,
-        DezifixerBeitrag = 11,
         NICHT_ANGEGEBEN = 12,
-        ZulageKuerzen = 13,
 
         // Further names for the values above, as the callers and saved files use them.
         Beendet = KEINBEITRAG,
@@ -26,6 +23,9 @@ namespace Common_Base_Calc.Types.Enums
         ORIGINAL_HOEHE_KONSTANTER_BEITRAG = KONSTANTERBEITRAG,
         Maximaler_Euro_Foerderbetrag_Eigenbeitrag = STEUEROPTIMIERT,
         Minimaler_Euro_Foerderbetrag_Eigenbeitrag = ZULAGENOPTIMIERT,
-        mitZulagenantrag = ZULAGENOPTIMIERT
+        mitZulagenantrag = ZULAGENOPTIMIERT,
+        Standard = ZULAGENOPTIMIERT,
+        ZulageKuerzen = STEUEROPTIMIERT,
+        DezifixerBeitrag = KONSTANTERBEITRAG
     }
 }
