@@ -46,9 +46,6 @@ Namespace Enums
 		BONUS30A30B40 = 28
 		BROKER_COMMISSION_NB = 29
 		Broker = 30
-		Commission1 = 31
-		Commission_KBP = 32
-		[Default] = 33
 		FLAT05PCT = 34
 		FLAT075PCT = 35
 		FLAT1PCT = 36
@@ -77,7 +74,6 @@ Namespace Enums
 		Nil = 59
 		NoCommission = 60
 		NoCommissions = 61
-		NoSelection = 62
 		NoUplift = 63
 		NonSelected = 64
 		None = 0
@@ -128,6 +124,7 @@ Namespace Enums
 		Commission_SAB = SAB
 		GIRTrailerCommissionOption = Trailer
 		Plan = VP
+		Commission_KBP = Trailer
 	End Enum
 	
 End Namespace

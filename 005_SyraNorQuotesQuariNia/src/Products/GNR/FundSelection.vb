@@ -24,10 +24,6 @@ Namespace Products.GNR
         NoFENTATIA = 16
         UWPandAPM = 17
         UWPandManual = 18
-        AssetProteGenerationWEightFund = 19
-        AssetProtegenerationWeightFundOnly = 20
-        FENTATIAFundsOnly = 21
-        SingleFundsWithFENTATIA = 22
         ' Other names the callers use for the values above.
         APM = APMOnly
         FENTATIA = UWPONLY
@@ -36,5 +32,9 @@ Namespace Products.GNR
         FENTATIA_APM = UWPwithAPM
         FENTATIA_APM_SelectedFunds = UWPwithSingleFunds
         ExistingFunds = SingleFundsOnly
+        FENTATIAFundsOnly = UWPONLY
+        AssetProtegenerationWeightFundOnly = APMOnly
+        AssetProteGenerationWEightFund = UWPwithAPM
+        SingleFundsWithFENTATIA = UWPwithSingleFunds
     End Enum
 End Namespace

@@ -14,11 +14,13 @@ Namespace Products.RLS
 		LifeCover = Benefit
 		LifeCoverAmount = Benefit
 		LifeCoverInput = Benefit
-		SumAssured = Benefit
 		Amount = Benefit
 		PremiumInput = Premium
-		PremiumValue = Premium
 		RegularPremium = Premium
+		' The quotes screen's names for what the calculation gives: the premium from the cover,
+		' the sum assured from the premium.
+		PremiumValue = Benefit
+		SumAssured = Premium
 	End Enum
 
 End Namespace

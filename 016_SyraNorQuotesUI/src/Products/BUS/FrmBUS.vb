@@ -279,7 +279,7 @@ Partial Class FrmBUS
             lblFixPremiumValue.Text = String.Empty
             ShowTabPages(2, False)
             If resetBrokerCommission Then
-                MainForm.BrokerCommissionSelect(QuariNia.Enums.CommissionOptions.None)
+                MainForm.BrokerCommissionSelect(QuariNia.Enums.CommissionOptions.VP)
             End If
 
             Me.CurrentStandardQuote = Nothing

@@ -320,7 +320,7 @@ Partial Friend Class FrmFKP
 
         ShowTabPages(3, False)
 
-        If resetComission = True Then MainForm.BrokerCommissionSelect(CommissionOptions.Default)
+        If resetComission = True Then MainForm.BrokerCommissionSelect(CommissionOptions.VP)
 
         MainForm.QuoteOutputCleared()
     End Sub

@@ -236,7 +236,7 @@ Partial Friend Class FrmGFV
             lblCobe.Text = String.Empty
             ShowTabPages(2, False)
             If resetBrokerCommission Then
-                MainForm.BrokerCommissionSelect(CommissionOptions.None)
+                MainForm.BrokerCommissionSelect(CommissionOptions.VP)
             End If
             Me.CurrentStandardQuote = Nothing
             MainForm.QuoteOutputCleared()

@@ -611,7 +611,7 @@ Partial Friend Class FrmGNB
                 lblPercentAddWOP.Visible = False
                 txtPercentAddWOP.Visible = False
             End If
-            If resetBrokerCommission Then MainForm.BrokerCommissionSelect(CommissionOptions.Commission1, Nothing)
+            If resetBrokerCommission Then MainForm.BrokerCommissionSelect(CommissionOptions.VP, Nothing)
             MainForm.QuoteOutputCleared()
 
         End If

@@ -268,7 +268,7 @@ Partial Friend Class FrmGNP
         ' Results are cleared only while the results tab page exists.
         If SSTab1.TabPages.Contains(_SSTab1_TabPage3) Then
             If resetBrokerCommission Then
-                MainForm.BrokerCommissionSelect(CommissionOptions.NoSelection)
+                MainForm.BrokerCommissionSelect(CommissionOptions.VP)
             End If
 
             lblMatVal.Text = String.Empty

@@ -337,7 +337,7 @@ Partial Class FrmRLS
 
         ' The broker commission returns to None only when the caller asks for it.
         If resetBrokerCommission Then
-            MainForm.BrokerCommissionSelect(Enums.CommissionOptions.None, Nothing)
+            MainForm.BrokerCommissionSelect(Enums.CommissionOptions.VP, Nothing)
         End If
 
         ClearRatedCalculationOutput()

@@ -1,0 +1,158 @@
+Imports SyraNor.Quotes.QuariNia.Enums
+Imports SyraNor.Quotes.QuariNia.Products
+
+''' <summary>
+''' Quote jobs that go on from a first result, as a user goes on: an input changed, a commission
+''' chosen, the quote saved and opened again, a field emptied, a cover whose premium is under the
+''' product's minimum.
+''' </summary>
+Public Class QuoteJobTests
+
+    Private Shared ReadOnly FKPInput As String() = {"dtPolicyStartDate", CalculateTests.NextMonth, "dtDateofBirth", "15-03-1970", "cmbGender", "#0",
+                                                "txtSinglePremium", "20000", "cmbDurationCode", "#1", "cmbRetirementAgeOrTerm", "#5", "cmbFundGrowthRate", "#0",
+                                                "rbAPM", "x"}
+    Private Shared ReadOnly GNRInput As String() = {"dtPolicyStartDate", CalculateTests.NextMonth, "dtDateofBirth", "15-03-1980", "cmbGender", "#0",
+                                                "txtVorname", "Erika", "txtNachname", "Muster", "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "100",
+                                                "cmbPremiumFrequency", "#0", "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "rbFENTATIA", "x", "cmbFundGrowthRate", "#0"}
+
+    Private Shared Function Text(screen As Form, name As String) As String
+        Return QuoteProgram.Find(Of Control)(screen, name).Text
+    End Function
+
+    Private Shared Function Checked(item As String) As Boolean
+        Return CType(QuoteProgram.Item(item), ToolStripMenuItem).Checked
+    End Function
+
+    ''' <summary>Saves the open quote under a new name, closes it, and opens it again from the list.</summary>
+    Private Shared Function SaveCloseAndOpen(name As String) As Form
+        QuoteProgram.Answer("frmOpen",
+            Sub(dialog)
+                QuoteProgram.Enter(dialog, "txtName", name)
+                QuoteProgram.Enter(dialog, "txtExtra", "Variante 1")
+                QuoteProgram.Click(dialog, "cmdOK")
+            End Sub)
+        QuoteProgram.MenuClick("mnuQuoteSave")
+        QuoteProgram.MenuClick("mnuQuoteClose")
+        Assert.Equal("FrmProductSelection", QuoteProgram.Main.ActiveMdiChild.GetType().Name)
+        QuoteProgram.Answer("frmOpen",
+            Sub(dialog)
+                QuoteProgram.Enter(dialog, "txtName", name)
+                QuoteProgram.Enter(dialog, "txtExtra", "Variante 1")
+                QuoteProgram.Click(dialog, "cmdOK")
+            End Sub)
+        QuoteProgram.MenuClick("mnuQuoteOpen")
+        Return QuoteProgram.Main.ActiveMdiChild
+    End Function
+
+    ''' <summary>
+    ''' An input change clears the result and sets the commission back to the one each quote
+    ''' starts with (VP): the menu shows it, and the input changed back gives the first result.
+    ''' </summary>
+    <Fact>
+    Public Sub InputChangeSetsTheStartCommissionAndTheSameInputGivesTheSameResult()
+        For Each product In {New With {.Id = Calculator_Types.BUS, .Input = CalculateTests.BUSInput, .Field = "txtCalculationBasisAmount", .Value = "1000", .Result = "lblPremiumValue"},
+                             New With {.Id = Calculator_Types.GFV, .Input = CalculateTests.GFVInput, .Field = "txtCalculationBasisAmount", .Value = "1000", .Result = "lblPremiumValue"},
+                             New With {.Id = Calculator_Types.RLO, .Input = CalculateTests.RLSInput, .Field = "txtLife1SumAssuredLifeCover", .Value = "100000", .Result = "lblRLORegularPremium"},
+                             New With {.Id = Calculator_Types.FKP, .Input = FKPInput, .Field = "txtSinglePremium", .Value = "20000", .Result = "lblMatVal"},
+                             New With {.Id = Calculator_Types.GNB_DV, .Input = {"dtPolicyStartDate", CalculateTests.NextMonth, "dtDateOfBirth", "15-03-1980", "cmbGender", "#0",
+                                                "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "100", "cmbPremiumFrequency", "#0",
+                                                "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "cmbFundGrowthRate", "#0"}, .Field = "txtCalculationBasisAmount", .Value = "100", .Result = "lblMatVal"},
+                             New With {.Id = Calculator_Types.GNP, .Input = {"dtPolicyStartDate", CalculateTests.NextMonth, "dtDateofBirth", "15-03-1980", "cmbGender", "#0",
+                                                "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "100", "cmbPremiumFrequency", "#0",
+                                                "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "rbFENTATIA", "x", "cmbFundGrowthRate", "#0"}, .Field = "txtCalculationBasisAmount", .Value = "100", .Result = "lblMatVal"}}
+            QuoteProgram.Run(
+                Sub()
+                    Dim screen = CalculateTests.Calculate(product.Id, product.Input)
+                    Dim first As String = Text(screen, product.Result)
+                    Assert.NotEmpty(first)
+                    QuoteProgram.MenuClick("mnuBrokerCommissionKP")
+                    QuoteProgram.Calculate()
+                    Assert.NotEmpty(Text(screen, product.Result))
+                    QuoteProgram.Enter(screen, product.Field, "2" & product.Value)
+                    Assert.True(Checked("mnuBrokerCommissionVP"), product.Id.ToString())
+                    Assert.False(Checked("mnuBrokerCommissionKP"))
+                    QuoteProgram.Enter(screen, product.Field, product.Value)
+                    QuoteProgram.Calculate()
+                    Assert.Empty(QuoteProgram.Dialogs)
+                    Assert.True(first = Text(screen, product.Result), product.Id.ToString() & ": " & first & " / " & Text(screen, product.Result))
+                End Sub)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' GIR "With Trailer" (KBP) switches the trailer commission (a new quote has it), and Calculate
+    ''' prices with the switch; switched back, the first result again.
+    ''' </summary>
+    <Fact>
+    Public Sub GirTrailerIsSwitchedAndCalculated()
+        QuoteProgram.Run(
+            Sub()
+                Dim screen = CalculateTests.Calculate(Calculator_Types.GIR, "txtPolicyStartDate", CalculateTests.NextMonth, "txtDateofBirth", "15-03-1960", "cmbGender", "#0",
+                                                "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "50000", "cmbFrequency", "#0", "cmbFunds", "#0")
+                Dim first As String = Text(screen, "lblMonthlyAnnVal")
+                For Each trailer In {False, True}
+                    QuoteProgram.MenuClick("mnuBrokerCommissionKBP")
+                    Assert.Equal(Not trailer, Checked("mnuBrokerCommissionKBP"))
+                    QuoteProgram.Calculate()
+                    Assert.Empty(QuoteProgram.Dialogs)
+                    Dim input = CType(QuoteProgram.Invoke(screen, "GetQuoteInput"), GIR.GIR_Input)
+                    Assert.Equal(trailer, input.IsTrailer)
+                    Assert.Equal(CommissionOptions.VP, input.BrokerCommissionCode)
+                    Assert.NotEmpty(Text(screen, "lblMonthlyAnnVal"))
+                Next
+                Assert.Equal(first, Text(screen, "lblMonthlyAnnVal"))
+            End Sub)
+    End Sub
+
+    ''' <summary>A saved GNR quote opens with its fund choice and its result.</summary>
+    <Fact>
+    Public Sub GnrQuoteOpensWithItsFunds()
+        QuoteProgram.Run(
+            Sub()
+                For Each fund In {"rbFENTATIA", "rbAPM"}
+                    Dim screen = CalculateTests.Calculate(Calculator_Types.GNR, GNRInput.Concat({fund, "x"}).ToArray())
+                    Dim result As String = Text(screen, "lblMatVal")
+                    Assert.NotEmpty(result)
+                    screen = SaveCloseAndOpen("GNR " & fund)
+                    Assert.Equal("FrmGNR", screen.GetType().Name)
+                    Assert.True(QuoteProgram.Find(Of RadioButton)(screen, fund).Checked, fund)
+                    Assert.Equal(result, Text(screen, "lblMatVal"))
+                    Assert.Empty(QuoteProgram.Dialogs)
+                Next
+            End Sub)
+    End Sub
+
+    ''' <summary>A saved FKP quote opens with its inputs, is calculated again and can be printed.</summary>
+    <Fact>
+    Public Sub FkpQuoteOpensWithItsInputsAndResult()
+        QuoteProgram.Run(
+            Sub()
+                Dim screen = CalculateTests.Calculate(Calculator_Types.FKP, FKPInput)
+                Dim shown As String() = {"cmbFundGrowthGroup", "cmbFundGrowthRate", "lblMatVal"}.Select(Function(n) Text(screen, n)).ToArray()
+                screen = SaveCloseAndOpen("FKP Wiederaufruf")
+                Assert.Equal("FrmFKP", screen.GetType().Name)
+                Assert.Equal(shown, {"cmbFundGrowthGroup", "cmbFundGrowthRate", "lblMatVal"}.Select(Function(n) Text(screen, n)).ToArray())
+                Assert.True(QuoteProgram.Find(Of RadioButton)(screen, "rbAPM").Checked)
+                Assert.True(QuoteProgram.Item("cmdCalculateQuote").Enabled)
+                Assert.True(QuoteProgram.Item("cmdPrintQuote").Enabled)
+                Assert.Empty(QuoteProgram.Dialogs)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A cover whose premium is under the minimum (RLK, non-smoker, 80.000) is raised to the cover the
+    ''' minimum premium buys, and that quote is shown.
+    ''' </summary>
+    <Fact>
+    Public Sub RlkCoverUnderTheMinimumPremiumIsRaisedToIt()
+        QuoteProgram.Run(
+            Sub()
+                Dim screen = CalculateTests.Calculate(Calculator_Types.RLK, "dtPolicyStartDate", CalculateTests.NextMonth, "dtLife1DateOfBirth", "15-03-2000",
+                                                "chkLife1IsNonSmoker", "x", "cmbCalculationBasis", "#0", "cmbPremiumFrequency", "#0", "cmbPolicyTerm", "#10",
+                                                "txtCalculationBasisAmount", "80000", "txtLife1SumAssuredLifeCover", "80000")
+                Assert.True(QuoteProgram.Amount(QuoteProgram.Find(Of Label)(screen, "lblRLKLife1SumAssured")) > 80000D)
+                Assert.Equal("7,50 €", Text(screen, "lblRLKRegularPremium"))
+            End Sub)
+    End Sub
+
+End Class
