@@ -50,16 +50,17 @@ Public Class QuoteJobTests
     ''' </summary>
     <Fact>
     Public Sub InputChangeSetsTheStartCommissionAndTheSameInputGivesTheSameResult()
-        For Each product In {New With {.Id = Calculator_Types.BUS, .Input = CalculateTests.BUSInput, .Field = "txtCalculationBasisAmount", .Value = "1000", .Result = "lblPremiumValue"},
-                             New With {.Id = Calculator_Types.GFV, .Input = CalculateTests.GFVInput, .Field = "txtCalculationBasisAmount", .Value = "1000", .Result = "lblPremiumValue"},
-                             New With {.Id = Calculator_Types.RLO, .Input = CalculateTests.RLSInput, .Field = "txtLife1SumAssuredLifeCover", .Value = "100000", .Result = "lblRLORegularPremium"},
-                             New With {.Id = Calculator_Types.FKP, .Input = FKPInput, .Field = "txtSinglePremium", .Value = "20000", .Result = "lblMatVal"},
+        For Each product In {New With {.Id = Calculator_Types.BUS, .Input = CalculateTests.BUSInput, .Field = "txtCalculationBasisAmount", .Value = "1000", .Change = "1500", .Result = "lblPremiumValue"},
+                             New With {.Id = Calculator_Types.GFV, .Input = CalculateTests.GFVInput, .Field = "txtCalculationBasisAmount", .Value = "1000", .Change = "1500", .Result = "lblPremiumValue"},
+                             New With {.Id = Calculator_Types.RLO, .Input = CalculateTests.RLSInput, .Field = "txtLife1SumAssuredLifeCover", .Value = "100000", .Change = "150000", .Result = "lblRLORegularPremium"},
+                             New With {.Id = Calculator_Types.GNR, .Input = GNRInput, .Field = "cmbGender", .Value = "#0", .Change = "#1", .Result = "lblMatVal"},
+                             New With {.Id = Calculator_Types.FKP, .Input = FKPInput, .Field = "txtSinglePremium", .Value = "20000", .Change = "25000", .Result = "lblMatVal"},
                              New With {.Id = Calculator_Types.GNB_DV, .Input = {"dtPolicyStartDate", CalculateTests.NextMonth, "dtDateOfBirth", "15-03-1980", "cmbGender", "#0",
                                                 "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "100", "cmbPremiumFrequency", "#0",
-                                                "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "cmbFundGrowthRate", "#0"}, .Field = "txtCalculationBasisAmount", .Value = "100", .Result = "lblMatVal"},
+                                                "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "cmbFundGrowthRate", "#0"}, .Field = "txtCalculationBasisAmount", .Value = "100", .Change = "150", .Result = "lblMatVal"},
                              New With {.Id = Calculator_Types.GNP, .Input = {"dtPolicyStartDate", CalculateTests.NextMonth, "dtDateofBirth", "15-03-1980", "cmbGender", "#0",
                                                 "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "100", "cmbPremiumFrequency", "#0",
-                                                "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "rbFENTATIA", "x", "cmbFundGrowthRate", "#0"}, .Field = "txtCalculationBasisAmount", .Value = "100", .Result = "lblMatVal"}}
+                                                "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "rbFENTATIA", "x", "cmbFundGrowthRate", "#0"}, .Field = "txtCalculationBasisAmount", .Value = "100", .Change = "150", .Result = "lblMatVal"}}
             QuoteProgram.Run(
                 Sub()
                     Dim screen = CalculateTests.Calculate(product.Id, product.Input)
@@ -68,7 +69,7 @@ Public Class QuoteJobTests
                     QuoteProgram.MenuClick("mnuBrokerCommissionKP")
                     QuoteProgram.Calculate()
                     Assert.NotEmpty(Text(screen, product.Result))
-                    QuoteProgram.Enter(screen, product.Field, "2" & product.Value)
+                    QuoteProgram.Enter(screen, product.Field, product.Change)
                     Assert.True(Checked("mnuBrokerCommissionVP"), product.Id.ToString())
                     Assert.False(Checked("mnuBrokerCommissionKP"))
                     QuoteProgram.Enter(screen, product.Field, product.Value)

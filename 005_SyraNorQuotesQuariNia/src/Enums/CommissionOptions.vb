@@ -95,7 +95,6 @@ Namespace Enums
 		Surrender5 = 81
 		Surrender6 = 82
 		SyraNor_Sparkasse_Vertriebsmanager_und_Hauptberufliche_Berater = 83
-		Unassigned = 84
 		V3X4 = 85
 		V4X4 = 86
 		V5X6 = 87

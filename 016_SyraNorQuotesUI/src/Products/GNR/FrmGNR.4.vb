@@ -262,7 +262,7 @@ Namespace Products.GNR
                 ' told the output was cleared in either case.
                 If SSTab1.TabPages.Contains(_SSTab1_TabPage3) Then
                     If resetBrokerCommission Then
-                        MainForm.BrokerCommissionSelect(CommissionOptions.Unassigned, Nothing)
+                        MainForm.BrokerCommissionSelect(CommissionOptions.VP, Nothing)
                     End If
 
                     lblMatVal.Text = String.Empty
