@@ -123,7 +123,7 @@ Public Class QuoteJobTests
             End Sub)
     End Sub
 
-    ''' <summary>A saved FKP quote opens with its inputs, is calculated again and can be printed.</summary>
+    ''' <summary>A saved FKP quote opens with its inputs, is calculated again, can be printed and takes edits.</summary>
     <Fact>
     Public Sub FkpQuoteOpensWithItsInputsAndResult()
         QuoteProgram.Run(
@@ -137,6 +137,9 @@ Public Class QuoteJobTests
                 Assert.True(QuoteProgram.Item("cmdCalculateQuote").Enabled)
                 Assert.True(QuoteProgram.Item("cmdPrintQuote").Enabled)
                 Assert.Empty(QuoteProgram.Dialogs)
+                ' The opened screen takes edits again: without a birth date it cannot be calculated.
+                QuoteProgram.Enter(screen, "dtDateofBirth", "")
+                Assert.False(QuoteProgram.Item("cmdCalculateQuote").Enabled)
             End Sub)
     End Sub
 
