@@ -46,9 +46,6 @@ Namespace Enums
 		BONUS30A30B40 = 28
 		BROKER_COMMISSION_NB = 29
 		Broker = 30
-		Commission1 = 31
-		Commission_KBP = 32
-		[Default] = 33
 		FLAT05PCT = 34
 		FLAT075PCT = 35
 		FLAT1PCT = 36
@@ -77,7 +74,6 @@ Namespace Enums
 		Nil = 59
 		NoCommission = 60
 		NoCommissions = 61
-		NoSelection = 62
 		NoUplift = 63
 		NonSelected = 64
 		None = 0
@@ -99,7 +95,6 @@ Namespace Enums
 		Surrender5 = 81
 		Surrender6 = 82
 		SyraNor_Sparkasse_Vertriebsmanager_und_Hauptberufliche_Berater = 83
-		Unassigned = 84
 		V3X4 = 85
 		V4X4 = 86
 		V5X6 = 87
@@ -128,6 +123,7 @@ Namespace Enums
 		Commission_SAB = SAB
 		GIRTrailerCommissionOption = Trailer
 		Plan = VP
+		Commission_KBP = Trailer
 	End Enum
 	
 End Namespace
