@@ -507,9 +507,7 @@ Partial Friend Class MDIMain
             tCloseOk = _currentQuoteController.CloseQuoteForm()
         End If
 
-        If (tCloseOk) Then
-            MyBase.Dispose()
-        Else
+        If (Not tCloseOk) Then
             eventArgs.Cancel = True
         End If
     End Sub

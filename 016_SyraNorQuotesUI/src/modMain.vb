@@ -142,7 +142,8 @@ Module modMain
 
         'Add PDF files if version number has changed or no files present in the Common area
         WebUtils.Portal = Portal
-        WebUtils.LocalDirectory = LocalDirectory
+        ' A full path: under Mono (MONO_IOMAP) the "\" joins of WebUtils name a file only in a full path.
+        WebUtils.LocalDirectory = Path.GetFullPath(LocalDirectory)
 
         If Convert.ToInt32(ConfigurationManager.AppSettings("UseProxy")) = 1 Then
             WebUtils.UseProxy = True

@@ -16,6 +16,7 @@ INSERT INTO GIR_Cobes VALUES ('KP', 1, 0, 1, 'VAK6'), ('KP', 0, 0, 1, 'VCK6');
 -- 004: yearly income as a share of the benefit base by age at income start: 0.005 + 0.0005 * Age.
 CREATE TABLE GIR_WithdrawalRates (Age LONG, Rate DOUBLE);
 INSERT INTO GIR_WithdrawalRates WITH RECURSIVE r(Age) AS (SELECT 0 UNION ALL SELECT Age + 1 FROM r WHERE Age < 120) SELECT Age, round(0.005 + 0.0005 * Age, 6) FROM r;
--- 004: funds of product version 1 (charges a year, as fractions).
+-- 004: funds of product version 1 (charges a year, as fractions), in the order the GIR screen lists them: a quote's fund
+-- is its position in this list.
 CREATE TABLE GIR_Funds (Id LONG, Name VARCHAR(50), [index] LONG, ManagementFee DOUBLE, TrailerManagementFee DOUBLE, UnitCharge DOUBLE, TrailerUnitCharge DOUBLE, Code VARCHAR(10), VersionNo DOUBLE);
-INSERT INTO GIR_Funds VALUES (1, 'GIR Fonds Balance', 0, 0.01, 0.006, 0.01, 0.01, 'GIRB', 1), (2, 'GIR Fonds Chance', 1, 0.015, 0.006, 0.012, 0.012, 'GIRC', 1);
+INSERT INTO GIR_Funds VALUES (1, 'GIR Chance', 0, 0.01, 0.006, 0.01, 0.01, 'GIRC', 1), (2, 'GIR ausgewogen', 1, 0.015, 0.006, 0.012, 0.012, 'GIRB', 1), (3, 'GIR defensiv', 2, 0.008, 0.006, 0.008, 0.008, 'GIRD', 1);
