@@ -507,9 +507,7 @@ Partial Friend Class MDIMain
             tCloseOk = _currentQuoteController.CloseQuoteForm()
         End If
 
-        If (Not tCloseOk) Then
-            eventArgs.Cancel = True
-        End If
+        eventArgs.Cancel = Not tCloseOk
     End Sub
 
     Private Sub documentItem_Click(sender As Object, e As EventArgs) Handles _
