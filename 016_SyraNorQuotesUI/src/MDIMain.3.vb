@@ -507,11 +507,7 @@ Partial Friend Class MDIMain
             tCloseOk = _currentQuoteController.CloseQuoteForm()
         End If
 
-        If (tCloseOk) Then
-            MyBase.Dispose()
-        Else
-            eventArgs.Cancel = True
-        End If
+        eventArgs.Cancel = Not tCloseOk
     End Sub
 
     Private Sub documentItem_Click(sender As Object, e As EventArgs) Handles _
