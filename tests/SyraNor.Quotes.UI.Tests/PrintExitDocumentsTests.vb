@@ -30,8 +30,8 @@ Public Class PrintExitDocumentsTests
     End Sub
 
     ''' <summary>
-    ''' Quote, Exit and Yes close a main window of the program, with no quote and with a quote open,
-    ''' so that its message loop ends: a second window is used, as the one of the other tests stays.
+    ''' Quote, Exit and Yes close a main window of the program and its screens without an error, with
+    ''' no quote and with a quote open: a second window is used, as the one of the other tests stays.
     ''' </summary>
     <Fact>
     Public Sub ExitClosesTheMainWindowWithAndWithoutAQuote()
