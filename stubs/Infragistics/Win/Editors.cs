@@ -173,11 +173,7 @@ namespace Infragistics.Win.UltraWinEditors
                     lastValue = value;
                     return;
                 }
-                if (DataSource != null)
-                {
-                    if (value == null) SelectedIndex = -1;
-                    else SelectedValue = value;
-                }
+                if (DataSource != null) SelectValue(value);
                 else
                 {
                     int index = value == null ? -1 : items.IndexOf(value);
@@ -204,6 +200,23 @@ namespace Infragistics.Win.UltraWinEditors
             {
                 SelectedIndex = value == null ? -1 : base.Items.IndexOf(value);
             }
+        }
+
+        /// <summary>Selects the bound item of the value: by the value member, or the item equal to the value where the list has none.</summary>
+        private void SelectValue(object value)
+        {
+            if (value == null) SelectedIndex = -1;
+            else if (string.IsNullOrEmpty(ValueMember)) SelectedIndex = base.Items.IndexOf(value);
+            else SelectedValue = value;
+        }
+
+        /// <summary>
+        /// A bound editor with no item chosen takes none on its own (and raises no ValueChanged) when its list gets
+        /// items; connecting to its list shows the list's current item.
+        /// </summary>
+        protected override bool AllowSelection
+        {
+            get { return base.AllowSelection && (connecting || base.SelectedIndex >= 0); }
         }
 
         protected override void OnSelectedIndexChanged(EventArgs e)
@@ -235,8 +248,7 @@ namespace Infragistics.Win.UltraWinEditors
                 if (hasPending && DataManager != null)
                 {
                     hasPending = false;
-                    if (pendingValue == null) SelectedIndex = -1;
-                    else SelectedValue = pendingValue;
+                    SelectValue(pendingValue);
                 }
             }
             finally
