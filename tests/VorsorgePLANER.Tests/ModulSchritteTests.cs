@@ -1,14 +1,21 @@
 using System;
 using System.Drawing;
+using System.IO;
 using System.Reflection;
 using System.Windows.Forms;
 using Common_Base.Config;
 using Common_Base.Config.Entities.Types;
+using Common_UI.ApplicationFrames.Rechentools;
+using Common_UI.Components.Input;
+using DrateMex.VALNENOCustom;
+using EvnoTo.VALNENO.Model.Szenariodaten;
+using Infragistics.Win.UltraWinGrid;
+using iTextSharp.text.pdf;
 using Xunit;
 
 namespace VorsorgePLANER.Tests
 {
-    /// <summary>The steps of each module, as a user sees and clicks them in the navigation on the left.</summary>
+    /// <summary>The steps of each module as a user sees and clicks them in the navigation on the left, and screens the program opens from them.</summary>
     [Collection("Programm")]
     public class ModulSchritteTests
     {
@@ -75,6 +82,118 @@ namespace VorsorgePLANER.Tests
         {
             typeof(Control).GetMethod("OnClick", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(knopf, new object[] { EventArgs.Empty });
             System.Windows.Forms.Application.DoEvents();
+        }
+
+        /// <summary>In the employer module's employee list, "Neu" adds a row that is filled in by hand and kept on OK.</summary>
+        [Fact]
+        public void AnEmployeeAddedByHandToTheEmployerModulesListIsKept()
+        {
+            new ProgrammTests(programm).EachModuleStartsOnItsFirstScreenWithItsNavigation("VALNENO");
+            MitarbeitergruppeVALBEREL gruppe = new MitarbeitergruppeVALBEREL();
+            int zeilen = -1;
+            Exception fehler = null;
+            using (MitarbeiterListeVALBEREL liste = new MitarbeiterListeVALBEREL(gruppe, gruppe.getMitarbeiter()))
+            {
+                // The list is a modal dialog, as the group's settings open it; it is worked while it is shown.
+                liste.Shown += delegate
+                {
+                    try
+                    {
+                        // The user first clicks into the grid's blank line for a new row, then adds two employees by "Neu".
+                        UltraGrid tabelle = (UltraGrid)Feld(liste, "mainGrid1");
+                        DataGridView ansicht = tabelle;
+                        ansicht.CurrentCell = ansicht.Rows[ansicht.NewRowIndex].Cells[2];
+                        ((Button)Feld(liste, "btnNeu")).PerformClick();
+                        ((Button)Feld(liste, "btnNeu")).PerformClick();
+                        zeilen = tabelle.Rows.Count;
+                        tabelle.Rows[1].Cells["Name"].Value = "Muster";
+                        ((Button)Feld(liste, "btnOk")).PerformClick();
+                    }
+                    catch (Exception e)
+                    {
+                        fehler = e;
+                        liste.Close();
+                    }
+                };
+                liste.ShowDialog();
+            }
+            Assert.Null(fehler);
+            Assert.Equal(2, zeilen);
+            Assert.Equal(2, gruppe.getMitarbeiter().size());
+            Assert.Equal("Muster", gruppe.getMitarbeiter().get(1).getName());
+        }
+
+        /// <summary>
+        /// The compound-interest calculator's PDF carries the results table, also when its "Ergebnis" tab, which shows
+        /// the table, was not opened: ten years, the last with the capital compounded over ten years.
+        /// </summary>
+        [Fact]
+        public void TheCompoundInterestPdfCarriesTheResultsTable()
+        {
+            string datei = Path.Combine(programm.Daten, "Zinseszins.pdf");
+            string letzteZeile = null;
+            Exception fehler = null;
+            using (ZinsesZins rechner = new ZinsesZins())
+            {
+                rechner.Shown += delegate
+                {
+                    try
+                    {
+                        ((CurrencyInput)Feld(rechner, "neKapital")).Value = 10000m;
+                        ((PercentageInput)Feld(rechner, "neZins")).Value = 0.05m;
+                        ((IntegerInput)Feld(rechner, "nelaufzeit")).Value = 10;
+                        Aufruf(rechner, "nelaufzeit_Validated", rechner, EventArgs.Empty);
+                        UltraGrid ergebnis = (UltraGrid)Feld(rechner, "ultraGrid1");
+                        Assert.False(ergebnis.Visible);
+                        letzteZeile = ergebnis.Rows[9].Cells["Endkapital"].Text;
+                        // What "PDF Erstellen" writes to the file the user picks.
+                        Infragistics.Documents.Report.Report bericht = new Infragistics.Documents.Report.Report();
+                        Aufruf(rechner, "createReportPDF", bericht);
+                        bericht.Publish(datei, Infragistics.Documents.Report.FileFormat.PDF);
+                    }
+                    catch (Exception e)
+                    {
+                        fehler = e;
+                    }
+                    rechner.Close();
+                };
+                rechner.ShowDialog();
+            }
+            Assert.Null(fehler);
+            Assert.Contains((10000m * (decimal)Math.Pow(1.05, 10)).ToString("N2"), letzteZeile);
+            PdfReader pdf = new PdfReader(datei);
+            try
+            {
+                string inhalt = "";
+                for (int seite = 1; seite <= pdf.NumberOfPages; seite++)
+                {
+                    inhalt += System.Text.Encoding.GetEncoding(1252).GetString(pdf.GetPageContent(seite));
+                }
+                Assert.Contains("(Endkapital)", inhalt);
+                Assert.Contains("(" + letzteZeile + ")", inhalt);
+            }
+            finally
+            {
+                pdf.Close();
+            }
+        }
+
+        private static void Aufruf(object objekt, string name, params object[] argumente)
+        {
+            objekt.GetType().GetMethod(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).Invoke(objekt, argumente);
+        }
+
+        private static object Feld(object objekt, string name)
+        {
+            for (Type typ = objekt.GetType(); typ != null; typ = typ.BaseType)
+            {
+                FieldInfo feld = typ.GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public | BindingFlags.DeclaredOnly);
+                if (feld != null)
+                {
+                    return feld.GetValue(objekt);
+                }
+            }
+            throw new MissingFieldException(objekt.GetType().Name, name);
         }
 
         /// <summary>The innermost visible control under a point of the screen, where a mouse click would land.</summary>
