@@ -1,0 +1,186 @@
+using System;
+using System.Collections.Generic;
+using System.Data;
+using System.IO;
+using System.Reflection;
+using System.Windows.Forms;
+using Common_Base.Application;
+using Common_Base.Config;
+using Common_Base.Config.Entities.Types;
+using Common_Base_Calc.Types.Enums;
+using Common_Core.ApplicationContext;
+using Common_Core.Model.Kundendaten;
+using EvraRia.Util;
+using Infragistics.Win.UltraWinEditors;
+using SyraNor.Quotes.QuariNia.Contacts;
+using Xunit;
+
+namespace VorsorgePLANER.Tests
+{
+    /// <summary>
+    /// Modules of the program run as a user runs them behind the licence check, with the shipped
+    /// configuration: a new customer, "Weiter" through the module's steps, the entries of the
+    /// steps, and the report of its evaluation. Dialogs the program opens are taken in and closed.
+    /// </summary>
+    [Collection("Programm")]
+    public class ModulBerichtTests : IDisposable
+    {
+        private readonly ProgrammFixture programm;
+        private readonly List<Form> dialoge = new List<Form>();
+        private readonly List<string> dokumente = new List<string>();
+        private readonly System.Globalization.CultureInfo kultur = System.Threading.Thread.CurrentThread.CurrentCulture;
+
+        public ModulBerichtTests(ProgrammFixture programm)
+        {
+            this.programm = programm;
+            // The culture of the program's users, in which the quote engines read their dates.
+            System.Threading.Thread.CurrentThread.CurrentCulture = new System.Globalization.CultureInfo("de-DE");
+            System.Windows.Forms.Application.Idle += SchliesseDialoge;
+            // The build puts the report templates into the program's data folder, which the
+            // fixture moves to a temporary folder.
+            string vorlagen = ConfigManager.getInstance().getApplicationSettings().getCommonPathTemplates();
+            Directory.CreateDirectory(vorlagen);
+            foreach (string vorlage in Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "025_CommonPrint", "data", "CommonApplicationData", "Templates")))
+            {
+                File.Copy(vorlage, vorlagen + Path.GetFileName(vorlage), true);
+            }
+        }
+
+        public void Dispose()
+        {
+            System.Windows.Forms.Application.Idle -= SchliesseDialoge;
+            System.Threading.Thread.CurrentThread.CurrentCulture = kultur;
+            // The next test opens its module for a new customer.
+            programm.Controller.SetDataChanged(false);
+            ((IAppContextData)AppContextProvider.getApplicationContext()).setKunde(null);
+        }
+
+        /// <summary>Takes the text of each document window and closes each dialog.</summary>
+        private void SchliesseDialoge(object sender, EventArgs e)
+        {
+            foreach (Form dialog in new List<Form>(EnumerableForms()))
+            {
+                if (dialog.Modal && dialog != (Form)programm.View)
+                {
+                    if (!dialoge.Contains(dialog))
+                    {
+                        dialoge.Add(dialog);
+                        object ansicht = Feld(dialog, "dokumentenAnsicht1", false);
+                        if (ansicht != null)
+                        {
+                            dokumente.Add(((Control)Feld(ansicht, "textControl1")).Text);
+                        }
+                    }
+                    dialog.DialogResult = DialogResult.Cancel;
+                }
+            }
+        }
+
+        private static IEnumerable<Form> EnumerableForms()
+        {
+            foreach (Form form in System.Windows.Forms.Application.OpenForms)
+            {
+                yield return form;
+            }
+        }
+
+        /// <summary>
+        /// BAVCheck opens on the scenario class its DrateMex screens and report are written for: each
+        /// step opens, and the report shows the basic pension's gross growth of its quote.
+        /// </summary>
+        [Fact]
+        public void BavCheckStepsOpenOnTheModulesScenario()
+        {
+            Kunde kunde = Starte("BAVCheck");
+            Assert.IsType<EvnoTo.Model.SzenarioDaten.BAVCheck.BrabeTo>(kunde.getSzenario());
+            Weiter("Tool_UI.BAVCheck.ApplicationControls.Einkommen");
+            Weiter("DrateMex.BAVCheckCustom.Vorgaben");
+            Weiter("Tool_UI.BAVCheck.ApplicationControls.AnlageWuensche");
+            Weiter("DrateMex.BAVCheckCustom.Schichtenvergleich");
+            Weiter("DrateMex.BAVCheckCustom.Produktempfehlung");
+            Weiter("DrateMex.BAVCheckCustom.Empfehlung");
+            Weiter("DrateMex.BAVCheckCustom.Auswertung");
+            string bericht = Analyse();
+            Assert.True(EvnoTo.Util.VeryDirtyNotThreadSaveStuff.GnrBruttoRenten[3] > 0);
+            Assert.Contains("BruttorenteBasisrenteBruttowertentwicklung4:\t" + EvnoTo.Util.VeryDirtyNotThreadSaveStuff.GnrBruttoRenten[3].ToString("C2"), bericht);
+        }
+
+        /// <summary>A new customer in the module: employed, born 1980, 4,000 a month.</summary>
+        private Kunde Starte(string id)
+        {
+            programm.Controller.SetDataChanged(false);
+            programm.View.getApplicationNavigationControl().IsInProgress = false;
+            ((IAppContextData)AppContextProvider.getApplicationContext()).setKunde(null);
+            programm.Controller.applicationStarted(false, ConfigManager.getInstance().getApplicationDefinition().getProgrammModul(id));
+            System.Windows.Forms.Application.DoEvents();
+            Kunde kunde = ((IAppContextData)AppContextProvider.getApplicationContext()).getKunde();
+            kunde.getInteressent().setName("Muster");
+            kunde.getInteressent().setVorname("Erika");
+            kunde.getInteressent().setGeburtsdatum(new DateTimeJN(1980, 5, 17));
+            kunde.getInteressent().setBerufsgruppe(Berufsgruppe.ANGESTELLTE);
+            kunde.getInteressent().getEinnahmen().setBruttoMonatsGehalt(4000m, 12m);
+            System.Windows.Forms.Application.DoEvents();
+            return kunde;
+        }
+
+        private Control Maske
+        {
+            get { return (Control)programm.Controller.getAktuellesControl(); }
+        }
+
+        /// <summary>"Weiter" in the navigation, while it is enabled; gives the next step's screen.</summary>
+        private Control Weiter(string naechsterSchritt)
+        {
+            object navigation = programm.View.getApplicationNavigationControl();
+            Control weiter = (Control)Feld(navigation, "btnWeiter");
+            Assert.True(weiter.Enabled, Maske.GetType().Name + ": Weiter");
+            Klicke(navigation, "btnWeiter");
+            Assert.Equal(naechsterSchritt, Maske.GetType().FullName);
+            return Maske;
+        }
+
+        /// <summary>"Analyse anzeigen" on the evaluation: the text of the document it shows.</summary>
+        private string Analyse()
+        {
+            int vorher = dokumente.Count;
+            Klicke(Maske, "btnDokumentAnsicht");
+            Assert.Equal(vorher + 1, dokumente.Count);
+            return dokumente[vorher];
+        }
+
+        private static void Klicke(object maske, string knopf)
+        {
+            maske.GetType().GetMethod(knopf + "_Click", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(maske, new object[] { Feld(maske, knopf), EventArgs.Empty });
+            System.Windows.Forms.Application.DoEvents();
+        }
+
+        private static void Eingabe(object feld, decimal wert)
+        {
+            feld.GetType().GetProperty("Value", typeof(decimal)).SetValue(feld, wert);
+            typeof(Control).GetMethod("OnValidated", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(feld, new object[] { EventArgs.Empty });
+            System.Windows.Forms.Application.DoEvents();
+        }
+
+        private static decimal Betrag(object feld)
+        {
+            return Convert.ToDecimal(feld.GetType().GetProperty("Value", typeof(decimal)).GetValue(feld));
+        }
+
+        private static object Feld(object objekt, string name, bool muss = true)
+        {
+            for (Type typ = objekt.GetType(); typ != null; typ = typ.BaseType)
+            {
+                FieldInfo feld = typ.GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public | BindingFlags.DeclaredOnly);
+                if (feld != null)
+                {
+                    return feld.GetValue(objekt);
+                }
+            }
+            if (muss)
+            {
+                throw new MissingFieldException(objekt.GetType().Name, name);
+            }
+            return null;
+        }
+    }
+}
