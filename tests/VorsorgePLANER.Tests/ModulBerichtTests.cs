@@ -105,6 +105,39 @@ namespace VorsorgePLANER.Tests
             Assert.Contains("BruttorenteBasisrenteBruttowertentwicklung4:\t" + EvnoTo.Util.VeryDirtyNotThreadSaveStuff.GnrBruttoRenten[3].ToString("C2"), bericht);
         }
 
+        /// <summary>
+        /// BAVGR2's recommendation step takes the route and the conversion of each proposal, which
+        /// the bAV benefits step calculates: 100 a month of gross salary into a direct insurance.
+        /// The customer with the applicant of the offer is saved and read back.
+        /// </summary>
+        [Fact]
+        public void Bavgr2RecommendationGivesTheRouteAndContributionOfTheBenefits()
+        {
+            Kunde kunde = Starte("BAVGR2");
+            Weiter("Tool_UI.BAVGR2.ApplicationControls.Einkommen");
+            object empfehlung = Feld(Weiter("Tool_UI.BAVGR2.ApplicationControls.Empfehlung"), "ucEmpfehlungVI");
+            ((UltraComboEditor)Feld(empfehlung, "cbBAVWeg")).Value = Rententyp.Direktversicherung;
+            object vorschlag = Feld(empfehlung, "ucVorschlag1");
+            ((UltraComboEditor)Feld(vorschlag, "cbEntgeldumwandlung")).Value = Beitragsvorgabe.BRUTTOUMWANDLUNG;
+            Eingabe(Feld(vorschlag, "neEntgeltumwandlungVorgegeben"), 100m);
+
+            object leistungen = Feld(Weiter("DrateMex.BAVGRCustom.bAVLeistungen"), "uCbAVLeistungenVI");
+            Assert.Equal(ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege().getProduktDefaultName(Rententyp.Direktversicherung),
+                ((Control)Feld(Feld(leistungen, "uCbAVLeistungenVorgaben1"), "lblRententyp")).Text);
+            object vorschlag1 = Feld(leistungen, "uCbAVLeistungenVorschlag1");
+            Assert.Equal(100m, Betrag(Feld(vorschlag1, "naBAVBeitrag")));
+            Assert.InRange(Betrag(Feld(vorschlag1, "naNettoaufwand")), 1m, 99m);
+            Assert.True(Betrag(Feld(vorschlag1, "naGarantieRente")) > 0);
+
+            Control auswertung = Weiter("DrateMex.BAVGRCustom.Auswertung");
+            Assert.True(((Control)Feld(auswertung, "cmdAngebotErstellenVI")).Enabled);
+            Klicke(auswertung, "cmdAngebotErstellenVI");
+            programm.Controller.GetType().GetMethod("szenarioSpeichern", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(programm.Controller, new object[] { kunde });
+            EvnoTo.Model.SzenarioDaten.BAVGR.BAVGRSzenarioCL gelesen = (EvnoTo.Model.SzenarioDaten.BAVGR.BAVGRSzenarioCL)Kundenverwaltung.getInstance().ladeSzenario(kunde, kunde.getSzenarioInformationen());
+            Assert.Equal(Rententyp.Direktversicherung, gelesen.getPersonBAVGR(VIPA.VI).getAusgewaehlterWeg1());
+            Assert.Equal("Muster", gelesen.getPersonBAVGRCL(VIPA.VI).getAntragsteller().getName());
+        }
+
         /// <summary>A new customer in the module: employed, born 1980, 4,000 a month.</summary>
         private Kunde Starte(string id)
         {

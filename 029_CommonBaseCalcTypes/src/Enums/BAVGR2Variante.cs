@@ -5,7 +5,7 @@ namespace Common_Base_Calc.Types.Enums
     /// </summary>
     public enum BAVGR2Variante
     {
-        ENTGELTUMWANDLUNG_SPLIT1 = 0,
+        ENTGELTUMWANDLUNG_SPLIT1 = 11,
         ZA = 1,
         KOMBI_420g_XXX = 2,
         VL = 3,
@@ -16,7 +16,7 @@ namespace Common_Base_Calc.Types.Enums
         Variante3 = 8,
         ARBEITGEBER_FINANZIERT = 9,
         BAV1_N1 = 10,
-        EMPFEHLUNG = 11,
+        EMPFEHLUNG = 0,
         ENTGELTUMWANDLUNG = 12,
         ENTGELTUMWANDLUNG_EZLO = 13,
         ENTGELTUMWANDLUNG_NETTO = 14,

@@ -76,6 +76,12 @@ namespace EvnoTo.Model.SzenarioDaten.BAVGR
             personBAVGRCLVI.setDefaults(BAVGR2Variante.Weg1);
         }
 
+        public override void initKunde()
+        {
+            base.initKunde();
+            personBAVGRCLVI.setKunde(getKunde());
+        }
+
         protected override void initKundePA()
         {
             base.initKundePA();
@@ -90,6 +96,7 @@ namespace EvnoTo.Model.SzenarioDaten.BAVGR
 
                     personBAVGRCLPA.setAnzahlVorschlaege(3);
                     personBAVGRCLPA.setDefaults(BAVGR2Variante.Weg1);
+                    personBAVGRCLPA.setKunde(getKunde());
                 }
             }
             else
