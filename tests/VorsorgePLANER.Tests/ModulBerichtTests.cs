@@ -138,6 +138,84 @@ namespace VorsorgePLANER.Tests
             Assert.Equal("Muster", gelesen.getPersonBAVGRCL(VIPA.VI).getAntragsteller().getName());
         }
 
+        /// <summary>
+        /// INVEST with self-chosen funds: the report, in its view and through "Analyse anzeigen",
+        /// names the investor type of the answered questions, as the screens do, and lists the
+        /// chosen fund, as the fund information does.
+        /// </summary>
+        [Fact]
+        public void InvestReportShowsTheInvestorTypeAndFundOfTheChoice()
+        {
+            Kunde kunde = Starte("INVEST");
+            EvnoTo.INVEST.Model.Szenariodaten.INVESTSzenario szenario = (EvnoTo.INVEST.Model.Szenariodaten.INVESTSzenario)kunde.getSzenario();
+            Weiter("DrateMex.INVEST.ApplicationControls.Anlegermentalitaet");
+            Control start = (Control)Feld(Weiter("DrateMex.INVEST.ApplicationControls.Produktauswahl"), "ctrlStartStandalone1");
+            ((RadioButton)Feld(start, "rdbGNR")).Checked = true;
+            ((RadioButton)Feld(start, "rdbEFA")).Checked = true;
+            // The answers of the questions on the investor's attitude: each question's first answer.
+            EvnoTo.INVEST.Model.Szenariodaten.InvestmentFragen fragen = szenario.getInvestmentFragen();
+            foreach (EvnoTo.INVEST.Model.Szenariodaten.FrageAnlegertyp frage in fragen.getFragenkatalogAnlegertypbestimmung().getValues())
+            {
+                fragen.getMyAntworten().put(frage.getFrageID(), frage.getAntworten().get(0).getAntwortID());
+            }
+            Assert.True(fragen.isAlleFragenBeantwortet(false));
+            System.Windows.Forms.Application.DoEvents();
+
+            Weiter("DrateMex.INVEST.ApplicationControls.Investmentwahl");
+            EvnoTo.INVEST.Model.Szenariodaten.InvestmentData daten = szenario.getInvestmentData();
+            EvnoTo.INVEST.Model.Szenariodaten.FendeDor fonds = null;
+            foreach (EvnoTo.INVEST.Model.Szenariodaten.FendeDor vorhanden in daten.getFondsVorhanden())
+            {
+                if (!string.IsNullOrEmpty(vorhanden.getFundCode()))
+                {
+                    fonds = vorhanden;
+                    break;
+                }
+            }
+            daten.addInvestmentFond(fonds.getId(), 1m);
+            Maske.GetType().GetMethod("DataUpdated").Invoke(Maske, null);
+            Weiter("DrateMex.INVEST.ApplicationControls.Ergebnis");
+            Control auswertung = Weiter("DrateMex.INVEST.ApplicationControls.Auswertung");
+
+            string anlegertyp = fragen.getTextAnlegertyp(false, AppContextProvider.getApplicationContext().getBerechnungsdatum());
+            Assert.StartsWith("Sie haben sich", anlegertyp);
+            string ansicht = ((Control)Feld(Feld(auswertung, "dokumentenAnsicht1"), "textControl1")).Text;
+            foreach (string bericht in new[] { ansicht, Analyse() })
+            {
+                Assert.Contains("Anlegertyp:\t" + anlegertyp, bericht);
+                Assert.Contains(fonds.getName() + ": 100 %", bericht);
+            }
+            DataSet informationen = (DataSet)Feld(Feld(auswertung, "ctrlFondsinformationen1"), "dataSet_FendeDors");
+            Assert.Contains(fonds.getName(), Spalte(informationen.Tables["DataTableDataChoosable"], "Name"));
+        }
+
+        private static List<string> Spalte(DataTable tabelle, string spalte)
+        {
+            List<string> werte = new List<string>();
+            foreach (DataRow zeile in tabelle.Rows)
+            {
+                werte.Add(zeile[spalte].ToString());
+            }
+            return werte;
+        }
+
+        /// <summary>
+        /// EBT ends with its evaluation, whose "Analyse anzeigen" shows the module's report with
+        /// the amount to invest entered on its defaults.
+        /// </summary>
+        [Fact]
+        public void EbtEndsWithItsReport()
+        {
+            Starte("EBT");
+            Control vorgaben = Weiter("DrateMex.EBT.ApplicationControls.Vorgaben");
+            Eingabe(Feld(vorgaben, "neAnlagebeitrag"), 50000m);
+            Weiter("DrateMex.EBT.ApplicationControls.Produktwuensche");
+            Weiter("DrateMex.EBT.ApplicationControls.Investment");
+            Weiter("DrateMex.EBT.ApplicationControls.Ergebnis");
+            Weiter("DrateMex.EBT.ApplicationControls.Auswertung");
+            Assert.Contains("Anlagebetrag VI:\t" + FormatJN.EUROWert(50000m), Analyse());
+        }
+
         /// <summary>A new customer in the module: employed, born 1980, 4,000 a month.</summary>
         private Kunde Starte(string id)
         {

@@ -42,7 +42,7 @@ namespace DrateMex.Print
 		{
 			string kennung = isEBT ? "FKP" : versorgungsweg == null ? string.Empty : versorgungsweg is VersorgungsWegBasisrente ? "GNR" : "XRP";
 			DateTimeJN beginn = versorgungsweg != null ? versorgungsweg.getVersicherungsbeginnVI() : AppContextProvider.getApplicationContext().getBerechnungsdatum();
-			bool isAPM = daten.getAPMAnteil() > 0;
+			bool isAPM = daten.getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.APM;
 
 			generator.setTxCTextIfExists("<varAnlegertyp" + kennung + ">", fragen.getTextAnlegertyp(isAPM, beginn));
 			generator.setTxCTextIfExists("<varFENTATIAAnteil" + kennung + ">", (daten.getFENTATIAFondsAnteil() * 100).ToString("N0") + " %");

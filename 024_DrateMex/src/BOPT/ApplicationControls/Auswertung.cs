@@ -131,7 +131,7 @@ namespace DrateMex.BOPT.ApplicationControls {
             PrintSettings.getInstance().setDeckblattVariante(UserConfigManager.getInstance().getCustomSettings().getDeckblatt());
             PrintSettings.getInstance().setGrafikfarbe(UserConfigManager.getInstance().getCustomSettings().getGrafikfarbe());
 
-            this.dokumentenAnsicht1.TextGenerator = new DrateMex.BIO.Print.TXTextGenReportBOPT(null, false);
+            this.TextGenerator = this.dokumentenAnsicht1.TextGenerator = new DrateMex.BIO.Print.TXTextGenReportBOPT(null, false);
             // The document name is the customer's surname and the program name joined by an
             // underscore, for example "Muster_BOPT".
             this.dokumentenAnsicht1.DocumentName = base.Kunde.getInteressent().getName() + "_" + base.Kunde.getAktuellesProgramm().getProgrammName();

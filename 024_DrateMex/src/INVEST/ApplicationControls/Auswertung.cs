@@ -53,10 +53,10 @@ namespace DrateMex.INVEST.ApplicationControls
 
             EvnoTo.INVEST.Model.Szenariodaten.InvestmentData investmentData = ((INVESTSzenario)base.Kunde.getSzenario()).getInvestmentData();
 
-            // The fund is shown only for the total-amount choice and only when the FENTATIA setting is
-            // on. The APM fund also needs the total-amount choice and a non-zero APM share.
-            bool fuerSelectedFondAnzeigen = investmentData.getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.EFA && investmentData.isFENTATIAVorgabe();
-            bool apmFondAnzeigen = investmentData.getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.EFA && investmentData.getAPMAnteil() != 0;
+            // With APM the overview documents stand for the funds: FENTATIA's when the FENTATIA
+            // setting is on, APM's with a non-zero APM share. Self-chosen funds are listed singly.
+            bool fuerSelectedFondAnzeigen = investmentData.getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.APM && investmentData.isFENTATIAVorgabe();
+            bool apmFondAnzeigen = investmentData.getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.APM && investmentData.getAPMAnteil() != 0;
             // An empty new InvestmentData is passed as the second data set, so nothing is compared
             // against it.
             ctrlFondsinformationen1.setData(true, investmentData, new EvnoTo.INVEST.Model.Szenariodaten.InvestmentData(), apmFondAnzeigen, fuerSelectedFondAnzeigen, false, false, false, false, false, false, false);
@@ -82,7 +82,7 @@ namespace DrateMex.INVEST.ApplicationControls
             PrintSettings.getInstance().setDeckblattVariante(UserConfigManager.getInstance().getCustomSettings().getDeckblatt());
             PrintSettings.getInstance().setGrafikfarbe(UserConfigManager.getInstance().getCustomSettings().getGrafikfarbe());
 
-            dokumentenAnsicht1.TextGenerator = this.getTXTextGenReport();
+            TextGenerator = dokumentenAnsicht1.TextGenerator = this.getTXTextGenReport();
             // Document name is the prospect's name, then "_", then the programme name. For
             // example, name "Meier" and programme "Invest" give "Meier_Invest".
             dokumentenAnsicht1.DocumentName = Kunde.getInteressent().getName() + "_" + Kunde.getAktuellesProgramm().getProgrammName();

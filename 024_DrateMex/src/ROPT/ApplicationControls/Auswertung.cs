@@ -175,7 +175,7 @@ namespace DrateMex.ROPT.ApplicationControls
             PrintSettings.getInstance().setGrafikfarbe(UserConfigManager.getInstance().getCustomSettings().getGrafikfarbe());
 
 			// Erstelle Report
-            dokumentenAnsicht1.TextGenerator = new BIO.Print.TXTextGenReportROPT(null, false);
+            TextGenerator = dokumentenAnsicht1.TextGenerator = new BIO.Print.TXTextGenReportROPT(null, false);
             // The document name is built from the prospect's surname, an underscore and the
             // current programme name.
             dokumentenAnsicht1.DocumentName = this.Kunde.getInteressent().getName() + "_" + this.Kunde.getAktuellesProgramm().getProgrammName();
