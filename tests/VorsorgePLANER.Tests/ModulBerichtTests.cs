@@ -139,6 +139,48 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
+        /// The contribution optimiser's risk questions offer education and share of desk work, and
+        /// the report of its evaluation, in its view and through "Analyse anzeigen", names the
+        /// chosen ones.
+        /// </summary>
+        [Fact]
+        public void BoptReportNamesTheChosenEducationAndDeskWork()
+        {
+            string schritt = "DrateMex.BOPT.ApplicationControls.";
+            Kunde kunde = Starte("BOPT");
+            Control fragen = Weiter(schritt + "RisikofragenBOPT");
+            EvnoTo.BIO.Model.SzenarioDaten.BIOSzenario szenario = (EvnoTo.BIO.Model.SzenarioDaten.BIOSzenario)kunde.getSzenario();
+            foreach (EvnoTo.BIO.Model.SzenarioDaten.OccupationList.OccupationBU beruf in szenario.getOccupcationList().getOccupationListBU())
+            {
+                if (szenario.getOccupcationList().isBerufsVorhandenGFVSKV(beruf.ZielberufGFVSKV))
+                {
+                    szenario.setBeruf(beruf.Name);
+                    break;
+                }
+            }
+            ((RadioButton)Feld(fragen, "rdbGefaehrlicheHobbysNein")).Checked = true;
+            ((RadioButton)Feld(fragen, "rdbImmobilienbesitzNein")).Checked = true;
+            szenario.getPunkteverteilung().getRisikofragen().setKoerpergroesse(175);
+            szenario.getPunkteverteilung().getRisikofragen().setGewicht(70);
+            UltraComboEditor ausbildung = (UltraComboEditor)Feld(fragen, "cbEducation");
+            UltraComboEditor buero = (UltraComboEditor)Feld(fragen, "cbDeskworkAllocation");
+            Assert.NotEmpty(((BindingSource)ausbildung.DataSource).List);
+            Assert.NotEmpty(((BindingSource)buero.DataSource).List);
+            ausbildung.Value = Contact_Enums.EducationLevels.AlgemeineHochschulreife;
+            buero.Value = Contact_Enums.DeskworkAllocation.Allocation75To100;
+            System.Windows.Forms.Application.DoEvents();
+
+            Weiter(schritt + "Optimierer");
+            Control auswertung = Weiter(schritt + "Auswertung");
+            string ansicht = ((Control)Feld(Feld(auswertung, "dokumentenAnsicht1"), "textControl1")).Text;
+            foreach (string bericht in new[] { ansicht, Analyse() })
+            {
+                Assert.Contains("BildungsBerufsabschluss:\tAllgemeine Hochschulreife", bericht);
+                Assert.Contains("AnteilBuerotaetigkeit:\tüber 75 %", bericht);
+            }
+        }
+
+        /// <summary>
         /// INVEST with self-chosen funds: the report, in its view and through "Analyse anzeigen",
         /// names the investor type of the answered questions, as the screens do, and lists the
         /// chosen fund, as the fund information does.

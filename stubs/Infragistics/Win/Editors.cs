@@ -76,6 +76,7 @@ namespace Infragistics.Win.UltraWinEditors
         private bool connecting;
         private bool hasPending;
         private object pendingValue;
+        private bool setzend;
 
         public event EventHandler ValueChanged;
 
@@ -175,8 +176,16 @@ namespace Infragistics.Win.UltraWinEditors
                 }
                 if (DataSource != null)
                 {
-                    if (value == null) SelectedIndex = -1;
-                    else SelectedValue = value;
+                    setzend = true;
+                    try
+                    {
+                        if (value == null) SelectedIndex = -1;
+                        else SelectedValue = value;
+                    }
+                    finally
+                    {
+                        setzend = false;
+                    }
                 }
                 else
                 {
@@ -209,7 +218,19 @@ namespace Infragistics.Win.UltraWinEditors
         protected override void OnSelectedIndexChanged(EventArgs e)
         {
             base.OnSelectedIndexChanged(e);
+            if (FolgtListe()) return;
             CheckValueChanged();
+        }
+
+        /// <summary>
+        /// A bound list filled before an editable editor is shown moves the Windows Forms combo to
+        /// its current row; the real editor keeps its empty text and raises no ValueChanged for it.
+        /// </summary>
+        private bool FolgtListe()
+        {
+            if (DataSource == null || IsHandleCreated || setzend || base.DropDownStyle == ComboBoxStyle.DropDownList) return false;
+            lastValue = Value;
+            return true;
         }
 
         /// <summary>
@@ -249,6 +270,7 @@ namespace Infragistics.Win.UltraWinEditors
         protected override void OnTextChanged(EventArgs e)
         {
             base.OnTextChanged(e);
+            if (FolgtListe()) return;
             if (base.DropDownStyle != ComboBoxStyle.DropDownList) CheckValueChanged();
         }
 
