@@ -1,0 +1,339 @@
+using System;
+using System.Collections.Generic;
+using System.Data;
+using System.IO;
+using System.Reflection;
+using System.Windows.Forms;
+using Common_Base.Application;
+using Common_Base.Config;
+using Common_Base.Config.Entities.Types;
+using Common_Base_Calc.Types.Enums;
+using Common_Core.ApplicationContext;
+using Common_Core.Model.Kundendaten;
+using EvraRia.Util;
+using Infragistics.Win.UltraWinEditors;
+using SyraNor.Quotes.QuariNia.Contacts;
+using Xunit;
+
+namespace VorsorgePLANER.Tests
+{
+    /// <summary>
+    /// Modules of the program run as a user runs them behind the licence check, with the shipped
+    /// configuration: a new customer, "Weiter" through the module's steps, the entries of the
+    /// steps, and the report of its evaluation. Dialogs the program opens are taken in and closed.
+    /// </summary>
+    [Collection("Programm")]
+    public class ModulBerichtTests : IDisposable
+    {
+        private readonly ProgrammFixture programm;
+        private readonly List<Form> dialoge = new List<Form>();
+        private readonly List<string> dokumente = new List<string>();
+        private readonly System.Globalization.CultureInfo kultur = System.Threading.Thread.CurrentThread.CurrentCulture;
+
+        public ModulBerichtTests(ProgrammFixture programm)
+        {
+            this.programm = programm;
+            // The culture of the program's users, in which the quote engines read their dates.
+            System.Threading.Thread.CurrentThread.CurrentCulture = new System.Globalization.CultureInfo("de-DE");
+            System.Windows.Forms.Application.Idle += SchliesseDialoge;
+            // The build puts the report templates into the program's data folder, which the
+            // fixture moves to a temporary folder.
+            string vorlagen = ConfigManager.getInstance().getApplicationSettings().getCommonPathTemplates();
+            Directory.CreateDirectory(vorlagen);
+            foreach (string vorlage in Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "025_CommonPrint", "data", "CommonApplicationData", "Templates")))
+            {
+                File.Copy(vorlage, vorlagen + Path.GetFileName(vorlage), true);
+            }
+        }
+
+        public void Dispose()
+        {
+            System.Windows.Forms.Application.Idle -= SchliesseDialoge;
+            System.Threading.Thread.CurrentThread.CurrentCulture = kultur;
+            // The next test opens its module for a new customer.
+            programm.Controller.SetDataChanged(false);
+            ((IAppContextData)AppContextProvider.getApplicationContext()).setKunde(null);
+        }
+
+        /// <summary>Takes the text of each document window and closes each dialog.</summary>
+        private void SchliesseDialoge(object sender, EventArgs e)
+        {
+            foreach (Form dialog in new List<Form>(EnumerableForms()))
+            {
+                if (dialog.Modal && dialog != (Form)programm.View)
+                {
+                    if (!dialoge.Contains(dialog))
+                    {
+                        dialoge.Add(dialog);
+                        object ansicht = Feld(dialog, "dokumentenAnsicht1", false);
+                        if (ansicht != null)
+                        {
+                            dokumente.Add(((Control)Feld(ansicht, "textControl1")).Text);
+                        }
+                    }
+                    dialog.DialogResult = DialogResult.Cancel;
+                }
+            }
+        }
+
+        private static IEnumerable<Form> EnumerableForms()
+        {
+            foreach (Form form in System.Windows.Forms.Application.OpenForms)
+            {
+                yield return form;
+            }
+        }
+
+        /// <summary>
+        /// BAVCheck opens on the scenario class its DrateMex screens and report are written for: each
+        /// step opens, and the report shows the basic pension's gross growth of its quote.
+        /// </summary>
+        [Fact]
+        public void BavCheckStepsOpenOnTheModulesScenario()
+        {
+            Kunde kunde = Starte("BAVCheck");
+            Assert.IsType<EvnoTo.Model.SzenarioDaten.BAVCheck.BrabeTo>(kunde.getSzenario());
+            Weiter("Tool_UI.BAVCheck.ApplicationControls.Einkommen");
+            Weiter("DrateMex.BAVCheckCustom.Vorgaben");
+            Weiter("Tool_UI.BAVCheck.ApplicationControls.AnlageWuensche");
+            Weiter("DrateMex.BAVCheckCustom.Schichtenvergleich");
+            Weiter("DrateMex.BAVCheckCustom.Produktempfehlung");
+            Weiter("DrateMex.BAVCheckCustom.Empfehlung");
+            Weiter("DrateMex.BAVCheckCustom.Auswertung");
+            string bericht = Analyse();
+            Assert.True(EvnoTo.Util.VeryDirtyNotThreadSaveStuff.GnrBruttoRenten[3] > 0);
+            Assert.Contains("BruttorenteBasisrenteBruttowertentwicklung4:\t" + EvnoTo.Util.VeryDirtyNotThreadSaveStuff.GnrBruttoRenten[3].ToString("C2"), bericht);
+        }
+
+        /// <summary>
+        /// BAVGR2's recommendation step takes the route and the conversion of each proposal, which
+        /// the bAV benefits step calculates: 100 a month of gross salary into a direct insurance.
+        /// The customer with the applicant of the offer is saved and read back.
+        /// </summary>
+        [Fact]
+        public void Bavgr2RecommendationGivesTheRouteAndContributionOfTheBenefits()
+        {
+            Kunde kunde = Starte("BAVGR2");
+            Weiter("Tool_UI.BAVGR2.ApplicationControls.Einkommen");
+            object empfehlung = Feld(Weiter("Tool_UI.BAVGR2.ApplicationControls.Empfehlung"), "ucEmpfehlungVI");
+            ((UltraComboEditor)Feld(empfehlung, "cbBAVWeg")).Value = Rententyp.Direktversicherung;
+            object vorschlag = Feld(empfehlung, "ucVorschlag1");
+            ((UltraComboEditor)Feld(vorschlag, "cbEntgeldumwandlung")).Value = Beitragsvorgabe.BRUTTOUMWANDLUNG;
+            Eingabe(Feld(vorschlag, "neEntgeltumwandlungVorgegeben"), 100m);
+
+            object leistungen = Feld(Weiter("DrateMex.BAVGRCustom.bAVLeistungen"), "uCbAVLeistungenVI");
+            Assert.Equal(ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege().getProduktDefaultName(Rententyp.Direktversicherung),
+                ((Control)Feld(Feld(leistungen, "uCbAVLeistungenVorgaben1"), "lblRententyp")).Text);
+            object vorschlag1 = Feld(leistungen, "uCbAVLeistungenVorschlag1");
+            Assert.Equal(100m, Betrag(Feld(vorschlag1, "naBAVBeitrag")));
+            Assert.InRange(Betrag(Feld(vorschlag1, "naNettoaufwand")), 1m, 99m);
+            Assert.True(Betrag(Feld(vorschlag1, "naGarantieRente")) > 0);
+
+            Control auswertung = Weiter("DrateMex.BAVGRCustom.Auswertung");
+            Assert.True(((Control)Feld(auswertung, "cmdAngebotErstellenVI")).Enabled);
+            Klicke(auswertung, "cmdAngebotErstellenVI");
+            programm.Controller.GetType().GetMethod("szenarioSpeichern", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(programm.Controller, new object[] { kunde });
+            EvnoTo.Model.SzenarioDaten.BAVGR.BAVGRSzenarioCL gelesen = (EvnoTo.Model.SzenarioDaten.BAVGR.BAVGRSzenarioCL)Kundenverwaltung.getInstance().ladeSzenario(kunde, kunde.getSzenarioInformationen());
+            Assert.Equal(Rententyp.Direktversicherung, gelesen.getPersonBAVGR(VIPA.VI).getAusgewaehlterWeg1());
+            Assert.Equal("Muster", gelesen.getPersonBAVGRCL(VIPA.VI).getAntragsteller().getName());
+        }
+
+        /// <summary>
+        /// The contribution optimiser's risk questions offer education and share of desk work, and
+        /// the report of its evaluation, in its view and through "Analyse anzeigen", names the
+        /// chosen ones.
+        /// </summary>
+        [Fact]
+        public void BoptReportNamesTheChosenEducationAndDeskWork()
+        {
+            string schritt = "DrateMex.BOPT.ApplicationControls.";
+            Kunde kunde = Starte("BOPT");
+            Control fragen = Weiter(schritt + "RisikofragenBOPT");
+            EvnoTo.BIO.Model.SzenarioDaten.BIOSzenario szenario = (EvnoTo.BIO.Model.SzenarioDaten.BIOSzenario)kunde.getSzenario();
+            foreach (EvnoTo.BIO.Model.SzenarioDaten.OccupationList.OccupationBU beruf in szenario.getOccupcationList().getOccupationListBU())
+            {
+                if (szenario.getOccupcationList().isBerufsVorhandenGFVSKV(beruf.ZielberufGFVSKV))
+                {
+                    szenario.setBeruf(beruf.Name);
+                    break;
+                }
+            }
+            ((RadioButton)Feld(fragen, "rdbGefaehrlicheHobbysNein")).Checked = true;
+            ((RadioButton)Feld(fragen, "rdbImmobilienbesitzNein")).Checked = true;
+            szenario.getPunkteverteilung().getRisikofragen().setKoerpergroesse(175);
+            szenario.getPunkteverteilung().getRisikofragen().setGewicht(70);
+            UltraComboEditor ausbildung = (UltraComboEditor)Feld(fragen, "cbEducation");
+            UltraComboEditor buero = (UltraComboEditor)Feld(fragen, "cbDeskworkAllocation");
+            Assert.NotEmpty(((BindingSource)ausbildung.DataSource).List);
+            Assert.NotEmpty(((BindingSource)buero.DataSource).List);
+            ausbildung.Value = Contact_Enums.EducationLevels.AlgemeineHochschulreife;
+            buero.Value = Contact_Enums.DeskworkAllocation.Allocation75To100;
+            System.Windows.Forms.Application.DoEvents();
+
+            Weiter(schritt + "Optimierer");
+            Control auswertung = Weiter(schritt + "Auswertung");
+            string ansicht = ((Control)Feld(Feld(auswertung, "dokumentenAnsicht1"), "textControl1")).Text;
+            foreach (string bericht in new[] { ansicht, Analyse() })
+            {
+                Assert.Contains("BildungsBerufsabschluss:\tAllgemeine Hochschulreife", bericht);
+                Assert.Contains("AnteilBuerotaetigkeit:\tüber 75 %", bericht);
+            }
+        }
+
+        /// <summary>
+        /// INVEST with self-chosen funds: the report, in its view and through "Analyse anzeigen",
+        /// names the investor type of the answered questions, as the screens do, and lists the
+        /// chosen fund, as the fund information does.
+        /// </summary>
+        [Fact]
+        public void InvestReportShowsTheInvestorTypeAndFundOfTheChoice()
+        {
+            Kunde kunde = Starte("INVEST");
+            EvnoTo.INVEST.Model.Szenariodaten.INVESTSzenario szenario = (EvnoTo.INVEST.Model.Szenariodaten.INVESTSzenario)kunde.getSzenario();
+            Weiter("DrateMex.INVEST.ApplicationControls.Anlegermentalitaet");
+            Control start = (Control)Feld(Weiter("DrateMex.INVEST.ApplicationControls.Produktauswahl"), "ctrlStartStandalone1");
+            ((RadioButton)Feld(start, "rdbGNR")).Checked = true;
+            ((RadioButton)Feld(start, "rdbEFA")).Checked = true;
+            // The answers of the questions on the investor's attitude: each question's first answer.
+            EvnoTo.INVEST.Model.Szenariodaten.InvestmentFragen fragen = szenario.getInvestmentFragen();
+            foreach (EvnoTo.INVEST.Model.Szenariodaten.FrageAnlegertyp frage in fragen.getFragenkatalogAnlegertypbestimmung().getValues())
+            {
+                fragen.getMyAntworten().put(frage.getFrageID(), frage.getAntworten().get(0).getAntwortID());
+            }
+            Assert.True(fragen.isAlleFragenBeantwortet(false));
+            System.Windows.Forms.Application.DoEvents();
+
+            Weiter("DrateMex.INVEST.ApplicationControls.Investmentwahl");
+            EvnoTo.INVEST.Model.Szenariodaten.InvestmentData daten = szenario.getInvestmentData();
+            EvnoTo.INVEST.Model.Szenariodaten.FendeDor fonds = null;
+            foreach (EvnoTo.INVEST.Model.Szenariodaten.FendeDor vorhanden in daten.getFondsVorhanden())
+            {
+                if (!string.IsNullOrEmpty(vorhanden.getFundCode()))
+                {
+                    fonds = vorhanden;
+                    break;
+                }
+            }
+            daten.addInvestmentFond(fonds.getId(), 1m);
+            Maske.GetType().GetMethod("DataUpdated").Invoke(Maske, null);
+            Weiter("DrateMex.INVEST.ApplicationControls.Ergebnis");
+            Control auswertung = Weiter("DrateMex.INVEST.ApplicationControls.Auswertung");
+
+            string anlegertyp = fragen.getTextAnlegertyp(false, AppContextProvider.getApplicationContext().getBerechnungsdatum());
+            Assert.StartsWith("Sie haben sich", anlegertyp);
+            string ansicht = ((Control)Feld(Feld(auswertung, "dokumentenAnsicht1"), "textControl1")).Text;
+            foreach (string bericht in new[] { ansicht, Analyse() })
+            {
+                Assert.Contains("Anlegertyp:\t" + anlegertyp, bericht);
+                Assert.Contains(fonds.getName() + ": 100 %", bericht);
+            }
+            DataSet informationen = (DataSet)Feld(Feld(auswertung, "ctrlFondsinformationen1"), "dataSet_FendeDors");
+            Assert.Contains(fonds.getName(), Spalte(informationen.Tables["DataTableDataChoosable"], "Name"));
+        }
+
+        private static List<string> Spalte(DataTable tabelle, string spalte)
+        {
+            List<string> werte = new List<string>();
+            foreach (DataRow zeile in tabelle.Rows)
+            {
+                werte.Add(zeile[spalte].ToString());
+            }
+            return werte;
+        }
+
+        /// <summary>
+        /// EBT ends with its evaluation, whose "Analyse anzeigen" shows the module's report with
+        /// the amount to invest entered on its defaults.
+        /// </summary>
+        [Fact]
+        public void EbtEndsWithItsReport()
+        {
+            Starte("EBT");
+            Control vorgaben = Weiter("DrateMex.EBT.ApplicationControls.Vorgaben");
+            Eingabe(Feld(vorgaben, "neAnlagebeitrag"), 50000m);
+            Weiter("DrateMex.EBT.ApplicationControls.Produktwuensche");
+            Weiter("DrateMex.EBT.ApplicationControls.Investment");
+            Weiter("DrateMex.EBT.ApplicationControls.Ergebnis");
+            Weiter("DrateMex.EBT.ApplicationControls.Auswertung");
+            Assert.Contains("Anlagebetrag VI:\t" + FormatJN.EUROWert(50000m), Analyse());
+        }
+
+        /// <summary>A new customer in the module: employed, born 1980, 4,000 a month.</summary>
+        private Kunde Starte(string id)
+        {
+            programm.Controller.SetDataChanged(false);
+            programm.View.getApplicationNavigationControl().IsInProgress = false;
+            ((IAppContextData)AppContextProvider.getApplicationContext()).setKunde(null);
+            programm.Controller.applicationStarted(false, ConfigManager.getInstance().getApplicationDefinition().getProgrammModul(id));
+            System.Windows.Forms.Application.DoEvents();
+            Kunde kunde = ((IAppContextData)AppContextProvider.getApplicationContext()).getKunde();
+            kunde.getInteressent().setName("Muster");
+            kunde.getInteressent().setVorname("Erika");
+            kunde.getInteressent().setGeburtsdatum(new DateTimeJN(1980, 5, 17));
+            kunde.getInteressent().setBerufsgruppe(Berufsgruppe.ANGESTELLTE);
+            kunde.getInteressent().getEinnahmen().setBruttoMonatsGehalt(4000m, 12m);
+            System.Windows.Forms.Application.DoEvents();
+            return kunde;
+        }
+
+        private Control Maske
+        {
+            get { return (Control)programm.Controller.getAktuellesControl(); }
+        }
+
+        /// <summary>"Weiter" in the navigation, while it is enabled; gives the next step's screen.</summary>
+        private Control Weiter(string naechsterSchritt)
+        {
+            object navigation = programm.View.getApplicationNavigationControl();
+            Control weiter = (Control)Feld(navigation, "btnWeiter");
+            Assert.True(weiter.Enabled, Maske.GetType().Name + ": Weiter");
+            Klicke(navigation, "btnWeiter");
+            Assert.Equal(naechsterSchritt, Maske.GetType().FullName);
+            return Maske;
+        }
+
+        /// <summary>"Analyse anzeigen" on the evaluation: the text of the document it shows.</summary>
+        private string Analyse()
+        {
+            int vorher = dokumente.Count;
+            Klicke(Maske, "btnDokumentAnsicht");
+            Assert.Equal(vorher + 1, dokumente.Count);
+            return dokumente[vorher];
+        }
+
+        private static void Klicke(object maske, string knopf)
+        {
+            maske.GetType().GetMethod(knopf + "_Click", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(maske, new object[] { Feld(maske, knopf), EventArgs.Empty });
+            System.Windows.Forms.Application.DoEvents();
+        }
+
+        private static void Eingabe(object feld, decimal wert)
+        {
+            feld.GetType().GetProperty("Value", typeof(decimal)).SetValue(feld, wert);
+            typeof(Control).GetMethod("OnValidated", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(feld, new object[] { EventArgs.Empty });
+            System.Windows.Forms.Application.DoEvents();
+        }
+
+        private static decimal Betrag(object feld)
+        {
+            return Convert.ToDecimal(feld.GetType().GetProperty("Value", typeof(decimal)).GetValue(feld));
+        }
+
+        private static object Feld(object objekt, string name, bool muss = true)
+        {
+            for (Type typ = objekt.GetType(); typ != null; typ = typ.BaseType)
+            {
+                FieldInfo feld = typ.GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public | BindingFlags.DeclaredOnly);
+                if (feld != null)
+                {
+                    return feld.GetValue(objekt);
+                }
+            }
+            if (muss)
+            {
+                throw new MissingFieldException(objekt.GetType().Name, name);
+            }
+            return null;
+        }
+    }
+}
