@@ -143,10 +143,10 @@ namespace Common_UI.Application
                 closeStartupScreen();
 
                 showLizenzExpiredScreen();
+                // Returns before Application.Run, so the process exits after the expired screen.
+                return;
             }
 
-            // On the licence-failure path viewInstance stays null, so this call is reached without
-            // a created view.
             System.Windows.Forms.Application.Run((Form)viewInstance);
         }
 
