@@ -25,7 +25,7 @@ namespace DrateMex.Application
         private static string GetAngebotsExeStartupPath()
         {
             //exe mit default Pfad starten
-            string path = Path.Combine(ProgramFilesx86(), @"SyraNor\Euro Angebots\AngebotVALBEREL.exe");
+            string path = ProgramFilesx86() + @"\SyraNor\Euro Angebots\AngebotVALBEREL.exe";
 
             try
             {
