@@ -159,4 +159,23 @@ Public Class QuoteJobTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A premium (basis "Beitrag") that buys a cover outside the limits is quoted for the limit's
+    ''' cover: under 50.000 for a smoker of 65, over 5.000.000 for a non-smoker of 26.
+    ''' </summary>
+    <Fact>
+    Public Sub RlkPremiumBuyingACoverOutsideTheLimitsIsQuotedForTheLimit()
+        For Each quote In {New With {.Age = 65, .Smoker = "", .Premium = "8", .Cover = "50.000,00 €"},
+                           New With {.Age = 26, .Smoker = "x", .Premium = "5000", .Cover = "5.000.000,00 €"}}
+            QuoteProgram.Run(
+                Sub()
+                    Dim screen = CalculateTests.Calculate(Calculator_Types.RLK, "dtPolicyStartDate", CalculateTests.NextMonth, "dtLife1DateOfBirth", Today.AddYears(-quote.Age).AddDays(-30).ToString("dd-MM-yyyy"),
+                                                "chkLife1IsNonSmoker", quote.Smoker, "cmbCalculationBasis", "#1", "cmbPremiumFrequency", "#0", "cmbPolicyTerm", "#0",
+                                                "txtCalculationBasisAmount", quote.Premium)
+                    Assert.Equal(quote.Cover, Text(screen, "lblRLKLife1SumAssured"))
+                    Assert.NotEqual(CDec(quote.Premium), QuoteProgram.Amount(QuoteProgram.Find(Of Label)(screen, "lblRLKRegularPremium")))
+                End Sub)
+        Next
+    End Sub
+
 End Class
