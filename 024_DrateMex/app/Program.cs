@@ -1,4 +1,5 @@
 using System;
+using System.Globalization;
 
 namespace VorsorgePLANER
 {
@@ -11,6 +12,9 @@ namespace VorsorgePLANER
         [STAThread]
         public static void Main(string[] args)
         {
+            // The German culture on every thread, even where the user's system has another one, as the
+            // quotes program sets it: the quote engines read the dates they are handed in it.
+            CultureInfo.DefaultThreadCurrentCulture = System.Threading.Thread.CurrentThread.CurrentCulture = new CultureInfo("de-DE");
             new Common_UI.ApplicationRunner(typeof(Program)).run(true, args);
         }
     }
