@@ -258,8 +258,41 @@ namespace VorsorgePLANER.Tests
             Assert.Contains("Anlagebetrag VI:\t" + FormatJN.EUROWert(50000m), Analyse());
         }
 
-        /// <summary>A new customer in the module: employed, born 1980, 4,000 a month.</summary>
-        private Kunde Starte(string id)
+        /// <summary>
+        /// The modules that reach the quote engines get their quotes for ordinary customers: BRINONO's choice of
+        /// products opens on the company pension's GNB quote (born 1985, 45,000 a year), UKR opens its steps on the
+        /// support-fund route, and DRAMEVAN recommends the direct insurance with the engine's gross contribution.
+        /// </summary>
+        [Fact]
+        public void QuoteEnginesGiveTheModulesTheirResults()
+        {
+            Starte("BRINONO", 1985, 3750m);
+            foreach (string schritt in new[] { "Common_UI.ApplicationControls.Einkommen", "Tool_UI.BRINONO.ApplicationControls.Rentenbedarf",
+                "Tool_UI.BRINONO.ApplicationControls.Versorgungssituation", "Tool_UI.BRINONO.ApplicationControls.Versorgungsluecke", "Tool_UI.BRINONO.ApplicationControls.Auswahl" })
+            {
+                Weiter(schritt);
+            }
+
+            Starte("UKR", 1980, 3750m);
+            Weiter("Common_UI.ApplicationControls.Einkommen");
+            Weiter("Tool_UI.UKR.ApplicationControls.Beitragsvorgabe");
+            Weiter("Tool_UI.UKR.ApplicationControls.Renditevergleich");
+
+            Kunde kunde = Starte("DRAMEVAN", 1985, 7000m);
+            foreach (string schritt in new[] { "Common_UI.ApplicationControls.PersonenDaten", "Common_UI.ApplicationControls.Einkommen", "DrateMex.DRAMEVANCustom.Versorgungsbedarf",
+                "DrateMex.ApplicationControls.AnlageWuenscheVALBEREL", "DrateMex.ApplicationControls.Schichtenvergleich", "DrateMex.DRAMEVANCustom.Produktempfehlung" })
+            {
+                // The screen takes the customer's data entered after it was opened.
+                Maske.GetType().GetMethod("DataUpdated").Invoke(Maske, null);
+                Weiter(schritt);
+            }
+            Common_Core.Model.SzenarioDaten.VersorgungsWegBetrieblicheAltersVorsorge bav = ((EvnoTo.Model.SzenarioDaten.DRAMEVAN.ZenveLin)kunde.getSzenario()).getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorge();
+            Assert.True(bav.isAusgewaehlt());
+            Assert.True(bav.getBruttobeitrag() > 0);
+        }
+
+        /// <summary>A new customer in the module: employed, born 1980, 4,000 a month, unless given otherwise.</summary>
+        private Kunde Starte(string id, int geburtsjahr = 1980, decimal monatsgehalt = 4000m)
         {
             programm.Controller.SetDataChanged(false);
             programm.View.getApplicationNavigationControl().IsInProgress = false;
@@ -269,9 +302,9 @@ namespace VorsorgePLANER.Tests
             Kunde kunde = ((IAppContextData)AppContextProvider.getApplicationContext()).getKunde();
             kunde.getInteressent().setName("Muster");
             kunde.getInteressent().setVorname("Erika");
-            kunde.getInteressent().setGeburtsdatum(new DateTimeJN(1980, 5, 17));
+            kunde.getInteressent().setGeburtsdatum(new DateTimeJN(geburtsjahr, 5, 17));
             kunde.getInteressent().setBerufsgruppe(Berufsgruppe.ANGESTELLTE);
-            kunde.getInteressent().getEinnahmen().setBruttoMonatsGehalt(4000m, 12m);
+            kunde.getInteressent().getEinnahmen().setBruttoMonatsGehalt(monatsgehalt, 12m);
             System.Windows.Forms.Application.DoEvents();
             return kunde;
         }

@@ -43,6 +43,8 @@ namespace VorsorgePLANER.Tests
             settings.Save(Conf + "ApplicationSettings.xml");
 
             SetzeEinstiegsassembly();
+            // The culture the program's Main sets on every thread.
+            System.Globalization.CultureInfo.DefaultThreadCurrentCulture = System.Threading.Thread.CurrentThread.CurrentCulture = new System.Globalization.CultureInfo("de-DE");
             // The test's folder is not named bin, so it is taken as it is for the program's bin folder.
             AppContextProvider.UseBinPath = false;
             AppContextProvider.setApplicationContext(new Common_Core.ApplicationContext.AppContext());

@@ -140,7 +140,6 @@ namespace EvnoTo.Model.SzenarioDaten
                 case Rententyp.PensionskasseBAV:
                 case Rententyp.UnterstützungskasseBAVStreicheln:
                 case Rententyp.PRIVAT:
-                case Rententyp.PRIVATE:
                     return getEignungProduktlinien().get(0).Value;
                 default:
                     return Eignung.Nein;
