@@ -13,9 +13,7 @@ Namespace Products.GIR
         FiveYearGIS = 4
         FixierterTerminSpaeterAls4Tage = 5
         Log_in_later = 6
-        None = 7
         SixPointFourByteDate = 8
-        SofortYear = 9
         TwoYearGIS = 10
         Yes_May_15 = 11
         Yes_May_31 = 12
@@ -24,7 +22,9 @@ Namespace Products.GIR
         DateOfCommencement = eAnyDate
         SpecifyTheDateOfMaturity = eAnyDate
         Custom = eAnyDate
+        None = eAnyDate
         Immediate = eImmediateDate
+        SofortYear = eImmediateDate
         Sofort = eImmediateDate
         StartMaturityDateAfterPolicyIssueDate = eImmediateDate
     End Enum
