@@ -258,6 +258,26 @@ namespace VorsorgePLANER.Tests
             Assert.Contains("Anlagebetrag VI:\t" + FormatJN.EUROWert(50000m), Analyse());
         }
 
+        /// <summary>
+        /// TORRAREL with a contract of 100,000 paid out within the year: the result shows the
+        /// deferred pension of the engine's quote, and no refusal.
+        /// </summary>
+        [Fact]
+        public void TorrarelResultShowsTheEnginesPension()
+        {
+            Kunde kunde = Starte("TORRAREL");
+            EvnoTo.TORRAREL.Model.SzenarioDaten.PersonenDatenTORRAREL person = ((EvnoTo.TORRAREL.Model.SzenarioDaten.TORRARELSzenario)kunde.getSzenario()).getPersonenDatenTORRAREL_VI();
+            EvnoTo.TORRAREL.Model.SzenarioDaten.VertragsdatenTORRAREL vertrag = person.getVertragsdatenTORRAREL().get(0);
+            vertrag.setVertragsablaufdatum(AppContextProvider.getApplicationContext().getBerechnungsdatum().addMonths(6));
+            vertrag.setAuszahlungssumme(100000m);
+            Weiter("DrateMex.TORRAREL.ApplicationControls.Uebersicht");
+            Weiter("DrateMex.TORRAREL.ApplicationControls.BeraterdatenTORRAREL");
+            object ergebnis = Feld(Weiter("DrateMex.TORRAREL.ApplicationControls.Ergebnis"), "ctrlErgebnis_VI");
+            Assert.False(((Control)Feld(ergebnis, "lblFehler")).Visible);
+            Assert.Equal(100000m, Betrag(Feld(ergebnis, "naEinmalbeitrag")));
+            Assert.True(Betrag(Feld(ergebnis, "naRente")) > 0);
+        }
+
         /// <summary>A new customer in the module: employed, born 1980, 4,000 a month.</summary>
         private Kunde Starte(string id)
         {

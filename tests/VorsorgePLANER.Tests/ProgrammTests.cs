@@ -205,6 +205,59 @@ namespace VorsorgePLANER.Tests
             }
         }
 
+        /// <summary>
+        /// Started on a machine set to another culture (Mono with LANG unset), the program works in
+        /// its users' culture, in which the quote engines read the dates handed to them: a customer
+        /// born on 17 May 1980 gets the basic pension's quote. The start runs in a domain of its own
+        /// and ends before the licence check, as its folder has no configuration beside it.
+        /// </summary>
+        [Fact]
+        public void TheQuoteEnginesQuoteInTheCultureTheProgramStartsIn()
+        {
+            AppDomain domain = AppDomain.CreateDomain("Start", null, AppDomain.CurrentDomain.SetupInformation);
+            try
+            {
+                Start start = (Start)domain.CreateInstanceAndUnwrap(typeof(Start).Assembly.FullName, typeof(Start).FullName);
+                Assert.True(start.GnrQuoteIsValid());
+            }
+            finally
+            {
+                AppDomain.Unload(domain);
+            }
+        }
+
+        public class Start : MarshalByRefObject
+        {
+            public bool GnrQuoteIsValid()
+            {
+                System.Threading.Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.InvariantCulture;
+                string vorher = Environment.CurrentDirectory;
+                Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"), "bin")).FullName;
+                try
+                {
+                    VorsorgePLANER.Program.Main(new string[0]);
+                }
+                finally
+                {
+                    Environment.CurrentDirectory = vorher;
+                }
+                SyraNor.Quotes.QuariNia.Products.GNR.GNR_Input input = new SyraNor.Quotes.QuariNia.Products.GNR.GNR_Input();
+                input.LifeAssured = input.PolicyOwner = BriroBex.Common.CLHelper.generateClient(false, 46, Common_Base_Calc.Types.Enums.Geschlecht.WEIBLICH, false, false, string.Empty, "Erika", "Muster",
+                    new EvraRia.Util.DateTimeJN(1980, 5, 17), null, null, "Architektin", 1, 1, false, Common_Base_Calc.Types.Enums.Berufsgruppe.ANGESTELLTE, string.Empty, string.Empty,
+                    SyraNor.Quotes.QuariNia.Contacts.Contact_Enums.DeskworkAllocation.Allocation75To100, SyraNor.Quotes.QuariNia.Contacts.Contact_Enums.EducationLevels.AcademicDegree, 67);
+                input.PremiumType = SyraNor.Quotes.QuariNia.Products.GNR.PremiumType.Single_Prem;
+                input.CalculationBasis = SyraNor.Quotes.QuariNia.Products.GNR.CalculationBasis.SinglePremium;
+                input.SinglePremium = 10000;
+                input.RetirementAgeOrTerm = 67;
+                input.FundSelection = SyraNor.Quotes.QuariNia.Products.GNR.FundSelection.FENTATIA_APM;
+                input.FENTATIAFundPercentage = 50;
+                input.APMFundPercentage = 50;
+                input.FundGrowthRate = BriroBex.Common.CLHelper.getIndexOfRendite(6);
+                input.IndexationRate = "0%";
+                return BriroBex.GNR.Calc_GNR.berechne_GNR(input, null).Quote.OutputValidationResult.IsValid;
+            }
+        }
+
         private static Control Finde(Control wurzel, string name, bool nachName = false)
         {
             foreach (Control kind in wurzel.Controls)
