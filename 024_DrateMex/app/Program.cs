@@ -1,5 +1,6 @@
 using System;
 using System.Globalization;
+using System.Threading;
 
 namespace VorsorgePLANER
 {
@@ -12,9 +13,10 @@ namespace VorsorgePLANER
         [STAThread]
         public static void Main(string[] args)
         {
-            // The German culture on every thread, even where the user's system has another one, as the
-            // quotes program sets it: the quote engines read the dates they are handed in it.
-            CultureInfo.DefaultThreadCurrentCulture = System.Threading.Thread.CurrentThread.CurrentCulture = new CultureInfo("de-DE");
+            // The culture of the program's users, whatever the machine is set to, as the quotes
+            // program sets it: the quote engines read the dates handed to them in it.
+            CultureInfo.DefaultThreadCurrentCulture = CultureInfo.DefaultThreadCurrentUICulture = new CultureInfo("de-DE");
+            Thread.CurrentThread.CurrentCulture = Thread.CurrentThread.CurrentUICulture = CultureInfo.DefaultThreadCurrentCulture;
             new Common_UI.ApplicationRunner(typeof(Program)).run(true, args);
         }
     }
