@@ -65,8 +65,8 @@ Public Class GnpQuoteTests
 
     ''' <summary>
     ''' The maturity value, 25775.09, is priced as a GIR single premium, without commission, for
-    ''' the life assured at the age of 65 on the start date: 97% of it is invested and pays a
-    ''' yearly income of about 4%.
+    ''' the life assured at the age of 65 on the start date: 97% of it is invested and pays,
+    ''' at the GIR input's first (monthly) frequency, a twelfth of a yearly income of about 4%.
     ''' </summary>
     <Fact>
     Public Sub AnnuityIsPricedFromTheMaturityValue()
@@ -78,6 +78,6 @@ Public Class GnpQuoteTests
         AssertValid(quote.InputValidationResult, quote.OutputValidationResult)
         Assert.True(quote.Output.isValidGIRAnnuity)
         Assert.Equal(25775.09D, quote.Output.MaturityValue)
-        Assert.Equal(997.57D, quote.Output.projectedAnnuity_GIR)
+        Assert.Equal(83.13D, quote.Output.projectedAnnuity_GIR)
     End Sub
 End Class

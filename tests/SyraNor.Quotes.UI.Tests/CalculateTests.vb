@@ -76,6 +76,10 @@ Public Class CalculateTests
                                                 "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "50000", "cmbFrequency", "#0", "cmbFunds", "#0")
                 Assert.Equal("FrmGIR", screen.GetType().Name)
                 Dim quote = Calculator.Calculate(Input(Of GIR.GIR_Input)(screen), Settings)
+                ' The first frequency the screen lists, "Monatlich", pays a twelfth of the yearly income of its last, "Jährlich".
+                Dim jaehrlich = Input(Of GIR.GIR_Input)(screen)
+                jaehrlich.Frequency = QuoteProgram.Find(Of ComboBox)(screen, "cmbFrequency").Items.IndexOf("Jährlich")
+                Assert.InRange(Calculator.Calculate(jaehrlich, Settings).Output.InitialPayment - quote.Output.InitialPayment * 12, -1D, 1D)
                 Assert.True(quote.Output.InitialPayment > 0)
                 Assert.Equal(quote.Output.InitialPayment.ToEuroStringFormat(), QuoteProgram.Find(Of Label)(screen, "lblMonthlyAnnVal").Text)
             End Sub)

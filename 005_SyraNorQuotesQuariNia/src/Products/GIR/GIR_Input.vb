@@ -19,7 +19,7 @@ Namespace Products.GIR
             QuoteRef = 0
             QuoteName = String.Empty
             QuoteDescription = String.Empty
-            Frequency = 0 'Anual
+            Frequency = 0 'Monthly
             PolicyStartDate = GetDefaultPolicyStartDate()
             CalculationBasis = 0 'CalculationBasis_Options.PensionAmount
             FundGrowth = String.Empty

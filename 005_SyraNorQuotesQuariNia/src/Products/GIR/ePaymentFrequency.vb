@@ -1,13 +1,13 @@
 Namespace Products.GIR
 
     ''' <summary>
-    ''' GIR_Input.Frequency of the regular income; 0, the default, is annual.
+    ''' GIR_Input.Frequency of the regular income, in the order of the screen's frequency list; 0, the default, is monthly.
     ''' </summary>
     Public Enum ePaymentFrequency
-        Annually = 0
-        SemiAnnually = 1
-        Quarterly = 2
-        Monthly = 3
+        Monthly = 0
+        Quarterly = 1
+        SemiAnnually = 2
+        Annually = 3
     End Enum
 
 End Namespace
