@@ -49,6 +49,8 @@ namespace Common_UI.ApplicationFrames
       // Until a folder is chosen, the desktop is the source or target. The trailing separator is
       // needed for the same reason as in AfterSelect.
       imexportPath = Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + FileUtilJN.SEPARATOR;
+      // The customers on it are read at once, so the desktop folder must exist (Windows always has one).
+      FileUtilJN.createFolder(imexportPath);
 
       switch (kundenImExportType)
       {

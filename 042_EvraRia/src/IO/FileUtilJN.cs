@@ -33,22 +33,19 @@ namespace EvraRia.IO
 			{
 				if (!fiTarget.Exists)
 				{
-					fiSource.CopyTo(targetFile);
 					// Clears attributes such as ReadOnly copied from the source, so a later
 					// overwrite or delete of the target does not fail.
-					fiTarget.Attributes = FileAttributes.Normal;
+					fiSource.CopyTo(targetFile).Attributes = FileAttributes.Normal;
 				}
 				else
 				{
 					if (overwriteExistingFile)
 					{
-						fiSource.CopyTo(targetFile, true);
-						fiTarget.Attributes = FileAttributes.Normal;
+						fiSource.CopyTo(targetFile, true).Attributes = FileAttributes.Normal;
 					}
 					else if (overwriteOnlyIfOlder && fiSource.LastWriteTime > fiTarget.LastWriteTime)
 					{
-						fiSource.CopyTo(targetFile, true);
-						fiTarget.Attributes = FileAttributes.Normal;
+						fiSource.CopyTo(targetFile, true).Attributes = FileAttributes.Normal;
 					}
 				}
 			}

@@ -1,0 +1,181 @@
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Reflection;
+using System.Windows.Forms;
+using Common_Base.Application;
+using Common_Base.Config;
+using Common_Core.ApplicationContext;
+using Common_Core.Model.Kundendaten;
+using Common_UI.ApplicationFrames;
+using EvraRia.Util;
+using Raccoom.Windows.Forms;
+using Xunit;
+
+namespace VorsorgePLANER.Tests
+{
+    /// <summary>
+    /// Jobs of the main window's frame, run from its menus as a user runs them behind the licence check; the
+    /// dialogs they open are worked while they are shown, and every other dialog is taken in and closed.
+    /// </summary>
+    [Collection("Programm")]
+    public class RahmenTests : IDisposable
+    {
+        private readonly ProgrammFixture programm;
+        private readonly List<Form> dialoge = new List<Form>();
+        private readonly Dictionary<Type, Action<Form>> bearbeite = new Dictionary<Type, Action<Form>>();
+        private readonly System.Globalization.CultureInfo kultur = System.Threading.Thread.CurrentThread.CurrentCulture;
+
+        public RahmenTests(ProgrammFixture programm)
+        {
+            this.programm = programm;
+            // The culture of the program's users, in which the quote engines read their dates.
+            System.Threading.Thread.CurrentThread.CurrentCulture = new System.Globalization.CultureInfo("de-DE");
+            System.Windows.Forms.Application.Idle += SchliesseDialoge;
+        }
+
+        public void Dispose()
+        {
+            System.Windows.Forms.Application.Idle -= SchliesseDialoge;
+            System.Threading.Thread.CurrentThread.CurrentCulture = kultur;
+            programm.Controller.SetDataChanged(false);
+            ((IAppContextData)AppContextProvider.getApplicationContext()).setKunde(null);
+        }
+
+        /// <summary>
+        /// A saved customer is exported from the customer list with his scenario, dropped, and imported again: he
+        /// comes back with his program, opens in it, and Erstinformationen shows for him.
+        /// </summary>
+        [Fact]
+        public void AnExportedCustomerIsImportedWithHisProgram()
+        {
+            programm.Controller.SetDataChanged(false);
+            ((IAppContextData)AppContextProvider.getApplicationContext()).setKunde(null);
+            programm.Controller.applicationStarted(false, ConfigManager.getInstance().getApplicationDefinition().getProgrammModul("ASt"));
+            Kunde kunde = ((IAppContextData)AppContextProvider.getApplicationContext()).getKunde();
+            kunde.getInteressent().setName("Export");
+            kunde.getInteressent().setVorname("Erika");
+            kunde.getInteressent().setGeburtsdatum(new DateTimeJN(1980, 5, 17));
+            kunde.getInteressent().setBerufsgruppe(Common_Base_Calc.Types.Enums.Berufsgruppe.ANGESTELLTE);
+            kunde.getInteressent().getEinnahmen().setBruttoMonatsGehalt(4000m, 12m);
+            programm.Controller.GetType().GetMethod("szenarioSpeichern", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(programm.Controller, new object[] { kunde });
+            string guid = kunde.getGuid();
+            string ordner = Path.Combine(programm.Daten, "Export");
+            Directory.CreateDirectory(ordner);
+
+            // In the export and then in the import dialog: the folder chosen, the customer ticked, "Kopieren".
+            bearbeite[typeof(KundenImExport)] = dialog =>
+            {
+                Aufruf(dialog, "treeViewFolderBrowser1_AfterSelect", null, new TreeViewEventArgs(new TreeNodePath("Export", ordner)));
+                foreach (TreeNode knoten in ((TreeView)Feld(dialog, "treeKunden")).Nodes)
+                {
+                    knoten.Checked = ((KundenInformationen)knoten.Tag).getKundenGuid() == guid;
+                }
+                Aufruf(dialog, "btnKopieren_Click", null, EventArgs.Empty);
+                dialog.Close();
+            };
+            Aufruf(programm.View, "kundendatenExportierenToolStripMenuItem_Click", null, EventArgs.Empty);
+            Assert.Empty(Meldungen());
+            string szenarien = Path.Combine(ordner, guid);
+            Assert.Equal(Directory.GetFiles(kunde.getKundendatenPath(), "*", SearchOption.AllDirectories).Length, Directory.GetFiles(szenarien, "*", SearchOption.AllDirectories).Length);
+
+            Kundenverwaltung.getInstance().loescheKunde(Kunden.getInstance(false).findeKunden(guid));
+            Aufruf(programm.View, "kundendatenImportierenToolStripMenuItem_Click", null, EventArgs.Empty);
+            Assert.Empty(Meldungen());
+            KundenInformationen importiert = Kunden.getInstance(false).findeKunden(guid);
+            Assert.Equal("ASt", importiert.getKPListe().get(0).getAktuellesProgrammIdentifier());
+
+            // Opened from the customer list.
+            bearbeite[typeof(KundenUebersicht)] = dialog =>
+            {
+                TreeView liste = (TreeView)Feld(dialog, "treeKunden");
+                foreach (TreeNode knoten in liste.Nodes)
+                {
+                    if (((KundenInformationen)knoten.Tag).getKundenGuid() == guid)
+                    {
+                        liste.SelectedNode = knoten;
+                    }
+                }
+                Aufruf(dialog, "btnOk_Click", null, EventArgs.Empty);
+            };
+            Aufruf(programm.View, "btnKundenUebersicht_Click", null, EventArgs.Empty);
+            Assert.Equal(guid, ((IAppContextData)AppContextProvider.getApplicationContext()).getKunde().getGuid());
+            using (Form erstinformationen = (Form)typeof(Common_UI.Mainframe.MainFrame).GetMethod("getDokumentenAnsichtDOC", BindingFlags.Static | BindingFlags.NonPublic).Invoke(null, new object[] { Common_UI.Mainframe.Dokumententyp.ERSTINFORMATION_TYP }))
+            {
+                Assert.Equal("Erstinformationen", ((Control)Feld(erstinformationen, "lblTitel")).Text);
+            }
+        }
+
+        /// <summary>The texts of the message boxes the program showed since the last call.</summary>
+        private List<string> Meldungen()
+        {
+            List<string> texte = new List<string>();
+            foreach (Form dialog in dialoge)
+            {
+                if (dialog is CustomMessageBox)
+                {
+                    texte.Add(((Control)Feld(dialog, "richTextMessage")).Text);
+                }
+            }
+            dialoge.Clear();
+            return texte;
+        }
+
+        /// <summary>Works each dialog given to work while it is shown; takes in and closes every other.</summary>
+        private void SchliesseDialoge(object sender, EventArgs e)
+        {
+            foreach (Form dialog in new List<Form>(OffeneFenster()))
+            {
+                if (dialog.Modal && dialog != (Form)programm.View && !dialoge.Contains(dialog))
+                {
+                    dialoge.Add(dialog);
+                    Action<Form> arbeit;
+                    if (bearbeite.TryGetValue(dialog.GetType(), out arbeit))
+                    {
+                        arbeit(dialog);
+                    }
+                    else
+                    {
+                        dialog.DialogResult = DialogResult.Cancel;
+                    }
+                }
+            }
+        }
+
+        private static IEnumerable<Form> OffeneFenster()
+        {
+            foreach (Form form in System.Windows.Forms.Application.OpenForms)
+            {
+                yield return form;
+            }
+        }
+
+        private static void Aufruf(object objekt, string name, params object[] argumente)
+        {
+            for (Type typ = objekt.GetType(); typ != null; typ = typ.BaseType)
+            {
+                MethodInfo methode = typ.GetMethod(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public | BindingFlags.DeclaredOnly);
+                if (methode != null)
+                {
+                    methode.Invoke(objekt, argumente);
+                    System.Windows.Forms.Application.DoEvents();
+                    return;
+                }
+            }
+            throw new MissingMethodException(objekt.GetType().Name, name);
+        }
+
+        private static object Feld(object objekt, string name)
+        {
+            for (Type typ = objekt.GetType(); typ != null; typ = typ.BaseType)
+            {
+                FieldInfo feld = typ.GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public | BindingFlags.DeclaredOnly);
+                if (feld != null)
+                {
+                    return feld.GetValue(objekt);
+                }
+            }
+            throw new MissingFieldException(objekt.GetType().Name, name);
+        }
+    }
+}
