@@ -106,6 +106,39 @@ namespace VorsorgePLANER.Tests
             }
         }
 
+        /// <summary>
+        /// Online-News and a document the program wrote go to the desktop's opener (here a stand-in xdg-open first in
+        /// the PATH that notes what it gets, so no browser opens).
+        /// </summary>
+        [Fact]
+        public void LinksAndDocumentsGoToTheDesktopsOpener()
+        {
+            string ordner = Path.Combine(programm.Daten, "xdg");
+            string protokoll = Path.Combine(ordner, "geoeffnet.txt");
+            Directory.CreateDirectory(ordner);
+            File.WriteAllText(Path.Combine(ordner, "xdg-open"), "#!/bin/sh\necho \"$1\" >> \"" + protokoll + "\"\n");
+            System.Diagnostics.Process.Start("chmod", "+x " + Path.Combine(ordner, "xdg-open")).WaitForExit();
+            string pfad = Environment.GetEnvironmentVariable("PATH");
+            Environment.SetEnvironmentVariable("PATH", ordner + Path.PathSeparator + pfad);
+            try
+            {
+                string pdf = Path.Combine(programm.Daten, "Zinseszins.pdf");
+                File.WriteAllText(pdf, "%PDF-1.4");
+                Aufruf(programm.View, "newsZurVorsorgeberatungOnlineToolStripMenuItem_Click", null, EventArgs.Empty);
+                Common_UI.Util.ExternProzessStarter.openFile(pdf);
+                for (int i = 0; i < 50 && (!File.Exists(protokoll) || File.ReadAllLines(protokoll).Length < 2); i++)
+                {
+                    System.Threading.Thread.Sleep(100);
+                }
+                Assert.Contains(ConfigManager.getInstance().getApplicationSettings().getURLVorsorge(), File.ReadAllLines(protokoll));
+                Assert.Contains(pdf, File.ReadAllLines(protokoll));
+            }
+            finally
+            {
+                Environment.SetEnvironmentVariable("PATH", pfad);
+            }
+        }
+
         /// <summary>The texts of the message boxes the program showed since the last call.</summary>
         private List<string> Meldungen()
         {

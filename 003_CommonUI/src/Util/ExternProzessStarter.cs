@@ -21,7 +21,15 @@ namespace Common_UI.Util
 		{
 			try
 			{
-				Process.Start(link);
+				if (Environment.OSVersion.Platform == PlatformID.Unix)
+				{
+					// Mono's shell start runs only programs: a document or address goes to the desktop's opener.
+					Process.Start("xdg-open", "\"" + link + "\"");
+				}
+				else
+				{
+					Process.Start(link);
+				}
 				return true;
 			}
 			catch (Exception ex)
@@ -45,7 +53,7 @@ namespace Common_UI.Util
 			{
 				// The address is appended as given, so any query part such as ?subject= reaches
 				// the mail client as part of the URI.
-				Process.Start("mailto:" + email);
+				openLink("mailto:" + email);
 			}
 			catch (Exception ex)
 			{
@@ -63,7 +71,7 @@ namespace Common_UI.Util
 				// A missing file is only logged at debug level, and the caller gets no signal.
 				if (File.Exists(filePath))
 				{
-					Process.Start(filePath);
+					openLink(filePath);
 				}
 				else
 				{
