@@ -139,6 +139,37 @@ namespace VorsorgePLANER.Tests
             }
         }
 
+        /// <summary>
+        /// The tariff finder's company selection (menu "Tariffinder") lists the shipped companies with the product
+        /// lines each offers; "anbieterübergreifend" chooses every line offered, and OK keeps the choice.
+        /// </summary>
+        [Fact]
+        public void TheTariffFindersCompanySelectionKeepsTheChoice()
+        {
+            List<string> anbieter = new List<string>();
+            bearbeite[typeof(TariffinderUnternehemnsAuswahl)] = dialog =>
+            {
+                Infragistics.Win.UltraWinGrid.UltraGrid tabelle = (Infragistics.Win.UltraWinGrid.UltraGrid)Feld(dialog, "ultraGrid1");
+                for (int i = 0; i < tabelle.Rows.Count; i++)
+                {
+                    anbieter.Add(tabelle.Rows[i].Cells["Unternehmen"].Text);
+                }
+                ((Infragistics.Win.UltraWinEditors.UltraCheckEditor)Feld(dialog, "chkAlleTarife")).Checked = true;
+                Aufruf(dialog, "btnOk_Click", null, EventArgs.Empty);
+            };
+            Aufruf(programm.View, "tariffinderToolStripMenuItem1_Click", null, EventArgs.Empty);
+            Assert.Empty(Meldungen());
+            Assert.Contains("SyraNor", anbieter);
+            System.Data.DataTable firmen = Common_Core.UserConfig.UserConfigManager.getInstance().getTariffinderTarife().Tables["Firma"];
+            Assert.Equal(anbieter.Count, firmen.Rows.Count);
+            foreach (System.Data.DataRow firma in firmen.Rows)
+            {
+                Assert.Equal(firma["UnternehmenHatRiesterTarife"], firma["RiesterInAuswahl"]);
+                Assert.Equal(firma["UnternehmenHatBAVTarife"], firma["BAVInAuswahl"]);
+            }
+            Assert.True(File.Exists(ConfigManager.getInstance().getApplicationSettings().getCommonPathConfig() + "Firmenschluessel.xml"));
+        }
+
         /// <summary>The texts of the message boxes the program showed since the last call.</summary>
         private List<string> Meldungen()
         {
