@@ -371,7 +371,7 @@ namespace Common_UI.CustomControls
             try
             {
                 textControl1.Save(path, StreamType.MSWord);
-                System.Diagnostics.Process.Start(path);
+                Common_UI.Util.ExternProzessStarter.openLink(path);
             }
             catch (System.IO.IOException)
             {
@@ -398,7 +398,7 @@ namespace Common_UI.CustomControls
             try
             {
                 textControl1.Save(path, StreamType.AdobePDF);
-                System.Diagnostics.Process.Start(path);
+                Common_UI.Util.ExternProzessStarter.openLink(path);
             }
             catch (System.IO.IOException)
             {

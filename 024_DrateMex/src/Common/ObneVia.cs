@@ -179,7 +179,7 @@ namespace DrateMex.Common
                 {
                     // Any failure to start is caught and reported in a dialog instead of
                     // propagating to the screen.
-                    Process.Start(processInfo);
+                    Common_UI.Util.ExternProzessStarter.openLink(processInfo.FileName);
                 }
                 catch
                 {

@@ -194,7 +194,7 @@ namespace DrateMex.CustomControls
             // A missing PDF viewer leaves the file in the temp folder.
             try
             {
-                System.Diagnostics.Process.Start(datei);
+                Common_UI.Util.ExternProzessStarter.openLink(datei);
             }
             catch (Exception)
             {

@@ -236,7 +236,7 @@ namespace Tool_UI.VALNENO.ApplicationControls
             {
                 if (Directory.Exists(path))
                 {
-                    System.Diagnostics.Process.Start(path);
+                    Common_UI.Util.ExternProzessStarter.openLink(path);
                 }
                 else
                 {
