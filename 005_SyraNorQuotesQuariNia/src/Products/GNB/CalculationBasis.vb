@@ -17,7 +17,6 @@ Namespace Products.GNB
 
 		Target_DynamicAnnuity
 		' Further values the callers use.
-		Amount = 6
 		Benefit = 7
 		Funding = 9
 		IncomeStepUp = 10
@@ -33,6 +32,7 @@ Namespace Products.GNB
 		FormerTermAnnuity = 21
 		' Other names the callers use for the values above.
 		SinglePremium = Premium_Led_B
+		Amount = Premium_Led_B
 		Premiums = Premium_Led_B
 		CalculationBasisOnSinglePremium = Premium_Led_B
 		PremiumToTargetAmountATRate = Premium_Led_B

@@ -26,7 +26,6 @@ Namespace Products.GNR
 		MATURITY_VALUE = 12
 		MINIMUM_PREMIUM = 13
 		NetBenefit = 14
-		OverrideBonus = 15
 		Premium = 16
 		REGULAR_PREMIUM = 17
 		SINGLE_GUARANTEEDANNUITY = 18
@@ -39,6 +38,7 @@ Namespace Products.GNR
 		CB_PreClaimIndexation = 25
 		' Other names the callers use for the values above.
 		SinglePremium = Premium_Led_B
+		OverrideBonus = Premium_Led_B
 		FinalFundValue = Target_MaturityVal_MG
 		FinalFundValue_Shortened = Target_GuarMaturityVal_GG
 		GuaranteedAnnuityAmount = Target_Annuity_MM
