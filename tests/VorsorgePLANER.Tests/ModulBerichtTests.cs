@@ -261,7 +261,8 @@ namespace VorsorgePLANER.Tests
         /// <summary>
         /// The modules that reach the quote engines get their quotes for ordinary customers: BRINONO's choice of
         /// products opens on the company pension's GNB quote (born 1985, 45,000 a year), UKR opens its steps on the
-        /// support-fund route, and DRAMEVAN recommends the direct insurance with the engine's gross contribution.
+        /// support-fund route, and DRAMEVAN recommends the direct insurance with the gross contribution the engine priced
+        /// for the contribution handed in, and its private pension with a calculated one.
         /// </summary>
         [Fact]
         public void QuoteEnginesGiveTheModulesTheirResults()
@@ -288,7 +289,36 @@ namespace VorsorgePLANER.Tests
             }
             Common_Core.Model.SzenarioDaten.VersorgungsWegBetrieblicheAltersVorsorge bav = ((EvnoTo.Model.SzenarioDaten.DRAMEVAN.ZenveLin)kunde.getSzenario()).getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorge();
             Assert.True(bav.isAusgewaehlt());
-            Assert.True(bav.getBruttobeitrag() > 0);
+            // The engine prices the contribution handed in (not a target of its own) and the route's return is formed from it.
+            Assert.Equal(bav.getSparleistungAktuellesJahr() / 12, bav.getBruttobeitrag());
+            Assert.InRange(bav.getNettorendite(), 0.01m, 0.2m);
+            Common_Core.Model.SzenarioDaten.VersorgungswegRente privat = ((EvnoTo.Model.SzenarioDaten.DRAMEVAN.ZenveLin)kunde.getSzenario()).getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRente();
+            Assert.True(privat.getBruttobeitrag() > 0);
+        }
+
+        /// <summary>
+        /// ASt recommends the basic pension with the first-year gross contribution the GNR engine priced for the
+        /// contribution handed in, and the private pension of the route's product variant with its calculated
+        /// contribution (born 1980, 85,000 a year); the evaluation prints the basic pension's offer.
+        /// </summary>
+        [Fact]
+        public void AstRecommendsTheEnginesContributionsAndMakesItsOffer()
+        {
+            Kunde kunde = Starte("ASt", 1980, 85000m / 12);
+            Weiter("Tool_UI.ASt.ApplicationControls.Einkommen");
+            Maske.GetType().GetMethod("DataUpdated").Invoke(Maske, null);
+            Weiter("DrateMex.ASTCustom.Empfehlung");
+            Tool_Core.ASt.Model.SzenarioDaten.EmpfehlungRenteEinmalBeitrag empfehlung = ((EvnoTo.Model.SzenarioDaten.ASt.AStRechnerSzenarioCL)kunde.getSzenario()).getEmpfehlungRentenProdukteEinmalBeitrag();
+            foreach (Common_Core.Model.SzenarioDaten.VersorgungswegRente rente in new Common_Core.Model.SzenarioDaten.VersorgungswegRente[] { empfehlung.getVersorgungsWegBasisrente(), empfehlung.getVersorgungswegKlassischeRente() })
+            {
+                Assert.True(rente.getSparleistungAktuellesJahr() > 0);
+                Assert.Equal(rente.getSparleistungAktuellesJahr() / 12, rente.getBruttobeitrag());
+                Assert.True(rente.getNettorendite() > 0);
+            }
+            Weiter("DrateMex.ASTCustom.Auswertung");
+            string angebot = DrateMex.CustomControls.PrintAngebot.druckeAngebot(kunde, empfehlung.getVersorgungsWegBasisrente(), false);
+            Assert.True(File.Exists(angebot));
+            File.Delete(angebot);
         }
 
         /// <summary>A new customer in the module: employed, born 1980, 4,000 a month, unless given otherwise.</summary>
