@@ -342,6 +342,31 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>A new customer in the module: employed, born 1980, 4,000 a month, unless given otherwise.</summary>
+        /// <summary>
+        /// The recommendations name each product row by its route: ASt's fund row (the fund-switch
+        /// route), and FenleBex's rows, with the direct insurance it has chosen shown in its row
+        /// and each name inside its row.
+        /// </summary>
+        [Fact]
+        public void RecommendationsNameEachProductRow()
+        {
+            Starte("ASt", 1980, 7000m);
+            Weiter("Tool_UI.ASt.ApplicationControls.Einkommen");
+            Assert.Equal("Investmentfonds", ((Control)Feld(Feld(Weiter("DrateMex.ASTCustom.Empfehlung"), "produktvergleichASt_CL1"), "lblInvestmentfonds")).Text);
+
+            Starte("FenleBex", 1980, 7000m);
+            Weiter("Tool_UI.FenleBex.ApplicationControls.Einkommen");
+            Weiter("DrateMex.FenleBexCustom.Nettoaufwand");
+            object vergleich = Feld(Weiter("DrateMex.FenleBexCustom.Empfehlung"), "produktvergleichSER_CL1");
+            Assert.True(((Control)Feld(vergleich, "pnlBAV_DVPKPF")).Visible);
+            Assert.Equal("Direktversicherung", ((Control)Feld(vergleich, "lblBAVVersorgungsweg_DVPKPF")).Text);
+            foreach (string zeile in new[] { "lblBasisrente", "lblBAVVersorgungsweg_DVPKPF", "lblPrivateRente" })
+            {
+                Control name = (Control)Feld(vergleich, zeile);
+                Assert.True(name.Visible && name.Top >= 0 && name.Bottom <= name.Parent.Height, zeile);
+            }
+        }
+
         private Kunde Starte(string id, int geburtsjahr = 1980, decimal monatsgehalt = 4000m)
         {
             programm.Controller.SetDataChanged(false);
