@@ -299,7 +299,8 @@ namespace VorsorgePLANER.Tests
         /// <summary>
         /// ASt recommends the basic pension with the first-year gross contribution the GNR engine priced for the
         /// contribution handed in, and the private pension of the route's product variant with its calculated
-        /// contribution (born 1980, 85,000 a year); the evaluation prints the basic pension's offer.
+        /// contribution (born 1980, 85,000 a year), compared by their return after tax when that is chosen; the
+        /// evaluation prints the basic pension's offer.
         /// </summary>
         [Fact]
         public void AstRecommendsTheEnginesContributionsAndMakesItsOffer()
@@ -307,8 +308,13 @@ namespace VorsorgePLANER.Tests
             Kunde kunde = Starte("ASt", 1980, 85000m / 12);
             Weiter("Tool_UI.ASt.ApplicationControls.Einkommen");
             Maske.GetType().GetMethod("DataUpdated").Invoke(Maske, null);
-            Weiter("DrateMex.ASTCustom.Empfehlung");
+            Control maske = Weiter("DrateMex.ASTCustom.Empfehlung");
             Tool_Core.ASt.Model.SzenarioDaten.EmpfehlungRenteEinmalBeitrag empfehlung = ((EvnoTo.Model.SzenarioDaten.ASt.AStRechnerSzenarioCL)kunde.getSzenario()).getEmpfehlungRentenProdukteEinmalBeitrag();
+            // Compared by the return after tax, the comparison column shows the routes' net return.
+            ((UltraComboEditor)Feld(maske, "cbProduktauswahl")).Value = Produktvergleichsauswahl.NETTORENDITE;
+            object vergleich = Feld(maske, "produktvergleichASt_CL1");
+            Assert.Equal("Nettorendite", ((Control)Feld(vergleich, "lblProduktvergleich")).Text);
+            Assert.Equal(empfehlung.getVersorgungsWegBasisrente().getNettorendite(), Convert.ToDecimal(((UltraNumericEditor)Feld(vergleich, "neRenditeBasisrente")).Value));
             foreach (Common_Core.Model.SzenarioDaten.VersorgungswegRente rente in new Common_Core.Model.SzenarioDaten.VersorgungswegRente[] { empfehlung.getVersorgungsWegBasisrente(), empfehlung.getVersorgungswegKlassischeRente() })
             {
                 Assert.True(rente.getSparleistungAktuellesJahr() > 0);

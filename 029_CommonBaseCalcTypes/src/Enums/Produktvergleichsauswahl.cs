@@ -7,7 +7,6 @@ namespace Common_Base_Calc.Types.Enums
     {
         NETTORENDITE = 0,
         WIRKUNGSGRAD = 1,
-        EBERECHNUNG = 2,
         KONTAKTKOSTEN = 3,
         FKP = 4,
         GNP = 5,
@@ -15,6 +14,7 @@ namespace Common_Base_Calc.Types.Enums
         KEINE = 7,
 
         // Further names for the values above, as the callers and saved files use them.
+        EBERECHNUNG = NETTORENDITE,
         NettoRendite = NETTORENDITE,
         Nettorendite = NETTORENDITE,
         Produktvergleich = NETTORENDITE,
