@@ -347,6 +347,26 @@ namespace VorsorgePLANER.Tests
             Assert.True(Betrag(Feld(ergebnis, "naRente")) > 0);
         }
 
+        /// <summary>
+        /// ASt's basic pension, GENERATION basic plus (the GNR engine), for a customer born 1970: its contribution
+        /// dialog shows the GNR panel with the engine's refusal of a term under 12 years.
+        /// </summary>
+        [Fact]
+        public void AstsBasicPensionDialogShowsTheRefusalOfAShortTerm()
+        {
+            Kunde kunde = Starte("ASt", 1970, 85000m / 12);
+            Weiter("Tool_UI.ASt.ApplicationControls.Einkommen");
+            Maske.GetType().GetMethod("DataUpdated").Invoke(Maske, null);
+            Weiter("DrateMex.ASTCustom.Empfehlung");
+            Common_Core.Model.SzenarioDaten.VersorgungswegRente rente = ((EvnoTo.Model.SzenarioDaten.ASt.AStRechnerSzenarioCL)kunde.getSzenario()).getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegBasisrente();
+            using (Form dialog = new DrateMex.ApplicationFrames.Beitragserfassung.ErfassungBasisrente(rente, Common_Base_Calc.Types.Enums.eBeratungsauswahl.Einmalbeitrag))
+            {
+                object gnr = Feld(dialog, "basisrenteGNR1");
+                Assert.False(((Control)Feld(dialog, "basisrenteOBVARA1")).Visible);
+                Assert.Equal("Die Laufzeit muss mindestens 12 Jahre betragen.", ((Control)Feld(gnr, "lblHinweis")).Text);
+            }
+        }
+
         /// <summary>A new customer in the module: employed, born 1980, 4,000 a month, unless given otherwise.</summary>
         /// <summary>
         /// The recommendations name each product row by its route: ASt's fund row (the fund-switch
