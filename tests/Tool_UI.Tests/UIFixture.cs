@@ -192,9 +192,11 @@ namespace Tool_UI.Tests
             throw new ArgumentException(field);
         }
 
-        /// <summary>Leaves the field as the user does, so its Validated handler takes the entry.</summary>
+        /// <summary>Enters and leaves the field as the user does, so its Validated handler takes the entry.</summary>
         public static void Validiere(Control feld)
         {
+            typeof(Control).GetMethod("OnEnter", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic)
+                .Invoke(feld, new object[] { EventArgs.Empty });
             typeof(Control).GetMethod("OnValidated", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic)
                 .Invoke(feld, new object[] { EventArgs.Empty });
         }

@@ -367,6 +367,40 @@ namespace VorsorgePLANER.Tests
             }
         }
 
+        /// <summary>
+        /// OK on ASt's basic pension dialog (born 1980: the GNR panel shown, the other one hidden
+        /// without data) closes it with no error and keeps the contribution: closing validates no
+        /// field that the user did not enter.
+        /// </summary>
+        [Fact]
+        public void AstsBasicPensionDialogClosesOnOkAndKeepsTheContribution()
+        {
+            System.Windows.Forms.Application.Idle -= SchliesseDialoge;
+            Kunde kunde = Starte("ASt", 1980, 85000m / 12);
+            Weiter("Tool_UI.ASt.ApplicationControls.Einkommen");
+            Maske.GetType().GetMethod("DataUpdated").Invoke(Maske, null);
+            Weiter("DrateMex.ASTCustom.Empfehlung");
+            Common_Core.Model.SzenarioDaten.VersorgungswegRente rente = ((EvnoTo.Model.SzenarioDaten.ASt.AStRechnerSzenarioCL)kunde.getSzenario()).getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegBasisrente();
+            decimal beitrag = rente.getSparleistungAktuellesJahr();
+            List<Exception> fehler = new List<Exception>();
+            System.Threading.ThreadExceptionEventHandler merke = (s, e) => fehler.Add(e.Exception);
+            System.Windows.Forms.Application.ThreadException += merke;
+            try
+            {
+                using (Form dialog = new DrateMex.ApplicationFrames.Beitragserfassung.ErfassungBasisrente(rente, Common_Base_Calc.Types.Enums.eBeratungsauswahl.Einmalbeitrag))
+                {
+                    dialog.Shown += (s, e) => ((Button)Feld(dialog, "btnOk")).PerformClick();
+                    Assert.Equal(DialogResult.OK, dialog.ShowDialog());
+                }
+            }
+            finally
+            {
+                System.Windows.Forms.Application.ThreadException -= merke;
+            }
+            Assert.Empty(fehler);
+            Assert.Equal(beitrag, rente.getSparleistungAktuellesJahr());
+        }
+
         /// <summary>A new customer in the module: employed, born 1980, 4,000 a month, unless given otherwise.</summary>
         /// <summary>
         /// The recommendations name each product row by its route: ASt's fund row (the fund-switch
@@ -443,6 +477,7 @@ namespace VorsorgePLANER.Tests
 
         private static void Eingabe(object feld, decimal wert)
         {
+            typeof(Control).GetMethod("OnEnter", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(feld, new object[] { EventArgs.Empty });
             feld.GetType().GetProperty("Value", typeof(decimal)).SetValue(feld, wert);
             typeof(Control).GetMethod("OnValidated", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(feld, new object[] { EventArgs.Empty });
             System.Windows.Forms.Application.DoEvents();

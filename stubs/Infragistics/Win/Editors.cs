@@ -22,6 +22,13 @@ namespace Infragistics.Win.UltraWinEditors
             appearance = new AppearanceSlot(this, true);
         }
 
+        // Validating and Validated come only for an editor the user entered and left, not for the
+        // untouched ones that a closing form (Mono's ValidateChildren) validates.
+        private bool entered;
+        protected override void OnEnter(EventArgs e) { entered = true; base.OnEnter(e); }
+        protected override void OnValidating(CancelEventArgs e) { if (entered) base.OnValidating(e); }
+        protected override void OnValidated(EventArgs e) { if (entered) base.OnValidated(e); entered = false; }
+
         public AppearanceBase Appearance { get { return appearance.Value; } set { appearance.Value = value; } }
         public DefaultableBoolean UseOsThemes { get; set; }
         public bool UseAppStyling { get; set; }
@@ -54,6 +61,11 @@ namespace Infragistics.Win.UltraWinEditors
             appearance = new AppearanceSlot(this, true);
         }
 
+        private bool entered;
+        protected override void OnEnter(EventArgs e) { entered = true; base.OnEnter(e); }
+        protected override void OnValidating(CancelEventArgs e) { if (entered) base.OnValidating(e); }
+        protected override void OnValidated(EventArgs e) { if (entered) base.OnValidated(e); entered = false; }
+
         public AppearanceBase Appearance { get { return appearance.Value; } set { appearance.Value = value; } }
         public DefaultableBoolean UseOsThemes { get; set; }
         public DefaultableBoolean UseFlatMode { get; set; }
@@ -84,6 +96,11 @@ namespace Infragistics.Win.UltraWinEditors
             appearance = new AppearanceSlot(this, true);
             items = new ValueListItemsCollection(base.Items);
         }
+
+        private bool entered;
+        protected override void OnEnter(EventArgs e) { entered = true; base.OnEnter(e); }
+        protected override void OnValidating(CancelEventArgs e) { if (entered) base.OnValidating(e); }
+        protected override void OnValidated(EventArgs e) { if (entered) base.OnValidated(e); entered = false; }
 
         public AppearanceBase Appearance { get { return appearance.Value; } set { appearance.Value = value; } }
         public DefaultableBoolean UseOsThemes { get; set; }
@@ -385,16 +402,27 @@ namespace Infragistics.Win.UltraWinEditors
             }
         }
 
+        /// <summary>Entered by the user since its last validation (only then Validating and Validated come, as on the text editor).</summary>
+        private bool entered;
+
         protected override void OnValidating(CancelEventArgs e)
         {
+            if (!entered) return;
             object clamped = Clamp(value);
             if (!Equals(clamped, value)) ValueCore = clamped;
             else ShowValue();
             base.OnValidating(e);
         }
 
+        protected override void OnValidated(EventArgs e)
+        {
+            if (entered) base.OnValidated(e);
+            entered = false;
+        }
+
         protected override void OnEnter(EventArgs e)
         {
+            entered = true;
             base.OnEnter(e);
             if (!ReadOnly) BeginInvokeSelectAll();
         }
@@ -586,6 +614,11 @@ namespace Infragistics.Win.UltraWinEditors
             appearance = new AppearanceSlot(this, true);
             Format = DateTimePickerFormat.Short;
         }
+
+        private bool entered;
+        protected override void OnEnter(EventArgs e) { entered = true; base.OnEnter(e); }
+        protected override void OnValidating(CancelEventArgs e) { if (entered) base.OnValidating(e); }
+        protected override void OnValidated(EventArgs e) { if (entered) base.OnValidated(e); entered = false; }
 
         public AppearanceBase Appearance { get { return appearance.Value; } set { appearance.Value = value; } }
         public DefaultableBoolean UseOsThemes { get; set; }
