@@ -401,7 +401,6 @@ namespace VorsorgePLANER.Tests
             Assert.Equal(beitrag, rente.getSparleistungAktuellesJahr());
         }
 
-        /// <summary>A new customer in the module: employed, born 1980, 4,000 a month, unless given otherwise.</summary>
         /// <summary>
         /// The recommendations name each product row by its route: ASt's fund row (the fund-switch
         /// route), and FenleBex's rows, with the direct insurance it has chosen shown in its row
@@ -427,6 +426,7 @@ namespace VorsorgePLANER.Tests
             }
         }
 
+        /// <summary>A new customer in the module: employed, born 1980, 4,000 a month, unless given otherwise.</summary>
         private Kunde Starte(string id, int geburtsjahr = 1980, decimal monatsgehalt = 4000m)
         {
             programm.Controller.SetDataChanged(false);
