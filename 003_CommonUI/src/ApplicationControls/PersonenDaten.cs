@@ -429,7 +429,7 @@ namespace Common_UI.ApplicationControls
 
         private void VornamePA_Validated(object sender, System.EventArgs e)
         {
-            if (Kunde != null && Kunde.getEhegatte() != null)
+            if (Kunde != null)
             {
                 string vName = VornamePA.Text;
 
@@ -444,7 +444,7 @@ namespace Common_UI.ApplicationControls
 
         private void NamePA_Validated(object sender, System.EventArgs e)
         {
-            if (Kunde != null && Kunde.getEhegatte() != null)
+            if (Kunde != null)
             {
                 string name = NamePA.Text;
 
@@ -563,12 +563,6 @@ namespace Common_UI.ApplicationControls
         /// </summary>
         protected virtual void GeburtsdatumPA_Validated(object sender, System.EventArgs e)
         {
-	        // Skipped when there is no partner record.
-	        if (Kunde.getEhegatte() == null)
-	        {
-		        return;
-	        }
-
 	        string eingabe = GeburtsdatumPA.Text;
 
 	        DateTimeJN gebDat = validateGeburtsdatum(eingabe, getAlterMinPA(), getAlterMaxPA());
@@ -1085,7 +1079,7 @@ namespace Common_UI.ApplicationControls
 
 		private void txTitel_PA_Validated(object sender, System.EventArgs e)
 		{
-			if (Kunde != null && Kunde.getEhegatte() != null)
+			if (Kunde != null)
 			{
 				string txt = txTitel_PA.Text;
 
