@@ -62,7 +62,7 @@ namespace Common_UI.Components
                 try
                 {
                     write(dialog.FileName);
-                    Common_UI.Util.ExternProzessStarter.openLink(dialog.FileName);
+                    Common_UI.Util.ExternProzessStarter.shellStart(dialog.FileName);
                 }
                 catch (Exception ex)
                 {

@@ -371,7 +371,7 @@ namespace Common_UI.CustomControls
             try
             {
                 textControl1.Save(path, StreamType.MSWord);
-                Common_UI.Util.ExternProzessStarter.openLink(path);
+                Common_UI.Util.ExternProzessStarter.shellStart(path);
             }
             catch (System.IO.IOException)
             {
@@ -398,7 +398,7 @@ namespace Common_UI.CustomControls
             try
             {
                 textControl1.Save(path, StreamType.AdobePDF);
-                Common_UI.Util.ExternProzessStarter.openLink(path);
+                Common_UI.Util.ExternProzessStarter.shellStart(path);
             }
             catch (System.IO.IOException)
             {

@@ -1737,7 +1737,7 @@ namespace Common_UI.Mainframe
         {
             try
             {
-                Common_UI.Util.ExternProzessStarter.openLink(ConfigManager.getInstance().getApplicationSettings().getCommonPathFormulare() +
+                Common_UI.Util.ExternProzessStarter.shellStart(ConfigManager.getInstance().getApplicationSettings().getCommonPathFormulare() +
                     "Fachinformationen\\Leitfaden_VorsorgePLANER_110520.pdf");
             }
             catch (Exception)

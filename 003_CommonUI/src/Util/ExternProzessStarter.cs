@@ -21,15 +21,7 @@ namespace Common_UI.Util
 		{
 			try
 			{
-				if (Environment.OSVersion.Platform == PlatformID.Unix)
-				{
-					// Mono's shell start runs only programs: a document or address goes to the desktop's opener.
-					Process.Start("xdg-open", "\"" + link + "\"");
-				}
-				else
-				{
-					Process.Start(link);
-				}
+				shellStart(link);
 				return true;
 			}
 			catch (Exception ex)
@@ -42,6 +34,22 @@ namespace Common_UI.Util
 			}
 		}
 		
+		/// <summary>
+		/// Hands a document or address to the handler registered for it, and throws as Process.Start does.
+		/// </summary>
+		public static void shellStart(string link)
+		{
+			if (Environment.OSVersion.Platform == PlatformID.Unix)
+			{
+				// Mono's shell start runs only programs: a document or address goes to the desktop's opener.
+				Process.Start("xdg-open", "\"" + link + "\"");
+			}
+			else
+			{
+				Process.Start(link);
+			}
+		}
+
 		public static bool openLink(string link)
 		{
 			return openLink(link, ProcessWindowStyle.Normal);

@@ -547,11 +547,11 @@ namespace DrateMex.BAVGRCustom
                 // only the fallback, so a renamed output file is still opened.
                 if (!string.IsNullOrEmpty(offerParameters.getPrintFileName()))
                 {
-                    Common_UI.Util.ExternProzessStarter.openLink(offerParameters.getPrintFileName());
+                    Common_UI.Util.ExternProzessStarter.shellStart(offerParameters.getPrintFileName());
                 }
                 else
                 {
-                    Common_UI.Util.ExternProzessStarter.openLink(Path.Combine(offerParameters.getPrintOptions().OutputPath, offerParameters.getPrintOptions().OutputFileName));
+                    Common_UI.Util.ExternProzessStarter.shellStart(Path.Combine(offerParameters.getPrintOptions().OutputPath, offerParameters.getPrintOptions().OutputFileName));
                 }
             }
             catch (Exception)

@@ -179,7 +179,7 @@ namespace DrateMex.Common
                 {
                     // Any failure to start is caught and reported in a dialog instead of
                     // propagating to the screen.
-                    Common_UI.Util.ExternProzessStarter.openLink(processInfo.FileName);
+                    Common_UI.Util.ExternProzessStarter.shellStart(processInfo.FileName);
                 }
                 catch
                 {

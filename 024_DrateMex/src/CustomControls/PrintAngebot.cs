@@ -194,7 +194,7 @@ namespace DrateMex.CustomControls
             // A missing PDF viewer leaves the file in the temp folder.
             try
             {
-                Common_UI.Util.ExternProzessStarter.openLink(datei);
+                Common_UI.Util.ExternProzessStarter.shellStart(datei);
             }
             catch (Exception)
             {

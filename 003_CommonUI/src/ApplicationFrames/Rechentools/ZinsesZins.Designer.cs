@@ -160,7 +160,7 @@ namespace Common_UI.ApplicationFrames.Rechentools
                 try
                 {
                     wb.Save(saveFileDialog.FileName);
-                    ExternProzessStarter.openFile(saveFileDialog.FileName);
+                    ExternProzessStarter.shellStart(saveFileDialog.FileName);
                 }
                 catch (Exception ee)
                 {
@@ -181,7 +181,7 @@ namespace Common_UI.ApplicationFrames.Rechentools
                 {
                     createReportPDF(pdfreport);
                     pdfreport.Publish(saveFileDialog.FileName, Infragistics.Documents.Report.FileFormat.PDF);
-                    ExternProzessStarter.openFile(saveFileDialog.FileName);
+                    ExternProzessStarter.shellStart(saveFileDialog.FileName);
                 }
                 catch (Exception)
                 {

@@ -231,7 +231,7 @@ namespace Common_UI.Components.Grids
                     workbook.Save(sfdExcel.FileName);
 
                     // open Excel file that has been saved
-                    Common_UI.Util.ExternProzessStarter.openLink(sfdExcel.FileName);
+                    Common_UI.Util.ExternProzessStarter.shellStart(sfdExcel.FileName);
                 }
                 catch (Exception ex)
                 {
@@ -262,7 +262,7 @@ namespace Common_UI.Components.Grids
                     // the exception details.
                     ultraGridDocumentExporter1.Export(this, sfdPdf.FileName, GridExportFileFormat.PDF);
                     // open pdf file that has been saved
-                    Common_UI.Util.ExternProzessStarter.openLink(sfdPdf.FileName);
+                    Common_UI.Util.ExternProzessStarter.shellStart(sfdPdf.FileName);
                 }
                 catch (Exception)
                 {

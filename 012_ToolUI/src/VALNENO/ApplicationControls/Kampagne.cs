@@ -288,7 +288,7 @@ namespace Tool_UI.VALNENO.ApplicationControls
             {
                 if (System.IO.Directory.Exists(path))
                 {
-                    Common_UI.Util.ExternProzessStarter.openLink(path);
+                    Common_UI.Util.ExternProzessStarter.shellStart(path);
                 }
                 else
                 {

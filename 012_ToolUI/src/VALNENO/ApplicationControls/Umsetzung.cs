@@ -236,7 +236,7 @@ namespace Tool_UI.VALNENO.ApplicationControls
             {
                 if (Directory.Exists(path))
                 {
-                    Common_UI.Util.ExternProzessStarter.openLink(path);
+                    Common_UI.Util.ExternProzessStarter.shellStart(path);
                 }
                 else
                 {

@@ -256,7 +256,7 @@ namespace DrateMex.BOPT.ApplicationControls {
             // leaves the file in the temp folder without telling the user.
             if (success) {
                 try {
-                    Common_UI.Util.ExternProzessStarter.openLink(System.IO.Path.Combine(param.getPrintOptions().OutputPath, param.getPrintOptions().OutputFileName));
+                    Common_UI.Util.ExternProzessStarter.shellStart(System.IO.Path.Combine(param.getPrintOptions().OutputPath, param.getPrintOptions().OutputFileName));
                 }
                 catch (Exception) {}
             } else {
@@ -328,7 +328,7 @@ namespace DrateMex.BOPT.ApplicationControls {
             // failure is ignored.
             if (success) {
                 try {
-                    Common_UI.Util.ExternProzessStarter.openLink("https://partner.insurer.example/content/getdownloadlatestversion.jsp?id=" + syraNorID);
+                    Common_UI.Util.ExternProzessStarter.shellStart("https://partner.insurer.example/content/getdownloadlatestversion.jsp?id=" + syraNorID);
                 } catch (Exception) {
                 }
             } else {
@@ -413,9 +413,9 @@ namespace DrateMex.BOPT.ApplicationControls {
                     // Comparing with == on strings compares the contents in C#, so this matches
                     // the "-1" marker set above.
                     if(syraNorID == "-1") {
-                        Common_UI.Util.ExternProzessStarter.openLink("https://www.insurer.example/as-premium-grundfaehigkeitsschutz");
+                        Common_UI.Util.ExternProzessStarter.shellStart("https://www.insurer.example/as-premium-grundfaehigkeitsschutz");
                     } else {
-                        Common_UI.Util.ExternProzessStarter.openLink("https://partner.insurer.example/content/getdownloadlatestversion.jsp?id=" + syraNorID);
+                        Common_UI.Util.ExternProzessStarter.shellStart("https://partner.insurer.example/content/getdownloadlatestversion.jsp?id=" + syraNorID);
                     }
                 } catch (Exception) {
                 }
@@ -452,7 +452,7 @@ namespace DrateMex.BOPT.ApplicationControls {
         /// handling, unlike the other download buttons.
         /// </summary>
         private void btnDiagnoseliste_Click(object sender, EventArgs e) {
-            Common_UI.Util.ExternProzessStarter.openLink("https://www.insurer.example/getdownloadlatestversion/11158");
+            Common_UI.Util.ExternProzessStarter.shellStart("https://www.insurer.example/getdownloadlatestversion/11158");
         }
 
         /// <summary>

@@ -333,7 +333,7 @@ namespace DrateMex.ROPT.ApplicationControls
                 {
                     // The shell opens the PDF with the default viewer. An exception at this point
                     // is caught and ignored.
-                    Common_UI.Util.ExternProzessStarter.openLink(Path.Combine(offerParameter.getPrintOptions().OutputPath, offerParameter.getPrintOptions().OutputFileName));
+                    Common_UI.Util.ExternProzessStarter.shellStart(Path.Combine(offerParameter.getPrintOptions().OutputPath, offerParameter.getPrintOptions().OutputFileName));
                 }
                 catch (Exception)
                 {
@@ -424,7 +424,7 @@ namespace DrateMex.ROPT.ApplicationControls
             {
                 try
                 {
-                    Common_UI.Util.ExternProzessStarter.openLink("https://partner.insurer.example/content/getdownloadlatestversion.jsp?id=" + urlID);
+                    Common_UI.Util.ExternProzessStarter.shellStart("https://partner.insurer.example/content/getdownloadlatestversion.jsp?id=" + urlID);
                 }
                 catch (Exception)
                 {
@@ -524,11 +524,11 @@ namespace DrateMex.ROPT.ApplicationControls
                 {
                     if (urlID == "-1")
                     {
-                        Common_UI.Util.ExternProzessStarter.openLink("https://www.insurer.example/as-premium-grundfaehigkeitsschutz");
+                        Common_UI.Util.ExternProzessStarter.shellStart("https://www.insurer.example/as-premium-grundfaehigkeitsschutz");
                     }
                     else
                     {
-                        Common_UI.Util.ExternProzessStarter.openLink("https://partner.insurer.example/content/getdownloadlatestversion.jsp?id=" + urlID);
+                        Common_UI.Util.ExternProzessStarter.shellStart("https://partner.insurer.example/content/getdownloadlatestversion.jsp?id=" + urlID);
                     }
                 }
                 catch (Exception)
@@ -572,7 +572,7 @@ namespace DrateMex.ROPT.ApplicationControls
 		private void btnDiagnoseliste_Click(object sender, EventArgs e)
 		{
 			// The diagnosis-list link is the same for every product.
-			Common_UI.Util.ExternProzessStarter.openLink("https://www.insurer.example/getdownloadlatestversion/11158");
+			Common_UI.Util.ExternProzessStarter.shellStart("https://www.insurer.example/getdownloadlatestversion/11158");
 		}
 
 		#region Component Designer generated code

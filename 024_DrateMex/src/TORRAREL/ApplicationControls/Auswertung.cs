@@ -182,7 +182,7 @@ namespace DrateMex.TORRAREL.ApplicationControls
         {
             try
             {
-                Common_UI.Util.ExternProzessStarter.openLink("https://partner.versicherer.example/content/getdownloadlatestversion.jsp?id=1615");
+                Common_UI.Util.ExternProzessStarter.shellStart("https://partner.versicherer.example/content/getdownloadlatestversion.jsp?id=1615");
             }
             catch (Exception)
             {
@@ -267,11 +267,11 @@ namespace DrateMex.TORRAREL.ApplicationControls
                 // is used only when it reports none.
                 if (!string.IsNullOrEmpty(offer.getPrintFileName()))
                 {
-                    Common_UI.Util.ExternProzessStarter.openLink(offer.getPrintFileName());
+                    Common_UI.Util.ExternProzessStarter.shellStart(offer.getPrintFileName());
                 }
                 else
                 {
-                    Common_UI.Util.ExternProzessStarter.openLink(Path.Combine(offer.getPrintOptions().OutputPath, offer.getPrintOptions().OutputFileName));
+                    Common_UI.Util.ExternProzessStarter.shellStart(Path.Combine(offer.getPrintOptions().OutputPath, offer.getPrintOptions().OutputFileName));
                 }
             }
             catch (Exception)
@@ -288,7 +288,7 @@ namespace DrateMex.TORRAREL.ApplicationControls
         {
             try
             {
-                Common_UI.Util.ExternProzessStarter.openLink("https://www.versicherer.example/sofortrente1");
+                Common_UI.Util.ExternProzessStarter.shellStart("https://www.versicherer.example/sofortrente1");
             }
             catch (Exception)
             {

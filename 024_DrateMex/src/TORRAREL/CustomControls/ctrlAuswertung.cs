@@ -206,7 +206,7 @@ namespace DrateMex.TORRAREL.CustomControls
                 // Only IOException is caught, e.g. when the earlier PDF of the same name is still
                 // open in a viewer. Other exceptions from saving or opening propagate.
                 tx.Save(path, StreamType.AdobePDF);
-                Common_UI.Util.ExternProzessStarter.openLink(path);
+                Common_UI.Util.ExternProzessStarter.shellStart(path);
             }
             catch (IOException)
             {

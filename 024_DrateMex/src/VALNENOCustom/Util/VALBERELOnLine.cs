@@ -48,7 +48,7 @@ namespace DrateMex.VALNENOCustom.Util
                 // message is shown to the user.
                 try
                 {
-                    Common_UI.Util.ExternProzessStarter.openLink("https://partner.example/content/getdownloadlatestversion.jsp?id=" + id);
+                    Common_UI.Util.ExternProzessStarter.shellStart("https://partner.example/content/getdownloadlatestversion.jsp?id=" + id);
                 }
                 catch (Exception)
                 {
