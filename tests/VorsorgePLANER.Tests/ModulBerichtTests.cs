@@ -297,6 +297,23 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
+        /// UKR with "Rente" chosen in its payout list (born 1975, 52,000 a year, 500 a month converted) shows the
+        /// support fund's pension, not its lump sum.
+        /// </summary>
+        [Fact]
+        public void UkrShowsThePensionWhenRenteIsChosen()
+        {
+            Starte("UKR", 1975, 52000m / 12);
+            Weiter("Common_UI.ApplicationControls.Einkommen");
+            Control vorgabe = Weiter("Tool_UI.UKR.ApplicationControls.Beitragsvorgabe");
+            UltraComboEditor leistungsart = (UltraComboEditor)Feld(vorgabe, "cbLeistungsart");
+            leistungsart.SelectedIndex = leistungsart.FindStringExact("Rente");
+            Eingabe(Feld(vorgabe, "neEntgeltUmwandlung"), 500m);
+            Assert.Equal("Bruttorente pro Monat", ((Control)Feld(vorgabe, "lblBrutto")).Text);
+            Assert.InRange(Betrag(Feld(vorgabe, "naBrutto")), 1m, 5000m);
+        }
+
+        /// <summary>
         /// ASt recommends the basic pension with the first-year gross contribution the GNR engine priced for the
         /// contribution handed in, and the private pension of the route's product variant with its calculated
         /// contribution (born 1980, 85,000 a year), compared by their return after tax when that is chosen; the

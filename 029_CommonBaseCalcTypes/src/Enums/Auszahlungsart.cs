@@ -7,10 +7,10 @@ namespace Common_Base_Calc.Types.Enums
     {
         RENTE = 0,
         KAPITAL = 1,
-        Rente = 2,
 
         // Further names for the values above, as the callers and saved files use them.
         Kapitalleistung = KAPITAL,
+        Rente = RENTE,
         RENTENPHASE = RENTE,
         Rentenleistung = RENTE
     }
