@@ -127,6 +127,27 @@ namespace VorsorgePLANER.Tests
             Assert.True(((Form)programm.View).ValidateChildren());
         }
 
+        /// <summary>
+        /// Personendaten of an unmarried customer offers the occupations the screens' code handles by readable
+        /// names, and for the one chosen its pension cover.
+        /// </summary>
+        [Fact]
+        public void PersonendatenOffersReadableOccupationsAndTheirPensionCover()
+        {
+            programm.Controller.SetDataChanged(false);
+            programm.View.getApplicationNavigationControl().IsInProgress = false;
+            ((IAppContextData)AppContextProvider.getApplicationContext()).setKunde(null);
+            programm.Controller.applicationStarted(false, ConfigManager.getInstance().getApplicationDefinition().getProgrammModul("UKR"));
+            System.Windows.Forms.Application.DoEvents();
+            object maske = programm.Controller.getAktuellesControl();
+            var beruf = (Infragistics.Win.UltraWinEditors.UltraComboEditor)Feld(maske, "BerufsgruppeVI");
+            Assert.Equal(18, ((BindingSource)beruf.DataSource).Count);
+            Assert.Equal(-1, beruf.FindStringExact("A9"));
+            beruf.SelectedIndex = beruf.FindStringExact("Gesellschafter-Geschäftsführer (sozialversicherungsfrei)");
+            Assert.Equal(Common_Base_Calc.Types.Enums.Berufsgruppe.SOZIALVERSICHERUNGSFREIER_GGF, ((IAppContextData)AppContextProvider.getApplicationContext()).getKunde().getInteressent().getBerufsgruppe());
+            Assert.Equal("Nur berufsständisch rentenversichert", ((Control)Feld(maske, "PflichtversorgungVI")).Text);
+        }
+
         private static void Klicke(Control knopf)
         {
             typeof(Control).GetMethod("OnClick", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(knopf, new object[] { EventArgs.Empty });

@@ -39,7 +39,6 @@ namespace Common_Base_Calc.Types.Enums
         HAUSFRAU_HAUSMANN = 35,
         PENSIONAER = 36,
         SELBSTSTAENDIG_LANDWIRTE = 38,
-        SOZIALVERSICHUNGSFREIER_GGF = 39,
         StudentAus30_47a = 40,
         ARBEITNEHMER_TEILZEIT = 41,
         ASPRAKTIKANT = 42,
@@ -253,6 +252,7 @@ namespace Common_Base_Calc.Types.Enums
         Student = STUDENT,
         Studenten = STUDENT,
         Studierende = STUDENT,
-        WEITEREEINNAHMEN = WEITERE_EINNAHMEN
+        WEITEREEINNAHMEN = WEITERE_EINNAHMEN,
+        SOZIALVERSICHUNGSFREIER_GGF = SOZIALVERSICHERUNGSFREIER_GGF
     }
 }
