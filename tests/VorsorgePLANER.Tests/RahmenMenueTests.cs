@@ -107,36 +107,56 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
-        /// Online-News and a document the program wrote go to the desktop's opener (here a stand-in xdg-open first in
-        /// the PATH that notes what it gets, so no browser opens).
+        /// Online-News and a document the program wrote go to the desktop's opener.
         /// </summary>
         [Fact]
         public void LinksAndDocumentsGoToTheDesktopsOpener()
         {
-            string ordner = Path.Combine(programm.Daten, "xdg");
-            string protokoll = Path.Combine(ordner, "geoeffnet.txt");
-            Directory.CreateDirectory(ordner);
-            File.WriteAllText(Path.Combine(ordner, "xdg-open"), "#!/bin/sh\necho \"$1\" >> \"" + protokoll + "\"\n");
-            System.Diagnostics.Process.Start("chmod", "+x " + Path.Combine(ordner, "xdg-open")).WaitForExit();
-            string pfad = Environment.GetEnvironmentVariable("PATH");
-            Environment.SetEnvironmentVariable("PATH", ordner + Path.PathSeparator + pfad);
-            try
+            string pdf = Path.Combine(programm.Daten, "Zinseszins.pdf");
+            File.WriteAllText(pdf, "%PDF-1.4");
+            string[] geoeffnet = Geoeffnet(2, () =>
             {
-                string pdf = Path.Combine(programm.Daten, "Zinseszins.pdf");
-                File.WriteAllText(pdf, "%PDF-1.4");
                 Aufruf(programm.View, "newsZurVorsorgeberatungOnlineToolStripMenuItem_Click", null, EventArgs.Empty);
                 Common_UI.Util.ExternProzessStarter.openFile(pdf);
-                for (int i = 0; i < 50 && (!File.Exists(protokoll) || File.ReadAllLines(protokoll).Length < 2); i++)
-                {
-                    System.Threading.Thread.Sleep(100);
-                }
-                Assert.Contains(ConfigManager.getInstance().getApplicationSettings().getURLVorsorge(), File.ReadAllLines(protokoll));
-                Assert.Contains(pdf, File.ReadAllLines(protokoll));
-            }
-            finally
+            });
+            Assert.Contains(ConfigManager.getInstance().getApplicationSettings().getURLVorsorge(), geoeffnet);
+            Assert.Contains(pdf, geoeffnet);
+        }
+
+        /// <summary>
+        /// The menu item Hilfe hands the shipped help file to the desktop's opener, with no error box.
+        /// </summary>
+        [Fact]
+        public void HelpGoesToTheDesktopsOpener()
+        {
+            string[] geoeffnet = Geoeffnet(1, () => Aufruf(programm.View, "hilfeToolStripMenuItem_Click", null, EventArgs.Empty));
+            Assert.Single(geoeffnet);
+            Assert.True(File.Exists(geoeffnet[0]) && geoeffnet[0].EndsWith("Hilfe.chm"), geoeffnet[0]);
+            Assert.Empty(dialoge);
+        }
+
+        /// <summary>
+        /// The two "Fachliche Infos" items of the Materialcenter and Leitfäden hand their shipped PDFs to the
+        /// desktop's opener.
+        /// </summary>
+        [Fact]
+        public void TheSpecialistInformationGoesToTheDesktopsOpener()
+        {
+            MenuStrip menue = ((Common_UI.Mainframe.MainFrame)programm.View).menuStrip1;
+            ToolStripMenuItem materialcenter = (ToolStripMenuItem)menue.Items[5];
+            ToolStripMenuItem infos = (ToolStripMenuItem)materialcenter.DropDownItems[1];
+            Assert.Equal("Fachliche Infos", infos.Text);
+            string[] geoeffnet = Geoeffnet(3, () =>
             {
-                Environment.SetEnvironmentVariable("PATH", pfad);
-            }
+                infos.DropDownItems[0].PerformClick();
+                infos.DropDownItems[1].PerformClick();
+                Aufruf(programm.View, "leitfaedenToolStripMenuItem_Click", null, EventArgs.Empty);
+            });
+            Assert.Equal(3, geoeffnet.Length);
+            // The opener has no backslash mapping as Mono has (MONO_IOMAP), so the path must name the file as it is.
+            Assert.All(geoeffnet, datei => Assert.True(File.Exists(datei) && !datei.Contains("\\") && datei.EndsWith(".pdf"), datei));
+            Assert.Contains(geoeffnet, datei => datei.EndsWith("Leitfaden_VorsorgePLANER_110520.pdf"));
+            Assert.Empty(dialoge);
         }
 
         /// <summary>
@@ -168,6 +188,34 @@ namespace VorsorgePLANER.Tests
                 Assert.Equal(firma["UnternehmenHatBAVTarife"], firma["BAVInAuswahl"]);
             }
             Assert.True(File.Exists(ConfigManager.getInstance().getApplicationSettings().getCommonPathConfig() + "Firmenschluessel.xml"));
+        }
+
+        /// <summary>
+        /// Runs the action with a stand-in xdg-open first in the PATH that notes what it gets (so nothing opens),
+        /// and gives what reached it once the given number of starts arrived.
+        /// </summary>
+        private string[] Geoeffnet(int anzahl, Action aktion)
+        {
+            string ordner = Path.Combine(programm.Daten, "xdg" + Guid.NewGuid().ToString("N"));
+            string protokoll = Path.Combine(ordner, "geoeffnet.txt");
+            Directory.CreateDirectory(ordner);
+            File.WriteAllText(Path.Combine(ordner, "xdg-open"), "#!/bin/sh\necho \"$1\" >> \"" + protokoll + "\"\n");
+            System.Diagnostics.Process.Start("chmod", "+x " + Path.Combine(ordner, "xdg-open")).WaitForExit();
+            string pfad = Environment.GetEnvironmentVariable("PATH");
+            Environment.SetEnvironmentVariable("PATH", ordner + Path.PathSeparator + pfad);
+            try
+            {
+                aktion();
+                for (int i = 0; i < 50 && (!File.Exists(protokoll) || File.ReadAllLines(protokoll).Length < anzahl); i++)
+                {
+                    System.Threading.Thread.Sleep(100);
+                }
+                return File.Exists(protokoll) ? File.ReadAllLines(protokoll) : new string[0];
+            }
+            finally
+            {
+                Environment.SetEnvironmentVariable("PATH", pfad);
+            }
         }
 
         /// <summary>The texts of the message boxes the program showed since the last call.</summary>

@@ -1737,8 +1737,8 @@ namespace Common_UI.Mainframe
         {
             try
             {
-                Common_UI.Util.ExternProzessStarter.shellStart(ConfigManager.getInstance().getApplicationSettings().getCommonPathFormulare() +
-                    "Fachinformationen\\Leitfaden_VorsorgePLANER_110520.pdf");
+                Common_UI.Util.ExternProzessStarter.shellStart(System.IO.Path.Combine(ConfigManager.getInstance().getApplicationSettings().getCommonPathFormulare(),
+                    "Fachinformationen", "Leitfaden_VorsorgePLANER_110520.pdf"));
             }
             catch (Exception)
             {

@@ -1,4 +1,5 @@
 using Common_Base.Config;
+using System;
 using System.Windows.Forms;
 
 namespace Common_UI.Util
@@ -14,7 +15,15 @@ namespace Common_UI.Util
 			string helpFileString = ConfigManager.getInstance().getApplicationSettings().getApplicationHelpPath()
 				+ ConfigManager.getInstance().getApplicationSettings().getFilenameHilfe();
 			
-			Help.ShowHelp(null, helpFileString);
+			if (Environment.OSVersion.Platform == PlatformID.Unix)
+			{
+				// Mono's help viewer is not to be had: the help file goes to the desktop's opener.
+				ExternProzessStarter.openFile(helpFileString);
+			}
+			else
+			{
+				Help.ShowHelp(null, helpFileString);
+			}
 		}
 	}
 }

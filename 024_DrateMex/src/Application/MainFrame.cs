@@ -546,9 +546,7 @@ namespace DrateMex.Application
         private void openFile(object sender, EventArgs e)
         {
             string file_ext = (string)((ToolStripItem)sender).Tag;
-            // The path is joined without a separator before the subfolder, so the configured form
-            // path has to end with a backslash.
-            ExternProzessStarter.openFile(ConfigManager.getInstance().getApplicationSettings().getCommonPathFormulare() + @"Fachinformationen\" + file_ext);
+            ExternProzessStarter.openFile(System.IO.Path.Combine(ConfigManager.getInstance().getApplicationSettings().getCommonPathFormulare(), "Fachinformationen", file_ext));
         }
 
         public override void registerController(IController controller)
