@@ -74,6 +74,43 @@ namespace DrateMex.Tests
         }
 
         /// <summary>
+        /// The offer prices the employee's conversion (1.200 a year) as his monthly contribution on
+        /// the offer of regular contributions, not as the maturity value it is to buy.
+        /// </summary>
+        [Fact]
+        public void TheOfferPricesTheConversionAsTheMonthlyContribution()
+        {
+            VALNENOSzenarioVALBEREL s = fixture.Oeffne<VALNENOSzenarioVALBEREL>("VALNENO");
+            MitarbeitergruppeVALBEREL gruppe = new MitarbeitergruppeVALBEREL();
+            gruppe.setRententyp(Rententyp.CL_NO_GTD_RP_MONTHLY);
+            MitarbeiterVALBEREL mitarbeiter = new MitarbeiterVALBEREL();
+            mitarbeiter.setName("Kunz");
+            mitarbeiter.setGeburtsdatum(new DateTimeJN(1985, 3, 1));
+            mitarbeiter.setBruttogehalt(42000m);
+            mitarbeiter.setEntgeltumwandlungV1(1200m);
+            mitarbeiter.setVorgabeAngebot(VorgabeAngebote.V1);
+            gruppe.getMitarbeiter().add(mitarbeiter);
+            s.getMitarbeitergruppen().add(gruppe);
+            string ordner = Path.Combine(fixture.Root, "Kunz") + Path.DirectorySeparatorChar;
+            Directory.CreateDirectory(ordner);
+
+            using (DruckenMitProgress drucken = new DruckenMitProgress(gruppe, true, false, true, ordner, true, false, null, false, false, true))
+            {
+                drucken.ShowDialog();
+            }
+
+            PdfReader reader = new PdfReader(Directory.GetFiles(ordner, "Angebot_Kunz_*.pdf")[0]);
+            string angebot = "";
+            for (int seite = 1; seite <= reader.NumberOfPages; seite++)
+            {
+                angebot += System.Text.Encoding.GetEncoding(1252).GetString(reader.GetPageContent(seite));
+            }
+            reader.Close();
+            Assert.Contains("(GENERATION business - Angebot \\(laufende Beitr", angebot);
+            Assert.Contains("(GrossPrem: 100,00 €)", angebot);
+        }
+
+        /// <summary>
         /// The two templates the Vorgaben screen saves for the user ship in the templates folder; an
         /// employee entered in them comes back through the group's Excel import with his data.
         /// </summary>

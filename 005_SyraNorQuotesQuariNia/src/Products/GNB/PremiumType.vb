@@ -12,7 +12,6 @@ Namespace Products.GNB
 		Both
 		' Further values the callers use.
 		Fix = 3
-		Monthly = 4
 		Scheduled = 5
 		SinglePremiumIndex = 6
 		SinglePremiumLevel = 7
@@ -23,6 +22,7 @@ Namespace Products.GNB
 		singlePremium = Single_Prem
 		PT_SINGLE = Single_Prem
 		Regular = Regular_Prem
+		Monthly = Regular_Prem
 		regularPremium = Regular_Prem
 		PT_PERIODIC = Regular_Prem
 		LevelPremium = Regular_Prem

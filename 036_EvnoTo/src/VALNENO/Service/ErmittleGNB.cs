@@ -162,7 +162,7 @@ namespace EvnoTo.VALNENO.Service
                 case Rententyp.ARV_Dyn: gnbInput = new GNB_Input(SyraNor.Quotes.QuariNia.Enums.Calculator_Types.GNB_ARV_Dyn); break;
             }
             gnbInput.BrokerCommissionCode = MapperParrtsurrenderCommissonOptionsVALBEREL.Map(partsurrender);
-            gnbInput.CalculationBasis = SyraNor.Quotes.QuariNia.Products.GNB.CalculationBasis.MaturityValue;
+            gnbInput.CalculationBasis = SyraNor.Quotes.QuariNia.Products.GNB.CalculationBasis.Premium_Led_B;
             // The amount is rounded to cents with halves going away from zero, for example 100.005
             // becomes 100.01.
             gnbInput.CalculationBasisAmount = Math.Round(sparleistung, 2, MidpointRounding.AwayFromZero);
