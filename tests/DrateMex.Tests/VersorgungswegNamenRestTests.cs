@@ -24,13 +24,20 @@ namespace DrateMex.Tests
 
         /// <summary>
         /// The campaign screen's proposals ("Vorschlag") name the tariff of an employee who has the
-        /// tariff the group defaults give (GENERATION business) by the group's route.
+        /// tariff the group defaults give (GENERATION business) by the group's route, also of a new
+        /// employee, whose tariff no one set.
         /// </summary>
-        [Fact]
-        public void TheProposalNamesTheEmployeesTariff()
+        [Theory]
+        [InlineData(false)]
+        [InlineData(true)]
+        public void TheProposalNamesTheEmployeesTariff(bool neu)
         {
             MitarbeitergruppeVALBEREL gruppe = Gruppe();
-            string ordner = Path.Combine(fixture.Root, "Vorschlag") + Path.DirectorySeparatorChar;
+            if (neu)
+            {
+                gruppe.getMitarbeiter().get(0).setProduktVariante(new MitarbeiterVALBEREL().getProduktVariante());
+            }
+            string ordner = Path.Combine(fixture.Root, "Vorschlag" + neu) + Path.DirectorySeparatorChar;
             Directory.CreateDirectory(ordner);
 
             // As the campaign screen passes its choices: all employees, one PDF each, no export.
