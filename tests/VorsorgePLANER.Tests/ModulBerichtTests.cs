@@ -298,7 +298,7 @@ namespace VorsorgePLANER.Tests
 
         /// <summary>
         /// UKR with "Rente" chosen in its payout list (born 1975, 52,000 a year, 500 a month converted) shows the
-        /// support fund's pension, not its lump sum.
+        /// support fund's pension, not its lump sum, and the conversion's tax and social savings.
         /// </summary>
         [Fact]
         public void UkrShowsThePensionWhenRenteIsChosen()
@@ -311,6 +311,44 @@ namespace VorsorgePLANER.Tests
             Eingabe(Feld(vorgabe, "neEntgeltUmwandlung"), 500m);
             Assert.Equal("Bruttorente pro Monat", ((Control)Feld(vorgabe, "lblBrutto")).Text);
             Assert.InRange(Betrag(Feld(vorgabe, "naBrutto")), 1m, 5000m);
+            Assert.True(Betrag(Feld(vorgabe, "naSteuerersparnis")) > 0);
+            Assert.True(Betrag(Feld(vorgabe, "naSozialabgabenersparnis")) > 0);
+        }
+
+        /// <summary>
+        /// BAVAGFR with its subsidy box ticked for the wage band between the marginal-job limit and
+        /// the health ceiling (preset 15 %): 100 converted into a direct insurance get 15 subsidy.
+        /// </summary>
+        [Fact]
+        public void BavagfrCountsTheSubsidyOfATickedWageBand()
+        {
+            Kunde kunde = Starte("BAVAGFR");
+            ((Tool_Core.BAVArbG.Model.SzenarioDaten.BAVArbGSzenario)kunde.getSzenario()).getBAVArbG().setAnzahlMA_VerdienstZwischenParagraph100_BBGKV(10);
+            Control ergebnis = Weiter("Tool_UI.BAVArbG.ApplicationControls.ErgebnisBAV");
+            ((UltraComboEditor)Feld(ergebnis, "cbBAVWeg")).Value = Rententyp.DIREKTVERSICHERUNG;
+            Eingabe(Feld(ergebnis, "neBruttoentgeltumwandlung_SZ1"), 100m);
+            Assert.Equal(15m, Betrag(Feld(ergebnis, "naAGZuschuss_SZ1")));
+        }
+
+        /// <summary>
+        /// VALNENO's offers and proposals for an employee of a group on the direct insurance tariff
+        /// (3,500 a month, 100 converted, 15 % employer subsidy): the subsidy and the tax saving count.
+        /// </summary>
+        [Fact]
+        public void ValnenoOfferCountsTheSubsidyAndTheTaxSaving()
+        {
+            Starte("VALNENO");
+            EvnoTo.VALNENO.Model.Szenariodaten.MitarbeiterVALBEREL mitarbeiter = new EvnoTo.VALNENO.Model.Szenariodaten.MitarbeiterVALBEREL();
+            mitarbeiter.setGeburtsdatum(new DateTimeJN(1980, 5, 17));
+            mitarbeiter.setBruttogehalt(42000m);
+            mitarbeiter.setArbeitgeberzuschussInProzent(0.15m);
+            mitarbeiter.setBeitragsvorgabeV1(Beitragsvorgabe.BRUTTO_UMWANDLUNG_MONATLICH);
+            mitarbeiter.setEntgeltumwandlungV1(1200m);
+            EvnoTo.VALNENO.Model.Szenariodaten.MitarbeitergruppeVALBEREL gruppe = new EvnoTo.VALNENO.Model.Szenariodaten.MitarbeitergruppeVALBEREL();
+            Tool_Core.VALNENO.Service.Output.IOutputVALNENODaten angebot = new EvnoTo.VALNENO.Service.VALNENOServiceVALBEREL().Calculate(mitarbeiter,
+                Rententyp.CL_NO_GTD_RP_ANNUAL, gruppe.getBerechnungssystemGNB(), gruppe.getWertentwicklungGNB(), false, null).getOutput(Tool_Core.VALNENO.Service.BerechnungsTarget.VORSCHLAG1);
+            Assert.Equal(15m, angebot.getBAVBeitragAG());
+            Assert.True(angebot.getSteuerersparnis() > 0);
         }
 
         /// <summary>
@@ -449,7 +487,7 @@ namespace VorsorgePLANER.Tests
             programm.Controller.SetDataChanged(false);
             programm.View.getApplicationNavigationControl().IsInProgress = false;
             ((IAppContextData)AppContextProvider.getApplicationContext()).setKunde(null);
-            programm.Controller.applicationStarted(false, ConfigManager.getInstance().getApplicationDefinition().getProgrammModul(id));
+            programm.Controller.applicationStarted(id == "BAVAGFR" || id == "VALNENO", ConfigManager.getInstance().getApplicationDefinition().getProgrammModul(id));
             System.Windows.Forms.Application.DoEvents();
             Kunde kunde = ((IAppContextData)AppContextProvider.getApplicationContext()).getKunde();
             kunde.getInteressent().setName("Muster");

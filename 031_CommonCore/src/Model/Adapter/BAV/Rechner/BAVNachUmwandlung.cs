@@ -236,7 +236,7 @@ namespace Common_Core.Model.Adapter.BAV.Rechner
 		// unset.
 		switch (inputBAV.getRententyp())
 		{
-		case Rententyp.PENSIONSFONDS_NACH_72 : case Rententyp.PENSIONSKASSE_NACH_72 : case Rententyp.DIREKTVERSICHERUNG_NACH_72 :
+		case Rententyp.PENSIONSFONDS_NACH_72 : case Rententyp.PENSIONSKASSE_NACH_72 : case Rententyp.DIREKTVERSICHERUNG_NACH_72 : case Rententyp.CL_NO_GTD_RP_ANNUAL : case Rententyp.CL_NO_GTD_RP_MONTHLY : case Rententyp.CL_CAPITAL :
 			outputBavUmwandlung.setBAVBeitrag363AGSteuerPflicht(inputBAV.getBAVBeitragAG363Bestand() + bavBeitragAN_MinusParagraph100 - outputBavUmwandlung.getBAVBeitrag363AGSteuerFrei());
 			outputBavUmwandlung.setBAVBeitrag363ANNurSteuerFrei(outputBavUmwandlung.getBAVBeitrag363ANSteuerFrei() - outputBavUmwandlung.getBAVBeitrag363ANSVFrei());
 			outputBavUmwandlung.setBAVBeitrag363ANSteuerPflicht(inputBAV.getBAVBeitragAN363Bestand() + (bavBeitragAN - bavBeitragAG) - outputBavUmwandlung.getBAVBeitrag363ANSteuerFrei());
@@ -247,7 +247,7 @@ namespace Common_Core.Model.Adapter.BAV.Rechner
 			
 		// Here the new contributions count toward UKDZ, not toward 3.63. So the 3.63 taxable parts
 		// come only from existing amounts.
-		case Rententyp.PENSIONSKASSE : case Rententyp.DIREKTVERSICHERUNG :
+		case Rententyp.UNTERSTUETZUNGSKASSE : case Rententyp.DIREKTZUSAGE :
 			outputBavUmwandlung.setBAVBeitrag363AGSteuerPflicht(inputBAV.getBAVBeitragAG363Bestand() - outputBavUmwandlung.getBAVBeitrag363AGSteuerFrei());
 			outputBavUmwandlung.setBAVBeitrag363ANNurSteuerFrei(outputBavUmwandlung.getBAVBeitrag363ANSteuerFrei() - outputBavUmwandlung.getBAVBeitrag363ANSVFrei());
 			outputBavUmwandlung.setBAVBeitrag363ANSteuerPflicht(inputBAV.getBAVBeitragAN363Bestand() - outputBavUmwandlung.getBAVBeitrag363ANSteuerFrei());
@@ -336,12 +336,12 @@ namespace Common_Core.Model.Adapter.BAV.Rechner
 		decimal agZuschussSteuerFreiUKDZ = 0;
 		switch(inputBAV.getRententyp())
 		{
-		case Rententyp.PENSIONSFONDS_NACH_72 : case Rententyp.PENSIONSKASSE_NACH_72 : case Rententyp.DIREKTVERSICHERUNG_NACH_72 :
+		case Rententyp.PENSIONSFONDS_NACH_72 : case Rententyp.PENSIONSKASSE_NACH_72 : case Rententyp.DIREKTVERSICHERUNG_NACH_72 : case Rententyp.CL_NO_GTD_RP_ANNUAL : case Rententyp.CL_NO_GTD_RP_MONTHLY : case Rententyp.CL_CAPITAL :
 			beitragBAVANSteuerFrei = bavBeitragAN;
 			beitragBAVAGSteuerFrei2 = agZuschuss;
 			break;
 			
-		case Rententyp.PENSIONSKASSE : case Rententyp.DIREKTVERSICHERUNG :
+		case Rententyp.UNTERSTUETZUNGSKASSE : case Rententyp.DIREKTZUSAGE :
 			beitragBAVANSteuerFreiUKDZ = bavBeitragAN;
 			agZuschussSteuerFreiUKDZ = agZuschuss;
 			break;
@@ -371,7 +371,7 @@ namespace Common_Core.Model.Adapter.BAV.Rechner
 		beitragBAVANSteuerFrei = beitragBAVAGSteuerFrei1 + beitragBAVANSteuerFreiVorgabe;
 		beitragBAVAGSteuerFrei1 = beitragBAVAGSteuerFrei1Vorgabe;
 		
-		// UKDZ amounts, existing and new for direct insurance or pension fund, count as tax-free
+		// UKDZ amounts, existing and new for support fund or direct promise, count as tax-free
 		// in full and are not capped by the allowance.
 		return beitragBAVANSteuerFrei + beitragBAVAGSteuerFrei1 + inputBAV.getBAVGesamtbeitragUKDZBestand() + beitragBAVANSteuerFreiUKDZ + agZuschussSteuerFreiUKDZ;
 	}
@@ -415,13 +415,13 @@ namespace Common_Core.Model.Adapter.BAV.Rechner
 		decimal agBeitragVLUmwandlungVorgabe = 0;
 		switch(inputBAV.getRententyp())
 		{
-		case Rententyp.PENSIONSFONDS_NACH_72 : case Rententyp.PENSIONSKASSE_NACH_72 : case Rententyp.DIREKTVERSICHERUNG_NACH_72 :
+		case Rententyp.PENSIONSFONDS_NACH_72 : case Rententyp.PENSIONSKASSE_NACH_72 : case Rententyp.DIREKTVERSICHERUNG_NACH_72 : case Rententyp.CL_NO_GTD_RP_ANNUAL : case Rententyp.CL_NO_GTD_RP_MONTHLY : case Rententyp.CL_CAPITAL :
 			beitragBAVANSVFrei = bavBeitragAN;
 			beitragBAVAGSVFrei2 = agZuschuss;
 			agBeitragVLUmwandlungVorgabe = agBeitragVLUmwandlung;
 			break;
 			
-		case Rententyp.PENSIONSKASSE : case Rententyp.DIREKTVERSICHERUNG :
+		case Rententyp.UNTERSTUETZUNGSKASSE : case Rententyp.DIREKTZUSAGE :
 			beitragBAVANSVFreiUKDZ = bavBeitragAN;
 			agZuschussSVFreiUKDZ = agZuschuss;
 			break;
