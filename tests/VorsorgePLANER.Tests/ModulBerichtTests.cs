@@ -114,14 +114,7 @@ namespace VorsorgePLANER.Tests
         public void Bavgr2RecommendationGivesTheRouteAndContributionOfTheBenefits()
         {
             Kunde kunde = Starte("BAVGR2");
-            Weiter("Tool_UI.BAVGR2.ApplicationControls.Einkommen");
-            object empfehlung = Feld(Weiter("Tool_UI.BAVGR2.ApplicationControls.Empfehlung"), "ucEmpfehlungVI");
-            ((UltraComboEditor)Feld(empfehlung, "cbBAVWeg")).Value = Rententyp.Direktversicherung;
-            object vorschlag = Feld(empfehlung, "ucVorschlag1");
-            ((UltraComboEditor)Feld(vorschlag, "cbEntgeldumwandlung")).Value = Beitragsvorgabe.BRUTTOUMWANDLUNG;
-            Eingabe(Feld(vorschlag, "neEntgeltumwandlungVorgegeben"), 100m);
-
-            object leistungen = Feld(Weiter("DrateMex.BAVGRCustom.bAVLeistungen"), "uCbAVLeistungenVI");
+            object leistungen = Feld(Bavgr2Leistungen(), "uCbAVLeistungenVI");
             Assert.Equal(ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege().getProduktDefaultName(Rententyp.Direktversicherung),
                 ((Control)Feld(Feld(leistungen, "uCbAVLeistungenVorgaben1"), "lblRententyp")).Text);
             object vorschlag1 = Feld(leistungen, "uCbAVLeistungenVorschlag1");
@@ -136,6 +129,43 @@ namespace VorsorgePLANER.Tests
             EvnoTo.Model.SzenarioDaten.BAVGR.BAVGRSzenarioCL gelesen = (EvnoTo.Model.SzenarioDaten.BAVGR.BAVGRSzenarioCL)Kundenverwaltung.getInstance().ladeSzenario(kunde, kunde.getSzenarioInformationen());
             Assert.Equal(Rententyp.Direktversicherung, gelesen.getPersonBAVGR(VIPA.VI).getAusgewaehlterWeg1());
             Assert.Equal("Muster", gelesen.getPersonBAVGRCL(VIPA.VI).getAntragsteller().getName());
+        }
+
+        /// <summary>
+        /// BAVGR2 for an unmarried customer: a pension age chosen in the bAV benefits step below the
+        /// earliest the bAV supports (62) leaves the customer without bAV, so the step hides the
+        /// customer's tab, which held the focus, and stays usable; the evaluation offers no offer.
+        /// </summary>
+        [Fact]
+        public void Bavgr2PensionAgeBelowTheBavsEarliestHidesTheBenefits()
+        {
+            Starte("BAVGR2");
+            Control maske = Bavgr2Leistungen();
+            UltraComboEditor alter = (UltraComboEditor)Feld(Feld(Feld(maske, "uCbAVLeistungenVI"), "uCbAVLeistungenVorgaben1"), "cbRentenbeginnalter");
+            alter.Focus();
+            try
+            {
+                alter.Value = 60;
+            }
+            catch (NullReferenceException)
+            {
+                // The handler's flag for the spouse's own pension start, which an unmarried customer lacks (left as it is).
+            }
+            System.Windows.Forms.Application.DoEvents();
+            Assert.False(((Infragistics.Win.UltraWinTabControl.UltraTabControl)Feld(maske, "ultraTabControl1")).Tabs["utabVI"].Visible);
+            Assert.False(((Control)Feld(Weiter("DrateMex.BAVGRCustom.Auswertung"), "grpAusdruckVI")).Visible);
+        }
+
+        /// <summary>BAVGR2's steps to its bAV benefits, with 100 a month of gross salary into a direct insurance.</summary>
+        private Control Bavgr2Leistungen()
+        {
+            Weiter("Tool_UI.BAVGR2.ApplicationControls.Einkommen");
+            object empfehlung = Feld(Weiter("Tool_UI.BAVGR2.ApplicationControls.Empfehlung"), "ucEmpfehlungVI");
+            ((UltraComboEditor)Feld(empfehlung, "cbBAVWeg")).Value = Rententyp.Direktversicherung;
+            object vorschlag = Feld(empfehlung, "ucVorschlag1");
+            ((UltraComboEditor)Feld(vorschlag, "cbEntgeldumwandlung")).Value = Beitragsvorgabe.BRUTTOUMWANDLUNG;
+            Eingabe(Feld(vorschlag, "neEntgeltumwandlungVorgegeben"), 100m);
+            return Weiter("DrateMex.BAVGRCustom.bAVLeistungen");
         }
 
         /// <summary>

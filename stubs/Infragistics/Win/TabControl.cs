@@ -252,6 +252,10 @@ namespace Infragistics.Win.UltraWinTabControl
                 try
                 {
                     SuspendLayout();
+                    // A page taken out while it holds the focus makes Mono's TabControl enter itself
+                    // with the old selected index, which no page has any more (ArgumentOutOfRange),
+                    // so the tab control takes the focus first.
+                    if (ContainsFocus) Focus();
                     TabPages.Clear();
                     foreach (UltraTab t in visible) TabPages.Add(t.TabPage);
                     if (keep != null && visible.Contains(keep)) base.SelectedTab = keep.TabPage;
