@@ -273,7 +273,8 @@ namespace VorsorgePLANER.Tests
 
         /// <summary>
         /// EBT ends with its evaluation, whose "Analyse anzeigen" shows the module's report with
-        /// the amount to invest entered on its defaults.
+        /// the amount to invest entered on its defaults and each product wish's question with the
+        /// answer given (the first question answered with its first answer).
         /// </summary>
         [Fact]
         public void EbtEndsWithItsReport()
@@ -281,11 +282,16 @@ namespace VorsorgePLANER.Tests
             Starte("EBT");
             Control vorgaben = Weiter("DrateMex.EBT.ApplicationControls.Vorgaben");
             Eingabe(Feld(vorgaben, "neAnlagebeitrag"), 50000m);
-            Weiter("DrateMex.EBT.ApplicationControls.Produktwuensche");
+            Control reihe = ((Infragistics.Win.Misc.UltraPanel)Feld(Weiter("DrateMex.EBT.ApplicationControls.Produktwuensche"), "pnlFragen")).ClientArea.Controls[0];
+            ((RadioButton)reihe.Controls[1]).Checked = true;
+            string frage = "EBTFrage 1:\t" + reihe.Controls[0].Text + "\nEBTAntwort 1:\t" + reihe.Controls[1].Text + "\n";
             Weiter("DrateMex.EBT.ApplicationControls.Investment");
             Weiter("DrateMex.EBT.ApplicationControls.Ergebnis");
             Weiter("DrateMex.EBT.ApplicationControls.Auswertung");
-            Assert.Contains("Anlagebetrag VI:\t" + FormatJN.EUROWert(50000m), Analyse());
+            string bericht = Analyse();
+            Assert.Contains("Anlagebetrag VI:\t" + FormatJN.EUROWert(50000m), bericht);
+            Assert.Contains(frage, bericht);
+            Assert.Contains("EBTAntwort 9:\tnicht beantwortet", bericht);
         }
 
         /// <summary>
