@@ -179,19 +179,7 @@ namespace VorsorgePLANER.Tests
             string schritt = "DrateMex.BOPT.ApplicationControls.";
             Kunde kunde = Starte("BOPT");
             Control fragen = Weiter(schritt + "RisikofragenBOPT");
-            EvnoTo.BIO.Model.SzenarioDaten.BIOSzenario szenario = (EvnoTo.BIO.Model.SzenarioDaten.BIOSzenario)kunde.getSzenario();
-            foreach (EvnoTo.BIO.Model.SzenarioDaten.OccupationList.OccupationBU beruf in szenario.getOccupcationList().getOccupationListBU())
-            {
-                if (szenario.getOccupcationList().isBerufsVorhandenGFVSKV(beruf.ZielberufGFVSKV))
-                {
-                    szenario.setBeruf(beruf.Name);
-                    break;
-                }
-            }
-            ((RadioButton)Feld(fragen, "rdbGefaehrlicheHobbysNein")).Checked = true;
-            ((RadioButton)Feld(fragen, "rdbImmobilienbesitzNein")).Checked = true;
-            szenario.getPunkteverteilung().getRisikofragen().setKoerpergroesse(175);
-            szenario.getPunkteverteilung().getRisikofragen().setGewicht(70);
+            Beantworte(fragen, kunde);
             UltraComboEditor ausbildung = (UltraComboEditor)Feld(fragen, "cbEducation");
             UltraComboEditor buero = (UltraComboEditor)Feld(fragen, "cbDeskworkAllocation");
             Assert.NotEmpty(((BindingSource)ausbildung.DataSource).List);
@@ -261,6 +249,24 @@ namespace VorsorgePLANER.Tests
             Assert.Contains(fonds.getName(), Spalte(informationen.Tables["DataTableDataChoosable"], "Name"));
         }
 
+        /// <summary>The risk questions of BIO and BOPT: an occupation of both lists, no dangerous hobbies, no property, 175 cm, 70 kg.</summary>
+        private static void Beantworte(Control fragen, Kunde kunde)
+        {
+            EvnoTo.BIO.Model.SzenarioDaten.BIOSzenario szenario = (EvnoTo.BIO.Model.SzenarioDaten.BIOSzenario)kunde.getSzenario();
+            foreach (EvnoTo.BIO.Model.SzenarioDaten.OccupationList.OccupationBU beruf in szenario.getOccupcationList().getOccupationListBU())
+            {
+                if (szenario.getOccupcationList().isBerufsVorhandenGFVSKV(beruf.ZielberufGFVSKV))
+                {
+                    szenario.setBeruf(beruf.Name);
+                    break;
+                }
+            }
+            ((RadioButton)Feld(fragen, "rdbGefaehrlicheHobbysNein")).Checked = true;
+            ((RadioButton)Feld(fragen, "rdbImmobilienbesitzNein")).Checked = true;
+            szenario.getPunkteverteilung().getRisikofragen().setKoerpergroesse(175);
+            szenario.getPunkteverteilung().getRisikofragen().setGewicht(70);
+        }
+
         private static List<string> Spalte(DataTable tabelle, string spalte)
         {
             List<string> werte = new List<string>();
@@ -292,6 +298,30 @@ namespace VorsorgePLANER.Tests
             Assert.Contains("Anlagebetrag VI:\t" + FormatJN.EUROWert(50000m), bericht);
             Assert.Contains(frage, bericht);
             Assert.Contains("EBTAntwort 9:\tnicht beantwortet", bericht);
+        }
+
+        /// <summary>
+        /// BIO ends with its evaluation after the overview, whose "Analyse anzeigen" shows the
+        /// module's report with the pictures of the three pyramids (need, gap, gap after the new
+        /// cover) in their places.
+        /// </summary>
+        [Fact]
+        public void BioEndsWithItsReport()
+        {
+            Kunde kunde = Starte("BIO");
+            Weiter("DrateMex.BIO.ApplicationControls.Lebenseinkommen");
+            Beantworte(Weiter("DrateMex.BIO.ApplicationControls.Risikofragen"), kunde);
+            System.Windows.Forms.Application.DoEvents();
+            foreach (string schritt in new[] { "Absicherungsbedarf", "Absicherungsluecke", "Umsetzung", "UebersichtAuswertung", "Auswertung" })
+            {
+                Weiter("DrateMex.BIO.ApplicationControls." + schritt);
+            }
+            string bericht = Analyse();
+            foreach (string pyramide in new[] { "Absicherungsbedarf", "Absicherungsluecke", "AbsicherungslueckeNachUmsetzung" })
+            {
+                // The document holds each picture as one character of its own.
+                Assert.Matches("IMAGE Pyramide " + pyramide + ":\t[\uF000-\uF8FF]\n", bericht);
+            }
         }
 
         /// <summary>
