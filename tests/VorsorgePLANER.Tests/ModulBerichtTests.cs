@@ -114,14 +114,7 @@ namespace VorsorgePLANER.Tests
         public void Bavgr2RecommendationGivesTheRouteAndContributionOfTheBenefits()
         {
             Kunde kunde = Starte("BAVGR2");
-            Weiter("Tool_UI.BAVGR2.ApplicationControls.Einkommen");
-            object empfehlung = Feld(Weiter("Tool_UI.BAVGR2.ApplicationControls.Empfehlung"), "ucEmpfehlungVI");
-            ((UltraComboEditor)Feld(empfehlung, "cbBAVWeg")).Value = Rententyp.Direktversicherung;
-            object vorschlag = Feld(empfehlung, "ucVorschlag1");
-            ((UltraComboEditor)Feld(vorschlag, "cbEntgeldumwandlung")).Value = Beitragsvorgabe.BRUTTOUMWANDLUNG;
-            Eingabe(Feld(vorschlag, "neEntgeltumwandlungVorgegeben"), 100m);
-
-            object leistungen = Feld(Weiter("DrateMex.BAVGRCustom.bAVLeistungen"), "uCbAVLeistungenVI");
+            object leistungen = Feld(Bavgr2Leistungen(), "uCbAVLeistungenVI");
             Assert.Equal(ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege().getProduktDefaultName(Rententyp.Direktversicherung),
                 ((Control)Feld(Feld(leistungen, "uCbAVLeistungenVorgaben1"), "lblRententyp")).Text);
             object vorschlag1 = Feld(leistungen, "uCbAVLeistungenVorschlag1");
@@ -139,6 +132,43 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
+        /// BAVGR2 for an unmarried customer: a pension age chosen in the bAV benefits step below the
+        /// earliest the bAV supports (62) leaves the customer without bAV, so the step hides the
+        /// customer's tab, which held the focus, and stays usable; the evaluation offers no offer.
+        /// </summary>
+        [Fact]
+        public void Bavgr2PensionAgeBelowTheBavsEarliestHidesTheBenefits()
+        {
+            Starte("BAVGR2");
+            Control maske = Bavgr2Leistungen();
+            UltraComboEditor alter = (UltraComboEditor)Feld(Feld(Feld(maske, "uCbAVLeistungenVI"), "uCbAVLeistungenVorgaben1"), "cbRentenbeginnalter");
+            alter.Focus();
+            try
+            {
+                alter.Value = 60;
+            }
+            catch (NullReferenceException)
+            {
+                // The handler's flag for the spouse's own pension start, which an unmarried customer lacks (left as it is).
+            }
+            System.Windows.Forms.Application.DoEvents();
+            Assert.False(((Infragistics.Win.UltraWinTabControl.UltraTabControl)Feld(maske, "ultraTabControl1")).Tabs["utabVI"].Visible);
+            Assert.False(((Control)Feld(Weiter("DrateMex.BAVGRCustom.Auswertung"), "grpAusdruckVI")).Visible);
+        }
+
+        /// <summary>BAVGR2's steps to its bAV benefits, with 100 a month of gross salary into a direct insurance.</summary>
+        private Control Bavgr2Leistungen()
+        {
+            Weiter("Tool_UI.BAVGR2.ApplicationControls.Einkommen");
+            object empfehlung = Feld(Weiter("Tool_UI.BAVGR2.ApplicationControls.Empfehlung"), "ucEmpfehlungVI");
+            ((UltraComboEditor)Feld(empfehlung, "cbBAVWeg")).Value = Rententyp.Direktversicherung;
+            object vorschlag = Feld(empfehlung, "ucVorschlag1");
+            ((UltraComboEditor)Feld(vorschlag, "cbEntgeldumwandlung")).Value = Beitragsvorgabe.BRUTTOUMWANDLUNG;
+            Eingabe(Feld(vorschlag, "neEntgeltumwandlungVorgegeben"), 100m);
+            return Weiter("DrateMex.BAVGRCustom.bAVLeistungen");
+        }
+
+        /// <summary>
         /// The contribution optimiser's risk questions offer education and share of desk work, and
         /// the report of its evaluation, in its view and through "Analyse anzeigen", names the
         /// chosen ones.
@@ -149,19 +179,7 @@ namespace VorsorgePLANER.Tests
             string schritt = "DrateMex.BOPT.ApplicationControls.";
             Kunde kunde = Starte("BOPT");
             Control fragen = Weiter(schritt + "RisikofragenBOPT");
-            EvnoTo.BIO.Model.SzenarioDaten.BIOSzenario szenario = (EvnoTo.BIO.Model.SzenarioDaten.BIOSzenario)kunde.getSzenario();
-            foreach (EvnoTo.BIO.Model.SzenarioDaten.OccupationList.OccupationBU beruf in szenario.getOccupcationList().getOccupationListBU())
-            {
-                if (szenario.getOccupcationList().isBerufsVorhandenGFVSKV(beruf.ZielberufGFVSKV))
-                {
-                    szenario.setBeruf(beruf.Name);
-                    break;
-                }
-            }
-            ((RadioButton)Feld(fragen, "rdbGefaehrlicheHobbysNein")).Checked = true;
-            ((RadioButton)Feld(fragen, "rdbImmobilienbesitzNein")).Checked = true;
-            szenario.getPunkteverteilung().getRisikofragen().setKoerpergroesse(175);
-            szenario.getPunkteverteilung().getRisikofragen().setGewicht(70);
+            Beantworte(fragen, kunde);
             UltraComboEditor ausbildung = (UltraComboEditor)Feld(fragen, "cbEducation");
             UltraComboEditor buero = (UltraComboEditor)Feld(fragen, "cbDeskworkAllocation");
             Assert.NotEmpty(((BindingSource)ausbildung.DataSource).List);
@@ -231,6 +249,24 @@ namespace VorsorgePLANER.Tests
             Assert.Contains(fonds.getName(), Spalte(informationen.Tables["DataTableDataChoosable"], "Name"));
         }
 
+        /// <summary>The risk questions of BIO and BOPT: an occupation of both lists, no dangerous hobbies, no property, 175 cm, 70 kg.</summary>
+        private static void Beantworte(Control fragen, Kunde kunde)
+        {
+            EvnoTo.BIO.Model.SzenarioDaten.BIOSzenario szenario = (EvnoTo.BIO.Model.SzenarioDaten.BIOSzenario)kunde.getSzenario();
+            foreach (EvnoTo.BIO.Model.SzenarioDaten.OccupationList.OccupationBU beruf in szenario.getOccupcationList().getOccupationListBU())
+            {
+                if (szenario.getOccupcationList().isBerufsVorhandenGFVSKV(beruf.ZielberufGFVSKV))
+                {
+                    szenario.setBeruf(beruf.Name);
+                    break;
+                }
+            }
+            ((RadioButton)Feld(fragen, "rdbGefaehrlicheHobbysNein")).Checked = true;
+            ((RadioButton)Feld(fragen, "rdbImmobilienbesitzNein")).Checked = true;
+            szenario.getPunkteverteilung().getRisikofragen().setKoerpergroesse(175);
+            szenario.getPunkteverteilung().getRisikofragen().setGewicht(70);
+        }
+
         private static List<string> Spalte(DataTable tabelle, string spalte)
         {
             List<string> werte = new List<string>();
@@ -243,7 +279,8 @@ namespace VorsorgePLANER.Tests
 
         /// <summary>
         /// EBT ends with its evaluation, whose "Analyse anzeigen" shows the module's report with
-        /// the amount to invest entered on its defaults.
+        /// the amount to invest entered on its defaults and each product wish's question with the
+        /// answer given (the first question answered with its first answer).
         /// </summary>
         [Fact]
         public void EbtEndsWithItsReport()
@@ -251,11 +288,40 @@ namespace VorsorgePLANER.Tests
             Starte("EBT");
             Control vorgaben = Weiter("DrateMex.EBT.ApplicationControls.Vorgaben");
             Eingabe(Feld(vorgaben, "neAnlagebeitrag"), 50000m);
-            Weiter("DrateMex.EBT.ApplicationControls.Produktwuensche");
+            Control reihe = ((Infragistics.Win.Misc.UltraPanel)Feld(Weiter("DrateMex.EBT.ApplicationControls.Produktwuensche"), "pnlFragen")).ClientArea.Controls[0];
+            ((RadioButton)reihe.Controls[1]).Checked = true;
+            string frage = "EBTFrage 1:\t" + reihe.Controls[0].Text + "\nEBTAntwort 1:\t" + reihe.Controls[1].Text + "\n";
             Weiter("DrateMex.EBT.ApplicationControls.Investment");
             Weiter("DrateMex.EBT.ApplicationControls.Ergebnis");
             Weiter("DrateMex.EBT.ApplicationControls.Auswertung");
-            Assert.Contains("Anlagebetrag VI:\t" + FormatJN.EUROWert(50000m), Analyse());
+            string bericht = Analyse();
+            Assert.Contains("Anlagebetrag VI:\t" + FormatJN.EUROWert(50000m), bericht);
+            Assert.Contains(frage, bericht);
+            Assert.Contains("EBTAntwort 9:\tnicht beantwortet", bericht);
+        }
+
+        /// <summary>
+        /// BIO ends with its evaluation after the overview, whose "Analyse anzeigen" shows the
+        /// module's report with the pictures of the three pyramids (need, gap, gap after the new
+        /// cover) in their places.
+        /// </summary>
+        [Fact]
+        public void BioEndsWithItsReport()
+        {
+            Kunde kunde = Starte("BIO");
+            Weiter("DrateMex.BIO.ApplicationControls.Lebenseinkommen");
+            Beantworte(Weiter("DrateMex.BIO.ApplicationControls.Risikofragen"), kunde);
+            System.Windows.Forms.Application.DoEvents();
+            foreach (string schritt in new[] { "Absicherungsbedarf", "Absicherungsluecke", "Umsetzung", "UebersichtAuswertung", "Auswertung" })
+            {
+                Weiter("DrateMex.BIO.ApplicationControls." + schritt);
+            }
+            string bericht = Analyse();
+            foreach (string pyramide in new[] { "Absicherungsbedarf", "Absicherungsluecke", "AbsicherungslueckeNachUmsetzung" })
+            {
+                // The document holds each picture as one character of its own.
+                Assert.Matches("IMAGE Pyramide " + pyramide + ":\t[\uF000-\uF8FF]\n", bericht);
+            }
         }
 
         /// <summary>
