@@ -151,6 +151,28 @@ Public Class CalculateTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A rated GNB quote (a loading on the BU pension) in the mode that offers the rated options: option 2,
+    ''' "Gleicher Beitrag, reduzierte Leistung", keeps the premium of the rating-free result.
+    ''' </summary>
+    <Fact>
+    Public Sub GNBRatedOffer2KeepsThePremium()
+        QuoteProgram.Run(
+            Sub()
+                QuoteProgram.Setting("applicationMode", "IRE01")
+                Try
+                    Dim screen = Calculate(Calculator_Types.GNB_DV, "dtPolicyStartDate", NextMonth, "dtDateOfBirth", "15-03-1980", "cmbGender", "#0",
+                                                "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "300", "cmbPremiumFrequency", "#0",
+                                                "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "cmbFundGrowthRate", "#0", "optNetto", "x",
+                                                "cmbOccupation", "#0", "cmbBU", "#1", "txtMonatsrente", "200", "txtBU_PercentAdd", "25")
+                    Assert.Equal("300,00 €", QuoteProgram.Find(Of Label)(screen, "lblPremVal").Text)
+                    Assert.Equal("300,00 €", QuoteProgram.Find(Of Label)(screen, "_lblLoadingResult_6").Text)
+                Finally
+                    QuoteProgram.Setting("applicationMode", "GER01")
+                End Try
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub GNP()
         QuoteProgram.Run(

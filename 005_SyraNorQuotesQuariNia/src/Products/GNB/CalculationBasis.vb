@@ -20,7 +20,6 @@ Namespace Products.GNB
 		Benefit = 7
 		Funding = 9
 		IncomeStepUp = 10
-		Input = 11
 		MaturityValueAchieveTargetIncomeofLikeDesiredLifestyle = 12
 		MaturityValueMaintainCurrentPremiumOriginalLifestyle = 13
 		MonthlyAnnuity = 14
@@ -34,6 +33,7 @@ Namespace Products.GNB
 		SinglePremium = Premium_Led_B
 		Amount = Premium_Led_B
 		Premiums = Premium_Led_B
+		Input = Premium_Led_B
 		CalculationBasisOnSinglePremium = Premium_Led_B
 		PremiumToTargetAmountATRate = Premium_Led_B
 		MaturityValueProjectedPremiumLevelAugmentation = Target_MaturityVal_MG
