@@ -106,6 +106,31 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
+        /// BAVCheck with the support fund as the one product ticked on its defaults: the report
+        /// prints the support fund's figures and no raw field of the products not chosen.
+        /// </summary>
+        [Fact]
+        public void BavCheckReportPrintsNoRawFieldOfProductsNotChosen()
+        {
+            Starte("BAVCheck");
+            Weiter("Tool_UI.BAVCheck.ApplicationControls.Einkommen");
+            Control vorgaben = Weiter("DrateMex.BAVCheckCustom.Vorgaben");
+            foreach (string produkt in new[] { "chkBAVDirektversicherung", "chkDirektzusage", "chkBasisrente", "chkKlassischeRente", "chkUnterstuetzungskasse" })
+            {
+                ((UltraCheckEditor)Feld(vorgaben, produkt)).Checked = produkt == "chkUnterstuetzungskasse";
+            }
+            Weiter("Tool_UI.BAVCheck.ApplicationControls.AnlageWuensche");
+            Weiter("DrateMex.BAVCheckCustom.Schichtenvergleich");
+            Weiter("DrateMex.BAVCheckCustom.Produktempfehlung");
+            Weiter("DrateMex.BAVCheckCustom.Empfehlung");
+            Weiter("DrateMex.BAVCheckCustom.Auswertung");
+            string bericht = Analyse();
+            Assert.Contains("ProduktUK:\tUnterstützungskasse", bericht);
+            Assert.DoesNotContain("ZinsBasisrente", bericht);
+            Assert.DoesNotContain("<var", bericht);
+        }
+
+        /// <summary>
         /// BAVGR2's recommendation step takes the route and the conversion of each proposal, which
         /// the bAV benefits step calculates: 100 a month of gross salary into a direct insurance.
         /// The customer with the applicant of the offer is saved and read back.
