@@ -335,7 +335,11 @@ namespace VorsorgePLANER.Tests
         {
             Kunde kunde = Starte("BIO");
             Weiter("DrateMex.BIO.ApplicationControls.Lebenseinkommen");
-            Beantworte(Weiter("DrateMex.BIO.ApplicationControls.Risikofragen"), kunde);
+            Control fragen = Weiter("DrateMex.BIO.ApplicationControls.Risikofragen");
+            Beantworte(fragen, kunde);
+            // An answer changed from no to yes (this overflowed the stack).
+            ((RadioButton)Feld(fragen, "rdbGefaehrlicheHobbysJa")).Checked = true;
+            Assert.True(((EvnoTo.BIO.Model.SzenarioDaten.BIOSzenario)kunde.getSzenario()).getPunkteverteilung().getRisikofragen().isGefaehrlicheHobbys());
             System.Windows.Forms.Application.DoEvents();
             foreach (string schritt in new[] { "Absicherungsbedarf", "Absicherungsluecke", "Umsetzung", "UebersichtAuswertung", "Auswertung" })
             {

@@ -185,7 +185,7 @@ namespace EvnoTo.BIO.Model.SzenarioDaten.Risikofragen
         {
             if (newValue != null && oldValue != null)
             {
-                doDataChangedEvent(oldValue.Value, newValue.Value);
+                base.doDataChangedEvent(oldValue.Value, newValue.Value);
             }
             else
             {
