@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.IO;
+using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
 using Common_Base.Application;
@@ -168,6 +169,36 @@ namespace VorsorgePLANER.Tests
                 Assert.Equal(firma["UnternehmenHatBAVTarife"], firma["BAVInAuswahl"]);
             }
             Assert.True(File.Exists(ConfigManager.getInstance().getApplicationSettings().getCommonPathConfig() + "Firmenschluessel.xml"));
+        }
+
+        /// <summary>
+        /// The tariff finder's company selection, shown, draws the states it sets while it is built: "alle Produkte"
+        /// after the company, ticked where every line offered is chosen; no box for a line the company lacks; the
+        /// overall boxes under the columns of their lines.
+        /// </summary>
+        [Fact]
+        public void TheTariffFindersCompanySelectionShowsItsBoxesInTheirColumns()
+        {
+            List<string> spalten = new List<string>(), zeilen = new List<string>();
+            bearbeite[typeof(TariffinderUnternehemnsAuswahl)] = dialog =>
+            {
+                Infragistics.Win.UltraWinGrid.UltraGrid tabelle = (Infragistics.Win.UltraWinGrid.UltraGrid)Feld(dialog, "ultraGrid1");
+                foreach (DataGridViewColumn spalte in tabelle.Columns.Cast<DataGridViewColumn>().Where(s => s.Visible).OrderBy(s => s.DisplayIndex))
+                {
+                    System.Drawing.Rectangle feld = tabelle.GetColumnDisplayRectangle(spalte.Index, false);
+                    Control kasten = dialog.Controls.Cast<Control>().FirstOrDefault(c => c.Name.StartsWith("chk") && Math.Abs(c.Left + c.Width / 2 - tabelle.Left - (feld.Left + feld.Right) / 2) < feld.Width / 2);
+                    spalten.Add(spalte.HeaderText + ": " + (kasten == null ? string.Empty : kasten.Name));
+                }
+                foreach (Infragistics.Win.UltraWinGrid.UltraGridRow zeile in tabelle.Rows)
+                {
+                    zeilen.Add(zeile.Cells["Unternehmen"].Text + ": " + zeile.Cells["AlleTarifeInAuswahl"].Text + ", Riester " + !zeile.Cells["RiesterInAuswahl"].Hidden + ", BAV " + !zeile.Cells["BAVInAuswahl"].Hidden);
+                }
+                dialog.DialogResult = DialogResult.Cancel;
+            };
+            Aufruf(programm.View, "tariffinderToolStripMenuItem1_Click", null, EventArgs.Empty);
+            Assert.Equal(new[] { "Anbieter: ", "alle Produkte: chkAlleTarife", "Basisrente: chkBasisrente", "Riester-Rente: chkRiester", "bAV - Direktversicherung: chkBAV", "private Rente: chkPrivat" }, spalten);
+            Assert.Contains("Beispiel Versicherung AG: True, Riester False, BAV True", zeilen);
+            Assert.Contains("Muster Lebensversicherung AG: True, Riester True, BAV False", zeilen);
         }
 
         /// <summary>The texts of the message boxes the program showed since the last call.</summary>

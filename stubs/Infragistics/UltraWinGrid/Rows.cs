@@ -120,6 +120,16 @@ namespace Infragistics.Win.UltraWinGrid
 
         internal DataGridViewRow View { get { return view; } set { view = value; } }
         internal UltraGrid Grid { get { return grid; } }
+        internal bool Initialized { get; set; }
+
+        /// <summary>Goes on with a new view row of its data: the states set on the row and its cells are shown on it.</summary>
+        internal void Attach(DataGridViewRow v)
+        {
+            view = v;
+            if (appearance.Peek != null) ApplyAppearance();
+            if (activation != Activation.AllowEdit) Activation = activation;
+            if (cells != null) foreach (UltraGridCell cell in cells.Made) cell.Attach();
+        }
 
         public int Index { get { return view.Index; } }
         public int ListIndex { get { return view.Index; } }
@@ -218,6 +228,7 @@ namespace Infragistics.Win.UltraWinGrid
         }
 
         public bool Exists(string key) { return row.Band != null && row.Band.Columns.Exists(key); }
+        internal IEnumerable<UltraGridCell> Made { get { return cells.Values; } }
 
         internal UltraGridCell Peek(UltraGridColumn column)
         {
@@ -272,6 +283,19 @@ namespace Infragistics.Win.UltraWinGrid
             set { if (View != null) View.ToolTipText = value; }
         }
 
+        /// <summary>Shows the states set on the cell (and a value kept outside the data) on its row's new view row.</summary>
+        internal void Attach()
+        {
+            if (View == null) return;
+            if (appearance.Peek != null) ApplyAppearance();
+            if (activation != Activation.AllowEdit) Activation = activation;
+            if (hidden) Hidden = true;
+            if (detachedValue != null) View.Value = detachedValue;
+        }
+
+        /// <summary>Keeps a value the user entered in a cell outside the data.</summary>
+        internal void Keep() { if (View != null && !column.IsBound) detachedValue = View.Value; }
+
         /// <summary>The value in the bound data (DataRow field), else in the DataGridView cell.</summary>
         public object Value
         {
@@ -297,7 +321,7 @@ namespace Infragistics.Win.UltraWinGrid
                 }
                 DataGridViewCell cell = View;
                 if (cell != null) cell.Value = value;
-                else detachedValue = value;
+                detachedValue = value;
             }
         }
 
