@@ -12,6 +12,7 @@ using Common_Core.ApplicationContext;
 using Common_Core.Model.Kundendaten;
 using EvraRia.Util;
 using Infragistics.Win.UltraWinEditors;
+using Infragistics.Win.UltraWinGrid;
 using SyraNor.Quotes.QuariNia.Contacts;
 using Xunit;
 
@@ -181,9 +182,10 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
-        /// INVEST with self-chosen funds: the report, in its view and through "Analyse anzeigen",
-        /// names the investor type of the answered questions, as the screens do, and lists the
-        /// chosen fund, as the fund information does.
+        /// INVEST with self-chosen funds: a fund chosen from its group in the list of selectable
+        /// funds and given the whole share in the list of chosen ones; the report, in its view and
+        /// through "Analyse anzeigen", names the investor type of the answered questions, as the
+        /// screens do, and lists the chosen fund, as the fund information does.
         /// </summary>
         [Fact]
         public void InvestReportShowsTheInvestorTypeAndFundOfTheChoice()
@@ -203,7 +205,7 @@ namespace VorsorgePLANER.Tests
             Assert.True(fragen.isAlleFragenBeantwortet(false));
             System.Windows.Forms.Application.DoEvents();
 
-            Weiter("DrateMex.INVEST.ApplicationControls.Investmentwahl");
+            object wahl = Feld(Weiter("DrateMex.INVEST.ApplicationControls.Investmentwahl"), "ctrlEFAInvestment1");
             EvnoTo.INVEST.Model.Szenariodaten.InvestmentData daten = szenario.getInvestmentData();
             EvnoTo.INVEST.Model.Szenariodaten.FendeDor fonds = null;
             foreach (EvnoTo.INVEST.Model.Szenariodaten.FendeDor vorhanden in daten.getFondsVorhanden())
@@ -214,8 +216,15 @@ namespace VorsorgePLANER.Tests
                     break;
                 }
             }
-            daten.addInvestmentFond(fonds.getId(), 1m);
-            Maske.GetType().GetMethod("DataUpdated").Invoke(Maske, null);
+            UltraGrid auswaehlbar = (UltraGrid)Feld(wahl, "ultraGrid1");
+            auswaehlbar.ActiveRow = Zeile(auswaehlbar, "DataTableFondsChoosable_DataTableDataChoosable", fonds.getId());
+            Klicke(wahl, "btnSelect");
+            UltraGrid gewaehlt = (UltraGrid)Feld(Feld(wahl, "ctrlEFAInvestmentFonds1"), "ultraGrid2");
+            Zeile(gewaehlt, "DataTableFonds_DataTableData", fonds.getId()).Cells["Anteil"].Activate();
+            gewaehlt.BeginEdit(true);
+            gewaehlt.EditingControl.Text = "100";
+            gewaehlt.EndEdit();
+            System.Windows.Forms.Application.DoEvents();
             Weiter("DrateMex.INVEST.ApplicationControls.Ergebnis");
             Control auswertung = Weiter("DrateMex.INVEST.ApplicationControls.Auswertung");
 
@@ -229,6 +238,19 @@ namespace VorsorgePLANER.Tests
             }
             DataSet informationen = (DataSet)Feld(Feld(auswertung, "ctrlFondsinformationen1"), "dataSet_FendeDors");
             Assert.Contains(fonds.getName(), Spalte(informationen.Tables["DataTableDataChoosable"], "Name"));
+        }
+
+        /// <summary>The row of the band with the fund of the id.</summary>
+        private static UltraGridRow Zeile(UltraGrid tabelle, string band, string id)
+        {
+            foreach (UltraGridRow zeile in tabelle.Rows)
+            {
+                if (zeile.Band.Key == band && Equals(zeile.Cells["Id"].Value, id))
+                {
+                    return zeile;
+                }
+            }
+            throw new InvalidOperationException(band + ": " + id);
         }
 
         private static List<string> Spalte(DataTable tabelle, string spalte)

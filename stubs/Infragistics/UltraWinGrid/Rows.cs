@@ -8,7 +8,7 @@ using System.Windows.Forms;
 
 namespace Infragistics.Win.UltraWinGrid
 {
-    /// <summary>The rows of band 0 as the DataGridView shows them (without its new-row line).</summary>
+    /// <summary>The rows as the DataGridView shows them (band 0's, each followed by its child rows; without the new-row line).</summary>
     public class RowsCollection : IEnumerable
     {
         private readonly UltraGrid grid;
@@ -133,9 +133,9 @@ namespace Infragistics.Win.UltraWinGrid
 
         public int Index { get { return view.Index; } }
         public int ListIndex { get { return view.Index; } }
-        public UltraGridBand Band { get { return grid.DisplayLayout.Bands.Count > 0 ? grid.DisplayLayout.Bands[0] : null; } }
+        public UltraGridBand Band { get { return grid.BandOf(this); } }
         public CellsCollection Cells { get { return cells ?? (cells = new CellsCollection(this)); } }
-        public object ListObject { get { return view.DataBoundItem; } }
+        public object ListObject { get { return view.DataBoundItem ?? view.Tag; } }
         public UltraGridRow ParentRow { get { return null; } }
         public bool Expanded { get; set; }
         public RowsCollection ParentCollection { get { return grid.Rows; } }
@@ -305,7 +305,7 @@ namespace Infragistics.Win.UltraWinGrid
                 if (drv != null && column.IsBound && drv.Row.Table.Columns.Contains(column.Key))
                 {
                     DataRow r = drv.Row;
-                    return r.RowState == DataRowState.Deleted ? null : drv[column.Key];
+                    return r.RowState == DataRowState.Deleted || r.RowState == DataRowState.Detached ? null : drv[column.Key];
                 }
                 DataGridViewCell cell = View;
                 return cell != null ? cell.Value : detachedValue;
