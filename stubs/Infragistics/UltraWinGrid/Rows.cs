@@ -8,7 +8,7 @@ using System.Windows.Forms;
 
 namespace Infragistics.Win.UltraWinGrid
 {
-    /// <summary>The rows of band 0 as the DataGridView shows them (without its new-row line).</summary>
+    /// <summary>The rows as the DataGridView shows them (band 0's, each followed by its child rows; without the new-row line).</summary>
     public class RowsCollection : IEnumerable
     {
         private readonly UltraGrid grid;
@@ -120,12 +120,22 @@ namespace Infragistics.Win.UltraWinGrid
 
         internal DataGridViewRow View { get { return view; } set { view = value; } }
         internal UltraGrid Grid { get { return grid; } }
+        internal bool Initialized { get; set; }
+
+        /// <summary>Goes on with a new view row of its data: the states set on the row and its cells are shown on it.</summary>
+        internal void Attach(DataGridViewRow v)
+        {
+            view = v;
+            if (appearance.Peek != null) ApplyAppearance();
+            if (activation != Activation.AllowEdit) Activation = activation;
+            if (cells != null) foreach (UltraGridCell cell in cells.Made) cell.Attach();
+        }
 
         public int Index { get { return view.Index; } }
         public int ListIndex { get { return view.Index; } }
-        public UltraGridBand Band { get { return grid.DisplayLayout.Bands.Count > 0 ? grid.DisplayLayout.Bands[0] : null; } }
+        public UltraGridBand Band { get { return grid.BandOf(this); } }
         public CellsCollection Cells { get { return cells ?? (cells = new CellsCollection(this)); } }
-        public object ListObject { get { return view.DataBoundItem; } }
+        public object ListObject { get { return view.DataBoundItem ?? view.Tag; } }
         public UltraGridRow ParentRow { get { return null; } }
         public bool Expanded { get; set; }
         public RowsCollection ParentCollection { get { return grid.Rows; } }
@@ -218,6 +228,7 @@ namespace Infragistics.Win.UltraWinGrid
         }
 
         public bool Exists(string key) { return row.Band != null && row.Band.Columns.Exists(key); }
+        internal IEnumerable<UltraGridCell> Made { get { return cells.Values; } }
 
         internal UltraGridCell Peek(UltraGridColumn column)
         {
@@ -272,6 +283,19 @@ namespace Infragistics.Win.UltraWinGrid
             set { if (View != null) View.ToolTipText = value; }
         }
 
+        /// <summary>Shows the states set on the cell (and a value kept outside the data) on its row's new view row.</summary>
+        internal void Attach()
+        {
+            if (View == null) return;
+            if (appearance.Peek != null) ApplyAppearance();
+            if (activation != Activation.AllowEdit) Activation = activation;
+            if (hidden) Hidden = true;
+            if (detachedValue != null) View.Value = detachedValue;
+        }
+
+        /// <summary>Keeps a value the user entered in a cell outside the data.</summary>
+        internal void Keep() { if (View != null && !column.IsBound) detachedValue = View.Value; }
+
         /// <summary>The value in the bound data (DataRow field), else in the DataGridView cell.</summary>
         public object Value
         {
@@ -281,7 +305,7 @@ namespace Infragistics.Win.UltraWinGrid
                 if (drv != null && column.IsBound && drv.Row.Table.Columns.Contains(column.Key))
                 {
                     DataRow r = drv.Row;
-                    return r.RowState == DataRowState.Deleted ? null : drv[column.Key];
+                    return r.RowState == DataRowState.Deleted || r.RowState == DataRowState.Detached ? null : drv[column.Key];
                 }
                 DataGridViewCell cell = View;
                 return cell != null ? cell.Value : detachedValue;
@@ -297,7 +321,7 @@ namespace Infragistics.Win.UltraWinGrid
                 }
                 DataGridViewCell cell = View;
                 if (cell != null) cell.Value = value;
-                else detachedValue = value;
+                detachedValue = value;
             }
         }
 
