@@ -156,8 +156,29 @@ namespace VorsorgePLANER.Tests
             Assert.False(((Control)Feld(Weiter("DrateMex.BAVGRCustom.Auswertung"), "grpAusdruckVI")).Visible);
         }
 
+        /// <summary>
+        /// BAVGR2 for an employee chosen on Personendaten as the module's income step tells ("Arbeitnehmer,
+        /// Angestellter"): 100 a month converted saves the pension, unemployment, health and care contributions on it.
+        /// </summary>
+        [Fact]
+        public void Bavgr2EmployeeSavesSocialInsuranceOnTheConversion()
+        {
+            Starte("BAVGR2");
+            UltraComboEditor beruf = (UltraComboEditor)Feld(Maske, "BerufsgruppeVI");
+            beruf.SelectedIndex = beruf.FindStringExact("Arbeitnehmer, Angestellter");
+            object ergebnis = Feld(Feld(Bavgr2Empfehlung(), "ucEntgeldtumwandlungErgebnis1"), "ucErgebnis1");
+            Assert.InRange(Betrag(Feld(ergebnis, "naSozialabgabenersparnis")), 15m, 25m);
+        }
+
         /// <summary>BAVGR2's steps to its bAV benefits, with 100 a month of gross salary into a direct insurance.</summary>
         private Control Bavgr2Leistungen()
+        {
+            Bavgr2Empfehlung();
+            return Weiter("DrateMex.BAVGRCustom.bAVLeistungen");
+        }
+
+        /// <summary>BAVGR2's recommendation for 100 a month of gross salary into a direct insurance.</summary>
+        private object Bavgr2Empfehlung()
         {
             Weiter("Tool_UI.BAVGR2.ApplicationControls.Einkommen");
             object empfehlung = Feld(Weiter("Tool_UI.BAVGR2.ApplicationControls.Empfehlung"), "ucEmpfehlungVI");
@@ -165,7 +186,7 @@ namespace VorsorgePLANER.Tests
             object vorschlag = Feld(empfehlung, "ucVorschlag1");
             ((UltraComboEditor)Feld(vorschlag, "cbEntgeldumwandlung")).Value = Beitragsvorgabe.BRUTTOUMWANDLUNG;
             Eingabe(Feld(vorschlag, "neEntgeltumwandlungVorgegeben"), 100m);
-            return Weiter("DrateMex.BAVGRCustom.bAVLeistungen");
+            return empfehlung;
         }
 
         /// <summary>
@@ -398,7 +419,7 @@ namespace VorsorgePLANER.Tests
 
         /// <summary>
         /// VALNENO's offers and proposals for an employee of a group on the direct insurance tariff
-        /// (3,500 a month, 100 converted, 15 % employer subsidy): the subsidy and the tax saving count.
+        /// (3,500 a month, 100 converted, 15 % employer subsidy): the subsidy, the tax and the social-insurance saving count.
         /// </summary>
         [Fact]
         public void ValnenoOfferCountsTheSubsidyAndTheTaxSaving()
@@ -415,6 +436,7 @@ namespace VorsorgePLANER.Tests
                 Rententyp.CL_NO_GTD_RP_ANNUAL, gruppe.getBerechnungssystemGNB(), gruppe.getWertentwicklungGNB(), false, null).getOutput(Tool_Core.VALNENO.Service.BerechnungsTarget.VORSCHLAG1);
             Assert.Equal(15m, angebot.getBAVBeitragAG());
             Assert.True(angebot.getSteuerersparnis() > 0);
+            Assert.True(angebot.getSVErsparnis() > 0);
         }
 
         /// <summary>

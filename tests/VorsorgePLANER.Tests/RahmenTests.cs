@@ -141,7 +141,7 @@ namespace VorsorgePLANER.Tests
             System.Windows.Forms.Application.DoEvents();
             object maske = programm.Controller.getAktuellesControl();
             var beruf = (Infragistics.Win.UltraWinEditors.UltraComboEditor)Feld(maske, "BerufsgruppeVI");
-            Assert.Equal(28, ((BindingSource)beruf.DataSource).Count);
+            Assert.Equal(51, ((BindingSource)beruf.DataSource).Count);
             Assert.Equal(-1, beruf.FindStringExact("A9"));
             beruf.SelectedIndex = beruf.FindStringExact("Gesellschafter-Geschäftsführer (sozialversicherungsfrei)");
             Assert.Equal(Common_Base_Calc.Types.Enums.Berufsgruppe.SOZIALVERSICHERUNGSFREIER_GGF, ((IAppContextData)AppContextProvider.getApplicationContext()).getKunde().getInteressent().getBerufsgruppe());

@@ -118,6 +118,8 @@ namespace Tool_Core.VALNENO.Model.Szenariodaten {
             ISozialversicherungsdaten svDaten = person.getSozialversicherungsdaten();
             kunde.setVersorgungssituation(mitarbeiter.getVersorgungssituation());
             svDaten.setStatusKrankenversicherung(mitarbeiter.getKrankenversicherung());
+            // The employee is employed liable to social insurance, as the module's own insurance inputs take him.
+            person.setBerufsgruppe(Berufsgruppe.ArbeitnehmerSV);
             svDaten.setBeitragKPVPrivatEingegeben(mitarbeiter.getBeitragPKV());
             svDaten.setBeitragPrivateKrankenPflegeVersicherungAbsetzbar(mitarbeiter.getAbzugsfaehigPKV());
             // This preset is fixed for every customer built here and does not depend on the
