@@ -449,8 +449,8 @@ namespace VorsorgePLANER.Tests
         /// <summary>
         /// ASt recommends the basic pension with the first-year gross contribution the GNR engine priced for the
         /// contribution handed in, and the private pension of the route's product variant with its calculated
-        /// contribution (born 1980, 85,000 a year), compared by their return after tax when that is chosen; the
-        /// evaluation prints the basic pension's offer.
+        /// contribution (born 1980, 85,000 a year), compared by their return after tax when that is chosen; the private
+        /// pension paid out as capital has its row and report section; the evaluation prints the basic pension's offer.
         /// </summary>
         [Fact]
         public void AstRecommendsTheEnginesContributionsAndMakesItsOffer()
@@ -471,7 +471,14 @@ namespace VorsorgePLANER.Tests
                 Assert.Equal(rente.getSparleistungAktuellesJahr() / 12, rente.getBruttobeitrag());
                 Assert.True(rente.getNettorendite() > 0);
             }
+            // The private pension paid out as capital: the comparison shows its row, the report its section.
+            ((UltraComboEditor)Feld(maske, "cbRentenprodukt")).Value = Rentenprodukt.PRIVATE_RENTE;
+            ((UltraComboEditor)Feld(maske, "cbAuszahlung")).Value = Auszahlungsart.KAPITAL;
+            Assert.True(((Control)Feld(vergleich, "pnlKlassischeRenteKapital")).Visible);
             Weiter("DrateMex.ASTCustom.Auswertung");
+            string bericht = Analyse();
+            Assert.Contains("PrivateRenteKapitalleistungAnzeige", bericht);
+            Assert.DoesNotContain("<var", bericht);
             string angebot = DrateMex.CustomControls.PrintAngebot.druckeAngebot(kunde, empfehlung.getVersorgungsWegBasisrente(), false);
             Assert.True(File.Exists(angebot));
             File.Delete(angebot);

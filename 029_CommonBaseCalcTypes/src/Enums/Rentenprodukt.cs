@@ -7,8 +7,6 @@ namespace Common_Base_Calc.Types.Enums
     {
         VARIANTE1 = 0,
         VARIANTE2 = 1,
-        UMTAUSCH = 2,
-        MINDEST = 3,
 
         // Further names for the values above, as the callers and saved files use them.
         BASISRENTE = VARIANTE1,
@@ -16,8 +14,10 @@ namespace Common_Base_Calc.Types.Enums
         Basisrente = VARIANTE1,
         KLASSISCHEN_RENTE = VARIANTE2,
         KLASSISCHERENTE_SOFORTBEGINN = VARIANTE2,
+        MINDEST = VARIANTE2,
         Klassische_Rentenversicherung = VARIANTE2,
         PRIVATE_RENTE = VARIANTE2,
-        PrivateRente = VARIANTE2
+        PrivateRente = VARIANTE2,
+        UMTAUSCH = VARIANTE2
     }
 }
