@@ -106,18 +106,22 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
-        /// BAVCheck with the support fund as the one product ticked on its defaults: the report
-        /// prints the support fund's figures and no raw field of the products not chosen.
+        /// BAVCheck for a married customer (the spouse without a contribution of her own) with the
+        /// support fund and the direct promise as the products ticked on its defaults: the report
+        /// prints both routes' figures and no raw field of the products not chosen.
         /// </summary>
         [Fact]
         public void BavCheckReportPrintsNoRawFieldOfProductsNotChosen()
         {
-            Starte("BAVCheck");
+            Kunde kunde = Starte("BAVCheck");
+            kunde.setVerheiratet(true);
+            kunde.getEhegatte().setVorname("Max");
+            kunde.getEhegatte().setGeburtsdatum(new DateTimeJN(1978, 3, 2));
             Weiter("Tool_UI.BAVCheck.ApplicationControls.Einkommen");
             Control vorgaben = Weiter("DrateMex.BAVCheckCustom.Vorgaben");
             foreach (string produkt in new[] { "chkBAVDirektversicherung", "chkDirektzusage", "chkBasisrente", "chkKlassischeRente", "chkUnterstuetzungskasse" })
             {
-                ((UltraCheckEditor)Feld(vorgaben, produkt)).Checked = produkt == "chkUnterstuetzungskasse";
+                ((UltraCheckEditor)Feld(vorgaben, produkt)).Checked = produkt == "chkUnterstuetzungskasse" || produkt == "chkDirektzusage";
             }
             Weiter("Tool_UI.BAVCheck.ApplicationControls.AnlageWuensche");
             Weiter("DrateMex.BAVCheckCustom.Schichtenvergleich");
@@ -126,7 +130,32 @@ namespace VorsorgePLANER.Tests
             Weiter("DrateMex.BAVCheckCustom.Auswertung");
             string bericht = Analyse();
             Assert.Contains("ProduktUK:\tUnterstützungskasse", bericht);
+            Assert.Contains("ProduktDZ:\tDirektzusage", bericht);
             Assert.DoesNotContain("ZinsBasisrente", bericht);
+            Assert.DoesNotContain("<var", bericht);
+        }
+
+        /// <summary>
+        /// BAVCheck for a married civil servant, who has no bAV, and his employed wife, who gets the
+        /// contribution: the report prints her figures of the direct insurance and no raw field of his.
+        /// </summary>
+        [Fact]
+        public void BavCheckReportPrintsTheSpousesBavFigures()
+        {
+            Kunde kunde = Starte("BAVCheck");
+            kunde.getInteressent().setBerufsgruppe(Berufsgruppe.Beamter);
+            kunde.setVerheiratet(true);
+            kunde.getEhegatte().setVorname("Max");
+            kunde.getEhegatte().setGeburtsdatum(new DateTimeJN(1978, 3, 2));
+            kunde.getEhegatte().setBerufsgruppe(Berufsgruppe.ANGESTELLTE);
+            kunde.getEhegatte().getEinnahmen().setBruttoMonatsGehalt(3000m, 12m);
+            foreach (string schritt in new[] { "Tool_UI.BAVCheck.ApplicationControls.Einkommen", "DrateMex.BAVCheckCustom.Vorgaben", "Tool_UI.BAVCheck.ApplicationControls.AnlageWuensche",
+                "DrateMex.BAVCheckCustom.Schichtenvergleich", "DrateMex.BAVCheckCustom.Produktempfehlung", "DrateMex.BAVCheckCustom.Empfehlung", "DrateMex.BAVCheckCustom.Auswertung" })
+            {
+                Weiter(schritt);
+            }
+            string bericht = Analyse();
+            Assert.Contains("BAVBruttoBeitrag PA/12:", bericht);
             Assert.DoesNotContain("<var", bericht);
         }
 

@@ -116,7 +116,7 @@ namespace EvnoTo.Calc_Mapper
                     kapitalwertPaArrayCount = (short)zeitdatenAnsparphasePA.getAnzahlJahreAnsparphase();
 
 
-                    if (String.IsNullOrEmpty(ValidityCheck.getErrorText(getRententyp(), produktVariante, sparleistungPA.getBetragswert(), 0, getKunde().getGrunddatenOutputs().getRentenbeginnAlter(VIPA.PA), getKunde().getEhegatte().getAlterExakt(versicherungsBeginnPA), Beitragsvariante.Fixbeitrag, VIPA.PA, 0, false, getKunde().getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBAV(), zeitdatenAnsparphasePA.getAnzahlGanzeJahreAnsparphase(), zeitdatenAnsparphasePA.getAnzahlZahlungenEndjahr(), false, false)))
+                    if (String.IsNullOrEmpty(ValidityCheck.getErrorText(Rententyp.BetriebAltersvorsorge_gefoerdert, produktVariante, sparleistungPA.getBetragswert(), 0, getKunde().getGrunddatenOutputs().getRentenbeginnAlter(VIPA.PA), getKunde().getEhegatte().getAlterExakt(versicherungsBeginnPA), Beitragsvariante.Fixbeitrag, VIPA.PA, 0, false, getKunde().getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBAV(), zeitdatenAnsparphasePA.getAnzahlGanzeJahreAnsparphase(), zeitdatenAnsparphasePA.getAnzahlZahlungenEndjahr(), false, false)))
                     {
                         // For the spouse, the engine is called only for Modul_2_2_INOVESA. For
                         // other variants the known capital and pension keep their defaults while
