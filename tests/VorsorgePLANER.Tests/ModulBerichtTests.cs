@@ -107,18 +107,22 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
-        /// BAVCheck with the support fund as the one product ticked on its defaults: the report
-        /// prints the support fund's figures and no raw field of the products not chosen.
+        /// BAVCheck for a married customer (the spouse without a contribution of her own) with the
+        /// support fund and the direct promise as the products ticked on its defaults: the report
+        /// prints both routes' figures and no raw field of the products not chosen.
         /// </summary>
         [Fact]
         public void BavCheckReportPrintsNoRawFieldOfProductsNotChosen()
         {
-            Starte("BAVCheck");
+            Kunde kunde = Starte("BAVCheck");
+            kunde.setVerheiratet(true);
+            kunde.getEhegatte().setVorname("Max");
+            kunde.getEhegatte().setGeburtsdatum(new DateTimeJN(1978, 3, 2));
             Weiter("Tool_UI.BAVCheck.ApplicationControls.Einkommen");
             Control vorgaben = Weiter("DrateMex.BAVCheckCustom.Vorgaben");
             foreach (string produkt in new[] { "chkBAVDirektversicherung", "chkDirektzusage", "chkBasisrente", "chkKlassischeRente", "chkUnterstuetzungskasse" })
             {
-                ((UltraCheckEditor)Feld(vorgaben, produkt)).Checked = produkt == "chkUnterstuetzungskasse";
+                ((UltraCheckEditor)Feld(vorgaben, produkt)).Checked = produkt == "chkUnterstuetzungskasse" || produkt == "chkDirektzusage";
             }
             Weiter("Tool_UI.BAVCheck.ApplicationControls.AnlageWuensche");
             Weiter("DrateMex.BAVCheckCustom.Schichtenvergleich");
@@ -127,7 +131,32 @@ namespace VorsorgePLANER.Tests
             Weiter("DrateMex.BAVCheckCustom.Auswertung");
             string bericht = Analyse();
             Assert.Contains("ProduktUK:\tUnterstützungskasse", bericht);
+            Assert.Contains("ProduktDZ:\tDirektzusage", bericht);
             Assert.DoesNotContain("ZinsBasisrente", bericht);
+            Assert.DoesNotContain("<var", bericht);
+        }
+
+        /// <summary>
+        /// BAVCheck for a married civil servant, who has no bAV, and his employed wife, who gets the
+        /// contribution: the report prints her figures of the direct insurance and no raw field of his.
+        /// </summary>
+        [Fact]
+        public void BavCheckReportPrintsTheSpousesBavFigures()
+        {
+            Kunde kunde = Starte("BAVCheck");
+            kunde.getInteressent().setBerufsgruppe(Berufsgruppe.Beamter);
+            kunde.setVerheiratet(true);
+            kunde.getEhegatte().setVorname("Max");
+            kunde.getEhegatte().setGeburtsdatum(new DateTimeJN(1978, 3, 2));
+            kunde.getEhegatte().setBerufsgruppe(Berufsgruppe.ANGESTELLTE);
+            kunde.getEhegatte().getEinnahmen().setBruttoMonatsGehalt(3000m, 12m);
+            foreach (string schritt in new[] { "Tool_UI.BAVCheck.ApplicationControls.Einkommen", "DrateMex.BAVCheckCustom.Vorgaben", "Tool_UI.BAVCheck.ApplicationControls.AnlageWuensche",
+                "DrateMex.BAVCheckCustom.Schichtenvergleich", "DrateMex.BAVCheckCustom.Produktempfehlung", "DrateMex.BAVCheckCustom.Empfehlung", "DrateMex.BAVCheckCustom.Auswertung" })
+            {
+                Weiter(schritt);
+            }
+            string bericht = Analyse();
+            Assert.Contains("BAVBruttoBeitrag PA/12:", bericht);
             Assert.DoesNotContain("<var", bericht);
         }
 
@@ -493,8 +522,8 @@ namespace VorsorgePLANER.Tests
         /// <summary>
         /// ASt recommends the basic pension with the first-year gross contribution the GNR engine priced for the
         /// contribution handed in, and the private pension of the route's product variant with its calculated
-        /// contribution (born 1980, 85,000 a year), compared by their return after tax when that is chosen; the
-        /// evaluation prints the basic pension's offer.
+        /// contribution (born 1980, 85,000 a year), compared by their return after tax when that is chosen; the private
+        /// pension paid out as capital has its row and report section; the evaluation prints the basic pension's offer.
         /// </summary>
         [Fact]
         public void AstRecommendsTheEnginesContributionsAndMakesItsOffer()
@@ -515,7 +544,14 @@ namespace VorsorgePLANER.Tests
                 Assert.Equal(rente.getSparleistungAktuellesJahr() / 12, rente.getBruttobeitrag());
                 Assert.True(rente.getNettorendite() > 0);
             }
+            // The private pension paid out as capital: the comparison shows its row, the report its section.
+            ((UltraComboEditor)Feld(maske, "cbRentenprodukt")).Value = Rentenprodukt.PRIVATE_RENTE;
+            ((UltraComboEditor)Feld(maske, "cbAuszahlung")).Value = Auszahlungsart.KAPITAL;
+            Assert.True(((Control)Feld(vergleich, "pnlKlassischeRenteKapital")).Visible);
             Weiter("DrateMex.ASTCustom.Auswertung");
+            string bericht = Analyse();
+            Assert.Contains("PrivateRenteKapitalleistungAnzeige", bericht);
+            Assert.DoesNotContain("<var", bericht);
             string angebot = DrateMex.CustomControls.PrintAngebot.druckeAngebot(kunde, empfehlung.getVersorgungsWegBasisrente(), false);
             Assert.True(File.Exists(angebot));
             File.Delete(angebot);
