@@ -423,6 +423,7 @@ namespace VorsorgePLANER.Tests
                 // The document holds each picture as one character of its own.
                 Assert.Matches("IMAGE Pyramide " + pyramide + ":\t[\uF000-\uF8FF]\n", bericht);
             }
+            Assert.DoesNotMatch("<(var|IMAGE)", bericht);
         }
 
         /// <summary>
