@@ -395,6 +395,7 @@ namespace VorsorgePLANER.Tests
             Assert.Contains("Anlagebetrag VI:\t" + FormatJN.EUROWert(50000m), bericht);
             Assert.Contains(frage, bericht);
             Assert.Contains("EBTAntwort 9:\tnicht beantwortet", bericht);
+            Assert.DoesNotContain("<var", bericht);
         }
 
         /// <summary>
