@@ -428,6 +428,27 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
+        /// RALNODOR and TALVANEX show the report on their evaluation step, which offers no print
+        /// options: for a married customer without existing provision the report prints no raw field.
+        /// </summary>
+        [Fact]
+        public void RalnodorAndTalvanexReportsPrintNoRawField()
+        {
+            foreach (string[] modul in new[] { new[] { "RALNODOR", "Lebenseinkommen", "Berufsunfaehigkeit", "Versorgungsbedarf", "Auswertung" }, new[] { "TALVANEX", "Versorgungsbedarf", "Auswertung" } })
+            {
+                Kunde kunde = Starte(modul[0]);
+                kunde.setVerheiratet(true);
+                kunde.getEhegatte().setVorname("Max");
+                kunde.getEhegatte().setGeburtsdatum(new DateTimeJN(1978, 3, 2));
+                for (int i = 1; i < modul.Length; i++)
+                {
+                    Weiter("Tool_UI." + modul[0] + ".ApplicationControls." + modul[i]);
+                }
+                Assert.DoesNotContain("<var", ((Control)Feld(Feld(Maske, "dokumentenAnsicht1"), "textControl1")).Text);
+            }
+        }
+
+        /// <summary>
         /// The modules that reach the quote engines get their quotes for ordinary customers: BRINONO's choice of
         /// products opens on the company pension's GNB quote (born 1985, 45,000 a year), UKR opens its steps on the
         /// support-fund route, and DRAMEVAN recommends the direct insurance with the gross contribution the engine priced
@@ -657,6 +678,7 @@ namespace VorsorgePLANER.Tests
                 Assert.True(name.Visible && name.Top >= 0 && name.Bottom <= name.Parent.Height, zeile);
             }
         }
+
 
         /// <summary>A new customer in the module: employed, born 1980, 4,000 a month, unless given otherwise.</summary>
         private Kunde Starte(string id, int geburtsjahr = 1980, decimal monatsgehalt = 4000m)
