@@ -200,7 +200,8 @@ namespace BRASANOR_UI_CustSyraNor.Tests
 
         /// <summary>
         /// The evaluation screen's report fills the customer variant's placeholders (tariff, gross
-        /// cost of the bullet loan with the policy) and numbers the chapters chosen for printing.
+        /// cost of the bullet loan with the policy), numbers the chapters chosen for printing and
+        /// prints no raw field.
         /// </summary>
         [Fact]
         public void EvaluationReportShowsThePolicyAndNumbersTheChapters()
@@ -232,8 +233,7 @@ namespace BRASANOR_UI_CustSyraNor.Tests
                 Assert.Contains("1. Ihre persönliche Situation", text);
                 Assert.Contains("7. Vergleich Annuitätendarlehen mit Festdarlehen mit Rentenversicherung", text);
                 Assert.Contains("8. Informationen und Hinweise", text);
-                Assert.DoesNotContain("<varInhalt>", text);
-                Assert.DoesNotContain("<varTarif>", text);
+                Assert.DoesNotContain("<var", text);
             }
         }
 
