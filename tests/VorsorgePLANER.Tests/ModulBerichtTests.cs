@@ -134,6 +134,14 @@ namespace VorsorgePLANER.Tests
             Assert.Contains("ProduktDZ:\tDirektzusage", bericht);
             Assert.DoesNotContain("ZinsBasisrente", bericht);
             Assert.DoesNotContain("<var", bericht);
+            // The tables tab with each bAV route's tables ticked prints no raw field either.
+            foreach (Common_Core.Model.SzenarioDaten.AuswertungDataObjekt weg in ((Tool_Core.BAVCheck.Model.SzenarioDaten.AuswertungTabellenDataBAVCheck)kunde.getSzenario().getAuswertungTabellenData()).getAnalysenBAVWege())
+            {
+                weg.Selected = true;
+            }
+            string tabellen = Tabellen();
+            Assert.Contains("TabUKBruttoBeitrag/12:", tabellen);
+            Assert.DoesNotContain("<var", tabellen);
         }
 
         /// <summary>
@@ -575,6 +583,7 @@ namespace VorsorgePLANER.Tests
             string bericht = Analyse();
             Assert.Contains("PrivateRenteKapitalleistungAnzeige", bericht);
             Assert.DoesNotContain("<var", bericht);
+            Assert.DoesNotContain("<var", Tabellen());
             string angebot = DrateMex.CustomControls.PrintAngebot.druckeAngebot(kunde, empfehlung.getVersorgungsWegBasisrente(), false);
             Assert.True(File.Exists(angebot));
             File.Delete(angebot);
@@ -719,6 +728,17 @@ namespace VorsorgePLANER.Tests
         {
             int vorher = dokumente.Count;
             Klicke(Maske, "btnDokumentAnsicht");
+            Assert.Equal(vorher + 1, dokumente.Count);
+            return dokumente[vorher];
+        }
+
+        /// <summary>"Tabellen anzeigen" on the evaluation's tables tab, with the entries ticked: the text of the document it shows.</summary>
+        private string Tabellen()
+        {
+            int vorher = dokumente.Count;
+            object tabellen = Feld(Maske, "auswertungTabellen2", false) ?? Feld(Maske, "auswertungTabellen1");
+            typeof(Common_UI.Auswertung.AuswertungTabellenBase).GetMethod("btnTabellenAnzeigen_Click", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(tabellen, new object[] { null, EventArgs.Empty });
+            System.Windows.Forms.Application.DoEvents();
             Assert.Equal(vorher + 1, dokumente.Count);
             return dokumente[vorher];
         }
