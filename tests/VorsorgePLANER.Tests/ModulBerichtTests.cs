@@ -575,6 +575,10 @@ namespace VorsorgePLANER.Tests
                 Assert.Equal(rente.getSparleistungAktuellesJahr() / 12, rente.getBruttobeitrag());
                 Assert.True(rente.getNettorendite() > 0);
             }
+            // The basic pension's net-value illustration (GNR template of running contributions).
+            int vorher = dokumente.Count;
+            Klicke(maske, "detailButtonGNRIllustration");
+            Assert.DoesNotContain("<var", dokumente[vorher]);
             // The private pension paid out as capital: the comparison shows its row, the report its section.
             ((UltraComboEditor)Feld(maske, "cbRentenprodukt")).Value = Rentenprodukt.PRIVATE_RENTE;
             ((UltraComboEditor)Feld(maske, "cbAuszahlung")).Value = Auszahlungsart.KAPITAL;
