@@ -23,34 +23,36 @@ namespace DrateMex.Tests
         }
 
         /// <summary>
-        /// The campaign screen's proposals ("Vorschlag") name the tariff of an employee who has the
+        /// The campaign screen's proposals ("Vorschlag") and offers name the tariff of an employee who has the
         /// tariff the group defaults give (GENERATION business) by the group's route, also of a new
-        /// employee, whose tariff no one set.
+        /// employee, whose tariff no one set, and print no raw field.
         /// </summary>
         [Theory]
-        [InlineData(false)]
-        [InlineData(true)]
-        public void TheProposalNamesTheEmployeesTariff(bool neu)
+        [InlineData(false, false)]
+        [InlineData(true, false)]
+        [InlineData(true, true)]
+        public void TheProposalNamesTheEmployeesTariff(bool neu, bool angebot)
         {
             MitarbeitergruppeVALBEREL gruppe = Gruppe();
             if (neu)
             {
                 gruppe.getMitarbeiter().get(0).setProduktVariante(new MitarbeiterVALBEREL().getProduktVariante());
             }
-            string ordner = Path.Combine(fixture.Root, "Vorschlag" + neu) + Path.DirectorySeparatorChar;
+            string ordner = Path.Combine(fixture.Root, "Vorschlag" + neu + angebot) + Path.DirectorySeparatorChar;
             Directory.CreateDirectory(ordner);
 
             // As the campaign screen passes its choices: all employees, one PDF each, no export.
-            using (DruckenMitProgress drucken = new DruckenMitProgress(gruppe, false, false, false, ordner, false, false, new Infragistics.Excel.Workbook(), false, false, true))
+            using (DruckenMitProgress drucken = new DruckenMitProgress(gruppe, angebot, false, false, ordner, false, false, new Infragistics.Excel.Workbook(), false, false, true))
             {
                 drucken.ShowDialog();
             }
 
-            PdfReader reader = new PdfReader(Directory.GetFiles(ordner, "Vorschlag_Meier_Anna_*_4711_vom_*.pdf").Single(f => !f.EndsWith("_gehalt.pdf")));
+            PdfReader reader = new PdfReader(Directory.GetFiles(ordner, (angebot ? "Analyse_" : "Vorschlag_") + "Meier_Anna_*_4711_vom_*.pdf").Single(f => !f.EndsWith("_gehalt.pdf")));
             try
             {
                 string vorschlag = System.Text.Encoding.GetEncoding(1252).GetString(reader.GetPageContent(1));
                 Assert.Contains("(Direktversicherung monatlich)", vorschlag);
+                Assert.DoesNotContain("<var", vorschlag);
             }
             finally
             {
