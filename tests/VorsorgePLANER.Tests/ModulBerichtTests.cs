@@ -579,6 +579,7 @@ namespace VorsorgePLANER.Tests
             ((UltraComboEditor)Feld(maske, "cbRentenprodukt")).Value = Rentenprodukt.PRIVATE_RENTE;
             ((UltraComboEditor)Feld(maske, "cbAuszahlung")).Value = Auszahlungsart.KAPITAL;
             Assert.True(((Control)Feld(vergleich, "pnlKlassischeRenteKapital")).Visible);
+            Assert.True(Convert.ToDecimal(((UltraCurrencyEditor)Feld(vergleich, "neKapitalVorSteuerPrivateRenteKapital")).Value) > empfehlung.getVersorgungswegKlassischeRenteKapital().getVersorgungsweg().getVersorgungVI().getAnsparphasesummen().getSummeSparleistung());
             Weiter("DrateMex.ASTCustom.Auswertung");
             string bericht = Analyse();
             Assert.Contains("PrivateRenteKapitalleistungAnzeige", bericht);
