@@ -496,7 +496,8 @@ namespace VorsorgePLANER.Tests
 
         /// <summary>
         /// UKR with "Rente" chosen in its payout list (born 1975, 52,000 a year, 500 a month converted) shows the
-        /// support fund's pension, not its lump sum, and the conversion's tax and social savings.
+        /// support fund's pension, not its lump sum, and the conversion's tax and social savings; its product
+        /// analysis prints the pension phase with no raw field.
         /// </summary>
         [Fact]
         public void UkrShowsThePensionWhenRenteIsChosen()
@@ -511,6 +512,10 @@ namespace VorsorgePLANER.Tests
             Assert.InRange(Betrag(Feld(vorgabe, "naBrutto")), 1m, 5000m);
             Assert.True(Betrag(Feld(vorgabe, "naSteuerersparnis")) > 0);
             Assert.True(Betrag(Feld(vorgabe, "naSozialabgabenersparnis")) > 0);
+            // Its product analysis prints the support fund's pension phase and no raw field.
+            string analyse = Produktanalyse(() => Klicke(Feld(vorgabe, "detailanalysen1"), "detailButton1"), "btnRentenLeistungsphaseDrucken");
+            Assert.Contains("TabEntnahmeUK:", analyse);
+            Assert.DoesNotContain("<var", analyse);
         }
 
         /// <summary>
@@ -739,6 +744,31 @@ namespace VorsorgePLANER.Tests
             object tabellen = Feld(Maske, "auswertungTabellen2", false) ?? Feld(Maske, "auswertungTabellen1");
             typeof(Common_UI.Auswertung.AuswertungTabellenBase).GetMethod("btnTabellenAnzeigen_Click", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(tabellen, new object[] { null, EventArgs.Empty });
             System.Windows.Forms.Application.DoEvents();
+            Assert.Equal(vorher + 1, dokumente.Count);
+            return dokumente[vorher];
+        }
+
+        /// <summary>A product analysis opened by the click, one of its tabs printed: the text of the document.</summary>
+        private string Produktanalyse(Action klick, string drucken)
+        {
+            int vorher = dokumente.Count;
+            EventHandler drucke = (sender, e) =>
+            {
+                foreach (Form dialog in new List<Form>(EnumerableForms()))
+                {
+                    if (dialog is Common_UI.ApplicationFrames.DetailAnalyseRentenprodukte && !dialoge.Contains(dialog))
+                    {
+                        dialoge.Add(dialog);
+                        Klicke(Feld(dialog, "detailAnalysen1"), drucken);
+                    }
+                }
+                SchliesseDialoge(sender, e);
+            };
+            System.Windows.Forms.Application.Idle -= SchliesseDialoge;
+            System.Windows.Forms.Application.Idle += drucke;
+            klick();
+            System.Windows.Forms.Application.Idle -= drucke;
+            System.Windows.Forms.Application.Idle += SchliesseDialoge;
             Assert.Equal(vorher + 1, dokumente.Count);
             return dokumente[vorher];
         }
