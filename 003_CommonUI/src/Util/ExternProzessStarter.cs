@@ -61,7 +61,7 @@ namespace Common_UI.Util
 			{
 				// The address is appended as given, so any query part such as ?subject= reaches
 				// the mail client as part of the URI.
-				openLink("mailto:" + email);
+				shellStart("mailto:" + email);
 			}
 			catch (Exception ex)
 			{
@@ -79,7 +79,7 @@ namespace Common_UI.Util
 				// A missing file is only logged at debug level, and the caller gets no signal.
 				if (File.Exists(filePath))
 				{
-					openLink(filePath);
+					shellStart(filePath);
 				}
 				else
 				{
