@@ -161,6 +161,22 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
+        /// The info buttons on health and care insurance in retirement (voluntary statutory insurance of the
+        /// social-insurance data, KVNR's and WELDEBEX's statutory and private entry) hand the shipped PDF to the desktop's opener.
+        /// </summary>
+        [Fact]
+        public void TheRetirementHealthInsuranceInfoGoesToTheDesktopsOpener()
+        {
+            Control[] masken = { new Common_UI.CustomControls.Sozialversicherung.GesetzlichFreiwillig(),
+                new Tool_UI.KVNR.ApplicationFrames.Einkommen.ErfassungGKV(), new Tool_UI.KVNR.ApplicationFrames.Einkommen.ErfassungPKV(),
+                new Tool_UI.WELDEBEX.ApplicationFrames.Einkommen.ErfassungGKV(), new Tool_UI.WELDEBEX.ApplicationFrames.Einkommen.ErfassungPKV() };
+            string[] geoeffnet = Geoeffnet(masken.Length, () => Array.ForEach(masken, maske => Aufruf(Feld(maske, "infoButton1"), "OnClick", EventArgs.Empty)));
+            Array.ForEach(masken, maske => maske.Dispose());
+            Assert.Equal(masken.Length, geoeffnet.Length);
+            Assert.All(geoeffnet, datei => Assert.True(File.Exists(datei) && datei.EndsWith("KV-PV_Im-Ruhestand.pdf"), datei));
+        }
+
+        /// <summary>
         /// The tariff finder's company selection (menu "Tariffinder") lists the shipped companies with the product
         /// lines each offers; "anbieterübergreifend" chooses every line offered, and OK keeps the choice.
         /// </summary>
