@@ -142,14 +142,13 @@ namespace Common_UI.CustomControls.Beitragserfassung
                 c.DisplayMember = "Value";
                 c.ValueMember = "Key";
             }
+            // The lists are the binding sources' data sources: items added to a binding source without one are
+            // dropped when a derived control's designer ends its initialisation (BeginInit/EndInit).
             if (Common_Base.Application.AppContextProvider.getApplicationContext() != null)
             {
-                foreach (var kv in EnumTextPairProvider.getAvailableEnumsWithText(typeof(ProduktVariante)))
-                    bindingProduktvariante.Add(kv);
-                foreach (var kv in EnumTextPairProvider.getAvailableEnumsWithText(typeof(Beitragsvariante)))
-                    bindingBeitragsvariante.Add(kv);
-                foreach (var kv in EnumTextPairProvider.getDisplayItems(new[] { Beitragsvorgabe.Sparleistung, Beitragsvorgabe.Nettobeitrag }))
-                    bindingBeitragsvorgabe.Add(kv);
+                bindingProduktvariante.DataSource = EnumTextPairProvider.getAvailableEnumsWithText(typeof(ProduktVariante));
+                bindingBeitragsvariante.DataSource = EnumTextPairProvider.getAvailableEnumsWithText(typeof(Beitragsvariante));
+                bindingBeitragsvorgabe.DataSource = EnumTextPairProvider.getDisplayItems(new[] { Beitragsvorgabe.Sparleistung, Beitragsvorgabe.Nettobeitrag });
             }
 
             cbProduktVariante.ValueChanged += new EventHandler(cbProduktVariante_ValueChanged);
