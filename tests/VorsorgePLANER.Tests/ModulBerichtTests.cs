@@ -674,6 +674,27 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
+        /// FPR's contribution step shows the basic pension's product variant, premium variant and
+        /// contribution default in its combos, and a net contribution chosen for the regular
+        /// premium reaches the pension.
+        /// </summary>
+        [Fact]
+        public void FprContributionCombosShowAndTakeTheirChoices()
+        {
+            Kunde kunde = Starte("FPR");
+            Weiter("Tool_UI.FPR.ApplicationControls.Einkommen");
+            object erfassung = Feld(Weiter("Tool_UI.FPR.ApplicationControls.Beitragsvorgabe"), "rrp1");
+            Assert.Equal("Variante1", ((Control)Feld(erfassung, "cbProduktVariante")).Text);
+            Assert.Equal("Laufend", ((Control)Feld(erfassung, "cbBeitragsvariante")).Text);
+            ComboBox vorgabe = (ComboBox)Feld(erfassung, "cbBeitragsvorgabe");
+            Assert.Equal("Sparleistung", vorgabe.Text);
+            vorgabe.SelectedIndex = 1;
+            System.Windows.Forms.Application.DoEvents();
+            Assert.Equal("Nettobeitrag", vorgabe.Text);
+            Assert.Equal(Beitragsvorgabe.Nettobeitrag, ((Tool_Core.FPR.Model.SzenarioDaten.FPRSzenario)kunde.getSzenario()).getVersorgungsWegBasisrente().getBeitragsvorgabe());
+        }
+
+        /// <summary>
         /// The recommendations name each product row by its route: ASt's fund row (the fund-switch
         /// route), and FenleBex's rows, with the direct insurance it has chosen shown in its row
         /// and each name inside its row.

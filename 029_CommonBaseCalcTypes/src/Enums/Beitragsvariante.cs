@@ -20,7 +20,6 @@ namespace Common_Base_Calc.Types.Enums
         NETTOBEITRAGSVORGABE = 13,
         SUMME = 14,
         Sofortbeitragsrente = 15,
-        Standard = 16,
         ersteJahresrente = 17,
         Berechnungsbeitrag = 18,
         Dynamisch = 19,
@@ -58,6 +57,7 @@ namespace Common_Base_Calc.Types.Enums
         BEITRAGSZAHLUNG = LAUFEND,
         NUR_MONATLICHE_BEITRAEGE = LAUFEND,
         Regelbeitrag = LAUFEND,
+        Standard = LAUFEND,
         Sparphase = LAUFEND,
         VARIANTE_LAUFENDER_BEITRAG = LAUFEND
     }
