@@ -437,7 +437,8 @@ namespace VorsorgePLANER.Tests
 
         /// <summary>
         /// RALNODOR and TALVANEX show the report on their evaluation step, which offers no print
-        /// options: for a married customer without existing provision the report prints no raw field.
+        /// options: for a married customer without existing provision the report prints no raw field, and the
+        /// employee's income as gross salary.
         /// </summary>
         [Fact]
         public void RalnodorAndTalvanexReportsPrintNoRawField()
@@ -452,7 +453,9 @@ namespace VorsorgePLANER.Tests
                 {
                     Weiter("Tool_UI." + modul[0] + ".ApplicationControls." + modul[i]);
                 }
-                Assert.DoesNotContain("<var", ((Control)Feld(Feld(Maske, "dokumentenAnsicht1"), "textControl1")).Text);
+                string bericht = ((Control)Feld(Feld(Maske, "dokumentenAnsicht1"), "textControl1")).Text;
+                Assert.DoesNotContain("<var", bericht);
+                Assert.Contains("TextLebensArbeitseinkommen VI:\tLebensbruttogehalt", bericht);
             }
         }
 

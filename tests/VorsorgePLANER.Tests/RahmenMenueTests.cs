@@ -161,6 +161,22 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
+        /// Each fund item under Materialcenter → Fondsinformationen, in groups named in German, hands its fund's
+        /// information address to the desktop's opener.
+        /// </summary>
+        [Fact]
+        public void EachFundInformationGoesToTheDesktopsOpener()
+        {
+            ToolStripMenuItem materialcenter = (ToolStripMenuItem)((Common_UI.Mainframe.MainFrame)programm.View).menuStrip1.Items[5];
+            ToolStripMenuItem fonds = materialcenter.DropDownItems.OfType<ToolStripMenuItem>().Single(i => i.Text == "Fondsinformationen");
+            List<ToolStripItem> eintraege = fonds.DropDownItems.OfType<ToolStripMenuItem>().SelectMany(g => g.DropDownItems.Cast<ToolStripItem>()).ToList();
+            string[] geoeffnet = Geoeffnet(eintraege.Count, () => eintraege.ForEach(e => e.PerformClick()));
+            Assert.Equal(32, geoeffnet.Length);
+            Assert.All(geoeffnet, adresse => Assert.StartsWith("http", adresse));
+            Assert.Contains(fonds.DropDownItems.Cast<ToolStripItem>(), g => g.Text == "Mischfonds");
+        }
+
+        /// <summary>
         /// The tariff finder's company selection (menu "Tariffinder") lists the shipped companies with the product
         /// lines each offers; "anbieterübergreifend" chooses every line offered, and OK keeps the choice.
         /// </summary>

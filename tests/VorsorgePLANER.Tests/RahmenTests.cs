@@ -129,7 +129,8 @@ namespace VorsorgePLANER.Tests
 
         /// <summary>
         /// Personendaten of an unmarried customer offers the occupations the screens' code handles by readable
-        /// names, and for the one chosen its pension cover.
+        /// names, and for the one chosen its pension cover; and each state once by its name, which the tax and
+        /// pension rules read (Mecklenburg-Vorpommern's flat church tax, East Berlin a new state).
         /// </summary>
         [Fact]
         public void PersonendatenOffersReadableOccupationsAndTheirPensionCover()
@@ -146,6 +147,13 @@ namespace VorsorgePLANER.Tests
             beruf.SelectedIndex = beruf.FindStringExact("Gesellschafter-Geschäftsführer (sozialversicherungsfrei)");
             Assert.Equal(Common_Base_Calc.Types.Enums.Berufsgruppe.SOZIALVERSICHERUNGSFREIER_GGF, ((IAppContextData)AppContextProvider.getApplicationContext()).getKunde().getInteressent().getBerufsgruppe());
             Assert.Equal("Nur berufsständisch rentenversichert", ((Control)Feld(maske, "PflichtversorgungVI")).Text);
+            var land = (Infragistics.Win.UltraWinEditors.UltraComboEditor)Feld(maske, "cbBundesland");
+            Assert.Equal(18, ((BindingSource)land.DataSource).Count);
+            land.SelectedIndex = land.FindStringExact("Mecklenburg-Vorpommern");
+            Common_Base_Calc.Types.Enums.Bundesland? gewaehlt = ((IAppContextData)AppContextProvider.getApplicationContext()).getKunde().getBundesland();
+            Assert.Equal(0.05m, ZaldeNor.Steuer.Input.Kernparameter.KernparameterST.getKernparameter(2016).getKirchensteuerSatzPauschal(gewaehlt));
+            land.SelectedIndex = land.FindStringExact("Berlin (Ost)");
+            Assert.True(Common_Base_Calc.Util.CommonUtils.isNeuesBundesland(((IAppContextData)AppContextProvider.getApplicationContext()).getKunde().getBundesland()));
         }
 
         private static void Klicke(Control knopf)

@@ -34,7 +34,6 @@ namespace Common_Base_Calc.Types.Enums
         ARBEITNEHMER_OHNE_AVERSICHERUNG = 30,
         ARBEITNEHMER_VOLLZEIT = 31,
         AngestellterNichtFestgelegt = 33,
-        BEAMTE_ANGESTELLTE = 34,
         HAUSFRAU_HAUSMANN = 35,
         PENSIONAER = 36,
         SELBSTSTAENDIG_LANDWIRTE = 38,
@@ -173,6 +172,7 @@ namespace Common_Base_Calc.Types.Enums
 
         // Further names for the values above, as the callers and saved files use them.
         ANGESTELLTE = ANGESTELLTER,
+        BEAMTE_ANGESTELLTE = ANGESTELLTER,
         ARBEITNEHMER = ANGESTELLTER,
         ARBEITNEHMER_ANGESTELLTER = ANGESTELLTER,
         ArbeitnehmerSV = ANGESTELLTER,

@@ -1,7 +1,7 @@
 namespace Common_Base_Calc.Types.Enums
 {
     /// <summary>
-    /// German federal state; Berlin appears as a whole and split into east and west.
+    /// German federal state; Berlin appears split into east (Berlin) and west (BerlinWest).
     /// </summary>
     public enum Bundesland
     {
@@ -10,13 +10,11 @@ namespace Common_Base_Calc.Types.Enums
         Bayern = 2,
         Berlin = 3,
         BerlinWest = 4,
-        BerlinOst = 5,
         Brandenburg = 6,
         Bremen = 7,
         Hamburg = 8,
         Hessen = 9,
         MecklenburgVorpommern = 10,
-        Mecklenburg_Vorpommern = 11,
         Niedersachsen = 12,
         NordrheinWestfalen = 13,
         RheinlandPfalz = 14,
@@ -39,12 +37,14 @@ namespace Common_Base_Calc.Types.Enums
         Baden_Württemberg = BadenWuerttemberg,
         BAYERN = Bayern,
         BERLIN = Berlin,
+        BerlinOst = Berlin,
         BRANDENBURG = Brandenburg,
         BREMEN = Bremen,
         HAMBURG = Hamburg,
         HH = Hamburg,
         HESSEN = Hessen,
         MECKLENBURG_VORPOMMERN = MecklenburgVorpommern,
+        Mecklenburg_Vorpommern = MecklenburgVorpommern,
         MEKLENBURG_VORPOMMERN = MecklenburgVorpommern,
         NIEDERSACHSEN = Niedersachsen,
         NORDRHEIN_WESTFALEN = NordrheinWestfalen,

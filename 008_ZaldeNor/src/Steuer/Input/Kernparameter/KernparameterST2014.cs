@@ -161,9 +161,6 @@ namespace ZaldeNor.Steuer.Input.Kernparameter
                 case Bundesland.Sachsen:
                 case Bundesland.SachsenAnhalt:
                 case Bundesland.Thueringen:
-                // Both spellings of this state exist in the enum, and each must be listed here or
-                // it falls to the 7 percent default.
-                case Bundesland.Mecklenburg_Vorpommern:
                     return 0.05M;
                 case Bundesland.BadenWuerttemberg:
                 case Bundesland.Niedersachsen:
