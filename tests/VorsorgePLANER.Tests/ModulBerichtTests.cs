@@ -2,6 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Data;
 using System.IO;
+using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
 using Common_Base.Application;
@@ -87,7 +88,8 @@ namespace VorsorgePLANER.Tests
 
         /// <summary>
         /// BAVCheck opens on the scenario class its DrateMex screens and report are written for: each
-        /// step opens, and the report shows the basic pension's gross growth of its quote.
+        /// step opens, the recommendation's table shows its column captions, and the report shows the
+        /// basic pension's gross growth of its quote.
         /// </summary>
         [Fact]
         public void BavCheckStepsOpenOnTheModulesScenario()
@@ -99,7 +101,11 @@ namespace VorsorgePLANER.Tests
             Weiter("Tool_UI.BAVCheck.ApplicationControls.AnlageWuensche");
             Weiter("DrateMex.BAVCheckCustom.Schichtenvergleich");
             Weiter("DrateMex.BAVCheckCustom.Produktempfehlung");
-            Weiter("DrateMex.BAVCheckCustom.Empfehlung");
+            // The recommendation's table heads its columns with the captions of its data, in the two lines set for them.
+            UltraGrid tabelle = (UltraGrid)Feld(Feld(Weiter("DrateMex.BAVCheckCustom.Empfehlung"), "belmeRel1"), "flexRentenProdukte");
+            Assert.Equal("Rang", tabelle.Columns[0].HeaderText);
+            Assert.StartsWith("Bruttobeitrag\np.M. ", tabelle.Columns["Bruttobeitrag"].HeaderText);
+            Assert.True(tabelle.ColumnHeadersHeight >= 2 * tabelle.Font.Height);
             Weiter("DrateMex.BAVCheckCustom.Auswertung");
             string bericht = Analyse();
             Assert.True(EvnoTo.Util.VeryDirtyNotThreadSaveStuff.GnrBruttoRenten[3] > 0);
@@ -284,7 +290,8 @@ namespace VorsorgePLANER.Tests
 
         /// <summary>
         /// INVEST with self-chosen funds: a fund chosen from its group in the list of selectable
-        /// funds and given the whole share in the list of chosen ones; the report, in its view and
+        /// funds (which shows each of them) and given the whole share in the list of chosen ones,
+        /// which refuses a share below 5 % with its own message; the report, in its view and
         /// through "Analyse anzeigen", names the investor type of the answered questions, as the
         /// screens do, and lists the chosen fund, as the fund information does.
         /// </summary>
@@ -318,10 +325,18 @@ namespace VorsorgePLANER.Tests
                 }
             }
             UltraGrid auswaehlbar = (UltraGrid)Feld(wahl, "ultraGrid1");
+            // The list shows every selectable fund of its data under its group.
+            Assert.Equal(((DataSet)Feld(wahl, "dataSet_FendeDors")).Tables["DataTableDataChoosable"].Rows.Count, auswaehlbar.Rows.Cast<UltraGridRow>().Count(zeile => zeile.Band.Index == 1));
             auswaehlbar.ActiveRow = Zeile(auswaehlbar, "DataTableFondsChoosable_DataTableDataChoosable", fonds.getId());
             Klicke(wahl, "btnSelect");
             UltraGrid gewaehlt = (UltraGrid)Feld(Feld(wahl, "ctrlEFAInvestmentFonds1"), "ultraGrid2");
             Zeile(gewaehlt, "DataTableFonds_DataTableData", fonds.getId()).Cells["Anteil"].Activate();
+            // A share of 3 % committed with Enter is refused with the program's own message; the fund keeps its 5 %.
+            gewaehlt.BeginEdit(true);
+            gewaehlt.EditingControl.Text = "3";
+            typeof(DrateMex.CustomControls.INVEST.ctrlEFAInvestmentFonds).GetMethod("ultraGrid2_KeyUp", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(Feld(wahl, "ctrlEFAInvestmentFonds1"), new object[] { gewaehlt, new KeyEventArgs(Keys.Enter) });
+            Assert.Equal("Der Anteil muss mindestens 5% betragen.", ((Control)Feld(dialoge[dialoge.Count - 1], "richTextMessage")).Text);
+            Assert.Equal(0.05m, daten.getFondsSelected().get(0).getAnteil());
             gewaehlt.BeginEdit(true);
             gewaehlt.EditingControl.Text = "100";
             gewaehlt.EndEdit();

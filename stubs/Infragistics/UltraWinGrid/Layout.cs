@@ -404,6 +404,7 @@ namespace Infragistics.Win.UltraWinGrid
         private readonly ColumnsCollection columns;
         private readonly SummarySettingsCollection summaries = new SummarySettingsCollection();
         private bool colHeadersVisible = true;
+        private int colHeaderLines = 1;
 
         public UltraGridBand(string key, int parentIndex)
         {
@@ -414,7 +415,6 @@ namespace Infragistics.Win.UltraWinGrid
             Override = new UltraGridOverride(Changed);
             Header = new BandHeader(Changed);
             Expandable = true;
-            ColHeaderLines = 1;
         }
 
         internal UltraGridLayout Layout { get; set; }
@@ -431,7 +431,7 @@ namespace Infragistics.Win.UltraWinGrid
         public string SummaryFooterCaption { get; set; }
         public bool Expandable { get; set; }
         public bool Hidden { get; set; }
-        public int ColHeaderLines { get; set; }
+        public int ColHeaderLines { get { return colHeaderLines; } set { colHeaderLines = value; Changed(); } }
         public RowLayoutStyle RowLayoutStyle { get; set; }
         public bool ColHeadersVisible { get { return colHeadersVisible; } set { colHeadersVisible = value; Changed(); } }
 

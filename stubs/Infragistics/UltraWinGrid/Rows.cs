@@ -339,10 +339,10 @@ namespace Infragistics.Win.UltraWinGrid
         }
         private bool hidden;
 
-        /// <summary>The value as shown: mapped through the value list, formatted by the column's format.</summary>
+        /// <summary>The value as shown: mapped through the value list, formatted by the column's format; in edit mode the editor's text.</summary>
         public string Text
         {
-            get { return row.Grid.FormatCellValue(column, ValueList ?? column.ValueList, Value); }
+            get { return IsInEditMode && row.Grid.EditingControl != null ? row.Grid.EditingControl.Text : row.Grid.FormatCellValue(column, ValueList ?? column.ValueList, Value); }
         }
 
         public bool Selected
