@@ -519,6 +519,39 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
+        /// Product analyses print the section of the tab: RRP's basic pension its saved capital, as the tab shows it;
+        /// ASt's private pension paid as capital shows its capital tab (the payout taxed as a life insurance) and
+        /// its contributions tab, and their three prints give their sections with no raw field.
+        /// </summary>
+        [Fact]
+        public void ProductAnalysesPrintTheSavedCapitalAndTheCapitalRoutesTabs()
+        {
+            Kunde kunde = Starte("RRP");
+            Weiter("Tool_UI.RRP.ApplicationControls.Einkommen");
+            Control maske = Weiter("DrateMex.RRPCustom.Empfehlung");
+            decimal kapital = ((Tool_Core.Ruerup.Model.SzenarioDaten.RuerupSzenario)kunde.getSzenario()).getVersorgungsWegBasisrente().getAngespartesKapital(VIPA.VI);
+            string angespart = Produktanalyse(() => Druecke(maske, "btnDetailBasisrente"), "btnAngespartesKapitalDrucken");
+            Assert.Contains("BasisrenteReiterKapitalAnzeige", angespart);
+            Assert.Contains("KapitalwertRentenbeginnBasisrente:\t" + kapital.EUROWert(), angespart);
+
+            Starte("ASt", 1980, 85000m / 12);
+            Weiter("Tool_UI.ASt.ApplicationControls.Einkommen");
+            Maske.GetType().GetMethod("DataUpdated").Invoke(Maske, null);
+            maske = Weiter("DrateMex.ASTCustom.Empfehlung");
+            ((UltraComboEditor)Feld(maske, "cbRentenprodukt")).Value = Rentenprodukt.PRIVATE_RENTE;
+            ((UltraComboEditor)Feld(maske, "cbAuszahlung")).Value = Auszahlungsart.KAPITAL;
+            string[][] drucke = { new[] { "btnAngespartesKaptialPrivateRenteDrucken", "PVKapitalRentenbeginnAnzeige" }, new[] { "btnAngespartesKaptialPrivateRenteDruckenTeil1", "PVKapitalAnzeige" }, new[] { "btnBeitraegeAnsparphaseDrucken", "PrivateRenteReiterAnsparphaseAnzeige" } };
+            foreach (string[] druck in drucke)
+            {
+                string analyse = Produktanalyse(() => Klicke(maske, "btnDetailanalysen"), druck[0]);
+                Assert.Contains(druck[1], analyse);
+                Assert.DoesNotContain("<var", analyse);
+            }
+            object analysen = Feld(dialoge.FindLast(d => d is Common_UI.ApplicationFrames.DetailAnalyseRentenprodukteFondswechsel), "detailAnalysenFondswechsel1");
+            Assert.Equal("x Steuersatz auf Ertrag (inkl. SolZ und KiSt)", ((Control)Feld(Feld(analysen, "angespartesKapitalKapitalWerte2"), "labelAbgeltungssteuersatz")).Text);
+        }
+
+        /// <summary>
         /// BAVAGFR with its subsidy box ticked for the wage band between the marginal-job limit and
         /// the health ceiling (preset 15 %): 100 converted into a direct insurance get 15 subsidy.
         /// </summary>
@@ -753,7 +786,7 @@ namespace VorsorgePLANER.Tests
             return dokumente[vorher];
         }
 
-        /// <summary>A product analysis opened by the click, one of its tabs printed: the text of the document.</summary>
+        /// <summary>A product analysis opened by the click, one of its print buttons clicked: the text of the document.</summary>
         private string Produktanalyse(Action klick, string drucken)
         {
             int vorher = dokumente.Count;
@@ -761,10 +794,10 @@ namespace VorsorgePLANER.Tests
             {
                 foreach (Form dialog in new List<Form>(EnumerableForms()))
                 {
-                    if (dialog is Common_UI.ApplicationFrames.DetailAnalyseRentenprodukte && !dialoge.Contains(dialog))
+                    if ((dialog is Common_UI.ApplicationFrames.DetailAnalyseRentenprodukte || dialog is Common_UI.ApplicationFrames.DetailAnalyseRentenprodukteFondswechsel) && !dialoge.Contains(dialog))
                     {
                         dialoge.Add(dialog);
-                        Klicke(Feld(dialog, "detailAnalysen1"), drucken);
+                        Druecke(Feld(dialog, "detailAnalysen1", false) ?? Feld(dialog, "detailAnalysenFondswechsel1"), drucken);
                     }
                 }
                 SchliesseDialoge(sender, e);
@@ -781,6 +814,13 @@ namespace VorsorgePLANER.Tests
         private static void Klicke(object maske, string knopf)
         {
             maske.GetType().GetMethod(knopf + "_Click", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(maske, new object[] { Feld(maske, knopf), EventArgs.Empty });
+            System.Windows.Forms.Application.DoEvents();
+        }
+
+        /// <summary>A click on the button: the handler its screen wired to it runs.</summary>
+        private static void Druecke(object maske, string knopf)
+        {
+            typeof(Control).GetMethod("OnClick", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(Feld(maske, knopf), new object[] { EventArgs.Empty });
             System.Windows.Forms.Application.DoEvents();
         }
 

@@ -681,6 +681,7 @@ namespace Common_Print.TextGenerators
 
                     case Rententyp.PRIVATE_RENTE:
                     case Rententyp.PENSION:
+                    case Rententyp.KLASSISCHE_RENTE_KAPITAL:
                         varWeg = "PrivateRente";
                         setVersorgungsweg(varWeg, weg, druckFoerderung);
 

@@ -24,7 +24,7 @@ namespace Common_Base_Calc.Types.Enums
         DRUCKE_WIRKUNGSGRAD = WIRKUNGSGRADE,
         Standard = KAPITALWERTE,
         DRUCKE_KAPITAL = KAPITALWERTE,
-        Anlagevolumen = KAPITALWERTE_RENTENBEGINN,
+        Anlagevolumen = KAPITALWERTE,
         DRUCKE_KAPITAL_VIA_KAPITAL = KAPITALWERTE_RENTENBEGINN
     }
 }
