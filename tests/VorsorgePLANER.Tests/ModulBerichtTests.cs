@@ -539,7 +539,8 @@ namespace VorsorgePLANER.Tests
         /// <summary>
         /// Product analyses print the section of the tab: RRP's basic pension its saved capital, as the tab shows it;
         /// ASt's private pension paid as capital shows its capital tab (the payout taxed as a life insurance) and
-        /// its contributions tab, and their three prints give their sections with no raw field.
+        /// its contributions tab, and their three prints give their sections with no raw field; BRINONO's capital
+        /// life insurance prints each tab's life-insurance section, its capital after tax as the route has it.
         /// </summary>
         [Fact]
         public void ProductAnalysesPrintTheSavedCapitalAndTheCapitalRoutesTabs()
@@ -567,6 +568,29 @@ namespace VorsorgePLANER.Tests
             }
             object analysen = Feld(dialoge.FindLast(d => d is Common_UI.ApplicationFrames.DetailAnalyseRentenprodukteFondswechsel), "detailAnalysenFondswechsel1");
             Assert.Equal("x Steuersatz auf Ertrag (inkl. SolZ und KiSt)", ((Control)Feld(Feld(analysen, "angespartesKapitalKapitalWerte2"), "labelAbgeltungssteuersatz")).Text);
+
+            kunde = Starte("BRINONO", 1985, 3750m);
+            foreach (string schritt in new[] { "Common_UI.ApplicationControls.Einkommen", "Tool_UI.BRINONO.ApplicationControls.Rentenbedarf",
+                "Tool_UI.BRINONO.ApplicationControls.Versorgungssituation", "Tool_UI.BRINONO.ApplicationControls.Versorgungsluecke", "Tool_UI.BRINONO.ApplicationControls.Auswahl" })
+            {
+                Weiter(schritt);
+            }
+            // The capital contribution given wholly to the capital life insurance, as its entry dialog takes it.
+            Common_Core.Model.SzenarioDaten.EmpfehlungKapital empfehlung = ((Common_Core.Model.SzenarioDaten.AVCommonSzenario)kunde.getSzenario()).getEmpfehlungKapitalProdukte();
+            Common_Core.Model.SzenarioDaten.VersorgungswegKapital klv = empfehlung.getVersorgungsWegKlassischeLebensversicherung();
+            empfehlung.setBeitragVonUserGeandert(true);
+            empfehlung.setAssetAllocationDurchBenutzerGeaendert(true);
+            klv.setAssetAllocationOhneDataChange(1m);
+            empfehlung.setDynamikUndBeitragAktuellesJahr(0m, 2400m, klv.getBeitragsZahlungsdauer(), false);
+            ((Infragistics.Win.UltraWinTabControl.UltraTabControl)Feld(Maske, "utabCtrlProdukte")).Tabs["utabProdukteKapitalleistung"].Selected = true;
+            drucke = new[] { new[] { "btnAngespartesKaptialKapitalwerteDrucken", "KapitalwertRentenbeginnJahrLV:\t" + klv.getKapitalNachSteuer().EUROWert() }, new[] { "btnSteuerenAnsparphaseDrucken", "LVSteuernAnsparphaseAnzeige" },
+                new[] { "btnRentenLeistungsphaseDrucken", "LVRentenLeistungsphaseAnzeige" }, new[] { "btnNettorenditeDrucken", "LVReiterNettorenditeAnzeige" }, new[] { "btnWirkungsgradDrucken", "LVReiterWirkungsgradAnzeige" } };
+            foreach (string[] druck in drucke)
+            {
+                string analyse = Produktanalyse(() => Klicke(Maske, "btnProduktanalyse"), druck[0], a => ((UltraComboEditor)Feld(a, "cbProduktauswahl")).Value = klv);
+                Assert.Contains(druck[1], analyse);
+                Assert.DoesNotContain("<var", analyse);
+            }
         }
 
         /// <summary>
@@ -825,8 +849,8 @@ namespace VorsorgePLANER.Tests
             return dokumente[vorher];
         }
 
-        /// <summary>A product analysis opened by the click, one of its print buttons clicked: the text of the document.</summary>
-        private string Produktanalyse(Action klick, string drucken)
+        /// <summary>A product analysis opened by the click, the product chosen, one of its print buttons clicked: the text of the document.</summary>
+        private string Produktanalyse(Action klick, string drucken, Action<object> waehle = null)
         {
             int vorher = dokumente.Count;
             EventHandler drucke = (sender, e) =>
@@ -836,7 +860,9 @@ namespace VorsorgePLANER.Tests
                     if ((dialog is Common_UI.ApplicationFrames.DetailAnalyseRentenprodukte || dialog is Common_UI.ApplicationFrames.DetailAnalyseRentenprodukteFondswechsel) && !dialoge.Contains(dialog))
                     {
                         dialoge.Add(dialog);
-                        Druecke(Feld(dialog, "detailAnalysen1", false) ?? Feld(dialog, "detailAnalysenFondswechsel1"), drucken);
+                        object analysen = Feld(dialog, "detailAnalysen1", false) ?? Feld(dialog, "detailAnalysenFondswechsel1");
+                        waehle?.Invoke(analysen);
+                        Druecke(analysen, drucken);
                     }
                 }
                 SchliesseDialoge(sender, e);

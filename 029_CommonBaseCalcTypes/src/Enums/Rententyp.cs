@@ -416,7 +416,7 @@ namespace Common_Base_Calc.Types.Enums
         ImmobilienRente = INVESTMENTFONDS3,
         FONDS4 = INVESTMENTFONDS4,
         INVEST_4 = INVESTMENTFONDS4,
-        KAPITAL_LVFONDS = INVESTMENTFONDS4,
+        KAPITAL_LVFONDS = Lebensversicherung,
         MISCHFONDS = INVESTMENTFONDS4,
         Mischfonds = INVESTMENTFONDS4,
         RT_FI4 = INVESTMENTFONDS4,
