@@ -63,10 +63,16 @@ namespace VorsorgePLANER.Tests
             {
                 if (dialog.Modal && dialog != (Form)programm.View)
                 {
+                    object ansicht = Feld(dialog, "dokumentenAnsicht1", false);
+                    // A document view whose report is still being made in its Load (the quote engines
+                    // let the messages run) is taken at a later Idle.
+                    if (ansicht != null && new System.Diagnostics.StackTrace().ToString().Contains("DokumentenAnsichtDOC_Load"))
+                    {
+                        continue;
+                    }
                     if (!dialoge.Contains(dialog))
                     {
                         dialoge.Add(dialog);
-                        object ansicht = Feld(dialog, "dokumentenAnsicht1", false);
                         if (ansicht != null)
                         {
                             dokumente.Add(((Control)Feld(ansicht, "textControl1")).Text);
@@ -433,6 +439,47 @@ namespace VorsorgePLANER.Tests
                 Assert.Matches("IMAGE Pyramide " + pyramide + ":\t[\uF000-\uF8FF]\n", bericht);
             }
             Assert.DoesNotMatch("<(var|IMAGE)", bericht);
+        }
+
+        /// <summary>
+        /// A field the report code fills only where it shows its section prints no raw field where it
+        /// hides it: the statutory-pension saving of PVR and FenleBex for a customer without income (and
+        /// FenleBex's chapter number of the saving it then unticks), BAVGR2's third proposal when two are
+        /// chosen, and BIO's chapter number of the "Risikoprofil" unticked.
+        /// </summary>
+        [Fact]
+        public void ReportsPrintNoRawFieldOfAHiddenSection()
+        {
+            Starte("PVR", 1980, 0m);
+            Weiter("Tool_UI.PVR.ApplicationControls.Auswertung");
+            Assert.DoesNotContain("<var", Analyse());
+
+            Starte("FenleBex", 1980, 0m);
+            foreach (string schritt in new[] { "Tool_UI.FenleBex.ApplicationControls.Einkommen", "DrateMex.FenleBexCustom.Nettoaufwand", "DrateMex.FenleBexCustom.Empfehlung", "DrateMex.FenleBexCustom.Auswertung" })
+            {
+                Weiter(schritt);
+            }
+            Assert.DoesNotMatch("<var(GRVErsp|NummerSteuerersparnis)", Analyse());
+
+            Starte("BAVGR2");
+            ((UltraComboEditor)Feld(Bavgr2Empfehlung(), "cbVorschlaege")).SelectedIndex = 1;
+            Weiter("DrateMex.BAVGRCustom.bAVLeistungen");
+            Control auswertung = Weiter("DrateMex.BAVGRCustom.Auswertung");
+            typeof(Tool_UI.BAVGR2.ApplicationControls.Auswertung).GetMethod("btnGehaltVI_Click", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(auswertung, new object[] { null, EventArgs.Empty });
+            string bavgr2 = dokumente[dokumente.Count - 1];
+            Assert.Contains("Nettoaufwand V2:", bavgr2);
+            Assert.DoesNotContain("<var", bavgr2);
+
+            Kunde kunde = Starte("BIO");
+            Weiter("DrateMex.BIO.ApplicationControls.Lebenseinkommen");
+            Beantworte(Weiter("DrateMex.BIO.ApplicationControls.Risikofragen"), kunde);
+            System.Windows.Forms.Application.DoEvents();
+            foreach (string schritt in new[] { "Absicherungsbedarf", "Absicherungsluecke", "Umsetzung", "UebersichtAuswertung", "Auswertung" })
+            {
+                Weiter("DrateMex.BIO.ApplicationControls." + schritt);
+            }
+            ((UltraCheckEditor)((Control)Feld(Maske, "grpInhalte")).Controls["chkRisikofragen"]).Checked = false;
+            Assert.DoesNotContain("<var", Analyse());
         }
 
         /// <summary>
