@@ -540,7 +540,7 @@ namespace VorsorgePLANER.Tests
         /// Product analyses print the section of the tab: RRP's basic pension its saved capital, as the tab shows it;
         /// ASt's private pension paid as capital shows its capital tab (the payout taxed as a life insurance) and
         /// its contributions tab, and their three prints give their sections with no raw field; BRINONO's capital
-        /// life insurance prints each tab's life-insurance section, its capital after tax as the route has it.
+        /// life insurance prints each tab's life-insurance section under its name, its capital after tax as the route has it.
         /// </summary>
         [Fact]
         public void ProductAnalysesPrintTheSavedCapitalAndTheCapitalRoutesTabs()
@@ -589,6 +589,7 @@ namespace VorsorgePLANER.Tests
             {
                 string analyse = Produktanalyse(() => Klicke(Maske, "btnProduktanalyse"), druck[0], a => ((UltraComboEditor)Feld(a, "cbProduktauswahl")).Value = klv);
                 Assert.Contains(druck[1], analyse);
+                Assert.Contains("Lebensversicherung:\tKapitallebensversicherung", analyse);
                 Assert.DoesNotContain("<var", analyse);
             }
         }
