@@ -642,6 +642,43 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
+        /// BRINONO's capital products on Auswahl: a click on a row's Umsetzung marks that product for implementation and
+        /// one on its Info opens the info box named for it; the table refilled by the clicks keeps no editor open on its
+        /// hidden first column and reports no error of its cells.
+        /// </summary>
+        [Fact]
+        public void BrinonoCapitalProductsTableTogglesAndInformsEachRow()
+        {
+            Kunde kunde = Starte("BRINONO", 1985, 3750m);
+            foreach (string schritt in new[] { "Common_UI.ApplicationControls.Einkommen", "Tool_UI.BRINONO.ApplicationControls.Rentenbedarf",
+                "Tool_UI.BRINONO.ApplicationControls.Versorgungssituation", "Tool_UI.BRINONO.ApplicationControls.Versorgungsluecke", "Tool_UI.BRINONO.ApplicationControls.Auswahl" })
+            {
+                Weiter(schritt);
+            }
+            ((Infragistics.Win.UltraWinTabControl.UltraTabControl)Feld(Maske, "utabCtrlProdukte")).Tabs["utabProdukteKapitalleistung"].Selected = true;
+            UltraGrid tabelle = (UltraGrid)Feld(Feld(Maske, "tabelleKapitalleistungen1"), "flxProdukteKapitalleistungen");
+            List<string> fehler = new List<string>();
+            tabelle.Error += (sender, e) => { fehler.Add(e.ErrorText); e.Cancel = true; };
+            EvraRia.Collection.Interfaces.IListJN<Common_Core.Model.SzenarioDaten.VersorgungswegKapital> produkte = ((Common_Core.Model.SzenarioDaten.AVCommonSzenario)kunde.getSzenario()).getEmpfehlungKapitalProdukte().getKapitalProdukteListe();
+            Assert.Equal(4, produkte.size());
+            for (int zeile = 0; zeile < produkte.size(); zeile++)
+            {
+                bool umsetzung = produkte.get(zeile).isUmsetzung();
+                foreach (string spalte in new[] { "Umsetzung", "Info" })
+                {
+                    typeof(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(tabelle, new object[] { new DataGridViewCellEventArgs(tabelle.Columns[spalte].Index, zeile) });
+                    System.Windows.Forms.Application.DoEvents();
+                }
+                Assert.NotEqual(umsetzung, produkte.get(zeile).isUmsetzung());
+                Assert.IsType<Common_UI.ApplicationFrames.HTMLInfoBox>(dialoge.Last());
+                Assert.Equal(produkte.get(zeile).getName(), ((Control)Feld(dialoge.Last(), "lblTitel")).Text);
+                Assert.False(tabelle.IsCurrentCellInEditMode);
+            }
+            Assert.Equal(4, dialoge.Count);
+            Assert.Empty(fehler);
+        }
+
+        /// <summary>
         /// BAVAGFR with its subsidy box ticked for the wage band between the marginal-job limit and
         /// the health ceiling (preset 15 %): 100 converted into a direct insurance get 15 subsidy.
         /// </summary>

@@ -576,6 +576,8 @@ namespace Infragistics.Win.UltraWinGrid
             if (string.IsNullOrEmpty(fmt) && (style == ColumnStyle.Currency || style == ColumnStyle.CurrencyNonNegative || style == ColumnStyle.CurrencyPositive)) fmt = "C2";
             v.DefaultCellStyle.Format = fmt ?? string.Empty;
             v.ReadOnly = cellActivation != Activation.AllowEdit || cellClickAction == CellClickAction.RowSelect;
+            // Mono's view leaves an edit begun as it bound (its first cell) open when the column is hidden or made read-only.
+            if ((hidden || v.ReadOnly) && grid.IsCurrentCellInEditMode && grid.CurrentCell.OwningColumn == v) grid.CancelEdit();
             if (cellActivation == Activation.Disabled) v.DefaultCellStyle.ForeColor = SystemColors.GrayText;
             AppearanceApplier.Apply(v.DefaultCellStyle, cellAppearance.Peek, grid.Font);
             AppearanceBase header = Header.PeekAppearance;
