@@ -530,12 +530,7 @@ namespace VorsorgePLANER.Tests
         [Fact]
         public void QuoteEnginesGiveTheModulesTheirResults()
         {
-            Starte("BRINONO", 1985, 3750m);
-            foreach (string schritt in new[] { "Common_UI.ApplicationControls.Einkommen", "Tool_UI.BRINONO.ApplicationControls.Rentenbedarf",
-                "Tool_UI.BRINONO.ApplicationControls.Versorgungssituation", "Tool_UI.BRINONO.ApplicationControls.Versorgungsluecke", "Tool_UI.BRINONO.ApplicationControls.Auswahl" })
-            {
-                Weiter(schritt);
-            }
+            StarteBrinonoAuswahl();
 
             Starte("UKR", 1980, 3750m);
             Weiter("Common_UI.ApplicationControls.Einkommen");
@@ -616,12 +611,7 @@ namespace VorsorgePLANER.Tests
             object analysen = Feld(dialoge.FindLast(d => d is Common_UI.ApplicationFrames.DetailAnalyseRentenprodukteFondswechsel), "detailAnalysenFondswechsel1");
             Assert.Equal("x Steuersatz auf Ertrag (inkl. SolZ und KiSt)", ((Control)Feld(Feld(analysen, "angespartesKapitalKapitalWerte2"), "labelAbgeltungssteuersatz")).Text);
 
-            kunde = Starte("BRINONO", 1985, 3750m);
-            foreach (string schritt in new[] { "Common_UI.ApplicationControls.Einkommen", "Tool_UI.BRINONO.ApplicationControls.Rentenbedarf",
-                "Tool_UI.BRINONO.ApplicationControls.Versorgungssituation", "Tool_UI.BRINONO.ApplicationControls.Versorgungsluecke", "Tool_UI.BRINONO.ApplicationControls.Auswahl" })
-            {
-                Weiter(schritt);
-            }
+            kunde = StarteBrinonoAuswahl();
             // The capital contribution given wholly to the capital life insurance, as its entry dialog takes it.
             Common_Core.Model.SzenarioDaten.EmpfehlungKapital empfehlung = ((Common_Core.Model.SzenarioDaten.AVCommonSzenario)kunde.getSzenario()).getEmpfehlungKapitalProdukte();
             Common_Core.Model.SzenarioDaten.VersorgungswegKapital klv = empfehlung.getVersorgungsWegKlassischeLebensversicherung();
@@ -649,12 +639,7 @@ namespace VorsorgePLANER.Tests
         [Fact]
         public void BrinonoCapitalProductsTableTogglesAndInformsEachRow()
         {
-            Kunde kunde = Starte("BRINONO", 1985, 3750m);
-            foreach (string schritt in new[] { "Common_UI.ApplicationControls.Einkommen", "Tool_UI.BRINONO.ApplicationControls.Rentenbedarf",
-                "Tool_UI.BRINONO.ApplicationControls.Versorgungssituation", "Tool_UI.BRINONO.ApplicationControls.Versorgungsluecke", "Tool_UI.BRINONO.ApplicationControls.Auswahl" })
-            {
-                Weiter(schritt);
-            }
+            Kunde kunde = StarteBrinonoAuswahl();
             ((Infragistics.Win.UltraWinTabControl.UltraTabControl)Feld(Maske, "utabCtrlProdukte")).Tabs["utabProdukteKapitalleistung"].Selected = true;
             UltraGrid tabelle = (UltraGrid)Feld(Feld(Maske, "tabelleKapitalleistungen1"), "flxProdukteKapitalleistungen");
             List<string> fehler = new List<string>();
@@ -879,6 +864,17 @@ namespace VorsorgePLANER.Tests
             }
         }
 
+        /// <summary>A new BRINONO customer (born 1985, 3,750 a month) taken through each step to Auswahl.</summary>
+        private Kunde StarteBrinonoAuswahl()
+        {
+            Kunde kunde = Starte("BRINONO", 1985, 3750m);
+            foreach (string schritt in new[] { "Common_UI.ApplicationControls.Einkommen", "Tool_UI.BRINONO.ApplicationControls.Rentenbedarf",
+                "Tool_UI.BRINONO.ApplicationControls.Versorgungssituation", "Tool_UI.BRINONO.ApplicationControls.Versorgungsluecke", "Tool_UI.BRINONO.ApplicationControls.Auswahl" })
+            {
+                Weiter(schritt);
+            }
+            return kunde;
+        }
 
         /// <summary>A new customer in the module: employed, born 1980, 4,000 a month, unless given otherwise.</summary>
         private Kunde Starte(string id, int geburtsjahr = 1980, decimal monatsgehalt = 4000m)
