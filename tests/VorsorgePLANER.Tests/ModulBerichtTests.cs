@@ -459,7 +459,8 @@ namespace VorsorgePLANER.Tests
         /// <summary>
         /// A field the report code fills only where it shows its section prints no raw field where it
         /// hides it: the statutory-pension saving of PVR and FenleBex for a customer without income (and
-        /// FenleBex's chapter number of the saving it then unticks), BAVGR2's third proposal when two are
+        /// FenleBex's chapter number of the saving it then unticks, and the special investment wishes it fills
+        /// only under UseSpecialAnlageWuensche, off by default), BAVGR2's third proposal when two are
         /// chosen, and BIO's chapter number of the "Risikoprofil" unticked.
         /// </summary>
         [Fact]
@@ -474,7 +475,7 @@ namespace VorsorgePLANER.Tests
             {
                 Weiter(schritt);
             }
-            Assert.DoesNotMatch("<var(GRVErsp|NummerSteuerersparnis)", Analyse());
+            Assert.DoesNotContain("<var", Analyse());
 
             Starte("BAVGR2");
             ((UltraComboEditor)Feld(Bavgr2Empfehlung(), "cbVorschlaege")).SelectedIndex = 1;
