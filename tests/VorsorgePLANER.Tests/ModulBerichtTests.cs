@@ -460,7 +460,8 @@ namespace VorsorgePLANER.Tests
         /// A field the report code fills only where it shows its section prints no raw field where it
         /// hides it: the statutory-pension saving of PVR and FenleBex for a customer without income (and
         /// FenleBex's chapter number of the saving it then unticks), BAVGR2's third proposal when two are
-        /// chosen, and BIO's chapter number of the "Risikoprofil" unticked.
+        /// chosen, and the chapter numbers of chapters unticked in the report's choice (BIO's "Risikoprofil",
+        /// FPR's personal situation and basic pension, VER's saving, reinvestment and notes).
         /// </summary>
         [Fact]
         public void ReportsPrintNoRawFieldOfAHiddenSection()
@@ -495,6 +496,24 @@ namespace VorsorgePLANER.Tests
             }
             ((UltraCheckEditor)((Control)Feld(Maske, "grpInhalte")).Controls["chkRisikofragen"]).Checked = false;
             Assert.DoesNotContain("<var", Analyse());
+
+            foreach (string[] modul in new[] { new[] { "FPR", "Einkommen", "Beitragsvorgabe", "Renditevergleich", "Auswertung" }, new[] { "VER", "Ersparnis", "Wiederanlage", "Auswertung" } })
+            {
+                Starte(modul[0]);
+                for (int i = 1; i < modul.Length; i++)
+                {
+                    Weiter("Tool_UI." + modul[0] + ".ApplicationControls." + modul[i]);
+                }
+                foreach (string kapitel in new[] { "chkPersEinkommen", "chkBasisrente", "chkSteuerErsparnis", "chkWiederanlage", "chkInfoHinweis" })
+                {
+                    UltraCheckEditor haken = (UltraCheckEditor)Feld(Maske, kapitel, false);
+                    if (haken != null)
+                    {
+                        haken.Checked = false;
+                    }
+                }
+                Assert.DoesNotContain("<var", Analyse());
+            }
         }
 
         /// <summary>
