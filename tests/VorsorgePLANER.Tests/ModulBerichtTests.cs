@@ -632,9 +632,9 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
-        /// BRINONO's capital products on Auswahl: a click on a row's Umsetzung marks that product for implementation and
-        /// one on its Info opens the info box named for it; the table refilled by the clicks keeps no editor open on its
-        /// hidden first column and reports no error of its cells.
+        /// BRINONO's capital products on Auswahl: a mouse click on a row's Umsetzung marks that product for implementation,
+        /// and the refilled table's box shows the mark; one on its Info opens the info box named for it; the table refilled
+        /// by the clicks keeps no editor open on its hidden first column and reports no error of its cells.
         /// </summary>
         [Fact]
         public void BrinonoCapitalProductsTableTogglesAndInformsEachRow()
@@ -649,12 +649,19 @@ namespace VorsorgePLANER.Tests
             for (int zeile = 0; zeile < produkte.size(); zeile++)
             {
                 bool umsetzung = produkte.get(zeile).isUmsetzung();
-                foreach (string spalte in new[] { "Umsetzung", "Info" })
+                // Umsetzung clicked with the mouse, as Mono's view takes it: down, click (the check box's own), up.
+                tabelle.FirstDisplayedScrollingRowIndex = zeile;
+                System.Drawing.Rectangle feld = tabelle.GetCellDisplayRectangle(tabelle.Columns["Umsetzung"].Index, zeile, false);
+                foreach (string maus in new[] { "OnMouseDown", "OnMouseClick", "OnMouseUp" })
                 {
-                    typeof(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(tabelle, new object[] { new DataGridViewCellEventArgs(tabelle.Columns[spalte].Index, zeile) });
-                    System.Windows.Forms.Application.DoEvents();
+                    typeof(Control).GetMethod(maus, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(tabelle, new object[] { new MouseEventArgs(MouseButtons.Left, 1, feld.X + feld.Width / 2, feld.Y + feld.Height / 2, 0) });
                 }
+                typeof(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(tabelle, new object[] { new DataGridViewCellEventArgs(tabelle.Columns["Info"].Index, zeile) });
+                System.Windows.Forms.Application.DoEvents();
                 Assert.NotEqual(umsetzung, produkte.get(zeile).isUmsetzung());
+                // The box shows what the product holds: the refilled table's box is not flipped by the click's end.
+                IDataGridViewEditingCell box = (IDataGridViewEditingCell)((DataGridView)tabelle).Rows[zeile].Cells["Umsetzung"];
+                Assert.Equal(!umsetzung, box.EditingCellValueChanged ? box.EditingCellFormattedValue : ((DataGridViewCell)box).Value);
                 Assert.IsType<Common_UI.ApplicationFrames.HTMLInfoBox>(dialoge.Last());
                 Assert.Equal(produkte.get(zeile).getName(), ((Control)Feld(dialoge.Last(), "lblTitel")).Text);
                 Assert.False(tabelle.IsCurrentCellInEditMode);
