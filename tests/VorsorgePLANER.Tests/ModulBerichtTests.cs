@@ -545,7 +545,8 @@ namespace VorsorgePLANER.Tests
         /// The modules that reach the quote engines get their quotes for ordinary customers: BRINONO's choice of
         /// products opens on the company pension's GNB quote (born 1985, 45,000 a year), UKR opens its steps on the
         /// support-fund route, and DRAMEVAN recommends the direct insurance with the gross contribution the engine priced
-        /// for the contribution handed in, and its private pension with a calculated one.
+        /// for the contribution handed in, and its private pension with a calculated one; its report, with the direct
+        /// insurance's analysis the only product chapter ticked, numbers that chapter and lists it in its contents.
         /// </summary>
         [Fact]
         public void QuoteEnginesGiveTheModulesTheirResults()
@@ -572,6 +573,14 @@ namespace VorsorgePLANER.Tests
             Assert.InRange(bav.getNettorendite(), 0.01m, 0.2m);
             Common_Core.Model.SzenarioDaten.VersorgungswegRente privat = ((EvnoTo.Model.SzenarioDaten.DRAMEVAN.ZenveLin)kunde.getSzenario()).getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRente();
             Assert.True(privat.getBruttobeitrag() > 0);
+            foreach (string schritt in new[] { "DrateMex.DRAMEVANCustom.Auswahl", "DrateMex.DRAMEVANCustom.Umsetzung", "DrateMex.DRAMEVANCustom.Auswertung" })
+            {
+                Weiter(schritt);
+            }
+            ((UltraCheckEditor)Feld(Maske, "chkBedarfsdeckung")).Checked = false;
+            string bericht = Analyse();
+            Assert.Contains("7. Ihre gewünschten Vorsorgeprodukte", bericht);
+            Assert.Contains("NummerVorsorgeprodukte:\t7.", bericht);
         }
 
         /// <summary>

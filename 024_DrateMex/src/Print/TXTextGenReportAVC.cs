@@ -326,9 +326,9 @@ namespace DrateMex.Print
                 nr++;
             }
             object obj;
-            // The product chapter is numbered once if any of the five analysis or coverage
+            // The product chapter is numbered once if any of the six analysis or coverage
             // settings is on.
-            if (PrintSettingsDetail.getPrintSetting(printSettingsDetails, "chkProduktAnalyseBasisrente") || PrintSettingsDetail.getPrintSetting(printSettingsDetails, "chkProduktAnalyseBAV") || PrintSettingsDetail.getPrintSetting(printSettingsDetails, "chkProduktAnalyseRiester") || PrintSettingsDetail.getPrintSetting(printSettingsDetails, "chkProduktAnalyseKlassischeRente") || PrintSettingsDetail.getPrintSetting(printSettingsDetails, "chkBedarfsdeckung"))
+            if (PrintSettingsDetail.getPrintSetting(printSettingsDetails, "chkProduktAnalyseBasisrente") || PrintSettingsDetail.getPrintSetting(printSettingsDetails, "chkProduktAnalyseBAV_DVPKPF") || PrintSettingsDetail.getPrintSetting(printSettingsDetails, "chkProduktAnalyseBAV_UKDZ") || PrintSettingsDetail.getPrintSetting(printSettingsDetails, "chkProduktAnalyseRiester") || PrintSettingsDetail.getPrintSetting(printSettingsDetails, "chkProduktAnalyseKlassischeRente") || PrintSettingsDetail.getPrintSetting(printSettingsDetails, "chkBedarfsdeckung"))
             {
                 if (nr > 1)
                 {
