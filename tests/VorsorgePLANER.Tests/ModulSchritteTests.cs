@@ -123,6 +123,55 @@ namespace VorsorgePLANER.Tests
             Assert.Equal("Muster", gruppe.getMitarbeiter().get(1).getName());
         }
 
+        /// <summary>In the employer module's employee list, a birth date typed after today is refused with the list's own message.</summary>
+        [Fact]
+        public void TheEmployerModulesListRefusesABirthDateAfterToday()
+        {
+            new ProgrammTests(programm).EachModuleStartsOnItsFirstScreenWithItsNavigation("VALNENO");
+            MitarbeitergruppeVALBEREL gruppe = new MitarbeitergruppeVALBEREL();
+            string meldung = null;
+            Exception fehler = null;
+            EventHandler schliesseMeldung = delegate
+            {
+                foreach (Form form in new System.Collections.ArrayList(System.Windows.Forms.Application.OpenForms))
+                {
+                    if (form is Common_UI.ApplicationFrames.CustomMessageBox && form.Visible)
+                    {
+                        meldung = ((Control)Feld(form, "richTextMessage")).Text;
+                        form.DialogResult = DialogResult.OK;
+                    }
+                }
+            };
+            using (MitarbeiterListeVALBEREL liste = new MitarbeiterListeVALBEREL(gruppe, gruppe.getMitarbeiter()))
+            {
+                liste.Shown += delegate
+                {
+                    try
+                    {
+                        // The user types the date into the new employee's cell and clicks on into another cell.
+                        ((Button)Feld(liste, "btnNeu")).PerformClick();
+                        UltraGrid tabelle = (UltraGrid)Feld(liste, "mainGrid1");
+                        tabelle.Rows[0].Cells["Geburtsdatum"].Activate();
+                        tabelle.BeginEdit(true);
+                        tabelle.EditingControl.Text = "01.01.2090";
+                        ((DataGridView)tabelle).CurrentCell = ((DataGridView)tabelle).Rows[0].Cells[2];
+                        ((Button)Feld(liste, "btnOk")).PerformClick();
+                    }
+                    catch (Exception e)
+                    {
+                        fehler = e;
+                        liste.Close();
+                    }
+                };
+                System.Windows.Forms.Application.Idle += schliesseMeldung;
+                liste.ShowDialog();
+                System.Windows.Forms.Application.Idle -= schliesseMeldung;
+            }
+            Assert.Null(fehler);
+            Assert.Equal("Bitte geben Sie ein gültiges Datum ein. Das eingegebene Geburtsdatum darf das heutige Datum nicht überschreiten.", meldung);
+            Assert.True(gruppe.getMitarbeiter().get(0).getGeburtsdatum().getDateTime() < DateTime.Today);
+        }
+
         /// <summary>
         /// The compound-interest calculator's PDF carries the results table, also when its "Ergebnis" tab, which shows
         /// the table, was not opened: ten years, the last with the capital compounded over ten years.
