@@ -245,6 +245,67 @@ namespace VorsorgePLANER.Tests
             Assert.InRange(Betrag(Feld(ergebnis, "naSozialabgabenersparnis")), 15m, 25m);
         }
 
+        /// <summary>
+        /// BAVGR2's further pay items (Einkommen, "Sonstige Bezüge, bestehende bAV, Be- und Abzüge"): each "Neu" adds a row
+        /// that is filled in (the bAV row also gives its generated deduction row), and OK keeps them for the customer; the
+        /// dialog opened again shows them.
+        /// </summary>
+        [Fact]
+        public void Bavgr2PayItemsAddedByNewAreKept()
+        {
+            System.Windows.Forms.Application.Idle -= SchliesseDialoge;
+            Kunde kunde = Starte("BAVGR2");
+            object einkommen = Feld(Weiter("Tool_UI.BAVGR2.ApplicationControls.Einkommen"), "ucEinkommenVI");
+            List<string> gezeigt = new List<string>();
+            Exception fehler = null;
+            Form offen = null;
+            EventHandler arbeite = (sender, e) =>
+            {
+                foreach (Form dialog in new List<Form>(EnumerableForms()))
+                {
+                    if (dialog is Tool_UI.BAVGR2.ApplicationFrames.ErfassungLohndaten && dialog.Visible && dialog != offen)
+                    {
+                        offen = dialog;
+                        try
+                        {
+                            UltraGrid bav = (UltraGrid)Feld(dialog, "mainGridBAV"), sonstige = (UltraGrid)Feld(dialog, "mainGridSonstigeBezuege"), abzuege = (UltraGrid)Feld(dialog, "mainGridNettoBeAbzuege");
+                            if (sonstige.Rows.Count > 0)
+                            {
+                                foreach (UltraGridRow zeile in sonstige.Rows.All.Concat(abzuege.Rows.All)) gezeigt.Add(zeile.Cells[0].Text);
+                                Druecke(dialog, "btnAbbrechen");
+                                return;
+                            }
+                            Druecke(dialog, "btnBAVNeu");
+                            bav.Rows[0].Cells["bestehendeBAV"].Value = VersorgungswegType.Kapitallebensversicherung;
+                            bav.Rows[0].Cells["arbeitnehmerbeitrag"].Value = 150m;
+                            Druecke(dialog, "btnSonstigeBezuegeNeu");
+                            sonstige.Rows[0].Cells["sonstigeBruttobezuege"].Value = "Dienstwagen";
+                            sonstige.Rows[0].Cells["betrag"].Value = 1000m;
+                            Druecke(dialog, "btnNettoBeAbzuegeNeu");
+                            abzuege.Rows[1].Cells["nettobeabzuege"].Value = "Kantine";
+                            abzuege.Rows[1].Cells["betrag"].Value = 50m;
+                            Assert.True((bool)abzuege.Rows[0].Cells["generated"].Value);
+                            Druecke(dialog, "btnOk");
+                        }
+                        catch (Exception ex)
+                        {
+                            fehler = ex;
+                            dialog.Close();
+                        }
+                    }
+                }
+            };
+            System.Windows.Forms.Application.Idle += arbeite;
+            Klicke(einkommen, "btnLohndaten");
+            Klicke(einkommen, "btnLohndaten");
+            System.Windows.Forms.Application.Idle -= arbeite;
+            Assert.Null(fehler);
+            Assert.Equal(1000m, kunde.getInteressent().getLohndaten().getBruttoBezuege().get(0).getBetrag());
+            Assert.Equal(50m, kunde.getInteressent().getLohndaten().getNettoAbBezuege().get(0).getBetrag());
+            Assert.Equal(1800m, kunde.getVersorgungssituation().getVersorgungsweg(VersorgungswegType.Kapitallebensversicherung).get(0).getSparleistung());
+            Assert.Equal(new[] { "Dienstwagen", "Kantine" }, gezeigt);
+        }
+
         /// <summary>BAVGR2's steps to its bAV benefits, with 100 a month of gross salary into a direct insurance.</summary>
         private Control Bavgr2Leistungen()
         {

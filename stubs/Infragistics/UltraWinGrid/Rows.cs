@@ -305,7 +305,7 @@ namespace Infragistics.Win.UltraWinGrid
                 if (drv != null && column.IsBound && drv.Row.Table.Columns.Contains(column.Key))
                 {
                     DataRow r = drv.Row;
-                    return r.RowState == DataRowState.Deleted || r.RowState == DataRowState.Detached ? null : drv[column.Key];
+                    return r.RowState == DataRowState.Deleted || r.RowState == DataRowState.Detached && !drv.IsNew ? null : drv[column.Key];
                 }
                 DataGridViewCell cell = View;
                 return cell != null ? cell.Value : detachedValue;
