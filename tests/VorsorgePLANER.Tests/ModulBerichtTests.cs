@@ -245,6 +245,61 @@ namespace VorsorgePLANER.Tests
             Assert.InRange(Betrag(Feld(ergebnis, "naSozialabgabenersparnis")), 15m, 25m);
         }
 
+        /// <summary>
+        /// BAVGR2's wage data dialog ("Lohndaten" on the income step) for a customer with a bAV way: its grid shows
+        /// the way's monthly employee share; a share typed below the column's minimum (-50) the dialog replaces
+        /// by 0, which OK keeps and the dialog shows when opened again.
+        /// </summary>
+        [Fact]
+        public void Bavgr2WageDataDialogShowsTheBavWayAndReplacesANegativeShare()
+        {
+            Kunde kunde = Starte("BAVGR2");
+            Common_Core.Model.Personendaten.Versorgungssituation.VersorgungswegBestand weg = new Common_Core.Model.Personendaten.Versorgungssituation.VersorgungswegBestand(VersorgungswegType.DIREKTVERSICHERUNG);
+            weg.setSparleistung(1200m);
+            weg.setVipa(VIPA.VI);
+            kunde.getVersorgungssituation().addVersorgungsweg(weg);
+            object einkommen = Feld(Weiter("Tool_UI.BAVGR2.ApplicationControls.Einkommen"), "ucEinkommenVI");
+            List<decimal> anteile = new List<decimal>();
+            EventHandler tippe = (sender, e) =>
+            {
+                foreach (Form dialog in new List<Form>(EnumerableForms()))
+                {
+                    if (dialog is Tool_UI.BAVGR2.ApplicationFrames.ErfassungLohndaten && dialog.Visible && !dialoge.Contains(dialog))
+                    {
+                        dialoge.Add(dialog);
+                        UltraGrid bav = (UltraGrid)Feld(dialog, "mainGridBAV");
+                        anteile.Add((decimal)bav.Rows[0].Cells["arbeitnehmerbeitrag"].Value);
+                        bav.Focus();
+                        bav.CurrentCell = bav[2, 0];
+                        bav.BeginEdit(true);
+                        bav.EditingControl.Text = "-50";
+                        bav.CurrentCell = bav[1, 0];
+                        ((Button)Feld(dialog, "btnOk")).PerformClick();
+                    }
+                }
+            };
+            List<Exception> fehler = new List<Exception>();
+            System.Threading.ThreadExceptionEventHandler merke = (sender, e) => fehler.Add(e.Exception);
+            System.Windows.Forms.Application.ThreadException += merke;
+            // The dialog is typed into before the others are closed (also this one, should OK not close it).
+            System.Windows.Forms.Application.Idle -= SchliesseDialoge;
+            System.Windows.Forms.Application.Idle += tippe;
+            System.Windows.Forms.Application.Idle += SchliesseDialoge;
+            try
+            {
+                Klicke(einkommen, "btnLohndaten");
+                Klicke(einkommen, "btnLohndaten");
+            }
+            finally
+            {
+                System.Windows.Forms.Application.Idle -= tippe;
+                System.Windows.Forms.Application.ThreadException -= merke;
+            }
+            Assert.Empty(fehler);
+            Assert.Equal(new[] { 100m, 0m }, anteile);
+            Assert.Equal(0m, weg.getSparleistung());
+        }
+
         /// <summary>BAVGR2's steps to its bAV benefits, with 100 a month of gross salary into a direct insurance.</summary>
         private Control Bavgr2Leistungen()
         {
