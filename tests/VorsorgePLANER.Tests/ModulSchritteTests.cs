@@ -99,12 +99,13 @@ namespace VorsorgePLANER.Tests
                 {
                     try
                     {
-                        // The user first clicks into the grid's blank line for a new row, then adds two employees by "Neu".
+                        // The user adds two employees by "Neu", clicking into the grid's last line between, then into the first row.
                         UltraGrid tabelle = (UltraGrid)Feld(liste, "mainGrid1");
                         DataGridView ansicht = tabelle;
-                        ansicht.CurrentCell = ansicht.Rows[ansicht.NewRowIndex].Cells[2];
                         ((Button)Feld(liste, "btnNeu")).PerformClick();
+                        ansicht.CurrentCell = ansicht.Rows[ansicht.Rows.Count - 1].Cells[2];
                         ((Button)Feld(liste, "btnNeu")).PerformClick();
+                        ansicht.CurrentCell = ansicht.Rows[0].Cells[2];
                         zeilen = tabelle.Rows.Count;
                         tabelle.Rows[1].Cells["Name"].Value = "Muster";
                         ((Button)Feld(liste, "btnOk")).PerformClick();
