@@ -361,6 +361,27 @@ namespace VorsorgePLANER.Tests
             Assert.Equal(0m, weg.getSparleistung());
         }
 
+        /// <summary>
+        /// BAVGR2 for a customer who already pays into a direct insurance (100 a month, the employer 50): the
+        /// recommendation's pay slip counts that way beside the 100 converted.
+        /// </summary>
+        [Fact]
+        public void Bavgr2PaySlipCountsAnExistingDirectInsurance()
+        {
+            Kunde kunde = Starte("BAVGR2");
+            Common_Core.Model.Personendaten.Versorgungssituation.VersorgungswegBestand weg = new Common_Core.Model.Personendaten.Versorgungssituation.VersorgungswegBestand(VersorgungswegType.DIREKTVERSICHERUNG);
+            weg.setSparleistung(1200m);
+            weg.setSparleistung_BAVAG(600m);
+            weg.setVipa(VIPA.VI);
+            kunde.getVersorgungssituation().addVersorgungsweg(weg);
+            Bavgr2Empfehlung();
+            Infragistics.Win.UltraWinTabControl.UltraTabControl reiter = (Infragistics.Win.UltraWinTabControl.UltraTabControl)Feld(Maske, "ultraTabControl1");
+            reiter.SelectedTab = reiter.Tabs["utabGehaltVI"];
+            object vorschlag = Feld(Feld(Maske, "ucGehatlsabrechnungVI"), "ucVorschlag1");
+            Assert.Equal(200m, Betrag(Feld(vorschlag, "naBAVArbeitnehmerbeitrag")));
+            Assert.Equal(50m, Betrag(Feld(vorschlag, "naBAVArbeitgeberbeitrag")));
+        }
+
         /// <summary>BAVGR2's steps to its bAV benefits, with 100 a month of gross salary into a direct insurance.</summary>
         private Control Bavgr2Leistungen()
         {
