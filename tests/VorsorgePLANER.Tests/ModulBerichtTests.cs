@@ -747,7 +747,8 @@ namespace VorsorgePLANER.Tests
         /// <summary>
         /// Product analyses print the section of the tab: RRP's basic pension its saved capital, as the tab shows it;
         /// ASt's private pension paid as capital shows its capital tab (the payout taxed as a life insurance) and
-        /// its contributions tab, and their three prints give their sections with no raw field; BRINONO's capital
+        /// its contributions tab with the capital of each year, in the last the payout after tax as the capital tab and
+        /// the print give it, and their three prints give their sections with no raw field; BRINONO's capital
         /// life insurance prints each tab's life-insurance section under its name, its capital after tax as the route has it.
         /// </summary>
         [Fact]
@@ -776,6 +777,10 @@ namespace VorsorgePLANER.Tests
             }
             object analysen = Feld(dialoge.FindLast(d => d is Common_UI.ApplicationFrames.DetailAnalyseRentenprodukteFondswechsel), "detailAnalysenFondswechsel1");
             Assert.Equal("x Steuersatz auf Ertrag (inkl. SolZ und KiSt)", ((Control)Feld(Feld(analysen, "angespartesKapitalKapitalWerte2"), "labelAbgeltungssteuersatz")).Text);
+            ((Infragistics.Win.UltraWinTabControl.UltraTabControl)Feld(analysen, "uTabCrtlAnalyse")).Tabs["utabAnsparphase"].Selected = true;
+            DataGridViewRowCollection jahre = ((DataGridView)Feld(Feld(analysen, "beitraegeAnsparphase1"), "fgBeitraege")).Rows;
+            Assert.True(Convert.ToDecimal(jahre[0].Cells[7].Value) > 0);
+            Assert.Equal(Betrag(Feld(Feld(analysen, "angespartesKapitalKapitalWerte2"), "neAuszahlungNachSteuern1")), Convert.ToDecimal(jahre[jahre.Count - 1].Cells[7].Value));
 
             kunde = StarteBrinonoAuswahl();
             // The capital contribution given wholly to the capital life insurance, as its entry dialog takes it.

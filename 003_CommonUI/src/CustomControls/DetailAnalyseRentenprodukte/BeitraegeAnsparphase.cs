@@ -2,6 +2,7 @@ using System;
 using System.Windows.Forms;
 using Infragistics.Win.Misc;
 using Infragistics.Win.UltraWinGrid;
+using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Finance;
 using Common_Base_Calc.Util;
 using Common_Core.Model.SzenarioDaten;
@@ -116,13 +117,26 @@ namespace Common_UI.CustomControls.DetailAnalyseRentenprodukte
                 return;
             }
             VersorgungswegeOutput output = versorgungsweg.getVersorgungsweg();
-            OutputEndKapitalwertEinerZahlungsreihe kapitalwerte = output.getVersorgungVI().getKapitalwerte().getKapitalwertAlleJahre();
+            Kapitalwerte werteVI = output.getVersorgungVI().getKapitalwerte();
+            OutputEndKapitalwertEinerZahlungsreihe kapitalwerte = werteVI.getKapitalwertAlleJahre();
+            // The private pension paid as capital is calculated as a capital product, which keeps its yearly capital
+            // before the final tax deduction; its last year shows the payout after that deduction, as the report prints
+            // this table.
+            bool kapitalauszahlung = versorgungsweg.getRententyp() == Rententyp.KLASSISCHE_RENTE_KAPITAL;
+            if (kapitalauszahlung)
+            {
+                kapitalwerte = werteVI.getKapitalWertVorEndSteuerabschlagAlleJahre();
+            }
 
             IListJN<object[]> data = new ListJN<object[]>();
             foreach (Ansparphase jahr in output.getVersorgungVI().getAnsparphase())
             {
                 Ansparphase werte = jahr.getAnsparphaseWerte(monatswerte);
                 decimal kapital = kapitalwerte == null ? 0M : ListHelper.getJahresWertEndKapitalwertEinerZahlungsreihe(kapitalwerte.getAlleJahre(), jahr.getEinzahlungsjahr());
+                if (kapitalauszahlung && kapitalwerte != null && jahr.getEinzahlungsjahr() == kapitalwerte.getAlleJahre().get(kapitalwerte.getAlleJahre().size() - 1).getJahr())
+                {
+                    kapital = werteVI.getKapitalwertRentenBeginnJahr();
+                }
                 data.add(new object[] {
                     jahr.getEinzahlungsjahr(),
                     werte.getSparleistungMaximalFoerderbar(),
