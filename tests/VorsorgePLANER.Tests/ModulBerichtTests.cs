@@ -599,7 +599,8 @@ namespace VorsorgePLANER.Tests
         /// FenleBex's chapter number of the saving it then unticks, and the special investment wishes it fills
         /// only under UseSpecialAnlageWuensche, off by default), BAVGR2's third proposal when two are
         /// chosen, and the chapter numbers of chapters unticked in the report's choice (BIO's "Risikoprofil",
-        /// FPR's personal situation and basic pension, VER's saving, reinvestment and notes).
+        /// FPR's personal situation and basic pension, VER's saving, reinvestment and notes, FenleBex's
+        /// real contribution, product comparison, product analyses and notes).
         /// </summary>
         [Fact]
         public void ReportsPrintNoRawFieldOfAHiddenSection()
@@ -612,6 +613,11 @@ namespace VorsorgePLANER.Tests
             foreach (string schritt in new[] { "Tool_UI.FenleBex.ApplicationControls.Einkommen", "DrateMex.FenleBexCustom.Nettoaufwand", "DrateMex.FenleBexCustom.Empfehlung", "DrateMex.FenleBexCustom.Auswertung" })
             {
                 Weiter(schritt);
+            }
+            Assert.DoesNotContain("<var", Analyse());
+            foreach (string kapitel in new[] { "chkRealbeitragBasisrente", "chkRealbeitragBAV_DVPKPF", "chkRealbeitragKlassischeRente", "chkProduktalternativen", "chkProduktAnalyseBasisrente", "chkProduktAnalyseBAV_DVPKPF", "chkProduktAnalyseKlassischeRente", "chkInfoHinweis" })
+            {
+                ((UltraCheckEditor)Feld(Maske, kapitel)).Checked = false;
             }
             Assert.DoesNotContain("<var", Analyse());
 
