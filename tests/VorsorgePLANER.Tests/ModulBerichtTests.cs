@@ -993,8 +993,9 @@ namespace VorsorgePLANER.Tests
 
         /// <summary>
         /// FPR's contribution step shows the basic pension's product variant, premium variant and
-        /// contribution default in its combos, and a net contribution chosen for the regular
-        /// premium reaches the pension.
+        /// contribution default in its combos, offering the product variants its pricing takes and
+        /// the regular or single premium, and a net contribution chosen for the regular premium and
+        /// typed in reaches the pension and is priced.
         /// </summary>
         [Fact]
         public void FprContributionCombosShowAndTakeTheirChoices()
@@ -1002,14 +1003,22 @@ namespace VorsorgePLANER.Tests
             Kunde kunde = Starte("FPR");
             Weiter("Tool_UI.FPR.ApplicationControls.Einkommen");
             object erfassung = Feld(Weiter("Tool_UI.FPR.ApplicationControls.Beitragsvorgabe"), "rrp1");
-            Assert.Equal("Variante1", ((Control)Feld(erfassung, "cbProduktVariante")).Text);
-            Assert.Equal("Laufend", ((Control)Feld(erfassung, "cbBeitragsvariante")).Text);
+            ComboBox produkt = (ComboBox)Feld(erfassung, "cbProduktVariante");
+            Assert.Equal(new[] { "Variante1", "GLK Budget", "GLK Plus" }, produkt.Items.Cast<object>().Select(produkt.GetItemText));
+            Assert.Equal("Variante1", produkt.Text);
+            ComboBox variante = (ComboBox)Feld(erfassung, "cbBeitragsvariante");
+            Assert.Equal(new[] { "Laufend", "Einmalbeitrag" }, variante.Items.Cast<object>().Select(variante.GetItemText));
+            Assert.Equal("Laufend", variante.Text);
             ComboBox vorgabe = (ComboBox)Feld(erfassung, "cbBeitragsvorgabe");
             Assert.Equal("Sparleistung", vorgabe.Text);
             vorgabe.SelectedIndex = 1;
             System.Windows.Forms.Application.DoEvents();
             Assert.Equal("Nettobeitrag", vorgabe.Text);
-            Assert.Equal(Beitragsvorgabe.Nettobeitrag, ((Tool_Core.FPR.Model.SzenarioDaten.FPRSzenario)kunde.getSzenario()).getVersorgungsWegBasisrente().getBeitragsvorgabe());
+            Eingabe(Feld(erfassung, "neNettobeitrag"), 250m);
+            Common_Core.Model.SzenarioDaten.VersorgungsWegBasisrente rente = ((Tool_Core.FPR.Model.SzenarioDaten.FPRSzenario)kunde.getSzenario()).getVersorgungsWegBasisrente();
+            Assert.Equal(Beitragsvorgabe.Nettobeitrag, rente.getBeitragsvorgabe());
+            Assert.Equal(250m, Math.Round(rente.getNettobeitrag(), 2));
+            Assert.True(rente.getSparleistungAktuellesJahr() > 250m * 12);
         }
 
         /// <summary>

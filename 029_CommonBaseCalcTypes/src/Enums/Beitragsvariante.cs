@@ -23,7 +23,6 @@ namespace Common_Base_Calc.Types.Enums
         ersteJahresrente = 17,
         Berechnungsbeitrag = 18,
         Dynamisch = 19,
-        EINMALEINLAGE = 20,
         FESTE_BEITRAGSDYNAMIK = 21,
         Garantiebeitrag = 22,
         GarantierterBeitrag = 23,
@@ -48,6 +47,7 @@ namespace Common_Base_Calc.Types.Enums
         // Further names for the values above, as the callers and saved files use them.
         EINMAL = EINMALBEITRAG,
         Einmalbeitrag = EINMALBEITRAG,
+        EINMALEINLAGE = EINMALBEITRAG,
         NUR_EINMALBEITRAG = EINMALBEITRAG,
         VARIANTE_EINMALBEITRAG = EINMALBEITRAG,
         Beides = EINMALBEITRAG_UND_LAUFENDE_EINZAHLUNG,

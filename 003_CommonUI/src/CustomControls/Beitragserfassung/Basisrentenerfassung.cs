@@ -146,8 +146,9 @@ namespace Common_UI.CustomControls.Beitragserfassung
             // dropped when a derived control's designer ends its initialisation (BeginInit/EndInit).
             if (Common_Base.Application.AppContextProvider.getApplicationContext() != null)
             {
-                bindingProduktvariante.DataSource = EnumTextPairProvider.getAvailableEnumsWithText(typeof(ProduktVariante));
-                bindingBeitragsvariante.DataSource = EnumTextPairProvider.getAvailableEnumsWithText(typeof(Beitragsvariante));
+                // The product variants the basic pension's pricing takes and the premium variants its check tells apart.
+                bindingProduktvariante.DataSource = EnumTextPairProvider.getDisplayItems(new[] { ProduktVariante.GLK_Preline_II, ProduktVariante.GLK_Budget, ProduktVariante.GLK_Plus });
+                bindingBeitragsvariante.DataSource = EnumTextPairProvider.getDisplayItems(new[] { Beitragsvariante.Regelbeitrag, Beitragsvariante.Einmalbeitrag });
                 bindingBeitragsvorgabe.DataSource = EnumTextPairProvider.getDisplayItems(new[] { Beitragsvorgabe.Sparleistung, Beitragsvorgabe.Nettobeitrag });
             }
 
