@@ -129,7 +129,8 @@ namespace Common_UI.Tests
                 Assert.True(UiFixture.Feld<CurrencyInput>(dialog, "naLohn").Value > 400m);
                 Assert.True(UiFixture.Feld<CurrencyInput>(dialog, "naKV").Value > 250m);
                 Assert.Equal(4000m - abzuege, netto, 2);
-                Assert.InRange(netto, 2300m, 2800m);
+                // The employee pays pension and unemployment insurance, as "Arbeitnehmer (Vollzeit)" does.
+                Assert.Equal(new[] { 374m, 60m, 2348.37m }, new[] { UiFixture.Feld<CurrencyInput>(dialog, "naRV").Value, UiFixture.Feld<CurrencyInput>(dialog, "naAV").Value, netto });
             }
         }
 

@@ -29,6 +29,7 @@ namespace Common_Core.Model.Adapter.BruttoNetto.Sozialversicherung
 					 */
 				case Berufsgruppe.UNSTEUERBARE_LEISTUNGEN:
 				case Berufsgruppe.ARBEITSFOERDERUNGSKOSTENERSATZ:
+				case Berufsgruppe.ANGESTELLTER: case Berufsgruppe.ARBEITER: case Berufsgruppe.Angestellter_oeffentlicherDienst: case Berufsgruppe.Manuell_taetig: case Berufsgruppe.Nicht_manuell_taetig: case Berufsgruppe.Temporaerarbeitnehmer:
 				case Berufsgruppe.GEFAELLIGKEITSDIENSTE:
 				case Berufsgruppe.AUSZUBILDENDE:
 					// A pensioner in these groups is fully insured only while the SV gross is

@@ -24,7 +24,8 @@ namespace Common_Core.Model.Adapter.BruttoNetto.Sozialversicherung
         public bool isIstZuschussFaehig()
         {
             return (berufsgruppe == Berufsgruppe.ARBEITNEHMER_VOLLZEIT) || (berufsgruppe == Berufsgruppe.ARBEITNEHMER_TEILZEIT)
-                || (berufsgruppe == Berufsgruppe.EMPFAENGER_VORRUHESTANDSGELD) || (berufsgruppe == Berufsgruppe.EMPFAENGER_UEBERGANGSGELD);
+                || (berufsgruppe == Berufsgruppe.EMPFAENGER_VORRUHESTANDSGELD) || (berufsgruppe == Berufsgruppe.EMPFAENGER_UEBERGANGSGELD)
+                || (berufsgruppe == Berufsgruppe.ANGESTELLTER) || (berufsgruppe == Berufsgruppe.ARBEITER) || (berufsgruppe == Berufsgruppe.Angestellter_oeffentlicherDienst) || (berufsgruppe == Berufsgruppe.Manuell_taetig) || (berufsgruppe == Berufsgruppe.Nicht_manuell_taetig) || (berufsgruppe == Berufsgruppe.Temporaerarbeitnehmer);
         }
 
         public decimal getBeitragKV()

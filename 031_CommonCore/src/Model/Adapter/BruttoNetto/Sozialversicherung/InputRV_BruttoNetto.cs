@@ -25,6 +25,7 @@ namespace Common_Core.Model.Adapter.BruttoNetto.Sozialversicherung
             {
                 case Berufsgruppe.ARBEITNEHMER_VOLLZEIT:
                 case Berufsgruppe.ARBEITNEHMER_TEILZEIT:
+                case Berufsgruppe.ANGESTELLTER: case Berufsgruppe.ARBEITER: case Berufsgruppe.Angestellter_oeffentlicherDienst: case Berufsgruppe.Manuell_taetig: case Berufsgruppe.Nicht_manuell_taetig: case Berufsgruppe.Temporaerarbeitnehmer:
                 case Berufsgruppe.EMPFAENGER_VORRUHESTANDSGELD:
                     // A pensioner in these groups counts as compulsorily insured only while there
                     // is a positive SV gross, otherwise as voluntarily insured.
@@ -85,6 +86,7 @@ namespace Common_Core.Model.Adapter.BruttoNetto.Sozialversicherung
             {
                 case Berufsgruppe.ARBEITNEHMER_VOLLZEIT:
                 case Berufsgruppe.ARBEITNEHMER_TEILZEIT:
+                case Berufsgruppe.ANGESTELLTER: case Berufsgruppe.ARBEITER: case Berufsgruppe.Angestellter_oeffentlicherDienst: case Berufsgruppe.Manuell_taetig: case Berufsgruppe.Nicht_manuell_taetig: case Berufsgruppe.Temporaerarbeitnehmer:
                 case Berufsgruppe.EMPFAENGER_ELTERNGELD:
                 case Berufsgruppe.EMPFAENGER_VORRUHESTANDSGELD:
                     return true;
