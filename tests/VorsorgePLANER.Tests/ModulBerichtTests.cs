@@ -335,6 +335,8 @@ namespace VorsorgePLANER.Tests
                         bav.BeginEdit(true);
                         bav.EditingControl.Text = "-50";
                         bav.CurrentCell = bav[1, 0];
+                        // The next cell's edit, begun on entering it ("0,00 €"), left unchanged for another grid's button.
+                        ((Button)Feld(dialog, "btnSonstigeBezuegeNeu")).Select();
                         ((Button)Feld(dialog, "btnOk")).PerformClick();
                     }
                 }
@@ -357,6 +359,7 @@ namespace VorsorgePLANER.Tests
                 System.Windows.Forms.Application.ThreadException -= merke;
             }
             Assert.Empty(fehler);
+            Assert.DoesNotContain(dialoge, dialog => dialog.Text == "Fehler");
             Assert.Equal(new[] { 100m, 0m }, anteile);
             Assert.Equal(0m, weg.getSparleistung());
         }
@@ -474,10 +477,10 @@ namespace VorsorgePLANER.Tests
             Klicke(wahl, "btnSelect");
             UltraGrid gewaehlt = (UltraGrid)Feld(Feld(wahl, "ctrlEFAInvestmentFonds1"), "ultraGrid2");
             Zeile(gewaehlt, "DataTableFonds_DataTableData", fonds.getId()).Cells["Anteil"].Activate();
-            // A share of 3 % committed with Enter is refused with the program's own message; the fund keeps its 5 %.
+            // A share of 3 % committed with Enter (let go in the edited cell) is refused with the program's own message; the fund keeps its 5 %.
             gewaehlt.BeginEdit(true);
             gewaehlt.EditingControl.Text = "3";
-            typeof(DrateMex.CustomControls.INVEST.ctrlEFAInvestmentFonds).GetMethod("ultraGrid2_KeyUp", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(Feld(wahl, "ctrlEFAInvestmentFonds1"), new object[] { gewaehlt, new KeyEventArgs(Keys.Enter) });
+            typeof(Control).GetMethod("OnKeyUp", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(gewaehlt.EditingControl, new object[] { new KeyEventArgs(Keys.Enter) });
             Assert.Equal("Der Anteil muss mindestens 5% betragen.", ((Control)Feld(dialoge[dialoge.Count - 1], "richTextMessage")).Text);
             Assert.Equal(0.05m, daten.getFondsSelected().get(0).getAnteil());
             gewaehlt.BeginEdit(true);
@@ -799,7 +802,8 @@ namespace VorsorgePLANER.Tests
 
         /// <summary>
         /// BRINONO's capital products on Auswahl: a mouse click on a row's Umsetzung marks that product for implementation,
-        /// and the refilled table's box shows the mark; one on its Info opens the info box named for it; the table refilled
+        /// and the refilled table's box shows the mark; one on its Info (the last column, brought into view left of the vertical bar
+        /// by the horizontal bar taken to its end) opens the info box named for it; the table refilled
         /// by the clicks keeps no editor open on its hidden first column and reports no error of its cells.
         /// </summary>
         [Fact]
@@ -815,15 +819,21 @@ namespace VorsorgePLANER.Tests
             for (int zeile = 0; zeile < produkte.size(); zeile++)
             {
                 bool umsetzung = produkte.get(zeile).isUmsetzung();
-                // Umsetzung clicked with the mouse, as Mono's view takes it: down, click (the check box's own), up.
+                // Umsetzung, then Info, clicked with the mouse, as Mono's view takes it: down, click (the check box's own), up.
                 tabelle.FirstDisplayedScrollingRowIndex = zeile;
-                System.Drawing.Rectangle feld = tabelle.GetCellDisplayRectangle(tabelle.Columns["Umsetzung"].Index, zeile, false);
-                foreach (string maus in new[] { "OnMouseDown", "OnMouseClick", "OnMouseUp" })
+                foreach (string spalte in new[] { "Umsetzung", "Info" })
                 {
-                    typeof(Control).GetMethod(maus, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(tabelle, new object[] { new MouseEventArgs(MouseButtons.Left, 1, feld.X + feld.Width / 2, feld.Y + feld.Height / 2, 0) });
+                    tabelle.Refresh();
+                    ScrollBar leiste = (ScrollBar)typeof(DataGridView).GetProperty("HorizontalScrollBar", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(tabelle);
+                    typeof(ScrollBar).GetMethod("OnScroll", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(leiste, new object[] { new ScrollEventArgs(ScrollEventType.Last, leiste.Maximum - leiste.LargeChange + 1) });
+                    System.Drawing.Rectangle feld = tabelle.GetCellDisplayRectangle(tabelle.Columns[spalte].Index, zeile, false);
+                    Assert.InRange(feld.Right, 1, leiste.Right);
+                    foreach (string maus in new[] { "OnMouseDown", "OnMouseClick", "OnMouseUp" })
+                    {
+                        typeof(Control).GetMethod(maus, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(tabelle, new object[] { new MouseEventArgs(MouseButtons.Left, 1, feld.X + feld.Width / 2, feld.Y + feld.Height / 2, 0) });
+                    }
+                    System.Windows.Forms.Application.DoEvents();
                 }
-                typeof(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(tabelle, new object[] { new DataGridViewCellEventArgs(tabelle.Columns["Info"].Index, zeile) });
-                System.Windows.Forms.Application.DoEvents();
                 Assert.NotEqual(umsetzung, produkte.get(zeile).isUmsetzung());
                 // The box shows what the product holds: the refilled table's box is not flipped by the click's end.
                 IDataGridViewEditingCell box = (IDataGridViewEditingCell)((DataGridView)tabelle).Rows[zeile].Cells["Umsetzung"];
