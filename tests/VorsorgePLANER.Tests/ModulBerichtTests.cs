@@ -477,9 +477,10 @@ namespace VorsorgePLANER.Tests
             Klicke(wahl, "btnSelect");
             UltraGrid gewaehlt = (UltraGrid)Feld(Feld(wahl, "ctrlEFAInvestmentFonds1"), "ultraGrid2");
             Zeile(gewaehlt, "DataTableFonds_DataTableData", fonds.getId()).Cells["Anteil"].Activate();
-            // A share of 3 % committed with Enter (let go in the edited cell) is refused with the program's own message; the fund keeps its 5 %.
+            // A share of 3 % typed (the letter not taken by the column's mask) and committed with Enter (let go in the edited cell) is refused
+            // with the program's own message; the fund keeps its 5 %.
             gewaehlt.BeginEdit(true);
-            gewaehlt.EditingControl.Text = "3";
+            foreach (char zeichen in "x3") typeof(Control).GetMethod("WndProc", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(gewaehlt.EditingControl, new object[] { Message.Create(gewaehlt.EditingControl.Handle, 0x102, (IntPtr)zeichen, IntPtr.Zero) });
             typeof(Control).GetMethod("OnKeyUp", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(gewaehlt.EditingControl, new object[] { new KeyEventArgs(Keys.Enter) });
             Assert.Equal("Der Anteil muss mindestens 5% betragen.", ((Control)Feld(dialoge[dialoge.Count - 1], "richTextMessage")).Text);
             Assert.Equal(0.05m, daten.getFondsSelected().get(0).getAnteil());
