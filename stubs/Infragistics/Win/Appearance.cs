@@ -250,6 +250,7 @@ namespace Infragistics.Win
                     ((ButtonBase)c).TextAlign = ToContentAlignment(a.TextHAlign, a.TextVAlign, ContentAlignment.MiddleCenter);
                 }
             }
+            if (c is Misc.UltraButtonBase) ((Misc.UltraButtonBase)c).PlaceImage();
         }
 
         /// <summary>Puts the set values of an appearance into a grid cell style.</summary>
@@ -284,7 +285,7 @@ namespace Infragistics.Win
             return (ContentAlignment)(1 << (row * 4 + col));
         }
 
-        private static int Column(ContentAlignment a)
+        internal static int Column(ContentAlignment a)
         {
             int bit = 0;
             for (int i = 0; i < 12; i++) if (((int)a & (1 << i)) != 0) bit = i;
