@@ -247,8 +247,8 @@ namespace VorsorgePLANER.Tests
 
         /// <summary>
         /// BAVGR2's further pay items (Einkommen, "Sonstige Bezüge, bestehende bAV, Be- und Abzüge"): each "Neu" adds a row
-        /// that is filled in (the bAV row also gives its generated deduction row), and OK keeps them for the customer; the
-        /// dialog opened again shows them.
+        /// that is filled in (the bAV row, added last, its employee share typed and ended with Return, also gives its generated
+        /// deduction row above the user's, with no error box), and OK keeps them for the customer; the dialog opened again shows them.
         /// </summary>
         [Fact]
         public void Bavgr2PayItemsAddedByNewAreKept()
@@ -263,6 +263,11 @@ namespace VorsorgePLANER.Tests
             {
                 foreach (Form dialog in new List<Form>(EnumerableForms()))
                 {
+                    if (dialog.Text == "Fehler" && !dialoge.Contains(dialog))
+                    {
+                        dialoge.Add(dialog);
+                        dialog.DialogResult = DialogResult.Cancel;
+                    }
                     if (dialog is Tool_UI.BAVGR2.ApplicationFrames.ErfassungLohndaten && dialog.Visible && dialog != offen)
                     {
                         offen = dialog;
@@ -275,15 +280,21 @@ namespace VorsorgePLANER.Tests
                                 Druecke(dialog, "btnAbbrechen");
                                 return;
                             }
-                            Druecke(dialog, "btnBAVNeu");
-                            bav.Rows[0].Cells["bestehendeBAV"].Value = VersorgungswegType.Kapitallebensversicherung;
-                            bav.Rows[0].Cells["arbeitnehmerbeitrag"].Value = 150m;
                             Druecke(dialog, "btnSonstigeBezuegeNeu");
                             sonstige.Rows[0].Cells["sonstigeBruttobezuege"].Value = "Dienstwagen";
                             sonstige.Rows[0].Cells["betrag"].Value = 1000m;
                             Druecke(dialog, "btnNettoBeAbzuegeNeu");
-                            abzuege.Rows[1].Cells["nettobeabzuege"].Value = "Kantine";
-                            abzuege.Rows[1].Cells["betrag"].Value = 50m;
+                            abzuege.Rows[0].Cells["nettobeabzuege"].Value = "Kantine";
+                            abzuege.Rows[0].Cells["betrag"].Value = 50m;
+                            Druecke(dialog, "btnBAVNeu");
+                            bav.Rows[0].Cells["bestehendeBAV"].Value = VersorgungswegType.Kapitallebensversicherung;
+                            // The employee share typed into its cell and ended with Return: the net grid mirrors it above its own row.
+                            bav.Focus();
+                            bav.CurrentCell = bav[2, 0];
+                            bav.BeginEdit(true);
+                            bav.EditingControl.Text = "150";
+                            bav.EndEdit();
+                            Assert.Equal(new object[] { 150m, 50m }, abzuege.Rows.All.Select(zeile => zeile.Cells["betrag"].Value));
                             Assert.True((bool)abzuege.Rows[0].Cells["generated"].Value);
                             Druecke(dialog, "btnOk");
                         }
@@ -300,6 +311,7 @@ namespace VorsorgePLANER.Tests
             Klicke(einkommen, "btnLohndaten");
             System.Windows.Forms.Application.Idle -= arbeite;
             Assert.Null(fehler);
+            Assert.Empty(dialoge);
             Assert.Equal(1000m, kunde.getInteressent().getLohndaten().getBruttoBezuege().get(0).getBetrag());
             Assert.Equal(50m, kunde.getInteressent().getLohndaten().getNettoAbBezuege().get(0).getBetrag());
             Assert.Equal(1800m, kunde.getVersorgungssituation().getVersorgungsweg(VersorgungswegType.Kapitallebensversicherung).get(0).getSparleistung());
