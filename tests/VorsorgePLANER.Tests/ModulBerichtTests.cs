@@ -296,6 +296,22 @@ namespace VorsorgePLANER.Tests
                             bav.EndEdit();
                             Assert.Equal(new object[] { 150m, 50m }, abzuege.Rows.All.Select(zeile => zeile.Cells["betrag"].Value));
                             Assert.True((bool)abzuege.Rows[0].Cells["generated"].Value);
+                            // The net item entered anew (deleted, then added by "Neu") stays when the bAV share then changes: the net grid
+                            // commits it as the focus leaves; a further bAV row deleted by "Löschen" takes its mirrored row along.
+                            abzuege.Focus();
+                            abzuege.ActiveRow = abzuege.Rows[1];
+                            Druecke(dialog, "btnNettoBeAbzuegeLoeschen");
+                            Druecke(dialog, "btnNettoBeAbzuegeNeu");
+                            abzuege.Rows[1].Cells["nettobeabzuege"].Value = "Kantine";
+                            abzuege.Rows[1].Cells["betrag"].Value = 50m;
+                            bav.Focus();
+                            bav.CurrentCell = bav[2, 0];
+                            bav.BeginEdit(true);
+                            bav.EditingControl.Text = "200";
+                            bav.EndEdit();
+                            Druecke(dialog, "btnBAVNeu");
+                            Druecke(dialog, "btnBAVLoeschen");
+                            Assert.Equal(new object[] { 200m, 50m }, abzuege.Rows.All.Select(zeile => zeile.Cells["betrag"].Value));
                             Druecke(dialog, "btnOk");
                         }
                         catch (Exception ex)
@@ -314,7 +330,7 @@ namespace VorsorgePLANER.Tests
             Assert.Empty(dialoge);
             Assert.Equal(1000m, kunde.getInteressent().getLohndaten().getBruttoBezuege().get(0).getBetrag());
             Assert.Equal(50m, kunde.getInteressent().getLohndaten().getNettoAbBezuege().get(0).getBetrag());
-            Assert.Equal(1800m, kunde.getVersorgungssituation().getVersorgungsweg(VersorgungswegType.Kapitallebensversicherung).get(0).getSparleistung());
+            Assert.Equal(2400m, kunde.getVersorgungssituation().getVersorgungsweg(VersorgungswegType.Kapitallebensversicherung).get(0).getSparleistung());
             Assert.Equal(new[] { "Dienstwagen", "Kantine" }, gezeigt);
         }
 

@@ -186,8 +186,7 @@ namespace Infragistics.Win.UltraWinGrid
 
         public bool Delete(bool displayPrompt)
         {
-            grid.DeleteRow(this);
-            return true;
+            return grid.DeleteRows(new[] { this }, displayPrompt);
         }
 
         /// <summary>Writes pending edits of the row to the data.</summary>
