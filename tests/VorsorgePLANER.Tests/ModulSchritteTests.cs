@@ -84,7 +84,7 @@ namespace VorsorgePLANER.Tests
             System.Windows.Forms.Application.DoEvents();
         }
 
-        /// <summary>In the employer module's employee list, "Neu" adds a row that is filled in by hand and kept on OK.</summary>
+        /// <summary>In the employer module's employee list, "Neu" adds a row that is filled in by hand and kept on OK; a row chosen by its selector goes with "Löschen".</summary>
         [Fact]
         public void AnEmployeeAddedByHandToTheEmployerModulesListIsKept()
         {
@@ -108,6 +108,10 @@ namespace VorsorgePLANER.Tests
                         ansicht.CurrentCell = ansicht.Rows[0].Cells[2];
                         zeilen = tabelle.Rows.Count;
                         tabelle.Rows[1].Cells["Name"].Value = "Muster";
+                        // The first row, chosen by a click on its selector, goes with "Löschen".
+                        Rectangle kopf = ansicht.GetCellDisplayRectangle(-1, 0, false);
+                        typeof(Control).GetMethod("OnMouseDown", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(ansicht, new object[] { new MouseEventArgs(MouseButtons.Left, 1, kopf.X + 5, kopf.Y + 5, 0) });
+                        ((Button)Feld(liste, "btnLoeschen")).PerformClick();
                         ((Button)Feld(liste, "btnOk")).PerformClick();
                     }
                     catch (Exception e)
@@ -120,8 +124,8 @@ namespace VorsorgePLANER.Tests
             }
             Assert.Null(fehler);
             Assert.Equal(2, zeilen);
-            Assert.Equal(2, gruppe.getMitarbeiter().size());
-            Assert.Equal("Muster", gruppe.getMitarbeiter().get(1).getName());
+            Assert.Equal(1, gruppe.getMitarbeiter().size());
+            Assert.Equal("Muster", gruppe.getMitarbeiter().get(0).getName());
         }
 
         /// <summary>In the employer module's employee list, a birth date typed after today is refused with the list's own message.</summary>
