@@ -297,7 +297,7 @@ namespace VorsorgePLANER.Tests
                             Assert.Equal(new object[] { 150m, 50m }, abzuege.Rows.All.Select(zeile => zeile.Cells["betrag"].Value));
                             Assert.True((bool)abzuege.Rows[0].Cells["generated"].Value);
                             // The net item entered anew (deleted, then added by "Neu") stays when the bAV share then changes: the net grid
-                            // commits it as the focus leaves; a further bAV row deleted by "Löschen" takes its mirrored row along.
+                            // commits it as the focus leaves; a further bAV row, its share ended with Return, then deleted by "Löschen", takes its mirrored row along.
                             abzuege.Focus();
                             abzuege.ActiveRow = abzuege.Rows[1];
                             Druecke(dialog, "btnNettoBeAbzuegeLoeschen");
@@ -310,6 +310,10 @@ namespace VorsorgePLANER.Tests
                             bav.EditingControl.Text = "200";
                             bav.EndEdit();
                             Druecke(dialog, "btnBAVNeu");
+                            bav.CurrentCell = bav[2, 1];
+                            bav.BeginEdit(true);
+                            bav.EditingControl.Text = "30";
+                            typeof(Control).GetMethod("OnKeyUp", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(bav.EditingControl, new object[] { new KeyEventArgs(Keys.Enter) });
                             Druecke(dialog, "btnBAVLoeschen");
                             Assert.Equal(new object[] { 200m, 50m }, abzuege.Rows.All.Select(zeile => zeile.Cells["betrag"].Value));
                             Druecke(dialog, "btnOk");
