@@ -84,13 +84,14 @@ namespace VorsorgePLANER.Tests
             System.Windows.Forms.Application.DoEvents();
         }
 
-        /// <summary>In the employer module's employee list, "Neu" adds a row that is filled in by hand and kept on OK; a row chosen by its selector goes with "Löschen".</summary>
+        /// <summary>In the employer module's employee list, "Neu" adds a row that is filled in by hand and kept on OK; "Alle" follows the rows' clicked boxes; a row chosen by its selector goes with "Löschen".</summary>
         [Fact]
         public void AnEmployeeAddedByHandToTheEmployerModulesListIsKept()
         {
             new ProgrammTests(programm).EachModuleStartsOnItsFirstScreenWithItsNavigation("VALNENO");
             MitarbeitergruppeVALBEREL gruppe = new MitarbeitergruppeVALBEREL();
             int zeilen = -1;
+            CheckState alle = CheckState.Unchecked;
             Exception fehler = null;
             using (MitarbeiterListeVALBEREL liste = new MitarbeiterListeVALBEREL(gruppe, gruppe.getMitarbeiter()))
             {
@@ -108,9 +109,12 @@ namespace VorsorgePLANER.Tests
                         ansicht.CurrentCell = ansicht.Rows[0].Cells[2];
                         zeilen = tabelle.Rows.Count;
                         tabelle.Rows[1].Cells["Name"].Value = "Muster";
+                        // The user unticks the first row's box, then clicks the second row's box twice (down, click, up, as Mono's view takes it): "Alle" shows the mix.
+                        Action<string, Rectangle> maus = (was, r) => typeof(Control).GetMethod(was, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(ansicht, new object[] { new MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width / 2, r.Y + r.Height / 2, 0) });
+                        foreach (int zeile in new[] { 0, 1, 1 }) foreach (string was in new[] { "OnMouseDown", "OnMouseClick", "OnMouseUp" }) maus(was, ansicht.GetCellDisplayRectangle(0, zeile, false));
+                        alle = ((CheckBox)Feld(liste, "chkAnAbwaehlen")).CheckState;
                         // The first row, chosen by a click on its selector, goes with "Löschen".
-                        Rectangle kopf = ansicht.GetCellDisplayRectangle(-1, 0, false);
-                        typeof(Control).GetMethod("OnMouseDown", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(ansicht, new object[] { new MouseEventArgs(MouseButtons.Left, 1, kopf.X + 5, kopf.Y + 5, 0) });
+                        maus("OnMouseDown", ansicht.GetCellDisplayRectangle(-1, 0, false));
                         ((Button)Feld(liste, "btnLoeschen")).PerformClick();
                         ((Button)Feld(liste, "btnOk")).PerformClick();
                     }
@@ -124,6 +128,7 @@ namespace VorsorgePLANER.Tests
             }
             Assert.Null(fehler);
             Assert.Equal(2, zeilen);
+            Assert.Equal(CheckState.Indeterminate, alle);
             Assert.Equal(1, gruppe.getMitarbeiter().size());
             Assert.Equal("Muster", gruppe.getMitarbeiter().get(0).getName());
         }
