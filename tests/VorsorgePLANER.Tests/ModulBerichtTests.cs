@@ -721,6 +721,41 @@ namespace VorsorgePLANER.Tests
         }
 
         /// <summary>
+        /// "Kinder" ticked on the Personendaten screen that every module shares opens the child dialog: the child
+        /// entered there and taken with OK is the customer's.
+        /// </summary>
+        [Fact]
+        public void AChildEnteredByTickingKinderIsTheCustomers()
+        {
+            System.Windows.Forms.Application.Idle -= SchliesseDialoge;
+            Kunde kunde = Starte("TALVANEX");
+            EventHandler fuelle = (sender, e) =>
+            {
+                foreach (Form dialog in new List<Form>(EnumerableForms()))
+                {
+                    if (dialog is Common_UI.Kinder.EingabeNeuesKind && dialog.Visible && !dialoge.Contains(dialog))
+                    {
+                        dialoge.Add(dialog);
+                        foreach (string[] eingabe in new[] { new[] { "txtVorname", "Lena" }, new[] { "deGeburtsdatum", "03.04.2015" } })
+                        {
+                            Control feld = (Control)Feld(dialog, eingabe[0]);
+                            typeof(Control).GetMethod("OnEnter", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(feld, new object[] { EventArgs.Empty });
+                            feld.Text = eingabe[1];
+                            typeof(Control).GetMethod("OnValidated", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(feld, new object[] { EventArgs.Empty });
+                        }
+                        Druecke(dialog, "btnOk");
+                    }
+                }
+            };
+            System.Windows.Forms.Application.Idle += fuelle;
+            ((CheckBox)Feld(Maske, "cbKindervorhanden")).Checked = true;
+            System.Windows.Forms.Application.Idle -= fuelle;
+            Assert.Single(dialoge);
+            Assert.Equal("Lena", kunde.getKinder().get(0).getVorname());
+            Assert.Equal(new DateTime(2015, 4, 3), kunde.getKinder().get(0).getGeburtsdatum().getDateTime());
+        }
+
+        /// <summary>
         /// The modules that reach the quote engines get their quotes for ordinary customers: BRINONO's choice of
         /// products opens on the company pension's GNB quote (born 1985, 45,000 a year), UKR opens its steps on the
         /// support-fund route, and DRAMEVAN recommends the direct insurance with the gross contribution the engine priced

@@ -13,11 +13,13 @@ namespace Common_Base_Calc.Types.Enums
 
         // Further names for the values above, as the callers and saved files use them.
         AENDERN = EDIT,
-        BEARBEITEN = EDIT,
         ADD = NEW,
         PRINT = PRINTINBACKGROUND,
         Print = PRINTINBACKGROUND,
         SAVE = SAVEINBACKGROUND,
-        Save = SAVEINBACKGROUND
+        Save = SAVEINBACKGROUND,
+
+        // Entering a new child from the Personendaten screen: the dialog adds it, not AENDERN's replacement.
+        BEARBEITEN = 5
     }
 }
