@@ -739,9 +739,7 @@ namespace VorsorgePLANER.Tests
                         foreach (string[] eingabe in new[] { new[] { "txtVorname", "Lena" }, new[] { "deGeburtsdatum", "03.04.2015" } })
                         {
                             Control feld = (Control)Feld(dialog, eingabe[0]);
-                            typeof(Control).GetMethod("OnEnter", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(feld, new object[] { EventArgs.Empty });
-                            feld.Text = eingabe[1];
-                            typeof(Control).GetMethod("OnValidated", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(feld, new object[] { EventArgs.Empty });
+                            Eingabe(feld, () => feld.Text = eingabe[1]);
                         }
                         Druecke(dialog, "btnOk");
                     }
@@ -1243,8 +1241,14 @@ namespace VorsorgePLANER.Tests
 
         private static void Eingabe(object feld, decimal wert)
         {
+            Eingabe(feld, () => feld.GetType().GetProperty("Value", typeof(decimal)).SetValue(feld, wert));
+        }
+
+        /// <summary>The user enters the field, changes it and leaves it.</summary>
+        private static void Eingabe(object feld, Action aendere)
+        {
             typeof(Control).GetMethod("OnEnter", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(feld, new object[] { EventArgs.Empty });
-            feld.GetType().GetProperty("Value", typeof(decimal)).SetValue(feld, wert);
+            aendere();
             typeof(Control).GetMethod("OnValidated", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(feld, new object[] { EventArgs.Empty });
             System.Windows.Forms.Application.DoEvents();
         }
