@@ -424,8 +424,8 @@ namespace ZaldeNor.Sozialversicherung.SV2017 {
 			decimal diff = input.getBBGGKV() - bezugsgroesseBeitrag;
 
             decimal beitraegSonstige;
-            // Other income above the remaining room is charged in full, not capped at the room.
-            if (input.getSonstige() > diff)
+            // Other income up to the remaining room is charged in full, above it only the room.
+            if (input.getSonstige() <= diff)
                                 {
 				beitraegSonstige = MathUtilsJN.roundDefault(input.getSonstige() * beitragssatz);
                 if (input.isPflegezuschlag())
@@ -487,7 +487,7 @@ namespace ZaldeNor.Sozialversicherung.SV2017 {
                     output.setBeitragssatzAG(0.0M);
 				}
 			    // Can be negative when wages plus pensions exceed the ceiling; the VBEZ split then
-			    // works with a negative room.
+			    // gets a room of zero.
 			    decimal diff = input.getBBGGKV() - input.getSVBrutto() - summeRente;
                 decimal summeVBEZ = input.getVBEZ() + input.getLAK();
                 decimal summeVBEZArbeit = summeVBEZ + input.getArbeitseinkommen();
@@ -496,7 +496,7 @@ namespace ZaldeNor.Sozialversicherung.SV2017 {
                 // western reference amount, e.g. 2975 / 20 = 148.75.
                 if(summeVBEZArbeit > kernparameter.getBezugsgroesse_GKVPV_West()/20)
                 {
-                    ergebnisVbez = berechneBeitraegeVBEZ(summeVBEZ, diff);
+                    ergebnisVbez = berechneBeitraegeVBEZ(summeVBEZ, Math.Max(0.0M, diff));
 
                     if(summeVBEZ <= diff)
                     {
