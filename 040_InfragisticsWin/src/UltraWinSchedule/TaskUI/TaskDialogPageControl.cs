@@ -525,9 +525,10 @@ namespace Infragistics.Win.UltraWinSchedule.TaskUI
 				{
                     object value = this.cbEditorConstraintType.Value;
                     // Any value that is not a TaskConstraint, such as the null set for a new task,
-                    // is stored as TaskConstraint.SummaryTask. An empty combo therefore still
-                    // writes a constraint instead of throwing on the cast.
-                    this.CurrentTask.Constraint = value is TaskConstraint ? (TaskConstraint)value : TaskConstraint.SummaryTask;
+                    // leaves the task's current constraint as it is. An empty combo therefore
+                    // writes nothing instead of throwing on the cast.
+                    if (value is TaskConstraint)
+                        this.CurrentTask.Constraint = (TaskConstraint)value;
 				}
 				catch(Exception exc)
 				{	
