@@ -413,7 +413,7 @@ namespace ZaldeNor.Sozialversicherung.SV2014
                 // Last-NettoPension sowie [brutto-]VBEZ Rechnung:
                 decimal diff = input.getBBGGKV() - input.getSVBrutto() - summeRente;
                 decimal summeVBEZ = input.getVBEZ() + input.getLAK();
-                iOBeitragVBEZ = berechneBeitraegeVBEZ(summeVBEZ, diff);
+                iOBeitragVBEZ = berechneBeitraegeVBEZ(summeVBEZ, Math.Max(0m, diff));
 
                 // Arbeitseinkommen is charged when VBEZ/LAK are at most one twentieth of the West
                 // reference value or fit the remaining room; otherwise it adds nothing.

@@ -433,7 +433,7 @@ namespace ZaldeNor.Sozialversicherung.SV2014
                 //Addiere VBEZ und LAK
                 var summeVBEZ = input.getVBEZ() + input.getLAK();
                 //Berechne Beitraege aus VBEZ und LAK
-                writableVBEZ = berechneBeitraegeVBEZ(summeVBEZ, diff);
+                writableVBEZ = berechneBeitraegeVBEZ(summeVBEZ, Math.Max(0m, diff));
                 // Arbeitseinkommen is considered either when VBEZ+LAK are at most one twentieth of
                 // the Bezugsgroesse West, or when they still fit into the remaining ceiling.
                 if (kernparameter.getBezugsgroesse_GKVPV_West() / 20 >= summeVBEZ)

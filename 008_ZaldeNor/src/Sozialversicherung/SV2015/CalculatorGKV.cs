@@ -427,7 +427,7 @@ namespace ZaldeNor.Sozialversicherung.SV2015
 
 				decimal renteSumme = input.getVBEZ() + input.getLAK();
 
-				teil2 = berechneBeitraegeVBEZ(renteSumme, diff);
+				teil2 = berechneBeitraegeVBEZ(renteSumme, Math.Max(0m, diff));
 
 				// One twentieth of the reference figure is the limit below which VBEZ/LAK do not
 				// stop work income from being charged.

@@ -622,7 +622,7 @@ namespace ZaldeNor.Sozialversicherung.SV2015
                 // together exceed the ceiling.
                 var diff = input.getBBGGKV() - input.getSVBrutto() - rentenSumme;
                 var vbezSumme = input.getVBEZ() + input.getLAK();
-                vOutput = berechneBeitraegeVBEZ(vbezSumme, diff);
+                vOutput = berechneBeitraegeVBEZ(vbezSumme, Math.Max(0m, diff));
 
                 // Self-employed income is considered if VBEZ/LAK are at most one twentieth of the
                 // western reference value. Example: 3000 / 20 = 150. It is also considered if

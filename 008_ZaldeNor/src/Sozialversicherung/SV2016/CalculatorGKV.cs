@@ -531,7 +531,7 @@ namespace ZaldeNor.Sozialversicherung.SV2016
                     / new decimal(20))
             {
                // [4.1] VBEZ, LAK einbeziehen (Stufe 1)
-               iboutVBEZ = berechneBeitraegeVBEZ(summeVBEZ, diff);
+               iboutVBEZ = berechneBeitraegeVBEZ(summeVBEZ, System.Math.Max(0m, diff));
 
                // [4.4] Teil 3 Beitrag Arbeitseinkommen
                if (summeVBEZ <= diff)

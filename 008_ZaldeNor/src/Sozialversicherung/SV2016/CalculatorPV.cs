@@ -523,14 +523,14 @@ namespace ZaldeNor.Sozialversicherung.SV2016 {
                 }
 
                 // This can become negative if gross pay plus pensions exceed the cap. The VBEZ
-                // helper then charges that negative room.
+                // helper then gets a room of zero.
                 decimal diff = input.getBBGGKV() - input.getSVBrutto() - summeRente;
                 decimal summeVBEZ = input.getVBEZ() + input.getLAK();
                 decimal summeAEK_VBEZ_LAK = summeVBEZ + input.getArbeitseinkommen();
 
                 //Prueft ob zweites Kriterium für Beitragsbemessung vorliegt...
                 if (summeAEK_VBEZ_LAK > kernparameter.getBezugsgroesse_GKVPV_West() / 20) {
-                    erg3 = berechneBeitraegeVBEZ(summeVBEZ, diff);
+                    erg3 = berechneBeitraegeVBEZ(summeVBEZ, Math.Max(0m, diff));
 
                     if (summeVBEZ <= diff) {
                         beitArbeitseinkommen = berechneKVDRTeil3(summeRente, summeVBEZ);

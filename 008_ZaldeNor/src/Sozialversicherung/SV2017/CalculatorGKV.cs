@@ -453,7 +453,7 @@ namespace ZaldeNor.Sozialversicherung.SV2017
                 // one twentieth of the western reference amount. Example: 2975 / 20 = 148.75.
                 if (summeBeitragsrelevanterEinnahmen > kernparameter.getBezugsgroesse_GKVPV_West() / 20)
                 {
-                    beitraegeVBEZ = berechneBeitraegeVBEZ(artificial_beitragsrelevant_VBEZ, peap);
+                    beitraegeVBEZ = berechneBeitraegeVBEZ(artificial_beitragsrelevant_VBEZ, Math.Max(0m, peap));
 
                     // Self-employment income is considered only if VBEZ/LAK fit fully into the
                     // remaining room.

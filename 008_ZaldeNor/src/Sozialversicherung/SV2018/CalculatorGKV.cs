@@ -406,7 +406,7 @@ namespace ZaldeNor.Sozialversicherung.SV2018
                 // not an allowance.
                 if (einwkggesamt > kernparameter.getBezugsgroesse_GKVPV_West() / 20)
                 {
-                    iO_VBEZLAK = berechneBeitraegeVBEZ(vbezlakgesamt, diff);
+                    iO_VBEZLAK = berechneBeitraegeVBEZ(vbezlakgesamt, Math.Max(0m, diff));
                     if (vbezlakgesamt <= diff)
                     {
                         beitragArbeitseinkommen = berechneKVDRTeil3(renteGesamt, vbezlakgesamt);

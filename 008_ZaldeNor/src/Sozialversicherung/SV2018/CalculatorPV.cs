@@ -617,7 +617,7 @@ namespace ZaldeNor.Sozialversicherung.SV2018
 				// of the western reference value (Bezugsgroesse). Example: 3045 / 20 = 152.25.
 				if (summandenVbezArbeit > this.kernparameter.getBezugsgroesse_GKVPV_West() / 20)
 				{
-					intOutVBEZ = this.berechneBeitraegeVBEZ(summeVBEZ, diffRenteAuslandBBGGKV);
+					intOutVBEZ = this.berechneBeitraegeVBEZ(summeVBEZ, System.Math.Max(0m, diffRenteAuslandBBGGKV));
 
 					if (summeVBEZ <= diffRenteAuslandBBGGKV)
 					{

@@ -368,7 +368,7 @@ namespace ZaldeNor.Sozialversicherung.SV2019
                 // VBEZ, LAK and Arbeitseinkommen are charged only above one twentieth of the
                 // western reference value. Below that threshold they contribute nothing.
                 if (summeVBEZAE > kernparameter.getBezugsgroesse_GKVPV_West() / 20.0m) {
-                    bLAK = berechneBeitraegeVBEZ(summeVBEZ, bemessungsgrenzeDifferenz);
+                    bLAK = berechneBeitraegeVBEZ(summeVBEZ, Math.Max(0.0m, bemessungsgrenzeDifferenz));
 
                     if (summeVBEZ <= bemessungsgrenzeDifferenz) {
                         BAEinkommen = berechneKVDRTeil3(summeRente, summeVBEZ);

@@ -521,7 +521,7 @@ namespace ZaldeNor.Sozialversicherung.SV2019
                 // exceed one twentieth of the western reference value.
                 if (vbezSumme > kernparameter.getBezugsgroesse_GKVPV_West() / 20)
                 {
-                    vbez = berechneBeitraegeVBEZ(vbezSummen, diffBBG);
+                    vbez = berechneBeitraegeVBEZ(vbezSummen, Math.Max(0m, diffBBG));
                     if (vbezSummen <= diffBBG)
                     {
                         // Arbeitseinkommen is only charged when VBEZ and LAK fit completely under

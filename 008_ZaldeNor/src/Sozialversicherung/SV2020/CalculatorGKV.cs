@@ -445,7 +445,7 @@ namespace ZaldeNor.Sozialversicherung.SV2020
                 //VBEZ
                 if (summeVBEZUndAE > kernparameter.getBezugsgroesse_GKVPV_West() / 20.0m)
                 {
-                    outputVBEZ = berechneBeitraegeVBEZ(summeVBEZ_OhneBAV, bbgOhneSV);
+                    outputVBEZ = berechneBeitraegeVBEZ(summeVBEZ_OhneBAV, Math.Max(0.0m, bbgOhneSV));
 
                     //arbeitsentgelt 
                     if (summeVBEZ <= bbgOhneSV)

@@ -461,7 +461,7 @@ namespace ZaldeNor.Sozialversicherung.SV2020
                     // stay zero. This check uses the West value, while the BAV exemption limit
                     // uses the input's Bezugsgröße.
                     if (gesamtEinkommen > kernparameter.getBezugsgroesse_GKVPV_West() / 20) {
-                        IO_VBEZ_Gesamt = berechneBeitraegeVBEZ(summeVBEZ_OhneBAV, diffRestBBGGKV);
+                        IO_VBEZ_Gesamt = berechneBeitraegeVBEZ(summeVBEZ_OhneBAV, Math.Max(0m, diffRestBBGGKV));
 
                         // Arbeitseinkommen is only charged if all pension income fits into the
                         // remaining room. Otherwise the room is used up and its contribution stays
