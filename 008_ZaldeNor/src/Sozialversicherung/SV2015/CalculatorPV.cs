@@ -538,7 +538,7 @@ namespace ZaldeNor.Sozialversicherung.SV2015
             // the ceiling.
             var diff = input.getBBGGKV() - arbeitsentgelt;
             decimal beitragSonstige;
-            if (input.getSonstige() > diff)
+            if (input.getSonstige() <= diff)
             {
                 beitragSonstige = MathUtilsJN.roundDefault(input.getSonstige() * beitragssatz);
                 if (input.isPflegezuschlag())

@@ -464,9 +464,9 @@ namespace ZaldeNor.Sozialversicherung.SV2016
          // [6.1] Pflichtbeitrag auf BBG
          // [6.2] Mindestbeitragsbemessungsgrenze
          decimal beitragSonstige;
-         // When other income exceeds the room, the whole other income is charged, not only diff;
-         // with SVBrutto at the BBG, diff is 0.
-         if (input.getSonstige() > diff)
+         // Other income up to the room is charged in full, above it only diff; with SVBrutto at
+         // the BBG, diff is 0.
+         if (input.getSonstige() <= diff)
          {
             beitragSonstige = MathUtilsJN.roundDefault(input.getSonstige() *
                     beitragssatz);

@@ -448,10 +448,9 @@ namespace ZaldeNor.Sozialversicherung.SV2019
             // bbg now means the room left under the ceiling, not the base for the pay.
             bbg = input.getBBGGKV() - bbg;
             decimal beitragSonstige;
-            // When sonstige is larger than the room left, the whole of sonstige is charged;
-            // otherwise the room left is charged. This is the reverse of the capping used in the
-            // other methods.
-            if (input.getSonstige() > bbg)
+            // Sonstige up to the room left is charged in full; above it only the room left is
+            // charged, as in the other methods.
+            if (input.getSonstige() <= bbg)
             {
                 beitragSonstige = MathUtilsJN.roundDefault(input.getSonstige() * beitragssatz);
                 if (input.isPflegezuschlag())
