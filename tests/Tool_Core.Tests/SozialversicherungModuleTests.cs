@@ -51,6 +51,21 @@ namespace Tool_Core.Tests
         }
 
         [Fact]
+        public void ALVOVIAChargesNothingOnVBEZWhenWageAndPensionFillTheCeiling()
+        {
+            // 3,000 wage and 2,500 pension pass the 4,687.50 ceiling: VBEZ on top adds nothing.
+            ALVOVIASzenario s = fixture.Oeffne<ALVOVIASzenario>("ALVOVIA");
+            s.getEinnahmeArbeitsentgelt().setEinnahme(3000m);
+            s.getEinnahmeGesetzlRente().setEinnahme(2500m);
+            s.berechneAlles();
+            decimal ohneVBEZ = s.getOutputGKVPVPflichtversichert().getGesamtbeitrag();
+
+            s.getEinnahmenVBEZ_OhneBAV().get(0).setEinnahme(500m);
+            s.berechneAlles();
+            Assert.Equal(ohneVBEZ, s.getOutputGKVPVPflichtversichert().getGesamtbeitrag());
+        }
+
+        [Fact]
         public void KVNRGivesTheStatutoryContributionAndItsTaxAdvantage()
         {
             KVNRSzenario s = fixture.Oeffne<KVNRSzenario>("KVNR");
