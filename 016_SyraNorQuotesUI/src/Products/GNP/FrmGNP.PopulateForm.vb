@@ -295,7 +295,7 @@ Partial Friend Class FrmGNP
     End Sub
 
     ''' <summary>
-    ''' The short form the FrmGNP.8 handlers call: an unforced refresh that resets the commission and
+    ''' The short form the FrmGNP.InputEvents handlers call: an unforced refresh that resets the commission and
     ''' the rider fields unless told otherwise.
     ''' </summary>
     Private Overloads Sub RefreshForm(Optional resetCommission As Boolean = True, Optional resetZusatzfields As Boolean = True)
