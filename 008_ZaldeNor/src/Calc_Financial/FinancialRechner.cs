@@ -305,7 +305,7 @@ namespace ZaldeNor.Calc_Financial
                             verwaltungskostenSatz, listJahreszahlung.get(j).getBetragswert());
 
                             decimal abschlusskostenAbzugJahrI = AbschlusskostenAbzugJahrI
-                            (((ValueDatum)(listJahreszahlung.get(j))).getJahr(),
+                            (listJahreszahlung.get(j).getJahr(),
                             anzahlVerteiljahrePositiv,
                             beginnDatum.getYear(),
                             abschlusskostenInEuro,
@@ -557,7 +557,7 @@ namespace ZaldeNor.Calc_Financial
             // Counts the whole years that come before the last, possibly partial, missing year.
             // Example: 30 months gives 2.5 years, so 2 steps and the last missing year is
             // beginnJahr + 2.
-            while ((anzahlSteps + 1) < ((decimal)(fehlenderZeitraum) / getZeitraumFaktor(zeitraum)))
+            while ((anzahlSteps + 1) < (fehlenderZeitraum / getZeitraumFaktor(zeitraum)))
             {
                 anzahlSteps++;
             }
@@ -947,7 +947,7 @@ namespace ZaldeNor.Calc_Financial
         {
             if (jahreszahlung.size() > 0)
             {
-                return getNoetigerAnfangsKapitalWertFuerZahlungsreihe(((ValueDatum)jahreszahlung.get(0)).getDatum(), ((ValueDatum)jahreszahlung.get(jahreszahlung.size() - 1)).getDatum(), jahreszahlung, zins);
+                return getNoetigerAnfangsKapitalWertFuerZahlungsreihe(jahreszahlung.get(0).getDatum(), jahreszahlung.get(jahreszahlung.size() - 1).getDatum(), jahreszahlung, zins);
             }
             return 0;
         }
@@ -979,7 +979,7 @@ namespace ZaldeNor.Calc_Financial
         {
             try
             {
-                decimal returnValue = (decimal)izf(cashflow, 0.001m);
+                decimal returnValue = izf(cashflow, 0.001m);
                 return returnValue;
             }
             catch (Exception e)

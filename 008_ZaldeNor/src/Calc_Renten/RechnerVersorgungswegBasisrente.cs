@@ -188,7 +188,7 @@ namespace ZaldeNor.Calc_Renten
                 Ansparphase ansparphase = new Ansparphase(jahr, nettoBeitrag, maximalFoerderbareEigenleistung, steuererstattung, steuererstattung, new decimal(0), nettobeitrag, nettoBeitragVolleEuroRund,
                         foerderquoteJahrI, new decimal(0), new decimal(0), barWert, new decimal(0), steuerersparnisProzent, besteuerungsAnteil, gesamtfoerderung, new decimal(0),
                         new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0),
-                        steuerabzugsfaehig, (decimal)anzahlMonateMitSparleistung, getInput().getRententyp(), ersparnisAltEinkG, nettoBeitragAbzglZukuenftigeErsparnisAltEinkG, new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0));
+                        steuerabzugsfaehig, anzahlMonateMitSparleistung, getInput().getRententyp(), ersparnisAltEinkG, nettoBeitragAbzglZukuenftigeErsparnisAltEinkG, new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0));
 
                 // The row is completed with berechneErsparnis before it is added to the output
                 // list.

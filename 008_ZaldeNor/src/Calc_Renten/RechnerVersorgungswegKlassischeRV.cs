@@ -80,7 +80,7 @@ namespace ZaldeNor.Calc_Renten
                 // not subsidised; the taxed share is 1.
                 Ansparphase ansparphase = new Ansparphase(jahr, nettoBeitrag, nettoBeitrag, new decimal(0), new decimal(0), new decimal(0), nettoBeitrag, nettoBeitrag,
                         new decimal(0), new decimal(0), new decimal(0), barWert, new decimal(0), new decimal(0), new decimal(1), new decimal(0), new decimal(0),
-                        new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), (decimal)anzahlMonateMitSparleistung, getInput().getRententyp(),
+                        new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), anzahlMonateMitSparleistung, getInput().getRententyp(),
                         new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0), new decimal(0));
 
                 berechneErsparnis(ansparphase);

@@ -111,7 +111,7 @@ namespace ZaldeNor.Vorsorgeaufwendungen
             if (jahr <= 2004)
                 return 0M;
 
-            Decimal result = ((Decimal)(jahr - 2005) * 0.02m) + 0.6m;
+            Decimal result = ((jahr - 2005) * 0.02m) + 0.6m;
 
             if (result > 1)
                 result = 1;

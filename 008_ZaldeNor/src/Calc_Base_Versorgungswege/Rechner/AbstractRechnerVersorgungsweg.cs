@@ -380,7 +380,7 @@ namespace ZaldeNor.Calc_Base_Versorgungswege.Rechner
             // The power is computed in double and converted back to decimal. Example: inflation
             // 0.02 over 10 years gives 1.02^10 ≈ 1.219, so a net pension of 1000 has a present
             // value of about 820.35.
-            decimal inflationHochDiff = (decimal)Math.Pow((double)inflation, (double)diffAnsparendeRentenbezug);
+            decimal inflationHochDiff = (decimal)Math.Pow((double)inflation, diffAnsparendeRentenbezug);
 
             return MathUtilsJN.roundDefault(nettoRenteJahrI / inflationHochDiff);
         }
@@ -526,7 +526,7 @@ namespace ZaldeNor.Calc_Base_Versorgungswege.Rechner
         protected decimal getGeamtFoerderungJahrI(decimal steuerersparnisJahrI, decimal sonstigeFoerderungJahrI)
         {
             // The total subsidy is never negative, even if the tax saving is negative.
-            return Math.Max((decimal)0, steuerersparnisJahrI + sonstigeFoerderungJahrI);
+            return Math.Max(0, steuerersparnisJahrI + sonstigeFoerderungJahrI);
 
         }
 
@@ -559,7 +559,7 @@ namespace ZaldeNor.Calc_Base_Versorgungswege.Rechner
                 {
                     sparleistungJahrI = sparleistung.getBetragJahrI(jahr);
                 }
-                return (decimal)sparleistungJahrI;
+                return sparleistungJahrI;
             }
         }
 
@@ -569,7 +569,7 @@ namespace ZaldeNor.Calc_Base_Versorgungswege.Rechner
             int diffAnsparendeRentenbezug = jahr - this.getInput().getPersonendaten(this.getVipa()).getBeitragsbeginn().getYear();
             // Same discounting as for net pensions: a contribution in the start year keeps its
             // full value, and later ones shrink by the inflation factor per year.
-            decimal inflationHochDiff = (decimal)Math.Pow((double)inflation, (double)diffAnsparendeRentenbezug);
+            decimal inflationHochDiff = (decimal)Math.Pow((double)inflation, diffAnsparendeRentenbezug);
             return MathUtilsJN.roundDefault(nettobeitrag / inflationHochDiff);
         }
 

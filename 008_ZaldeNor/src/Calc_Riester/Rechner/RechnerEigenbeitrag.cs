@@ -166,7 +166,7 @@ namespace ZaldeNor.Calc_Riester.Rechner
             // The remaining room is the deductible ceiling minus the direct allowance (called with
             // false) and the spouse's allowance. Example: 2100 - 175 - 175 = 1750.
             decimal übersteigendesmaximaleEigenbeitrag =
-                (decimal)Kernparameter.GesetzlicheVorgaben.getMaximalerSonderausgabenabzug(jahr) -
+                Kernparameter.GesetzlicheVorgaben.getMaximalerSonderausgabenabzug(jahr) -
                 myRechnerzulagen.getZulageJahrI_UnmittelbarFoerderfaehiger(
                     vipa_mittelbar, jahr, zahlungsfaktorRelevantJahrI_Unmittelbarförderfähig, false) -
                 getZulageRelevantJahrI_MittelbarFoerderfaehiger(vipa_unmittelbar, jahr,
@@ -198,7 +198,7 @@ namespace ZaldeNor.Calc_Riester.Rechner
             // Whatever the direct contract already uses is subtracted and the spouse's base amount
             // is added back. This recurses into the direct calculation with the bonus flag set to
             // true.
-            decimal eigenbeitragMaximalJahrI_MittelbarFoerderfaehiger = (decimal)Kernparameter.GesetzlicheVorgaben.getMaximalerSonderausgabenabzug(jahr) -
+            decimal eigenbeitragMaximalJahrI_MittelbarFoerderfaehiger = Kernparameter.GesetzlicheVorgaben.getMaximalerSonderausgabenabzug(jahr) -
                 myRechnerzulagen.getZulageJahrI_UnmittelbarFoerderfaehiger(vipa_mittelbar, jahr, zahlungsfaktorRelevantJahrI_Unmittelbarförderfähig, true)
                 - getZulageRelevantJahrI_MittelbarFoerderfaehiger(vipa_unmittelbar_tatsaechlich, jahr, zahlungsfaktorRelevantJahrI_Unmittelbarförderfähig)
                 - getEigenbeitragJahrI_UnmittelbarFoerderfaehiger(vipa_mittelbar, jahr, zahlungsfaktorRelevantJahrI_Unmittelbarförderfähig,true)

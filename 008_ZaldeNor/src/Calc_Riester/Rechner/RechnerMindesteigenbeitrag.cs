@@ -45,7 +45,7 @@ namespace ZaldeNor.Calc_Riester.Rechner
 
             decimal bemessungsgrundlage = BruttoGehalt*prozentsatzvomEinkommen;
             decimal maximalerSonderausgabenabzug =
-                (decimal)Kernparameter.GesetzlicheVorgaben.getMaximalerSonderausgabenabzug(jahr);
+                Kernparameter.GesetzlicheVorgaben.getMaximalerSonderausgabenabzug(jahr);
             // The income share is capped at the maximum tax-deductible amount before allowances
             // are subtracted. Example: 40000 × 0.04 = 1600, which stays under a cap of 2100.
             decimal gesetzlichesMaximalEinkommenAnteilGehalt = Math.Min(bemessungsgrundlage,maximalerSonderausgabenabzug);
@@ -68,7 +68,7 @@ namespace ZaldeNor.Calc_Riester.Rechner
 
         public decimal getSockelbetrag_UnmittelbarFoerderfaehiger()
         {
-            return (decimal)Kernparameter.GesetzlicheVorgaben.getSockelbetrag();
+            return Kernparameter.GesetzlicheVorgaben.getSockelbetrag();
         }
 
         /// <summary>
@@ -101,7 +101,7 @@ namespace ZaldeNor.Calc_Riester.Rechner
                 return 0;
             }
 
-            return (decimal)Kernparameter.GesetzlicheVorgaben.getSockelbetrag();
+            return Kernparameter.GesetzlicheVorgaben.getSockelbetrag();
         }
 
         /// <summary>
@@ -196,7 +196,7 @@ namespace ZaldeNor.Calc_Riester.Rechner
             // The bonus is excluded here (false), and the secondary allowance is taken for the
             // inverted person.
             return
-                (decimal)Kernparameter.GesetzlicheVorgaben.getMaximalerSonderausgabenabzug(jahr) -
+                Kernparameter.GesetzlicheVorgaben.getMaximalerSonderausgabenabzug(jahr) -
                 myRechnerZulagen.getUngekuerzteZulagenJahrI(
                     vipa, jahr, false) - getZulageUngekuerztJahrI_Relevant_MittelbarFoerderfaehiger(
                     CommonUtils.invert(vipa), jahr);

@@ -91,7 +91,7 @@ namespace ZaldeNor.Calc_Riester.Rechner
 						// fixed amount independent of the year.
 						if (kind.getGeburtsdatum().getYear() < 2008)
 						{
-							summeKinderzulage += (decimal)ZaldeNor.Calc_Base_Versorgungswege.Input.Kernparameter.GesetzlicheVorgaben.getKinderzulage(jahr);
+							summeKinderzulage += ZaldeNor.Calc_Base_Versorgungswege.Input.Kernparameter.GesetzlicheVorgaben.getKinderzulage(jahr);
 						}
 						else
 						{

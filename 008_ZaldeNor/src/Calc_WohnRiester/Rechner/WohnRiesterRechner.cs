@@ -83,7 +83,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 				throw new WohnRiesterRechnerValidationException("input.PersonendatenVI", "input.PersonendatenVI Wert darf nicht null sein");
 			}
 			
-			if ((object)input.getAnsparStartjahr() == null)
+			if (input.getAnsparStartjahr() == null)
 			{
 				throw new WohnRiesterRechnerValidationException("input.AnsparStartjahr", "input.AnsparStartjahr Wert darf nicht null sein");
 			}
@@ -207,7 +207,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 			
 			// The cast to object forces a reference comparison, so an overloaded == operator on
 			// the type of Kinder cannot affect this null check.
-			if ((object)input.getKinder() == null)
+			if (input.getKinder() == null)
 			{
 				throw new WohnRiesterRechnerValidationException("input.Kinder", "Wert darf nicht null sein");
 			}
@@ -260,7 +260,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 
             // A constant contribution is optional. Only a negative amount is rejected, so an
             // amount of 0 passes.
-            if ((object)personendaten.getHoeheKonstanterBeitrag() != null && personendaten.getHoeheKonstanterBeitrag().getBetragswert() < 0)
+            if (personendaten.getHoeheKonstanterBeitrag() != null && personendaten.getHoeheKonstanterBeitrag().getBetragswert() < 0)
             {
                 throw new WohnRiesterRechnerValidationException("VIPA.HoeheKonstanterBeitrag.Betragswer", "muss > 0 sein");
             }

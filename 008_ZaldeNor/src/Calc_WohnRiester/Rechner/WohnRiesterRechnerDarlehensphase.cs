@@ -70,7 +70,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 			bool gefunden = false;
 			for (i = 0; i < betragDatum.size(); ++i)
 			{
-				if (((ValueDatum)betragDatum.get(i)).getJahr() >= jahr)
+				if (betragDatum.get(i).getJahr() >= jahr)
 				{
 					gefunden = true;
 					break;
@@ -97,7 +97,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 			decimal ret = new decimal(0.0);
 			for (int i = 0; i < betragDatum.size(); ++i)
 			{
-				if (((ValueDatum)betragDatum.get(i)).getJahr() >= beginnJahr && ((ValueDatum)betragDatum.get(i)).getJahr() <= endJahr)
+				if (betragDatum.get(i).getJahr() >= beginnJahr && betragDatum.get(i).getJahr() <= endJahr)
 				{
 					ret += betragDatum.get(i).getBetragswert();
 				}
@@ -120,7 +120,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 					// straight after it. A repayment that starts again later is ignored.
 					if (vertrag.getSummeTilgungAlleJahre().get(indexOfJahr).getBetragswert() > new decimal(0) && vertrag.getSummeTilgungAlleJahre().get(indexOfJahr + 1).getBetragswert() == new decimal(0))
 					{
-						vertrag.setLetztesTilgungsjahr(new DateTimeJN(((ValueDatum)vertrag.getSummeTilgungAlleJahre().get(indexOfJahr)).getJahr(), 1, 1));
+						vertrag.setLetztesTilgungsjahr(new DateTimeJN(vertrag.getSummeTilgungAlleJahre().get(indexOfJahr).getJahr(), 1, 1));
 						break;
 					}
 				}
@@ -128,7 +128,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 				{
 					// The loop only gets here on the last entry, so the year of the final list
 					// entry becomes the last repayment year.
-					vertrag.setLetztesTilgungsjahr(new DateTimeJN(((ValueDatum)vertrag.getSummeTilgungAlleJahre().get(indexOfJahr)).getJahr(), 1, 1));
+					vertrag.setLetztesTilgungsjahr(new DateTimeJN(vertrag.getSummeTilgungAlleJahre().get(indexOfJahr).getJahr(), 1, 1));
 				}
 			}
 		}
@@ -181,7 +181,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 			{
 				// The tax-saving and subsidy lists are read from the first loan year onward
 				// through one shared index. Both lists must therefore be aligned year by year.
-				int indexOfVorlaeufigeSteuerersparnis = getIndexOfJear(output.getVorlaeufigeSteuerersparnisAlleJahre(), ((ValueDatum)fiktiverBausparvertragMitRiester.getGesamtAnnuitaetBauspardarlehensphaseAlleJahre().get(0)).getJahr());
+				int indexOfVorlaeufigeSteuerersparnis = getIndexOfJear(output.getVorlaeufigeSteuerersparnisAlleJahre(), fiktiverBausparvertragMitRiester.getGesamtAnnuitaetBauspardarlehensphaseAlleJahre().get(0).getJahr());
 				for (int indexGesamtAnnuitaetOhneRiester = 0; indexGesamtAnnuitaetOhneRiester < fiktiverBausparvertragMitRiester.getGesamtAnnuitaetBauspardarlehensphaseAlleJahre().size(); indexGesamtAnnuitaetOhneRiester++)
 				{
 					// The with-subsidy annuity is the annuity of the same loan without subsidy,
@@ -189,7 +189,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 					// + 175 = 6475 per year. The buyer's own payment then stays as high as without
 					// the subsidy, and the subsidy goes into repayment.
 					decimal gesamtAnnuitaetGesamt = fiktiverBausparvertragMitRiester.getGesamtAnnuitaetBauspardarlehensphaseAlleJahre().get(indexGesamtAnnuitaetOhneRiester).getBetragswert() + output.getVorlaeufigeSteuerersparnisAlleJahre().get(indexOfVorlaeufigeSteuerersparnis).getBetragswert() + output.getVorlaeufigeZulagen().get(indexOfVorlaeufigeSteuerersparnis).getBetragswert();
-					output.getBausparvertragMitRiester().getGesamtAnnuitaetBauspardarlehensphaseAlleJahre().add(new BetragDatum(gesamtAnnuitaetGesamt, ((ValueDatum)fiktiverBausparvertragMitRiester.getGesamtAnnuitaetBauspardarlehensphaseAlleJahre().get(indexGesamtAnnuitaetOhneRiester)).getJahr()));
+					output.getBausparvertragMitRiester().getGesamtAnnuitaetBauspardarlehensphaseAlleJahre().add(new BetragDatum(gesamtAnnuitaetGesamt, fiktiverBausparvertragMitRiester.getGesamtAnnuitaetBauspardarlehensphaseAlleJahre().get(indexGesamtAnnuitaetOhneRiester).getJahr()));
 					++indexOfVorlaeufigeSteuerersparnis;
 				}
 			}
@@ -273,7 +273,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 			IListJN<BetragDatum> vorlaeufigeAnnuitaetBankdarlehen = new ListJN<BetragDatum>();
 			for (int indexGesamtAnnuitaetBauspardarlehensphase = 0; indexGesamtAnnuitaetBauspardarlehensphase < gesamtAnnuitaetBauspardarlehensphase.size(); indexGesamtAnnuitaetBauspardarlehensphase++)
 			{
-				vorlaeufigeAnnuitaetBankdarlehen.add(new BetragDatum(gesamtAnnuitaetBauspardarlehensphase.get(indexGesamtAnnuitaetBauspardarlehensphase).getBetragswert() - annuitaetBauspardarlehen.get(indexGesamtAnnuitaetBauspardarlehensphase).getBetragswert(), ((ValueDatum)annuitaetBauspardarlehen.get(indexGesamtAnnuitaetBauspardarlehensphase)).getJahr()));
+				vorlaeufigeAnnuitaetBankdarlehen.add(new BetragDatum(gesamtAnnuitaetBauspardarlehensphase.get(indexGesamtAnnuitaetBauspardarlehensphase).getBetragswert() - annuitaetBauspardarlehen.get(indexGesamtAnnuitaetBauspardarlehensphase).getBetragswert(), annuitaetBauspardarlehen.get(indexGesamtAnnuitaetBauspardarlehensphase).getJahr()));
 			}
 			return vorlaeufigeAnnuitaetBankdarlehen;
 		}
@@ -340,18 +340,18 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 			{
 				// Only the years of the bank-loan phase, from the year after the end of the
 				// building-savings loan up to the loan end, are taken from the fictive plan.
-				if (((ValueDatum)fiktiverBausparvertragMitRiester.getAnnuitaetBankdarlehenAlleJahre().get(indexAnnuitaetBankdarlehenAlleJahre)).getJahr() >= output.getBauspardarlehensEndjahr().addYears(1).getYear() && ((ValueDatum)fiktiverBausparvertragMitRiester.getAnnuitaetBankdarlehenAlleJahre().get(indexAnnuitaetBankdarlehenAlleJahre)).getJahr() <= output.getDarlehensEndjahr().getYear())
+				if (fiktiverBausparvertragMitRiester.getAnnuitaetBankdarlehenAlleJahre().get(indexAnnuitaetBankdarlehenAlleJahre).getJahr() >= output.getBauspardarlehensEndjahr().addYears(1).getYear() && fiktiverBausparvertragMitRiester.getAnnuitaetBankdarlehenAlleJahre().get(indexAnnuitaetBankdarlehenAlleJahre).getJahr() <= output.getDarlehensEndjahr().getYear())
 				{
 					if (indexDiffSteuerersparnisUndZulage == -1)
 					{
-						indexDiffSteuerersparnisUndZulage = getIndexOfJear(output.getVorlaeufigeSteuerersparnisAlleJahre(), ((ValueDatum)fiktiverBausparvertragMitRiester.getAnnuitaetBankdarlehenAlleJahre().get(indexAnnuitaetBankdarlehenAlleJahre)).getJahr());
+						indexDiffSteuerersparnisUndZulage = getIndexOfJear(output.getVorlaeufigeSteuerersparnisAlleJahre(), fiktiverBausparvertragMitRiester.getAnnuitaetBankdarlehenAlleJahre().get(indexAnnuitaetBankdarlehenAlleJahre).getJahr());
 					}
 					else
 					{
 						++indexDiffSteuerersparnisUndZulage;
 					}
 					decimal annuitaetBasis = fiktiverBausparvertragMitRiester.getAnnuitaetBankdarlehenAlleJahre().get(indexAnnuitaetBankdarlehenAlleJahre).getBetragswert() + output.getVorlaeufigeSteuerersparnisAlleJahre().get(indexDiffSteuerersparnisUndZulage).getBetragswert() + output.getVorlaeufigeZulagen().get(indexDiffSteuerersparnisUndZulage).getBetragswert();
-					vorlaeufigeAnnuitaetBankdarlehenAlleJahre.add(new BetragDatum(annuitaetBasis, ((ValueDatum)fiktiverBausparvertragMitRiester.getAnnuitaetBankdarlehenAlleJahre().get(indexAnnuitaetBankdarlehenAlleJahre)).getJahr()));
+					vorlaeufigeAnnuitaetBankdarlehenAlleJahre.add(new BetragDatum(annuitaetBasis, fiktiverBausparvertragMitRiester.getAnnuitaetBankdarlehenAlleJahre().get(indexAnnuitaetBankdarlehenAlleJahre).getJahr()));
 				}
 			}
 			// Adds a zero entry for the year after the loan end. The annuity list then covers the
@@ -514,7 +514,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 			// separately below.
 			for (int indexEKWertFinanzierungsbausparvertrAlleJahre = 0; indexEKWertFinanzierungsbausparvertrAlleJahre < outputBausparvertrag.getEigenKapitalwertAnsparjahrAlleJahre().size() - 1; indexEKWertFinanzierungsbausparvertrAlleJahre++)
 			{
-				vertrag.getEigenkapitalwertAnsparAlleJahre().add(new BetragDatum(outputBausparvertrag.getEigenKapitalwertAnsparjahrAlleJahre().get(indexEKWertFinanzierungsbausparvertrAlleJahre).getBetragswert(), ((ValueDatum)outputBausparvertrag.getEigenKapitalwertAnsparjahrAlleJahre().get(indexEKWertFinanzierungsbausparvertrAlleJahre)).getJahr()));
+				vertrag.getEigenkapitalwertAnsparAlleJahre().add(new BetragDatum(outputBausparvertrag.getEigenKapitalwertAnsparjahrAlleJahre().get(indexEKWertFinanzierungsbausparvertrAlleJahre).getBetragswert(), outputBausparvertrag.getEigenKapitalwertAnsparjahrAlleJahre().get(indexEKWertFinanzierungsbausparvertrAlleJahre).getJahr()));
 			}
 			vertrag.setEigenkapitalwertAnsparEndjahr(outputBausparvertrag.getEigenKapitalwertAnsparEndjahr());
 			vertrag.setFinanzierungsBausparsumme(outputBausparvertrag.getBausparsumme());
@@ -737,13 +737,13 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 			// contract, so all four lists must start in the same year.
 			for (int indexTilgungsRiesterFaktor = 0; indexTilgungsRiesterFaktor < output.getBausparvertragMitRiester().getTilgungBankdarlehenAlleJahre().size(); indexTilgungsRiesterFaktor++)
 			{
-				if (((ValueDatum)output.getBausparvertragMitRiester().getTilgungBankdarlehenAlleJahre().get(indexTilgungsRiesterFaktor)).getJahr() >= output.getDarlehensStartjahr().getYear() && ((ValueDatum)output.getBausparvertragMitRiester().getTilgungBankdarlehenAlleJahre().get(indexTilgungsRiesterFaktor)).getJahr() <= output.getDarlehensEndjahr().getYear())
+				if (output.getBausparvertragMitRiester().getTilgungBankdarlehenAlleJahre().get(indexTilgungsRiesterFaktor).getJahr() >= output.getDarlehensStartjahr().getYear() && output.getBausparvertragMitRiester().getTilgungBankdarlehenAlleJahre().get(indexTilgungsRiesterFaktor).getJahr() <= output.getDarlehensEndjahr().getYear())
 				{
 					decimal tilgungBasisMitRiester;
 					decimal tilgungBasisOhneRiester;
 					// While the building-savings loan runs, both loans are repaid. Afterwards only
 					// the bank loan is repaid.
-					if (((ValueDatum)output.getBausparvertragMitRiester().getTilgungBankdarlehenAlleJahre().get(indexTilgungsRiesterFaktor)).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
+					if (output.getBausparvertragMitRiester().getTilgungBankdarlehenAlleJahre().get(indexTilgungsRiesterFaktor).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
 					{ //nur in der Bauspardarlehensphase bei Bauspardarlehen
 
 						tilgungBasisMitRiester = output.getBausparvertragMitRiester().getTilgungBauspardarlehenAlleJahre().get(indexTilgungsRiesterFaktor).getBetragswert() + output.getBausparvertragMitRiester().getTilgungBankdarlehenAlleJahre().get(indexTilgungsRiesterFaktor).getBetragswert();
@@ -755,8 +755,8 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 						tilgungBasisOhneRiester = output.getBausparvertragOhneRiester().getTilgungBankdarlehenAlleJahre().get(indexTilgungsRiesterFaktor).getBetragswert();
 					}
 
-					output.getBausparvertragMitRiester().getSummeTilgungAlleJahre().add(new BetragDatum(tilgungBasisMitRiester, ((ValueDatum)output.getBausparvertragMitRiester().getTilgungBankdarlehenAlleJahre().get(indexTilgungsRiesterFaktor)).getJahr()));
-					output.getBausparvertragOhneRiester().getSummeTilgungAlleJahre().add(new BetragDatum(tilgungBasisOhneRiester, ((ValueDatum)output.getBausparvertragOhneRiester().getTilgungBankdarlehenAlleJahre().get(indexTilgungsRiesterFaktor)).getJahr()));
+					output.getBausparvertragMitRiester().getSummeTilgungAlleJahre().add(new BetragDatum(tilgungBasisMitRiester, output.getBausparvertragMitRiester().getTilgungBankdarlehenAlleJahre().get(indexTilgungsRiesterFaktor).getJahr()));
+					output.getBausparvertragOhneRiester().getSummeTilgungAlleJahre().add(new BetragDatum(tilgungBasisOhneRiester, output.getBausparvertragOhneRiester().getTilgungBankdarlehenAlleJahre().get(indexTilgungsRiesterFaktor).getJahr()));
 				}
 			}
 			// The pension contract only has a bank loan, so its total repayment is its bank-loan
@@ -782,9 +782,9 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 			int indexOldSummeDerTilgung = -1;
 			for (int indexOfSparleistungTilgungsRiesterFaktor = 0; indexOfSparleistungTilgungsRiesterFaktor < output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().size(); indexOfSparleistungTilgungsRiesterFaktor++)
 			{
-				if (((ValueDatum)output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexOfSparleistungTilgungsRiesterFaktor)).getJahr() >= output.getDarlehensStartjahr().getYear() && ((ValueDatum)output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexOfSparleistungTilgungsRiesterFaktor)).getJahr() <= output.getDarlehensEndjahr().getYear())
+				if (output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexOfSparleistungTilgungsRiesterFaktor).getJahr() >= output.getDarlehensStartjahr().getYear() && output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexOfSparleistungTilgungsRiesterFaktor).getJahr() <= output.getDarlehensEndjahr().getYear())
 				{
-					int jahr = ((ValueDatum)output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexOfSparleistungTilgungsRiesterFaktor)).getJahr();
+					int jahr = output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexOfSparleistungTilgungsRiesterFaktor).getJahr();
 					// Both repayment-sum lists are read through the same cursor. They must
 					// therefore start in the same year and have no gaps.
 					int indexOfSummeDerTilgung = getIndexOfJear(output.getBausparvertragMitRiester().getSummeTilgungAlleJahre(), jahr, indexOldSummeDerTilgung);
@@ -837,7 +837,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 			{
 				return;
 			}
-			int indexVorlaeufigeZulagenUndSteuerersparnis = getIndexOfJear(output.getVorlaeufigeZulagen(), ((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(0)).getJahr());
+			int indexVorlaeufigeZulagenUndSteuerersparnis = getIndexOfJear(output.getVorlaeufigeZulagen(), output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(0).getJahr());
 			for (int indexTilgungsRiesterFaktor = 0; indexTilgungsRiesterFaktor < output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().size(); indexTilgungsRiesterFaktor++)
 			{
 				decimal basisZulageBauspardarlehensphaseOhneRiester;
@@ -848,7 +848,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 				}
 				else
 				{
-					if (((ValueDatum)output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexVorlaeufigeZulagenUndSteuerersparnis)).getJahr() == input.getAnsparStartjahr().getYear())
+					if (output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexVorlaeufigeZulagenUndSteuerersparnis).getJahr() == input.getAnsparStartjahr().getYear())
 					{
 						basisZulageBauspardarlehensphaseOhneRiester = new decimal(0);
 					}
@@ -861,28 +861,28 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 				// Subsidy counted for the year, equal to the subsidy times the repayment factor.
 				// For example, 175 * 0.714 ≈ 125.
 				decimal zumBilanzierungFaktor = basisZulageBauspardarlehensphaseOhneRiester * output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getBetragswert();
-				output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().add(new BetragDatum(zumBilanzierungFaktor, ((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr()));
+				output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().add(new BetragDatum(zumBilanzierungFaktor, output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr()));
 				output.getBausparvertragMitRiester().setSummeZulagenDarlehensphase(output.getBausparvertragMitRiester().getSummeZulagenDarlehensphase() + zumBilanzierungFaktor);
 				// The subsidy per phase is split at the end year of the building-savings loan.
 				// Each year goes into exactly one of the two phase sums.
-				if (((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
+				if (output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
 				{
 					output.getBausparvertragMitRiester().setSummeZulagenBauspardarlehensphase(output.getBausparvertragMitRiester().getSummeZulagenBauspardarlehensphase() + output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexTilgungsRiesterFaktor).getBetragswert());
 				}
-				if (((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr() > output.getBauspardarlehensEndjahr().getYear())
+				if (output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr() > output.getBauspardarlehensEndjahr().getYear())
 				{
 					output.getBausparvertragMitRiester().setSummeZulagenBankdarlehensphase(output.getBausparvertragMitRiester().getSummeZulagenBankdarlehensphase() + output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexTilgungsRiesterFaktor).getBetragswert());
 				}
 				// For the pension contract the subsidy of the same year is always used, regardless
 				// of the following-year setting.
 				zumBilanzierungFaktor = output.getVorlaeufigeZulagen().get(indexVorlaeufigeZulagenUndSteuerersparnis).getBetragswert() * output.getRiesterRentenVertrag().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getBetragswert();
-				output.getRiesterRentenVertrag().getZulagenDarlehensphaseAlleJahre().add(new BetragDatum(zumBilanzierungFaktor, ((ValueDatum)output.getRiesterRentenVertrag().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr()));
+				output.getRiesterRentenVertrag().getZulagenDarlehensphaseAlleJahre().add(new BetragDatum(zumBilanzierungFaktor, output.getRiesterRentenVertrag().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr()));
 				output.getRiesterRentenVertrag().setSummeZulagenDarlehensphase(output.getRiesterRentenVertrag().getSummeZulagenDarlehensphase() + zumBilanzierungFaktor);
-				if (((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
+				if (output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
 				{
 					output.getRiesterRentenVertrag().setSummeZulagenBauspardarlehensphase(output.getRiesterRentenVertrag().getSummeZulagenBauspardarlehensphase() + output.getRiesterRentenVertrag().getZulagenDarlehensphaseAlleJahre().get(indexTilgungsRiesterFaktor).getBetragswert());
 				}
-				if (((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr() > output.getBauspardarlehensEndjahr().getYear())
+				if (output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr() > output.getBauspardarlehensEndjahr().getYear())
 				{
 					output.getRiesterRentenVertrag().setSummeZulagenBankdarlehensphase(output.getRiesterRentenVertrag().getSummeZulagenBankdarlehensphase() + output.getRiesterRentenVertrag().getZulagenDarlehensphaseAlleJahre().get(indexTilgungsRiesterFaktor).getBetragswert());
 				}
@@ -894,7 +894,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 				}
 				else
 				{
-					if (((ValueDatum)output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexVorlaeufigeZulagenUndSteuerersparnis)).getJahr() == input.getAnsparStartjahr().getYear())
+					if (output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexVorlaeufigeZulagenUndSteuerersparnis).getJahr() == input.getAnsparStartjahr().getYear())
 					{
 						basisZulageFinanzierungsbausparphase = new decimal(0);
 					}
@@ -905,7 +905,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 				}
 
 				zumBilanzierungFaktor = basisZulageFinanzierungsbausparphase * output.getKombiDarlehenMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getBetragswert();
-				output.getKombiDarlehenMitRiester().getZulagenDarlehensphaseAlleJahre().add(new BetragDatum(zumBilanzierungFaktor, ((ValueDatum)output.getKombiDarlehenMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr()));
+				output.getKombiDarlehenMitRiester().getZulagenDarlehensphaseAlleJahre().add(new BetragDatum(zumBilanzierungFaktor, output.getKombiDarlehenMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr()));
 				output.getKombiDarlehenMitRiester().setSummeZulagenDarlehensphase(output.getKombiDarlehenMitRiester().getSummeZulagenDarlehensphase() + zumBilanzierungFaktor);
 				// The subsidy index moves forward one year per factor entry, so the factor years
 				// must follow each other without gaps.
@@ -921,7 +921,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 				return;
 			}
 			// Same structure as the subsidy calculation, applied to the tax saving.
-			int indexVorlaeufigeZulagen = getIndexOfJear(output.getVorlaeufigeSteuerersparnisAlleJahre(), ((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(0)).getJahr());
+			int indexVorlaeufigeZulagen = getIndexOfJear(output.getVorlaeufigeSteuerersparnisAlleJahre(), output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(0).getJahr());
 			for (int indexTilgungsRiesterFaktor = 0; indexTilgungsRiesterFaktor < output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().size(); indexTilgungsRiesterFaktor++)
 			{
 				decimal basissteuerersparnis;
@@ -931,7 +931,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 				}
 				else
 				{
-					if (((ValueDatum)output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexVorlaeufigeZulagen)).getJahr() == input.getAnsparStartjahr().getYear())
+					if (output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexVorlaeufigeZulagen).getJahr() == input.getAnsparStartjahr().getYear())
 					{
 						basissteuerersparnis = new decimal(0);
 					}
@@ -941,24 +941,24 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 					}
 				}
 				decimal zumBilanzierungFaktor = basissteuerersparnis * output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getBetragswert();
-				output.getBausparvertragMitRiester().getSteuerersparnisDarlehensphaseAlleJahre().add(new BetragDatum(zumBilanzierungFaktor, ((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr()));
+				output.getBausparvertragMitRiester().getSteuerersparnisDarlehensphaseAlleJahre().add(new BetragDatum(zumBilanzierungFaktor, output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr()));
 				output.getBausparvertragMitRiester().setSummeSteuerersparnisDarlehensphase(output.getBausparvertragMitRiester().getSummeSteuerersparnisDarlehensphase() + zumBilanzierungFaktor);
-				if (((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
+				if (output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
 				{
 					output.getBausparvertragMitRiester().setSummeSteuerersparnisBauspardarlehensphase(output.getBausparvertragMitRiester().getSummeSteuerersparnisBauspardarlehensphase() + output.getBausparvertragMitRiester().getSteuerersparnisDarlehensphaseAlleJahre().get(indexTilgungsRiesterFaktor).getBetragswert());
 				}
-				if (((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr() > output.getBauspardarlehensEndjahr().getYear())
+				if (output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr() > output.getBauspardarlehensEndjahr().getYear())
 				{
 					output.getBausparvertragMitRiester().setSummeSteuerersparnisBankdarlehensphase(output.getBausparvertragMitRiester().getSummeSteuerersparnisBankdarlehensphase() + output.getBausparvertragMitRiester().getSteuerersparnisDarlehensphaseAlleJahre().get(indexTilgungsRiesterFaktor).getBetragswert());
 				}
 				zumBilanzierungFaktor = output.getVorlaeufigeSteuerersparnisAlleJahre().get(indexVorlaeufigeZulagen).getBetragswert() * output.getRiesterRentenVertrag().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getBetragswert();
-				output.getRiesterRentenVertrag().getSteuerersparnisDarlehensphaseAlleJahre().add(new BetragDatum(zumBilanzierungFaktor, ((ValueDatum)output.getRiesterRentenVertrag().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr()));
+				output.getRiesterRentenVertrag().getSteuerersparnisDarlehensphaseAlleJahre().add(new BetragDatum(zumBilanzierungFaktor, output.getRiesterRentenVertrag().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr()));
 				output.getRiesterRentenVertrag().setSummeSteuerersparnisDarlehensphase(output.getRiesterRentenVertrag().getSummeSteuerersparnisDarlehensphase() + zumBilanzierungFaktor);
-				if (((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
+				if (output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
 				{
 					output.getRiesterRentenVertrag().setSummeSteuerersparnisBauspardarlehensphase(output.getRiesterRentenVertrag().getSummeSteuerersparnisBauspardarlehensphase() + output.getRiesterRentenVertrag().getSteuerersparnisDarlehensphaseAlleJahre().get(indexTilgungsRiesterFaktor).getBetragswert());
 				}
-				if (((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr() > output.getBauspardarlehensEndjahr().getYear())
+				if (output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr() > output.getBauspardarlehensEndjahr().getYear())
 				{
 					output.getRiesterRentenVertrag().setSummeSteuerersparnisBankdarlehensphase(output.getRiesterRentenVertrag().getSummeSteuerersparnisBankdarlehensphase() + output.getRiesterRentenVertrag().getSteuerersparnisDarlehensphaseAlleJahre().get(indexTilgungsRiesterFaktor).getBetragswert());
 				}
@@ -970,7 +970,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 				}
 				else
 				{
-					if (((ValueDatum)output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexVorlaeufigeZulagen)).getJahr() == input.getAnsparStartjahr().getYear())
+					if (output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexVorlaeufigeZulagen).getJahr() == input.getAnsparStartjahr().getYear())
 					{
 						basissteurerersparnisFinanzierung = new decimal(0);
 					}
@@ -981,7 +981,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 				}
 
 				zumBilanzierungFaktor = basissteurerersparnisFinanzierung * output.getKombiDarlehenMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getBetragswert();
-				output.getKombiDarlehenMitRiester().getSteuerersparnisDarlehensphaseAlleJahre().add(new BetragDatum(zumBilanzierungFaktor, ((ValueDatum)output.getKombiDarlehenMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr()));
+				output.getKombiDarlehenMitRiester().getSteuerersparnisDarlehensphaseAlleJahre().add(new BetragDatum(zumBilanzierungFaktor, output.getKombiDarlehenMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr()));
 				output.getKombiDarlehenMitRiester().setSummeSteuerersparnisDarlehensphase(output.getKombiDarlehenMitRiester().getSummeSteuerersparnisDarlehensphase() + zumBilanzierungFaktor);
 				// One year further, parallel to the factor index.
 				indexVorlaeufigeZulagen++;
@@ -997,34 +997,34 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 			for (int indexZulagenDarlehensphase = 0; indexZulagenDarlehensphase < output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().size(); indexZulagenDarlehensphase++)
 			{
 				decimal summeZulagenSteuerersparnisMitRiester = output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase).getBetragswert() + output.getBausparvertragMitRiester().getSteuerersparnisDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase).getBetragswert();
-				output.getBausparvertragMitRiester().getRiesterFoerderungDarlehensphaseAlleJahre().add(new BetragDatum(summeZulagenSteuerersparnisMitRiester, ((ValueDatum)output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase)).getJahr()));
+				output.getBausparvertragMitRiester().getRiesterFoerderungDarlehensphaseAlleJahre().add(new BetragDatum(summeZulagenSteuerersparnisMitRiester, output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase).getJahr()));
 				output.getBausparvertragMitRiester().setSummeRiesterFoerderungDarlehensphase(output.getBausparvertragMitRiester().getSummeRiesterFoerderungDarlehensphase() + summeZulagenSteuerersparnisMitRiester);
-				if (((ValueDatum)output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase)).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
+				if (output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
 				{
 					output.getBausparvertragMitRiester().setSummeRiesterFoerderungBauspardarlehensphase(output.getBausparvertragMitRiester().getSummeRiesterFoerderungBauspardarlehensphase() + summeZulagenSteuerersparnisMitRiester);
 				}
-				if (((ValueDatum)output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase)).getJahr() > output.getBauspardarlehensEndjahr().getYear())
+				if (output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase).getJahr() > output.getBauspardarlehensEndjahr().getYear())
 				{
 					output.getBausparvertragMitRiester().setSummeRiesterFoerderungBankdarlehensphase(output.getBausparvertragMitRiester().getSummeRiesterFoerderungBankdarlehensphase() + summeZulagenSteuerersparnisMitRiester);
 				}
 				decimal summeZulagenSteuerersparnisOhneRiester = output.getRiesterRentenVertrag().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase).getBetragswert() + output.getRiesterRentenVertrag().getSteuerersparnisDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase).getBetragswert();
-				output.getRiesterRentenVertrag().getRiesterFoerderungDarlehensphaseAlleJahre().add(new BetragDatum(summeZulagenSteuerersparnisOhneRiester, ((ValueDatum)output.getRiesterRentenVertrag().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase)).getJahr()));
+				output.getRiesterRentenVertrag().getRiesterFoerderungDarlehensphaseAlleJahre().add(new BetragDatum(summeZulagenSteuerersparnisOhneRiester, output.getRiesterRentenVertrag().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase).getJahr()));
 				output.getRiesterRentenVertrag().setSummeRiesterFoerderungDarlehensphase(output.getRiesterRentenVertrag().getSummeRiesterFoerderungDarlehensphase() + summeZulagenSteuerersparnisOhneRiester);
-				if (((ValueDatum)output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase)).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
+				if (output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
 				{
 					output.getRiesterRentenVertrag().setSummeRiesterFoerderungBauspardarlehensphase(output.getRiesterRentenVertrag().getSummeRiesterFoerderungBauspardarlehensphase() + summeZulagenSteuerersparnisOhneRiester);
 				}
-				if (((ValueDatum)output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase)).getJahr() > output.getBauspardarlehensEndjahr().getYear())
+				if (output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase).getJahr() > output.getBauspardarlehensEndjahr().getYear())
 				{
 					output.getRiesterRentenVertrag().setSummeRiesterFoerderungBankdarlehensphase(output.getRiesterRentenVertrag().getSummeRiesterFoerderungBankdarlehensphase() + summeZulagenSteuerersparnisOhneRiester);
 				}
 
 				decimal summeZulagenSteuerersparnisFinanzierungMitRiester = output.getKombiDarlehenMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase).getBetragswert() + output.getKombiDarlehenMitRiester().getSteuerersparnisDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase).getBetragswert();
-				output.getKombiDarlehenMitRiester().getRiesterFoerderungDarlehensphaseAlleJahre().add(new BetragDatum(summeZulagenSteuerersparnisFinanzierungMitRiester, ((ValueDatum)output.getKombiDarlehenMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase)).getJahr()));
+				output.getKombiDarlehenMitRiester().getRiesterFoerderungDarlehensphaseAlleJahre().add(new BetragDatum(summeZulagenSteuerersparnisFinanzierungMitRiester, output.getKombiDarlehenMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase).getJahr()));
 				output.getKombiDarlehenMitRiester().setSummeRiesterFoerderungDarlehensphase(output.getKombiDarlehenMitRiester().getSummeRiesterFoerderungDarlehensphase() + summeZulagenSteuerersparnisFinanzierungMitRiester);
 				// Only the years from the start up to the effective end of the financing loan
 				// count as the financing-loan phase.
-				if (((ValueDatum)output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase)).getJahr() >= output.getFinanzierungsbausparDarlehensStartjahr().getYear() && ((ValueDatum)output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase)).getJahr() <= output.getFinanzierungsbausparDarlehensEndjahrEffektiv().getYear())
+				if (output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase).getJahr() >= output.getFinanzierungsbausparDarlehensStartjahr().getYear() && output.getBausparvertragMitRiester().getZulagenDarlehensphaseAlleJahre().get(indexZulagenDarlehensphase).getJahr() <= output.getFinanzierungsbausparDarlehensEndjahrEffektiv().getYear())
 				{
 					output.getKombiDarlehenMitRiester().setSummeRiesterFoerderungFinanzierungsbausparDarlehensphase(output.getKombiDarlehenMitRiester().getSummeRiesterFoerderungFinanzierungsbausparDarlehensphase() + summeZulagenSteuerersparnisFinanzierungMitRiester);
 				}
@@ -1038,20 +1038,20 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 			{
 				return;
 			}
-			int indexSparleistungAlleJahre = getIndexOfJear(output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre(), ((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(0)).getJahr());
+			int indexSparleistungAlleJahre = getIndexOfJear(output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre(), output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(0).getJahr());
 			for (int indexTilgungsRiesterFaktor = 0; indexTilgungsRiesterFaktor < output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().size(); indexTilgungsRiesterFaktor++)
 			{
 				decimal mitRiester = output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexSparleistungAlleJahre).getBetragswert() * output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getBetragswert();
-				output.getBausparvertragMitRiester().getSparleistungDarlehensphaseAlleJahre().add(new BetragDatum(mitRiester, ((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr()));
+				output.getBausparvertragMitRiester().getSparleistungDarlehensphaseAlleJahre().add(new BetragDatum(mitRiester, output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr()));
 				output.getBausparvertragMitRiester().setSummeSparleistungDarlehensphase(output.getBausparvertragMitRiester().getSummeSparleistungDarlehensphase() + mitRiester);
-				if (((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
+				if (output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
 				{
 					output.getBausparvertragMitRiester().setSummeSparleistungBauspardarlehensphase(output.getBausparvertragMitRiester().getSummeSparleistungBauspardarlehensphase() + mitRiester);
 				}
 				decimal ohneRiester = output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre().get(indexSparleistungAlleJahre).getBetragswert() * output.getRiesterRentenVertrag().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getBetragswert();
-				output.getRiesterRentenVertrag().getSparleistungDarlehensphaseAlleJahre().add(new BetragDatum(ohneRiester, ((ValueDatum)output.getRiesterRentenVertrag().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr()));
+				output.getRiesterRentenVertrag().getSparleistungDarlehensphaseAlleJahre().add(new BetragDatum(ohneRiester, output.getRiesterRentenVertrag().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr()));
 				output.getRiesterRentenVertrag().setSummeSparleistungDarlehensphase(output.getRiesterRentenVertrag().getSummeSparleistungDarlehensphase() + ohneRiester);
-				if (((ValueDatum)output.getRiesterRentenVertrag().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
+				if (output.getRiesterRentenVertrag().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
 				{
 					output.getRiesterRentenVertrag().setSummeSparleistungBauspardarlehensphase(output.getRiesterRentenVertrag().getSummeSparleistungBauspardarlehensphase() + ohneRiester);
 				}
@@ -1059,16 +1059,16 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 				// For the combined loan, the building-savings annuity counts as the contribution
 				// during the building-savings loan, and the financing annuity counts from the
 				// start of the financing loan. Years in between count 0.
-				if (((ValueDatum)output.getKombiDarlehenMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
+				if (output.getKombiDarlehenMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr() <= output.getBauspardarlehensEndjahr().getYear())
 				{
-					sparleistungFinanzierungMitRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenMitRiester().getAnnuitaetBauspardarlehenAlleJahre(), ((ValueDatum)output.getKombiDarlehenMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr());
+					sparleistungFinanzierungMitRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenMitRiester().getAnnuitaetBauspardarlehenAlleJahre(), output.getKombiDarlehenMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr());
 					output.getKombiDarlehenMitRiester().setSummeSparleistungBauspardarlehensphase(output.getKombiDarlehenMitRiester().getSummeSparleistungBauspardarlehensphase() + sparleistungFinanzierungMitRiester);
 				}
-				else if (((ValueDatum)output.getKombiDarlehenMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr() >= output.getFinanzierungsbausparDarlehensStartjahr().getYear())
+				else if (output.getKombiDarlehenMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr() >= output.getFinanzierungsbausparDarlehensStartjahr().getYear())
 				{
-					sparleistungFinanzierungMitRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenMitRiester().getAnnuitaetFinanzierungsbausparDarlehenAlleJahre(), ((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr());
+					sparleistungFinanzierungMitRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenMitRiester().getAnnuitaetFinanzierungsbausparDarlehenAlleJahre(), output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr());
 				}
-				output.getKombiDarlehenMitRiester().getSparleistungDarlehensphaseAlleJahre().add(new BetragDatum(sparleistungFinanzierungMitRiester, ((ValueDatum)output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor)).getJahr()));
+				output.getKombiDarlehenMitRiester().getSparleistungDarlehensphaseAlleJahre().add(new BetragDatum(sparleistungFinanzierungMitRiester, output.getBausparvertragMitRiester().getTilgungsRiesterFaktor().get(indexTilgungsRiesterFaktor).getJahr()));
 				output.getKombiDarlehenMitRiester().setSummeSparleistungDarlehensphase(output.getKombiDarlehenMitRiester().getSummeSparleistungDarlehensphase() + sparleistungFinanzierungMitRiester);
 				indexSparleistungAlleJahre++;
 			}
@@ -1144,7 +1144,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 				{
 					zinslastBausparbankdarlehen = vertrag.getZinslastBankdarlehenAlleJahre().get(indexZinslastBankdarlehen).getBetragswert();
 				}
-				vertrag.getZinslastAlleJahre().add(new BetragDatum(zinslastBausparbankdarlehen, ((ValueDatum)vertrag.getZinslastBankdarlehenAlleJahre().get(indexZinslastBankdarlehen)).getJahr()));
+				vertrag.getZinslastAlleJahre().add(new BetragDatum(zinslastBausparbankdarlehen, vertrag.getZinslastBankdarlehenAlleJahre().get(indexZinslastBankdarlehen).getJahr()));
 			}
 		}
 		//abschnittnr 49
@@ -1220,7 +1220,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 			// read by the same index and must begin in the same year.
 			for (int indexJahrWithSummeDerTilgung = 0; indexJahrWithSummeDerTilgung < vertrag.getSummeTilgungAlleJahre().size(); indexJahrWithSummeDerTilgung++)
 			{
-				vertrag.getEigenerFinanzierungsaufwandDarlehensphaseAlleJahre().add(new BetragDatum(vertrag.getSummeTilgungAlleJahre().get(indexJahrWithSummeDerTilgung).getBetragswert() + vertrag.getZinslastAlleJahre().get(indexJahrWithSummeDerTilgung).getBetragswert() - vertrag.getRiesterFoerderungDarlehensphaseAlleJahre().get(indexJahrWithSummeDerTilgung).getBetragswert(), ((ValueDatum)vertrag.getSummeTilgungAlleJahre().get(indexJahrWithSummeDerTilgung)).getJahr()));
+				vertrag.getEigenerFinanzierungsaufwandDarlehensphaseAlleJahre().add(new BetragDatum(vertrag.getSummeTilgungAlleJahre().get(indexJahrWithSummeDerTilgung).getBetragswert() + vertrag.getZinslastAlleJahre().get(indexJahrWithSummeDerTilgung).getBetragswert() - vertrag.getRiesterFoerderungDarlehensphaseAlleJahre().get(indexJahrWithSummeDerTilgung).getBetragswert(), vertrag.getSummeTilgungAlleJahre().get(indexJahrWithSummeDerTilgung).getJahr()));
 			}
 		}
 		//abschnittnr 64

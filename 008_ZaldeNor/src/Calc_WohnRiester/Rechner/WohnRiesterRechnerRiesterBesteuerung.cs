@@ -216,7 +216,7 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
             decimal riesterBetragBesteuerung = vertrag.getStandWohnfoerderkontoAlleJahre().get(vertrag.getStandWohnfoerderkontoAlleJahre().size() - 1).getBetragswert() * wohnfoerderkontoMitHochrechnung;
             // The grown balance is spread evenly over the taxation years. For example, 60000 over
             // 20 years gives 3000 per year.
-            decimal zuVersteuernderJahresbetrag = riesterBetragBesteuerung / (decimal)besteuerungsDauer;
+            decimal zuVersteuernderJahresbetrag = riesterBetragBesteuerung / besteuerungsDauer;
 
             decimal summeRiesterSteuerAbgezinst = 0m;
 

@@ -534,7 +534,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
                 VSP1 = MathUtilsJN.roundOff((VSP1 * 0.0995M));
             }
             VSP2 = MathUtilsJN.roundOff((ZRE4VP * 0.11M));
-            VHB = MathUtilsJN.roundOff(((decimal)(KZTAB) * 1500M));
+            VHB = MathUtilsJN.roundOff((KZTAB * 1500M));
             if ((VSP2 > VHB))
             {
                 VSP2 = VHB;
@@ -551,10 +551,10 @@ namespace ZaldeNor.Lohnsteuer.Rechner
         private void MVSP()
         {
             VSPO = MathUtilsJN.roundOff((ZRE4VP * 0.2M));
-            VSPVOR = MathUtilsJN.roundOff(((decimal)(KZTAB) * 3068M));
-            VSPMAX1 = ((decimal)(KZTAB) * 1334M);
-            VSPMAX2 = ((decimal)(KZTAB) * 667M);
-            VSPKURZ = ((decimal)(KZTAB) * 1134M);
+            VSPVOR = MathUtilsJN.roundOff((KZTAB * 3068M));
+            VSPMAX1 = (KZTAB * 1334M);
+            VSPMAX2 = (KZTAB * 667M);
+            VSPKURZ = (KZTAB * 1134M);
             // With KRV 1, only 20 percent of the wage counts, capped at VSPKURZ. Every other value
             // goes through UMVSP.
             if ((KRV == 1))

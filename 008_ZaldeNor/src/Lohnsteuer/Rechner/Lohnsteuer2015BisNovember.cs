@@ -19,7 +19,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 
 		private int af = 1;
 
-		private decimal f = new decimal(10,0,0,false,(byte)1);
+		private decimal f = new decimal(10,0,0,false,1);
 
 		private decimal ENTSCH;
 
@@ -109,121 +109,121 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 		private decimal VKVSONST;
 
 		//Unterprogramm-übergreifende Hilfsvariablen
-		private decimal zveEkSt = new decimal(0,0,0,false,(byte)0);
+		private decimal zveEkSt = new decimal(0,0,0,false,0);
 
-		private decimal zveGemeinsam = new decimal(0,0,0,false,(byte)0);
+		private decimal zveGemeinsam = new decimal(0,0,0,false,0);
 
-		private decimal ALTE = new decimal(0,0,0,false,(byte)0);
+		private decimal ALTE = new decimal(0,0,0,false,0);
 
-		private decimal ANP = new decimal(0,0,0,false,(byte)0);
+		private decimal ANP = new decimal(0,0,0,false,0);
 
-		private decimal ANTEIL1 = new decimal(0,0,0,false,(byte)0);
+		private decimal ANTEIL1 = new decimal(0,0,0,false,0);
 
-		private decimal BMG = new decimal(0,0,0,false,(byte)0);
+		private decimal BMG = new decimal(0,0,0,false,0);
 
-		private decimal BBGKVPV = new decimal(0,0,0,false,(byte)0);
+		private decimal BBGKVPV = new decimal(0,0,0,false,0);
 
-		private decimal BBGRV = new decimal(0,0,0,false,(byte)0);
+		private decimal BBGRV = new decimal(0,0,0,false,0);
 
-		private decimal DIFF = new decimal(0,0,0,false,(byte)0);
+		private decimal DIFF = new decimal(0,0,0,false,0);
 
-		private decimal EFA = new decimal(0,0,0,false,(byte)0);
+		private decimal EFA = new decimal(0,0,0,false,0);
 
-		private decimal FVB = new decimal(0,0,0,false,(byte)0);
+		private decimal FVB = new decimal(0,0,0,false,0);
 
-		private decimal FVBSO = new decimal(0,0,0,false,(byte)0);
+		private decimal FVBSO = new decimal(0,0,0,false,0);
 
-		private decimal FVBZ = new decimal(0,0,0,false,(byte)0);
+		private decimal FVBZ = new decimal(0,0,0,false,0);
 
-		private decimal FVBZSO = new decimal(0,0,0,false,(byte)0);
+		private decimal FVBZSO = new decimal(0,0,0,false,0);
 
-		private decimal HBALTE = new decimal(0,0,0,false,(byte)0);
+		private decimal HBALTE = new decimal(0,0,0,false,0);
 
-		private decimal HFVB = new decimal(0,0,0,false,(byte)0);
+		private decimal HFVB = new decimal(0,0,0,false,0);
 
-		private decimal HFVBZ = new decimal(0,0,0,false,(byte)0);
+		private decimal HFVBZ = new decimal(0,0,0,false,0);
 
-		private decimal HFVBZSO = new decimal(0,0,0,false,(byte)0);
+		private decimal HFVBZSO = new decimal(0,0,0,false,0);
 
 		private int J;
 
-		private decimal JBMG = new decimal(0,0,0,false,(byte)0);
+		private decimal JBMG = new decimal(0,0,0,false,0);
 
-		private decimal JLFREIB = new decimal(0,0,0,false,(byte)0);
+		private decimal JLFREIB = new decimal(0,0,0,false,0);
 
-		private decimal JLHINZU = new decimal(0,0,0,false,(byte)0);
+		private decimal JLHINZU = new decimal(0,0,0,false,0);
 
-		private decimal JW = new decimal(0,0,0,false,(byte)0);
+		private decimal JW = new decimal(0,0,0,false,0);
 
 		private int K;
 
 		private int KENNVMT;
 
-		private decimal KFB = new decimal(0,0,0,false,(byte)0);
+		private decimal KFB = new decimal(0,0,0,false,0);
 
-		private decimal KVSATZAG = new decimal(0,0,0,false,(byte)0);
+		private decimal KVSATZAG = new decimal(0,0,0,false,0);
 
-		private decimal KVSATZAN = new decimal(0,0,0,false,(byte)0);
+		private decimal KVSATZAN = new decimal(0,0,0,false,0);
 
 		private int KZTAB;
 
-		private decimal LSTJAHR = new decimal(0,0,0,false,(byte)0);
+		private decimal LSTJAHR = new decimal(0,0,0,false,0);
 
-		private decimal LST1 = new decimal(0,0,0,false,(byte)0);
+		private decimal LST1 = new decimal(0,0,0,false,0);
 
-		private decimal LST2 = new decimal(0,0,0,false,(byte)0);
+		private decimal LST2 = new decimal(0,0,0,false,0);
 
-		private decimal LST3 = new decimal(0,0,0,false,(byte)0);
+		private decimal LST3 = new decimal(0,0,0,false,0);
 
-		private decimal LSTOSO = new decimal(0,0,0,false,(byte)0);
+		private decimal LSTOSO = new decimal(0,0,0,false,0);
 
-		private decimal LSTSO = new decimal(0,0,0,false,(byte)0);
+		private decimal LSTSO = new decimal(0,0,0,false,0);
 
-		private decimal MIST = new decimal(0,0,0,false,(byte)0);
+		private decimal MIST = new decimal(0,0,0,false,0);
 
-		private decimal PVSATZAG = new decimal(0,0,0,false,(byte)0);
+		private decimal PVSATZAG = new decimal(0,0,0,false,0);
 
-		private decimal PVSATZAN = new decimal(0,0,0,false,(byte)0);
+		private decimal PVSATZAN = new decimal(0,0,0,false,0);
 
-		private decimal RVSATZAN = new decimal(0,0,0,false,(byte)0);
+		private decimal RVSATZAN = new decimal(0,0,0,false,0);
 
-		private decimal RW = new decimal(0,0,0,false,(byte)0);
+		private decimal RW = new decimal(0,0,0,false,0);
 
-		private decimal SAP = new decimal(0,0,0,false,(byte)0);
+		private decimal SAP = new decimal(0,0,0,false,0);
 
-		private decimal SOLZFREI = new decimal(0,0,0,false,(byte)0);
+		private decimal SOLZFREI = new decimal(0,0,0,false,0);
 
-		private decimal SOLZJ = new decimal(0,0,0,false,(byte)0);
+		private decimal SOLZJ = new decimal(0,0,0,false,0);
 
-		private decimal SOLZMIN = new decimal(0,0,0,false,(byte)0);
+		private decimal SOLZMIN = new decimal(0,0,0,false,0);
 
-		private decimal ST = new decimal(0,0,0,false,(byte)0);
+		private decimal ST = new decimal(0,0,0,false,0);
 
-		private decimal ST1 = new decimal(0,0,0,false,(byte)0);
+		private decimal ST1 = new decimal(0,0,0,false,0);
 
-		private decimal ST2 = new decimal(0,0,0,false,(byte)0);
+		private decimal ST2 = new decimal(0,0,0,false,0);
 
-		private decimal STOVMT = new decimal(0,0,0,false,(byte)0);
+		private decimal STOVMT = new decimal(0,0,0,false,0);
 
-		private decimal TBSVORV = new decimal(0,0,0,false,(byte)0);
+		private decimal TBSVORV = new decimal(0,0,0,false,0);
 
-		private decimal VBEZB = new decimal(0,0,0,false,(byte)0);
+		private decimal VBEZB = new decimal(0,0,0,false,0);
 
-		private decimal VBEZBSO = new decimal(0,0,0,false,(byte)0);
+		private decimal VBEZBSO = new decimal(0,0,0,false,0);
 
-		private decimal VHB = new decimal(0,0,0,false,(byte)0);
+		private decimal VHB = new decimal(0,0,0,false,0);
 
-		private decimal VSP = new decimal(0,0,0,false,(byte)0);
+		private decimal VSP = new decimal(0,0,0,false,0);
 
-		private decimal VSPN = new decimal(0,0,0,false,(byte)0);
+		private decimal VSPN = new decimal(0,0,0,false,0);
 
-		private decimal VSP1 = new decimal(0,0,0,false,(byte)0);
+		private decimal VSP1 = new decimal(0,0,0,false,0);
 
-		private decimal VSP2 = new decimal(0,0,0,false,(byte)0);
+		private decimal VSP2 = new decimal(0,0,0,false,0);
 
-		private decimal VSP3 = new decimal(0,0,0,false,(byte)0);
+		private decimal VSP3 = new decimal(0,0,0,false,0);
 
-		private decimal VSPKURZ = new decimal(0,0,0,false,(byte)0);
+		private decimal VSPKURZ = new decimal(0,0,0,false,0);
 
 		private readonly decimal VSPMAX1;
 
@@ -231,76 +231,76 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 
 		private readonly decimal VSPO;
 
-		private decimal VSPREST = new decimal(0,0,0,false,(byte)0);
+		private decimal VSPREST = new decimal(0,0,0,false,0);
 
-		private decimal VSPVOR = new decimal(0,0,0,false,(byte)0);
+		private decimal VSPVOR = new decimal(0,0,0,false,0);
 
-		private decimal X = new decimal(0,0,0,false,(byte)0);
+		private decimal X = new decimal(0,0,0,false,0);
 
-		private decimal Y = new decimal(0,0,0,false,(byte)0);
+		private decimal Y = new decimal(0,0,0,false,0);
 
-		private decimal ZRE4 = new decimal(0,0,0,false,(byte)0);
+		private decimal ZRE4 = new decimal(0,0,0,false,0);
 
-		private decimal ZRE4J = new decimal(0,0,0,false,(byte)0);
+		private decimal ZRE4J = new decimal(0,0,0,false,0);
 
-		private decimal ZRE4VP = new decimal(0,0,0,false,(byte)0);
+		private decimal ZRE4VP = new decimal(0,0,0,false,0);
 
-		private decimal ZTABFB = new decimal(0,0,0,false,(byte)0);
+		private decimal ZTABFB = new decimal(0,0,0,false,0);
 
-		private decimal ZVBEZ = new decimal(0,0,0,false,(byte)0);
+		private decimal ZVBEZ = new decimal(0,0,0,false,0);
 
-		private decimal ZVBEZJ = new decimal(0,0,0,false,(byte)0);
+		private decimal ZVBEZJ = new decimal(0,0,0,false,0);
 
-		private decimal ZVE = new decimal(0,0,0,false,(byte)0);
+		private decimal ZVE = new decimal(0,0,0,false,0);
 
-		private decimal ZX = new decimal(0,0,0,false,(byte)0);
+		private decimal ZX = new decimal(0,0,0,false,0);
 
-		private decimal ZZX = new decimal(0,0,0,false,(byte)0);
+		private decimal ZZX = new decimal(0,0,0,false,0);
 
-		private decimal HOCH = new decimal(0,0,0,false,(byte)0);
+		private decimal HOCH = new decimal(0,0,0,false,0);
 
-		private decimal VERGL = new decimal(0,0,0,false,(byte)0);
+		private decimal VERGL = new decimal(0,0,0,false,0);
 
-		private decimal VKV = new decimal(0,0,0,false,(byte)0);
+		private decimal VKV = new decimal(0,0,0,false,0);
 
 		private readonly decimal[] TAB1 = new decimal[] {
-		new decimal(0,0,0,false,(byte)1),
-		new decimal(4,0,0,false,(byte)1),
-		new decimal(384,0,0,false,(byte)3),
-		new decimal(368,0,0,false,(byte)3),
-		new decimal(352,0,0,false,(byte)3),
-		new decimal(336,0,0,false,(byte)3),
-		new decimal(32,0,0,false,(byte)2),
-		new decimal(304,0,0,false,(byte)3),
-		new decimal(288,0,0,false,(byte)3),
-		new decimal(272,0,0,false,(byte)3),
-		new decimal(256,0,0,false,(byte)3),
-		new decimal(24,0,0,false,(byte)2),
-		new decimal(224,0,0,false,(byte)3),
-		new decimal(208,0,0,false,(byte)3),
-		new decimal(192,0,0,false,(byte)3),
-		new decimal(176,0,0,false,(byte)3),
-		new decimal(16,0,0,false,(byte)2),
-		new decimal(152,0,0,false,(byte)3),
-		new decimal(144,0,0,false,(byte)3),
-		new decimal(136,0,0,false,(byte)3),
-		new decimal(128,0,0,false,(byte)3),
-		new decimal(12,0,0,false,(byte)2),
-		new decimal(112,0,0,false,(byte)3),
-		new decimal(104,0,0,false,(byte)3),
-		new decimal(96,0,0,false,(byte)3),
-		new decimal(88,0,0,false,(byte)3),
-		new decimal(8,0,0,false,(byte)2),
-		new decimal(72,0,0,false,(byte)3),
-		new decimal(64,0,0,false,(byte)3),
-		new decimal(56,0,0,false,(byte)3),
-		new decimal(48,0,0,false,(byte)3),
-		new decimal(4,0,0,false,(byte)2),
-		new decimal(32,0,0,false,(byte)3),
-		new decimal(24,0,0,false,(byte)3),
-		new decimal(16,0,0,false,(byte)3),
-		new decimal(8,0,0,false,(byte)3),
-		new decimal(0,0,0,false,(byte)1)
+		new decimal(0,0,0,false,1),
+		new decimal(4,0,0,false,1),
+		new decimal(384,0,0,false,3),
+		new decimal(368,0,0,false,3),
+		new decimal(352,0,0,false,3),
+		new decimal(336,0,0,false,3),
+		new decimal(32,0,0,false,2),
+		new decimal(304,0,0,false,3),
+		new decimal(288,0,0,false,3),
+		new decimal(272,0,0,false,3),
+		new decimal(256,0,0,false,3),
+		new decimal(24,0,0,false,2),
+		new decimal(224,0,0,false,3),
+		new decimal(208,0,0,false,3),
+		new decimal(192,0,0,false,3),
+		new decimal(176,0,0,false,3),
+		new decimal(16,0,0,false,2),
+		new decimal(152,0,0,false,3),
+		new decimal(144,0,0,false,3),
+		new decimal(136,0,0,false,3),
+		new decimal(128,0,0,false,3),
+		new decimal(12,0,0,false,2),
+		new decimal(112,0,0,false,3),
+		new decimal(104,0,0,false,3),
+		new decimal(96,0,0,false,3),
+		new decimal(88,0,0,false,3),
+		new decimal(8,0,0,false,2),
+		new decimal(72,0,0,false,3),
+		new decimal(64,0,0,false,3),
+		new decimal(56,0,0,false,3),
+		new decimal(48,0,0,false,3),
+		new decimal(4,0,0,false,2),
+		new decimal(32,0,0,false,3),
+		new decimal(24,0,0,false,3),
+		new decimal(16,0,0,false,3),
+		new decimal(8,0,0,false,3),
+		new decimal(0,0,0,false,1)
 	};
 
 		private readonly decimal[] TAB2 = new decimal[] {
@@ -384,43 +384,43 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 	};
 
 		private readonly decimal[] TAB4 = new decimal[] {
-		new decimal(0,0,0,false,(byte)1),
-		new decimal(4,0,0,false,(byte)1),
-		new decimal(384,0,0,false,(byte)3),
-		new decimal(368,0,0,false,(byte)3),
-		new decimal(352,0,0,false,(byte)3),
-		new decimal(336,0,0,false,(byte)3),
-		new decimal(32,0,0,false,(byte)2),
-		new decimal(304,0,0,false,(byte)3),
-		new decimal(288,0,0,false,(byte)3),
-		new decimal(272,0,0,false,(byte)3),
-		new decimal(256,0,0,false,(byte)3),
-		new decimal(24,0,0,false,(byte)2),
-		new decimal(224,0,0,false,(byte)3),
-		new decimal(208,0,0,false,(byte)3),
-		new decimal(192,0,0,false,(byte)3),
-		new decimal(176,0,0,false,(byte)3),
-		new decimal(16,0,0,false,(byte)2),
-		new decimal(152,0,0,false,(byte)3),
-		new decimal(144,0,0,false,(byte)3),
-		new decimal(136,0,0,false,(byte)3),
-		new decimal(128,0,0,false,(byte)3),
-		new decimal(12,0,0,false,(byte)2),
-		new decimal(112,0,0,false,(byte)3),
-		new decimal(104,0,0,false,(byte)3),
-		new decimal(96,0,0,false,(byte)3),
-		new decimal(88,0,0,false,(byte)3),
-		new decimal(8,0,0,false,(byte)2),
-		new decimal(72,0,0,false,(byte)3),
-		new decimal(64,0,0,false,(byte)3),
-		new decimal(56,0,0,false,(byte)3),
-		new decimal(48,0,0,false,(byte)3),
-		new decimal(4,0,0,false,(byte)2),
-		new decimal(32,0,0,false,(byte)3),
-		new decimal(24,0,0,false,(byte)3),
-		new decimal(16,0,0,false,(byte)3),
-		new decimal(8,0,0,false,(byte)3),
-		new decimal(0,0,0,false,(byte)1)
+		new decimal(0,0,0,false,1),
+		new decimal(4,0,0,false,1),
+		new decimal(384,0,0,false,3),
+		new decimal(368,0,0,false,3),
+		new decimal(352,0,0,false,3),
+		new decimal(336,0,0,false,3),
+		new decimal(32,0,0,false,2),
+		new decimal(304,0,0,false,3),
+		new decimal(288,0,0,false,3),
+		new decimal(272,0,0,false,3),
+		new decimal(256,0,0,false,3),
+		new decimal(24,0,0,false,2),
+		new decimal(224,0,0,false,3),
+		new decimal(208,0,0,false,3),
+		new decimal(192,0,0,false,3),
+		new decimal(176,0,0,false,3),
+		new decimal(16,0,0,false,2),
+		new decimal(152,0,0,false,3),
+		new decimal(144,0,0,false,3),
+		new decimal(136,0,0,false,3),
+		new decimal(128,0,0,false,3),
+		new decimal(12,0,0,false,2),
+		new decimal(112,0,0,false,3),
+		new decimal(104,0,0,false,3),
+		new decimal(96,0,0,false,3),
+		new decimal(88,0,0,false,3),
+		new decimal(8,0,0,false,2),
+		new decimal(72,0,0,false,3),
+		new decimal(64,0,0,false,3),
+		new decimal(56,0,0,false,3),
+		new decimal(48,0,0,false,3),
+		new decimal(4,0,0,false,2),
+		new decimal(32,0,0,false,3),
+		new decimal(24,0,0,false,3),
+		new decimal(16,0,0,false,3),
+		new decimal(8,0,0,false,3),
+		new decimal(0,0,0,false,1)
 	};
 
 		private readonly decimal[] TAB5 = new decimal[] {
@@ -513,7 +513,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			MRE4JL();
 			// VBEZBSO and KENNVMT are reset here because MSONST and MVMT change them later. The
 			// main run must see them as 0.
-			VBEZBSO = new decimal(0,0,0,false,(byte)0);
+			VBEZBSO = new decimal(0,0,0,false,0);
 			KENNVMT = 0;
 			MRE4();
 			MRE4ABZ();
@@ -563,25 +563,25 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 				{
 					BBGRV = new decimal(62400);
 				}
-				RVSATZAN = new decimal(935,0,0,false,(byte)4);
-				TBSVORV = new decimal(60,0,0,false,(byte)2);
+				RVSATZAN = new decimal(935,0,0,false,4);
+				TBSVORV = new decimal(60,0,0,false,2);
 			}
 			BBGKVPV = new decimal(49500);
-			KVSATZAN = KVZ / ZAHL100 + new decimal(7,0,0,false,(byte)2);
-			KVSATZAG = new decimal(7,0,0,false,(byte)2);
+			KVSATZAN = KVZ / ZAHL100 + new decimal(7,0,0,false,2);
+			KVSATZAG = new decimal(7,0,0,false,2);
 			if (PVS == 1)
 			{
-				PVSATZAN = new decimal(1675,0,0,false,(byte)5);
-				PVSATZAG = new decimal(675,0,0,false,(byte)5);
+				PVSATZAN = new decimal(1675,0,0,false,5);
+				PVSATZAG = new decimal(675,0,0,false,5);
 			}
 			else
 			{
-				PVSATZAN = new decimal(1175,0,0,false,(byte)5);
-				PVSATZAG = new decimal(1175,0,0,false,(byte)5);
+				PVSATZAN = new decimal(1175,0,0,false,5);
+				PVSATZAG = new decimal(1175,0,0,false,5);
 			}
 			if (PVZ == 1)
 			{
-				PVSATZAN = PVSATZAN + new decimal(25,0,0,false,(byte)4);
+				PVSATZAN = PVSATZAN + new decimal(25,0,0,false,4);
 			}
 		}
 
@@ -623,7 +623,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 
 			if (af == 0)
 			{
-				f = new decimal(1,0,0,false,(byte)0);
+				f = new decimal(1,0,0,false,0);
 			}
 		}
 
@@ -632,10 +632,10 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			//S960
 			if (ZVBEZJ.CompareTo(ZAHL0) == 0)
 			{
-				FVBZ = new decimal(0,0,0,false,(byte)0);
-				FVB = new decimal(0,0,0,false,(byte)0);
-				FVBZSO = new decimal(0,0,0,false,(byte)0);
-				FVBSO = new decimal(0,0,0,false,(byte)0);
+				FVBZ = new decimal(0,0,0,false,0);
+				FVB = new decimal(0,0,0,false,0);
+				FVBZSO = new decimal(0,0,0,false,0);
+				FVBSO = new decimal(0,0,0,false,0);
 			}
 			else
 			{
@@ -707,7 +707,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			//S1100
 			if (ALTER1 == 0)
 			{
-				ALTE = new decimal(0,0,0,false,(byte)0);
+				ALTE = new decimal(0,0,0,false,0);
 			}
 			else
 			{
@@ -744,7 +744,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			ZRE4 = MathUtilsJN.roundOff(ZRE4J - FVB - ALTE - JLFREIB + JLHINZU);
 			if (ZRE4.CompareTo(ZAHL0) < 0)
 			{
-				ZRE4 = new decimal(0,0,0,false,(byte)0);
+				ZRE4 = new decimal(0,0,0,false,0);
 			}
 			ZRE4VP = ZRE4J;
 			if (KENNVMT == 2)
@@ -755,14 +755,14 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			ZVBEZ = MathUtilsJN.roundOff(ZVBEZJ - FVB);
 			if (ZVBEZ.CompareTo(ZAHL0) < 0)
 			{
-				ZVBEZ = new decimal(0,0,0,false,(byte)0);
+				ZVBEZ = new decimal(0,0,0,false,0);
 			}
 		}
 
 		private void MZTABFB()
 		{
 			//S3000
-			ANP = new decimal(0,0,0,false,(byte)0);
+			ANP = new decimal(0,0,0,false,0);
 			if (ZVBEZ.CompareTo(ZAHL0) >= 0)
 			{
 				if (ZVBEZ.CompareTo(FVBZ) < 0)
@@ -788,8 +788,8 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			}
 			else
 			{
-				FVBZ = new decimal(0,0,0,false,(byte)0);
-				FVBZSO = new decimal(0,0,0,false,(byte)0);
+				FVBZ = new decimal(0,0,0,false,0);
+				FVBZSO = new decimal(0,0,0,false,0);
 			}
 			// The employee lump sum of up to 1000 applies only to non-pension pay and is added on
 			// top of the pension lump sum of up to 102.
@@ -841,11 +841,11 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 							if (STKL == 5)
 							{
 								SAP = new decimal(36);
-								KFB = new decimal(0,0,0,false,(byte)0);
+								KFB = new decimal(0,0,0,false,0);
 							}
 							else
 							{
-								KFB = new decimal(0,0,0,false,(byte)0);
+								KFB = new decimal(0,0,0,false,0);
 							}
 						}
 					}
@@ -919,7 +919,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			}
 			else
 			{
-				VKV = new decimal(0,0,0,false,(byte)0);
+				VKV = new decimal(0,0,0,false,0);
 			}
 		}
 
@@ -935,8 +935,8 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			//S3250
 			if (ZVE.CompareTo(ZAHL1) < 0)
 			{
-				ZVE = new decimal(0,0,0,false,(byte)0);
-				X = new decimal(0,0,0,false,(byte)0);
+				ZVE = new decimal(0,0,0,false,0);
+				X = new decimal(0,0,0,false,0);
 			}
 			else
 			{
@@ -956,7 +956,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			//S3310
 			if (KRV > 1)
 			{
-				VSP1 = new decimal(0,0,0,false,(byte)0);
+				VSP1 = new decimal(0,0,0,false,0);
 			}
 			else
 			{
@@ -969,7 +969,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 				VSP1 = MathUtilsJN.roundOff(TBSVORV * ZRE4VP);
 				VSP1 = MathUtilsJN.roundOff(VSP1 * RVSATZAN);
 			}
-			VSP2 = MathUtilsJN.roundOff(ZRE4VP * new decimal(12,0,0,false,(byte)2));
+			VSP2 = MathUtilsJN.roundOff(ZRE4VP * new decimal(12,0,0,false,2));
 			if (STKL == 3)
 			{
 				VHB = new decimal(3000);
@@ -1002,13 +1002,13 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			{
 				if (STKL == 6)
 				{
-					VSP3 = new decimal(0,0,0,false,(byte)0);
+					VSP3 = new decimal(0,0,0,false,0);
 				}
 				else
 				{
 					// PKPV is a monthly amount in cents, so multiplying by 12 and dividing by 100
 					// gives annual euros. With PKV 2 the employer share is subtracted.
-					VSP3 = PKPV * new decimal(12,0,0,false,(byte)0) / ZAHL100;
+					VSP3 = PKPV * new decimal(12,0,0,false,0) / ZAHL100;
 					if (PKV == 2)
 					{
 						VSP3 = MathUtilsJN.roundOff(VSP3 - ZRE4VP * (KVSATZAG + PVSATZAG));
@@ -1028,10 +1028,10 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 		/// </summary>
 		private void UMVSP()
 		{
-			VSPVOR = MathUtilsJN.roundOff(VSPVOR - ZRE4VP * new decimal(16,0,0,false,(byte)2));
+			VSPVOR = MathUtilsJN.roundOff(VSPVOR - ZRE4VP * new decimal(16,0,0,false,2));
 			if (VSPVOR.CompareTo(ZAHL0) < 0)
 			{
-				VSPVOR = new decimal(0,0,0,false,(byte)0);
+				VSPVOR = new decimal(0,0,0,false,0);
 			}
 			if (VSPO.CompareTo(VSPVOR) > 0)
 			{
@@ -1074,12 +1074,12 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 					// Above 200584 the tax is built cumulatively: a fixed 73140.06 for the band
 					// from 26441 to 200584, then 45 percent of the part above 200584, added to the
 					// UP5_6 result at 26441.
-					ST = System.Math.Floor(ST + new decimal(7314006,0,0,false,(byte)2));
-					ST = System.Math.Floor(ST + (ZZX - new decimal(200584)) * new decimal(45,0,0,false,(byte)2));
+					ST = System.Math.Floor(ST + new decimal(7314006,0,0,false,2));
+					ST = System.Math.Floor(ST + (ZZX - new decimal(200584)) * new decimal(45,0,0,false,2));
 				}
 				else
 				{
-					ST = System.Math.Floor(ST + (ZZX - new decimal(26441)) * new decimal(42,0,0,false,(byte)2));
+					ST = System.Math.Floor(ST + (ZZX - new decimal(26441)) * new decimal(42,0,0,false,2));
 				}
 			}
 			else
@@ -1094,7 +1094,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 					VERGL = ST;
 					ZX = new decimal(9763);
 					UP5_6();
-					HOCH = System.Math.Floor(ST + (ZZX - new decimal(9763)) * new decimal(42,0,0,false,(byte)2));
+					HOCH = System.Math.Floor(ST + (ZZX - new decimal(9763)) * new decimal(42,0,0,false,2));
 					if (HOCH.CompareTo(VERGL) < 0)
 					{
 						ST = HOCH;
@@ -1110,17 +1110,17 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 		private void UP5_6()
 		{
 			//S3480
-			X = MathUtilsJN.roundOff(ZX * new decimal(125,0,0,false,(byte)2));
+			X = MathUtilsJN.roundOff(ZX * new decimal(125,0,0,false,2));
 			UPTAB14();
 			ST1 = ST;
-			X = MathUtilsJN.roundOff(ZX * new decimal(75,0,0,false,(byte)2));
+			X = MathUtilsJN.roundOff(ZX * new decimal(75,0,0,false,2));
 			UPTAB14();
 			ST2 = ST;
 			// The class 5/6 tax is twice the difference between the tariff at 1.25 and at 0.75 of
 			// ZX. It never falls below MIST, which is ZX times 0.14, so the larger of the two
 			// always wins.
-			DIFF = (ST1 - ST2) * new decimal(2,0,0,false,(byte)0);
-			MIST = System.Math.Floor(ZX * new decimal(14,0,0,false,(byte)2));
+			DIFF = (ST1 - ST2) * new decimal(2,0,0,false,0);
+			MIST = System.Math.Floor(ZX * new decimal(14,0,0,false,2));
 			if (MIST.CompareTo(DIFF) > 0)
 			{
 				ST = MIST;
@@ -1134,13 +1134,13 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 		private void MSOLZ()
 		{
 			//S4110
-			SOLZFREI = (int)(new decimal(972,0,0,false,(byte)0) * KZTAB);
+			SOLZFREI = (int)(new decimal(972,0,0,false,0) * KZTAB);
 			if (JBMG.CompareTo(SOLZFREI) > 0)
 			{
-				SOLZJ = MathUtilsJN.roundOff(JBMG * new decimal(55,0,0,false,(byte)1) / ZAHL100);
+				SOLZJ = MathUtilsJN.roundOff(JBMG * new decimal(55,0,0,false,1) / ZAHL100);
 				// The surcharge is the smaller of 5.5 percent of JBMG and 20 percent of the amount
 				// above the exemption limit, which smooths the step at the threshold.
-				SOLZMIN = MathUtilsJN.roundOff((JBMG - SOLZFREI) * new decimal(20,0,0,false,(byte)0) / ZAHL100);
+				SOLZMIN = MathUtilsJN.roundOff((JBMG - SOLZFREI) * new decimal(20,0,0,false,0) / ZAHL100);
 				if (SOLZMIN.CompareTo(SOLZJ) < 0)
 				{
 					SOLZJ = SOLZMIN;
@@ -1151,7 +1151,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			}
 			else
 			{
-				SOLZLZZ = new decimal(0,0,0,false,(byte)0);
+				SOLZLZZ = new decimal(0,0,0,false,0);
 			}
 			if (R > 0)
 			{
@@ -1163,7 +1163,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			}
 			else
 			{
-				BK = new decimal(0,0,0,false,(byte)0);
+				BK = new decimal(0,0,0,false,0);
 			}
 		}
 
@@ -1212,11 +1212,11 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			// once. LSTSO then stays 0, which makes MVMT compute its own baseline through MOSONST.
 			if (SONSTB.CompareTo(ZAHL0) == 0)
 			{
-				VKVSONST = new decimal(0,0,0,false,(byte)0);
-				LSTSO = new decimal(0,0,0,false,(byte)0);
-				STS = new decimal(0,0,0,false,(byte)0);
-				SOLZS = new decimal(0,0,0,false,(byte)0);
-				BKS = new decimal(0,0,0,false,(byte)0);
+				VKVSONST = new decimal(0,0,0,false,0);
+				LSTSO = new decimal(0,0,0,false,0);
+				STS = new decimal(0,0,0,false,0);
+				SOLZS = new decimal(0,0,0,false,0);
+				BKS = new decimal(0,0,0,false,0);
 				return;
 			}
 			MOSONST();
@@ -1238,18 +1238,18 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			STS = System.Math.Floor((LSTSO - LSTOSO) * f / ZAHL100) * ZAHL100;
 			if (STS.CompareTo(ZAHL0) < 0)
 			{
-				STS = new decimal(0,0,0,false,(byte)0);
+				STS = new decimal(0,0,0,false,0);
 			}
 			// The surcharge on one-off payments is a flat 5.5 percent with no exemption limit,
 			// unlike MSOLZ.
-			SOLZS = System.Math.Floor(STS * new decimal(55,0,0,false,(byte)1) / ZAHL100);
+			SOLZS = System.Math.Floor(STS * new decimal(55,0,0,false,1) / ZAHL100);
 			if (R > 0)
 			{
 				BKS = STS;
 			}
 			else
 			{
-				BKS = new decimal(0,0,0,false,(byte)0);
+				BKS = new decimal(0,0,0,false,0);
 			}
 		}
 
@@ -1258,7 +1258,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			//S4170
 			if (VKAPA.CompareTo(ZAHL0) < 0)
 			{
-				VKAPA = new decimal(0,0,0,false,(byte)0);
+				VKAPA = new decimal(0,0,0,false,0);
 			}
 			if ((VMT + VKAPA).CompareTo(ZAHL0) > 0)
 			{
@@ -1298,27 +1298,27 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 				}
 				if (STV.CompareTo(ZAHL0) < 0)
 				{
-					STV = new decimal(0,0,0,false,(byte)0);
+					STV = new decimal(0,0,0,false,0);
 				}
 				else
 				{
 					STV = System.Math.Floor(STV * f / ZAHL100) * ZAHL100;
 				}
-				SOLZV = System.Math.Floor(STV * new decimal(55,0,0,false,(byte)1) / ZAHL100);
+				SOLZV = System.Math.Floor(STV * new decimal(55,0,0,false,1) / ZAHL100);
 				if (R > 0)
 				{
 					BKV = STV;
 				}
 				else
 				{
-					BKV = new decimal(0,0,0,false,(byte)0);
+					BKV = new decimal(0,0,0,false,0);
 				}
 			}
 			else
 			{
-				STV = new decimal(0,0,0,false,(byte)0);
-				SOLZV = new decimal(0,0,0,false,(byte)0);
-				BKV = new decimal(0,0,0,false,(byte)0);
+				STV = new decimal(0,0,0,false,0);
+				SOLZV = new decimal(0,0,0,false,0);
+				BKV = new decimal(0,0,0,false,0);
 			}
 		}
 
@@ -1357,7 +1357,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			//S4830
 			if (X.CompareTo(new decimal(8355)) < 0)
 			{
-				ST = new decimal(0,0,0,false,(byte)0);
+				ST = new decimal(0,0,0,false,0);
 			}
 			else
 			{
@@ -1366,7 +1366,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 					// Y is rounded to 6 places before it enters the polynomial, so the result
 					// depends on that rounding and changing the precision shifts amounts by cents.
 					Y = MathUtilsJN.roundOff((X - new decimal(8354)) / new decimal(10000), 6);
-					RW = Y * new decimal(97458,0,0,false,(byte)2);
+					RW = Y * new decimal(97458,0,0,false,2);
 					RW = RW + new decimal(1400);
 					ST = System.Math.Floor(RW * Y);
 				}
@@ -1375,7 +1375,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 					if (X.CompareTo(new decimal(52882)) < 0)
 					{
 						Y = MathUtilsJN.roundOff((X - new decimal(13469)) / new decimal(10000), 6);
-						RW = Y * new decimal(22874,0,0,false,(byte)2);
+						RW = Y * new decimal(22874,0,0,false,2);
 						RW = RW + new decimal(2397);
 						RW = RW * Y;
 						ST = System.Math.Floor(RW + new decimal(971));
@@ -1384,11 +1384,11 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 					{
 						if (X.CompareTo(new decimal(250731)) < 0)
 						{
-							ST = System.Math.Floor(X * new decimal(42,0,0,false,(byte)2) - new decimal(8239));
+							ST = System.Math.Floor(X * new decimal(42,0,0,false,2) - new decimal(8239));
 						}
 						else
 						{
-							ST = System.Math.Floor(X * new decimal(45,0,0,false,(byte)2) - new decimal(15761));
+							ST = System.Math.Floor(X * new decimal(45,0,0,false,2) - new decimal(15761));
 						}
 					}
 				}

@@ -72,7 +72,7 @@ namespace ZaldeNor.Sozialversicherung.SV2016
             // of the real gross, and the employee pays the remainder.
             decimal gleitzonenEntgelt = SV_Tools.getGleitzonenEntgelt(input, kernparameter);
             decimal beitrag = MathUtilsJN.roundDefault(gleitzonenEntgelt * getHalberBeitragsatz(beitragsatz));
-            decimal beitragAGUndAN = beitrag * (decimal)2;
+            decimal beitragAGUndAN = beitrag * 2;
             output.setBeitragGesamt(beitragAGUndAN);
             decimal beitragAG = MathUtilsJN.roundDefault(input.getSVBrutto() * getHalberBeitragsatz(beitragsatz));
             output.setBeitragAG(beitragAG);
@@ -153,7 +153,7 @@ namespace ZaldeNor.Sozialversicherung.SV2016
 
         private decimal getHalberBeitragsatz(decimal beitragsatz)
         {
-            return beitragsatz / (decimal)2;
+            return beitragsatz / 2;
         }
     }
 }

@@ -334,7 +334,7 @@ namespace ZaldeNor.Steuer.ST2017
             }
             else if (zvx >= 8821 && zvx <= 13769)
             {
-                est = (decimal)(1007.27m * x + 1400) * x;
+                est = (1007.27m * x + 1400) * x;
                 // The marginal rate is the derivative of the zone polynomial with respect to zvx,
                 // i.e. 14% rising linearly.
                 grenzsteuersatzEst = 2 * (1007.27m / 100000000) * (zvx - 8820) + (decimal)(14.00 / 100);

@@ -310,7 +310,7 @@ namespace ZaldeNor.Steuer.ST2018
             }
             else if (zvx > gfb && zvx <= 13996)
             {
-                est = (decimal)(997.8m * x + 1400) * x;
+                est = (997.8m * x + 1400) * x;
                 grenzsteuersatzEst = 2 * (997.8m / 100000000) * (zvx - gfb) + (decimal)(14.00 / 100);
             }
             else if (zvx >= 13997 && zvx <= 54949)

@@ -308,12 +308,12 @@ namespace ZaldeNor.Steuer.Input.Kernparameter
 
             if (jahr >= 2006 && jahr <= 2020)
             {
-                return (decimal)0.50 + (decimal)0.02 * (decimal)(jahr - 2005);
+                return (decimal)0.50 + (decimal)0.02 * (jahr - 2005);
             }
 
             if (jahr >= 2021 && jahr <= 2039)
             {
-                return (decimal)0.80 + (decimal)0.01 * (decimal)(jahr - 2020);
+                return (decimal)0.80 + (decimal)0.01 * (jahr - 2020);
             }
 
             return new decimal(1);
@@ -334,12 +334,12 @@ namespace ZaldeNor.Steuer.Input.Kernparameter
 
             if (jahr >= 2006 && jahr <= 2020)
             {
-                return (decimal)0.4 - (decimal)0.016 * (decimal)(jahr - 2005);
+                return (decimal)0.4 - (decimal)0.016 * (jahr - 2005);
             }
 
             if (jahr >= 2021 && jahr <= 2039)
             {
-                return (decimal)0.16 - (decimal)0.008 * (decimal)(jahr - 2020);
+                return (decimal)0.16 - (decimal)0.008 * (jahr - 2020);
             }
 
             return new decimal(0);
@@ -404,12 +404,12 @@ namespace ZaldeNor.Steuer.Input.Kernparameter
 
             if (jahr >= 2006 && jahr <= 2020)
             {
-                return (decimal)0.4 - (decimal)0.016 * (decimal)(jahr - 2005);
+                return (decimal)0.4 - (decimal)0.016 * (jahr - 2005);
             }
 
             if (jahr >= 2021 && jahr <= 2039)
             {
-                return (decimal)0.16 - (decimal)0.008 * (decimal)(jahr - 2020);
+                return (decimal)0.16 - (decimal)0.008 * (jahr - 2020);
             }
 
             return new decimal(0);
