@@ -524,10 +524,10 @@ namespace ZaldeNor.Sozialversicherung.SV2016
 
             //VBEZ, LAK-Renten
             decimal summeVBEZ = input.getVBEZ() + input.getLAK();
-            decimal gbe = summeVBEZ + input.getArbeitseinkommen();
+            decimal summeBeitragsrelevanterEinnahmen = summeVBEZ + input.getArbeitseinkommen();
 
             // Threshold is one twentieth of the reference value, e.g. 2905 / 20 = 145.25.
-            if (gbe > kernparameter.getBezugsgroesse_GKVPV_West()
+            if (summeBeitragsrelevanterEinnahmen > kernparameter.getBezugsgroesse_GKVPV_West()
                     / new decimal(20))
             {
                // [4.1] VBEZ, LAK einbeziehen (Stufe 1)

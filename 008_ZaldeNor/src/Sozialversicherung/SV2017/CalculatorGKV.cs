@@ -143,9 +143,9 @@ namespace ZaldeNor.Sozialversicherung.SV2017
                     // Above the ceiling, the contribution on the pension part is the ceiling at
                     // the general rate plus the additional rate, each rounded on its own. The same
                     // value is also written as the pension-insurer subsidy.
-                    decimal beitrag_type1_apt2 = MathUtilsJN.roundDefault(input.getBBGGKV() * kernparameter.getBeitragssatzGKV()) + MathUtilsJN.roundDefault(input.getBBGGKV() * input.getZusatzBeitrag());
-                    beitraegeRente.setBeitragRente(beitrag_type1_apt2);
-                    output.setZuschussRV(beitrag_type1_apt2);
+                    decimal beitragRente = MathUtilsJN.roundDefault(input.getBBGGKV() * kernparameter.getBeitragssatzGKV()) + MathUtilsJN.roundDefault(input.getBBGGKV() * input.getZusatzBeitrag());
+                    beitraegeRente.setBeitragRente(beitragRente);
+                    output.setZuschussRV(beitragRente);
                     // Foreign pensions pay half of the general rate plus the additional rate.
                     // Example: (14.6 % + 1.1 %) / 2 = 7.85 %.
                     decimal beitragssatz = (kernparameter.getBeitragssatzGKV() + input.getZusatzBeitrag()) / 2;
@@ -158,20 +158,20 @@ namespace ZaldeNor.Sozialversicherung.SV2017
                     {
                         beitraegeRente.setBeitragRenteAusland(MathUtilsJN.roundDefault(input.getRenteAusland() * beitragssatz));
 
-                        decimal diff_type2_apt2 = input.getRenteAusland() + input.getBBGGKV();
-                        if (input.getSVBrutto() > diff_type2_apt2)
+                        decimal restBBG = input.getRenteAusland() + input.getBBGGKV();
+                        if (input.getSVBrutto() > restBBG)
                         {
-                            internalOutput.setBeitragAN(MathUtilsJN.roundDefault(diff_type2_apt2 * kernparameter.getBeitragssatzGKV()));
-                            internalOutput.setBeitragAN(internalOutput.getBeitragAN() + MathUtilsJN.roundDefault(diff_type2_apt2 * input.getZusatzBeitrag()));
+                            internalOutput.setBeitragAN(MathUtilsJN.roundDefault(restBBG * kernparameter.getBeitragssatzGKV()));
+                            internalOutput.setBeitragAN(internalOutput.getBeitragAN() + MathUtilsJN.roundDefault(restBBG * input.getZusatzBeitrag()));
                         }
                         else
                         {
                             internalOutput.setBeitragAN(MathUtilsJN.roundDefault(input.getSVBrutto() * kernparameter.getBeitragssatzGKV()));
                             internalOutput.setBeitragAN(internalOutput.getBeitragAN() + MathUtilsJN.roundDefault(input.getSVBrutto() * input.getZusatzBeitrag()));
 
-                            diff_type2_apt2 -= input.getSVBrutto();
+                            restBBG -= input.getSVBrutto();
                             decimal summeVBEZ = input.getLAK() + input.getVBEZ();
-                            beitraegeVBEZ = berechneBeitraegeVBEZ(summeVBEZ, diff_type2_apt2);
+                            beitraegeVBEZ = berechneBeitraegeVBEZ(summeVBEZ, restBBG);
                         }
                     }
 
@@ -194,31 +194,31 @@ namespace ZaldeNor.Sozialversicherung.SV2017
                 {
                     // The room left under the ceiling after pensions is used up first by VBEZ/LAK,
                     // then by self-employment income, then by other income.
-                    decimal a_peappt2 = input.getBBGGKV() - summeRente;
-                    decimal beitragsrelevant_VBEZ_apt2 = input.getLAK() + input.getVBEZ();
-                    beitraegeVBEZ = berechneBeitraegeVBEZ(beitragsrelevant_VBEZ_apt2, a_peappt2);
+                    decimal restBBG = input.getBBGGKV() - summeRente;
+                    decimal summeVBEZ = input.getLAK() + input.getVBEZ();
+                    beitraegeVBEZ = berechneBeitraegeVBEZ(summeVBEZ, restBBG);
                     // Later income types are charged only if VBEZ/LAK fit fully under the
                     // remaining room.
-                    if (beitragsrelevant_VBEZ_apt2 <= a_peappt2)
+                    if (summeVBEZ <= restBBG)
                     {
-                        a_peappt2 -= beitragsrelevant_VBEZ_apt2;
-                        if (input.getArbeitseinkommen() > a_peappt2)
+                        restBBG -= summeVBEZ;
+                        if (input.getArbeitseinkommen() > restBBG)
                         {
-                            beitragArbeitseinkommen = MathUtilsJN.roundDefault(a_peappt2 * kernparameter.getBeitragssatzGKV());
-                            beitragArbeitseinkommen += MathUtilsJN.roundDefault(a_peappt2 * input.getZusatzBeitrag());
+                            beitragArbeitseinkommen = MathUtilsJN.roundDefault(restBBG * kernparameter.getBeitragssatzGKV());
+                            beitragArbeitseinkommen += MathUtilsJN.roundDefault(restBBG * input.getZusatzBeitrag());
                         }
                         else
                         {
                             beitragArbeitseinkommen = MathUtilsJN.roundDefault(input.getArbeitseinkommen() * kernparameter.getBeitragssatzGKV());
                             beitragArbeitseinkommen += MathUtilsJN.roundDefault(input.getArbeitseinkommen() * input.getZusatzBeitrag());
-                            a_peappt2 -= input.getArbeitseinkommen();
+                            restBBG -= input.getArbeitseinkommen();
 
-                            if (input.getSonstige() > a_peappt2)
+                            if (input.getSonstige() > restBBG)
                             {
                                 // Other income uses the reduced rate, while self-employment income
                                 // above uses the general rate.
-                                beitragSonstige = MathUtilsJN.roundDefault(a_peappt2 * kernparameter.getBeitragssatzGKVErmaessigt());
-                                beitragSonstige += MathUtilsJN.roundDefault(a_peappt2 * input.getZusatzBeitrag());
+                                beitragSonstige = MathUtilsJN.roundDefault(restBBG * kernparameter.getBeitragssatzGKVErmaessigt());
+                                beitragSonstige += MathUtilsJN.roundDefault(restBBG * input.getZusatzBeitrag());
                             }
                             else
                             {
@@ -425,8 +425,8 @@ namespace ZaldeNor.Sozialversicherung.SV2017
             InternalOutput beitrag_Arbeitsentgelt = new InternalOutput();
             InternalOutput beitraegeVBEZ = new InternalOutput();
             decimal beitrag_Arbeitseinkommen = 0;
-            decimal peap,
-                artificial_beitragsrelevant_VBEZ;
+            decimal restBBG,
+                summeVBEZ;
             decimal summeRente = input.getRente() + input.getRenteAusland();
             // The pension contribution is worked out before the ceiling check. Above the ceiling,
             // the shared routine caps it at the ceiling itself.
@@ -445,22 +445,22 @@ namespace ZaldeNor.Sozialversicherung.SV2017
 
                 // The room left under the ceiling after SV gross and pensions. Example: 4350 −
                 // 1000 − 2000 = 1350.
-                peap = input.getBBGGKV() - input.getSVBrutto() - summeRente;
+                restBBG = input.getBBGGKV() - input.getSVBrutto() - summeRente;
 
-                artificial_beitragsrelevant_VBEZ = input.getVBEZ() + input.getLAK();
-                decimal summeBeitragsrelevanterEinnahmen = artificial_beitragsrelevant_VBEZ + input.getArbeitseinkommen();
+                summeVBEZ = input.getVBEZ() + input.getLAK();
+                decimal summeBeitragsrelevanterEinnahmen = summeVBEZ + input.getArbeitseinkommen();
                 // VBEZ/LAK and self-employment income are charged only when together they exceed
                 // one twentieth of the western reference amount. Example: 2975 / 20 = 148.75.
                 if (summeBeitragsrelevanterEinnahmen > kernparameter.getBezugsgroesse_GKVPV_West() / 20)
                 {
-                    beitraegeVBEZ = berechneBeitraegeVBEZ(artificial_beitragsrelevant_VBEZ, Math.Max(0m, peap));
+                    beitraegeVBEZ = berechneBeitraegeVBEZ(summeVBEZ, Math.Max(0m, restBBG));
 
                     // Self-employment income is considered only if VBEZ/LAK fit fully into the
                     // remaining room.
-                    if (artificial_beitragsrelevant_VBEZ <= peap)
+                    if (summeVBEZ <= restBBG)
                     {
                         //Teil 3
-                        beitrag_Arbeitseinkommen = berechneKVDRTeil3(summeRente, artificial_beitragsrelevant_VBEZ);
+                        beitrag_Arbeitseinkommen = berechneKVDRTeil3(summeRente, summeVBEZ);
                     }
                 }
             }
@@ -491,11 +491,11 @@ namespace ZaldeNor.Sozialversicherung.SV2017
             decimal beitragsrelevant_Arbeitseinkommen;
             // Self-employment income is capped at whatever room pensions, VBEZ/LAK and SV gross
             // have left, and charged at the general rate plus the additional rate.
-            decimal peap = input.getBBGGKV() - summeRente - summeVBEZ - input.getSVBrutto();
-            if (input.getArbeitseinkommen() > peap)
+            decimal restBBG = input.getBBGGKV() - summeRente - summeVBEZ - input.getSVBrutto();
+            if (input.getArbeitseinkommen() > restBBG)
             {
-                beitragsrelevant_Arbeitseinkommen = MathUtilsJN.roundDefault(peap * kernparameter.getBeitragssatzGKV());
-                beitragsrelevant_Arbeitseinkommen += MathUtilsJN.roundDefault(peap * input.getZusatzBeitrag());
+                beitragsrelevant_Arbeitseinkommen = MathUtilsJN.roundDefault(restBBG * kernparameter.getBeitragssatzGKV());
+                beitragsrelevant_Arbeitseinkommen += MathUtilsJN.roundDefault(restBBG * input.getZusatzBeitrag());
             }
             else
             {

@@ -162,13 +162,13 @@ namespace ZaldeNor.Sozialversicherung.SV2017 {
 						// The wage cap here is foreign pension plus ceiling, so wages can be
 						// charged above the ceiling, e.g. foreign pension 500 and ceiling 4350
 						// allow up to 4850.
-						decimal beitraegPauschal = input.getRenteAusland() + input.getBBGGKV();
-                        if (input.getSVBrutto() > beitraegPauschal)
+						decimal restBBG = input.getRenteAusland() + input.getBBGGKV();
+                        if (input.getSVBrutto() > restBBG)
                         {	//ganzer Beitrag AN auch bei Überschreitung der BBG
-                            ergebnisARAGSonstige.setBeitragAN(MathUtilsJN.roundDefault(beitraegPauschal * beitragssatzhoeheRenteTmp));
+                            ergebnisARAGSonstige.setBeitragAN(MathUtilsJN.roundDefault(restBBG * beitragssatzhoeheRenteTmp));
                             if(input.isPflegezuschlag())
                             {
-                                ergebnisARAGSonstige.setBeitragAN(ergebnisARAGSonstige.getBeitragAN() + MathUtilsJN.roundDefault(beitraegPauschal * kernparameter.getBeitragssatzPVZusatzkinderlos()));
+                                ergebnisARAGSonstige.setBeitragAN(ergebnisARAGSonstige.getBeitragAN() + MathUtilsJN.roundDefault(restBBG * kernparameter.getBeitragssatzPVZusatzkinderlos()));
                             }
                         }
                         else
@@ -178,10 +178,10 @@ namespace ZaldeNor.Sozialversicherung.SV2017 {
                             {
                                 ergebnisARAGSonstige.setBeitragAN(ergebnisARAGSonstige.getBeitragAN() + MathUtilsJN.roundDefault(input.getSVBrutto() * kernparameter.getBeitragssatzPVZusatzkinderlos()));
                             }
-                            beitraegPauschal -= input.getSVBrutto();
+                            restBBG -= input.getSVBrutto();
 
 							decimal summeVBEZ = (input.getLAK() + input.getVBEZ());
-							ergebnisVBEZLAK = berechneBeitraegeVBEZ(summeVBEZ, beitraegPauschal);
+							ergebnisVBEZLAK = berechneBeitraegeVBEZ(summeVBEZ, restBBG);
                         }
                     }
                 }
@@ -200,22 +200,22 @@ namespace ZaldeNor.Sozialversicherung.SV2017 {
 
 				if (summeRente <= input.getBBGGKV())
 				{
-					decimal beitraegPauschal = input.getBBGGKV() - summeRente;
+					decimal restBBG = input.getBBGGKV() - summeRente;
 					decimal summeVBEZ = input.getLAK() + input.getVBEZ();
 
-					ergebnisVBEZLAK = berechneBeitraegeVBEZ(summeVBEZ, beitraegPauschal);
+					ergebnisVBEZLAK = berechneBeitraegeVBEZ(summeVBEZ, restBBG);
 
 					// If VBEZ and LAK already use up the room, later income types contribute
 					// nothing.
-					if (summeVBEZ <= beitraegPauschal)
+					if (summeVBEZ <= restBBG)
                     {
-						beitraegPauschal -= summeVBEZ;
-                        if (input.getArbeitseinkommen() > beitraegPauschal)
+						restBBG -= summeVBEZ;
+                        if (input.getArbeitseinkommen() > restBBG)
 						{
-                            beitragArbeitsentgelt = MathUtilsJN.roundDefault(beitraegPauschal * beitragssatzhoeheRenteTmp);
+                            beitragArbeitsentgelt = MathUtilsJN.roundDefault(restBBG * beitragssatzhoeheRenteTmp);
                             if(input.isPflegezuschlag())
                             {
-                                beitragArbeitsentgelt += MathUtilsJN.roundDefault(beitraegPauschal * kernparameter.getBeitragssatzPVZusatzkinderlos());
+                                beitragArbeitsentgelt += MathUtilsJN.roundDefault(restBBG * kernparameter.getBeitragssatzPVZusatzkinderlos());
                             }
                         }
 						else
@@ -225,14 +225,14 @@ namespace ZaldeNor.Sozialversicherung.SV2017 {
                             {
                                 beitragArbeitsentgelt += MathUtilsJN.roundDefault(input.getArbeitseinkommen() * kernparameter.getBeitragssatzPVZusatzkinderlos());
                             }
-                            beitraegPauschal -= input.getArbeitseinkommen();
+                            restBBG -= input.getArbeitseinkommen();
 
-							if (input.getSonstige() > beitraegPauschal)
+							if (input.getSonstige() > restBBG)
 							{
-                                beitragSonstige = MathUtilsJN.roundDefault(beitraegPauschal * beitragssatzhoeheRenteTmp);
+                                beitragSonstige = MathUtilsJN.roundDefault(restBBG * beitragssatzhoeheRenteTmp);
                                 if(input.isPflegezuschlag())
                                 {
-                                    beitragSonstige += MathUtilsJN.roundDefault(beitraegPauschal * kernparameter.getBeitragssatzPVZusatzkinderlos());
+                                    beitragSonstige += MathUtilsJN.roundDefault(restBBG * kernparameter.getBeitragssatzPVZusatzkinderlos());
                                 }
                             }
 							else
@@ -521,14 +521,14 @@ namespace ZaldeNor.Sozialversicherung.SV2017 {
             decimal beitragARLeistung = 0.0M;
             // The room is what is left after pensions, VBEZ and LAK, and wages; self-employment
             // income is charged at the combined rate up to it.
-            decimal summePauschale = input.getBBGGKV() - summeRente - summeVBEZ - input.getSVBrutto();
+            decimal restBBG = input.getBBGGKV() - summeRente - summeVBEZ - input.getSVBrutto();
             decimal beitragssatzHoehe = SV_Tools.getBeitragssatzPflegeAN(kernparameter.getBeitragssatzPV(),input.getBundesland()) + SV_Tools.getBeitragssatzPflegeAG(kernparameter.getBeitragssatzPV(), input.getBundesland());
-            if (input.getArbeitseinkommen() > summePauschale)
+            if (input.getArbeitseinkommen() > restBBG)
             {
-                beitragARLeistung = MathUtilsJN.roundDefault(summePauschale * beitragssatzHoehe);
+                beitragARLeistung = MathUtilsJN.roundDefault(restBBG * beitragssatzHoehe);
                 if(input.isPflegezuschlag())
                 {
-                    beitragARLeistung += MathUtilsJN.roundDefault(summePauschale * kernparameter.getBeitragssatzPVZusatzkinderlos());
+                    beitragARLeistung += MathUtilsJN.roundDefault(restBBG * kernparameter.getBeitragssatzPVZusatzkinderlos());
                 }
             } else {
                 beitragARLeistung = MathUtilsJN.roundDefault(input.getArbeitseinkommen() * beitragssatzHoehe);

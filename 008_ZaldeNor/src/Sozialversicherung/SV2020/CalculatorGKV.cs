@@ -141,21 +141,21 @@ namespace ZaldeNor.Sozialversicherung.SV2020
                         outputRente.setBeitragRenteAusland(MathUtilsJN.roundDefault(input.getRenteAusland() * beitragssatzAuslandsrente));
 
                         //ES
-                        decimal es = input.getRenteAusland() + input.getBBGGKV();
-                        if (input.getSVBrutto() > es)
+                        decimal restBBG = input.getRenteAusland() + input.getBBGGKV();
+                        if (input.getSVBrutto() > restBBG)
                         {
-                            outputAE.setBeitragAN(MathUtilsJN.roundDefault(es * kernparameter.getBeitragssatzGKV()));
-                            outputAE.setBeitragAN(outputAE.getBeitragAN() + MathUtilsJN.roundDefault(es * input.getZusatzBeitrag()));
+                            outputAE.setBeitragAN(MathUtilsJN.roundDefault(restBBG * kernparameter.getBeitragssatzGKV()));
+                            outputAE.setBeitragAN(outputAE.getBeitragAN() + MathUtilsJN.roundDefault(restBBG * input.getZusatzBeitrag()));
                         }
                         else
                         {
                             outputAE.setBeitragAN(MathUtilsJN.roundDefault(input.getSVBrutto() * kernparameter.getBeitragssatzGKV()));
                             outputAE.setBeitragAN(outputAE.getBeitragAN() + MathUtilsJN.roundDefault(input.getSVBrutto() * input.getZusatzBeitrag()));
-                            es -= input.getSVBrutto();
+                            restBBG -= input.getSVBrutto();
 
                             //VBEZ
                             decimal vbezOhneBAV = input.getLAK() + input.getVBEZ_OhneBAV();
-                            outputVBEZ = berechneBeitraegeVBEZ(vbezOhneBAV, es);
+                            outputVBEZ = berechneBeitraegeVBEZ(vbezOhneBAV, restBBG);
                         }
                     }
                 }
@@ -357,54 +357,54 @@ namespace ZaldeNor.Sozialversicherung.SV2020
         private void berechneFreiwilligAllgemein()
         {
             decimal mbg = kernparameter.getMBG_GKVAllgemein();
-            decimal egeSatz = kernparameter.getBeitragssatzGKVErmaessigt();
+            decimal beitragssatz = kernparameter.getBeitragssatzGKVErmaessigt();
 
             // mindestens die Mindestbeitragsbemessungsgrundlage (MBG)
-            decimal egeBemessungsgrundlage;
+            decimal bemessungsgrundlage;
             if (input.getSVBrutto() < mbg)
             {
-                egeBemessungsgrundlage = mbg;
+                bemessungsgrundlage = mbg;
             }
             else if (input.getSVBrutto() <= input.getBBGGKV())
             {
-                egeBemessungsgrundlage = input.getSVBrutto();
+                bemessungsgrundlage = input.getSVBrutto();
             }
             else
             {
-                egeBemessungsgrundlage = input.getBBGGKV();
+                bemessungsgrundlage = input.getBBGGKV();
             }
 
             //AE
-            decimal egeEssen = MathUtilsJN.roundDefault(egeBemessungsgrundlage * egeSatz);
+            decimal beitragArbeitsentgelt = MathUtilsJN.roundDefault(bemessungsgrundlage * beitragssatz);
             //calc from zusatzbeitrag
-            egeEssen += MathUtilsJN.roundDefault(egeBemessungsgrundlage * input.getZusatzBeitrag());
+            beitragArbeitsentgelt += MathUtilsJN.roundDefault(bemessungsgrundlage * input.getZusatzBeitrag());
 
 
-            // St is the ceiling left after the employment base. It is 0 when gross reaches the
+            // restBBG is the ceiling left after the employment base. It is 0 when gross reaches the
             // ceiling, and then other income costs nothing.
-            decimal St = input.getBBGGKV() - egeBemessungsgrundlage;
+            decimal restBBG = input.getBBGGKV() - bemessungsgrundlage;
 
             //Sonstige
-            decimal egeSonstige = 0m;
+            decimal beitragSonstige = 0m;
 
-            if (input.getSonstige() <= St)
+            if (input.getSonstige() <= restBBG)
             {
-                egeSonstige = MathUtilsJN.roundDefault(input.getSonstige() * egeSatz);
+                beitragSonstige = MathUtilsJN.roundDefault(input.getSonstige() * beitragssatz);
                 //calc from zusatzbeitrag
-                egeSonstige += MathUtilsJN.roundDefault(input.getSonstige() * input.getZusatzBeitrag());
+                beitragSonstige += MathUtilsJN.roundDefault(input.getSonstige() * input.getZusatzBeitrag());
             }
             else
             {
-                egeSonstige = MathUtilsJN.roundDefault(St * egeSatz);
+                beitragSonstige = MathUtilsJN.roundDefault(restBBG * beitragssatz);
                 //calc from zusatzbeitrag
-                egeSonstige += MathUtilsJN.roundDefault(St * input.getZusatzBeitrag());
+                beitragSonstige += MathUtilsJN.roundDefault(restBBG * input.getZusatzBeitrag());
 
             }
 
-            output.setBeitragSonstige(egeSonstige);
-            output.setBeitragArbeitsentgelt(egeEssen);
+            output.setBeitragSonstige(beitragSonstige);
+            output.setBeitragArbeitsentgelt(beitragArbeitsentgelt);
 
-            decimal output_beitrag = egeEssen + egeSonstige;
+            decimal output_beitrag = beitragArbeitsentgelt + beitragSonstige;
 
             output.setBeitragAN(output_beitrag);
             output.setBeitragGesamt(output_beitrag);

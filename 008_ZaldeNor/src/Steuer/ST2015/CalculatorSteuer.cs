@@ -214,16 +214,16 @@ namespace ZaldeNor.Steuer.ST2015
 
         private decimal getAltersentlastung(VIPA vipa)
         {
-            decimal aes = 0;
+            decimal altersentlastung = 0;
             decimal altersentlastungSatz = kernparameter.getAltersentlastungsbetragSatz(input.getPerson(vipa).getAltersentlastungsJahr());
             decimal altersentlastungHoechst = kernparameter.getAltersentlastungsbetragHoechst(input.getPerson(vipa).getAltersentlastungsJahr());
             // Relief applies only above age 64. In this version the base holds no capital income,
             // and the result is capped and then rounded up.
             if (input.getPerson(vipa).getAlter() > 64)
             {
-                aes = System.Math.Min(input.getPerson(vipa).getEinkunefteAltersentlastungOhneKapital() * altersentlastungSatz, altersentlastungHoechst);
+                altersentlastung = System.Math.Min(input.getPerson(vipa).getEinkunefteAltersentlastungOhneKapital() * altersentlastungSatz, altersentlastungHoechst);
             }
-            return System.Math.Ceiling(aes);
+            return System.Math.Ceiling(altersentlastung);
         }
 
         private decimal ermittleEinkommen(decimal gesamtbeitragEinkuenfte)

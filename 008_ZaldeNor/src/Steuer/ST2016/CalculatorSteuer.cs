@@ -210,19 +210,19 @@ namespace ZaldeNor.Steuer.ST2016
         */
         private decimal getAltersentlastung(VIPA vipa)
         {
-            decimal ase = 0;
-            decimal age = kernparameter.getAltersentlastungsbetragSatz(input.getPerson(vipa).getAltersentlastungsJahr());
-            decimal age_max = kernparameter.getAltersentlastungsbetragHoechst(input.getPerson(vipa).getAltersentlastungsJahr());
+            decimal altersentlastung = 0;
+            decimal altersentlastungSatz = kernparameter.getAltersentlastungsbetragSatz(input.getPerson(vipa).getAltersentlastungsJahr());
+            decimal altersentlastungHoechst = kernparameter.getAltersentlastungsbetragHoechst(input.getPerson(vipa).getAltersentlastungsJahr());
 
             // Only ages above 64 qualify; rate and cap depend on the year set per person.
             if (input.getPerson(vipa).getAlter() > 64)
             {
                 // simplified to only-year dependency
-                ase = Math.Min(input.getPerson(vipa).getEinkunefteAltersentlastungOhneKapital() * age, age_max);
+                altersentlastung = Math.Min(input.getPerson(vipa).getEinkunefteAltersentlastungOhneKapital() * altersentlastungSatz, altersentlastungHoechst);
             }
 
             // The relief is rounded up to a full euro, which favours the taxpayer.
-            return Math.Ceiling(ase);
+            return Math.Ceiling(altersentlastung);
         }
         private decimal ermittleEinkommen(decimal gesamtbeitragEinkuenfte)
         {

@@ -332,7 +332,7 @@ namespace ZaldeNor.Steuer.ST2019
             z              = (zu versteuerndes Einkommen – 14.254) / 10.000;
             x              = zu versteuerndes Einkommen.
             */
-            decimal mgtf = kernparameter.getGrundfreibetrag();
+            decimal grundfreibetrag = kernparameter.getGrundfreibetrag();
             // Steuerberechnungsgrundlage
             decimal bemgl = zuvEinkommen;
             if (input.isVerheiratet() && checkVerheiratet)
@@ -347,18 +347,18 @@ namespace ZaldeNor.Steuer.ST2019
             decimal steuer;
             decimal grenzsteuersatz, y, z;
             // y and z are computed for every branch; only the one matching the bracket is used.
-            y = (bemgl - mgtf) / 10000;
+            y = (bemgl - grundfreibetrag) / 10000;
             z = (bemgl - 14254) / 10000;
-            if (bemgl <= mgtf)
+            if (bemgl <= grundfreibetrag)
             {
                 steuer = 0;
                 grenzsteuersatz = 0;
             }
-            else if (bemgl > mgtf && bemgl <= 14254)
+            else if (bemgl > grundfreibetrag && bemgl <= 14254)
             {
                 steuer = (((decimal)98014 / (decimal)100) * y + 1400) * y;
                 decimal abgeltung_1 = (decimal)98014 / (decimal)10000000000;
-                decimal abgeltung_Anstz = bemgl - mgtf;
+                decimal abgeltung_Anstz = bemgl - grundfreibetrag;
                 // The marginal rate is the derivative of the bracket polynomial: 2 * 980.14e-8 *
                 // (income - allowance) + 0.14.
                 grenzsteuersatz = 2 * abgeltung_1 * abgeltung_Anstz + ((decimal)14 / (decimal)100);
