@@ -304,7 +304,7 @@ namespace Tool_Core.BKV.Service
             {
                 // Casts assume the GKV and PV outputs are OutputSV instances; other types throw
                 // here.
-                netto -= ((OutputSV)sozialOutput.getOutputGKV()).getBeitragAN() + ((OutputSV)sozialOutput.getOutputPV()).getBeitragAN();
+                netto -= sozialOutput.getOutputGKV().getBeitragAN() + sozialOutput.getOutputPV().getBeitragAN();
             }
             else
             {

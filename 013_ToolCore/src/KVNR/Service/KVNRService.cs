@@ -313,7 +313,7 @@ namespace Tool_Core.KVNR.Service
 
                     // The child option total takes the with-children or without-children figure,
                     // depending on the person's choice.
-                    if ((int)personenKVNR.getKinderauswahl() == (int)Kinderauswahl.MITKINDEROPTION)
+                    if (personenKVNR.getKinderauswahl() == (int)Kinderauswahl.MITKINDEROPTION)
                     {
                         output.getPKV().setGesamtBeitrag_Kinderoption(output.getPKV().getGesamtbeitrag_MitKinder());
                     }
@@ -338,17 +338,17 @@ namespace Tool_Core.KVNR.Service
 
                 // Statutory cover: KV and PV parts from the service are monthly, so every sum is
                 // multiplied by 12.
-                output.getGKV().setBeitrag((((OutputSV)sozialservice.getOutputGKV()).getBeitragGesamt() + ((OutputSV)sozialservice.getOutputPV()).getBeitragGesamt()) * 12);
+                output.getGKV().setBeitrag((sozialservice.getOutputGKV().getBeitragGesamt() + sozialservice.getOutputPV().getBeitragGesamt()) * 12);
 
-                output.getGKV().setArbeitgeberanteil((((OutputSV)sozialservice.getOutputGKV()).getBeitragAG() + ((OutputSV)sozialservice.getOutputPV()).getBeitragAG()) * 12);
+                output.getGKV().setArbeitgeberanteil((sozialservice.getOutputGKV().getBeitragAG() + sozialservice.getOutputPV().getBeitragAG()) * 12);
 
-                output.getGKV().setGesamtbeitrag_OhneArbeitgeber((((OutputSV)sozialservice.getOutputGKV()).getBeitragAN() + ((OutputSV)sozialservice.getOutputPV()).getBeitragAN()) * 12);
+                output.getGKV().setGesamtbeitrag_OhneArbeitgeber((sozialservice.getOutputGKV().getBeitragAN() + sozialservice.getOutputPV().getBeitragAN()) * 12);
 
                 output.setStatusGesetzlicheKrankenversicherung(sozialservice.getInput().getInputGKV().getVersicherungsstatus());
 
                 output.getGKV().setGesamtbeitrag_MitPrivaterZusatz(output.getGKV().getBeitrag() + output.getGesamtbeitragPrivateZusatzversicherung());
 
-               if ((int)personenKVNR.getKinderauswahl() == (int)Kinderauswahl.MITKINDEROPTION)
+               if (personenKVNR.getKinderauswahl() == (int)Kinderauswahl.MITKINDEROPTION)
                {
                    output.getGKV().setGesamtBeitrag_Kinderoption(output.getGKV().getBeitrag() + output.getGesamtbeitragPrivateZusatzversicherung());
                }

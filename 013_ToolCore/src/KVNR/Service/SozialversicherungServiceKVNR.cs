@@ -66,7 +66,7 @@ namespace Tool_Core.KVNR.Service {
 			} else {
 				// These casts require the GKV and PV outputs to be OutputSV instances. Otherwise
 				// an InvalidCastException is thrown.
-				return ( (OutputSV)this.getOutputGKV()).getBeitragAN() + ((OutputSV)this.getOutputPV()).getBeitragAN();
+				return this.getOutputGKV().getBeitragAN() + this.getOutputPV().getBeitragAN();
 			}
 		}
 
@@ -79,7 +79,7 @@ namespace Tool_Core.KVNR.Service {
 				decimal d = this.getInput().getInputPKV().getBeitragKV() + this.getInput().getInputPKV().getBeitragPV() + MathUtilsJN.roundDefault(this.kvnrDaten.getBeitragPflegezusatzversicherung() / 12);
 				return d;
 			} else {
-				return ((OutputSV)this.getOutputGKV()).getBeitragAN() + ((OutputSV)this.getOutputPV()).getBeitragAN();
+				return this.getOutputGKV().getBeitragAN() + this.getOutputPV().getBeitragAN();
 			}
 		}
 
@@ -90,7 +90,7 @@ namespace Tool_Core.KVNR.Service {
 		public override decimal getSVGesamtAN() {
 			decimal d = this.getOutputAV().getBeitragAN() + this.getOutputRV().getBeitragAN();
 			if (this.kvnrDaten.getVersicherungsSituation() != VersicherungsSituation.PKV) {
-				d += ((OutputSV)this.getOutputGKV()).getBeitragAN() + ((OutputSV)this.getOutputPV()).getBeitragAN();
+				d += this.getOutputGKV().getBeitragAN() + this.getOutputPV().getBeitragAN();
 			} else {
 				d += this.getInput().getInputPKV().getBeitragKV() + this.getInput().getInputPKV().getBeitragPV();
 			}
@@ -113,7 +113,7 @@ namespace Tool_Core.KVNR.Service {
 		public override decimal getSVGesamtANOhnePKV() {
 			decimal d = this.getOutputAV().getBeitragAN() + this.getOutputRV().getBeitragAN();
 			if (this.kvnrDaten.getVersicherungsSituation() != VersicherungsSituation.PKV) {
-				d += ((OutputSV)this.getOutputGKV()).getBeitragAN() + ((OutputSV)this.getOutputPV()).getBeitragAN();
+				d += this.getOutputGKV().getBeitragAN() + this.getOutputPV().getBeitragAN();
 			}
 			return d;
 		}
@@ -125,15 +125,15 @@ namespace Tool_Core.KVNR.Service {
 				// Only one of the two health branches runs. For PKV the GKV and PV outputs stay
 				// untouched, and for statutory cover the PKV output stays untouched.
 				if (this.kvnrDaten.getVersicherungsSituation() != VersicherungsSituation.PKV) {
-					ZaldeNor.Sozialversicherung.SV2014.CalculatorGKV calculatorGKV = new ZaldeNor.Sozialversicherung.SV2014.CalculatorGKV(this.getInput().getInputGKV(), (OutputGKVPV)this.getOutputGKV());
-					ZaldeNor.Sozialversicherung.SV2014.CalculatorPV calculatorPV = new ZaldeNor.Sozialversicherung.SV2014.CalculatorPV(this.getInput().getInputPV(), (OutputGKVPV)this.getOutputPV());
+					ZaldeNor.Sozialversicherung.SV2014.CalculatorGKV calculatorGKV = new ZaldeNor.Sozialversicherung.SV2014.CalculatorGKV(this.getInput().getInputGKV(), this.getOutputGKV());
+					ZaldeNor.Sozialversicherung.SV2014.CalculatorPV calculatorPV = new ZaldeNor.Sozialversicherung.SV2014.CalculatorPV(this.getInput().getInputPV(), this.getOutputPV());
 					// GKV and PV must be calculated before their employee shares are copied into
 					// the basic-cover input below. Otherwise BasisKV would read values left over
 					// from before the calculation.
 					calculatorGKV.calculate();
 					calculatorPV.calculate();
-					this.getInput().getInputBasisKV().setBeitragKV(((OutputSV)this.getOutputGKV()).getBeitragAN());
-					this.getInput().getInputBasisKV().setBeitragPV(((OutputSV)this.getOutputPV()).getBeitragAN());
+					this.getInput().getInputBasisKV().setBeitragKV(this.getOutputGKV().getBeitragAN());
+					this.getInput().getInputBasisKV().setBeitragPV(this.getOutputPV().getBeitragAN());
 				} else {
 					// The PKV calculator gets the input that includes the partner. The basic-cover
 					// amounts below come from getInputPKV instead.
@@ -169,12 +169,12 @@ namespace Tool_Core.KVNR.Service {
 				ZaldeNor.Sozialversicherung.SV2015.CalculatorAV calculatorAV = new ZaldeNor.Sozialversicherung.SV2015.CalculatorAV(this.getInput().getInputAV(), this.getOutputAV());
 				ZaldeNor.Sozialversicherung.SV2015.CalculatorRV calculatorRV = new ZaldeNor.Sozialversicherung.SV2015.CalculatorRV(this.getInput().getInputRV(), this.getOutputRV());
 				if (this.kvnrDaten.getVersicherungsSituation() != VersicherungsSituation.PKV) {
-					ZaldeNor.Sozialversicherung.SV2015.CalculatorGKV calculatorGKV = new ZaldeNor.Sozialversicherung.SV2015.CalculatorGKV(this.getInput().getInputGKV(), (OutputGKVPV)this.getOutputGKV());
-					ZaldeNor.Sozialversicherung.SV2015.CalculatorPV calculatorPV = new ZaldeNor.Sozialversicherung.SV2015.CalculatorPV(this.getInput().getInputPV(), (OutputGKVPV)this.getOutputPV());
+					ZaldeNor.Sozialversicherung.SV2015.CalculatorGKV calculatorGKV = new ZaldeNor.Sozialversicherung.SV2015.CalculatorGKV(this.getInput().getInputGKV(), this.getOutputGKV());
+					ZaldeNor.Sozialversicherung.SV2015.CalculatorPV calculatorPV = new ZaldeNor.Sozialversicherung.SV2015.CalculatorPV(this.getInput().getInputPV(), this.getOutputPV());
 					calculatorGKV.calculate();
 					calculatorPV.calculate();
-					this.getInput().getInputBasisKV().setBeitragKV(((OutputSV)this.getOutputGKV()).getBeitragAN());
-					this.getInput().getInputBasisKV().setBeitragPV(((OutputSV)this.getOutputPV()).getBeitragAN());
+					this.getInput().getInputBasisKV().setBeitragKV(this.getOutputGKV().getBeitragAN());
+					this.getInput().getInputBasisKV().setBeitragPV(this.getOutputPV().getBeitragAN());
 				} else {
 					ZaldeNor.Sozialversicherung.SV2015.CalculatorPKV calculatorPKV = new ZaldeNor.Sozialversicherung.SV2015.CalculatorPKV(this.getInput().getInputPKV_MitPartner(), this.getOutputPKV());
 					calculatorPKV.calculate();
@@ -201,12 +201,12 @@ namespace Tool_Core.KVNR.Service {
 				ZaldeNor.Sozialversicherung.SV2016.CalculatorAV calculatorAV = new ZaldeNor.Sozialversicherung.SV2016.CalculatorAV(this.getInput().getInputAV(), this.getOutputAV());
 				ZaldeNor.Sozialversicherung.SV2016.CalculatorRV calculatorRV = new ZaldeNor.Sozialversicherung.SV2016.CalculatorRV(this.getInput().getInputRV(), this.getOutputRV());
 				if (this.kvnrDaten.getVersicherungsSituation() != VersicherungsSituation.PKV) {
-					ZaldeNor.Sozialversicherung.SV2016.CalculatorGKV calculatorGKV = new ZaldeNor.Sozialversicherung.SV2016.CalculatorGKV(this.getInput().getInputGKV(), (OutputGKVPV)this.getOutputGKV());
-					ZaldeNor.Sozialversicherung.SV2016.CalculatorPV calculatorPV = new ZaldeNor.Sozialversicherung.SV2016.CalculatorPV(this.getInput().getInputPV(), (OutputGKVPV)this.getOutputPV());
+					ZaldeNor.Sozialversicherung.SV2016.CalculatorGKV calculatorGKV = new ZaldeNor.Sozialversicherung.SV2016.CalculatorGKV(this.getInput().getInputGKV(), this.getOutputGKV());
+					ZaldeNor.Sozialversicherung.SV2016.CalculatorPV calculatorPV = new ZaldeNor.Sozialversicherung.SV2016.CalculatorPV(this.getInput().getInputPV(), this.getOutputPV());
 					calculatorGKV.calculate();
 					calculatorPV.calculate();
-					this.getInput().getInputBasisKV().setBeitragKV(((OutputSV)this.getOutputGKV()).getBeitragAN());
-					this.getInput().getInputBasisKV().setBeitragPV(((OutputSV)this.getOutputPV()).getBeitragAN());
+					this.getInput().getInputBasisKV().setBeitragKV(this.getOutputGKV().getBeitragAN());
+					this.getInput().getInputBasisKV().setBeitragPV(this.getOutputPV().getBeitragAN());
 				} else {
 					ZaldeNor.Sozialversicherung.SV2016.CalculatorPKV calculatorPKV = new ZaldeNor.Sozialversicherung.SV2016.CalculatorPKV(this.getInput().getInputPKV_MitPartner(), this.getOutputPKV());
 					calculatorPKV.calculate();
@@ -233,12 +233,12 @@ namespace Tool_Core.KVNR.Service {
 				ZaldeNor.Sozialversicherung.SV2017.CalculatorAV calculatorAV = new ZaldeNor.Sozialversicherung.SV2017.CalculatorAV(this.getInput().getInputAV(), this.getOutputAV());
 				ZaldeNor.Sozialversicherung.SV2017.CalculatorRV calculatorRV = new ZaldeNor.Sozialversicherung.SV2017.CalculatorRV(this.getInput().getInputRV(), this.getOutputRV());
 				if (this.kvnrDaten.getVersicherungsSituation() != VersicherungsSituation.PKV) {
-					ZaldeNor.Sozialversicherung.SV2017.CalculatorGKV calculatorGKV = new ZaldeNor.Sozialversicherung.SV2017.CalculatorGKV(this.getInput().getInputGKV(), (OutputGKVPV)this.getOutputGKV());
-					ZaldeNor.Sozialversicherung.SV2017.CalculatorPV calculatorPV = new ZaldeNor.Sozialversicherung.SV2017.CalculatorPV(this.getInput().getInputPV(), (OutputGKVPV)this.getOutputPV());
+					ZaldeNor.Sozialversicherung.SV2017.CalculatorGKV calculatorGKV = new ZaldeNor.Sozialversicherung.SV2017.CalculatorGKV(this.getInput().getInputGKV(), this.getOutputGKV());
+					ZaldeNor.Sozialversicherung.SV2017.CalculatorPV calculatorPV = new ZaldeNor.Sozialversicherung.SV2017.CalculatorPV(this.getInput().getInputPV(), this.getOutputPV());
 					calculatorGKV.calculate();
 					calculatorPV.calculate();
-					this.getInput().getInputBasisKV().setBeitragKV(((OutputSV)this.getOutputGKV()).getBeitragAN());
-					this.getInput().getInputBasisKV().setBeitragPV(((OutputSV)this.getOutputPV()).getBeitragAN());
+					this.getInput().getInputBasisKV().setBeitragKV(this.getOutputGKV().getBeitragAN());
+					this.getInput().getInputBasisKV().setBeitragPV(this.getOutputPV().getBeitragAN());
 				} else {
 					ZaldeNor.Sozialversicherung.SV2017.CalculatorPKV calculatorPKV = new ZaldeNor.Sozialversicherung.SV2017.CalculatorPKV(this.getInput().getInputPKV_MitPartner(), this.getOutputPKV());
 					calculatorPKV.calculate();
@@ -266,12 +266,12 @@ namespace Tool_Core.KVNR.Service {
 				ZaldeNor.Sozialversicherung.SV2018.CalculatorAV calculatorAV = new ZaldeNor.Sozialversicherung.SV2018.CalculatorAV(this.getInput().getInputAV(), this.getOutputAV());
 				ZaldeNor.Sozialversicherung.SV2018.CalculatorRV calculatorRV = new ZaldeNor.Sozialversicherung.SV2018.CalculatorRV(this.getInput().getInputRV(), this.getOutputRV());
 				if (this.kvnrDaten.getVersicherungsSituation() != VersicherungsSituation.PKV) {
-					ZaldeNor.Sozialversicherung.SV2018.CalculatorGKV calculatorGKV = new ZaldeNor.Sozialversicherung.SV2018.CalculatorGKV(this.getInput().getInputGKV(), (OutputGKVPV)this.getOutputGKV());
-					ZaldeNor.Sozialversicherung.SV2018.CalculatorPV calculatorPV = new ZaldeNor.Sozialversicherung.SV2018.CalculatorPV(this.getInput().getInputPV(), (OutputGKVPV)this.getOutputPV());
+					ZaldeNor.Sozialversicherung.SV2018.CalculatorGKV calculatorGKV = new ZaldeNor.Sozialversicherung.SV2018.CalculatorGKV(this.getInput().getInputGKV(), this.getOutputGKV());
+					ZaldeNor.Sozialversicherung.SV2018.CalculatorPV calculatorPV = new ZaldeNor.Sozialversicherung.SV2018.CalculatorPV(this.getInput().getInputPV(), this.getOutputPV());
 					calculatorGKV.calculate();
 					calculatorPV.calculate();
-					this.getInput().getInputBasisKV().setBeitragKV(((OutputSV)this.getOutputGKV()).getBeitragAN());
-					this.getInput().getInputBasisKV().setBeitragPV(((OutputSV)this.getOutputPV()).getBeitragAN());
+					this.getInput().getInputBasisKV().setBeitragKV(this.getOutputGKV().getBeitragAN());
+					this.getInput().getInputBasisKV().setBeitragPV(this.getOutputPV().getBeitragAN());
 				} else {
 					ZaldeNor.Sozialversicherung.SV2018.CalculatorPKV calculatorPKV = new ZaldeNor.Sozialversicherung.SV2018.CalculatorPKV(this.getInput().getInputPKV_MitPartner(), this.getOutputPKV());
 					calculatorPKV.calculate();
@@ -298,12 +298,12 @@ namespace Tool_Core.KVNR.Service {
 				ZaldeNor.Sozialversicherung.SV2019.CalculatorAV calculatorAV = new ZaldeNor.Sozialversicherung.SV2019.CalculatorAV(this.getInput().getInputAV(), this.getOutputAV());
 				ZaldeNor.Sozialversicherung.SV2019.CalculatorRV calculatorRV = new ZaldeNor.Sozialversicherung.SV2019.CalculatorRV(this.getInput().getInputRV(), this.getOutputRV());
 				if (this.kvnrDaten.getVersicherungsSituation() != VersicherungsSituation.PKV) {
-					ZaldeNor.Sozialversicherung.SV2019.CalculatorGKV calculatorGKV = new ZaldeNor.Sozialversicherung.SV2019.CalculatorGKV(this.getInput().getInputGKV(), (OutputGKVPV)this.getOutputGKV());
-					ZaldeNor.Sozialversicherung.SV2019.CalculatorPV calculatorPV = new ZaldeNor.Sozialversicherung.SV2019.CalculatorPV(this.getInput().getInputPV(), (OutputGKVPV)this.getOutputPV());
+					ZaldeNor.Sozialversicherung.SV2019.CalculatorGKV calculatorGKV = new ZaldeNor.Sozialversicherung.SV2019.CalculatorGKV(this.getInput().getInputGKV(), this.getOutputGKV());
+					ZaldeNor.Sozialversicherung.SV2019.CalculatorPV calculatorPV = new ZaldeNor.Sozialversicherung.SV2019.CalculatorPV(this.getInput().getInputPV(), this.getOutputPV());
 					calculatorGKV.calculate();
 					calculatorPV.calculate();
-					this.getInput().getInputBasisKV().setBeitragKV(((OutputSV)this.getOutputGKV()).getBeitragAN());
-					this.getInput().getInputBasisKV().setBeitragPV(((OutputSV)this.getOutputPV()).getBeitragAN());
+					this.getInput().getInputBasisKV().setBeitragKV(this.getOutputGKV().getBeitragAN());
+					this.getInput().getInputBasisKV().setBeitragPV(this.getOutputPV().getBeitragAN());
 				} else {
 					ZaldeNor.Sozialversicherung.SV2019.CalculatorPKV calculatorPKV = new ZaldeNor.Sozialversicherung.SV2019.CalculatorPKV(this.getInput().getInputPKV_MitPartner(), this.getOutputPKV());
 					calculatorPKV.calculate();
@@ -333,12 +333,12 @@ namespace Tool_Core.KVNR.Service {
 				// As in the earlier years, GKV and PV are calculated before their employee shares
 				// are copied into the basic-cover input.
 				if (this.kvnrDaten.getVersicherungsSituation() != VersicherungsSituation.PKV) {
-					CalculatorGKV calculatorGKV = new CalculatorGKV(this.getInput().getInputGKV(), (OutputGKVPV)this.getOutputGKV());
-					CalculatorPV calculatorPV = new CalculatorPV(this.getInput().getInputPV(), (OutputGKVPV)this.getOutputPV());
+					CalculatorGKV calculatorGKV = new CalculatorGKV(this.getInput().getInputGKV(), this.getOutputGKV());
+					CalculatorPV calculatorPV = new CalculatorPV(this.getInput().getInputPV(), this.getOutputPV());
 					calculatorGKV.calculate();
 					calculatorPV.calculate();
-					this.getInput().getInputBasisKV().setBeitragKV(((OutputSV)this.getOutputGKV()).getBeitragAN());
-					this.getInput().getInputBasisKV().setBeitragPV(((OutputSV)this.getOutputPV()).getBeitragAN());
+					this.getInput().getInputBasisKV().setBeitragKV(this.getOutputGKV().getBeitragAN());
+					this.getInput().getInputBasisKV().setBeitragPV(this.getOutputPV().getBeitragAN());
 				} else {
 					CalculatorPKV calculatorPKV = new CalculatorPKV(this.getInput().getInputPKV_MitPartner(), this.getOutputPKV());
 					calculatorPKV.calculate();

@@ -33,7 +33,7 @@ namespace Tool_Core.ASt.Model.SzenarioDaten
         public override void setKunde(Kunde k)
         {
             base.setKunde(k);
-            ((AbstractBaseObject)versorgungsWegInvestmentfonds).setKunde(k);
+            versorgungsWegInvestmentfonds.setKunde(k);
         }
 
         public void setVersorgungsWegInvestmentfonds(VersorgungswegFondswechsel value)

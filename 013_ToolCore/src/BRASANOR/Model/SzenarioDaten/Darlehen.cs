@@ -166,7 +166,7 @@ namespace Tool_Core.BRASANOR.Model.SzenarioDaten
         {
             Zahlungsweise oldValue = zahlungsweise;
             zahlungsweise = value;
-            doDataChangedEvent((Enum) oldValue, (Enum) zahlungsweise);
+            doDataChangedEvent(oldValue, zahlungsweise);
         }
 
         public Zahlungsweise getZahlungsweise()

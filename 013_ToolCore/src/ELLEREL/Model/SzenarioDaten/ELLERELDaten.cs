@@ -222,7 +222,7 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
         {
             // Requires basisrenteELLEREL to be set and to be a VersorgungswegRente. Otherwise the cast
             // or the call throws.
-            return ((VersorgungswegRente)this.basisrenteELLEREL).getMaximaleSparleistung();
+            return basisrenteELLEREL.getMaximaleSparleistung();
         }
 
         public void setAnzahlQuadratmeter(int value)

@@ -51,7 +51,7 @@ namespace Tool_Core.FPR.Model.SzenarioDaten
             Int32 alterKundeEnde = summeNettorenten.get(n - 1).getKey();
             // The gaps to the end and to the start are each split into thirds. Example: ages 60 to
             // 90 with break-even 72 give delta 6 and 4, so the points are 64, 68, 72, 78, 84, 90.
-            Decimal deltaEndeToBreakEven = (Decimal)(alterKundeEnde - breakEvenAlter) / new Decimal(3.0);
+            Decimal deltaEndeToBreakEven = (alterKundeEnde - breakEvenAlter) / new Decimal(3.0);
             Decimal deltaBreakEvenToAnfang = (Decimal)(breakEvenAlter * 1.0 - alterKundeAnfang) / new Decimal(3.0);
             Int32 j = breakEvenAlter + (Int32)(Math.Ceiling(deltaEndeToBreakEven));
             Int32 k = j + (Int32)(Math.Floor(deltaEndeToBreakEven));
@@ -98,12 +98,12 @@ namespace Tool_Core.FPR.Model.SzenarioDaten
             }
 
             IListJN<Decimal[]> values = new ListJN<Decimal[]>();
-            values.add(new Decimal[] {(Decimal)h, decimalFirstTwo, nettoBeitraege});
-            values.add(new Decimal[] {(Decimal)i, decimalSecondTwo, nettoBeitraege});
-            values.add(new Decimal[] {(Decimal)breakEvenAlter, decimalBreakEven, nettoBeitraege});
-            values.add(new Decimal[] {(Decimal)j, decimalPreLast, nettoBeitraege});
-            values.add(new Decimal[] {(Decimal)k, decimalLast, nettoBeitraege});
-            values.add(new Decimal[] {(Decimal)alterKundeEnde, decimalEnd, nettoBeitraege});
+            values.add(new Decimal[] {h, decimalFirstTwo, nettoBeitraege});
+            values.add(new Decimal[] {i, decimalSecondTwo, nettoBeitraege});
+            values.add(new Decimal[] {breakEvenAlter, decimalBreakEven, nettoBeitraege});
+            values.add(new Decimal[] {j, decimalPreLast, nettoBeitraege});
+            values.add(new Decimal[] {k, decimalLast, nettoBeitraege});
+            values.add(new Decimal[] {alterKundeEnde, decimalEnd, nettoBeitraege});
 
             // duplizierte Eintraege entfernen, da:
             // 1. Y Werte gleich sind --> 1. Chartwert nicht eingezeichnet

@@ -907,10 +907,10 @@ namespace Tool_Core.FenleBex.Model.SzenarioDaten
                     switch (UserConfigManager.getInstance().getCustomSettings().isUseSpecialAnlageWuensche())
                     {
                         case true:
-                            rente.setEignung(((WuenscheUndZiele)this.anlagewuensche).getBasisrente());
+                            rente.setEignung(anlagewuensche.getBasisrente());
                             break;
                         case false:
-                            rente.setEignung(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getBasisrente());
+                            rente.setEignung(this.getKunde().getSzenario().getAnlagewuensche().getBasisrente());
                             break;
                     }
                     break;
@@ -924,10 +924,10 @@ namespace Tool_Core.FenleBex.Model.SzenarioDaten
                         switch (UserConfigManager.getInstance().getCustomSettings().isUseSpecialAnlageWuensche())
                         {
                             case true:
-                                rente.setEignung(((WuenscheUndZiele)this.anlagewuensche).getBetrieblichAlterversorgung());
+                                rente.setEignung(anlagewuensche.getBetrieblichAlterversorgung());
                                 break;
                             case false:
-                                rente.setEignung(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getBetrieblichAlterversorgung());
+                                rente.setEignung(this.getKunde().getSzenario().getAnlagewuensche().getBetrieblichAlterversorgung());
                                 break;
                         }
                         break;
@@ -937,10 +937,10 @@ namespace Tool_Core.FenleBex.Model.SzenarioDaten
                     switch (UserConfigManager.getInstance().getCustomSettings().isUseSpecialAnlageWuensche())
                     {
                         case true:
-                            rente.setEignung(((WuenscheUndZiele)this.anlagewuensche).getPrivateVersorgung());
+                            rente.setEignung(anlagewuensche.getPrivateVersorgung());
                             break;
                         case false:
-                            rente.setEignung(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getPrivateVersorgung());
+                            rente.setEignung(this.getKunde().getSzenario().getAnlagewuensche().getPrivateVersorgung());
                             break;
                     }
                     break;
@@ -948,10 +948,10 @@ namespace Tool_Core.FenleBex.Model.SzenarioDaten
                     switch (UserConfigManager.getInstance().getCustomSettings().isUseSpecialAnlageWuensche())
                     {
                         case true:
-                            rente.setEignung(((WuenscheUndZiele)this.anlagewuensche).getRiesterRente());
+                            rente.setEignung(anlagewuensche.getRiesterRente());
                             break;
                         case false:
-                            rente.setEignung(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getRiesterRente());
+                            rente.setEignung(this.getKunde().getSzenario().getAnlagewuensche().getRiesterRente());
                             break;
                     }
                     break;

@@ -34,7 +34,7 @@ namespace Tool_Core.FenleBex.Model.SzenarioDaten
 		{
 			// Needs the scenario to be a FenleBexSzenario, otherwise the cast throws. The basic
 			// pension is fetched with the same totals, so both channels use one basis.
-			return base.getSparleistungBeginnJahr(vipa, (VersorgungsWegBasisrente)((FenleBexSzenario)getKunde().getSzenario()).getVersorgungsWegBasisrente(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt), gesamtErsparnisZuVersicherungsbeginn);
+			return base.getSparleistungBeginnJahr(vipa, ((FenleBexSzenario)getKunde().getSzenario()).getVersorgungsWegBasisrente(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt), gesamtErsparnisZuVersicherungsbeginn);
 		}
 		#endregion
 		#endregion

@@ -60,7 +60,7 @@ namespace Tool_Core.FenleBex.Model.SzenarioDaten
                 {
                     // When the base pension path is marked as ignored, the fixed yearly amount of
                     // 20000 is used in place of its maximum subsidisable contribution.
-                    if (((VersorgungswegRente)(((FenleBexSzenario)this.getKunde().getSzenario()).getVersorgungsWegBasisrente(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt))).isIgnore())
+                    if (((FenleBexSzenario)this.getKunde().getSzenario()).getVersorgungsWegBasisrente(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt).isIgnore())
                     {
                         // Fixed yearly amount used when there is no net expense and no relevant
                         // saving.
@@ -77,7 +77,7 @@ namespace Tool_Core.FenleBex.Model.SzenarioDaten
                 {
                     // The net contribution is monthly, so it is multiplied by 12 for the yearly
                     // value. For example, 150 a month gives 1800 a year.
-                    return ((VersorgungswegRente)(((FenleBexSzenario)this.getKunde().getSzenario()).getVersorgungsWegBasisrente(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt))).getNettobeitrag() * 12;
+                    return ((FenleBexSzenario)this.getKunde().getSzenario()).getVersorgungsWegBasisrente(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt).getNettobeitrag() * 12;
                 }
             }
             else if (ConfigManager.getInstance().getApplicationSettings().getBerechnungsVariante() == BerechnungsVariante.MINIMUM_DERSEL_NETTO_BZW_BRUTTOAUFWAND)
@@ -106,7 +106,7 @@ namespace Tool_Core.FenleBex.Model.SzenarioDaten
                     // With a zero averaged tax saving there is nothing to iterate on. The order of
                     // checks is: ignored path gives 20000, then an existing savings phase gives
                     // its maximum subsidisable contribution, otherwise 0.
-                    if (((VersorgungswegRente)(((FenleBexSzenario)this.getKunde().getSzenario()).getVersorgungsWegBasisrente(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt))).isIgnore())
+                    if (((FenleBexSzenario)this.getKunde().getSzenario()).getVersorgungsWegBasisrente(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt).isIgnore())
                     {
                         // Same fixed fallback as in the no-net-expense branch.
                         return 20000;

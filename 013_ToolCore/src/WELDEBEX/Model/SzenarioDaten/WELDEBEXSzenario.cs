@@ -757,7 +757,7 @@ namespace Tool_Core.WELDEBEX.Model.SzenarioDaten
             
             decimal renditeJahr = FinancialRechner.getInternerZinsfuss(renditeArray);
             // The monthly internal rate is compounded to a yearly rate over 12 months.
-            renditeMonat = Convert.ToDecimal(Math.Pow((Double)1 + Convert.ToDouble(renditeJahr), 12d) - 1);
+            renditeMonat = Convert.ToDecimal(Math.Pow(1 + Convert.ToDouble(renditeJahr), 12d) - 1);
             return renditeMonat;
         }
 

@@ -37,7 +37,7 @@ namespace Tool_Core.WRR.Model.SzenarioDaten
             // keeps reacting to shared settings changes.
             base.removeEvents();
             AllgemeingueltigeEinstellungen.deregisterDataChangedEvent(base.doDataChangedEvent);
-            ((VersorgungsWegWohnRiester)this.getVersorgungsWegWohnRiester()).deregisterDataChangedEvent(base.doDataChangedEvent);
+            this.getVersorgungsWegWohnRiester().deregisterDataChangedEvent(base.doDataChangedEvent);
         }
 
         public override void addEvents()
@@ -46,7 +46,7 @@ namespace Tool_Core.WRR.Model.SzenarioDaten
             // Settings and the versorgungsWeg both report changes through the base handler, so an
             // edit in either marks the scenario as changed.
             AllgemeingueltigeEinstellungen.registerDataChangedEvent(base.doDataChangedEvent);
-            ((VersorgungsWegWohnRiester)this.getVersorgungsWegWohnRiester()).registerDataChangedEvent(base.doDataChangedEvent);
+            this.getVersorgungsWegWohnRiester().registerDataChangedEvent(base.doDataChangedEvent);
         }
 
         public override void initKunde()
@@ -54,7 +54,7 @@ namespace Tool_Core.WRR.Model.SzenarioDaten
             // The base customer is set up first and then handed on, so the versorgungsWeg always
             // computes with the current customer.
             base.initKunde();
-            ((VersorgungsWegWohnRiester)versorgungsWegWohnRiester).setKunde(base.getKunde());
+            versorgungsWegWohnRiester.setKunde(base.getKunde());
         }
 
 
