@@ -533,7 +533,7 @@ namespace Tool_Core.KVNR.Service
                // Hole aktuelle Daten
 
                // Ermittle Grenzsteuersatz
-               decimal gstp = szenario.getPersonendatenKVNR(vipa).getOutputKVNRServices()[0].getVorsorgeaufwendungen();
+               decimal vorsorgeaufwendungenAktuell = szenario.getPersonendatenKVNR(vipa).getOutputKVNRServices()[0].getVorsorgeaufwendungen();
                // These stored values come from situation 0, so it must already have run.
                decimal gst = szenario.getPersonendatenKVNR(vipa).getOutputKVNRServices()[0].getSteuervorteil();
                decimal gstsatz = szenario.getPersonendatenKVNR(vipa).getOutputKVNRServices()[0].getGrenzsteuersatz();
@@ -543,11 +543,11 @@ namespace Tool_Core.KVNR.Service
                {
                    // For the partner, the comparison uses the primary person's output for the
                    // matching proposal.
-                   gstp = szenario.getPersonendatenKVNR(VIPA.PRIMARY).getOutputKVNRServices()[indexSituationVI].getVorsorgeaufwendungen();
+                   vorsorgeaufwendungenAktuell = szenario.getPersonendatenKVNR(VIPA.PRIMARY).getOutputKVNRServices()[indexSituationVI].getVorsorgeaufwendungen();
                }
 
                // berechne Steuerersparnis
-               decimal diffVA = output.getVorsorgeaufwendungen() - gstp;
+               decimal diffVA = output.getVorsorgeaufwendungen() - vorsorgeaufwendungenAktuell;
                output.setDifferenzVorsorgeaufwendungen(diffVA);
 
                // Only the extra expenses compared with the current situation bring a further

@@ -72,12 +72,12 @@ namespace Tool_Core.BAVCheck.Model.SzenarioDaten
         /// <param name="value"></param>
         public void setNettobeitragVorgegeben(decimal value)
         {
-            decimal oldV = this.nettobeitragVorgegeben;
+            decimal oldValue = this.nettobeitragVorgegeben;
             this.nettobeitragVorgegeben = value;
 
             // Old and new value are passed on even when they are equal; the event itself decides
             // whether anything changed.
-            this.doDataChangedEvent(oldV, this.nettobeitragVorgegeben);
+            this.doDataChangedEvent(oldValue, this.nettobeitragVorgegeben);
         }
 
         /// <summary>

@@ -211,12 +211,12 @@ namespace Tool_Core.BAVGR2.Model.SzenarioDaten
 		public decimal getUnternehmenssteuersatzBerechnet() {
 	        // The tax parameters come from the year of the calculation date, so the result follows
 	        // that year's rates.
-	        var stkp = ZaldeNor.Steuer.Input.Kernparameter.KernparameterST.getKernparameter(Common_Base.Application.AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear());
+	        var kernparameterST = ZaldeNor.Steuer.Input.Kernparameter.KernparameterST.getKernparameter(Common_Base.Application.AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear());
 			// Trade tax is rate times base rate plus corporate tax with solidarity surcharge on
 			// top; with a rate of 4.05 and a base rate of 0.035 the first part is 0.14175.
-			return getGewerbesteuersatz() * stkp.getGewerbesteuermesszahl()
-					+ stkp.getKoerperschaftssteuersatz()
-					* (1 + stkp.getSolidaritaetszuschlagSatz());
+			return getGewerbesteuersatz() * kernparameterST.getGewerbesteuermesszahl()
+					+ kernparameterST.getKoerperschaftssteuersatz()
+					* (1 + kernparameterST.getSolidaritaetszuschlagSatz());
 		}
 
         public bool isDefaultsChanged()

@@ -165,13 +165,13 @@ namespace Tool_Core.BRASANOR.Model.SzenarioDaten
             // take 0 as insurance payment.
             for( int i = 0; i < darlehenFest.getDarlehensangabe().getAlleJahre().size(); i++)
             {
-                decimal phi = 0;
+                decimal zahlungVersicherung = 0;
 
                 if (i < rv.getCashFlow().size())
-                    phi = rv.getCashFlow().get(i).getBetragswert();
+                    zahlungVersicherung = rv.getCashFlow().get(i).getBetragswert();
 
                 // The insurance payment for the year reduces the loan's net cost.
-                decimal nettoaufwand = darlehenFest.getDarlehensangabe().getAlleJahre().get(i).getNettoAufwandJahr() - phi;
+                decimal nettoaufwand = darlehenFest.getDarlehensangabe().getAlleJahre().get(i).getNettoAufwandJahr() - zahlungVersicherung;
 
                 // Zuzahlung zu Beginn
                 if (i == 0 && rv.getZuzahlungZuBeginn() != 0M)

@@ -153,11 +153,11 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
 
         public void setProduktVarianteBasisrenteELLEREL(ProduktVariante value)
         {
-            var pred = this.produktVarianteBasisrenteELLEREL;
+            var oldValue = this.produktVarianteBasisrenteELLEREL;
             this.produktVarianteBasisrenteELLEREL = value;
             // The change event receives the old and the new value. The same pattern is used in the
             // other notifying setters.
-            this.doDataChangedEvent(pred, this.produktVarianteBasisrenteELLEREL);
+            this.doDataChangedEvent(oldValue, this.produktVarianteBasisrenteELLEREL);
         }
 
         public ProduktVariante getProduktVarianteBasisrenteELLEREL()
@@ -167,9 +167,9 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
 
         public void setSparleistungVerzoegert(decimal value)
         {
-            var pred = this.sparleistungVerzoegert;
+            var oldValue = this.sparleistungVerzoegert;
             this.sparleistungVerzoegert = value;
-            this.doDataChangedEvent(pred, this.sparleistungVerzoegert);
+            this.doDataChangedEvent(oldValue, this.sparleistungVerzoegert);
         }
 
         public decimal getSparleistungVerzoegert()
@@ -193,7 +193,7 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
         /// </summary>
         public void setSparleistungBasisrenteELLEREL(decimal value)
         {
-            var pred = this.sparleistungBasisrenteELLEREL;
+            var oldValue = this.sparleistungBasisrenteELLEREL;
             this.sparleistungBasisrenteELLEREL = value;
             if (this.basisrenteELLEREL != null)
             {
@@ -206,7 +206,7 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
                 }
             }
 
-            this.doDataChangedEvent(pred, this.sparleistungBasisrenteELLEREL);
+            this.doDataChangedEvent(oldValue, this.sparleistungBasisrenteELLEREL);
         }
 
         public decimal getSparleistungBasisrenteELLEREL()
@@ -247,9 +247,9 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
 
         public void setNebenkostenSteigerung(decimal value)
         {
-            var pred = this.nebenkostenSteigerung;
+            var oldValue = this.nebenkostenSteigerung;
             this.nebenkostenSteigerung = value;
-            this.doDataChangedEvent(pred, this.nebenkostenSteigerung);
+            this.doDataChangedEvent(oldValue, this.nebenkostenSteigerung);
         }
 
         public decimal getNebenkostenSteigerung()
@@ -259,9 +259,9 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
 
         public void setBeitragBasisversorgung(decimal value)
         {
-            var pred = this.beitragBasisversorgung;
+            var oldValue = this.beitragBasisversorgung;
             this.beitragBasisversorgung = value;
-            this.doDataChangedEvent(pred, this.beitragBasisversorgung);
+            this.doDataChangedEvent(oldValue, this.beitragBasisversorgung);
         }
 
         public decimal getBeitragBasisversorgung()
@@ -271,9 +271,9 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
 
         public void setVerzoegerterAnsparbeginnJahre(int value)
         {
-            var pred = this.verzoegerterAnsparbeginnJahre;
+            var oldValue = this.verzoegerterAnsparbeginnJahre;
             this.verzoegerterAnsparbeginnJahre = value;
-            this.doDataChangedEvent(pred, this.verzoegerterAnsparbeginnJahre);
+            this.doDataChangedEvent(oldValue, this.verzoegerterAnsparbeginnJahre);
         }
 
         public int getVerzoegerterAnsparbeginnJahre()
@@ -293,9 +293,9 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
 
         public void setAktuelleNebenkosten(decimal value)
         {
-            var pred = this.aktuelleNebenkosten;
+            var oldValue = this.aktuelleNebenkosten;
             this.aktuelleNebenkosten = value;
-            this.doDataChangedEvent(pred, this.aktuelleNebenkosten);
+            this.doDataChangedEvent(oldValue, this.aktuelleNebenkosten);
         }
 
         public decimal getAktuelleNebenkosten()
@@ -305,9 +305,9 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
 
         public void setErfassungNebenkosten(ErfassungNebenkosten value)
         {
-            var pred = this.erfassungNebenkosten;
+            var oldValue = this.erfassungNebenkosten;
             this.erfassungNebenkosten = value;
-            this.doDataChangedEvent(pred, this.erfassungNebenkosten);
+            this.doDataChangedEvent(oldValue, this.erfassungNebenkosten);
         }
 
         public ErfassungNebenkosten getErfassungNebenkosten()
@@ -365,8 +365,8 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
         {
             // The projection runs from the calculation date to the retirement date, starting at
             // aktuelleNebenkosten and growing by nebenkostenSteigerung.
-            var liq = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.L);
-            return FinancialRechner.getDynamisierungAnfangszahlungAlleJahre(AppContextProvider.getApplicationContext().getBerechnungsdatum(), liq, this.aktuelleNebenkosten, this.nebenkostenSteigerung);
+            var rentenbeginn = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.L);
+            return FinancialRechner.getDynamisierungAnfangszahlungAlleJahre(AppContextProvider.getApplicationContext().getBerechnungsdatum(), rentenbeginn, this.aktuelleNebenkosten, this.nebenkostenSteigerung);
         }
 
         /// <summary>
@@ -539,9 +539,9 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
 
         public void setNettobeitragAktuellesJahr(decimal value)
         {
-            var pred = this.nettobeitragAktuellesJahr;
+            var oldValue = this.nettobeitragAktuellesJahr;
             this.nettobeitragAktuellesJahr = value;
-            this.doDataChangedEvent(pred, this.nettobeitragAktuellesJahr);
+            this.doDataChangedEvent(oldValue, this.nettobeitragAktuellesJahr);
         }
 
         public decimal getNettobeitragAktuellesJahr()
@@ -584,9 +584,9 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
         public void setBeitragsvorgabe(Beitragsvorgabe value)
         {
             // Passed as ints so that the change event compares the enum's numeric values.
-            var pred = (int)this.beitragsvorgabe;
+            var oldValue = (int)this.beitragsvorgabe;
             this.beitragsvorgabe = value;
-            this.doDataChangedEvent(pred, (int)this.beitragsvorgabe);
+            this.doDataChangedEvent(oldValue, (int)this.beitragsvorgabe);
         }
 
         public Beitragsvorgabe getBeitragsvorgabe()
