@@ -59,7 +59,7 @@ namespace EvnoTo.BIO
 			// Capital need for two years is the 72-week gap times 16.5 plus the remaining gap
 			// times 6. For 15 years, 156 times that gap is added on top. For example, gaps of
 			// 1,000 and 2,000 give 16,500 + 12,000 = 28,500, and then 28,500 + 312,000 = 340,500.
-			skvKapitalbedarf2Jahre = (decimal) 16.5m * skvLueckemonatlich72Wochen + 6 * skvLueckemonatlich;
+			skvKapitalbedarf2Jahre = 16.5m * skvLueckemonatlich72Wochen + 6 * skvLueckemonatlich;
 			skvKapitalbedarf15Jahre = skvKapitalbedarf2Jahre + 156 * skvLueckemonatlich;
 		}
 

@@ -263,8 +263,8 @@ namespace EvnoTo.Calc_Mapper
                                                                                 getKunde().getPerson(vipa).getVorname(),
                                                                                 getKunde().getPerson(vipa).getName(),
                                                                                 getKunde().getPerson(vipa).getGeburtsdatum(),
-                                                                                (IAdresse)getKunde().getAdresse(),
-                                                                                (IKontaktdaten)getKunde().getKontaktdaten(),
+                                                                                getKunde().getAdresse(),
+                                                                                getKunde().getKontaktdaten(),
                                                                                 string.Empty,
                                                                                 -1,
                                                                                 -1,
@@ -505,21 +505,21 @@ namespace EvnoTo.Calc_Mapper
                     ZaldeNor.Calc_Base_Versorgungswege.Input.Types.BAVInput bavInputTemp = personendaten.getBAVInput().get(personendaten.getBAVInput().size() - 1);
 
                     bavInput.setSparleistungMaximalFoerderbar(bavInputTemp.getSparleistungMaximalFoerderbar());
-                    bavInput.setSparleistungSteuerabzugsfaehig((decimal)bavInputTemp.getSparleistungSteuerabzugsfaehig() / 12 * anzahleMonateMitSparleistung);
-                    bavInput.setSteuererspanis((decimal)bavInputTemp.getSteuererspanis() / 12 * anzahleMonateMitSparleistung);
-                    bavInput.setEntgeltumwandlung((decimal)bavInputTemp.getEntgeltumwandlung() / 12 * anzahleMonateMitSparleistung);
-                    bavInput.setProzentualerArbeitgeberZuschuss((decimal)bavInputTemp.getProzentualerArbeitgeberZuschuss() / 12 * anzahleMonateMitSparleistung);
+                    bavInput.setSparleistungSteuerabzugsfaehig(bavInputTemp.getSparleistungSteuerabzugsfaehig() / 12 * anzahleMonateMitSparleistung);
+                    bavInput.setSteuererspanis(bavInputTemp.getSteuererspanis() / 12 * anzahleMonateMitSparleistung);
+                    bavInput.setEntgeltumwandlung(bavInputTemp.getEntgeltumwandlung() / 12 * anzahleMonateMitSparleistung);
+                    bavInput.setProzentualerArbeitgeberZuschuss(bavInputTemp.getProzentualerArbeitgeberZuschuss() / 12 * anzahleMonateMitSparleistung);
                     // The maximum contribution is the tax allowance per month times 12, in both
                     // branches.
                     bavInput.setHoechstbeitrag(inputBAV.getFreibetragSteuer() * 12);
-                    bavInput.setAGBeitragSVErsparnis((decimal)bavInputTemp.getAGBeitragSVErsparnis() / 12 * anzahleMonateMitSparleistung);
+                    bavInput.setAGBeitragSVErsparnis(bavInputTemp.getAGBeitragSVErsparnis() / 12 * anzahleMonateMitSparleistung);
                 }
                 else
                 {
                     bavInput.setSparleistungMaximalFoerderbar(bavService.getSparleistungMaximalFoerderbar() * 12);
                     // The deductible amount is the drop in tax from the conversion, less the
                     // change in pension provision expenses, and never below zero.
-                    bavInput.setSparleistungSteuerabzugsfaehig((decimal)Math.Max(0, bavService.getOutputBAV().getOutputBAV_VorUmwandlung().getSteuerBrutto() - bavService.getOutputBAV().getOutputBAV_NachUmwandlung().getSteuerBrutto() - this.getDeltaVorsorgeaufwendungen(i, vipa, sparleistungJahrI, bavService.getOutputBAV().getOutputBAV_NachUmwandlung().getSVBruttoInitial())) * anzahleMonateMitSparleistung);
+                    bavInput.setSparleistungSteuerabzugsfaehig(Math.Max(0, bavService.getOutputBAV().getOutputBAV_VorUmwandlung().getSteuerBrutto() - bavService.getOutputBAV().getOutputBAV_NachUmwandlung().getSteuerBrutto() - this.getDeltaVorsorgeaufwendungen(i, vipa, sparleistungJahrI, bavService.getOutputBAV().getOutputBAV_NachUmwandlung().getSVBruttoInitial())) * anzahleMonateMitSparleistung);
                     bavInput.setSteuererspanis(bavService.getOutputBAV().getSteuerErsparnis() * anzahleMonateMitSparleistung);
                     bavInput.setEntgeltumwandlung(bavService.getOutputBAV().getBruttoumwandlung() * anzahleMonateMitSparleistung);
                     bavInput.setProzentualerArbeitgeberZuschuss(bavService.getOutputBAV().getAGBeitragProzentEuro() * anzahleMonateMitSparleistung);

@@ -332,7 +332,7 @@ namespace EvnoTo.Calc_Mapper
 
             // Keep the caller's growth rate here. The illustration loop below overwrites
             // input_gnr.FundGrowthRate, and the rate is restored before the final quote.
-            int aktuelleFundGrowthRate = (int)input_gnr.FundGrowthRate;
+            int aktuelleFundGrowthRate = input_gnr.FundGrowthRate;
 
             if (VeryDirtyNotThreadSaveStuff.CalcIllustration)
             {
@@ -346,7 +346,7 @@ namespace EvnoTo.Calc_Mapper
                     {
                         input_gnr.FundGrowthRate = (short)i;
 
-                        SyraNor.Quotes.QuariNia.Products.GNR.GNR_PrintOutput gnr2 = BriroBex.GNR.Calc_GNR.berechne_GNR((SyraNor.Quotes.QuariNia.Products.GNR.GNR_Input)input_gnr,
+                        SyraNor.Quotes.QuariNia.Products.GNR.GNR_PrintOutput gnr2 = BriroBex.GNR.Calc_GNR.berechne_GNR(input_gnr,
                                                                                                                                              (BriroBex.Common.OfferParameter)customerParameter);
 
                         // The illustration is stored in static shared state. Concurrent
@@ -382,7 +382,7 @@ namespace EvnoTo.Calc_Mapper
 
                         input_gnrFuerMaxSteigerungen.FundGrowthRate = (short)i;
 
-                        SyraNor.Quotes.QuariNia.Products.GNR.GNR_PrintOutput gnr3 = BriroBex.GNR.Calc_GNR.berechne_GNR((SyraNor.Quotes.QuariNia.Products.GNR.GNR_Input)input_gnrFuerMaxSteigerungen,
+                        SyraNor.Quotes.QuariNia.Products.GNR.GNR_PrintOutput gnr3 = BriroBex.GNR.Calc_GNR.berechne_GNR(input_gnrFuerMaxSteigerungen,
                                                                                                                                             (BriroBex.Common.OfferParameter)customerParameter);
 
                         if (gnr3 != null && gnr3.Quote != null && gnr3.Quote.OutputValidationResult.IsValid)
@@ -401,7 +401,7 @@ namespace EvnoTo.Calc_Mapper
             // Restore the caller's growth rate after the illustration loop. Without it, the
             // returned quote would be priced at whichever rate index the loop set last.
             input_gnr.FundGrowthRate = aktuelleFundGrowthRate;
-            SyraNor.Quotes.QuariNia.Products.GNR.GNR_PrintOutput gnr = BriroBex.GNR.Calc_GNR.berechne_GNR((SyraNor.Quotes.QuariNia.Products.GNR.GNR_Input)input_gnr,
+            SyraNor.Quotes.QuariNia.Products.GNR.GNR_PrintOutput gnr = BriroBex.GNR.Calc_GNR.berechne_GNR(input_gnr,
                                                                                                                               (BriroBex.Common.OfferParameter)customerParameter);
             if (VeryDirtyNotThreadSaveStuff.CalcIllustration)
             {
@@ -628,7 +628,7 @@ namespace EvnoTo.Calc_Mapper
                         input_gnr.FundGrowthRate = i;
                         input_gnr.FundGrowthRateText = (fundValues[i] / 100).ToString("0.#%"); // "6.3%"
 
-                        GNR_PrintOutput gnr_ = BriroBex.GNR.Calc_GNR.berechne_GNR((SyraNor.Quotes.QuariNia.Products.GNR.GNR_Input)input_gnr,
+                        GNR_PrintOutput gnr_ = BriroBex.GNR.Calc_GNR.berechne_GNR(input_gnr,
                                                                                            (BriroBex.Common.OfferParameter)customerParameter);
 
                         if (gnr_.Quote != null && gnr_.Quote.Output != null)
@@ -756,26 +756,26 @@ namespace EvnoTo.Calc_Mapper
         {
             if (this.getKunde().getSzenario().GetType() == typeof(EvnoTo.Model.SzenarioDaten.DRAMEVAN.ZenveLin))
             {
-                return ((Common_Core.Model.SzenarioDaten.VersorgungswegRente)((Common_Core.Model.SzenarioDaten.AVCommonSzenario)(EvnoTo.Model.SzenarioDaten.DRAMEVAN.ZenveLin)this.getKunde().getSzenario()).getEmpfehlungRentenProdukte().getVersorgungsWegBasisrente()).getRentengarantiezeitVI();
+                return ((EvnoTo.Model.SzenarioDaten.DRAMEVAN.ZenveLin)this.getKunde().getSzenario()).getEmpfehlungRentenProdukte().getVersorgungsWegBasisrente().getRentengarantiezeitVI();
             }
             else if (this.getKunde().getSzenario().GetType() == typeof(EvnoTo.Model.SzenarioDaten.ASt.AStRechnerSzenarioCL))
             {
-                return ((Common_Core.Model.SzenarioDaten.VersorgungswegRente)((EvnoTo.Model.SzenarioDaten.ASt.AStRechnerSzenarioCL)this.getKunde().getSzenario()).getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegBasisrenteDirty()).getRentengarantiezeitVI();
+                return ((EvnoTo.Model.SzenarioDaten.ASt.AStRechnerSzenarioCL)this.getKunde().getSzenario()).getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegBasisrenteDirty().getRentengarantiezeitVI();
             }
             else if (this.getKunde().getSzenario().GetType() == typeof(EvnoTo.Model.SzenarioDaten.RRP.RuerupSzenarioCL))
             {
-                return ((Common_Core.Model.SzenarioDaten.VersorgungswegRente)((EvnoTo.Model.SzenarioDaten.RRP.RuerupSzenarioCL)this.getKunde().getSzenario()).getVersorgungsWegBasisrente()).getRentengarantiezeitVI();
+                return ((EvnoTo.Model.SzenarioDaten.RRP.RuerupSzenarioCL)this.getKunde().getSzenario()).getVersorgungsWegBasisrente().getRentengarantiezeitVI();
             }
             else if (this.getKunde().getSzenario().GetType() == typeof(EvnoTo.Model.SzenarioDaten.FenleBex.JalteBex))
             {
-                return ((Common_Core.Model.SzenarioDaten.VersorgungswegRente)((EvnoTo.Model.SzenarioDaten.FenleBex.JalteBex)this.getKunde().getSzenario()).getVersorgungsWegBasisrente(gesamtErsparnisZuVersicherungsbeginn,
+                return ((EvnoTo.Model.SzenarioDaten.FenleBex.JalteBex)this.getKunde().getSzenario()).getVersorgungsWegBasisrente(gesamtErsparnisZuVersicherungsbeginn,
                                                                                                                                                                                                steuerersparnisAlterseinkuenftegesetzSchnitt,
                                                                                                                                                                                                steuerersparnisAlterseinkuenftegesetz,
-                                                                                                                                                                                               gesamtErsparnisSchnitt)).getRentengarantiezeitVI();
+                                                                                                                                                                                               gesamtErsparnisSchnitt).getRentengarantiezeitVI();
             }
             else if (this.getKunde().getSzenario().GetType() == typeof(EvnoTo.Model.SzenarioDaten.BAVCheck.BrabeTo))
             {
-                return ((Common_Core.Model.SzenarioDaten.VersorgungswegRente)((Common_Core.Model.SzenarioDaten.EmpfehlungRente)((EvnoTo.Model.SzenarioDaten.BAVCheck.BrabeTo)this.getKunde().getSzenario()).getEmpfehlungBAVProdukte()).getVersorgungsWegBasisrente()).getRentengarantiezeitVI();
+                return ((EvnoTo.Model.SzenarioDaten.BAVCheck.BrabeTo)this.getKunde().getSzenario()).getEmpfehlungBAVProdukte().getVersorgungsWegBasisrente().getRentengarantiezeitVI();
             }
 
             return 5;

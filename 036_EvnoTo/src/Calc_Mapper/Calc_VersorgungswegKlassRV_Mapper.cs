@@ -302,8 +302,8 @@ namespace EvnoTo.Calc_Mapper
             Client client = CLHelper.generateClient(false, this.getKunde().getInteressent().getAlterExakt(versicherungsbeginn),
                 this.getKunde().getInteressent().getGeschlecht(), this.getKunde().getInteressent().isRaucher(), false,
                 this.getKunde().getInteressent().getTitel(), this.getKunde().getInteressent().getVorname(), this.getKunde().getInteressent().getName(),
-                this.getKunde().getInteressent().getGeburtsdatum(), (IAdresse)this.getKunde().getAdresse(),
-                (IKontaktdaten)this.getKunde().getKontaktdaten(), string.Empty, -1, -1, this.getKunde().isVerheiratet(),
+                this.getKunde().getInteressent().getGeburtsdatum(), this.getKunde().getAdresse(),
+                this.getKunde().getKontaktdaten(), string.Empty, -1, -1, this.getKunde().isVerheiratet(),
                 this.getKunde().getInteressent().getBerufsgruppe(), string.Empty, string.Empty, DeskworkAllocation.High, EducationLevels.Secondary, 67);
 
             return client;
@@ -643,25 +643,25 @@ namespace EvnoTo.Calc_Mapper
         {
             if (this.getKunde().getSzenario().GetType() == typeof(ZenveLin))
             {
-                return ((VersorgungswegRente)((AVCommonSzenario)(ZenveLin)this.getKunde().getSzenario()).getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRente()).getRentengarantiezeitVI();
+                return ((ZenveLin)this.getKunde().getSzenario()).getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRente().getRentengarantiezeitVI();
             }
             if (this.getKunde().getSzenario().GetType() == typeof(AStRechnerSzenarioCL))
             {
-                return ((VersorgungswegRente)((AStRechnerSzenarioCL)this.getKunde().getSzenario()).getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungswegKlassischeRenteDirty()).getRentengarantiezeitVI();
+                return ((AStRechnerSzenarioCL)this.getKunde().getSzenario()).getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungswegKlassischeRenteDirty().getRentengarantiezeitVI();
             }
             if (this.getKunde().getSzenario().GetType() == typeof(RuerupSzenarioCL))
             {
-                return ((VersorgungswegRente)((RuerupSzenarioCL)this.getKunde().getSzenario()).getVersorgungswegKlassischeRente()).getRentengarantiezeitVI();
+                return ((RuerupSzenarioCL)this.getKunde().getSzenario()).getVersorgungswegKlassischeRente().getRentengarantiezeitVI();
             }
             if (this.getKunde().getSzenario().GetType() == typeof(JalteBex))
             {
                 // Only the FenleBex scenario uses the savings and tax figures to find its classic
                 // pension path.
-                return ((VersorgungswegRente)((JalteBex)this.getKunde().getSzenario()).getVersorgungswegKlassischeRente(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt)).getRentengarantiezeitVI();
+                return ((JalteBex)this.getKunde().getSzenario()).getVersorgungswegKlassischeRente(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt).getRentengarantiezeitVI();
             }
             if (this.getKunde().getSzenario().GetType() == typeof(BrabeTo))
             {
-                return ((VersorgungswegRente)((EmpfehlungRente)((BrabeTo)this.getKunde().getSzenario()).getEmpfehlungBAVProdukte()).getVersorgungswegKlassischeRente()).getRentengarantiezeitVI();
+                return ((BrabeTo)this.getKunde().getSzenario()).getEmpfehlungBAVProdukte().getVersorgungswegKlassischeRente().getRentengarantiezeitVI();
             }
             return 5;
         }

@@ -612,8 +612,8 @@ namespace EvnoTo.Util
                 , kunde.getPerson(vipa).getVorname()
                 , kunde.getPerson(vipa).getName()
                 , kunde.getPerson(vipa).getGeburtsdatum()
-                , (IAdresse)kunde.getAdresse()
-                , (IKontaktdaten)kunde.getKontaktdaten()
+                , kunde.getAdresse()
+                , kunde.getKontaktdaten()
                 , string.Empty
                 , -1
                 , -1

@@ -27,7 +27,7 @@ namespace EvnoTo.BIO.Calc_Mapper
 		{
 			if(kunde == null)
 			{
-				kunde = (Kunde) ((IAppContextData) AppContextProvider.getApplicationContext()).getKunde();
+				kunde = ((IAppContextData)AppContextProvider.getApplicationContext()).getKunde();
 			}
 			return kunde;
 		}

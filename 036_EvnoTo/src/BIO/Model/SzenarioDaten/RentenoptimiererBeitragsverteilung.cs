@@ -91,7 +91,7 @@ namespace EvnoTo.BIO.Model.Szenariodaten
             // An unknown class or group falls back to 50%.
             if (vorschlagstabelle.ContainsKey(bk) && vorschlagstabelle[bk].ContainsKey(gfvOccGrp))
             {
-                consultantMagic = (Decimal)vorschlagstabelle[bk][gfvOccGrp];
+                consultantMagic = vorschlagstabelle[bk][gfvOccGrp];
             }
             /* nimm die offene Absicherung der BU */
             Decimal zuVsummeBU = szenario.getBUS().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
@@ -128,7 +128,7 @@ namespace EvnoTo.BIO.Model.Szenariodaten
             Decimal consultantMagic = 50;
             if (vorschlagstabelle.ContainsKey(bk) && vorschlagstabelle[bk].ContainsKey(gfvOccGrp))
             {
-                consultantMagic = (Decimal)vorschlagstabelle[bk][gfvOccGrp];
+                consultantMagic = vorschlagstabelle[bk][gfvOccGrp];
             }
             Decimal zuVsummeBU = beitrag;
             if (consultantMagic == 0)

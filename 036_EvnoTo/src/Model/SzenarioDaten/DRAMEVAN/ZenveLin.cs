@@ -153,7 +153,7 @@ namespace EvnoTo.Model.SzenarioDaten.DRAMEVAN
             getVersorgungsluecke().setAusgewaehltesProdukt(
                 new KeyValuePairJN<string,Enum>(
                     Common_Base.Config.ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege().getText(getEmpfehlungRentenProdukte().getDefaultProduktVariante(), Rententyp.PRIVATE),
-                    (Enum)Rententyp.PRIVATE)
+                    Rententyp.PRIVATE)
                 );
 
             // The dirty flag and the data-changed event are raised only when the choice actually
@@ -438,12 +438,12 @@ namespace EvnoTo.Model.SzenarioDaten.DRAMEVAN
                     ProduktVariante prodVar = getVersorgungsluecke().getProduktVariante();
                     this.getEmpfehlungRentenProdukte().setDefaultProduktVariante(prodVar);
                     this.getEmpfehlungRentenProdukte().setDefaultProduktVariantePrivateRente(prodVar);
-                    ((VersorgungswegRente)this.getEmpfehlungRentenProdukte().getVersorgungsWegBasisrenteOhneCleanup()).setProduktVarianteOhneDataChange(prodVar);
-                    ((VersorgungswegRente)this.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup()).setProduktVarianteOhneDataChange(prodVar);
-                    ((VersorgungswegRente)this.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).setProduktVarianteOhneDataChange(prodVar);
-                    ((VersorgungswegRente)this.getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorgeOhneCleanup()).setProduktVarianteOhneDataChange(prodVar);
-                    ((VersorgungswegRente)this.getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRenteOhneCleanup()).setProduktVarianteOhneDataChange(prodVar);
-                    ((VersorgungswegRente)this.getEmpfehlungRentenProdukte().getVersorgungsWegRiesterOhneCleanup()).setProduktVarianteOhneDataChange(prodVar);
+                    this.getEmpfehlungRentenProdukte().getVersorgungsWegBasisrenteOhneCleanup().setProduktVarianteOhneDataChange(prodVar);
+                    this.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup().setProduktVarianteOhneDataChange(prodVar);
+                    this.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().setProduktVarianteOhneDataChange(prodVar);
+                    this.getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorgeOhneCleanup().setProduktVarianteOhneDataChange(prodVar);
+                    this.getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRenteOhneCleanup().setProduktVarianteOhneDataChange(prodVar);
+                    this.getEmpfehlungRentenProdukte().getVersorgungsWegRiesterOhneCleanup().setProduktVarianteOhneDataChange(prodVar);
 
                     this.getVersorgungsluecke().setDirty(true);
                     this.getVersorgungsluecke().setNeedCleanup(true);
@@ -539,11 +539,11 @@ namespace EvnoTo.Model.SzenarioDaten.DRAMEVAN
                         }
                         if (vorgesetzt)
                         {
-                            ((VersorgungswegRente)this.getEmpfehlungRentenProdukte().getVersorgungsWegBasisrenteOhneCleanup()).setUmsetzung(false);
-                            ((VersorgungswegRente)this.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).setUmsetzung(false);
-                            ((VersorgungswegRente)this.getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorgeOhneCleanup()).setUmsetzung(false);
-                            ((VersorgungswegRente)this.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup()).setUmsetzung(false);
-                            ((VersorgungswegRente)this.getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRenteOhneCleanup()).setUmsetzung(false);
+                            this.getEmpfehlungRentenProdukte().getVersorgungsWegBasisrenteOhneCleanup().setUmsetzung(false);
+                            this.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().setUmsetzung(false);
+                            this.getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorgeOhneCleanup().setUmsetzung(false);
+                            this.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup().setUmsetzung(false);
+                            this.getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRenteOhneCleanup().setUmsetzung(false);
                             // At this point umsetzungSetzen is always true, because the enclosing
                             // if already checked it through isUmsetzungSetzen.
                             if (this.umsetzungSetzen)

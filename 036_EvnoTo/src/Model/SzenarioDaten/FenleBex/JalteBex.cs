@@ -78,16 +78,16 @@ namespace EvnoTo.Model.SzenarioDaten.FenleBex
                 if (produktlinie == Produktlinie.PRODUKTLINIE4)
                 {
                     // Das Wahl-Modul muss weg.
-                    ((VersorgungswegRente)getVersorgungsWegBAVDirektzusage(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt)).setSupported(false);
-                    ((VersorgungswegRente)getVersorgungsWegBAVUnterstuetzungskasse(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt)).setSupported(false);
-                    ((VersorgungswegRente)getVersorgungsWegBetrieblicheAltersVorsorge(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt)).setSupported(false);
+                    getVersorgungsWegBAVDirektzusage(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt).setSupported(false);
+                    getVersorgungsWegBAVUnterstuetzungskasse(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt).setSupported(false);
+                    getVersorgungsWegBetrieblicheAltersVorsorge(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt).setSupported(false);
                 }
                 else
-                {                    
+                {
                     // Alle Wahl-Module aktiviert.
-                    ((VersorgungswegRente)getVersorgungsWegBAVDirektzusage(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt)).setSupported(true);
-                    ((VersorgungswegRente)getVersorgungsWegBAVUnterstuetzungskasse(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt)).setSupported(true);
-                    ((VersorgungswegRente)getVersorgungsWegBetrieblicheAltersVorsorge(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt)).setSupported(true);
+                    getVersorgungsWegBAVDirektzusage(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt).setSupported(true);
+                    getVersorgungsWegBAVUnterstuetzungskasse(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt).setSupported(true);
+                    getVersorgungsWegBetrieblicheAltersVorsorge(gesamtErsparnisZuVersicherungsbeginn, steuerersparnisAlterseinkuenftegesetzSchnitt, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt).setSupported(true);
                 }
             }
             // The change event fires only when the value actually differs, but the routes above
@@ -120,7 +120,7 @@ namespace EvnoTo.Model.SzenarioDaten.FenleBex
         protected override void initSzenario()
         {
             base.initSzenario();
-            ((VersorgungswegRente)this.getVersorgungswegKlassischeRente()).setProduktVariante(ProduktVariante.KLASSISCH_RMT);
+            this.getVersorgungswegKlassischeRente().setProduktVariante(ProduktVariante.KLASSISCH_RMT);
             // Each initialised scenario gets a fresh growth object with its default rate.
             wertentwicklung = new Wertentwicklung();
         }

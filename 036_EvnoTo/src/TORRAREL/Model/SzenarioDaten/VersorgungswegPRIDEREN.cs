@@ -41,7 +41,7 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
 		public override void setKunde(Kunde k)
 		{
 			base.setKunde(k);
-			((AbstractBaseObject)this.antragsteller).setKunde(k);
+            antragsteller.setKunde(k);
 		}
 
 		public void setAntragsteller(Antragsteller value)
@@ -229,7 +229,7 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
 			GIR_Input gir_Input = new GIR_Input();
 			// Both life assured and policy owner are built from the person selected by VIPA, with
 			// age taken at the insurance start.
-			Client client = CLHelper.generateClient(false, this.getKunde().getPerson(this.getVipa()).getAlterExakt(this.getVersicherungsbeginn()), this.getKunde().getPerson(this.getVipa()).getGeschlecht(), this.getKunde().getPerson(this.getVipa()).isRaucher(), false, string.Empty, string.Empty, string.Empty, this.getKunde().getPerson(this.getVipa()).getGeburtsdatum(), (IAdresse)null, (IKontaktdaten)null, string.Empty, -1, -1, this.getKunde().isVerheiratet(), this.getKunde().getPerson(this.getVipa()).getBerufsgruppe(), string.Empty, string.Empty, Contact_Enums.DeskworkAllocation.NotApplicable, Contact_Enums.EducationLevels.Apprenticeship, 67);
+			Client client = CLHelper.generateClient(false, this.getKunde().getPerson(this.getVipa()).getAlterExakt(this.getVersicherungsbeginn()), this.getKunde().getPerson(this.getVipa()).getGeschlecht(), this.getKunde().getPerson(this.getVipa()).isRaucher(), false, string.Empty, string.Empty, string.Empty, this.getKunde().getPerson(this.getVipa()).getGeburtsdatum(), null, null, string.Empty, -1, -1, this.getKunde().isVerheiratet(), this.getKunde().getPerson(this.getVipa()).getBerufsgruppe(), string.Empty, string.Empty, Contact_Enums.DeskworkAllocation.NotApplicable, Contact_Enums.EducationLevels.Apprenticeship, 67);
 			gir_Input.CalculationBasisAmount = this.getSummeAnlagebetrag();
 			// The return is held as a fraction, so 0.03 is passed as 3.0 when looking up the
 			// growth index.

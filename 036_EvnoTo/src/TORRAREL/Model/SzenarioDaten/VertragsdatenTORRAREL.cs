@@ -160,7 +160,7 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
 			this.zuordnung = value;
 			// The nullable values are boxed to Enum for the change event, so a null assignment
 			// passes null.
-			base.doDataChangedEvent((Enum)num, (Enum)this.zuordnung);
+			base.doDataChangedEvent(num, zuordnung);
 		}
 
 		public VIPA? getZuordnung()

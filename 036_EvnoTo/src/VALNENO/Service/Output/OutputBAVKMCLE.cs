@@ -25,7 +25,7 @@ namespace EvnoTo.VALNENO.Service.Output
 
         public void setOutputV1(IOutputVALNENODatenVALBEREL value)
         {
-            this.outputV1 = (IOutputVALNENODatenVALBEREL)value;
+            this.outputV1 = value;
         }
 
         public IOutputVALNENODatenVALBEREL getOutputV1()
@@ -35,7 +35,7 @@ namespace EvnoTo.VALNENO.Service.Output
 
         public void setOutputV2(IOutputVALNENODatenVALBEREL value)
         {
-            this.outputV2 = (IOutputVALNENODatenVALBEREL)value;
+            this.outputV2 = value;
         }
 
         public IOutputVALNENODatenVALBEREL getOutputV2()
@@ -45,7 +45,7 @@ namespace EvnoTo.VALNENO.Service.Output
 
         public void setOutputV3(IOutputVALNENODatenVALBEREL value)
         {
-            this.outputV3 = (IOutputVALNENODatenVALBEREL)value;
+            this.outputV3 = value;
         }
 
         public IOutputVALNENODatenVALBEREL getOutputV3()
@@ -55,7 +55,7 @@ namespace EvnoTo.VALNENO.Service.Output
 
         public void setOutputAngebot(IOutputVALNENODatenVALBEREL value)
         {
-            this.outputAngebot = (IOutputVALNENODatenVALBEREL)value;
+            this.outputAngebot = value;
         }
 
         public IOutputVALNENODatenVALBEREL getOutputAngebot()
