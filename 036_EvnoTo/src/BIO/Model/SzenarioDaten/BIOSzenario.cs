@@ -14,7 +14,7 @@ using Common_Base;
 using EvnoTo.Model.Einstellungen;
 using EvnoTo.Provider;
 using SyraNor.Quotes.QuariNia.Contacts;
-using CLEQET = SyraNor.Quotes.QuariNia.Contacts.Contact_Enums;
+using ContactEnums = SyraNor.Quotes.QuariNia.Contacts.Contact_Enums;
 
 namespace EvnoTo.BIO.Model.SzenarioDaten
 {
@@ -316,7 +316,7 @@ namespace EvnoTo.BIO.Model.SzenarioDaten
             string buBeruf = getBerufBU();
             if (buBeruf.StartsWith("Schüler")
                     || buBeruf.Contains("Student")
-                    || (getBUS().getEducation() == CLEQET.EducationLevels.Student))
+                    || (getBUS().getEducation() == ContactEnums.EducationLevels.Student))
             {
                 result = true;
             }
@@ -441,11 +441,11 @@ namespace EvnoTo.BIO.Model.SzenarioDaten
             {
                 if (getKunde().getInteressent().getBerufsgruppe() == Berufsgruppe.Landwirt)
                 {
-                    getBUS().setEducationLevel(CLEQET.EducationLevels.Farmer);
+                    getBUS().setEducationLevel(ContactEnums.EducationLevels.Farmer);
                 }
                 else
                 {
-                    getBUS().setEducationLevel(CLEQET.EducationLevels.Minimum);
+                    getBUS().setEducationLevel(ContactEnums.EducationLevels.Minimum);
                 }
             }
             // Runs whatever the flags are. A pensioner's GFV/SKV occupation is always forced to

@@ -367,25 +367,25 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
 
             IDictionary<EBTProdukt, Eignung> erg = new Dictionary<EBTProdukt, Eignung>();
 
-            decimal aep = this.getVersorgungswegCLFKP().getAnlagebetrag();
+            decimal anlagebetrag = this.getVersorgungswegCLFKP().getAnlagebetrag();
             // The age is taken at the FKP start date. All three products are checked against that
             // one age.
             int alter = this.getKunde().getInteressent().getAlterExakt(this.getVersorgungswegCLFKP().getVersicherungsbeginn());
             int ralter = this.getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(VIPA.VI);
 
             // GIR
-            vorgabenErrorGIR = this.versorgungswegPRIDEREN.getErrorText(aep, ralter, alter);
+            vorgabenErrorGIR = this.versorgungswegPRIDEREN.getErrorText(anlagebetrag, ralter, alter);
             bool nichtGIR = vorgabenErrorGIR.Length > 0;
 
 
             // FKP
-            vorgabenErrorFKP = this.versorgungswegCLFKP.getErrorText(aep, ralter, alter);
+            vorgabenErrorFKP = this.versorgungswegCLFKP.getErrorText(anlagebetrag, ralter, alter);
             // FKP and GNP are also ruled out for an immediate annuity. GIR is ruled out only by
             // its error text.
             bool nichtFKP = vorgabenErrorFKP.Length > 0 || this.versorgungswegCLFKP.isSofortBeginnendeRente();
 
             // GNP
-            vorgabenErrorGNP = this.versorgungswegCLGNP.getErrorText(aep, ralter, alter);
+            vorgabenErrorGNP = this.versorgungswegCLGNP.getErrorText(anlagebetrag, ralter, alter);
             bool nichtGNP = vorgabenErrorGNP.Length > 0 || this.versorgungswegCLGNP.isSofortBeginnendeRente();
 
 

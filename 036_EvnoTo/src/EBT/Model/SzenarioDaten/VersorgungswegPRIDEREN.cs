@@ -78,7 +78,7 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
             GIR_PrintOutput output = Calc_GIR.berechne_GIR(input, (OfferParameter)getCustomerParameter());
 
             double rendite = (double)(getRendite() * 100);
-            int rat = CLHelper.getIndexOfRenditeGIRGroup1(rendite);
+            int renditeIndex = CLHelper.getIndexOfRenditeGIRGroup1(rendite);
             int jahreAnsparphase = 1;
             if (!isSofortBeginnendeRente())
             {
@@ -96,12 +96,12 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
             if (isSofortBeginnendeRente())
             {
                 // For an immediate annuity the income is read at year 1 of the yield column.
-                setRente(output.Quote.Output.get_YearlyRegularIncome((short)rat, 1));
+                setRente(output.Quote.Output.get_YearlyRegularIncome((short)renditeIndex, 1));
             }
             else
             {
                 // The first income year follows the last deferral year, hence the +1.
-                setRente(output.Quote.Output.get_YearlyRegularIncome((short)rat, (short)(jahreAnsparphase + 1)));
+                setRente(output.Quote.Output.get_YearlyRegularIncome((short)renditeIndex, (short)(jahreAnsparphase + 1)));
             }
 
             //Fill the output
@@ -112,7 +112,7 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
             else
             {
                 // The capital is the surrender value at the end of the deferral phase.
-                setKapital(output.Quote.Output[(short)rat, (short)jahreAnsparphase]);
+                setKapital(output.Quote.Output[(short)renditeIndex, (short)jahreAnsparphase]);
             }
 
             // The initial payment is monthly, so it is multiplied by 12 to give a yearly

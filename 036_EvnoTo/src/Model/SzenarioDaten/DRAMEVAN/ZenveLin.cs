@@ -468,10 +468,10 @@ namespace EvnoTo.Model.SzenarioDaten.DRAMEVAN
                 if (!tmpProdl.Equals(this.produktlinie) || always)
                 {                  
                     ProduktlinienService plS = new ProduktlinienService();                   
-                    bool vfp = false;
+                    bool wechselInnerhalbProduktlinie2bis4 = false;
                     // wenn produktlinie geändert wird und zurück ist 2-b
                     //haben wir ein Problem jedesmal beim wechsel Produktlinie umsetzen für altersvorsore wird gelöscht 
-                    //deswegen wenn ective produktlinie= 2b; und prod is auf 3 oder 4 -> diste vfp =true
+                    //deswegen wenn ective produktlinie= 2b; und prod is auf 3 oder 4 -> diste wechselInnerhalbProduktlinie2bis4 =true
                     if ((((VersorgungsLueckeVALBEREL)this.getVersorgungsluecke()).getProduktlinie()== Produktlinie.PRODUKTLINIE2
                         || ((VersorgungsLueckeVALBEREL)this.getVersorgungsluecke()).getProduktlinie() == Produktlinie.PRODUKTLINIE3
                         || ((VersorgungsLueckeVALBEREL)this.getVersorgungsluecke()).getProduktlinie() == Produktlinie.PRODUKTLINIE4)                       
@@ -479,15 +479,15 @@ namespace EvnoTo.Model.SzenarioDaten.DRAMEVAN
                         || this.produktlinie == Produktlinie.PRODUKTLINIE3
                         || this.produktlinie == Produktlinie.PRODUKTLINIE4))
                     {
-                        vfp = true;
+                        wechselInnerhalbProduktlinie2bis4 = true;
                     }     
                     ((VersorgungsLueckeVALBEREL)getVersorgungsluecke()).setProduktlinie(this.produktlinie);
-                    // Only the private-pension product below receives the vfp result; the basic
+                    // Only the private-pension product below receives the wechselInnerhalbProduktlinie2bis4 result; the basic
                     // pension and the three company-pension products always get false. The
                     // company-pension products are always passed true as the last argument,
                     // whatever setDefaultFENTATIA the caller gave.
                     plS.setProduktlinie(this.produktlinie, this.getEmpfehlungRentenProdukte().getVersorgungsWegBasisrenteOhneCleanup(), getKunde().isVerheiratet(), false, setDefaultFENTATIA);
-                    plS.setProduktlinie(this.produktlinie, this.getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRenteOhneCleanup(), getKunde().isVerheiratet(), vfp, setDefaultFENTATIA);                    
+                    plS.setProduktlinie(this.produktlinie, this.getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRenteOhneCleanup(), getKunde().isVerheiratet(), wechselInnerhalbProduktlinie2bis4, setDefaultFENTATIA);                    
                     plS.setProduktlinie(this.produktlinie, this.getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorgeOhneCleanup(), getKunde().isVerheiratet(), false, true);
                     plS.setProduktlinie(this.produktlinie, this.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup(), getKunde().isVerheiratet(), false, true);
                     plS.setProduktlinie(this.produktlinie, this.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup(), getKunde().isVerheiratet(), false, true);
