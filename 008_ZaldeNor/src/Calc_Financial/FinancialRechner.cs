@@ -597,16 +597,14 @@ namespace ZaldeNor.Calc_Financial
             // The capital value is computed with all costs set to zero and annual payment. Note
             // that these use the list from index 0 while the start date is moved; the start date
             // only sets how many entries are read.
-            decimal kapitalwert1 = FinancialRechner.getEndKapitalwertEinerZahlungsreiheEndJahr(new DateTimeJN(letztFehlendesJahr, 1, 1), endJahr, listJahreszahlung, zins, false, 0, 0, false, 0, 0, 5, berechnungNachschuessig, Zahlungsweise.einmalig, getAnzahlPerioden(Zahlungsweise.einmalig), 0, 0, false, true);
-            return kapitalwert1;
+            return FinancialRechner.getEndKapitalwertEinerZahlungsreiheEndJahr(new DateTimeJN(letztFehlendesJahr, 1, 1), endJahr, listJahreszahlung, zins, false, 0, 0, false, 0, 0, 5, berechnungNachschuessig, Zahlungsweise.einmalig, getAnzahlPerioden(Zahlungsweise.einmalig), 0, 0, false, true);
         }
 
         private static decimal getKapitalwertEndjahrAbLetztFehljahr(DateTimeJN beginnJahr, DateTimeJN endJahr, IListJN<BetragDatum> listJahreszahlung, decimal zins, bool berechnungNachschuessig, int fehlenderZeitraum, Zeitraum zeitraum)
         {
             int letztFehlendesJahr = getLetztFehlendesJahr(beginnJahr, fehlenderZeitraum, zeitraum);
 
-            decimal kapitalwert2 = FinancialRechner.getEndKapitalwertEinerZahlungsreiheEndJahr(new DateTimeJN(letztFehlendesJahr + 1, 1, 1), endJahr, listJahreszahlung, zins, false, 0, 0, false, 0, 0, 5, berechnungNachschuessig, Zahlungsweise.einmalig, getAnzahlPerioden(Zahlungsweise.einmalig), 0, 0, false, true);
-            return kapitalwert2;
+            return FinancialRechner.getEndKapitalwertEinerZahlungsreiheEndJahr(new DateTimeJN(letztFehlendesJahr + 1, 1, 1), endJahr, listJahreszahlung, zins, false, 0, 0, false, 0, 0, 5, berechnungNachschuessig, Zahlungsweise.einmalig, getAnzahlPerioden(Zahlungsweise.einmalig), 0, 0, false, true);
         }
 
         public static IListJN<BetragDatum> getNoetigeZahlungsreiheFuerEndkapitalAlleJahre(DateTimeJN beginnJahr, DateTimeJN endJahr, decimal kapitalwertEndJahr, decimal zins, decimal dynamik, bool berechnungNachschuessig, Zahlungsweise zahlungsweise)
@@ -640,8 +638,7 @@ namespace ZaldeNor.Calc_Financial
             decimal jahresZahlungStatischBerechnet = getJahreZahlungStatisch(beginnJahr, endJahr,
                 kapitalwertEndJahr, zins, berechnungNachschuessig, zahlungsweise);
 
-            decimal dubJahreszahlungDynamischBerechnetBeginnJahr = getDynamisierungEinerZahlungsreihe(beginnJahr, endJahr, jahresZahlungStatischBerechnet, zins, dynamik);
-            return dubJahreszahlungDynamischBerechnetBeginnJahr;
+            return getDynamisierungEinerZahlungsreihe(beginnJahr, endJahr, jahresZahlungStatischBerechnet, zins, dynamik);
         }
 
         private static decimal getJahreZahlungStatisch(DateTimeJN beginnJahr, DateTimeJN endJahr, decimal kapitalwertEndJahr, decimal zins, bool berechnungNachschuessig, Zahlungsweise zahlungsweise)
@@ -979,8 +976,7 @@ namespace ZaldeNor.Calc_Financial
         {
             try
             {
-                decimal returnValue = izf(cashflow, 0.001m);
-                return returnValue;
+                return izf(cashflow, 0.001m);
             }
             catch (Exception e)
             {

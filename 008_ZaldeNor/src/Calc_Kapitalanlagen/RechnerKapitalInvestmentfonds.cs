@@ -327,14 +327,13 @@ namespace ZaldeNor.Calc_Kapitalanlagen
             // The internal rate set just above is read back here through the input, then reduced
             // by the immediate tax deduction.
             zinsAnsparphase = getZinsAnsparphaseNachSofortSteuer();
-            Calc_Financial.Types.OutputEndKapitalwertEinerZahlungsreihe retVal = FinHelper.getEndKapitalwertEinerZahlungsreiheAlleJahre(
+            return FinHelper.getEndKapitalwertEinerZahlungsreiheAlleJahre(
                 getInput().getPersonendaten(getVipa()).getBeitragsbeginn(),
                 new DateTimeJN(versorgungsweg.getAnsparphase().get(versorgungsweg.getAnsparphase().size() - 1).getEinzahlungsjahr(), 1, 1),
                 beitragVonBis, zinsAnsparphase, false, 0, getInput().getVerwaltungskostenSatz(), false, 0, getInput().getAbschlusskostenSatz(),
                 getInput().getAnzahlVerteiljahre(), berechnungNachschuessig, zahlungsweise, 
                 getInput().getPersonendaten(getVipa()).getAnzahlMonateMitSparleistungAnsparEndjahr(), getInput().getAusgabeaufschlagSatz(), 
                 versorgungsweg.getAnteilEinmalzahlungBeginnjahr(), false, true);
-            return retVal;
         }
 
         public Calc_Financial.Types.OutputEndKapitalwertEinerZahlungsreihe getKapitalwertVorEndSteuerabschlagAb2009AlleJahre()
@@ -371,13 +370,12 @@ namespace ZaldeNor.Calc_Kapitalanlagen
             }
             zinsAnsparphase = getZinsAnsparphaseNachSofortSteuer();
             int startjahr = Math.Max(getInput().getPersonendaten(getVipa()).getBeitragsbeginn().getYear(), 2009);
-            Calc_Financial.Types.OutputEndKapitalwertEinerZahlungsreihe retVal = FinHelper.getEndKapitalwertEinerZahlungsreiheAlleJahre(
+            return FinHelper.getEndKapitalwertEinerZahlungsreiheAlleJahre(
                 new DateTimeJN(startjahr, 1, 1),
                 new DateTimeJN(versorgungsweg.getAnsparphase().get(versorgungsweg.getAnsparphase().size() - 1).getEinzahlungsjahr(), 1, 1),
                 beitragVonBis, zinsAnsparphase, false, 0, getInput().getVerwaltungskostenSatz(), false, 0, getInput().getAbschlusskostenSatz(),
                 getInput().getAnzahlVerteiljahre(), berechnungNachschuessig, zahlungsweise, getInput().getPersonendaten(getVipa()).getAnzahlMonateMitSparleistungAnsparEndjahr(), 
                 getInput().getAusgabeaufschlagSatz(), versorgungsweg.getAnteilEinmalzahlungBeginnjahr(), false, true);
-            return retVal;
         }
 
         private decimal getErtragsZuwachsJahrI(int jahr)
@@ -453,8 +451,7 @@ namespace ZaldeNor.Calc_Kapitalanlagen
         }
         private decimal getErtragSofortSteuerabschlagAusBestand2008JahrI(int jahr)
         {
-            decimal ertragsSofortSteuerabschlag = getErtragsZuwachsAusBestand2008JahrI(jahr) * getInput().  getFaktorSofortSteuerabschlag();
-            return ertragsSofortSteuerabschlag;
+            return getErtragsZuwachsAusBestand2008JahrI(jahr) * getInput().  getFaktorSofortSteuerabschlag();
         }
 
         private decimal getSofortSteuerabschlagJahrI(int jahr)
@@ -469,8 +466,7 @@ namespace ZaldeNor.Calc_Kapitalanlagen
 
         private decimal getSofortSteuerabschlagAusBestand2008JahrI(int jahr)
         {
-            decimal sofortSteuerabschlag = getErtragSofortSteuerabschlagAusBestand2008JahrI(jahr)* getInput().getAbschlagsSteuersatzGesamt();
-            return sofortSteuerabschlag;
+            return getErtragSofortSteuerabschlagAusBestand2008JahrI(jahr)* getInput().getAbschlagsSteuersatzGesamt();
         }
 
         private decimal getErtragThesauriertJahrI(int jahr)
@@ -482,8 +478,7 @@ namespace ZaldeNor.Calc_Kapitalanlagen
 
         private decimal getErtragThesauriertAusBestand2008JahrI(int jahr)
         {
-            decimal ertragThesauriert = getErtragSofortSteuerabschlagAusBestand2008JahrI(jahr) - getSofortSteuerabschlagAusBestand2008JahrI(jahr); 
-            return ertragThesauriert;
+            return getErtragSofortSteuerabschlagAusBestand2008JahrI(jahr) - getSofortSteuerabschlagAusBestand2008JahrI(jahr);
         }
 
         private decimal getErtragThesauriertOhneBestand2008JahrI(int jahr)
@@ -741,8 +736,7 @@ namespace ZaldeNor.Calc_Kapitalanlagen
                 input.setSatzTeilfreistellung(getInput().getSatzTeilfreistellung());
             }
 
-            OutputSteuerpflichtLV retVal = Calc_SteuerpflichtLV.RechnerSteuerpflichtLV.berechneSteuerpflichtLV(input);
-            return retVal;
+            return Calc_SteuerpflichtLV.RechnerSteuerpflichtLV.berechneSteuerpflichtLV(input);
         }
 
         private decimal getErtragEndSteuerabschlag(OutputSteuerpflichtLV output)

@@ -56,8 +56,7 @@ namespace ZaldeNor.Calc_SteuerpflichtLV
 		private static int getAlterBeiAuszahlung()
 		{
 			// Example: payout 2030, birth 1968 gives 62, even if the birthday falls late in 2030.
-			int alter = input.getAuszahlungsJahr().getYear() - input.getGeburtsdatum().getYear();
-			return alter;
+			return input.getAuszahlungsJahr().getYear() - input.getGeburtsdatum().getYear();
 		}
 
 		/** 

@@ -157,8 +157,7 @@ namespace ZaldeNor.Vorsorgeaufwendungen
 
             // This Max also lifts the 0 that the group switch gives to unlisted groups (and to
             // null) up to the health/care plus unemployment sum.
-            Decimal result = Math.Max(beitragSonstigeVorsorgeaufwendungenMinimum, beitragSonstigeVorsorgeaufwendungenIndividuell);
-            return result;
+            return Math.Max(beitragSonstigeVorsorgeaufwendungenMinimum, beitragSonstigeVorsorgeaufwendungenIndividuell);
         }
 
         private static Decimal getBeitragSonstigeVorsorgeaufwendungenIndividuell(

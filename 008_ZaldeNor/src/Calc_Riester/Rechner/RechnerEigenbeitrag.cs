@@ -57,10 +57,8 @@ namespace ZaldeNor.Calc_Riester.Rechner
                     }
                     // Otherwise the fixed amount is raised to at least the base amount before
                     // scaling. Example: base 60, fixed 40, factor 1 gives 60.
-                    decimal eigenbeitrag =
-                        System.Math.Max(myRechnermindesteigenbeitrag.getSockelbetrag_UnmittelbarFoerderfaehiger(),
+                    return System.Math.Max(myRechnermindesteigenbeitrag.getSockelbetrag_UnmittelbarFoerderfaehiger(),
                             hoeheKonstanterBeitrag)*zahlungsfaktorRelevantJahrI_UnmittelbarFoerderfaehiger;
-                    return eigenbeitrag;
             }
             return 0;
         }
@@ -198,12 +196,11 @@ namespace ZaldeNor.Calc_Riester.Rechner
             // Whatever the direct contract already uses is subtracted and the spouse's base amount
             // is added back. This recurses into the direct calculation with the bonus flag set to
             // true.
-            decimal eigenbeitragMaximalJahrI_MittelbarFoerderfaehiger = Kernparameter.GesetzlicheVorgaben.getMaximalerSonderausgabenabzug(jahr) -
+            return Kernparameter.GesetzlicheVorgaben.getMaximalerSonderausgabenabzug(jahr) -
                 myRechnerzulagen.getZulageJahrI_UnmittelbarFoerderfaehiger(vipa_mittelbar, jahr, zahlungsfaktorRelevantJahrI_Unmittelbarförderfähig, true)
                 - getZulageRelevantJahrI_MittelbarFoerderfaehiger(vipa_unmittelbar_tatsaechlich, jahr, zahlungsfaktorRelevantJahrI_Unmittelbarförderfähig)
                 - getEigenbeitragJahrI_UnmittelbarFoerderfaehiger(vipa_mittelbar, jahr, zahlungsfaktorRelevantJahrI_Unmittelbarförderfähig,true)
                 + myRechnermindesteigenbeitrag.getSockelbetrag_MittelbarFoerderfaehiger(vipa_unmittelbar);
-            return eigenbeitragMaximalJahrI_MittelbarFoerderfaehiger;
         }
     }
 }

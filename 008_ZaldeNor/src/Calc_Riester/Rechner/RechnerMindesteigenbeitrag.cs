@@ -61,8 +61,7 @@ namespace ZaldeNor.Calc_Riester.Rechner
             decimal eigenbeitrag = System.Math.Max(
                 gesetzlichesMaximalEinkommenAnteilGehaltUndZulagen,sockelbetrag);
 
-            decimal ergebnis = eigenbeitrag;
-            return ergebnis;
+            return eigenbeitrag;
         }
 
 

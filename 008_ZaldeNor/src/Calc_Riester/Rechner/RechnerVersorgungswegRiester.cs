@@ -412,8 +412,7 @@ namespace ZaldeNor.Calc_Riester.Rechner
             setMyPersonendaten(new Personen());
             this.setVipa(vipa);
             setMyPersonendaten(getInput().getPersonendaten(vipa));
-            decimal sparleistungMaximalFoerderbar = getSparleistungMaximalFoerderbarJahrI(getMyPersonendaten().getBeitragsbeginn().getYear(), 0);
-            return sparleistungMaximalFoerderbar;
+            return getSparleistungMaximalFoerderbarJahrI(getMyPersonendaten().getBeitragsbeginn().getYear(), 0);
         }
     }
 }

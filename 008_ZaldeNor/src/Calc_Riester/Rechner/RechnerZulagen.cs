@@ -122,8 +122,7 @@ namespace ZaldeNor.Calc_Riester.Rechner
                 {
                     return zbenotigterEigenbeitrag;
                 }
-                decimal localMax = Math.Max(myRechnermindesteigenbeitrag.getSockelbetrag_UnmittelbarFoerderfaehiger(), zbenotigterEigenbeitrag);
-                return localMax;
+                return Math.Max(myRechnermindesteigenbeitrag.getSockelbetrag_UnmittelbarFoerderfaehiger(), zbenotigterEigenbeitrag);
             }
             return 0;
         }

@@ -469,8 +469,7 @@ namespace ZaldeNor.GRV.Rechner
         {
             // Floored at zero, so a large negative contribution-year delta cannot yield a negative
             // pension.
-            decimal renteNachVerrechnungBeitragsjahreZurRegelaltersgrenze = Math.Max(0, gesetzlicheRegelaltersrente + deltaRenteWegenBeitragsjahreZurRegelaltersgrenze);
-            return renteNachVerrechnungBeitragsjahreZurRegelaltersgrenze;
+            return Math.Max(0, gesetzlicheRegelaltersrente + deltaRenteWegenBeitragsjahreZurRegelaltersgrenze);
         }
 
         private decimal berechneRenteNachVerrechnungRentenabschlagZurRegelaltersgrenze(decimal renteNachVerrechnungBeitragsjahreZurRegelaltersgrenze, decimal deltaRenteWegenRentenabschlagZurRegelaltersgrenze)

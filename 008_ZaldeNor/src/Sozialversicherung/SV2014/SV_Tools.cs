@@ -16,11 +16,10 @@ namespace ZaldeNor.Sozialversicherung.SV2014
             if (input.getSVBrutto() <= kernparameter.getMidijobgrenze() && input.getSVBrutto() > kernparameter.getMinijobgrenze())
             {
                 var gzF = kernparameter.getGleitzonenfaktor();
-                var gleitzonenentgelt = MathUtilsJN.roundDefault(gzF * kernparameter.getMinijobgrenze() +
+                return MathUtilsJN.roundDefault(gzF * kernparameter.getMinijobgrenze() +
                                         (kernparameter.getMidijobgrenze() / (kernparameter.getMidijobgrenze() - kernparameter.getMinijobgrenze())
                                         - kernparameter.getMinijobgrenze() / (kernparameter.getMidijobgrenze() - kernparameter.getMinijobgrenze()) * gzF)
                                         * (input.getSVBrutto() - kernparameter.getMinijobgrenze()));
-                return gleitzonenentgelt;
             }
             return input.getSVBrutto();
         }

@@ -14,8 +14,7 @@ namespace ZaldeNor.Sozialversicherung.SV2015
         {
             if (input.getSVBrutto() <= kernparameter.getMidijobgrenze() && input.getSVBrutto() > kernparameter.getMinijobgrenze())
             {
-                decimal grossUpSalary = MathUtilsJN.roundDefault((kernparameter.getGleitzonenfaktor() * kernparameter.getMinijobgrenze()) + ((kernparameter.getMidijobgrenze() / (kernparameter.getMidijobgrenze() - kernparameter.getMinijobgrenze())) - (kernparameter.getMinijobgrenze() / (kernparameter.getMidijobgrenze() - kernparameter.getMinijobgrenze()) * kernparameter.getGleitzonenfaktor())) * (input.getSVBrutto() - kernparameter.getMinijobgrenze()));
-                return grossUpSalary;
+                return MathUtilsJN.roundDefault((kernparameter.getGleitzonenfaktor() * kernparameter.getMinijobgrenze()) + ((kernparameter.getMidijobgrenze() / (kernparameter.getMidijobgrenze() - kernparameter.getMinijobgrenze())) - (kernparameter.getMinijobgrenze() / (kernparameter.getMidijobgrenze() - kernparameter.getMinijobgrenze()) * kernparameter.getGleitzonenfaktor())) * (input.getSVBrutto() - kernparameter.getMinijobgrenze()));
             }
             return input.getSVBrutto();
         }

@@ -23,11 +23,10 @@ namespace ZaldeNor.Sozialversicherung.SV2016
                 // midijob limit, F the factor and B the brutto. Example with G=450, M=850, F=0.7,
                 // B=650: 315 + (2.125 - 0.7875) * 200 = 582.50. At B=M the result equals M, so the
                 // reduction fades out continuously at the upper limit.
-                var gleitzonenentgelt = MathUtilsJN.roundDefault(kernparameter.getGleitzonenfaktor()*kernparameter.getMinijobgrenze() +
+                return MathUtilsJN.roundDefault(kernparameter.getGleitzonenfaktor()*kernparameter.getMinijobgrenze() +
                                         (kernparameter.getMidijobgrenze() / (kernparameter.getMidijobgrenze() - kernparameter.getMinijobgrenze())
                                         - kernparameter.getMinijobgrenze() / (kernparameter.getMidijobgrenze() - kernparameter.getMinijobgrenze()) * kernparameter.getGleitzonenfaktor())
                                         * (input.getSVBrutto() - kernparameter.getMinijobgrenze()));
-                return gleitzonenentgelt;
             }
             return input.getSVBrutto();
         }

@@ -27,10 +27,9 @@ namespace ZaldeNor.Sozialversicherung.SV2017
                 // Reduced base = F·G + (M/(M−G) − G/(M−G)·F)·(AE−G), where G is the mini-job
                 // limit, M the midi-job limit and F the factor. With G=450, M=850, F=0.7 and
                 // AE=650, this gives 315 + (2.125 − 0.7875)·200 = 582.50.
-                decimal entgelt = MathUtilsJN.roundDefault(kernparameter.getGleitzonenfaktor() * kernparameter.getMinijobgrenze() + (kernparameter.getMidijobgrenze() / (kernparameter.getMidijobgrenze() - kernparameter.getMinijobgrenze()
+                return MathUtilsJN.roundDefault(kernparameter.getGleitzonenfaktor() * kernparameter.getMinijobgrenze() + (kernparameter.getMidijobgrenze() / (kernparameter.getMidijobgrenze() - kernparameter.getMinijobgrenze()
                             ) - kernparameter.getMinijobgrenze() / (kernparameter.getMidijobgrenze() - kernparameter.getMinijobgrenze()) * kernparameter.getGleitzonenfaktor()) * (input.getSVBrutto(
                             ) - kernparameter.getMinijobgrenze()));
-                return entgelt;
             }
             else
             {

@@ -21,11 +21,10 @@ namespace ZaldeNor.Sozialversicherung.SV2018
                 // Linear from factor * lower limit at the lower edge up to the full gross at the
                 // upper edge; with limits 450/1300 and factor 0.7 a gross of 450 gives 315 and
                 // 1300 gives 1300.
-                decimal gleitzone = MathUtilsJN.roundDefault(kernparameter.getGleitzonenfaktor() * kernparameter.getMinijobgrenze()
+                return MathUtilsJN.roundDefault(kernparameter.getGleitzonenfaktor() * kernparameter.getMinijobgrenze()
                         + (kernparameter.getMidijobgrenze() / (kernparameter.getMidijobgrenze() - kernparameter.getMinijobgrenze()) - kernparameter.getMinijobgrenze()
                         / (kernparameter.getMidijobgrenze() - kernparameter.getMinijobgrenze()) * kernparameter.getGleitzonenfaktor())
                         * (input.getSVBrutto() - kernparameter.getMinijobgrenze()));
-                return gleitzone;
             }
             return input.getSVBrutto();
         }

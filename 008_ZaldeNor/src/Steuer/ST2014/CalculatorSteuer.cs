@@ -244,8 +244,7 @@ namespace ZaldeNor.Steuer.ST2014
 
         private decimal ermittleEinkommen(decimal gesamtbeitragEinkuenfte)
         {
-            decimal einkommen = gesamtbeitragEinkuenfte - input.getVorsorgeaufwendungen() - getSonderausgaben();
-            return einkommen;
+            return gesamtbeitragEinkuenfte - input.getVorsorgeaufwendungen() - getSonderausgaben();
         }
 
         /// <summary>

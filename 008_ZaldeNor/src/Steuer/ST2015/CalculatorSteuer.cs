@@ -228,8 +228,7 @@ namespace ZaldeNor.Steuer.ST2015
 
         private decimal ermittleEinkommen(decimal gesamtbeitragEinkuenfte)
         {
-            decimal einkommen = gesamtbeitragEinkuenfte - input.getVorsorgeaufwendungen() - getSonderausgaben();
-            return einkommen;
+            return gesamtbeitragEinkuenfte - input.getVorsorgeaufwendungen() - getSonderausgaben();
         }
 
         /// <summary>

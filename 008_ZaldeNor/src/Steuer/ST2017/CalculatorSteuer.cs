@@ -214,8 +214,7 @@ namespace ZaldeNor.Steuer.ST2017
 
             decimal alleinerziehend = getAlleinerziehend();
 
-            decimal einkuenfteGesamt = summeEinkuenfteVI + summeEinkuenftePA - altersentlastung - alleinerziehend;
-            return einkuenfteGesamt;
+            return summeEinkuenfteVI + summeEinkuenftePA - altersentlastung - alleinerziehend;
         }
 
         /// <summary>
@@ -265,8 +264,7 @@ namespace ZaldeNor.Steuer.ST2017
 
         private decimal ermittleEinkommen(decimal gesamtbeitragEinkuenfte)
         {
-            decimal einkommen = gesamtbeitragEinkuenfte - input.getVorsorgeaufwendungen() - getSonderausgaben();
-            return einkommen;
+            return gesamtbeitragEinkuenfte - input.getVorsorgeaufwendungen() - getSonderausgaben();
         }
 
         private decimal getSonderausgaben()
@@ -301,8 +299,7 @@ namespace ZaldeNor.Steuer.ST2017
         /// </summary>
         private decimal ermittleZVE(decimal einkommen)
         {
-            decimal zuvEinkommen = System.Math.Max(einkommen - input.getKinderfreibetrag(), 0);
-            return zuvEinkommen;
+            return System.Math.Max(einkommen - input.getKinderfreibetrag(), 0);
         }
 
         /// <summary>

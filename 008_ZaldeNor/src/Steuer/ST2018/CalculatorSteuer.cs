@@ -197,8 +197,7 @@ namespace ZaldeNor.Steuer.ST2018
 
             decimal alleinerziehend = getAlleinerziehend();
 
-            decimal einkuenfteGesamt = summeEinkuenfteVI + summeEinkuenftePA - altersentlastung - alleinerziehend;
-            return einkuenfteGesamt;
+            return summeEinkuenfteVI + summeEinkuenftePA - altersentlastung - alleinerziehend;
         }
 
         /// <summary>
@@ -246,8 +245,7 @@ namespace ZaldeNor.Steuer.ST2018
 
         private decimal ermittleEinkommen(decimal gesamtbeitragEinkuenfte)
         {
-            decimal einkommen = gesamtbeitragEinkuenfte - input.getVorsorgeaufwendungen() - getSonderausgaben();
-            return einkommen;
+            return gesamtbeitragEinkuenfte - input.getVorsorgeaufwendungen() - getSonderausgaben();
         }
 
         private decimal getSonderausgaben()
@@ -278,8 +276,7 @@ namespace ZaldeNor.Steuer.ST2018
 
         private decimal ermittleZVE(decimal einkommen)
         {
-            decimal zuvEinkommen = System.Math.Max(einkommen - input.getKinderfreibetrag(), 0);
-            return zuvEinkommen;
+            return System.Math.Max(einkommen - input.getKinderfreibetrag(), 0);
         }
 
         /// <summary>

@@ -218,8 +218,7 @@ namespace ZaldeNor.Steuer.ST2019
             decimal alleinErziehend = getAlleinerziehend();
 
             // May become negative; only the taxable income is clamped at 0 later.
-            decimal gesamtbetragEinkuenfte = summeEinkuenfteVI + summeEinkuenftePA - alterentlastung - alleinErziehend;
-            return gesamtbetragEinkuenfte;
+            return summeEinkuenfteVI + summeEinkuenftePA - alterentlastung - alleinErziehend;
         }
 
 
@@ -272,8 +271,7 @@ namespace ZaldeNor.Steuer.ST2019
         private decimal ermittleEinkommen(decimal gesamtbeitragEinkuenfte)
         {
             // Einkommen = Gesamtbetrag der Einkünfte (Z2) - Vorsorgeaufwendungen - Sonderausgaben
-            decimal einkommen = gesamtbeitragEinkuenfte - input.getVorsorgeaufwendungen() - getSonderausgaben();
-            return einkommen;
+            return gesamtbeitragEinkuenfte - input.getVorsorgeaufwendungen() - getSonderausgaben();
         }
 
 

@@ -178,8 +178,7 @@ namespace ZaldeNor.Steuer.ST2021
             // Alleinerziehende
             decimal alleinerziehend = getAlleinerziehend();
             // Summe
-            decimal gesamtbeitragEinkuenfte = ((summeEinkuenfteVI + summeEinkuenftePA) - altersentlastungVI - alleinerziehend);
-            return gesamtbeitragEinkuenfte;
+            return ((summeEinkuenfteVI + summeEinkuenftePA) - altersentlastungVI - alleinerziehend);
         }
 
         /// <summary>
@@ -218,8 +217,7 @@ namespace ZaldeNor.Steuer.ST2021
 
         private decimal ermittleEinkommen(decimal gesamtbeitragEinkuenfte)
         {
-            decimal einkommen = gesamtbeitragEinkuenfte - input.getVorsorgeaufwendungen() - getSonderausgaben();
-            return einkommen;
+            return gesamtbeitragEinkuenfte - input.getVorsorgeaufwendungen() - getSonderausgaben();
         }
 
         private decimal getSonderausgaben()

@@ -160,10 +160,8 @@ namespace ZaldeNor.Steuerersparnis.Rechner
         /// <returns>Steuerersparnis aufgrund "Alterseinkuenftegesetz"</returns>
         private decimal berechneSteuerersparnisAlterseinkuenftegesetz(decimal vorsorgeaufwendungenPlusAltEinkG)
         {
-            decimal steuerersparnisAlterseinkuenftegesetz =
-                    MathUtilsJN.roundDefault(vorsorgeaufwendungenPlusAltEinkG
+            return MathUtilsJN.roundDefault(vorsorgeaufwendungenPlusAltEinkG
                                              * input.getGrenzsteuersatzGesamtHeute());
-            return steuerersparnisAlterseinkuenftegesetz;
         }
 
         /// <summary>
