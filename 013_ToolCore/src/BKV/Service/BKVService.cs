@@ -232,8 +232,7 @@ namespace Tool_Core.BKV.Service
         {
             InputSozialversicherungBKV inputSozialversicherungBKV = new InputSozialversicherungBKV(inputBKV, berechnungsdatum.getYear(), false);
             inputSozialversicherungBKV.setSVBrutto(brutto);
-            SozialversicherungService sozialOutput = new SozialversicherungService(inputSozialversicherungBKV);
-            return sozialOutput;
+            return new SozialversicherungService(inputSozialversicherungBKV);
         }
 
 
@@ -242,8 +241,7 @@ namespace Tool_Core.BKV.Service
         /// </summary>
         private int getAlter(IMitarbeiter inputBKV, DateTimeJN berechnungsdatum)
         {
-            int alter = berechnungsdatum.getYear() - inputBKV.getGeburtsdatum().getYear();
-            return alter;
+            return berechnungsdatum.getYear() - inputBKV.getGeburtsdatum().getYear();
         }
 
         /// <summary>

@@ -85,8 +85,7 @@ namespace Tool_Core.KVNR.Service
             // vipa.Value throws if vipa is null; both callers pass a value.
             InputSozialversicherungKVNR inputSV = new InputSozialversicherungKVNR(kunde, vipa.Value,
                 kvnr, false, mitgliedKVNR.getKinderauswahl(), kvnrPA, kvnrVI, kvnrPAakt);
-            SozialversicherungServiceKVNR sozVers = new SozialversicherungServiceKVNR(inputSV, kvnr);
-            return sozVers;
+            return new SozialversicherungServiceKVNR(inputSV, kvnr);
         }
     }
 }

@@ -393,8 +393,7 @@ namespace Tool_Core.KVNR.Service
        {
            InputSozialversicherungKVNR input = new InputSozialversicherungKVNR(kunde, vipa, kvnrDatenVI, kinderoption,
                                                                                 kinderauswahl, kvnrDatenPA,kvnrDatenVIindex0,kvnrDatenPAindex0);
-           SozialversicherungServiceKVNR service = new SozialversicherungServiceKVNR(input, kvnrDatenVI);
-           return service;
+           return new SozialversicherungServiceKVNR(input, kvnrDatenVI);
        }
 
 

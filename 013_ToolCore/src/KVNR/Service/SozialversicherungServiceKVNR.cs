@@ -76,8 +76,7 @@ namespace Tool_Core.KVNR.Service {
 		/// </summary>
 		public override decimal getBeitragKrankenPflegeVersicherungVorAGZuschuss() {
 			if (this.kvnrDaten.getVersicherungsSituation() == VersicherungsSituation.PKV) {
-				decimal d = this.getInput().getInputPKV().getBeitragKV() + this.getInput().getInputPKV().getBeitragPV() + MathUtilsJN.roundDefault(this.kvnrDaten.getBeitragPflegezusatzversicherung() / 12);
-				return d;
+				return this.getInput().getInputPKV().getBeitragKV() + this.getInput().getInputPKV().getBeitragPV() + MathUtilsJN.roundDefault(this.kvnrDaten.getBeitragPflegezusatzversicherung() / 12);
 			} else {
 				return this.getOutputGKV().getBeitragAN() + this.getOutputPV().getBeitragAN();
 			}

@@ -201,8 +201,7 @@ namespace Tool_Core.BKV.Service.Lohnsteuer
 
         private int getAlter()
         {
-            int alter = berechnungsdatum.getYear() - getGeburtsdatum().getYear();
-            return alter;
+            return berechnungsdatum.getYear() - getGeburtsdatum().getYear();
         }
 
         public decimal getZusatzbeitragssatzGKV()

@@ -67,8 +67,7 @@ namespace Tool_Core.PVR.Model.Szenariodaten
         {
             // Gap over the high-risk period: monthly gap x 12 x years, e.g. 1891 x 12 x 5 = 113460
             // with no existing cover.
-            decimal pfLuecke = this.getPflegelueckeMonatlichIMitBestand() * 12M * this.getZeitraum_erhoehtesRisiko();
-            return pfLuecke;
+            return this.getPflegelueckeMonatlichIMitBestand() * 12M * this.getZeitraum_erhoehtesRisiko();
         }
 
         private decimal getWachstumPflegekosten_I()
@@ -143,8 +142,7 @@ namespace Tool_Core.PVR.Model.Szenariodaten
 
         public decimal getPflegelueckeInsgesamt()
         {
-            decimal pfLuecke = this.getPflegelueckeMonatlichIMitBestand() * 12M * this.getZeitraum_erhoehtesRisiko();
-            return pfLuecke;
+            return this.getPflegelueckeMonatlichIMitBestand() * 12M * this.getZeitraum_erhoehtesRisiko();
         }
 
         // Pflegekosten

@@ -19,8 +19,7 @@ decimal beitragssatzKV_getrennt=kernparameterSV.getBeitragssatzGKV()+kernparamet
 decimal anteil_KV=MathUtilsJN.round(beitragssatzKV_getrennt/beitragssatzKV,4);
 decimal beitragPKV=getMitarbeiter().getBeitragPKV();
 // Rounded to whole units, so a premium of 500 gives 412.
-decimal beitragKV=MathUtilsJN.round(beitragPKV*anteil_KV,0);
-return beitragKV;
+return MathUtilsJN.round(beitragPKV*anteil_KV,0);
 }
 public decimal getBeitragPV(){
 decimal beitragPKV=getMitarbeiter().getBeitragPKV();

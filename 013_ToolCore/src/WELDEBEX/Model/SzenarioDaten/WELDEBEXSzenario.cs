@@ -368,8 +368,7 @@ namespace Tool_Core.WELDEBEX.Model.SzenarioDaten
 
         public decimal GetRabattGesamt()
         {
-            decimal rabatt = this.getSumRabatt(VIPA.VERSICHERTE_PERSON) + this.getSumRabatt(VIPA.PA);
-            return rabatt;
+            return this.getSumRabatt(VIPA.VERSICHERTE_PERSON) + this.getSumRabatt(VIPA.PA);
         }
 
         /// <summary>

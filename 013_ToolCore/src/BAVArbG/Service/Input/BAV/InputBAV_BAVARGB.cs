@@ -464,8 +464,7 @@ namespace Tool_Core.BAVArbG.Service.Input.BAV
                UserConfigManager.getInstance().getVoreinstellungenNeuKunden().getAllgemeineDaten().getSteigerungBezugsgroesseGKVWest());
            // The tax allowance is taken as twice the social-insurance allowance from the same
            // parameter set.
-           decimal result = kernparameterSVUtil.getFreibetrag363()*2m;
-           return result;
+           return kernparameterSVUtil.getFreibetrag363()*2m;
        }
 
        public decimal getSonstigeBruttoBezuege()
