@@ -205,8 +205,7 @@ namespace EvnoTo.Calc_Mapper
         /// </summary>
         private Client fillClient(EvraRia.Util.DateTimeJN versicherungsbeginn)
         {
-            Client client = CLHelper.generateClient(false, getKunde().getInteressent().getAlterExakt(versicherungsbeginn), getKunde().getInteressent().getGeschlecht(), getKunde().getInteressent().isRaucher(), false, getKunde().getInteressent().getTitel(), getKunde().getInteressent().getVorname(), getKunde().getInteressent().getName(), getKunde().getInteressent().getGeburtsdatum(), getKunde().getAdresse(), getKunde().getKontaktdaten(), string.Empty, -1, -1, getKunde().isVerheiratet(), getKunde().getInteressent().getBerufsgruppe(), string.Empty, string.Empty, Contact_Enums.DeskworkAllocation.NotSpecified, Contact_Enums.EducationLevels.NotSpecified, 67);
-            return client;
+            return CLHelper.generateClient(false, getKunde().getInteressent().getAlterExakt(versicherungsbeginn), getKunde().getInteressent().getGeschlecht(), getKunde().getInteressent().isRaucher(), false, getKunde().getInteressent().getTitel(), getKunde().getInteressent().getVorname(), getKunde().getInteressent().getName(), getKunde().getInteressent().getGeburtsdatum(), getKunde().getAdresse(), getKunde().getKontaktdaten(), string.Empty, -1, -1, getKunde().isVerheiratet(), getKunde().getInteressent().getBerufsgruppe(), string.Empty, string.Empty, Contact_Enums.DeskworkAllocation.NotSpecified, Contact_Enums.EducationLevels.NotSpecified, 67);
         }
         /// <summary>
         /// Builds and runs a GNP quote that guarantees the regular premium. Monthly payment sends

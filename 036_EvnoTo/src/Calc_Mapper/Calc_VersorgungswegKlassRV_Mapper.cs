@@ -498,8 +498,7 @@ namespace EvnoTo.Calc_Mapper
                 proposalCustomerParameter = (ProposalParameter)customerParameter;
             }
 
-            GNP_PrintOutput gnpPrintOutput = Calc_GNP.berechne_GNP(GNPData, offerCustomerParameter, proposalCustomerParameter);
-            return gnpPrintOutput;
+            return Calc_GNP.berechne_GNP(GNPData, offerCustomerParameter, proposalCustomerParameter);
         }
 
         /// <summary>
@@ -627,8 +626,7 @@ namespace EvnoTo.Calc_Mapper
 
             // The cast requires customerParameter to be an OfferParameter or null; a
             // ProposalParameter throws an InvalidCastException.
-            FKP_PrintOutput output = Calc_FKP.berechne_FKP(FKPData, (OfferParameter)customerParameter);
-            return output;
+            return Calc_FKP.berechne_FKP(FKPData, (OfferParameter)customerParameter);
         }
 
         /// <summary>

@@ -221,8 +221,7 @@ namespace EvnoTo.Service
 
             // The parameter is received as object and cast back to OfferParameter before the
             // engine call.
-            SyraNor.Quotes.QuariNia.Products.GNB.GNB_PrintOutput ergebnisCL = Calc_GNB.berechne_GNB(inputCL, (OfferParameter)customerParameter);
-            return ergebnisCL;
+            return Calc_GNB.berechne_GNB(inputCL, (OfferParameter)customerParameter);
         }
 
         private static IOutputZeitdaten getZeitdaten(EvraRia.Util.DateTimeJN versicherungsbeginn, EvraRia.Util.DateTimeJN rentenbeginnDatum)

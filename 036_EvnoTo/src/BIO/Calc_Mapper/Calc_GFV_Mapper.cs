@@ -100,8 +100,7 @@ namespace EvnoTo.BIO.Calc_Mapper
             // The end age is sent as the numeric value of the enum, so the enum values must equal
             // the ages.
             gfvInput.RetirementAge = (int)endalter;
-            var qp = Calc_GFV.berechne_GFV(gfvInput, offerParameter, proposalParameter);
-            return qp.Quote;
+            return Calc_GFV.berechne_GFV(gfvInput, offerParameter, proposalParameter).Quote;
         }
     }
 }

@@ -211,8 +211,7 @@ namespace EvnoTo.VALNENO.Service
             {
                 gnbInput.WOPBenefit.HasBenefit = false;
             }
-            GNB_PrintOutput output = Calc_GNB.berechne_GNB(gnbInput, (OfferParameter)customerParameter);
-            return output;
+            return Calc_GNB.berechne_GNB(gnbInput, (OfferParameter)customerParameter);
         }
        
 

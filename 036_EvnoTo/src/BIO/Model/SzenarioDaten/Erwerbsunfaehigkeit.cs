@@ -95,8 +95,7 @@ namespace EvnoTo.BIO.Model.SzenarioDaten
             {
                 summeGFV = selektierteSzenario.getGFV().getUmgesetzteVersicherungssumme();
             }
-            decimal returnValue = summeErwerbsminderung + summeBUS + summeGFV;
-            return returnValue;
+            return summeErwerbsminderung + summeBUS + summeGFV;
         }
 
         public decimal getBestehendeAbsicherungGFV()

@@ -328,10 +328,9 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
 
             // The start date depends on the calculation date and the application settings, so it
             // can differ between calls when those change.
-            DateTimeJN versBegin = DateUtil.getVersicherungsbeginn(AppContextProvider.getApplicationContext().getBerechnungsdatum(),
+            return DateUtil.getVersicherungsbeginn(AppContextProvider.getApplicationContext().getBerechnungsdatum(),
                                                ConfigManager.getInstance().getApplicationSettings().isUseVersicherungsbeginn(),
                                                ConfigManager.getInstance().getApplicationSettings().getVersicherungsbeginnThresholdDaysNextMonth());
-            return versBegin;
         }
 
         /// <summary>

@@ -531,8 +531,7 @@ namespace EvnoTo.BIO.Model.Szenariodaten.VALBEREL
             int endalter = getEndalter();
             // The end age sent to the calculator is the client's end age capped by the
             // occupation's age limit. Example: end age 67, limit 62 gives 62.
-            int versicherungsalter = Math.Min(endalter, berufBU.Altersgrenze);
-            return versicherungsalter;
+            return Math.Min(endalter, berufBU.Altersgrenze);
         }
 
         /// <summary>
