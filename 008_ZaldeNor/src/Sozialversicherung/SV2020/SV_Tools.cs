@@ -93,7 +93,7 @@ namespace ZaldeNor.Sozialversicherung.SV2020
         }
 
         /// <summary>
-        /// Berechnung des Nur-AN-Beitrags im MBG (User Story #243). Der Wert wird auf 2 Stellen gerundet zurückgegeben.
+        /// Berechnung des Nur-AN-Beitrags im MBG. Der Wert wird auf 2 Stellen gerundet zurückgegeben.
         /// </summary>
         /// <param name="beitragssatzGesamt">Beitragssatz PV/KV Gesamt</param>
         /// <param name="mBG_GKVAllgemein">
