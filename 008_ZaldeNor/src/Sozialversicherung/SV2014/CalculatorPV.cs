@@ -138,7 +138,7 @@ namespace ZaldeNor.Sozialversicherung.SV2014
         {
             InternalOutput writableRente = new InternalOutput();
             InternalOutput writableVBEZ = new InternalOutput();
-            InternalOutput writableUsA = new InternalOutput();
+            InternalOutput writableArbeitsentgelt = new InternalOutput();
 
             decimal beitragArbeitseinkommen = 0;
             decimal beitragSonstige = 0;
@@ -170,11 +170,11 @@ namespace ZaldeNor.Sozialversicherung.SV2014
                         var diff = input.getRenteAusland() + input.getBBGGKV();
                         if (input.getSVBrutto() > diff)
                         {
-                            writableUsA.setBeitragAN(MathUtilsJN.roundDefault(diff * beitragssatzPV));
+                            writableArbeitsentgelt.setBeitragAN(MathUtilsJN.roundDefault(diff * beitragssatzPV));
                         }
                         else
                         {
-                            writableUsA.setBeitragAN(MathUtilsJN.roundDefault(input.getSVBrutto() * beitragssatzPV));
+                            writableArbeitsentgelt.setBeitragAN(MathUtilsJN.roundDefault(input.getSVBrutto() * beitragssatzPV));
                             diff -= input.getSVBrutto();
                             var summeVBEZ = input.getLAK() + input.getVBEZ();
                             writableVBEZ = berechneBeitraegeVBEZ(summeVBEZ, diff);

@@ -151,21 +151,21 @@ namespace ZaldeNor.Sozialversicherung.SV2016
 
                // Foreign pensions pay half of general rate plus surcharge, e.g. (14.6 + 1.1) / 2 =
                // 7.85 percent.
-               decimal satzBeitragUSA = (kernparameter.getBeitragssatzGKV() +
+               decimal beitragssatzAuslandsrente = (kernparameter.getBeitragssatzGKV() +
                        input
                                .getZusatzBeitrag()) / new decimal(2);
-               output.setBeitragssatzRenteAusland(satzBeitragUSA);
+               output.setBeitragssatzRenteAusland(beitragssatzAuslandsrente);
 
                // Beg2: Beitrag Ausland auf BBG
                if (input.getRenteAusland() > bemessungsgrenzeKV)
                {
                   iboutRente.setBeitragRenteAusland(MathUtilsJN.roundDefault
-                          (bemessungsgrenzeKV * satzBeitragUSA));
+                          (bemessungsgrenzeKV * beitragssatzAuslandsrente));
                }
                else
                {
                   iboutRente.setBeitragRenteAusland(MathUtilsJN.roundDefault
-                          (input.getRenteAusland() * satzBeitragUSA));
+                          (input.getRenteAusland() * beitragssatzAuslandsrente));
 
                   // [4.3] Arbeitseinkommen (Stufe 1)
                   decimal diff = input.getRenteAusland() + bemessungsgrenzeKV;
@@ -601,10 +601,10 @@ namespace ZaldeNor.Sozialversicherung.SV2016
          decimal summeRente = input.getRente() + input.getRenteAusland();
 
          // [2.2] Pflichtbeitrag auf BBG
-         decimal satzBeitragUSA = (kernparameter.getBeitragssatzGKV() + input
+         decimal beitragssatzAuslandsrente = (kernparameter.getBeitragssatzGKV() + input
                  .getZusatzBeitrag()) / new decimal(2);
          // Also written to the output as a side effect every time this method runs.
-         output.setBeitragssatzRenteAusland(satzBeitragUSA);
+         output.setBeitragssatzRenteAusland(beitragssatzAuslandsrente);
 
          // Above the BBG, the BBG is split pro rata, e.g. pension 3000 and foreign 2000 of BBG
          // 4237.50 give 60 and 40 percent.
@@ -628,14 +628,14 @@ namespace ZaldeNor.Sozialversicherung.SV2016
                           input.getBBGGKV() *
                           input.getZusatzBeitrag());
                   beitragRenteAusland = MathUtilsJN.roundDefault(
-                          faktorRenteAusland * input.getBBGGKV() * satzBeitragUSA);
+                          faktorRenteAusland * input.getBBGGKV() * beitragssatzAuslandsrente);
                }
                else
                {
                   // Only a foreign pension: the full BBG goes to the foreign rate and no RV
                   // subsidy is set.
                   beitragRenteAusland = MathUtilsJN.roundDefault(input.getBBGGKV()
-                          * satzBeitragUSA);
+                          * beitragssatzAuslandsrente);
                }
             }
             else
@@ -662,7 +662,7 @@ namespace ZaldeNor.Sozialversicherung.SV2016
             beitragRente += MathUtilsJN.roundDefault(input.getRente() *
                     input.getZusatzBeitrag());
             beitragRenteAusland = MathUtilsJN.roundDefault(
-                    input.getRenteAusland() * satzBeitragUSA);
+                    input.getRenteAusland() * beitragssatzAuslandsrente);
          }
 
          iboutRente.setBeitragRente(beitragRente);

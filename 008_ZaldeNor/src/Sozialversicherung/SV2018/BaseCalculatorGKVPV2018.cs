@@ -50,26 +50,26 @@ namespace ZaldeNor.Sozialversicherung.SV2018
         /// </summary>
         protected InternalOutput berechneArbeitnehmer(bool isPflegeBerechnung, bool isBerechnungRentner)
         {
-            InternalOutput intounput = new InternalOutput();
+            InternalOutput internalOutput = new InternalOutput();
             decimal zusatzbeitrag = 0;
             // At or below the mini-job limit the employee pays nothing. Only health insurance has
             // an employer flat-rate share; care insurance is zero on both sides.
             if (input.getSVBrutto() <= kernparameter.getMinijobgrenze())
             {
-                intounput.setBeitragssatzAN(0);
-                intounput.setBeitragAN(0);
+                internalOutput.setBeitragssatzAN(0);
+                internalOutput.setBeitragAN(0);
                 if (isPflegeBerechnung)
                 {
-                    intounput.setBeitragAG(0);
-                    intounput.setBeitragssatzAG(0);
+                    internalOutput.setBeitragAG(0);
+                    internalOutput.setBeitragssatzAG(0);
                 }
                 else
                 {
                     zusatzbeitrag = MathUtilsJN.roundDefault(input.getSVBrutto() * kernparameter.getBeitragssatzAGMinijobKV());
-                    intounput.setBeitragAG(zusatzbeitrag);
-                    intounput.setBeitragssatzAG(kernparameter.getBeitragssatzAGMinijobKV());
+                    internalOutput.setBeitragAG(zusatzbeitrag);
+                    internalOutput.setBeitragssatzAG(kernparameter.getBeitragssatzAGMinijobKV());
                 }
-                intounput.setBeitragGesamt(zusatzbeitrag);
+                internalOutput.setBeitragGesamt(zusatzbeitrag);
             }
             else
             {
@@ -81,10 +81,10 @@ namespace ZaldeNor.Sozialversicherung.SV2018
             }
             // Re-applies the mini-job amounts. The value is 0 for care insurance and the employer
             // flat amount for health insurance.
-            intounput.setBeitragAG(zusatzbeitrag);
-            intounput.setBeitragAN(0);
-            intounput.setBeitragGesamt(zusatzbeitrag);
-            return intounput;
+            internalOutput.setBeitragAG(zusatzbeitrag);
+            internalOutput.setBeitragAN(0);
+            internalOutput.setBeitragGesamt(zusatzbeitrag);
+            return internalOutput;
         }
 
         /// <summary>

@@ -30,7 +30,7 @@ namespace ZaldeNor.Sozialversicherung.SV2018
             if (validateInput())
             {
                 decimal basistarif;
-                decimal satzAntzteil;
+                decimal satzAnteil;
                 if (input.isIstPrivat())
                 {
                     if (input.isIstBasistarifBekannt())
@@ -55,14 +55,14 @@ namespace ZaldeNor.Sozialversicherung.SV2018
                 }
                 else
                 {
-                    satzAntzteil = 1;
+                    satzAnteil = 1;
                     if (input.isIstAnspruchKrankengeld())
                     {
                         // Statutory cover with sick pay entitlement keeps only the parameter share
                         // of the health premium. Care is always added in full.
-                        satzAntzteil = kernparameter.getAnteilGKVBasistarif();
+                        satzAnteil = kernparameter.getAnteilGKVBasistarif();
                     }
-                    basistarif = MathUtilsJN.roundDefault(input.getBeitragKV() * satzAntzteil) + input.getBeitragPV();
+                    basistarif = MathUtilsJN.roundDefault(input.getBeitragKV() * satzAnteil) + input.getBeitragPV();
                 }
                 // The employer subsidy is subtracted here, so a subsidy larger than the basic
                 // tariff gives a negative value.

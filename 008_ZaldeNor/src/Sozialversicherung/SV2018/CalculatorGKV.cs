@@ -400,11 +400,11 @@ namespace ZaldeNor.Sozialversicherung.SV2018
                 // pensions. It may become negative when wages are high.
                 decimal diff = input.getBBGGKV() - input.getSVBrutto() - renteGesamt;
                 decimal vbezlakgesamt = input.getVBEZ() + input.getLAK();
-                decimal einwkggesamt = vbezlakgesamt + input.getArbeitseinkommen();
+                decimal summeBeitragsrelevanterEinnahmen = vbezlakgesamt + input.getArbeitseinkommen();
                 // VBEZ, LAK and self-employment income are charged only if together they exceed
                 // one twentieth of the West reference value. This is an all-or-nothing threshold,
                 // not an allowance.
-                if (einwkggesamt > kernparameter.getBezugsgroesse_GKVPV_West() / 20)
+                if (summeBeitragsrelevanterEinnahmen > kernparameter.getBezugsgroesse_GKVPV_West() / 20)
                 {
                     iO_VBEZLAK = berechneBeitraegeVBEZ(vbezlakgesamt, Math.Max(0m, diff));
                     if (vbezlakgesamt <= diff)

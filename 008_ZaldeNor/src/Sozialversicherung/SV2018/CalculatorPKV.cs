@@ -99,11 +99,11 @@ namespace ZaldeNor.Sozialversicherung.SV2018
         {
             // LAK only gets the ceiling room not already used by the pension. This never goes
             // below zero, so a pension above BBGGKV gives a zero subsidy.
-            decimal summeBBGKulanz = Math.Max(input.getBBGGKV() - input.getRente(), 0);
+            decimal restBBG = Math.Max(input.getBBGGKV() - input.getRente(), 0);
             decimal bruttoMax;
-            if (input.getLAK() > summeBBGKulanz)
+            if (input.getLAK() > restBBG)
             {
-                bruttoMax = MathUtilsJN.roundDefault(summeBBGKulanz * kernparameter.getBeitragssatzGKV_AG());
+                bruttoMax = MathUtilsJN.roundDefault(restBBG * kernparameter.getBeitragssatzGKV_AG());
             }
             else
             {

@@ -788,7 +788,7 @@ namespace ZaldeNor.Sozialversicherung.SV2018
 		{
 			InternalOutput intOut = new InternalOutput();
 			decimal beitragVBEZ = 0;
-			decimal beitragLKA = 0;
+			decimal beitragLAK = 0;
 			decimal bPsatzPVAN = SV_Tools.getBeitragssatzPflegeAN(this.kernparameter.getBeitragssatzPV(), this.input.getBundesland());
 			decimal bPsatzPVAG = SV_Tools.getBeitragssatzPflegeAG(this.kernparameter.getBeitragssatzPV(), this.input.getBundesland());
 
@@ -811,23 +811,23 @@ namespace ZaldeNor.Sozialversicherung.SV2018
 						beitragVBEZ = MathUtilsJN.roundDefault(anteilVBEZ * diff * bPsatzPVAN);
 						beitragVBEZ += MathUtilsJN.roundDefault(anteilVBEZ * diff * bPsatzPVAG);
 
-						beitragLKA = MathUtilsJN.roundDefault(anteilLAK * diff * bPsatzPVAN);
-						beitragLKA += MathUtilsJN.roundDefault(anteilLAK * diff * bPsatzPVAG);
+						beitragLAK = MathUtilsJN.roundDefault(anteilLAK * diff * bPsatzPVAN);
+						beitragLAK += MathUtilsJN.roundDefault(anteilLAK * diff * bPsatzPVAG);
 
 						if (this.input.isPflegezuschlag())
 						{
 							beitragVBEZ += MathUtilsJN.roundDefault(anteilVBEZ * diff * this.kernparameter.getBeitragssatzPVZusatzkinderlos());
-							beitragLKA += MathUtilsJN.roundDefault(anteilLAK * diff * this.kernparameter.getBeitragssatzPVZusatzkinderlos());
+							beitragLAK += MathUtilsJN.roundDefault(anteilLAK * diff * this.kernparameter.getBeitragssatzPVZusatzkinderlos());
 						}
 					}
 					else
 					{
-						beitragLKA = MathUtilsJN.roundDefault(diff * bPsatzPVAN);
-						beitragLKA += MathUtilsJN.roundDefault(diff * bPsatzPVAG);
+						beitragLAK = MathUtilsJN.roundDefault(diff * bPsatzPVAN);
+						beitragLAK += MathUtilsJN.roundDefault(diff * bPsatzPVAG);
 
 						if (this.input.isPflegezuschlag())
 						{
-							beitragLKA += MathUtilsJN.roundDefault(diff * this.kernparameter.getBeitragssatzPVZusatzkinderlos());
+							beitragLAK += MathUtilsJN.roundDefault(diff * this.kernparameter.getBeitragssatzPVZusatzkinderlos());
 						}
 					}
 				}
@@ -847,17 +847,17 @@ namespace ZaldeNor.Sozialversicherung.SV2018
 				beitragVBEZ = MathUtilsJN.roundDefault(this.input.getVBEZ() * bPsatzPVAN);
 				beitragVBEZ += MathUtilsJN.roundDefault(this.input.getVBEZ() * bPsatzPVAG);
 
-				beitragLKA = MathUtilsJN.roundDefault(this.input.getLAK() * bPsatzPVAN);
-				beitragLKA += MathUtilsJN.roundDefault(this.input.getLAK() * bPsatzPVAG);
+				beitragLAK = MathUtilsJN.roundDefault(this.input.getLAK() * bPsatzPVAN);
+				beitragLAK += MathUtilsJN.roundDefault(this.input.getLAK() * bPsatzPVAG);
 
 				if (this.input.isPflegezuschlag())
 				{
 					beitragVBEZ += MathUtilsJN.roundDefault(this.input.getVBEZ() * this.kernparameter.getBeitragssatzPVZusatzkinderlos());
-					beitragLKA += MathUtilsJN.roundDefault(this.input.getLAK() * this.kernparameter.getBeitragssatzPVZusatzkinderlos());
+					beitragLAK += MathUtilsJN.roundDefault(this.input.getLAK() * this.kernparameter.getBeitragssatzPVZusatzkinderlos());
 				}
 			}
 			intOut.setBeitragVBEZ(beitragVBEZ);
-			intOut.setBeitragLAK(beitragLKA);
+			intOut.setBeitragLAK(beitragLAK);
 
 			return intOut;
 		}

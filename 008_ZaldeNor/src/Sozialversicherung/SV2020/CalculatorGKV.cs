@@ -522,13 +522,13 @@ namespace ZaldeNor.Sozialversicherung.SV2020
                         // Above the ceiling, domestic and foreign pensions share it in proportion
                         // to their amounts. Example: 2,000 and 3,000 with ceiling 4,687.50 give
                         // 0.4 × 4,687.50 = 1,875 for domestic and 2,812.50 for foreign.
-                        decimal anteilaR = input.getRente() / renteGesamt;
-                        decimal anteileR = input.getRenteAusland() / renteGesamt;
+                        decimal anteilRente = input.getRente() / renteGesamt;
+                        decimal anteilRenteAusland = input.getRenteAusland() / renteGesamt;
 
-                        this.output.setZuschussRV(MathUtilsJN.roundDefault(anteilaR * input.getBBGGKV() * kernparameter.getBeitragssatzGKV_AG()));
-                        sRente = MathUtilsJN.roundDefault(anteilaR * input.getBBGGKV() * kernparameter.getBeitragssatzGKV_AN());
-                        sRente += MathUtilsJN.roundDefault(anteilaR * input.getBBGGKV() * input.getZusatzBeitrag() / 2.0m);
-                        sRenteAusland = MathUtilsJN.roundDefault(anteileR * input.getBBGGKV() * beitragssatzAuslandsrente);
+                        this.output.setZuschussRV(MathUtilsJN.roundDefault(anteilRente * input.getBBGGKV() * kernparameter.getBeitragssatzGKV_AG()));
+                        sRente = MathUtilsJN.roundDefault(anteilRente * input.getBBGGKV() * kernparameter.getBeitragssatzGKV_AN());
+                        sRente += MathUtilsJN.roundDefault(anteilRente * input.getBBGGKV() * input.getZusatzBeitrag() / 2.0m);
+                        sRenteAusland = MathUtilsJN.roundDefault(anteilRenteAusland * input.getBBGGKV() * beitragssatzAuslandsrente);
                     }
                     else
                     {

@@ -50,8 +50,8 @@ namespace ZaldeNor.Steuer.ST2019
                     InternalOutput einkuenfte = ermittleEinkuenfte();
                     decimal gesamtbetragEinkuenfte = ermittleEinkuenfteGesamt(einkuenfte.getSummeEinkuenfteVI(), einkuenfte.getSummeEinkuenftePA());
                     // Einkommen anhand der gesamten Einkünfte ermitteln
-                    decimal einkommmen = ermittleEinkommen(gesamtbetragEinkuenfte);
-                    zvEinkommen = ermittleZVE(einkommmen);
+                    decimal einkommen = ermittleEinkommen(gesamtbetragEinkuenfte);
+                    zvEinkommen = ermittleZVE(einkommen);
                 }
                 else
                 {

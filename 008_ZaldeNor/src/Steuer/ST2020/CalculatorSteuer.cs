@@ -114,16 +114,16 @@ namespace ZaldeNor.Steuer.ST2020
             {
                 return 0;
             }
-            decimal einkuenfteKapitel;
+            decimal einkuenfteKapital;
             if (input.isVerheiratet())
             {
-                einkuenfteKapitel = getKapitalEinkuenfte(input.isVerheiratet(), vipa, input.getPersonVI().getEinkuenfteKapital(), input.getPersonPA().getEinkuenfteKapital());
+                einkuenfteKapital = getKapitalEinkuenfte(input.isVerheiratet(), vipa, input.getPersonVI().getEinkuenfteKapital(), input.getPersonPA().getEinkuenfteKapital());
             }
             else
             {
-                einkuenfteKapitel = getKapitalEinkuenfte(input.isVerheiratet(), Common_Base_Calc.Types.Enums.VIPA.VI, input.getPersonVI().getEinkuenfteKapital(), 0m);
+                einkuenfteKapital = getKapitalEinkuenfte(input.isVerheiratet(), Common_Base_Calc.Types.Enums.VIPA.VI, input.getPersonVI().getEinkuenfteKapital(), 0m);
             }
-            return einkuenfteKapitel;
+            return einkuenfteKapital;
         }
 
         /// <summary>
@@ -224,15 +224,15 @@ namespace ZaldeNor.Steuer.ST2020
         private decimal getSonderausgaben()
         {
             // Sonderausgabenpauschale
-            decimal paushal = kernparameter.getSonderausgabenpauschale(); // Einzelveranlagung
+            decimal sonderausgabenpauschale = kernparameter.getSonderausgabenpauschale(); // Einzelveranlagung
             if (input.isVerheiratet())
             {
-                paushal *= 2; // Zusammenveranlagung
+                sonderausgabenpauschale *= 2; // Zusammenveranlagung
             }
 
             // Church tax counts only if it exceeds the lump sum; both spouses share one doubled
             // lump sum, and church tax is rounded up first.
-            decimal sonderausgabenKST = Math.Max(Math.Ceiling(input.getKirchensteuer()), paushal);
+            decimal sonderausgabenKST = Math.Max(Math.Ceiling(input.getKirchensteuer()), sonderausgabenpauschale);
 
             // Riester
             if (mitRiester)

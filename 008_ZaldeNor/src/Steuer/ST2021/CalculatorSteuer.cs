@@ -223,15 +223,15 @@ namespace ZaldeNor.Steuer.ST2021
         private decimal getSonderausgaben()
         {
             // Sonderausgabenpauschale
-            decimal paushal = kernparameter.getSonderausgabenpauschale(); // Einzelveranlagung
+            decimal sonderausgabenpauschale = kernparameter.getSonderausgabenpauschale(); // Einzelveranlagung
             if (input.isVerheiratet())
             {
-                paushal *= 2; // Zusammenveranlagung
+                sonderausgabenpauschale *= 2; // Zusammenveranlagung
             }
 
             // Church tax counts only if it exceeds the lump sum, which is doubled for spouses;
             // church tax is rounded up first.
-            decimal sonderausgabenKST = Math.Max(Math.Ceiling(input.getKirchensteuer()), paushal);
+            decimal sonderausgabenKST = Math.Max(Math.Ceiling(input.getKirchensteuer()), sonderausgabenpauschale);
 
             // Riester
             if (mitRiester)
