@@ -66,7 +66,7 @@ namespace Tool_Core.BRASANOR.Web
             // argument passed in is not used.
             int anzahlZahlungenEndjahr = getAnzahlzahlungenEndjahr(zahlungsweise);
 
-            decimal endKapitalweert = getEndKapitalwertEinerZahlungsreiheEndJahr(versicherungsbeginn,
+            decimal endKapitalwert = getEndKapitalwertEinerZahlungsreiheEndJahr(versicherungsbeginn,
                                 versicherungsende,
                                 versicherungsbeitraege,
                                 prozentRendite,
@@ -85,8 +85,8 @@ namespace Tool_Core.BRASANOR.Web
                                 false,
                                 false);
             KapitalWerte kapitalWerte = new KapitalWerte();
-            kapitalWerte.setIllustriertesKapital(endKapitalweert);
-            kapitalWerte.setPrognostiziertesKapital(endKapitalweert);
+            kapitalWerte.setIllustriertesKapital(endKapitalwert);
+            kapitalWerte.setPrognostiziertesKapital(endKapitalwert);
             kapitalWerte.setBeitrag(beitrag);
 
             return kapitalWerte;

@@ -534,8 +534,8 @@ namespace Tool_Core.KVNR.Service
                // Ermittle Grenzsteuersatz
                decimal vorsorgeaufwendungenAktuell = szenario.getPersonendatenKVNR(vipa).getOutputKVNRServices()[0].getVorsorgeaufwendungen();
                // These stored values come from situation 0, so it must already have run.
-               decimal gst = szenario.getPersonendatenKVNR(vipa).getOutputKVNRServices()[0].getSteuervorteil();
-               decimal gstsatz = szenario.getPersonendatenKVNR(vipa).getOutputKVNRServices()[0].getGrenzsteuersatz();
+               decimal steuervorteilAktuell = szenario.getPersonendatenKVNR(vipa).getOutputKVNRServices()[0].getSteuervorteil();
+               decimal grenzsteuersatz = szenario.getPersonendatenKVNR(vipa).getOutputKVNRServices()[0].getGrenzsteuersatz();
 
                // Falls aktuelle Situation und Partner --> gehe auf Situation VI
                if(vipa == Common_Base_Calc.Types.Enums.VIPA.PARTNER)
@@ -552,14 +552,14 @@ namespace Tool_Core.KVNR.Service
                // Only the extra expenses compared with the current situation bring a further
                // advantage. Example: 500 × 0.42 = 210. A negative difference gives a negative
                // advantage.
-               decimal gstjahr = MathUtilsJN.roundDefault (diffVA * gstsatz);
+               decimal steuervorteilJahr = MathUtilsJN.roundDefault (diffVA * grenzsteuersatz);
 
-               output.setSteuervorteil(gstjahr);
+               output.setSteuervorteil(steuervorteilJahr);
 
 
 
                // ermittle gesamt SSTV
-               output.setGesamtSteuervorteil(gst + gstjahr);
+               output.setGesamtSteuervorteil(steuervorteilAktuell + steuervorteilJahr);
                     
 
 

@@ -415,13 +415,13 @@ namespace Tool_Core.FenleBex.Model.SzenarioDaten
 			decimal sparleistungFDesp = 0;
             // The total subsidy quota of the trial run determines the contribution whose net cost
             // matches the averaged tax saving.
-            decimal fDerProz = versorgungswegeoutput.getVersorgungGesamt().getAnsparphasesummen().getGesamtFoerderquote();
+            decimal foerderquote = versorgungswegeoutput.getVersorgungGesamt().getAnsparphasesummen().getGesamtFoerderquote();
 
-			if (fDerProz != 1)
+			if (foerderquote != 1)
 			{
 				// Grossing-up: with a tax saving of 300 and a quota of 0.25, this gives 300 / 0.75
 				// = 400.
-				sparleistungFDesp = steuerersparnisAlterseinkuenftegesetzSchnitt / (1 - fDerProz);    
+				sparleistungFDesp = steuerersparnisAlterseinkuenftegesetzSchnitt / (1 - foerderquote);    
 			}
 			
 			// Recurses until the trial and derived contributions differ by at most 1. There is no
