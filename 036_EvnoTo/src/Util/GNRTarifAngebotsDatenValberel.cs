@@ -30,12 +30,12 @@ namespace EvnoTo.Util
                     // measured from this resolved date, so it must be assigned first.
                     Versicherungsbeginn = valberelAngebot.Input.PolicyStartDate != null ? (DateTime) valberelAngebot.Input.PolicyStartDate : DateTime.Today;
                     RentenbeginnDatum = valberelAngebot.Input.MaturityDate;
-                    var pendDate = valberelAngebot.Input.PremiumPaymentEndDate;
-                    Beitragszahlungsdauer = calcDauer(Versicherungsbeginn, pendDate);
+                    var beitragszahlungEnde = valberelAngebot.Input.PremiumPaymentEndDate;
+                    Beitragszahlungsdauer = calcDauer(Versicherungsbeginn, beitragszahlungEnde);
                     Aufschubdauer = calcDauer(Versicherungsbeginn, RentenbeginnDatum);
                     // Number of premium years, rounded up, which sizes the premium and fund
                     // arrays.
-                    beitragsMaxIdx = calcDauerVolleJahre(Versicherungsbeginn, pendDate);
+                    beitragsMaxIdx = calcDauerVolleJahre(Versicherungsbeginn, beitragszahlungEnde);
                 }
                 // Output values are copied only when the output exists and its validation passed;
                 // otherwise they stay at their defaults.
@@ -87,7 +87,7 @@ namespace EvnoTo.Util
                 monate++;
             }
             int jahre = monate / 12;
-            int monthr = monate % 12;
+            int restMonate = monate % 12;
             result = jahre.ToString();
             if (jahre == 1)
             {
@@ -97,10 +97,10 @@ namespace EvnoTo.Util
             {
                result += " Jahre";
             }
-            if (monthr > 0)
+            if (restMonate > 0)
             {
-                result += " und " + monthr.ToString();
-                if (monthr == 1)
+                result += " und " + restMonate.ToString();
+                if (restMonate == 1)
                 {
                     result += " Monat";
                 }
@@ -126,8 +126,8 @@ namespace EvnoTo.Util
                 monate++;
             }
             result = monate / 12;
-            int monthr = monate % 12;
-            if (monthr > 0)
+            int restMonate = monate % 12;
+            if (restMonate > 0)
             {
                 result++;
             }

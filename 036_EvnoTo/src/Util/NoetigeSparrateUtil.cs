@@ -326,10 +326,10 @@ namespace EvnoTo.Util
                 // Both shares come from the truncated FENTATIA percentage, so they always add up to
                 // 100. For example, 0.555 gives 55 and 45.
                 int percentUW = (int)(p * 100);
-                int percetAPM = 100 - percentUW;
+                int percentAPM = 100 - percentUW;
                 gnr_Input.FENTATIACheck = true;
                 gnr_Input.FENTATIAFundPercentage = percentUW;
-                gnr_Input.APMFundPercentage = percetAPM;
+                gnr_Input.APMFundPercentage = percentAPM;
                 gnr_Input.FundSelection = SyraNor.Quotes.QuariNia.Products.GNR.FundSelection.UWPandAPM;
             }
             else if (p == 0.0m)
@@ -568,10 +568,10 @@ namespace EvnoTo.Util
                 // The cast truncates the FENTATIA share, and APM takes the rest, so the two always add
                 // up to 100.
                 int percentUW = (int)(p * 100);
-                int percetAPM = 100 - percentUW;
+                int percentAPM = 100 - percentUW;
                 gnp_Input.FENTATIACheck = true;
                 gnp_Input.FENTATIAFundPercentage = percentUW;
-                gnp_Input.APMFundPercentage = percetAPM;
+                gnp_Input.APMFundPercentage = percentAPM;
                 gnp_Input.FundSelection = SyraNor.Quotes.QuariNia.Products.GNP.FundSelection.UWPandAPM;
             }
             else if (p == 0.0m)

@@ -340,8 +340,8 @@ namespace EvnoTo.EBT.Model.SzenarioDaten
         /// <returns></returns>
         public DateTimeJN getRentenbeginnDatumVALBEREL()
         {
-            DateTimeJN gebrutstag = base.getKunde().getInteressent().getGeburtsdatum();
-            DateTimeJN result = gebrutstag.addYears(base.getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(VIPA.VI));
+            DateTimeJN geburtstag = base.getKunde().getInteressent().getGeburtsdatum();
+            DateTimeJN result = geburtstag.addYears(base.getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(VIPA.VI));
             DateTimeJN erg = new DateTimeJN(result.getYear(), result.getMonth(), 1);
             
             if (result.getDay() > 1)

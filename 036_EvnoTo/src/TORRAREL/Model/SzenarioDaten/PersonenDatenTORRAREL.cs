@@ -207,14 +207,14 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
         public string getVorgabenErrorGIR()
         {
             cleanUp();
-            decimal safSumme = this.getVersorgungswegPRIDEREN().getSummeAnlagebetrag();
+            decimal summeAnlagebetrag = this.getVersorgungswegPRIDEREN().getSummeAnlagebetrag();
 
             // Age is taken at the insurance start of the payout path, while the second age is the
             // customer's pension start age; both are checked against the total investment amount.
             int alter = getKunde().getPerson(getVipa()).getAlterExakt(getVersorgungswegPRIDEREN().getVersicherungsbeginn());
             int ablebenAlter = getKunde().getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(getVipa());
 
-            return versorgungswegPRIDEREN.getErrorText(safSumme, ablebenAlter, alter);
+            return versorgungswegPRIDEREN.getErrorText(summeAnlagebetrag, ablebenAlter, alter);
 
         }
 

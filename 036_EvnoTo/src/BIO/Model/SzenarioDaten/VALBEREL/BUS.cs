@@ -350,9 +350,9 @@ namespace EvnoTo.BIO.Model.Szenariodaten.VALBEREL
         {
             // Gap after implementation = open gap minus the implemented total (this product plus
             // GFV when enabled), floored at 0. Example: 1800 - 1000 = 800.
-            decimal absicherungsliecke = getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
+            decimal absicherungsluecke = getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
             decimal umgesetzteVersicherungssumme = getUmgesetzteVersicherungssummeGesamt();
-            return Math.Max(absicherungsliecke - umgesetzteVersicherungssumme, 0);
+            return Math.Max(absicherungsluecke - umgesetzteVersicherungssumme, 0);
         }
 
         /// <summary>
