@@ -59,41 +59,35 @@ namespace ZaldeNor.Calc_Pflege
 
         private void calculateGesamtkostenPflege(IPflegesituation pflegesituation)
         {
-            var gesamtkostenPflege = pflegesituation.getPflegekosten() + pflegesituation.getKostenVerpflegungUnterkunft() + pflegesituation.getInvestitionskosten();
-            pflegesituation.setGesamtkostenPflege(gesamtkostenPflege);
+            pflegesituation.setGesamtkostenPflege(pflegesituation.getPflegekosten() + pflegesituation.getKostenVerpflegungUnterkunft() + pflegesituation.getInvestitionskosten());
         }
 
         private void calculateEinnahmenGesamtBestand(IPflegesituation pflegesituation)
         {
-            var einnahmenGesamBestand = pflegesituation.getLeistungenGesetzlichePflegeversicherung() + pflegesituation.getLeistungenPrivatePflegeversicherungBestand() + pflegesituation.getSonstigeEinnahmen();
-            pflegesituation.setEinnahmenGesamtBestand(einnahmenGesamBestand);
+            pflegesituation.setEinnahmenGesamtBestand(pflegesituation.getLeistungenGesetzlichePflegeversicherung() + pflegesituation.getLeistungenPrivatePflegeversicherungBestand() + pflegesituation.getSonstigeEinnahmen());
         }
 
         private void calculateEinnahmenGesamtUmsetzung(IPflegesituation pflegesituation)
         {
-            var einnahmenGesamUmsetzung = pflegesituation.getEinnahmenGesamtBestand() + pflegesituation.getLeistungenPrivatePflegeversicherungUmsetzung();
-            pflegesituation.setEinnahmenGesamtUmsetzung(einnahmenGesamUmsetzung);
+            pflegesituation.setEinnahmenGesamtUmsetzung(pflegesituation.getEinnahmenGesamtBestand() + pflegesituation.getLeistungenPrivatePflegeversicherungUmsetzung());
         }
 
         private void calculatePflegelueckeBestand(IPflegesituation pflegesituation)
         {
             // Floored at zero, so surplus income never shows up as a negative gap.
-            var pflegelueckeBestand = Math.Max(pflegesituation.getGesamtkostenPflege() - pflegesituation.getEinnahmenGesamtBestand(), 0);
-            pflegesituation.setPflegelueckeBestand(pflegelueckeBestand);
+            pflegesituation.setPflegelueckeBestand(Math.Max(pflegesituation.getGesamtkostenPflege() - pflegesituation.getEinnahmenGesamtBestand(), 0));
         }
 
         private void calculatePflegelueckeUmsetzung(IPflegesituation pflegesituation)
         {
-            var pflegelueckeUmsetzung = Math.Max(pflegesituation.getGesamtkostenPflege() - pflegesituation.getEinnahmenGesamtUmsetzung(), 0);
-            pflegesituation.setPflegelueckeUmsetzung(pflegelueckeUmsetzung);
+            pflegesituation.setPflegelueckeUmsetzung(Math.Max(pflegesituation.getGesamtkostenPflege() - pflegesituation.getEinnahmenGesamtUmsetzung(), 0));
         }
 
         private void calculatePflegelueckeUeberPflegedauer(IPflegesituation pflegesituation)
         {
             // The monthly Bestand gap times 12 times the care duration in years. Example: 500 × 12
             // × 3 = 18,000. This always uses the Bestand gap, never the Umsetzung one.
-            var pflegelueckeUeberPflegedauer = pflegesituation.getPflegelueckeBestand() * 12 * this.input.getPflegesituationGesamt().getPflegedauerJahre();
-            pflegesituation.setPflegelueckeUeberPflegedauer(pflegelueckeUeberPflegedauer);
+            pflegesituation.setPflegelueckeUeberPflegedauer(pflegesituation.getPflegelueckeBestand() * 12 * this.input.getPflegesituationGesamt().getPflegedauerJahre());
         }
 
         private PflegeStatistiken getPflegeStatistiken()

@@ -38,27 +38,18 @@ namespace ZaldeNor.Biometrie.Rechner
             output.setBuBedarf(buBedarf);
             // The percentage is written out in both input modes, so the amount and the percentage
             // always match.
-            var buBeadrfProzent = berechneBuBedarfProzent();
-            output.setBuBedarfProzent(buBeadrfProzent);
+            output.setBuBedarfProzent(berechneBuBedarfProzent());
 
-            var lueckeBU = berechneLueckeBU(buBedarf, true);
-            output.setLueckeBU(lueckeBU);
-            var lueckeOhneGrvBU = berechneLueckeBU(buBedarf, false);
-            output.setLueckeOhneGrvBU(lueckeOhneGrvBU);
+            output.setLueckeBU(berechneLueckeBU(buBedarf, true));
+            output.setLueckeOhneGrvBU(berechneLueckeBU(buBedarf, false));
 
-            var lueckeTeilweiseEU = berechneLueckeTeilweiseEU(buBedarf, true);
-            output.setLueckeTeilweiseEU(lueckeTeilweiseEU);
-            var lueckeOhneGrvTeilweiseEU = berechneLueckeTeilweiseEU(buBedarf, false);
-            output.setLueckeOhneGrvTeilweiseEU(lueckeOhneGrvTeilweiseEU);
+            output.setLueckeTeilweiseEU(berechneLueckeTeilweiseEU(buBedarf, true));
+            output.setLueckeOhneGrvTeilweiseEU(berechneLueckeTeilweiseEU(buBedarf, false));
 
-            var lueckeVolleEU = berechneLueckeVolleEU(buBedarf, true);
-            output.setLueckeVolleEU(lueckeVolleEU);
-            var lueckeGrundfaehigkeit = berechneLueckeGrundfaehigkeit(buBedarf, true);
-            output.setLueckeGrundfaehigkeit(lueckeGrundfaehigkeit);
-            var lueckeOhneGrvVolleEU = berechneLueckeVolleEU(buBedarf, false);
-            output.setLueckeOhneGrvVolleEU(lueckeOhneGrvVolleEU);
-            var lueckeOhneGrvGrundfaehigkeit = berechneLueckeGrundfaehigkeit(buBedarf, false);
-            output.setLueckeOhneGrvGrundfaehigkeit(lueckeOhneGrvGrundfaehigkeit);
+            output.setLueckeVolleEU(berechneLueckeVolleEU(buBedarf, true));
+            output.setLueckeGrundfaehigkeit(berechneLueckeGrundfaehigkeit(buBedarf, true));
+            output.setLueckeOhneGrvVolleEU(berechneLueckeVolleEU(buBedarf, false));
+            output.setLueckeOhneGrvGrundfaehigkeit(berechneLueckeGrundfaehigkeit(buBedarf, false));
         }
 
         private decimal berechneBuBedarf()
@@ -121,8 +112,7 @@ namespace ZaldeNor.Biometrie.Rechner
         {
             var hibliBedarf = berechneHibliBedarf();
             output.setHibliBedarf(hibliBedarf);
-            var hibliBedarfProzent = berechneHibliBedarfProzent();
-            output.setHibliBedarfProzent(hibliBedarfProzent);
+            output.setHibliBedarfProzent(berechneHibliBedarfProzent());
 
             var hibliLuecke = berechneHibliLuecke(hibliBedarf);
             output.setHibliLuecke(hibliLuecke);
@@ -130,8 +120,7 @@ namespace ZaldeNor.Biometrie.Rechner
             var hibliNoetigesKapitalLuecke = berechneHibliNoetigesKapitalLuecke(hibliLuecke);
             output.setHibliNoetigesKapitalLuecke(hibliNoetigesKapitalLuecke);
 
-            var hibliEmpfohleneVersicherungssumme = berechneHibliEmpfohleneVersicherungssumme(hibliNoetigesKapitalLuecke);
-            output.setHibliEmpfohleneVersicherungssumme(hibliEmpfohleneVersicherungssumme);
+            output.setHibliEmpfohleneVersicherungssumme(berechneHibliEmpfohleneVersicherungssumme(hibliNoetigesKapitalLuecke));
         }
 
         private decimal berechneHibliBedarf()

@@ -144,15 +144,13 @@ namespace ZaldeNor.GRV.Rechner
                 output.setTeilweiseErwerbsminderungsrente(teilweiseErwerbsminderungsrente);
 
                 // Teilrente bei Erwerbsminderung
-                decimal rentenhoeheteilweiseBU = berechneRentenhoeheteilweiseBU(teilweiseErwerbsminderungsrente);
-                output.setRentenhoeheteilweiseBU(rentenhoeheteilweiseBU);
+                output.setRentenhoeheteilweiseBU(berechneRentenhoeheteilweiseBU(teilweiseErwerbsminderungsrente));
 
                 // Half-orphan pension is only derived with at least one child; otherwise its
                 // output stays unset.
                 if (input.getAnzahlKinder() > 0)
                 {
-                    decimal rentenhoeheHalbwaisenrente = berechneRentenhoeheHalbwaisenrente(volleErwerbsminderungsrente);
-                    output.setRentenhoeheHalbwaisenrente(rentenhoeheHalbwaisenrente);
+                    output.setRentenhoeheHalbwaisenrente(berechneRentenhoeheHalbwaisenrente(volleErwerbsminderungsrente));
                 }
 
                 // Widow's pension is only derived for married persons.
@@ -170,8 +168,7 @@ namespace ZaldeNor.GRV.Rechner
 
                     decimal rentenartfaktorWitwenrente = berechneRentenartfaktorWitwenrente(grosseWitwenrente, altfallWitwenrente);
 
-                    decimal rentenhoeheWitwenrente = berechneRentenhoeheWitwenrente(berechnungGesetzlicheWitwenrente, entgeltpunkteWitwenrente, aktuellerRentenwert, rentenartfaktorWitwenrente);
-                    output.setRentenhoeheWitwenrente(rentenhoeheWitwenrente);
+                    output.setRentenhoeheWitwenrente(berechneRentenhoeheWitwenrente(berechnungGesetzlicheWitwenrente, entgeltpunkteWitwenrente, aktuellerRentenwert, rentenartfaktorWitwenrente));
                 }
             }
 

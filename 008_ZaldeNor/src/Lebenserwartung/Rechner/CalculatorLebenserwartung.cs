@@ -27,8 +27,7 @@ namespace ZaldeNor.Lebenserwartung.Rechner
                 int normalesRentenbeginnAlter = ermittleNormalesRentenbeginnAlter();
                 output.setNormalesRentenbeginnAlter(normalesRentenbeginnAlter);
 
-                int alterFruehestMoeglicherRenteneintrittGRV = ermittleAlterFruehestMoeglicherRenteneintrittGRV();
-                output.setAlterFruehestMoeglicherRenteneintrittGRV(alterFruehestMoeglicherRenteneintrittGRV);
+                output.setAlterFruehestMoeglicherRenteneintrittGRV(ermittleAlterFruehestMoeglicherRenteneintrittGRV());
 
                 // The chosen start age is never below the normal pension age when no age is given,
                 // and never below next year's age.
@@ -42,14 +41,12 @@ namespace ZaldeNor.Lebenserwartung.Rechner
                     defaultStatistischeLebenserwartung);
                 output.setStatistischeLebenserwartung(statistischeLebenserwartung);
 
-                int unisexAnpassungsMonateGrundsaetzlich = berechneUnisexAnpassungsMonateGrundsaetzlich();
-                output.setUnisexAnpassungsMonateGrundsaetzlich(unisexAnpassungsMonateGrundsaetzlich);
+                output.setUnisexAnpassungsMonateGrundsaetzlich(berechneUnisexAnpassungsMonateGrundsaetzlich());
 
                 DateTimeJN rentenbeginnDatum = berechneRentenbeginnDatum(rentenbeginnAlter);
                 output.setRentenbeginnDatum(rentenbeginnDatum);
 
-                int anspardauer = berechneAnspardauer(rentenbeginnDatum);
-                output.setAnspardauer(anspardauer);
+                output.setAnspardauer(berechneAnspardauer(rentenbeginnDatum));
 
                 DateTimeJN todesDatum = berechneTodesDatum(rentenbeginnDatum, statistischeLebenserwartung);
                 output.setTodesDatum(todesDatum);

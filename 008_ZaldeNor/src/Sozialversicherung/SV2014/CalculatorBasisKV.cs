@@ -63,8 +63,7 @@ namespace ZaldeNor.Sozialversicherung.SV2014
                 output.setBasistarifOhneZuschuss(basistarif-input.getZuschussPKV());
                 output.setBasistarifMitZuschuss(basistarif);
                 // Total health plus care minus the deductible part, e.g. 500 + 80 - 450 = 130.
-                decimal nichtabzugsfaehig = (input.getBeitragKVGesamt()+input.getBeitragPV()-basistarif);
-                output.setNichtabzugsfaehig(nichtabzugsfaehig);
+                output.setNichtabzugsfaehig(input.getBeitragKVGesamt()+input.getBeitragPV()-basistarif);
             }
         }
 

@@ -37,14 +37,11 @@ namespace ZaldeNor.Sozialversicherung.SV2014
                 }
 
                 // Each levy is rounded separately.
-                var umlage_U1 = MathUtilsJN.roundDefault(svBeitragAnteil * input.getUmlagesatz_U1());
-                output.setUmlage_U1(umlage_U1);
+                output.setUmlage_U1(MathUtilsJN.roundDefault(svBeitragAnteil * input.getUmlagesatz_U1()));
 
-                var umlage_U2 = MathUtilsJN.roundDefault(svBeitragAnteil * input.getUmlagesatz_U2());
-                output.setUmlage_U2(umlage_U2);
+                output.setUmlage_U2(MathUtilsJN.roundDefault(svBeitragAnteil * input.getUmlagesatz_U2()));
 
-                var umlage_U3 = MathUtilsJN.roundDefault(svBeitragAnteil * input.getUmlagesatz_U3());
-                output.setUmlage_U3(umlage_U3);
+                output.setUmlage_U3(MathUtilsJN.roundDefault(svBeitragAnteil * input.getUmlagesatz_U3()));
             }
         }
 

@@ -35,12 +35,9 @@ namespace ZaldeNor.Sozialversicherung.SV2015
                     beitragBemessungsgrundlageUmlage = input.getSVBrutto();
                 }
 
-                var umlageU1 = MathUtilsJN.roundDefault(beitragBemessungsgrundlageUmlage * input.getUmlagesatz_U1());
-                output.setUmlage_U1(umlageU1);
-                var umlageU2 = MathUtilsJN.roundDefault(beitragBemessungsgrundlageUmlage * input.getUmlagesatz_U2());
-                output.setUmlage_U2(umlageU2);
-                var umlageU3 = MathUtilsJN.roundDefault(beitragBemessungsgrundlageUmlage * input.getUmlagesatz_U3());
-                output.setUmlage_U3(umlageU3);
+                output.setUmlage_U1(MathUtilsJN.roundDefault(beitragBemessungsgrundlageUmlage * input.getUmlagesatz_U1()));
+                output.setUmlage_U2(MathUtilsJN.roundDefault(beitragBemessungsgrundlageUmlage * input.getUmlagesatz_U2()));
+                output.setUmlage_U3(MathUtilsJN.roundDefault(beitragBemessungsgrundlageUmlage * input.getUmlagesatz_U3()));
             }
         }
 

@@ -39,14 +39,11 @@ namespace ZaldeNor.Sozialversicherung.SV2016
 
                 // Each levy is rounded on its own, so the three outputs are never split from one
                 // rounded total.
-                var umlage_U1 = MathUtilsJN.roundDefault(svBeitragAnteil * input.getUmlagesatz_U1());
-                output.setUmlage_U1(umlage_U1);
+                output.setUmlage_U1(MathUtilsJN.roundDefault(svBeitragAnteil * input.getUmlagesatz_U1()));
 
-                var umlage_U2 = MathUtilsJN.roundDefault(svBeitragAnteil * input.getUmlagesatz_U2());
-                output.setUmlage_U2(umlage_U2);
+                output.setUmlage_U2(MathUtilsJN.roundDefault(svBeitragAnteil * input.getUmlagesatz_U2()));
 
-                var umlage_U3 = MathUtilsJN.roundDefault(svBeitragAnteil * input.getUmlagesatz_U3());
-                output.setUmlage_U3(umlage_U3);
+                output.setUmlage_U3(MathUtilsJN.roundDefault(svBeitragAnteil * input.getUmlagesatz_U3()));
             }
         }
 

@@ -45,12 +45,10 @@ namespace ZaldeNor.Sozialversicherung.SV2017
                 output.setUmlage_U1(beitragU1);
 
                 //U2
-                decimal beitragU2 = MathUtilsJN.roundDefault(entgelt * input.getUmlagesatz_U2());
-                output.setUmlage_U2(beitragU2);
+                output.setUmlage_U2(MathUtilsJN.roundDefault(entgelt * input.getUmlagesatz_U2()));
 
                 //U3
-                decimal beitragU3 = MathUtilsJN.roundDefault(entgelt * input.getUmlagesatz_U3());
-                output.setUmlage_U3(beitragU3);
+                output.setUmlage_U3(MathUtilsJN.roundDefault(entgelt * input.getUmlagesatz_U3()));
             }
         }
 

@@ -70,8 +70,7 @@ namespace ZaldeNor.Sozialversicherung.SV2018
                 output.setBasistarifMitZuschuss(basistarif);
                 // For example, a total health premium of 400, care of 60 and a basic tariff of 380
                 // leave 80 non-deductible.
-                decimal nichtabzug = input.getBeitragKVGesamt() + input.getBeitragPV() - basistarif;
-                output.setNichtabzugsfaehig(nichtabzug);
+                output.setNichtabzugsfaehig(input.getBeitragKVGesamt() + input.getBeitragPV() - basistarif);
             }
 
         }

@@ -37,12 +37,9 @@ namespace ZaldeNor.Sozialversicherung.SV2018
                 }
 
                 // Rates are fractions, e.g. 4000 * 0.011 = 44.00.
-                decimal umlageU1 = MathUtilsJN.roundDefault(svBrutto * input.getUmlagesatz_U1());
-                output.setUmlage_U1(umlageU1);
-                decimal umlageU2 = MathUtilsJN.roundDefault(svBrutto * input.getUmlagesatz_U2());
-                output.setUmlage_U2(umlageU2);
-                decimal umlageU3 = MathUtilsJN.roundDefault(svBrutto * input.getUmlagesatz_U3());
-                output.setUmlage_U3(umlageU3);
+                output.setUmlage_U1(MathUtilsJN.roundDefault(svBrutto * input.getUmlagesatz_U1()));
+                output.setUmlage_U2(MathUtilsJN.roundDefault(svBrutto * input.getUmlagesatz_U2()));
+                output.setUmlage_U3(MathUtilsJN.roundDefault(svBrutto * input.getUmlagesatz_U3()));
             }
         }
 

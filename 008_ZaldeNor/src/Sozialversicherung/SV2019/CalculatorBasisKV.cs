@@ -65,8 +65,7 @@ namespace ZaldeNor.Sozialversicherung.SV2019
                 output.setBasistarifMitZuschuss(basistarif);
                 // Non-deductible part is the total health plus care contribution minus the
                 // deductible base; it goes negative if the base exceeds that total.
-                decimal notTaxdeductable = input.getBeitragKVGesamt() + input.getBeitragPV() - basistarif;
-                output.setNichtabzugsfaehig(notTaxdeductable);
+                output.setNichtabzugsfaehig(input.getBeitragKVGesamt() + input.getBeitragPV() - basistarif);
             }
         }
         

@@ -37,14 +37,11 @@ namespace ZaldeNor.Sozialversicherung.SV2019
 
                 // Each levy is rounded on its own, so the sum of the three can differ from
                 // rounding the summed rate.
-                Decimal umlage_U1 = MathUtilsJN.roundDefault(brutto * this.input.getUmlagesatz_U1());
-                this.output.setUmlage_U1(umlage_U1);
+                this.output.setUmlage_U1(MathUtilsJN.roundDefault(brutto * this.input.getUmlagesatz_U1()));
 
-                Decimal umlage_U2 = MathUtilsJN.roundDefault(brutto * this.input.getUmlagesatz_U2());
-                this.output.setUmlage_U2(umlage_U2);
+                this.output.setUmlage_U2(MathUtilsJN.roundDefault(brutto * this.input.getUmlagesatz_U2()));
 
-                Decimal umlage_U3 = MathUtilsJN.roundDefault(brutto * this.input.getUmlagesatz_U3());
-                this.output.setUmlage_U3(umlage_U3);
+                this.output.setUmlage_U3(MathUtilsJN.roundDefault(brutto * this.input.getUmlagesatz_U3()));
             }
         }
 

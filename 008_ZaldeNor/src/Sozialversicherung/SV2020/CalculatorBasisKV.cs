@@ -68,8 +68,7 @@ namespace ZaldeNor.Sozialversicherung.SV2020
 
                 // The non-deductible part is the total health plus care minus the deductible part,
                 // before any subsidy.
-                Decimal nichtAbzugsfaehigerAnteil = this.input.getBeitragKVGesamt() + this.input.getBeitragPV() - abzugBasistarifOhneZuschuss;
-                this.output.setNichtabzugsfaehig(nichtAbzugsfaehigerAnteil);
+                this.output.setNichtabzugsfaehig(this.input.getBeitragKVGesamt() + this.input.getBeitragPV() - abzugBasistarifOhneZuschuss);
             }
         }
 

@@ -51,14 +51,11 @@ namespace ZaldeNor.Sozialversicherung.SV2020
 
                 // Each levy is rounded on its own, so the sum of U1–U3 may differ by a cent from
                 // rounding the combined rate.
-                decimal umlageU1 = MathUtilsJN.roundDefault(bemessungsgrundlageUmlage * input.getUmlagesatz_U1());
-                output.setUmlage_U1(umlageU1);
+                output.setUmlage_U1(MathUtilsJN.roundDefault(bemessungsgrundlageUmlage * input.getUmlagesatz_U1()));
 
-                decimal umlageU2 = MathUtilsJN.roundDefault(bemessungsgrundlageUmlage * input.getUmlagesatz_U2());
-                output.setUmlage_U2(umlageU2);
+                output.setUmlage_U2(MathUtilsJN.roundDefault(bemessungsgrundlageUmlage * input.getUmlagesatz_U2()));
 
-                decimal umlageU3 = MathUtilsJN.roundDefault(bemessungsgrundlageUmlage * input.getUmlagesatz_U3());
-                output.setUmlage_U3(umlageU3);
+                output.setUmlage_U3(MathUtilsJN.roundDefault(bemessungsgrundlageUmlage * input.getUmlagesatz_U3()));
             }
         }
 

@@ -56,8 +56,7 @@ namespace ZaldeNor.Steuer.ST2017
                 }
                 output.setZVEinkommen(zvEinkommen);
                 decimal tariflicheSteuer = ermittleTariflicheEST(zvEinkommen);
-                decimal jahressteuer = ermittleJahressteuer(tariflicheSteuer);
-                output.setJahressteuer(jahressteuer);
+                output.setJahressteuer(ermittleJahressteuer(tariflicheSteuer));
 
             }
         }

@@ -54,8 +54,7 @@ namespace ZaldeNor.Steuer.ST2018
                 }
                 output.setZVEinkommen(zvEinkommen);
                 decimal tariflicheSteuer = ermittleTariflicheEST(zvEinkommen);
-                decimal jahressteuer = ermittleJahressteuer(tariflicheSteuer);
-                output.setJahressteuer(jahressteuer);
+                output.setJahressteuer(ermittleJahressteuer(tariflicheSteuer));
             }
         }
 

@@ -125,8 +125,7 @@ namespace ZaldeNor.Steuerersparnis.Rechner
                         berechneSteuerersparnisAlterseinkuenftegesetzSchnitt(steuerersparnisAlterseinkuenftegesetzGesamt);
                 output.setSteuerersparnisAlterseinkuenftegesetzSchnitt(steuerersparnisAlterseinkuenftegesetzSchnitt);
 
-                decimal gesamtErsparnisSchnitt = berechneGesamtersparnisSchnitt(gesamtersparnisGesamt);
-                output.setGesamtErsparnisSchnitt(gesamtErsparnisSchnitt);
+                output.setGesamtErsparnisSchnitt(berechneGesamtersparnisSchnitt(gesamtersparnisGesamt));
             }
         }
 

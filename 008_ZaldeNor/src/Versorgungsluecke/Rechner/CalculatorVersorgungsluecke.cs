@@ -46,8 +46,7 @@ namespace ZaldeNor.Versorgungsluecke.Rechner {
                 // The returned list is clamped at zero per year, while
                 // listAltersversorgungsLueckeNetto keeps negative gaps; the gross step below is
                 // fed the signed net values, so surplus years reduce the capital need.
-                IListJN<BetragDatum> listAltersversorgungsLuecke = berechneAltersversorgungsLuecke(listAltersversorgungsLueckeNetto, listAltersUeberversorgungBestehendeVersorgung, listAltersDeckungBestehendeVersorgung);
-                output.setAltersVersorgungsluecke(listAltersversorgungsLuecke);
+                output.setAltersVersorgungsluecke(berechneAltersversorgungsLuecke(listAltersversorgungsLueckeNetto, listAltersUeberversorgungBestehendeVersorgung, listAltersDeckungBestehendeVersorgung));
                 output.setAltersUeberversorgungBestehendeVersorgung(listAltersUeberversorgungBestehendeVersorgung);
                 output.setAltersDeckungBestehendeVersorgung(listAltersDeckungBestehendeVersorgung);
 
@@ -62,8 +61,7 @@ namespace ZaldeNor.Versorgungsluecke.Rechner {
                 // with increase 0 gives the flat pension for comparison.
                 var bruttorenteMitTatsaechlicherLebenserwartungRentenbeginnjahr = berechneBruttorenteMitTatsaechlicherLebenserwartungRentenbeginnjahr(noetigerKapitalbedarfTatsaechlicherLebenserwartung, input.getRentensteigerung(), false);
                 output.setBruttorenteMitTatsaechlicherLebenserwartungRentenbeginnjahr(bruttorenteMitTatsaechlicherLebenserwartungRentenbeginnjahr);
-                var bruttorenteMitTatsaechlicherLebenserwartungRentenbeginnjahrOhneDyn = berechneBruttorenteMitTatsaechlicherLebenserwartungRentenbeginnjahr(noetigerKapitalbedarfTatsaechlicherLebenserwartung, 0, false);
-                output.setBruttorenteMitTatsaechlicherLebenserwartungRentenbeginnjahrOhneDyn(bruttorenteMitTatsaechlicherLebenserwartungRentenbeginnjahrOhneDyn);
+                output.setBruttorenteMitTatsaechlicherLebenserwartungRentenbeginnjahrOhneDyn(berechneBruttorenteMitTatsaechlicherLebenserwartungRentenbeginnjahr(noetigerKapitalbedarfTatsaechlicherLebenserwartung, 0, false));
 
                 // 3a) Berechne die evtl. benötigte Rente bei Unisextarif-Berechnung
                 Decimal bruttorenteMitUnisexLebenserwartungRentenbeginnjahr = berechneBruttorenteMitTatsaechlicherLebenserwartungRentenbeginnjahr(noetigerKapitalbedarfTatsaechlicherLebenserwartung, input.getRentensteigerung(), true);
@@ -77,8 +75,7 @@ namespace ZaldeNor.Versorgungsluecke.Rechner {
                 output.setNoetigerKapitalbedarfAltersversorgungsLuecke(noetigerKapitalbedarfAltersversorgungsLuecke);
 
                 // 5) Berechne die noetige Sparrate im Falle eines Betrages mit Dynamik
-                Decimal noetigeSparrateAltersversorgungsLuecke = berechneNoetigeSparrateAltersversorgungsLuecke(input.getAnzahlZahlungenEndjahr(), noetigerKapitalbedarfAltersversorgungsLuecke, input.getBruttorendite(), input.getBeitragsDynamikNoetigeSparrate(), input.getVerwaltungskostensatz(), input.getAbschlusskostensatz(),  input.getAnzahlVerteiljahre(), input.getBeitragsBeginnDatum().getYear(), input.getAnsparphaseEndjahr() );
-                output.setNoetigeSparrateAltersversorgungsLuecke(noetigeSparrateAltersversorgungsLuecke);
+                output.setNoetigeSparrateAltersversorgungsLuecke(berechneNoetigeSparrateAltersversorgungsLuecke(input.getAnzahlZahlungenEndjahr(), noetigerKapitalbedarfAltersversorgungsLuecke, input.getBruttorendite(), input.getBeitragsDynamikNoetigeSparrate(), input.getVerwaltungskostensatz(), input.getAbschlusskostensatz(),  input.getAnzahlVerteiljahre(), input.getBeitragsBeginnDatum().getYear(), input.getAnsparphaseEndjahr() ));
 
             }
 

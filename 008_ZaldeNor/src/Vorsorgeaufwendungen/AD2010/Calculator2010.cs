@@ -35,8 +35,7 @@ namespace ZaldeNor.Vorsorgeaufwendungen.AD2010 {
             // Both Basisrente values are only reported and do not enter the total.
             Decimal hoechstBeitragBasisrente2010 = Math.Max(verbleibenderHoechstbeitragAltersvorsorgeaufwendungen2010 - input.getSummePflichtBeitraege(), 0);
             output.setHoechstBeitragBasisrente2010(hoechstBeitragBasisrente2010);
-            Decimal verbleibenderhoechstBeitragBasisrente2010 = Math.Max(hoechstBeitragBasisrente2010 - input.getBeitragBasisrente(), 0);
-            output.setVerbleibenderhoechstBeitragBasisrente2010(verbleibenderhoechstBeitragBasisrente2010);
+            output.setVerbleibenderhoechstBeitragBasisrente2010(Math.Max(hoechstBeitragBasisrente2010 - input.getBeitragBasisrente(), 0));
 
             // Rounded up to whole euros, like the possible sum, so the minimum compares like with
             // like.
