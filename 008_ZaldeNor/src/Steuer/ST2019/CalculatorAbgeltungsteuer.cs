@@ -118,39 +118,39 @@ namespace ZaldeNor.Steuer.ST2019
         {
             InternalOutput internalOutput = new InternalOutput();
 
-            decimal ekk_vi = getKapitalEinkuenfte(VIPA.VI);
-            decimal eges = ekk_vi;
+            decimal einkuenfteKapital = getKapitalEinkuenfte(VIPA.VI);
+            decimal summeEinkuenfteVI = einkuenfteKapital;
 
-            decimal eges_pa = 0;
+            decimal summeEinkuenftePA = 0;
             if (input.isVerheiratet())
             {
-                // The variable is reused for the partner; eges was taken before, so this does not
+                // The variable is reused for the partner; summeEinkuenfteVI was taken before, so this does not
                 // alter the first person's sum.
-                ekk_vi = getKapitalEinkuenfte(VIPA.PA);
-                eges_pa = ekk_vi;
+                einkuenfteKapital = getKapitalEinkuenfte(VIPA.PA);
+                summeEinkuenftePA = einkuenfteKapital;
             }
 
-            internalOutput.setSummeEinkuenfteVI(eges);
-            internalOutput.setSummeEinkuenftePA(eges_pa);
+            internalOutput.setSummeEinkuenfteVI(summeEinkuenfteVI);
+            internalOutput.setSummeEinkuenftePA(summeEinkuenftePA);
 
             return internalOutput;
         }
 
         private decimal getKapitalEinkuenfte(VIPA vipa)
         {
-            decimal ekk_vi;
+            decimal einkuenfteKapital;
             if (input.isVerheiratet())
             {
-                ekk_vi = getKapitalEinkuenfte(input.isVerheiratet(), vipa, input.getPersonVI().getEinkuenfteKapital(), input.getPersonPA().getEinkuenfteKapital());
+                einkuenfteKapital = getKapitalEinkuenfte(input.isVerheiratet(), vipa, input.getPersonVI().getEinkuenfteKapital(), input.getPersonPA().getEinkuenfteKapital());
             }
             else
             { // Alleinstehende
                 // Single: only the first person's income counts and the partner slot is passed as
                 // 0.
-                ekk_vi = getKapitalEinkuenfte(input.isVerheiratet(), VIPA.VI, input.getPersonVI().getEinkuenfteKapital(), 0M);
+                einkuenfteKapital = getKapitalEinkuenfte(input.isVerheiratet(), VIPA.VI, input.getPersonVI().getEinkuenfteKapital(), 0M);
             }
 
-            return ekk_vi;
+            return einkuenfteKapital;
         }
 
         /// <summary>

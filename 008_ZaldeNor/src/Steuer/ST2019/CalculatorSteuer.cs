@@ -80,45 +80,45 @@ namespace ZaldeNor.Steuer.ST2019
             InternalOutput internalOutput = new InternalOutput();
 
             // VI (VP)
-            decimal esel_vi = input.getPersonVI().getEinkuenfteSelbstaendig();
-            decimal enselbst_vi = input.getPersonVI().getEinkuenfteNichtSelbstaendig();
+            decimal einkuenfteSelbstaendig = input.getPersonVI().getEinkuenfteSelbstaendig();
+            decimal einkuenfteNichtSelbstaendig = input.getPersonVI().getEinkuenfteNichtSelbstaendig();
 
             // kalkuliert mit Sparerfreibetrag (Abgeltungssteuer-Tarif)
-            decimal ekk_vi = getKapitalEinkuenfte(VIPA.VI);
+            decimal einkuenfteKapitalVI = getKapitalEinkuenfte(VIPA.VI);
 
-            decimal evm_vi = input.getPersonVI().getEinkuenfteVermietung();
-            decimal esons_vi = input.getPersonVI().getEinkuenfteSonstige();
-            decimal besonders_vi = input.getPersonVI().getAusserordentlicheEinkuenfte();
+            decimal einkuenfteVermietung = input.getPersonVI().getEinkuenfteVermietung();
+            decimal einkuenfteSonstige = input.getPersonVI().getEinkuenfteSonstige();
+            decimal einkuenfteAusserordentliche = input.getPersonVI().getAusserordentlicheEinkuenfte();
             // Total per person, including capital income only when the flat-tax option is off.
-            decimal eges = esel_vi + enselbst_vi + ekk_vi + evm_vi + esons_vi + besonders_vi;
+            decimal summeEinkuenfteVI = einkuenfteSelbstaendig + einkuenfteNichtSelbstaendig + einkuenfteKapitalVI + einkuenfteVermietung + einkuenfteSonstige + einkuenfteAusserordentliche;
 
             // PA (VP)
-            decimal eges_pa = 0;
-            decimal ekk_pa = 0;
+            decimal summeEinkuenftePA = 0;
+            decimal einkuenfteKapitalPA = 0;
             if (input.isVerheiratet())
             {
-                // The first person's variables are reused for the partner; eges has already been
+                // The first person's variables are reused for the partner; summeEinkuenfteVI has already been
                 // summed, so its value stays correct.
-                esel_vi = input.getPersonPA().getEinkuenfteSelbstaendig();
-                enselbst_vi = input.getPersonPA().getEinkuenfteNichtSelbstaendig();
+                einkuenfteSelbstaendig = input.getPersonPA().getEinkuenfteSelbstaendig();
+                einkuenfteNichtSelbstaendig = input.getPersonPA().getEinkuenfteNichtSelbstaendig();
 
                 // kalkuliert mit Sparerfreibetrag (Abgeltungssteuer-Tarif)
-                ekk_pa = getKapitalEinkuenfte(VIPA.PA);
+                einkuenfteKapitalPA = getKapitalEinkuenfte(VIPA.PA);
 
-                evm_vi = input.getPersonPA().getEinkuenfteVermietung();
-                esons_vi = input.getPersonPA().getEinkuenfteSonstige();
-                besonders_vi = input.getPersonPA().getAusserordentlicheEinkuenfte();
-                eges_pa = esel_vi + enselbst_vi + ekk_pa + evm_vi + esons_vi + besonders_vi;
+                einkuenfteVermietung = input.getPersonPA().getEinkuenfteVermietung();
+                einkuenfteSonstige = input.getPersonPA().getEinkuenfteSonstige();
+                einkuenfteAusserordentliche = input.getPersonPA().getAusserordentlicheEinkuenfte();
+                summeEinkuenftePA = einkuenfteSelbstaendig + einkuenfteNichtSelbstaendig + einkuenfteKapitalPA + einkuenfteVermietung + einkuenfteSonstige + einkuenfteAusserordentliche;
             }
 
-            internalOutput.setSummeEinkuenfteVI(eges);
-            internalOutput.setSummeEinkuenftePA(eges_pa);
-            internalOutput.setKapitalVI(ekk_vi);
-            internalOutput.setKapitalPA(ekk_pa);
+            internalOutput.setSummeEinkuenfteVI(summeEinkuenfteVI);
+            internalOutput.setSummeEinkuenftePA(summeEinkuenftePA);
+            internalOutput.setKapitalVI(einkuenfteKapitalVI);
+            internalOutput.setKapitalPA(einkuenfteKapitalPA);
 
             // Output receives the sums before age and single-parent relief.
-            output.setSummeEinkuenfteVI(eges);
-            output.setSummeEinkuenftePA(eges_pa);
+            output.setSummeEinkuenfteVI(summeEinkuenfteVI);
+            output.setSummeEinkuenftePA(summeEinkuenftePA);
 
             return internalOutput;
         }
@@ -136,16 +136,16 @@ namespace ZaldeNor.Steuer.ST2019
             { // Abgeltungssteuer-Tarif
                 return 0; // ### don't include kapital income with ABGELTUNGSSTEUER not with GESAMTBETRAG_DER_EINKUENFTE
             }
-            decimal ekk_vi;
+            decimal einkuenfteKapital;
             if (input.isVerheiratet())
             {
-                ekk_vi = getKapitalEinkuenfte(input.isVerheiratet(), vipa, input.getPersonVI().getEinkuenfteKapital(), input.getPersonPA().getEinkuenfteKapital());
+                einkuenfteKapital = getKapitalEinkuenfte(input.isVerheiratet(), vipa, input.getPersonVI().getEinkuenfteKapital(), input.getPersonPA().getEinkuenfteKapital());
             }
             else
             { // Alleinstehende
-                ekk_vi = getKapitalEinkuenfte(input.isVerheiratet(), VIPA.VI, input.getPersonVI().getEinkuenfteKapital(), 0M);
+                einkuenfteKapital = getKapitalEinkuenfte(input.isVerheiratet(), VIPA.VI, input.getPersonVI().getEinkuenfteKapital(), 0M);
             }
-            return ekk_vi;
+            return einkuenfteKapital;
         }
 
         /// <summary>

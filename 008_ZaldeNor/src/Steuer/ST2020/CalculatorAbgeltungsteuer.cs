@@ -103,36 +103,36 @@ namespace ZaldeNor.Steuer.ST2020
         {
             InternalOutput internalOutput = new InternalOutput();
 
-            decimal ekk_vi = getKapitalEinkuenfte(VIPA.VI);
-            decimal eges = ekk_vi;
+            decimal einkuenfteKapital = getKapitalEinkuenfte(VIPA.VI);
+            decimal summeEinkuenfteVI = einkuenfteKapital;
 
-            decimal eges_pa = 0;
+            decimal summeEinkuenftePA = 0;
             if (input.isVerheiratet())
             {
-                // The variable is reused for the partner after eges has been taken.
-                ekk_vi = getKapitalEinkuenfte(VIPA.PA);
-                eges_pa = ekk_vi;
+                // The variable is reused for the partner after summeEinkuenfteVI has been taken.
+                einkuenfteKapital = getKapitalEinkuenfte(VIPA.PA);
+                summeEinkuenftePA = einkuenfteKapital;
             }
 
-            internalOutput.setSummeEinkuenfteVI(eges);
-            internalOutput.setSummeEinkuenftePA(eges_pa);
+            internalOutput.setSummeEinkuenfteVI(summeEinkuenfteVI);
+            internalOutput.setSummeEinkuenftePA(summeEinkuenftePA);
 
             return internalOutput;
         }
 
         private decimal getKapitalEinkuenfte(VIPA vipa)
         {
-            decimal ekk_vi;
+            decimal einkuenfteKapital;
             if (input.isVerheiratet())
             {
-                ekk_vi = getKapitalEinkuenfte(input.isVerheiratet(), vipa, input.getPersonVI().getEinkuenfteKapital(), input.getPersonPA().getEinkuenfteKapital());
+                einkuenfteKapital = getKapitalEinkuenfte(input.isVerheiratet(), vipa, input.getPersonVI().getEinkuenfteKapital(), input.getPersonPA().getEinkuenfteKapital());
             }
             else
             { // Alleinstehende
-                ekk_vi = getKapitalEinkuenfte(input.isVerheiratet(), VIPA.VI, input.getPersonVI().getEinkuenfteKapital(), 0M);
+                einkuenfteKapital = getKapitalEinkuenfte(input.isVerheiratet(), VIPA.VI, input.getPersonVI().getEinkuenfteKapital(), 0M);
             }
 
-            return ekk_vi;
+            return einkuenfteKapital;
         }
 
         /// <summary>
