@@ -355,18 +355,18 @@ namespace ZaldeNor.Steuer.ST2019
             else if (bemgl > grundfreibetrag && bemgl <= 14254)
             {
                 steuer = (((decimal)98014 / (decimal)100) * y + 1400) * y;
-                decimal abgeltung_1 = (decimal)98014 / (decimal)10000000000;
-                decimal abgeltung_Anstz = bemgl - grundfreibetrag;
+                decimal koeffizient = (decimal)98014 / (decimal)10000000000;
+                decimal einkommenInZone = bemgl - grundfreibetrag;
                 // The marginal rate is the derivative of the bracket polynomial: 2 * 980.14e-8 *
                 // (income - allowance) + 0.14.
-                grenzsteuersatz = 2 * abgeltung_1 * abgeltung_Anstz + ((decimal)14 / (decimal)100);
+                grenzsteuersatz = 2 * koeffizient * einkommenInZone + ((decimal)14 / (decimal)100);
             }
             else if (bemgl >= 14255 && bemgl <= 55960)
             {
                 steuer = (((decimal)21616 / (decimal)100) * z + 2397) * z + ((decimal)96558 / (decimal)100);
-                decimal abgeltung_1 = (decimal)21616 / (decimal)10000000000;
-                decimal abgeltung_Anstz = bemgl - 14254;
-                grenzsteuersatz = 2 * abgeltung_1 * abgeltung_Anstz + ((decimal)2397 / (decimal)10000);
+                decimal koeffizient = (decimal)21616 / (decimal)10000000000;
+                decimal einkommenInZone = bemgl - 14254;
+                grenzsteuersatz = 2 * koeffizient * einkommenInZone + ((decimal)2397 / (decimal)10000);
             }
             else if (bemgl >= 55961 && bemgl <= 265326)
             {
