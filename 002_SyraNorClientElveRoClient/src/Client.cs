@@ -156,7 +156,7 @@ namespace SyraNor.Client.ElveRoClient
         private void SetTokenHeader(ElveRoRequest request, string token)
         {
             XNamespace soap = Client.SoapEnvelopeNamespaceUrl;
-            XNamespace eh = Client.WsseNamespaceUrl;
+            XNamespace wsse = Client.WsseNamespaceUrl;
             XNamespace wsc = Client.WscNamespaceUrl;
 
             // Single() throws on a missing Header, so the null branch below never runs.
@@ -169,7 +169,7 @@ namespace SyraNor.Client.ElveRoClient
             }
 
             // Identifier carries the cached token string from SecurityHelper.
-            header.Add(new XElement(eh + "Security",
+            header.Add(new XElement(wsse + "Security",
                                     new XAttribute(XNamespace.Xmlns + "wsse", Client.WsseNamespaceUrl),
                                     new XElement(wsc + "SecurityContextToken",
                                                   new XAttribute(XNamespace.Xmlns + "wsc", Client.WscNamespaceUrl),
