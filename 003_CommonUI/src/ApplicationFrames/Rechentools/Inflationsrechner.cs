@@ -250,20 +250,20 @@ namespace Common_UI.ApplicationFrames.Rechentools {
         private static DataTable GetInflationswerte(int anfangsjahr) {
             DataTable table = new DataTable();
             table.Columns.Add("Text", typeof(String));
-            IListJN<object> ixtr = new ListJN<object>();
+            IListJN<object> werte = new ListJN<object>();
             foreach (KeyValuePair<int, double> eintrag in mInflationsTabelle) {
                 if (eintrag.Key >= anfangsjahr) {
                     table.Columns.Add(eintrag.Key.ToString(), typeof(decimal));
-                    ixtr.add(Convert.ToDecimal(eintrag.Value));
+                    werte.add(Convert.ToDecimal(eintrag.Value));
                 }
             }
 
             // Index 0 holds the row label, so the value array is one element longer than the
             // number of years.
-            var list = new object[ixtr.size() + 1];
+            var list = new object[werte.size() + 1];
             list[0] = "Inflation";
-            for (int i = 0; i < ixtr.size(); i++) {
-                list[i + 1] = ixtr.get(i);
+            for (int i = 0; i < werte.size(); i++) {
+                list[i + 1] = werte.get(i);
             }
 
             table.Rows.Add(list);

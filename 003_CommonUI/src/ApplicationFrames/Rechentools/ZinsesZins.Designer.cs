@@ -229,8 +229,8 @@ namespace Common_UI.ApplicationFrames.Rechentools
             teeChart.Export.Image.GIF.Save(myStream);
             Image img = Image.FromStream(myStream, true);
            
-            Infragistics.Documents.Graphics.Image inginage = new Infragistics.Documents.Graphics.Image(img);
-            Infragistics.Documents.Report.IImage chartImage = section1.AddImage(inginage);
+            Infragistics.Documents.Graphics.Image documentImage = new Infragistics.Documents.Graphics.Image(img);
+            Infragistics.Documents.Report.IImage chartImage = section1.AddImage(documentImage);
             
             chartImage.Height = new Infragistics.Documents.Report.FixedHeight(250);
             chartImage.Width = new Infragistics.Documents.Report.FixedWidth(450);
