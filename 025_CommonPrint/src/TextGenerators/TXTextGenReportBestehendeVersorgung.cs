@@ -32,9 +32,9 @@ namespace Common_Print.TextGenerators
 
             // Exactly one tier block is shown per report; the other tiers' display ranges are
             // hidden.
-            bool bla = selectedItem.getName() == "SCHICHT_EINS";
+            bool schichtGewaehlt = selectedItem.getName() == "SCHICHT_EINS";
 
-            if (bla)
+            if (schichtGewaehlt)
             {
                 generateVersorgungschicht(VIPA.VERSORGUNG, "1");
                 // The partner table is only generated and shown for married customers.
@@ -44,11 +44,11 @@ namespace Common_Print.TextGenerators
                 }
                 hideTxCTextConditional("<var1SchichtPAStart>", "<var1SchichtPAEnde>", !getKunde().isVerheiratet());
             }
-            hideTxCTextConditional("<var1SchichtAnzeigeStart>", "<var1SchichtAnzeigeEnde>", !bla);
+            hideTxCTextConditional("<var1SchichtAnzeigeStart>", "<var1SchichtAnzeigeEnde>", !schichtGewaehlt);
 
-            bla = selectedItem.getName() == "SCHICHT_ZWEI";
+            schichtGewaehlt = selectedItem.getName() == "SCHICHT_ZWEI";
 
-            if (bla)
+            if (schichtGewaehlt)
             {
                 generateVersorgungschicht(VIPA.VERSORGUNG, "2");
                 if (getKunde().isVerheiratet())
@@ -57,11 +57,11 @@ namespace Common_Print.TextGenerators
                 }
                 hideTxCTextConditional("<var2SchichtPAStart>", "<var2SchichtPAEnde>", !getKunde().isVerheiratet());
             }
-            hideTxCTextConditional("<var2SchichtAnzeigeStart>", "<var2SchichtAnzeigeEnde>", !bla);
+            hideTxCTextConditional("<var2SchichtAnzeigeStart>", "<var2SchichtAnzeigeEnde>", !schichtGewaehlt);
 
-            bla = selectedItem.getName() == "SCHICHT_DREI";
+            schichtGewaehlt = selectedItem.getName() == "SCHICHT_DREI";
 
-            if (bla)
+            if (schichtGewaehlt)
             {
                 generateVersorgungschicht(VIPA.VERSORGUNG, "3");
                 if (getKunde().isVerheiratet())
@@ -70,7 +70,7 @@ namespace Common_Print.TextGenerators
                 }
                 hideTxCTextConditional("<var3SchichtPAStart>", "<var3SchichtPAEnde>", !getKunde().isVerheiratet());
             }
-            hideTxCTextConditional("<var3SchichtAnzeigeStart>", "<var3SchichtAnzeigeEnde>", !bla);
+            hideTxCTextConditional("<var3SchichtAnzeigeStart>", "<var3SchichtAnzeigeEnde>", !schichtGewaehlt);
         }
 
         private void generateVersorgungschicht(VIPA vipa, string nummer)
