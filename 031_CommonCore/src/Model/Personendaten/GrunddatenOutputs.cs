@@ -358,16 +358,16 @@ namespace Common_Core.Model.Personendaten
 					if (getKunde().getPerson(vipa).getGrunddaten().getRentenbeginnAlter() == -1
 					    || iseheStichtagUm65 == true)
 					{
-						int mihi;
+						int mindestRentenbeginnalter;
 						if (getKunde().getAktuellesProgramm() != null)
 						{
-							mihi = getKunde().getAktuellesProgramm().getMindestRentenbeginnalter();
+							mindestRentenbeginnalter = getKunde().getAktuellesProgramm().getMindestRentenbeginnalter();
 						}
 						else
 						{
-							mihi = -1;
+							mindestRentenbeginnalter = -1;
 						}
-						ersatz = mihi;
+						ersatz = mindestRentenbeginnalter;
 						// This call re-enters this class and can trigger cleanUp. cleanUp computes
 						// VI before PA, so the VI value is already present here.
 						int viAlter = getKunde().getGrunddatenOutputs().getRentenbeginnAlter(VIPA.VI);

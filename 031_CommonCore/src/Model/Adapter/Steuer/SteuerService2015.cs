@@ -461,7 +461,7 @@ namespace Common_Core.Model.Adapter.Steuer
                         // taxes. The changed inputs are restored right after.
                         bool zveIsKnown = input.isZVEBekannt();
                         decimal zveBekanntWert = input.getZVEBekanntWert();
-                        decimal janu = input.getKirchensteuer();
+                        decimal kirchensteuerBackup = input.getKirchensteuer();
                         input.setKirchensteuer(0);
 
                         input.setZVEBekannt(true);
@@ -477,7 +477,7 @@ namespace Common_Core.Model.Adapter.Steuer
 
                         input.setZVEBekannt(zveIsKnown);
                         input.setZVEBekanntWert(zveBekanntWert);
-                        input.setKirchensteuer(janu);
+                        input.setKirchensteuer(kirchensteuerBackup);
 
 
                         if (!input.getPersonVI().isKirchensteuerpflichtig() && input.getPersonPA().isKirchensteuerpflichtig())
