@@ -50,9 +50,9 @@ namespace Tool_UI.KVNR.ApplicationControls
             //Dokumentenansicht verstecken und erneut anzeigen lassen um evtl. kundenspezifische einstellungen zu übernehmen
             this.dokumentenAnsicht1.Visible = false;
 
-            //#1573 - neue Auswahl für Deckblatt
+            //neue Auswahl für Deckblatt
             Common_Base.Print.PrintSettings.getInstance().setDeckblattVariante(Common_Core.UserConfig.UserConfigManager.getInstance().getCustomSettings().getDeckblatt());
-            //#3809 - neue Grafikeinstellung
+            //neue Grafikeinstellung
             Common_Base.Print.PrintSettings.getInstance().setGrafikfarbe(Common_Core.UserConfig.UserConfigManager.getInstance().getCustomSettings().getGrafikfarbe());
 
             //Settinmgs
