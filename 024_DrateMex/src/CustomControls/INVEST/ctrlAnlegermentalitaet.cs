@@ -65,7 +65,7 @@ namespace DrateMex.CustomControls.INVEST
             {
                 return;
             }
-            //#4734 wenn oben noch nichts gewählt wurde, wird nichts angezeigt
+            //wenn oben noch nichts gewählt wurde, wird nichts angezeigt
             if (Investmentwahl.NICHTGEWAEHLT == investmentData.getInvestmentwahl()
                 && Produktauswahl.NICHTGEWAEHLT == investmentData.getProduktauswahl())
             {

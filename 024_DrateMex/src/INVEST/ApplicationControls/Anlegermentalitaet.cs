@@ -36,7 +36,7 @@ namespace DrateMex.INVEST.ApplicationControls
         {
             InitializeComponent();
             this.setVisualStyle();
-            registerKeyEventHandler(this);  // #4530
+            registerKeyEventHandler(this);
 
             // Without a client, for example in the designer, the scenario and start date stay null
             // and no handlers are attached.
@@ -160,7 +160,7 @@ namespace DrateMex.INVEST.ApplicationControls
         /// </summary>
         public override ValidationErgebnis validateControl()
         {
-            //#4700 Navigationindex setzen, bevor ein messageBox aufgerufen wird, welches den Focus der Controls macht.
+            //Navigationindex setzen, bevor ein messageBox aufgerufen wird, welches den Focus der Controls macht.
             SelectedFondValidator.setNavigationIndex(investSzenario);
 
             ValidationErgebnis validationErgebnis = new ValidationErgebnis();
