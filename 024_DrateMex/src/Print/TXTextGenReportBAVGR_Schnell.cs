@@ -257,7 +257,7 @@ namespace DrateMex.Print
 			setTxCTextIfExists("<varbAVBUErhoehungHauptvertragLeistungsfall_{" + vorschlag + "}>", value3);
 			// The amount is converted to double and then to decimal before it is formatted as
 			// euros.
-			setTxCTextIfExists("<varbAVBUMonatsrente_{" + vorschlag + "}>", FormatJN.EUROWertLong((decimal)(double)tarifObject.getAmountBU()));
+			setTxCTextIfExists("<varbAVBUMonatsrente_{" + vorschlag + "}>", FormatJN.EUROWertLong((decimal)tarifObject.getAmountBU()));
 			string variablenname4 = "<varbAVBULeistungsdauer_{" + vorschlag + "}>";
 			value = getKunde().getGrunddatenOutputs().getRentenbeginnAlter(vipa);
 			setTxCTextIfExists(variablenname4, value.ToString());
