@@ -128,7 +128,7 @@ namespace SyraNor.IpML.Handler.Products.GNR
                     quoteInput.LifeAssured.OccupationDetails.OccupationClass = (int)(short)keyValue.value;
 
                 if (VALBEREL_Constants.ST_QuotationDataId.BU_PreClaimIndexation.NameIs(keyValue.id))
-                    quoteInput.BUBenefit.PreClaimIndexation = CommonMapper.GetBUPreClaimIndexation(((string)keyValue.value.ToString()));
+                    quoteInput.BUBenefit.PreClaimIndexation = CommonMapper.GetBUPreClaimIndexation(keyValue.value.ToString());
 
                 if (VALBEREL_Constants.ST_QuotationDataId.BU_PostCrossOverIndexation.NameIs(keyValue.id))
                     quoteInput.BUBenefit.PostClaimEscalation = CommonMapper.GetBUPostClaimEscalation((short)keyValue.value);
