@@ -42,10 +42,10 @@ namespace Tool_UI.WRR.ApplicationControls
             base.DataUpdated();
             // Both rate fields are read-only and are refilled from the client on every data
             // update, so any value typed into them would be overwritten here.
-            this.neGrenzsteuersatzAnsparphase.Value = (object)SteuerUtil.getGrenzsteuersatzGesamtHeute(this.Kunde);
+            this.neGrenzsteuersatzAnsparphase.Value = SteuerUtil.getGrenzsteuersatzGesamtHeute(this.Kunde);
             // Passing null means no list of amounts by date is given to the old-age rate
             // calculation.
-            this.neGrenzsteuersatzLeistungsphase.Value = (object)SteuerUtil.getGrenzsteuersatzGesamtImAlter(this.Kunde, (IListJN<BetragDatum>)null);
+            this.neGrenzsteuersatzLeistungsphase.Value = SteuerUtil.getGrenzsteuersatzGesamtImAlter(this.Kunde, (IListJN<BetragDatum>)null);
         }
 
         private void btnRechnerSteuersatzLeistungsphase_Click(object sender, EventArgs e)
@@ -129,7 +129,7 @@ namespace Tool_UI.WRR.ApplicationControls
             this.btnInfoGrenzsteuerssatzAnsparphase.Size = new Size(22, 22);
             this.btnInfoGrenzsteuerssatzAnsparphase.TabIndex = 301;
             this.btnInfoGrenzsteuerssatzAnsparphase.TabStop = false;
-            this.btnInfoGrenzsteuerssatzAnsparphase.Tag = (object)"infoButton";
+            this.btnInfoGrenzsteuerssatzAnsparphase.Tag = "infoButton";
             this.btnInfoGrenzsteuerssatzAnsparphase.Click += new EventHandler(this.btnInfoGrenzsteuerssatzAnsparphase_Click);
             this.btnInfoGrenzsteuersatzLeistungsphase.BackColor = Color.Red;
             this.btnInfoGrenzsteuersatzLeistungsphase.ForeColor = Color.Red;
@@ -138,7 +138,7 @@ namespace Tool_UI.WRR.ApplicationControls
             this.btnInfoGrenzsteuersatzLeistungsphase.Size = new Size(22, 22);
             this.btnInfoGrenzsteuersatzLeistungsphase.TabIndex = 295;
             this.btnInfoGrenzsteuersatzLeistungsphase.TabStop = false;
-            this.btnInfoGrenzsteuersatzLeistungsphase.Tag = (object)"infoButton";
+            this.btnInfoGrenzsteuersatzLeistungsphase.Tag = "infoButton";
             this.btnInfoGrenzsteuersatzLeistungsphase.Click += new EventHandler(this.btnInfoGrenzsteuersatzLeistungsphase_Click);
             this.btnRechnerSteuersatzLeistungsphase.BackColor = Color.Blue;
             this.btnRechnerSteuersatzLeistungsphase.ForeColor = Color.Blue;
@@ -147,7 +147,7 @@ namespace Tool_UI.WRR.ApplicationControls
             this.btnRechnerSteuersatzLeistungsphase.Size = new Size(22, 22);
             this.btnRechnerSteuersatzLeistungsphase.TabIndex = 294;
             this.btnRechnerSteuersatzLeistungsphase.TabStop = false;
-            this.btnRechnerSteuersatzLeistungsphase.Tag = (object)"calcButton";
+            this.btnRechnerSteuersatzLeistungsphase.Tag = "calcButton";
             this.btnRechnerSteuersatzLeistungsphase.Click += new EventHandler(this.btnRechnerSteuersatzLeistungsphase_Click);
             appearance1.BackColor = Color.FromArgb(212, 208, 200);
             appearance1.ForeColor = SystemColors.ControlText;

@@ -22,7 +22,7 @@ namespace Tool_UI.WRR.ApplicationControls
             this.Kunde.getInteressent().setGeburtsdatum(jn);
             // The field is rewritten from the stored value so it shows the date as
             // validateGeburtsdatum settled it, not the raw text.
-            this.GeburtsdatumVI.Value = (object)this.Kunde.getInteressent().getGeburtsdatum().getDateTime();
+            this.GeburtsdatumVI.Value = this.Kunde.getInteressent().getGeburtsdatum().getDateTime();
             // Plan data is reset only when the validated date differs from the stored one, so
             // leaving the field unchanged keeps the existing inputs.
             if (jn.compareDate(geburtsdatum) != 0)
@@ -43,7 +43,7 @@ namespace Tool_UI.WRR.ApplicationControls
             DateTimeJN temp = this.Kunde.getEhegatte().getGeburtsdatum();
             DateTimeJN jn1 = this.validateGeburtsdatum(text, this.getAlterMinPA(), this.getAlterMaxPA());
             this.Kunde.getEhegatte().setGeburtsdatum(jn1);
-            this.GeburtsdatumPA.Value = (object)this.Kunde.getEhegatte().getGeburtsdatum().getDateTime();
+            this.GeburtsdatumPA.Value = this.Kunde.getEhegatte().getGeburtsdatum().getDateTime();
             // Same rule as for the main person: an unchanged partner date returns early and leaves
             // the plan data alone; unlike that handler, this one does not call Refresh.
             if (jn1.compareDate(temp) == 0)
