@@ -44,9 +44,9 @@ namespace DrateMex.DRAMEVANCustom
             // skipped so the form can still be created.
             if (AppContextProvider.getApplicationContext() == null)
                 return;
-            this.btnNeu.Appearance.Image = (object)ResourceHelper.getResourceImage("NeuerKunde.png");
-            this.btnLoeschen.Appearance.Image = (object)ResourceHelper.getResourceImage("Loeschen.png");
-            this.btnBearbeiten.Appearance.Image = (object)ResourceHelper.getResourceImage("Stift.png");
+            this.btnNeu.Appearance.Image = ResourceHelper.getResourceImage("NeuerKunde.png");
+            this.btnLoeschen.Appearance.Image = ResourceHelper.getResourceImage("Loeschen.png");
+            this.btnBearbeiten.Appearance.Image = ResourceHelper.getResourceImage("Stift.png");
             this.registerKeyEventHandler((Control)this);
         }
 
@@ -498,7 +498,7 @@ namespace DrateMex.DRAMEVANCustom
             this.btnLoeschen.Name = "btnLoeschen";
             this.btnLoeschen.Size = new System.Drawing.Size(116, 25);
             this.btnLoeschen.TabIndex = 34;
-            this.btnLoeschen.Tag = (object)"buttonDefault";
+            this.btnLoeschen.Tag = "buttonDefault";
             this.btnLoeschen.Text = "Löschen";
             this.btnLoeschen.Click += new EventHandler(this.btnLoeschen_Click);
             this.btnBearbeiten.Anchor = AnchorStyles.Bottom | AnchorStyles.Left;
@@ -510,7 +510,7 @@ namespace DrateMex.DRAMEVANCustom
             this.btnBearbeiten.Name = "btnBearbeiten";
             this.btnBearbeiten.Size = new System.Drawing.Size(116, 25);
             this.btnBearbeiten.TabIndex = 33;
-            this.btnBearbeiten.Tag = (object)"buttonDefault";
+            this.btnBearbeiten.Tag = "buttonDefault";
             this.btnBearbeiten.Text = "Bearbeiten";
             this.btnBearbeiten.Click += new EventHandler(this.btnBearbeiten_Click);
             this.btnNeu.Anchor = AnchorStyles.Bottom | AnchorStyles.Left;
@@ -522,7 +522,7 @@ namespace DrateMex.DRAMEVANCustom
             this.btnNeu.Name = "btnNeu";
             this.btnNeu.Size = new System.Drawing.Size(116, 25);
             this.btnNeu.TabIndex = 32;
-            this.btnNeu.Tag = (object)"buttonDefault";
+            this.btnNeu.Tag = "buttonDefault";
             this.btnNeu.Text = "Neu";
             this.btnNeu.Click += new EventHandler(this.btnNeu_Click);
             appearance1.BackColor = SystemColors.Window;

@@ -17,7 +17,7 @@ namespace DrateMex.TORRAREL.CustomControls
             // built without one.
             if (AppContextProvider.getApplicationContext() == null)
                 return;
-            this.Image = (object)ResourceHelper.getResourceImage("rotesAusrufezeichen.png");
+            this.Image = ResourceHelper.getResourceImage("rotesAusrufezeichen.png");
         }
 
         private void InitializeComponent()
@@ -30,7 +30,7 @@ namespace DrateMex.TORRAREL.CustomControls
 
         public void setImage(Image image)
         {
-            this.Image = (object)image;
+            this.Image = image;
         }
     }
 }

@@ -53,7 +53,7 @@ namespace DrateMex.TORRAREL.CustomControls
                 this.txtTitel.MaxLength = applicationContext.getMaxLengthForString("Titel");
             }
             foreach (KeyValuePairJN<Enum, string> availableEnumsWithText in Common_Base.Enums.EnumTextPairProvider.getAvailableEnumsWithText(typeof(Anrede)))
-                this.bindingAnrede.Add((object)availableEnumsWithText);
+                this.bindingAnrede.Add(availableEnumsWithText);
         }
 
         /// <summary>
@@ -72,11 +72,11 @@ namespace DrateMex.TORRAREL.CustomControls
 
         public override void fillGUI()
         {
-            this.cbAnrede.Value = (object)this.Kunde.getPerson(new VIPA?(this.vipa)).getAnrede();
-            this.txtTitel.Value = (object)this.Kunde.getPerson(new VIPA?(this.vipa)).getTitel();
-            this.txtVornameKunde.Value = (object)this.Kunde.getPerson(new VIPA?(this.vipa)).getVorname();
-            this.txtNameKunde.Value = (object)this.Kunde.getPerson(new VIPA?(this.vipa)).getName();
-            this.deGeburtsdatumKunde.Value = (object)this.Kunde.getPerson(new VIPA?(this.vipa)).getGeburtsdatum().getDateTime();
+            this.cbAnrede.Value = this.Kunde.getPerson(new VIPA?(this.vipa)).getAnrede();
+            this.txtTitel.Value = this.Kunde.getPerson(new VIPA?(this.vipa)).getTitel();
+            this.txtVornameKunde.Value = this.Kunde.getPerson(new VIPA?(this.vipa)).getVorname();
+            this.txtNameKunde.Value = this.Kunde.getPerson(new VIPA?(this.vipa)).getName();
+            this.deGeburtsdatumKunde.Value = this.Kunde.getPerson(new VIPA?(this.vipa)).getGeburtsdatum().getDateTime();
             // The warning marks are only set here. Editing a name afterwards does not show or hide
             // them until fillGUI runs again.
             this.exclamationMarkTitelVorname.Visible = string.IsNullOrEmpty(this.txtVornameKunde.Text);
@@ -133,7 +133,7 @@ namespace DrateMex.TORRAREL.CustomControls
             this.Kunde.getPerson(new VIPA?(this.vipa)).setGeburtsdatum(geburtsdatum);
             // The editor is written back from the stored value so it shows the clamped date rather
             // than what was typed.
-            this.deGeburtsdatumKunde.Value = (object)this.Kunde.getPerson(new VIPA?(this.vipa)).getGeburtsdatum().getDateTime();
+            this.deGeburtsdatumKunde.Value = this.Kunde.getPerson(new VIPA?(this.vipa)).getGeburtsdatum().getDateTime();
             this.Refresh();
             this.control.DataUpdated();
         }
@@ -147,7 +147,7 @@ namespace DrateMex.TORRAREL.CustomControls
             }
             catch (Exception ex)
             {
-                AppContextProvider.getApplicationContext().getLogger().debug((object)("TORRAREL ctrlKundendaten validateGeburtsdatum: " + ex.Message));
+                AppContextProvider.getApplicationContext().getLogger().debug("TORRAREL ctrlKundendaten validateGeburtsdatum: " + ex.Message);
                 date = AppContextProvider.getApplicationContext().getBerechnungsdatum();
             }
             int day = date.getDay();
@@ -164,9 +164,9 @@ namespace DrateMex.TORRAREL.CustomControls
             {
                 new CustomMessageBox(string.Concat(new object[3]
                 {
-          (object) "Die weiteren Berechnungen können erst ab einem Geburtsjahr größer ",
-          (object) (date1.getYear() - 1),
-          (object) " durchgeführt werden."
+          "Die weiteren Berechnungen können erst ab einem Geburtsjahr größer ",
+          date1.getYear() - 1,
+          " durchgeführt werden."
                 }), "Hinweis").ShowDialog();
                 // A 29 February birth date keeps its day only when the limit year is a leap year;
                 // otherwise the clamped date stays on the 28th.
@@ -181,9 +181,9 @@ namespace DrateMex.TORRAREL.CustomControls
             {
                 new CustomMessageBox(string.Concat(new object[3]
                 {
-          (object) "Die weiteren Berechnungen können nur bis zu einem Geburtsjahr kleiner oder gleich ",
-          (object) dateTimeJn2.getYear(),
-          (object) " durchgeführt werden."
+          "Die weiteren Berechnungen können nur bis zu einem Geburtsjahr kleiner oder gleich ",
+          dateTimeJn2.getYear(),
+          " durchgeführt werden."
                 }), "Hinweis").ShowDialog();
                 return dateTimeJn2;
             }
@@ -250,10 +250,10 @@ namespace DrateMex.TORRAREL.CustomControls
             this.txtTitel.Name = "txtTitel";
             this.txtTitel.Size = new Size(97, 20);
             this.txtTitel.TabIndex = 1;
-            this.txtTitel.Tag = (object)null;
+            this.txtTitel.Tag = null;
             this.txtTitel.Validated += new EventHandler(this.txtTitel_Validated);
             this.cbAnrede.BackColor = SystemColors.Window;
-            this.cbAnrede.DataSource = (object)this.bindingAnrede;
+            this.cbAnrede.DataSource = this.bindingAnrede;
             this.cbAnrede.DisplayMember = "Value";
             this.cbAnrede.DropDownStyle = Infragistics.Win.DropDownStyle.DropDownList;
             this.cbAnrede.Location = new Point(146, 0);
@@ -262,7 +262,7 @@ namespace DrateMex.TORRAREL.CustomControls
             this.cbAnrede.TabIndex = 2;
             this.cbAnrede.ValueMember = "Key";
             this.cbAnrede.ValueChanged += new EventHandler(this.cbAnrede_SelectedIndexChanged);
-            this.bindingAnrede.DataSource = (object)typeof(KeyValuePairJN<Enum, string>);
+            this.bindingAnrede.DataSource = typeof(KeyValuePairJN<Enum, string>);
             this.label2.Location = new Point(18, 0);
             this.label2.Margin = new Padding(0);
             this.label2.Name = "label2";
@@ -293,7 +293,7 @@ namespace DrateMex.TORRAREL.CustomControls
             this.txtVornameKunde.Name = "txtVornameKunde";
             this.txtVornameKunde.Size = new Size(198, 20);
             this.txtVornameKunde.TabIndex = 2;
-            this.txtVornameKunde.Tag = (object)null;
+            this.txtVornameKunde.Tag = null;
             this.txtVornameKunde.Validated += new EventHandler(this.txtVornameKunde_Validated);
             this.panel4.ClientArea.Controls.Add((Control)this.exclamationMarkName);
             this.panel4.ClientArea.Controls.Add((Control)this.label4);
@@ -319,7 +319,7 @@ namespace DrateMex.TORRAREL.CustomControls
             this.txtNameKunde.Name = "txtNameKunde";
             this.txtNameKunde.Size = new Size(198, 20);
             this.txtNameKunde.TabIndex = 3;
-            this.txtNameKunde.Tag = (object)null;
+            this.txtNameKunde.Tag = null;
             this.txtNameKunde.Validated += new EventHandler(this.txtNameKunde_Validated);
             this.panel5.ClientArea.Controls.Add((Control)this.deGeburtsdatumKunde);
             this.panel5.ClientArea.Controls.Add((Control)this.label5);
@@ -332,7 +332,7 @@ namespace DrateMex.TORRAREL.CustomControls
             this.deGeburtsdatumKunde.Name = "deGeburtsdatumKunde";
             this.deGeburtsdatumKunde.Size = new Size(198, 20);
             this.deGeburtsdatumKunde.TabIndex = 4;
-            this.deGeburtsdatumKunde.Tag = (object)null;
+            this.deGeburtsdatumKunde.Tag = null;
             this.deGeburtsdatumKunde.Validated += new EventHandler(this.deGeburtsdatumKunde_Validated);
             this.label5.Location = new Point(18, 0);
             this.label5.Margin = new Padding(0);
