@@ -71,8 +71,7 @@ namespace SyraNor.Client.ElveRoClient.Util.Extensions
             if (string.Empty.Equals(selectedElement.Value))
                 return true;
 
-            bool retVal = selectedElement.Attributes().Any(x => x.Name.LocalName == "nil" && x.Value == "true");
-            return retVal;
+            return selectedElement.Attributes().Any(x => x.Name.LocalName == "nil" && x.Value == "true");
         }
 
         /// <summary>
