@@ -183,8 +183,7 @@ namespace Common_UI.ApplicationFrames
             }
             if (showPersonendaten || showEhedaten)
             {
-                DialogResult dialogResult = new DetailMaskePersonendaten(checkVI, checkPA).ShowDialog();
-                return dialogResult;
+                return new DetailMaskePersonendaten(checkVI, checkPA).ShowDialog();
             }
             return DialogResult.OK;
         }

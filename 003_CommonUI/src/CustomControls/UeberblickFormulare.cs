@@ -89,8 +89,7 @@ namespace Common_UI.CustomControls
                 ref shinfo,
                 (uint)Marshal.SizeOf(shinfo),
                 m_SHGFI_ICON);
-            var icon = Icon.FromHandle(shinfo.hIcon);
-            return icon;
+            return Icon.FromHandle(shinfo.hIcon);
         }
 
         private int getImageIndex(

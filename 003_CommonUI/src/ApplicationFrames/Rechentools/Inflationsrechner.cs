@@ -56,8 +56,7 @@ namespace Common_UI.ApplicationFrames.Rechentools {
         private static int LetztesJahr() {
             int zaehler = mInflationsTabelle.Count;
             // Relies on the table not being empty; with an empty table the index would be -1.
-            int letztesjahr = mInflationsTabelle.Keys[zaehler - 1];
-            return letztesjahr;
+            return mInflationsTabelle.Keys[zaehler - 1];
         }
 
 
