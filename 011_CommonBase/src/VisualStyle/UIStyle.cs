@@ -1341,8 +1341,7 @@ namespace Common_Base.VisualStyle
 		/// </summary>
 		public Font getFontDefaultBold()
 		{
-			Font fontBold = new Font(getFontDefault(), FontStyle.Bold);
-			return fontBold;
+			return new Font(getFontDefault(), FontStyle.Bold);
 		}
 		
 		/// <summary>
@@ -1350,8 +1349,7 @@ namespace Common_Base.VisualStyle
 		/// </summary>
 		public Font getFontDefaultUnderline()
 		{
-			Font fontUnderline = new Font(getFontDefault(), FontStyle.Underline);
-			return fontUnderline;
+			return new Font(getFontDefault(), FontStyle.Underline);
 		}
 		
 		/// <summary>
@@ -1380,8 +1378,7 @@ namespace Common_Base.VisualStyle
 		{
 			get
 			{
-				Font fontBold = new Font(FontDefault, FontStyle.Bold);
-				return fontBold;
+				return new Font(FontDefault, FontStyle.Bold);
 			}
 		}
 		
@@ -1390,8 +1387,7 @@ namespace Common_Base.VisualStyle
 		{
 			get
 			{
-				Font fontUnderline = new Font(FontDefault, FontStyle.Underline);
-				return fontUnderline;
+				return new Font(FontDefault, FontStyle.Underline);
 			}
 		}
 		

@@ -661,8 +661,7 @@ namespace Common_Base.Config.Entities
         {
             // Every application-relative folder (conf, help, licenses, Datenschutzerklaerung)
             // depends on getApplicationPath, so a web app resolves them under WEB-INF/internal/.
-            string tempPath = this.getApplicationPath() + "conf" + FileUtilJN.SEPARATOR;
-            return tempPath;
+            return this.getApplicationPath() + "conf" + FileUtilJN.SEPARATOR;
         }
 
         /// <summary>
@@ -673,8 +672,7 @@ namespace Common_Base.Config.Entities
         {
             // This nests below the help folder. Example: on the desktop the result is the parent
             // of the startup folder + "help\infoboxtexte\".
-            string tempPath = this.getApplicationHelpPath() + "infoboxtexte" + FileUtilJN.SEPARATOR;
-            return tempPath;
+            return this.getApplicationHelpPath() + "infoboxtexte" + FileUtilJN.SEPARATOR;
         }
 
         /// <summary>
@@ -683,8 +681,7 @@ namespace Common_Base.Config.Entities
         /// <returns>getApplicationPath() + "help" + FileUtilJN.SEPARATOR.</returns>
         public string getApplicationHelpPath()
         {
-            string tempPath = this.getApplicationPath() + "help" + FileUtilJN.SEPARATOR;
-            return tempPath;
+            return this.getApplicationPath() + "help" + FileUtilJN.SEPARATOR;
         }
 
         /// <summary>
@@ -693,8 +690,7 @@ namespace Common_Base.Config.Entities
         /// <returns>getApplicationPath() + "licenses" + FileUtilJN.SEPARATOR.</returns>
         public string getApplicationLicensesPath()
         {
-            string tempPath = this.getApplicationPath() + "licenses" + FileUtilJN.SEPARATOR;
-            return tempPath;
+            return this.getApplicationPath() + "licenses" + FileUtilJN.SEPARATOR;
         }
 
         /// <summary>
@@ -703,8 +699,7 @@ namespace Common_Base.Config.Entities
         /// <returns>getApplicationPath() + "Datenschutzerklaerung" + FileUtilJN.SEPARATOR.</returns>
         public string getApplicationDatenschutzerklaerungPath()
         {
-            string tempPath = this.getApplicationPath() + "Datenschutzerklaerung" + FileUtilJN.SEPARATOR;
-            return tempPath;
+            return this.getApplicationPath() + "Datenschutzerklaerung" + FileUtilJN.SEPARATOR;
         }
 
         /// <summary>
