@@ -242,8 +242,7 @@ namespace Tool_UI.ASt.ApplicationFrames
         private decimal getIntervallFondswechselUngerundet()
         {
             decimal jahresdifferenz = Kunde.getGrunddatenOutputs().getRentenbeginnDatum(VIPA.IP).getYear() - AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear();
-            decimal intervallFondswechsel = (jahresdifferenz / (fondswechsel + 1));
-            return intervallFondswechsel;
+            return jahresdifferenz / (fondswechsel + 1);
         }
         /// <summary>
         /// Computes the entry from its predecessor, so entries must be computed in ascending order

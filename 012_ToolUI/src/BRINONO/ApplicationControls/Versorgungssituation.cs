@@ -102,8 +102,7 @@ namespace Tool_UI.BRINONO.ApplicationControls
             }
         public override Common_UI.ApplicationImplementation.Base.ValidationErgebnis validateControl()
             {
-            Common_UI.ApplicationImplementation.Base.ValidationErgebnis retval = new Common_UI.ApplicationImplementation.Base.ValidationErgebnis();
-            return retval;
+            return new Common_UI.ApplicationImplementation.Base.ValidationErgebnis();
             }
 
         private void btnKapitalverrentung_Click(object sender, EventArgs e)

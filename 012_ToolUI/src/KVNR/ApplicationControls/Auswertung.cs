@@ -73,8 +73,7 @@ namespace Tool_UI.KVNR.ApplicationControls
         /// </summary>
         private Tool_Print.KVNR.Print.TXTextGenReport GetTXTextGenReport()
         {
-            Tool_Print.KVNR.Print.TXTextGenReport txtextGen = new Tool_Print.KVNR.Print.TXTextGenReport();
-            return txtextGen;
+            return new Tool_Print.KVNR.Print.TXTextGenReport();
         }
 
 

@@ -257,8 +257,7 @@ namespace Tool_UI.VALNENO.ApplicationControls
                 guid = ((IMitarbeiterGruppe)cbMitarbeitergruppe.Value).getGuid();
             }
 
-            IMitarbeiterGruppe group = ((VALNENOSzenario)base.Kunde.getSzenario()).findGroup(guid);
-            return group;
+            return ((VALNENOSzenario)base.Kunde.getSzenario()).findGroup(guid);
         }
 
         private void rdbAlleMitarbeiter_CheckedChanged(object sender, EventArgs e)
