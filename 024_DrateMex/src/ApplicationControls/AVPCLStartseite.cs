@@ -84,8 +84,7 @@ namespace DrateMex.ApplicationControls
         public override ValidationErgebnis validateControl()
         {
             // Returns a default result because this page has no input to validate.
-            ValidationErgebnis ergebnis = new ValidationErgebnis();
-            return ergebnis;
+            return new ValidationErgebnis();
         }
 
         void button_Click(object sender, EventArgs e)

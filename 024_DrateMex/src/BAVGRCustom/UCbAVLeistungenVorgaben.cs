@@ -402,8 +402,7 @@ namespace DrateMex.BAVGRCustom
         {
             var form = new BUZusatzoptionenForm();
             form.SetData(tarifObjectValberel, isNewBU, kunde.getGrunddatenOutputs().getRentenbeginnAlter(vipa), vipa, Kunde, szenario.getPersonBAVGR(vipa).getAusgewaehlterWeg(vorschlag));
-            System.Windows.Forms.DialogResult result = form.ShowDialog();
-            return result;
+            return form.ShowDialog();
         }
 
         /// <summary>

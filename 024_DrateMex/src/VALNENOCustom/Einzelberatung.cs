@@ -109,8 +109,7 @@ namespace DrateMex.VALNENOCustom
                 mitarbeitergruppeGuid = ((IMitarbeiterGruppe)this.cbMitarbeitergruppe.Value).getGuid();
             }
 
-            var mitarbeitergruppe = ((VALNENOSzenarioVALBEREL)Kunde.getSzenario()).findGroupVALBEREL(mitarbeitergruppeGuid);
-            return mitarbeitergruppe;
+            return ((VALNENOSzenarioVALBEREL)Kunde.getSzenario()).findGroupVALBEREL(mitarbeitergruppeGuid);
         }
 
         /// <summary>

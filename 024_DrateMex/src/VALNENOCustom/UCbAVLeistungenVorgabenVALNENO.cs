@@ -403,8 +403,7 @@ namespace DrateMex.VALNENOCustom
                 kunde,
                 szenario.getPersonBAVGR(vipa).getAusgewaehlterWeg(vorschlag)
                 );
-            DialogResult result = form.ShowDialog();
-            return result;
+            return form.ShowDialog();
         }
 
         private void chkIsBU_CheckedChanged(object sender, EventArgs e)

@@ -151,8 +151,7 @@ namespace DrateMex.VALNENOCustom
             {
                 bezeichnung = ((IMitarbeiterGruppe)cbMitarbeitergruppe.Value).getGuid();
             }
-            MitarbeitergruppeVALBEREL res = ((VALNENOSzenarioVALBEREL)base.Kunde.getSzenario()).findGroupVALBEREL(bezeichnung);
-            return res;
+            return ((VALNENOSzenarioVALBEREL)base.Kunde.getSzenario()).findGroupVALBEREL(bezeichnung);
         }
 
         protected override void printReport()

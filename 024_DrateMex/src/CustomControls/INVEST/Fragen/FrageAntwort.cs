@@ -306,8 +306,7 @@ namespace DrateMex.CustomControls.INVEST.Fragen
                             CustomMessageBox msgBox = new CustomMessageBox("Diese Frage wurde bereits beantwortet. Wollen Sie die gegebene Antwort wirklich ändern?\nDies kann Auswirkungen auf den bereits beantworteten Fragebogen haben.", "Hinweis", true, "Ja", "Nein");
                             // Only the "Ja" button is taken as OK by setAntwort; any other result
                             // counts as refusal.
-                            DialogResult result = msgBox.ShowDialog();
-                            return result;
+                            return msgBox.ShowDialog();
                         }
                     }
                 }

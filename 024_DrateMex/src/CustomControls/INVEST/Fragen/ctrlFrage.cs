@@ -213,8 +213,7 @@ namespace DrateMex.CustomControls.INVEST.Fragen {
                     CustomMessageBox messageBox =
                     new CustomMessageBox("Diese Frage wurde bereits beantwortet. Wollen Sie die gegebene Antwort wirklich ändern?\nDies kann Auswirkungen auf den bereits beantworteten Fragebogen haben.",
                                       "Hinweis", true, "Ja", "Nein");
-                    DialogResult dresult = messageBox.ShowDialog();
-                    return dresult;
+                    return messageBox.ShowDialog();
                 }
       
             }
