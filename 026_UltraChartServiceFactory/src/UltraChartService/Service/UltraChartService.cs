@@ -26,8 +26,7 @@ namespace UltraChartService.Service
         {
             // The returned chart carries no settings from the description, since
             // createDefaultChart ignores its argument.
-            UltraChart ultraChart = createDefaultChart(chartDescription);
-            return ultraChart;
+            return createDefaultChart(chartDescription);
         }
 
         /// <summary>
@@ -40,8 +39,7 @@ namespace UltraChartService.Service
 
         public object getStackedBarChart(ChartDescriptionBar chartDescription)
         {
-            UltraChart ultraChart = createDefaultChart(chartDescription);
-            return ultraChart;
+            return createDefaultChart(chartDescription);
         }
 
         public byte[] getStackedBarChartImg(ChartDescriptionBar chartDescription)
@@ -64,8 +62,7 @@ namespace UltraChartService.Service
 
         public object getPieChart(ChartDescriptionPie chartDescription)
         {
-            UltraChart ultraChart = createDefaultChart(chartDescription);
-            return ultraChart;
+            return createDefaultChart(chartDescription);
         }
 
         public byte[] getPieChartImg(ChartDescriptionPie chartDescription)
