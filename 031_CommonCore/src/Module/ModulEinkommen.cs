@@ -318,8 +318,7 @@ namespace Common_Core.Module
         private static decimal getNettolohnJahrI(IPerson personendaten, decimal nettolohn, int zeitraum)
         {
             // Net pay grows at the gross salary's increase rate, compounded once per year.
-            decimal einkommen = getNettolohnAktuellesJahr(personendaten, nettolohn) * (decimal)Math.Pow((double)(1 + personendaten.getEinnahmen().getBruttogehalt().getGehaltssteigerung()), zeitraum);
-            return einkommen;
+            return getNettolohnAktuellesJahr(personendaten, nettolohn) * (decimal)Math.Pow((double)(1 + personendaten.getEinnahmen().getBruttogehalt().getGehaltssteigerung()), zeitraum);
         }
 
         //
@@ -532,8 +531,7 @@ namespace Common_Core.Module
 
         public static decimal getSummeAlleEinnahmenJahrI(IPerson personendaten, int jahr, IListJN<VersorgungswegBestand> versorgungswegBestandsListe, VIPA vipa, int endjahr)
         {
-            decimal einkommen = getSummeAlleEinnahmenJahrI(personendaten, jahr, versorgungswegBestandsListe, vipa, AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear(), endjahr);
-            return einkommen;
+            return getSummeAlleEinnahmenJahrI(personendaten, jahr, versorgungswegBestandsListe, vipa, AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear(), endjahr);
         }
 
         //
@@ -613,8 +611,7 @@ namespace Common_Core.Module
 
         public static IListJN<BetragDatum> getSummeEinnahmenAlleJahre(IPerson personendaten, int todesjahr, IListJN<VersorgungswegBestand> versorgungswegBestandsListe, VIPA vipa, int endjahr)
         {
-            IListJN<BetragDatum> summenBetrag = getSummeEinnahmenAlleJahre(personendaten, todesjahr, versorgungswegBestandsListe, vipa, AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear(), endjahr);
-            return summenBetrag;
+            return getSummeEinnahmenAlleJahre(personendaten, todesjahr, versorgungswegBestandsListe, vipa, AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear(), endjahr);
         }
 
         //

@@ -30,8 +30,7 @@ namespace Common_Core.Util
 			decimal eigenanteilGRV_KVPVfreierRentner = eigenanteilGRV * beitragssatzKVPVRentner;
 			decimal eigenanteilGRVNachBAV = (eigenanteilGRV - eigenanteilGRV_KVPVfreierRentner);
 			decimal eigenanteilGRVNachBAVGruselig = eigenanteilGRVNachBAV * SteuerUtil.getGrenzsteuersatzGesamtImAlter(kunde);
-			decimal reduktion = eigenanteilGRVNachBAV - eigenanteilGRVNachBAVGruselig;
-			return reduktion;
+			return eigenanteilGRVNachBAV - eigenanteilGRVNachBAVGruselig;
 		}
 		private decimal calculateBeitragANGRVErsparnis(Kunde kunde, VIPA vipa, decimal bruttobeitragBAVAN)
 		{
@@ -59,8 +58,7 @@ namespace Common_Core.Util
 			// This changes the customer's scenario as a side effect: the monthly amount times 12
 			// is stored as the yearly conversion amount.
 			kunde.getSzenario().getBAVAGDaten(vipa).setEntgeltumwandlungVorgegeben(bruttobeitragBAVAN * 12.0m);
-			IInputBAV input = new InputBAV(kunde, vipa, AppContextProvider.getApplicationContext().getBerechnungsdatum(), Beitragsvorgabe.BEITRAGSUMWANDLUNG, Rententyp.BAV, bruttobeitragBAVAN, 0m, 0m, 0m);
-			return input;
+			return new InputBAV(kunde, vipa, AppContextProvider.getApplicationContext().getBerechnungsdatum(), Beitragsvorgabe.BEITRAGSUMWANDLUNG, Rententyp.BAV, bruttobeitragBAVAN, 0m, 0m, 0m);
 		}
 	}
 }

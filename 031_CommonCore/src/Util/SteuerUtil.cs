@@ -130,8 +130,7 @@ namespace Common_Core.Util
      // the 14% floor applies only to the yearly average.
      if (isGrenzsteuersatzGesamtImAlterBerechnet())
      {
-         decimal grenzsteuer = calcGrenzsteuersatzImAlter(k, listGrenzsteuer);
-         return grenzsteuer;
+         return calcGrenzsteuersatzImAlter(k, listGrenzsteuer);
      }
      else
      {

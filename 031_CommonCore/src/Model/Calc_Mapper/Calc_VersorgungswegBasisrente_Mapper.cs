@@ -85,8 +85,7 @@ namespace Common_Core.Model.Calc_Mapper
         public decimal berechneSparleistungMaximalFoerderbar(int jahr)
         {
             OutputVorsorgeaufwendungen vorsorgeaufwandungen = VorsorgeaufwendungenService.getVorsorgeaufwendungen(getKunde(), jahr);
-            decimal sparleistungMaximalFoerderbar = vorsorgeaufwandungen.getOutputVorsorgeaufwendungen2010().getVerbleibenderhoechstBeitragBasisrente2010();
-            return sparleistungMaximalFoerderbar;
+            return vorsorgeaufwandungen.getOutputVorsorgeaufwendungen2010().getVerbleibenderhoechstBeitragBasisrente2010();
         }
 
         /// <summary>

@@ -149,8 +149,7 @@ namespace Common_Core.Model.Kundendaten
         {
             // The concrete customer type comes from the application definition, so the cast fails
             // if that type does not derive from Kunde.
-            Kunde kunde = (Kunde)ClassReference.instantiate(ConfigManager.getInstance().getApplicationDefinition().getKunde());
-            return kunde;
+            return (Kunde)ClassReference.instantiate(ConfigManager.getInstance().getApplicationDefinition().getKunde());
         }
 
         /// <summary>

@@ -249,8 +249,7 @@ namespace Common_Core.Model.SzenarioDaten
             {
                 // The int cast truncates toward zero and would overflow for bases above about 429
                 // million.
-                decimal bedarfEinmalig = (int)(getAusgangswertBerechnungInProzent() * 5 / 1000) * 1000;
-                return bedarfEinmalig;
+                return (int)(getAusgangswertBerechnungInProzent() * 5 / 1000) * 1000;
             }
             return rentenbedarfEinmalig;
         }
@@ -445,8 +444,7 @@ namespace Common_Core.Model.SzenarioDaten
         /// </summary>
         private int getLaufzeit()
         {
-            int jahre = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear() - AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear();
-            return jahre;
+            return this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear() - AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear();
         }
 
         #region Copy

@@ -809,8 +809,7 @@ namespace Common_Core.Model.SzenarioDaten
 	   	  if einmalbeitrag is written before start sum, the einmalbeitrag shoul be substracted
 	     */
 	    public decimal getSummeSparleistungOhneEinmalbeitrag() {
-	        decimal summeSparleistung = getSummeSparleistung() - getSummeEinmalbeitraege();
-	        return summeSparleistung;
+	        return getSummeSparleistung() - getSummeEinmalbeitraege();
 	    }
 	    
 	    public decimal getSummeErtragThesauriertAlleJahre()

@@ -215,8 +215,7 @@ namespace Common_Core.Model.Adapter.Steuer
             Einkommen einkommen = ModulEinkommen.getEinkommen(Einkommensart.SELBSTST,
 				kunde.getPerson(vipa), AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear(),
 				kunde.getGrunddatenOutputs().getRentenbeginnDatum(vipa).getYear());
-            decimal summe = Math.Floor(einkommen.getBetragJahrI(jahr));
-            return summe;
+            return Math.Floor(einkommen.getBetragJahrI(jahr));
         }
 
         private decimal getArbeitseinkommen()
@@ -394,8 +393,7 @@ namespace Common_Core.Model.Adapter.Steuer
             int alterVonBeginn = einnahme.getStartJahr()
                                  - kunde.getPerson(vipa).getGeburtsdatum().getYear();
             decimal satz = kernparameter.getErtragsanteilSatz(alterVonBeginn);
-            decimal steuerpflichtigerTeil = Math.Floor(einnahme.getBetragJahrI(jahr) * satz);
-            return steuerpflichtigerTeil;
+            return Math.Floor(einnahme.getBetragJahrI(jahr) * satz);
         }
 
 

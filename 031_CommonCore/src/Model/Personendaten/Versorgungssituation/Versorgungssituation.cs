@@ -407,14 +407,12 @@ namespace Common_Core.Model.Personendaten.Versorgungssituation {
 
         public IListJN<VersorgungswegBestand> getVersorgungswegeVIPA(VIPA vipa) {
             cleanUp();
-            IListJN<VersorgungswegBestand> versorgungswegListeVIPA = ListUtil.getVersorgungswegBestandListe(this.versorgungswegListe, vipa);
-            return versorgungswegListeVIPA;
+            return ListUtil.getVersorgungswegBestandListe(this.versorgungswegListe, vipa);
         }
 
         public IListJN<VersorgungswegBestand> getVersorgungsweg(VersorgungswegType versorgungsType, VIPA? vipa) {
             cleanUp();
-            IListJN<VersorgungswegBestand> versorgungswegListeVIPA = ListUtil.getVersorgungswegBestandListe(getVersorgungswegListe(), vipa, versorgungsType);
-            return versorgungswegListeVIPA;
+            return ListUtil.getVersorgungswegBestandListe(getVersorgungswegListe(), vipa, versorgungsType);
         }
 
         public IListJN<VersorgungswegBestand> getVersorgungsweg(VersorgungswegType versorgungsType)

@@ -209,20 +209,17 @@ namespace Common_Core.Model.Adapter.BruttoNetto.Sozialversicherung
 
 		public decimal getVBEZ_OhneBAV()
 		{
-			decimal vbez = new decimal(0);
-			return vbez;
+			return new decimal(0);
 		}
 
 		public decimal getVBEZ_NurBAV()
 		{
-			decimal bavb = new decimal(0);
-			return bavb;
+			return new decimal(0);
 		}
 
 		public decimal getSonstige()
 		{
-			decimal sonstige = new decimal(0);
-			return sonstige;
+			return new decimal(0);
 		}
 
 		public bool isPflegezuschlag()

@@ -53,20 +53,17 @@ namespace Common_Core.Model.Adapter.BruttoNetto.Sozialversicherung
 
 		public decimal getBBGGKV()
 		{
-			decimal gkv = kernparameterSVUtil.getBBGGKV();
-			return gkv;
+			return kernparameterSVUtil.getBBGGKV();
 		}
 
 		public decimal getBezugsgroesseAVRV()
 		{
-			decimal bbgrv = kernparameterSVUtil.getBezugsgroesseAVRV(getBundesland());
-			return bbgrv;
+			return kernparameterSVUtil.getBezugsgroesseAVRV(getBundesland());
 		}
 
 		public decimal getBBGGRV()
 		{
-			decimal bbgrv = kernparameterSVUtil.getBBGGRV(getBundesland());
-			return bbgrv;
+			return kernparameterSVUtil.getBBGGRV(getBundesland());
 		}
 
 		public int getYear()
@@ -85,20 +82,17 @@ namespace Common_Core.Model.Adapter.BruttoNetto.Sozialversicherung
 		/// </summary>
 		public decimal getLAK()
 		{
-			decimal lak = new decimal(0);
-			return lak;
+			return new decimal(0);
 		}
 
 		public decimal getRente()
 		{
-			decimal rente = new decimal(0);
-			return rente;
+			return new decimal(0);
 		}
 
 		public decimal getBVBP()
 		{
-			decimal BVBP = new decimal(0);
-			return BVBP;
+			return new decimal(0);
 		}
 
 	}

@@ -51,8 +51,7 @@ namespace Common_Core.Repository.Implementation.XML.Base
       // A missing file yields null instead of an exception, and callers must handle that.
       if (FileUtilJN.existsFile(file))
       {
-        Object entity = XMLSerializerJN.deserialize(type, file);
-        return entity;
+        return XMLSerializerJN.deserialize(type, file);
       }
       else
       {
