@@ -410,8 +410,7 @@ namespace Tool_Print.BRASANOR.Print
 
     protected override String getApplicationProduktversion()
     {
-        String version = FileVersionInfo.GetVersionInfo(Assembly.GetExecutingAssembly().Location).ProductVersion;
-        return version;
+        return FileVersionInfo.GetVersionInfo(Assembly.GetExecutingAssembly().Location).ProductVersion;
     }
     }
 }
