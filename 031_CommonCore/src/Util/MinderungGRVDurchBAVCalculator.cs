@@ -29,8 +29,8 @@ namespace Common_Core.Util
 			decimal beitragssatzKVPVRentner = calculateBeitragssatzKVPVRentner(kunde, vipa);
 			decimal eigenanteilGRV_KVPVfreierRentner = eigenanteilGRV * beitragssatzKVPVRentner;
 			decimal eigenanteilGRVNachBAV = (eigenanteilGRV - eigenanteilGRV_KVPVfreierRentner);
-			decimal eigenanteilGRVNachBAVGruselig = eigenanteilGRVNachBAV * SteuerUtil.getGrenzsteuersatzGesamtImAlter(kunde);
-			return eigenanteilGRVNachBAV - eigenanteilGRVNachBAVGruselig;
+			decimal steuerAufEigenanteilGRVNachBAV = eigenanteilGRVNachBAV * SteuerUtil.getGrenzsteuersatzGesamtImAlter(kunde);
+			return eigenanteilGRVNachBAV - steuerAufEigenanteilGRVNachBAV;
 		}
 		private decimal calculateBeitragANGRVErsparnis(Kunde kunde, VIPA vipa, decimal bruttobeitragBAVAN)
 		{
