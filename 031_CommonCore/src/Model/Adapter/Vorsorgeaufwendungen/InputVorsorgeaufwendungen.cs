@@ -612,12 +612,12 @@ namespace Common_Core.Model.Adapter.Vorsorgeaufwendungen
                     {
                         // The reduction is 16 percent of the SV gross above the mini-job limit.
                         // For example, a gross of 40000 gives 6400.
-                        kuerzung = svBruttoVI * 0.16m;
+                        kuerzung = svBruttoVI * PROZENTUALER_VORWEGABZUG;
                     }
                 }
                 else if (svBruttoPA > (KernparameterSV.getKernparameter(getYear()).getMinijobgrenze() * 12))
                 {
-                    kuerzung = svBruttoPA * 0.16m;
+                    kuerzung = svBruttoPA * PROZENTUALER_VORWEGABZUG;
                 }
             }
             return kuerzung;

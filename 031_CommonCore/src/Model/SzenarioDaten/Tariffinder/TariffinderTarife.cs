@@ -107,7 +107,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
 
 
         //Basisrente
-        decimal gewichtungsfaktorFlexibilitaet_Basisrente = 0.25m;
+        decimal gewichtungsfaktorFlexibilitaet_Basisrente = DEFAULTGEWICHTUNGFLEXIBILITAET;
         public void setGewichtungsfaktorFlexibilitaet_Basisrente(decimal value) {
             decimal original = this.gewichtungsfaktorFlexibilitaet_Basisrente;
             this.gewichtungsfaktorFlexibilitaet_Basisrente = value;
@@ -121,7 +121,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
             get { return getGewichtungsfaktorFlexibilitaet_Basisrente(); }
             set { setGewichtungsfaktorFlexibilitaet_Basisrente(value); }
         }
-        decimal gewichtungsfaktorSicherheit_Basisrente = 0.35m;
+        decimal gewichtungsfaktorSicherheit_Basisrente = DEFAULTGEWICHTUNGSICHERHEIT;
         public void setGewichtungsfaktorSicherheit_Basisrente(decimal value) {
             decimal original = this.gewichtungsfaktorSicherheit_Basisrente;
             this.gewichtungsfaktorSicherheit_Basisrente = value;
@@ -135,7 +135,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
             get { return getGewichtungsfaktorSicherheit_Basisrente(); }
             set { setGewichtungsfaktorSicherheit_Basisrente(value); }
         }
-        decimal gewichtungsfaktorBruttorendite_Basisrente = 0.3m;
+        decimal gewichtungsfaktorBruttorendite_Basisrente = DEFAULTGEWICHTUNGRENDITE;
         public void setGewichtungsfaktorBruttorendite_Basisrente(decimal value) {
             decimal original = this.gewichtungsfaktorBruttorendite_Basisrente;
             this.gewichtungsfaktorBruttorendite_Basisrente = value;
@@ -149,7 +149,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
             get { return getGewichtungsfaktorBruttorendite_Basisrente(); }
             set { setGewichtungsfaktorBruttorendite_Basisrente(value); }
         }
-        decimal gewichtungsfaktorTransparenz_Basisrente = 0.1m;
+        decimal gewichtungsfaktorTransparenz_Basisrente = DEFAULTGEWICHTUNGTRANSPARENZ;
         public void setGewichtungsfaktorTransparenz_Basisrente(decimal value) {
             decimal original = this.gewichtungsfaktorTransparenz_Basisrente;
             this.gewichtungsfaktorTransparenz_Basisrente = value;
@@ -165,7 +165,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
         }
 
         //Riester
-        decimal gewichtungsfaktorFlexibilitaet_Riester = 0.25m;
+        decimal gewichtungsfaktorFlexibilitaet_Riester = DEFAULTGEWICHTUNGFLEXIBILITAET;
         public void setGewichtungsfaktorFlexibilitaet_Riester(decimal value) {
             decimal original = this.gewichtungsfaktorFlexibilitaet_Riester;
             this.gewichtungsfaktorFlexibilitaet_Riester = value;
@@ -179,7 +179,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
             get { return getGewichtungsfaktorFlexibilitaet_Riester(); }
             set { setGewichtungsfaktorFlexibilitaet_Riester(value); }
         }
-        decimal gewichtungsfaktorSicherheit_Riester = 0.35m;
+        decimal gewichtungsfaktorSicherheit_Riester = DEFAULTGEWICHTUNGSICHERHEIT;
         public void setGewichtungsfaktorSicherheit_Riester(decimal value) {
             decimal original = this.gewichtungsfaktorSicherheit_Riester;
             this.gewichtungsfaktorSicherheit_Riester = value;
@@ -193,7 +193,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
             get { return getGewichtungsfaktorSicherheit_Riester(); }
             set { setGewichtungsfaktorSicherheit_Riester(value); }
         }
-        decimal gewichtungsfaktorBruttorendite_Riester = 0.3m;
+        decimal gewichtungsfaktorBruttorendite_Riester = DEFAULTGEWICHTUNGRENDITE;
 
         public void setGewichtungsfaktorBruttorendite_Riester(decimal value) {
             decimal original = this.gewichtungsfaktorBruttorendite_Riester;
@@ -208,7 +208,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
             get { return getGewichtungsfaktorBruttorendite_Riester(); }
             set { setGewichtungsfaktorBruttorendite_Riester(value); }
         }
-        decimal gewichtungsfaktorTransparenz_Riester = 0.1m;
+        decimal gewichtungsfaktorTransparenz_Riester = DEFAULTGEWICHTUNGTRANSPARENZ;
 
         public void setGewichtungsfaktorTransparenz_Riester(decimal value) {
             decimal original = this.gewichtungsfaktorTransparenz_Riester;
@@ -224,7 +224,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
             set { setGewichtungsfaktorTransparenz_Riester(value); }
         }
         //PrivateRente
-        decimal gewichtungsfaktorFlexibilitaet_PrivateRente = 0.25m;
+        decimal gewichtungsfaktorFlexibilitaet_PrivateRente = DEFAULTGEWICHTUNGFLEXIBILITAET;
         public void setGewichtungsfaktorFlexibilitaet_PrivateRente(decimal value) {
             decimal original = this.gewichtungsfaktorFlexibilitaet_PrivateRente;
             this.gewichtungsfaktorFlexibilitaet_PrivateRente = value;
@@ -238,7 +238,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
             get { return getGewichtungsfaktorFlexibilitaet_PrivateRente(); }
             set { setGewichtungsfaktorFlexibilitaet_PrivateRente(value); }
         }
-        decimal gewichtungsfaktorSicherheit_PrivateRente = 0.35m;
+        decimal gewichtungsfaktorSicherheit_PrivateRente = DEFAULTGEWICHTUNGSICHERHEIT;
         public void setGewichtungsfaktorSicherheit_PrivateRente(decimal value) {
             decimal original = this.gewichtungsfaktorSicherheit_PrivateRente;
             this.gewichtungsfaktorSicherheit_PrivateRente = value;
@@ -252,7 +252,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
             get { return getGewichtungsfaktorSicherheit_PrivateRente(); }
             set { setGewichtungsfaktorSicherheit_PrivateRente(value); }
         }
-        decimal gewichtungsfaktorBruttorendite_PrivateRente = 0.3m;
+        decimal gewichtungsfaktorBruttorendite_PrivateRente = DEFAULTGEWICHTUNGRENDITE;
 
         public void setGewichtungsfaktorBruttorendite_PrivateRente(decimal value) {
             decimal original = this.gewichtungsfaktorBruttorendite_PrivateRente;
@@ -267,7 +267,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
             get { return getGewichtungsfaktorBruttorendite_PrivateRente(); }
             set { setGewichtungsfaktorBruttorendite_PrivateRente(value); }
         }
-        decimal gewichtungsfaktorTransparenz_PrivateRente = 0.1m;
+        decimal gewichtungsfaktorTransparenz_PrivateRente = DEFAULTGEWICHTUNGTRANSPARENZ;
 
         public void setGewichtungsfaktorTransparenz_PrivateRente(decimal value){
             decimal original = this.gewichtungsfaktorTransparenz_PrivateRente;
@@ -283,7 +283,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
             set { setGewichtungsfaktorTransparenz_PrivateRente(value); }
         }
         //bav_modalität
-        decimal gewichtungsfaktorFlexibilitaet_BAV = 0.25m;
+        decimal gewichtungsfaktorFlexibilitaet_BAV = DEFAULTGEWICHTUNGFLEXIBILITAET;
         public void setGewichtungsfaktorFlexibilitaet_BAV(decimal value) {
             decimal original = this.gewichtungsfaktorFlexibilitaet_BAV;
             this.gewichtungsfaktorFlexibilitaet_BAV = value;
@@ -297,7 +297,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
             get { return getGewichtungsfaktorFlexibilitaet_BAV(); }
             set { setGewichtungsfaktorFlexibilitaet_BAV(value); }
         }
-        decimal gewichtungsfaktorSicherheit_BAV = 0.35m;
+        decimal gewichtungsfaktorSicherheit_BAV = DEFAULTGEWICHTUNGSICHERHEIT;
         public void setGewichtungsfaktorSicherheit_BAV(decimal value) {
             decimal original = this.gewichtungsfaktorSicherheit_BAV;
             this.gewichtungsfaktorSicherheit_BAV = value;
@@ -311,7 +311,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
             get { return getGewichtungsfaktorSicherheit_BAV(); }
             set { setGewichtungsfaktorSicherheit_BAV(value); }
         }
-        decimal gewichtungsfaktorBruttorendite_BAV = 0.3m;
+        decimal gewichtungsfaktorBruttorendite_BAV = DEFAULTGEWICHTUNGRENDITE;
         public void setGewichtungsfaktorBruttorendite_BAV(decimal value) {
             decimal original = this.gewichtungsfaktorBruttorendite_BAV;
             this.gewichtungsfaktorBruttorendite_BAV = value;
@@ -325,7 +325,7 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
             get { return getGewichtungsfaktorBruttorendite_BAV(); }
             set { setGewichtungsfaktorBruttorendite_BAV(value); }
         }
-        decimal gewichtungsfaktorTransparenz_BAV = 0.1m;
+        decimal gewichtungsfaktorTransparenz_BAV = DEFAULTGEWICHTUNGTRANSPARENZ;
         public void setGewichtungsfaktorTransparenz_BAV(decimal value) {
             decimal original = this.gewichtungsfaktorTransparenz_BAV;
             this.gewichtungsfaktorTransparenz_BAV = value;
@@ -678,9 +678,8 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
 
         
         /// <summary>
-        /// These must stay equal to the field initialisers above and must sum to exactly 1.0.
-        /// Otherwise a freshly created object and a reset one would disagree, or a reset would
-        /// leave the weighting invalid.
+        /// The field initialisers above use these too, so a freshly created object and a reset
+        /// one agree. They must sum to exactly 1.0, or the weighting would be invalid.
         /// </summary>
         private const decimal DEFAULTGEWICHTUNGRENDITE = 0.3m;
         private const decimal DEFAULTGEWICHTUNGFLEXIBILITAET = 0.25m;
