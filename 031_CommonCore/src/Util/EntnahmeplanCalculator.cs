@@ -254,7 +254,7 @@ namespace Common_Core.Util
             decimal inflation = 1m + kunde.getSzenario().getRentenbedarf().getInflation();
             int jahrDifferenz = jahr - beginnAnsparphase.getYear();
             // Discounts the payout back to the start of the saving phase.
-            decimal faktor = (decimal)Math.Pow((double)inflation, (int)jahrDifferenz);
+            decimal faktor = (decimal)Math.Pow((double)inflation, jahrDifferenz);
             return MathUtilsJN.roundDefault(nettorenteJahrI / faktor);
         }
 

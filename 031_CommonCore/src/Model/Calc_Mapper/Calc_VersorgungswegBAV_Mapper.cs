@@ -354,7 +354,7 @@ namespace Common_Core.Model.Calc_Mapper
                     {
                         jahresBeitrag = ListHelper.getJahresWertBetragDatum(sparleistungAlleJahre, jahr);
 
-                        monatsBeitrag = jahresBeitrag / (decimal)anzahl;
+                        monatsBeitrag = jahresBeitrag / anzahl;
                     }
                     else
                     {

@@ -66,7 +66,7 @@ namespace Common_Core.Model.Kundendaten
 		{
 			for (int i = 0;i < this.szenarienListe.size();i++) 
 			{
-				SzenarioInformationen scInfos = (SzenarioInformationen)this.szenarienListe.get(i);
+				SzenarioInformationen scInfos = this.szenarienListe.get(i);
 				// Scenarios are matched by GUID, not by reference. A null GUID in the list throws
 				// here. Only the first match is removed, so duplicates of the same GUID remain.
 				if (scInfos.getSzenarioGUID().Equals(info.getSzenarioGUID())) 
@@ -91,7 +91,7 @@ namespace Common_Core.Model.Kundendaten
 			// empty list.
 			if (0 <= index && index < this.szenarienListe.size()) 
 			{
-				return (SzenarioInformationen)this.szenarienListe.get(index);
+				return this.szenarienListe.get(index);
 			} 
 			else 
 			{
@@ -131,7 +131,7 @@ namespace Common_Core.Model.Kundendaten
 		{
 			for (int i = 0;i < this.szenarienListe.size();i++) 
 			{
-				SzenarioInformationen scInfos = (SzenarioInformationen)this.szenarienListe.get(i);
+				SzenarioInformationen scInfos = this.szenarienListe.get(i);
 				if (scInfos.getSzenarioGUID().Equals(info.getSzenarioGUID())) 
 				{
 					// Only the name is copied onto the stored entry. The stored object stays in

@@ -419,7 +419,7 @@ namespace Common_Core.Model.Kundendaten
             Szenario szenario = (Szenario)Common_Base.Application.ClassReference.instantiate(info.getSzenarioRef());
             // Sets the scenario info on the customer before the repository call.
             kunde.setSzenarioInformationen(info);
-            Szenario tempSzenario = (Szenario)repository.get(kunde, szenario.GetType());
+            Szenario tempSzenario = repository.get(kunde, szenario.GetType());
 
             if (tempSzenario == null)
             {

@@ -267,7 +267,7 @@ namespace Common_Core.Model.Personendaten
             // the same type as those of the other setters.
             decimal oldData = this.hibliZeitraumDeckungLuecke;
             this.hibliZeitraumDeckungLuecke = value;
-            doDataChangedEvent(oldData, (decimal)this.hibliZeitraumDeckungLuecke);
+            doDataChangedEvent(oldData, this.hibliZeitraumDeckungLuecke);
         }
 
         /// <summary>

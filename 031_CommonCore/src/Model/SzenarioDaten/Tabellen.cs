@@ -73,16 +73,16 @@ namespace Common_Core.Model.SzenarioDaten {
                 // year's income.
                 IInputSteuer inputSteuer = new InputSteuer(this.getKunde(), lebensalter);
                 SteuerService steuerService = new SteuerService(inputSteuer);
-                Decimal summeAlleEinnahmen = ModulEinkommen.getSummeAlleEinnahmen(this.getKunde(), lebensalter) / (Decimal)monatsFaktor;
-                Decimal steuern = steuerService.getOutput().getSteuerngesamt() / (Decimal)monatsFaktor;
+                Decimal summeAlleEinnahmen = ModulEinkommen.getSummeAlleEinnahmen(this.getKunde(), lebensalter) / monatsFaktor;
+                Decimal steuern = steuerService.getOutput().getSteuerngesamt() / monatsFaktor;
                 // The net income receives the yearly total tax before any division, so the
                 // deduction happens on annual figures. Only the result is scaled by the month
                 // factor.
-                Decimal nettoEinkommen = ModulEinkommen.getNettoEinkommen(this.getKunde(), lebensalter, steuerService.getOutput().getSteuerngesamt()) / (Decimal)monatsFaktor;
+                Decimal nettoEinkommen = ModulEinkommen.getNettoEinkommen(this.getKunde(), lebensalter, steuerService.getOutput().getSteuerngesamt()) / monatsFaktor;
                 // Social insurance is multiplied by the inverse factor, not divided. With factor
                 // 12 it stays as delivered (×1); with any other factor, for example 1, it is
                 // multiplied by 12.
-                Decimal kVPV = SozialversicherungsUtil.getSozialversicherungGesamt(this.getKunde(), lebensalter) * (Decimal)this.getMonatsFaktorInvert(monatsFaktor);
+                Decimal kVPV = SozialversicherungsUtil.getSozialversicherungGesamt(this.getKunde(), lebensalter) * this.getMonatsFaktorInvert(monatsFaktor);
                 VersorgungNettoImAlter vNIA = new VersorgungNettoImAlter(lebensalter, summeAlleEinnahmen, kVPV, steuern, nettoEinkommen);
                 result.add(vNIA);
             }
@@ -101,10 +101,10 @@ namespace Common_Core.Model.SzenarioDaten {
             for(Int32 lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear(); lebensalter < this.getKunde().getGrunddatenOutputs().getTodesDatum(VIPA.VI).getYear(); ++lebensalter) {
                 IInputSteuer inputSteuer = new InputSteuer(this.getKunde(), lebensalter);
                 SteuerService steuerService = new SteuerService(inputSteuer);
-                Decimal zVEinkommen = steuerService.getOutput().getZVEinkommen() / (Decimal)monatsFaktor;
-                Decimal jahressteuer = steuerService.getOutput().getJahressteuer() / (Decimal)monatsFaktor;
-                Decimal kirchensteuer = steuerService.getOutput().getKirchensteuer() / (Decimal)monatsFaktor;
-                Decimal soli = steuerService.getOutput().getSolidaritaetszuschlag() / (Decimal)monatsFaktor;
+                Decimal zVEinkommen = steuerService.getOutput().getZVEinkommen() / monatsFaktor;
+                Decimal jahressteuer = steuerService.getOutput().getJahressteuer() / monatsFaktor;
+                Decimal kirchensteuer = steuerService.getOutput().getKirchensteuer() / monatsFaktor;
+                Decimal soli = steuerService.getOutput().getSolidaritaetszuschlag() / monatsFaktor;
                 SteuerlastImAlter sIA = new SteuerlastImAlter(lebensalter, zVEinkommen, jahressteuer, kirchensteuer, soli);
                 result.add(sIA);
             }
@@ -130,11 +130,11 @@ namespace Common_Core.Model.SzenarioDaten {
                 SteuerService steuerService = new SteuerService(inputSteuer);
                 // Income from the two groups VI and PA is added before dividing, so the column
                 // shows their combined share per period.
-                Decimal summeEinkuenfteVIPA = (steuerService.getOutput().getSummeEinkuenfteVI() + steuerService.getOutput().getSummeEinkuenftePA()) / (Decimal)monatsFaktor;
-                Decimal altersentlastungsbetrag = steuerService.getOutput().getAltersentlastung() / (Decimal)monatsFaktor;
-                Decimal vorsorgeaufwendungen = outputVorsorgeaufwendungen.getVorsorgeaufwendungen() / (Decimal)monatsFaktor;
-                Decimal sonderausgaben = steuerService.getOutput().getSonderausgaben() / (Decimal)monatsFaktor;
-                Decimal zVEinkommen = steuerService.getOutput().getZVEinkommen() / (Decimal)monatsFaktor;
+                Decimal summeEinkuenfteVIPA = (steuerService.getOutput().getSummeEinkuenfteVI() + steuerService.getOutput().getSummeEinkuenftePA()) / monatsFaktor;
+                Decimal altersentlastungsbetrag = steuerService.getOutput().getAltersentlastung() / monatsFaktor;
+                Decimal vorsorgeaufwendungen = outputVorsorgeaufwendungen.getVorsorgeaufwendungen() / monatsFaktor;
+                Decimal sonderausgaben = steuerService.getOutput().getSonderausgaben() / monatsFaktor;
+                Decimal zVEinkommen = steuerService.getOutput().getZVEinkommen() / monatsFaktor;
                 ErmittlungZuVersteuerndesEinkommen eZvE = new ErmittlungZuVersteuerndesEinkommen(lebensalter, summeEinkuenfteVIPA, altersentlastungsbetrag, vorsorgeaufwendungen, sonderausgaben, zVEinkommen);
                 result.add(eZvE);
             }
@@ -160,16 +160,16 @@ namespace Common_Core.Model.SzenarioDaten {
                 // All amounts in this table come from the social-insurance side and are scaled
                 // with the inverted factor. For example, with factor 12 a value of 300 stays 300;
                 // with factor 1 it becomes 3600.
-                Decimal pPRente = inputSozialversicherung.getInputGKV().getRente() * (Decimal)this.getMonatsFaktorInvert(monatsFaktor);
-                Decimal lAK = inputSozialversicherung.getInputGKV().getLAK() * (Decimal)this.getMonatsFaktorInvert(monatsFaktor);
-                Decimal vBEZ = inputSozialversicherung.getInputGKV().getVBEZ() * (Decimal)this.getMonatsFaktorInvert(monatsFaktor);
+                Decimal pPRente = inputSozialversicherung.getInputGKV().getRente() * this.getMonatsFaktorInvert(monatsFaktor);
+                Decimal lAK = inputSozialversicherung.getInputGKV().getLAK() * this.getMonatsFaktorInvert(monatsFaktor);
+                Decimal vBEZ = inputSozialversicherung.getInputGKV().getVBEZ() * this.getMonatsFaktorInvert(monatsFaktor);
                 // The growth rates for the contribution ceilings are read from the default
                 // settings for new customers, not from this customer. They apply to every
                 // customer's table.
                 KernparameterSVUtil kernparameterSvUtil = new KernparameterSVUtil(lebensalter, UserConfigManager.getInstance().getVoreinstellungenNeuKunden().getAllgemeineDaten().getSteigerungBBGGRVWest(), UserConfigManager.getInstance().getVoreinstellungenNeuKunden().getAllgemeineDaten().getSteigerungBBGGRVOst(), UserConfigManager.getInstance().getVoreinstellungenNeuKunden().getAllgemeineDaten().getSteigerungBezugsgroesseGKVWest());
-                Decimal bBGGKV = kernparameterSvUtil.getBBGGKV() * (Decimal)this.getMonatsFaktorInvert(monatsFaktor);
-                Decimal beitragKPGKV = sozialversicherungService.getBeitragKrankenPflegeVersicherung() * (Decimal)this.getMonatsFaktorInvert(monatsFaktor);
-                Decimal sonstigeRente = inputSozialversicherung.getInputGKV().getSonstige() * (Decimal)this.getMonatsFaktorInvert(monatsFaktor);
+                Decimal bBGGKV = kernparameterSvUtil.getBBGGKV() * this.getMonatsFaktorInvert(monatsFaktor);
+                Decimal beitragKPGKV = sozialversicherungService.getBeitragKrankenPflegeVersicherung() * this.getMonatsFaktorInvert(monatsFaktor);
+                Decimal sonstigeRente = inputSozialversicherung.getInputGKV().getSonstige() * this.getMonatsFaktorInvert(monatsFaktor);
                 KrankenPflegeVersicherungGesetzlich kPG = new KrankenPflegeVersicherungGesetzlich(lebensalter, pPRente, vBEZ, bBGGKV, beitragKPGKV, lAK, sonstigeRente);
                 result.add(kPG);
             }
@@ -189,9 +189,9 @@ namespace Common_Core.Model.SzenarioDaten {
                 SozialversicherungService sozialversicherungService = new SozialversicherungService(inputSozialversicherung);
                 // The health and the care contribution are added before scaling, so the column
                 // shows one combined amount.
-                Decimal beitragsAnteilHV = (inputSozialversicherung.getInputPKV().getBeitragKV() + inputSozialversicherung.getInputPKV().getBeitragPV()) * (Decimal)this.getMonatsFaktorInvert(monatsFaktor);
-                Decimal zuschussRTV = sozialversicherungService.getZuschussPrivateKrankenPflegeRentenversicherungstraeger() * (Decimal)this.getMonatsFaktorInvert(monatsFaktor);
-                Decimal beitragPrivateKV = sozialversicherungService.getBeitragKrankenPflegeVersicherung() * (Decimal)this.getMonatsFaktorInvert(monatsFaktor);
+                Decimal beitragsAnteilHV = (inputSozialversicherung.getInputPKV().getBeitragKV() + inputSozialversicherung.getInputPKV().getBeitragPV()) * this.getMonatsFaktorInvert(monatsFaktor);
+                Decimal zuschussRTV = sozialversicherungService.getZuschussPrivateKrankenPflegeRentenversicherungstraeger() * this.getMonatsFaktorInvert(monatsFaktor);
+                Decimal beitragPrivateKV = sozialversicherungService.getBeitragKrankenPflegeVersicherung() * this.getMonatsFaktorInvert(monatsFaktor);
                 KrankenPflegeVersicherungPrivat kPP = new KrankenPflegeVersicherungPrivat(lebensalter, beitragsAnteilHV, zuschussRTV, beitragPrivateKV);
                 result.add(kPP);
             }
@@ -263,16 +263,16 @@ namespace Common_Core.Model.SzenarioDaten {
                     Int32 Lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear() + lebensalter;
                     // This table always uses the default month factor; there is no overload with a
                     // factor.
-                    Decimal Rentenbedarf = rentenbedarf.get(lebensalter).getBetragswert() / (Decimal)this.defaultMonatsFaktor;
-                    Decimal AltersdeckungVorUmsetzung = altersDeckungVorUmsetzung.get(lebensalter).getBetragswert() / (Decimal)this.defaultMonatsFaktor;
-                    Decimal UeberschussVorUmsetzung = ueberschussVorUmsetzung.get(lebensalter).getBetragswert() / (Decimal)this.defaultMonatsFaktor;
+                    Decimal Rentenbedarf = rentenbedarf.get(lebensalter).getBetragswert() / this.defaultMonatsFaktor;
+                    Decimal AltersdeckungVorUmsetzung = altersDeckungVorUmsetzung.get(lebensalter).getBetragswert() / this.defaultMonatsFaktor;
+                    Decimal UeberschussVorUmsetzung = ueberschussVorUmsetzung.get(lebensalter).getBetragswert() / this.defaultMonatsFaktor;
                     Decimal AltersdeckungNachUmsetzungRP = new Decimal(0);
                     try {
                         // The optional lists may be shorter or empty, for example capital values
                         // outside BRINONO. The size check turns a missing year into 0. Any other
                         // exception is only logged at debug level, and the value stays 0.
                         if(renteAltersDeckungKorrigiert.size() > 0 && lebensalter < renteAltersDeckungKorrigiert.size())
-                            AltersdeckungNachUmsetzungRP = renteAltersDeckungKorrigiert.get(lebensalter).getBetragswert() / (Decimal)this.defaultMonatsFaktor;
+                            AltersdeckungNachUmsetzungRP = renteAltersDeckungKorrigiert.get(lebensalter).getBetragswert() / this.defaultMonatsFaktor;
                     }
                     catch(Exception e) {
                         AppContextProvider.getApplicationContext().getLogger().debug("fillTabelleVersorgungsLueckeNachUmsetzung -> Exception: ", e);
@@ -280,7 +280,7 @@ namespace Common_Core.Model.SzenarioDaten {
                     Decimal ueberschussNachUmsetzungRP = new Decimal(0);
                     try {
                         if(ueberschussRentprodUms.size() > 0 && lebensalter < ueberschussRentprodUms.size())
-                            ueberschussNachUmsetzungRP = ueberschussRentprodUms.get(lebensalter).getBetragswert() / (Decimal)this.defaultMonatsFaktor;
+                            ueberschussNachUmsetzungRP = ueberschussRentprodUms.get(lebensalter).getBetragswert() / this.defaultMonatsFaktor;
                     }
                     catch(Exception e) {
                         AppContextProvider.getApplicationContext().getLogger().debug("fillTabelleVersorgungsLueckeNachUmsetzung -> Exception: ", e);
@@ -288,7 +288,7 @@ namespace Common_Core.Model.SzenarioDaten {
                     Decimal altersdeckungNachUmsetzungKP = new Decimal(0);
                     try {
                         if(kapitalPflicht.size() > 0 && lebensalter < kapitalPflicht.size())
-                            altersdeckungNachUmsetzungKP = kapitalPflicht.get(lebensalter).getBetragswert() / (Decimal)this.defaultMonatsFaktor;
+                            altersdeckungNachUmsetzungKP = kapitalPflicht.get(lebensalter).getBetragswert() / this.defaultMonatsFaktor;
                     }
                     catch(Exception e) {
                         AppContextProvider.getApplicationContext().getLogger().debug("fillTabelleVersorgungsLueckeNachUmsetzung -> Exception: ", e);
@@ -296,14 +296,14 @@ namespace Common_Core.Model.SzenarioDaten {
                     Decimal ueberschussNachUmsetzungKP = new Decimal(0);
                     try {
                         if(kapitalUeberschuss.size() > 0 && lebensalter < kapitalUeberschuss.size())
-                            ueberschussNachUmsetzungKP = kapitalUeberschuss.get(lebensalter).getBetragswert() / (Decimal)this.defaultMonatsFaktor;
+                            ueberschussNachUmsetzungKP = kapitalUeberschuss.get(lebensalter).getBetragswert() / this.defaultMonatsFaktor;
                     }
                     catch(Exception e) {
                         AppContextProvider.getApplicationContext().getLogger().debug("fillTabelleVersorgungsLueckeNachUmsetzung -> Exception: ", e);
                     }
                     // The gap column comes from the last after run, so for BRINONO it includes the
                     // capital products.
-                    Decimal vL = versorgungsluecke.get(lebensalter).getBetragswert() / (Decimal)this.defaultMonatsFaktor;
+                    Decimal vL = versorgungsluecke.get(lebensalter).getBetragswert() / this.defaultMonatsFaktor;
                     VersorgungsLueckeNachUmsetzung vLNU = new VersorgungsLueckeNachUmsetzung(Lebensalter, Rentenbedarf, AltersdeckungVorUmsetzung, 
                                                                                               UeberschussVorUmsetzung, AltersdeckungNachUmsetzungRP, ueberschussNachUmsetzungRP,
                                                                                               altersdeckungNachUmsetzungKP, ueberschussNachUmsetzungKP, vL);
@@ -342,10 +342,10 @@ namespace Common_Core.Model.SzenarioDaten {
             IOutputVersorgungsluecke outputVLGesamt = versorgungslueckeService.getOutputVersorgungsluecke();
 
             for(Int32 lebensalter = this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear(); lebensalter < this.getKunde().getGrunddatenOutputs().getTodesDatum(VIPA.VI).getYear(); ++lebensalter) {
-                Decimal rentenbedarfValue = rentenbedarf.get(counter).getBetragswert() / (Decimal)monatsFaktor;
-                Decimal altersversorgungValue = outputVLGesamt.getAltersDeckungBestehendeVersorgung().get(counter).getBetragswert() / (Decimal)monatsFaktor;
-                Decimal ueberversorgungValue = outputVLGesamt.getAltersUeberversorgungBestehendeVersorgung().get(counter).getBetragswert() / (Decimal)monatsFaktor;
-                Decimal versorgungsluueckeValue = outputVLGesamt.getAltersversorgungsLuecke().get(counter).getBetragswert() / (Decimal)monatsFaktor;
+                Decimal rentenbedarfValue = rentenbedarf.get(counter).getBetragswert() / monatsFaktor;
+                Decimal altersversorgungValue = outputVLGesamt.getAltersDeckungBestehendeVersorgung().get(counter).getBetragswert() / monatsFaktor;
+                Decimal ueberversorgungValue = outputVLGesamt.getAltersUeberversorgungBestehendeVersorgung().get(counter).getBetragswert() / monatsFaktor;
+                Decimal versorgungsluueckeValue = outputVLGesamt.getAltersversorgungsLuecke().get(counter).getBetragswert() / monatsFaktor;
                 VersorgungsLueckeImAlter VLIA = new VersorgungsLueckeImAlter(lebensalter, rentenbedarfValue, altersversorgungValue, ueberversorgungValue, versorgungsluueckeValue);
                 result.add(VLIA);
                 ++counter;

@@ -363,9 +363,9 @@ namespace Common_Core.Model.SzenarioDaten
 				// 120.
 				if (getRiesterauswahlVI() != Riesterauswahl.RIESTER_VORSORGEWEG)
 				{
-					if (getEigenbeitrag(VIPA.VI) < (Decimal)GesetzlicheVorgaben.getSockelbetrag())
+					if (getEigenbeitrag(VIPA.VI) < GesetzlicheVorgaben.getSockelbetrag())
 					{
-						return (Decimal)GesetzlicheVorgaben.getSockelbetrag();
+						return GesetzlicheVorgaben.getSockelbetrag();
 					}
 					else
 					{
@@ -408,9 +408,9 @@ namespace Common_Core.Model.SzenarioDaten
 			{
 				if (getRiesterauswahlPA() != Riesterauswahl.RIESTER_VORSORGEWEG)
 				{
-					if (getEigenbeitrag(VIPA.PA) < (Decimal)GesetzlicheVorgaben.getSockelbetrag())
+					if (getEigenbeitrag(VIPA.PA) < GesetzlicheVorgaben.getSockelbetrag())
 					{
-						return (Decimal)GesetzlicheVorgaben.getSockelbetrag();
+						return GesetzlicheVorgaben.getSockelbetrag();
 					}
 					else
 					{

@@ -932,8 +932,8 @@ namespace Common_Core.Model.SzenarioDaten
 	    	
 	    	// The saving years divided evenly over anzahlFondswechsel+1 segments. Example: 25
 	    	// years with 2 switches gives 8.333… years per segment.
-	    	decimal zaehler = (decimal)(this.getRentenbeginnJahr().getYear() - this.getBeitragsbeginn().getYear());
-	    	decimal nenner = (decimal)(this.getAnzahlFondswechsel() + 1);
+	    	decimal zaehler = this.getRentenbeginnJahr().getYear() - this.getBeitragsbeginn().getYear();
+	    	decimal nenner = this.getAnzahlFondswechsel() + 1;
 	    	decimal divisionFondswechsel = zaehler / nenner;
 	        
 	        return divisionFondswechsel;

@@ -1078,7 +1078,7 @@ namespace Common_Core.Model.SzenarioDaten
                     // it reflects the drawdown values rather than the mapper's annuity.
                     ZaldeNor.Calc_Base_Versorgungswege.Rechner.RechnerRendite.berechneRenditeGesamt(versorgungsweg);
 
-                    if (versorgungsweg.getSummeBarwertNettobeitrag() > (decimal)0)
+                    if (versorgungsweg.getSummeBarwertNettobeitrag() > 0)
                     {
                         versorgungsweg.setWirkungsgrad(summeBarwertNettoRente / versorgungsweg.getSummeBarwertNettobeitrag());
                     }

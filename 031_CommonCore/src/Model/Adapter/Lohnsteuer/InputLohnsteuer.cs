@@ -111,7 +111,7 @@ namespace Common_Core.Model.Adapter.Lohnsteuer
         {
             // For yearly payment the stored allowance is divided by 12. For example, 1,200 becomes
             // 100.
-            return kunde.getPerson(vipa).getLohnsteuerfreibetrag() / (decimal)faktor;
+            return kunde.getPerson(vipa).getLohnsteuerfreibetrag() / faktor;
         }
 
         /**
@@ -131,7 +131,7 @@ namespace Common_Core.Model.Adapter.Lohnsteuer
          **/
         public decimal getLohnsteuerhinzurechnungsbetrag()
         {
-            return kunde.getPerson(vipa).getLohnsteuerhinzurechnungsbetrag() / (decimal)faktor;
+            return kunde.getPerson(vipa).getLohnsteuerhinzurechnungsbetrag() / faktor;
         }
 
         /**
@@ -262,7 +262,7 @@ namespace Common_Core.Model.Adapter.Lohnsteuer
             if (useDefaultBrutto) {
                 // With the default, gross is derived from the customer on every call and the value
                 // from setBruttoeinkommen is ignored.
-                return ModulEinkommen.getLohnsteuerflichtigesBrutto(kunde, vipa, berechnungsdatum.getYear()) / (decimal)faktor;
+                return ModulEinkommen.getLohnsteuerflichtigesBrutto(kunde, vipa, berechnungsdatum.getYear()) / faktor;
             }
             else
             {

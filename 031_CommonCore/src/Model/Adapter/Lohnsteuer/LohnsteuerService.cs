@@ -47,7 +47,7 @@ namespace Common_Core.Model.Adapter.Lohnsteuer
                         calculatorLohnsteuer = new Lohnsteuer2010Big(inputLohnsteuer, outputLohnsteuer);
                         break;
                     case 2011:
-                        calculatorLohnsteuer = inputLohnsteuer.getBerechnungsDatum().getMonth() < 12 ? (BaseCalculator)new Lohnsteuer2011BisNovember(inputLohnsteuer, outputLohnsteuer) : new Lohnsteuer2011Dezember(inputLohnsteuer, outputLohnsteuer);
+                        calculatorLohnsteuer = inputLohnsteuer.getBerechnungsDatum().getMonth() < 12 ? new Lohnsteuer2011BisNovember(inputLohnsteuer, outputLohnsteuer) : new Lohnsteuer2011Dezember(inputLohnsteuer, outputLohnsteuer);
                         break;
                     case 2012:
                         calculatorLohnsteuer = new Lohnsteuer2012(inputLohnsteuer, outputLohnsteuer);
@@ -59,7 +59,7 @@ namespace Common_Core.Model.Adapter.Lohnsteuer
                         calculatorLohnsteuer = new Lohnsteuer2014(inputLohnsteuer, outputLohnsteuer);
                         break;
                     case 2015:
-                        calculatorLohnsteuer = inputLohnsteuer.getBerechnungsDatum().getMonth() < 12 ? (BaseCalculator)new Lohnsteuer2015BisNovember(inputLohnsteuer, outputLohnsteuer) : new Lohnsteuer2015Dezember(inputLohnsteuer, outputLohnsteuer);
+                        calculatorLohnsteuer = inputLohnsteuer.getBerechnungsDatum().getMonth() < 12 ? new Lohnsteuer2015BisNovember(inputLohnsteuer, outputLohnsteuer) : new Lohnsteuer2015Dezember(inputLohnsteuer, outputLohnsteuer);
                         break;
                     case 2016:
                         calculatorLohnsteuer = new Lohnsteuer2016(inputLohnsteuer, outputLohnsteuer);

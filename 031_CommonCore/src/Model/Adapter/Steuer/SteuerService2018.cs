@@ -269,7 +269,7 @@ namespace Common_Core.Model.Adapter.Steuer
                 // die Berechnung ohne Kindform
                 EvraRia.Collection.Interfaces.IListJN<IKind> listKinder = input.getKindergeldberechigteKinder();
                 int anzahlKinder = input.getKindergeldberechigteKinder().size();
-                Decimal kalkuliertesteuerMitAlleKinderKF = (Decimal)Output.getJahressteuer();
+                Decimal kalkuliertesteuerMitAlleKinderKF = Output.getJahressteuer();
 
                 int anzahlKinderMitKinderfreibetrag = 0;
                 Decimal summeKindergeldMitAlleKinder = getSummeKindergeld(anzahlKinder);
@@ -285,7 +285,7 @@ namespace Common_Core.Model.Adapter.Steuer
                     // result of the latest run.
                     calc = new CalculatorSteuer(input, Output, abgeltungssteuertarif, riester, true);
                     calc.calculate();
-                    Decimal steuerMitKF = (Decimal)Output.getJahressteuer();
+                    Decimal steuerMitKF = Output.getJahressteuer();
 
                     Decimal kindergeld = getSummeKindergeld(anzahlKinder) - getSummeKindergeld(anzahlKinderMitKinderfreibetrag);
 
@@ -331,15 +331,15 @@ namespace Common_Core.Model.Adapter.Steuer
                 {
                     if (counter < 2)
                     {
-                        summeKindergeld += (Decimal)kernparameter.getKindergeldStufe1() * k.getSummeKinderfreibetragFaktoren();
+                        summeKindergeld += kernparameter.getKindergeldStufe1() * k.getSummeKinderfreibetragFaktoren();
                     }
                     else if (counter == 2)
                     {
-                        summeKindergeld += (Decimal)kernparameter.getKindergeldStufe2() * k.getSummeKinderfreibetragFaktoren();
+                        summeKindergeld += kernparameter.getKindergeldStufe2() * k.getSummeKinderfreibetragFaktoren();
                     }
                     else
                     {
-                        summeKindergeld += (Decimal)kernparameter.getKindergeldStufe3() * k.getSummeKinderfreibetragFaktoren();
+                        summeKindergeld += kernparameter.getKindergeldStufe3() * k.getSummeKinderfreibetragFaktoren();
                     }
                     counter++;
                 }
@@ -359,7 +359,7 @@ namespace Common_Core.Model.Adapter.Steuer
             {
                 if (counter < anzahlKinder)
                 {
-                    summeKinderfreibetraege += (Decimal)kernparameter.getKinderfreibetrag() * k.getSummeKinderfreibetragFaktoren();
+                    summeKinderfreibetraege += kernparameter.getKinderfreibetrag() * k.getSummeKinderfreibetragFaktoren();
                 }
                 counter++;
             }

@@ -63,7 +63,7 @@ namespace Common_Core.Model.Adapter.ZukuenftigeErsparnisAltEinkG
 			EvraRia.Util.DateTimeJN endeDatum = inputVorsorgeaufwendungen.getSparleistungBasisrente().getEndeDatum();
 			if (sparleistungenBasisrente.size() > 0)
 			{
-				endeDatum = ((ValueDatum)sparleistungenBasisrente.get(sparleistungenBasisrente.size() - 1)).getDatum();
+				endeDatum = sparleistungenBasisrente.get(sparleistungenBasisrente.size() - 1).getDatum();
 				inputVorsorgeaufwendungen.getSparleistungBasisrente().setEndeJahr(endeDatum.getYear());
 			}
 			grenzsteuersatzAnsparphase = SteuerUtil.getGrenzsteuersatzGesamtHeute(kunde);
@@ -91,7 +91,7 @@ namespace Common_Core.Model.Adapter.ZukuenftigeErsparnisAltEinkG
 					.getAbzugsfaehigeAltersvorsorgeAufwendungen2010();
 				// The result list keeps the input order and years, with one entry per contribution
 				// year.
-				avaAlleJahre.add(new BetragDatum(value, ((ValueDatum)betragDatum).getJahr()));
+				avaAlleJahre.add(new BetragDatum(value, betragDatum.getJahr()));
 			}
 		}
 	}

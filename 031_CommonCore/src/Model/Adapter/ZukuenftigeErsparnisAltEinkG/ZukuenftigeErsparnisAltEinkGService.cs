@@ -25,8 +25,8 @@ namespace Common_Core.Model.Adapter.ZukuenftigeErsparnisAltEinkG
 		private void calculate()
 		{
 			var calculator =
-					new CalculatorZukuenftigeErsparnisAltEinkG((IInputZukuenftigeErsparnisAltEinkG)this.input,
-							(IOutputZukuenftigeErsparnisAltEinkG)this.output);
+					new CalculatorZukuenftigeErsparnisAltEinkG(this.input,
+							this.output);
 			calculator.calculate();
 		}
 	}

@@ -331,7 +331,7 @@ namespace Common_Core.Model.Adapter.BAV.Input
         {
             // The income lookup spans the application context's current year up to the year after
             // the calculation date, so that the calculation-date year falls inside the range.
-            Einkommen einkommen = (Einkommen)ModulEinkommen.getEinkommen(Einkommensart.GEHALT,
+            Einkommen einkommen = ModulEinkommen.getEinkommen(Einkommensart.GEHALT,
                                                                           kunde.getPerson(vipa),
                                                                           AppContextProvider
                                                                               .getApplicationContext()
@@ -341,7 +341,7 @@ namespace Common_Core.Model.Adapter.BAV.Input
 
             // The yearly salary is rounded, divided by 12 and then rounded again. Example: 40,000
             // / 12 = 3,333.333…, which rounds to 3,333.33.
-            return MathUtilsJN.roundDefault(MathUtilsJN.roundDefault(((Betrag)einkommen).getBetragJahrI(getBerechnungsDatum()
+            return MathUtilsJN.roundDefault(MathUtilsJN.roundDefault(einkommen.getBetragJahrI(getBerechnungsDatum()
                                                                                                       .getYear())) /
                                             (decimal)12.000);
         }

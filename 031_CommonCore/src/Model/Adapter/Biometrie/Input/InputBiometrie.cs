@@ -127,7 +127,7 @@ namespace Common_Core.Model.Adapter.Biometrie.Input
         public decimal getHibliZeitraumDeckungLuecke()
         {
             // Casts the stored coverage period to decimal, since the interface returns decimal.
-            return (decimal) kunde.getPerson(vipa).getBiometriedaten().getHibliZeitraumDeckungLuecke();
+            return kunde.getPerson(vipa).getBiometriedaten().getHibliZeitraumDeckungLuecke();
         }
 
         public decimal getHibliKredit()

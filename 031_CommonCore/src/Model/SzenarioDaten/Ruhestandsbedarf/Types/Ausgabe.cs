@@ -41,7 +41,7 @@ namespace Common_Core.Model.SzenarioDaten.Ruhestandsbedarf.Types {
 
         public decimal getBetragGesamtProMonat() {
             // Example: 300 paid quarterly gives 1,200 per year, which is 100 per month.
-            return getBetragGesamtProJahr() / (decimal)12;
+            return getBetragGesamtProJahr() / 12;
         }
 
         /// <summary>
