@@ -58,7 +58,7 @@ namespace Common_UI.ApplicationFrames
 				this.lblGrenzsteuersatz.Text = "angepasster Steuersatz";
 				// Adjusted mode shows the stored individual rate; calculated mode shows the
 				// savings-phase rate from SteuerUtil.
-				this.neGrenzsteuersatz.Value = (decimal)this.Kunde.getSteuerdatenAllgemein().getGrenzsteuersatzKapitalauszahlungIndividuell();
+				this.neGrenzsteuersatz.Value = this.Kunde.getSteuerdatenAllgemein().getGrenzsteuersatzKapitalauszahlungIndividuell();
 				return;
 			}
 			this.lblGrenzsteuersatz.Text = "kalkulierter Steuersatz";

@@ -535,10 +535,10 @@ namespace Common_UI.ApplicationFrames
             // minimum, shown in the current display unit, and stored again below.
             if (Kunde.getInteressent().isFoerderfaehig() || this.Kunde.getStatusFoerderfaehig_VI() == StatusFoerderfaehig.SOLL_AUSSCHLUSS)
             {
-                if (this.neEigenbeitragVI.Value * this.faktor < (decimal)Kernparameter.GesetzlicheVorgaben.getSockelbetrag())
+                if (this.neEigenbeitragVI.Value * this.faktor < Kernparameter.GesetzlicheVorgaben.getSockelbetrag())
                 {
-                    new CustomMessageBox(string.Format("Es muss ein Mindesteigenbeitrag in Höhe von {0:C2} eingegeben werden.", (decimal)Kernparameter.GesetzlicheVorgaben.getSockelbetrag() / this.faktor), "Hinweis").ShowDialog(this);
-                    this.neEigenbeitragVI.Value = (decimal)Kernparameter.GesetzlicheVorgaben.getSockelbetrag() / this.faktor;
+                    new CustomMessageBox(string.Format("Es muss ein Mindesteigenbeitrag in Höhe von {0:C2} eingegeben werden.", Kernparameter.GesetzlicheVorgaben.getSockelbetrag() / this.faktor), "Hinweis").ShowDialog(this);
+                    this.neEigenbeitragVI.Value = Kernparameter.GesetzlicheVorgaben.getSockelbetrag() / this.faktor;
                 }
             }
 
@@ -580,10 +580,10 @@ namespace Common_UI.ApplicationFrames
 
             if (Kunde.getEhegatte().isFoerderfaehig() || this.Kunde.getStatusFoerderfaehig_PA() == StatusFoerderfaehig.SOLL_AUSSCHLUSS)
             {
-                if (this.neEigenbeitragPA.Value * this.faktor < (decimal)Kernparameter.GesetzlicheVorgaben.getSockelbetrag())
+                if (this.neEigenbeitragPA.Value * this.faktor < Kernparameter.GesetzlicheVorgaben.getSockelbetrag())
                 {
-                    new CustomMessageBox(string.Format("Es muss ein Mindesteigenbeitrag in Höhe von {0:C2} eingegeben werden.", (decimal)Kernparameter.GesetzlicheVorgaben.getSockelbetrag() / this.faktor), "Hinweis").ShowDialog(this);
-                    this.neEigenbeitragPA.Value = (decimal)Kernparameter.GesetzlicheVorgaben.getSockelbetrag() / this.faktor;
+                    new CustomMessageBox(string.Format("Es muss ein Mindesteigenbeitrag in Höhe von {0:C2} eingegeben werden.", Kernparameter.GesetzlicheVorgaben.getSockelbetrag() / this.faktor), "Hinweis").ShowDialog(this);
+                    this.neEigenbeitragPA.Value = Kernparameter.GesetzlicheVorgaben.getSockelbetrag() / this.faktor;
                 }
             }
 

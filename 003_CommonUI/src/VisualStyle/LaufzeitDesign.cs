@@ -176,7 +176,7 @@ namespace Common_UI.VisualStyle
 
             if (c is ToolStrip)
             {
-                c.Font = (Font)style.getFontDefaultBold();
+                c.Font = style.getFontDefaultBold();
                 controlWasAlreadyDesigned = true;
             }
 
@@ -1217,7 +1217,7 @@ namespace Common_UI.VisualStyle
 
             if (c.Font.Size > 8.75f)
             {
-                cHeightNew = (int)((float)cHeight * (float)c.Font.Size / 8.75f);
+                cHeightNew = (int)(cHeight * (float)c.Font.Size / 8.75f);
             }
 
             c.Size = new System.Drawing.Size(cWidthNew, cHeightNew);

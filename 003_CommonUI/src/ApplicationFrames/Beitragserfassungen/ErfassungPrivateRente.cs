@@ -495,7 +495,7 @@ namespace Common_UI.ApplicationFrames.Beitragserfassungen
                 }
                 else
                 {
-                    rente.setBeitragsDynamik((decimal) input);
+                    rente.setBeitragsDynamik(input);
                 }
             }
             fillGUI();

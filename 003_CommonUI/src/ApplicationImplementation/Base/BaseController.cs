@@ -81,7 +81,7 @@ namespace Common_UI.ApplicationImplementation.Base
                 programmModul.getNavigation().get( pIndex );
             
             // Das neue Control nach der Navigation-Datenbasis erzeugen
-            this.aktuellesControl = ( Common_UI.Application.Interfaces.IControl ) Common_Base.Application.ClassReference.instantiate( ( Common_Base.Application.ClassReference ) eintrag );
+            this.aktuellesControl = ( Common_UI.Application.Interfaces.IControl ) Common_Base.Application.ClassReference.instantiate(eintrag);
 
             // The controller must be set before init so the control can reach it during
             // initialisation.

@@ -183,7 +183,7 @@ namespace Common_UI.Einstellungen.AllgemeineEinstellungen
 			{
 				// Negative values are silently set to 0, with no notice, unlike the inflation
 				// rate.
-				allgemeineDaten.setSteigerungPrivateKrankenversicherung((decimal)0);
+				allgemeineDaten.setSteigerungPrivateKrankenversicherung(0);
 			}
 			else if (steigerung > (decimal)0.2) 
 			{
@@ -195,7 +195,7 @@ namespace Common_UI.Einstellungen.AllgemeineEinstellungen
 			}
 			else
 			{
-				allgemeineDaten.setSteigerungPrivateKrankenversicherung((decimal)steigerung);
+				allgemeineDaten.setSteigerungPrivateKrankenversicherung(steigerung);
 			}
 			// Reloads every editor from the data object so that a capped value, such as 0.2
 			// instead of 0.25, replaces what the user typed.
@@ -212,7 +212,7 @@ namespace Common_UI.Einstellungen.AllgemeineEinstellungen
 				// show the same notice before clamping.
 				CustomMessageBox custMsg = new CustomMessageBox("Bitte geben Sie eine Inflationsrate von 0% bis 7% vor.", "Hinweis");
 				custMsg.ShowDialog();
-				allgemeineDaten.setInflation((decimal)0);
+				allgemeineDaten.setInflation(0);
 			}
 			else if (inflation > (decimal)0.07) 
 			{
@@ -222,7 +222,7 @@ namespace Common_UI.Einstellungen.AllgemeineEinstellungen
 			}
 			else
 			{
-				allgemeineDaten.setInflation((decimal)inflation);
+				allgemeineDaten.setInflation(inflation);
 			}
 			// Shows the clamped value, for example 7% after an entry of 9%.
 			fillGUI();
@@ -234,7 +234,7 @@ namespace Common_UI.Einstellungen.AllgemeineEinstellungen
 
 			if ( _erwarteteRentenSteigerungGRV < 0) 
 			{
-				allgemeineDaten.setSteigerungGesetzlicheRente((decimal)0);
+				allgemeineDaten.setSteigerungGesetzlicheRente(0);
 			}
 			else if (_erwarteteRentenSteigerungGRV > (decimal)0.2) 
 			{
@@ -246,7 +246,7 @@ namespace Common_UI.Einstellungen.AllgemeineEinstellungen
 			}
 			else
 			{
-				allgemeineDaten.setSteigerungGesetzlicheRente((decimal)_erwarteteRentenSteigerungGRV);
+				allgemeineDaten.setSteigerungGesetzlicheRente(_erwarteteRentenSteigerungGRV);
 			}
 			// Writes the clamped rate back into the editor.
 			fillGUI();
