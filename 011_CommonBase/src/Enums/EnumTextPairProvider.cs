@@ -119,7 +119,7 @@ namespace Common_Base.Enums
 
         foreach (Enum item in enums)
         {
-          EnumTextPair etp = getEnumTextPair((Enum)item);
+          EnumTextPair etp = getEnumTextPair(item);
           if (etp != null)
           {
             KeyValuePairJN<Enum, String> kv = new KeyValuePairJN<Enum, String>(item, etp.getText());

@@ -56,7 +56,7 @@ namespace Common_Base.Lizenz
       List<int> ascii = new List<int>();
       foreach (char c in text)
       {
-        ascii.Add((int)c);
+        ascii.Add(c);
       }
       foreach (int am in ascii)
       { // ermitteln Quersumme der ASCII-Werte

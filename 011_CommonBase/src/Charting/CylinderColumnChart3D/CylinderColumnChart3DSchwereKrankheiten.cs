@@ -34,7 +34,7 @@ namespace Common_Base.Charting.CylinderColumnChart3D
             this.Axis.X.Labels.OrientationAngle = 0;
             this.Axis.X.Labels.LabelStyle.Dx = -22;
             if (AppContextProvider.getApplicationContext() != null)
-                this.Axis.X.Labels.Font = (Font)(System.Drawing.Font)ConfigManager.getInstance().getVisualStyle().getFontDefault();
+                this.Axis.X.Labels.Font = (System.Drawing.Font)ConfigManager.getInstance().getVisualStyle().getFontDefault();
 
             this.Axis.X.Labels.VerticalAlign = StringAlignment.Center;
 

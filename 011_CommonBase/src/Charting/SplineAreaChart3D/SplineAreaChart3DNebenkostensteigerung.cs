@@ -32,7 +32,7 @@ namespace Common_Base.Charting.SplineAreaChart3D
             for (int i = 0; i < nebenkosten.size(); i++)
             {
                 BetragDatum nebenkostem = nebenkosten.get(i);
-                dt.Rows.Add(new object[] { ((ValueDatum)nebenkostem).getJahr(), nebenkostem.getBetragswert() / 12 });
+                dt.Rows.Add(new object[] { nebenkostem.getJahr(), nebenkostem.getBetragswert() / 12 });
             }
 
             // The year labels are collected from the rows already built, so they come out in the

@@ -42,7 +42,7 @@ namespace Common_Base.Charting.Stack3DColumnChart
             {
                 // Every entry must really be a ValueDatum, or the cast throws. Decimal division
                 // keeps the cents.
-                dt.Rows.Add(new object[] { ((ValueDatum)bestehendeNettoversorgung.get(i)).getJahr(), rentenbedarf.get(i).getBetragswert() / divisor, bestehendeNettoversorgung.get(i).getBetragswert() / divisor });
+                dt.Rows.Add(new object[] { bestehendeNettoversorgung.get(i).getJahr(), rentenbedarf.get(i).getBetragswert() / divisor, bestehendeNettoversorgung.get(i).getBetragswert() / divisor });
             }
 
             this.DataSource = dt;
