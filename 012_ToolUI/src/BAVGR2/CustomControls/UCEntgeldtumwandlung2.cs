@@ -188,7 +188,7 @@ namespace Tool_UI.BAVGR2.CustomControls {
                 szenario.getPersonBAVGR(vipa).getAusgewaehlterWeg1() != Rententyp.BV_AUSFINANZIERUNG);
             infoAGZuschuss1.Visible = infoAGZuschussVisible;
             chkVLUmwandlung.Checked = bavDaten.isVLUmwandlung();
-            neVLErstbezug.Value = (decimal) kundeControl.getPerson(vipa).getLohndaten().getVLBeitragArbeitgeberErstbezug();
+            neVLErstbezug.Value = kundeControl.getPerson(vipa).getLohndaten().getVLBeitragArbeitgeberErstbezug();
             
             // The savings-investment option applies only when VL conversion is on and the person
             // already has VL. In every other case it is hidden.

@@ -113,20 +113,20 @@ namespace Tool_UI.BAVGR2.CustomControls
             switch (bvPerson)
             {
                 case Beitragsvorgabe.brutto:
-                    neEntgeltumwandlungVorgegeben.Value = (decimal)bav3.getBruttoumwandlung();
+                    neEntgeltumwandlungVorgegeben.Value = bav3.getBruttoumwandlung();
                     break;
                 // forderbrutto has no stored amount to show; the gross conversion is taken from a
                 // fresh calculation of proposal 3.
                 case Beitragsvorgabe.forderbrutto:
                     // die Bruttoumwandlungshöhe wird durch die Systematik, z.B. bei der Basis-Rente, bestimmt. Sie ist deshalb read-only und nicht (direkt) vom Berater zu ändern.
                     IOutputBAV outB = szenario.berechneBAV(kundeControl, vipa, 3, null, false);
-                    neEntgeltumwandlungVorgegeben.Value = (decimal)outB.getBruttoumwandlung();
+                    neEntgeltumwandlungVorgegeben.Value = outB.getBruttoumwandlung();
                     break;
                 case Beitragsvorgabe.produktbeitrag:
-                    neEntgeltumwandlungVorgegeben.Value = (decimal)bav3.getProduktbeitrag();
+                    neEntgeltumwandlungVorgegeben.Value = bav3.getProduktbeitrag();
                     break;
                 case Beitragsvorgabe.netto:
-                    neEntgeltumwandlungVorgegeben.Value = (decimal)bav3.getNettobeitrag();
+                    neEntgeltumwandlungVorgegeben.Value = bav3.getNettobeitrag();
                     break;
                 default:
                     break;
@@ -219,19 +219,19 @@ namespace Tool_UI.BAVGR2.CustomControls
             // The old value is read as gross conversion even when netto or produktbeitrag is
             // edited, so for those kinds the comparison below can mark the defaults as changed
             // although the adviser kept the same figure.
-            decimal betragAlt = (decimal)bav3.getBruttoumwandlung();
+            decimal betragAlt = bav3.getBruttoumwandlung();
             switch (bav3.getBeitragsvorgabe())
             {
                 case Beitragsvorgabe.netto:
-                    bav3.setNettoumwandlung((decimal)neEntgeltumwandlungVorgegeben.Value);
+                    bav3.setNettoumwandlung(neEntgeltumwandlungVorgegeben.Value);
                     break;
                 case Beitragsvorgabe.produktbeitrag:
-                    bav3.setProduktbeitrag((decimal)neEntgeltumwandlungVorgegeben.Value);
+                    bav3.setProduktbeitrag(neEntgeltumwandlungVorgegeben.Value);
                     break;
                 // brutto and forderbrutto both store the entered value as gross conversion.
                 default:
                     {
-                        bav3.setBruttoumwandlung((decimal)neEntgeltumwandlungVorgegeben.Value);
+                        bav3.setBruttoumwandlung(neEntgeltumwandlungVorgegeben.Value);
                         break;
                     }
             }
@@ -250,7 +250,7 @@ namespace Tool_UI.BAVGR2.CustomControls
                 }
             }
             // wurde die Änderung der Vorgaben durch den Programmablauf gemacht, oder durch den Benutzer?
-            if (betragAlt != (decimal)neEntgeltumwandlungVorgegeben.Value)
+            if (betragAlt != neEntgeltumwandlungVorgegeben.Value)
             {
                 szenario.getPersonBAVGR(vipa).setDefaultsChanged(true);
             }

@@ -71,21 +71,21 @@ namespace Tool_UI.BAVGR2.CustomControls
             szenario = (BAVGRSzenario2)(kundeControl.getSzenario());
             if (szenario.getPersonBAVGR(vipa).getBAVGR2Variante() == BAVGR2Variante.BAV1_N1)
             {
-                ((Control)lblVorschlag1).Text = "bAV-Weg 1";
-                ((Control)lblVorschlag2).Text = "bAV-Weg 1 + 2";
-                ((Control)infoButton1).Visible = true;
-                ((Control)lblErlaeuterung).Visible = true;
+                lblVorschlag1.Text = "bAV-Weg 1";
+                lblVorschlag2.Text = "bAV-Weg 1 + 2";
+                infoButton1.Visible = true;
+                lblErlaeuterung.Visible = true;
             }
             else
             {
-                ((Control)infoButton1).Visible = false;
-                ((Control)lblErlaeuterung).Visible = false;
+                infoButton1.Visible = false;
+                lblErlaeuterung.Visible = false;
             }
 
             // This runs after the BAV1_N1 block and overrides the first proposal's label for ZBS.
             if (szenario.getPersonBAVGR(vipa).getBAVGR2Variante() == BAVGR2Variante.ZBS)
             {
-                ((Control)lblVorschlag1).Text = "bAV";
+                lblVorschlag1.Text = "bAV";
             }
             // Calculation index 0 feeds the current payslip column, and indexes 1 to 3 feed the
             // proposal columns.
@@ -97,29 +97,29 @@ namespace Tool_UI.BAVGR2.CustomControls
                 // Proposal 2 is calculated from proposal 1's result, so outputBAV must be computed
                 // first. Proposals 1 and 3 get null instead.
                 IOutputBAV outputBAV2 = szenario.berechneBAV(kundeControl, vipa, 2, outputBAV, false);
-                ((Control)lblVorschlag2).Visible = true;
-                ((Control)ucVorschlag2).Visible = true;
+                lblVorschlag2.Visible = true;
+                ucVorschlag2.Visible = true;
                 ucVorschlag2.setData(vipa, kundeControl, outputBAV2);
             }
             else
             {
-                ((Control)lblVorschlag2).Visible = false;
-                ((Control)ucVorschlag2).Visible = false;
+                lblVorschlag2.Visible = false;
+                ucVorschlag2.Visible = false;
             }
 
             // For BAV1_N1, a third proposal is never shown, even when more than two proposals are
             // configured.
             if (szenario.getPersonBAVGR(vipa).getAnzahlVorschlaege() > 2 && szenario.getPersonBAVGR(vipa).getBAVGR2Variante() != BAVGR2Variante.BAV1_N1)
             {
-                ((Control)ucVorschlag3).Visible = true;
-                ((Control)lblVorschlag3).Visible = true;
+                ucVorschlag3.Visible = true;
+                lblVorschlag3.Visible = true;
                 IOutputBAV outputBAV3 = szenario.berechneBAV(kundeControl, vipa, 3, null, false);
                 ucVorschlag3.setData(vipa, kundeControl, outputBAV3);
             }
             else
             {
-                ((Control)lblVorschlag3).Visible = false;
-                ((Control)ucVorschlag3).Visible = false;
+                lblVorschlag3.Visible = false;
+                ucVorschlag3.Visible = false;
             }
             updating = false;
         }

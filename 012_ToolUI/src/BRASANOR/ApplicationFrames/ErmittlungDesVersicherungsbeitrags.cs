@@ -205,7 +205,7 @@ namespace Tool_UI.BRASANOR.ApplicationFrames
             string vn = Kunde.getInteressent().getName() + "_" + Kunde.getInteressent().getVorname() + "_Ermittlung_des_Versicherungsbeitrags";
             // The report generator is created without the dialog's values, so the printed document
             // gets its figures from elsewhere and not from these fields.
-            DokumentenAnsichtDOC dokumentAnsicht = new DokumentenAnsichtDOC("Ermittlung des Versicherungsbeitrags", (ITXTextGenerator)new TXTextGenErmittlungVersicherungsbeitrag(), true, false);
+            DokumentenAnsichtDOC dokumentAnsicht = new DokumentenAnsichtDOC("Ermittlung des Versicherungsbeitrags", new TXTextGenErmittlungVersicherungsbeitrag(), true, false);
             dokumentAnsicht.DocumentName = vn;
             dokumentAnsicht.ShowDialog(this);
         }

@@ -206,7 +206,7 @@ namespace Tool_UI.BRINONO.ApplicationControls
             // The field holds a monthly amount and the model stores a yearly one, so the value is
             // multiplied by 12; for example 2500 becomes 30000. This handler does not check
             // updating, so it also runs when fillGUI writes to the field.
-            this.szenario.getRentenbedarf().setRentenbedarfHeuteProJahr((decimal)this.neRentenbedarfHeutigeKaufkraft.Value * 12);
+            this.szenario.getRentenbedarf().setRentenbedarfHeuteProJahr(this.neRentenbedarfHeutigeKaufkraft.Value * 12);
         }
 
         private void neInflationProJahr_Validated(object sender, EventArgs e)
@@ -224,7 +224,7 @@ namespace Tool_UI.BRINONO.ApplicationControls
         /// </summary>
         private void setInflationProJahr(decimal value)
         {
-            if (value < (decimal) 0)
+            if (value < 0)
             {
                 CustomMessageBox box = new CustomMessageBox("Bitte geben Sie eine Inflationsrate von 0% bis 7% vor.", "Hinweis");
                 box.ShowDialog();

@@ -70,9 +70,9 @@ namespace Tool_UI.DRAMEVAN.ApplicationFrames
 		/// </summary>
 		public void fillGUI()
 		{
-			schichtenBasis1.setData(base.Kunde, VersorgungsSchicht.VersorgungsSchicht_1, EnumHelper.getValuesSchicht1(), "1. Schicht", false, (IListJN<VersorgungswegType>)null);
-			schichtenBasis2.setData(base.Kunde, VersorgungsSchicht.VersorgungsSchicht_2, EnumHelper.getValuesSchicht2(), "2. Schicht", false, (IListJN<VersorgungswegType>)null);
-			schichtenBasis3.setData(base.Kunde, VersorgungsSchicht.VersorgungsSchicht_3, EnumHelper.getValuesSchicht3(), "3. Schicht", false, (IListJN<VersorgungswegType>)null);
+			schichtenBasis1.setData(base.Kunde, VersorgungsSchicht.VersorgungsSchicht_1, EnumHelper.getValuesSchicht1(), "1. Schicht", false, null);
+			schichtenBasis2.setData(base.Kunde, VersorgungsSchicht.VersorgungsSchicht_2, EnumHelper.getValuesSchicht2(), "2. Schicht", false, null);
+			schichtenBasis3.setData(base.Kunde, VersorgungsSchicht.VersorgungsSchicht_3, EnumHelper.getValuesSchicht3(), "3. Schicht", false, null);
 		}
 
 		/// <summary>

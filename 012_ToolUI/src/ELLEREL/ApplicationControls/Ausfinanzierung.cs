@@ -111,13 +111,13 @@ namespace Tool_UI.ELLEREL.ApplicationControls {
                 // option shows totals, which are not divided by 12.
                 if (this.rdbSteuerersparnisAktJahr.Checked)
                 {
-                    table.Rows.Add(new object[] {"Steuerersparnis", ((VersorgungswegRente)this.szenario.getELLERELDaten().getBasisrenteELLEREL()).getSteuerErsparnisJahrI(AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear()) / 12});
-                    table.Rows.Add(new object[] {"Nettobeitrag", ListHelper.getJahresWertBetragDatum(((VersorgungswegRente)this.szenario.getELLERELDaten().getBasisrenteELLEREL()).getNettobeitragAlleJahre(), AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear()) / 12});
+                    table.Rows.Add(new object[] {"Steuerersparnis", this.szenario.getELLERELDaten().getBasisrenteELLEREL().getSteuerErsparnisJahrI(AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear()) / 12});
+                    table.Rows.Add(new object[] {"Nettobeitrag", ListHelper.getJahresWertBetragDatum(this.szenario.getELLERELDaten().getBasisrenteELLEREL().getNettobeitragAlleJahre(), AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear()) / 12});
                 }
                 else
                 {
-                    table.Rows.Add(new object[] {"Steuerersparnis", ((VersorgungswegRente)this.szenario.getELLERELDaten().getBasisrenteELLEREL()).getSteuerErsparnisSumme(VIPA.Vorsorge)});
-                    table.Rows.Add(new object[] {"Nettobeitrag", ((VersorgungswegRente)this.szenario.getELLERELDaten().getBasisrenteELLEREL()).getNettoBeitraege()});                    
+                    table.Rows.Add(new object[] {"Steuerersparnis", this.szenario.getELLERELDaten().getBasisrenteELLEREL().getSteuerErsparnisSumme(VIPA.Vorsorge)});
+                    table.Rows.Add(new object[] {"Nettobeitrag", this.szenario.getELLERELDaten().getBasisrenteELLEREL().getNettoBeitraege()});                    
                 }
 
                 // Data must be set before setChart builds the chart from it.
@@ -161,7 +161,7 @@ namespace Tool_UI.ELLEREL.ApplicationControls {
         }
 
         private void btnDetailHoechstbeitragBasisversorgung_Click(object sender, EventArgs e) {
-            var infHH = new InfoBasisrenteHoechstBeitragELLEREL((VersorgungswegRente)this.szenario.getELLERELDaten().getBasisrenteELLEREL(), "InfoKuerzungsbetrag", true);
+            var infHH = new InfoBasisrenteHoechstBeitragELLEREL(this.szenario.getELLERELDaten().getBasisrenteELLEREL(), "InfoKuerzungsbetrag", true);
             infHH.ShowDialog();
         }
 
@@ -202,7 +202,7 @@ namespace Tool_UI.ELLEREL.ApplicationControls {
         private void detailButtonProduktanalysen_Click(object sender, EventArgs e)
         {
             var basisrentenELLEREL = new ListJN<VersorgungswegRente>();
-            basisrentenELLEREL.Add((VersorgungswegRente)this.szenario.getELLERELDaten().getBasisrenteELLEREL());
+            basisrentenELLEREL.Add(this.szenario.getELLERELDaten().getBasisrenteELLEREL());
             var detailAnalyse = new DetailAnalyseRentenprodukte(basisrentenELLEREL, new ListJN<VersorgungswegKapital>());
             // The product analysis here is limited to this single pension. No capital products are
             // passed in, and the payout-phase, net-return and efficiency views are hidden.

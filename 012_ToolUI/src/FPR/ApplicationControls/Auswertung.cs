@@ -32,7 +32,7 @@ namespace Tool_UI.FPR.ApplicationControls
             // name and "50Plus-Rechner". Runs after base.initAuswertung, so Kunde must already
             // hold an Interessent.
             this.DocumentName = this.Kunde.getInteressent().getName() + "_" + this.Kunde.getInteressent().getVorname() + "50Plus-Rechner";
-            this.TextGenerator =  (ITXTextGenerator)getTXTextGenReport();
+            this.TextGenerator = getTXTextGenReport();
   
           }
 

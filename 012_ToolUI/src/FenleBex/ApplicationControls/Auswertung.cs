@@ -105,8 +105,8 @@ namespace Tool_UI.FenleBex.ApplicationControls
                 // start, and this applies to every product, not only the Basisrente. Keep these
                 // arguments identical across calls, or labels and visibility may describe
                 // different route objects.
-                this.chkProduktAnalyseBasisrente.Text = ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).getProdukt();
-                this.chkProduktAnalyseKlassischeRente.Text = ((VersorgungswegRente)szenario.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).getProdukt();
+                this.chkProduktAnalyseBasisrente.Text = szenario.getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt();
+                this.chkProduktAnalyseKlassischeRente.Text = szenario.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt();
                 this.chkProduktAnalyseRiester.Text = "Riester-Rente";
                 this.pnlUeberschrift.Visible = true;
                 this.chkProduktAnalyseBAV_DVPKPF.Size = new System.Drawing.Size(217, 22);
@@ -171,9 +171,9 @@ namespace Tool_UI.FenleBex.ApplicationControls
                 this.pnlUeberschrift.Visible = false;
                 this.chkProduktAnalyseBAV_DVPKPF.Size = new System.Drawing.Size(310, 22);
                 this.chkProduktAnalyseBAV_UKDZ.Size = new System.Drawing.Size(310, 22);
-                this.chkProduktAnalyseBasisrente.Text = "Produktanalyse " + ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).getProdukt();
+                this.chkProduktAnalyseBasisrente.Text = "Produktanalyse " + szenario.getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt();
                 this.chkProduktAnalyseBasisrente.Size = new System.Drawing.Size(310, 22);
-                this.chkProduktAnalyseKlassischeRente.Text = "Produktanalyse " + ((VersorgungswegRente)szenario.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).getProdukt();
+                this.chkProduktAnalyseKlassischeRente.Text = "Produktanalyse " + szenario.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt();
                 this.chkProduktAnalyseKlassischeRente.Size = new System.Drawing.Size(310, 22);
                 this.chkProduktAnalyseRiester.Text = "Produktanalyse Riester-Rente";
                 this.chkProduktAnalyseRiester.Size = new System.Drawing.Size(310, 22);
@@ -202,7 +202,7 @@ namespace Tool_UI.FenleBex.ApplicationControls
             // clear any box that block just checked, so a hidden panel never passes a checked
             // option into the printed report. Moving these checks earlier would let the tariff
             // block re-check hidden boxes.
-            if (((VersorgungswegRente)szenario.getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).isIgnore())
+            if (szenario.getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).isIgnore())
             {
                 this.pnlBasisrente.Visible = false;
                 this.chkProduktAnalyseBasisrente.Checked = false;
@@ -258,8 +258,8 @@ namespace Tool_UI.FenleBex.ApplicationControls
                 // DVPKPF and UKDZ branches. When neither route is selected, they keep their
                 // designer texts.
                 this.chkRealbeitragBAV_DVPKPF.Text = "Realbeitrag " + produkt;
-                this.chkRealbeitragBasisrente.Text = "Realbeitrag " + ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).getProdukt();
-                this.chkRealbeitragKlassischeRente.Text = "Realbeitrag " + ((VersorgungswegRente)szenario.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).getProdukt();
+                this.chkRealbeitragBasisrente.Text = "Realbeitrag " + szenario.getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt();
+                this.chkRealbeitragKlassischeRente.Text = "Realbeitrag " + szenario.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt();
             }
             if (szenario.getAusgewaehltenVersorgungsWeg_UKDZ() != null)
             {
@@ -273,15 +273,15 @@ namespace Tool_UI.FenleBex.ApplicationControls
                     this.chkProduktAnalyseBAV_UKDZ.Text = "Produktanalyse " + produkt;
                 }
                 this.chkRealbeitragBAV_UKDZ.Text = "Realbeitrag " + produkt;
-                this.chkRealbeitragBasisrente.Text = "Realbeitrag " + ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).getProdukt();
-                this.chkRealbeitragKlassischeRente.Text = "Realbeitrag " + ((VersorgungswegRente)szenario.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).getProdukt();
+                this.chkRealbeitragBasisrente.Text = "Realbeitrag " + szenario.getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt();
+                this.chkRealbeitragKlassischeRente.Text = "Realbeitrag " + szenario.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt();
             }
 
             // The DVPKPF panel is hidden only when all three routes it covers are ignored: bAV,
             // Pensionsfonds and Pensionskasse. If any one of them is in use, the panel stays.
-            if (((VersorgungswegRente)szenario.getVersorgungsWegBetrieblicheAltersVorsorge(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).isIgnore() &&
-                     ((VersorgungswegRente)szenario.getVersorgungsWegBAVPensionsfonds(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).isIgnore() &&
-                     ((VersorgungswegRente)szenario.getVersorgungsWegBAVPensionskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).isIgnore())
+            if (szenario.getVersorgungsWegBetrieblicheAltersVorsorge(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).isIgnore() &&
+                     szenario.getVersorgungsWegBAVPensionsfonds(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).isIgnore() &&
+                     szenario.getVersorgungsWegBAVPensionskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).isIgnore())
             {
                 this.pnlBAV_DVPKPF.Visible = false;
                 this.chkProduktAnalyseBAV_DVPKPF.Checked = false;
@@ -291,15 +291,15 @@ namespace Tool_UI.FenleBex.ApplicationControls
             }
             // The UKDZ panel is hidden only when both Direktzusage and Unterstützungskasse are
             // ignored. This panel has no tariff box to clear.
-            if (((VersorgungswegRente)szenario.getVersorgungsWegBAVDirektzusage(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).isIgnore() &&
-                     ((VersorgungswegRente)szenario.getVersorgungsWegBAVUnterstuetzungskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).isIgnore())
+            if (szenario.getVersorgungsWegBAVDirektzusage(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).isIgnore() &&
+                     szenario.getVersorgungsWegBAVUnterstuetzungskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).isIgnore())
             {
                 this.pnlBAV_UKDZ.Visible = false;
                 this.chkProduktAnalyseBAV_UKDZ.Checked = false;
                 this.chkRealbeitragBAV_UKDZ.Visible = false;
                 this.chkRealbeitragBAV_UKDZ.Checked = false;
             }
-            if (((VersorgungswegRente)szenario.getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).isIgnore())
+            if (szenario.getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).isIgnore())
             {
                 this.pnlRiester.Visible = false;
                 this.chkProduktAnalyseRiester.Checked = false;
@@ -307,7 +307,7 @@ namespace Tool_UI.FenleBex.ApplicationControls
                 this.chkRealbeitragRiester.Checked = false;
                 this.chkRiesterTarife.Checked = false;
             }
-            if (((VersorgungswegRente)szenario.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).isIgnore())
+            if (szenario.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).isIgnore())
             {
                 this.pnlPrivateRente.Visible = false;
                 this.chkProduktAnalyseKlassischeRente.Checked = false;

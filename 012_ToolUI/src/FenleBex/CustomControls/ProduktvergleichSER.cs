@@ -104,13 +104,13 @@ namespace Tool_UI.FenleBex.CustomControls
             // The header shows the year of the basic pension's insurance start, e.g.
             // "Bruttobeitrag p.M. 2007". The row is resolved with the yearly total-saving value
             // taken at that same start date, plus the three other saving figures.
-            lblBruttoBeitragJetzt.Text = "Bruttobeitrag p.M. " + ((VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).getVersicherungsbeginnVI().getYear();
+            lblBruttoBeitragJetzt.Text = "Bruttobeitrag p.M. " + getSzenario().getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getVersicherungsbeginnVI().getYear();
             // The pension columns are labelled with the year of the pension start date for the VI
             // side, e.g. "Bruttorente p.M. 2030".
             lblBruttoRente.Text = "Bruttorente p.M. " + this.Kunde.getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear();
             // Same year as the gross-contribution header, so gross and net contribution columns
             // always name the same year.
-            lblNettobeitragJetzt.Text = "Nettobeitrag p.M. " + ((VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).getVersicherungsbeginnVI().getYear();
+            lblNettobeitragJetzt.Text = "Nettobeitrag p.M. " + getSzenario().getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getVersicherungsbeginnVI().getYear();
             // Same year as the gross-pension header.
             lblNettorente.Text = "Nettorente p.M. " + this.Kunde.getGrunddatenOutputs().getRentenbeginnDatum(VIPA.VI).getYear();
             // The return column title follows the product selection. It names the figure the rows
@@ -139,10 +139,10 @@ namespace Tool_UI.FenleBex.CustomControls
 
             // Hidden when the basic pension row is flagged as ignored.
             // fillVersorgungswegBasisrente sets the same flag again during fillGUI.
-            pnlBasisrente.Visible = !((VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).isIgnore();
+            pnlBasisrente.Visible = !getSzenario().getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).isIgnore();
             // Riester row visibility follows its ignore flag, in the same way as the basic pension
             // row.
-            pnlRiesterRente.Visible = !((VersorgungswegRente)getSzenario().getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegRiester()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).isIgnore();
+            pnlRiesterRente.Visible = !getSzenario().getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegRiester().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).isIgnore();
 
             fillGUI();
 
@@ -160,34 +160,34 @@ namespace Tool_UI.FenleBex.CustomControls
 			// The bAV row in the DVPKPF group is resolved from the bAV type selected for that
 			// group. It is resolved with the saving value taken at the company pension's insurance
 			// start.
-			VersorgungswegRente bav = getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt());
+			VersorgungswegRente bav = getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt());
 			// The label text and tooltip of this row are set here, not in
 			// fillVersorgungswegBAV_DVPKPF, so they follow the selected type even when that row is
 			// hidden.
 			SetToolTip(toolTipbAV_DVPKPF, bav.getProdukt(), lblBAVVersorgungsweg_DVPKPF, bav.getRententyp(), bav.getProduktVariante(), bav.getAnteilFENTATIAFonds());
 
-			fillVersorgungswegBasisrente(getSzenario().getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+			fillVersorgungswegBasisrente(getSzenario().getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
 
 			// Only the selected type fills the DVPKPF row. The three types read their own scenario
 			// rows but share the company pension's insurance start.
 			switch (getSzenario().getAusgewaehltenBAVWeg_DVPKPF())
 			{
 				case Rententyp.bAV_Direktversicherung:
-					fillVersorgungswegBAV_DVPKPF(getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+					fillVersorgungswegBAV_DVPKPF(getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
 					break;
 				case Rententyp.bAV_Pensionskasse:
-					fillVersorgungswegBAV_DVPKPF(getSzenario().getVersorgungsWegBAVPensionskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+					fillVersorgungswegBAV_DVPKPF(getSzenario().getVersorgungsWegBAVPensionskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
 					break;
 				case Rententyp.bAV_Pensionsfonds:
-					fillVersorgungswegBAV_DVPKPF(getSzenario().getVersorgungsWegBAVPensionsfonds(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+					fillVersorgungswegBAV_DVPKPF(getSzenario().getVersorgungsWegBAVPensionsfonds(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
 					break;
 				// No type from this group is selected. The row is then shown only while none of
 				// the direct insurance, pension fund and pension scheme rows is flagged as
 				// ignored, and its values are not refilled.
 				default:
-					pnlBAV_DVPKPF.Visible = !((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).isIgnore()
-						&& !((VersorgungswegRente)getSzenario().getVersorgungsWegBAVPensionsfonds(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).isIgnore()
-						&& !((VersorgungswegRente)getSzenario().getVersorgungsWegBAVPensionskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).isIgnore();
+					pnlBAV_DVPKPF.Visible = !getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).isIgnore()
+						&& !getSzenario().getVersorgungsWegBAVPensionsfonds(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).isIgnore()
+						&& !getSzenario().getVersorgungsWegBAVPensionskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).isIgnore();
 					break;
 			}
 
@@ -196,18 +196,18 @@ namespace Tool_UI.FenleBex.CustomControls
 			switch (getSzenario().getAusgewaehltenBAVWeg_UKDZ())
 			{
 				case Rententyp.bAV_Unterstuetzungskasse:
-					fillVersorgungswegBAV_UKDZ(getSzenario().getVersorgungsWegBAVUnterstuetzungskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+					fillVersorgungswegBAV_UKDZ(getSzenario().getVersorgungsWegBAVUnterstuetzungskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
 					break;
 				case Rententyp.bAV_Direktzusage:
-					fillVersorgungswegBAV_UKDZ(getSzenario().getVersorgungsWegBAVDirektzusage(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+					fillVersorgungswegBAV_UKDZ(getSzenario().getVersorgungsWegBAVDirektzusage(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
 					break;
 			}	
 
 
 			// The private pension and Riester rows are each resolved with the saving value taken
 			// at their own insurance start.
-			fillVersorgungswegKlassischeRente(getSzenario().getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungswegKlassischeRente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
-			fillVersorgungswegRiesterRente(getSzenario().getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegRiester()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+			fillVersorgungswegKlassischeRente(getSzenario().getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungswegKlassischeRente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+			fillVersorgungswegRiesterRente(getSzenario().getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegRiester().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
 			// All "Rente erfassen" buttons follow one UI setting, so default-value entry is
 			// offered on either all rows or none.
 			btnRenteErfassenBasisrente.Visible = ConfigManager.getInstance().getApplicationSettings().getUiSettings().isShowButtonAblaufleistung();
@@ -420,7 +420,7 @@ namespace Tool_UI.FenleBex.CustomControls
         {
             // Resolves the basic pension row through the customer's current scenario, with the
             // saving value taken at the basic pension's insurance start.
-            VersorgungswegRente weg = ((FenleBexSzenario)this.Kunde.getSzenario()).getVersorgungsweg(Rententyp.Basisrente, ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt());
+            VersorgungswegRente weg = ((FenleBexSzenario)this.Kunde.getSzenario()).getVersorgungsweg(Rententyp.Basisrente, ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt());
 
             // Opens modally with this control as owner. The control is not refilled afterwards,
             // unlike the default-value handlers.
@@ -435,7 +435,7 @@ namespace Tool_UI.FenleBex.CustomControls
         protected virtual void btnBAVRechner_DVPKPF_Click(object sender, EventArgs e)
         {
             // Opens the bAV calculator for the type selected in the DVPKPF group.
-            ErfassungBAV dlgBAV = new ErfassungBAV(((FenleBexSzenario)this.Kunde.getSzenario()).getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true);
+            ErfassungBAV dlgBAV = new ErfassungBAV(((FenleBexSzenario)this.Kunde.getSzenario()).getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true);
             dlgBAV.ShowDialog(this);
         }
 
@@ -445,7 +445,7 @@ namespace Tool_UI.FenleBex.CustomControls
         protected virtual void btnPrivateRenteRechner_Click(object sender, EventArgs e)
         {
             // The private pension row is addressed by the type Versicherung.
-            ErfassungPrivateRente dlg = new ErfassungPrivateRente(((FenleBexSzenario)this.Kunde.getSzenario()).getVersorgungsweg(Rententyp.Versicherung, ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungswegKlassischeRente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true, true);
+            ErfassungPrivateRente dlg = new ErfassungPrivateRente(((FenleBexSzenario)this.Kunde.getSzenario()).getVersorgungsweg(Rententyp.Versicherung, ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungswegKlassischeRente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true, true);
             dlg.ShowDialog(this);
         }
 
@@ -456,7 +456,7 @@ namespace Tool_UI.FenleBex.CustomControls
         private void btnRiesterRechner_Click(object sender, EventArgs e)
         {
             // The cast requires the scenario's Riester row to be a VersorgungsWegRiester instance.
-            ErfassungRiester dlg = new ErfassungRiester((VersorgungsWegRiester)getSzenario().getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegRiester()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+            ErfassungRiester dlg = new ErfassungRiester(getSzenario().getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegRiester().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
             dlg.ShowDialog(this);
         }
 
@@ -480,13 +480,13 @@ namespace Tool_UI.FenleBex.CustomControls
                 case Rententyp.bAV_Direktversicherung:
                     // The box title is the product name of the selected row. The other info boxes
                     // use fixed titles.
-                    openInfoBox("InfoVersorgungsWegRentenDirektversicherung", getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt(), "Info Renten");
+                    openInfoBox("InfoVersorgungsWegRentenDirektversicherung", getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt(), "Info Renten");
                     break;
                 case Rententyp.bAV_Pensionskasse:
-                    openInfoBox("InfoVersorgungsWegRentenPensionskasse", getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()),outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt(), "Info Renten");
+                    openInfoBox("InfoVersorgungsWegRentenPensionskasse", getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()),outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt(), "Info Renten");
                     break;
                 case Rententyp.bAV_Pensionsfonds:
-                    openInfoBox("InfoVersorgungsWegRentenPensionsfonds", getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()),outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt(), "Info Renten");
+                    openInfoBox("InfoVersorgungsWegRentenPensionsfonds", getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()),outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt(), "Info Renten");
                     break;
             }
         }
@@ -555,20 +555,20 @@ namespace Tool_UI.FenleBex.CustomControls
             switch (rententyp)
             {
                 case Rententyp.Basisrente:
-                    list.add((VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+                    list.add(getSzenario().getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
                     break;
                 case Rententyp.bAV_Direktversicherung:
                     // Picks the row from the DVPKPF selection, not from the type passed in.
                     switch (getSzenario().getAusgewaehltenBAVWeg_DVPKPF())
                     {
                         case Rententyp.bAV_Direktversicherung:
-                            list.add((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+                            list.add(getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
                             break;
                         case Rententyp.bAV_Pensionskasse:
-                            list.add((VersorgungswegRente)getSzenario().getVersorgungsWegBAVPensionskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+                            list.add(getSzenario().getVersorgungsWegBAVPensionskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
                             break;
                         case Rententyp.bAV_Pensionsfonds:
-                            list.add((VersorgungswegRente)getSzenario().getVersorgungsWegBAVPensionsfonds(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+                            list.add(getSzenario().getVersorgungsWegBAVPensionsfonds(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
                             break;
                     }
                     break;
@@ -578,18 +578,18 @@ namespace Tool_UI.FenleBex.CustomControls
                     switch (getSzenario().getAusgewaehltenBAVWeg_UKDZ())
                     {
                         case Rententyp.bAV_Unterstuetzungskasse:
-                            list.add((VersorgungswegRente)getSzenario().getVersorgungsWegBAVUnterstuetzungskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+                            list.add(getSzenario().getVersorgungsWegBAVUnterstuetzungskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
                             break;
                         case Rententyp.bAV_Direktzusage:
-                            list.add((VersorgungswegRente)getSzenario().getVersorgungsWegBAVDirektzusage(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+                            list.add(getSzenario().getVersorgungsWegBAVDirektzusage(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
                             break;
                     }
                     break;
                 case Rententyp.Versicherung:
-                    list.add((VersorgungswegRente)getSzenario().getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungswegKlassischeRente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+                    list.add(getSzenario().getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungswegKlassischeRente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
                     break;
                 case Rententyp.Riester:
-                    list.add((VersorgungswegRente)getSzenario().getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegRiester()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
+                    list.add(getSzenario().getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegRiester().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()));
                     break;
             }
 
@@ -608,7 +608,7 @@ namespace Tool_UI.FenleBex.CustomControls
 
             // Default values are entered on the live scenario row. The refill afterwards makes the
             // new values appear in this control.
-            erfassungVorgabewerte = new ErfassungVorgabewerte((VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true);
+            erfassungVorgabewerte = new ErfassungVorgabewerte(getSzenario().getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true);
             erfassungVorgabewerte.ShowDialog(this);
             // Refill after the dialog closes. DataUpdated returns at once if a fill is still
             // running.
@@ -621,7 +621,7 @@ namespace Tool_UI.FenleBex.CustomControls
             ErfassungVorgabewerte erfassungVorgabewerte;
 
             // Uses the row of the type selected in the DVPKPF group.
-            erfassungVorgabewerte = new ErfassungVorgabewerte(getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true);
+            erfassungVorgabewerte = new ErfassungVorgabewerte(getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true);
             erfassungVorgabewerte.ShowDialog(this);
             DataUpdated();
         }
@@ -631,7 +631,7 @@ namespace Tool_UI.FenleBex.CustomControls
         {
             ErfassungVorgabewerte erfassungVorgabewerte;
 
-            erfassungVorgabewerte = new ErfassungVorgabewerte((VersorgungswegRente)getSzenario().getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegRiester()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true);
+            erfassungVorgabewerte = new ErfassungVorgabewerte(getSzenario().getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegRiester().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true);
             erfassungVorgabewerte.ShowDialog(this);
             DataUpdated();
 
@@ -643,7 +643,7 @@ namespace Tool_UI.FenleBex.CustomControls
         {
             ErfassungVorgabewerte erfassungVorgabewerte;
 
-            erfassungVorgabewerte = new ErfassungVorgabewerte((VersorgungswegRente)getSzenario().getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungswegKlassischeRente()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true);
+            erfassungVorgabewerte = new ErfassungVorgabewerte(getSzenario().getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungswegKlassischeRente().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true);
             erfassungVorgabewerte.ShowDialog(this);
             DataUpdated();
         }
@@ -666,7 +666,7 @@ namespace Tool_UI.FenleBex.CustomControls
             }
             else
             {
-                String message = string.Format( "Zu dem von Ihnen ausgewählten Versorgungsweg {0} ist kein Rating vorhanden.", ((VersorgungswegRente)this.getSzenario().getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(this.outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)this.getSzenario().getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()), this.outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), this.outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), this.outputSteuerersparnis.getGesamtErsparnisSchnitt())).getProdukt() );
+                String message = string.Format( "Zu dem von Ihnen ausgewählten Versorgungsweg {0} ist kein Rating vorhanden.", this.getSzenario().getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(this.outputSteuerersparnis.getGesamtersparnis(), this.getSzenario().getVersorgungsWegBasisrente().getVersicherungsbeginnVI()), this.outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), this.outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), this.outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt() );
                 CustomMessageBox messageBox = new CustomMessageBox(message, "Tariffinder");
                 messageBox.ShowDialog();
             }
@@ -679,7 +679,7 @@ namespace Tool_UI.FenleBex.CustomControls
 		{
             // Ratings exist only for direct insurance in this group. Pension fund and pension
             // scheme always get the "no rating" message.
-            if (this.getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getRententyp() == Rententyp.bAV_Direktversicherung)
+            if (this.getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getRententyp() == Rententyp.bAV_Direktversicherung)
             {
                 IInputTarifFinder inputTarifFinder = new InputTarifFinder(getSzenario().getTariffinderTarife(), Rententyp.bAV_Direktversicherung, false);
                 TariffinderService tariffinderService = new TariffinderService(inputTarifFinder);
@@ -695,14 +695,14 @@ namespace Tool_UI.FenleBex.CustomControls
                 }
                 else
                 {
-                    string message = string.Format("Zu dem von Ihnen ausgewählten Versorgungsweg {0} ist kein Rating vorhanden.", ((VersorgungswegRente)this.getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).getProdukt());
+                    string message = string.Format("Zu dem von Ihnen ausgewählten Versorgungsweg {0} ist kein Rating vorhanden.", this.getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt());
                     CustomMessageBox messageBox = new CustomMessageBox(message, "Tariffinder");
                     messageBox.ShowDialog();
                 }
             }
             else
             {
-                string message = string.Format( "Zu dem von Ihnen ausgewählten Versorgungsweg {0} ist kein Rating vorhanden.", ((VersorgungswegRente)this.getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt())).getProdukt());
+                string message = string.Format( "Zu dem von Ihnen ausgewählten Versorgungsweg {0} ist kein Rating vorhanden.", this.getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_DVPKPF(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt());
                 CustomMessageBox messageBox = new CustomMessageBox(message, "Tariffinder");
                 messageBox.ShowDialog();
             }
@@ -725,7 +725,7 @@ namespace Tool_UI.FenleBex.CustomControls
             }
             else
             {
-                String message = string.Format( "Zu dem von Ihnen ausgewählten Versorgungsweg {0} ist kein Rating vorhanden.", ((VersorgungswegRente)this.getSzenario().getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(this.outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)this.getSzenario().getVersorgungsWegRiester()).getVersicherungsbeginnVI()), this.outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), this.outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), this.outputSteuerersparnis.getGesamtErsparnisSchnitt())).getProdukt() );
+                String message = string.Format( "Zu dem von Ihnen ausgewählten Versorgungsweg {0} ist kein Rating vorhanden.", this.getSzenario().getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(this.outputSteuerersparnis.getGesamtersparnis(), this.getSzenario().getVersorgungsWegRiester().getVersicherungsbeginnVI()), this.outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), this.outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), this.outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt() );
                 CustomMessageBox messageBox = new CustomMessageBox(message, "Tariffinder");
                 messageBox.ShowDialog();
             }
@@ -747,7 +747,7 @@ namespace Tool_UI.FenleBex.CustomControls
             }
             else
             {
-                String message = string.Format( "Zu dem von Ihnen ausgewählten Versorgungsweg {0} ist kein Rating vorhanden.", ((VersorgungswegRente)this.getSzenario().getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(this.outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)this.getSzenario().getVersorgungswegKlassischeRente()).getVersicherungsbeginnVI()), this.outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), this.outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), this.outputSteuerersparnis.getGesamtErsparnisSchnitt())).getProdukt() );
+                String message = string.Format( "Zu dem von Ihnen ausgewählten Versorgungsweg {0} ist kein Rating vorhanden.", this.getSzenario().getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(this.outputSteuerersparnis.getGesamtersparnis(), this.getSzenario().getVersorgungswegKlassischeRente().getVersicherungsbeginnVI()), this.outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), this.outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), this.outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt() );
                 CustomMessageBox messageBox = new CustomMessageBox(message, "Tariffinder");
                 messageBox.ShowDialog();
             }
@@ -759,7 +759,7 @@ namespace Tool_UI.FenleBex.CustomControls
         protected virtual void btnBAVRechner_UKDZ_Click(object sender, EventArgs e)
         {
             // Opens the bAV calculator for the type selected in the UKDZ group.
-            ErfassungBAV dlgBAV = new ErfassungBAV(((FenleBexSzenario)this.Kunde.getSzenario()).getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_UKDZ(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true);
+            ErfassungBAV dlgBAV = new ErfassungBAV(((FenleBexSzenario)this.Kunde.getSzenario()).getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_UKDZ(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true);
             dlgBAV.ShowDialog(this);
         }
 
@@ -769,7 +769,7 @@ namespace Tool_UI.FenleBex.CustomControls
             ErfassungVorgabewerte erfassungVorgabewerte;
 
             // Uses the row of the type selected in the UKDZ group, then refills the control.
-            erfassungVorgabewerte = new ErfassungVorgabewerte(getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_UKDZ(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true);
+            erfassungVorgabewerte = new ErfassungVorgabewerte(getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_UKDZ(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()), true, true);
             erfassungVorgabewerte.ShowDialog(this);
             DataUpdated();
         }
@@ -791,10 +791,10 @@ namespace Tool_UI.FenleBex.CustomControls
             switch (getSzenario().getAusgewaehltenBAVWeg_UKDZ())
             {
                 case Rententyp.bAV_Unterstuetzungskasse:
-                    openInfoBox("InfoVersorgungsWegRentenUnterstuetzungskasse", getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_UKDZ(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt(), "Info Renten");
+                    openInfoBox("InfoVersorgungsWegRentenUnterstuetzungskasse", getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_UKDZ(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt(), "Info Renten");
                     break;
                 case Rententyp.bAV_Direktzusage:
-                    openInfoBox("InfoVersorgungsWegRentenDirektzusage", getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_UKDZ(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt(), "Info Renten");
+                    openInfoBox("InfoVersorgungsWegRentenDirektzusage", getSzenario().getVersorgungsweg(getSzenario().getAusgewaehltenBAVWeg_UKDZ(), ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), getSzenario().getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()).getProdukt(), "Info Renten");
                     break;
                 default:
                     break;

@@ -42,7 +42,7 @@ namespace Tool_UI.KVNR.ApplicationControls
                 return;
             }
           
-            registerKeyEventHandler((Control) this);
+            registerKeyEventHandler(this);
            
             setVisualStyle();    
 

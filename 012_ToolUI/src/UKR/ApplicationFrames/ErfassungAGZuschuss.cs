@@ -119,7 +119,7 @@ namespace Tool_UI.UKR.ApplicationFrames
         private void setValue()
         {
             szenario.setAGZuschuss((decimal)neFixerArbeitgeberZuschussVorgabeProzent.Value,
-                    (decimal)neFixerArbeitgeberZuschussVorgabe.Value,
+                    neFixerArbeitgeberZuschussVorgabe.Value,
                                          chkWeitergabe.Checked);
         }
 

@@ -40,7 +40,7 @@ namespace Tool_UI.VER.ApplicationControls
             // example when the control is built with no running application, the GIF stays null.
             if (AppContextProvider.getApplicationContext() != null)
             {
-                animatedGif1.GifImage = (Image) ResourceHelper.getResourceImage("VerlorenesKapital.gif");
+                animatedGif1.GifImage = ResourceHelper.getResourceImage("VerlorenesKapital.gif");
             }
         }
 

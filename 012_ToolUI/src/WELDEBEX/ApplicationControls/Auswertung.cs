@@ -62,7 +62,7 @@ namespace Tool_UI.WELDEBEX.ApplicationControls
 			// so the report uses them.
 			Common_Base.Print.PrintSettings.getInstance().setDeckblattVariante(Common_Core.UserConfig.UserConfigManager.getInstance().getCustomSettings().getDeckblatt());
 			Common_Base.Print.PrintSettings.getInstance().setGrafikfarbe(Common_Core.UserConfig.UserConfigManager.getInstance().getCustomSettings().getGrafikfarbe());
-			this.dokumentenAnsicht1.TextGenerator = (ITXTextGenerator)GetTXTextGenReport();
+			this.dokumentenAnsicht1.TextGenerator = GetTXTextGenReport();
 			// Name and program joined by an underscore, e.g. "Meyer" and "Basis" give
 			// "Meyer_Basis".
 			this.dokumentenAnsicht1.DocumentName = this.Kunde.getInteressent().getName() + "_" + this.Kunde.getAktuellesProgramm().getProgrammName();

@@ -89,7 +89,7 @@ namespace Tool_UI.WELDEBEX.ApplicationControls
             ValidationErgebnis erg = new ValidationErgebnis();
             WELDEBEXSzenario kundenSzenario = (WELDEBEXSzenario)this.Kunde.getSzenario();
             // Only the first KVNR entry of the prospect decides this check.
-            KVNRDaten vi = ((KVNRSzenario)kundenSzenario).getPersonendatenKVNR(VIPA.VI).getKVNRDaten().get(0);
+            KVNRDaten vi = kundenSzenario.getPersonendatenKVNR(VIPA.VI).getKVNRDaten().get(0);
 
             // Einkommen nur PKV, VI kann nicht von DB GKV versichert sein
             if (vi.VersicherungsSituation == VersicherungsSituation.PKV)

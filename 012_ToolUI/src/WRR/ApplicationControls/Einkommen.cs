@@ -45,7 +45,7 @@ namespace Tool_UI.WRR.ApplicationControls
             this.neGrenzsteuersatzAnsparphase.Value = SteuerUtil.getGrenzsteuersatzGesamtHeute(this.Kunde);
             // Passing null means no list of amounts by date is given to the old-age rate
             // calculation.
-            this.neGrenzsteuersatzLeistungsphase.Value = SteuerUtil.getGrenzsteuersatzGesamtImAlter(this.Kunde, (IListJN<BetragDatum>)null);
+            this.neGrenzsteuersatzLeistungsphase.Value = SteuerUtil.getGrenzsteuersatzGesamtImAlter(this.Kunde, null);
         }
 
         private void btnRechnerSteuersatzLeistungsphase_Click(object sender, EventArgs e)

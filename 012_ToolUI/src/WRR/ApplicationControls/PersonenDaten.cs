@@ -16,7 +16,7 @@ namespace Tool_UI.WRR.ApplicationControls
 
         protected override void GeburtsdatumVI_Validated(object sender, EventArgs e)
         {
-            string text = ((Control)this.GeburtsdatumVI).Text;
+            string text = this.GeburtsdatumVI.Text;
             EvraRia.Util.DateTimeJN geburtsdatum = this.Kunde.getInteressent().getGeburtsdatum();
             EvraRia.Util.DateTimeJN jn = this.validateGeburtsdatum(text, this.getAlterMinVI(), this.getAlterMaxVI());
             this.Kunde.getInteressent().setGeburtsdatum(jn);
@@ -39,7 +39,7 @@ namespace Tool_UI.WRR.ApplicationControls
 
         protected override void GeburtsdatumPA_Validated(object sender, EventArgs e)
         {
-            string text = ((Control)this.GeburtsdatumPA).Text;
+            string text = this.GeburtsdatumPA.Text;
             DateTimeJN temp = this.Kunde.getEhegatte().getGeburtsdatum();
             DateTimeJN jn1 = this.validateGeburtsdatum(text, this.getAlterMinPA(), this.getAlterMaxPA());
             this.Kunde.getEhegatte().setGeburtsdatum(jn1);

@@ -14,7 +14,7 @@ namespace Tool_UI.WRR.ApplicationFrames
         {
             InitializeComponent();
             this.setVisualStyle();
-            this.registerKeyEventHandler((Control)this);
+            this.registerKeyEventHandler(this);
 
             // Values are set after InitializeComponent, because the input controls do not exist
             // before it runs.

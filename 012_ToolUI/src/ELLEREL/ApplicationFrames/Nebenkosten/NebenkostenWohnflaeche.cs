@@ -82,7 +82,7 @@ namespace Tool_UI.ELLEREL.ApplicationFrames.Nebenkosten
 
         private void neNebenkostenProQuadradmeter_Validated(object sender, EventArgs e)
         {
-            szenario.getELLERELDaten().setNebenkostenJeQuadratmeter((decimal)neNebenkostenProQuadradmeter.Value);
+            szenario.getELLERELDaten().setNebenkostenJeQuadratmeter(neNebenkostenProQuadradmeter.Value);
             fillUI();
         }
 

@@ -96,7 +96,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
             // Resolves the Basisrente path first, using the yearly total saving at its insurance
             // start date plus the averaged and per-year figures. Every non-Basisrente case
             // overwrites it, but it still supplies the legend year if no case matches.
-            VersorgungswegRente versorgungswegRente = skd.getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)skd.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI()),
+            VersorgungswegRente versorgungswegRente = skd.getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), skd.getVersorgungsWegBasisrente().getVersicherungsbeginnVI()),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(),
                                                         outputSteuerersparnis.getGesamtErsparnisSchnitt());
@@ -140,7 +140,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
                     // Each product type below repeats the same lookup with its own getter: first
                     // reading the unparameterised path for its insurance start, then fetching the
                     // parameterised one for that date.
-                    versorgungswegRente = skd.getVersorgungsWegBetrieblicheAltersVorsorge(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)skd.getVersorgungsWegBetrieblicheAltersVorsorge()).getVersicherungsbeginnVI()),
+                    versorgungswegRente = skd.getVersorgungsWegBetrieblicheAltersVorsorge(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), skd.getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI()),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(),
                                                         outputSteuerersparnis.getGesamtErsparnisSchnitt());
@@ -157,7 +157,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
                     break;
                     
                 case Rententyp.BAV_DIREKTZUSAGE:
-                    versorgungswegRente = skd.getVersorgungsWegBAVDirektzusage(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)skd.getVersorgungsWegBAVDirektzusage()).getVersicherungsbeginnVI()),
+                    versorgungswegRente = skd.getVersorgungsWegBAVDirektzusage(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), skd.getVersorgungsWegBAVDirektzusage().getVersicherungsbeginnVI()),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(),
                                                         outputSteuerersparnis.getGesamtErsparnisSchnitt());
@@ -170,7 +170,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
                     }
                     break;
                 case Rententyp.BAV_PENSIONSFONDS:
-                    versorgungswegRente = skd.getVersorgungsWegBAVPensionsfonds(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)skd.getVersorgungsWegBAVPensionsfonds()).getVersicherungsbeginnVI()),
+                    versorgungswegRente = skd.getVersorgungsWegBAVPensionsfonds(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), skd.getVersorgungsWegBAVPensionsfonds().getVersicherungsbeginnVI()),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(),
                                                         outputSteuerersparnis.getGesamtErsparnisSchnitt());
@@ -183,7 +183,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
                     }
                     break;
                 case Rententyp.BAV_PENSIONSKASSE:
-                    versorgungswegRente = skd.getVersorgungsWegBAVPensionskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)skd.getVersorgungsWegBAVPensionskasse()).getVersicherungsbeginnVI()),
+                    versorgungswegRente = skd.getVersorgungsWegBAVPensionskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), skd.getVersorgungsWegBAVPensionskasse().getVersicherungsbeginnVI()),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(),
                                                         outputSteuerersparnis.getGesamtErsparnisSchnitt());
@@ -196,7 +196,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
                     }
                     break;
                 case Rententyp.BAV_UNTERSTÜTZUNGSKASSE:
-                    versorgungswegRente = skd.getVersorgungsWegBAVUnterstuetzungskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)skd.getVersorgungsWegBAVUnterstuetzungskasse()).getVersicherungsbeginnVI()),
+                    versorgungswegRente = skd.getVersorgungsWegBAVUnterstuetzungskasse(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), skd.getVersorgungsWegBAVUnterstuetzungskasse().getVersicherungsbeginnVI()),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(),
                                                         outputSteuerersparnis.getGesamtErsparnisSchnitt());
@@ -210,13 +210,13 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
                     break;
 				case Rententyp.KlassischeRente:
 
-                    versorgungswegRente = skd.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)skd.getVersorgungswegKlassischeRente()).getVersicherungsbeginnVI()),
+                    versorgungswegRente = skd.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), skd.getVersorgungswegKlassischeRente().getVersicherungsbeginnVI()),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(),
                                                         outputSteuerersparnis.getGesamtErsparnisSchnitt());
                     // Fetches the same classic-pension path a second time only to test isIgnore;
                     // the values shown still come from the instance fetched just above.
-                    if (!skd.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)skd.getVersorgungswegKlassischeRente()).getVersicherungsbeginnVI()),
+                    if (!skd.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), skd.getVersorgungswegKlassischeRente().getVersicherungsbeginnVI()),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(),
                                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(),
                                                         outputSteuerersparnis.getGesamtErsparnisSchnitt()).isIgnore())
@@ -229,7 +229,7 @@ namespace Tool_UI.FenleBex.CustomControls.Nettoaufwand
 					break;
 
 				case Rententyp.Riester:
-                    versorgungswegRente = skd.getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), ((VersorgungswegRente)skd.getVersorgungsWegRiester()).getVersicherungsbeginnVI()),
+                    versorgungswegRente = skd.getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), skd.getVersorgungsWegRiester().getVersicherungsbeginnVI()),
 											outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(),
 											outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(),
 											outputSteuerersparnis.getGesamtErsparnisSchnitt());
