@@ -43,59 +43,59 @@ namespace SyraNor.IpML.Handler
 
             string sProductName = ipmlData.product.name;
 
-            if (((Constants.ST_ProductName)Constants.ST_ProductName.BUS).NameIs(sProductName))
+            if (Constants.ST_ProductName.BUS.NameIs(sProductName))
             {
                 quoteInput = BUSMapper.GetQuoteInput(ipmlData);
             }
-            else if (((Constants.ST_ProductName)Constants.ST_ProductName.FKP).NameIs(sProductName))
+            else if (Constants.ST_ProductName.FKP.NameIs(sProductName))
             {
                 quoteInput = FKPMapper.GetQuoteInput(ipmlData);
             }
-            else if (((Constants.ST_ProductName)Constants.ST_ProductName.GFV).NameIs(sProductName))
+            else if (Constants.ST_ProductName.GFV.NameIs(sProductName))
             {
                 quoteInput = GFVMapper.GetQuoteInput(ipmlData, Calculator_Types.GFV);
             }
-            else if (((Constants.ST_ProductName)Constants.ST_ProductName.GFP).NameIs(sProductName))
+            else if (Constants.ST_ProductName.GFP.NameIs(sProductName))
             {
                 quoteInput = GFPMapper.GetQuoteInput(ipmlData, Calculator_Types.GFP);
             }
-            else if (((Constants.ST_ProductName)Constants.ST_ProductName.GIR).NameIs(sProductName))
+            else if (Constants.ST_ProductName.GIR.NameIs(sProductName))
             {
                 quoteInput = GIRMapper.GetQuoteInput(ipmlData);
             }
-            else if (((Constants.ST_ProductName)Constants.ST_ProductName.GNB).NameIs(sProductName))
+            else if (Constants.ST_ProductName.GNB.NameIs(sProductName))
             {
                 quoteInput = GNBMapper.GetQuoteInput(ipmlData, Calculator_Types.GNB);
             }
-            else if (((Constants.ST_ProductName)Constants.ST_ProductName.GND).NameIs(sProductName))
+            else if (Constants.ST_ProductName.GND.NameIs(sProductName))
             {
                 quoteInput = GNBMapper.GetQuoteInput(ipmlData, Calculator_Types.GND);
             }
-            else if (((Constants.ST_ProductName)Constants.ST_ProductName.GNP).NameIs(sProductName))
+            else if (Constants.ST_ProductName.GNP.NameIs(sProductName))
             {
                 quoteInput = GNBMapper.GetQuoteInput(ipmlData, Calculator_Types.GNP);
             }
-            else if (((Constants.ST_ProductName)Constants.ST_ProductName.GNL).NameIs(sProductName))
+            else if (Constants.ST_ProductName.GNL.NameIs(sProductName))
             {
                 quoteInput = GNPMapper.GetQuoteInput(ipmlData);
             }
-            else if (((Constants.ST_ProductName)Constants.ST_ProductName.GNR).NameIs(sProductName))
+            else if (Constants.ST_ProductName.GNR.NameIs(sProductName))
             {
                 quoteInput = GNRMapper.GetQuoteInput(ipmlData);
             }
-            else if (((Constants.ST_ProductName)Constants.ST_ProductName.RLS).NameIs(sProductName))
+            else if (Constants.ST_ProductName.RLS.NameIs(sProductName))
             {
                 quoteInput = RLSMapper.GetQuoteInput(ipmlData, Calculator_Types.RLS);
             }
-            else if (((Constants.ST_ProductName)Constants.ST_ProductName.RLD).NameIs(sProductName))
+            else if (Constants.ST_ProductName.RLD.NameIs(sProductName))
             {
                 quoteInput = RLSMapper.GetQuoteInput(ipmlData, Calculator_Types.RLD);
             }
-            else if (((Constants.ST_ProductName)Constants.ST_ProductName.SKV).NameIs(sProductName))
+            else if (Constants.ST_ProductName.SKV.NameIs(sProductName))
             {
                 quoteInput = SKVMapper.GetQuoteInput(ipmlData);
             }
-            else if (((Constants.ST_ProductName)Constants.ST_ProductName.SKD).NameIs(sProductName))
+            else if (Constants.ST_ProductName.SKD.NameIs(sProductName))
             {
                 quoteInput = SKVMapper.GetQuoteInput(ipmlData);
             }

@@ -131,11 +131,11 @@ namespace SyraNor.IpML.Handler.Contact
             {
                 addresse = 2;
             }
-            else if (((Constants.ST_Gender)Constants.ST_Gender.Male).NameIs(gender))
+            else if (Constants.ST_Gender.Male.NameIs(gender))
             {
                 addresse = 0;
             }
-            else if (((Constants.ST_Gender)Constants.ST_Gender.Female).NameIs(gender))
+            else if (Constants.ST_Gender.Female.NameIs(gender))
             {
                 addresse = 1;
             }
@@ -152,11 +152,11 @@ namespace SyraNor.IpML.Handler.Contact
 
             if (addresse == 0)
             {
-                gender = ((Constants.ST_Gender)Constants.ST_Gender.Male).EnumName();
+                gender = Constants.ST_Gender.Male.EnumName();
             }
             else if (addresse == 1)
             {
-                gender = ((Constants.ST_Gender)Constants.ST_Gender.Female).EnumName();
+                gender = Constants.ST_Gender.Female.EnumName();
             }
             else if (addresse == 2)
             {

@@ -234,7 +234,7 @@ namespace SyraNor.IpML.Handler.Contact
         /// </summary>
         private static string GetGenderCode(string genderName)
         {
-            if (((Constants.ST_Gender)Constants.ST_Gender.Female).NameIs(genderName))
+            if (Constants.ST_Gender.Female.NameIs(genderName))
             {
                 return "1";     // Female
             }
@@ -251,11 +251,11 @@ namespace SyraNor.IpML.Handler.Contact
         {
             if (genderCode == "1")
             {
-                return ((Constants.ST_Gender)Constants.ST_Gender.Female).EnumName();      // Female
+                return Constants.ST_Gender.Female.EnumName();      // Female
             }
             else
             {
-                return ((Constants.ST_Gender)Constants.ST_Gender.Male).EnumName();      // Male
+                return Constants.ST_Gender.Male.EnumName();      // Male
             }
         }
 

@@ -75,7 +75,7 @@ namespace SyraNor.IpML.Handler.Products.BUS
                 {
                     // Unboxing needs the exact boxed type, so the value is unboxed to short first
                     // and then widened to int.
-                    input.LifeAssured.OccupationDetails.OccupationClass = (int)(short)item.value;
+                    input.LifeAssured.OccupationDetails.OccupationClass = (short)item.value;
                 }
 
                 if (ST_QuotationDataId.PreClaimIndexation.NameIs(item.id))

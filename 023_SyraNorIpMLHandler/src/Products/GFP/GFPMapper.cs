@@ -109,7 +109,7 @@ namespace SyraNor.IpML.Handler.Products.GFP
                     // The quotation value is unboxed as short first, so it must arrive boxed as a
                     // short; any other boxed type throws InvalidCastException before the range
                     // check below.
-                    quoteInput.DeferredPeriod = (int)(short)objData.value;
+                    quoteInput.DeferredPeriod = (short)objData.value;
                     // The calculator holds both the raw months and the code; months 0, 6 and 12
                     // give codes 0, 1 and 2, and any other value throws.
                     quoteInput.DeferredPeriodCode = GetGfvDeferredPeriod(quoteInput.DeferredPeriod);

@@ -67,7 +67,7 @@ namespace SyraNor.IpML.Handler.Products.GFV
                 {
                     // The value arrives boxed as a short; unboxing straight to int would throw
                     // InvalidCastException, hence the double cast.
-                    quote_Input.DeferredPeriod = (int)(short)kv.value;
+                    quote_Input.DeferredPeriod = (short)kv.value;
                     // DeferredPeriod keeps the raw month count (0, 6 or 12) while
                     // DeferredPeriodCode holds the calculator option; both are set here so they
                     // stay in step.

@@ -108,7 +108,7 @@ namespace SyraNor.IpML.Handler.Products.GNB
                 {
                     // Unboxed as short first and then widened, because the value is boxed as
                     // short. A direct (int) unbox would throw.
-                    quoteInput.LifeAssured.OccupationDetails.OccupationClass = (int)(short)extension.value;
+                    quoteInput.LifeAssured.OccupationDetails.OccupationClass = (short)extension.value;
                 }
 
                 if (ST_QuotationDataId.BUPreClaimIndexation.NameIs(extension.id))

@@ -58,7 +58,7 @@ namespace SyraNor.IpML.Handler.Products.GNP
                 {
                     // A positive shortened term turns the check flag on by setting it to -1. A
                     // zero or negative term leaves the flag at its default.
-                    quoteInput.ShortenedPremiumPaymentTerm = (int) ((short) kv.value);
+                    quoteInput.ShortenedPremiumPaymentTerm = (short)kv.value;
                     if (quoteInput.ShortenedPremiumPaymentTerm > 0)
                     {
                         quoteInput.ShortPaymentTermCheck = -1;
@@ -96,7 +96,7 @@ namespace SyraNor.IpML.Handler.Products.GNP
                 }
                 if (ST_QuotationDataId.OccupationClass.NameIs(kv.id))
                 {
-                    quoteInput.LifeAssured.OccupationDetails.OccupationClass = (int)((short)kv.value);
+                    quoteInput.LifeAssured.OccupationDetails.OccupationClass = (short)kv.value;
                 }
                 if (ST_QuotationDataId.BenefitUnitsPreclaimEscalation.NameIs(kv.id))
                 {
@@ -158,7 +158,7 @@ namespace SyraNor.IpML.Handler.Products.GNP
             // This must come after the regular premium block, because every basis except Premium
             // replaces the amount set there. For the Premium basis, the regular premium amount
             // stays as the calculation amount. The frequency set above is kept in every case.
-            switch ((CalculationBasis)quoteInput.CalculationBasis)
+            switch (quoteInput.CalculationBasis)
             {
                 case CalculationBasis.Income:
                     quoteInput.CalculationBasisAmount = IpMLUtils.GetIncomeAmount(IpMLUtils.GetIncome(ipml, ST_ProductIncomeType.RequiredInitialIncome));

@@ -125,7 +125,7 @@ namespace SyraNor.IpML.Handler.Products.GNR
 				}
 
                 if (VALBEREL_Constants.ST_QuotationDataId.AU_Occupation.NameIs(keyValue.id))
-                    quoteInput.LifeAssured.OccupationDetails.OccupationClass = (int)(short)keyValue.value;
+                    quoteInput.LifeAssured.OccupationDetails.OccupationClass = (short)keyValue.value;
 
                 if (VALBEREL_Constants.ST_QuotationDataId.BU_PreClaimIndexation.NameIs(keyValue.id))
                     quoteInput.BUBenefit.PreClaimIndexation = CommonMapper.GetBUPreClaimIndexation(keyValue.value.ToString());
