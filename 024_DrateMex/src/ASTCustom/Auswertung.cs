@@ -141,16 +141,16 @@ namespace DrateMex.ASTCustom
 
             // Texte im CheckboxenUpdate
             this.chkProduktAnalyseBasisrente.Text = string.Format(this.chkProduktAnalyseBasisrente.Text,
-                                                                  ((VersorgungswegRente)rsz.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegBasisrente()).getProdukt());
+                                                                  rsz.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegBasisrente().getProdukt());
             
             // string.Format replaces the {0} placeholder in the designer text with the product
             // name. After the first run the placeholder is gone, so a repeated call leaves the
             // text unchanged.
             this.chkProduktAnalyseKlassischeRente.Text = string.Format(this.chkProduktAnalyseKlassischeRente.Text,
-                                                                       ((VersorgungswegRente)rsz.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungswegKlassischeRente()).getProdukt());
+                                                                       rsz.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungswegKlassischeRente().getProdukt());
 
             this.chkProduktAnalyseKlassischeRenteKapital.Text = string.Format(this.chkProduktAnalyseKlassischeRenteKapital.Text,
-                                                                              ((VersorgungswegRente)rsz.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungswegKlassischeRenteKapital()).getProdukt());
+                                                                              rsz.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungswegKlassischeRenteKapital().getProdukt());
 
             // The fund name is read before the switch count is clamped, and it replaces the
             // placeholder in both capital options below.

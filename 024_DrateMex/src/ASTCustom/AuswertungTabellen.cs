@@ -78,11 +78,11 @@ namespace DrateMex.ASTCustom
             tabellendaten.getAnalyseAStWege("AKTIENFONDS_ANSPARPHASE").setText("Aktienfonds - Ansparphase");
             // The captions join the recommended product name with the phase, for example the
             // product name followed by " - Ansparphase".
-            tabellendaten.getAnalyseEmpfohleneVorsorgeProdukte("BASISRENTE_ANSPARPHASE").setText(((VersorgungswegRente)aStRechnerSzenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegBasisrente()).getProdukt() + " - Ansparphase");
-            tabellendaten.getAnalyseEmpfohleneVorsorgeProdukte("BASISRENTE_LEISTUNGSPHASE").setText(((VersorgungswegRente)aStRechnerSzenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegBasisrente()).getProdukt() + " - Leistungsphase");
-            tabellendaten.getAnalyseEmpfohleneVorsorgeProdukte("PRIVATE_RENTE_ANSPARPHASE").setText(((VersorgungswegRente)aStRechnerSzenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungswegKlassischeRente()).getProdukt() + " - Ansparphase");
-            tabellendaten.getAnalyseEmpfohleneVorsorgeProdukte("PRIVATE_RENTE_LEISTUNGSPHASE").setText(((VersorgungswegRente)aStRechnerSzenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungswegKlassischeRente()).getProdukt() + " - Leistungsphase");
-            tabellendaten.getAnalyseAStWege("PRIVATE_RENTE_KAPITAL_ANSPARPHASE").setText(((VersorgungswegRente)aStRechnerSzenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungswegKlassischeRenteKapital()).getProdukt() + " - Ansparphase");
+            tabellendaten.getAnalyseEmpfohleneVorsorgeProdukte("BASISRENTE_ANSPARPHASE").setText(aStRechnerSzenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegBasisrente().getProdukt() + " - Ansparphase");
+            tabellendaten.getAnalyseEmpfohleneVorsorgeProdukte("BASISRENTE_LEISTUNGSPHASE").setText(aStRechnerSzenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungsWegBasisrente().getProdukt() + " - Leistungsphase");
+            tabellendaten.getAnalyseEmpfohleneVorsorgeProdukte("PRIVATE_RENTE_ANSPARPHASE").setText(aStRechnerSzenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungswegKlassischeRente().getProdukt() + " - Ansparphase");
+            tabellendaten.getAnalyseEmpfohleneVorsorgeProdukte("PRIVATE_RENTE_LEISTUNGSPHASE").setText(aStRechnerSzenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungswegKlassischeRente().getProdukt() + " - Leistungsphase");
+            tabellendaten.getAnalyseAStWege("PRIVATE_RENTE_KAPITAL_ANSPARPHASE").setText(aStRechnerSzenario.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungswegKlassischeRenteKapital().getProdukt() + " - Ansparphase");
 
             if (aStRechnerSzenario.getSelectedRentenprodukt() == Rentenprodukt.BASISRENTE_SOFORTBEGINN) //basissofortrente
             {

@@ -94,7 +94,7 @@ namespace DrateMex.ApplicationControls
             // fillGUI resets the cleanup flag to false on every refresh, so callers that want a
             // cleanup must set it to true only after their own fillGUI call has returned.
             szenario = (ZenveLin)Kunde.getSzenario();
-            ((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().setNeedCleanup(false);
+            szenario.getEmpfehlungRentenProdukte().setNeedCleanup(false);
 
             Anlagewuensche anlagewuensche = szenario.getAnlagewuensche();
             pcbUngeeignet.Image = ResourceHelper.getResourceImage("KastenRot.png");
@@ -173,27 +173,27 @@ namespace DrateMex.ApplicationControls
 
                 // This only ever sets the box to checked from the model. An already checked box is
                 // not unchecked here.
-                if (((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).isSelektiert() ||
-                    ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup()).isSelektiert())
+                if (szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().isSelektiert() ||
+                    szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup().isSelektiert())
                 {
                     chkBAV.Checked = true;
                 }
 
-                if (((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorgeOhneCleanup()).isSelektiert())
+                if (szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorgeOhneCleanup().isSelektiert())
                 {
                     chkBAVDV.Checked = true;
                 }
             }
             {
-                chkPrivat.Checked = ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRenteOhneCleanup()).isSelektiert();
+                chkPrivat.Checked = szenario.getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRenteOhneCleanup().isSelektiert();
             }
 
             // UK, DZ
             bindingUKDZ.Clear();
-            bindingUKDZ.Add(new KeyValuePairJN<Enum, string>(((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).getRententyp(),
-                                                             ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).getProduktDefaultName()));
-            bindingUKDZ.Add(new KeyValuePairJN<Enum, string>(((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup()).getRententyp(),
-                                                             ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup()).getProduktDefaultName()));
+            bindingUKDZ.Add(new KeyValuePairJN<Enum, string>(szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().getRententyp(),
+                                                             szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().getProduktDefaultName()));
+            bindingUKDZ.Add(new KeyValuePairJN<Enum, string>(szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup().getRententyp(),
+                                                             szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup().getProduktDefaultName()));
 
 
             // Auswahlbox nur aktiv stellen, wenn BAV-Checkbox aktiv ist:
@@ -206,29 +206,29 @@ namespace DrateMex.ApplicationControls
                 cbBAVWege.Enabled = false;
                 // While the combo box is disabled it shows the Unterstützungskasse name as
                 // placeholder text.
-                cbBAVWege.NullText = ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).getProduktDefaultName(); // "Unterstützungskasse";
+                cbBAVWege.NullText = szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().getProduktDefaultName(); // "Unterstützungskasse";
             }
 
             // When both routes are marked as chosen, Direktzusage wins, because its value is
             // assigned last.
-            if (((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).isAusgewaehlt())
-                cbBAVWege.Value = ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).getRententyp();
+            if (szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().isAusgewaehlt())
+                cbBAVWege.Value = szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().getRententyp();
 
-            if (((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup()).isAusgewaehlt())
-                cbBAVWege.Value = ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup()).getRententyp();
+            if (szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup().isAusgewaehlt())
+                cbBAVWege.Value = szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup().getRententyp();
 
-            chkBasis.Checked = ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBasisrenteOhneCleanup()).isSelektiert();
+            chkBasis.Checked = szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBasisrenteOhneCleanup().isSelektiert();
             // Headings for displayed Pensions
-            chkRiester.Text = ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegRiesterOhneCleanup()).getProduktDefaultName();
-            chkPrivat.Text = ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRenteOhneCleanup()).getProduktDefaultName();
-            chkBasis.Text = ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBasisrenteOhneCleanup()).getProduktDefaultName();
+            chkRiester.Text = szenario.getEmpfehlungRentenProdukte().getVersorgungsWegRiesterOhneCleanup().getProduktDefaultName();
+            chkPrivat.Text = szenario.getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRenteOhneCleanup().getProduktDefaultName();
+            chkBasis.Text = szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBasisrenteOhneCleanup().getProduktDefaultName();
 
             // Without a Riester recommendation, the Riester route is deselected in the model as
             // well, not only in the checkbox.
             if (((VersorgungsLueckeVALBEREL)Kunde.getSzenario().getVersorgungsluecke()).getBeratungsauswahl() == eBeratungsauswahl.ohneRiesterrente)
             {
                 this.chkRiester.Checked = false;
-                ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegRiesterOhneCleanup()).setSelektiert(false);
+                szenario.getEmpfehlungRentenProdukte().getVersorgungsWegRiesterOhneCleanup().setSelektiert(false);
             }
             else
             {
@@ -244,7 +244,7 @@ namespace DrateMex.ApplicationControls
                 else
                 {
                     chkRiester.Enabled = true;
-                    chkRiester.Checked = ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegRiesterOhneCleanup()).isSelektiert();
+                    chkRiester.Checked = szenario.getEmpfehlungRentenProdukte().getVersorgungsWegRiesterOhneCleanup().isSelektiert();
                 }
 
             }
@@ -273,9 +273,9 @@ namespace DrateMex.ApplicationControls
         /// </summary>
         private void chkPrivat_CheckedChanged(object sender, System.EventArgs e)
         {
-            ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRenteOhneCleanup()).setSelektiert(chkPrivat.Checked);
+            szenario.getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRenteOhneCleanup().setSelektiert(chkPrivat.Checked);
             if (!chkPrivat.Checked)
-                ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRenteOhneCleanup()).setUmsetzung(chkPrivat.Checked);
+                szenario.getEmpfehlungRentenProdukte().getVersorgungswegKlassischeRenteOhneCleanup().setUmsetzung(chkPrivat.Checked);
 
             fillGUI();
         }
@@ -286,33 +286,33 @@ namespace DrateMex.ApplicationControls
             updating = true;
             // This runs for both checking and unchecking. If UK is not yet selected, it is marked
             // as chosen and dirty before selection is applied to both routes.
-            if (!((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).isSelektiert())
+            if (!szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().isSelektiert())
             {
-                ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).setIstAusgewaehlt(true);
-                ((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().setDirty(true);
+                szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().setIstAusgewaehlt(true);
+                szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().setDirty(true);
             }
             updating = false;
 
-            ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).setSelektiert(chkBAV.Checked);
-            ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup()).setSelektiert(chkBAV.Checked);
+            szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().setSelektiert(chkBAV.Checked);
+            szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup().setSelektiert(chkBAV.Checked);
             // On unchecking, both routes lose their selection, their implementation flag and their
             // chosen mark. This leaves no preset route behind when the box is ticked again.
             if (!chkBAV.Checked)
             {
-                ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).setUmsetzung(chkBAV.Checked);
-                ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup()).setUmsetzung(chkBAV.Checked);
+                szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().setUmsetzung(chkBAV.Checked);
+                szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup().setUmsetzung(chkBAV.Checked);
 
                 // Um cleanup zu verhindern
-                ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).setIstAusgewaehlt(false);
-                ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup()).setIstAusgewaehlt(false);
+                szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().setIstAusgewaehlt(false);
+                szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup().setIstAusgewaehlt(false);
             }
 
             // fillGUI clears NeedCleanup, so the flag is set after this call rather than before
             // it.
             fillGUI();
 
-            ((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().setNeedCleanup(true);
-            ((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().setDirty(true);
+            szenario.getEmpfehlungRentenProdukte().setNeedCleanup(true);
+            szenario.getEmpfehlungRentenProdukte().setDirty(true);
             this.baseController.SetDataChanged(true);
         }
 
@@ -330,29 +330,29 @@ namespace DrateMex.ApplicationControls
             // picks Unterstützungskasse, afterwards UK has Umsetzung true and DZ has false.
             bool notDevelopObligation = false;
             updating = true;
-            if (((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup()).isUmsetzung() ||
-                ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).isUmsetzung())
+            if (szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup().isUmsetzung() ||
+                szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().isUmsetzung())
             {
                 notDevelopObligation = true;
             }
             updating = false;
 
-            ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).setIstAusgewaehlt(false);
-            ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup()).setIstAusgewaehlt(false);
-            ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).setUmsetzung(false);
-            ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup()).setUmsetzung(false);
+            szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().setIstAusgewaehlt(false);
+            szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup().setIstAusgewaehlt(false);
+            szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().setUmsetzung(false);
+            szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup().setUmsetzung(false);
 
             // At most one of the two routes ends up marked as chosen. Any value other than the two
             // BAV types leaves both routes unchosen and without implementation.
             switch ((Rententyp)this.cbBAVWege.Value) // (UK, DZ)
             {
                 case Rententyp.BAV_RMUK:
-                    ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).setIstAusgewaehlt(true);
-                    ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup()).setUmsetzung(notDevelopObligation);
+                    szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().setIstAusgewaehlt(true);
+                    szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVUnterstuetzungskasseOhneCleanup().setUmsetzung(notDevelopObligation);
                     break;
                 case Rententyp.BAV_RMDZ:
-                    ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup()).setIstAusgewaehlt(true);
-                    ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup()).setUmsetzung(notDevelopObligation);
+                    szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup().setIstAusgewaehlt(true);
+                    szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBAVDirektzusageOhneCleanup().setUmsetzung(notDevelopObligation);
                     break;
                 default:
                     break;
@@ -362,25 +362,25 @@ namespace DrateMex.ApplicationControls
             // chkBAV_CheckedChanged.
             fillGUI();
 
-            ((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().setNeedCleanup(true);
-            ((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().setDirty(true);
+            szenario.getEmpfehlungRentenProdukte().setNeedCleanup(true);
+            szenario.getEmpfehlungRentenProdukte().setDirty(true);
             this.baseController.SetDataChanged(true);
         }
 
         private void chkBasis_CheckedChanged(object sender, System.EventArgs e)
         {
-            ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBasisrenteOhneCleanup()).setSelektiert(chkBasis.Checked);
+            szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBasisrenteOhneCleanup().setSelektiert(chkBasis.Checked);
             if (!chkBasis.Checked)
-                ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBasisrenteOhneCleanup()).setUmsetzung(chkBasis.Checked);
+                szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBasisrenteOhneCleanup().setUmsetzung(chkBasis.Checked);
 
             fillGUI();
         }
 
         private void chkRiester_CheckedChanged(object sender, System.EventArgs e)
         {
-            ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegRiesterOhneCleanup()).setSelektiert(chkRiester.Checked);
+            szenario.getEmpfehlungRentenProdukte().getVersorgungsWegRiesterOhneCleanup().setSelektiert(chkRiester.Checked);
             if (!chkRiester.Checked)
-                ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegRiesterOhneCleanup()).setUmsetzung(chkRiester.Checked);
+                szenario.getEmpfehlungRentenProdukte().getVersorgungsWegRiesterOhneCleanup().setUmsetzung(chkRiester.Checked);
 
             fillGUI();
         }
@@ -391,11 +391,11 @@ namespace DrateMex.ApplicationControls
         /// </summary>
         private void chkBAVDV_CheckedChanged(object sender, EventArgs e)
         {
-            ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorgeOhneCleanup()).setSelektiert(chkBAVDV.Checked);
+            szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorgeOhneCleanup().setSelektiert(chkBAVDV.Checked);
             // set IstAusgewaehlt:
-            ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorgeOhneCleanup()).setIstAusgewaehlt(chkBAVDV.Checked);
+            szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorgeOhneCleanup().setIstAusgewaehlt(chkBAVDV.Checked);
             if (!chkBAVDV.Checked)
-                ((VersorgungswegRente)((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorgeOhneCleanup()).setUmsetzung(chkBAVDV.Checked);
+                szenario.getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorgeOhneCleanup().setUmsetzung(chkBAVDV.Checked);
 
             fillGUI();
         }

@@ -254,11 +254,11 @@ namespace DrateMex.BAVCheckCustom
             // falls aktuell geändertes Versorgungsprodukt Verursacher einer Neuberechnung ist, dirty setzen
             if (tempZinssatz != wert)
             {
-                ((Tool_Core.BAVCheck.Model.SzenarioDaten.BAVCheckSzenario)szenarioCL).getEmpfehlungBAVProdukte().getVersorgungsWegBasisrente().setDirty(true);
-                ((Tool_Core.BAVCheck.Model.SzenarioDaten.BAVCheckSzenario)szenarioCL).getEmpfehlungBAVProdukte().getVersorgungsWegBAVUnterstuetzungskasse().setDirty(true);
-                ((Tool_Core.BAVCheck.Model.SzenarioDaten.BAVCheckSzenario)szenarioCL).getEmpfehlungBAVProdukte().getVersorgungsWegBetrieblicheAltersVorsorge().setDirty(true);
-                ((Tool_Core.BAVCheck.Model.SzenarioDaten.BAVCheckSzenario)szenarioCL).getEmpfehlungBAVProdukte().getVersorgungsWegBAVDirektzusage().setDirty(true);
-                ((Tool_Core.BAVCheck.Model.SzenarioDaten.BAVCheckSzenario)szenarioCL).getEmpfehlungBAVProdukte().getVersorgungswegKlassischeRente().setDirty(true);
+                szenarioCL.getEmpfehlungBAVProdukte().getVersorgungsWegBasisrente().setDirty(true);
+                szenarioCL.getEmpfehlungBAVProdukte().getVersorgungsWegBAVUnterstuetzungskasse().setDirty(true);
+                szenarioCL.getEmpfehlungBAVProdukte().getVersorgungsWegBetrieblicheAltersVorsorge().setDirty(true);
+                szenarioCL.getEmpfehlungBAVProdukte().getVersorgungsWegBAVDirektzusage().setDirty(true);
+                szenarioCL.getEmpfehlungBAVProdukte().getVersorgungswegKlassischeRente().setDirty(true);
             }
 
             // Runs even when the rate is unchanged, so the screen is always refreshed after a

@@ -86,7 +86,7 @@ namespace DrateMex.BAVCheckCustom
 			pcbBedingtgeeignet.Image = Common_Core.Util.ResourceHelper.getResourceImage("HAKENGELB.png");
 			pcbGeeignet.Image = Common_Core.Util.ResourceHelper.getResourceImage("HAKENGRUEN.png");
 
-            ((SchichtenBasis)schichtenBasis1).setData(base.Kunde, VersorgungsSchicht.ERSTE_SCHICHT, EnumHelper.getValuesBAVCHECK(), "Bestehende Verträge", true, null);
+            schichtenBasis1.setData(base.Kunde, VersorgungsSchicht.ERSTE_SCHICHT, EnumHelper.getValuesBAVCHECK(), "Bestehende Verträge", true, null);
 
             // Only on the first fill is the "existing contracts" checkbox derived from the data.
             // Afterwards it keeps the adviser's choice, even if the list of existing contracts

@@ -72,7 +72,7 @@ namespace DrateMex.BAVGRCustom
 
             // The label for the bAV route is shown only for the split fund policy, which alone
             // shows the second settings column.
-            lblBAVWeg.Visible = ((Tool_Core.BAVGR2.Model.SzenarioDaten.BAVGRSzenario2)szenario).getPersonBAVGR(vipa).getBAVGR2Variante() == BAVGR2Variante.SplitFondspolice;
+            lblBAVWeg.Visible = szenario.getPersonBAVGR(vipa).getBAVGR2Variante() == BAVGR2Variante.SplitFondspolice;
 
             fillGUI();
         }
@@ -110,7 +110,7 @@ namespace DrateMex.BAVGRCustom
                 hatBUBetrag = true;
             }
 
-            if (((Tool_Core.BAVGR2.Model.SzenarioDaten.BAVGRSzenario2)szenario).getPersonBAVGR(vipa).getBAVGR2Variante() == BAVGR2Variante.SplitFondspolice)
+            if (szenario.getPersonBAVGR(vipa).getBAVGR2Variante() == BAVGR2Variante.SplitFondspolice)
             {
                 uCbAVLeistungenVorgaben2.Visible = true;
                 uCbAVLeistungenVorgaben2.setData(Kunde, vipa, 2);
@@ -122,7 +122,7 @@ namespace DrateMex.BAVGRCustom
 
             uCbAVLeistungenVorschlag1.setData(Kunde, vipa, 1, outputLeistung1, false);
 
-            if (((Tool_Core.BAVGR2.Model.SzenarioDaten.BAVGRSzenario2)szenario).getPersonBAVGR(vipa).getAnzahlVorschlaege() > 1)
+            if (szenario.getPersonBAVGR(vipa).getAnzahlVorschlaege() > 1)
             {
                 uCbAVLeistungenVorschlag2.Visible = true;
                 outputLeistung2 = szenario.calculateLeistungen(Kunde, vipa, 2);
@@ -142,11 +142,11 @@ namespace DrateMex.BAVGRCustom
             {
                 uCbAVLeistungenVorschlag2.Visible = false;
             }
-            if (((Tool_Core.BAVGR2.Model.SzenarioDaten.BAVGRSzenario2)szenario).getPersonBAVGR(vipa).getAnzahlVorschlaege() > 2)
+            if (szenario.getPersonBAVGR(vipa).getAnzahlVorschlaege() > 2)
             {
                 uCbAVLeistungenVorschlag3.Visible = true;
                 EvnoTo.Service.Output.IOutputBAVLeistung outputLeistung3;
-                if (((Tool_Core.BAVGR2.Model.SzenarioDaten.BAVGRSzenario2)szenario).getPersonBAVGR(vipa).getBAVGR2Variante() != BAVGR2Variante.SplitFondspolice)
+                if (szenario.getPersonBAVGR(vipa).getBAVGR2Variante() != BAVGR2Variante.SplitFondspolice)
                 {
                     outputLeistung3 = szenario.calculateLeistungen(Kunde, vipa, 3);
                 }

@@ -115,8 +115,8 @@ namespace DrateMex.Common
                                             kunde.getInteressent().getVorname(),                            //forenames
                                             kunde.getInteressent().getName(),                               //surname
                                             kunde.getInteressent().getGeburtsdatum(),                       //birthday
-                                            kunde.getAdresse() as IAdresse,                                 //Adresse
-                                            kunde.getKontaktdaten() as IKontaktdaten,                       //Kontaktdaten
+                                            kunde.getAdresse(),                                 //Adresse
+                                            kunde.getKontaktdaten(),                       //Kontaktdaten
                                             string.Empty,                                                   //clientId
                                             -1,                                                             //maritalStatus
                                             -1,                                                             //availableResourcesCustomValue
@@ -138,33 +138,33 @@ namespace DrateMex.Common
                 // This case and "Premium Grundfähigkeitsschutz" run the same steps on the GFV
                 // contract.
                 case "Grundfähigkeitsversicherung":
-                    generateOwnerCilent(proposalParameter, ((VALBEREL)szenario.getGFV()).getAntragsteller());
+                    generateOwnerCilent(proposalParameter, szenario.getGFV().getAntragsteller());
                     // Age is taken exactly at the contract's start date, replacing the 0 passed
                     // when the client was created.
-                    proposalParameter.getClient().Age = kunde.getInteressent().getAlterExakt(((VALBEREL)szenario.getGFV()).getVersicherungsbeginn());
-                    proposalParameter.getClient().OccupationDetails.OccupationGroup = ((VALBEREL)szenario.getGFV()).getOccupationGroup(occupationGFVSKV.GFV);
+                    proposalParameter.getClient().Age = kunde.getInteressent().getAlterExakt(szenario.getGFV().getVersicherungsbeginn());
+                    proposalParameter.getClient().OccupationDetails.OccupationGroup = szenario.getGFV().getOccupationGroup(occupationGFVSKV.GFV);
                     proposalParameter.getClient().OccupationDetails.Occupation = occupationGFVSKV.Name;
-                    ((VALBEREL)szenario.getGFV()).PrintOffer(null, proposalParameter);
+                    szenario.getGFV().PrintOffer(null, proposalParameter);
                     break;
                 case "Premium Grundfähigkeitsschutz":
-                    generateOwnerCilent(proposalParameter, ((VALBEREL)szenario.getGFV()).getAntragsteller());
-                    proposalParameter.getClient().Age = kunde.getInteressent().getAlterExakt(((VALBEREL)szenario.getGFV()).getVersicherungsbeginn());
-                    proposalParameter.getClient().OccupationDetails.OccupationGroup = ((VALBEREL)szenario.getGFV()).getOccupationGroup(occupationGFVSKV.GFV);
+                    generateOwnerCilent(proposalParameter, szenario.getGFV().getAntragsteller());
+                    proposalParameter.getClient().Age = kunde.getInteressent().getAlterExakt(szenario.getGFV().getVersicherungsbeginn());
+                    proposalParameter.getClient().OccupationDetails.OccupationGroup = szenario.getGFV().getOccupationGroup(occupationGFVSKV.GFV);
                     proposalParameter.getClient().OccupationDetails.Occupation = occupationGFVSKV.Name;
-                    ((VALBEREL)szenario.getGFV()).PrintOffer(null, proposalParameter);
+                    szenario.getGFV().PrintOffer(null, proposalParameter);
                     break;
                 case "Schwere Krankheiten Vorsorge":
-                    generateOwnerCilent(proposalParameter, ((VALBEREL)szenario.getSKV()).getAntragsteller());
-                    proposalParameter.getClient().Age = kunde.getInteressent().getAlterExakt(((VALBEREL)szenario.getSKV()).getVersicherungsbeginn());
+                    generateOwnerCilent(proposalParameter, szenario.getSKV().getAntragsteller());
+                    proposalParameter.getClient().Age = kunde.getInteressent().getAlterExakt(szenario.getSKV().getVersicherungsbeginn());
                     // For SKV the occupation is set as a class from the SKV value, whereas GFV
                     // sets a group from the GFV value.
                     proposalParameter.getClient().OccupationDetails.OccupationClass = occupationGFVSKV.SKV;
                     proposalParameter.getClient().OccupationDetails.Occupation = occupationGFVSKV.Name;
-                    ((VALBEREL)szenario.getSKV()).PrintOffer(null, proposalParameter);
+                    szenario.getSKV().PrintOffer(null, proposalParameter);
                     break;
                 case "Berufsunfähigkeitsschutz":
-                    generateOwnerCilent(proposalParameter, ((VALBEREL)szenario.getBUS()).getAntragsteller());
-                    proposalParameter.getClient().Age = kunde.getInteressent().getAlterExakt(((VALBEREL)szenario.getBUS()).getVersicherungsbeginn());
+                    generateOwnerCilent(proposalParameter, szenario.getBUS().getAntragsteller());
+                    proposalParameter.getClient().Age = kunde.getInteressent().getAlterExakt(szenario.getBUS().getVersicherungsbeginn());
                     // The BU case overwrites education and desk-work share, which were defaulted
                     // when the client was created, and sets the maximum retirement age from the
                     // entry age.
@@ -174,16 +174,16 @@ namespace DrateMex.Common
                     proposalParameter.getClient().OccupationDetails.Education = szenario.getBUS().getEducation();
                     proposalParameter.getClient().OccupationDetails.DeskWorkAllocation = szenario.getBUS().getDeskWorkAllocation();
                     proposalParameter.getClient().OccupationDetails.MaxRetirementAge = szenario.getBUS().getVersicherungsalter();
-                    ((VALBEREL)szenario.getBUS()).PrintOffer(null, proposalParameter);
+                    szenario.getBUS().PrintOffer(null, proposalParameter);
                     break;
                 // Risk life reuses the GFV/SKV occupation name and sets no occupation group or
                 // class.
                 case "RISIKOLEBEN":
-                    generateOwnerCilent(proposalParameter, ((VALBEREL)szenario.getRLS()).getAntragsteller());
-                    proposalParameter.getClient().Age = kunde.getInteressent().getAlterExakt(((VALBEREL)szenario.getRLS()).getVersicherungsbeginn());
+                    generateOwnerCilent(proposalParameter, szenario.getRLS().getAntragsteller());
+                    proposalParameter.getClient().Age = kunde.getInteressent().getAlterExakt(szenario.getRLS().getVersicherungsbeginn());
                     proposalParameter.getClient().IsMotorcyclist = szenario.getRLS().isMotorcyclist();
                     proposalParameter.getClient().OccupationDetails.Occupation = occupationGFVSKV.Name;
-                    ((VALBEREL)szenario.getRLS()).PrintOffer(null, proposalParameter);
+                    szenario.getRLS().PrintOffer(null, proposalParameter);
                     break;
 
             };

@@ -96,7 +96,7 @@ namespace DrateMex.DRAMEVANCustom
 
             // With no pension product selected, both product groups are hidden and only the notice
             // group is shown. The tables and the chart are not refreshed in that case.
-            if (!((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().isEinRentenProduktSelektiert())
+            if (!szenario.getEmpfehlungRentenProdukte().isEinRentenProduktSelektiert())
             {
                 this.grpDetailanalyse.Visible = false;
                 this.grpProduktauswahl.Visible = false;
@@ -104,7 +104,7 @@ namespace DrateMex.DRAMEVANCustom
             }
             else
             {
-                cbProduktauswahl.Value = ((Szenario)szenario).getProduktauswahl();
+                cbProduktauswahl.Value = szenario.getProduktauswahl();
                 this.grpInfoKeinProduktAusgewaehlt.Visible = false;
 
                 if (szenario.getBeratungsauswahl() == eBeratungsauswahl.BEDARFSDECKUNG)
@@ -130,7 +130,7 @@ namespace DrateMex.DRAMEVANCustom
                 {
                     lblErgebnisAnlagewuensche.Text = "Ergebnis Anlagewünsche";
 
-                    if (((Szenario)szenario).getAnlagewuensche().isAlleFragenBeantwortet())
+                    if (szenario.getAnlagewuensche().isAlleFragenBeantwortet())
                     {
                         pcbUngeeignet.Image = Common_Core.Util.ResourceHelper.getResourceImage("KastenRot.png");
                         pcbBedingtGeeignet.Image = Common_Core.Util.ResourceHelper.getResourceImage("KastenGelb.png");
@@ -146,19 +146,19 @@ namespace DrateMex.DRAMEVANCustom
                 // Cleanup is turned off for a product recommendation that is not dirty before the
                 // tables read it. Lines 167 and 168 switch cleanup back on at the end of every
                 // completed update.
-                if (!((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().isDirty())
+                if (!szenario.getEmpfehlungRentenProdukte().isDirty())
                 {
-                    ((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().setNeedCleanup(false);
+                    szenario.getEmpfehlungRentenProdukte().setNeedCleanup(false);
                 }
 
                 belmeRel1.setData(
-                    ((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getRentenprodukteAsList(),
-                    ((Szenario)szenario).getProduktauswahl(),
+                    szenario.getEmpfehlungRentenProdukte().getRentenprodukteAsList(),
+                    szenario.getProduktauswahl(),
                     szenario.getBeratungsauswahl(), true, baseController, szenario.getProduktlinie());
 
                 belmeRelDetail1.SetData(
-                    ((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getRentenprodukteAsList(),
-                    ((Szenario)szenario).getProduktauswahl(),
+                    szenario.getEmpfehlungRentenProdukte().getRentenprodukteAsList(),
+                    szenario.getProduktauswahl(),
                     szenario.getBeratungsauswahl(), true, baseController, szenario.getProduktlinie());
 
                 setGroupBedarfsdeckung();
@@ -212,7 +212,7 @@ namespace DrateMex.DRAMEVANCustom
             EvraRia.Collection.Interfaces.IListJN<IChartNettoRenditeAuswahlItem> bars = new EvraRia.Collection.ListJN<IChartNettoRenditeAuswahlItem>();
 
             IChartNettoRenditeAuswahlItem bar;
-            foreach (VersorgungswegRente leistung in ((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getRentenprodukteAsList())
+            foreach (VersorgungswegRente leistung in szenario.getEmpfehlungRentenProdukte().getRentenprodukteAsList())
             {
                 bar = leistung;
                 if (szenario.Beratungsauswahl == eBeratungsauswahl.BEDARFSDECKUNG)
@@ -224,13 +224,13 @@ namespace DrateMex.DRAMEVANCustom
                 bars.add(bar);
             }
 
-            cylinderColumnChart3DNettoRendite1.setData(bars, false, ((Szenario)szenario).getProduktauswahl());
+            cylinderColumnChart3DNettoRendite1.setData(bars, false, szenario.getProduktauswahl());
             cylinderColumnChart3DNettoRendite1.setChart();
         }
 
         private void btnProduktanalyse_Click(object sender, EventArgs e)
         {
-            DetailAnalyseRentenprodukte screen = new DetailAnalyseRentenprodukte(((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getRentenprodukteAsList(), new ListJN<VersorgungswegKapital>());
+            DetailAnalyseRentenprodukte screen = new DetailAnalyseRentenprodukte(szenario.getEmpfehlungRentenProdukte().getRentenprodukteAsList(), new ListJN<VersorgungswegKapital>());
             screen.ShowDialog(this);
             screen.Dispose();
         }
@@ -243,7 +243,7 @@ namespace DrateMex.DRAMEVANCustom
 
         private void btnBeitragsErfassung_Click(object sender, EventArgs e)
         {
-            Beitragserfassung erfassung = new Beitragserfassung(((AVCommonSzenario)szenario).getEmpfehlungRentenProdukte().getRentenprodukteAsList());
+            Beitragserfassung erfassung = new Beitragserfassung(szenario.getEmpfehlungRentenProdukte().getRentenprodukteAsList());
             DialogResult dialogResult = erfassung.ShowDialog(this);
             erfassung.Dispose();
             // A cancelled selection dialog leaves the screen untouched. Updates are suspended only
@@ -366,13 +366,13 @@ namespace DrateMex.DRAMEVANCustom
             // unchanged. DataUpdated runs in either case, but it returns at once when called
             // during a refresh.
             if (cbProduktauswahl.Value != null)
-                ((Szenario)szenario).setProduktauswahl((Produktvergleichsauswahl)cbProduktauswahl.Value);
+                szenario.setProduktauswahl((Produktvergleichsauswahl)cbProduktauswahl.Value);
             this.DataUpdated();
         }
 
         private void btnInfoProduktauswahl_Click(object sender, EventArgs e)
         {
-            if (((Szenario)szenario).getProduktauswahl() == Produktvergleichsauswahl.WIRKUNGSGRAD)
+            if (szenario.getProduktauswahl() == Produktvergleichsauswahl.WIRKUNGSGRAD)
             {
                 openInfoBox("InfoEmpfehlungWirkungsgrad", "Wirkungsgrad", "Info Wirkungsgrad");
             }

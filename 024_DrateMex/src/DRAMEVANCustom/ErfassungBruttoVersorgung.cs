@@ -47,7 +47,7 @@ namespace DrateMex.DRAMEVANCustom
             this.btnNeu.Appearance.Image = ResourceHelper.getResourceImage("NeuerKunde.png");
             this.btnLoeschen.Appearance.Image = ResourceHelper.getResourceImage("Loeschen.png");
             this.btnBearbeiten.Appearance.Image = ResourceHelper.getResourceImage("Stift.png");
-            this.registerKeyEventHandler((Control)this);
+            this.registerKeyEventHandler(this);
         }
 
         /// <summary>
@@ -68,23 +68,23 @@ namespace DrateMex.DRAMEVANCustom
                 return;
             this.updating = true;
             // Column order here must match the order of values in each row array below.
-            IListJN<GridColumnDescription> listJn1 = (IListJN<GridColumnDescription>)new ListJN<GridColumnDescription>();
-            listJn1.add(new GridColumnDescription("Fällig", typeof(int), 38, string.Empty, true, (string)null, false));
-            listJn1.add(new GridColumnDescription("Art", typeof(string), 133, string.Empty, true, GridColumnDescription.TextAlignment.Right, (string)null, false, GridColumnDescription.TextAlignment.Right));
-            listJn1.add(new GridColumnDescription("Bezeichnung", typeof(string), 134, string.Empty, true, GridColumnDescription.TextAlignment.Right, (string)null, false, GridColumnDescription.TextAlignment.Right));
-            listJn1.add(new GridColumnDescription("Kapitalleistung", typeof(decimal), 99, "C2", true, (string)null, false));
-            listJn1.add(new GridColumnDescription("Kapital zu Rentenbeginn", typeof(decimal), 139, "C2", true, (string)null, false));
-            listJn1.add(new GridColumnDescription("Rente pro Monat", typeof(decimal), 101, "C2", true, (string)null, false));
-            listJn1.add(new GridColumnDescription("Steigerung", typeof(decimal), 65, "P2", true, (string)null, false));
-            listJn1.add(new GridColumnDescription("Zuordnung", typeof(string), 66, string.Empty, true, GridColumnDescription.TextAlignment.Right, (string)null, false, GridColumnDescription.TextAlignment.Right));
-            IListJN<object[]> listJn2 = (IListJN<object[]>)new ListJN<object[]>();
+            IListJN<GridColumnDescription> listJn1 = new ListJN<GridColumnDescription>();
+            listJn1.add(new GridColumnDescription("Fällig", typeof(int), 38, string.Empty, true, null, false));
+            listJn1.add(new GridColumnDescription("Art", typeof(string), 133, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
+            listJn1.add(new GridColumnDescription("Bezeichnung", typeof(string), 134, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
+            listJn1.add(new GridColumnDescription("Kapitalleistung", typeof(decimal), 99, "C2", true, null, false));
+            listJn1.add(new GridColumnDescription("Kapital zu Rentenbeginn", typeof(decimal), 139, "C2", true, null, false));
+            listJn1.add(new GridColumnDescription("Rente pro Monat", typeof(decimal), 101, "C2", true, null, false));
+            listJn1.add(new GridColumnDescription("Steigerung", typeof(decimal), 65, "P2", true, null, false));
+            listJn1.add(new GridColumnDescription("Zuordnung", typeof(string), 66, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
+            IListJN<object[]> listJn2 = new ListJN<object[]>();
             // This list is the only link from a grid row back to its model object. Edit and delete
             // look entries up by ActiveRow.ListIndex, so rows must be added in this list's order,
             // one per entry.
-            this.versorgungswegBestaende = (IListJN<VersorgungswegBestand>)ListUtil.getVersorgungswegBestandListe(base.Kunde.getVersorgungssituation().getVersorgungswegListe(), (IListJN<VersorgungswegType>)null, true);
+            this.versorgungswegBestaende = ListUtil.getVersorgungswegBestandListe(base.Kunde.getVersorgungssituation().getVersorgungswegListe(), null, true);
             foreach (VersorgungswegBestand versorgungswegBestand in (IEnumerable<VersorgungswegBestand>)this.versorgungswegBestaende)
             {
-                string str = EnumTextPairProvider.getEnumTextPair((Enum)versorgungswegBestand.getVersorgungswegType()).getText();
+                string str = EnumTextPairProvider.getEnumTextPair(versorgungswegBestand.getVersorgungswegType()).getText();
                 // This type shows a fixed label instead of its enum text.
                 if (versorgungswegBestand.getVersorgungswegType() == VersorgungswegType.ARBEITGEBER_PENSIONSKASSE)
                     str = "Unterstützungskasse, Direktzusage";
@@ -100,7 +100,7 @@ namespace DrateMex.DRAMEVANCustom
 
         private DialogResult showEingabeGesetzlicheRente(VIPA? vipa, bool showVIPA)
         {
-            return new ErfassungGRV(vipa, showVIPA).ShowDialog((IWin32Window)this);
+            return new ErfassungGRV(vipa, showVIPA).ShowDialog(this);
         }
 
         private void checkFgSchichtenUebersichtRowSel()
@@ -111,7 +111,7 @@ namespace DrateMex.DRAMEVANCustom
             if (this.fgSchichtenUebersicht.ActiveRow == null && this.versorgungswegBestaende.size() == 1)
                 this.fgSchichtenUebersicht.Rows[0].Activate();
             else if (this.fgSchichtenUebersicht.ActiveRow == null)
-                new CustomMessageBox("Bitte wählen Sie einen Versorgungsweg aus.", "Hinweis").ShowDialog((IWin32Window)this);
+                new CustomMessageBox("Bitte wählen Sie einen Versorgungsweg aus.", "Hinweis").ShowDialog(this);
         }
 
         /// <summary>
@@ -128,7 +128,7 @@ namespace DrateMex.DRAMEVANCustom
                 VersorgungswegType.KONTOERLOESE, VersorgungswegType.BAV_AGLZ, VersorgungswegType.BAV_LZA, VersorgungswegType.SONSTIGE_EINMALZAHLUNG,
                 VersorgungswegType.EINMALBEITRAG, VersorgungswegType.KRANKENZUSATZ, VersorgungswegType.PFLEGEZUSATZ,
                 VersorgungswegType.KAPITAL_DV40B, VersorgungswegType.LANDWIRTSCHAFTLICHE_ALTERSVERSICHERUNG }), "Versorgung erfassen", null);
-            if (versorgungsweg.ShowDialog((IWin32Window)this) != DialogResult.OK)
+            if (versorgungsweg.ShowDialog(this) != DialogResult.OK)
                 return;
             switch (versorgungsweg.VersorgungswegGewaehlt)
             {
@@ -178,7 +178,7 @@ namespace DrateMex.DRAMEVANCustom
             bool gesetzlicheAltersrente2 = base.Kunde.getVersorgungssituation().hatGesetzlicheAltersrente(VIPA.Partner);
             if (base.Kunde.isVerheiratet() && gesetzlicheAltersrente1 && gesetzlicheAltersrente2 || !base.Kunde.isVerheiratet() && gesetzlicheAltersrente1)
             {
-                new CustomMessageBox("Es sind bereits alle Daten für die gesetzliche Rente eingegeben.", "Hinweis").ShowDialog((IWin32Window)this);
+                new CustomMessageBox("Es sind bereits alle Daten für die gesetzliche Rente eingegeben.", "Hinweis").ShowDialog(this);
             }
             else
             {
@@ -226,7 +226,7 @@ namespace DrateMex.DRAMEVANCustom
             VersorgungswegBestand versorgungswegBestand = new VersorgungswegBestand(versorgungswegGewaehlt);
             versorgungswegBestand.setKunde(base.Kunde);
             EingabeVersorgungswegRente versorgungswegRente = new EingabeVersorgungswegRente(versorgungswegBestand, true, true, base.Kunde);
-            if (versorgungswegRente.ShowDialog((IWin32Window)this) != DialogResult.OK)
+            if (versorgungswegRente.ShowDialog(this) != DialogResult.OK)
                 return;
             base.Kunde.getVersorgungssituation().addVersorgungsweg(versorgungswegRente.Versorgungsweg);
         }
@@ -236,7 +236,7 @@ namespace DrateMex.DRAMEVANCustom
             VersorgungswegBestand versorgungswegBestand = new VersorgungswegBestand(versorgungswegGewaehlt);
             versorgungswegBestand.setKunde(base.Kunde);
             EingabeSonstigeErloese sonstigeErloese = new EingabeSonstigeErloese(versorgungswegBestand, base.Kunde);
-            if (sonstigeErloese.ShowDialog((IWin32Window)this) != DialogResult.OK)
+            if (sonstigeErloese.ShowDialog(this) != DialogResult.OK)
                 return;
             base.Kunde.getVersorgungssituation().addVersorgungsweg(sonstigeErloese.Versorgungsweg);
         }
@@ -246,7 +246,7 @@ namespace DrateMex.DRAMEVANCustom
             VersorgungswegBestand versorgungswegBestand = new VersorgungswegBestand(versorgungswegGewaehlt);
             versorgungswegBestand.setKunde(base.Kunde);
             EingabeVersorgungswegEinmalbeitrag einmalbeitrag = new EingabeVersorgungswegEinmalbeitrag(versorgungswegBestand, base.Kunde);
-            if (einmalbeitrag.ShowDialog((IWin32Window)this) != DialogResult.OK)
+            if (einmalbeitrag.ShowDialog(this) != DialogResult.OK)
                 return;
             base.Kunde.getVersorgungssituation().addVersorgungsweg(einmalbeitrag.Versorgungsweg);
         }
@@ -256,7 +256,7 @@ namespace DrateMex.DRAMEVANCustom
             VersorgungswegBestand versorgungswegBestand = new VersorgungswegBestand(versorgungswegGewaehlt);
             versorgungswegBestand.setKunde(base.Kunde);
             EingabeVersorgungswegKLV versorgungswegKlv = new EingabeVersorgungswegKLV(versorgungswegBestand, true, base.Kunde);
-            if (versorgungswegKlv.ShowDialog((IWin32Window)this) != DialogResult.OK)
+            if (versorgungswegKlv.ShowDialog(this) != DialogResult.OK)
                 return;
             base.Kunde.getVersorgungssituation().addVersorgungsweg(versorgungswegKlv.Versorgungsweg);
         }

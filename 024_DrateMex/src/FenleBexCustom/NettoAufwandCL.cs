@@ -27,12 +27,12 @@ namespace DrateMex.FenleBexCustom
                 // Riester takes its path straight from the scenario rather than through
                 // getVersorgungsweg, and the result is cast to the Riester path type.
                 case Rententyp.Riester: {
-                    ErfassungRiester f = new ErfassungRiester((Common_Core.Model.SzenarioDaten.VersorgungsWegRiester)(
+                    ErfassungRiester f = new ErfassungRiester(
                              base.szenario.getVersorgungsWegRiester(Common_Base_Calc.Util.ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(),
-                                     ((Common_Core.Model.SzenarioDaten.VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI())
+                                     szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI())
                                          , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt()
                                          , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz()
-                                         , outputSteuerersparnis.getGesamtErsparnisSchnitt())));
+                                         , outputSteuerersparnis.getGesamtErsparnisSchnitt()));
                              
                     f.ShowDialog(this);}
                         break;
@@ -40,7 +40,7 @@ namespace DrateMex.FenleBexCustom
                     ErfassungBasisrente f = new ErfassungBasisrente(((FenleBexSzenario)base.Kunde.getSzenario()).getVersorgungsweg(
                                 rententyp
                                 , Common_Base_Calc.Util.ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis()
-                                , ((Common_Core.Model.SzenarioDaten.VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI())
+                                , szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI())
                                         , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt()
                                         , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz()
                                         , outputSteuerersparnis.getGesamtErsparnisSchnitt()) , eBeratungsauswahl.ALLE);
@@ -53,7 +53,7 @@ namespace DrateMex.FenleBexCustom
                     ErfassungPrivateRente f = new ErfassungPrivateRente(((FenleBexSzenario)base.Kunde.getSzenario()).getVersorgungsweg(
                                 rententyp
                                 , Common_Base_Calc.Util.ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis()
-                                , ((Common_Core.Model.SzenarioDaten.VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI())
+                                , szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI())
                                         , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt()
                                         , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz()
                                         , outputSteuerersparnis.getGesamtErsparnisSchnitt()), eBeratungsauswahl.ALLE , ((JalteBex)Kunde.getSzenario()).getProduktlinie());
@@ -69,7 +69,7 @@ namespace DrateMex.FenleBexCustom
                      ErfassungBAV f = new ErfassungBAV(((FenleBexSzenario)base.Kunde.getSzenario()).getVersorgungsweg(
                                 rententyp
                                 , Common_Base_Calc.Util.ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis()
-                                , ((Common_Core.Model.SzenarioDaten.VersorgungswegRente)szenario.getVersorgungsWegBasisrente()).getVersicherungsbeginnVI())
+                                , szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI())
                                         , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt()
                                         , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz()
                                         , outputSteuerersparnis.getGesamtErsparnisSchnitt()), eBeratungsauswahl.ALLE );

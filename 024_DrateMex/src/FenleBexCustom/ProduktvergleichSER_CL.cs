@@ -49,9 +49,9 @@ namespace DrateMex.FenleBexCustom
 
         protected override void btnBasisrenteRechner_Click(object sender, EventArgs e)
         {
-            ErfassungBasisrente f = new ErfassungBasisrente(((FenleBexSzenario)base.getSzenario()).getVersorgungsweg(Rententyp.Basisrente
+            ErfassungBasisrente f = new ErfassungBasisrente(base.getSzenario().getVersorgungsweg(Rententyp.Basisrente
                 , Common_Base_Calc.Util.ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis()
-                , ((Common_Core.Model.SzenarioDaten.VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente()).getVersicherungsbeginnVI())
+                , getSzenario().getVersorgungsWegBasisrente().getVersicherungsbeginnVI())
                         , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt()
                         , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz()
                         , outputSteuerersparnis.getGesamtErsparnisSchnitt()), eBeratungsauswahl.ALLE);
@@ -65,9 +65,9 @@ namespace DrateMex.FenleBexCustom
         /// </summary>
         protected override void btnBAVRechner_DVPKPF_Click(object sender, EventArgs e)
         {
-            ErfassungBAV f = new ErfassungBAV(((FenleBexSzenario)base.getSzenario()).getVersorgungsweg(base.getSzenario().getAusgewaehltenBAVWeg_DVPKPF()
+            ErfassungBAV f = new ErfassungBAV(base.getSzenario().getVersorgungsweg(base.getSzenario().getAusgewaehltenBAVWeg_DVPKPF()
                 , Common_Base_Calc.Util.ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis()
-                , ((Common_Core.Model.SzenarioDaten.VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente()).getVersicherungsbeginnVI())
+                , getSzenario().getVersorgungsWegBasisrente().getVersicherungsbeginnVI())
                         , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt()
                         , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz()
                         , outputSteuerersparnis.getGesamtErsparnisSchnitt()), eBeratungsauswahl.ALLE);
@@ -76,9 +76,9 @@ namespace DrateMex.FenleBexCustom
 
         protected override void btnBAVRechner_UKDZ_Click(object sender, EventArgs e)
         {
-            ErfassungBAV f = new ErfassungBAV(((FenleBexSzenario)base.getSzenario()).getVersorgungsweg(base.getSzenario().getAusgewaehltenBAVWeg_UKDZ()
+            ErfassungBAV f = new ErfassungBAV(base.getSzenario().getVersorgungsweg(base.getSzenario().getAusgewaehltenBAVWeg_UKDZ()
                 , Common_Base_Calc.Util.ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis()
-                , ((Common_Core.Model.SzenarioDaten.VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente()).getVersicherungsbeginnVI())
+                , getSzenario().getVersorgungsWegBasisrente().getVersicherungsbeginnVI())
                         , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt()
                         , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz()
                         , outputSteuerersparnis.getGesamtErsparnisSchnitt()), eBeratungsauswahl.ALLE);
@@ -90,9 +90,9 @@ namespace DrateMex.FenleBexCustom
         /// </summary>
         protected override void btnPrivateRenteRechner_Click(object sender, EventArgs e)
         {
-            ErfassungPrivateRente f = new ErfassungPrivateRente(((FenleBexSzenario)base.getSzenario()).getVersorgungsweg(Rententyp.PrivateRente
+            ErfassungPrivateRente f = new ErfassungPrivateRente(base.getSzenario().getVersorgungsweg(Rententyp.PrivateRente
                 , Common_Base_Calc.Util.ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis()
-                , ((Common_Core.Model.SzenarioDaten.VersorgungswegRente)getSzenario().getVersorgungsWegBasisrente()).getVersicherungsbeginnVI())
+                , getSzenario().getVersorgungsWegBasisrente().getVersicherungsbeginnVI())
                         , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt()
                         , outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz()
                         , outputSteuerersparnis.getGesamtErsparnisSchnitt()), eBeratungsauswahl.ALLE

@@ -195,7 +195,7 @@ namespace DrateMex.Print
 
 				// This is a separate value from isSicherheit. It comes from the variant of the
 				// pension gap and picks the scale image and the investor-type wording.
-				bool isSicherheitAlter = ((Szenario)szenario).getVersorgungsluecke().getProduktVariante() == ProduktVariante.SICHERHEIT;
+				bool isSicherheitAlter = szenario.getVersorgungsluecke().getProduktVariante() == ProduktVariante.SICHERHEIT;
 
                 //Grafik Risikoneigung
                 setTxCGrafikIfExists("<IMAGE_RISIKONEIGUNG>", LoadImageInStream(getWaage(isSicherheitAlter)));

@@ -152,11 +152,11 @@ namespace DrateMex.RRPCustom
 				this.neNettorenditeBasisrente.Value = this.versorgungsWegBasisrente.getWirkungsgrad();
 			}
 
-			this.neBruttoBeitragBasisRente.Value = (decimal)this.versorgungsWegBasisrente.getBruttobeitrag();
-			this.neNettoBeitragBasisRente.Value = (decimal)this.versorgungsWegBasisrente.getNettobeitrag();
+			this.neBruttoBeitragBasisRente.Value = this.versorgungsWegBasisrente.getBruttobeitrag();
+			this.neNettoBeitragBasisRente.Value = this.versorgungsWegBasisrente.getNettobeitrag();
 
-			this.neBruttoRenteBasisrente.Value = (decimal)this.versorgungsWegBasisrente.getBruttorente();
-			this.neNettoRenteBasisrente.Value = (decimal)this.versorgungsWegBasisrente.getNettorente();
+			this.neBruttoRenteBasisrente.Value = this.versorgungsWegBasisrente.getBruttorente();
+			this.neNettoRenteBasisrente.Value = this.versorgungsWegBasisrente.getNettorente();
 
 			// Private Rente
 			if (this.szenario.getProduktauswahl() == Produktvergleichsauswahl.Rendite)
@@ -168,11 +168,11 @@ namespace DrateMex.RRPCustom
 				this.neNettorenditeKlassischeRV.Value = this.versorgungswegKlassischeRente.getWirkungsgrad();
 			}
 
-			this.neBruttoBeitragKlassischeRV.Value = (decimal)this.versorgungswegKlassischeRente.getBruttobeitrag();
-			this.neNettoBeitragKlassischeRV.Value = (decimal)this.versorgungswegKlassischeRente.getNettobeitrag();
+			this.neBruttoBeitragKlassischeRV.Value = this.versorgungswegKlassischeRente.getBruttobeitrag();
+			this.neNettoBeitragKlassischeRV.Value = this.versorgungswegKlassischeRente.getNettobeitrag();
 
-			this.neBruttoRentePrivateRente.Value = (decimal)this.versorgungswegKlassischeRente.getBruttorente();
-			this.neNettoRentePrivateRente.Value = (decimal)this.versorgungswegKlassischeRente.getNettorente();
+			this.neBruttoRentePrivateRente.Value = this.versorgungswegKlassischeRente.getBruttorente();
+			this.neNettoRentePrivateRente.Value = this.versorgungswegKlassischeRente.getNettorente();
 
 			// The button and its label share one UI setting, so they are always shown or hidden
 			// together.

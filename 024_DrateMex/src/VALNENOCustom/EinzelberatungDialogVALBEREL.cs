@@ -189,7 +189,7 @@ namespace DrateMex.VALNENOCustom
                 mitArbeiter.setVorgabeAngebot(ucLeistungen1.getVorgabeAngebot());
 
                 //alle BU Variablen im Mitarbeiter
-                ParametersBU_Mapper.MapParameter((IParametersBU)tarifObjectVALBEREL_Selected, (IParametersBU)mitArbeiter);
+                ParametersBU_Mapper.MapParameter(tarifObjectVALBEREL_Selected, mitArbeiter);
 
             }
 

@@ -163,7 +163,7 @@ namespace DrateMex.VALNENOCustom
             IMitarbeiterGruppe gruppe = ((VALNENOSzenarioVALBEREL)Kunde.getSzenario()).findGroupVALBEREL(guid);
 
             if (gruppe != null) {
-                this.lblBAVWeg.Text = versorgungswege.getProduktDefaultName(((Tool_Core.VALNENO.Model.Interfaces.IMitarbeiterGruppe)gruppe).getRententyp());
+                this.lblBAVWeg.Text = versorgungswege.getProduktDefaultName(gruppe.getRententyp());
             }
             this.DataUpdated();
         }

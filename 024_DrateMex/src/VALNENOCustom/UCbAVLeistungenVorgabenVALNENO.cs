@@ -94,11 +94,11 @@ namespace DrateMex.VALNENOCustom
             // variants share tariff object 1.
             if (personBavgrcl.getBAVGR2Variante() != BAVGR2Variante.FONDSGEBUNDEN)
             {
-                this.tarifObjectValberel = (TarifObjectVALBEREL)personBavgrcl.getTarifObjectVALBEREL(1);
+                this.tarifObjectValberel = personBavgrcl.getTarifObjectVALBEREL(1);
             }
             else
             {
-                this.tarifObjectValberel = (TarifObjectVALBEREL)personBavgrcl.getTarifObjectVALBEREL(vorschlag);
+                this.tarifObjectValberel = personBavgrcl.getTarifObjectVALBEREL(vorschlag);
             }
             
 

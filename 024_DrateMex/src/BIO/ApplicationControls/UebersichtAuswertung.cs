@@ -149,7 +149,7 @@ namespace DrateMex.BIO.ApplicationControls
             neBestehendeAbsicherunggesamt_PFI.Value = szenario.getPflegefall_I().getBestehendeAbsicherunggesamt();
             // The care implementation is cast to Umsetzung to reach its arranged sum. Any other
             // runtime type throws here.
-            neUmgesetzteVersicherungssumme_PFI.Value = ((EvnoTo.BIO.Model.SzenarioDaten.Umsetzung)szenario.getUmsetzungPflegefallI()).getUmgesetzteVersicherungssumme();
+            neUmgesetzteVersicherungssumme_PFI.Value = szenario.getUmsetzungPflegefallI().getUmgesetzteVersicherungssumme();
             neAbsicherungslueckeNachUmsetzung_PFI.Value = szenario.getPflegefall_I().getAbsicherungslueckeNachUmsetzung();
             // Care uses the separate care-level list, and its row is never hidden, whatever the
             // colour.

@@ -38,7 +38,7 @@ namespace DrateMex.BIO.Print
             Infragistics.UltraChart.Resources.Appearance.GradientEffect GradientEffectDataPoints = new Infragistics.UltraChart.Resources.Appearance.GradientEffect();
             // A new font is created on each call and handed to the chart, which keeps using it; it
             // must not be disposed here.
-            System.Drawing.Font LabelFont = new System.Drawing.Font("Arial", 8.25F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, ((byte)0));
+            System.Drawing.Font LabelFont = new System.Drawing.Font("Arial", 8.25F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, 0);
 
             //Skalierung
             chart.BackColor = System.Drawing.Color.White;

@@ -88,7 +88,7 @@ namespace DrateMex.BIO.Print
 
             // This shared block is hidden only when neither term life nor sick pay is taken up.
             // One of the two is enough to show it.
-            hideTxCTextConditional("<varAnzeigeKTGRLSStart>", "<varAnzeigeKTGRLSEnde>", !((VALBEREL)szenario.getRLS()).isUmsetzen() && !szenario.getUmsetzungKrankentagegeld().isUmsetzen());
+            hideTxCTextConditional("<varAnzeigeKTGRLSStart>", "<varAnzeigeKTGRLSEnde>", !szenario.getRLS().isUmsetzen() && !szenario.getUmsetzungKrankentagegeld().isUmsetzen());
 
             setPersonendaten();
             setRisikoprofil();
@@ -264,7 +264,7 @@ namespace DrateMex.BIO.Print
 
             // A lifelong policy prints "lebenslangen". Otherwise the target term in years is used,
             // e.g. 20 gives "20 jährigen".
-            setTxCTextConditional("<varTextZiellaufzeitSKV>", ((VALBEREL)szenario.getSKV()).isLebenslang(), "lebenslangen", string.Concat(szenario.getSKV().getZiellaufzeit(), " jährigen"));
+            setTxCTextConditional("<varTextZiellaufzeitSKV>", szenario.getSKV().isLebenslang(), "lebenslangen", string.Concat(szenario.getSKV().getZiellaufzeit(), " jährigen"));
             setTxCTextIfExists("<varMindestversicherungssummeCLSKV>", FormatJN.EUROWertLong(szenario.getSKV().getMinLeistung()));
             setTxCTextIfExists("<varMindestVersBeitragCLSKV>", FormatJN.EUROWertLong(szenario.getSKV().getMinBeitrag()));
             setTxCTextIfExists("<varHoechstversicherungssummeCLSKV>", FormatJN.EUROWertLong(szenario.getSKV().getMaxLeistung()));
@@ -273,14 +273,14 @@ namespace DrateMex.BIO.Print
             setTxCTextIfExists("<varBestehendeAbsicherungCLSKV>", FormatJN.EUROWertLong(szenario.getSKV().getBestehendeAbsicherungGesamt(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU)));
             setTxCTextIfExists("<varOffeneAbsicherungCLSKV>", FormatJN.EUROWertLong(szenario.getSKV().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU)));
             setTxCTextIfExists("<varBeitragOffeneAbsicherungCLSKV>", FormatJN.EUROWertLong(szenario.getSKV().getBeitragOffeneAbsicherungCL()));
-            setTxCTextIfExists("<varVersicherungsbeginnSKV>", ((VALBEREL)szenario.getSKV()).getVersicherungsbeginn().toShortDateString());
+            setTxCTextIfExists("<varVersicherungsbeginnSKV>", szenario.getSKV().getVersicherungsbeginn().toShortDateString());
             setTxCTextIfExists("<varErhoehungSKV>", szenario.getSKV().getErhoehung() + "%");
 
             // Arrow index 0 is the SKV product, in the same order the Eignung lists use for the
             // other products.
             setTxCGrafikIfExists("<IMAGE_Pfeil_SKV_bestehend>", LoadImageInStream(getPfeil(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0))));
             setTxCGrafikIfExists("<IMAGE_Pfeil_SKV_umgesetzt>", LoadImageInStream(getPfeil(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(0))));
-            hideTxCTextConditional("<varAnzeigeSKVStart>", "<varAnzeigeSKVEnde>", !((VALBEREL)szenario.getSKV()).isUmsetzen());
+            hideTxCTextConditional("<varAnzeigeSKVStart>", "<varAnzeigeSKVEnde>", !szenario.getSKV().isUmsetzen());
 
             setTxCTextIfExists("<varGewuenschteVorsorgeCLSKV>", FormatJN.EUROWertLong(szenario.getSKV().getLeistung()));
             setTxCTextIfExists("<varMtlBeitragumgesetzteVersicherungssummeSKV>", FormatJN.EUROWertLong(szenario.getSKV().getBeitrag()));
@@ -318,14 +318,14 @@ namespace DrateMex.BIO.Print
             setTxCTextIfExists("<varBestehendeBUSAbsicherungGesamt>", FormatJN.EUROWertLong(szenario.getBUS().getBestehendeAbsicherungGesamt(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU)));
 
             setTxCGrafikIfExists("<IMAGE_Pfeil_BUS_umgesetzt>", LoadImageInStream(getPfeil(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(3))));
-            hideTxCTextConditional("<varAnzeigeBUSStart>", "<varAnzeigeBUSEnde>", !((VALBEREL)szenario.getBUS()).isUmsetzen());
+            hideTxCTextConditional("<varAnzeigeBUSStart>", "<varAnzeigeBUSEnde>", !szenario.getBUS().isUmsetzen());
 
             setTxCTextIfExists("<varGewuenschteVorsorgeCLBUS>", FormatJN.EUROWertLongRound(szenario.getBUS().getLeistung()));
             setTxCTextIfExists("<varMtlBeitragumgesetzteVersicherungssummeCLBUS>", FormatJN.EUROWertLong(szenario.getBUS().getBeitrag()));
             setTxCTextIfExists("<varUmgesetzteVersicherungssummeGesamtCLBUS>", FormatJN.EUROWertLong(szenario.getBUS().getUmgesetzteVersicherungssummeGesamt()));
             setTxCTextIfExists("<varAbsicherungslueckeNachUmsetzungCLBUS>", FormatJN.EUROWertLong(szenario.getBUS().getAbsicherungslueckeNachUmsetzungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU)));
 
-            setTxCTextIfExists("<varVersicherungsbeginnBUS>", ((VALBEREL)szenario.getBUS()).getVersicherungsbeginn().toShortDateString());
+            setTxCTextIfExists("<varVersicherungsbeginnBUS>", szenario.getBUS().getVersicherungsbeginn().toShortDateString());
 
             // Unmatched enum values fall back to the initial "0", so the placeholder is never left
             // unfilled. The same applies to the escalation and end-age switches below.
@@ -420,20 +420,20 @@ namespace DrateMex.BIO.Print
             setTxCTextIfExists("<varBestehendeGFVAbsicherungGesamt>", FormatJN.EUROWertLong(szenario.getGFV().getBestehendeAbsicherungGesamt(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU)));
 
             setTxCGrafikIfExists("<IMAGE_Pfeil_GFV_umgesetzt>", LoadImageInStream(getPfeil(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(2))));
-            hideTxCTextConditional("<varAnzeigeGFVStart>", "<varAnzeigeGFVEnde>", !((VALBEREL)szenario.getGFV()).isUmsetzen());
+            hideTxCTextConditional("<varAnzeigeGFVStart>", "<varAnzeigeGFVEnde>", !szenario.getGFV().isUmsetzen());
 
             setTxCTextIfExists("<varGewuenschteVorsorgeCLGFV>", FormatJN.EUROWertLong(szenario.getGFV().getLeistung()));
             setTxCTextIfExists("<varMtlBeitragumgesetzteVersicherungssummeCLGFV>", FormatJN.EUROWertLong(szenario.getGFV().getBeitrag()));
             setTxCTextIfExists("<varUmgesetzteVersicherungssummeGesamtCLGFV>", FormatJN.EUROWertLong(szenario.getGFV().getUmgesetzteVersicherungssummeGesamt()));
             setTxCTextIfExists("<varAbsicherungslueckeNachUmsetzungCLGFV>", FormatJN.EUROWertLong(szenario.getGFV().getAbsicherungslueckeNachUmsetzungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU)));
 
-            setTxCTextIfExists("<varVersicherungsbeginnGFV>", ((VALBEREL)szenario.getGFV()).getVersicherungsbeginn().toShortDateString());
+            setTxCTextIfExists("<varVersicherungsbeginnGFV>", szenario.getGFV().getVersicherungsbeginn().toShortDateString());
 
             // A lifelong term can only be printed for the premium tariff. The other tariff always
             // reads "nicht möglich".
             if (szenario.getGFV().isPremium())
             {
-                setTxCTextConditional("<varLebenslangGFV>", ((VALBEREL)szenario.getGFV()).isLebenslang(), "ja", "nein");
+                setTxCTextConditional("<varLebenslangGFV>", szenario.getGFV().isLebenslang(), "ja", "nein");
             }
             else
             {
@@ -539,12 +539,12 @@ namespace DrateMex.BIO.Print
             setTxCTextIfExists("<varPflegeInvestitionskosten>", FormatJN.EUROWertLong(szenario.getPflegefall_I().getInvestitionsKosten()));
 
             setTxCGrafikIfExists("<IMAGE_Pfeil_PflegeI_umgesetzt>", LoadImageInStream(getPfeil(szenario.getAbwuenscheLuecke().getEignungPflegestufenNachUmsetzung().get(0))));
-            hideTxCTextConditional("<varAnzeigePflegeStart>", "<varAnzeigePflegeEnde>", !((Umsetzung)szenario.getUmsetzungPflegefallI()).isUmsetzen());
+            hideTxCTextConditional("<varAnzeigePflegeStart>", "<varAnzeigePflegeEnde>", !szenario.getUmsetzungPflegefallI().isUmsetzen());
 
-            setTxCTextIfExists("<varGewuenschteVorsorgeCLPflegeI>", FormatJN.EUROWertLong(((Umsetzung)szenario.getUmsetzungPflegefallI()).getUmgesetzteVersicherungssumme()));
-            setTxCTextIfExists("<varNameVersichererCLPflegeI>", ((Umsetzung)szenario.getUmsetzungPflegefallI()).getVersicherer());
-            setTxCTextIfExists("<varMtlBeitragumgesetzteVersicherungssummeCLPflegeI>", FormatJN.EUROWertLong(((Umsetzung)szenario.getUmsetzungPflegefallI()).getMonatlicherBeitrag()));
-            setTxCTextIfExists("<varUmgesetzteVersicherungssummeCLPflegestufeI>", FormatJN.EUROWertLong(((Umsetzung)szenario.getUmsetzungPflegefallI()).getUmgesetzteVersicherungssumme()));
+            setTxCTextIfExists("<varGewuenschteVorsorgeCLPflegeI>", FormatJN.EUROWertLong(szenario.getUmsetzungPflegefallI().getUmgesetzteVersicherungssumme()));
+            setTxCTextIfExists("<varNameVersichererCLPflegeI>", szenario.getUmsetzungPflegefallI().getVersicherer());
+            setTxCTextIfExists("<varMtlBeitragumgesetzteVersicherungssummeCLPflegeI>", FormatJN.EUROWertLong(szenario.getUmsetzungPflegefallI().getMonatlicherBeitrag()));
+            setTxCTextIfExists("<varUmgesetzteVersicherungssummeCLPflegestufeI>", FormatJN.EUROWertLong(szenario.getUmsetzungPflegefallI().getUmgesetzteVersicherungssumme()));
             setTxCTextIfExists("<varAbsicherungslueckeNachUmsetzungCLPflegestufeI>", FormatJN.EUROWertLong(szenario.getPflegefall_I().getAbsicherungslueckeNachUmsetzung()));
             setTxCTextIfExists("<varGesamtePflegelueckeI>", FormatJN.EUROWertLong(szenario.getVersorgungslueckePflegefall().getPflegelueckeInsgesamt(1)));
         }
@@ -596,12 +596,12 @@ namespace DrateMex.BIO.Print
 
             setTxCTextConditional("<varTarifRLS>", szenario.getRLS().getCalculatorType() == SyraNor.Quotes.QuariNia.Enums.Calculator_Types.RLOptimal, "RISIKOLEBEN optimal", "RISIKOLEBEN komfort");
 
-            setTxCTextIfExists("<varVersicherungsbeginnRLS>", ((VALBEREL)szenario.getRLS()).getVersicherungsbeginn().toShortDateString());
+            setTxCTextIfExists("<varVersicherungsbeginnRLS>", szenario.getRLS().getVersicherungsbeginn().toShortDateString());
             setTxCTextIfExists("<varErhoehungRLS>", szenario.getRLS().getErhoehung() + "%");
 
             setTxCGrafikIfExists("<IMAGE_Pfeil_RLS_bestehend>", LoadImageInStream(getPfeil(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(6))));
             setTxCGrafikIfExists("<IMAGE_Pfeil_RLS_umgesetzt>", LoadImageInStream(getPfeil(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(6))));
-            hideTxCTextConditional("<varAnzeigeRLSStart>", "<varAnzeigeRLSEnde>", !((VALBEREL)szenario.getRLS()).isUmsetzen());
+            hideTxCTextConditional("<varAnzeigeRLSStart>", "<varAnzeigeRLSEnde>", !szenario.getRLS().isUmsetzen());
 
             setTxCTextIfExists("<varGewuenschteVorsorgeCLRLS>", FormatJN.EUROWertLongRound(szenario.getRLS().getLeistung()));
             setTxCTextIfExists("<varMtlBeitragumgesetzteVersicherungssummeRLS>", FormatJN.EUROWertLong(szenario.getRLS().getBeitrag()));
@@ -613,7 +613,7 @@ namespace DrateMex.BIO.Print
         {
             // The implemented-cover overview is hidden only when none of BUS, GFV and EU is taken
             // up.
-            hideTxCTextConditional("<varArbeitskraftabsicherungUmgesetztJaStart>", "<varArbeitskraftabsicherungUmgesetztJaEnde>", !((VALBEREL)szenario.getBUS()).isUmsetzen() && !((VALBEREL)szenario.getGFV()).isUmsetzen() && !szenario.getUmsetzungEu().isUmsetzen());
+            hideTxCTextConditional("<varArbeitskraftabsicherungUmgesetztJaStart>", "<varArbeitskraftabsicherungUmgesetztJaEnde>", !szenario.getBUS().isUmsetzen() && !szenario.getGFV().isUmsetzen() && !szenario.getUmsetzungEu().isUmsetzen());
 
             setTxCTextIfExists("<varBestehendeAbsicherungCLBUSPlusUmgesetzteVersicherungssummeCLBUS>", FormatJN.EUROWertLong(szenario.getBUS().getBestehendeAbsicherung() + szenario.getBUS().getUmgesetzteVersicherungssumme()));
 

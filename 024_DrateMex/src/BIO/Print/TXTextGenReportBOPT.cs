@@ -110,7 +110,7 @@ namespace DrateMex.BIO.Print {
                 this.setTxCTextIfExists("<varBestehendeAbsicherungCLSKV>", FormatJN.EUROWertLong(0));
                 // Casting the product to VALBEREL throws if the scenario's SKV object is of another
                 // type. The same holds for the other VALBEREL casts below.
-                umsetzen = ((VALBEREL)szenario.getSKV()).isUmsetzen();
+                umsetzen = szenario.getSKV().isUmsetzen();
             }
 
             this.hideTxCTextConditional("<varAnzeigeSKVStart>", "<varAnzeigeSKVEnde>", !umsetzen);
@@ -126,12 +126,12 @@ namespace DrateMex.BIO.Print {
                     this.setTxCTextIfExists("<varVersicherungsleistungSKV>", FormatJN.EUROWertLong(this.szenario.getSKV().getLeistung()));
                 }
 
-                this.setTxCTextIfExists("<varVersicherungsbeginnSKV>", ((VALBEREL)this.szenario.getSKV()).getVersicherungsbeginn().toShortDateString());
+                this.setTxCTextIfExists("<varVersicherungsbeginnSKV>", this.szenario.getSKV().getVersicherungsbeginn().toShortDateString());
                 // The increase value is appended with "%" as it is stored. For example, 3 prints
                 // as "3%".
                 this.setTxCTextIfExists("<varErhoehungSKV>", this.szenario.getSKV().getErhoehung() + "%");
                 this.setTxCTextIfExists("<varZiellaufzeitSKV>", this.szenario.getSKV().getZiellaufzeit().ToString());
-                this.setTxCTextConditional("<varLebenslangSKV>", ((VALBEREL)this.szenario.getSKV()).isLebenslang(), "ja", "nein");
+                this.setTxCTextConditional("<varLebenslangSKV>", this.szenario.getSKV().isLebenslang(), "ja", "nein");
             }
         }
 
@@ -153,7 +153,7 @@ namespace DrateMex.BIO.Print {
             }
             else {
                 this.setTxCTextIfExists("<varBestehendeAbsicherungCLGFV>", FormatJN.EUROWertLong(0));
-                umsetzen = ((VALBEREL)this.szenario.getGFV()).isUmsetzen();
+                umsetzen = this.szenario.getGFV().isUmsetzen();
             }
 
             this.hideTxCTextConditional("<varAnzeigeGFVStart>", "<varAnzeigeGFVEnde>", !umsetzen);
@@ -168,12 +168,12 @@ namespace DrateMex.BIO.Print {
                     this.setTxCTextIfExists("<varRenteGFV>", FormatJN.EUROWertLong(this.szenario.getGFV().getLeistung()));
                 }
 
-                this.setTxCTextIfExists("<varVersicherungsbeginnGFV>", ((VALBEREL)this.szenario.getGFV()).getVersicherungsbeginn().toShortDateString());
+                this.setTxCTextIfExists("<varVersicherungsbeginnGFV>", this.szenario.getGFV().getVersicherungsbeginn().toShortDateString());
                 // The lifelong option is printed only for the Premium tariff. The basic tariff
                 // always shows "nicht möglich".
                 if (this.szenario.getGFV().isPremium())
                 {
-                    this.setTxCTextConditional("<varLebenslangGFV>", ((VALBEREL)this.szenario.getGFV()).isLebenslang(), "ja", "nein");
+                    this.setTxCTextConditional("<varLebenslangGFV>", this.szenario.getGFV().isLebenslang(), "ja", "nein");
                 }
                 else
                 {
@@ -232,7 +232,7 @@ namespace DrateMex.BIO.Print {
             }
             else {
                 this.setTxCTextIfExists("<varBestehendeAbsicherungCLBUS>", FormatJN.EUROWertLong(0));
-                umsetzen = ((VALBEREL)szenario.getBUS()).isUmsetzen();
+                umsetzen = szenario.getBUS().isUmsetzen();
             }
 
             this.hideTxCTextConditional("<varAnzeigeBUSStart>", "<varAnzeigeBUSEnde>", !umsetzen);
@@ -249,7 +249,7 @@ namespace DrateMex.BIO.Print {
                     this.setTxCTextIfExists("<varRenteBUS>", FormatJN.EUROWertLongRound(this.szenario.getBUS().getLeistung()));    
                 }
                 
-                this.setTxCTextIfExists("<varVersicherungsbeginnBUS>", ((VALBEREL)this.szenario.getBUS()).getVersicherungsbeginn().toShortDateString());
+                this.setTxCTextIfExists("<varVersicherungsbeginnBUS>", this.szenario.getBUS().getVersicherungsbeginn().toShortDateString());
 
                 string txt = "0";
                 // Deferred periods are printed in months. Unlisted enum values fall back to "0".
@@ -306,7 +306,7 @@ namespace DrateMex.BIO.Print {
             }
             else {
                 this.setTxCTextIfExists("<varBestehendeAbsicherungCLRLS>", FormatJN.EUROWertLong(0));
-                umsetzen = ((VALBEREL)this.szenario.getRLS()).isUmsetzen();
+                umsetzen = this.szenario.getRLS().isUmsetzen();
             }
 
             this.hideTxCTextConditional("<varAnzeigeRLSStart>", "<varAnzeigeRLSEnde>", !umsetzen);
@@ -324,7 +324,7 @@ namespace DrateMex.BIO.Print {
                     this.setTxCTextIfExists("<varVersicherungsummeRLS>", FormatJN.EUROWertLongRound(this.szenario.getRLS().getLeistung()));
                 }
                 
-                this.setTxCTextIfExists("<varVersicherungsbeginnRLS>", ((VALBEREL)this.szenario.getRLS()).getVersicherungsbeginn().toShortDateString());
+                this.setTxCTextIfExists("<varVersicherungsbeginnRLS>", this.szenario.getRLS().getVersicherungsbeginn().toShortDateString());
                 this.setTxCTextIfExists("<varErhoehungRLS>", this.szenario.getRLS().getErhoehung() + "%");
                 // The insurance duration uses the same Ziellaufzeit value that the SKV section
                 // prints as its target term.

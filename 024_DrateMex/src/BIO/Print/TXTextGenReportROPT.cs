@@ -135,7 +135,7 @@ namespace DrateMex.BIO.Print
 			bool umsetzen = beitragLeistungsData != null && beitragLeistungsData.Umsetzung;
 
 			if (beitragLeistungsData == null)
-				umsetzen = ((VALBEREL)szenario.getGFV()).isUmsetzen();
+				umsetzen = szenario.getGFV().isUmsetzen();
 
 			// Existing and open cover below are filled even when this block is hidden, since their
 			// placeholders may sit outside it.
@@ -160,10 +160,10 @@ namespace DrateMex.BIO.Print
 					setTxCTextIfExists("<varRenteGFV>", beitragLeistungsData.AktuellerBeitrag.EUROWertLong());
 				}
 
-				setTxCTextIfExists("<varVersicherungsbeginnGFV>", ((VALBEREL)szenario.getGFV()).getVersicherungsbeginn().toShortDateString());
+				setTxCTextIfExists("<varVersicherungsbeginnGFV>", szenario.getGFV().getVersicherungsbeginn().toShortDateString());
 				// The lifetime option is printed as yes or no only for the premium tariff;
 				// otherwise it is shown as not possible.
-				if (szenario.getGFV().isPremium()) setTxCTextConditional("<varLebenslangGFV>", ((VALBEREL)szenario.getGFV()).isLebenslang(), "ja", "nein");
+				if (szenario.getGFV().isPremium()) setTxCTextConditional("<varLebenslangGFV>", szenario.getGFV().isLebenslang(), "ja", "nein");
 				else
 				    setTxCTextIfExists("<varLebenslangGFV>", "nicht möglich");
 
@@ -207,7 +207,7 @@ namespace DrateMex.BIO.Print
 			bool umsetzen = beitragLeistungsData != null && beitragLeistungsData.Umsetzung;
 
 			if (beitragLeistungsData == null)
-				umsetzen = ((VALBEREL)szenario.getBUS()).isUmsetzen();
+				umsetzen = szenario.getBUS().isUmsetzen();
 
 			hideTxCTextConditional("<varAnzeigeBUSStart>", "<varAnzeigeBUSEnde>", !umsetzen);
 
@@ -230,7 +230,7 @@ namespace DrateMex.BIO.Print
 					setTxCTextIfExists("<varRenteBUS>", beitragLeistungsData.AktuellerBeitrag.EUROWertLongRound());
 				}
 
-				setTxCTextIfExists("<varVersicherungsbeginnBUS>", ((VALBEREL)szenario.getBUS()).getVersicherungsbeginn().toShortDateString());
+				setTxCTextIfExists("<varVersicherungsbeginnBUS>", szenario.getBUS().getVersicherungsbeginn().toShortDateString());
 
 				// ONE_DAY is shown as zero months. An unlisted period keeps "0".
 				string abText = "0";

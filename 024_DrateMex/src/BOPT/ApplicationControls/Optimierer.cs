@@ -184,20 +184,20 @@ namespace DrateMex.BOPT.ApplicationControls
                         {
                             par = par + dat.AktuellerBeitrag;
                             dat.AktuelleLeistung = szenario.getSKV().berechneLeistung(dat.AktuellerBeitrag);
-                            ((VALBEREL) szenario.getSKV()).setDefaultGeandert(true);
+                            szenario.getSKV().setDefaultGeandert(true);
                             szenario.getSKV().setLeistung(dat.AktuelleLeistung);
                         }
-                        ((VALBEREL) szenario.getSKV()).setUmsetzen(dat.Umsetzung);
+                        szenario.getSKV().setUmsetzen(dat.Umsetzung);
                         break;
                     case "RLS":
                         if (dat.Umsetzung)
                         {
                             par = par + dat.AktuellerBeitrag;
                             dat.AktuelleLeistung = szenario.getRLS().berechneLeistung(dat.AktuellerBeitrag);
-                            ((VALBEREL) szenario.getRLS()).setDefaultGeandert(true);
+                            szenario.getRLS().setDefaultGeandert(true);
                             szenario.getRLS().setLeistung(dat.AktuelleLeistung);
                         }
-                        ((VALBEREL) szenario.getRLS()).setUmsetzen(dat.Umsetzung);
+                        szenario.getRLS().setUmsetzen(dat.Umsetzung);
                         break;
                     case "BUS":
                         if (dat.Umsetzung)
@@ -206,7 +206,7 @@ namespace DrateMex.BOPT.ApplicationControls
                             dat.AktuelleLeistung = szenario.getBUS().berechneLeistung(dat.AktuellerBeitrag);
                             szenario.getBUS().setLeistung(dat.AktuelleLeistung);
                         }
-                        ((VALBEREL) szenario.getBUS()).setUmsetzen(dat.Umsetzung);
+                        szenario.getBUS().setUmsetzen(dat.Umsetzung);
                         break;
                     case "GFV":
                         if (dat.Umsetzung)
@@ -215,7 +215,7 @@ namespace DrateMex.BOPT.ApplicationControls
                             dat.AktuelleLeistung = szenario.getGFV().berechneLeistung(dat.AktuellerBeitrag);
                             szenario.getGFV().setLeistung(dat.AktuelleLeistung);
                         }
-                        ((VALBEREL) szenario.getGFV()).setUmsetzen(dat.Umsetzung);
+                        szenario.getGFV().setUmsetzen(dat.Umsetzung);
                         break;
                 }
             }

@@ -283,7 +283,7 @@ namespace DrateMex.CustomControls.Beitragserfassung
             }
 
             // Es wurde eine Jahressparleistung erzeugt.
-            decimal jahresSparleistung = (decimal)neSparleistung.Value * 12;
+            decimal jahresSparleistung = neSparleistung.Value * 12;
             // Absprachegemäß werden die eingegebenen Werte bei Überschreitung auf das Maximum reduziert.
             if (rente.isHatMaximaleSparleistung() && jahresSparleistung > rente.getMaximaleSparleistung() - rente.getEinmalBeitrag())
             {
@@ -304,7 +304,7 @@ namespace DrateMex.CustomControls.Beitragserfassung
                 return;
             }
 
-            decimal eingegebenerEinmalbeitrag = (decimal)neEinmalbeitrag.Value;
+            decimal eingegebenerEinmalbeitrag = neEinmalbeitrag.Value;
             // Absprachegemäß werden die eingegebenen Werte bei Überschreitung auf das Maximum reduziert.
             if (rente.isHatMaximaleSparleistung() && eingegebenerEinmalbeitrag > rente.getMaximaleSparleistung() - rente.getSparleistungAktuellesJahr())
             {
@@ -345,7 +345,7 @@ namespace DrateMex.CustomControls.Beitragserfassung
 
             // The field shows a monthly net amount, while rente takes it per year: 100 * 12 =
             // 1200.
-            decimal jahresNettobeitrag = (decimal)neNettobeitrag.Value * 12;
+            decimal jahresNettobeitrag = neNettobeitrag.Value * 12;
             rente.setNettobeitragVI(jahresNettobeitrag);
             fillGUI();
         }

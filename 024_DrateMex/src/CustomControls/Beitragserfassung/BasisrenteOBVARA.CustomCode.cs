@@ -71,7 +71,7 @@ namespace DrateMex.CustomControls.Beitragserfassung {
             // dates. It is kept in a field for the Vorsorgeaufwendungen dialog.
             zeitdatenService = new ZeitdatenService(zeitdatenInput);
 
-            switch ((Beitragsvariante)rente.getBeitragsvariante()) {
+            switch (rente.getBeitragsvariante()) {
                 case (Beitragsvariante.gleicheMonatsRenten):
                     neEinmalbeitrag.ReadOnly = true;
                     cbBeitragsvorgabe.Enabled = true;
@@ -128,14 +128,14 @@ namespace DrateMex.CustomControls.Beitragserfassung {
 
             // +++ danach die GUI initialisieren              
 
-            naHoechstBeitrag.Value = rente.getMaximaleSparleistung() / (Decimal)jahren;
+            naHoechstBeitrag.Value = rente.getMaximaleSparleistung() / jahren;
 
             // Stored as a yearly amount and shown per month, for example 2400 becomes 200.
             neSparleistung.Value = rente.getSparleistungAktuellesJahr() / 12;
             this.neEinmalbeitrag.Value = rente.getEinmalBeitrag();
-            naGesamtErstesJahr.Value = (rente.getBruttobeitrag()) * (Decimal)zahlungenImJahr;
+            naGesamtErstesJahr.Value = (rente.getBruttobeitrag()) * zahlungenImJahr;
             naSteuerErsparnis.Value = rente.getSteuerErsparnisErstesJahrAnsparphaseFaktor();
-            neNettobeitrag.Value = rente.getNettobeitrag() * (Decimal)zahlungenImJahr;
+            neNettobeitrag.Value = rente.getNettobeitrag() * zahlungenImJahr;
 
             BeitragsdynamikStateHandler.selectValue(cbBeitragsdynamik, rente.getBeitragsDynamik());
             rdbBeitragsZahlungsdauerKuerzenJA.Checked = rente.isBeitragsZahlungsdauerKuerzenVI();
@@ -160,7 +160,7 @@ namespace DrateMex.CustomControls.Beitragserfassung {
 
             // Dynamics and a shorter payment period are not offered for this variant, so all three
             // option rows are locked.
-            if ((Beitragsvariante)rente.getBeitragsvariante() == Beitragsvariante.ersteJahresrente) {
+            if (rente.getBeitragsvariante() == Beitragsvariante.ersteJahresrente) {
                 pnlDynamik.Enabled = false;
                 pnlZahlungsDauerAbkuerzen.Enabled = false;
                 pnlZahlungsdauer.Enabled = false;

@@ -618,7 +618,7 @@ namespace DrateMex.CustomControls.INVEST
         {
             Beraterdaten beraterdaten = UserConfigManager.getInstance().getBeraterdaten();
             String benutzername = "service-user";
-            String passwort = DatenAPFUtil.getDatenAPF(beraterdaten, (Kunde) null);
+            String passwort = DatenAPFUtil.getDatenAPF(beraterdaten, null);
             String urlGarantieschieber = ConfigManager.getInstance().getApplicationSettings().getUrlGarantieschieber();
 
             // Opens the guarantee calculator with a fixed service user, using a password taken

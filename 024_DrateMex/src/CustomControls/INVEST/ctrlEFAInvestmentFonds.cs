@@ -127,7 +127,7 @@ namespace DrateMex.CustomControls.INVEST
                 }
             }
 
-            ((Control)this.btnPortfolio).Enabled = investmentData.getSummeAnteileSelectedFonds() == 1;
+            this.btnPortfolio.Enabled = investmentData.getSummeAnteileSelectedFonds() == 1;
 
             // Each row here is a group header in the outer band. The fund rows added below attach
             // to these through the Empfehlung relation, so a fund whose recommendation has no
@@ -412,7 +412,7 @@ namespace DrateMex.CustomControls.INVEST
 
             // The event is not raised when the share column is double-clicked, so editing a share
             // does not also trigger the row action. Expanding or collapsing happens either way.
-            if (doubleClickRowEvent != null && !((String)ultraGrid2.ActiveCell.Column.Key).Equals("Anteil"))
+            if (doubleClickRowEvent != null && !ultraGrid2.ActiveCell.Column.Key.Equals("Anteil"))
             {
                 doubleClickRowEvent(activeRow);
             }

@@ -211,9 +211,9 @@ namespace DrateMex.CustomControls.INVEST
         {
             // The key names the child band produced by the data relation, so this styling applies
             // only to link rows, not to group headers.
-            if (((UltraGridRow)e.Row).Band.Key.Equals("DataTableFondsChoosable_DataTableDataChoosable"))
+            if (e.Row.Band.Key.Equals("DataTableFondsChoosable_DataTableDataChoosable"))
             {
-                ((UltraGridRow)e.Row).Band.Columns["Name"].AutoSizeMode = ColumnAutoSizeMode.None;
+                e.Row.Band.Columns["Name"].AutoSizeMode = ColumnAutoSizeMode.None;
                 // White text hides the raw URL, so the cell shows only the icon; the text is still
                 // there for the click handler.
                 e.Row.Cells["Info"].Appearance.ForeColor = Color.White;

@@ -102,7 +102,7 @@ namespace DrateMex.EBT.ApplicationControls
                 // The lowest age is the program minimum or the client's age at insurance start
                 // plus one, whichever is larger. Example: minimum 62 and age 60 give 62, while age
                 // 63 gives 64. If this exceeds the maximum, the list stays empty.
-                int minimumRentenbeginnAlter = System.Math.Max(this.Kunde.getAktuellesProgramm().getMindestRentenbeginnalter(), this.Kunde.getInteressent().getAlterExakt(((VersorgungswegCL)this.szenario.getVersorgungswegCLFKP()).getVersicherungsbeginn()) + 1);
+                int minimumRentenbeginnAlter = System.Math.Max(this.Kunde.getAktuellesProgramm().getMindestRentenbeginnalter(), this.Kunde.getInteressent().getAlterExakt(this.szenario.getVersorgungswegCLFKP().getVersicherungsbeginn()) + 1);
                 int maximumRentenbeginnAlter = this.Kunde.getAktuellesProgramm().getMaximalesRentenbeginnalter();
                 this.cbRentenbeginn.Items.Clear();
                 for (int alter = minimumRentenbeginnAlter; alter <= maximumRentenbeginnAlter; alter++)
@@ -114,7 +114,7 @@ namespace DrateMex.EBT.ApplicationControls
             #region Aktuelle Sicht
             // Setting Value raises ValueChanged, which writes the age into the client's base data.
             this.cbRentenbeginn.Value = this.Kunde.getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(VIPA.Aktuelle_Sicht);
-            this.neAnlagebeitrag.Value = ((VersorgungswegCL)this.szenario.getVersorgungswegCLFKP()).getAnlagebetrag();
+            this.neAnlagebeitrag.Value = this.szenario.getVersorgungswegCLFKP().getAnlagebetrag();
 
             if (this.Kunde.getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(VIPA.Aktuelle_Sicht) == 1)
             {
@@ -126,9 +126,9 @@ namespace DrateMex.EBT.ApplicationControls
             }
             #endregion
             // Setting Checked raises CheckedChanged. It is skipped here because updating is true.
-            this.chkSofortBeginnendeRente.Checked = ((VersorgungswegCL)this.szenario.getVersorgungswegPRIDEREN()).isSofortBeginnendeRente();
+            this.chkSofortBeginnendeRente.Checked = this.szenario.getVersorgungswegPRIDEREN().isSofortBeginnendeRente();
             // The GIR path decides whether the start-age row is shown.
-            if (((VersorgungswegCL)this.szenario.getVersorgungswegPRIDEREN()).isSofortBeginnendeRente())
+            if (this.szenario.getVersorgungswegPRIDEREN().isSofortBeginnendeRente())
             {
                 this.pnlRentenbeginn.Visible = false;
             }
@@ -154,9 +154,9 @@ namespace DrateMex.EBT.ApplicationControls
         /// </summary>
         private void neAnlagebeitrag_Validated(object sender, EventArgs e)
         {
-            ((VersorgungswegCL)this.szenario.getVersorgungswegCLFKP()).setAnlagebetrag(this.neAnlagebeitrag.Value);
-            ((VersorgungswegCL)this.szenario.getVersorgungswegPRIDEREN()).setAnlagebetrag(this.neAnlagebeitrag.Value);
-            ((VersorgungswegCL)this.szenario.getVersorgungswegCLGNP()).setAnlagebetrag(this.neAnlagebeitrag.Value);
+            this.szenario.getVersorgungswegCLFKP().setAnlagebetrag(this.neAnlagebeitrag.Value);
+            this.szenario.getVersorgungswegPRIDEREN().setAnlagebetrag(this.neAnlagebeitrag.Value);
+            this.szenario.getVersorgungswegCLGNP().setAnlagebetrag(this.neAnlagebeitrag.Value);
         }
 
         private void cbRentenbeginn_SelectedIndexChanged(object sender, EventArgs e)
@@ -186,9 +186,9 @@ namespace DrateMex.EBT.ApplicationControls
             {
                 return;
             }
-            ((VersorgungswegCL)this.szenario.getVersorgungswegPRIDEREN()).setSofortBeginnendeRente(this.chkSofortBeginnendeRente.Checked);
-            ((VersorgungswegCL)this.szenario.getVersorgungswegCLFKP()).setSofortBeginnendeRente(this.chkSofortBeginnendeRente.Checked);
-            ((VersorgungswegCL)this.szenario.getVersorgungswegCLGNP()).setSofortBeginnendeRente(this.chkSofortBeginnendeRente.Checked);
+            this.szenario.getVersorgungswegPRIDEREN().setSofortBeginnendeRente(this.chkSofortBeginnendeRente.Checked);
+            this.szenario.getVersorgungswegCLFKP().setSofortBeginnendeRente(this.chkSofortBeginnendeRente.Checked);
+            this.szenario.getVersorgungswegCLGNP().setSofortBeginnendeRente(this.chkSofortBeginnendeRente.Checked);
         }
 
 

@@ -257,7 +257,7 @@ namespace DrateMex.ROPT.ApplicationControls {
                             fakeTonne += data.AktuellerBeitrag;
                             leistung += data.AktuelleLeistung;
                         }
-                        ((VALBEREL.VALBEREL)(szenario.getBUS())).setUmsetzen(data.Umsetzung);
+                        szenario.getBUS().setUmsetzen(data.Umsetzung);
                         break;
                     case "GFV":
                         if (data.Umsetzung) {
@@ -266,7 +266,7 @@ namespace DrateMex.ROPT.ApplicationControls {
                             data.Text = szenario.getGFV().getTextShort();
                             leistung += data.AktuelleLeistung;
                         }
-                        ((VALBEREL.VALBEREL)(szenario.getGFV())).setUmsetzen(data.Umsetzung);
+                        szenario.getGFV().setUmsetzen(data.Umsetzung);
                         break;
                 }
             }
@@ -301,7 +301,7 @@ namespace DrateMex.ROPT.ApplicationControls {
                                     fakeTonne += data.AktuellerBeitrag;
                                     leistung += data.AktuelleLeistung;
                                 }
-                                ((VALBEREL.VALBEREL)(szenario.getBUS())).setUmsetzen(data.Umsetzung);
+                                szenario.getBUS().setUmsetzen(data.Umsetzung);
                                 break;
                             case "GFV":
                                 if (data.Umsetzung) {
@@ -309,7 +309,7 @@ namespace DrateMex.ROPT.ApplicationControls {
                                     data.AktuelleLeistung = szenario.getGFV().berechneBeitrag(data.AktuellerBeitrag);
                                     leistung += data.AktuelleLeistung;
                                 }
-                                ((VALBEREL.VALBEREL)(szenario.getGFV())).setUmsetzen(data.Umsetzung);
+                                szenario.getGFV().setUmsetzen(data.Umsetzung);
                                 break;
                         }
                     }
@@ -356,18 +356,18 @@ namespace DrateMex.ROPT.ApplicationControls {
             decimal beitragAktionsradiusGFV = betrag - beitragAktionsradiusBU;
 
             if (beitragAktionsradiusBU > 0) {
-                ((VALBEREL.VALBEREL)(szenario.getBUS())).setUmsetzen(true);
+                szenario.getBUS().setUmsetzen(true);
                 szenario.setLaufzeitAngepasst("BUS");
             } else {
-                ((VALBEREL.VALBEREL)(szenario.getBUS())).setUmsetzen(false);
+                szenario.getBUS().setUmsetzen(false);
                 beitragsOptimum1.Beitraege[0].Umsetzung = true;
             }
 
             if (beitragAktionsradiusGFV > 0) {
-                ((VALBEREL.VALBEREL)(szenario.getGFV())).setUmsetzen(true);
+                szenario.getGFV().setUmsetzen(true);
                 szenario.setLaufzeitAngepasst("GFV");
             } else {
-                ((VALBEREL.VALBEREL)(szenario.getGFV())).setUmsetzen(false);
+                szenario.getGFV().setUmsetzen(false);
                 beitragsOptimum1.Beitraege[1].Umsetzung = false;
             }
 

@@ -182,7 +182,7 @@ namespace DrateMex.TORRAREL.CustomControls {
         /// so the user's input is never kept over the limit.
         /// </summary>
         private void neAnlagebetrag_Validated(object sender, EventArgs e) {
-            decimal newValue = (decimal)this.neAnlagebetrag.Value;
+            decimal newValue = this.neAnlagebetrag.Value;
             if (newValue > personenDatenTORRAREL.getAuszahlungssumme()) {
                 newValue = personenDatenTORRAREL.getAuszahlungssumme();
                 new CustomMessageBox("Der Anlagebetrag darf die Auszahlungssumme nicht überschreiten!").ShowDialog();
@@ -216,7 +216,7 @@ namespace DrateMex.TORRAREL.CustomControls {
         private void sbProzent_ValueChanged(object sender, EventArgs e) {
             // Converts the scroll position 0 to 100 back into the stored fraction, for example 40
             // to 0.40.
-            personenDatenTORRAREL.setProzentAuszahlungssumme((decimal)sbProzent.Value / 100m);
+            personenDatenTORRAREL.setProzentAuszahlungssumme(sbProzent.Value / 100m);
         }
 
         private void btnInfoAuszahlungssumme_Click(object sender, EventArgs e) {
@@ -237,7 +237,7 @@ namespace DrateMex.TORRAREL.CustomControls {
         }
 
         private void neAnlagebetragAndereQuellen_Validated(object sender, EventArgs e) {
-            personenDatenTORRAREL.getVersorgungswegPRIDEREN().setAnlagebetragAusAnderenQuellen((decimal)this.neAnlagebetragAndereQuellen.Value);
+            personenDatenTORRAREL.getVersorgungswegPRIDEREN().setAnlagebetragAusAnderenQuellen(this.neAnlagebetragAndereQuellen.Value);
         }
 
         private void infoAnlagebetragAndereQuellen_Click(object sender, EventArgs e) {

@@ -51,8 +51,8 @@ namespace DrateMex.VALNENOCustom.Print
 
         protected override void createOutput()
         {
-            MitarbeitergruppeVALBEREL gruppe = (MitarbeitergruppeVALBEREL)((VALNENOSzenarioVALBEREL)base.getKunde().getSzenario()).findGroupVALBEREL(getMitarbeitergruppenID());
-            MitarbeiterVALBEREL mitarbeiter = (MitarbeiterVALBEREL)((VALNENOSzenarioVALBEREL)base.getKunde().getSzenario()).findMitarbeiterVALBEREL(gruppe, getMitarbeiterGUID());
+            MitarbeitergruppeVALBEREL gruppe = ((VALNENOSzenarioVALBEREL)base.getKunde().getSzenario()).findGroupVALBEREL(getMitarbeitergruppenID());
+            MitarbeiterVALBEREL mitarbeiter = ((VALNENOSzenarioVALBEREL)base.getKunde().getSzenario()).findMitarbeiterVALBEREL(gruppe, getMitarbeiterGUID());
 
             VALNENOServiceVALBEREL valnenoService = new VALNENOServiceVALBEREL();
             // The calculation runs before anything is output, because the Excel export and the

@@ -51,7 +51,7 @@ namespace DrateMex.BIO.ApplicationFrames.BeitragsErfassung
 			this.registerKeyEventHandler(this);
 			// The start date and end age are captured here so that Cancel can restore them.
 			this.szenario = (BIOSzenario)this.Kunde.getSzenario();
-			this.oldVersicherungsbeginn = ((EvnoTo.BIO.Model.Szenariodaten.VALBEREL.VALBEREL)this.szenario.getBUS()).getVersicherungsbeginn();
+			this.oldVersicherungsbeginn = this.szenario.getBUS().getVersicherungsbeginn();
 			this.oldEndalter = this.szenario.getBUS().getEndalter();
 		}
 		#endregion
@@ -80,8 +80,8 @@ namespace DrateMex.BIO.ApplicationFrames.BeitragsErfassung
 				updating = true;
 				// When the client's age on the start date is below 15 or above 61, only the notice
 				// is shown and none of the inputs are filled.
-				if (this.Kunde.getInteressent().getAlterExakt(((EvnoTo.BIO.Model.Szenariodaten.VALBEREL.VALBEREL) this.szenario.getBUS()).getVersicherungsbeginn()) < 15 ||
-					this.Kunde.getInteressent().getAlterExakt(((EvnoTo.BIO.Model.Szenariodaten.VALBEREL.VALBEREL) this.szenario.getBUS()).getVersicherungsbeginn()) > 61)
+				if (this.Kunde.getInteressent().getAlterExakt(this.szenario.getBUS().getVersicherungsbeginn()) < 15 ||
+					this.Kunde.getInteressent().getAlterExakt(this.szenario.getBUS().getVersicherungsbeginn()) > 61)
 				{
 					this.grpHinweis.Visible = true;
 					this.grpBeitragsErfassung.Visible = false;
@@ -108,7 +108,7 @@ namespace DrateMex.BIO.ApplicationFrames.BeitragsErfassung
 					// plus 6, and the list always ends at 67. Example: age 52 gives 58 to 67; age
 					// 40 gives 55 to 67. Ages above 61 never reach this branch, so the list is
 					// never empty.
-					int tempStartAlter = Math.Max(55, this.Kunde.getInteressent().getAlterExakt(((EvnoTo.BIO.Model.Szenariodaten.VALBEREL.VALBEREL)this.szenario.getBUS()).getVersicherungsbeginn()) +6);
+					int tempStartAlter = Math.Max(55, this.Kunde.getInteressent().getAlterExakt(this.szenario.getBUS().getVersicherungsbeginn()) +6);
 					for (int i = tempStartAlter; i <= 67; i++)
 					{
 						cbEndalter.Items.Add(i);
@@ -118,7 +118,7 @@ namespace DrateMex.BIO.ApplicationFrames.BeitragsErfassung
 					// one.
 					updateVersicherungsalter();
 					cbEndalter.Value = this.szenario.getBUS().getEndalter();
-					neVersBeginn.Value = ((EvnoTo.BIO.Model.Szenariodaten.VALBEREL.VALBEREL)this.szenario.getBUS()).getVersicherungsbeginn().getDateTime();
+					neVersBeginn.Value = this.szenario.getBUS().getVersicherungsbeginn().getDateTime();
 				}
 				
 				updating = false;
@@ -179,7 +179,7 @@ namespace DrateMex.BIO.ApplicationFrames.BeitragsErfassung
 				temp.compareDate(AppContextProvider.getApplicationContext().getBerechnungsdatum().addMonths(-3)) == -1)
 			{
 				new CustomMessageBox(string.Format("Ungültiges Beginndatum")).ShowDialog();
-				neVersBeginn.Value = ((EvnoTo.BIO.Model.Szenariodaten.VALBEREL.VALBEREL)this.szenario.getBUS()).getVersicherungsbeginn().getDateTime();
+				neVersBeginn.Value = this.szenario.getBUS().getVersicherungsbeginn().getDateTime();
 			}
 			else
 				((EvnoTo.BIO.Model.Szenariodaten.VALBEREL.VALBEREL)this.szenario.getBUS()).setVersicherungsbeginn(temp);

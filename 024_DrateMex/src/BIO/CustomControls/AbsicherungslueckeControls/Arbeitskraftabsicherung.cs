@@ -220,7 +220,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             this.vfBUS.setLegendenFarbe(ampel);
             // Existing cross-cover fields become editable only when the scenario allows adjusting
             // provision.
-            this.SetReadOnlyTabStop(this.neBUS_BestGFV_Vorsorge, !(bool)this.szenario.getArbeitskraftabsicherung().isVersorgungAnpassen());
+            this.SetReadOnlyTabStop(this.neBUS_BestGFV_Vorsorge, !this.szenario.getArbeitskraftabsicherung().isVersorgungAnpassen());
         }
 
         private void setGFV(decimal gesetzlErwerbsminRente)
@@ -240,8 +240,8 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             // Index 2 of the suitability list colours the basic-abilities column; unlike BU, its
             // premium is always shown.
             this.vfGFV.setLegendenFarbe(this.szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2));
-            this.SetReadOnlyTabStop(this.neGFV_BestBUS_Vorsorge, !(bool)this.szenario.getArbeitskraftabsicherung().isVersorgungAnpassen());
-            this.SetReadOnlyTabStop(this.neGFV_BestEU_Vorsorge, !(bool)this.szenario.getArbeitskraftabsicherung().isVersorgungAnpassen());
+            this.SetReadOnlyTabStop(this.neGFV_BestBUS_Vorsorge, !this.szenario.getArbeitskraftabsicherung().isVersorgungAnpassen());
+            this.SetReadOnlyTabStop(this.neGFV_BestEU_Vorsorge, !this.szenario.getArbeitskraftabsicherung().isVersorgungAnpassen());
         }
 
         private void setEU(decimal gesetzlErwerbsminRente)
@@ -257,8 +257,8 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
 
             // Index 7 of the suitability list colours the incapacity column.
             this.vfEU.setLegendenFarbe(this.szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(7));
-            this.SetReadOnlyTabStop(this.neEU_BestBUS_Vorsorge, !(bool)this.szenario.getArbeitskraftabsicherung().isVersorgungAnpassen());
-            this.SetReadOnlyTabStop(this.neEU_BestGFV_Vorsorge, !(bool)this.szenario.getArbeitskraftabsicherung().isVersorgungAnpassen());
+            this.SetReadOnlyTabStop(this.neEU_BestBUS_Vorsorge, !this.szenario.getArbeitskraftabsicherung().isVersorgungAnpassen());
+            this.SetReadOnlyTabStop(this.neEU_BestGFV_Vorsorge, !this.szenario.getArbeitskraftabsicherung().isVersorgungAnpassen());
         }
 
         /// <summary>

@@ -68,7 +68,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             
             // Labels under the scroll bar use the same rounded-up minimum and capped maximum as
             // the bar's range.
-            lblMinWunschVersSumme.Text = ueberpruefeInt(Math.Ceiling((decimal) szenario.getSKV().getMinLeistung()), false).ToString("C0");
+            lblMinWunschVersSumme.Text = ueberpruefeInt(Math.Ceiling(szenario.getSKV().getMinLeistung()), false).ToString("C0");
             lblMaxWunschVersSumme.Text = ueberpruefeInt(szenario.getSKV().getMaxLeistung(), false).ToString("C0");
 
             fillGUI();
@@ -90,15 +90,15 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             var min = szenario.getSKV().getMinLeistung();
             
             decimal offeneAbsicherungCL = szenario.getSKV().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
-            sbAktuellerWert.Minimum = ueberpruefeInt(Math.Ceiling((decimal) min), false);
+            sbAktuellerWert.Minimum = ueberpruefeInt(Math.Ceiling(min), false);
             // The extra 9 lets the thumb reach the real maximum: a ScrollBar's reachable Value
             // stops at Maximum - LargeChange + 1, which with the designer's LargeChange of 10
             // gives exactly getMaxLeistung(). The designer pair 309/10 follows the same rule.
-            sbAktuellerWert.Maximum = ueberpruefeInt(szenario.getSKV().getMaxLeistung() + (decimal) 9, false);
+            sbAktuellerWert.Maximum = ueberpruefeInt(szenario.getSKV().getMaxLeistung() + 9, false);
             // A stored sum outside [Minimum, Maximum] is replaced by the upper bound here, not the
             // nearest bound; assigning an out-of-range Value to a ScrollBar would throw
             // ArgumentOutOfRangeException.
-            sbAktuellerWert.Value = sbValue(ueberpruefeInt(szenario.getSKV().getMaxLeistung() + (decimal) 9, false), ueberpruefeInt(Math.Ceiling((decimal) min), false), Math.Round(szenario.getSKV().getGewuenschteVersicherungssumme(), MidpointRounding.AwayFromZero));
+            sbAktuellerWert.Value = sbValue(ueberpruefeInt(szenario.getSKV().getMaxLeistung() + 9, false), ueberpruefeInt(Math.Ceiling(min), false), Math.Round(szenario.getSKV().getGewuenschteVersicherungssumme(), MidpointRounding.AwayFromZero));
 
             neHoechstVersSumme.Value = szenario.getSKV().getMaxLeistung();
             neHoechstVersMonatlich.Value = szenario.getSKV().getMaxBeitrag();

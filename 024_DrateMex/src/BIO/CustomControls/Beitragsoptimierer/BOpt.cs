@@ -172,7 +172,7 @@ namespace DrateMex.BIO.CustomControls.Beitragsoptimierer
                     // Maps the premium to a pixel offset from the top of the body: 0 means full,
                     // cylinderHeight means empty. Example: height 200, max 1000, premium 250 gives
                     // 200 - 50 = 150, so the fill starts 150 px down.
-                    int valueLocationY = cylinderHeight - (int)((decimal)cylinderHeight * (cylinderBeitrag.AktuellerBeitrag / cylinderMaxValue));
+                    int valueLocationY = cylinderHeight - (int)(cylinderHeight * (cylinderBeitrag.AktuellerBeitrag / cylinderMaxValue));
 
                     Point bodyCurrValueLocation = new Point(40, topLocation.Y + 20 + valueLocationY);
                     // The top-ellipse path is stored because mouse down and hover test hits
@@ -216,7 +216,7 @@ namespace DrateMex.BIO.CustomControls.Beitragsoptimierer
                     //Fake Tonne
                     if (BeitragLeistungData.FakeTonneWert > 0)
                     {
-                        int fakeTonneWert = cylinderHeight - (int)((decimal)cylinderHeight * (cylinderBeitrag.FakeTonneWert / cylinderMaxValue));
+                        int fakeTonneWert = cylinderHeight - (int)(cylinderHeight * (cylinderBeitrag.FakeTonneWert / cylinderMaxValue));
 
                         Point fakeTonneTopLocation = new Point(40, topLocation.Y + 20 + fakeTonneWert);
                         // Stehzylinder für den FakeTonne zeichnen
@@ -306,7 +306,7 @@ namespace DrateMex.BIO.CustomControls.Beitragsoptimierer
                 if (cylinderBeitrag.FakeLueckeWert > 0)
                 {
                     p2.Color = Color.Red;
-                    int valueLuckeLocation = cylinderHeight - (int)((decimal)cylinderHeight * (cylinderBeitrag.FakeLueckeWert / cylinderMaxValue));
+                    int valueLuckeLocation = cylinderHeight - (int)(cylinderHeight * (cylinderBeitrag.FakeLueckeWert / cylinderMaxValue));
                     Point valueLuckeEllipseLocation = new Point(40, topLocation.Y + valueLuckeLocation);
 
                     Rectangle valueLuckeEllipseRect = new Rectangle(valueLuckeEllipseLocation, new Size()
@@ -328,7 +328,7 @@ namespace DrateMex.BIO.CustomControls.Beitragsoptimierer
                 if (cylinderMaxValue > 0 && BeitragLeistungData.MaxValue < cylinderMaxValue)
                 {
                     p2.Color = Color.FromArgb(141, 132, 121);
-                    int valueMaxLocation = cylinderHeight - (int)((decimal)cylinderHeight * (cylinderBeitrag.MaxValue / cylinderMaxValue));
+                    int valueMaxLocation = cylinderHeight - (int)(cylinderHeight * (cylinderBeitrag.MaxValue / cylinderMaxValue));
                     Point valueMaxEllipseLocation = new Point(40, topLocation.Y + valueMaxLocation);
                     g.DrawEllipse(p2, new Rectangle(valueMaxEllipseLocation, new Size()
                     {
@@ -340,7 +340,7 @@ namespace DrateMex.BIO.CustomControls.Beitragsoptimierer
                 if (cylinderMaxValue > 0 && BeitragLeistungData.MinValue > 0 && BeitragLeistungData.MinValue <= cylinderMaxValue)
                 {
                     p2.Color = Color.Black;
-                    int valueMinLocation = cylinderHeight - (int)((decimal)cylinderHeight * (cylinderBeitrag.MinValue / cylinderMaxValue));
+                    int valueMinLocation = cylinderHeight - (int)(cylinderHeight * (cylinderBeitrag.MinValue / cylinderMaxValue));
                     Point valueMinEllipseLocation = new Point(40, topLocation.Y + valueMinLocation);
                     Rectangle valueMinEllipseRect = new Rectangle(valueMinEllipseLocation, new Size()
                     {
