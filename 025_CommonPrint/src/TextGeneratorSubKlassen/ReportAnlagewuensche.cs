@@ -155,7 +155,7 @@ namespace Common_Print.TextGeneratorSubKlassen
 			// This overall light per product is taken from the WuenscheUndZiele result, not
 			// combined here from the seven rows above. The cast throws InvalidCastException if
 			// getAnlagewuensche returns any other type.
-			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getPrivateVersorgung()), "<varAmpel_PR>");
+			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getPrivateVersorgung()), "<varAmpel_PR>");
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage1(), Rententyp.RiesterRente, 1)), "<varAmpelKap_RR>");
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage2(), Rententyp.RiesterRente, 2)), "<varAmpelLiT_RR>");
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage3(), Rententyp.RiesterRente, 3)), "<varAmpelVEK_RR>");
@@ -163,7 +163,7 @@ namespace Common_Print.TextGeneratorSubKlassen
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage5(), Rententyp.RiesterRente, 5)), "<varAmpelHartzIV_RR>");
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage6(), Rententyp.RiesterRente, 6)), "<varAmpelFvsF_RR>");
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage7(), Rententyp.RiesterRente, 7)), "<varAmpelUvAG_RR>");
-			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getRiesterRente()), "<varAmpel_RR>");
+			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getRiesterRente()), "<varAmpel_RR>");
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage1(), Rententyp.BetrieblicheAltersversorgung, 1)), "<varAmpelKap_BAV>");
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage2(), Rententyp.BetrieblicheAltersversorgung, 2)), "<varAmpelLiT_BAV>");
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage3(), Rententyp.BetrieblicheAltersversorgung, 3)), "<varAmpelVEK_BAV>");
@@ -171,7 +171,7 @@ namespace Common_Print.TextGeneratorSubKlassen
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage5(), Rententyp.BetrieblicheAltersversorgung, 5)), "<varAmpelHartzIV_BAV>");
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage6(), Rententyp.BetrieblicheAltersversorgung, 6)), "<varAmpelFvsF_BAV>");
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage7(), Rententyp.BetrieblicheAltersversorgung, 7)), "<varAmpelUvAG_BAV>");
-			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getBetrieblichAlterversorgung()), "<varAmpel_BAV>");
+			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getBetrieblichAlterversorgung()), "<varAmpel_BAV>");
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage1(), Rententyp.Basisrente, 1)), "<varAmpelKap_BR>");
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage2(), Rententyp.Basisrente, 2)), "<varAmpelLiT_BR>");
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage3(), Rententyp.Basisrente, 3)), "<varAmpelVEK_BR>");
@@ -179,26 +179,26 @@ namespace Common_Print.TextGeneratorSubKlassen
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage5(), Rententyp.Basisrente, 5)), "<varAmpelHartzIV_BR>");
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage6(), Rententyp.Basisrente, 6)), "<varAmpelFvsF_BR>");
 			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getEignung(this.getKunde().getSzenario().getAnlagewuensche().getFrage7(), Rententyp.Basisrente, 7)), "<varAmpelUvAG_BR>");
-			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getBasisrente()), "<varAmpel_BR>");
+			textGenReportBasis.AddImage(BaseUIPrint.Util.Ampeleignung.getAmpel(this.getKunde().getSzenario().getAnlagewuensche().getBasisrente()), "<varAmpel_BR>");
 			// The summary block below is filled only when all four products have a rating other
 			// than Keine. If even one product is unrated, the whole block is hidden and the result
 			// and "daher/dennoch" fields are never set.
-			bool flag = ((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getPrivateVersorgung() != Eignung.Keine && ((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getRiesterRente() != Eignung.Keine && ((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getBetrieblichAlterversorgung() != Eignung.Keine && ((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getBasisrente() != Eignung.Keine;
+			bool flag = this.getKunde().getSzenario().getAnlagewuensche().getPrivateVersorgung() != Eignung.Keine && this.getKunde().getSzenario().getAnlagewuensche().getRiesterRente() != Eignung.Keine && this.getKunde().getSzenario().getAnlagewuensche().getBetrieblichAlterversorgung() != Eignung.Keine && this.getKunde().getSzenario().getAnlagewuensche().getBasisrente() != Eignung.Keine;
 			// The flag is negated because this call takes "hide" as its argument. When all four
 			// products are rated, the block stays visible.
 			textGenReportBasis.hideTxCTextConditional("<varAnlagewuenscheAusgefuelltStart>", "<varAnlagewuenscheAusgefuelltEnde>", new bool?(!flag));
 			if (flag)
 			{
-				textGenReportBasis.setTxCTextIfExists("<varErgebnisAnlagewuenscheBasisrente>", Common_Base.Enums.EnumTextPairProvider.getEnumTextPair(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getBasisrente()).getText());
-				textGenReportBasis.setTxCTextIfExists("<varErgebnisAnlagewuenscheBAV>", Common_Base.Enums.EnumTextPairProvider.getEnumTextPair(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getBetrieblichAlterversorgung()).getText());
-				textGenReportBasis.setTxCTextIfExists("<varErgebnisAnlagewuenscheRiester>", Common_Base.Enums.EnumTextPairProvider.getEnumTextPair(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getRiesterRente()).getText());
-				textGenReportBasis.setTxCTextIfExists("<varErgebnisAnlagewuenschePrivateRente>", Common_Base.Enums.EnumTextPairProvider.getEnumTextPair(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getPrivateVersorgung()).getText());
+				textGenReportBasis.setTxCTextIfExists("<varErgebnisAnlagewuenscheBasisrente>", Common_Base.Enums.EnumTextPairProvider.getEnumTextPair(this.getKunde().getSzenario().getAnlagewuensche().getBasisrente()).getText());
+				textGenReportBasis.setTxCTextIfExists("<varErgebnisAnlagewuenscheBAV>", Common_Base.Enums.EnumTextPairProvider.getEnumTextPair(this.getKunde().getSzenario().getAnlagewuensche().getBetrieblichAlterversorgung()).getText());
+				textGenReportBasis.setTxCTextIfExists("<varErgebnisAnlagewuenscheRiester>", Common_Base.Enums.EnumTextPairProvider.getEnumTextPair(this.getKunde().getSzenario().getAnlagewuensche().getRiesterRente()).getText());
+				textGenReportBasis.setTxCTextIfExists("<varErgebnisAnlagewuenschePrivateRente>", Common_Base.Enums.EnumTextPairProvider.getEnumTextPair(this.getKunde().getSzenario().getAnlagewuensche().getPrivateVersorgung()).getText());
 				// Only Pro gives "daher". Neutral and Contra both give "dennoch", because the
 				// product is put in place despite a weaker fit.
-				textGenReportBasis.setTxCTextConditional("<varUmsetzungBasisrenteDaherDennoch>", new bool?(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getBasisrente() == Eignung.Pro), "daher", "dennoch");
-				textGenReportBasis.setTxCTextConditional("<varUmsetzungBAVDaherDennoch>", new bool?(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getBetrieblichAlterversorgung() == Eignung.Pro), "daher", "dennoch");
-				textGenReportBasis.setTxCTextConditional("<varUmsetzungRiesterDaherDennoch>", new bool?(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getRiesterRente() == Eignung.Pro), "daher", "dennoch");
-				textGenReportBasis.setTxCTextConditional("<varUmsetzungPrivateRenteDaherDennoch>", new bool?(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getPrivateVersorgung() == Eignung.Pro), "daher", "dennoch");
+				textGenReportBasis.setTxCTextConditional("<varUmsetzungBasisrenteDaherDennoch>", new bool?(this.getKunde().getSzenario().getAnlagewuensche().getBasisrente() == Eignung.Pro), "daher", "dennoch");
+				textGenReportBasis.setTxCTextConditional("<varUmsetzungBAVDaherDennoch>", new bool?(this.getKunde().getSzenario().getAnlagewuensche().getBetrieblichAlterversorgung() == Eignung.Pro), "daher", "dennoch");
+				textGenReportBasis.setTxCTextConditional("<varUmsetzungRiesterDaherDennoch>", new bool?(this.getKunde().getSzenario().getAnlagewuensche().getRiesterRente() == Eignung.Pro), "daher", "dennoch");
+				textGenReportBasis.setTxCTextConditional("<varUmsetzungPrivateRenteDaherDennoch>", new bool?(this.getKunde().getSzenario().getAnlagewuensche().getPrivateVersorgung() == Eignung.Pro), "daher", "dennoch");
 			}
 			// Each option box is ticked only when the stored answer equals that option. For an
 			// unanswered question every box of that question is printed unticked.
@@ -219,10 +219,10 @@ namespace Common_Print.TextGeneratorSubKlassen
 			textGenReportBasis.setTxCGrafikIfExists("<varWUZ7b>", textGenReportBasis.LoadImageInStream(ResourceHelper.getResourceImage(ReportAnlagewuensche.GetWUZRadioButtonAsIMGString(this.getKunde().getSzenario().getAnlagewuensche().getFrage7() == STATUS.WENIGER_WICHTIG))));
 			// The four recommendation lights run in the order Basisrente, bAV, Riester and private
 			// pension. This is the reverse of the product order used for the rating rows above.
-			textGenReportBasis.setTxCGrafikIfExists("<varEmpfWUZ1>", textGenReportBasis.LoadImageInStream(ResourceHelper.getResourceImage(ReportAnlagewuensche.GetWUZAmpelAsIMGString(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getBasisrente()))));
-			textGenReportBasis.setTxCGrafikIfExists("<varEmpfWUZ2>", textGenReportBasis.LoadImageInStream(ResourceHelper.getResourceImage(ReportAnlagewuensche.GetWUZAmpelAsIMGString(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getBetrieblichAlterversorgung()))));
-			textGenReportBasis.setTxCGrafikIfExists("<varEmpfWUZ3>", textGenReportBasis.LoadImageInStream(ResourceHelper.getResourceImage(ReportAnlagewuensche.GetWUZAmpelAsIMGString(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getRiesterRente()))));
-			textGenReportBasis.setTxCGrafikIfExists("<varEmpfWUZ4>", textGenReportBasis.LoadImageInStream(ResourceHelper.getResourceImage(ReportAnlagewuensche.GetWUZAmpelAsIMGString(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getPrivateVersorgung()))));
+			textGenReportBasis.setTxCGrafikIfExists("<varEmpfWUZ1>", textGenReportBasis.LoadImageInStream(ResourceHelper.getResourceImage(ReportAnlagewuensche.GetWUZAmpelAsIMGString(this.getKunde().getSzenario().getAnlagewuensche().getBasisrente()))));
+			textGenReportBasis.setTxCGrafikIfExists("<varEmpfWUZ2>", textGenReportBasis.LoadImageInStream(ResourceHelper.getResourceImage(ReportAnlagewuensche.GetWUZAmpelAsIMGString(this.getKunde().getSzenario().getAnlagewuensche().getBetrieblichAlterversorgung()))));
+			textGenReportBasis.setTxCGrafikIfExists("<varEmpfWUZ3>", textGenReportBasis.LoadImageInStream(ResourceHelper.getResourceImage(ReportAnlagewuensche.GetWUZAmpelAsIMGString(this.getKunde().getSzenario().getAnlagewuensche().getRiesterRente()))));
+			textGenReportBasis.setTxCGrafikIfExists("<varEmpfWUZ4>", textGenReportBasis.LoadImageInStream(ResourceHelper.getResourceImage(ReportAnlagewuensche.GetWUZAmpelAsIMGString(this.getKunde().getSzenario().getAnlagewuensche().getPrivateVersorgung()))));
 			// These three fixed images are the legend. They use the same file names as
 			// GetWUZAmpelAsIMGString, so legend and ratings always match.
 			textGenReportBasis.setTxCGrafikIfExists("<varAmpelRot>", textGenReportBasis.LoadImageInStream(ResourceHelper.getResourceImage(ReportAnlagewuensche.GetFilePathAmpelRot())));
@@ -257,10 +257,10 @@ namespace Common_Print.TextGeneratorSubKlassen
 			SchichtenmodellDraw schichtenmodellDraw = new SchichtenmodellDraw();
 			// The statutory pension layer shows the client's compulsory provision as its text.
 			schichtenmodellDraw.setGesetzlicheRenteText(this.getKunde().getInteressent().getPflichtversorgung());
-			schichtenmodellDraw.setEignung(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getPrivateVersorgung(), Common_Print.Components.VorsorgeHaus.EnumVorsorgeprodukt.PrivateVersorgung);
-			schichtenmodellDraw.setEignung(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getRiesterRente(), Common_Print.Components.VorsorgeHaus.EnumVorsorgeprodukt.RiesterRente);
-			schichtenmodellDraw.setEignung(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getBetrieblichAlterversorgung(), Common_Print.Components.VorsorgeHaus.EnumVorsorgeprodukt.BetrieblicheAltersversorgung);
-			schichtenmodellDraw.setEignung(((WuenscheUndZiele)this.getKunde().getSzenario().getAnlagewuensche()).getBasisrente(), Common_Print.Components.VorsorgeHaus.EnumVorsorgeprodukt.Basisrente);
+			schichtenmodellDraw.setEignung(this.getKunde().getSzenario().getAnlagewuensche().getPrivateVersorgung(), Common_Print.Components.VorsorgeHaus.EnumVorsorgeprodukt.PrivateVersorgung);
+			schichtenmodellDraw.setEignung(this.getKunde().getSzenario().getAnlagewuensche().getRiesterRente(), Common_Print.Components.VorsorgeHaus.EnumVorsorgeprodukt.RiesterRente);
+			schichtenmodellDraw.setEignung(this.getKunde().getSzenario().getAnlagewuensche().getBetrieblichAlterversorgung(), Common_Print.Components.VorsorgeHaus.EnumVorsorgeprodukt.BetrieblicheAltersversorgung);
+			schichtenmodellDraw.setEignung(this.getKunde().getSzenario().getAnlagewuensche().getBasisrente(), Common_Print.Components.VorsorgeHaus.EnumVorsorgeprodukt.Basisrente);
 			// The statutory pension always gets Keine. It appears in the layer model only as a
 			// label and is not rated against the client's wishes.
 			schichtenmodellDraw.setEignung(Eignung.Keine, Common_Print.Components.VorsorgeHaus.EnumVorsorgeprodukt.GesetzlicheRente);

@@ -32,7 +32,7 @@ namespace Common_Print.TextGeneratorSubKlassen
             textGenReportBasis.setTxCTextIfExists("<varBeraterFirma>", berater.getBerater().getFirma());
             textGenReportBasis.setTxCTextIfExists("<varBeraterFiliale>", berater.getBerater().getFiliale());
             textGenReportBasis.setTxCTextIfExists("<varBeraterQualifikation>", berater.getBerater().getAbschluss());
-            textGenReportBasis.setTxCTextIfExists("<varBeraterAnrede>", EnumTextPairProvider.getEnumTextPair((Enum)berater.getBerater().getAnrede()).getText());
+            textGenReportBasis.setTxCTextIfExists("<varBeraterAnrede>", EnumTextPairProvider.getEnumTextPair(berater.getBerater().getAnrede()).getText());
             // The title gets a trailing space so it sits directly before the first name. An empty
             // or null title gets no space, so no gap appears in front of the name.
             string vartitel = berater.getBerater().getTitel();
@@ -65,7 +65,7 @@ namespace Common_Print.TextGeneratorSubKlassen
             textGenReportBasis.setTxCGrafikIfExists("<varLogo>", textGenReportBasis.LoadImageInStream(logo));
 
             // Berater als
-            textGenReportBasis.setTxCTextIfExists("<varFungiertBerater>", EnumTextPairProvider.getEnumTextPair((Enum)berater.getBeraterStatus().getVermittlerstatus()).getText());
+            textGenReportBasis.setTxCTextIfExists("<varFungiertBerater>", EnumTextPairProvider.getEnumTextPair(berater.getBeraterStatus().getVermittlerstatus()).getText());
             // True means the restriction section is hidden. It stays visible for MEHRFACHAGENT,
             // VERSICHERUNGSVERTRETER, VERSICHERUNGSVERTRETER_341 and VERSICHERUNGSBERATER, and is
             // hidden for every other status.
@@ -184,7 +184,7 @@ namespace Common_Print.TextGeneratorSubKlassen
             textGenReportBasis.hideTxCTextConditional("<varZweiSchlichterVorhandenStart>", "<varZweiSchlichterVorhandenEnde>", CheckAnzahlOmbudsleute(berater.getOmbudsleute()) != 2);
             textGenReportBasis.hideTxCTextConditional("<varZweiSchlichterTextStart>", "<varZweiSchlichterTextEnde>", CheckAnzahlOmbudsleute(berater.getOmbudsleute()) != 2);
             textGenReportBasis.setTxCTextIfExists("<varFirmaOmbuds" + ombudsmannnummer + ">", ombudsmann.getFirma());
-            textGenReportBasis.setTxCTextIfExists("<varAnredeOmbuds" + ombudsmannnummer + ">", EnumTextPairProvider.getEnumTextPair((Enum)ombudsmann.getAnrede()).getText());
+            textGenReportBasis.setTxCTextIfExists("<varAnredeOmbuds" + ombudsmannnummer + ">", EnumTextPairProvider.getEnumTextPair(ombudsmann.getAnrede()).getText());
             textGenReportBasis.setTxCTextIfExists("<varVornameOmbuds" + ombudsmannnummer + ">", ombudsmann.getVorname());
             textGenReportBasis.setTxCTextIfExists("<varNameOmbuds" + ombudsmannnummer + ">", ombudsmann.getName());
             textGenReportBasis.setTxCTextIfExists("<varStraßeOmbuds" + ombudsmannnummer + ">", ombudsmann.getAdresse().getStrasse());

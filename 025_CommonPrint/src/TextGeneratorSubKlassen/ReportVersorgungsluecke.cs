@@ -360,7 +360,7 @@ namespace Common_Print.TextGeneratorSubKlassen {
             var noetigeSparrateUtil = (NoetigeSparrateUtil)ClassReference.instantiate(ConfigManager.getInstance().getApplicationDefinition().getNoetigeSparrateUtil());
 
             // The result is cast to a key-value pair whose key holds the required capital amount.
-            var noetigerKapitalbedarf = (KeyValuePairJN<decimal, object>)noetigeSparrateUtil.getNoetigerKapitalbedarfAltersversorgungsLuecke(
+            var noetigerKapitalbedarf = noetigeSparrateUtil.getNoetigerKapitalbedarfAltersversorgungsLuecke(
                 Rententyp.RentenbeginnArbeitgeber, getKunde(),
                 szenarioVersorgungsluecke.getDynamisierung(),
                 szenarioVersorgungsluecke.getProduktVariante(),
