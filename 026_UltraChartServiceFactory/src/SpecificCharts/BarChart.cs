@@ -31,7 +31,7 @@ namespace UltraChartService.Factory.SpecificCharts
                 // example 0.035 shows as "3.50 %".
                 mChartTextApp.ItemFormatString = "<DATA_VALUE: #,##0.00 %>";
                 mChartTextApp.ChartTextFont =
-                    (System.Drawing.Font)ConfigManager.getInstance().getVisualStyle().getFontDefault().getFontValue();
+                    ConfigManager.getInstance().getVisualStyle().getFontDefault().getFontValue();
                 mChartTextCol.Add(mChartTextApp);
             }
 

@@ -32,10 +32,10 @@ namespace UltraChartService.Factory.Charts.BaseCharts {
             this.Legend.DataAssociation = Infragistics.UltraChart.Shared.Styles.ChartTypeData.Columns;
             this.Legend.BackgroundColor = Color.Transparent;
             this.Legend.BorderColor = Color.Transparent;
-            this.Legend.Font = (System.Drawing.Font) font;
+            this.Legend.Font = font;
             // One shared Font instance is assigned to the legend and all four titles, so they
             // always render at the same size.
-            this.TitleBottom.Font = (System.Drawing.Font) (this.TitleLeft.Font = (System.Drawing.Font) (this.TitleRight.Font = (System.Drawing.Font) (this.TitleTop.Font = (System.Drawing.Font) font)));
+            this.TitleBottom.Font = this.TitleLeft.Font = this.TitleRight.Font = this.TitleTop.Font = font;
 
             this.Tooltips.Format = TooltipStyle.Custom;
             this.Tooltips.Display = TooltipDisplay.MouseMove;

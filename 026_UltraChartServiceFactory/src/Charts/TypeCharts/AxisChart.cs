@@ -40,7 +40,7 @@ namespace UltraChartService.Factory.Charts.TypeCharts {
 
         public override void setChart() {
             base.setChart();
-         this.Axis.X.Labels.Font = (System.Drawing.Font)font;
+         this.Axis.X.Labels.Font = font;
             this.Axis.X.Labels.Visible = true;
          this.Axis.X.Labels.WrapText = true;
          this.Axis.X.Labels.Layout.Behavior = AxisLabelLayoutBehaviors.Auto;
@@ -49,29 +49,29 @@ namespace UltraChartService.Factory.Charts.TypeCharts {
          // The configured default font replaces the local one only when an application context
          // exists; otherwise the Arial font stays.
          if(AppContextProvider.getApplicationContext() != null) {
-            this.Axis.X.Labels.Font = (System.Drawing.Font)ConfigManager.getInstance().getVisualStyle().getFontDefault().getFontValue();
-            this.Axis.X.Labels.SeriesLabels.Font = (System.Drawing.Font)ConfigManager.getInstance().getVisualStyle().getFontDefault().getFontValue();
+            this.Axis.X.Labels.Font = ConfigManager.getInstance().getVisualStyle().getFontDefault().getFontValue();
+            this.Axis.X.Labels.SeriesLabels.Font = ConfigManager.getInstance().getVisualStyle().getFontDefault().getFontValue();
          }
-         this.Axis.Y.Labels.Font = (System.Drawing.Font)font;
-         this.Axis.Y.Labels.SeriesLabels.Font = (System.Drawing.Font)font;
+         this.Axis.Y.Labels.Font = font;
+         this.Axis.Y.Labels.SeriesLabels.Font = font;
          this.Axis.Y.Labels.WrapText = true;
          this.Axis.Y.Labels.Visible = true;
          this.Axis.Y.TickmarkStyle = AxisTickStyle.Smart;
          this.Axis.Y.MajorGridLines.Visible = true;
          this.Axis.Y.MinorGridLines.Visible = true;
          if(AppContextProvider.getApplicationContext() != null) {
-            this.Axis.Y.Labels.Font = (System.Drawing.Font)ConfigManager.getInstance().getVisualStyle().getFontDefault().getFontValue();
-            this.Axis.Y.Labels.SeriesLabels.Font = (System.Drawing.Font)ConfigManager.getInstance().getVisualStyle().getFontDefault().getFontValue();
+            this.Axis.Y.Labels.Font = ConfigManager.getInstance().getVisualStyle().getFontDefault().getFontValue();
+            this.Axis.Y.Labels.SeriesLabels.Font = ConfigManager.getInstance().getVisualStyle().getFontDefault().getFontValue();
          }
          // Z has its own font override here, but the Arial assignment below runs afterwards, so Z
          // labels end up in Arial either way.
          if(AppContextProvider.getApplicationContext() != null) {
-            this.Axis.Z.Labels.Font = (System.Drawing.Font)ConfigManager.getInstance().getVisualStyle().getFontDefault().getFontValue();
-            this.Axis.Z.Labels.SeriesLabels.Font = (System.Drawing.Font)ConfigManager.getInstance().getVisualStyle().getFontDefault().getFontValue();
+            this.Axis.Z.Labels.Font = ConfigManager.getInstance().getVisualStyle().getFontDefault().getFontValue();
+            this.Axis.Z.Labels.SeriesLabels.Font = ConfigManager.getInstance().getVisualStyle().getFontDefault().getFontValue();
          }
           this.Axis.Z.MajorGridLines.Visible = true;
          this.Axis.Z.MinorGridLines.Visible = true;
-         this.Axis.Z.Labels.Font = (System.Drawing.Font)font;
+         this.Axis.Z.Labels.Font = font;
          this.Axis.Z.Labels.WrapText = true;
          // The secondary axes get no visible labels.
          this.Axis.X2.Labels.Visible = false;
