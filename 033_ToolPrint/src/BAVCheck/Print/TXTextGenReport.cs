@@ -112,7 +112,7 @@ namespace Tool_Print.BAVCheck.Print
 
 
             // Versorgungswege loopen
-            setVersorgungswegeRente(((EmpfehlungRente)szenario.getEmpfehlungBAVProdukte()).getUmgesetzteRentenprodukteAsList());
+            setVersorgungswegeRente(szenario.getEmpfehlungBAVProdukte().getUmgesetzteRentenprodukteAsList());
 
             // alle umgesetzten Produkte
             setProduktAuswahl();
@@ -181,7 +181,7 @@ namespace Tool_Print.BAVCheck.Print
             // Produktliste für Grafik und für Rentenuebersicht generieren bzw setzen
             setTxCTextIfExists("<varInflationsrate>", FormatJN.ProzentWert(currentSzenario.getRentenbedarf().getInflation()));
 
-            foreach (VersorgungswegRente produktEmpfohlen in ((EmpfehlungRente)currentSzenario.getEmpfehlungBAVProdukte()).getUmgesetzteRentenprodukteAsList())
+            foreach (VersorgungswegRente produktEmpfohlen in currentSzenario.getEmpfehlungBAVProdukte().getUmgesetzteRentenprodukteAsList())
             {
                 // Entries are joined with a line break before every entry except the first, so
                 // that line n of each table column belongs to the same product. All columns must
@@ -272,7 +272,7 @@ namespace Tool_Print.BAVCheck.Print
         {
             BAVCheckSzenario currentSzenario = (BAVCheckSzenario)getKunde().getSzenario();
             IListJN<IChartNettoRenditeAuswahlItem> dataList = new ListJN<IChartNettoRenditeAuswahlItem>();
-            foreach (VersorgungswegRente produktEmpfohlen in ((EmpfehlungRente)currentSzenario.getEmpfehlungBAVProdukte()).getUmgesetzteRentenprodukteAsList())
+            foreach (VersorgungswegRente produktEmpfohlen in currentSzenario.getEmpfehlungBAVProdukte().getUmgesetzteRentenprodukteAsList())
             {
                 VersorgungswegRente empfohlenesProdukt = produktEmpfohlen;
                 
@@ -301,7 +301,7 @@ namespace Tool_Print.BAVCheck.Print
             int i=0;
             Boolean flag = false;
 
-            foreach (VersorgungswegRente produktEmpfohlen in ((EmpfehlungRente)szenario.getEmpfehlungBAVProdukte()).getUmgesetzteRentenprodukteAsList())
+            foreach (VersorgungswegRente produktEmpfohlen in szenario.getEmpfehlungBAVProdukte().getUmgesetzteRentenprodukteAsList())
             {
                 // Only base-pension types and ALTVERTRAG_ANPASS count as BAV choices here; the
                 // product's default name is listed, not its print name.
@@ -336,7 +336,7 @@ namespace Tool_Print.BAVCheck.Print
             int i = 0;
             Boolean flag = false;
 
-            foreach (VersorgungswegRente produktEmpfohlen in ((EmpfehlungRente)szenario.getEmpfehlungBAVProdukte()).getUmgesetzteRentenprodukteAsList())
+            foreach (VersorgungswegRente produktEmpfohlen in szenario.getEmpfehlungBAVProdukte().getUmgesetzteRentenprodukteAsList())
             {
                 // Only the risk-life, risk-pension and BU types count as private choices in this
                 // list.

@@ -366,7 +366,7 @@ namespace Tool_Print.BRINONO.Print
                         + vw.getSozialversicherungsbelastungErstesRentenJahr();
                 // Only the first payout phase of each product goes into the payout sums. The cast
                 // and get(0) assume at least one phase of type Leistungsphase exists.
-                Leistungsphase lp = (Leistungsphase)vw
+                Leistungsphase lp = vw
                         .getVersorgungsweg().getVersorgungGesamt().getLeistungsphase()
                         .get(0);
 

@@ -203,7 +203,7 @@ namespace Tool_Print.ELLEREL.Print
             double valueMax = 0;
             foreach (BetragDatum valuesDatum in valuesLine1)
             {
-                line1.Add((int)valuesDatum.getJahr(),
+                line1.Add(valuesDatum.getJahr(),
                     (double)valuesDatum.getValue());
                 if (valueMin > (double)valuesDatum.getValue())
                 {
@@ -303,8 +303,8 @@ namespace Tool_Print.ELLEREL.Print
             }
             // The last value is repeated slightly past the final position. For example, with 10
             // years the last real point is at x=9 and the extra one at x=9.15.
-            lineChart.Add(((double)jahrString.Length) - 0.85, (double)wert[jahrString.Length - 1]);//append point to smooth chart end
-            lineChart2.Add(((double)jahrString.Length) - 0.85, (double)average);//append point to smooth chart end
+            lineChart.Add(jahrString.Length - 0.85, (double)wert[jahrString.Length - 1]);//append point to smooth chart end
+            lineChart2.Add(jahrString.Length - 0.85, (double)average);//append point to smooth chart end
             lineChart.Brush.Color = ChartFactory.getBlau();
             lineChart.LinePen.Width = 3;
 
@@ -361,7 +361,7 @@ namespace Tool_Print.ELLEREL.Print
 
             foreach (BetragDatum valuesDatum in valuesArea1)
             {
-                line1.Add((int)valuesDatum.getJahr(),
+                line1.Add(valuesDatum.getJahr(),
                     (double)valuesDatum.getValue());
                 if (valueMin > (double)valuesDatum.getValue())
                 {
@@ -375,7 +375,7 @@ namespace Tool_Print.ELLEREL.Print
 
             foreach (BetragDatum valuesDatum in valuesArea2)
             {
-                line2.Add((int)valuesDatum.getJahr(),
+                line2.Add(valuesDatum.getJahr(),
                     (double)valuesDatum.getValue());
                 if (valueMin > (double)valuesDatum.getValue())
                 {
@@ -389,7 +389,7 @@ namespace Tool_Print.ELLEREL.Print
 
             foreach (BetragDatum valuesDatum in valuesArea3)
             {
-                line3.Add((int)valuesDatum.getJahr(),
+                line3.Add(valuesDatum.getJahr(),
                     (double)valuesDatum.getValue());
                 if (valueMin > (double)valuesDatum.getValue())
                 {

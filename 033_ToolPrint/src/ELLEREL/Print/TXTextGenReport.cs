@@ -83,10 +83,10 @@ namespace Tool_Print.ELLEREL.Print
 
             // Both pie slices use the calculation date's year, so the chart shows the current
             // year's split of the base pension contribution.
-            data.Rows.Add("Steuerersparnis", ((VersorgungswegRente)szenario.getELLERELDaten().getBasisrenteELLEREL()).getSteuerErsparnisJahrI(
+            data.Rows.Add("Steuerersparnis", szenario.getELLERELDaten().getBasisrenteELLEREL().getSteuerErsparnisJahrI(
                 AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear()));
             data.Rows.Add("Nettobeitrag", ListHelper.getJahresWertBetragDatum(
-                ((VersorgungswegRente)szenario.getELLERELDaten().getBasisrenteELLEREL()).getNettobeitragAlleJahre(),
+                szenario.getELLERELDaten().getBasisrenteELLEREL().getNettobeitragAlleJahre(),
                 AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear()));
           
             PieChart3DAusfinanzierung chartSteuerersparnis = new PieChart3DAusfinanzierung();
@@ -127,7 +127,7 @@ namespace Tool_Print.ELLEREL.Print
             // The table section lists exactly one pension path, the base pension used in this
             // calculator.
             ListJN<VersorgungswegRente> vrListe = new ListJN<VersorgungswegRente>();
-            vrListe.Add((VersorgungswegRente)szenario.getELLERELDaten().getBasisrenteELLEREL());
+            vrListe.Add(szenario.getELLERELDaten().getBasisrenteELLEREL());
             setVersorgungswegeRente(vrListe);
 
             

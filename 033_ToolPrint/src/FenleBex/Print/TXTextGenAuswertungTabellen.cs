@@ -42,29 +42,29 @@ namespace Tool_Print.FenleBex.Print {
             // selects the yearly value from the total-savings list, then through the overload that
             // takes the computed values. The result must be castable to the route type, or an
             // InvalidCastException is thrown.
-            this.setVersorgungsWegBasisrente((VersorgungsWegBasisrente) Szenario.getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI())
+            this.setVersorgungsWegBasisrente(Szenario.getVersorgungsWegBasisrente(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungsWegBasisrente().getVersicherungsbeginnVI())
                                         , steuererspsparnisAlterseinkuenftegesetz, Output.getSteuerersparnisAlterseinkuenftegesetz(), Output.getGesamtErsparnisSchnitt()));
             // Same pattern as the Basisrente route, keyed to this route's own insurance start
             // date.
-            this.setVersorgungsWegBetrieblicheAltersVorsorge((VersorgungsWegBetrieblicheAltersVorsorge) Szenario.getVersorgungsWegBetrieblicheAltersVorsorge(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI())
+            this.setVersorgungsWegBetrieblicheAltersVorsorge(Szenario.getVersorgungsWegBetrieblicheAltersVorsorge(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungsWegBetrieblicheAltersVorsorge().getVersicherungsbeginnVI())
                                         , steuererspsparnisAlterseinkuenftegesetz, Output.getSteuerersparnisAlterseinkuenftegesetz(), Output.getGesamtErsparnisSchnitt()));
             // Same pattern, keyed to the Pensionskasse start date.
-            this.setVersorgungsWegBAVPensionskasse((VersorgungsWegBAVPensionskasse) Szenario.getVersorgungsWegBAVPensionskasse(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungsWegBAVPensionskasse().getVersicherungsbeginnVI())
+            this.setVersorgungsWegBAVPensionskasse(Szenario.getVersorgungsWegBAVPensionskasse(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungsWegBAVPensionskasse().getVersicherungsbeginnVI())
                                         , steuererspsparnisAlterseinkuenftegesetz, Output.getSteuerersparnisAlterseinkuenftegesetz(), Output.getGesamtErsparnisSchnitt()));
             // Same pattern, keyed to the Pensionsfonds start date.
-            this.setVersorgungsWegBAVPensionsfonds((VersorgungsWegBAVPensionsfonds) Szenario.getVersorgungsWegBAVPensionsfonds(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungsWegBAVPensionsfonds().getVersicherungsbeginnVI())
+            this.setVersorgungsWegBAVPensionsfonds(Szenario.getVersorgungsWegBAVPensionsfonds(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungsWegBAVPensionsfonds().getVersicherungsbeginnVI())
                                         , steuererspsparnisAlterseinkuenftegesetz, Output.getSteuerersparnisAlterseinkuenftegesetz(), Output.getGesamtErsparnisSchnitt()));
             // Same pattern, keyed to the Unterstuetzungskasse start date.
-            this.setVersorgungsWegBAVUnterstuetzungskasse((VersorgungsWegBAVUnterstuetzungskasse) Szenario.getVersorgungsWegBAVUnterstuetzungskasse(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungsWegBAVUnterstuetzungskasse().getVersicherungsbeginnVI())
+            this.setVersorgungsWegBAVUnterstuetzungskasse(Szenario.getVersorgungsWegBAVUnterstuetzungskasse(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungsWegBAVUnterstuetzungskasse().getVersicherungsbeginnVI())
                                         , steuererspsparnisAlterseinkuenftegesetz, Output.getSteuerersparnisAlterseinkuenftegesetz(), Output.getGesamtErsparnisSchnitt()));
             // Same pattern, keyed to the Direktzusage start date.
-            this.setVersorgungsWegBAVDirektzusage((VersorgungsWegBAVDirektzusage) Szenario.getVersorgungsWegBAVDirektzusage(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungsWegBAVDirektzusage().getVersicherungsbeginnVI())
+            this.setVersorgungsWegBAVDirektzusage(Szenario.getVersorgungsWegBAVDirektzusage(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungsWegBAVDirektzusage().getVersicherungsbeginnVI())
                                         , steuererspsparnisAlterseinkuenftegesetz, Output.getSteuerersparnisAlterseinkuenftegesetz(), Output.getGesamtErsparnisSchnitt()));
             // Same pattern, keyed to the start date of the classic pension.
-            this.setVersorgungswegKlassischeRente((VersorgungswegKlassischeRente) Szenario.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungswegKlassischeRente().getVersicherungsbeginnVI())
+            this.setVersorgungswegKlassischeRente(Szenario.getVersorgungswegKlassischeRente(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungswegKlassischeRente().getVersicherungsbeginnVI())
                                         , steuererspsparnisAlterseinkuenftegesetz, Output.getSteuerersparnisAlterseinkuenftegesetz(), Output.getGesamtErsparnisSchnitt()));
             // Same pattern, keyed to the Riester start date.
-            this.setVersorgungsWegRiester((VersorgungsWegRiester) Szenario.getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungsWegRiester().getVersicherungsbeginnVI())
+            this.setVersorgungsWegRiester(Szenario.getVersorgungsWegRiester(ListHelper.getJahresWertBetragDatum(Output.getGesamtersparnis(), Szenario.getVersorgungsWegRiester().getVersicherungsbeginnVI())
                                         , steuererspsparnisAlterseinkuenftegesetz, Output.getSteuerersparnisAlterseinkuenftegesetz(), Output.getGesamtErsparnisSchnitt()));
         }
 
@@ -78,10 +78,10 @@ namespace Tool_Print.FenleBex.Print {
 
             #region Versorgungswege
 
-            VersorgungsWegBasisrente wegBasisRente = (VersorgungsWegBasisrente) this.getVersorgungsWegBasisrente();
+            VersorgungsWegBasisrente wegBasisRente = this.getVersorgungsWegBasisrente();
             // isIgnore is read through the common VersorgungswegRente type. A route the adviser
             // excluded is passed over and never handed to setVersorgungswegeRente.
-            if (!((VersorgungswegRente) wegBasisRente).isIgnore()) {
+            if (!wegBasisRente.isIgnore()) {
                 // A new single-element list is built for this route and passed to
                 // setVersorgungswegeRente.
                 ListJN<VersorgungswegRente> liste = new ListJN<VersorgungswegRente>();
@@ -89,9 +89,9 @@ namespace Tool_Print.FenleBex.Print {
                 this.setVersorgungswegeRente(liste);
             }
 
-            VersorgungsWegBetrieblicheAltersVorsorge wegBAV = (VersorgungsWegBetrieblicheAltersVorsorge) this.getVersorgungsWegBetrieblicheAltersVorsorge();
+            VersorgungsWegBetrieblicheAltersVorsorge wegBAV = this.getVersorgungsWegBetrieblicheAltersVorsorge();
             // Same exclusion check as for the Basisrente route.
-            if (!((VersorgungswegRente) wegBAV).isIgnore()) {
+            if (!wegBAV.isIgnore()) {
                 ListJN<VersorgungswegRente> liste = new ListJN<VersorgungswegRente>();
                 liste.Add(wegBAV);
                 this.setVersorgungswegeRente(liste);
@@ -99,7 +99,7 @@ namespace Tool_Print.FenleBex.Print {
 
             VersorgungsWegBAVPensionskasse wegPensionskasse = this.getVersorgungsWegBAVPensionskasse();
             // Same exclusion check for the Pensionskasse route.
-            if (!((VersorgungswegRente) wegPensionskasse).isIgnore()) {
+            if (!wegPensionskasse.isIgnore()) {
                 ListJN<VersorgungswegRente> liste = new ListJN<VersorgungswegRente>();
                 liste.Add(wegPensionskasse);
                 this.setVersorgungswegeRente(liste);
@@ -107,7 +107,7 @@ namespace Tool_Print.FenleBex.Print {
 
             VersorgungsWegBAVPensionsfonds wegPensionsfond = this.getVersorgungsWegBAVPensionsfonds();
             // Same exclusion check for the Pensionsfonds route.
-            if (!((VersorgungswegRente) wegPensionsfond).isIgnore()) {
+            if (!wegPensionsfond.isIgnore()) {
                 ListJN<VersorgungswegRente> liste = new ListJN<VersorgungswegRente>();
                 liste.Add(wegPensionsfond);
                 this.setVersorgungswegeRente(liste);
@@ -115,7 +115,7 @@ namespace Tool_Print.FenleBex.Print {
 
             VersorgungsWegBAVUnterstuetzungskasse wegUnterstButtungskasse = this.getVersorgungsWegBAVUnterstuetzungskasse();
             // Same exclusion check for the Unterstuetzungskasse route.
-            if (!((VersorgungswegRente) wegUnterstButtungskasse).isIgnore()) {
+            if (!wegUnterstButtungskasse.isIgnore()) {
                 ListJN<VersorgungswegRente> liste = new ListJN<VersorgungswegRente>();
                 liste.Add(wegUnterstButtungskasse);
                 this.setVersorgungswegeRente(liste);
@@ -123,7 +123,7 @@ namespace Tool_Print.FenleBex.Print {
 
             VersorgungsWegBAVDirektzusage wegDirektzusage = this.getVersorgungsWegBAVDirektzusage();
             // Same exclusion check for the Direktzusage route.
-            if (!((VersorgungswegRente) wegDirektzusage).isIgnore()) {
+            if (!wegDirektzusage.isIgnore()) {
                 ListJN<VersorgungswegRente> liste = new ListJN<VersorgungswegRente>();
                 liste.Add(wegDirektzusage);
                 this.setVersorgungswegeRente(liste);
@@ -131,7 +131,7 @@ namespace Tool_Print.FenleBex.Print {
 
             VersorgungswegKlassischeRente wegKlassRente = this.getVersorgungswegKlassischeRente();
             // Same exclusion check for the classic pension route.
-            if (!((VersorgungswegRente) wegKlassRente).isIgnore()) {
+            if (!wegKlassRente.isIgnore()) {
                 ListJN<VersorgungswegRente> liste = new ListJN<VersorgungswegRente>();
                 liste.Add(wegKlassRente);
                 this.setVersorgungswegeRente(liste);
@@ -139,7 +139,7 @@ namespace Tool_Print.FenleBex.Print {
 
             VersorgungsWegRiester wegRiester = this.getVersorgungsWegRiester();
             // Same exclusion check for the Riester route.
-            if (!((VersorgungswegRente) wegRiester).isIgnore()) {
+            if (!wegRiester.isIgnore()) {
                 ListJN<VersorgungswegRente> liste = new ListJN<VersorgungswegRente>();
                 liste.Add(wegRiester);
                 this.setVersorgungswegeRente(liste);

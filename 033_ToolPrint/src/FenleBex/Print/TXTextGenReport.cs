@@ -487,7 +487,7 @@ namespace Tool_Print.FenleBex.Print {
             }
 
             // This cast throws if a pension way does not implement the chart item interface.
-            listeNeuesGeschaeft.add((IChartNettoRenditeAuswahlItem)weg);
+            listeNeuesGeschaeft.add(weg);
 
             prod += zNr + weg.getProduktDruckName();
             // The column holds either the net yield or the efficiency, depending on the comparison
