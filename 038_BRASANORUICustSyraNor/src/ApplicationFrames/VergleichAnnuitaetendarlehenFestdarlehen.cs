@@ -84,11 +84,11 @@ namespace BRASANOR_UI_CustSyraNor.ApplicationFrames
       // The key "Jahr" must match the check in initGrid. That is the only column counted instead
       // of summed, and renaming it would turn the year total into a sum of year numbers.
       columnDescriptions.add(new GridColumnDescription("Jahr", typeof(int), 0, "00", true, GridColumnDescription.TextAlignment.Center, "Jahr", false, GridColumnDescription.TextAlignment.Center));
-      columnDescriptions.add(new GridColumnDescription("Tilgung", typeof(decimal), 0, "C2", true, (string)null, false));
-      columnDescriptions.add(new GridColumnDescription("Darlehenszinsen", typeof(decimal), 0, "C2", true, (string)null, false));
-      columnDescriptions.add(new GridColumnDescription("Steuervorteil", typeof(decimal), 0, "C2", true, (string)null, false));
-      columnDescriptions.add(new GridColumnDescription("Nettoaufwand", typeof(decimal), 0, "C2", true, (string)null, false));
-      columnDescriptions.add(new GridColumnDescription("Nettoaufwand nach Abzinsung", typeof(decimal), 0, "C2", true, (string)null, false));
+      columnDescriptions.add(new GridColumnDescription("Tilgung", typeof(decimal), 0, "C2", true, null, false));
+      columnDescriptions.add(new GridColumnDescription("Darlehenszinsen", typeof(decimal), 0, "C2", true, null, false));
+      columnDescriptions.add(new GridColumnDescription("Steuervorteil", typeof(decimal), 0, "C2", true, null, false));
+      columnDescriptions.add(new GridColumnDescription("Nettoaufwand", typeof(decimal), 0, "C2", true, null, false));
+      columnDescriptions.add(new GridColumnDescription("Nettoaufwand nach Abzinsung", typeof(decimal), 0, "C2", true, null, false));
 
       IListJN<object[]> refillData = new ListJN<object[]>();
       foreach (DarlehenJahr jahr in this.szenario.getDarlehensangaben().getAnnuitaetenDarlehen().getDarlehensangabe().getAlleJahre())
@@ -105,11 +105,11 @@ namespace BRASANOR_UI_CustSyraNor.ApplicationFrames
     {
       IListJN<GridColumnDescription> columnDescriptions = new ListJN<GridColumnDescription>();
       columnDescriptions.add(new GridColumnDescription("Jahr", typeof(int), 0, "00", true, GridColumnDescription.TextAlignment.Center, "Jahr", false, GridColumnDescription.TextAlignment.Center));
-      columnDescriptions.add(new GridColumnDescription("Vers. Beitrag", typeof(decimal), 0, "C2", true, (string)null, false));
-      columnDescriptions.add(new GridColumnDescription("Darlehenszinsen", typeof(decimal), 0, "C2", true, (string)null, false));
-      columnDescriptions.add(new GridColumnDescription("Steuervorteil", typeof(decimal), 0, "C2", true, (string)null, false));
-      columnDescriptions.add(new GridColumnDescription("Nettoaufwand", typeof(decimal), 0, "C2", true, (string)null, false));
-      columnDescriptions.add(new GridColumnDescription("Nettoaufwand nach Abzinsung", typeof(decimal), 0, "C2", true, (string)null, false));
+      columnDescriptions.add(new GridColumnDescription("Vers. Beitrag", typeof(decimal), 0, "C2", true, null, false));
+      columnDescriptions.add(new GridColumnDescription("Darlehenszinsen", typeof(decimal), 0, "C2", true, null, false));
+      columnDescriptions.add(new GridColumnDescription("Steuervorteil", typeof(decimal), 0, "C2", true, null, false));
+      columnDescriptions.add(new GridColumnDescription("Nettoaufwand", typeof(decimal), 0, "C2", true, null, false));
+      columnDescriptions.add(new GridColumnDescription("Nettoaufwand nach Abzinsung", typeof(decimal), 0, "C2", true, null, false));
 
       IListJN<object[]> refillData = new ListJN<object[]>();
       foreach (FestDarlehenUndVersicherungJahr jahr in this.szenario.getFestDarlehenUndVersicherung().getAlleJahre())
@@ -126,11 +126,11 @@ namespace BRASANOR_UI_CustSyraNor.ApplicationFrames
     {
       IListJN<GridColumnDescription> columnDescriptions = new ListJN<GridColumnDescription>();
       columnDescriptions.add(new GridColumnDescription("Jahr", typeof(int), 0, "00", true, GridColumnDescription.TextAlignment.Center, "Jahr", false, GridColumnDescription.TextAlignment.Center));
-      columnDescriptions.add(new GridColumnDescription("Nettoaufwand nach Abzinsung\nAnnuitätendarlehen", typeof(decimal), 0, "C2", true, (string)null, false));
-      columnDescriptions.add(new GridColumnDescription("Nettoaufwand nach Abzinsung\nFestdarlehen mit Rentenversicherung", typeof(decimal), 0, "C2", true, (string)null, false));
+      columnDescriptions.add(new GridColumnDescription("Nettoaufwand nach Abzinsung\nAnnuitätendarlehen", typeof(decimal), 0, "C2", true, null, false));
+      columnDescriptions.add(new GridColumnDescription("Nettoaufwand nach Abzinsung\nFestdarlehen mit Rentenversicherung", typeof(decimal), 0, "C2", true, null, false));
       // The sign follows the header text: a positive value is a lower cost, a negative value a
       // higher cost.
-      columnDescriptions.add(new GridColumnDescription("Minderaufwand(+) bzw.\nMehraufwand(-)", typeof(decimal), 0, "C2", true, (string)null, false));
+      columnDescriptions.add(new GridColumnDescription("Minderaufwand(+) bzw.\nMehraufwand(-)", typeof(decimal), 0, "C2", true, null, false));
 
       IListJN<object[]> refillData = new ListJN<object[]>();
       foreach (MergeAnnuitaetendarlehenFesetdarlehenRentenversicherung jahr in this.szenario.getMergeAnnuitaetendarlehenFesetdarlehenRentenversicherung())

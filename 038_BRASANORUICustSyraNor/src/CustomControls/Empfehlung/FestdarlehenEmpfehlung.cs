@@ -274,24 +274,24 @@ namespace BRASANOR_UI_CustSyraNor.CustomControls.Empfehlung
         {
             // This field shows the pension policy contributions, which the label1 text set in the
             // designer also names.
-            neSummeTilgungen.Value = ((Rentenversicherung)mSzenario.getRentenversicherungCL()).getSummeNoetigeBeitraegeVersicherung();
+            neSummeTilgungen.Value = mSzenario.getRentenversicherungCL().getSummeNoetigeBeitraegeVersicherung();
 
-            neSummeZinsen.Value = ((BRASANORSzenario)mSzenario).getFestDarlehenUndVersicherung().getSummeZinsen();
-            neSteuerabzug.Value = ((BRASANORSzenario)mSzenario).getFestDarlehenUndVersicherung().getSummeSteuerabzug();
-            neNettoaufwand.Value = ((BRASANORSzenario)mSzenario).getFestDarlehenUndVersicherung().getSummeNettoaufwand();
+            neSummeZinsen.Value = mSzenario.getFestDarlehenUndVersicherung().getSummeZinsen();
+            neSteuerabzug.Value = mSzenario.getFestDarlehenUndVersicherung().getSummeSteuerabzug();
+            neNettoaufwand.Value = mSzenario.getFestDarlehenUndVersicherung().getSummeNettoaufwand();
 
-            neAbzinsungsfaktor.Value = ((BRASANORSzenario)mSzenario).getDarlehensangaben().getAbdiskontierungsFaktor();
-            neNettoaufwandNachAbzinsung.Value = ((BRASANORSzenario)mSzenario).getFestDarlehenUndVersicherung().getSummeNettoaufwandAbdiskontiert();
+            neAbzinsungsfaktor.Value = mSzenario.getDarlehensangaben().getAbdiskontierungsFaktor();
+            neNettoaufwandNachAbzinsung.Value = mSzenario.getFestDarlehenUndVersicherung().getSummeNettoaufwandAbdiskontiert();
 
 
             // Only the magnitude is displayed; whether it is extra or reduced cost is shown by the
             // label text set below.
-            decimal differenzMinderMehraufwand = System.Math.Abs(((BRASANORSzenario)mSzenario).getFestDarlehenUndVersicherung().getSummeMinderaufwand());
+            decimal differenzMinderMehraufwand = System.Math.Abs(mSzenario.getFestDarlehenUndVersicherung().getSummeMinderaufwand());
             neMinderMehraufwand.Value = differenzMinderMehraufwand;
 
             // When both net costs are equal the label reads "Minderaufwand". Example: 52,000
             // against 50,000 for the annuity loan gives "Mehraufwand".
-            if (((BRASANORSzenario)mSzenario).getFestDarlehenUndVersicherung().getSummeNettoaufwand() > ((BRASANORSzenario)mSzenario).getDarlehensangaben().getAnnuitaetenDarlehen().getDarlehensangabe().getSummeNettoaufwand())
+            if (mSzenario.getFestDarlehenUndVersicherung().getSummeNettoaufwand() > mSzenario.getDarlehensangaben().getAnnuitaetenDarlehen().getDarlehensangabe().getSummeNettoaufwand())
             {
                 lblMinderaufwand.Text = "Mehraufwand";
             }
@@ -300,7 +300,7 @@ namespace BRASANOR_UI_CustSyraNor.CustomControls.Empfehlung
                 lblMinderaufwand.Text = "Minderaufwand";
             }
 
-            neProzentualerVorteil.Value = ((BRASANORSzenario)mSzenario).getFestDarlehenUndVersicherung().getProzentSummeMinderaufwand();
+            neProzentualerVorteil.Value = mSzenario.getFestDarlehenUndVersicherung().getProzentSummeMinderaufwand();
         }
 
         /// <summary>
