@@ -245,11 +245,11 @@ namespace TeeChartService.Service
             // Sonstige Einstellungen
             teeChart.Aspect.Chart3DPercent = 35;
             teeChart.Aspect.Elevation = 315;
-            teeChart.Aspect.ElevationFloat = (float)315;
+            teeChart.Aspect.ElevationFloat = 315;
             teeChart.Aspect.Orthogonal = false;
             teeChart.Aspect.Perspective = 0;
             teeChart.Aspect.Rotation = 360;
-            teeChart.Aspect.RotationFloat = (float)360;
+            teeChart.Aspect.RotationFloat = 360;
             teeChart.Aspect.SmoothingMode = SmoothingMode.HighQuality;
             teeChart.Aspect.TextRenderingHint = TextRenderingHint.ClearTypeGridFit;
             // A zoom of 95 percent leaves a small margin so the ring and legend are not clipped at
