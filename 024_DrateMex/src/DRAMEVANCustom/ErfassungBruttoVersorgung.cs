@@ -282,9 +282,9 @@ namespace DrateMex.DRAMEVANCustom
         /// </summary>
         private void neuVersorgungswegLAK(VersorgungswegType versorgungswegGewaehlt)
         {
-            bool flag1 = base.Kunde.getVersorgungssituation().hatLAK(VIPA.Kunde);
-            bool flag2 = base.Kunde.getVersorgungssituation().hatLAK(VIPA.Partner);
-            if (base.Kunde.isVerheiratet() && flag1 && flag2 || !base.Kunde.isVerheiratet() && flag1)
+            bool kundeHatLAK = base.Kunde.getVersorgungssituation().hatLAK(VIPA.Kunde);
+            bool partnerHatLAK = base.Kunde.getVersorgungssituation().hatLAK(VIPA.Partner);
+            if (base.Kunde.isVerheiratet() && kundeHatLAK && partnerHatLAK || !base.Kunde.isVerheiratet() && kundeHatLAK)
             {
                 new CustomMessageBox("Es sind bereits alle Daten für die landwirtschaftliche Alterkasse eingegeben.", "Hinweis").ShowDialog();
             }
@@ -295,12 +295,12 @@ namespace DrateMex.DRAMEVANCustom
                 // Ends up true only when neither person has an entry, whether or not the client is
                 // married. False means the person is preset and passed to the dialog as such.
                 bool verheiratet = true;
-                if (flag1)
+                if (kundeHatLAK)
                 {
                     versorgungswegBestand.setVipa(new VIPA?(VIPA.Partner));
                     verheiratet = false;
                 }
-                if (flag2)
+                if (partnerHatLAK)
                 {
                     versorgungswegBestand.setVipa(new VIPA?(VIPA.Kunde));
                     verheiratet = false;

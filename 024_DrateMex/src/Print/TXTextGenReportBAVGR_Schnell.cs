@@ -58,15 +58,15 @@ namespace DrateMex.Print
 					flag = (tarifObjectVALBEREL.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObjectVALBEREL.getProduktVariante().HasValue && (tarifObjectVALBEREL.getHatBU() || tarifObjectVALBEREL.isBeitragsBefreiungBU()));
 				}
 				TarifObjectVALBEREL tarifObjectVALBEREL2 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
-				bool flag2 = tarifObjectVALBEREL2.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObjectVALBEREL2.getProduktVariante().HasValue && (tarifObjectVALBEREL2.getHatBU() || tarifObjectVALBEREL2.isBeitragsBefreiungBU());
-				bool value = flag2 || flag;
+				bool buOderBeitragsbefreiung = tarifObjectVALBEREL2.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObjectVALBEREL2.getProduktVariante().HasValue && (tarifObjectVALBEREL2.getHatBU() || tarifObjectVALBEREL2.isBeitragsBefreiungBU());
+				bool value = buOderBeitragsbefreiung || flag;
 				hideTxCTextConditional("<varBURenteOderBeitragsbefreiungGewuenschtJaStart>", "<varBURenteOderBeitragsbefreiungGewuenschtJaEnde>", !value);
 			}
 			else
 			{
 				TarifObjectVALBEREL tarifObjectVALBEREL3 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
-				bool flag2 = tarifObjectVALBEREL3.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObjectVALBEREL3.getProduktVariante().HasValue && (tarifObjectVALBEREL3.getHatBU() || tarifObjectVALBEREL3.isBeitragsBefreiungBU());
-				hideTxCTextConditional("<varBURenteOderBeitragsbefreiungGewuenschtJaStart>", "<varBURenteOderBeitragsbefreiungGewuenschtJaEnde>", !flag2);
+				bool buOderBeitragsbefreiung = tarifObjectVALBEREL3.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObjectVALBEREL3.getProduktVariante().HasValue && (tarifObjectVALBEREL3.getHatBU() || tarifObjectVALBEREL3.isBeitragsBefreiungBU());
+				hideTxCTextConditional("<varBURenteOderBeitragsbefreiungGewuenschtJaStart>", "<varBURenteOderBeitragsbefreiungGewuenschtJaEnde>", !buOderBeitragsbefreiung);
 			}
 			// Proposal counts of 1, 2 and more than 2 each set the disability-pension section
 			// separately; exactly one of the three blocks below runs for any count from 1 upward.
@@ -90,8 +90,8 @@ namespace DrateMex.Print
 				// From three proposals on, the section is shown if either of the first two tarif
 				// objects includes a disability pension; a third tarif object is not consulted
 				// here.
-				bool flag3 = tarifObjectVALBEREL4.getHatBU() || tarifObjectVALBEREL5.getHatBU();
-				hideTxCTextConditional("<varBURenteGewuenschtJaStart>", "<varBURenteGewuenschtJaEnde>", !flag3);
+				bool hatBU = tarifObjectVALBEREL4.getHatBU() || tarifObjectVALBEREL5.getHatBU();
+				hideTxCTextConditional("<varBURenteGewuenschtJaStart>", "<varBURenteGewuenschtJaEnde>", !hatBU);
 				setLeistungen("V3", result);
 				setVorgaben("V3", szenario);
 			}
@@ -99,8 +99,8 @@ namespace DrateMex.Print
 			{
 				TarifObjectVALBEREL tarifObjectVALBEREL6 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
 				TarifObjectVALBEREL tarifObjectVALBEREL7 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL2();
-				bool flag4 = tarifObjectVALBEREL6.getHatBU() || tarifObjectVALBEREL7.getHatBU();
-				hideTxCTextConditional("<varBURenteGewuenschtJaStart>", "<varBURenteGewuenschtJaEnde>", !flag4);
+				bool hatBU = tarifObjectVALBEREL6.getHatBU() || tarifObjectVALBEREL7.getHatBU();
+				hideTxCTextConditional("<varBURenteGewuenschtJaStart>", "<varBURenteGewuenschtJaEnde>", !hatBU);
 				setVorgaben("V2", szenario);
 			}
 			if (szenario.getPersonBAVGR(getVIPA()).getAnzahlVorschlaege() == 1)
@@ -318,8 +318,8 @@ namespace DrateMex.Print
 					break;
 			}
 			setTxCTextIfExists("<varbAVBUErhoehungNachLeistungsfall_{" + vorschlag + "}>", value7);
-			bool flag4 = tarifObject.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObject.getProduktVariante().HasValue && (tarifObject.getHatBU() || tarifObject.isBeitragsBefreiungBU());
-			hideTxCTextConditional("<varBURenteOderBeitragsbefreiungGewuenschtJaStart_{" + vorschlag + "}>", "<varBURenteOderBeitragsbefreiungGewuenschtJaEnde_{" + vorschlag + "}>", !flag4);
+			bool buOderBeitragsbefreiung = tarifObject.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObject.getProduktVariante().HasValue && (tarifObject.getHatBU() || tarifObject.isBeitragsBefreiungBU());
+			hideTxCTextConditional("<varBURenteOderBeitragsbefreiungGewuenschtJaStart_{" + vorschlag + "}>", "<varBURenteOderBeitragsbefreiungGewuenschtJaEnde_{" + vorschlag + "}>", !buOderBeitragsbefreiung);
 		}
 
 		/// <summary>

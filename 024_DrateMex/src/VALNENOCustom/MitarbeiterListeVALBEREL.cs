@@ -233,18 +233,18 @@ public class MitarbeiterListeVALBEREL : Tool_UI.VALNENO.ApplicationFrames.Mitarb
         {
             // Direct cast assumes the column delivers a boxed int, as declared typeof(int) in
             // getGridDescription.
-            int num = (int)e.NewValue;
+            int rentengarantiezeit = (int)e.NewValue;
             // Upper bound is 85 minus the row's retirement start age: with Rentenbeginnalter 65
             // the guarantee period may be 0 to 20; a start age above 85 makes the bound negative,
             // so every value is rejected.
-            int num2 = 85 - (int)e.Cell.Row.Cells["Rentenbeginnalter"].Value;
-            if (num > num2 || num < 0)
+            int maximaleRentengarantiezeit = 85 - (int)e.Cell.Row.Cells["Rentenbeginnalter"].Value;
+            if (rentengarantiezeit > maximaleRentengarantiezeit || rentengarantiezeit < 0)
             {
                 // Cancelling keeps the old cell value; the message box only reports the allowed
                 // range.
                 e.Cancel = true;
                 CustomMessageBox messageBox =
-                    new CustomMessageBox("Bitte geben Sie einen Wert zwischen 0 und " + num2 + " ein.");
+                    new CustomMessageBox("Bitte geben Sie einen Wert zwischen 0 und " + maximaleRentengarantiezeit + " ein.");
                 messageBox.ShowDialog();
             }
         }
