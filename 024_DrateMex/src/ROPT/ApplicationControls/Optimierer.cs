@@ -63,14 +63,14 @@ namespace DrateMex.ROPT.ApplicationControls {
             decimal aktLeistung = 0;
             int anzahlGewaehlter = 0;
 
-            foreach (ILebensversicherungVALBEREL clecle in products) {
+            foreach (ILebensversicherungVALBEREL produkt in products) {
                 var beitragsLeistungData = new BeitragLeistungData {
-                    Text = clecle.getTextShort(),
-                    Key = clecle.getKey(),
-                    MaxValue = clecle.getMaxLeistung(),
-                    MinValue = clecle.getMinLeistung(),
-                    IstLeistungMonatswert = clecle.isProduktMitMonatlicherLeistung(),
-                    Umsetzung = clecle.isUmsetzen()
+                    Text = produkt.getTextShort(),
+                    Key = produkt.getKey(),
+                    MaxValue = produkt.getMaxLeistung(),
+                    MinValue = produkt.getMinLeistung(),
+                    IstLeistungMonatswert = produkt.isProduktMitMonatlicherLeistung(),
+                    Umsetzung = produkt.isUmsetzen()
                 };
                 // Colour and input form are set only for the two known keys. Any other key keeps
                 // the default values.
@@ -85,12 +85,12 @@ namespace DrateMex.ROPT.ApplicationControls {
                         break;
                 }
 
-                if (clecle.isUmsetzen()) {
-                    beitragsLeistungData.AktuellerBeitrag = clecle.getLeistung();
-                    beitragsLeistungData.AktuelleLeistung = clecle.getBeitrag();
+                if (produkt.isUmsetzen()) {
+                    beitragsLeistungData.AktuellerBeitrag = produkt.getLeistung();
+                    beitragsLeistungData.AktuelleLeistung = produkt.getBeitrag();
 
-                    aktLeistung += clecle.getLeistung();
-                    aktBeitrag += clecle.getBeitrag();
+                    aktLeistung += produkt.getLeistung();
+                    aktBeitrag += produkt.getBeitrag();
 
                     anzahlGewaehlter++;
                 } else {
