@@ -259,8 +259,8 @@ namespace Common_Core.Model.SzenarioDaten {
 		public decimal getSummeEinmalbeitrag() {
 			decimal returnVal = 0;
 			// Uses the selected products, whether taken up or not, and so runs cleanUp first.
-			foreach (VersorgungswegKapital nepp in getKapitalProdukteListe()) {
-				returnVal = returnVal + nepp.getEinmalBeitrag();
+			foreach (VersorgungswegKapital kapitalprodukt in getKapitalProdukteListe()) {
+				returnVal = returnVal + kapitalprodukt.getEinmalBeitrag();
 			}
 			return returnVal;
 		}

@@ -75,13 +75,13 @@ namespace Common_Core.Model.Adapter.Steuer
         {
             // A birth date of 1 January moves the year one earlier, giving birth year + 64.
             // Example: born 1 January 1950 gives 2014, born 2 January 1950 gives 2015.
-            int neunundsechzigUmdrehen = 65;
+            int jahreBisAltersentlastung = 65;
             DateTimeJN geburtstag = kunde.getPerson(vipa).getGeburtsdatum();
             if (geburtstag.getMonth() == 1 && geburtstag.getDay() == 1)
             {
-                neunundsechzigUmdrehen = 64;
+                jahreBisAltersentlastung = 64;
             }
-            return geburtstag.getYear() + neunundsechzigUmdrehen;
+            return geburtstag.getYear() + jahreBisAltersentlastung;
         }
 
         public decimal getEinkuenfteSelbstaendig()
