@@ -106,7 +106,7 @@ namespace Tool_Print.FenleBex.Print
             setTxCTextIfExists("<varProduktbezeichnung>",weg.getProdukt());
             
             //Prozentuale Angaben aus Memberdaten holen
-            decimal prozentarulic = weg.getProzentProduktfoerderung();
+            decimal prozentProduktfoerderung = weg.getProzentProduktfoerderung();
             
             // Savings and real contribution shares use the configured calculation basis, so chart
             // slices follow the settings while the net-cost path below may use another basis.
@@ -194,7 +194,7 @@ namespace Tool_Print.FenleBex.Print
             chart.Height = 350;
             // Colour or greyscale rendering follows the print setting.
             chart.setReportChart(PrintSettings.getInstance().getGrafikfarbe() == GraphicsColor.Farbe);
-            chart.setData(prozentarulic, prozentSparleistung, proznetRealbeitrag, relevanteErsparnis, zweiterText,dritterText);
+            chart.setData(prozentProduktfoerderung, prozentSparleistung, proznetRealbeitrag, relevanteErsparnis, zweiterText,dritterText);
 
             // Image placeholder uses the upper-case type token, e.g. "<IMAGE_NETTOAUFWANDBAV>".
             setTxCGrafikIfExists("<IMAGE_NETTOAUFWAND" + varWeg.ToUpper() + ">", chart.Image.ImageToByteArray(ImageFormat.Jpeg));
