@@ -53,25 +53,25 @@ namespace Common_Core.Model.Adapter.Steuer
                 input.setAbgeltungsteuer(outputAbgeltungSteuer.getAbgeltungsteuer());
             }
 
-            var flag = false;
-            decimal num = 0m;
+            var found = false;
+            decimal previousKirchensteuer = 0m;
             var abgeltungssteuertarif = Abgeltungssteuertarif.REGELSTEUER;
             var zVEBekannt = input.isZVEBekannt();
             // For married filers church tax applies if either partner is liable; single filers
             // depend only on the first person.
-            var flag2 = input.getPersonVI().isKirchensteuerpflichtig();
+            var kirchensteuerpflichtig = input.getPersonVI().isKirchensteuerpflichtig();
             if (input.isVerheiratet())
             {
-                flag2 = input.getPersonVI().isKirchensteuerpflichtig() || input.getPersonPA().isKirchensteuerpflichtig();
+                kirchensteuerpflichtig = input.getPersonVI().isKirchensteuerpflichtig() || input.getPersonPA().isKirchensteuerpflichtig();
             }
 
             // Church tax is deductible and therefore lowers the income tax it is computed from, so
             // the loop repeats until two rounds differ by less than 1. Each round feeds the
             // previous church tax back into the input.
-            decimal num2;
+            decimal newKirchensteuer;
             do
             {
-                num2 = 0m;
+                newKirchensteuer = 0m;
                 // Taxable income is recomputed each round rather than taken as given; the caller's
                 // setting is restored after the loop.
                 input.setZVEBekannt(false);
@@ -85,17 +85,17 @@ namespace Common_Core.Model.Adapter.Steuer
                     {
                         output = outputSteuer;
                         abgeltungssteuertarif = Abgeltungssteuertarif.REGELSTEUER;
-                        if (flag2)
+                        if (kirchensteuerpflichtig)
                         {
-                            num2 = ermittleKirchensteuer(Abgeltungssteuertarif.REGELSTEUER, output.isRiester());
+                            newKirchensteuer = ermittleKirchensteuer(Abgeltungssteuertarif.REGELSTEUER, output.isRiester());
                         }
                     }
                     else
                     {
                         output = outputSteuer2;
-                        if (flag2)
+                        if (kirchensteuerpflichtig)
                         {
-                            num2 = ermittleKirchensteuer(Abgeltungssteuertarif.ABGELTUNGSSTEUER, output.isRiester());
+                            newKirchensteuer = ermittleKirchensteuer(Abgeltungssteuertarif.ABGELTUNGSSTEUER, output.isRiester());
                         }
 
                         abgeltungssteuertarif = Abgeltungssteuertarif.ABGELTUNGSSTEUER;
@@ -105,22 +105,22 @@ namespace Common_Core.Model.Adapter.Steuer
                 {
                     abgeltungssteuertarif = Abgeltungssteuertarif.REGELSTEUER;
                     output = berechne(Abgeltungssteuertarif.REGELSTEUER);
-                    if (flag2)
+                    if (kirchensteuerpflichtig)
                     {
-                        num2 = ermittleKirchensteuer(Abgeltungssteuertarif.REGELSTEUER, output.isRiester());
+                        newKirchensteuer = ermittleKirchensteuer(Abgeltungssteuertarif.REGELSTEUER, output.isRiester());
                     }
                 }
 
                 // Stops once church tax changes by less than 1 between rounds. The first round
                 // compares against 0, so zero church tax ends the loop at once.
-                if (Math.Abs(num2 - num) < 1m)
+                if (Math.Abs(newKirchensteuer - previousKirchensteuer) < 1m)
                 {
-                    flag = true;
+                    found = true;
                 }
 
-                num = num2;
-                input.setKirchensteuer(num);
-            } while (!flag);
+                previousKirchensteuer = newKirchensteuer;
+                input.setKirchensteuer(previousKirchensteuer);
+            } while (!found);
 
             outputAbgeltungSteuer.setAbgeltungssteuertarif(abgeltungssteuertarif);
             input.setZVEBekannt(zVEBekannt);
@@ -137,23 +137,23 @@ namespace Common_Core.Model.Adapter.Steuer
             // Final pass using the chosen tariff, with the caller's taxable-income setting back in
             // place.
             output = berechne(abgeltungssteuertarif);
-            if (flag2)
+            if (kirchensteuerpflichtig)
             {
-                num = ermittleKirchensteuer(abgeltungssteuertarif, output.isRiester());
-                output.setKirchensteuer(num);
+                previousKirchensteuer = ermittleKirchensteuer(abgeltungssteuertarif, output.isRiester());
+                output.setKirchensteuer(previousKirchensteuer);
             }
 
             output.setKindergeld(getSummeKindergeld(input.getKindergeldberechigteKinder().size()));
             // The surcharge on capital income is added only when the flat tax was chosen, matching
             // the church tax handling above.
-            var num3 = ermittleSoli(abgeltungssteuertarif);
-            output.setSolidaritaetszuschlag(num3);
+            var soli = ermittleSoli(abgeltungssteuertarif);
+            output.setSolidaritaetszuschlag(soli);
             if (abgeltungssteuertarif == Abgeltungssteuertarif.ABGELTUNGSSTEUER)
             {
                 output.setSolidaritaetszuschlag(output.getSolidaritaetszuschlag() + outputAbgeltungSteuer.getAbgeltungsteuerSOLI());
             }
 
-            if (flag2)
+            if (kirchensteuerpflichtig)
             {
                 ermittleKirchenGrenzsteuersatz(kISTAnteilig);
             }
@@ -205,15 +205,15 @@ namespace Common_Core.Model.Adapter.Steuer
 
         private void ermittleDurschschnittsSteuersatz()
         {
-            var num = output.getJahressteuer() + output.getKirchensteuer() + output.getSolidaritaetszuschlag();
+            var durchschnittsSteuersatz = output.getJahressteuer() + output.getKirchensteuer() + output.getSolidaritaetszuschlag();
             // Divides by regular plus flat-tax income. When both are zero the rate stays equal to
             // the summed taxes, which are then expected to be zero.
             if (output.getZVEinkommen() + outputAbgeltungSteuer.getEinkommenAST() != 0m)
             {
-                num /= output.getZVEinkommen() + outputAbgeltungSteuer.getEinkommenAST();
+                durchschnittsSteuersatz /= output.getZVEinkommen() + outputAbgeltungSteuer.getEinkommenAST();
             }
 
-            output.setDurschschnittSteuersatz(MathUtilsJN.round(num, 4));
+            output.setDurschschnittSteuersatz(MathUtilsJN.round(durchschnittsSteuersatz, 4));
         }
 
         /// <summary>
@@ -222,15 +222,15 @@ namespace Common_Core.Model.Adapter.Steuer
         /// </summary>
         private OutputSteuer berechne(Abgeltungssteuertarif abgeltungssteuertarif)
         {
-            var flag = false;
+            var mitRiester = false;
             OutputSteuer result;
-            var num = input.getPersonVI().getRiesterbeitrag();
+            var riesterbeitrag = input.getPersonVI().getRiesterbeitrag();
             if (input.isVerheiratet())
             {
-                num += input.getPersonPA().getRiesterbeitrag();
+                riesterbeitrag += input.getPersonPA().getRiesterbeitrag();
             }
 
-            if (num > 0m)
+            if (riesterbeitrag > 0m)
             {
                 var outputSteuer = berechneII(abgeltungssteuertarif, riester: true);
                 var outputSteuer2 = berechneII(abgeltungssteuertarif, riester: false);
@@ -240,7 +240,7 @@ namespace Common_Core.Model.Adapter.Steuer
                 }
                 else
                 {
-                    flag = true;
+                    mitRiester = true;
                     result = outputSteuer;
                 }
             }
@@ -248,7 +248,7 @@ namespace Common_Core.Model.Adapter.Steuer
             {
                 result = berechneII(abgeltungssteuertarif, riester: false);
             }
-            result.setRiester(flag);
+            result.setRiester(mitRiester);
             return result;
         }
 
@@ -514,19 +514,19 @@ namespace Common_Core.Model.Adapter.Steuer
             var calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, output.isRiester(), true);
             calculatorSteuer.calculate();
             // The exemption threshold is doubled for married filers.
-            var num = kernparameter.getSolidaritaetszuschlagFreibetragsgrenze();
+            var freigrenze = kernparameter.getSolidaritaetszuschlagFreibetragsgrenze();
             if (input.isVerheiratet())
             {
-                num *= 2m;
+                freigrenze *= 2m;
             }
 
             // Phase-in: 20% of tax above the threshold, capped at the full rate. For example, with
             // threshold 972 and tax 1500, 105.6 is compared with 1500 × rate.
-            var num2 = Math.Max(outputSteuer.getJahressteuer() - num, 0m) * 0.2m;
-            var num3 = outputSteuer.getJahressteuer() * kernparameter.getSolidaritaetszuschlagSatz();
-            var num4 = Math.Min(num2, num3);
+            var gemilderterSoli = Math.Max(outputSteuer.getJahressteuer() - freigrenze, 0m) * 0.2m;
+            var vollerSoli = outputSteuer.getJahressteuer() * kernparameter.getSolidaritaetszuschlagSatz();
+            var soli = Math.Min(gemilderterSoli, vollerSoli);
             ermittleSoliGrenzsteuersatz(outputSteuer.getZVEinkommen());
-            return MathUtilsJN.roundOff(num4);
+            return MathUtilsJN.roundOff(soli);
         }
 
         /// <summary>
