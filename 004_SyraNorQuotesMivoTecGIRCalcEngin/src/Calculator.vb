@@ -127,7 +127,7 @@ Public Class Calculator
 
         ' In years and may be fractional: 30 months gives 2.5.
         dTimeToDeferral = Quote.DeferralPeriodInMonths / 12
-        '************** CR0910: Benefit base calculations *************************'
+        '************** Benefit base calculations *************************'
         'Calculate dynamicaly how many years supplemetn benefit base calculations should run'
         'Calculations goes to age 90, or last anniversary before age will reach 90years'
         Dim lMaxTermYears As Integer = SharedFunctionality.MaxInteger(30, 90 - Quote.client.AgeNextBirthday + 1)
@@ -166,7 +166,7 @@ Public Class Calculator
                 lSurrPenaltyAmt(lYear) = 0
                 lMonthlyCharge(lYear) = lMonthlyCharge(lYear - 1)
 
-                'CR0910: Benefit base calculations
+                'Benefit base calculations
                 If ((lYear <= dTimeToDeferral + 1) And (lYear > 1)) Then
                     dTimeline(lYear) = SharedFunctionality.MaxDouble(dTimeline(0) * (1 + (Rates.DeferralBonusRate * (lYear - 1))), SharedFunctionality.MaxDouble(dTimeline(0) * (1 + 0.5 * (lMonthlyCharge(lYear) - dTimeline(0)) / dTimeline(0)), dTimeline(lYear - 1)))
                 Else
