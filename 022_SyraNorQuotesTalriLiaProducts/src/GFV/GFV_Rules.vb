@@ -34,9 +34,9 @@ Namespace GFV
         ''' </summary>
         Public Const GFV_CHILD_MIN_AGE As Integer = 5
         Public Const GFV_MAX_AGE As Integer = 67
-        Public Const GFV_MAX_ANN_BENEFIT As Integer = 120000 'CC001
-        Public Const GFV_MAX_ANN_BENEFIT_CHILD As Integer = 18000 'CR003
-        Public Const GFV_MIN_ANN_BENEFIT As Integer = 6000 'CR015
+        Public Const GFV_MAX_ANN_BENEFIT As Integer = 120000
+        Public Const GFV_MAX_ANN_BENEFIT_CHILD As Integer = 18000
+        Public Const GFV_MIN_ANN_BENEFIT As Integer = 6000
         Public Const GFV_MAX_ENTRY_AGE As Integer = 61
         Public Const GFV_CHILD As Integer = 18
         Public Const GFV_MIN_TERM As Integer = 5

@@ -548,7 +548,6 @@ Namespace GNB
                     lowerTerm = GNB_MIN_TERM_SP
                     maxRetireAge = GNB_MAX_TERM_SP
                 End If
-                'BZ 2288
                 If quoteInput.DurationCode = 0 Then
                     ' For age 40 with regular premium the range starts at 52, raised to 62 below.
                     ' It ends at 40+68=108, capped to 80. For single premium the term bounds are
@@ -688,7 +687,6 @@ Namespace GNB
             Dim validationResult As New QuariNia.Validation.ValidationResult
             Dim message As String
             validationResult.IsValid = False
-            'BZ-1007
             If quoteOutput.IsNegativeFund = False Then
                 validationResult.IsValid = True
                 If quoteOutput.MinInvoked Then
@@ -753,7 +751,6 @@ Namespace GNB
         ''' in internal mode.
         ''' </summary>
         Private Shared Function IsValid_PolicyStartDate(quoteInput As GNB_Input) As SyraNor.Quotes.QuariNia.Validation.ValidationResult
-            'BZ-4372
             Dim validation As New SyraNor.Quotes.QuariNia.Validation.ValidationResult
             validation.IsValid = True
             Dim mode As String
@@ -992,7 +989,6 @@ Namespace GNB
         Public Shared Function GetMinimumPremiumBasedOn(ByVal freq As Integer, ByVal showZusatz As Boolean) As Double
             Dim premium As Double = 0
             If showZusatz Then
-                'BZ-1427
                 premium = 100
             Else
                 premium = GNB_MIN_PREM_WITHOUT_OPTIONS

@@ -105,7 +105,7 @@ Namespace GNR
         Private Const GNR_MIN_FENTATIA_PERCENT As Integer = 5
         Private Const GNR_MAX_FENTATIA_PERCENT As Integer = 95
 
-        '******* CIF -START - 795-Option Drop Down Option
+        '******* Option drop-down limits
         Private Const GNR_AGELIMIT1 As Integer = 15
         ''' <summary>
         ''' Bands used by AllowableBenefitsForAge: under 15 none, 15 to 50 all, 51 to 57 combined
@@ -117,7 +117,7 @@ Namespace GNR
         Private Const GNR_MIN_RP_VERSICHERUNG As Integer = 3000
         Private Const GNR_MAX_RP_VERSICHERUNG As Integer = 1000000
 
-        '******* CIF -END - 795-Option Field
+        '******* End of option drop-down limits
 
         Private Const GNR_MAX_AGE_GTD_PERIOD As Integer = 85
         Private Const GNR_MAX_TERM_GTD_PERIOD As Integer = 23
@@ -258,9 +258,8 @@ Namespace GNR
             End If
 
 
-            'CRF-009 Minimum No of Funds to be Increased from 5 to 6 and For
+            'Minimum No of Funds to be Increased from 5 to 6 and For
             'Extra Funds minimum Allocated Percentage count should be 100
-            'ID-20952
             If result.IsValid Then
                 result.Merge(IsValid_Funds(quoteInput))
             End If
@@ -288,9 +287,8 @@ Namespace GNR
                     result.Merge(GNR_Rules.IsValid_FENTATIA_Percent(quoteInput.FENTATIAFundPercentage.ToString()))
                     result.Merge(GNR_Rules.IsValid_FENTATIA_AgeAtCommencement(quoteInput))
                 End If
-                'CRF-009 Minimum No of Funds to be Increased from 5 to 6 and For
+                'Minimum No of Funds to be Increased from 5 to 6 and For
                 'Extra Funds minimum Allocated Percentage count should be 100
-                'ID-20952
                 If (quoteInput.totalNumberOfAssignedFunds <= MAX_NO_OF_FUNDS) Then
                     ' The fund percentages must total exactly 100.
                     If quoteInput.TotalPrecentOfAssignedFunds <> 100 Then
@@ -461,7 +459,6 @@ Namespace GNR
             Dim premTarget As Double
 
             If quoteInput.CalculationBasis = DomainGNR.CalculationBasis.Target Then
-                ' US-22133
                 If (Not IsAllowed_BUCalculationBasis(quoteInput)) Then
                     result.IsValid = False
                     ErrorMessage = "Die Höhe des Beitrags ist bei der gewählten Zahlungsweise nicht zulässig."
@@ -581,7 +578,6 @@ Namespace GNR
             minPremium *= GetFrequencyMultiplier(freq)
             Return minPremium
         End Function
-        ' Changes for Fix 20139
 
 
         Public Shared Function IsValid_Age_Or_Term(ByVal quoteInput As GNR_Input) As ValidationResult
@@ -725,7 +721,7 @@ Namespace GNR
             Return result
         End Function
 
-        'quernote issue 5854-These needs to be neutral formats. No hard coded France/UK/Generic formats.
+        'These need to be neutral formats. No hard coded France/UK/Generic formats.
         Private Shared Function IsValid_PolicyMaturityDate(ByVal quoteInput As GNR_Input) As ValidationResult
             Dim valueTocheck As Date
             Dim validationMessage As String
@@ -750,7 +746,6 @@ Namespace GNR
                         dayofZero = 30
                 End Select
                 result.IsValid = quoteInput.PolicyStartDate.Value.Day <= dayofZero
-                'quernote issue 5854
                 valueTocheck = quoteInput.PolicyStartDate.Value.AddDays(dayofZero - quoteInput.PolicyStartDate.Value.Day)
             Else
                 ' For term quotes, only a 29 February start is rejected, and only when start year
@@ -760,7 +755,6 @@ Namespace GNR
                                       AndAlso (quoteInput.PolicyStartDate.Value.Month = 2 _
                                       And quoteInput.PolicyStartDate.Value.Day = 29) _
                                       AndAlso Not (Date.IsLeapYear(quoteInput.PolicyStartDate.Value.Year + quoteInput.RetirementAgeOrTerm)))
-                'quernote issue 5854
                 valueTocheck = quoteInput.PolicyStartDate.Value.AddDays(-1)
 
             End If
@@ -841,15 +835,13 @@ Namespace GNR
             ' onward. Age at commencement must also be 70 or less.
             applicationMode = ConfigurationManager.AppSettings("applicationMode")
 
-            'CR191 - Three months limit for internal users
-            'Code change for 2300 fix
+            'Three months limit for internal users
             If (applicationMode = MODE_INTERNAL) Then
                 fromDate = Today.AddMonths(-3)
             Else
                 fromDate = Date.Today
             End If
 
-            'Code change ends for 2300 fix
 
             'Check policy start date is not more than 3 months old for Single Premium Quote
             result.IsValid = Not (quoteInput.AgeAtCommencement > GNR_MAX_AGE_SP_AT_COMMENCEMENT) AndAlso (quoteInput.PolicyStartDate.Value >= fromDate)
@@ -1029,7 +1021,7 @@ Namespace GNR
             Dim IsAllowable As Boolean = True
             Dim AgeAtCommencement As Integer = quoteInput.AgeAtCommencement
 
-            '******* CIF -START - 795-Option Drop Down Option
+            '******* Option drop-down by age at commencement
             Select Case AgeAtCommencement
 
                 ' Select Case takes the first matching Is clause, so these bands depend on staying
@@ -1156,7 +1148,6 @@ Namespace GNR
             Return result
         End Function
 
-        'US 20054
         Public Shared Function IsValid_LifeAssuredSurname(ByVal quoteinput As GNR_Input) As ValidationResult
             Dim result As New ValidationResult()
             result.IsValid = True
@@ -1171,7 +1162,6 @@ Namespace GNR
 
         End Function
 
-        'US 20054
         Public Shared Function IsValid_LifeAssuredFirstName(ByVal quoteinput As GNR_Input) As ValidationResult
             Dim result As New ValidationResult()
             result.IsValid = True
@@ -1282,7 +1272,6 @@ Namespace GNR
             Dim Is_BU_allowed As Boolean
             Is_BU_allowed = IsAllowed_BUCalculationBasis(quoteInput)
             If (Is_BU_allowed) Then
-                ' US 329
                 If (quoteInput.CalculationBasis <> DomainGNR.CalculationBasis.Target) Then
                     If (quoteInput.PremiumType = DomainGNR.PremiumType.SinglePremium) Then
                         Is_BU_allowed = ((quoteInput.SinglePremium >= BU_MIN_SP) And (quoteInput.SinglePremium <= BU_MAX_SP))
@@ -1358,7 +1347,6 @@ Namespace GNR
 
             Return True
         End Function
-        '***********US-20756--START
 
         Public Shared Sub GetRetirementAgeRange(ByVal quoteInput As GNR_Input, ByRef rangeStart As Integer, ByRef rangeEnd As Integer)
             ' Gives the selectable retirement ages for the BU benefit. 0 to 0 means none.
@@ -1409,7 +1397,6 @@ Namespace GNR
             rangeEnd = EndRange
         End Sub
 
-        '******END US-20756--************
 
 
         Private Shared Function IsValid_FENTATIA_AgeAtCommencement(ByVal quoteInput As GNR_Input) As ValidationResult
@@ -1492,11 +1479,9 @@ Namespace GNR
 
             If (quoteInput.BUBenefit.HasBenefit) Then
 
-                '******* FIX FOR CR 321 - START - 22.JUNE.2010
                 ' Assumption - at process stage the BU premium is only calculated or
                 'available when BU Benefit has been selected
 
-                ''*********  TRR ID 88 FIX - START - MAY 2012 *******
 
                 isValid.IsValid = IsAllowed_BU(quoteInput)
 
@@ -1624,7 +1609,6 @@ Namespace GNR
                 maturityDate = quoteInput.LifeAssured.DateOfBirth.Value.AddYears(Convert.ToInt32(quoteInput.RetirementAgeOrTerm))
 
                 '' Adding one year  to change start of 100% agegurantee to next year
-                '3002
                 Dim yearAtMaturity As Integer = maturityDate.Year
                 Dim monthAtMaturity As Integer = maturityDate.Month
                 Dim dayAtMaturity As Integer = quoteInput.PolicyStartDate.Value.Day
@@ -1652,7 +1636,6 @@ Namespace GNR
                 End If
 
                 maturityDate = New Date(yearAtMaturity, monthAtMaturity, dayAtMaturity)
-                '3002
 
             Else
                 ' AddYears turns a 29 February start into 28 February when the maturity year is
