@@ -1300,7 +1300,7 @@ Public Class Calculator
             ' reads DefaultResult, so it must come after the loop.
             _Results.res.Clear()
 
-            'ROBCLE-637 Fund Value did not calculate correctly -> ensure to Calculate for all Ranges of Growth Rates
+            'Fund Value did not calculate correctly -> ensure to Calculate for all Ranges of Growth Rates
 
             For index As Integer = 0 To GrowthRates.Count - 1 'Total number of Growth lines
                 ' The current growth rate reaches the fund projections through the quote.
@@ -3013,7 +3013,7 @@ Public Class Calculator
 
         Result.GrowthRateIndex = quote.GrowthRateIndex  'Set result growth rate to index number passed
         Result.GrowthRate = quote.NetGrowthRate  'Intrates are passed as numbers so put them back in the Current state ( not running previous alloc)
-        Result.PolicyTermInMonths = quote.PolicyTermInMonths 'MIC-1844
+        Result.PolicyTermInMonths = quote.PolicyTermInMonths
 
         Result.PolicyTerm = quote.PolicyTerm
         Result.PremiumTerm = quote.PremiumTerm
@@ -3067,7 +3067,6 @@ Public Class Calculator
             'Calculate the charge for Buffer Unit, calculate VertEntry
 
             If quote.Benefits.HasBU Then
-                'LIFE-213
                 If quote.Benefits.BU_StartAge <= iAge And quote.Benefits.BU_EndAge >= iAge Then
                     ' The BU charge is rate × monthly sum assured × 12 × (12 / instalments a
                     ' year). From year 2 on, each year's charge adds the previous year's
@@ -3091,7 +3090,6 @@ Public Class Calculator
                 ' WOP is charged only up to WOPEndAge and within the premium term. It builds
                 ' up by adding the previous year's charge, the same way as BU.
                 If iAge <= quote.WOPEndAge And YearIndex <= quote.PremiumTerm Then
-                    'End of LIFE-213
                     Result.WOP_Charge_ByYear.ValueElement(YearIndex - 1) = _Rates.Calculate_WOPRate(quote.Benefits.HasWOP, YearIndex - 1, _Quote.Benefits.WOPPercentAdd) * (Result.RP_Tranche_ByYear.ValueElement(YearIndex - 1) * 12)
                     If YearIndex > 1 Then Result.WOP_Charge_ByYear.ValueElement(YearIndex - 1) = Result.WOP_Charge_ByYear.ValueElement(YearIndex - 1) + Result.WOP_Charge_ByYear.ValueElement(YearIndex - 2)
                 End If

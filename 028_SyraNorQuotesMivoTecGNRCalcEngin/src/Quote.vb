@@ -316,7 +316,6 @@ Public Class Quote
             PremiumType = Enumerators.PremiumType.SinglePremium
         End If
         'v-PASM Change-v
-        'v-IO61783-v
         ' For the premium frequency "Known" and "Unknown" are equivalent options 
         '   so combine to the same process
         If FrequencyExternal = 1 Or mvarPKnown = 3 Then
@@ -381,7 +380,6 @@ Public Class Quote
 
         End If
 
-        'v-IO61783-v
         If ContributionsKnown = Enumerators.enumContributionsType.enumREGULAR_KNOWN Or ContributionsKnown = Enumerators.enumContributionsType.enumREGULAR_UNKNOWN Then
             If PaymentTerm = 0 Then
                 ' Premiums stop at age 75: age next 50 gives a maximum of 26 years. PolicyTerm

@@ -189,7 +189,7 @@ Friend Class Result
         Dim ChargePremiumRatio As Decimal
         IsChargePremiumRatioValid = True
 
-        Dim MAX_GAIO_PREMIUM_RATIO As Decimal = 0.49 'Added in line to avoid error in case of change in premium amount by same percentage (mentioned in PS-518).
+        Dim MAX_GAIO_PREMIUM_RATIO As Decimal = 0.49 'Added in line to avoid error in case of change in premium amount by same percentage.
         'ie. if premium amount is changed by 0.49, then charge premium ratio should be restricted to 0.49 as calculated in case of UserPremium.
         For index As Integer = 0 To PremiumTerm - 1
             ChargePremiumRatio = ChargePremiumRatio_ByYear(index)
