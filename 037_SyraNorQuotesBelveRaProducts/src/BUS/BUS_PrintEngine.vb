@@ -179,10 +179,9 @@ Namespace BUS
             _report.SetParameterValue(_longReport.Parameter_ReportOption.ParameterFieldName, FormatReportValue(Convert.ToString(quote.Input.CalculationOffer), True))
             ' Term is passed as its raw value, not through FormatReportValue like the other
             ' parameters.
-            _report.SetParameterValue(_longReport.Parameter_Term.ParameterFieldName, quote.Input.Term)  'INC0045181
+            _report.SetParameterValue(_longReport.Parameter_Term.ParameterFieldName, quote.Input.Term)
 
 
-            'INC0032228
             Dim f As CrystalDecisions.CrystalReports.Engine.FormulaFieldDefinition
             Dim fields As CrystalDecisions.CrystalReports.Engine.FormulaFieldDefinitions = _report.DataDefinition.FormulaFields()
 

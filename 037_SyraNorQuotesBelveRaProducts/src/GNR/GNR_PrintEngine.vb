@@ -253,18 +253,16 @@ Friend Class GNR_PrintEngine
                 Case "EffectiveCostGrossRateLessRIY"
                     searchField = GNR_Calculator.EffectiveCostGrossRateLessRIY.ToString
                     formulaField.Text = FormatReportValue(FormatNumber(searchField, 2), False)
-                    '#999-20101109-MaturityAnnuityFix-Begin--
                 Case "EffectiveCostRateLessRIY"
                     searchField = GNR_Calculator.EffectiveCostRateLessRIY.ToString
                     formulaField.Text = FormatReportValue(FormatNumber(searchField, 2), False)
                 Case "RIY"
                     searchField = GNR_Calculator.RIY.ToString
                     formulaField.Text = FormatReportValue(FormatNumber(searchField, 2), False)
-                    '#999-20101109-MaturityAnnuityFix-End--
                 Case "PostYear11_AllocationRate"
                     formulaField.Text = FormatReportValue(GNR_Calculator.GetPostYear11_AllocationRate, False)
 
-                Case "SmokerStatus" '#999-20100923-Removal-Smoker-Premium-Matrix-Begin--
+                Case "SmokerStatus"
                     If quote.Input.LifeAssured.IsNonSmoker Then
                         ' The report reads "0" as non-smoker and "1" as smoker.
                         searchField = "0"
@@ -309,7 +307,7 @@ Friend Class GNR_PrintEngine
                     searchField = Convert.ToDouble(AnnuityTable.Fields("MaturityRate" & FundIndex).Value).ToEuroStringFormat
                     formulaField.Text = FormatReportValue(searchField, False)
 
-                Case "BU_SA" '#762-20110502-KAU-ChangeLabel-Begin--
+                Case "BU_SA"
                     searchField = quote.Output.BUBenefit.SumAssured.ToEuroStringFormat
                     formulaField.Text = FormatReportValue(searchField, False)
                 Case "BUPreClaimIndexation"
@@ -335,7 +333,6 @@ Friend Class GNR_PrintEngine
                 Case "WOPIndexation"
                     searchField = quote.Input.WOPBenefit.IndexationRate.GetPercentageValue() & "%"
                     formulaField.Text = FormatReportValue(searchField, False)
-                    '#999-VSPF-NOV2010-2138-Begin--
                 Case "Occupation"
                     searchField = quote.Input.LifeAssured.OccupationDetails.Occupation
                     formulaField.Text = FormatReportValue(searchField, False)
@@ -347,7 +344,6 @@ Friend Class GNR_PrintEngine
                 Case "OfficeWorkPercent"
                     searchField = BUS.BUS_PrintEngine.GetDeskWorkAllocationString(quote.Input.LifeAssured.OccupationDetails.DeskWorkAllocation)
                     formulaField.Text = FormatReportValue(searchField, False)
-                    '#999-VSPF-NOV2010-2138-End--
                 Case "FundMgmtFeePercent"
                     formulaField.Text = FormatReportValue(GNR_Calculator.FundMgmtFeePercent.ToString, False)
 
@@ -558,10 +554,8 @@ Friend Class GNR_PrintEngine
                 Case "APP_VER"
 
                     formulaField.Text = FormatReportValue(BelveRa.modUtils.GetPrintEngineVersion, False)
-                    '--#47898 reunification of P-release und D-Release for Germany---20111219--Begin--
                 Case "Beitragszahlungsdauer"
                     formulaField.Text = GetPremiumPaymentPeriodText(quote)
-                    '--#47898 reunification of P-release und D-Release for Germany---20111219--End--
                 Case "OutWOP"
                     ' IIf evaluates both branches before choosing. This field prints
                     ' ReportStrings.Ja or ReportStrings.Nein, never an empty text as the Yes flags
@@ -885,10 +879,8 @@ Friend Class GNR_PrintEngine
                         searchField = CStr(DateAdd(Microsoft.VisualBasic.DateInterval.Year, GNR_Calculator.iNumberOfYears, CDate(GNR_Calculator.DateStart)))
                     End If
                     formulaField.Text = FormatReportDateValue(searchField, False)
-                    '--#47898 reunification of P-release und D-Release for Germany---20111219--Begin--
                 Case "PremiumPaymentTerm"
                     formulaField.Text = GetPremiumPaymentPeriodText(quote)
-                    '--#47898 reunification of P-release und D-Release for Germany---20111219--End--
                 Case "EarliestRetireDate"
                     searchField = CStr(quote.Input.EarliestRetirementDate)
                     formulaField.Text = FormatReportDateValue(searchField, False)
@@ -1044,15 +1036,13 @@ Friend Class GNR_PrintEngine
                     searchField = CStr(quote.Input.WopEndDate)
                     formulaField.Text = FormatReportDateValue(searchField, False)
 
-                    '--#47898 reunification of P-release und D-Release for Germany---20111219--Begin--
                 Case "WOPPaymentTerm"
                     ' PolicyStartDate.Value throws InvalidOperationException when no start date is
                     ' set. The same applies to the other payment-period texts.
                     formulaField.Text = GetWOPPremiumPaymentPeriodText(quote.Input.WopEndDate, quote.Input.PolicyStartDate.Value)
-                        '--#47898 reunification of P-release und D-Release for Germany---20111219--End--
 
             End Select
-            'construct printing of fundnames and fundpercentages--20101201--Begin--
+            'construct printing of fundnames and fundpercentages
             If GNR_Calculator.Funds.Count > 0 Then
 
                 Select Case formulaField.Name
@@ -1247,7 +1237,6 @@ Friend Class GNR_PrintEngine
         Next
 
     End Sub
-    ''-----#47898 reunification of P-release und D-Release for Germany---begin--
     Private Shared Function GetWOPPremiumPaymentPeriodText(ByVal WEP As Date, ByVal PSD As Date) As String
 
         ' WEP is the WOP end date and PSD is the policy start; the period text runs from PSD to
@@ -1257,7 +1246,6 @@ Friend Class GNR_PrintEngine
         Return premiumPaymentText
 
     End Function
-    ''-----#47898 reunification of P-release und D-Release for Germany---End--
     ''' <summary>
     ''' Calculates the premium payment period text required for reporting
     ''' </summary>

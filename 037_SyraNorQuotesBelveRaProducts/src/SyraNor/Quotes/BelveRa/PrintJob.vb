@@ -526,7 +526,7 @@ Namespace Global.SyraNor.Quotes.BelveRa
 
             Select Case printSettings.OutputType
                 Case OutputType.TextDocument
-                    ' TFS Task 285 - Changed the format to PDF
+                    ' Text documents are also exported as PDF
                     options.ExportFormatType = ExportFormatType.PortableDocFormat
                     report.Export()
 
