@@ -985,9 +985,6 @@ Public Class Calculator
     ''' <summary>
     ''' Main Sub that starts the calculation
     ''' </summary>
-    ''' <remarks>
-    ''' Modified for QC C2625
-    ''' </remarks>
     Public Sub RunCalcCode()
 
         ' Entry point. If a step throws, closing the rates database is skipped; the Finally
@@ -1424,7 +1421,7 @@ Public Class Calculator
                     OutRS.Fields("GrowthRate" & CStr(temp + 1) & "SurrValue").Value = SharedFunctionality.MaxDouble(Fundrate1 - (SharedFunctionality.MaxDouble(SurrenderPenalty(Index2), 0)), 0)
 
                 Next
-                'Set the Benefit Sum Assured (QC #4476)
+                'Set the Benefit Sum Assured
                 If _Quote.Benefits.BU_StartAge <= Index And _Quote.Benefits.BU_EndAge >= Index Then
                     ' BU sum assured comes from result 0, taking the previous year index's
                     ' total times the year's premium-holiday adjustment, and only within the
@@ -2039,7 +2036,6 @@ Public Class Calculator
         ' last-month guaranteed value are raised together so they agree.
         For i = 0 To GrowthRates.Count - 1
 
-            'CQ Fix 924 (Incorrect Results) (TASK 960)
             'For the Sum of Premiums and the TriggeredGuarFund other than the Standard(Default) Growth Rate
             If LevelResults.res(i).RP_FENTATIAFundValue_ByYear.ValueElement(_Quote.PolicyTerm) < LevelResults.res(output).RP_ReturnOfPremium Then
                 LevelResults.res(i).RP_FENTATIAFundValue_ByYear.ValueElement(_Quote.PolicyTerm) = LevelResults.res(output).RP_ReturnOfPremium
@@ -2054,7 +2050,7 @@ Public Class Calculator
                 LevelResults.res(i).SP_SurrenderValue_ByYear.ValueElement(_Quote.PolicyTerm) = LevelResults.res(output).SP_ReturnOfPremium
                 LevelResults.res(i).SP_FENTATIAGuarSV_ByMonth.ValueElement(_Quote.PolicyTermInMonths) = LevelResults.res(output).SP_ReturnOfPremium
             End If
-            'CQ Fix 924 (Incorrect Results) (TASK 960) calculation done on both Standard and Level Results due to Differences between Return of Premiums
+            'Calculation done on both Standard and Level Results due to Differences between Return of Premiums
             'Standard Set 
             If StandardResult.res(i).RP_FENTATIAFundValue_ByYear.ValueElement(_Quote.PolicyTerm) < StandardResult.res(output).RP_ReturnOfPremium Then
                 StandardResult.res(i).RP_FENTATIAFundValue_ByYear.ValueElement(_Quote.PolicyTerm) = StandardResult.res(output).RP_ReturnOfPremium
@@ -2399,7 +2395,7 @@ Public Class Calculator
                 ' Regular Premiums, do not seem to be excluded and that age 75
                 ' Need To check what happens to the premiums after age 75 and what
 
-                'CorrectRounding Errors as per the CI Change Request
+                'CorrectRounding Errors
                 ' this does not take into account the frequency, sums insured is the same for all frequencies indexed annually
                 results.RP_Tranche_ByYear.ValueElement(j) = results.RP_Total_ByYear.ValueElement(j - 1) * quote.IndexationDecimal
                 ' Each year's tranche is the previous total x IndexationDecimal. At 0.03, 100
