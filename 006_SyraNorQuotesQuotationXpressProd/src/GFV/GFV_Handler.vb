@@ -47,9 +47,9 @@ Namespace GFV
                 If quote.InputValidationResult.IsValid AndAlso _
                     quote.OutputValidationResult.IsValid Then
 
-                    Dim cleePrnJob As New PrintJob
+                    Dim quotePrintJob As New PrintJob
 
-                    quoteResults = cleePrnJob.PrintQuoteGFV(quote, brokerData, printInfo, valberelCalculator)
+                    quoteResults = quotePrintJob.PrintQuoteGFV(quote, brokerData, printInfo, valberelCalculator)
                 Else
                     'the table with the benefits
                     quoteResults = New GFV_PrintOutput
@@ -60,9 +60,9 @@ Namespace GFV
             Else
                 ' Without business rules the quote is printed as calculated, and no validation
                 ' results are assigned.
-                Dim cleePrnJob As New PrintJob
+                Dim quotePrintJob As New PrintJob
 
-                quoteResults = cleePrnJob.PrintQuoteGFV(quote, brokerData, printInfo, valberelCalculator)
+                quoteResults = quotePrintJob.PrintQuoteGFV(quote, brokerData, printInfo, valberelCalculator)
             End If
 
             Return quoteResults

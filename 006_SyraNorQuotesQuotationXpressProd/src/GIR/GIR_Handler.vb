@@ -92,13 +92,13 @@ Namespace GIR
                 If quote.InputValidationResult.IsValid AndAlso _
                     quote.OutputValidationResult.IsValid Then
 
-                    Dim cleePrnJob As New PrintJob
+                    Dim quotePrintJob As New PrintJob
 
                     ' The fund document folder comes from the FundPdfRoot app setting and is set
                     ' only on this path.
                     printInfo.FundDocsPath = ConfigurationManager.AppSettings.Item("FundPdfRoot")
 
-                    quoteResults = cleePrnJob.PrintQuoteGIR(quote, brokerData, printInfo, valberelCalculator)
+                    quoteResults = quotePrintJob.PrintQuoteGIR(quote, brokerData, printInfo, valberelCalculator)
                 Else
                     'the table with the benefits
                     quoteResults = New GIR_PrintOutput
@@ -107,9 +107,9 @@ Namespace GIR
             Else
                 ' Without business rules the quote is printed as calculated and FundDocsPath is
                 ' not set.
-                Dim cleePrnJob As New PrintJob
+                Dim quotePrintJob As New PrintJob
 
-                quoteResults = cleePrnJob.PrintQuoteGIR(quote, brokerData, printInfo, valberelCalculator)
+                quoteResults = quotePrintJob.PrintQuoteGIR(quote, brokerData, printInfo, valberelCalculator)
             End If
 
             Return quoteResults
