@@ -552,8 +552,8 @@ Friend Class GNR_Controller
         If input.HasRating Then
 
             If input.ShowOffer2 Then
-                Dim qMaxSi As QuariNia.Products.GNR.GNR_Quote
-                qMaxSi = CalculateQuoteOffer2()
+                Dim offer2Quote As QuariNia.Products.GNR.GNR_Quote
+                offer2Quote = CalculateQuoteOffer2()
             Else
                 ' Offer 2 is calculated before offer 1. Each offer runs only when the quote has a
                 ' rating and its Show flag is set.
@@ -562,13 +562,13 @@ Friend Class GNR_Controller
 
             If input.ShowOffer1 Then
                 'Option 1
-                Dim qMaxMa As QuariNia.Products.GNR.GNR_Quote
-                qMaxMa = CalculateQuoteOffer1()
+                Dim offer1Quote As QuariNia.Products.GNR.GNR_Quote
+                offer1Quote = CalculateQuoteOffer1()
             End If
 
             If input.ShowOffer3 Then
-                Dim qMaxMa As QuariNia.Products.GNR.GNR_Quote
-                qMaxMa = CalculateQuoteOffer3()
+                Dim offer3Quote As QuariNia.Products.GNR.GNR_Quote
+                offer3Quote = CalculateQuoteOffer3()
             Else
                 _quoteForm.frameRatedResultsOption3.Visible = False
             End If
