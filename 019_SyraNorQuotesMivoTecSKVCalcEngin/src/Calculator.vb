@@ -1924,7 +1924,7 @@ Public Class Calculator
         'for the premium of each year of an indexed contract
 
         Dim x1, y1, x2, y2 As Double
-        Dim FivexnewINNER As Double
+        Dim trialPremium As Double
         Dim Difference As Double
         Dim TempDiff As Double
         Dim iCounter As Integer
@@ -1973,20 +1973,20 @@ Public Class Calculator
 
                 Do Until TestToleranceCheck
                     If iCounter = 150 Then        'if a value cannot be found
-                        FivexnewINNER = SharedFunctionality.MaxDouble(x1, x2)            'return the biggest figure
+                        trialPremium = SharedFunctionality.MaxDouble(x1, x2)            'return the biggest figure
                         Exit Do
                     End If
 
-                    FivexnewINNER = x2 - y2 * (x2 - x1) / (y2 - y1)
-                    FundResult = FundValueIncr(FivexnewINNER, _quote.TermInMonths, False, iYear) - Fund_Target
+                    trialPremium = x2 - y2 * (x2 - x1) / (y2 - y1)
+                    FundResult = FundValueIncr(trialPremium, _quote.TermInMonths, False, iYear) - Fund_Target
 
                     If FundResult < 0 Then
-                        TempDiff = FivexnewINNER - x1
-                        x1 = FivexnewINNER
+                        TempDiff = trialPremium - x1
+                        x1 = trialPremium
                         y1 = FundValueIncr(x1, _quote.TermInMonths, False, iYear) - Fund_Target
                     Else
-                        TempDiff = x2 - FivexnewINNER
-                        x2 = FivexnewINNER
+                        TempDiff = x2 - trialPremium
+                        x2 = trialPremium
                         y2 = FundValueIncr(x2, _quote.TermInMonths, False, iYear) - Fund_Target
                     End If
                     iCounter = iCounter + 1
@@ -1998,15 +1998,15 @@ Public Class Calculator
                     ' When the level premium was lifted to the minimum, each year's premium is
                     ' lifted to the minimum as well. It is then re-projected so that YearEndFund
                     ' matches the stored premium.
-                    _results.IncrPremiumArray(iYear) = MinimumPremiumCheck(minprem, FivexnewINNER, _quote.PaymentFrequency)
+                    _results.IncrPremiumArray(iYear) = MinimumPremiumCheck(minprem, trialPremium, _quote.PaymentFrequency)
                     FundResult = FundValueIncr(_results.IncrPremiumArray(iYear), _quote.TermInMonths, False, iYear)
                 ElseIf _quote.Calcbasis = Enumerators.CalcBasisType.BasedOnBoth Then
                     ' On the both basis the premium never falls below the entered premium. It is
                     ' re-projected for the same reason.
-                    _results.IncrPremiumArray(iYear) = SharedFunctionality.MaxDouble(FivexnewINNER, PremLessLoading)
+                    _results.IncrPremiumArray(iYear) = SharedFunctionality.MaxDouble(trialPremium, PremLessLoading)
                     FundResult = FundValueIncr(_results.IncrPremiumArray(iYear), _quote.TermInMonths, False, iYear)
                 Else
-                    _results.IncrPremiumArray(iYear) = FivexnewINNER
+                    _results.IncrPremiumArray(iYear) = trialPremium
                 End If
 
             Else
@@ -3413,7 +3413,7 @@ Public Class Calculator
     ''' </summary>
     Private Sub PutFundAtDifferentRates()
 
-        Dim AyReMonth As Integer
+        Dim policyYear As Integer
         Dim OutputfundFinal As Double
         Dim iMonth As Integer
 
@@ -3458,47 +3458,47 @@ Public Class Calculator
                     SumAssuredLife2, Min_Term * _quote.Max_Term, True, SumAssuredCDB, SumAssuredCDB2)
             End If
 
-            For AyReMonth = 1 To term(2)
-                If AyReMonth > 0 Then
+            For policyYear = 1 To term(2)
+                If policyYear > 0 Then
                     ' The value for year y is the fund at month 12 × y, floored at 0.
-                    _results.FundArrayRate(GrowthRateIndex)(AyReMonth) = SharedFunctionality.MaxDouble(_results.ValueArray(Min_Term * AyReMonth), 0)
+                    _results.FundArrayRate(GrowthRateIndex)(policyYear) = SharedFunctionality.MaxDouble(_results.ValueArray(Min_Term * policyYear), 0)
                 Else
-                    _results.FundArrayRate(GrowthRateIndex)(AyReMonth) = 0
+                    _results.FundArrayRate(GrowthRateIndex)(policyYear) = 0
                 End If
-            Next AyReMonth
+            Next policyYear
 
         Next GrowthRateIndex
 
-        Dim PremFreqently As Integer
+        Dim paymentsPerYear As Integer
 
-        PremFreqently = CalcPremiumsPerYear(CInt(_quote.PaymentFrequency))
+        paymentsPerYear = CalcPremiumsPerYear(CInt(_quote.PaymentFrequency))
 
-        For AyReMonth = 1 To term(2)
+        For policyYear = 1 To term(2)
             If IsIndexation Then
-                If AyReMonth = 1 Then
+                If policyYear = 1 Then
                     ' For indexed plans the cumulative premium adds each solved yearly premium
                     ' times payments per year. PeriodPrem keeps the per-payment amount.
-                    _results(AyReMonth) = _results.IncrPremiumArray(1) * PremFreqently
-                    _results.PeriodPrem(AyReMonth) = _results.IncrPremiumArray(1)
+                    _results(policyYear) = _results.IncrPremiumArray(1) * paymentsPerYear
+                    _results.PeriodPrem(policyYear) = _results.IncrPremiumArray(1)
                 Else
-                    _results(AyReMonth) = _results(AyReMonth - 1) + ((_results.IncrPremiumArray(AyReMonth) * PremFreqently))
-                    _results.PeriodPrem(AyReMonth) = _results.IncrPremiumArray(AyReMonth)
+                    _results(policyYear) = _results(policyYear - 1) + ((_results.IncrPremiumArray(policyYear) * paymentsPerYear))
+                    _results.PeriodPrem(policyYear) = _results.IncrPremiumArray(policyYear)
                 End If
 
             Else
-                _results(AyReMonth) = SumPremiums(_quote(AyReMonth), CInt(_quote.PaymentFrequency), AyReMonth, IndexationAmount, _quote.ANB_atPolicyAnn, _quote.ANB2_atPolicyAnn, Age_Stop_Indexing)
-                _results.PeriodPrem(AyReMonth) = _quote(1)
+                _results(policyYear) = SumPremiums(_quote(policyYear), CInt(_quote.PaymentFrequency), policyYear, IndexationAmount, _quote.ANB_atPolicyAnn, _quote.ANB2_atPolicyAnn, Age_Stop_Indexing)
+                _results.PeriodPrem(policyYear) = _quote(1)
             End If
-        Next AyReMonth
+        Next policyYear
 
-        For AyReMonth = 1 To term(2)
+        For policyYear = 1 To term(2)
             If IsIndexation Then
-                _results.SumAssuredOutPut(AyReMonth) = SumOutPutIncr(SumAssured, SumAssuredLife, SumAssured2, SumAssuredLife2, AyReMonth)
+                _results.SumAssuredOutPut(policyYear) = SumOutPutIncr(SumAssured, SumAssuredLife, SumAssured2, SumAssuredLife2, policyYear)
             Else
-                _results.SumAssuredOutPut(AyReMonth) = SumOutPut(SumAssured, SumAssuredLife, SumAssured2, SumAssuredLife2, AyReMonth, IndexationAmount, _quote.ANB_atPolicyAnn, _quote.ANB2_atPolicyAnn, Age_Stop_Indexing)
+                _results.SumAssuredOutPut(policyYear) = SumOutPut(SumAssured, SumAssuredLife, SumAssured2, SumAssuredLife2, policyYear, IndexationAmount, _quote.ANB_atPolicyAnn, _quote.ANB2_atPolicyAnn, Age_Stop_Indexing)
             End If
 
-        Next AyReMonth
+        Next policyYear
 
         'EXTRAPREM calcs in here
 
@@ -4093,40 +4093,40 @@ Public Class Calculator
         Dim show_year As Boolean
         Dim tempGetFundTable As Recordset
         Dim i As Integer
-        Dim Ayremonth As Integer
+        Dim policyYear As Integer
 
         tempGetFundTable = CreateFundRecordset()
         'this gives a recordset with cols as folows:
         'GrowthRate1, GrowthRate2, GrowthRate3, GrowthRate4, Year, CummPremium and the values per growth rate
         'one row is added for every year that needs to be shown
 
-        For Ayremonth = 1 To TermYears
+        For policyYear = 1 To TermYears
             show_year = False
-            If Ayremonth <= Min_Term Then
+            If policyYear <= Min_Term Then
                 show_year = True
-            ElseIf Ayremonth Mod 5 = 0 Then 'if is every 5 years
+            ElseIf policyYear Mod 5 = 0 Then 'if is every 5 years
                 show_year = True
-            ElseIf Ayremonth = TermYears Then 'if is end of term year
+            ElseIf policyYear = TermYears Then 'if is end of term year
                 show_year = True
             End If
 
             If show_year = True Then
                 tempGetFundTable.AddNew()
-                tempGetFundTable.Fields("Year").Value = Ayremonth
+                tempGetFundTable.Fields("Year").Value = policyYear
                 For i = 0 To 3
                     tempGetFundTable.Fields("GrowthRate" & i + 1).Value = GrowthRates.GetGrowthRate(i).Value & "%"
-                    tempGetFundTable.Fields("GrowthRate" & i + 1 & "SurrValue").Value = GetFundValues(Ayremonth, i)
+                    tempGetFundTable.Fields("GrowthRate" & i + 1 & "SurrValue").Value = GetFundValues(policyYear, i)
                     ' The nominal value is the larger of the year's sum assured and the fund at
                     ' that growth rate.
-                    If GetSumAssured(Ayremonth) > GetFundValues(Ayremonth, i) Then
-                        tempGetFundTable.Fields("GrowthRate" & i + 1 & "NomValue").Value = GetSumAssured(Ayremonth)
-                    Else : tempGetFundTable.Fields("GrowthRate" & i + 1 & "NomValue").Value = GetFundValues(Ayremonth, i)
+                    If GetSumAssured(policyYear) > GetFundValues(policyYear, i) Then
+                        tempGetFundTable.Fields("GrowthRate" & i + 1 & "NomValue").Value = GetSumAssured(policyYear)
+                    Else : tempGetFundTable.Fields("GrowthRate" & i + 1 & "NomValue").Value = GetFundValues(policyYear, i)
                     End If
-                    tempGetFundTable.Fields("CummPremium").Value = GetTotPrems(Ayremonth)
+                    tempGetFundTable.Fields("CummPremium").Value = GetTotPrems(policyYear)
                 Next i
                 tempGetFundTable.Update()
             End If
-        Next Ayremonth
+        Next policyYear
 
         Return tempGetFundTable
     End Function
@@ -4281,9 +4281,9 @@ Public Class Calculator
 
         Dim OutPremium As Double
         Dim InPremium As Double
-        Dim EarOldcalc As New Calculator
+        Dim extendedCalc As New Calculator
 
-        With EarOldcalc
+        With extendedCalc
 
             .lifeind = lifeind
             .commdate = commdate
@@ -4338,13 +4338,13 @@ Public Class Calculator
             .RatesDBPassword = RatesDBPassword
         End With
 
-        EarOldcalc.Calculate()
-        OutPremium = EarOldcalc.Outprem
+        extendedCalc.Calculate()
+        OutPremium = extendedCalc.Outprem
 
         If DynamicRate = "3%" Then
             'difference in premiums between the final year and the year after, per payment
-            InPremium = EarOldcalc.PremiumInYear(TermFinal + 1) - EarOldcalc.PremiumInYear(TermFinal)
-            Select Case EarOldcalc.Freq
+            InPremium = extendedCalc.PremiumInYear(TermFinal + 1) - extendedCalc.PremiumInYear(TermFinal)
+            Select Case extendedCalc.Freq
                 Case 0
                     InPremium = InPremium / 12
                 Case 1
@@ -4357,7 +4357,7 @@ Public Class Calculator
             InPremium = OutPremium
         End If
 
-        EarOldcalc = Nothing
+        extendedCalc = Nothing
 
         ' Premium12 is the level premium solved for the longer term. Premium22 is either the first
         ' extra-year payment or that same premium.
