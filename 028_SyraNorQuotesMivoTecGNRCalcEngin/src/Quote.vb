@@ -159,14 +159,14 @@ Public Class Quote
 
         Get
 
-            Dim pyentr As Integer
+            Dim endAge As Integer
             If PaymentTerm = 0 Then
-                pyentr = AgeAtRetirement
+                endAge = AgeAtRetirement
             Else
-                pyentr = PaymentTerm + Me.Client.AgeNext - 1
+                endAge = PaymentTerm + Me.Client.AgeNext - 1
             End If
 
-            PaymentEndAge = pyentr
+            PaymentEndAge = endAge
         End Get
     End Property
     Public ReadOnly Property WOPEndAge As Integer
