@@ -293,11 +293,11 @@ Namespace FKP
                     Case "LatestCommDate"
 
 
-                        Dim wPd As Date = FKP_Calculator.DateStart
+                        Dim startDate As Date = FKP_Calculator.DateStart
                         ' The latest commencement date is the start date plus the years left until
                         ' age 85. Age 60 gives 25 years. An age above 85 gives a date before the
                         ' start.
-                        sPeriod = wPd.AddYears(85 - quote.Input.AgeAtCommencement)
+                        sPeriod = startDate.AddYears(85 - quote.Input.AgeAtCommencement)
                         fRpt.Text = modUtils.FormatReportDateValue(sPeriod, False)
 
 

@@ -36,14 +36,14 @@ Public Class GIR_PrintEngine
         ' One fund recordset is the data source for every table in both the fund-value and
         ' surrender-penalty sub-reports.
         Dim table As ADODB.Recordset = GIR_Calculator.GetFundTable
-        For Each ssss As CrystalDecisions.CrystalReports.Engine.Table In SubReport.Database.Tables
-            ssss.SetDataSource(table)
+        For Each reportTable As CrystalDecisions.CrystalReports.Engine.Table In SubReport.Database.Tables
+            reportTable.SetDataSource(table)
         Next
 
         ' This reuses the recordset fetched for the fund-value sub-report.
         SubReport = MainReport.OpenSubreport(SubReportNames.GIRSurrenderPenalties)
-        For Each dtt As CrystalDecisions.CrystalReports.Engine.Table In SubReport.Database.Tables
-            dtt.SetDataSource(table)
+        For Each reportTable As CrystalDecisions.CrystalReports.Engine.Table In SubReport.Database.Tables
+            reportTable.SetDataSource(table)
         Next
 
         GetReport = MainReport
