@@ -1302,13 +1302,13 @@ Public Class Calculator
 
         'Create a New PUP Recordset
         OutRS = CreatePUPRecordset()
-        Dim txx As Int32
-        txx = Me.iNumberOfYears
-        If Me._Results.res(i).PUP_MaturityValue.ValueElement(txx) = 0 Then
-            txx = txx - 1
+        Dim pupYears As Int32
+        pupYears = Me.iNumberOfYears
+        If Me._Results.res(i).PUP_MaturityValue.ValueElement(pupYears) = 0 Then
+            pupYears = pupYears - 1
         End If
         'CrystalToQuote - PUPTable
-        For j = 1 To txx
+        For j = 1 To pupYears
             Index = iAnnAge1 + j
             OutRS.AddNew()
 
@@ -2965,30 +2965,30 @@ Public Class Calculator
         'find the premium in a particular month. Used to extract miscellaneous premium in a particular month
 
         'find the egneric year rather than the project year
-        Dim PembersionYear As Integer
-        PembersionYear = (((Year_Renamed - 1) * 12) + Month_Renamed)
+        Dim monthNumber As Integer
+        monthNumber = (((Year_Renamed - 1) * 12) + Month_Renamed)
 
 
         If Frequency = 1 Then
-            If ((PembersionYear - 1) Mod 12) = 0 Then
+            If ((monthNumber - 1) Mod 12) = 0 Then
                 FindPremMonth = Premium
             Else
                 FindPremMonth = 0
             End If
         ElseIf Frequency = 2 Then
-            If ((PembersionYear - 1) Mod 6) = 0 Then
+            If ((monthNumber - 1) Mod 6) = 0 Then
                 FindPremMonth = Premium
             Else
                 FindPremMonth = 0
             End If
         ElseIf Frequency = 4 Then
-            If ((PembersionYear - 1) Mod 3) = 0 Then
+            If ((monthNumber - 1) Mod 3) = 0 Then
                 FindPremMonth = Premium
             Else
                 FindPremMonth = 0
             End If
         ElseIf Frequency = 12 Then
-            If ((PembersionYear - 1) Mod 1) = 0 Then
+            If ((monthNumber - 1) Mod 1) = 0 Then
                 FindPremMonth = Premium
             Else
                 FindPremMonth = 0
