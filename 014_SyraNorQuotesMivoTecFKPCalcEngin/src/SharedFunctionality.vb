@@ -34,7 +34,7 @@ Friend Class SharedFunctionality
 				intRetDate = intYear + MyRetAge
 			End If
 		End If
-		GetFinalYear = CType(intRetDate, Integer)
+		GetFinalYear = intRetDate
 	End Function
 	''' <summary>
 	''' Equal values return b.
