@@ -890,7 +890,7 @@ Namespace FKP
 
             If quoteInput.SinglePremiumRegularIncome < minRegIncome Then
                 valres.IsValid = False
-                valmessage = "Der Mindestbeitrag beträgt: " + CType(minRegIncome, Integer).ToEuroStringFormat
+                valmessage = "Der Mindestbeitrag beträgt: " + minRegIncome.ToEuroStringFormat
                 valres.Messages.Add(New ValidationMessage("SinglePremiumRegularIncome", GenericErrorNo.FKP_SinglePremiumRegularIncome, valmessage, ErrorSeverity.Error))
             End If
 

@@ -580,8 +580,8 @@ Namespace GNP
                         End Select
                     End If
                     If tempGreater Then
-                        errorMessage = CStr(limit.ToEuroStringFormat)
-                        errorMessage = Utility.JaltaZo.GetText(542) & " " & Utility.JaltaZo.GetText(543) & " " & CStr(limit.ToEuroStringFormat)
+                        errorMessage = limit.ToEuroStringFormat
+                        errorMessage = Utility.JaltaZo.GetText(542) & " " & Utility.JaltaZo.GetText(543) & " " & limit.ToEuroStringFormat
                         val.IsValid = False
                         val.Messages.Add(New ValidationMessage("CalculationBasisAmount", 1314, errorMessage))
                         Return val
