@@ -215,13 +215,11 @@ Public Class Rates
     ''' throws.
     ''' </summary>
     Friend Function GetSP_FundMgmtFee(ByVal quote As Quote) As Double
-        Dim ManagementFee As Double = Funds(quote.FundIndex).ManagementFee
-        Return ManagementFee
+        Return Funds(quote.FundIndex).ManagementFee
     End Function
 
     Friend Function GetSP_UnitCharge(ByVal quote As Quote) As Double
-        Dim Unitcharge As Double = Funds(quote.FundIndex).UnitCharge
-        Return Unitcharge
+        Return Funds(quote.FundIndex).UnitCharge
     End Function
 
     Friend Function GetTrailerFee(ByVal quote As Quote) As Double
