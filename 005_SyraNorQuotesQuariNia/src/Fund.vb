@@ -30,8 +30,7 @@ Public Class Fund
     Public Function Clone() As Fund
         ' Shallow copy. name, percentage and type are a string and value types, so the clone
         ' shares no state that can change.
-        Dim Clonefund As Fund = Me.MemberwiseClone()
-        Return Clonefund
+        Return Me.MemberwiseClone()
     End Function
     'EOC-3223
 

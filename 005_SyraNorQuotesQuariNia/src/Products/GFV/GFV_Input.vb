@@ -94,8 +94,7 @@ Namespace Products.GFV
         End Property
         Public ReadOnly Property ShowOffer3 As Boolean
             Get
-                Dim Result As Boolean = False
-                Return Result
+                Return False
             End Get
         End Property
         Public Property BrokerCommissionCode As CommissionOptions

@@ -184,8 +184,7 @@ Namespace Products.GNP
         End Property
         ReadOnly Property Loading As Integer
             Get
-                Dim loading_ As Integer = 0
-                Return loading_
+                Return 0
             End Get
         End Property
         ''' <summary>
@@ -271,8 +270,7 @@ Namespace Products.GNP
         ''
         ReadOnly Property ShowOffer3 As Boolean
             Get
-                Dim status As Boolean = False
-                Return status
+                Return False
             End Get
         End Property
 

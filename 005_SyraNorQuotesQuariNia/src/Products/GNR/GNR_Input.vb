@@ -242,8 +242,7 @@ Public Class GNR_Input
     Public ReadOnly Property Loading() As Integer
         Get
             ' This is always 0.
-            Dim returnLoading As Integer = 0
-            Return returnLoading
+            Return 0
         End Get
     End Property
 
