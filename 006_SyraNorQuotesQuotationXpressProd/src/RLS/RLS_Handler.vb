@@ -31,9 +31,8 @@ Friend NotInheritable Class RLS_Handler
                                      settings As Settings.ConfigSettings) As RLS_Quote
 
         Dim quoteCalculator As RLSCalculator = GetCalculator(settings)
-        Dim quote As RLS_Quote = CalcRecalc(quoteCalculator, quoteInput, settings)
+        Return CalcRecalc(quoteCalculator, quoteInput, settings)
 
-        Return quote
 
     End Function
 
