@@ -1017,8 +1017,7 @@ Public Class Calculator
     Get
       'Original calcs returned the rounded value AND the error. 
       'In this version we should just return the value.
-      Dim Temp As Double = Math.Round((GrowthRates.EffectiveCostGrowthRate.NetRate(_Quote.FundManagementCharge) * 100), 2)
-      Return Temp
+      Return Math.Round((GrowthRates.EffectiveCostGrowthRate.NetRate(_Quote.FundManagementCharge) * 100), 2)
     End Get
   End Property
 
