@@ -724,8 +724,7 @@ Module modSharedFunctionality
 
     Public Function GetApplicationVersion() As String
 
-        Dim appVersion As String = "Version " & Windows.Forms.Application.ProductVersion & " 01/2020"
-        Return appVersion
+        Return "Version " & Windows.Forms.Application.ProductVersion & " 01/2020"
     End Function
 
     ''' <summary>

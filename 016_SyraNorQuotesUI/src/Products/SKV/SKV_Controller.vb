@@ -77,8 +77,7 @@ Friend Class SKV_Controller
     ''' </summary>
     ''' <returns>True if the transfer to online is allowed; False if not allowed</returns>
     Public Function IsTransferToOnlineAllowed() As Boolean Implements IQuoteController.IsTransferToOnlineAllowed
-        Dim result As Boolean = GetAllowTransferToOnline()
-        Return result
+        Return GetAllowTransferToOnline()
     End Function
 
     ''' <summary>
