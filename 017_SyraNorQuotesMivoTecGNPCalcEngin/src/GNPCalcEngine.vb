@@ -484,8 +484,7 @@ Friend Class Benefits
     Public Function Clone() As Benefits
         ' Booleans, Integers and Doubles are copied by value, so changing a flag or sum
         ' assured on the copy leaves the original unchanged.
-        Dim returnBenefits As Benefits = CType(Me.MemberwiseClone, Benefits)
-        Return returnBenefits
+        Return CType(Me.MemberwiseClone, Benefits)
     End Function
 
 End Class
