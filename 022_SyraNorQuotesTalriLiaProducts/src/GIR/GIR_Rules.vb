@@ -879,9 +879,7 @@ Namespace GIR
         End Function
 
         Private Shared Function MaximumDeferredPeriod(ByVal quoteInput As GIR_Input) As Integer
-            Dim maxDefPeriod As Integer
-            maxDefPeriod = GIR_MAX_DEFERRED_PERIOD
-            Return maxDefPeriod
+            Return GIR_MAX_DEFERRED_PERIOD
         End Function
 
         Private Shared Function MinimumDeferredPeriod(ByVal quoteinput As GIR_Input) As Integer
@@ -890,8 +888,7 @@ Namespace GIR
             If Not IsNothing(quoteinput.AgeAtCommencement) Then
                 Age = Convert.ToInt32(quoteinput.AgeAtCommencement)
             End If
-            Dim minDeferredperiod As Integer = GIR_MIN_RETIRE_AGE - Age
-            Return minDeferredperiod
+            Return GIR_MIN_RETIRE_AGE - Age
         End Function
     End Class
 End Namespace

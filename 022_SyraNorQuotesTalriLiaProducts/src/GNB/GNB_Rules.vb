@@ -1116,8 +1116,7 @@ Namespace GNB
         Public Shared Function IsAllowed_DecreasedBenefitCalculation(Quote As GNB_Quote) As Boolean
             'Allowed if the Recalculation is invoked (this is true, only if input validations were ok and all values could calculated)
             'and exactly one benefit is selected
-            Dim result As Boolean = (Quote.Output.IsRecalculationInvoked AndAlso Quote.Input.NoOfBenefitsSelect = 1)
-            Return result
+            Return (Quote.Output.IsRecalculationInvoked AndAlso Quote.Input.NoOfBenefitsSelect = 1)
         End Function
 
     End Class

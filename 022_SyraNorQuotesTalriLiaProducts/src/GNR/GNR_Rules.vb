@@ -231,8 +231,7 @@ Namespace GNR
         'Responsibility: Returns true if should be restricted, else false
         Public Shared Function IsRestrictedToSinglePremium(ByVal quoteInput As GNR_Input) As Boolean
             ' Under 18 only single premium is offered.
-            Dim result As Boolean = (quoteInput.AgeAtCommencement < MIN_REGPREMIUM_AGE)
-            Return result
+            Return (quoteInput.AgeAtCommencement < MIN_REGPREMIUM_AGE)
         End Function
 
         'Description: Validates the input for the GNR product.
@@ -1243,8 +1242,7 @@ Namespace GNR
         End Function
 
         Public Shared Function IsAllowed_UWPfundsOnly(ByVal quoteInput As GNR_Input) As Boolean
-            Dim isAllowed As Boolean = (quoteInput.CalculationBasis = DomainGNR.CalculationBasis.FundsOnly)
-            Return isAllowed
+            Return (quoteInput.CalculationBasis = DomainGNR.CalculationBasis.FundsOnly)
         End Function
 
         ''' <summary>
