@@ -1170,11 +1170,7 @@ Public Class Calculator
 
         Get
 
-            Dim bReturnValue As Boolean
-
-            bReturnValue = False
-
-            Return bReturnValue
+            Return False
 
         End Get
     End Property

@@ -28,8 +28,7 @@ Public Class Rates
 
     Public Overloads ReadOnly Property IllustratedAnnuityRate() As Double
         Get
-            Dim AnnuityRate As Double = AnnuityInterestRate
-            Return AnnuityRate
+            Return AnnuityInterestRate
         End Get
     End Property
 
