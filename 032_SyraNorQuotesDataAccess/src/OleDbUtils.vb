@@ -81,8 +81,7 @@ Public NotInheritable Class OleDbUtils
         Cmd.CommandType = CommandType.Text
         Cmd.CommandText = sql
 
-        Dim Reader As OleDbDataReader = Cmd.ExecuteReader()
-        Return Reader
+        Return Cmd.ExecuteReader()
 
     End Function
 
