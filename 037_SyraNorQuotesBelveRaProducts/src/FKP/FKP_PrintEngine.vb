@@ -88,8 +88,7 @@ Namespace FKP
                         fRpt.Text = modUtils.FormatReportValue(sPeriod, False)
 
                     Case "RIY"
-                        Dim dPeriod As Double = FKP_Calculator.RIY
-                        sPeriod = dPeriod.ToString
+                        sPeriod = FKP_Calculator.RIY.ToString
                         fRpt.Text = modUtils.FormatReportValue(FormatNumber(sPeriod, 2), False)
 
                     Case "FundMgmtFeePercent"
@@ -307,8 +306,7 @@ Namespace FKP
 
 
                     Case "FundCount"
-                        Dim iFundcount As Integer = FKP_Calculator.Funds.Count
-                        sPeriod = iFundcount.ToString
+                        sPeriod = FKP_Calculator.Funds.Count.ToString
                         fRpt.Text = modUtils.FormatReportValue(sPeriod, False)
 
                     Case "APMPerc"

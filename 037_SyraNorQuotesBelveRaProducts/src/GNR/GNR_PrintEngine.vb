@@ -893,13 +893,11 @@ Friend Class GNR_PrintEngine
                     ' Convert.ToInt32 on a Double rounds to the nearest whole number, halves to
                     ' even, and throws OverflowException beyond the Integer range. The variable is
                     ' an Integer despite its prefix.
-                    Dim dblSOP As Integer = Convert.ToInt32(GNR_Calculator.OutputRegularSOP(CShort(GNR_Calculator.iNumberOfYears)))
-                    searchField = dblSOP.ToString
+                    searchField = Convert.ToInt32(GNR_Calculator.OutputRegularSOP(CShort(GNR_Calculator.iNumberOfYears))).ToString
                     formulaField.Text = FormatReportValue(FormatNumber(searchField, 0) & " Euro", False)
 
                 Case "SumofPremiumsLessCharges"
-                    Dim dblSOP As Integer = Convert.ToInt32(GNR_Calculator.SOPlessBenefitCharges)
-                    searchField = CStr(dblSOP)
+                    searchField = CStr(Convert.ToInt32(GNR_Calculator.SOPlessBenefitCharges))
                     formulaField.Text = FormatReportValue(FormatNumber(searchField, 0) & " Euro", False)
 
                 Case "GuarMonthlyVal"
@@ -996,13 +994,11 @@ Friend Class GNR_PrintEngine
                     formulaField.Text = FormatReportValue(FormatNumber(searchField, 2), False)
 
                 Case "TotalBenefitCharge"
-                    Dim dblCharge As Integer = Convert.ToInt32(GNR_Calculator.TotalBenefitscharge)
-                    searchField = dblCharge.ToString
+                    searchField = Convert.ToInt32(GNR_Calculator.TotalBenefitscharge).ToString
                     formulaField.Text = FormatReportValue(FormatNumber(searchField, 0), False)
 
                 Case "TotalBUCharges"
-                    Dim dblCharge As Integer = Convert.ToInt32(GNR_Calculator.TotalBUcharges)
-                    searchField = dblCharge.ToString
+                    searchField = Convert.ToInt32(GNR_Calculator.TotalBUcharges).ToString
 
                     formulaField.Text = FormatReportValue(FormatNumber(searchField, 0), False)
 
@@ -1023,13 +1019,11 @@ Friend Class GNR_PrintEngine
                     formulaField.Text = FormatReportValue(searchField, False)
 
                 Case "WopCharge"
-                    Dim dblCharge As Integer = Convert.ToInt32(GNR_Calculator.WOP_Charge_ByYear(0))
-                    searchField = dblCharge.ToString
+                    searchField = Convert.ToInt32(GNR_Calculator.WOP_Charge_ByYear(0)).ToString
                     formulaField.Text = FormatReportValue(FormatNumber(searchField, 0), False)
 
                 Case "TotalWOPCharges"
-                    Dim dblCharge As Integer = Convert.ToInt32(GNR_Calculator.TotalWOPcharges)
-                    searchField = dblCharge.ToString
+                    searchField = Convert.ToInt32(GNR_Calculator.TotalWOPcharges).ToString
                     formulaField.Text = FormatReportValue(FormatNumber(searchField, 0), False)
 
                 Case "WopEndDate"
@@ -1241,9 +1235,8 @@ Friend Class GNR_PrintEngine
 
         ' WEP is the WOP end date and PSD is the policy start; the period text runs from PSD to
         ' WEP.
-        Dim premiumPaymentText As String = modUtils.BuildPremiumPaymentPeriodText(WEP, PSD)
+        Return modUtils.BuildPremiumPaymentPeriodText(WEP, PSD)
 
-        Return premiumPaymentText
 
     End Function
     ''' <summary>
