@@ -65,8 +65,7 @@ Public Class Benefits
     ''' Shallow copy. Quote.Clone calls this so that a copied quote gets its own Benefits.
     ''' </summary>
     Public Function Clone() As Benefits
-        Dim Benefits As SyraNor.Quotes.MivoTec.GenCalcEngine.Benefits = CType(Me.MemberwiseClone, SyraNor.Quotes.MivoTec.GenCalcEngine.Benefits)
-        Return Benefits
+        Return CType(Me.MemberwiseClone, SyraNor.Quotes.MivoTec.GenCalcEngine.Benefits)
     End Function
     ''' <summary>
     ''' The loading is 1 - 1 / (1 + 0.065 * (1 + WOPPercentAdd / 100)). With WOPPercentAdd = 0

@@ -13,8 +13,7 @@ Public Class Client
     ''' Shallow copy. Quote.Clone calls this so that a copied quote gets its own Client.
     ''' </summary>
     Public Function Clone() As Client
-        Dim Client As SyraNor.Quotes.MivoTec.GenCalcEngine.Client = CType(Me.MemberwiseClone, SyraNor.Quotes.MivoTec.GenCalcEngine.Client)
-        Return Client
+        Return CType(Me.MemberwiseClone, SyraNor.Quotes.MivoTec.GenCalcEngine.Client)
 
     End Function
 End Class

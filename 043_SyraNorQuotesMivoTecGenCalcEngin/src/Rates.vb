@@ -730,8 +730,7 @@ Public Class Rates
        ''' <remarks></remarks>
        Friend Shared Function GetCoverageCobe(ByVal productType As GNBTypes, ByVal CommissionOption As DataAccess.Enumerators.CommissionOptions, ByVal IndexationRate As String, ByVal PremiumType As PremiumTypeEnum) As String
            ' Returns the first row matching all four keys.
-           Dim CovCobe As String = CoverageCobesList.Find(Function(p) p.Product = productType And p.CommissionOption = CommissionOption And p.PremiumType = PremiumType And p.IndexationRate = IndexationRate).TextValue
-           Return CovCobe
+           Return CoverageCobesList.Find(Function(p) p.Product = productType And p.CommissionOption = CommissionOption And p.PremiumType = PremiumType And p.IndexationRate = IndexationRate).TextValue
        End Function
 
        ''' <summary>
@@ -743,8 +742,7 @@ Public Class Rates
        ''' <returns></returns>
        ''' <remarks></remarks>
        Friend Shared Function GetBenefitCobe(ByVal BenefitCode As DataAccess.Enumerators.BenefitType, ByVal PremiumIndexation As String, ByVal BenefitIndexation As String) As String
-           Dim benefitCobes As String = BenefitCobesList.Find(Function(p) p.BenefitCode = BenefitCode And p.PremiumIndexation = PremiumIndexation And p.BenefitIndexation = BenefitIndexation).TextValue
-           Return benefitCobes
+           Return BenefitCobesList.Find(Function(p) p.BenefitCode = BenefitCode And p.PremiumIndexation = PremiumIndexation And p.BenefitIndexation = BenefitIndexation).TextValue
        End Function
 
        ''' <summary>
