@@ -1301,11 +1301,11 @@ Public Class Calculator
                 ElseIf SumAssuredCDB > Max_CDB_SA And SumAssuredCDB2 < Min_CDB_SA Then
                     CDB_Capped = True
                     CDB_Capped2 = False
-                    SumAssuredCDB = 2000
+                    SumAssuredCDB = Max_CDB_SA
                 ElseIf SumAssuredCDB < Min_CDB_SA And SumAssuredCDB2 > Max_CDB_SA Then
                     CDB_Capped = False
                     CDB_Capped2 = True
-                    SumAssuredCDB2 = 2000
+                    SumAssuredCDB2 = Max_CDB_SA
                 End If
             ElseIf CDB_SA_ok And Not CDB_SA2_ok Then
                 If SumAssuredCDB2 < Min_CDB_SA Then
@@ -1313,7 +1313,7 @@ Public Class Calculator
                     SumAssuredCDB2 = 0
                 ElseIf SumAssuredCDB2 > Max_CDB_SA Then
                     CDB_Capped2 = True
-                    SumAssuredCDB2 = 2000
+                    SumAssuredCDB2 = Max_CDB_SA
                 End If
             ElseIf Not CDB_SA_ok And CDB_SA2_ok Then
                 If SumAssuredCDB < Min_CDB_SA Then
@@ -1321,7 +1321,7 @@ Public Class Calculator
                     SumAssuredCDB = 0
                 ElseIf SumAssuredCDB > Max_CDB_SA Then
                     CDB_Capped = True
-                    SumAssuredCDB = 2000
+                    SumAssuredCDB = Max_CDB_SA
                 End If
             End If
 
@@ -2181,11 +2181,11 @@ Public Class Calculator
         ' this (ExtraCalcLive) because NewVarsCalc has already put minlife into
         ' SumAssuredLifeFinal.
         If _quote.Client1.mvaropt = 2 And ExtraCalcLive = False Then
-            argSumAssuredLife = 2000
+            argSumAssuredLife = minlife
         End If
 
         If _quote.Client2.mvaropt = 2 And _quote.mvarlifeind <> 0 And ExtraCalcLive = False Then
-            argSumAssuredLife2 = 2000
+            argSumAssuredLife2 = minlife
         End If
 
         'redim the arrays
@@ -3266,7 +3266,7 @@ Public Class Calculator
                 If _quote.Client2.mvaropt = 2 And _quote.mvarlifeind <> 0 Then _results.Life2.SumAssLife(yearcountVVG) = minlife
             Else
                 'no indexation after 65 so need to stop increases here
-                If (yearcountVVG + MaxAge) - 1 <= 65 Then
+                If (yearcountVVG + MaxAge) - 1 <= Age_Stop_Indexing Then
                     _results.Life1.SumAssSI(yearcountVVG) = _results.Life1.SumAssSI(yearcountVVG - 1) * (1 + IndexationAmount)
                     _results.Life2.SumAssSI(yearcountVVG) = _results.Life2.SumAssSI(yearcountVVG - 1) * (1 + IndexationAmount)
                     _results.Life1.SumAssLife(yearcountVVG) = _results.Life1.SumAssLife(yearcountVVG - 1) * (1 + IndexationAmount)
@@ -3287,7 +3287,7 @@ Public Class Calculator
                 ' never goes above 2000.
                 If (yearcountVVG + _quote.ANB_atPolicyAnn) - 1 <= Age_Stop_CDB Then                    'just to set the increases to stop at 60 for cdb
                     _results.Life1.SumAssCDB(yearcountVVG) = _results.Life1.SumAssCDB(yearcountVVG - 1) * (1 + IndexationAmount)
-                    _results.Life1.SumAssCDB(yearcountVVG) = SharedFunctionality.MinDouble(_results.Life1.SumAssCDB(yearcountVVG), 2000)
+                    _results.Life1.SumAssCDB(yearcountVVG) = SharedFunctionality.MinDouble(_results.Life1.SumAssCDB(yearcountVVG), Max_CDB_SA)
                 Else
                     _results.Life1.SumAssCDB(yearcountVVG) = _results.Life1.SumAssCDB(yearcountVVG - 1)
                 End If
@@ -3297,7 +3297,7 @@ Public Class Calculator
             Else
                 If (yearcountVVG + _quote.ANB2_atPolicyAnn) - 1 <= Age_Stop_CDB Then
                     _results.Life2.SumAssCDB(yearcountVVG) = _results.Life2.SumAssCDB(yearcountVVG - 1) * (1 + IndexationAmount)
-                    _results.Life2.SumAssCDB(yearcountVVG) = SharedFunctionality.MinDouble(_results.Life2.SumAssCDB(yearcountVVG), 2000)
+                    _results.Life2.SumAssCDB(yearcountVVG) = SharedFunctionality.MinDouble(_results.Life2.SumAssCDB(yearcountVVG), Max_CDB_SA)
                 Else
                     _results.Life2.SumAssCDB(yearcountVVG) = _results.Life2.SumAssCDB(yearcountVVG - 1)
                 End If
@@ -3326,7 +3326,7 @@ Public Class Calculator
                 _results.Life2.SumAssLife(yearcountVVG) = SumAssuredLifeFinal2
             Else
                 'no indexation after 65 so need to stop increases here
-                If (yearcountVVG + MaxAge) - 1 <= 65 Then
+                If (yearcountVVG + MaxAge) - 1 <= Age_Stop_Indexing Then
                     _results.Life1.SumAssSI(yearcountVVG) = _results.Life1.SumAssSI(yearcountVVG - 1) * (1 + IndexationAmount)
                     _results.Life2.SumAssSI(yearcountVVG) = _results.Life2.SumAssSI(yearcountVVG - 1) * (1 + IndexationAmount)
                     _results.Life1.SumAssLife(yearcountVVG) = _results.Life1.SumAssLife(yearcountVVG - 1) * (1 + IndexationAmount)
@@ -3345,7 +3345,7 @@ Public Class Calculator
             Else
                 If (yearcountVVG + _quote.ANB_atPolicyAnn) - 1 <= Age_Stop_CDB Then          'just to set the increases to stop at 60 for cdb
                     _results.Life1.SumAssCDB(yearcountVVG) = _results.Life1.SumAssCDB(yearcountVVG - 1) * (1 + IndexationAmount) ^ (yearcountVVG - 1)
-                    _results.Life1.SumAssCDB(yearcountVVG) = SharedFunctionality.MinDouble(_results.Life1.SumAssCDB(yearcountVVG), 2000)
+                    _results.Life1.SumAssCDB(yearcountVVG) = SharedFunctionality.MinDouble(_results.Life1.SumAssCDB(yearcountVVG), Max_CDB_SA)
                 End If
             End If
             If yearcountVVG = 1 Then
@@ -3353,7 +3353,7 @@ Public Class Calculator
             Else
                 If (yearcountVVG + _quote.ANB2_atPolicyAnn) - 1 <= Age_Stop_CDB Then
                     _results.Life2.SumAssCDB(yearcountVVG) = _results.Life2.SumAssCDB(yearcountVVG - 1) * (1 + IndexationAmount) ^ (yearcountVVG - 1)
-                    _results.Life2.SumAssCDB(yearcountVVG) = SharedFunctionality.MinDouble(_results.Life2.SumAssCDB(yearcountVVG), 2000)
+                    _results.Life2.SumAssCDB(yearcountVVG) = SharedFunctionality.MinDouble(_results.Life2.SumAssCDB(yearcountVVG), Max_CDB_SA)
                 End If
             End If
         Next yearcountVVG
@@ -3894,7 +3894,7 @@ Public Class Calculator
 
         'First Adjust Sums Assured by inflation
 
-        IndexYears = SharedFunctionality.MaxInteger(65 - SharedFunctionality.MaxInteger(age(2), age2(2)) - 1, 0)
+        IndexYears = SharedFunctionality.MaxInteger(Age_Stop_Indexing - SharedFunctionality.MaxInteger(age(2), age2(2)) - 1, 0)
         If IndexYears > term(2) - 1 Then IndexYears = term(2)
         SumAssuredFinal = SumAssured * (1 + IndexationAmount) ^ IndexYears
         SumAssuredFinal2 = SumAssured2 * (1 + IndexationAmount) ^ IndexYears
