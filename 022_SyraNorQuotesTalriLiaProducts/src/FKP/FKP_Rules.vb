@@ -876,7 +876,7 @@ Namespace FKP
             Dim valres As New ValidationResult
             Dim valmessage As String
             Dim minRegIncome As Integer
-            minRegIncome = 250
+            minRegIncome = FKP_MIN_REG_INCOME
             valres.IsValid = True
 
             ' Minimum regular income by frequency code: 250 by default, 500 for code 2, 1,000 for
@@ -960,9 +960,9 @@ Namespace FKP
 
                     'maxDurationCode = latest possible retirement date (age)
                     If ageAtCommencement < FKP_MIN_TERM Then
-                        maxDurationCode = 70
+                        maxDurationCode = FKP_MAX_RETIRE_AGE_UNDER5
                     Else
-                        maxDurationCode = 85
+                        maxDurationCode = FKP_MAX_RETIRE_AGE
                     End If
 
                 Else
@@ -975,9 +975,9 @@ Namespace FKP
                     End If
 
                     If ageAtCommencement < FKP_MIN_TERM Then
-                        maxDurationCode = 70 - ageAtCommencement
+                        maxDurationCode = FKP_MAX_RETIRE_AGE_UNDER5 - ageAtCommencement
                     Else
-                        maxDurationCode = 85 - ageAtCommencement
+                        maxDurationCode = FKP_MAX_RETIRE_AGE - ageAtCommencement
                     End If
 
                 End If

@@ -277,12 +277,12 @@ Namespace GNB
                     validation.Messages.Add(New SyraNor.Quotes.QuariNia.Validation.ValidationMessage("CalculationBasisAmount", 1201, message))
                 End If
             ElseIf quoteInput.PremiumType = PremiumType.RegularPremium Or quoteInput.PremiumType = PremiumType.WavierOfPremium Then
-                ' These literals equal the GNB_MAX_*_REGULAR_PREMIUM constants; change both
-                ' together. For a frequency code outside 0..3 no maximum applies, and the minimum
+                ' The limits are the GNB_MAX_*_REGULAR_PREMIUM constants. For a frequency code
+                ' outside 0..3 no maximum applies, and the minimum
                 ' below becomes 0.
                 Select Case quoteInput.PremiumFrequency
                     Case 0 'monthly
-                        If quoteInput.CalculationBasisAmount > 50000 Then
+                        If quoteInput.CalculationBasisAmount > GNB_MAX_MONTHLY_REGULAR_PREMIUM Then
                             ' Every frequency limit equals 600000 a year (50000×12, 150000×4,
                             ' 300000×2, 600000×1), which is why each message quotes the yearly
                             ' maximum.
@@ -291,19 +291,19 @@ Namespace GNB
                             validation.Messages.Add(New SyraNor.Quotes.QuariNia.Validation.ValidationMessage("CalculationBasisAmount", 1202, message))
                         End If
                     Case 1 'quarterly
-                        If quoteInput.CalculationBasisAmount > 150000 Then
+                        If quoteInput.CalculationBasisAmount > GNB_MAX_QUARTERLY_REGULAR_PREMIUM Then
                             Dim message As String = SyraNor.Quotes.TalriLia.Utility.JaltaZo.GetText(542) & " " & SyraNor.Quotes.TalriLia.Utility.JaltaZo.GetText(543) & " " & SyraNor.Quotes.QuariNia.ExtensionMethods.modExtensionMethods.ToEuroStringFormat(GNB_MAX_YEARLY_REGULAR_PREMIUM)
                             validation.IsValid = False
                             validation.Messages.Add(New SyraNor.Quotes.QuariNia.Validation.ValidationMessage("CalculationBasisAmount", 1202, message))
                         End If
                     Case 2 'half-yearly
-                        If quoteInput.CalculationBasisAmount > 300000 Then
+                        If quoteInput.CalculationBasisAmount > GNB_MAX_HALFYEARLY_REGULAR_PREMIUM Then
                             Dim message As String = SyraNor.Quotes.TalriLia.Utility.JaltaZo.GetText(542) & " " & SyraNor.Quotes.TalriLia.Utility.JaltaZo.GetText(543) & " " & SyraNor.Quotes.QuariNia.ExtensionMethods.modExtensionMethods.ToEuroStringFormat(GNB_MAX_YEARLY_REGULAR_PREMIUM)
                             validation.IsValid = False
                             validation.Messages.Add(New SyraNor.Quotes.QuariNia.Validation.ValidationMessage("CalculationBasisAmount", 1202, message))
                         End If
                     Case 3 'yearly
-                        If quoteInput.CalculationBasisAmount > 600000 Then
+                        If quoteInput.CalculationBasisAmount > GNB_MAX_YEARLY_REGULAR_PREMIUM Then
                             Dim message As String = SyraNor.Quotes.TalriLia.Utility.JaltaZo.GetText(542) & " " & SyraNor.Quotes.TalriLia.Utility.JaltaZo.GetText(543) & " " & SyraNor.Quotes.QuariNia.ExtensionMethods.modExtensionMethods.ToEuroStringFormat(GNB_MAX_YEARLY_REGULAR_PREMIUM)
                             validation.IsValid = False
                             validation.Messages.Add(New SyraNor.Quotes.QuariNia.Validation.ValidationMessage("CalculationBasisAmount", 1202, message))
@@ -788,7 +788,7 @@ Namespace GNB
             Dim validation As New SyraNor.Quotes.QuariNia.Validation.ValidationResult
             validation.IsValid = True
             Dim message As String
-            Dim Max_Commencement_Age As Integer = 70
+            Dim Max_Commencement_Age As Integer = GNB_MAX_COMMENCEMENT_AGE
 
             Dim Age As Integer = quoteInput.AgeAtCommencement
             'CheckMinimum EntryAge

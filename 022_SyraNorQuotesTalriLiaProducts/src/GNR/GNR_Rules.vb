@@ -1064,27 +1064,27 @@ Namespace GNR
             If (quoteInput.CalculationBasis <> DomainGNR.CalculationBasis.SinglePremium) Then
                 If (Premium < Minpremium) Then Premium = Minpremium
             Else
-                ' These per-payment caps are 600,000 a year written as a literal. They must stay
-                ' equal to GNR_MAX_ANN_PREM used in IsValid_Premium_Or_Target.
+                ' These per-payment caps are GNR_MAX_ANN_PREM (600,000 a year), the limit also
+                ' used in IsValid_Premium_Or_Target.
                 If ((quoteInput.PremiumType = DomainGNR.PremiumType.SinglePremiumWithRP) Or (quoteInput.PremiumType = DomainGNR.PremiumType.RegularPremium)) Then
                     ' SONG
 
                     '*******ZEB ENHANCEMENTS****
                     Select Case quoteInput.PremiumFrequency
                         Case 0
-                            If (Premium > Convert.ToInt32(600000 / 12)) Then
+                            If (Premium > Convert.ToInt32(GNR_MAX_ANN_PREM / 12)) Then
                                 Return DomainGNR.BenefitOptions.NotAllowable
                             End If
                         Case 1
-                            If (Premium > Convert.ToInt32(600000 / 4)) Then
+                            If (Premium > Convert.ToInt32(GNR_MAX_ANN_PREM / 4)) Then
                                 Return DomainGNR.BenefitOptions.NotAllowable
                             End If
                         Case 2
-                            If (Premium > Convert.ToInt32(600000 / 2)) Then
+                            If (Premium > Convert.ToInt32(GNR_MAX_ANN_PREM / 2)) Then
                                 Return DomainGNR.BenefitOptions.NotAllowable
                             End If
                         Case 3
-                            If (Premium > Convert.ToInt32(600000 / 1)) Then
+                            If (Premium > Convert.ToInt32(GNR_MAX_ANN_PREM / 1)) Then
                                 Return DomainGNR.BenefitOptions.NotAllowable
                             End If
                     End Select
@@ -1355,7 +1355,7 @@ Namespace GNR
             If IsValid_BU_AgeAtCommencement(quoteInput).IsValid() Then
                 ' The start is commencement age + 5, but never below 62. Example: commencement at
                 ' 30 starts the range at 62.
-                StartRange = quoteInput.AgeAtCommencement + 5
+                StartRange = quoteInput.AgeAtCommencement + BU_MIN_TERM
 
                 If StartRange < BU_MIN_RETIRE_AGE Then StartRange = BU_MIN_RETIRE_AGE
 
@@ -1371,15 +1371,15 @@ Namespace GNR
 
                 ElseIf quoteInput.AgeAtRetirement > GNR_Rules.BU_MAX_RETIRE_AGE Then
 
-                    ' 52 and 5 here match BU_MAX_TERM and BU_MIN_TERM but are written as literals.
-                    EndRange = quoteInput.AgeAtCommencement + 52
+                    ' The range ends BU_MAX_TERM years after commencement, capped at BU_MAX_RETIRE_AGE.
+                    EndRange = quoteInput.AgeAtCommencement + BU_MAX_TERM
                     If EndRange > GNR_Rules.BU_MAX_RETIRE_AGE Then EndRange = GNR_Rules.BU_MAX_RETIRE_AGE
 
                 Else
 
                     ' Example: commencement at 30 with retirement at 65 gives min(82, 65) = 65, so
                     ' the range is 62 to 65.
-                    EndRange = quoteInput.AgeAtCommencement + 52
+                    EndRange = quoteInput.AgeAtCommencement + BU_MAX_TERM
                     If EndRange > quoteInput.AgeAtRetirement Then EndRange = quoteInput.AgeAtRetirement
                 End If
             End If
