@@ -155,13 +155,13 @@ Public Class GFVCalculator
     Public ReadOnly Property RenewalCosts As Decimal
         Get
             Select Case iFrequency
-                Case 1
+                Case FREQ_MONTHLY
                     Return 4
-                Case 3
+                Case FREQ_QUARTERLY
                     Return 12
-                Case 6
+                Case FREQ_HALFYEARLY
                     Return 24
-                Case 12
+                Case FREQ_YEARLY
                     Return 48
             End Select
         End Get
@@ -350,14 +350,14 @@ Public Class GFVCalculator
 
         ' This mapping equals the LOADED_FREQ_* constants, i.e. 12 / iFrequency.
         Select Case iFrequency
-            Case 1
-                iFreq = 12
-            Case 3
-                iFreq = 4
-            Case 6
-                iFreq = 2
-            Case 12
-                iFreq = 1
+            Case FREQ_MONTHLY
+                iFreq = LOADED_FREQ_MONTHLY
+            Case FREQ_QUARTERLY
+                iFreq = LOADED_FREQ_QUARTERLY
+            Case FREQ_HALFYEARLY
+                iFreq = LOADED_FREQ_HALFYEARLY
+            Case FREQ_YEARLY
+                iFreq = LOADED_FREQ_YEARLY
         End Select
         dRet = (dLoadFreqPremium - dFreqPremium) * iFreq
 
@@ -836,14 +836,14 @@ Public Class GFVCalculator
         Dim dRet As Decimal
 
         Select Case iFrequency
-            Case 1
-                dRet = 4
-            Case 3
-                dRet = 12
-            Case 6
-                dRet = 24
-            Case 12
-                dRet = 48
+            Case FREQ_MONTHLY
+                dRet = POLICY_FEE_MONTHLY
+            Case FREQ_QUARTERLY
+                dRet = POLICY_FEE_QUARTERLY
+            Case FREQ_HALFYEARLY
+                dRet = POLICY_FEE_HALFYEARLY
+            Case FREQ_YEARLY
+                dRet = POLICY_FEE_YEARLY
         End Select
 
         Return dRet
