@@ -86,7 +86,7 @@ Public Class Rates
 
     Private Function getColumnName(ByVal DeferredPeriod As DeferredPeriod, ByVal IsNonSmoker As Boolean, ByVal ClaimEndAge As Integer) As String
         Dim DeferredPeriodString As String = String.Empty
-        Dim SmoketStatus As String = String.Empty
+        Dim SmokerStatus As String = String.Empty
 
         Select Case DeferredPeriod
             Case DeferredPeriod.None
@@ -98,13 +98,13 @@ Public Class Rates
         End Select
 
         If IsNonSmoker Then
-            SmoketStatus = "NSM"
+            SmokerStatus = "NSM"
         Else
-            SmoketStatus = "SM"
+            SmokerStatus = "SM"
         End If
 
         ' The result must match a column name that exists in both rider tables.
-        Return ClaimEndAge.ToString + "_" + DeferredPeriodString + "_" + SmoketStatus
+        Return ClaimEndAge.ToString + "_" + DeferredPeriodString + "_" + SmokerStatus
     End Function
 
     Private Function FilterExpression(ByVal PostClaimEscalation As PostClaimEscalation, ByVal StartAge As Integer, ByVal EndAge As Integer) As String
