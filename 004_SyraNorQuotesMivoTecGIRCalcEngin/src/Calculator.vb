@@ -1113,7 +1113,7 @@ Public Class Calculator
         Dim lDeferralEnd As Integer
         Dim lDeferralMonth As Integer
         Dim blnTmp As Boolean
-        Dim GrowthRateInex As Integer
+        Dim GrowthRateIndex As Integer
 
 20:     lCurrentYear = iNumberOfYears
 30:     lRet = CreateFundRecordset()
@@ -1154,16 +1154,16 @@ Public Class Calculator
                     lRet.Fields("SOP").Value = 0
                 End If
 
-370:            For GrowthRateInex = 1 To 3
-                    lRet.Fields("GrowthRate" & GrowthRateInex).Value = GrowthRates.GetGrowthRate(GrowthRateInex).Value & "%"
-380:                lRet.Fields("GrowthRateNomValue" & GrowthRateInex).Value = RegIncomeArray(GrowthRateInex, lYear)
-390:                lRet.Fields("GrowthRateSurrValue" & GrowthRateInex).Value = FVArrays(GrowthRateInex, lYear)
+370:            For GrowthRateIndex = 1 To 3
+                    lRet.Fields("GrowthRate" & GrowthRateIndex).Value = GrowthRates.GetGrowthRate(GrowthRateIndex).Value & "%"
+380:                lRet.Fields("GrowthRateNomValue" & GrowthRateIndex).Value = RegIncomeArray(GrowthRateIndex, lYear)
+390:                lRet.Fields("GrowthRateSurrValue" & GrowthRateIndex).Value = FVArrays(GrowthRateIndex, lYear)
 400:                If IsRurup Then
-410:                    lRet.Fields("GrowthRateValue" & GrowthRateInex).Value = SVArrays(GrowthRateInex, lYear)
+410:                    lRet.Fields("GrowthRateValue" & GrowthRateIndex).Value = SVArrays(GrowthRateIndex, lYear)
 420:                Else
-430:                    lRet.Fields("GrowthRateValue" & GrowthRateInex).Value = SVArrays(GrowthRateInex, lYear)
+430:                    lRet.Fields("GrowthRateValue" & GrowthRateIndex).Value = SVArrays(GrowthRateIndex, lYear)
 440:                End If
-450:            Next GrowthRateInex
+450:            Next GrowthRateIndex
 460:            lRet.Update()
 470:        End If
 480:    Next lYear
