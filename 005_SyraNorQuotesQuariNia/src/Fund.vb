@@ -1,5 +1,4 @@
 Public Class Fund
-    'BOC 3223
 
 #Region "Constructors"
 
@@ -22,17 +21,14 @@ Public Class Fund
 
     Public Property type() As Enums.FundType
 
-    'EOC 3223
 
 #End Region
 
-    'BOC-3223
     Public Function Clone() As Fund
         ' Shallow copy. name, percentage and type are a string and value types, so the clone
         ' shares no state that can change.
         Return Me.MemberwiseClone()
     End Function
-    'EOC-3223
 
 
 End Class

@@ -262,7 +262,6 @@ Public Class Client
             _Country = value
         End Set
     End Property
-    'BOC 5314
     Public Property Telephone() As String
         Get
             Return _Telephone
@@ -297,7 +296,6 @@ Public Class Client
             _MaritalStatus = value
         End Set
     End Property
-    'EOC 5314
     ''' <summary>
     ''' Copies the object's properties to another instance.
     ''' </summary>
@@ -344,12 +342,10 @@ Public Class Client
         target.IsOccupationDetailsRequired = Me.IsOccupationDetailsRequired
         target.HouseNumber = Me.HouseNumber
         target.Country = Me.Country
-        'BOC 5314
         target.Telephone = Me.Telephone
         target.Email = Me.Email
         target.Nationality = Me.Nationality
         target.MaritalStatus = Me.MaritalStatus
-        'EOC 5314
     End Sub
 
 End Class

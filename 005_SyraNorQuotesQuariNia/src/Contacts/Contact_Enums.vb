@@ -51,7 +51,6 @@ Public Class Contact_Enums
         Body_in_desk = Allocation75To100
     End Enum
 
-    'BOC 2740
     Public Enum EducationLevels
         NoTraining = 1
         OccupationalTraining = 2

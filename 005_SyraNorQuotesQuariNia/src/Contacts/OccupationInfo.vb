@@ -96,13 +96,11 @@ Public Class OccupationInfo
             _MaxRetirementAge = value
         End Set
     End Property
-    ' BOC CQUOTE-60
     Public Sub New()
         Me.Occupation() = String.Empty
         Me.OccupationId = -1
         Me.OccupationClass = -1
         Me.OccupationGroup = -1
     End Sub
-    ' EOC CQUOTE-60
 End Class
 End Namespace

@@ -29,7 +29,7 @@ Public Module modExtensionMethods
     End Function
 #End Region
 
-#Region "BOC CGOP + Gold Standard CQ 54"
+#Region "CGOP + Gold Standard"
     ''' <summary>
     '''  Function to convert Indexation to double value
     ''' </summary>
@@ -87,7 +87,7 @@ Public Module modExtensionMethods
     End Function
 
 
-    'CQ 54 Gold Standard
+    'Gold Standard
 
     <Runtime.CompilerServices.Extension()>
     Public Function GetPercentageValue(ByVal indexation As PostClaimEscalation) As Double
@@ -286,9 +286,9 @@ Public Module modExtensionMethods
     End Function
 #End Region
 
-#Region "Fund-BOC-3535"
+#Region "Fund"
     ''' <summary>
-    ''' BOC-3535 Created on 27/02/2017
+    ''' Compares two fund lists.
     ''' </summary>
     ''' <param name="sourcefunds">Funds in the existing contract or quote</param>
     ''' <param name="otherfunds">Funds in the cloned contract or quote</param>
@@ -356,7 +356,7 @@ Public Module modExtensionMethods
 
 #Region "GoldStandard"
     ''' <summary>
-    ''' BOC CQ51 Gold Standard
+    ''' Gold Standard
     ''' </summary>
     <Runtime.CompilerServices.Extension()>
     Public Function PercentToPostClaimEscalation(ByVal source As String) As PostClaimEscalation

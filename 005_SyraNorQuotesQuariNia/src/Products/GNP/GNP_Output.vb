@@ -298,7 +298,7 @@ Public Class GNP_Output
     End Function
     ' Change for Premium Recalculation CR - 21st May 2020 END 
 
-    'GMP-ISCR-16/231-GAM-GNP-GIR Output- GAM Changes
+    'GAM changes to the GNP and GIR output
     Public Property MaturityValue_Guaranteed_PremiumLevel() As Decimal
 
     ''' <summary>
