@@ -59,7 +59,6 @@ Namespace GNB
                     quoteOutput.Quote = quote
                 End If
             Else
-                'UAT1774
                 Dim quotePrintJob As New PrintJob
                 quoteOutput = quotePrintJob.PrintQuoteGNB(quote, brokerData, printInfo, quoteCalculator)
             End If
@@ -79,7 +78,7 @@ Namespace GNB
             quoteCalculator.PolicyTerm = quoteInput.PolicyTerm
             quoteCalculator.MaturityDate = quoteInput.MaturityDate
 
-            'Set payment frequency -UAT-672
+            'Set payment frequency
             Select Case quoteInput.PremiumFrequency
                 Case QuariNia.Products.GNB.PremiumFrequency.Monthly
                     quoteCalculator.Freq = 12
@@ -123,7 +122,7 @@ Namespace GNB
                 ' TargetWhat 0 is maturity value, 1 is guaranteed annuity, 2 is projected level
                 ' annuity and 3 is projected indexed annuity. Other bases leave it unset.
                 Select Case quoteInput.CalculationBasis
-                    Case CalculationBasis.MaturityValueGuaranteedPremiumLevelAugmentation, CalculationBasis.MaturityValueProjectedPremiumLevelAugmentation  'UAT-874
+                    Case CalculationBasis.MaturityValueGuaranteedPremiumLevelAugmentation, CalculationBasis.MaturityValueProjectedPremiumLevelAugmentation
                         quoteCalculator.TargetWhat = 0
                     Case CalculationBasis.GuaranteedAnnuityPremiumLevelFENTATIA
                         quoteCalculator.TargetWhat = 1
@@ -141,13 +140,13 @@ Namespace GNB
             quoteCalculator.ShortenedPaymentTerm = CInt(quoteInput.ShortenedPremiumPaymentTerm.ToString())
             quoteCalculator.PartSurrs = quoteInput.BrokerCommissionCode
             quoteCalculator.Wop = quoteInput.WOPBenefit.HasBenefit  'set this before Business rule execution
-            quoteCalculator.WOPBenefit_Indexation = CInt(quoteInput.WOPBenefit.IndexationRate)  'UAT-2252
+            quoteCalculator.WOPBenefit_Indexation = CInt(quoteInput.WOPBenefit.IndexationRate)
             quoteCalculator.HasBU = quoteInput.BUBenefit.HasBenefit
             quoteCalculator.BU_ClaimEndAge = quoteInput.BUBenefit.ClaimEndAge
             quoteCalculator.BU_DeferredPeriod = CInt(quoteInput.BUBenefit.DeferredPeriod)
             ' BU_EndAge is only set when a coverage end age can be derived for this life;
             ' otherwise the calculator keeps its own value.
-            If quoteInput.BUBenefit.CoverageEndAge(quoteInput.LifeAssured).HasValue Then quoteCalculator.BU_EndAge = quoteInput.BUBenefit.CoverageEndAge(quoteInput.LifeAssured).Value  'UAT-4145
+            If quoteInput.BUBenefit.CoverageEndAge(quoteInput.LifeAssured).HasValue Then quoteCalculator.BU_EndAge = quoteInput.BUBenefit.CoverageEndAge(quoteInput.LifeAssured).Value
             quoteCalculator.OccupationClass = quoteInput.LifeAssured.OccupationDetails.OccupationClass
             quoteCalculator.BU_PostClaimEscalation = CInt(quoteInput.BUBenefit.PostClaimEscalation)
             quoteCalculator.BU_PreClaimIndexation = CInt(quoteInput.BUBenefit.PreClaimIndexation)
@@ -171,7 +170,7 @@ Namespace GNB
             Dim quoteOutput As New GNB_Output
             ' FundGrowthRate is used directly as the growth-rate index into the projected result
             ' arrays.
-            Dim PROJGrowthValue As Int16 = CShort(quoteInput.FundGrowthRate)  'UAT1193
+            Dim PROJGrowthValue As Int16 = CShort(quoteInput.FundGrowthRate)
             ' Fund value rows 0 to 3 are copied normally. When a growth group is selected, only
             ' rows 0 to 2 are copied.
             Dim FundGroup As Int16 = 3
@@ -251,7 +250,7 @@ Namespace GNB
                 Dim str_errmsg As String = "Aus technischen Gründen steht dieser Service zur Zeit nicht zur Verfügung.<br> Bitte versuchen Sie es zu einem späteren Zeitpunkt noch einmal. Wir bedanken uns für Ihr Verständnis.10-10"
                 quote.InputValidationResult.IsValid = False
                 ' The message is attached to the PolicyStartDate field with code 111.
-                quote.InputValidationResult.Messages.Add(New ValidationMessage("PolicyStartDate", 111, str_errmsg, ErrorSeverity.Error))  'UAT-2106
+                quote.InputValidationResult.Messages.Add(New ValidationMessage("PolicyStartDate", 111, str_errmsg, ErrorSeverity.Error))
                 isValid = False
             End If
 
