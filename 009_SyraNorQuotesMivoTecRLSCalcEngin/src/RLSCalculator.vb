@@ -779,7 +779,7 @@ Public Class RLSCalculator
     ''' <summary>
     ''' Method to recalcuate if the premium leads (life cover and premium are the same then)
     ''' </summary>
-    ''' <remarks>LL-7236:RLSBenefitLead is not calculated correctly.</remarks>
+    ''' <remarks>RLSBenefitLead is not calculated correctly.</remarks>
     Private Sub RecalulatePremiumLead()
 
         ' Calculate calls this on every run. The recursion stops because each inner Calculate
