@@ -129,13 +129,11 @@ Public Class GCV
     Public Const IDIncorrectRatioEntry As Integer = 14088
     Public Const IDErrorForPercentageExcess As Integer = 14091
 
-    'D-04618 AC7 Catch Minimum Term Error on 'Get Sum Assured'
+    'Catch Minimum Term Error on 'Get Sum Assured'
     Public Const IDMinTermCheck As Integer = 14098
     Public Const IDWOLMinPremCheck As Integer = 14099
     Public Const IDWOLBothCheck As Integer = 14100
-    'END D-04618 AC7 Catch Minimum Term Error on 'Get Sum Assured'
 
-    'D-01789 AC9
     Public Const IDDDCoverExceedsForFirstLife As Integer = 14102
     Public Const IDDDCoverExceedsForSecondLife As Integer = 14103
     Public Const IDInsufficentAmountsAmend As Integer = 14104
@@ -144,7 +142,7 @@ Public Class GCV
     Public Const IDPercent1to99 As Integer = 14108
     Public Const IDPercent50to99 As Integer = 14109
 
-    'D-03325 AC01 Update of Broker Reference Numbers on CI Form
+    'Update of Broker Reference Numbers on CI Form
     Public Const IDErrorForReinpoutOverMax As Integer = 14111
 
     Public Const IdPremiumPayFreqGNRPlus As Integer = 1777
