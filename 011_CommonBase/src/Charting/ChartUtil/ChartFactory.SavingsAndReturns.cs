@@ -27,14 +27,14 @@ namespace Common_Base.Charting.ChartUtil
 
             Pie pie = new Pie();
 
-            pie.Add((Double) (Double) nettoBeitragProzent, labelTexte.get(0), getBlau());
-            pie.Add((Double) (Double)steuerErsparnisProzent,labelTexte.get(1), getSteuerersparnis());
+            pie.Add((Double) nettoBeitragProzent, labelTexte.get(0), getBlau());
+            pie.Add((Double) steuerErsparnisProzent,labelTexte.get(1), getSteuerersparnis());
             // A zero or negative subsidy gets no slice, so it also gets no legend entry and no 0 %
             // mark. Because of that the slice count, and with it the colour-to-slice order,
             // depends on the input values.
             if (sonstigeFoerderung > 0)
             {
-                pie.Add((Double) (Double)sonstigeFoerderung, labelTexte.get(2), getGelb());
+                pie.Add((Double) sonstigeFoerderung, labelTexte.get(2), getGelb());
             }
             // Employer support needs both a positive amount and mitArbeitgeberfoerderung set. A
             // positive amount with the flag off is left out of the pie entirely, so the remaining
@@ -245,8 +245,8 @@ namespace Common_Base.Charting.ChartUtil
 
             // Both slices are always added, even when a value is zero. With a zero return the pie
             // shows a single full slice and a 0 % mark.
-            pie.Add((Double) (Double) ertragnachsteuern, "Erträge nach Steuern", getGelbOrange());
-            pie.Add((Double) (Double) geleisteteBeitraege, "geleistete Beiträge",  getBlau());
+            pie.Add((Double) ertragnachsteuern, "Erträge nach Steuern", getGelbOrange());
+            pie.Add((Double) geleisteteBeitraege, "geleistete Beiträge",  getBlau());
             pie.Marks.Style = MarksStyles.Percent ;
             // PercentFormat overrides the library default so that shares are shown with two
             // decimals.
@@ -464,13 +464,13 @@ namespace Common_Base.Charting.ChartUtil
                 }
                 if (useDefaultColor)
                 {
-                    bar.Add(i, (Double) (Double) value, item.getProduktShortName(), getBlau());
+                    bar.Add(i, (Double) value, item.getProduktShortName(), getBlau());
                 }
                 else
                 {
                     // Without the default colour, each bar is coloured by how suitable the product
                     // is.
-                    bar.Add(i, (Double) (Double) value, item.getProduktShortName(), EignungUtil.getColor(item.getEignung()));
+                    bar.Add(i, (Double) value, item.getProduktShortName(), EignungUtil.getColor(item.getEignung()));
                 }
                 // Each pass overwrites the series title, so the last product's short name is the
                 // one that remains.
@@ -519,7 +519,7 @@ namespace Common_Base.Charting.ChartUtil
             {
                 bar.Add(0,  0, "Barwert\nNettobeiträge", getBlau());
             }
-            bar.Add(1,(Double) (Double) wirkungsgrad, "Barwert\nNettorenten", getBlau());
+            bar.Add(1,(Double) wirkungsgrad, "Barwert\nNettorenten", getBlau());
             bar.Marks.Callout.Length = 20;
             bar.Brush.Color = System.Drawing.Color.Black;
             chart.Series.Add(bar);

@@ -63,7 +63,7 @@ Partial Class FrmGNP
             End With
             With cmbFundGrowthRate.Items
                 .Clear()
-                'Quick fix for QC 4187 (which is post live). Spec changes will happen once we get Enhancement EDG 11165
+                'Quick fix made after going live; the specification is still to change.
                 Select Case quoteinput.FundGrowthGroup
                     ' Default is 6%, or 2.54% on the Specified basis.
                     Case 0

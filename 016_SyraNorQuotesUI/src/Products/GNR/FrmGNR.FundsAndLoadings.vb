@@ -356,7 +356,7 @@ Partial Friend Class FrmGNR
         If IsNothing(quoteinput) Then quoteinput = GetQuoteInput()
         ' Uses the enum's numeric value as the list index, so the items in cmbAnnuityType must
         ' stay in the same order as the AnnuityType values.
-        cmbAnnuityType.SelectedIndex = quoteinput.AnnuityType 'Code change for JObDefect 489
+        cmbAnnuityType.SelectedIndex = quoteinput.AnnuityType
         Dim defaultGrowthRate As String = 5 & "%"
         If quoteinput.FundSelection.HasValue Then
             cmbFundGrowthGroup.Visible = True
