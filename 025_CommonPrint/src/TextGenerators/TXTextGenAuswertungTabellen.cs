@@ -370,12 +370,12 @@ namespace Common_Print.TextGenerators
 		/// </summary>
 		private void generateVersorgungschicht(VIPA vipa, string nummer)
 		{
-			StringBuilder out1 = new StringBuilder();
-			StringBuilder out2 = new StringBuilder();
-			StringBuilder out3 = new StringBuilder();
-			StringBuilder out4 = new StringBuilder();
-			StringBuilder out5 = new StringBuilder();
-			StringBuilder out6 = new StringBuilder();
+			StringBuilder jahr = new StringBuilder();
+			StringBuilder bezeichnung = new StringBuilder();
+			StringBuilder bruttoeinnahmen = new StringBuilder();
+			StringBuilder rentensteigerung = new StringBuilder();
+			StringBuilder kapitalwertAnsparEndJahr = new StringBuilder();
+			StringBuilder kapitalwertRentenStartJahr = new StringBuilder();
 			string newLine = Environment.NewLine;
 			// Any value other than VI is treated as the spouse. This method is only called with VI
 			// or PA.
@@ -400,20 +400,20 @@ namespace Common_Print.TextGenerators
 			{
 				// Every value is prefixed with a line break, so each column starts with an empty
 				// line. This applies to all tables in this class.
-				out1.Append(newLine + wege.get(i).getFaellig());
-				out2.Append(newLine + wege.get(i).getBezeichnung());
+				jahr.Append(newLine + wege.get(i).getFaellig());
+				bezeichnung.Append(newLine + wege.get(i).getBezeichnung());
 				// Gross income is held per year and shown per month, which the /12 in the
 				// placeholder name reflects. For example, 24,000 becomes 2,000.
-				out3.Append(newLine + FormatJN.EUROWert(wege.get(i).getBruttoeinnahmen() / 12));
-				out4.Append(newLine + FormatJN.ProzentWert(wege.get(i).getRentensteigerung()));
-				out5.Append(newLine + FormatJN.EUROWert(wege.get(i).getKapitalwert_AnsparEndJahr()));
-				out6.Append(newLine + FormatJN.EUROWert(wege.get(i).getKapitalwertRentenStartJahr()));
+				bruttoeinnahmen.Append(newLine + FormatJN.EUROWert(wege.get(i).getBruttoeinnahmen() / 12));
+				rentensteigerung.Append(newLine + FormatJN.ProzentWert(wege.get(i).getRentensteigerung()));
+				kapitalwertAnsparEndJahr.Append(newLine + FormatJN.EUROWert(wege.get(i).getKapitalwert_AnsparEndJahr()));
+				kapitalwertRentenStartJahr.Append(newLine + FormatJN.EUROWert(wege.get(i).getKapitalwertRentenStartJahr()));
 			}
 			
-			this.setTxCTextIfExists("<varTabJahr" + nummer + "_" + schicht + ">", out1.ToString());
-			this.setTxCTextIfExists("<varTabBezeichnung" + nummer + "_" + schicht + ">", out2.ToString());
-			this.setTxCTextIfExists("<varTabBruttoeinnahmen" + nummer + "_{RentenStartJahr}_{" + schicht + "}/12>", out3.ToString());
-			this.setTxCTextIfExists("<varTabRentenSteigerung" + nummer + "_{" + schicht + "}>", out4.ToString());
+			this.setTxCTextIfExists("<varTabJahr" + nummer + "_" + schicht + ">", jahr.ToString());
+			this.setTxCTextIfExists("<varTabBezeichnung" + nummer + "_" + schicht + ">", bezeichnung.ToString());
+			this.setTxCTextIfExists("<varTabBruttoeinnahmen" + nummer + "_{RentenStartJahr}_{" + schicht + "}/12>", bruttoeinnahmen.ToString());
+			this.setTxCTextIfExists("<varTabRentenSteigerung" + nummer + "_{" + schicht + "}>", rentensteigerung.ToString());
 
 			// Kapitalwerte nur fuer die dritte Schicht
 			if (nummer != "3")
@@ -421,47 +421,46 @@ namespace Common_Print.TextGenerators
 				return;
 			}
 
-			this.setTxCTextIfExists("<varTabKapitalWert_{RentenAnsparEndJahr}_{" + schicht + "}>", out5.ToString());
-			this.setTxCTextIfExists("<varTabKapitalWert_{RentenStartJahr}_{" + schicht + "}>", out6.ToString());
+			this.setTxCTextIfExists("<varTabKapitalWert_{RentenAnsparEndJahr}_{" + schicht + "}>", kapitalwertAnsparEndJahr.ToString());
+			this.setTxCTextIfExists("<varTabKapitalWert_{RentenStartJahr}_{" + schicht + "}>", kapitalwertRentenStartJahr.ToString());
 		}
 
 		private void generateNettoVersorgungImAlter()
 		{
-			StringBuilder out1 = new StringBuilder();
-			StringBuilder out2 = new StringBuilder();
-			StringBuilder out3 = new StringBuilder();
-			StringBuilder out4 = new StringBuilder();
-			StringBuilder out5 = new StringBuilder();
+			StringBuilder jahr = new StringBuilder();
+			StringBuilder bruttoversorgung = new StringBuilder();
+			StringBuilder krankenpflegeVersicherung = new StringBuilder();
+			StringBuilder steuern = new StringBuilder();
+			StringBuilder nettoVersorgung = new StringBuilder();
 			string newLine = Environment.NewLine;
 		
 			IListJN<VersorgungNettoImAlter> wege = this.getKunde().getSzenario().getTabellen().getTabelleVersorgungNettoImAlter();
 
 			foreach (VersorgungNettoImAlter rvObj in wege)
 			{
-				out1.Append(newLine + rvObj.getJahr());
-				out2.Append(newLine + FormatJN.EUROWert(rvObj.getBruttoversorgung()));
-				out4.Append(newLine + FormatJN.EUROWert(rvObj.getSteuern()));
+				jahr.Append(newLine + rvObj.getJahr());
+				bruttoversorgung.Append(newLine + FormatJN.EUROWert(rvObj.getBruttoversorgung()));
+				steuern.Append(newLine + FormatJN.EUROWert(rvObj.getSteuern()));
 				// The health and care insurance column fills the Sozialversicherung placeholder,
-				// and taxes go into out4. The numbering of the builders does not follow the column
-				// order.
-				out3.Append(newLine + FormatJN.EUROWert(rvObj.getKrankenpflegeVersicherung()));
-				out5.Append(newLine + FormatJN.EUROWert(rvObj.getNettoVersorgung()));
+				// and taxes go into steuern. The builders are not appended in column order.
+				krankenpflegeVersicherung.Append(newLine + FormatJN.EUROWert(rvObj.getKrankenpflegeVersicherung()));
+				nettoVersorgung.Append(newLine + FormatJN.EUROWert(rvObj.getNettoVersorgung()));
 			}
 
-			this.setTxCTextIfExists("<varTabJahrLeistungsphase_{VI}>", out1.ToString());
-			this.setTxCTextIfExists("<varTabSummeEinnahmen_{Gesamt}/12>", out2.ToString());
-			this.setTxCTextIfExists("<varTabSozialversicherung_{Gesamt}/12>", out3.ToString());
-			this.setTxCTextIfExists("<varTabSteuern_{Gesamt}/12>", out4.ToString());
-			this.setTxCTextIfExists("<varTabSummeNettoeinnahmen_{Gesamt}/12>", out5.ToString());
+			this.setTxCTextIfExists("<varTabJahrLeistungsphase_{VI}>", jahr.ToString());
+			this.setTxCTextIfExists("<varTabSummeEinnahmen_{Gesamt}/12>", bruttoversorgung.ToString());
+			this.setTxCTextIfExists("<varTabSozialversicherung_{Gesamt}/12>", krankenpflegeVersicherung.ToString());
+			this.setTxCTextIfExists("<varTabSteuern_{Gesamt}/12>", steuern.ToString());
+			this.setTxCTextIfExists("<varTabSummeNettoeinnahmen_{Gesamt}/12>", nettoVersorgung.ToString());
 		}
 
 		private void generateVersorgungslueckeImAlter()
 		{
-			StringBuilder out1 = new StringBuilder();
-			StringBuilder out2 = new StringBuilder();
-			StringBuilder out3 = new StringBuilder();
-			StringBuilder out4 = new StringBuilder();
-			StringBuilder out5 = new StringBuilder();
+			StringBuilder jahr = new StringBuilder();
+			StringBuilder rentenbedarf = new StringBuilder();
+			StringBuilder altersDeckungBestehendeVersorgung = new StringBuilder();
+			StringBuilder altersVersorgungsluecke = new StringBuilder();
+			StringBuilder altersUeberversorgungBestehendeVersorgung = new StringBuilder();
 			string newLine = Environment.NewLine;
 			
 			// The 12 is passed to the table source rather than used for division here. The
@@ -470,21 +469,21 @@ namespace Common_Print.TextGenerators
 
 			foreach (VersorgungsLueckeImAlter rvObj in wege)
 			{
-				out1.Append(newLine + rvObj.getJahr());
-				out2.Append(newLine + FormatJN.EUROWert(rvObj.getRentenbedarf()));
-				out3.Append(newLine + FormatJN.EUROWert(rvObj.getAltersDeckungBestehendeVersorgung()));
-				out4.Append(newLine + FormatJN.EUROWert(rvObj.getAltersVersorgungsluecke()));
-				out5.Append(newLine + FormatJN.EUROWert(rvObj.getAltersUeberversorgungBestehendeVersorgung()));
+				jahr.Append(newLine + rvObj.getJahr());
+				rentenbedarf.Append(newLine + FormatJN.EUROWert(rvObj.getRentenbedarf()));
+				altersDeckungBestehendeVersorgung.Append(newLine + FormatJN.EUROWert(rvObj.getAltersDeckungBestehendeVersorgung()));
+				altersVersorgungsluecke.Append(newLine + FormatJN.EUROWert(rvObj.getAltersVersorgungsluecke()));
+				altersUeberversorgungBestehendeVersorgung.Append(newLine + FormatJN.EUROWert(rvObj.getAltersUeberversorgungBestehendeVersorgung()));
 			}
 
-			this.setTxCTextIfExists("<varTabJahr>", out1.ToString());
-			this.setTxCTextIfExists("<varTabRentenbedarf_{Gesamt}/12>", out2.ToString());
-			this.setTxCTextIfExists("<varTabAltersDeckungBestehendeVersorgungJahrI_{VI}>", out3.ToString());
+			this.setTxCTextIfExists("<varTabJahr>", jahr.ToString());
+			this.setTxCTextIfExists("<varTabRentenbedarf_{Gesamt}/12>", rentenbedarf.ToString());
+			this.setTxCTextIfExists("<varTabAltersDeckungBestehendeVersorgungJahrI_{VI}>", altersDeckungBestehendeVersorgung.ToString());
 			
 			//The uberversorgung between Versorgungsbestand and Rentenbedarf
-			this.setTxCTextIfExists("<varTabAltersUeberversorgungBestehendeVersorgungJahrI_{VI}>", out5.ToString());
+			this.setTxCTextIfExists("<varTabAltersUeberversorgungBestehendeVersorgungJahrI_{VI}>", altersUeberversorgungBestehendeVersorgung.ToString());
 			
-			this.setTxCTextIfExists("<varTabAltersVersorgungslueckeJahrI_{VI}>", out4.ToString());
+			this.setTxCTextIfExists("<varTabAltersVersorgungslueckeJahrI_{VI}>", altersVersorgungsluecke.ToString());
 
 		}
 
@@ -544,13 +543,13 @@ namespace Common_Print.TextGenerators
 
 		private void generateGesetzlicheKrankenVersicherung(VIPA vipa)
 		{
-			StringBuilder out1 = new StringBuilder();
-			StringBuilder out2 = new StringBuilder();
-			StringBuilder out3 = new StringBuilder();
-			StringBuilder out4 = new StringBuilder();
-			StringBuilder out5 = new StringBuilder();
-			StringBuilder out6 = new StringBuilder();
-			StringBuilder out7 = new StringBuilder();
+			StringBuilder jahr = new StringBuilder();
+			StringBuilder gesetzlicheAltersRente = new StringBuilder();
+			StringBuilder sozialversicherungsVersorgungsbezuege = new StringBuilder();
+			StringBuilder beitragsbemessungsgrenzeKrankenversicherung = new StringBuilder();
+			StringBuilder beitragKrankenPflegeVersicherung = new StringBuilder();
+			StringBuilder landwirtschaftlicheAlterkasse = new StringBuilder();
+			StringBuilder sonstigeBezuege = new StringBuilder();
 			string newLine = Environment.NewLine;		
 				
 			IListJN<KrankenPflegeVersicherungGesetzlich> wege = this.getKunde().getSzenario().getTabellen().getTabelleKrankenPflegeVersicherungGesetzlich(vipa, 12);
@@ -567,30 +566,30 @@ namespace Common_Print.TextGenerators
 			
 			foreach (KrankenPflegeVersicherungGesetzlich rvObj in wege)
 			{
-				out1.Append(newLine + rvObj.getJahr());
-				out2.Append(newLine + FormatJN.EUROWert(rvObj.getGesetzlicheAltersRente()));
-				out6.Append(newLine + FormatJN.EUROWert(rvObj.getLandwirtschaftlicheAlterkasse()));
-				out3.Append(newLine + FormatJN.EUROWert(rvObj.getSozialversicherungsVersorgungsbezuege()));
-				out4.Append(newLine + FormatJN.EUROWert(rvObj.getBeitragsbemessungsgrenzeKrankenversicherung()));
-				out5.Append(newLine + FormatJN.EUROWert(rvObj.getBeitragKrankenPflegeVersicherung()));
-				out7.Append(newLine + FormatJN.EUROWert(rvObj.getSonstigeBezuege()));
+				jahr.Append(newLine + rvObj.getJahr());
+				gesetzlicheAltersRente.Append(newLine + FormatJN.EUROWert(rvObj.getGesetzlicheAltersRente()));
+				landwirtschaftlicheAlterkasse.Append(newLine + FormatJN.EUROWert(rvObj.getLandwirtschaftlicheAlterkasse()));
+				sozialversicherungsVersorgungsbezuege.Append(newLine + FormatJN.EUROWert(rvObj.getSozialversicherungsVersorgungsbezuege()));
+				beitragsbemessungsgrenzeKrankenversicherung.Append(newLine + FormatJN.EUROWert(rvObj.getBeitragsbemessungsgrenzeKrankenversicherung()));
+				beitragKrankenPflegeVersicherung.Append(newLine + FormatJN.EUROWert(rvObj.getBeitragKrankenPflegeVersicherung()));
+				sonstigeBezuege.Append(newLine + FormatJN.EUROWert(rvObj.getSonstigeBezuege()));
 			}
 
-			this.setTxCTextIfExists("<varTabJahr>", out1.ToString());
-			this.setTxCTextIfExists("<varTabGesetzlicheAltersrente_{" + schicht + "}/12>", out2.ToString());
-			this.setTxCTextIfExists("<varTabAlterskasse_{" + schicht + "}/12>", out6.ToString());
-			this.setTxCTextIfExists("<varTabSozialversicherungsVersorgungsbezuege_{" + schicht + "}/12>", out3.ToString());
-			this.setTxCTextIfExists("<varTabSonstigeBezuege_{" + schicht + "}/12>", out7.ToString());
-			this.setTxCTextIfExists("<varTabBeitragsbemessungsgrenzeKrankenversicherung_{" + schicht + "}/12>", out4.ToString());
-			this.setTxCTextIfExists("<varTabBeitragKrankenPflegeVersicherung_{" + schicht + "}/12>", out5.ToString());
+			this.setTxCTextIfExists("<varTabJahr>", jahr.ToString());
+			this.setTxCTextIfExists("<varTabGesetzlicheAltersrente_{" + schicht + "}/12>", gesetzlicheAltersRente.ToString());
+			this.setTxCTextIfExists("<varTabAlterskasse_{" + schicht + "}/12>", landwirtschaftlicheAlterkasse.ToString());
+			this.setTxCTextIfExists("<varTabSozialversicherungsVersorgungsbezuege_{" + schicht + "}/12>", sozialversicherungsVersorgungsbezuege.ToString());
+			this.setTxCTextIfExists("<varTabSonstigeBezuege_{" + schicht + "}/12>", sonstigeBezuege.ToString());
+			this.setTxCTextIfExists("<varTabBeitragsbemessungsgrenzeKrankenversicherung_{" + schicht + "}/12>", beitragsbemessungsgrenzeKrankenversicherung.ToString());
+			this.setTxCTextIfExists("<varTabBeitragKrankenPflegeVersicherung_{" + schicht + "}/12>", beitragKrankenPflegeVersicherung.ToString());
 		}
 
 		private void generatePrivateKrankenVersicherung(VIPA vipa)
 		{
-			StringBuilder out1 = new StringBuilder();
-			StringBuilder out2 = new StringBuilder();
-			StringBuilder out3 = new StringBuilder();
-			StringBuilder out4 = new StringBuilder();
+			StringBuilder jahr = new StringBuilder();
+			StringBuilder beitragPrivateKrankenPflegeVersicherung = new StringBuilder();
+			StringBuilder zuschussPrivateKrankenPflegeRentenversicherungstraeger = new StringBuilder();
+			StringBuilder beitragKrankenPflegeVersicherung = new StringBuilder();
 			string newLine = Environment.NewLine;			
 		
 			IListJN<KrankenPflegeVersicherungPrivat> wege = this.getKunde().getSzenario().getTabellen().getTabelleKrankenPflegeVersicherungPrivat(vipa, 12);
@@ -607,26 +606,26 @@ namespace Common_Print.TextGenerators
 
 			foreach (KrankenPflegeVersicherungPrivat rvObj in wege)
 			{
-				out1.Append(newLine + rvObj.getJahr());
-				out2.Append(newLine + FormatJN.EUROWert(rvObj.getBeitragPrivateKrankenPflegeVersicherung()));
-				out3.Append(newLine + FormatJN.EUROWert(rvObj.getZuschussPrivateKrankenPflegeRentenversicherungstraeger()));
-				out4.Append(newLine + FormatJN.EUROWert(rvObj.getBeitragKrankenPflegeVersicherung()));
+				jahr.Append(newLine + rvObj.getJahr());
+				beitragPrivateKrankenPflegeVersicherung.Append(newLine + FormatJN.EUROWert(rvObj.getBeitragPrivateKrankenPflegeVersicherung()));
+				zuschussPrivateKrankenPflegeRentenversicherungstraeger.Append(newLine + FormatJN.EUROWert(rvObj.getZuschussPrivateKrankenPflegeRentenversicherungstraeger()));
+				beitragKrankenPflegeVersicherung.Append(newLine + FormatJN.EUROWert(rvObj.getBeitragKrankenPflegeVersicherung()));
 			}
 
-			this.setTxCTextIfExists("<varTabJahr>", out1.ToString());
-			this.setTxCTextIfExists("<varTabBeitragPrivateKrankenPflegeVersicherung_{" + schicht + "}/12>", out2.ToString());
-			this.setTxCTextIfExists("<varTabZuschussPrivateKrankenPflegeRentenversicherungstraeger_{" + schicht + "}/12>", out3.ToString());
-			this.setTxCTextIfExists("<varTabBeitragKrankenPflegeVersicherung_{" + schicht + "}/12>", out4.ToString());
+			this.setTxCTextIfExists("<varTabJahr>", jahr.ToString());
+			this.setTxCTextIfExists("<varTabBeitragPrivateKrankenPflegeVersicherung_{" + schicht + "}/12>", beitragPrivateKrankenPflegeVersicherung.ToString());
+			this.setTxCTextIfExists("<varTabZuschussPrivateKrankenPflegeRentenversicherungstraeger_{" + schicht + "}/12>", zuschussPrivateKrankenPflegeRentenversicherungstraeger.ToString());
+			this.setTxCTextIfExists("<varTabBeitragKrankenPflegeVersicherung_{" + schicht + "}/12>", beitragKrankenPflegeVersicherung.ToString());
 		}
 
 		private void generateZuVersteuerndesEinkommen()
 		{
-			StringBuilder out1 = new StringBuilder();
-			StringBuilder out2 = new StringBuilder();
-			StringBuilder out3 = new StringBuilder();
-			StringBuilder out4 = new StringBuilder();
-			StringBuilder out5 = new StringBuilder();
-			StringBuilder out6 = new StringBuilder();
+			StringBuilder jahr = new StringBuilder();
+			StringBuilder summeEinkuenfte = new StringBuilder();
+			StringBuilder altersentlastungsbetrag = new StringBuilder();
+			StringBuilder vorsorgeaufwendungen = new StringBuilder();
+			StringBuilder sonderausgabenOhneVorsorgeaufwendungen = new StringBuilder();
+			StringBuilder zuVersteuerndesEinkommen = new StringBuilder();
 			string newLine = Environment.NewLine;
 		
 			// The argument here is 1, and the placeholders carry no /12. These tax figures are
@@ -635,29 +634,29 @@ namespace Common_Print.TextGenerators
 
 			foreach (ErmittlungZuVersteuerndesEinkommen rvObj in wege)
 			{
-				out1.Append(newLine + rvObj.getJahr());
-				out2.Append(newLine + FormatJN.EUROWert(rvObj.getSummeEinkuenfte()));
-				out3.Append(newLine + FormatJN.EUROWert(rvObj.getAltersentlastungsbetrag()));
-				out4.Append(newLine + FormatJN.EUROWert(rvObj.getVorsorgeaufwendungen()));
-				out5.Append(newLine + FormatJN.EUROWert(rvObj.getSonderausgabenOhneVorsorgeaufwendungen()));
-				out6.Append(newLine + FormatJN.EUROWert(rvObj.getZuVersteuerndesEinkommen()));
+				jahr.Append(newLine + rvObj.getJahr());
+				summeEinkuenfte.Append(newLine + FormatJN.EUROWert(rvObj.getSummeEinkuenfte()));
+				altersentlastungsbetrag.Append(newLine + FormatJN.EUROWert(rvObj.getAltersentlastungsbetrag()));
+				vorsorgeaufwendungen.Append(newLine + FormatJN.EUROWert(rvObj.getVorsorgeaufwendungen()));
+				sonderausgabenOhneVorsorgeaufwendungen.Append(newLine + FormatJN.EUROWert(rvObj.getSonderausgabenOhneVorsorgeaufwendungen()));
+				zuVersteuerndesEinkommen.Append(newLine + FormatJN.EUROWert(rvObj.getZuVersteuerndesEinkommen()));
 			}
 
-			this.setTxCTextIfExists("<varTabJahr>", out1.ToString());
-			this.setTxCTextIfExists("<varTabSummeEinkuenfte_{Gesamt}>", out2.ToString());
-			this.setTxCTextIfExists("<varTabAltersentlastungsbetrag_{Gesamt}_{Gesamt}>", out3.ToString());
-			this.setTxCTextIfExists("<varTabVorsorgeaufwendungen_{Gesamt}>", out4.ToString());
-			this.setTxCTextIfExists("<varTabSonderausgabenOhneVorsorgeaufwendungen_{Gesamt}>", out5.ToString());
-			this.setTxCTextIfExists("<varTabZuVersteuerndesEinkommen_{Gesamt}>", out6.ToString());
+			this.setTxCTextIfExists("<varTabJahr>", jahr.ToString());
+			this.setTxCTextIfExists("<varTabSummeEinkuenfte_{Gesamt}>", summeEinkuenfte.ToString());
+			this.setTxCTextIfExists("<varTabAltersentlastungsbetrag_{Gesamt}_{Gesamt}>", altersentlastungsbetrag.ToString());
+			this.setTxCTextIfExists("<varTabVorsorgeaufwendungen_{Gesamt}>", vorsorgeaufwendungen.ToString());
+			this.setTxCTextIfExists("<varTabSonderausgabenOhneVorsorgeaufwendungen_{Gesamt}>", sonderausgabenOhneVorsorgeaufwendungen.ToString());
+			this.setTxCTextIfExists("<varTabZuVersteuerndesEinkommen_{Gesamt}>", zuVersteuerndesEinkommen.ToString());
 		}
 
 		private void generateSteuerlastImAlter()
 		{
-			StringBuilder out1 = new StringBuilder();
-			StringBuilder out2 = new StringBuilder();
-			StringBuilder out3 = new StringBuilder();
-			StringBuilder out4 = new StringBuilder();
-			StringBuilder out5 = new StringBuilder();
+			StringBuilder jahr = new StringBuilder();
+			StringBuilder zuVersteuerndesEinkommen = new StringBuilder();
+			StringBuilder einkommensteuer = new StringBuilder();
+			StringBuilder kirchensteuer = new StringBuilder();
+			StringBuilder solidaritaetszuschlag = new StringBuilder();
 			string newLine = Environment.NewLine;
 			
 			// Same argument 1 as the taxable-income table. Tax figures are yearly amounts, and
@@ -667,31 +666,31 @@ namespace Common_Print.TextGenerators
 			IListJN<SteuerlastImAlter> wege = this.getKunde().getSzenario().getTabellen().getTabelleSteuerlastImAlter(endAlter);
 			foreach (SteuerlastImAlter rvObj in wege)
 			{
-				out1.Append(newLine + rvObj.getJahr());
-				out2.Append(newLine + FormatJN.EUROWert(rvObj.getZuVersteuerndesEinkommen()));
-				out3.Append(newLine + FormatJN.EUROWert(rvObj.getEinkommensteuer()));
-				out4.Append(newLine + FormatJN.EUROWert(rvObj.getKirchensteuer()));
-				out5.Append(newLine + FormatJN.EUROWert(rvObj.getSolidaritaetszuschlag()));
+				jahr.Append(newLine + rvObj.getJahr());
+				zuVersteuerndesEinkommen.Append(newLine + FormatJN.EUROWert(rvObj.getZuVersteuerndesEinkommen()));
+				einkommensteuer.Append(newLine + FormatJN.EUROWert(rvObj.getEinkommensteuer()));
+				kirchensteuer.Append(newLine + FormatJN.EUROWert(rvObj.getKirchensteuer()));
+				solidaritaetszuschlag.Append(newLine + FormatJN.EUROWert(rvObj.getSolidaritaetszuschlag()));
 			}
 
-			this.setTxCTextIfExists("<varTabJahr>", out1.ToString());
-			this.setTxCTextIfExists("<varTabZuVersteuerndesEinkommen_{Gesamt}>", out2.ToString());
-			this.setTxCTextIfExists("<varTabEinkommensteuer_{Gesamt}>", out3.ToString());
-			this.setTxCTextIfExists("<varTabKirchensteuer_{Gesamt}> ", out4.ToString());
-			this.setTxCTextIfExists("<varTabSolidaritaetszuschlag_{Gesamt}>", out5.ToString());
+			this.setTxCTextIfExists("<varTabJahr>", jahr.ToString());
+			this.setTxCTextIfExists("<varTabZuVersteuerndesEinkommen_{Gesamt}>", zuVersteuerndesEinkommen.ToString());
+			this.setTxCTextIfExists("<varTabEinkommensteuer_{Gesamt}>", einkommensteuer.ToString());
+			this.setTxCTextIfExists("<varTabKirchensteuer_{Gesamt}> ", kirchensteuer.ToString());
+			this.setTxCTextIfExists("<varTabSolidaritaetszuschlag_{Gesamt}>", solidaritaetszuschlag.ToString());
 		}
 
 		private void generateVersorgungslueckeNachUmsetzung()
 		{
-			StringBuilder out1 = new StringBuilder();
-			StringBuilder out2 = new StringBuilder();
-			StringBuilder out3 = new StringBuilder();
-			StringBuilder out4 = new StringBuilder();
-			StringBuilder out5 = new StringBuilder();
-			StringBuilder out6 = new StringBuilder();
-			StringBuilder out7 = new StringBuilder();
-			StringBuilder out8 = new StringBuilder();
-			StringBuilder out9 = new StringBuilder();
+			StringBuilder jahr = new StringBuilder();
+			StringBuilder rentenbedarf = new StringBuilder();
+			StringBuilder altersDeckungBestehendeVersorgung = new StringBuilder();
+			StringBuilder altersUeberversorgungBestehendeVersorgung = new StringBuilder();
+			StringBuilder altersDeckungRentenprodukte = new StringBuilder();
+			StringBuilder altersUeberversorgungRentenprodukte = new StringBuilder();
+			StringBuilder altersDeckungKapitalprodukte = new StringBuilder();
+			StringBuilder altersUeberversorgungKapitalprodukte = new StringBuilder();
+			StringBuilder versorgungsluecke = new StringBuilder();
 			string newLine = Environment.NewLine;
 			
 			// This list comes only from setVersorgungsLueckeNachUmsetzung and is not loaded in
@@ -700,33 +699,33 @@ namespace Common_Print.TextGenerators
 			{
 				// Unlike the other tables, no division happens here even though the placeholders
 				// carry /12. The values are written as the list holds them.
-				out1.Append(newLine + getVersorgungsLueckeNachUmsetzung().get(i).getJahr());
-				out2.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getRentenbedarf()));
-				out3.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getAltersDeckungBestehendeVersorgung()));
-				out4.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getAltersUeberversorgungBestehendeVersorgung()));
-				out5.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getAltersDeckungRentenprodukte()));
-				out6.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getAltersUeberversorgungRentenprodukte()));
-				out7.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getAltersDeckungKapitalprodukte()));
-				out8.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getAltersUeberversorgungKapitalprodukte()));
-				out9.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getVersorgungsluecke()));
+				jahr.Append(newLine + getVersorgungsLueckeNachUmsetzung().get(i).getJahr());
+				rentenbedarf.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getRentenbedarf()));
+				altersDeckungBestehendeVersorgung.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getAltersDeckungBestehendeVersorgung()));
+				altersUeberversorgungBestehendeVersorgung.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getAltersUeberversorgungBestehendeVersorgung()));
+				altersDeckungRentenprodukte.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getAltersDeckungRentenprodukte()));
+				altersUeberversorgungRentenprodukte.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getAltersUeberversorgungRentenprodukte()));
+				altersDeckungKapitalprodukte.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getAltersDeckungKapitalprodukte()));
+				altersUeberversorgungKapitalprodukte.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getAltersUeberversorgungKapitalprodukte()));
+				versorgungsluecke.Append(newLine + FormatJN.EUROWert(getVersorgungsLueckeNachUmsetzung().get(i).getVersorgungsluecke()));
 			}
 
-			this.setTxCTextIfExists("<varTabJahrNachUmsetzung>", out1.ToString());
-			this.setTxCTextIfExists("<varTabRentenbedarf_NachUmsetzung{Gesamt}/12>", out2.ToString());
+			this.setTxCTextIfExists("<varTabJahrNachUmsetzung>", jahr.ToString());
+			this.setTxCTextIfExists("<varTabRentenbedarf_NachUmsetzung{Gesamt}/12>", rentenbedarf.ToString());
 			
-			this.setTxCTextIfExists("<varTabAltersDeckungBestehendeVersorgungJahrI_{VI}/12>", out3.ToString());
+			this.setTxCTextIfExists("<varTabAltersDeckungBestehendeVersorgungJahrI_{VI}/12>", altersDeckungBestehendeVersorgung.ToString());
 			//Ueberversorgung;
-			this.setTxCTextIfExists("<varTabAltersUeberversorgungBestehendeVersorgungJahrI_{VI}/12>", out4.ToString());
+			this.setTxCTextIfExists("<varTabAltersUeberversorgungBestehendeVersorgungJahrI_{VI}/12>", altersUeberversorgungBestehendeVersorgung.ToString());
 			
-			this.setTxCTextIfExists("<varTabAltersDeckungRentenprodukteJahrI_{VI}/12>", out5.ToString());
+			this.setTxCTextIfExists("<varTabAltersDeckungRentenprodukteJahrI_{VI}/12>", altersDeckungRentenprodukte.ToString());
 			//Ueberversorgung;
-			this.setTxCTextIfExists("<varTabAltersUeberversorgungRentenprodukteJahrI_{VI}/12>", out6.ToString());
+			this.setTxCTextIfExists("<varTabAltersUeberversorgungRentenprodukteJahrI_{VI}/12>", altersUeberversorgungRentenprodukte.ToString());
 		
-			this.setTxCTextIfExists("<varTabAltersDeckungKapitalprodukteJahrI_{VI}/12>", out7.ToString());
+			this.setTxCTextIfExists("<varTabAltersDeckungKapitalprodukteJahrI_{VI}/12>", altersDeckungKapitalprodukte.ToString());
 			//Ueberversorgung;
-			this.setTxCTextIfExists("<varTabAltersUeberversorgungKapitalprodukteJahrI_{VI}/12>", out8.ToString());
+			this.setTxCTextIfExists("<varTabAltersUeberversorgungKapitalprodukteJahrI_{VI}/12>", altersUeberversorgungKapitalprodukte.ToString());
 			
-			this.setTxCTextIfExists("<varTabAltersVersorgungslueckeNachUmsetzungJahrI_{VI}/12>", out9.ToString());
+			this.setTxCTextIfExists("<varTabAltersVersorgungslueckeNachUmsetzungJahrI_{VI}/12>", versorgungsluecke.ToString());
 		}
 
         /// <summary>
@@ -1380,12 +1379,12 @@ namespace Common_Print.TextGenerators
         private void writeTextAnsparphaseRiester(VersorgungsWegRiester riester, VIPA vipa)
         {
             string newLine = Environment.NewLine;
-            StringBuilder out1 = new StringBuilder();
-            StringBuilder out2 = new StringBuilder();
-            StringBuilder out3 = new StringBuilder();
-            StringBuilder out4 = new StringBuilder();
-            StringBuilder out5 = new StringBuilder();
-            StringBuilder out6 = new StringBuilder();
+            StringBuilder jahr = new StringBuilder();
+            StringBuilder bruttobeitrag = new StringBuilder();
+            StringBuilder zulagen = new StringBuilder();
+            StringBuilder eigenbeitrag = new StringBuilder();
+            StringBuilder steuerersparnis = new StringBuilder();
+            StringBuilder nettobeitrag = new StringBuilder();
 
             IListJN<Common_Base_Calc.Types.Finance.Ansparphase> ansparphaseListe;
             string schicht;
@@ -1411,22 +1410,22 @@ namespace Common_Print.TextGenerators
 
             foreach (Common_Base_Calc.Types.Finance.Ansparphase rvObj in ansparphaseListe)
             {
-                out1.Append(newLine + rvObj.getEinzahlungsjahr());
+                jahr.Append(newLine + rvObj.getEinzahlungsjahr());
                 // Dividing by 1 leaves the yearly amounts unchanged, and the Riester savings
                 // placeholders carry no /12.
-                out2.Append(newLine + FormatJN.EUROWert(rvObj.getSparleistung() / 1));
-                out3.Append(newLine + FormatJN.EUROWert(rvObj.getSonstigeFoerderung() / 1));
-                out4.Append(newLine + FormatJN.EUROWert(rvObj.getNettobeitragVorSteuerersparnis() / 1));
-                out5.Append(newLine + FormatJN.EUROWert(rvObj.getSteuerersparnis() / 1));
-                out6.Append(newLine + FormatJN.EUROWert(rvObj.getNettobeitrag() / 1));
+                bruttobeitrag.Append(newLine + FormatJN.EUROWert(rvObj.getSparleistung() / 1));
+                zulagen.Append(newLine + FormatJN.EUROWert(rvObj.getSonstigeFoerderung() / 1));
+                eigenbeitrag.Append(newLine + FormatJN.EUROWert(rvObj.getNettobeitragVorSteuerersparnis() / 1));
+                steuerersparnis.Append(newLine + FormatJN.EUROWert(rvObj.getSteuerersparnis() / 1));
+                nettobeitrag.Append(newLine + FormatJN.EUROWert(rvObj.getNettobeitrag() / 1));
             }
 
-            this.setTxCTextIfExists("<varTabJahrAnsparphase_{" + schicht + "}>", out1.ToString());
-            this.setTxCTextIfExists("<varTabRiesterBruttoBeitrag_{" + schicht + "}>", out2.ToString());
-            this.setTxCTextIfExists("<varTabRiesterZulagen_{" + schicht + "}>", out3.ToString());
-            this.setTxCTextIfExists("<varTabRiesterEigenBeitrag_{" + schicht + "}>", out4.ToString());
-            this.setTxCTextIfExists("<varTabRiesterSteuerersparnis_{" + schicht + "}>", out5.ToString());
-            this.setTxCTextIfExists("<varTabRiesterNettoBeitrag_{" + schicht + "}>", out6.ToString());
+            this.setTxCTextIfExists("<varTabJahrAnsparphase_{" + schicht + "}>", jahr.ToString());
+            this.setTxCTextIfExists("<varTabRiesterBruttoBeitrag_{" + schicht + "}>", bruttobeitrag.ToString());
+            this.setTxCTextIfExists("<varTabRiesterZulagen_{" + schicht + "}>", zulagen.ToString());
+            this.setTxCTextIfExists("<varTabRiesterEigenBeitrag_{" + schicht + "}>", eigenbeitrag.ToString());
+            this.setTxCTextIfExists("<varTabRiesterSteuerersparnis_{" + schicht + "}>", steuerersparnis.ToString());
+            this.setTxCTextIfExists("<varTabRiesterNettoBeitrag_{" + schicht + "}>", nettobeitrag.ToString());
             this.setTxCTextIfExists("<varFoerderungRiester_{" + schicht + "}>", FormatJN.ProzentWert(foerderquote));
         }
 
@@ -1574,11 +1573,11 @@ namespace Common_Print.TextGenerators
         private void writeTextLeistungsphaseRiester(VersorgungswegRente versorgungsweg, VIPA vipa)
         {
             string newLine = Environment.NewLine;
-            StringBuilder out1 = new StringBuilder();
-            StringBuilder out2 = new StringBuilder();
-            StringBuilder out3 = new StringBuilder();
-            StringBuilder out4 = new StringBuilder();
-            StringBuilder out5 = new StringBuilder();
+            StringBuilder jahr = new StringBuilder();
+            StringBuilder bruttorente = new StringBuilder();
+            StringBuilder steuerbelastung = new StringBuilder();
+            StringBuilder kvBeitrag = new StringBuilder();
+            StringBuilder nettorente = new StringBuilder();
 
             IListJN<Common_Base_Calc.Types.Finance.Leistungsphase> leistungsphaseListe;
             string schicht;
@@ -1600,18 +1599,18 @@ namespace Common_Print.TextGenerators
 
             foreach (Common_Base_Calc.Types.Finance.Leistungsphase rvObj in leistungsphaseListe)
             {
-                out1.Append(newLine + rvObj.getAuszahlungsjahr());
-                out2.Append(newLine + FormatJN.EUROWert(rvObj.getBruttorente() / 12));
-                out3.Append(newLine + FormatJN.EUROWert(rvObj.getSteuerbelastung() / 12));
-                out4.Append(newLine + FormatJN.EUROWert(rvObj.getSozialversicherungsbelastung() / 12));
-                out5.Append(newLine + FormatJN.EUROWert(rvObj.getNettorente() / 12));
+                jahr.Append(newLine + rvObj.getAuszahlungsjahr());
+                bruttorente.Append(newLine + FormatJN.EUROWert(rvObj.getBruttorente() / 12));
+                steuerbelastung.Append(newLine + FormatJN.EUROWert(rvObj.getSteuerbelastung() / 12));
+                kvBeitrag.Append(newLine + FormatJN.EUROWert(rvObj.getSozialversicherungsbelastung() / 12));
+                nettorente.Append(newLine + FormatJN.EUROWert(rvObj.getNettorente() / 12));
             }
 
-            this.setTxCTextIfExists("<varTabJahrLeistungsphase_{" + schicht + "}>", out1.ToString());
-            this.setTxCTextIfExists("<varTabRiesterBruttoRente_{" + schicht + "}/12>", out2.ToString());
-            this.setTxCTextIfExists("<varTabRiesterSteuerbelastung_{" + schicht + "}/12>", out3.ToString());
-            this.setTxCTextIfExists("<varTabRiesterKVBeitrag_{" + schicht + "}/12>", out4.ToString());
-            this.setTxCTextIfExists("<varTabRiesterNettorente_{" + schicht + "}/12>", out5.ToString());
+            this.setTxCTextIfExists("<varTabJahrLeistungsphase_{" + schicht + "}>", jahr.ToString());
+            this.setTxCTextIfExists("<varTabRiesterBruttoRente_{" + schicht + "}/12>", bruttorente.ToString());
+            this.setTxCTextIfExists("<varTabRiesterSteuerbelastung_{" + schicht + "}/12>", steuerbelastung.ToString());
+            this.setTxCTextIfExists("<varTabRiesterKVBeitrag_{" + schicht + "}/12>", kvBeitrag.ToString());
+            this.setTxCTextIfExists("<varTabRiesterNettorente_{" + schicht + "}/12>", nettorente.ToString());
         }
 
         /// <summary>
