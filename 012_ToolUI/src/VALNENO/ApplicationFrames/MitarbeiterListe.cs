@@ -166,24 +166,24 @@ namespace Tool_UI.VALNENO.ApplicationFrames
             {
                 // Every row, including rows added with btnNeu, carries a Mitarbeiter object in
                 // this cell, so the cast holds for all rows.
-                Mitarbeiter mitarbeiter2 = (Mitarbeiter)row.Cells["Mitarbeiter"].Value;
-                string errorFields = mitarbeiter2.getErrorFields();
+                Mitarbeiter rowMitarbeiter = (Mitarbeiter)row.Cells["Mitarbeiter"].Value;
+                string errorFields = rowMitarbeiter.getErrorFields();
                 if (!string.IsNullOrEmpty(errorFields))
                 {
                     // The error fields are a semicolon-separated list of column keys. Empty
                     // entries and names that are not grid columns are skipped.
-                    string[] array = errorFields.Split(';');
-                    foreach (string text in array)
+                    string[] columnKeys = errorFields.Split(';');
+                    foreach (string columnKey in columnKeys)
                     {
-                        if (!string.IsNullOrEmpty(text) && row.Cells.Exists(text))
+                        if (!string.IsNullOrEmpty(columnKey) && row.Cells.Exists(columnKey))
                         {
                             if (felderMarkieren)
                             {
-                                row.Cells[text].Appearance.BackColor = ConfigManager.getInstance().getVisualStyle().getChartColorWuZGELB();
+                                row.Cells[columnKey].Appearance.BackColor = ConfigManager.getInstance().getVisualStyle().getChartColorWuZGELB();
                             }
                             else
                             {
-                                row.Cells[text].Appearance.ResetBackColor();
+                                row.Cells[columnKey].Appearance.ResetBackColor();
                             }
                         }
                     }
@@ -245,106 +245,106 @@ namespace Tool_UI.VALNENO.ApplicationFrames
             IListJN<GridColumnDescription> listJN = new ListJN<GridColumnDescription>();
             listJN.add(new GridColumnDescription("Ausgewählt", typeof(bool), 0, string.Empty, true, true, "Selected", false));
             listJN.add(new GridColumnDescription("Personal-Nr.", typeof(string), 0, string.Empty, true, true, GridColumnDescription.TextAlignment.LEFT, "Personalnummer", false, GridColumnDescription.TextAlignment.LEFT));
-            Dictionary<object, string> dictionary = new Dictionary<object, string>();
-            dictionary.Add(Anrede.Herr, "Herr");
-            dictionary.Add(Anrede.Frau, "Frau");
-            listJN.add(new GridColumnDescription("Anrede", typeof(Enum), 160, string.Empty, true, true, dictionary, "Anrede", false, GridColumnDescription.TextAlignment.CENTER));
+            Dictionary<object, string> anredeLabels = new Dictionary<object, string>();
+            anredeLabels.Add(Anrede.Herr, "Herr");
+            anredeLabels.Add(Anrede.Frau, "Frau");
+            listJN.add(new GridColumnDescription("Anrede", typeof(Enum), 160, string.Empty, true, true, anredeLabels, "Anrede", false, GridColumnDescription.TextAlignment.CENTER));
             listJN.add(new GridColumnDescription("Vorname", typeof(string), 0, string.Empty, true, true, GridColumnDescription.TextAlignment.LEFT, "Vorname", false, GridColumnDescription.TextAlignment.LEFT));
             listJN.add(new GridColumnDescription("Name", typeof(string), 0, string.Empty, true, true, GridColumnDescription.TextAlignment.LEFT, "Name", false, GridColumnDescription.TextAlignment.LEFT));
             listJN.add(new GridColumnDescription("Geburtsdatum", typeof(DateTime), 0, "d", true, true, "Geburtsdatum", false));
             listJN.add(new GridColumnDescription("Straße, Hausnr.", typeof(string), 0, string.Empty, true, true, GridColumnDescription.TextAlignment.LEFT, "Strasse", false, GridColumnDescription.TextAlignment.LEFT));
             listJN.add(new GridColumnDescription("PLZ", typeof(string), 0, string.Empty, true, true, GridColumnDescription.TextAlignment.LEFT, "Plz", false, GridColumnDescription.TextAlignment.LEFT));
             listJN.add(new GridColumnDescription("Ort", typeof(string), 0, string.Empty, true, true, GridColumnDescription.TextAlignment.LEFT, "Ort", false, GridColumnDescription.TextAlignment.LEFT));
-            Dictionary<object, string> dictionary2 = new Dictionary<object, string>();
-            dictionary2.Add(Bundesland.BadenWuerttemberg, "Baden-Württemberg");
-            dictionary2.Add(Bundesland.Bayern, "Bayern");
-            dictionary2.Add(Bundesland.BerlinWest, "Berlin (West)");
-            dictionary2.Add(Bundesland.Berlin, "Berlin (Ost)");
-            dictionary2.Add(Bundesland.Brandenburg, "Brandenburg");
-            dictionary2.Add(Bundesland.Bremen, "Bremen");
-            dictionary2.Add(Bundesland.Hamburg, "Hamburg");
-            dictionary2.Add(Bundesland.Hessen, "Hessen");
-            dictionary2.Add(Bundesland.MecklenburgVorpommern, "Mecklenburg-Vorpommern");
-            dictionary2.Add(Bundesland.Niedersachsen, "Niedersachsen");
-            dictionary2.Add(Bundesland.NordrheinWestfalen, "Nordrhein-Westfalen");
-            dictionary2.Add(Bundesland.RheinlandPfalz, "Rheinland-Pfalz");
-            dictionary2.Add(Bundesland.Saarland, "Saarland");
-            dictionary2.Add(Bundesland.Sachsen, "Sachsen");
-            dictionary2.Add(Bundesland.SachsenAnhalt, "Sachsen-Anhalt");
-            dictionary2.Add(Bundesland.SchleswigHolstein, "Schleswig-Holstein");
-            dictionary2.Add(Bundesland.Thüringen, "Thüringen");
-            listJN.add(new GridColumnDescription("Bundesland", typeof(Enum), 160, string.Empty, true, true, dictionary2, "Bundesland", false, GridColumnDescription.TextAlignment.CENTER));
+            Dictionary<object, string> bundeslandLabels = new Dictionary<object, string>();
+            bundeslandLabels.Add(Bundesland.BadenWuerttemberg, "Baden-Württemberg");
+            bundeslandLabels.Add(Bundesland.Bayern, "Bayern");
+            bundeslandLabels.Add(Bundesland.BerlinWest, "Berlin (West)");
+            bundeslandLabels.Add(Bundesland.Berlin, "Berlin (Ost)");
+            bundeslandLabels.Add(Bundesland.Brandenburg, "Brandenburg");
+            bundeslandLabels.Add(Bundesland.Bremen, "Bremen");
+            bundeslandLabels.Add(Bundesland.Hamburg, "Hamburg");
+            bundeslandLabels.Add(Bundesland.Hessen, "Hessen");
+            bundeslandLabels.Add(Bundesland.MecklenburgVorpommern, "Mecklenburg-Vorpommern");
+            bundeslandLabels.Add(Bundesland.Niedersachsen, "Niedersachsen");
+            bundeslandLabels.Add(Bundesland.NordrheinWestfalen, "Nordrhein-Westfalen");
+            bundeslandLabels.Add(Bundesland.RheinlandPfalz, "Rheinland-Pfalz");
+            bundeslandLabels.Add(Bundesland.Saarland, "Saarland");
+            bundeslandLabels.Add(Bundesland.Sachsen, "Sachsen");
+            bundeslandLabels.Add(Bundesland.SachsenAnhalt, "Sachsen-Anhalt");
+            bundeslandLabels.Add(Bundesland.SchleswigHolstein, "Schleswig-Holstein");
+            bundeslandLabels.Add(Bundesland.Thüringen, "Thüringen");
+            listJN.add(new GridColumnDescription("Bundesland", typeof(Enum), 160, string.Empty, true, true, bundeslandLabels, "Bundesland", false, GridColumnDescription.TextAlignment.CENTER));
             listJN.add(new GridColumnDescription("Nationalität", typeof(string), 0, string.Empty, true, true, GridColumnDescription.TextAlignment.LEFT, "Nationalitaet", false, GridColumnDescription.TextAlignment.LEFT));
             listJN.add(new GridColumnDescription("Diensteintritt", typeof(DateTime), 0, "d", true, true, "Dienstbeginn", false));
             listJN.add(new GridColumnDescription("Kinderfreibetrag", typeof(decimal), 0, string.Empty, true, true, "Kinderfreibetrag", false));
-            Dictionary<object, string> dictionary3 = new Dictionary<object, string>();
-            dictionary3.Add(Lohnsteuerklasse.I, "I");
-            dictionary3.Add(Lohnsteuerklasse.II, "II");
-            dictionary3.Add(Lohnsteuerklasse.III, "III");
-            dictionary3.Add(Lohnsteuerklasse.IV, "IV");
-            dictionary3.Add(Lohnsteuerklasse.V, "V");
-            listJN.add(new GridColumnDescription("Lohnsteuerklasse", typeof(Enum), 160, string.Empty, true, true, dictionary3, "Lohnsteuerklasse", false, GridColumnDescription.TextAlignment.CENTER));
+            Dictionary<object, string> lohnsteuerklasseLabels = new Dictionary<object, string>();
+            lohnsteuerklasseLabels.Add(Lohnsteuerklasse.I, "I");
+            lohnsteuerklasseLabels.Add(Lohnsteuerklasse.II, "II");
+            lohnsteuerklasseLabels.Add(Lohnsteuerklasse.III, "III");
+            lohnsteuerklasseLabels.Add(Lohnsteuerklasse.IV, "IV");
+            lohnsteuerklasseLabels.Add(Lohnsteuerklasse.V, "V");
+            listJN.add(new GridColumnDescription("Lohnsteuerklasse", typeof(Enum), 160, string.Empty, true, true, lohnsteuerklasseLabels, "Lohnsteuerklasse", false, GridColumnDescription.TextAlignment.CENTER));
             listJN.add(new GridColumnDescription("Faktor\nLohnsteuerklasse\nIV", typeof(decimal), 0, "0.000", true, true, "FaktorF", false));
             listJN.add(new GridColumnDescription("Monats-Bruttogehalt", typeof(decimal), 0, "C2", true, true, "Bruttogehalt", false));
             listJN.add(new GridColumnDescription("Kirchensteuer-\npflichtig", typeof(bool), 0, string.Empty, true, true, "Kirchensteuerpflichtig", false));
             listJN.add(new GridColumnDescription("VL-Arbeitgeberbeitrag", typeof(decimal), 0, "C2", true, true, "SparleistungVLArbeitgeber", false));
             listJN.add(new GridColumnDescription("VL-Arbeitnehmerbeitrag", typeof(decimal), 0, "C2", true, true, "SparleistungVLArbeitnehmer", false));
-            Dictionary<object, string> dictionary4 = new Dictionary<object, string>();
-            dictionary4.Add(Krankenversicherung.Gesetzlich, "gesetzlich");
-            dictionary4.Add(Krankenversicherung.Privat, "privat");
-            listJN.add(new GridColumnDescription("KV-Status", typeof(Enum), 160, string.Empty, true, true, dictionary4, "Krankenversicherung", false, GridColumnDescription.TextAlignment.CENTER));
+            Dictionary<object, string> krankenversicherungLabels = new Dictionary<object, string>();
+            krankenversicherungLabels.Add(Krankenversicherung.Gesetzlich, "gesetzlich");
+            krankenversicherungLabels.Add(Krankenversicherung.Privat, "privat");
+            listJN.add(new GridColumnDescription("KV-Status", typeof(Enum), 160, string.Empty, true, true, krankenversicherungLabels, "Krankenversicherung", false, GridColumnDescription.TextAlignment.CENTER));
             listJN.add(new GridColumnDescription("KV-Zusatzbeitrag\nin %", typeof(decimal), 0, "P", true, true, "ZusatzBeitragGKV", false));
             listJN.add(new GridColumnDescription("Pflegezuschlag\nfür Kinderlose", typeof(bool), 0, string.Empty, true, true, "Pflegezuschlag", false));
             listJN.add(new GridColumnDescription("Beitrag private KV/PV", typeof(decimal), 0, "C2", true, true, "BeitragKVPV", false));
             listJN.add(new GridColumnDescription("abzugsfähiger privater\nKV-/PV-Beitrag", typeof(decimal), 0, "C2", true, true, "AbzugsfaehigPKV", false));
             listJN.add(new GridColumnDescription("Freibetrag", typeof(decimal), 0, "C2", true, true, "Freibetrag", false));
             listJN.add(new GridColumnDescription("Hinzurechnungsbetrag", typeof(decimal), 0, "C2", true, true, "Hinzurechnungsbetrag", false));
-            Dictionary<object, string> dictionary5 = new Dictionary<object, string>();
+            Dictionary<object, string> produktvarianteLabels = new Dictionary<object, string>();
             // Only one product variant can be chosen in this column.
-            dictionary5.Add(ProduktVariante.Produktvariante67, "GENERATION business");
-            listJN.add(new GridColumnDescription("Tarif-Variante", typeof(Enum), 160, string.Empty, true, true, dictionary5, "Produktvariante", false, GridColumnDescription.TextAlignment.CENTER));
+            produktvarianteLabels.Add(ProduktVariante.Produktvariante67, "GENERATION business");
+            listJN.add(new GridColumnDescription("Tarif-Variante", typeof(Enum), 160, string.Empty, true, true, produktvarianteLabels, "Produktvariante", false, GridColumnDescription.TextAlignment.CENTER));
             listJN.add(new GridColumnDescription("Versicherungsbeginn", typeof(DateTime), 0, "d", true, true, "Versicherungsbeginn", false));
             listJN.add(new GridColumnDescription("Rentenbeginnalter", typeof(int), 0, string.Empty, true, true, "Rentenbeginnalter", false));
             listJN.add(new GridColumnDescription("Beitragsdynamik", typeof(decimal), 0, "P", true, true, "BeitragsDynamik", false));
             listJN.add(new GridColumnDescription("Umwandlung VL in bAV", typeof(bool), 0, string.Empty, true, true, "UmwandlungVL", false));
             listJN.add(new GridColumnDescription("Arbeitgeberzuschuss in %", typeof(decimal), 0, "P", true, true, "ArbeitgeberzuschussInProzent", false));
-            Dictionary<object, string> dictionary6 = new Dictionary<object, string>();
-            dictionary6.Add(ProzentAGZuschussArt.AgBeitragGesamt, "VL-Gesamtbeitrag");
-            dictionary6.Add(ProzentAGZuschussArt.AgAnteil, "VL-Arbeitnehmerbeitrag");
-            dictionary6.Add(ProzentAGZuschussArt.nein, "nein");
-            listJN.add(new GridColumnDescription("Arbeitgeberzuschuss in %\nauf VL-Umwandlung", typeof(Enum), 0, string.Empty, true, true, dictionary6, "ProzentAGZuschussArt", false, GridColumnDescription.TextAlignment.CENTER));
+            Dictionary<object, string> prozentAGZuschussArtLabels = new Dictionary<object, string>();
+            prozentAGZuschussArtLabels.Add(ProzentAGZuschussArt.AgBeitragGesamt, "VL-Gesamtbeitrag");
+            prozentAGZuschussArtLabels.Add(ProzentAGZuschussArt.AgAnteil, "VL-Arbeitnehmerbeitrag");
+            prozentAGZuschussArtLabels.Add(ProzentAGZuschussArt.nein, "nein");
+            listJN.add(new GridColumnDescription("Arbeitgeberzuschuss in %\nauf VL-Umwandlung", typeof(Enum), 0, string.Empty, true, true, prozentAGZuschussArtLabels, "ProzentAGZuschussArt", false, GridColumnDescription.TextAlignment.CENTER));
             listJN.add(new GridColumnDescription("Arbeitgeberzuschuss in €", typeof(decimal), 0, "C2", true, true, "FixerArbeitgeberzuschuss", false));
-            Dictionary<object, string> dictionary7 = new Dictionary<object, string>();
-            dictionary7.Add(VLUmwidmung.ArbeitgeberBetrag, "bAV-Arbeitgeber-Zuschuss");
-            dictionary7.Add(VLUmwidmung.Entgeltumwandlung, "VL-Entgeltumwandlung");
-            listJN.add(new GridColumnDescription("Umwandlungsform eines\nVL-Arbeitgeberbeitrags", typeof(Enum), 180, string.Empty, true, true, dictionary7, "UmwandlungsformVLAGBeitrag", false, GridColumnDescription.TextAlignment.CENTER));
+            Dictionary<object, string> vlUmwidmungLabels = new Dictionary<object, string>();
+            vlUmwidmungLabels.Add(VLUmwidmung.ArbeitgeberBetrag, "bAV-Arbeitgeber-Zuschuss");
+            vlUmwidmungLabels.Add(VLUmwidmung.Entgeltumwandlung, "VL-Entgeltumwandlung");
+            listJN.add(new GridColumnDescription("Umwandlungsform eines\nVL-Arbeitgeberbeitrags", typeof(Enum), 180, string.Empty, true, true, vlUmwidmungLabels, "UmwandlungsformVLAGBeitrag", false, GridColumnDescription.TextAlignment.CENTER));
             listJN.add(new GridColumnDescription("Sozialversicherungersparnis\ndes Arbeitgebers\nals Zuschuss", typeof(bool), 0, string.Empty, true, true, "WeitergabeDerSozialversicherungsersparnis", false));
-            Dictionary<object, string> dictionary8 = new Dictionary<object, string>();
-            dictionary8.Add(Beitragsvorgabe.BruttoUmwandlung, "Bruttoumwandlung");
-            dictionary8.Add(Beitragsvorgabe.NettoUmwandlung, "Nettoumwandlung");
-            dictionary8.Add(Beitragsvorgabe.FoeUmwandlung, "förderopt. Umwandlung");
-            dictionary8.Add(Beitragsvorgabe.Gesamtbeitrag, "Gesamtbeitrag");
-            Dictionary<object, string> dictionary9 = new Dictionary<object, string>();
-            dictionary9.Add(Beitragsvorgabe.BruttoUmwandlung, "Bruttoumwandlung");
-            dictionary9.Add(Beitragsvorgabe.NettoUmwandlung, "Nettoumwandlung");
-            dictionary9.Add(Beitragsvorgabe.FoeUmwandlung, "förderopt. Umwandlung");
-            dictionary9.Add(Beitragsvorgabe.Gesamtbeitrag, "Gesamtbeitrag");
-            Dictionary<object, string> dictionary10 = new Dictionary<object, string>();
-            dictionary10.Add(Beitragsvorgabe.BruttoUmwandlung, "Bruttoumwandlung");
-            dictionary10.Add(Beitragsvorgabe.NettoUmwandlung, "Nettoumwandlung");
-            dictionary10.Add(Beitragsvorgabe.FoeUmwandlung, "förderopt. Umwandlung");
-            dictionary10.Add(Beitragsvorgabe.Gesamtbeitrag, "Gesamtbeitrag");
-            listJN.add(new GridColumnDescription("Vorgabeart\nVorschlag 1", typeof(Enum), 180, string.Empty, true, true, dictionary8, "BeitragsvorgabeV1", false, GridColumnDescription.TextAlignment.CENTER));
+            Dictionary<object, string> beitragsvorgabeV1Labels = new Dictionary<object, string>();
+            beitragsvorgabeV1Labels.Add(Beitragsvorgabe.BruttoUmwandlung, "Bruttoumwandlung");
+            beitragsvorgabeV1Labels.Add(Beitragsvorgabe.NettoUmwandlung, "Nettoumwandlung");
+            beitragsvorgabeV1Labels.Add(Beitragsvorgabe.FoeUmwandlung, "förderopt. Umwandlung");
+            beitragsvorgabeV1Labels.Add(Beitragsvorgabe.Gesamtbeitrag, "Gesamtbeitrag");
+            Dictionary<object, string> beitragsvorgabeV2Labels = new Dictionary<object, string>();
+            beitragsvorgabeV2Labels.Add(Beitragsvorgabe.BruttoUmwandlung, "Bruttoumwandlung");
+            beitragsvorgabeV2Labels.Add(Beitragsvorgabe.NettoUmwandlung, "Nettoumwandlung");
+            beitragsvorgabeV2Labels.Add(Beitragsvorgabe.FoeUmwandlung, "förderopt. Umwandlung");
+            beitragsvorgabeV2Labels.Add(Beitragsvorgabe.Gesamtbeitrag, "Gesamtbeitrag");
+            Dictionary<object, string> beitragsvorgabeV3Labels = new Dictionary<object, string>();
+            beitragsvorgabeV3Labels.Add(Beitragsvorgabe.BruttoUmwandlung, "Bruttoumwandlung");
+            beitragsvorgabeV3Labels.Add(Beitragsvorgabe.NettoUmwandlung, "Nettoumwandlung");
+            beitragsvorgabeV3Labels.Add(Beitragsvorgabe.FoeUmwandlung, "förderopt. Umwandlung");
+            beitragsvorgabeV3Labels.Add(Beitragsvorgabe.Gesamtbeitrag, "Gesamtbeitrag");
+            listJN.add(new GridColumnDescription("Vorgabeart\nVorschlag 1", typeof(Enum), 180, string.Empty, true, true, beitragsvorgabeV1Labels, "BeitragsvorgabeV1", false, GridColumnDescription.TextAlignment.CENTER));
             listJN.add(new GridColumnDescription("Vorgabewert\nVorschlag 1", typeof(decimal), 0, "C2", true, true, "EntgeltumwandlungV1", false));
-            listJN.add(new GridColumnDescription("Vorgabeart\nVorschlag 2", typeof(Enum), 180, string.Empty, true, true, dictionary9, "BeitragsvorgabeV2", false, GridColumnDescription.TextAlignment.CENTER));
+            listJN.add(new GridColumnDescription("Vorgabeart\nVorschlag 2", typeof(Enum), 180, string.Empty, true, true, beitragsvorgabeV2Labels, "BeitragsvorgabeV2", false, GridColumnDescription.TextAlignment.CENTER));
             listJN.add(new GridColumnDescription("Vorgabewert\nVorschlag 2", typeof(decimal), 0, "C2", true, true, "EntgeltumwandlungV2", false));
-            listJN.add(new GridColumnDescription("Vorgabeart\nVorschlag 3", typeof(Enum), 180, string.Empty, true, true, dictionary10, "BeitragsvorgabeV3", false, GridColumnDescription.TextAlignment.CENTER));
+            listJN.add(new GridColumnDescription("Vorgabeart\nVorschlag 3", typeof(Enum), 180, string.Empty, true, true, beitragsvorgabeV3Labels, "BeitragsvorgabeV3", false, GridColumnDescription.TextAlignment.CENTER));
             listJN.add(new GridColumnDescription("Vorgabewert\nVorschlag 3", typeof(decimal), 0, "C2", true, true, "EntgeltumwandlungV3", false));
-            Dictionary<object, string> dictionary11 = new Dictionary<object, string>();
-            dictionary11.Add(VorgabeAngebote.Vorschlag1, "Vorschlag 1");
-            dictionary11.Add(VorgabeAngebote.Vorschlag2, "Vorschlag 2");
-            dictionary11.Add(VorgabeAngebote.Vorschlag3, "Vorschlag 3");
-            listJN.add(new GridColumnDescription("Vorgabe\nAngebotsbeitrag", typeof(Enum), 0, string.Empty, true, true, dictionary11, "VorgabeAngebotsbeitrag", false, GridColumnDescription.TextAlignment.CENTER));
+            Dictionary<object, string> vorgabeAngeboteLabels = new Dictionary<object, string>();
+            vorgabeAngeboteLabels.Add(VorgabeAngebote.Vorschlag1, "Vorschlag 1");
+            vorgabeAngeboteLabels.Add(VorgabeAngebote.Vorschlag2, "Vorschlag 2");
+            vorgabeAngeboteLabels.Add(VorgabeAngebote.Vorschlag3, "Vorschlag 3");
+            listJN.add(new GridColumnDescription("Vorgabe\nAngebotsbeitrag", typeof(Enum), 0, string.Empty, true, true, vorgabeAngeboteLabels, "VorgabeAngebotsbeitrag", false, GridColumnDescription.TextAlignment.CENTER));
             // The ErrorFields and Mitarbeiter columns carry data for the round trip back into the
             // model. Their autosizing is turned off.
             listJN.add(new GridColumnDescription("ErrorFields", typeof(string), 0, string.Empty, false, true, "ErrorFields", true));
@@ -429,10 +429,10 @@ namespace Tool_UI.VALNENO.ApplicationFrames
             mitarbeiter.clear();
             foreach (UltraGridRow row in mainGrid1.Rows)
             {
-                Mitarbeiter val = new Mitarbeiter();
+                Mitarbeiter rowMitarbeiter = new Mitarbeiter();
                 UltraGridRow currentRow = row;
-                writeRowDataInMitarbeiter(currentRow, val);
-                mitarbeiter.add(val);
+                writeRowDataInMitarbeiter(currentRow, rowMitarbeiter);
+                mitarbeiter.add(rowMitarbeiter);
             }
             // The highlighting preference is stored on the group only here. Closing without OK
             // leaves the group's setting as it was.
@@ -449,22 +449,22 @@ namespace Tool_UI.VALNENO.ApplicationFrames
         protected void writeRowDataInMitarbeiter(UltraGridRow currentRow, Mitarbeiter mitarbeiter)
         {
             mitarbeiter.setSelected((bool)currentRow.Cells["Selected"].Value);
-            object value = currentRow.Cells["Personalnummer"].Value;
-            mitarbeiter.setPersonalnummer((value == DBNull.Value) ? string.Empty : ((string)value));
+            object personalnummer = currentRow.Cells["Personalnummer"].Value;
+            mitarbeiter.setPersonalnummer((personalnummer == DBNull.Value) ? string.Empty : ((string)personalnummer));
             mitarbeiter.setAnrede((Anrede)currentRow.Cells["Anrede"].Value);
-            object value2 = currentRow.Cells["Vorname"].Value;
-            mitarbeiter.setVorname((value2 == DBNull.Value) ? string.Empty : ((string)value2));
-            object value3 = currentRow.Cells["Name"].Value;
-            mitarbeiter.setName((value3 == DBNull.Value) ? string.Empty : ((string)value3));
-            DateTimeJN dateTimeJN = new DateTimeJN();
-            dateTimeJN.setDateTime((DateTime)currentRow.Cells["Geburtsdatum"].Value);
-            mitarbeiter.setGeburtsdatum(dateTimeJN);
-            object value4 = currentRow.Cells["Strasse"].Value;
-            mitarbeiter.getAdresse().setStrasse((value4 == DBNull.Value) ? string.Empty : ((string)value4));
-            object value5 = currentRow.Cells["Plz"].Value;
-            mitarbeiter.getAdresse().setPlz((value5 == DBNull.Value) ? string.Empty : ((string)value5));
-            object value6 = currentRow.Cells["Ort"].Value;
-            mitarbeiter.getAdresse().setOrt((value6 == DBNull.Value) ? string.Empty : ((string)value6));
+            object vorname = currentRow.Cells["Vorname"].Value;
+            mitarbeiter.setVorname((vorname == DBNull.Value) ? string.Empty : ((string)vorname));
+            object name = currentRow.Cells["Name"].Value;
+            mitarbeiter.setName((name == DBNull.Value) ? string.Empty : ((string)name));
+            DateTimeJN geburtsdatum = new DateTimeJN();
+            geburtsdatum.setDateTime((DateTime)currentRow.Cells["Geburtsdatum"].Value);
+            mitarbeiter.setGeburtsdatum(geburtsdatum);
+            object strasse = currentRow.Cells["Strasse"].Value;
+            mitarbeiter.getAdresse().setStrasse((strasse == DBNull.Value) ? string.Empty : ((string)strasse));
+            object plz = currentRow.Cells["Plz"].Value;
+            mitarbeiter.getAdresse().setPlz((plz == DBNull.Value) ? string.Empty : ((string)plz));
+            object ort = currentRow.Cells["Ort"].Value;
+            mitarbeiter.getAdresse().setOrt((ort == DBNull.Value) ? string.Empty : ((string)ort));
             mitarbeiter.setBundesland(new Bundesland?((Bundesland)currentRow.Cells["Bundesland"].Value));
             mitarbeiter.setKirchensteuerpflichtig((bool)currentRow.Cells["Kirchensteuerpflichtig"].Value);
             mitarbeiter.getLohndaten().setPflegezuschlag((bool)currentRow.Cells["Pflegezuschlag"].Value);
@@ -492,14 +492,14 @@ namespace Tool_UI.VALNENO.ApplicationFrames
             mitarbeiter.setVorgabeAngebot((VorgabeAngebote)currentRow.Cells["VorgabeAngebotsbeitrag"].Value);
             mitarbeiter.setProduktVariante(new ProduktVariante?((ProduktVariante)currentRow.Cells["ProduktVariante"].Value));
             mitarbeiter.setBeitragsDynamik((decimal)currentRow.Cells["BeitragsDynamik"].Value / 100m);
-            DateTimeJN dateTimeJN2 = new DateTimeJN();
-            dateTimeJN2.setDateTime((DateTime)currentRow.Cells["Dienstbeginn"].Value);
-            mitarbeiter.setDienstbeginn(dateTimeJN2);
-            object value7 = currentRow.Cells["Nationalitaet"].Value;
-            mitarbeiter.setNationalitaet((value7 == DBNull.Value) ? string.Empty : ((string)value7));
-            DateTimeJN dateTimeJN3 = new DateTimeJN();
-            dateTimeJN3.setDateTime((DateTime)currentRow.Cells["Versicherungsbeginn"].Value);
-            mitarbeiter.setVersicherungsbeginn(dateTimeJN3);
+            DateTimeJN dienstbeginn = new DateTimeJN();
+            dienstbeginn.setDateTime((DateTime)currentRow.Cells["Dienstbeginn"].Value);
+            mitarbeiter.setDienstbeginn(dienstbeginn);
+            object nationalitaet = currentRow.Cells["Nationalitaet"].Value;
+            mitarbeiter.setNationalitaet((nationalitaet == DBNull.Value) ? string.Empty : ((string)nationalitaet));
+            DateTimeJN versicherungsbeginn = new DateTimeJN();
+            versicherungsbeginn.setDateTime((DateTime)currentRow.Cells["Versicherungsbeginn"].Value);
+            mitarbeiter.setVersicherungsbeginn(versicherungsbeginn);
             mitarbeiter.setProzentAGZuschussArt((ProzentAGZuschussArt)currentRow.Cells["ProzentAGZuschussArt"].Value);
             mitarbeiter.setVorgabeAngebot((VorgabeAngebote)currentRow.Cells["VorgabeAngebotsbeitrag"].Value);
             mitarbeiter.getLohndaten().setPflegezuschlag((bool)currentRow.Cells["Pflegezuschlag"].Value);
@@ -508,24 +508,24 @@ namespace Tool_UI.VALNENO.ApplicationFrames
             mitarbeiter.setAGBeitragSVErsparnis((bool)currentRow.Cells["WeitergabeDerSozialversicherungsersparnis"].Value);
             // Fields that have no grid column are taken from the object kept in the hidden
             // Mitarbeiter cell. Without this step they would be lost when the list is rebuilt.
-            Mitarbeiter mitarbeiter2 = (Mitarbeiter)currentRow.Cells["Mitarbeiter"].Value;
-            mitarbeiter.setInvestitionErsparnisVL(mitarbeiter2.isInvestitionErsparnisVL());
-            mitarbeiter.setVersorgungssituation(mitarbeiter2.getVersorgungssituation());
+            Mitarbeiter storedMitarbeiter = (Mitarbeiter)currentRow.Cells["Mitarbeiter"].Value;
+            mitarbeiter.setInvestitionErsparnisVL(storedMitarbeiter.isInvestitionErsparnisVL());
+            mitarbeiter.setVersorgungssituation(storedMitarbeiter.getVersorgungssituation());
             // The gross and net payroll items are appended to the new object's collections, not
             // replaced. The object is freshly created, so the result holds only the source's
             // items.
             mitarbeiter.getLohndaten().getBruttoBezuege()
-                .addAll(mitarbeiter2.getLohndaten()
+                .addAll(storedMitarbeiter.getLohndaten()
                 .getBruttoBezuege());
             mitarbeiter.getLohndaten().getNettoAbBezuege()
-                .addAll(mitarbeiter2.getLohndaten()
+                .addAll(storedMitarbeiter.getLohndaten()
                 .getNettoAbBezuege());
-            mitarbeiter.getLohndaten().setSteuerBrutto(mitarbeiter2.getLohndaten().getSteuerBrutto());
-            mitarbeiter.getLohndaten().setSVBrutto(mitarbeiter2.getLohndaten().getSVBrutto());
-            mitarbeiter.getLohndaten().setSteuerBruttoAnpassen(mitarbeiter2.getLohndaten().isSteuerBruttoAnpassen());
-            mitarbeiter.getLohndaten().setSVBruttoAnpassen(mitarbeiter2.getLohndaten().isSVBruttoAnpassen());
-            object value8 = currentRow.Cells["ErrorFields"].Value;
-            mitarbeiter.setErrorFields((value8 == DBNull.Value) ? string.Empty : ((string)value8));
+            mitarbeiter.getLohndaten().setSteuerBrutto(storedMitarbeiter.getLohndaten().getSteuerBrutto());
+            mitarbeiter.getLohndaten().setSVBrutto(storedMitarbeiter.getLohndaten().getSVBrutto());
+            mitarbeiter.getLohndaten().setSteuerBruttoAnpassen(storedMitarbeiter.getLohndaten().isSteuerBruttoAnpassen());
+            mitarbeiter.getLohndaten().setSVBruttoAnpassen(storedMitarbeiter.getLohndaten().isSVBruttoAnpassen());
+            object errorFields = currentRow.Cells["ErrorFields"].Value;
+            mitarbeiter.setErrorFields((errorFields == DBNull.Value) ? string.Empty : ((string)errorFields));
         }
 
         private void btnLoeschen_Click(object sender, EventArgs e)
@@ -618,10 +618,10 @@ namespace Tool_UI.VALNENO.ApplicationFrames
             string key = e.Cell.Column.Key;
             if (key.Equals("Kinderfreibetrag"))
             {
-                decimal num = (decimal)e.NewValue;
+                decimal kinderfreibetrag = (decimal)e.NewValue;
                 // Only multiples of 0.5 from 0 to 8 are accepted. For example, 1.5 passes, while
                 // 1.3 fails because 1.3 % 0.5 is 0.3.
-                if (num % 0.5m > 0m || num < 0m || num > 8m)
+                if (kinderfreibetrag % 0.5m > 0m || kinderfreibetrag < 0m || kinderfreibetrag > 8m)
                 {
                     // Cancelling keeps the old cell value.
                     e.Cancel = true;
@@ -631,12 +631,12 @@ namespace Tool_UI.VALNENO.ApplicationFrames
             }
             if (key.Equals("Geburtsdatum"))
             {
-                DateTime dateTime = (DateTime)e.NewValue;
+                DateTime geburtsdatum = (DateTime)e.NewValue;
                 // Builds this year's birthday in the calculation year and moves it back 79 years.
                 // A birth date earlier than that date is rejected.
-                DateTimeJN dateTimeJN = DateTimeJN.newValidatedDateTime(AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear(), dateTime.Month, dateTime.Day);
-                dateTimeJN = dateTimeJN.addYears(-79);
-                if (dateTime < dateTimeJN.getDateTime())
+                DateTimeJN earliestGeburtsdatum = DateTimeJN.newValidatedDateTime(AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear(), geburtsdatum.Month, geburtsdatum.Day);
+                earliestGeburtsdatum = earliestGeburtsdatum.addYears(-79);
+                if (geburtsdatum < earliestGeburtsdatum.getDateTime())
                 {
                     e.Cancel = true;
                     CustomMessageBox customMessageBox2 = new CustomMessageBox("Sie müssen mindestens 79 Jahre alt sein, um eine Berechnung durchführen zu können.");
@@ -645,19 +645,19 @@ namespace Tool_UI.VALNENO.ApplicationFrames
             }
             if (key.Equals("Versicherungsbeginn"))
             {
-                DateTime dateTime2 = (DateTime)e.NewValue;
+                DateTime versicherungsbeginn = (DateTime)e.NewValue;
                 DateTimeJN berechnungsdatum = AppContextProvider.getApplicationContext().getBerechnungsdatum();
                 // The insurance start must lie between three months before and one year after the
                 // calculation date. Times are cut to midnight so that whole days are compared and
                 // both end days are allowed.
-                DateTime dateTime3 = berechnungsdatum.addMonths(-3).getDateTime();
-                dateTime3 = new DateTime(dateTime3.Year, dateTime3.Month, dateTime3.Day);
-                DateTime dateTime4 = berechnungsdatum.addYears(1).getDateTime();
-                dateTime4 = new DateTime(dateTime4.Year, dateTime4.Month, dateTime4.Day);
-                if (dateTime2 < dateTime3 || dateTime2 > dateTime4)
+                DateTime earliestBeginn = berechnungsdatum.addMonths(-3).getDateTime();
+                earliestBeginn = new DateTime(earliestBeginn.Year, earliestBeginn.Month, earliestBeginn.Day);
+                DateTime latestBeginn = berechnungsdatum.addYears(1).getDateTime();
+                latestBeginn = new DateTime(latestBeginn.Year, latestBeginn.Month, latestBeginn.Day);
+                if (versicherungsbeginn < earliestBeginn || versicherungsbeginn > latestBeginn)
                 {
                     e.Cancel = true;
-                    CustomMessageBox customMessageBox3 = new CustomMessageBox("Bitte geben Sie ein Datum zwischen dem " + dateTime3.ToShortDateString() + " und dem " + dateTime4.ToShortDateString() + " ein.");
+                    CustomMessageBox customMessageBox3 = new CustomMessageBox("Bitte geben Sie ein Datum zwischen dem " + earliestBeginn.ToShortDateString() + " und dem " + latestBeginn.ToShortDateString() + " ein.");
                     customMessageBox3.ShowDialog();
                 }
             }
