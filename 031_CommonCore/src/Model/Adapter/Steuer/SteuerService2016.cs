@@ -269,37 +269,37 @@ namespace Common_Core.Model.Adapter.Steuer
             {
                 var kindergeldberechigteKinder = input.getKindergeldberechigteKinder();
                 var size = input.getKindergeldberechigteKinder().size();
-                var jahressteuer = outputSteuer.getJahressteuer();
-                var num = 0;
-                var num2 = getSummeKindergeld(size);
-                var num3 = num2;
+                var previousJahressteuer = outputSteuer.getJahressteuer();
+                var anzahlKinderMitFreibetrag = 0;
+                var maxKindergeld = getSummeKindergeld(size);
+                var previousRestKindergeld = maxKindergeld;
                 for (var i = 0;
                      i < kindergeldberechigteKinder.size();
                      i++)
                 {
-                    num = i + 1;
-                    input.setKinderfreibetrag(getKinderfreibetraege(num));
+                    anzahlKinderMitFreibetrag = i + 1;
+                    input.setKinderfreibetrag(getKinderfreibetraege(anzahlKinderMitFreibetrag));
                     calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, riester, true);
                     calculatorSteuer.calculate();
-                    var jahressteuer2 = outputSteuer.getJahressteuer();
-                    var num4 = num2 - getSummeKindergeld(num);
+                    var newJahressteuer = outputSteuer.getJahressteuer();
+                    var restKindergeld = maxKindergeld - getSummeKindergeld(anzahlKinderMitFreibetrag);
                     // Compares tax less benefit with and without this child's allowance. If the
                     // allowance is not strictly better, the count steps back to the last child
                     // that gained.
-                    if (jahressteuer - num3 <= jahressteuer2 - num4)
+                    if (previousJahressteuer - previousRestKindergeld <= newJahressteuer - restKindergeld)
                     {
-                        num--;
+                        anzahlKinderMitFreibetrag--;
                         break;
                     }
 
-                    jahressteuer = jahressteuer2;
-                    num3 = num4;
+                    previousJahressteuer = newJahressteuer;
+                    previousRestKindergeld = restKindergeld;
                 }
 
                 // Benefit is set for the same count as allowances, then the tax is computed once
                 // more with that split.
-                input.setKindergeld(getSummeKindergeld(num));
-                input.setKinderfreibetrag(getKinderfreibetraege(num));
+                input.setKindergeld(getSummeKindergeld(anzahlKinderMitFreibetrag));
+                input.setKinderfreibetrag(getKinderfreibetraege(anzahlKinderMitFreibetrag));
                 // The final run overwrites outputSteuer, so the returned figures match the chosen
                 // split.
                 calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, riester, true);
@@ -316,30 +316,30 @@ namespace Common_Core.Model.Adapter.Steuer
         /// </summary>
         private decimal getSummeKindergeld(int anzahlKinder)
         {
-            var num = 0;
-            var num2 = 0m;
+            var kindIndex = 0;
+            var summeKindergeld = 0m;
             foreach (var item in input.getKindergeldberechigteKinder())
             {
-                if (num >= anzahlKinder)
+                if (kindIndex >= anzahlKinder)
                 {
                     continue;
                 }
-                if (num < 2)
+                if (kindIndex < 2)
                 {
-                    num2 += kernparameter.getKindergeldStufe1() * item.getSummeKinderfreibetragFaktoren();
+                    summeKindergeld += kernparameter.getKindergeldStufe1() * item.getSummeKinderfreibetragFaktoren();
                 }
-                else if (num == 2)
+                else if (kindIndex == 2)
                 {
-                    num2 += kernparameter.getKindergeldStufe2() * item.getSummeKinderfreibetragFaktoren();
+                    summeKindergeld += kernparameter.getKindergeldStufe2() * item.getSummeKinderfreibetragFaktoren();
                 }
                 else
                 {
-                    num2 += kernparameter.getKindergeldStufe3() * item.getSummeKinderfreibetragFaktoren();
+                    summeKindergeld += kernparameter.getKindergeldStufe3() * item.getSummeKinderfreibetragFaktoren();
                 }
-                num++;
+                kindIndex++;
             }
 
-            return num2;
+            return summeKindergeld;
         }
 
         /// <summary>
@@ -348,18 +348,18 @@ namespace Common_Core.Model.Adapter.Steuer
         /// </summary>
         private decimal getKinderfreibetraege(int anzahlKinder)
         {
-            var num = 0m;
-            var num2 = 0;
+            var summeKinderfreibetraege = 0m;
+            var kindIndex = 0;
             foreach (var item in input.getKindergeldberechigteKinder())
             {
-                if (num2 < anzahlKinder)
+                if (kindIndex < anzahlKinder)
                 {
-                    num += kernparameter.getKinderfreibetrag() * item.getSummeKinderfreibetragFaktoren();
+                    summeKinderfreibetraege += kernparameter.getKinderfreibetrag() * item.getSummeKinderfreibetragFaktoren();
                 }
-                num2++;
+                kindIndex++;
             }
 
-            return num;
+            return summeKinderfreibetraege;
         }
 
         /// <summary>
@@ -369,7 +369,7 @@ namespace Common_Core.Model.Adapter.Steuer
         /// </summary>
         private decimal ermittleKirchensteuer(Abgeltungssteuertarif abgeltungssteuertarif, bool mitRiester)
         {
-            var num = 0m;
+            var kirchensteuerBetrag = 0m;
             var abgeltungsteuer = input.getAbgeltungsteuer();
             input.setAbgeltungsteuer(0m);
             var kinderfreibetrag = input.getKinderfreibetrag();
@@ -379,19 +379,19 @@ namespace Common_Core.Model.Adapter.Steuer
             var outputSteuer = new OutputSteuer();
             var calculatorSteuer = new CalculatorSteuer(input, outputSteuer, abgeltungssteuertarif, mitRiester, true);
             calculatorSteuer.calculate();
-            decimal num2 = 0m;
+            decimal kistAnteilig = 0m;
             // Both partners liable: the first person's state rate applies to the full joint tax.
             var kirchensteuerSatz = kernparameter.getKirchensteuerSatz(input.getPersonVI().getBundesland());
             if (input.isVerheiratet())
             {
                 if (input.getPersonVI().isKirchensteuerpflichtig() && input.getPersonPA().isKirchensteuerpflichtig())
                 {
-                    num = outputSteuer.getJahressteuer() * kirchensteuerSatz;
-                    num2 = kirchensteuerSatz;
+                    kirchensteuerBetrag = outputSteuer.getJahressteuer() * kirchensteuerSatz;
+                    kistAnteilig = kirchensteuerSatz;
                 }
                 else
                 {
-                    var kirchensteuerSatz2 = kernparameter.getKirchensteuerSatz(input.getPersonPA().getBundesland());
+                    var kirchensteuerSatzPA = kernparameter.getKirchensteuerSatz(input.getPersonPA().getBundesland());
                     // One partner liable: the tax is split by the ratio of two separate income tax
                     // runs on each partner's income sum. Two share values are used: the runs'
                     // share, and a branch based on income sums.
@@ -405,77 +405,77 @@ namespace Common_Core.Model.Adapter.Steuer
                         input.setKirchensteuer(0m);
                         input.setZVEBekannt(true);
                         input.setZVEBekanntWert(outputSteuer.getSummeEinkuenfteVI());
-                        var outputSteuer2 = new OutputSteuer();
-                        calculatorSteuer = new CalculatorSteuer(input, outputSteuer2, abgeltungssteuertarif, false, false);
+                        var outputSteuerVI = new OutputSteuer();
+                        calculatorSteuer = new CalculatorSteuer(input, outputSteuerVI, abgeltungssteuertarif, false, false);
                         calculatorSteuer.calculate();
-                        var outputSteuer3 = new OutputSteuer();
+                        var outputSteuerPA = new OutputSteuer();
                         input.setZVEBekanntWert(outputSteuer.getSummeEinkuenftePA());
-                        calculatorSteuer = new CalculatorSteuer(input, outputSteuer3, abgeltungssteuertarif, false, false);
+                        calculatorSteuer = new CalculatorSteuer(input, outputSteuerPA, abgeltungssteuertarif, false, false);
                         calculatorSteuer.calculate();
                         input.setZVEBekannt(zVEBekannt);
                         input.setZVEBekanntWert(zVEBekanntWert);
                         input.setKirchensteuer(kirchensteuer);
                         if (!input.getPersonVI().isKirchensteuerpflichtig() && input.getPersonPA().isKirchensteuerpflichtig())
                         {
-                            if (outputSteuer2.getJahressteuer() + outputSteuer3.getJahressteuer() != 0m)
+                            if (outputSteuerVI.getJahressteuer() + outputSteuerPA.getJahressteuer() != 0m)
                             {
                                 // The share is rounded to 4 places and the tax share floored
                                 // before applying the rate. For example, 6000 against 4000 gives
                                 // 0.6; 0.6 × 10000 = 6000, and at 9% this yields 540.
-                                var num3 = MathUtilsJN.round(outputSteuer3.getJahressteuer() / (outputSteuer2.getJahressteuer() + outputSteuer3.getJahressteuer()), 4);
-                                num2 = kirchensteuerSatz2 * num3;
+                                var anteilPA = MathUtilsJN.round(outputSteuerPA.getJahressteuer() / (outputSteuerVI.getJahressteuer() + outputSteuerPA.getJahressteuer()), 4);
+                                kistAnteilig = kirchensteuerSatzPA * anteilPA;
                                 // If both separate taxes are zero, church tax stays 0 and the
                                 // share rate stays 0.
-                                var num4 = Math.Floor(outputSteuer.getJahressteuer() * num3);
-                                num = num4 * kirchensteuerSatz2;
+                                var anteiligeJahressteuer = Math.Floor(outputSteuer.getJahressteuer() * anteilPA);
+                                kirchensteuerBetrag = anteiligeJahressteuer * kirchensteuerSatzPA;
                             }
                         }
-                        else if (outputSteuer2.getJahressteuer() + outputSteuer3.getJahressteuer() != 0m)
+                        else if (outputSteuerVI.getJahressteuer() + outputSteuerPA.getJahressteuer() != 0m)
                         {
-                            var num5 = MathUtilsJN.round(outputSteuer2.getJahressteuer() / (outputSteuer2.getJahressteuer() + outputSteuer3.getJahressteuer()), 4);
-                            num2 = kirchensteuerSatz * num5;
-                            var num6 = Math.Floor(outputSteuer.getJahressteuer() * num5);
-                            num = num6 * kirchensteuerSatz;
+                            var anteilVI = MathUtilsJN.round(outputSteuerVI.getJahressteuer() / (outputSteuerVI.getJahressteuer() + outputSteuerPA.getJahressteuer()), 4);
+                            kistAnteilig = kirchensteuerSatz * anteilVI;
+                            var anteiligeJahressteuer = Math.Floor(outputSteuer.getJahressteuer() * anteilVI);
+                            kirchensteuerBetrag = anteiligeJahressteuer * kirchensteuerSatz;
                         }
                     }
                     else if (!input.getPersonVI().isKirchensteuerpflichtig() && input.getPersonPA().isKirchensteuerpflichtig())
                     {
                         if (outputSteuer.getSummeEinkuenfteVI() + output.getSummeEinkuenftePA() != 0m)
                         {
-                            var num7 = MathUtilsJN.round(outputSteuer.getSummeEinkuenftePA() / (outputSteuer.getSummeEinkuenfteVI() + output.getSummeEinkuenftePA()), 4);
-                            num2 = kirchensteuerSatz2 * num7;
-                            var num8 = Math.Floor(outputSteuer.getJahressteuer() * num7);
-                            num = num8 * kirchensteuerSatz2;
+                            var anteilPA = MathUtilsJN.round(outputSteuer.getSummeEinkuenftePA() / (outputSteuer.getSummeEinkuenfteVI() + output.getSummeEinkuenftePA()), 4);
+                            kistAnteilig = kirchensteuerSatzPA * anteilPA;
+                            var anteiligeJahressteuer = Math.Floor(outputSteuer.getJahressteuer() * anteilPA);
+                            kirchensteuerBetrag = anteiligeJahressteuer * kirchensteuerSatzPA;
                         }
                     }
                     else if (outputSteuer.getSummeEinkuenfteVI() + output.getSummeEinkuenftePA() != 0m)
                     {
-                        var num9 = MathUtilsJN.round(outputSteuer.getSummeEinkuenfteVI() / (outputSteuer.getSummeEinkuenfteVI() + output.getSummeEinkuenftePA()), 4);
-                        num2 = kirchensteuerSatz * num9;
-                        var num10 = Math.Floor(outputSteuer.getJahressteuer() * num9);
-                        num = num10 * kirchensteuerSatz;
+                        var anteilVI = MathUtilsJN.round(outputSteuer.getSummeEinkuenfteVI() / (outputSteuer.getSummeEinkuenfteVI() + output.getSummeEinkuenftePA()), 4);
+                        kistAnteilig = kirchensteuerSatz * anteilVI;
+                        var anteiligeJahressteuer = Math.Floor(outputSteuer.getJahressteuer() * anteilVI);
+                        kirchensteuerBetrag = anteiligeJahressteuer * kirchensteuerSatz;
                     }
                 }
             }
             else
             {
-                num = outputSteuer.getJahressteuer() * kirchensteuerSatz;
-                num2 = kirchensteuerSatz;
+                kirchensteuerBetrag = outputSteuer.getJahressteuer() * kirchensteuerSatz;
+                kistAnteilig = kirchensteuerSatz;
             }
 
             // The effective rate relative to joint income tax is stored for the marginal
             // church-tax calculation.
-            output.setKISTAnteilig(num2);
+            output.setKISTAnteilig(kistAnteilig);
             input.setAbgeltungsteuer(abgeltungsteuer);
             input.setKinderfreibetrag(kinderfreibetrag);
             input.setKindergeld(kindergeld);
-            return num;
+            return kirchensteuerBetrag;
         }
 
         private void ermittleKirchenGrenzsteuersatz(decimal kistAnteilig)
         {
-            var num = 0;
-            var num2 = 0m;
+            var schritt = 0;
+            var previousGrenzsteuersatz = 0m;
             // If church tax is not a special expense, the share rate is the marginal rate
             // unchanged.
             if (!input.isKirchensteuerIstSonderausgabe())
@@ -490,17 +490,17 @@ namespace Common_Core.Model.Adapter.Steuer
                 return;
             }
 
-            var num3 = kistAnteilig;
+            var grenzsteuersatz = kistAnteilig;
             // Fixed-point iteration, at most 5 steps, to 4 decimal places. Deductibility reduces
             // the rate by income tax plus surcharge plus church rate times the income tax marginal
             // rate.
-            for (; MathUtilsJN.round(num2, 4) != MathUtilsJN.round(num3, 4) && num < 5; num++)
+            for (; MathUtilsJN.round(previousGrenzsteuersatz, 4) != MathUtilsJN.round(grenzsteuersatz, 4) && schritt < 5; schritt++)
             {
-                num2 = MathUtilsJN.round(num3, 4);
-                num3 = kistAnteilig * (1m - output.getGrenzsteuersatzEinkommensteuer() * (1m + output.getGrenzsteuersatzSoli() + num2));
+                previousGrenzsteuersatz = MathUtilsJN.round(grenzsteuersatz, 4);
+                grenzsteuersatz = kistAnteilig * (1m - output.getGrenzsteuersatzEinkommensteuer() * (1m + output.getGrenzsteuersatzSoli() + previousGrenzsteuersatz));
             }
 
-            output.setGrenzsteuersatzKirchensteuer(MathUtilsJN.round(num3, 4));
+            output.setGrenzsteuersatzKirchensteuer(MathUtilsJN.round(grenzsteuersatz, 4));
         }
 
         private decimal ermittleSoli(Abgeltungssteuertarif abgeltungssteuertarif)
@@ -537,28 +537,28 @@ namespace Common_Core.Model.Adapter.Steuer
         {
             var untereZuversteuerndeEinkommenSoliFreigrenze = kernparameter.getUntereZuversteuerndeEinkommenSoliFreigrenze();
             var obereZuversteuerndeEinkommenSoliFreigrenze = kernparameter.getObereZuversteuerndeEinkommenSoliFreigrenze();
-            decimal num;
-            var num2 = zuverstEink;
+            decimal grenzsteuersatzSoli;
+            var einkommen = zuverstEink;
             if (input.isVerheiratet())
             {
-                num2 /= 2m;
+                einkommen /= 2m;
             }
 
-            num2 = Math.Floor(num2 - input.getErhoehungGrundfreibetrag());
-            if (num2 <= untereZuversteuerndeEinkommenSoliFreigrenze)
+            einkommen = Math.Floor(einkommen - input.getErhoehungGrundfreibetrag());
+            if (einkommen <= untereZuversteuerndeEinkommenSoliFreigrenze)
             {
-                num = 0m;
+                grenzsteuersatzSoli = 0m;
             }
-            else if (num2 > untereZuversteuerndeEinkommenSoliFreigrenze && num2 <= obereZuversteuerndeEinkommenSoliFreigrenze)
+            else if (einkommen > untereZuversteuerndeEinkommenSoliFreigrenze && einkommen <= obereZuversteuerndeEinkommenSoliFreigrenze)
             {
-                num = Math.Min((num2 - untereZuversteuerndeEinkommenSoliFreigrenze) / (obereZuversteuerndeEinkommenSoliFreigrenze - untereZuversteuerndeEinkommenSoliFreigrenze), 1m) * kernparameter.getSolidaritaetszuschlagSatz();
+                grenzsteuersatzSoli = Math.Min((einkommen - untereZuversteuerndeEinkommenSoliFreigrenze) / (obereZuversteuerndeEinkommenSoliFreigrenze - untereZuversteuerndeEinkommenSoliFreigrenze), 1m) * kernparameter.getSolidaritaetszuschlagSatz();
             }
             else
             {
-                num = kernparameter.getSolidaritaetszuschlagSatz();
+                grenzsteuersatzSoli = kernparameter.getSolidaritaetszuschlagSatz();
             }
 
-            output.setGrenzsteuersatzSoli(MathUtilsJN.round(num, 4));
+            output.setGrenzsteuersatzSoli(MathUtilsJN.round(grenzsteuersatzSoli, 4));
         }
     }
 }
