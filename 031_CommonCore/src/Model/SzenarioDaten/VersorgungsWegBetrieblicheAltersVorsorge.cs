@@ -201,7 +201,7 @@ namespace Common_Core.Model.SzenarioDaten
         public override decimal getBruttoAusNettobeitrag(decimal nettobeitragVorgegeben, VIPA vipa)
         {
             decimal maximaleSparleistungJahr = new decimal(1200);
-            decimal d = getMaximaleSparleistung(vipa);
+            decimal bruttoStartwert = getMaximaleSparleistung(vipa);
             // For the two salary-conversion pension types, the first guess adds the fixed monthly
             // employer subsidy times 12 to the target. Where the capital-forming benefit is
             // converted, the employer's monthly amount times 12 is added as well. Other types
@@ -210,13 +210,13 @@ namespace Common_Core.Model.SzenarioDaten
             {
                 // Example: a target of 1000 with a fixed subsidy of 20 a month starts the search
                 // at 1000 + 20 * 12 = 1240.
-                d = nettobeitragVorgegeben + getKunde().getSzenario().getBAVAGDaten(vipa).getFixerArbeitgeberZuschuss() * new decimal(12);
+                bruttoStartwert = nettobeitragVorgegeben + getKunde().getSzenario().getBAVAGDaten(vipa).getFixerArbeitgeberZuschuss() * new decimal(12);
                 if (getKunde().getSzenario().getBAVAGDaten(vipa).isVLUmwandlung())
                 {
-                    d += getKunde().getPerson(vipa).getLohndaten().getVLBeitragArbeitgeberGesamt() * new decimal(12);
+                    bruttoStartwert += getKunde().getPerson(vipa).getLohndaten().getVLBeitragArbeitgeberGesamt() * new decimal(12);
                 }
             }
-            Betrag input = new Betrag(d, new decimal(0), getVersicherungsbeginn(vipa).getYear(), getVersicherungsbeginn(vipa).addYears(getBeitragsZahlungsdauer(vipa)).getYear());
+            Betrag input = new Betrag(bruttoStartwert, new decimal(0), getVersicherungsbeginn(vipa).getYear(), getVersicherungsbeginn(vipa).addYears(getBeitragsZahlungsdauer(vipa)).getYear());
             // The time data covers only one year from insurance start, with savings years taken
             // from the previous year. This matches the first saving-phase entry that the loop
             // reads back as the net contribution.
@@ -226,12 +226,12 @@ namespace Common_Core.Model.SzenarioDaten
             ZeitdatenService zeitdatenService2 = new ZeitdatenService(inputZeitdaten);
             Betrag betrag = new Betrag();
             Betrag betrag2 = new Betrag();
-            bool flag = false;
-            int num = 0;
-            int num2 = 20;
-            // The loop ends in three ways: the calculated net is zero (num3 is returned as it
-            // stands), the net is within 0.02 of the target, or the pass counter num passes num2.
-            // num2 starts at 20 and is raised to 200 once an additive correction step is taken, so
+            bool fertig = false;
+            int durchlauf = 0;
+            int maxDurchlauf = 20;
+            // The loop ends in three ways: the calculated net is zero (korrektur is returned as it
+            // stands), the net is within 0.02 of the target, or the pass counter durchlauf passes maxDurchlauf.
+            // maxDurchlauf starts at 20 and is raised to 200 once an additive correction step is taken, so
             // the loop always stops after a bounded number of passes.
             do
             {
@@ -249,97 +249,97 @@ namespace Common_Core.Model.SzenarioDaten
                 IInputSteuerersparnis inputSteuerersparnis = new InputSteuerersparnis(this.getKunde());
                 SteuerersparnisService steuerersparnisService = new SteuerersparnisService(inputSteuerersparnis);
                 VersorgungswegeOutput versorgungswegeOutput = this.getBAVMapper().berechneBetrieblicheAltersvorsorge(betrag, betrag2, this.getZinsAnsparphase(), this.getZinsLeistungsphase(), 0, this.getVersicherungsbeginnVI().addYears(1), this.getVersicherungsbeginnPA().addYears(1), true, new decimal(0), this.getVerwaltungskostenSatz(), this.getAbschlusskostenSatz(), this.getAnzahlVerteiljahre(), this.getZahlungsweise(), this.getAusgabeaufschlagSatz(), this, this.getProduktVariante(), this.getBeitragsZahlungsdauerVI(), this.getEinmalBeitrag(), this.getBeitragsZahlungsdauerPA(), this.getEinmalBeitragPA(), true, this.getVersicherungsbeginnVI(), this.getVersicherungsbeginnPA(), this.getCustomerParameterVI(), this.getCustomerParameterPA(), this.isBeitragsZahlungsdauerKuerzenVI(), this.isBeitragsZahlungsdauerKuerzenPA(), SetzungAnsparjahre.AUS_VORJAHR, zeitdatenService.getOutputZeitdaten(), zeitdatenService2.getOutputZeitdaten(), false, new ListJN<BetragDatum>(), false, new decimal(0), true, ListHelper.getJahresWertBetragDatum(steuerersparnisService.getOutputSteuerersparnis().getGesamtersparnis(), this.getVersicherungsbeginnVI().getYear()), steuerersparnisService.getOutputSteuerersparnis().getSteuerersparnisAlterseinkuenftegesetz(), new decimal(0), new decimal(0));
-                decimal d2 = new decimal(0);
-                decimal d3 = new decimal(0);
+                decimal nettobeitrag = new decimal(0);
+                decimal foerderQuote = new decimal(0);
                 // An empty saving phase leaves both the net and the funding rate at zero. That
                 // sends the code into the zero-net branches and ends the loop on the first pass.
                 if (versorgungswegeOutput.getVersorgung(vipa).getAnsparphase().size() > 0)
                 {
-                    d2 = versorgungswegeOutput.getVersorgung(vipa).getAnsparphase().get(0).getNettobeitrag();
-                    d3 = versorgungswegeOutput.getVersorgung(vipa).getAnsparphase().get(0).getFoerderQuote();
+                    nettobeitrag = versorgungswegeOutput.getVersorgung(vipa).getAnsparphase().get(0).getNettobeitrag();
+                    foerderQuote = versorgungswegeOutput.getVersorgung(vipa).getAnsparphase().get(0).getFoerderQuote();
                 }
-                decimal num3;
-                // num3 is the correction added to the current gross amount, and it depends on the
-                // first year's funding rate d3. Rates above 1 bring the employer subsidy, and the
+                decimal korrektur;
+                // korrektur is the correction added to the current gross amount, and it depends on the
+                // first year's funding rate foerderQuote. Rates above 1 bring the employer subsidy, and the
                 // converted benefit where it applies, into the correction. A rate of exactly 1
                 // with a non-zero net gives a correction of 0.
-                if (d3 != new decimal(1))
+                if (foerderQuote != new decimal(1))
                 {
-                    if (d3 > new decimal(1))
+                    if (foerderQuote > new decimal(1))
                     {
-                        if (d2 > new decimal(0))
+                        if (nettobeitrag > new decimal(0))
                         {
                             if (getKunde().getSzenario().getBAVAGDaten(vipa).isVLUmwandlung())
                             {
-                                num3 = nettobeitragVorgegeben + getKunde().getSzenario().getBAVAGDaten(vipa).getFixerArbeitgeberZuschuss() * new decimal(12) + getKunde().getPerson(vipa).getLohndaten().getVLBeitragArbeitgeberGesamt() * new decimal(12) - d2;
+                                korrektur = nettobeitragVorgegeben + getKunde().getSzenario().getBAVAGDaten(vipa).getFixerArbeitgeberZuschuss() * new decimal(12) + getKunde().getPerson(vipa).getLohndaten().getVLBeitragArbeitgeberGesamt() * new decimal(12) - nettobeitrag;
                             }
                             else
                             {
-                                num3 = nettobeitragVorgegeben + getKunde().getSzenario().getBAVAGDaten(vipa).getFixerArbeitgeberZuschuss() * new decimal(12) - d2;
+                                korrektur = nettobeitragVorgegeben + getKunde().getSzenario().getBAVAGDaten(vipa).getFixerArbeitgeberZuschuss() * new decimal(12) - nettobeitrag;
                             }
                         }
                         else if (getKunde().getSzenario().getBAVAGDaten(vipa).isVLUmwandlung())
                         {
-                            num3 = nettobeitragVorgegeben + getKunde().getSzenario().getBAVAGDaten(vipa).getFixerArbeitgeberZuschuss() * new decimal(12) + getKunde().getPerson(vipa).getLohndaten().getVLBeitragArbeitgeberGesamt() * new decimal(12);
+                            korrektur = nettobeitragVorgegeben + getKunde().getSzenario().getBAVAGDaten(vipa).getFixerArbeitgeberZuschuss() * new decimal(12) + getKunde().getPerson(vipa).getLohndaten().getVLBeitragArbeitgeberGesamt() * new decimal(12);
                         }
                         else
                         {
-                            num3 = nettobeitragVorgegeben + getKunde().getSzenario().getBAVAGDaten(vipa).getFixerArbeitgeberZuschuss() * new decimal(12);
+                            korrektur = nettobeitragVorgegeben + getKunde().getSzenario().getBAVAGDaten(vipa).getFixerArbeitgeberZuschuss() * new decimal(12);
                         }
                     }
-                    else if (d2 > new decimal(0))
+                    else if (nettobeitrag > new decimal(0))
                     {
-                        num3 = nettobeitragVorgegeben - d2;
+                        korrektur = nettobeitragVorgegeben - nettobeitrag;
                     }
                     else
                     {
-                        num3 = nettobeitragVorgegeben;
+                        korrektur = nettobeitragVorgegeben;
                     }
                 }
-                else if (d2 == new decimal(0))
+                else if (nettobeitrag == new decimal(0))
                 {
                     if (getKunde().getSzenario().getBAVAGDaten(vipa).isVLUmwandlung())
                     {
-                        num3 = nettobeitragVorgegeben + getKunde().getSzenario().getBAVAGDaten(vipa).getFixerArbeitgeberZuschuss() * new decimal(12) + getKunde().getPerson(vipa).getLohndaten().getVLBeitragArbeitgeberGesamt() * new decimal(12);
+                        korrektur = nettobeitragVorgegeben + getKunde().getSzenario().getBAVAGDaten(vipa).getFixerArbeitgeberZuschuss() * new decimal(12) + getKunde().getPerson(vipa).getLohndaten().getVLBeitragArbeitgeberGesamt() * new decimal(12);
                     }
                     else
                     {
-                        num3 = nettobeitragVorgegeben + getKunde().getSzenario().getBAVAGDaten(vipa).getFixerArbeitgeberZuschuss() * new decimal(12);
+                        korrektur = nettobeitragVorgegeben + getKunde().getSzenario().getBAVAGDaten(vipa).getFixerArbeitgeberZuschuss() * new decimal(12);
                     }
                 }
                 else
                 {
-                    num3 = new decimal(0);
+                    korrektur = new decimal(0);
                 }
                 // A zero net means the gross amount cannot be derived from a ratio. The correction
                 // alone becomes the result, and the loop stops.
-                if (d2 == new decimal(0))
+                if (nettobeitrag == new decimal(0))
                 {
-                    maximaleSparleistungJahr = num3;
-                    flag = true;
+                    maximaleSparleistungJahr = korrektur;
+                    fertig = true;
                 }
-                else if (Math.Abs(nettobeitragVorgegeben - d2) < new decimal(0.02) || num > num2)
+                else if (Math.Abs(nettobeitragVorgegeben - nettobeitrag) < new decimal(0.02) || durchlauf > maxDurchlauf)
                 {
-                    maximaleSparleistungJahr = input.getBetragswert() + num3;
-                    flag = true;
+                    maximaleSparleistungJahr = input.getBetragswert() + korrektur;
+                    fertig = true;
                 }
                 else if (getKunde().getSzenario().getBAVAGDaten(vipa).getFixerArbeitgeberZuschuss() > new decimal(0) || getKunde().getPerson(vipa).getLohndaten().getVLBeitragArbeitgeberGesamt() > new decimal(0))
                 {
-                    num2 = 200;
-                    input.setBetragswert(input.getBetragswert() + num3);
+                    maxDurchlauf = 200;
+                    input.setBetragswert(input.getBetragswert() + korrektur);
                 }
                 else
                 {
                     // Without employer amounts, the gross amount is scaled by target / net.
                     // Example: a gross of 1200 that yields a net of 800 against a target of 1000
-                    // becomes 1200 * 1000 / 800 = 1500. d2 is non-zero here because the zero case
+                    // becomes 1200 * 1000 / 800 = 1500. nettobeitrag is non-zero here because the zero case
                     // was handled above.
-                    decimal d4 = nettobeitragVorgegeben / d2;
-                    input.setBetragswert(input.getBetragswert() * d4);
+                    decimal skalierungsfaktor = nettobeitragVorgegeben / nettobeitrag;
+                    input.setBetragswert(input.getBetragswert() * skalierungsfaktor);
                 }
-                num++;
+                durchlauf++;
             }
-            while (!flag);
+            while (!fertig);
             return MathUtilsJN.roundDefault(maximaleSparleistungJahr);
         }
 
@@ -542,10 +542,10 @@ namespace Common_Core.Model.SzenarioDaten
                 {
                     rentengarantiezeit = 5;
                 }
-                int num = 85 - this.getKunde().getPerson(vipa).getGrunddaten().getRentenbeginnAlter();
-                if (rentengarantiezeit > num)
+                int maxRentengarantiezeit = 85 - this.getKunde().getPerson(vipa).getGrunddaten().getRentenbeginnAlter();
+                if (rentengarantiezeit > maxRentengarantiezeit)
                 {
-                    return num;
+                    return maxRentengarantiezeit;
                 }
                 return rentengarantiezeit;
             }
