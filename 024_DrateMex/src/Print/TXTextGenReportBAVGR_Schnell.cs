@@ -48,19 +48,19 @@ namespace DrateMex.Print
 				result2 = szenario.calculateLeistungen(getKunde(), getVIPA(), 2);
 				setLeistungen("V2", result2);
 				setVorgaben("V2", szenario);
-				bool flag = false;
+				bool buOderBeitragsbefreiungWeg2 = false;
 				if (szenario.getPersonBAVGR(getVIPA()).getBAVGR2Variante() == BAVGR2Variante.KOMBINATION_WEG_1_UND_WEG_2)
 				{
 					TarifObjectVALBEREL tarifObjectVALBEREL = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL2();
 					// The disability-or-waiver section is shown if either route qualifies. The
 					// product-variant check only counts for route 2 in the combination variant,
 					// and a product variant with no value never qualifies.
-					flag = (tarifObjectVALBEREL.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObjectVALBEREL.getProduktVariante().HasValue && (tarifObjectVALBEREL.getHatBU() || tarifObjectVALBEREL.isBeitragsBefreiungBU()));
+					buOderBeitragsbefreiungWeg2 = (tarifObjectVALBEREL.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObjectVALBEREL.getProduktVariante().HasValue && (tarifObjectVALBEREL.getHatBU() || tarifObjectVALBEREL.isBeitragsBefreiungBU()));
 				}
 				TarifObjectVALBEREL tarifObjectVALBEREL2 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
 				bool buOderBeitragsbefreiung = tarifObjectVALBEREL2.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObjectVALBEREL2.getProduktVariante().HasValue && (tarifObjectVALBEREL2.getHatBU() || tarifObjectVALBEREL2.isBeitragsBefreiungBU());
-				bool value = buOderBeitragsbefreiung || flag;
-				hideTxCTextConditional("<varBURenteOderBeitragsbefreiungGewuenschtJaStart>", "<varBURenteOderBeitragsbefreiungGewuenschtJaEnde>", !value);
+				bool buOderBeitragsbefreiungGewuenscht = buOderBeitragsbefreiung || buOderBeitragsbefreiungWeg2;
+				hideTxCTextConditional("<varBURenteOderBeitragsbefreiungGewuenschtJaStart>", "<varBURenteOderBeitragsbefreiungGewuenschtJaEnde>", !buOderBeitragsbefreiungGewuenscht);
 			}
 			else
 			{
@@ -111,12 +111,12 @@ namespace DrateMex.Print
 			}
 			// Defaults to non-smoker, so a person not marked as a smoker is always printed as
 			// "Nichtraucher".
-			string text = "Nichtraucher";
+			string raucherstatus = "Nichtraucher";
 			if (getKunde().getPerson(vipa).isRaucher())
 			{
-				text = "Raucher";
+				raucherstatus = "Raucher";
 			}
-			setTxCTextIfExists("<varRaucherstatus>", text);
+			setTxCTextIfExists("<varRaucherstatus>", raucherstatus);
 		}
 
 		/// <summary>
@@ -126,14 +126,14 @@ namespace DrateMex.Print
 		private void setVorgaben(string vorschlag, BAVGRSzenarioCL bavgrSzenarioCl)
 		{
 			TarifObjectVALBEREL tarifObject;
-			string text;
+			string tarifText;
 			Rententyp rententyp;
 
 			if (vorschlag == "V1")
 			{
 				tarifObject = bavgrSzenarioCl.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
 				rententyp = bavgrSzenarioCl.getPersonBAVGR(getVIPA()).getAusgewaehlterWeg(1);
-				text = ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege()
+				tarifText = ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege()
 					.getText(bavgrSzenarioCl.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL(1).getProduktVariante(),
 						bavgrSzenarioCl.getPersonBAVGR(getVIPA()).getAusgewaehlterWeg(1));
 			}
@@ -141,11 +141,11 @@ namespace DrateMex.Print
 			{
 				tarifObject = bavgrSzenarioCl.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL2();
 				rententyp = bavgrSzenarioCl.getPersonBAVGR(getVIPA()).getAusgewaehlterWeg(2);
-				text = ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege()
+				tarifText = ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege()
 					.getText(bavgrSzenarioCl.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL(2).getProduktVariante(),
 						bavgrSzenarioCl.getPersonBAVGR(getVIPA()).getAusgewaehlterWeg(2));
 			}
-			setTxCTextIfExists("<varTarif_{" + vorschlag + "}>", text);
+			setTxCTextIfExists("<varTarif_{" + vorschlag + "}>", tarifText);
 			// The entered start date is first passed through getValidVersicherungsbeginn, so the
 			// printed date may differ from the stored one.
 			setTxCTextIfExists("<varVersicherungsbeginn_{" + vorschlag + "}>", tarifObject.getValidVersicherungsbeginn(tarifObject.getVersicherungsbeginn()).toShortDateString());
@@ -186,15 +186,15 @@ namespace DrateMex.Print
 				}
 			}
 			string variablenname = "<varRentenBeginnAlter_{" + vorschlag + "}>";
-			int value = getKunde().getGrunddatenOutputs().getRentenbeginnAlter(getVIPA());
-			setTxCTextIfExists(variablenname, value.ToString());
+			int rentenbeginnAlter = getKunde().getGrunddatenOutputs().getRentenbeginnAlter(getVIPA());
+			setTxCTextIfExists(variablenname, rentenbeginnAlter.ToString());
 			string variablenname2 = "<varWertentwicklung_{" + vorschlag + "}>";
 			// Both the true and false texts are the same general growth rate with one decimal
 			// place, so the product-variant condition does not change the output.
 			setTxCTextConditional(variablenname2, tarifObject.getProduktVariante() == ProduktVariante.REVOLUTIONAER, FormatJN.ProzentWertN1(tarifObject.getWertentwicklung().getWertentwicklungAllgemein()), FormatJN.ProzentWertN1(tarifObject.getWertentwicklung().getWertentwicklungAllgemein()));
 			string variablenname3 = "<varRentengarantiezeit_{" + vorschlag + "}>";
-			int value2 = tarifObject.getValideRentengarantiezeit(getKunde().getGrunddatenOutputs().getRentenbeginnAlter(getVIPA()));
-			setTxCTextIfExists(variablenname3, value2.ToString());
+			int rentengarantiezeit = tarifObject.getValideRentengarantiezeit(getKunde().getGrunddatenOutputs().getRentenbeginnAlter(getVIPA()));
+			setTxCTextIfExists(variablenname3, rentengarantiezeit.ToString());
 			decimal validBeitragsdynamik = tarifObject.getValideBeitragsdynamik(rententyp);
 			setTxCTextIfExists("<varBeitragsdynamik_{" + vorschlag + "}>", FormatJN.ProzentWert(validBeitragsdynamik));
 			// A contribution increase of exactly 0.0175 (1.75 %) gets the suffix " (nach BBG)";
@@ -229,95 +229,95 @@ namespace DrateMex.Print
 				}
 			}
 			// Any indexation value not listed below keeps the default "keine".
-			string value3 = "keine";
+			string wopIndexationText = "keine";
 			switch (tarifObject.getWOPIndexation())
 			{
 				case WOPIndexation.BBG:
-					value3 = "BBG";
+					wopIndexationText = "BBG";
 					break;
 				case WOPIndexation.FivePercent:
-					value3 = "5 %";
+					wopIndexationText = "5 %";
 					break;
 				case WOPIndexation.None:
-					value3 = "keine";
+					wopIndexationText = "keine";
 					break;
 				case WOPIndexation.OnePercent:
-					value3 = "1 %";
+					wopIndexationText = "1 %";
 					break;
 				case WOPIndexation.SevenPercent:
-					value3 = "7 %";
+					wopIndexationText = "7 %";
 					break;
 				case WOPIndexation.TenPercent:
-					value3 = "10 %";
+					wopIndexationText = "10 %";
 					break;
 				case WOPIndexation.ThreePercent:
-					value3 = "3 %";
+					wopIndexationText = "3 %";
 					break;
 			}
-			setTxCTextIfExists("<varbAVBUErhoehungHauptvertragLeistungsfall_{" + vorschlag + "}>", value3);
+			setTxCTextIfExists("<varbAVBUErhoehungHauptvertragLeistungsfall_{" + vorschlag + "}>", wopIndexationText);
 			// The amount is converted to double and then to decimal before it is formatted as
 			// euros.
 			setTxCTextIfExists("<varbAVBUMonatsrente_{" + vorschlag + "}>", FormatJN.EUROWertLong((decimal)tarifObject.getAmountBU()));
 			string variablenname4 = "<varbAVBULeistungsdauer_{" + vorschlag + "}>";
-			value = getKunde().getGrunddatenOutputs().getRentenbeginnAlter(vipa);
-			setTxCTextIfExists(variablenname4, value.ToString());
+			rentenbeginnAlter = getKunde().getGrunddatenOutputs().getRentenbeginnAlter(vipa);
+			setTxCTextIfExists(variablenname4, rentenbeginnAlter.ToString());
 			string variablenname5 = "<varbAVBUVersicehrugnsdauer_{" + vorschlag + "}>";
-			int value4 = getVersicherungsalter(tarifObject);
-			setTxCTextIfExists(variablenname5, value4.ToString());
+			int versicherungsalter = getVersicherungsalter(tarifObject);
+			setTxCTextIfExists(variablenname5, versicherungsalter.ToString());
 			// Starts empty, so a waiting period not listed below leaves the placeholder blank. The
 			// same holds for the two indexation switches that follow.
-			string value5 = "";
+			string karenzzeitText = "";
 			switch (tarifObject.getDeferredPeriod())
 			{
 				case DeferredPeriod.None:
-					value5 = "keine";
+					karenzzeitText = "keine";
 					break;
 				case DeferredPeriod.ThreeMonths:
-					value5 = "3 Monate";
+					karenzzeitText = "3 Monate";
 					break;
 				case DeferredPeriod.SixMonths:
-					value5 = "6 Monate";
+					karenzzeitText = "6 Monate";
 					break;
 			}
-			setTxCTextIfExists("<varbAVBUKarenzzeit_{" + vorschlag + "}>", value5);
-			string value6 = "";
+			setTxCTextIfExists("<varbAVBUKarenzzeit_{" + vorschlag + "}>", karenzzeitText);
+			string preClaimIndexationText = "";
 			switch (tarifObject.getPreClaimIndexation())
 			{
 				case PreClaimIndexation.sixPercent:
 					// The enum member is named sixPercent, but the text written for it is "5 %".
-					value6 = "5 %";
+					preClaimIndexationText = "5 %";
 					break;
 				case PreClaimIndexation.None:
-					value6 = "keine";
+					preClaimIndexationText = "keine";
 					break;
 				case PreClaimIndexation.one_and_aHalfPercent:
-					value6 = "1,5 %";
+					preClaimIndexationText = "1,5 %";
 					break;
 				case PreClaimIndexation.OnePercent:
-					value6 = "1 %";
+					preClaimIndexationText = "1 %";
 					break;
 				case PreClaimIndexation.three_and_aHalfPercent:
-					value6 = "3,5 %";
+					preClaimIndexationText = "3,5 %";
 					break;
 				case PreClaimIndexation.two_and_aHalfPercent:
-					value6 = "2,5 %";
+					preClaimIndexationText = "2,5 %";
 					break;
 			}
-			setTxCTextIfExists("<varbAVBUErhoehungVorLeistungsfall_{" + vorschlag + "}>", value6);
-			string value7 = "";
+			setTxCTextIfExists("<varbAVBUErhoehungVorLeistungsfall_{" + vorschlag + "}>", preClaimIndexationText);
+			string postClaimEscalationText = "";
 			switch (tarifObject.getPostClaimEscalation())
 			{
 				case PostClaimEscalation.None:
-					value7 = "keine";
+					postClaimEscalationText = "keine";
 					break;
 				case PostClaimEscalation.OnePercent:
-					value7 = "1 %";
+					postClaimEscalationText = "1 %";
 					break;
 				case PostClaimEscalation.ThreePercent:
-					value7 = "3 %";
+					postClaimEscalationText = "3 %";
 					break;
 			}
-			setTxCTextIfExists("<varbAVBUErhoehungNachLeistungsfall_{" + vorschlag + "}>", value7);
+			setTxCTextIfExists("<varbAVBUErhoehungNachLeistungsfall_{" + vorschlag + "}>", postClaimEscalationText);
 			bool buOderBeitragsbefreiung = tarifObject.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObject.getProduktVariante().HasValue && (tarifObject.getHatBU() || tarifObject.isBeitragsBefreiungBU());
 			hideTxCTextConditional("<varBURenteOderBeitragsbefreiungGewuenschtJaStart_{" + vorschlag + "}>", "<varBURenteOderBeitragsbefreiungGewuenschtJaEnde_{" + vorschlag + "}>", !buOderBeitragsbefreiung);
 		}
