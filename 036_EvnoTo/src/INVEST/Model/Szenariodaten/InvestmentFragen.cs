@@ -231,7 +231,7 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
         /// </summary>
         public int getGesamtPunkte(bool isAPM, DateTimeJN versicherungsbeginn)
         {
-            int num = 0;
+            int summePunkte = 0;
             foreach (KeyValuePair<int, int> current in this.myAntworten)
             {
                 FrageAnlegertyp fragenkatalog = this.fragenkatalogAnlegertypbestimmung.get(current.Key);
@@ -245,7 +245,7 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
                     // that the list does not contain adds 0 points and does not raise an error.
                     if (current2.getAntwortID() == current.Value && (fragenkatalog.getFrageVerwendung() == FrageVerwendung.BEIDE || (isAPM && fragenkatalog.getFrageVerwendung() == FrageVerwendung.APM) || (!isAPM && fragenkatalog.getFrageVerwendung() == FrageVerwendung.EFA)))
                     {
-                        num += current2.getPunktzahl();
+                        summePunkte += current2.getPunktzahl();
                     }
                 }
             }
@@ -255,9 +255,9 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
             // before using the total.
             if (isAPM)
             {
-                num += (int)(this.getFrage15() + (int)this.getFrage16() + (int)this.getFrage17());
+                summePunkte += (int)(this.getFrage15() + (int)this.getFrage16() + (int)this.getFrage17());
             }
-            return num;
+            return summePunkte;
         }
         /// <summary>
         /// A profile the client picked personally always takes precedence over the calculated one.
@@ -418,8 +418,8 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
             return result;
         }
         /// <summary>
-        /// Builds the summary text from two sources, the calculated profile (text) and the profile
-        /// picked by the client (text2). ausdruck selects the shorter wording for the printout. For
+        /// Builds the summary text from two sources, the calculated profile (anlegertypText) and the profile
+        /// picked by the client (anlegertypIndividuellText). ausdruck selects the shorter wording for the printout. For
         /// the screen, isAPM chooses between wording about the APM investment profile and wording
         /// about the selected funds.
         /// </summary>
@@ -429,50 +429,50 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
             string result;
             // The switch below does not list DYNAMISCH, so that profile keeps this default
             // wording.
-            string text = "dynamischen";
+            string anlegertypText = "dynamischen";
             Anlegertyp anlegertyp = this.calculateAnlagetyp(isAPM, versicherungsbeginn);
             switch (anlegertyp)
             {
                 case Anlegertyp.AUSGEWOGEN:
-                    text = "ausgewogenen";
+                    anlegertypText = "ausgewogenen";
                     break;
                 case Anlegertyp.SICHERHEITSORIENTIERT:
-                    text = "sicherheitsorientierten";
+                    anlegertypText = "sicherheitsorientierten";
                     break;
                 case Anlegertyp.NONE:
                     // "NONE" and "NULL" are placeholders. The branch order below is meant to keep
                     // them out of the formatted texts.
-                    text = "NONE";
+                    anlegertypText = "NONE";
                     break;
             }
-            string text2 = "dynamischen";
+            string anlegertypIndividuellText = "dynamischen";
             Anlegertyp? anlegertypIndividuell = this.getAnlegertypIndividuell();
             if (anlegertypIndividuell.HasValue)
             {
                 switch (anlegertypIndividuell.GetValueOrDefault())
                 {
                     case Anlegertyp.AUSGEWOGEN:
-                        text2 = "ausgewogenen";
+                        anlegertypIndividuellText = "ausgewogenen";
                         break;
                     case Anlegertyp.SICHERHEITSORIENTIERT:
-                        text2 = "sicherheitsorientierten";
+                        anlegertypIndividuellText = "sicherheitsorientierten";
                         break;
                     case Anlegertyp.NONE:
-                        text2 = "NONE";
+                        anlegertypIndividuellText = "NONE";
                         break;
                 }
             }
             else
             {
-                text2 = "NULL";
+                anlegertypIndividuellText = "NULL";
             }
             // Nullable.Equals is true only when a picked profile exists and equals the calculated
             // one. In that case the text reads "Zusätzlich"; in all other cases it reads
             // "Abweichend davon".
-            string text3 = "Abweichend davon";
+            string ueberleitungText = "Abweichend davon";
             if (anlegertypIndividuell.Equals(anlegertyp))
             {
-                text3 = "Zusätzlich";
+                ueberleitungText = "Zusätzlich";
             }
             // The branches are checked in this order and the first match wins: nothing answered
             // and nothing picked; a calculated profile only; a NONE score only; a picked profile
@@ -502,17 +502,17 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
                 {
                     if (ausdruck)
                     {
-                        result = string.Format("Sie haben sich als {0} Anlegertyp eingestuft.", text);
+                        result = string.Format("Sie haben sich als {0} Anlegertyp eingestuft.", anlegertypText);
                     }
                     else
                     {
                         if (isAPM)
                         {
-                            result = string.Format("Sie haben sich als {0} Anlegertyp eingestuft. Nachfolgend sehen Sie das zu Ihrem ermittelten Anlegertyp passende Anlageprofil.", text);
+                            result = string.Format("Sie haben sich als {0} Anlegertyp eingestuft. Nachfolgend sehen Sie das zu Ihrem ermittelten Anlegertyp passende Anlageprofil.", anlegertypText);
                         }
                         else
                         {
-                            result = string.Format("Sie haben sich als {0} Anlegertyp eingestuft. Nachfolgend sehen Sie nochmals eine Zusammenfassung Ihrer ausgewählten Fonds.", text);
+                            result = string.Format("Sie haben sich als {0} Anlegertyp eingestuft. Nachfolgend sehen Sie nochmals eine Zusammenfassung Ihrer ausgewählten Fonds.", anlegertypText);
                         }
                     }
                 }
@@ -544,17 +544,17 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
                         {
                             if (ausdruck)
                             {
-                                result = string.Format("Sie haben sich ohne softwaregestützte Ermittlung Ihrer Anlegermentalität persönlich als {0} Anlegertyp eingestuft.", text2);
+                                result = string.Format("Sie haben sich ohne softwaregestützte Ermittlung Ihrer Anlegermentalität persönlich als {0} Anlegertyp eingestuft.", anlegertypIndividuellText);
                             }
                             else
                             {
                                 if (isAPM)
                                 {
-                                    result = string.Format("Sie haben sich ohne softwaregestützte Ermittlung Ihrer Anlegermentalität persönlich als {0} Anlegertyp eingestuft. Nachfolgend sehen Sie das zu Ihrem selbst gewählten Anlegertyp passende Anlageprofil.", text2);
+                                    result = string.Format("Sie haben sich ohne softwaregestützte Ermittlung Ihrer Anlegermentalität persönlich als {0} Anlegertyp eingestuft. Nachfolgend sehen Sie das zu Ihrem selbst gewählten Anlegertyp passende Anlageprofil.", anlegertypIndividuellText);
                                 }
                                 else
                                 {
-                                    result = string.Format("Sie haben sich ohne softwaregestützte Ermittlung Ihrer Anlegermentalität persönlich als {0} Anlegertyp eingestuft. Nachfolgend sehen Sie nochmals eine Zusammenfassung Ihrer ausgewählten Fonds.", text2);
+                                    result = string.Format("Sie haben sich ohne softwaregestützte Ermittlung Ihrer Anlegermentalität persönlich als {0} Anlegertyp eingestuft. Nachfolgend sehen Sie nochmals eine Zusammenfassung Ihrer ausgewählten Fonds.", anlegertypIndividuellText);
                                 }
                             }
                         }
@@ -566,17 +566,17 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
                             {
                                 if (ausdruck)
                                 {
-                                    result = string.Format("Aufgrund Ihrer Angaben bei der Ermittlung Ihrer Anlegermentalität kann der Abschluss einer fondsgebundenen Lebens- bzw. Rentenversicherung nicht empfohlen werden. Abweichend davon haben Sie sich persönlich als {0} Anlegertyp eingestuft.", text2);
+                                    result = string.Format("Aufgrund Ihrer Angaben bei der Ermittlung Ihrer Anlegermentalität kann der Abschluss einer fondsgebundenen Lebens- bzw. Rentenversicherung nicht empfohlen werden. Abweichend davon haben Sie sich persönlich als {0} Anlegertyp eingestuft.", anlegertypIndividuellText);
                                 }
                                 else
                                 {
                                     if (isAPM)
                                     {
-                                        result = string.Format("Aufgrund Ihrer Angaben bei der Ermittlung Ihrer Anlegermentalität konnte der Abschluss einer fondsgebundenen Lebens- bzw. Rentenversicherung nicht empfohlen werden. Abweichend davon haben Sie sich persönlich als {0} Anlegertyp eingestuft. Nachfolgend sehen Sie nochmals Ihre Portfolioaufteilung sowie das zu Ihrem selbst gewählten Anlegertyp passende Anlageprofil.", text2);
+                                        result = string.Format("Aufgrund Ihrer Angaben bei der Ermittlung Ihrer Anlegermentalität konnte der Abschluss einer fondsgebundenen Lebens- bzw. Rentenversicherung nicht empfohlen werden. Abweichend davon haben Sie sich persönlich als {0} Anlegertyp eingestuft. Nachfolgend sehen Sie nochmals Ihre Portfolioaufteilung sowie das zu Ihrem selbst gewählten Anlegertyp passende Anlageprofil.", anlegertypIndividuellText);
                                     }
                                     else
                                     {
-                                        result = string.Format("Aufgrund Ihrer Angaben bei der Ermittlung Ihrer Anlegermentalität konnte der Abschluss einer fondsgebundenen Lebens- bzw. Rentenversicherung nicht empfohlen werden. Abweichend davon haben Sie sich persönlich als {0} Anlegertyp eingestuft. Nachfolgend sehen Sie nochmals eine Zusammenfassung Ihrer ausgewählten Fonds.", text2);
+                                        result = string.Format("Aufgrund Ihrer Angaben bei der Ermittlung Ihrer Anlegermentalität konnte der Abschluss einer fondsgebundenen Lebens- bzw. Rentenversicherung nicht empfohlen werden. Abweichend davon haben Sie sich persönlich als {0} Anlegertyp eingestuft. Nachfolgend sehen Sie nochmals eine Zusammenfassung Ihrer ausgewählten Fonds.", anlegertypIndividuellText);
                                     }
                                 }
                             }
@@ -586,9 +586,9 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
                                 {
                                     result = string.Format("Bei der softwaregestützten Ermittlung Ihrer Anlegermentalität haben Sie sich als {0} Anlegertyp eingestuft. {1} haben Sie sich persönlich als {2} Anlegertyp eingeordnet.", new object[]
                                     {
-                                        text,
-                                        text3,
-                                        text2
+                                        anlegertypText,
+                                        ueberleitungText,
+                                        anlegertypIndividuellText
                                     });
                                 }
                                 else
@@ -597,18 +597,18 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
                                     {
                                         result = string.Format("Bei der softwaregestützten Ermittlung Ihrer Anlegermentalität haben Sie sich als {0} Anlegertyp eingestuft. {1} haben Sie sich persönlich als {2} Anlegertyp eingeordnet. Nachfolgend sehen Sie das zu Ihrem selbst gewählten Anlegertyp passende Anlageprofil.", new object[]
                                         {
-                                            text,
-                                            text3,
-                                            text2
+                                            anlegertypText,
+                                            ueberleitungText,
+                                            anlegertypIndividuellText
                                         });
                                     }
                                     else
                                     {
                                         result = string.Format("Bei der softwaregestützten Ermittlung Ihrer Anlegermentalität haben Sie sich als {0} Anlegertyp eingestuft. {1} haben Sie sich persönlich als {2} Anlegertyp eingeordnet. Nachfolgend sehen Sie nochmals eine Zusammenfassung Ihrer ausgewählten Fonds.", new object[]
                                         {
-                                            text,
-                                            text3,
-                                            text2
+                                            anlegertypText,
+                                            ueberleitungText,
+                                            anlegertypIndividuellText
                                         });
                                     }
                                 }
@@ -627,7 +627,7 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
         /// </summary>
         public string getEmpfehlungBild(bool isAPM, DateTimeJN versicherungsbeginn)
         {
-            string text = string.Empty;
+            string bildName = string.Empty;
             IInputZeitdaten inputZeitdaten = new InputZeitdaten(versicherungsbeginn, this.getKunde().getGrunddatenOutputs().getRentenbeginnDatum(new VIPA?(VIPA.KEIN_VORRUHE)), ConfigManager.getInstance().getApplicationSettings().getSetzungAnsparjahre(), Zahlungsweise.JAEHRLICH);
             ZeitdatenService zeitdatenService = new ZeitdatenService(inputZeitdaten);
             int anzahlGanzeJahreAnsparphase = zeitdatenService.getOutputZeitdaten().getAnzahlGanzeJahreAnsparphase();
@@ -644,16 +644,16 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
                         case Anlegertyp.SICHERHEITSORIENTIERT:
                             // The file names must match the image resources character for
                             // character.
-                            text = "sicher5-17.PNG";
+                            bildName = "sicher5-17.PNG";
                             break;
                         case Anlegertyp.AUSGEWOGEN:
-                            text = "ausgewogen5-17.PNG";
+                            bildName = "ausgewogen5-17.PNG";
                             break;
                         case Anlegertyp.DYNAMISCH:
-                            text = "dynamsich5-17.PNG";
+                            bildName = "dynamsich5-17.PNG";
                             break;
                         default:
-                            text = string.Empty;
+                            bildName = string.Empty;
                             break;
                     }
                 }
@@ -666,16 +666,16 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
                     switch (anlegertyp3.GetValueOrDefault())
                     {
                         case Anlegertyp.SICHERHEITSORIENTIERT:
-                            text = "sicher18-25.PNG";
+                            bildName = "sicher18-25.PNG";
                             break;
                         case Anlegertyp.AUSGEWOGEN:
-                            text = "ausgewogen18-25.PNG";
+                            bildName = "ausgewogen18-25.PNG";
                             break;
                         case Anlegertyp.DYNAMISCH:
-                            text = "dynamisch18-25.PNG";
+                            bildName = "dynamisch18-25.PNG";
                             break;
                         default:
-                            text = string.Empty;
+                            bildName = string.Empty;
                             break;
                     }
                 }
@@ -688,21 +688,21 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
                     switch (anlegertyp4.GetValueOrDefault())
                     {
                         case Anlegertyp.SICHERHEITSORIENTIERT:
-                            text = "sicher26+.PNG";
+                            bildName = "sicher26+.PNG";
                             break;
                         case Anlegertyp.AUSGEWOGEN:
-                            text = "ausgewogen26+.PNG";
+                            bildName = "ausgewogen26+.PNG";
                             break;
                         case Anlegertyp.DYNAMISCH:
-                            text = "dynamsich26+.PNG";
+                            bildName = "dynamsich26+.PNG";
                             break;
                         default:
-                            text = string.Empty;
+                            bildName = string.Empty;
                             break;
                     }
                 }
             }
-            return text;
+            return bildName;
         }
         /// <summary>
         /// Recommended fund share, chosen from the savings-phase band (up to 17, 18 to 25, 26 or
@@ -975,10 +975,10 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
             bool result;
             foreach (KeyValuePair<int, FrageAnlegertyp> current in this.fragenkatalogAnlegertypbestimmung)
             {
-                FrageAnlegertyp value = current.Value;
-                if (value.getFrageVerwendung() == FrageVerwendung.BEIDE || (isAPM && value.getFrageVerwendung() == FrageVerwendung.APM) || (!isAPM && value.getFrageVerwendung() == FrageVerwendung.EFA))
+                FrageAnlegertyp frage = current.Value;
+                if (frage.getFrageVerwendung() == FrageVerwendung.BEIDE || (isAPM && frage.getFrageVerwendung() == FrageVerwendung.APM) || (!isAPM && frage.getFrageVerwendung() == FrageVerwendung.EFA))
                 {
-                    if (!this.myAntworten.containsKey(value.getFrageID()))
+                    if (!this.myAntworten.containsKey(frage.getFrageID()))
                     {
                         result = false;
                         return result;
