@@ -80,7 +80,8 @@ namespace SyraNor.Client.ElveRoClient.Util.Extensions
         /// </summary>
         public static double Count(this XElement xElement, string xPath)
         {
-            return (double)System.Xml.XPath.Extensions.XPathEvaluate(xElement, xPath);
+            XmlNamespaceManager xmlNsManager = GetXmlNamespaceManager(xElement);
+            return (double)System.Xml.XPath.Extensions.XPathEvaluate(xElement, xPath, xmlNsManager);
         }
 
         /// <summary>
