@@ -421,6 +421,10 @@ namespace Common_UI.ApplicationControls
         {
             string title = string.Empty;
             string name = string.Empty;
+            if (!(cmbAuswahlTabelle.Value is AuswertungDataObjekt))
+            {
+                return;
+            }
             AuswertungDataObjekt itemChosen = (AuswertungDataObjekt)cmbAuswahlTabelle.Value;
             // title is the dialog caption and name goes into the file name. They differ only for
             // the insurance entry, where name leaves out the slash.
