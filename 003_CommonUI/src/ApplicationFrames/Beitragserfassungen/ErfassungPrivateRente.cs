@@ -406,7 +406,7 @@ namespace Common_UI.ApplicationFrames.Beitragserfassungen
             }
 
             decimal input = neSparleistung.Value;
-            if (this.sparleistung != input)
+            if (this.sparleistung / this.MonatswerteFaktor != input)
             {
                 resetVorgabeWerte();
             }
