@@ -31,7 +31,8 @@ namespace Common_UI.ApplicationFrames {
 
             // The limit is read once for the year of the calculation date, so a later change of
             // that date does not update the check.
-            decimal minimum = KernparameterSV.getKernparameter( AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear() ).getMinijobgrenze();
+            var appContext = AppContextProvider.getApplicationContext();
+            decimal minimum = KernparameterSV.getKernparameter( appContext != null ? appContext.getBerechnungsdatum().getYear() : DateTime.Today.Year ).getMinijobgrenze();
 
             var validator = new UltraValidator( components );
             validator.GetValidationSettings( neBruttoGehaltProMonat ).DataType = typeof( decimal );
