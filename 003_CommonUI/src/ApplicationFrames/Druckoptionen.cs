@@ -86,14 +86,18 @@ namespace Common_UI.ApplicationFrames {
 
         /// <summary>
         /// Wired to ValueChanged, so every selection changes the shared settings immediately,
-        /// before OK; the cast assumes Value holds a GraphicsColor taken from the bound key.
+        /// before OK; a Value that is no GraphicsColor (typed text, an empty combo) is ignored.
         /// </summary>
         private void cbDruckGrafiken_SelectedIndexChanged(object sender, EventArgs e) {
-            UserConfigManager.getInstance().getCustomSettings().setGrafikfarbe((GraphicsColor)cbDruckGrafiken.Value);
+            if (cbDruckGrafiken.Value is GraphicsColor) {
+                UserConfigManager.getInstance().getCustomSettings().setGrafikfarbe((GraphicsColor)cbDruckGrafiken.Value);
+            }
         }
 
         private void cbDeckblatt_SelectedIndexChanged(object sender, EventArgs e) {
-            UserConfigManager.getInstance().getCustomSettings().setDeckblatt((DeckblattVariante)cbDeckblatt.Value);
+            if (cbDeckblatt.Value is DeckblattVariante) {
+                UserConfigManager.getInstance().getCustomSettings().setDeckblatt((DeckblattVariante)cbDeckblatt.Value);
+            }
         }
 
         #endregion
