@@ -220,7 +220,9 @@ namespace Common_UI.ApplicationFrames.EingabeVersorgungswege
         /// </summary>
         private void cbBeitragszahlungsdauer_SelectedIndexChanged(object sender, EventArgs e)
         {
-            versorgungsweg.setBeitragsZahlungsdauer((int)cbBeitragsZahlungsdauer.Value);
+            if (cbBeitragsZahlungsdauer.Value is int) {
+                versorgungsweg.setBeitragsZahlungsdauer((int)cbBeitragsZahlungsdauer.Value);
+            }
         }
 
         private void neBeitragBAVAG_Validated(object sender, EventArgs e)
