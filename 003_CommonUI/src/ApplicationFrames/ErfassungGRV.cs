@@ -29,6 +29,7 @@ namespace Common_UI.ApplicationFrames
         private readonly decimal mSteigerungGesetzlicheRente_old;
         private readonly bool mVorgabeAlterRentenbeginn_old;
         private readonly VorgabeGesetzlicheRente mVorgabeGesetzlicheRente_old;
+        private readonly VIPA? mVipa_old;
 
         private bool updating;
 
@@ -69,6 +70,7 @@ namespace Common_UI.ApplicationFrames
             mVorgabeAlterRentenbeginn_old = gesetzlicheRente.isVorgabeAlterRentenbeginn();
             mVorgabeGesetzlicheRente_old = gesetzlicheRente.getVorgabeGesetzlicheRente();
             alterGewuenschterRenteneintrittGRV_old = gesetzlicheRente.getAlterGewuenschterRenteneintrittGRV();
+            mVipa_old = gesetzlicheRente.getVipa();
 
             // The panel is removed from the flow panel, not just hidden, so the flow layout no
             // longer places it.
@@ -153,9 +155,11 @@ namespace Common_UI.ApplicationFrames
         private void GesetzlicheRente_FormClosing(object sender, FormClosingEventArgs e)
         {
             // This covers any close that leaves DialogResult at Cancel, not only the cancel
-            // button. The person is looked up by the pension's current assignment.
+            // button. The assignment is restored first, so the person is looked up by the original
+            // assignment.
             if (DialogResult == DialogResult.Cancel)
             {
+                gesetzlicheRente.setVipa(mVipa_old);
                 Kunde.getPerson(gesetzlicheRente.getVipa())
                     .getGrunddaten()
                     .setAnzahlSchulHochschuljahreUeber17(anzahlSchulHochschuljahreUeber17_old);
