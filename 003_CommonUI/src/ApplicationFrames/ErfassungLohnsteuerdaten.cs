@@ -33,6 +33,17 @@ namespace Common_UI.ApplicationFrames
 			// The snapshot must be taken before FillGUI runs, because FillGUI can set off handlers
 			// that already write to the model. Cancel restores these values.
 			this.oldLohnsteuerklasse				= this.Kunde.getPerson(this.vipa).getLohnsteuerklasse();
+			if (this.vipa == VIPA.V)
+			{
+				if (this.Kunde.isVerheiratet())
+				{
+					this.oldPartnerLohnsteuerklasse	= this.Kunde.getEhegatte().getLohnsteuerklasse();
+				}
+			}
+			else
+			{
+				this.oldPartnerLohnsteuerklasse		= this.Kunde.getInteressent().getLohnsteuerklasse();
+			}
 			this.oldFaktorF							= this.Kunde.getFaktorF();
 			this.oldLohnsteuerhinzurechnungsbetrag	= this.Kunde.getPerson(this.vipa).getLohnsteuerhinzurechnungsbetrag();
 			this.oldLohnsteuerfreibetrag			= this.Kunde.getPerson(this.vipa).getLohnsteuerfreibetrag();
@@ -52,6 +63,7 @@ namespace Common_UI.ApplicationFrames
 		private readonly VIPA vipa;
 
 		private readonly Lohnsteuerklasse oldLohnsteuerklasse;
+		private readonly Lohnsteuerklasse oldPartnerLohnsteuerklasse;
 		private readonly decimal oldFaktorF;
 		private readonly decimal oldLohnsteuerhinzurechnungsbetrag;
 		private readonly decimal oldLohnsteuerfreibetrag;
@@ -196,13 +208,24 @@ namespace Common_UI.ApplicationFrames
 
 		/// <summary>
 		/// Any close other than OK restores the snapshot, including the window close box. It
-		/// restores only the person selected by vipa and the shared factor.
+		/// restores the person selected by vipa, the partner's tax class and the shared factor.
 		/// </summary>
 		protected override void OnFormClosing(FormClosingEventArgs e)
 		{
 			if (this.DialogResult != DialogResult.OK)
 			{
 				this.Kunde.getPerson(this.vipa).setLohnsteuerklasse(this.oldLohnsteuerklasse);
+				if (this.vipa == VIPA.V)
+				{
+					if (this.Kunde.isVerheiratet())
+					{
+						this.Kunde.getEhegatte().setLohnsteuerklasse(this.oldPartnerLohnsteuerklasse);
+					}
+				}
+				else
+				{
+					this.Kunde.getInteressent().setLohnsteuerklasse(this.oldPartnerLohnsteuerklasse);
+				}
 				this.Kunde.setFaktorF(this.oldFaktorF);
 				this.Kunde.getPerson(this.vipa).setLohnsteuerhinzurechnungsbetrag(this.oldLohnsteuerhinzurechnungsbetrag);
 				this.Kunde.getPerson(this.vipa).setLohnsteuerfreibetrag(this.oldLohnsteuerfreibetrag);
