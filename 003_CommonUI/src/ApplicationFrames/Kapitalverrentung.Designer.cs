@@ -18,6 +18,7 @@ namespace Common_UI.ApplicationFrames
     public class Kapitalverrentung : UIDetailmasken
     {
         private bool updating;
+        private bool rentensteigerungGeaendert;
         private System.ComponentModel.IContainer components;
         private Infragistics.Win.Misc.UltraGroupBox grpVerrentung;
         private System.Windows.Forms.RadioButton rbKombination;
@@ -105,6 +106,7 @@ namespace Common_UI.ApplicationFrames
                 mKunde.getVersorgungssituation().getKapitalverrentung().setKapitalverrentungProzentsatzKapitalerhaltung((decimal)(neProzentsatzKapitalerhalt.Value));
             }
             IListJN<VersorgungswegBestand> dtvList = ListUtil.getVersorgungswegBestandListe(mKunde.getVersorgungssituation().getVersorgungswegListe(), EnumHelper.getValuesSchicht3(), false);
+            rentensteigerungGeaendert = true;
             foreach(VersorgungswegBestand dtv in dtvList)
             {
                 if (rbOhneKapitalverzehr.Checked)
@@ -131,6 +133,17 @@ namespace Common_UI.ApplicationFrames
                 return;
             mKunde.getVersorgungssituation().getKapitalverrentung().setKapitalVerrentungsArt(origKapitalverrentung.getKapitalVerrentungsArt());
             mKunde.getVersorgungssituation().getKapitalverrentung().setKapitalverrentungProzentsatzKapitalerhaltung(origKapitalverrentung.getKapitalverrentungProzentsatzKapitalerhaltung());
+            if (rentensteigerungGeaendert)
+            {
+                IListJN<VersorgungswegBestand> dtvList = ListUtil.getVersorgungswegBestandListe(mKunde.getVersorgungssituation().getVersorgungswegListe(), EnumHelper.getValuesSchicht3(), false);
+                foreach (VersorgungswegBestand dtv in dtvList)
+                {
+                    if (dtv.isIstKapitalverrentungsprodukt())
+                    {
+                        dtv.setRentensteigerung(origKapitalverrentung.getKapitalVerrentungsArt() == KapitalVerrentungsArt.OHNE_KAPITALVERZEHR ? 0 : -1);
+                    }
+                }
+            }
 
         }
 
