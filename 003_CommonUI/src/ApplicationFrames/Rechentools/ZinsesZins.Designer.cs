@@ -147,6 +147,7 @@ namespace Common_UI.ApplicationFrames.Rechentools
                 teeChart.Panel.Brush.Color = Color.White;
                 teeChart.Export.Image.JPEG.GrayScale = false;
                 teeChart.Export.Image.GIF.Save(myStream);
+                myStream.Position = 0;
                 Image img = Image.FromStream(myStream, true);
 
                 // in Excel einfügen
@@ -227,6 +228,7 @@ namespace Common_UI.ApplicationFrames.Rechentools
             teeChart.Panel.Brush.Color = Color.White;
             teeChart.Export.Image.JPEG.GrayScale = false;
             teeChart.Export.Image.GIF.Save(myStream);
+            myStream.Position = 0;
             Image img = Image.FromStream(myStream, true);
            
             Infragistics.Documents.Graphics.Image documentImage = new Infragistics.Documents.Graphics.Image(img);
