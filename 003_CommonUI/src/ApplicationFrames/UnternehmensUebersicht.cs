@@ -103,10 +103,12 @@ namespace Common_UI.ApplicationFrames
                 node.Text = kunden.get(i).getName();
                 node.Tag = kunden.get(i);
 
-                // Every listed company gets "BAVAGFR" as its current module while the tree is
-                // built. Deleting or opening a scenario that sits directly under a company relies
-                // on this value.
-                kunden.get(i).setAktuellesProgramm(ConfigManager.getInstance().getApplicationDefinition().getProgrammModul("BAVAGFR"));
+                // Every listed company gets the default module as its current module when exactly
+                // one program is configured, otherwise "BAVAGFR", while the tree is built. Deleting
+                // or opening a scenario that sits directly under a company relies on this value.
+                kunden.get(i).setAktuellesProgramm(ConfigManager.getInstance().getApplicationDefinition().getProgramme().size() == 1
+                    ? ConfigManager.getInstance().getApplicationDefinition().getDefaultModul()
+                    : ConfigManager.getInstance().getApplicationDefinition().getProgrammModul("BAVAGFR"));
 
                 this.fuelleSzenarien(kunden.get(i), node);
 
