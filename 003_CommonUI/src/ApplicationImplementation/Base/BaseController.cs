@@ -100,6 +100,7 @@ namespace Common_UI.ApplicationImplementation.Base
             // switch.
             this.registerModel();
             this.fireNavigationChanged(programmModul.getNavigation().get(pIndex));
+            this.view.getApplicationNavigationControl().IsInProgress = false;
             return;
         }
 
