@@ -135,8 +135,9 @@ namespace Common_UI.ApplicationImplementation.Base
 
         public void setVisualStyle()
         {
-            // The style is only applied in design mode; at runtime this call does nothing.
-            if(DesignMode)
+            // The style is only applied at runtime; in design mode or without a style (no
+            // application context) this call does nothing.
+            if(!DesignMode && style != null)
             {
                 LaufzeitDesign.designControls(this, style);
             }
