@@ -62,9 +62,12 @@ namespace Common_UI.Beraterdaten
 			// ergibt sich AppSpezifischer UI Type
 			IAppContextData context = (IAppContextData)AppContextProvider.getApplicationContext();
 			// The postcode length comes from the application context, so it differs per
-			// application; CustomInitialization casts the context without a null check, unlike the
-			// constructor.
-			txtPLZErlaubnisbehoerde.MaxLength = context.getMaxLengthForString("PLZ");
+			// application; without a context (for example in the designer) the editor keeps its
+			// default length, like the constructor.
+			if (context != null)
+			{
+				txtPLZErlaubnisbehoerde.MaxLength = context.getMaxLengthForString("PLZ");
+			}
 		}
 
 		/// <summary>
