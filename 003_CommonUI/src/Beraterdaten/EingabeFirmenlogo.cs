@@ -92,6 +92,10 @@ namespace Common_UI.Beraterdaten
         {
             try
             {
+                // The source is read completely before anything is deleted, so that a failed read
+                // leaves the existing logo in place.
+                var logoBytes = File.ReadAllBytes(filenameSource);
+
                 // Both extensions are deleted first, so that at most one logo file exists at any
                 // time.
                 deleteFirmenlogo();
@@ -107,12 +111,11 @@ namespace Common_UI.Beraterdaten
                     mFilePathFirmenlogo = mPathBeraterdaten + "firmenlogo.gif";
                 }
 
-                // An existing read-only target would make the overwriting copy fail, and the copy
-                // also takes over the source's read-only flag, so the attribute is cleared both
-                // before and after.
+                // An existing read-only target would make the overwriting write fail, so the
+                // attribute is cleared both before and after.
                 removeReadOnlyAttribute(mFilePathFirmenlogo);
 
-                File.Copy(filenameSource, mFilePathFirmenlogo, true);
+                File.WriteAllBytes(mFilePathFirmenlogo, logoBytes);
 
                 removeReadOnlyAttribute(mFilePathFirmenlogo);
             }
