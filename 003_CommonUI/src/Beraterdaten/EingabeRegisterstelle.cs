@@ -50,7 +50,8 @@ namespace Common_UI.Beraterdaten
             IAppContextData ctx = (IAppContextData)AppContextProvider.getApplicationContext();
             // The postal code length limit comes from the application context under the key "PLZ",
             // not from the designer.
-            txtPLZRegisterstelle.MaxLength = ctx.getMaxLengthForString("PLZ");
+            if (ctx != null)
+                txtPLZRegisterstelle.MaxLength = ctx.getMaxLengthForString("PLZ");
 		}
 
 
