@@ -40,10 +40,14 @@ namespace Common_UI.Components.AnimatedGif
                 if (value != null)
                 {
                     // Frames are counted along the image's first frame dimension. Setting null
-                    // leaves the timer in whatever state it was in.
+                    // stops the timer.
                     dimension = new FrameDimension(gifImage.FrameDimensionsList[0]);
                     frameCount = gifImage.GetFrameCount(dimension);
                     timer1.Enabled = true;
+                }
+                else
+                {
+                    timer1.Enabled = false;
                 }
             }
         }
@@ -120,7 +124,12 @@ namespace Common_UI.Components.AnimatedGif
         
         private void timer1_Tick(object sender, EventArgs e)
         {
+            Image previousFrame = ultraPictureBox1.Image as Image;
             ultraPictureBox1.Image = GetNextFrame();
+            if (previousFrame != null)
+            {
+                previousFrame.Dispose();
+            }
             System.Windows.Forms.Application.DoEvents();
         }
     }
