@@ -96,6 +96,8 @@ namespace Common_UI.CustomControls.Beitragserfassung
                 lblNettobeitrag.Text = "= Nettobeitrag pro Monat";
                 lblSteuerersparnis.Text = "abzgl. Steuerersparnis pro Monat";
                 lblSVErsparnis.Text = "abzgl. Sozialversicherungsersparnis pro Monat";
+                label2.Text = "abzgl. Arbeitgeberzuschuss pro Monat";
+                label3.Text = "= Entgeltumwandlung pro Monat";
             }
             else
             {
@@ -104,6 +106,8 @@ namespace Common_UI.CustomControls.Beitragserfassung
                 lblNettobeitrag.Text = "= Nettobeitrag pro Jahr";
                 lblSteuerersparnis.Text = "abzgl. Steuerersparnis pro Jahr";
                 lblSVErsparnis.Text = "abzgl. Sozialversicherungsersparnis pro Jahr";
+                label2.Text = "abzgl. Arbeitgeberzuschuss pro Jahr";
+                label3.Text = "= Entgeltumwandlung pro Jahr";
             }
 
             this.fillGUI();
@@ -290,7 +294,7 @@ namespace Common_UI.CustomControls.Beitragserfassung
         {
             decimal neuesparleistung = this.neSparleistung.Value;
 
-            if (sparleistung != neuesparleistung)
+            if (sparleistung != neuesparleistung * monatswerteFaktor)
             {
                 resetVorgabeWerte();
             }
@@ -396,8 +400,10 @@ namespace Common_UI.CustomControls.Beitragserfassung
         {
             if (updating) return;
 
-            // The combo value is cast to int directly. It holds the integers that fillGUI added to
-            // the list.
+            // Only integer values, the ones fillGUI added to the list, are taken. Typed text or an
+            // empty field is ignored.
+            if (!(cbBeitragsZahlungsdauer.Value is int)) return;
+
             if (beitragsZahlungsdauer != (int)cbBeitragsZahlungsdauer.Value)
             {
                 resetVorgabeWerte();
