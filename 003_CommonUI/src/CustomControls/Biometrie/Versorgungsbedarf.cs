@@ -163,7 +163,7 @@ namespace Common_UI.CustomControls.Biometrie
 
         /// <summary>
         /// Only rdbProzent has a handler. Checking "in €" unchecks it, so this runs for both
-        /// choices. It stores only the mode and does not refresh the panel.
+        /// choices. It stores the mode and refreshes the panel.
         /// </summary>
         private void rdbProzent_CheckedChanged(Object sender, EventArgs e)
         {
@@ -172,6 +172,7 @@ namespace Common_UI.CustomControls.Biometrie
             } else {
                 Kunde.getPerson(vipa).getBiometriedaten().setBUVorgabeAbsicherungsbedarf(VorgabeAbsicherungsbedarf.Euro);
             }
+            this.fillGUI();
         }
 
         private void neBUBedarfProzent_Validated(Object sender, EventArgs e)
