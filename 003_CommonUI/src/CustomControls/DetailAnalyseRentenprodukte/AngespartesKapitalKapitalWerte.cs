@@ -217,7 +217,7 @@ namespace Common_UI.CustomControls.DetailAnalyseRentenprodukte
                 // on, unlike the total contributions used in the other branch.
                 this.neBeitraegeAb2009.Value = vVersorgungsweg.getVersorgungGesamt().getAnsparphasesummen().getSummeSparleistungAb2009();
 
-                if (this.mVersorgungswegKapital.isThesErtragJaNein())
+                if (this.mVersorgungswegKapital != null && this.mVersorgungswegKapital.isThesErtragJaNein())
                 {
                     this.labelSummeVorabpauschale.Text = "abzgl. besteuerte Vorabpauschale";
                     this.neSummeVorabpauschale.Value = vVersorgungsweg.getVersorgungVI().getKapitalwerte().getSummeVorabpauschale();
