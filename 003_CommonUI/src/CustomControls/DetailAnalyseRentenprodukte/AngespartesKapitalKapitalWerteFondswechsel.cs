@@ -119,16 +119,17 @@ namespace Common_UI.CustomControls.DetailAnalyseRentenprodukte
         set
         {
             mVersorgungswegFondswechsel = value;
-            // The combo box is only rebuilt when the list has at least one path. A null value or
-            // an empty list leaves the old combo items and mVersorgungswegKapital in place, and
+            // The combo box is only refilled when the list has at least one path. A null value or
+            // an empty list leaves the combo box empty and mVersorgungswegKapital null, and
             // fillGUI then returns early on null.
+            mVersorgungswegKapital = null;
+            cbFondswechsel.Items.Clear();
             if (value != null && mVersorgungswegFondswechsel.getVersorgungswegeKapital().size() > 0)
             {
                 // Preselect the first path so fillGUI has a path even before the combo box raises
                 // its event.
                 mVersorgungswegKapital = mVersorgungswegFondswechsel.getVersorgungswegeKapital().get(0);
 
-                cbFondswechsel.Items.Clear();
                 // The loop runs getAnzahlFondswechsel() + 1 times, so the list must hold at least
                 // that many paths. Combo index i maps to list index i, which the
                 // SelectedIndexChanged handler relies on.
@@ -152,9 +153,9 @@ namespace Common_UI.CustomControls.DetailAnalyseRentenprodukte
         if (DesignMode)
             return;
 
-        // Only the switch object is checked. mVersorgungswegKapital is set whenever the setter has
-        // found at least one path.
-        if (mVersorgungswegFondswechsel == null)
+        // Both the switch object and the path are checked. mVersorgungswegKapital is set whenever
+        // the setter has found at least one path.
+        if (mVersorgungswegFondswechsel == null || mVersorgungswegKapital == null)
             return;
         VersorgungswegeOutput outPut = mVersorgungswegKapital.getVersorgungsweg();
 
