@@ -442,6 +442,7 @@ namespace Common_UI.CustomControls.DetailAnalyseRentenprodukte
             {
                 // With several products of both kinds, ShowKapitalStart decides which kind is
                 // shown first; the radio change then runs ToggleRadio.
+                rdbRentenprodukte.Checked = false;
                 rdbRentenprodukte.Checked = !ShowKapitalStart;
                 rdbKapitalprodukte.Checked = ShowKapitalStart;
 
@@ -894,8 +895,7 @@ namespace Common_UI.CustomControls.DetailAnalyseRentenprodukte
                 uTabCrtlAnalyse.Tabs["utabSteuernAnsparphase"].Visible = false;
 
                 // With ShowAnlageKapital false the saved capital tab stays hidden and the
-                // contributions tab is selected instead. The contributions tab is only made
-                // visible in the true branch.
+                // contributions tab is shown and selected instead.
                 if (ShowAnlageKapital)
                 {
                     uTabCrtlAnalyse.Tabs["utabAngespartesKapital"].Visible = true;
@@ -904,6 +904,7 @@ namespace Common_UI.CustomControls.DetailAnalyseRentenprodukte
                 }
                 else
                 {
+                    uTabCrtlAnalyse.Tabs["utabAnsparphase"].Visible = true;
                     uTabCrtlAnalyse.Tabs["utabAnsparphase"].Selected = true;
                 }
 
