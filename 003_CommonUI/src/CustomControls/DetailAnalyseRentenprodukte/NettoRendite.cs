@@ -212,7 +212,8 @@ namespace Common_UI.CustomControls.DetailAnalyseRentenprodukte
                             mVersorgungsweg is VersorgungsWegBAVDirektzusage)
                         {
                             // wenn Interessent nicht bAVFoerderfaehig, nur Ehepartner zulassen
-                            if (!Kunde.getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.VI))
+                            if (!Kunde.getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.VI) &&
+                                Kunde.getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.PA))
                             {
                                 // Setting Checked raises that button's CheckedChanged handler,
                                 // which writes ShowVIPA to the parent and calls fillGUI again
@@ -226,7 +227,7 @@ namespace Common_UI.CustomControls.DetailAnalyseRentenprodukte
                             if (!Kunde.getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.PA))
                             {
                                 // This block runs after the one above. If neither person is
-                                // bAV-eligible, this one wins and Interessent ends up checked.
+                                // bAV-eligible, only this one applies and Interessent ends up checked.
                                 rdbGesamt.Enabled = false;
                                 rdbEhepartner.Enabled = false;
                                 rdbInteressent.Checked = true;
