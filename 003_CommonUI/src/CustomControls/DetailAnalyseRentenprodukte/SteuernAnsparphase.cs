@@ -267,9 +267,8 @@ namespace Common_UI.CustomControls.DetailAnalyseRentenprodukte
         {
             if (rdbProMonat.Checked && !rdbProJahr.Checked) monatswerte = true;
             else monatswerte = false;
-            // Only the single-product source is refreshed here; with only a fund-switch source
-            // set, the grid keeps the old view until it is assigned again.
-            if (versorgungswegKapital != null) fillGUI();
+            // The grid is refreshed whenever either data source is set.
+            if (versorgungswegKapital != null || versorgungswegFondswechsel != null) fillGUI();
         }
 
         #endregion
