@@ -253,14 +253,17 @@ namespace Common_UI.CustomControls.DetailAnalyseRentenprodukte
 						{
 							// If the client is not eligible for BAV support, only the spouse view
 							// remains possible, so Gesamt and Interessent are disabled and
-							// Ehepartner is selected. Setting Checked raises CheckedChanged, which
+							// Ehepartner is selected if the spouse is eligible. Setting Checked raises CheckedChanged, which
 							// writes the choice back to the parent and calls fillGUI again inside
 							// this call.
 							if (!Kunde.getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.Interessent))
 							{
 								this.rdbGesamt.Enabled = false;
 								this.rdbInteressent.Enabled = false;
-								this.rdbEhepartner.Checked = true;
+								if (Kunde.getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.Ehepartner))
+								{
+									this.rdbEhepartner.Checked = true;
+								}
 							}
 
 							// The spouse check runs after the client check, so when neither is
