@@ -96,7 +96,11 @@ namespace Common_UI.CustomControls
         {
  	         // This runs for both the button being unchecked and the one being checked, so one
  	         // click raises AntwortChanged twice, once with each ID.
- 	         AntwortChanged(Convert.ToInt32(((RadioButton)sender).Tag)); 
+ 	         AntwortChangedEvent handler = AntwortChanged;
+ 	         if (handler != null)
+ 	         {
+ 	             handler(Convert.ToInt32(((RadioButton)sender).Tag));
+ 	         }
         }
     }
 }
