@@ -135,8 +135,12 @@ namespace Common_UI.CustomControls.Nettobeitrag
 
         private void cbBeginnLeistungsphase_SelectedIndexChanged(object sender, EventArgs e)
         {
-            // The cast assumes an int item is selected; the list only ever holds ints from
-            // fillGUI.
+            // The value is empty while the list is refilled or when no listed age matches; the
+            // list only ever holds ints from fillGUI.
+            if (!(cbBeginnLeistungsphase.Value is int))
+            {
+                return;
+            }
             int value = (int)cbBeginnLeistungsphase.Value;
             Kunde.getInteressent().getGrunddaten().setRentenbeginnAlter(value);
             DataUpdated();
