@@ -113,6 +113,10 @@ namespace Common_UI.CustomControls
         grpHinterbliebenenRente.Visible = false;
       else
       {
+        grpHinterbliebenenRente.Visible = true;
+        this.pnlWitwenrente.Visible = true;
+        this.pnlHalbweisenrente.Visible = true;
+
         if(!Kunde.isVerheiratet() && Kunde.isHatKinder())
           this.pnlWitwenrente.Visible = false;
 
@@ -384,6 +388,7 @@ namespace Common_UI.CustomControls
     {
         // Raised by ValueChanged, which also fires while fillGUI clears and refills the list; the
         // updating guard then stops the nested refill.
+        if (this.cbAlterGewuenschterRenteneintrittGRV.Value == null) return;
         gesetzlicheRente.setAlterGewuenschterRenteneintrittGRV((int)this.cbAlterGewuenschterRenteneintrittGRV.Value);
         fillGUI();
     }
