@@ -151,10 +151,8 @@ namespace Common_UI.CustomControls
 
         private void starteDatei(string name)
         {
-            var fileName1 = new FileInfo(name);
-            // A path without an extension is taken as a folder and replaces the current list. A
-            // file that has no extension goes this way too.
-            if (fileName1.Extension == string.Empty)
+            // A path that is an existing folder replaces the current list.
+            if (Directory.Exists(name))
             {
                 ladeVerzeichnis(name);
                 return;
@@ -191,6 +189,11 @@ namespace Common_UI.CustomControls
         {
             foreach (ListViewItem i in listView1.SelectedItems)
             {
+                if (Directory.Exists(i.Tag.ToString()))
+                {
+                    Directory.Delete(i.Tag.ToString(), true);
+                    continue;
+                }
                 FileInfo fileName1 = new FileInfo(i.Tag.ToString());
                 fileName1.Delete();
             }
