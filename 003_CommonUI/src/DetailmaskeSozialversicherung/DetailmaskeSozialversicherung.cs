@@ -129,6 +129,7 @@ namespace Common_UI.DetailmaskeSozialversicherung
         private void setBeitragKrankenversicherung()
         {
             btnRechner.Visible = true;
+            beitragKrankenversicherung.Enabled = true;
             switch (krankenversicherung)
             {
                 // private Krankenversicherung eingetragen
@@ -168,8 +169,8 @@ namespace Common_UI.DetailmaskeSozialversicherung
                     break;
 
                 default:
-                    // An unknown status only disables the field and does not re-enable it, so a
-                    // later update with a known status leaves it disabled.
+                    // An unknown status disables the field; a later update with a known status
+                    // enables it again.
                     beitragKrankenversicherung.Enabled = false;
                     break;
             }
@@ -204,6 +205,9 @@ namespace Common_UI.DetailmaskeSozialversicherung
             }
 
             sozialversicherungsdaten.setStatusKrankenversicherung(krv);
+            krankenversicherung = krv;
+            if (!updating)
+                setBeitragKrankenversicherung();
         }               
 
         private void beitragRentenVersOderVersorgungswerk_Validated(object sender, EventArgs e)
@@ -224,8 +228,7 @@ namespace Common_UI.DetailmaskeSozialversicherung
             else
                 beitrag = beitrag * 12;
 
-            // Uses the status captured at the last DataUpdated, not the current radio button
-            // state.
+            // Uses the status kept in step with the radio buttons.
             switch (krankenversicherung)
             {
                 // private Krankenversicherung eingetragen
