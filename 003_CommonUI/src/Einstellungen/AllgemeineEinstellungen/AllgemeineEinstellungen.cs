@@ -133,7 +133,7 @@ namespace Common_UI.Einstellungen.AllgemeineEinstellungen
 			if (isReadOnly)
 			{
 				// Walks the control tree recursively, so editors nested in the panels are reached.
-				// Numeric and currency editors become read-only and radio buttons are disabled.
+				// Numeric, currency and combo editors become read-only and radio buttons are disabled.
 				// Any other control is searched for children.
 				foreach (Control control1 in control.Controls)
 				{
@@ -141,6 +141,8 @@ namespace Common_UI.Einstellungen.AllgemeineEinstellungen
 						((UltraNumericEditor) control1).ReadOnly = isReadOnly;
 					else if (control1 is UltraCurrencyEditor)
 						((UltraCurrencyEditor) control1).ReadOnly = isReadOnly;
+					else if (control1 is UltraComboEditor)
+						((UltraComboEditor) control1).ReadOnly = isReadOnly;
 					else if (control1 is RadioButton)
 						control1.Enabled = !isReadOnly;
 					else
