@@ -78,8 +78,8 @@ namespace Common_UI.Einstellungen.AssetAllocations
         /// <summary>
         /// Colors each class column by the sum of its four shares. For example, 40 + 30 + 20 + 10 =
         /// 100 turns the column light green, and 60 + 30 + 20 + 0 = 110 turns it red. The
-        /// comparison is exact on decimal, so 99.99 matches neither branch and the column's color
-        /// is left unchanged.
+        /// comparison is exact on decimal, so 99.99 matches neither and the column's color
+        /// is reset to the default.
         /// </summary>
         private void checkKlassen(Anlagehorizont horizont)
         {
@@ -91,6 +91,10 @@ namespace Common_UI.Einstellungen.AssetAllocations
             {
                 setKlasse1(Color.LightGreen);
             }
+            else
+            {
+                setKlasse1(Color.Empty);
+            }
             if (horizont.getKlasse2().getKlassenSumme() > 100.00M)
             {
                 setKlasse2(Color.Red);
@@ -99,6 +103,10 @@ namespace Common_UI.Einstellungen.AssetAllocations
             {
                 setKlasse2(Color.LightGreen);
             }
+            else
+            {
+                setKlasse2(Color.Empty);
+            }
             if (horizont.getKlasse3().getKlassenSumme() > 100.00M)
             {
                 setKlasse3(Color.Red);
@@ -106,6 +114,10 @@ namespace Common_UI.Einstellungen.AssetAllocations
             else if (horizont.getKlasse3().getKlassenSumme() == 100.00M)
             {
                 setKlasse3(Color.LightGreen);
+            }
+            else
+            {
+                setKlasse3(Color.Empty);
             }
 
             if (horizont.getKlasse4().getKlassenSumme() > 100.00M)
@@ -116,6 +128,10 @@ namespace Common_UI.Einstellungen.AssetAllocations
             {
                 setKlasse4(Color.LightGreen);
             }
+            else
+            {
+                setKlasse4(Color.Empty);
+            }
             if (horizont.getKlasse5().getKlassenSumme() > 100.00M)
             {
                 setKlasse5(Color.Red);
@@ -123,6 +139,10 @@ namespace Common_UI.Einstellungen.AssetAllocations
             else if (horizont.getKlasse5().getKlassenSumme() == 100.00M)
             {
                 setKlasse5(Color.LightGreen);
+            }
+            else
+            {
+                setKlasse5(Color.Empty);
             }
             // Forces a repaint so the new back colors show immediately.
             Refresh();
@@ -133,7 +153,7 @@ namespace Common_UI.Einstellungen.AssetAllocations
         /// </summary>
         protected override void OnVisibleChanged(EventArgs e)
         {
-            checkKlassen(currentHorizont);
+            if (currentHorizont != null) checkKlassen(currentHorizont);
             base.OnVisibleChanged(e);
         }
 
