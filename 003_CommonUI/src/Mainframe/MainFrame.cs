@@ -441,15 +441,15 @@ namespace Common_UI.Mainframe
         }
 
         /// <summary>
-        /// Only one content control is hosted at a time. The previous one is looked up in the
-        /// form's own Controls, while the new one goes into pnlElement.
+        /// Only one content control is hosted at a time. The previous one is removed from
+        /// pnlElement, and the new one goes into pnlElement.
         /// </summary>
         public void addControl(IControl control1)
         {
             Control cold = (Control)control;
             if (cold != null)
             {
-                Controls.Remove(cold);
+                pnlElement.Controls.Remove(cold);
             }
 
             control = control1;
