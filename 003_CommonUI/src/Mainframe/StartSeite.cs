@@ -194,6 +194,12 @@ namespace Common_UI.Mainframe
             // With an empty id the items keep whatever module an earlier opening stored in them.
             if (tagTokens[0].Length <= 0) return;
             ProgrammModul programm = ConfigManager.getInstance().getApplicationDefinition().getProgrammModul(tagTokens[0]);
+            // Labels whose Tag names no module (hotline, product tour, news) get no menu.
+            if (programm == null)
+            {
+                e.Cancel = true;
+                return;
+            }
             // The designer text "<Tool> starten" is replaced here on each opening by the module's
             // own name.
             contextKurzinfo.Items["menuItemToolStarten"].Text = programm.getProgrammName() + " starten";
