@@ -168,7 +168,7 @@ namespace Common_UI.Navigation
                 // The next button carries the index of the page after the one that was validated;
                 // if the page reporting a change sits directly before that target, it is the
                 // current page and still invalid, so moving forward stays locked.
-                if (index + 1 == int.Parse(this.btnWeiter.Tag.ToString()))
+                if (index + 1 == int.Parse(this.btnWeiter.Tag.ToString()) && !validationResult.IsValid())
                 {
                     this.btnWeiter.Enabled = false;
                     if (!validationResult.IsValid())
