@@ -129,13 +129,29 @@ namespace Common_UI.Updatemanager
                 XmlDocument xDoc = new XmlDocument();
                 MemoryStream t_mem_stream = new MemoryStream(downloadUtil.getStreamedData());
                 XmlReader xReader = XmlReader.Create(t_mem_stream);
-                xDoc.Load(xReader);
+                try
+                {
+                    xDoc.Load(xReader);
+                }
+                catch (XmlException)
+                {
+                    fehlerBeimCheck = true;
+                }
                 t_mem_stream.Close();
                 xReader.Close();
 
                 //Parsen der DownloadInfo
-                this.versionUtil.setUpdateFile(xDoc.SelectSingleNode("DownloadVersionUtil/UpdateFile").InnerText);
-                this.versionUtil.setVersion(xDoc.SelectSingleNode("DownloadVersionUtil/Version").InnerText);
+                XmlNode updateFileNode = xDoc.SelectSingleNode("DownloadVersionUtil/UpdateFile");
+                XmlNode versionNode = xDoc.SelectSingleNode("DownloadVersionUtil/Version");
+                if (updateFileNode != null && versionNode != null)
+                {
+                    this.versionUtil.setUpdateFile(updateFileNode.InnerText);
+                    this.versionUtil.setVersion(versionNode.InnerText);
+                }
+                else
+                {
+                    fehlerBeimCheck = true;
+                }
 
 
 				//wenn die Version-Textdatei im richtigen Format vorliegt wird die downgeloadete Version mit der installierten Versiion verglichen
