@@ -93,7 +93,7 @@ namespace Common_UI.Util
 				
 				// Any status other than 200 counts as failure. Error statuses throw and are logged
 				// in the catch.
-				HttpWebResponse response = (HttpWebResponse) request.GetResponse();
+				using (HttpWebResponse response = (HttpWebResponse) request.GetResponse())
 				if (response != null)
 				{
 					if (response.StatusCode == HttpStatusCode.OK)
