@@ -59,8 +59,11 @@ namespace Common_UI.Util
 		{
 			// A maximum width of Int32.MaxValue prevents wrapping. These GDI+ measurements can
 			// differ from the TextRenderer widths used in CutString.
-			System.Drawing.Graphics grpx = new System.Windows.Forms.Control().CreateGraphics();
-			return grpx.MeasureString(text, font, Int32.MaxValue, stringFormat);
+			using (System.Windows.Forms.Control ctrl = new System.Windows.Forms.Control())
+			using (System.Drawing.Graphics grpx = ctrl.CreateGraphics())
+			{
+				return grpx.MeasureString(text, font, Int32.MaxValue, stringFormat);
+			}
 		}
 		
 		/// <summary>
