@@ -118,7 +118,7 @@ namespace Common_UI.VisualStyle
             {
 
                 // Returning here leaves the whole branch unstyled, children included.
-                if (tags.contains(IGNORE_ALL)) { return; }
+                if (tags.contains(IGNORE_ALL)) { c.ResumeLayout(false); return; }
 
                 setStandardStyle(c, style);
 
