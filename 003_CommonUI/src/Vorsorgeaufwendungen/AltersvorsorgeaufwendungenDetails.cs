@@ -73,6 +73,8 @@ namespace Common_UI.Vorsorgeaufwendungen
 
             this.inputVorsorgeaufwendungen = input1;
             this.sparleistungBasisrente = sparleistungBasisrente1;
+            this.lblBetrachtungsjahr.Visible = showJahr;
+            this.cbBetrachtungsjahr.Visible = showJahr;
 
             this.fillcbBetrachtungsjahr();
             // Selecting the first year raises ValueChanged, which already runs fillGUI before
