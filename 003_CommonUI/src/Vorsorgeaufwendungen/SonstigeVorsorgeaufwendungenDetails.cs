@@ -24,6 +24,7 @@ namespace Common_UI.Vorsorgeaufwendungen
     {
         private readonly bool isVER;
         private readonly bool isSER;
+        private readonly bool showJahr;
         private readonly InputVorsorgeaufwendungen inputVorsorgeaufwendungen;
         private readonly IListJN<Ansparphase> sparleistungBasisrente;
         private OutputVorsorgeaufwendungen outputVorsorgeaufwendungen;
@@ -42,6 +43,9 @@ namespace Common_UI.Vorsorgeaufwendungen
             
             inputVorsorgeaufwendungen = input1;
             sparleistungBasisrente = sparleistungBasisrente1;
+            this.showJahr = showJahr;
+            lblBetrachtungsjahr.Visible = showJahr;
+            cbBetrachtungsjahr.Visible = showJahr;
             // The year list must be filled before SelectedIndex is set, and index 0 is the
             // calculation year. If the death year is not after the calculation year the list is
             // empty and setting index 0 fails.
@@ -89,7 +93,7 @@ namespace Common_UI.Vorsorgeaufwendungen
 
         private void calculateVorsorgeaufwendungen()
         {
-            if (cbBetrachtungsjahr.Visible)
+            if (showJahr)
             {
                 var jahr = getAktJahr();
 
