@@ -21,6 +21,7 @@ namespace Common_UI.Vorsorgeaufwendungen
 
         readonly bool isVER;
         readonly bool isSER;
+        readonly bool showJahr;
 
         private readonly Common_Core.Model.Adapter.Vorsorgeaufwendungen.InputVorsorgeaufwendungen inputVorsorgeaufwendungen;
         private readonly IListJN<Common_Base_Calc.Types.Finance.Ansparphase> sparleistungBasisrente;
@@ -43,6 +44,7 @@ namespace Common_UI.Vorsorgeaufwendungen
             this.sparleistungBasisrente = sparleistungBasisrente1;
 
             this.isVER = isVER;
+            this.showJahr = showJahr;
             if (input1.getVorsorgeaufwendungenBeitraege()== VorsorgeaufwendungenBeitraege.ZUSAETZLICHE_SER_SPARLEISTUNG)
             {
                 this.isSER = true;
@@ -119,7 +121,7 @@ namespace Common_UI.Vorsorgeaufwendungen
 
         private void calculateVorsorgeaufwendungen()
         {
-            if (cbBetrachtungsjahr.Visible)
+            if (showJahr)
             {
                 int jahresZaehler = getAktJahr();
                 if (sparleistungBasisrente != null)
