@@ -99,7 +99,7 @@ namespace ZaldeNor.Biometrie.Rechner
             // Each stage deducts all the existing covers of the stages before it as well, plus the
             // statutory full pension when mitGrv is set.
             var grv = mitGrv ? input.getVolleErwerbsminderungsrente() : 0.0M;
-            return Math.Max(0, buBedarf - grv - input.getBestehendeAbsicherungBU() - input.getBestehendeAbsicherungEU() - input.getBestehendeAbsicherungGrundfaehigkeit());
+            return Math.Max(0, buBedarf - grv - input.getBestehendeAbsicherungBU() - input.getBestehendeAbsicherungEU());
         }
 
         private decimal berechneLueckeGrundfaehigkeit(decimal buBedarf, bool mitGrv)
