@@ -162,19 +162,19 @@ namespace ZaldeNor.Calc_Base_Versorgungswege.OutPut.Types
         }
 
         /// <summary>
-        /// Per-person calculation. It needs input, output, route and VIPA to be set. Only the
-        /// shares and the yearly series get their own calculator calls.
+        /// Per-person calculation. It needs input, output, route and VIPA to be set. The capital
+        /// values, the shares and the yearly series each get their own calculator calls.
         /// </summary>
         protected virtual void berechneKapital()
         {
             var rechner = new RechnerKapital(this.input, this.output, this.getVIPA());
 
             // The before-tax value comes from the same call that the other constructor uses for
-            // the after-tax value.
-            this.setKapitalwertRentenBeginnJahrVorSteuer(rechner.berechneKapitalWertRentenBeginnJahr(this.getVersorgungsweg()));
-            // In this path the after-tax capital at pension start is therefore always equal to the
-            // before-tax value.
-            this.setKapitalwertRentenBeginnJahr(this.getKapitalwertRentenBeginnJahrVorSteuer());
+            // the before-tax value.
+            this.setKapitalwertRentenBeginnJahrVorSteuer(rechner.berechneKapitalWertRentenBeginnJahrVorSteuer(this.getVersorgungsweg()));
+            // The after-tax capital at pension start comes from its own calculator call, so it can
+            // differ from the before-tax value.
+            this.setKapitalwertRentenBeginnJahr(rechner.berechneKapitalWertRentenBeginnJahr(this.getVersorgungsweg()));
             this.setKapitalwertAnteilNettobeitrag(rechner.berechneKapitalwertAnteilNettobeitrag(this.getVersorgungsweg()));
             this.setKapitalwertAnteilSonstigeFoerderung(rechner.berechneKapitalwertAnteilSonstigeFoerderung(this.getVersorgungsweg()));
             this.setKapitalwertAnteilSteuerersparnis(rechner.berechneKapitalwertAnteilSteuerersparnis(this.getVersorgungsweg()));
