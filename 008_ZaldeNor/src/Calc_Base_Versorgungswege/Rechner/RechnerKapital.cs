@@ -187,7 +187,7 @@ namespace ZaldeNor.Calc_Base_Versorgungswege.Rechner
             }
             else {
                 // Iteration: each pass scales the rate by 1 + (q - 1) / years, where q is the
-                // ratio of target to computed capital, inverted so it is at most 1. Example: q =
+                // ratio of target to computed capital, inverted when the rate is negative. Example: q =
                 // 0.9 over 10 years gives a factor of 0.99, so 5% becomes 4.95%.
                 decimal ziRend1 = rendite;
                 decimal ziRend0 = rendite;
@@ -214,7 +214,7 @@ namespace ZaldeNor.Calc_Base_Versorgungswege.Rechner
                             if (resultAlleJahre.getKapitalwertEndjahr() != 0 && versorgungsweg.getKapitalwerte().getKapitalwertRentenBeginnJahr() != 0)
                             {
                                 quotient = versorgungsweg.getKapitalwerte().getKapitalwertRentenBeginnJahr()/resultAlleJahre.getKapitalwertEndjahr();
-                                if (quotient > 1)
+                                if (ziRend1 < 0)
                                 {
                                     quotient = resultAlleJahre.getKapitalwertEndjahr() / versorgungsweg.getKapitalwerte().getKapitalwertRentenBeginnJahr();
                                 }
