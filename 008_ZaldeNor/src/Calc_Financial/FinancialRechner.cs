@@ -643,11 +643,11 @@ namespace ZaldeNor.Calc_Financial
 
         private static decimal getJahreZahlungStatisch(DateTimeJN beginnJahr, DateTimeJN endJahr, decimal kapitalwertEndJahr, decimal zins, bool berechnungNachschuessig, Zahlungsweise zahlungsweise)
         {
-            // Without interest the whole target is returned as the single annual payment, whatever
-            // the length of the term.
+            // Without interest the target is split in equal parts over the years of the term,
+            // counting both begin and end year.
             if (zins == 0)
             {
-                return kapitalwertEndJahr;
+                return kapitalwertEndJahr / (endJahr.getYear() - beginnJahr.getYear() + 1);
             }
             else
             {
@@ -858,9 +858,9 @@ namespace ZaldeNor.Calc_Financial
             }
             else
             {
-                // Without interest the capital is divided by (1 + dauer), which is not the same
-                // rule as the split over dauer periods above.
-                return kapitalwertBeginnJahr / (1 + dauer);
+                // Without interest the capital is divided by dauer, the same rule as the split
+                // over dauer periods above.
+                return kapitalwertBeginnJahr / dauer;
             }
         }
 
