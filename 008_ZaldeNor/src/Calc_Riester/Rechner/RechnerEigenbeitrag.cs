@@ -200,7 +200,7 @@ namespace ZaldeNor.Calc_Riester.Rechner
                 myRechnerzulagen.getZulageJahrI_UnmittelbarFoerderfaehiger(vipa_mittelbar, jahr, zahlungsfaktorRelevantJahrI_Unmittelbarförderfähig, true)
                 - getZulageRelevantJahrI_MittelbarFoerderfaehiger(vipa_unmittelbar_tatsaechlich, jahr, zahlungsfaktorRelevantJahrI_Unmittelbarförderfähig)
                 - getEigenbeitragJahrI_UnmittelbarFoerderfaehiger(vipa_mittelbar, jahr, zahlungsfaktorRelevantJahrI_Unmittelbarförderfähig,true)
-                + myRechnermindesteigenbeitrag.getSockelbetrag_MittelbarFoerderfaehiger(vipa_unmittelbar);
+                + myRechnermindesteigenbeitrag.getSockelbetrag_MittelbarFoerderfaehiger(vipa_unmittelbar_tatsaechlich);
         }
     }
 }
