@@ -76,9 +76,9 @@ namespace ZaldeNor.Calc_Riester.Rechner
         /// <returns>0 bei Beitragsbeginn 2011 oder beendetem Vertrag, sonst den gesetzlichen Sockelbetrag.</returns>
         public decimal getSockelbetrag_MittelbarFoerderfaehiger(VIPA vipa)
         {
-            // The default is VERSICHERTER. The branch only changes the result when the calculated
-            // person is VERSICHERTER, and then vipa_unmittelbar equals vipa.
-            VIPA vipa_unmittelbar = VIPA.VERSICHERTER;
+            // The default is the other person. When the calculated person is VERSICHERTER, the
+            // branch sets vipa_unmittelbar equal to vipa.
+            VIPA vipa_unmittelbar = CommonUtils.invert(vipa);
             if (getInput().getBerechnetePerson(vipa) == RiesterBerechnetePerson.VERSICHERTER)
             {
                 if (vipa == VIPA.VERSICHERTER)
