@@ -32,7 +32,8 @@ namespace ZaldeNor.Calc_Riester.Rechner
             }
             else if (jahr > getInput().getPersonendaten(CommonUtils.invert(vipa)).getStartdatumAnsparphaseEndjahr().getYear())
             {
-                steuerersparnis = getSteuerersparnisSingle(jahr, vipa, zahlungsfaktorRelevantPA);
+                steuerersparnis = getSteuerersparnisSingle(jahr, vipa,
+                    vipa == VIPA.VI ? zahlungsfaktorRelevantVI : zahlungsfaktorRelevantPA);
             }
             else
             {
@@ -277,11 +278,11 @@ namespace ZaldeNor.Calc_Riester.Rechner
         private decimal getSteuerersparnisNurPartnerfoerderfaehig(int jahr, decimal zahlungsfaktorRelevantVI,
             decimal zahlungsfaktorRelevantPA)
         {
-            // This compares against PA's end year and then calculates for PA with the VI payment
-            // factor, as the code stands.
-            if (jahr > getInput().getPersonendaten(VIPA.PA).getStartdatumAnsparphaseEndjahr().getYear())
+            // After the customer's saving phase has ended, the partner is treated as a single
+            // saver.
+            if (jahr > getInput().getPersonendaten(VIPA.VI).getStartdatumAnsparphaseEndjahr().getYear())
             {
-                return getSteuerersparnisSingle(jahr, VIPA.PA, zahlungsfaktorRelevantVI);
+                return getSteuerersparnisSingle(jahr, VIPA.PA, zahlungsfaktorRelevantPA);
             }
 
             decimal zulageVI = myRechnerZulagen.getZulageJahrI_MittelbarFoerderfaehiger(VIPA.VI, jahr,
@@ -344,8 +345,7 @@ namespace ZaldeNor.Calc_Riester.Rechner
         {
             decimal eigenbeitrag;
 
-            // The single relevant payment factor is picked by person here, whereas the sum below
-            // passes the VI and PA factors by role.
+            // The single relevant payment factor is picked by person here, as in the sum below.
             decimal zahlungsfaktorRelevant = vipa == VIPA.VI ? zahlungsfaktorRelevantVI : zahlungsfaktorRelevantPA;
 
             // Both the jointly eligible case and the directly eligible case read the direct
@@ -414,13 +414,12 @@ namespace ZaldeNor.Calc_Riester.Rechner
                         vipaUnmittelbar = VIPA.VI;
                     }
                 }
-                // The VI factor always goes to the indirect contribution and the PA factor to the
-                // direct one, whichever person holds each role.
+                // Each contribution uses the payment factor of the person holding that role.
                 eigenbeitrag += myRechnerEigenbeitrag.getEigenbeitragJahrI_MittelbarFoerderfaehiger(vipaMittelbar, jahr,
-                    zahlungsfaktorRelevantVI);
+                    vipaMittelbar == VIPA.VI ? zahlungsfaktorRelevantVI : zahlungsfaktorRelevantPA);
                 eigenbeitrag +=
                     myRechnerEigenbeitrag.getEigenbeitragJahrI_UnmittelbarFoerderfaehiger(vipaUnmittelbar, jahr,
-                        zahlungsfaktorRelevantPA, true);
+                        vipaUnmittelbar == VIPA.VI ? zahlungsfaktorRelevantVI : zahlungsfaktorRelevantPA, true);
             }
             return eigenbeitrag;
         }
