@@ -15,8 +15,10 @@ namespace ZaldeNor.Calc_SteuerpflichtLV
 	public class RechnerSteuerpflichtLV
 	{
 		/** Input */
+		[ThreadStatic]
 		private static InputSteuerpflichtLV input;
 		/** Output */
+		[ThreadStatic]
 		private static OutputSteuerpflichtLV output;
 
 		/** 
@@ -26,8 +28,8 @@ namespace ZaldeNor.Calc_SteuerpflichtLV
 		 */
 		public static OutputSteuerpflichtLV berechneSteuerpflichtLV(InputSteuerpflichtLV input1)
 		{
-			// Input and output are held in static fields, so concurrent calls overwrite each
-			// other.
+			// Input and output are held in thread-static fields, so each thread works on its own
+			// pair.
 			input = input1;
 			output = new OutputSteuerpflichtLV();
 			// The order matters: each later step reads values already stored in the output, e.g.
