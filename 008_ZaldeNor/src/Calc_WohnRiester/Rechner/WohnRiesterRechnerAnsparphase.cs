@@ -510,12 +510,12 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
             }
             else
             {
-                // The bonus applies only to the deposits, meaning the balance minus the interest
-                // earned. A balance of 20,000 with 2,000 of interest and a rate of 0.5 gives 9,000
-                // bonus, so the end value is 29,000.
+                // The bonus applies only to the interest earned. A balance of 20,000 with 2,000 of
+                // interest and a rate of 0.5 gives 1,000
+                // bonus, so the end value is 21,000.
                 bausparvertrag.setEigenkapitalwertAnsparEndjahr(
-                    bausparendguthaben + input.getZinsbonus() * (bausparendguthaben - zinsbonus));
-                bausparvertrag.setZinsbonus(input.getZinsbonus() * (bausparendguthaben - zinsbonus));
+                    bausparendguthaben + input.getZinsbonus() * zinsbonus);
+                bausparvertrag.setZinsbonus(input.getZinsbonus() * zinsbonus);
                 bausparvertrag.setBausparsumme(bausparsumme);
                 // The building-society loan is whatever part of the contract sum the end value
                 // does not cover.
