@@ -639,27 +639,27 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 				// The bank-loan annuity with subsidy is the difference between everything the
 				// variant without subsidy pays and what the variant with subsidy pays beside the
 				// bank loan. The total outlay then matches in both variants.
-				decimal gesamtAnnuitaetBauspardarlehensphase = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenOhneRiester().getAnnuitaetBauspardarlehenAlleJahre(), startjahr); //gesamt enthält Bauspardarlehen, Zinslast Festdarlehn, Sparleistung FinanzierungsbausparvertragsAnsparphase, BankdarlehensLeistung
-				decimal zinslastFestDarlehenFinanzierungsvertragsphase = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenOhneRiester().getZinslastFestdarlehenAlleJahre(), startjahr); //gesamt enthält Bauspardarlehen, Zinslast Festdarlehn, Sparleistung FinanzierungsbausparvertragsAnsparphase, BankdarlehensLeistung
-				decimal sparleistungFinanzierungsvertragsphase = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenOhneRiester().getSparleistungFinanzierungsbausparAnsparphaseAlleJahre(), startjahr); //gesamt enthält Bauspardarlehen, Zinslast Festdarlehn, Sparleistung FinanzierungsbausparvertragsAnsparphase, BankdarlehensLeistung
-				decimal darlehensLastBankdarlehenOhneRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenOhneRiester().getAnnuitaetBankdarlehenAlleJahre(), startjahr); //gesamt enthält Bauspardarlehen, Zinslast Festdarlehn, Sparleistung FinanzierungsbausparvertragsAnsparphase, BankdarlehensLeistung
-				decimal darlehensLastBauspardarlehensphaseOhneRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenMitRiester().getAnnuitaetBauspardarlehenAlleJahre(), startjahr); //gesamt enthält Bauspardarlehen, Zinslast Festdarlehn, Sparleistung FinanzierungsbausparvertragsAnsparphase, BankdarlehensLeistung
-				decimal zinslastFestDarlehenFinanzierungsvertragsphaseMitRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenMitRiester().getZinslastFestdarlehenAlleJahre(), startjahr); //gesamt enthält Bauspardarlehen, Zinslast Festdarlehn, Sparleistung FinanzierungsbausparvertragsAnsparphase, BankdarlehensLeistung
+				decimal gesamtAnnuitaetBauspardarlehensphase = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenOhneRiester().getAnnuitaetBauspardarlehenAlleJahre(), indexJahre); //gesamt enthält Bauspardarlehen, Zinslast Festdarlehn, Sparleistung FinanzierungsbausparvertragsAnsparphase, BankdarlehensLeistung
+				decimal zinslastFestDarlehenFinanzierungsvertragsphase = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenOhneRiester().getZinslastFestdarlehenAlleJahre(), indexJahre); //gesamt enthält Bauspardarlehen, Zinslast Festdarlehn, Sparleistung FinanzierungsbausparvertragsAnsparphase, BankdarlehensLeistung
+				decimal sparleistungFinanzierungsvertragsphase = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenOhneRiester().getSparleistungFinanzierungsbausparAnsparphaseAlleJahre(), indexJahre); //gesamt enthält Bauspardarlehen, Zinslast Festdarlehn, Sparleistung FinanzierungsbausparvertragsAnsparphase, BankdarlehensLeistung
+				decimal darlehensLastBankdarlehenOhneRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenOhneRiester().getAnnuitaetBankdarlehenAlleJahre(), indexJahre); //gesamt enthält Bauspardarlehen, Zinslast Festdarlehn, Sparleistung FinanzierungsbausparvertragsAnsparphase, BankdarlehensLeistung
+				decimal darlehensLastBauspardarlehensphaseOhneRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenMitRiester().getAnnuitaetBauspardarlehenAlleJahre(), indexJahre); //gesamt enthält Bauspardarlehen, Zinslast Festdarlehn, Sparleistung FinanzierungsbausparvertragsAnsparphase, BankdarlehensLeistung
+				decimal zinslastFestDarlehenFinanzierungsvertragsphaseMitRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenMitRiester().getZinslastFestdarlehenAlleJahre(), indexJahre); //gesamt enthält Bauspardarlehen, Zinslast Festdarlehn, Sparleistung FinanzierungsbausparvertragsAnsparphase, BankdarlehensLeistung
 				decimal zusatztilgungDesFinanzierungsbausparvertragsphase;
 				// Extra repayment into the financing contract. With a saving period of 0 it is the
 				// provisional contribution of the same year. Otherwise it is the net contribution,
 				// from the previous year if the subsidy is paid in the following year.
 				if (input.getAnsparDauer() == 0)
 				{ //oder Refiga
-					zusatztilgungDesFinanzierungsbausparvertragsphase = ListHelper.getJahresWertBetragDatum(output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre(), startjahr.getYear());
+					zusatztilgungDesFinanzierungsbausparvertragsphase = ListHelper.getJahresWertBetragDatum(output.getRiesterRentenVertrag().getVorlaeufigeSparleistungAlleJahre(), indexJahre);
 				}
 				else if (input.isRiesterFoerderungFolgejahr())
 				{ //oder Refiga
-					zusatztilgungDesFinanzierungsbausparvertragsphase = ListHelper.getJahresWertBetragDatum(output.getVorlaeufigerNettobeitragAlleJahre(), startjahr.addYears(-1).getYear());
+					zusatztilgungDesFinanzierungsbausparvertragsphase = ListHelper.getJahresWertBetragDatum(output.getVorlaeufigerNettobeitragAlleJahre(), indexJahre - 1);
 				}
 				else
 				{
-					zusatztilgungDesFinanzierungsbausparvertragsphase = ListHelper.getJahresWertBetragDatum(output.getVorlaeufigerNettobeitragAlleJahre(), startjahr.getYear());
+					zusatztilgungDesFinanzierungsbausparvertragsphase = ListHelper.getJahresWertBetragDatum(output.getVorlaeufigerNettobeitragAlleJahre(), indexJahre);
 				}
 
 
@@ -677,22 +677,22 @@ namespace ZaldeNor.Calc_WohnRiester.Rechner
 			// Covers the financing loan start year up to and including the loan end.
 			for (int indexJahre = startjahr.getYear(); indexJahre <= endjahr.getYear(); indexJahre++)
 			{
-				decimal darlehensLastFinanzierungsbausparDarlehenOhneRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenOhneRiester().getAnnuitaetFinanzierungsbausparDarlehenAlleJahre(), startjahr); //bzw Bauspardl bei Variante Vergleichsalternative ohne Riester
-				decimal darlehensLastBankdarlehenOhneRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenOhneRiester().getAnnuitaetBankdarlehenAlleJahre(), startjahr); //bzw Bauspardl bei Variante Vergleichsalternative ohne Riester
-				decimal darlehensLastFinanzierungsbausparDarlehenMitRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenMitRiester().getAnnuitaetFinanzierungsbausparDarlehenAlleJahre(), startjahr);
+				decimal darlehensLastFinanzierungsbausparDarlehenOhneRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenOhneRiester().getAnnuitaetFinanzierungsbausparDarlehenAlleJahre(), indexJahre); //bzw Bauspardl bei Variante Vergleichsalternative ohne Riester
+				decimal darlehensLastBankdarlehenOhneRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenOhneRiester().getAnnuitaetBankdarlehenAlleJahre(), indexJahre); //bzw Bauspardl bei Variante Vergleichsalternative ohne Riester
+				decimal darlehensLastFinanzierungsbausparDarlehenMitRiester = ListHelper.getJahresWertBetragDatum(output.getKombiDarlehenMitRiester().getAnnuitaetFinanzierungsbausparDarlehenAlleJahre(), indexJahre);
 				decimal steuerersparnis;
 				decimal zulage;
 				// If the subsidy is paid in the following year, the previous year's tax saving and
 				// subsidy apply.
 				if (input.isRiesterFoerderungFolgejahr())
 				{
-					steuerersparnis = ListHelper.getJahresWertBetragDatum(output.getVorlaeufigeSteuerersparnisAlleJahre(), startjahr.addYears(-1).getYear());
-					zulage = ListHelper.getJahresWertBetragDatum(output.getVorlaeufigeZulagen(), startjahr.addYears(-1).getYear());
+					steuerersparnis = ListHelper.getJahresWertBetragDatum(output.getVorlaeufigeSteuerersparnisAlleJahre(), indexJahre - 1);
+					zulage = ListHelper.getJahresWertBetragDatum(output.getVorlaeufigeZulagen(), indexJahre - 1);
 				}
 				else
 				{
-					steuerersparnis = ListHelper.getJahresWertBetragDatum(output.getVorlaeufigeSteuerersparnisAlleJahre(), startjahr.getYear());
-					zulage = ListHelper.getJahresWertBetragDatum(output.getVorlaeufigeZulagen(), startjahr.getYear());
+					steuerersparnis = ListHelper.getJahresWertBetragDatum(output.getVorlaeufigeSteuerersparnisAlleJahre(), indexJahre);
+					zulage = ListHelper.getJahresWertBetragDatum(output.getVorlaeufigeZulagen(), indexJahre);
 				}
 				// Outlay without subsidy, minus the financing annuity with subsidy after deducting
 				// tax saving and subsidy. For example, 2500 + 1500 - (2500 - 300 - 175) = 1975.
