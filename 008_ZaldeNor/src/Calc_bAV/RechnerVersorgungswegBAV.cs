@@ -369,13 +369,8 @@ namespace ZaldeNor.Calc_bAV
                 return new BAVInput(jahr);
             }
 
-            // A year before the first record or beyond the end of the list gets a default record.
-            if (index >= list.size() || index < 0)
-            {
-                return new BAVInput(jahr);
-            }
-
-            if (jahr == list.get(index).getJahr())
+            // A year whose record is not at the guessed position is looked up by the linear search below.
+            if (index < list.size() && index >= 0 && jahr == list.get(index).getJahr())
             {
                 return list.get(index);
             }
