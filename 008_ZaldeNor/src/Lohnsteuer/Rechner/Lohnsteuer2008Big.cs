@@ -517,7 +517,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner {
 				ZVE = MathUtilsJN.roundOff(ZRE4OSO - ZTABFBOSO + ZRE4VMT - VSP);
 			} else {
 				// KENNVMT = 2 taxes one fifth of the base income.
-				ZVE = MathUtilsJN.roundOff(((ZRE4 - ZTABFB) / ZAHL5 - VSP));
+				ZVE = MathUtilsJN.roundOff(((ZRE4 - ZTABFB - VSP) / ZAHL5));
 			}
 			if (ZVE < ZAHL1) {
 				ZVE = decimal.Zero;
