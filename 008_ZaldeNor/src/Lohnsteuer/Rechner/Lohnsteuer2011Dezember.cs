@@ -510,9 +510,9 @@ namespace ZaldeNor.Lohnsteuer.Rechner
                 ZVE = MathUtilsJN.roundOff(ZRE4 - ZTABFB - VSP - VMT/ZAHL100 - VKAPA/ZAHL100);
                 if (ZVE.CompareTo(ZAHL0) == -1)
                 {
-                    // If income without those payments is negative, the remainder plus a fifth is
+                    // If income without those payments is negative, a fifth of the whole sum is
                     // taxed, and the result is multiplied by 5.
-                    ZVE = MathUtilsJN.roundOff(ZVE + VMT/ZAHL100 + VKAPA/ZAHL100/ZAHL5);
+                    ZVE = MathUtilsJN.roundOff((ZVE + VMT/ZAHL100 + VKAPA/ZAHL100)/ZAHL5);
                     UPMLST();
                     ST = Math.Floor(ST*ZAHL5);
                 }
@@ -869,7 +869,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
                 MLSTJAHR();
                 LSTSO = ST*ZAHL100;
                 // The result is in cents, a multiple of 100, and clamped at 0.
-                STS = Math.Floor(LSTSO - LSTOSO*f/ZAHL100)*ZAHL100;
+                STS = Math.Floor((LSTSO - LSTOSO)*f/ZAHL100)*ZAHL100;
                 if (STS.CompareTo(ZAHL0) == -1)
                 {
                     STS = ZAHL0;
