@@ -430,9 +430,9 @@ namespace ZaldeNor.Lohnsteuer.Rechner
                 ZVE = MathUtilsJN.roundOff(ZRE4 - ZTABFB - VSP - VMT / ZAHL100 - VKAPA / ZAHL100);
                 if (ZVE < ZAHL0)
                 {
-                    // VMT is added back in full here but VKAPA only as a fifth, so the result
-                    // matches the expression shown.
-                    ZVE = MathUtilsJN.roundOff(ZVE + VMT / ZAHL100 + VKAPA / ZAHL100 / ZAHL5);
+                    // VMT and VKAPA are added back in full and the whole sum is divided by five,
+                    // so the result matches the expression shown.
+                    ZVE = MathUtilsJN.roundOff((ZVE + VMT / ZAHL100 + VKAPA / ZAHL100) / ZAHL5);
                     UPMLST();
                     ST = Math.Floor(ST * ZAHL5);
                 }
