@@ -468,10 +468,10 @@ namespace ZaldeNor.Lohnsteuer.Rechner {
                 // For multi-year earnings (KENNVMT 1) the tax is found by the one-fifth rule: the
                 // tax on income plus a fifth of the extra is raised by five times the difference.
                 ZVE = MathUtilsJN.roundOff(ZRE4 - ZTABFB - VSP - VMT / ZAHL100 - VKAPA / ZAHL100);
-                // If income without the extra is negative, the tax is computed on the remainder
-                // plus one fifth and multiplied by five.
+                // If income without the extra is negative, the tax is computed on a fifth of the
+                // whole sum and multiplied by five.
                 if (ZVE.CompareTo(new decimal(0)) == -1) {
-                    ZVE = MathUtilsJN.roundOff(ZVE + VMT / ZAHL100 + VKAPA / ZAHL100 / ZAHL5);
+                    ZVE = MathUtilsJN.roundOff((ZVE + VMT / ZAHL100 + VKAPA / ZAHL100) / ZAHL5);
                     UPMLST();
                     ST = Math.Floor(ST * ZAHL5);
                 }
@@ -775,7 +775,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner {
                 LSTSO = ST * ZAHL100;
                 // The tax on the one-off payment is the annual tax with it less the tax without
                 // it, scaled by f and rounded down to whole euros in cents.
-                STS = Math.Floor(LSTSO - LSTOSO * f / ZAHL100) * ZAHL100;
+                STS = Math.Floor((LSTSO - LSTOSO) * f / ZAHL100) * ZAHL100;
                 if (STS.CompareTo(new decimal(0)) == -1) {
                     STS = new decimal(0);
                 }
