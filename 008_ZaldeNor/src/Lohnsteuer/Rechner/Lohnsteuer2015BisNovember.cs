@@ -868,15 +868,15 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			else
 			{
 				// With KENNVMT 1, the multi-year amounts are first left out. If the base then
-				// turns negative, only one fifth of them is added back and the tax is multiplied
-				// by 5. Otherwise the tax on one fifth is computed on top, and five times the
-				// increase is added.
+				// turns negative, they are added back, one fifth of the whole sum is taxed and the
+				// tax is multiplied by 5. Otherwise the tax on one fifth is computed on top, and
+				// five times the increase is added.
 				ZVE = MathUtilsJN.roundOff(ZRE4 - ZTABFB - VSP - VMT / ZAHL100 - VKAPA / ZAHL100);
 				if (ZVE.CompareTo(ZAHL0) < 0)
 				{
-					// Operator precedence divides only VKAPA by 5 here, while VMT is added back in
-					// full.
-					ZVE = MathUtilsJN.roundOff(ZVE + VMT / ZAHL100 + VKAPA / ZAHL100 / ZAHL5);
+					// VMT and VKAPA are added back in full, converted to euros, and the whole sum
+					// is divided by five.
+					ZVE = MathUtilsJN.roundOff((ZVE + VMT / ZAHL100 + VKAPA / ZAHL100) / ZAHL5);
 					UPMLST();
 					ST = System.Math.Floor(ST * ZAHL5);
 				}
