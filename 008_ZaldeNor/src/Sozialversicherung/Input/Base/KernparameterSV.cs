@@ -210,7 +210,7 @@ namespace ZaldeNor.Sozialversicherung.Input.Base
 		
 		public decimal getBeitragssatzGKVErmaessigt()
 		{
-			return 0.146m;
+			return 0.149m;
 		}
 		public decimal getBeitragssatzGKVErmaessigt_AN()
 		{
