@@ -80,6 +80,7 @@ namespace ZaldeNor.Sozialversicherung.SV2014
             if (input.isIstRentner())
             {
                 beitragAN = 0;
+                output.setBeitragGesamt(beitragAG);
                 output.setBeitragssatzAN(0);
             }else
             {
@@ -126,14 +127,15 @@ namespace ZaldeNor.Sozialversicherung.SV2014
             output.setBruttoAG(arbeitgeberbrutto);
             decimal beitragssatzAN = getHalberBeitragsatz(beitragsatz);
             decimal beitrag = MathUtilsJN.roundDefault(berechnungsBrutto * getHalberBeitragsatz(beitragsatz));
+            decimal beitragAN = beitrag;
             if (input.isIstRentner())
             {
-                beitrag = 0;
+                beitragAN = 0;
                 beitragssatzAN = 0;
             }
-            output.setBeitragAN(beitrag);
+            output.setBeitragAN(beitragAN);
             output.setBeitragAG(beitrag);
-            output.setBeitragGesamt(beitrag + beitrag);
+            output.setBeitragGesamt(beitrag + beitragAN);
             output.setBeitragssatzAN(beitragssatzAN);
             output.setBeitragssatzAG(getHalberBeitragsatz(beitragsatz));
         }
