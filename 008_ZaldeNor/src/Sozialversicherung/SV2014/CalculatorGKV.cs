@@ -154,7 +154,7 @@ namespace ZaldeNor.Sozialversicherung.SV2014
                     else
                     {
                         iOBeitragRente.setBeitragRenteAusland(MathUtilsJN.roundDefault(input.getRenteAusland() * 0.082m));
-                        decimal diff = input.getRenteAusland() + input.getBBGGKV();
+                        decimal diff = input.getBBGGKV() - input.getRenteAusland();
                         //Arbeitseinkommen
                         if (input.getSVBrutto() > diff)
                         {
@@ -453,7 +453,7 @@ namespace ZaldeNor.Sozialversicherung.SV2014
         {
             decimal beitragKVDR = 0;
 
-            decimal diff = input.getBBGGKV() - summeRente - summeVBEZ - input.getSVBrutto();
+            decimal diff = Math.Max(0, input.getBBGGKV() - summeRente - summeVBEZ - input.getSVBrutto());
             if (kernparameter.getBezugsgroesse_GKVPV_West() / 20 < input.getArbeitseinkommen())
             {
                 // 	AE > BG/20 = volle KVDR
