@@ -110,6 +110,7 @@ namespace ZaldeNor.Sozialversicherung.SV2015
 
 
             output.setBeitragAN(beitragAN);
+            output.setBeitragGesamt(beitragAG + beitragAN);
 
             // Beitragssaetze
             output.setBeitragssatzAN(beitragAN/input.getSVBrutto());
