@@ -150,7 +150,7 @@ namespace ZaldeNor.Sozialversicherung.SV2015
 					{
 						teilAN.setBeitragRenteAusland(MathUtilsJN.roundDefault(input.getRenteAusland() * beitragssatz));
 
-						decimal summe = input.getRenteAusland() + input.getBBGGKV();
+						decimal summe = input.getBBGGKV() - input.getRenteAusland();
 
 						if(input.getSVBrutto() > summe)
 						{
@@ -460,7 +460,7 @@ namespace ZaldeNor.Sozialversicherung.SV2015
 		{
 			decimal beitragArbeitsentgelt = 0;
 
-			decimal diff = input.getBBGGKV() - summeRente - summeVBEZ - input.getSVBrutto();
+			decimal diff = Math.Max(0, input.getBBGGKV() - summeRente - summeVBEZ - input.getSVBrutto());
 
 			if(kernparameter.getBezugsgroesse_GKVPV_West() / 20 < input.getArbeitseinkommen())
 			{
