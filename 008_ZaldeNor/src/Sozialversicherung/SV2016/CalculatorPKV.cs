@@ -93,8 +93,8 @@ namespace ZaldeNor.Sozialversicherung.SV2016
                     kernparameter.getBeitragssatzGKV_AG());
          }
 
-         // The pension subsidy is capped by half of BeitragPV, not BeitragKV.
-         decimal leistungKV = MathUtilsJN.roundDefault(input.getBeitragPV()
+         // The pension subsidy is capped by half of BeitragKV.
+         decimal leistungKV = MathUtilsJN.roundDefault(input.getBeitragKV()
                  / new decimal(2));
 
          if (leistungKV < zuschussKV) // Beitrag
