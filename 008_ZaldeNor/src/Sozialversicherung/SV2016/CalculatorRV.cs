@@ -161,6 +161,7 @@ namespace ZaldeNor.Sozialversicherung.SV2016 {
 
                 output.setBeitragssatzAN(bsN);
                 output.setBeitragAN(beitragN);
+                output.setBeitragGesamt(beitragAG + beitragN);
             }
             else if (input.getSVBrutto() <= kernparameter.getMidijobgrenze()) {
                 berechneGleitzone(kernparameter.getBeitragssatzRV());
