@@ -81,6 +81,7 @@ namespace ZaldeNor.Sozialversicherung.SV2017
             if (input.isIstRentner())
             {
                 beitragAN = 0;
+                output.setBeitragGesamt(beitragAG);
                 output.setBeitragssatzAN(0);
             }
             else
