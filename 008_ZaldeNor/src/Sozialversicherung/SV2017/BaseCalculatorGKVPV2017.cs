@@ -193,7 +193,7 @@ namespace ZaldeNor.Sozialversicherung.SV2017
                 beitragAG = MathUtilsJN.roundDefault(gleitzonenEntgelt * beitragssatzAG);
                 beitragGesamt = MathUtilsJN.roundDefault(input.getSVBrutto() * beitragssatzAG);
 
-                output.setBeitragssatzAG(beitragssatzAG);
+                result.setBeitragssatzAG(beitragssatzAG);
             }
 
             decimal beitragGesamtNetto = beitragAN + beitragAG;
