@@ -225,6 +225,7 @@ namespace ZaldeNor.Sozialversicherung.SV2017
 
                 output.setBeitragssatzAN(beitragssatzAN);
                 output.setBeitragAN(beitragAN);
+                output.setBeitragGesamt(beitragAG + beitragAN);
             }
             else
             {
