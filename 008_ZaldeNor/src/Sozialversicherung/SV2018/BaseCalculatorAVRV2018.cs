@@ -99,6 +99,7 @@ namespace ZaldeNor.Sozialversicherung.SV2018
                 output.setBeitragssatzAN(beitragAN / input.getSVBrutto());
             }
             output.setBeitragAN(beitragAN);
+            output.setBeitragGesamt(beitragAG + beitragAN);
 
             output.setBeitragssatzAN(beitragAN / input.getSVBrutto());
             output.setBeitragssatzAG(getHalberBeitragsatz(beitragsatz));
@@ -141,6 +142,7 @@ namespace ZaldeNor.Sozialversicherung.SV2018
             // the ceiling.
             decimal beitragssatzAN = getHalberBeitragsatz(beitragsatz);
             decimal beitragANAV = MathUtilsJN.roundDefault(bruttoAN * getHalberBeitragsatz(beitragsatz));
+            decimal beitragAGAV = MathUtilsJN.roundDefault(bruttoAG * getHalberBeitragsatz(beitragsatz));
 
             if (input.isIstRentner())
             {
@@ -149,8 +151,8 @@ namespace ZaldeNor.Sozialversicherung.SV2018
             }
 
             output.setBeitragAN(beitragANAV);
-            output.setBeitragAG(beitragANAV);
-            output.setBeitragGesamt(beitragANAV + beitragANAV);
+            output.setBeitragAG(beitragAGAV);
+            output.setBeitragGesamt(beitragAGAV + beitragANAV);
             output.setBeitragssatzAN(beitragssatzAN);
             output.setBeitragssatzAG(getHalberBeitragsatz(beitragsatz));
         }
