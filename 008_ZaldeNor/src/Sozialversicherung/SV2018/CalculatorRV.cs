@@ -213,6 +213,7 @@ namespace ZaldeNor.Sozialversicherung.SV2018
 
 				this.output.setBeitragssatzAN(beitragssatzAN);
 				this.output.setBeitragAN(beitragArbeitnehmerAufstockung);
+				this.output.setBeitragGesamt(beitragAG + beitragArbeitnehmerAufstockung);
 			}
 			else if (this.input.getSVBrutto() <= this.kernparameter.getMidijobgrenze())
 			{
