@@ -123,9 +123,10 @@ namespace ZaldeNor.Sozialversicherung.SV2019
             output.setBruttoAG(ansatzAG);
 
             decimal beitragssatzAN = getHalberBeitragsatz(beitragsatz);
-            // Employer amount is set equal to the employee amount, which the pensioner rule below
-            // may have set to zero.
+            // Employer amount is computed on its own, so the pensioner rule below does not
+            // affect it.
             decimal beitraegAN = MathUtilsJN.roundDefault(ansatzAN * getHalberBeitragsatz(beitragsatz));
+            decimal beitraegAG = MathUtilsJN.roundDefault(ansatzAG * getHalberBeitragsatz(beitragsatz));
             if (input.isIstRentner())
             {
                 beitraegAN = 0;
@@ -133,8 +134,8 @@ namespace ZaldeNor.Sozialversicherung.SV2019
             }
 
             output.setBeitragAN(beitraegAN);
-            output.setBeitragAG(beitraegAN);
-            output.setBeitragGesamt(beitraegAN + beitraegAN);
+            output.setBeitragAG(beitraegAG);
+            output.setBeitragGesamt(beitraegAG + beitraegAN);
             output.setBeitragssatzAN(beitragssatzAN);
             output.setBeitragssatzAG(getHalberBeitragsatz(beitragsatz));
         }
