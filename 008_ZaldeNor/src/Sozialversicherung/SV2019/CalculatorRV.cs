@@ -195,6 +195,7 @@ namespace ZaldeNor.Sozialversicherung.SV2019
 
                 output.setBeitragssatzAN(beitragssatzAN);
                 output.setBeitragAN(beitragAN);
+                output.setBeitragGesamt(beitragAG + beitragAN);
             }
             else if (input.getSVBrutto() <= kernparameter.getMidijobgrenze())
             {
