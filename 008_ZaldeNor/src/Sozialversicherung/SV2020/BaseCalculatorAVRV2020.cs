@@ -87,6 +87,7 @@ namespace ZaldeNor.Sozialversicherung.SV2020
             if (this.input.isIstRentner())
             {
                 beitragAN = 0;
+                this.output.setBeitragGesamt(beitragAG);
                 this.output.setBeitragssatzAN(0);
             }
             else
