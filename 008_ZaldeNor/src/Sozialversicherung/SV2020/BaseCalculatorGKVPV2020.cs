@@ -214,9 +214,9 @@ namespace ZaldeNor.Sozialversicherung.SV2020
                 beitrag_AN = beitrag_AN + MathUtilsJN.roundDefault(gleitzonenBrutto * this.input.getZusatzBeitrag() / 2.0m);
                 beitrag_AG = MathUtilsJN.roundDefault(gleitzonenBrutto * (beitragssatzAG + this.input.getZusatzBeitrag() / 2.0m));
                 beitrag = MathUtilsJN.roundDefault(this.input.getSVBrutto() * (beitragssatzAG + this.input.getZusatzBeitrag() / 2.0m));
-                // The health rate is written straight to the output instead of to the intermediate
-                // result, so it is not returned to the caller.
-                this.output.setBeitragssatzAG(beitragssatzAG + this.input.getZusatzBeitrag() / 2.0m);
+                // The health rate is written to the intermediate result, so it is returned to the
+                // caller.
+                iOutput.setBeitragssatzAG(beitragssatzAG + this.input.getZusatzBeitrag() / 2.0m);
             }
 
             Decimal gesamtBeitrag = beitrag_AN + beitrag_AG;
