@@ -268,6 +268,7 @@ namespace ZaldeNor.Sozialversicherung.SV2020
 
                 output.setBeitragssatzAN(beitragssatzAN);
                 output.setBeitragAN(beitragAN);
+                output.setBeitragGesamt(beitragAG + beitragAN);
             }
             else if (input.getSVBrutto() <= kernparameter.getMidijobgrenze())
             {
