@@ -57,7 +57,7 @@ namespace ZaldeNor.Sozialversicherung.SV2020
             if (bundesland == Bundesland.SACHSEN)
             {
                 // Ref https://beitrag-krankenversicherung.de/spezielle-berechnungen/beitragshoehe-in-der-pflegeversicherung/
-                return (beitragsatz - 0.1m) / 2;
+                return (beitragsatz - 0.01m) / 2;
             }
             else
             {
@@ -79,12 +79,12 @@ namespace ZaldeNor.Sozialversicherung.SV2020
             if (bundesland == Bundesland.SACHSEN)
             {
                 // Ref https://beitrag-krankenversicherung.de/spezielle-berechnungen/beitragshoehe-in-der-pflegeversicherung/
-                ergebnis = beitragsatz - (beitragsatz - 0.1m) / 2;
+                ergebnis = beitragsatz - (beitragsatz - 0.01m) / 2;
             }
             else
             {
                 // Under the Sachsen rule, with a rate of 0.0305, the employer pays (0.0305 −
-                // 0.1)/2. Because the deduction is 0.1, that value is negative for such rates, and
+                // 0.01)/2. Because the deduction is 0.01, that value is 0.01025 for such rates, and
                 // the employee share is the remainder.
                 ergebnis = beitragsatz / 2;
             }
