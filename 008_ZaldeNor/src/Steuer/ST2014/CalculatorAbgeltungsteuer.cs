@@ -40,9 +40,9 @@ namespace ZaldeNor.Steuer.ST2014
                 // church rate). This equals 25 percent, reduced so that church tax is deductible.
                 // For example, 1000 at a 9 percent rate with no foreign tax gives 1000 / 4.09 =
                 // 244.50.
-                decimal abgeltungSteuerVI = MathUtilsJN.roundDefault(
+                decimal abgeltungSteuerVI = Math.Max(MathUtilsJN.roundDefault(
                         ((internalOutput.getSummeEinkuenfteVI() - 4 * kapitalSteuerAuslandVI)
-                                / (4 + kirchensteuerSatzVI)));
+                                / (4 + kirchensteuerSatzVI))), 0);
 
                 // Kirchensteuer
                 decimal abgeltungKirchensteuerVI = 0;
@@ -69,7 +69,7 @@ namespace ZaldeNor.Steuer.ST2014
                     }
                     decimal kapitalSteuerAuslandPA = input.getPersonPA().getKapitalSteuerAusland();
                     
-                    abgeltungsteuerPA = MathUtilsJN.roundDefault(((internalOutput.getSummeEinkuenftePA() - 4 * kapitalSteuerAuslandPA)/ (4 + kirchensteuerSatzPA)));
+                    abgeltungsteuerPA = Math.Max(MathUtilsJN.roundDefault(((internalOutput.getSummeEinkuenftePA() - 4 * kapitalSteuerAuslandPA)/ (4 + kirchensteuerSatzPA))), 0);
                     // Kirchensteuer
                     if (input.getPersonPA().isKirchensteuerpflichtig())
                     {
