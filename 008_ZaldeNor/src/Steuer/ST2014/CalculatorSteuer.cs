@@ -307,7 +307,7 @@ namespace ZaldeNor.Steuer.ST2014
             // floored to 318.
             decimal y = (bemessungsgrundlage - 8354) / 10000;
             decimal z = (bemessungsgrundlage - 13469) / 10000;
-            if (bemessungsgrundlage < 8354)
+            if (bemessungsgrundlage <= 8354)
             {
                 tariflicheSteuer = 0;
                 grenzsteuersatz = 0;
