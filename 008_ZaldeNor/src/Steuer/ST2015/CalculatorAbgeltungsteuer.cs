@@ -43,8 +43,8 @@ namespace ZaldeNor.Steuer.ST2015
                 // Church tax is deductible within the flat tax, hence (E - 4*foreign)/(4 + k).
                 // Example: E = 10000, k = 0 and no foreign tax give 2500, which is 25 %. With k =
                 // 0.09 it gives about 2445.
-                decimal abgeltungsteuerVI = MathUtilsJN.roundDefault((internalOutput.getSummeEinkuenfteVI() - 4 * steuerAuslandVI)
-                        / (4 + kirchensteuerSatzVI));
+                decimal abgeltungsteuerVI = Math.Max(MathUtilsJN.roundDefault((internalOutput.getSummeEinkuenfteVI() - 4 * steuerAuslandVI)
+                        / (4 + kirchensteuerSatzVI)), 0);
                 // Church tax stays zero for persons not liable, since k is also zero then.
                 decimal abgeltungsteuerKISTVI = 0;
                 if (input.getPersonVI().isKirchensteuerpflichtig())
@@ -70,9 +70,9 @@ namespace ZaldeNor.Steuer.ST2015
                         kirchensteuerSatzPA = kernparameter.getKirchensteuerSatz(input.getPersonPA().getBundesland());
                     }
                     decimal steuerAuslandPA = input.getPersonPA().getKapitalSteuerAusland();
-                    abgeltungsteuerPA = MathUtilsJN.roundDefault((internalOutput.getSummeEinkuenftePA() - 4
+                    abgeltungsteuerPA = Math.Max(MathUtilsJN.roundDefault((internalOutput.getSummeEinkuenftePA() - 4
                             * steuerAuslandPA)
-                            / (4 + kirchensteuerSatzPA));
+                            / (4 + kirchensteuerSatzPA)), 0);
                     if (input.getPersonPA().isKirchensteuerpflichtig())
                     {
                         abgeltungsteuerKISTPA = MathUtilsJN.roundDefault(abgeltungsteuerPA * kirchensteuerSatzPA);
