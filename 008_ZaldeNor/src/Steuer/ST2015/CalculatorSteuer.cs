@@ -286,7 +286,7 @@ namespace ZaldeNor.Steuer.ST2015
             decimal y = (bemessungsgrundlage - 8472) / 10000;
             decimal z = (bemessungsgrundlage - 13469) / 10000;
 
-            if (bemessungsgrundlage < 8472)
+            if (bemessungsgrundlage < 8473)
             {
                 tariflicheSteuer = 0;
                 grenzsteuersatz = 0;
