@@ -40,7 +40,7 @@ namespace ZaldeNor.Steuer.ST2017
                 decimal steuerAusland = input.getPersonVI().getKapitalSteuerAusland();
                 // Base minus four times the foreign tax, divided by four plus the church-tax rate;
                 // e.g. 8000 income, no foreign tax, rate 0 gives 2000.
-                decimal steuerAbgeltungVI = MathUtilsJN.roundDefault((iO.getSummeEinkuenfteVI() - 4 * steuerAusland) / (4 + factorTarifBeruecksichtigung));
+                decimal steuerAbgeltungVI = Math.Max(MathUtilsJN.roundDefault((iO.getSummeEinkuenfteVI() - 4 * steuerAusland) / (4 + factorTarifBeruecksichtigung)), 0);
                 decimal steuerAbgeltungKiStVI = 0;
                 if (input.getPersonVI().isKirchensteuerpflichtig())
                 {
@@ -61,7 +61,7 @@ namespace ZaldeNor.Steuer.ST2017
                         factorTarifBeruecksichtigungPA = kernparameter.getKirchensteuerSatz(input.getPersonPA().getBundesland());
                     }
                     decimal steuerAuslandPA = input.getPersonPA().getKapitalSteuerAusland();
-                    steuerAbgeltungPA = MathUtilsJN.roundDefault((iO.getSummeEinkuenftePA() - 4 * steuerAuslandPA) / (4 + factorTarifBeruecksichtigungPA));
+                    steuerAbgeltungPA = Math.Max(MathUtilsJN.roundDefault((iO.getSummeEinkuenftePA() - 4 * steuerAuslandPA) / (4 + factorTarifBeruecksichtigungPA)), 0);
 
                     if (input.getPersonPA().isKirchensteuerpflichtig())
                     {
