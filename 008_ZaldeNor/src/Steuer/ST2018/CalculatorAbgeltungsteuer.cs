@@ -43,7 +43,7 @@ namespace ZaldeNor.Steuer.ST2018
                 decimal kapitalSteuerAusland = input.getPersonVI().getKapitalSteuerAusland();
                 // Foreign tax ×4 is subtracted before dividing, so the foreign tax is credited in
                 // full. Example: income 1000, foreign 50, k 0 gives (1000 - 200)/4 = 200.
-                decimal abgeltungsteuerVI = MathUtilsJN.roundDefault((interneZahlen.getSummeEinkuenfteVI() - 4 * kapitalSteuerAusland) / abgeltungsteuerSatz);
+                decimal abgeltungsteuerVI = System.Math.Max(MathUtilsJN.roundDefault((interneZahlen.getSummeEinkuenfteVI() - 4 * kapitalSteuerAusland) / abgeltungsteuerSatz), 0);
                 decimal abgeltungSteuerKIST_VI = 0;
                 if (input.getPersonVI().isKirchensteuerpflichtig())
                 {
@@ -68,7 +68,7 @@ namespace ZaldeNor.Steuer.ST2018
                     abgeltungsteuerSatzPA = 4 + kirchensteuerSatzPA;
                     decimal kapitalSteuerAuslandPA = input.getPersonPA().getKapitalSteuerAusland();
                     // Same formula for PA, with PA's own church tax rate and foreign tax.
-                    abgeltungsteuerPA = MathUtilsJN.roundDefault((interneZahlen.getSummeEinkuenftePA() - 4 * kapitalSteuerAuslandPA) / abgeltungsteuerSatzPA);
+                    abgeltungsteuerPA = System.Math.Max(MathUtilsJN.roundDefault((interneZahlen.getSummeEinkuenftePA() - 4 * kapitalSteuerAuslandPA) / abgeltungsteuerSatzPA), 0);
                     if (input.getPersonPA().isKirchensteuerpflichtig())
                     {
                         abgeltungSteuerKIST_PA = MathUtilsJN.roundDefault(abgeltungsteuerPA * kirchensteuerSatzPA);
