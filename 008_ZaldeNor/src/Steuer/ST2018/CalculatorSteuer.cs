@@ -88,9 +88,9 @@ namespace ZaldeNor.Steuer.ST2018
             {
                 einkuenfteSelbstaendigPA = input.getPersonPA().getEinkuenfteSelbstaendig();
                 einkuenfteNichtSelbstaendigPA = input.getPersonPA().getEinkuenfteNichtSelbstaendig();
-                // The comment marks this as deliberate: PA capital income is taken with VIPA.VI,
-                // so the PA sum holds the VI share of capital income.
-                einkuenfteKapitalPA = getKapitalEinkuenfte(VIPA.VI); //bewusste Verwendung
+                // PA capital income is taken with VIPA.PA,
+                // so the PA sum holds the PA share of capital income.
+                einkuenfteKapitalPA = getKapitalEinkuenfte(VIPA.PA);
                 einkuenfteVermietungPA = input.getPersonPA().getEinkuenfteVermietung();
                 einkuenfteSonstigePA = input.getPersonPA().getEinkuenfteSonstige();
                 einkuenfteAusserordentlichePA = input.getPersonPA().getAusserordentlicheEinkuenfte();
