@@ -62,7 +62,7 @@ namespace ZaldeNor.Steuer.ST2019
                 // Flat tax on the net capital income: (income - 4 * foreign tax) / (4 + church
                 // rate). Example: 10,000 income, no foreign tax, church rate 0.09 gives 10,000 /
                 // 4.09 = 2,444.99.
-                decimal ast_vi = MathUtilsJN.roundDefault((internalOutput.getSummeEinkuenfteVI() - 4 * (kapst_ausland_vi)) / (4 + ktstvi));
+                decimal ast_vi = System.Math.Max(MathUtilsJN.roundDefault((internalOutput.getSummeEinkuenfteVI() - 4 * (kapst_ausland_vi)) / (4 + ktstvi)), 0);
 
                 decimal kist_vi = 0;
                 if (input.getPersonVI().isKirchensteuerpflichtig())
@@ -92,7 +92,7 @@ namespace ZaldeNor.Steuer.ST2019
                     }
 
                     decimal kapst_ausland_pa = input.getPersonPA().getKapitalSteuerAusland();
-                    ast_pa = MathUtilsJN.roundDefault((internalOutput.getSummeEinkuenftePA() - 4 * (kapst_ausland_pa)) / (4 + ktstpa));
+                    ast_pa = System.Math.Max(MathUtilsJN.roundDefault((internalOutput.getSummeEinkuenftePA() - 4 * (kapst_ausland_pa)) / (4 + ktstpa)), 0);
 
                     if (input.getPersonPA().isKirchensteuerpflichtig())
                     {
