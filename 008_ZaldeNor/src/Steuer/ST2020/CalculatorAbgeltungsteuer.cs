@@ -56,7 +56,7 @@ namespace ZaldeNor.Steuer.ST2020
                 decimal kapst_ausland_vi = input.getPersonVI().getKapitalSteuerAusland();
                 // (income - 4 * foreign tax) / (4 + church rate). Example: 10,000 with church rate
                 // 0.08 gives 10,000 / 4.08 = 2,450.98.
-                decimal ast_vi = MathUtilsJN.roundDefault((internalOutput.getSummeEinkuenfteVI() - 4 * (kapst_ausland_vi)) / (4 + ktstvi));
+                decimal ast_vi = System.Math.Max(MathUtilsJN.roundDefault((internalOutput.getSummeEinkuenfteVI() - 4 * (kapst_ausland_vi)) / (4 + ktstvi)), 0);
 
                 decimal kist_vi = 0;
                 if (input.getPersonVI().isKirchensteuerpflichtig())
@@ -83,7 +83,7 @@ namespace ZaldeNor.Steuer.ST2020
                     }
 
                     decimal kapst_ausland_pa = input.getPersonPA().getKapitalSteuerAusland();
-                    ast_pa = MathUtilsJN.roundDefault((internalOutput.getSummeEinkuenftePA() - 4 * (kapst_ausland_pa)) / (4 + ktstpa));
+                    ast_pa = System.Math.Max(MathUtilsJN.roundDefault((internalOutput.getSummeEinkuenftePA() - 4 * (kapst_ausland_pa)) / (4 + ktstpa)), 0);
 
                     if (input.getPersonPA().isKirchensteuerpflichtig())
                     {
