@@ -444,11 +444,11 @@ namespace ZaldeNor.Steuerersparnis.Rechner
                     }
                     else
                     {
-                        // The pre-clamp value is negative here, so subtracting it actually adds to
-                        // the AltEinkG saving; with 100 AltEinkG and −200 it yields 300.
+                        // The pre-clamp value is negative here, so adding it reduces the AltEinkG
+                        // saving by the uncovered burden; with 100 AltEinkG and −200 it yields 0.
                         steuerersparnisAlterseinkuenftegesetz_nachBelastungGKV =
                                 Math.Max(0, steuerersparnisAlterseinkuenftegesetz
-                                            - getSteuerersparnisKVPVBeitraegeNachBelastungGKVVorNegativpruefung(
+                                            + getSteuerersparnisKVPVBeitraegeNachBelastungGKVVorNegativpruefung(
                                                     steuerersparnisKVPVBeitraege, belastungErhoehungGKVRelevant));
                     }
                 }
