@@ -18,8 +18,8 @@ namespace Common_Base.Charting.ChartUtil
                 return new String[0];
             }
 
-            // Needs at least two input values. With one value, the array size comes out negative.
-            String[] subLstValues = new String[lstValues.size() - 2];
+            // With fewer than two input values, the trimmed list is empty.
+            String[] subLstValues = new String[Math.Max(0, lstValues.size() - 2)];
             for (int i = 1; i < lstValues.size() - 1; i++)
             {
                 subLstValues[i - 1] = System.Convert.ToString(lstValues.get(i));
@@ -32,9 +32,9 @@ namespace Common_Base.Charting.ChartUtil
             {
                 retLstValues.add(lstValues.get(0));
             }
-            // With fewer than three trimmed values, the second value is added directly. This needs
-            // at least two trimmed values, which means four inputs.
-            if (lstValues.size() < 3)
+            // With fewer than three trimmed values, the second value is added directly. This is
+            // done only when at least two trimmed values exist, which means four inputs.
+            if (lstValues.size() < 3 && lstValues.size() > 1)
             {
                 retLstValues.add(lstValues.get(1));
             }
