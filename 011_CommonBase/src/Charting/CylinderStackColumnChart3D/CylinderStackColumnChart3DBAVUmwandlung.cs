@@ -27,12 +27,12 @@ namespace Common_Base.Charting.CylinderStackColumnChart3D
             dataList.Columns.Add("VL-Sparleistung", typeof(decimal));
             dataList.Columns.Add("bAV-Sparleistung", typeof(decimal));
 
-            // The total saving amount appears in both stacks, so the bAV segment has the same
-            // height before and after conversion.
+            // The current stack shows the existing bAV contribution, the new stack the total
+            // saving amount.
             dataList.Rows.Add(new object[] { "aktuell",
                     nettoeinkommenNachAbzuegen_VorUmwandlung, 
                     sparleistungVLAbzugVorUmwandlung,
-                    gesamtsummeSparleistung
+                    gesamtsummeVorhandenerBeitragBAVMaximalFoerderbar
              });
 
             dataList.Rows.Add(new object[] { "neu mit bAV", 
