@@ -24,7 +24,7 @@ namespace Common_Base.Charting.StackColumnChart
             table.Columns.Add("Jahr", typeof(string));
 
             table.Columns.Add("Nettobeitrag", typeof(decimal));
-            table.Columns.Add("Nettorente");
+            table.Columns.Add("Nettorente", typeof(decimal));
 
             foreach (Ansparphase ansparphaseJahr in ansparphase)
             {
@@ -44,11 +44,11 @@ namespace Common_Base.Charting.StackColumnChart
             {
                 if (monatsWerte)
                 {
-                    table.Rows.Add(leist.getAuszahlungsjahr(),leist.getLeistungsphaseMonatsWerte().getNettorente());
+                    table.Rows.Add(leist.getAuszahlungsjahr(), 0, leist.getLeistungsphaseMonatsWerte().getNettorente());
                 }
                 else
                 {
-                    table.Rows.Add(leist.getAuszahlungsjahr(), leist.getNettorente());
+                    table.Rows.Add(leist.getAuszahlungsjahr(), 0, leist.getNettorente());
                 }                
             }
           
