@@ -23,9 +23,9 @@ namespace Common_Base.Charting.StackColumnChart
             table.Columns.Add("Ersparnis aus Bürgerentlastungsgesetz", typeof(decimal));
             table.Columns.Add("Belastung durch Erhöhung GKV", typeof(decimal));
 
-            // The loop runs to the length of the longest of the three lists, and index i is read
+            // The loop runs to the length of the shortest of the three lists, and index i is read
             // from every list.
-            for (int i = 0; i < listAltEinkG.size() || i < listBelastung.size() || i < listBEntlG.size(); i++)
+            for (int i = 0; i < listAltEinkG.size() && i < listBelastung.size() && i < listBEntlG.size(); i++)
             {
                 // The year label comes only from the Bürgerentlastungsgesetz list.
                 table.Rows.Add(listBEntlG.get(i).getJahr(),listAltEinkG.get(i).getBetragswert(),listBEntlG.get(i).getBetragswert(),listBelastung.get(i).getBetragswert());
