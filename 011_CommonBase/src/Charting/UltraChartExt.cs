@@ -77,8 +77,7 @@ namespace Common_Base.Charting
 			//sollen Farben verwendet werden, dann landen sie sonst im Bericht mit weißem Hinetrgrund und sind damit kaum zu sehen.
 			if (!withColor)
 			{
-				// Alpha is also zero in these colours, and the same holds for every grey built
-				// below.
+				// Alpha is also zero in this colour.
 				Color grayColor = Color.FromArgb(0, 0, 0, 0);
 
 				int grayValue;
@@ -103,7 +102,7 @@ namespace Common_Base.Charting
 								
 								// Every entry with the same fill as this one gets the same grey,
 								// so equal colours stay equal after conversion.
-								Color desiredPaint = Color.FromArgb(0, grayVerfahren, grayVerfahren, grayVerfahren);
+								Color desiredPaint = Color.FromArgb(255, grayVerfahren, grayVerfahren, grayVerfahren);
 
 								//alle gleiche Farben im Verlauf mit schwarz ersetzen, jeweils eine hellere Schattierung nehmen
 								for (int p = pe + 1; p < peListe.size(); )
@@ -163,7 +162,7 @@ namespace Common_Base.Charting
 							{
 								Color colorOne = palette.get(pe);
 
-								Color desiredPaint = Color.FromArgb(0, grayVerfahren, grayVerfahren, grayVerfahren);
+								Color desiredPaint = Color.FromArgb(255, grayVerfahren, grayVerfahren, grayVerfahren);
 
 								//alle gleiche Farben im Verlauf mit schwarz ersetzen, jeweils eine hellere Schattierung nehmen
 								for (int p = pe + 1; p < palette.size(); )
