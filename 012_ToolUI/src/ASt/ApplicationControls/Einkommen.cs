@@ -70,15 +70,17 @@ namespace Tool_UI.ASt.ApplicationControls
 
             // Cleared first because this runs on every update, and appending again would duplicate
             // the ages.
+            bool warUpdating = mUpdating;
+            mUpdating = true;
             cbRentenbeginn.Items.Clear();
             for (int i = mindest; i <= maximal; i++)
             {
                 cbRentenbeginn.Items.Add(i);
             }
 
-            // If this assignment raises ValueChanged, the handler below writes the age back into
-            // the model, the partner and the recommendation.
+            // If this assignment raises ValueChanged, the handler below ignores it while updating.
             cbRentenbeginn.Value = Kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.Vorsorgeinteressent);
+            mUpdating = warUpdating;
 
             //Grenzsteuersätze
             neGrenzsteuersatzAnsparphase.Value = SteuerUtil.getGrenzsteuersatzGesamtHeute(Kunde);
@@ -90,6 +92,10 @@ namespace Tool_UI.ASt.ApplicationControls
         }
         private void cbRentenbeginn_SelectedIndexChanged(object sender, EventArgs e)
         {
+            if (mUpdating || Kunde == null || cbRentenbeginn.Value == null)
+            {
+                return;
+            }
             // The selected item is always an int age from the list built in DataUpdated.
             Kunde.getInteressent().getGrunddaten().setRentenbeginnAlter((int)cbRentenbeginn.Value);
             // Rentenbeginn auch für Partner setzen, wenn dort kein eigener gesetzt wurde
