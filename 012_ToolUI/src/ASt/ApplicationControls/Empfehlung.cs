@@ -196,6 +196,10 @@ namespace Tool_UI.ASt.ApplicationControls
                 this.cbRentenprodukt.Enabled = false;
 
             }
+            else
+            {
+                this.cbRentenprodukt.Enabled = true;
+            }
             this.cbRentenprodukt.Value = szenario.getSelectedRentenprodukt();
 
 
@@ -451,6 +455,8 @@ namespace Tool_UI.ASt.ApplicationControls
 
         private void cbAnzahlfondswechsel_SelectedIndexChanged(object sender, EventArgs e)
         {
+            if (this.cbAnzahlfondswechsel.Value == null)
+                return;
             
             // Only the stored count changes here. The chart and comparison are not refilled until
             // the next DataUpdated.
@@ -502,7 +508,7 @@ namespace Tool_UI.ASt.ApplicationControls
         private void cbProduktauswahl_SelectedIndexChanged(object sender, EventArgs e)
         {
 
-            if (this.cbProduktauswahl.Value == null)
+            if (this.Kunde == null || this.cbProduktauswahl.Value == null)
                 return;
 
             szenario.setProduktauswahl((Produktvergleichsauswahl)this.cbProduktauswahl.Value);
