@@ -221,6 +221,8 @@ namespace Tool_UI.ASt.ApplicationFrames
         {
             // Changing the count discards manually chosen years, and the defaults are recomputed
             // for the new count.
+            if (!(cbAnzahlfondswechsel.Value is int))
+                return;
             if(fondswechsel != (int)cbAnzahlfondswechsel.Value)
             {
                 fondswechselJahreManuellVorgeben = false;
@@ -274,6 +276,8 @@ namespace Tool_UI.ASt.ApplicationFrames
             Infragistics.Win.UltraWinEditors.UltraComboEditor comboBox = (Infragistics.Win.UltraWinEditors.UltraComboEditor)sender;
             // Records the chosen year as January 1. fillPanels then narrows the ranges of the
             // later switches.
+            if (!(comboBox.Value is int))
+                return;
             endjahrFondswechsel.set((int)comboBox.Tag, new DateTimeJN((int)comboBox.Value, 1, 1));
             this.fillPanels();
         }
