@@ -136,6 +136,9 @@ namespace Tool_UI.BAVCheck.ApplicationControls
 				cbProduktauswahl.Value = szenario.getProduktauswahl();
 
 				grpInfoKeinProduktAusgewaehlt.Visible = false;
+				grpBerechnungsvorgaben.Visible = true;
+				grpDetailanalyse.Visible = true;
+				grpProduktauswahl.Visible = true;
 				setGroupBoxBerechnungsVorgaben();
 
         // The suitability legend only makes sense once every question about investment wishes has
