@@ -207,6 +207,14 @@ namespace Tool_UI.BAVCheck.ApplicationControls
             }
             else
             {
+                this.ultraTabControl1.Visible = true;
+
+                this.chkBAVDirektversicherung.Enabled = true;
+                this.chkPensionskasse.Enabled = true;
+                this.chkPensionsfonds.Enabled = true;
+                this.chkUnterstuetzungskasse.Enabled = true;
+                this.chkDirektzusage.Enabled = true;
+
                 // Tab visibility looks tabs up by key. The strings must match the Key values set
                 // in InitializeComponent ("utabAGF_VI", "utabAGF_PA").
                 this.ultraTabControl1.Tabs["utabAGF_VI"].Visible = this.Kunde.getGrunddatenOutputs().isBAVFoerderfaehig(Common_Base_Calc.Types.Enums.VIPA.VI);
