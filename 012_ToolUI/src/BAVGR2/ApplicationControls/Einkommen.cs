@@ -59,6 +59,7 @@ namespace Tool_UI.BAVGR2.ApplicationControls
             }
             else
             {
+                this.ultraTabControl1.Tabs["utabVI"].Visible = true;
                 this.ucEinkommenVI.setData(VIPA.VI);
             }
             
@@ -72,6 +73,7 @@ namespace Tool_UI.BAVGR2.ApplicationControls
                 }
                 else
                 {
+                    this.ultraTabControl1.Tabs["uTabPA"].Visible = true;
                     this.ucEinkommenPA.setData(VIPA.PA);
                 }
             }
