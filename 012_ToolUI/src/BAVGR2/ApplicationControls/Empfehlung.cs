@@ -64,6 +64,12 @@ namespace Tool_UI.BAVGR2.ApplicationControls
             {
                 // The four variant pages share one slot: the three that do not match the variant
                 // are hidden, and only the matching control is given data.
+                ultraTabControl1.Tabs["utabVI"].Visible = true;
+                ultraTabControl1.Tabs["utabVI2"].Visible = true;
+                ultraTabControl1.Tabs["utabVI3"].Visible = true;
+                ultraTabControl1.Tabs["uTabVI_AG"].Visible = true;
+                ultraTabControl1.Tabs["utabAGVI"].Visible = true;
+                ultraTabControl1.Tabs["utabGehaltVI"].Visible = true;
                 switch (szenario.getPersonBAVGRVI().getBAVGR2Variante())
                 {
                     case BAVGR2Variante.EMPFEHLUNG:
@@ -122,6 +128,12 @@ namespace Tool_UI.BAVGR2.ApplicationControls
                 }
                 else
                 {
+                    ultraTabControl1.Tabs["uTabPA"].Visible = true;
+                    ultraTabControl1.Tabs["uTabPA2"].Visible = true;
+                    ultraTabControl1.Tabs["utabPA3"].Visible = true;
+                    ultraTabControl1.Tabs["uTabPA_AG"].Visible = true;
+                    ultraTabControl1.Tabs["uTabAGPA"].Visible = true;
+                    ultraTabControl1.Tabs["utabGehaltPA"].Visible = true;
                     switch (szenario.getPersonBAVGRPA().getBAVGR2Variante())
                     {
                         case BAVGR2Variante.EMPFEHLUNG:
@@ -160,7 +172,7 @@ namespace Tool_UI.BAVGR2.ApplicationControls
 
                     ucEmpfehlungArbeitgeberPA.setData(VIPA.PA, Kunde);
 
-                    ucGehatlsabrechnungPA.setData(VIPA.PA, null);
+                    ucGehatlsabrechnungPA.setData(VIPA.PA, Kunde);
                 }
             }
             else
