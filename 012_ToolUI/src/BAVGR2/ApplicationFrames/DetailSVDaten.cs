@@ -20,9 +20,8 @@ namespace Tool_UI.BAVGR2.ApplicationFrames
             registerKeyEventHandler(this);
             setVisualStyle();
 
-            // The null check is redundant, since null already differs from gesetzlich, so the
-            // pension row shows whenever the scheme is missing or not statutory.
-            panelRente.Visible = person.getPflichtversorgung() != Pflichtversorgung.gesetzlich || person.getPflichtversorgung() == null;
+            // The pension row shows whenever the scheme is statutory or not set.
+            panelRente.Visible = person.getPflichtversorgung() == Pflichtversorgung.gesetzlich || person.getPflichtversorgung() == null;
             naBeitragRV.Value = outputBav.getRVBeitragGesetzlicheRenteAN();
             naBeitragAV.Value = outputBav.getAVBeitragAN();
 
