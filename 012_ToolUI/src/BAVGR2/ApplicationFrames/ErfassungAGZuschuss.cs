@@ -142,8 +142,10 @@ namespace Tool_UI.BAVGR2.ApplicationFrames {
         private void cbZuordnungAGZuschuss_SelectedIndexChanged(object sender, EventArgs e) {
             // This handler is wired to ValueChanged, not SelectedIndexChanged. It therefore fires
             // for every value change, including the assignment in fillGUI.
-            bavDaten.setProzentAGZuschussArt(((CoreEnums.ProzentAGZuschussArt)cbZuordnungAGZuschuss.Value));
-            this.fillGUI();
+            if (cbZuordnungAGZuschuss.Value is CoreEnums.ProzentAGZuschussArt) {
+                bavDaten.setProzentAGZuschussArt(((CoreEnums.ProzentAGZuschussArt)cbZuordnungAGZuschuss.Value));
+                this.fillGUI();
+            }
         }
 
         /// Wenn Eingabe in Feld beendet wurde, Wert in bavdaten schreiben und Maske neu befüllen
