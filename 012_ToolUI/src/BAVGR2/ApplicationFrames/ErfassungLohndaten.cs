@@ -818,14 +818,14 @@ namespace Tool_UI.BAVGR2.ApplicationFrames
         }
 
         /// <summary>
-        /// The choice is stored on the person at once, and fillGUI then refreshes the panel.
+        /// The choice is stored on the person at once; the panel is not refilled, so the 40b choice
+        /// made in the dialog stays.
         /// CheckedChanged fires only on an actual change, so setting the radio buttons again does
         /// not loop.
         /// </summary>
         private void rdbGesamtbeitragJa_CheckedChanged(object sender, EventArgs e)
         {
             this.personBAVGR.setAusweisGesamtbeitragVersorgungswerkGehaltsabrechnung(this.rdbGesamtbeitragJa.Checked);
-            this.fillGUI();
         }
 
         /// <summary>
@@ -850,6 +850,7 @@ namespace Tool_UI.BAVGR2.ApplicationFrames
                 {
                     var zsw = new Common_Core.Model.Personendaten.Versorgungssituation.VersorgungswegBestand(VersorgungswegType.BAV_DV_40b);
                     zsw.setSparleistung(neBeitrag40b.Value);
+                    zsw.setVipa(vipa);
                     kundeControl.getVersorgungssituation().addVersorgungsweg(zsw);
                 }
             }
