@@ -164,7 +164,7 @@ namespace Tool_UI.BAVGR2.CustomControls {
             IOutputBAV outputBav = new OutputBAV();
             // Computed before the contribution type is checked, because the MAXIMAL case shows
             // this calculated gross conversion instead of a stored value.
-            outputBav = szenario.berechneBAV(Kunde, vipa, 1, null, false); //es wird die Bruttoumwandlung von Weg 1 bestimmt
+            outputBav = szenario.berechneBAV(kundeControl, vipa, 1, null, false); //es wird die Bruttoumwandlung von Weg 1 bestimmt
 
             BAVVorschlag bavVorschlag = personBavgr.getBAVVorschlag(1);
             Beitragsvorgabe? beitragsvorgabe = bavVorschlag.getBeitragsvorgabe();
@@ -247,7 +247,7 @@ namespace Tool_UI.BAVGR2.CustomControls {
                     break;
                 case Beitragsvorgabe.MAXIMAL:
                     // hier wird ein neues BAV-Objekt erzeugt, die man in der Berechnung im maximalen Fall anpassen kann.
-                    IOutputBAV outputBavTemp = szenario.berechneBAV(Kunde, vipa, 2, outputBav, false);
+                    IOutputBAV outputBavTemp = szenario.berechneBAV(kundeControl, vipa, 2, outputBav, false);
                     neEntgeltumwandlungVorgegeben2.Value = outputBavTemp.getBruttoumwandlung();
                     break;
                 case Beitragsvorgabe.GESAMTBEITRAG:
@@ -388,11 +388,11 @@ namespace Tool_UI.BAVGR2.CustomControls {
         }
 
         /// <summary>
-        /// Guarded only by szenario. Before setData has run, szenario is null, so the ValueChanged
+        /// Guarded by szenario and the updating flag. Before setData has run, szenario is null, so the ValueChanged
         /// fired by the constructor's DataSource assignment is ignored.
         /// </summary>
         private void cbEntgeldumwandlung1_SelectedIndexChanged(object sender, System.EventArgs e) {
-            if (szenario == null) {
+            if (updating || szenario == null) {
                 return;
             }
             // The old type is read back after setting so that only a real change of type marks the
@@ -423,7 +423,7 @@ namespace Tool_UI.BAVGR2.CustomControls {
         }
 
         private void cbEntgeldumwandlung2_SelectedIndexChanged(object sender, System.EventArgs e) {
-            if (szenario == null) {
+            if (updating || szenario == null) {
                 return;
             }
             Beitragsvorgabe? beitragsvorgabeOld = szenario.getPersonBAVGR(vipa).getBAVVorschlag(2).getBeitragsvorgabe();
