@@ -193,7 +193,7 @@ namespace Tool_UI.BAVGR2.CustomControls
             {
                // The single stacked chart is used only for exactly one proposal. Any other count
                // uses the grouped chart.
-               bool anzeigeSchaubild1 = (szenario.getPersonBAVGR(vipa).getAnzahlVorschlaege() == 1);
+               bool anzeigeSchaubild1 = (szenario.getPersonBAVGR(vipa).getAnzahlVorschlaege() == 1 && szenario.getPersonBAVGR(vipa).getBAVGR2Variante() != BAVGR2Variante.ENTGELTUMWANDLUNG_SPLIT1);
 
                if (anzeigeSchaubild1)
                {
@@ -242,14 +242,14 @@ namespace Tool_UI.BAVGR2.CustomControls
 
                   dt.Rows.Add(outputBav_V1.getNettoaufwand(), outputBav_V1.getVLUmwandlungBeitragAN(), outputBav_V1.getSteuerErsparnis(), outputBav_V1.getSVErsparnis(), outputBav_V1.getOutputBAV_NachUmwandlung().getBAVBeitragAG(), vorschlag1);
 
-                  // Rows are added by the selected count only. A Split1 case with a count of 2
-                  // therefore leaves out the third row, even though its column is shown.
-                  if (szenario.getPersonBAVGR(vipa).getAnzahlVorschlaege() > 1)
+                  // Rows are added by the selected count. Split1 always shows all three
+                  // columns, so it always adds all three rows.
+                  if (szenario.getPersonBAVGR(vipa).getAnzahlVorschlaege() > 1 || szenario.getPersonBAVGR(vipa).getBAVGR2Variante() == BAVGR2Variante.ENTGELTUMWANDLUNG_SPLIT1)
                   {
                      dt.Rows.Add(outputBav_V2.getNettoaufwand(), outputBav_V2.getVLUmwandlungBeitragAN(), outputBav_V2.getSteuerErsparnis(), outputBav_V2.getSVErsparnis(), outputBav_V2.getOutputBAV_NachUmwandlung().getBAVBeitragAG(), vorschlag2);
                   }
 
-                  if (szenario.getPersonBAVGR(vipa).getAnzahlVorschlaege() > 2)
+                  if (szenario.getPersonBAVGR(vipa).getAnzahlVorschlaege() > 2 || szenario.getPersonBAVGR(vipa).getBAVGR2Variante() == BAVGR2Variante.ENTGELTUMWANDLUNG_SPLIT1)
                   {
                      dt.Rows.Add(outputBav_V3.getNettoaufwand(), outputBav_V3.getVLUmwandlungBeitragAN(), outputBav_V3.getSteuerErsparnis(), outputBav_V3.getSVErsparnis(), outputBav_V3.getOutputBAV_NachUmwandlung().getBAVBeitragAG(), vorschlag3);
                   }
