@@ -75,7 +75,9 @@ namespace Tool_UI.BAVGR2.CustomControls
       PersonBAVGR pbav = szenario.getPersonBAVGR(vipa);
       BAVVorschlag vorschlag = pbav.getBAVVorschlag(this.vorschlag);
       Beitragsvorgabe? beitragsvorgabe = vorschlag.getBeitragsvorgabe();
+      this.cbEntgeldumwandlung.ValueChanged -= new System.EventHandler(this.cbEntgeldumwandlung_SelectedIndexChanged);
       this.cbEntgeldumwandlung.Value = beitragsvorgabe;
+      this.cbEntgeldumwandlung.ValueChanged += new System.EventHandler(this.cbEntgeldumwandlung_SelectedIndexChanged);
 
       switch (beitragsvorgabe)
       {
