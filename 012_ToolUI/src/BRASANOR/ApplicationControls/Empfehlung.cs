@@ -35,6 +35,7 @@ namespace Tool_UI.BRASANOR.ApplicationControls
                 return;
             }
             updating = true;
+            try {
 
             // The scenario is fetched again on every update, so no values from a previous customer
             // or scenario are kept.
@@ -76,7 +77,9 @@ namespace Tool_UI.BRASANOR.ApplicationControls
             // Runs only after every field holds its new value.
             checkValidation();
 
-            this.updating = false;
+            } finally {
+                this.updating = false;
+            }
         }
 
 
