@@ -180,7 +180,8 @@ namespace Tool_UI.BRASANOR.ApplicationControls
                 lblHinweis.Visible = true;
                 result.setIsValid(false);
             }
-            else if (szenario.getDarlehensangaben().getLaufzeit() != szenario.getDarlehensangaben().getAnnuitaetenDarlehen().getFestschreibungZinsSatzJahre())
+            else if (szenario.getDarlehensangaben().getLaufzeit() != szenario.getDarlehensangaben().getAnnuitaetenDarlehen().getFestschreibungZinsSatzJahre()
+                && szenario.getDarlehensangaben().getAnnuitaetenDarlehen().getZinssatzNachFestschreibung() <= 0)
             {
                 if (szenario.getDarlehensangaben().getAnnuitaetenDarlehen().getZinssatzNachFestschreibung() <= 0)
                 {
@@ -208,7 +209,7 @@ namespace Tool_UI.BRASANOR.ApplicationControls
                 }
             } else {
                 lblHinweis.Visible = false;
-                result.setIsValid(false);
+                result.setIsValid(true);
             }
             
             return result;
