@@ -237,7 +237,7 @@ namespace Tool_UI.BRASANOR.ApplicationControls
           szenario.getRentenversicherung().setBeginnRentenversicherung(currentDate);
           // The field is reloaded from the model, so it shows the value after rounding and
           // clamping instead of the typed text.
-          datumBeginn.Value = szenario.getRentenversicherung().getBeginnRentenversicherung();
+          datumBeginn.Value = szenario.getRentenversicherung().getBeginnRentenversicherung().getDateTime();
       }
 
        private void btnInfoRentenBeginn_Click(object sender, EventArgs e)
