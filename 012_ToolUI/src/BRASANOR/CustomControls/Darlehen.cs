@@ -185,6 +185,8 @@ namespace Tool_UI.BRASANOR.CustomControls
 			{
 				this.grpDarlehen.Text = "Annuitätendarlehen";
 				this.lblZahlungsweise.Text = "Zahlungsweise (Zins und Tilgung)";
+				this.lblTilgungssatz.Visible = true;
+				this.neTilgungssatz.Visible = true;
 				this.neTilgungssatz.Value = darlehen.getDarlehensangabe().getTilgungsSatzBeginnJahr();
 				
 			}
