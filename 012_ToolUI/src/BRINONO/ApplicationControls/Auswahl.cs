@@ -153,6 +153,9 @@ namespace Tool_UI.BRINONO.ApplicationControls
         // the scenario. Its DataUpdated call returns early because updating is already set.
         cbProduktauswahl.Value = szenario.getProduktauswahl();
         grpInfoKeinProduktAusgewaehlt.Visible = false;
+        grpDetailanalyse.Visible = true;
+        grpProduktauswahl.Visible = true;
+        btnProduktanalyse.Enabled = true;
 
         // The coloured suitability legend only makes sense once every investment-wish question is
         // answered. Otherwise both legend panels are hidden.
@@ -1089,7 +1092,7 @@ namespace Tool_UI.BRINONO.ApplicationControls
       cbProduktauswahl.Appearance = appearance6;
       cbProduktauswahl.DataSource = bindingProduktauswahl;
       cbProduktauswahl.DisplayMember = "Value";
-      cbProduktauswahl.DropDownStyle = Infragistics.Win.DropDownStyle.DropDown;
+      cbProduktauswahl.DropDownStyle = Infragistics.Win.DropDownStyle.DropDownList;
       cbProduktauswahl.Location = new System.Drawing.Point(198, 21);
       cbProduktauswahl.Name = "cbProduktauswahl";
       cbProduktauswahl.Size = new System.Drawing.Size(160, 21);
