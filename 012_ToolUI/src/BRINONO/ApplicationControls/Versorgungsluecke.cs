@@ -218,6 +218,10 @@ namespace Tool_UI.BRINONO.ApplicationControls
                 flexTabelle.setData(columns, data);
 
             }
+            else
+            {
+                flexTabelle.DataSource = null;
+            }
         }
 
         /// <summary>
@@ -227,6 +231,7 @@ namespace Tool_UI.BRINONO.ApplicationControls
         private void rbklassisch_CheckedChanged(object sender, System.EventArgs e)
         {
             toggleFondsGebunden();
+            fillGUI();
         }
 
 
