@@ -388,10 +388,12 @@ namespace Tool_UI.BRINONO.ApplicationFrames
 
         private void cbBeitragsZahlungsdauer_SelectedIndexChanged(object sender, EventArgs e)
         {
-            // Hooked to ValueChanged despite the name. The cast assumes the combo holds an int, so
-            // it fails if the value is cleared or the user types free text into the DropDown-style
-            // combo.
-            beitragsZahlungsdauer = (int)cbBeitragsZahlungsdauer.Value;
+            // Hooked to ValueChanged despite the name. A cleared value or free text that matches
+            // no listed year in the DropDown-style combo leaves the previous duration in place.
+            if (cbBeitragsZahlungsdauer.Value is int)
+            {
+                beitragsZahlungsdauer = (int)cbBeitragsZahlungsdauer.Value;
+            }
         }
 
         /// <summary>
