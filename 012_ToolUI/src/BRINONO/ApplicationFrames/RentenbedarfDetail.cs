@@ -260,11 +260,11 @@ namespace Tool_UI.BRINONO.ApplicationFrames {
             appearance1.TextTrimming = Infragistics.Win.TextTrimming.Character;
             this.neSonstigesRuhstand.Appearance = appearance1;
             this.neSonstigesRuhstand.AutoSize = false;
-            this.neSonstigesRuhstand.Location = new System.Drawing.Point(497, 174);
+            this.neSonstigesRuhstand.Location = new System.Drawing.Point(497, 204);
             this.neSonstigesRuhstand.Name = "neSonstigesRuhstand";
             this.neSonstigesRuhstand.PromptChar = ' ';
             this.neSonstigesRuhstand.Size = new System.Drawing.Size(100, 22);
-            this.neSonstigesRuhstand.TabIndex = 1;
+            this.neSonstigesRuhstand.TabIndex = 2;
             this.neSonstigesRuhstand.TabNavigation = Infragistics.Win.UltraWinMaskedEdit.MaskedEditTabNavigation.NextItem;
             this.neSonstigesRuhstand.Validated += new System.EventHandler(this.neSonstigesRuhstand_Validated);
             // 
@@ -343,11 +343,11 @@ namespace Tool_UI.BRINONO.ApplicationFrames {
             appearance6.TextTrimming = Infragistics.Win.TextTrimming.Character;
             this.neMehraufwandRuhestand.Appearance = appearance6;
             this.neMehraufwandRuhestand.AutoSize = false;
-            this.neMehraufwandRuhestand.Location = new System.Drawing.Point(497, 204);
+            this.neMehraufwandRuhestand.Location = new System.Drawing.Point(497, 174);
             this.neMehraufwandRuhestand.Name = "neMehraufwandRuhestand";
             this.neMehraufwandRuhestand.PromptChar = ' ';
             this.neMehraufwandRuhestand.Size = new System.Drawing.Size(100, 22);
-            this.neMehraufwandRuhestand.TabIndex = 2;
+            this.neMehraufwandRuhestand.TabIndex = 1;
             this.neMehraufwandRuhestand.TabNavigation = Infragistics.Win.UltraWinMaskedEdit.MaskedEditTabNavigation.NextItem;
             this.neMehraufwandRuhestand.Validated += new System.EventHandler(this.neMehraufwandRuhestand_Validated);
             // 
