@@ -107,6 +107,8 @@ namespace Tool_UI.DRAMEVAN.ApplicationControls
                 this.cbProduktauswahl.Value = this.szenario.getProduktauswahl();
 
                 this.grpInfoKeinProduktAusgewaehlt.Visible = false;
+                this.grpDetailanalyse.Visible = true;
+                this.grpProduktauswahl.Visible = true;
 
                 // Ergebnisse Anlagewünsche
                 if (this.szenario.getAnlagewuensche().isAlleFragenBeantwortet())
