@@ -391,6 +391,7 @@ namespace Tool_UI.DRAMEVAN.ApplicationControls
 
         private void cbRentenbeginn_SelectedIndexChanged(object sender, EventArgs e)
         {
+            if (updating) return;
             {
                 // reaktion auf aenderung im ersten Feature
                 Kunde.getInteressent().getGrunddaten().setRentenbeginnAlter((int)cbRentenbeginn.Value);
