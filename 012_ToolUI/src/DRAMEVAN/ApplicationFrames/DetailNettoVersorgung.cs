@@ -161,7 +161,10 @@ namespace Tool_UI.DRAMEVAN.ApplicationFrames
         private void cbJahreszahl_SelectedIndexChanged(object sender, EventArgs e)
         {
             // The combo items are ints added in the constructor, so Value is cast back to int.
-            fillGUI((int)cbJahreszahl.Value);
+            if (cbJahreszahl.Value is int)
+            {
+                fillGUI((int)cbJahreszahl.Value);
+            }
         }
 
         /// <summary>
