@@ -190,7 +190,7 @@ namespace Tool_UI.ELLEREL.ApplicationControls {
         private void neBruttobeitrag_Validated(object sender, EventArgs e) {
             // The entry is per month and is stored as a yearly amount, for example 150 × 12 =
             // 1800.
-            if (this.neBruttobeitrag.Enabled)
+            if (!this.neBruttobeitrag.ReadOnly)
                 this.szenario.getELLERELDaten().setSparleistungBasisrenteELLEREL(this.neBruttobeitrag.Value * 12);
         }
 
