@@ -81,8 +81,9 @@ namespace Tool_UI.ELLEREL.ApplicationControls
         private void Beratungsdatum_Validated(object sender, EventArgs e)
         {
            // Writes the edited date back to the scenario only on validation, so a half-typed date
-           // is never stored; the cast assumes the editor holds a DateTime.
-           Kunde.getSzenario().getBeratungsDatum().setDateTime((DateTime)Beratungsdatum.Value);
+           // is never stored; the date is written only when the editor holds a DateTime.
+           if (Beratungsdatum.Value is DateTime)
+             Kunde.getSzenario().getBeratungsDatum().setDateTime((DateTime)Beratungsdatum.Value);
         }
 
       #endregion
