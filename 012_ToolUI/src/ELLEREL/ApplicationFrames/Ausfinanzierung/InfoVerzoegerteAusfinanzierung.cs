@@ -50,6 +50,7 @@ namespace Tool_UI.ELLEREL.ApplicationFrames.Ausfinanzierung
             if (this.cbAnzahlJahre.Value == null && this.cbAnzahlJahre.Items.Count > 0)
             {
                 this.cbAnzahlJahre.SelectedIndex = this.cbAnzahlJahre.Items.Count - 1;
+                szenario.getELLERELDaten().setVerzoegerterAnsparbeginnJahre((int)this.cbAnzahlJahre.Value);
             }
             this.neSparleistungHeute.Value = szenario.getELLERELDaten().getSparleistungBeginnjahr() / 12;
             this.neSparleistungVariabel.Value = szenario.getELLERELDaten().getSparleistungVerzoegert() / 12;
