@@ -23,9 +23,17 @@ namespace Tool_UI.ELLEREL.ApplicationFrames.Nebenkosten
         /// </summary>
         private readonly ELLERELSzenario szenario;
 
+        /// <summary>
+        /// Area and cost per square metre when the form opened; Cancel restores them.
+        /// </summary>
+        private readonly int quadratmeter_old;
+        private readonly decimal nebenkostenJeQuadratmeter_old;
+
         public NebenkostenWohnflaeche(ELLERELSzenario szenario1)
         {
             szenario = szenario1;
+            quadratmeter_old = szenario.getELLERELDaten().getAnzahlQuadratmeter();
+            nebenkostenJeQuadratmeter_old = szenario.getELLERELDaten().getNebenkostenJeQuadratmeter();
             InitializeComponent();
             // Runs after InitializeComponent so the input controls exist before they are filled
             // from the scenario.
@@ -91,13 +99,12 @@ namespace Tool_UI.ELLEREL.ApplicationFrames.Nebenkosten
 
         private void NebenkostenWohnflaeche_FormClosed(object sender, FormClosedEventArgs e)
         {
-            // Cancel resets area and cost per square metre to 0 rather than restoring the earlier
-            // values, so any previous entry is discarded too.
+            // Cancel restores area and cost per square metre to the values they had when the form opened.
             switch (DialogResult)
             {
                 case DialogResult.Cancel:
-                    szenario.getELLERELDaten().setAnzahlQuadratmeter(0);
-                    szenario.getELLERELDaten().setNebenkostenJeQuadratmeter(0);
+                    szenario.getELLERELDaten().setAnzahlQuadratmeter(quadratmeter_old);
+                    szenario.getELLERELDaten().setNebenkostenJeQuadratmeter(nebenkostenJeQuadratmeter_old);
                     break;
                 case DialogResult.OK:
                     break;
