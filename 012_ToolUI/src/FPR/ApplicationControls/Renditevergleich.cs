@@ -97,8 +97,8 @@ namespace Tool_UI.FPR.ApplicationControls
 
 			decimal renditeNachSteuer = this.szenario.getRenditeNachSteuer();
 			// A negative net return of the basic pension shows zero as the after-tax return and
-			// hides the chart. Nothing here makes the chart visible again once the return is no
-			// longer negative.
+			// hides the chart. The chart is shown again once the return is no longer negative.
+			((Control)this.chart).Visible = true;
 			if (neNettorendite < 0)
 			{
 				renditeNachSteuer = 0;
