@@ -316,9 +316,12 @@ namespace Tool_UI.FenleBex.ApplicationControls
                 this.chkPrivateRenteTarife.Checked = false;
             }
             // The label is rebuilt from the calculation year and replaces the designer placeholder
-            // "{0}". This line reads the application context without a null check, unlike the
-            // document name above.
-            this.chkSteuerErsparnis.Text = string.Format("Vorsorge-Ersparnis {0}", AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear());
+            // "{0}". Like the document name above, it is set only when an application context
+            // exists.
+            if (AppContextProvider.getApplicationContext() != null)
+            {
+                this.chkSteuerErsparnis.Text = string.Format("Vorsorge-Ersparnis {0}", AppContextProvider.getApplicationContext().getBerechnungsdatum().getYear());
+            }
             // Only the first entry of the total saving is read, so the list is expected to be
             // non-empty. A saving of zero or below disables and unchecks the option, because there
             // is nothing to print.
