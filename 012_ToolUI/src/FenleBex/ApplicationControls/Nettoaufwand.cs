@@ -131,7 +131,7 @@ namespace Tool_UI.FenleBex.ApplicationControls
             gesamtErsparnisBAVPK =
                 ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBAVPensionskasse().getVersicherungsbeginnVI());
             gesamtErsparnisBAVPF =
-                ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBAVPensionskasse().getVersicherungsbeginnVI());
+                ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBAVPensionsfonds().getVersicherungsbeginnVI());
             gesamtErsparnisBAVUK =
                 ListHelper.getJahresWertBetragDatum(outputSteuerersparnis.getGesamtersparnis(), szenario.getVersorgungsWegBAVUnterstuetzungskasse().getVersicherungsbeginnVI());
             gesamtErsparnisBAVDZ =
@@ -156,6 +156,9 @@ namespace Tool_UI.FenleBex.ApplicationControls
             else
             {
                 grpInfoKeinProduktAusgewaehlt.Visible = false;
+                utabCrtlNettoAufwand.Visible = true;
+                grpVorgaben.Visible = true;
+                groupBox1.Visible = true;
                 // The earliest retirement age offered is the later of the programme minimum and
                 // the customer's next age by year of birth. For example, a calculation year 59
                 // years after the birth year gives 60, and a programme minimum of 62 then wins, so
@@ -395,6 +398,7 @@ namespace Tool_UI.FenleBex.ApplicationControls
         private void cbBeginnLeistungsphase_SelectedIndexChanged(object sender, EventArgs e)
         {
             // The cast relies on the list holding only int values, as filled in fillGUI.
+            if (cbBeginnLeistungsphase.Value == null) return;
             Kunde.getInteressent().getGrunddaten().setRentenbeginnAlter((int)cbBeginnLeistungsphase.Value);
 
             // The spouse's retirement age follows the customer's age until it has been changed on
@@ -455,11 +459,23 @@ namespace Tool_UI.FenleBex.ApplicationControls
             else
             {
                 ErfassungBAV erfassungBAV = new ErfassungBAV(((FenleBexSzenario)Kunde.getSzenario()).getVersorgungsweg(beitrag.getVersorgungswegGewaehlt().getRententyp(),
-                                                     gesamtErsparnisBAVDV, outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()),
+                                                     getGesamtErsparnisBAV(beitrag.getVersorgungswegGewaehlt().getRententyp()), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()),
                                                                                                                   true, 
                                                                                                                   true
                                                                                                                 );
                 erfassungBAV.ShowDialog(this);
+            }
+        }
+
+        private decimal getGesamtErsparnisBAV(Rententyp rententyp)
+        {
+            switch (rententyp)
+            {
+                case Rententyp.BAV_PENSIONSKASSE: return gesamtErsparnisBAVPK;
+                case Rententyp.BAV_PENSIONSFONDS: return gesamtErsparnisBAVPF;
+                case Rententyp.BAV_UNTERSTÜTZUNGSKASSE: return gesamtErsparnisBAVUK;
+                case Rententyp.BAV_DIREKTZUSAGE: return gesamtErsparnisBAVDZ;
+                default: return gesamtErsparnisBAVDV;
             }
         }
 
