@@ -40,13 +40,14 @@ namespace Tool_UI.KVNR.CustomControls.Einkommen.KVSituationen
         }
 
         /// <summary>
-        /// Unlike the base handler, this one does not call fillGUI after the dialog closes, so the
-        /// panel keeps its old values until something else refills it.
+        /// Like the base handler, this one calls fillGUI after the dialog closes, so the
+        /// panel shows the new values.
         /// </summary>
         protected override void calcGesamtbeitrag_Click(object sender, EventArgs e)
         {
             ErfassungGKVMitZusatzversicherung erfassungGkv = new ErfassungGKVMitZusatzversicherung(this.getKVNRDaten(), this.getVIPA(), this.getIndexSituation());
             erfassungGkv.ShowDialog();
+            fillGUI();
         }
 
         protected override void Dispose(bool disposing)
