@@ -29,6 +29,9 @@ namespace Tool_UI.RALNODOR.ApplicationControls {
                 grpHinweisVI.Visible = true;
             }
             else {
+                grpHinweisVI.Visible = false;
+                grpEinkommenVI.Visible = true;
+                grpLebenseinkommenVI.Visible = true;
                 ucEinkommenVI.SetData(Common_Base_Calc.Types.Enums.VIPA.VI);
                 ucLebenseinkommenVI.SetData(Common_Base_Calc.Types.Enums.VIPA.VI);
             }
@@ -42,6 +45,9 @@ namespace Tool_UI.RALNODOR.ApplicationControls {
                     grpHinweisPA.Visible = true;
                 }
                 else {
+                    grpHinweisPA.Visible = false;
+                    grpEinkommenPA.Visible = true;
+                    grpLebenseinkommenPA.Visible = true;
                     ucEinkommenPA.SetData(Common_Base_Calc.Types.Enums.VIPA.PA);
                     ucLebenseinkommenPA.SetData(Common_Base_Calc.Types.Enums.VIPA.PA);
                 }
