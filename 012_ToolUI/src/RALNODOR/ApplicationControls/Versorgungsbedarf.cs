@@ -17,6 +17,9 @@ namespace Tool_UI.RALNODOR.ApplicationControls {
             }
             updating = true;
 
+            lblHinweis.Visible = false;
+            ultraTabControl1.Visible = true;
+
             if(this.Kunde.isVerheiratet()) {
                 // Only when both are retirees is the tab control replaced by the notice, which
                 // sits at the same spot.
@@ -32,14 +35,21 @@ namespace Tool_UI.RALNODOR.ApplicationControls {
                         ultraTabControl1.Tabs["uTabInteressent"].Visible = true;
                         versorgungsbedarfVI.setData(Common_Base_Calc.Types.Enums.VIPA.VI);
                     }
+                    else {
+                        ultraTabControl1.Tabs["uTabInteressent"].Visible = false;
+                    }
                     if(this.Kunde.getEhegatte().getBerufsgruppe() != Common_Base_Calc.Types.Enums.Berufsgruppe.ONLY_RENTNER) {
                         ultraTabControl1.Tabs["uTabEhegatte"].Visible = true;
                         versorgungsbedarfPA.setData(Common_Base_Calc.Types.Enums.VIPA.PA);
                     }
+                    else {
+                        ultraTabControl1.Tabs["uTabEhegatte"].Visible = false;
+                    }
                 }
             }
             else {
-                // Unmarried: the partner tab stays hidden.
+                // Unmarried: the partner tab is hidden.
+                ultraTabControl1.Tabs["uTabEhegatte"].Visible = false;
                 if(this.Kunde.getInteressent().getBerufsgruppe() == Common_Base_Calc.Types.Enums.Berufsgruppe.ONLY_RENTNER) {
                     lblHinweis.Visible = true;
                     ultraTabControl1.Visible = false;
