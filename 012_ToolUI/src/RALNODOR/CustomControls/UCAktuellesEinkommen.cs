@@ -47,6 +47,10 @@
                 {
                     this.pnlNettogehalt.Visible = false;
                 }
+                else
+                {
+                    this.pnlNettogehalt.Visible = true;
+                }
 
                 this.lblTextArbeitseinkommen.Text = string.Format("{0} pro Monat", ModulEinkommen.getTextArbeitseinkommen(this.Kunde.getPerson(this.viPA).getBerufsgruppe()));
 
