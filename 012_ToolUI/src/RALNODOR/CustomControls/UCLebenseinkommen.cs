@@ -73,7 +73,7 @@ namespace Tool_UI.RALNODOR.CustomControls
             // programme maximum is stored and read back instead.
             if (this.cbRentenbeginn.Value == null)
             {
-                Kunde.getInteressent().getGrunddaten().setRentenbeginnAlter(Kunde.getAktuellesProgramm().getMaximalesRentenbeginnalter());
+                Kunde.getPerson(viPA).getGrunddaten().setRentenbeginnAlter(Kunde.getAktuellesProgramm().getMaximalesRentenbeginnalter());
                 this.cbRentenbeginn.Value = Kunde.getGrunddatenOutputs().getRentenbeginnAlter(viPA);
             }
 
