@@ -85,9 +85,9 @@ namespace Tool_UI.TELRIDEX.ApplicationControls
                 IInputTarifFinder inputTarifFinder = new InputTarifFinder(Kunde.getSzenario().getTariffinderTarife(), Rententyp.RIESTER_RENTE, false);
                 TariffinderService tarifinderService = new TariffinderService(inputTarifFinder);
                 // The tariff comparison is offered only when the tariff finder returns at least
-                // one tariff and the weighting sum for SOFORT_RENTE is exactly 1.0; otherwise the
+                // one tariff and the weighting sum for RIESTER_RENTE is exactly 1.0; otherwise the
                 // box is disabled and cleared so the report cannot request an empty comparison.
-                if (tarifinderService.getOutputTarifFinder().getTarifListe().size() <= 0 || !riesterszenario.getTariffinderTarife().getSummeGewichtung(Rententyp.SOFORT_RENTE).Equals(1.0M))
+                if (tarifinderService.getOutputTarifFinder().getTarifListe().size() <= 0 || !riesterszenario.getTariffinderTarife().getSummeGewichtung(Rententyp.RIESTER_RENTE).Equals(1.0M))
                 {
                     this.chkRiesterTarife.Enabled = false;
                     this.chkRiesterTarife.Checked = false;
