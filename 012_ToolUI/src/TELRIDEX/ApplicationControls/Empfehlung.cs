@@ -109,6 +109,9 @@ namespace Tool_UI.TELRIDEX.ApplicationControls
                 setGroupBoxBerechnungsVorgaben();
 
                 detailAnalysen1.RentenProdukte = szenario.getRentenprodukteAsList();
+                grpBerechnungsVorgaben.Visible = true;
+                detailAnalysen1.Visible = true;
+                grpHinweis.Visible = false;
             }
 
             checkValidation();
