@@ -215,8 +215,11 @@ namespace Tool_UI.UKR.ApplicationControls
                 return;
             }
 
-            // The combo holds only int items, so the value is unboxed directly to int.
-            Kunde.getInteressent().getGrunddaten().setRentenbeginnAlter((int)cbRentenbeginn.Value);
+            // The combo lists int items; an empty or non-int entry is not written to the model.
+            if (cbRentenbeginn.Value is int rentenbeginnAlter)
+            {
+                Kunde.getInteressent().getGrunddaten().setRentenbeginnAlter(rentenbeginnAlter);
+            }
         }
 
         private void cbProduktvariante_ValueChanged(object sender, EventArgs e)
