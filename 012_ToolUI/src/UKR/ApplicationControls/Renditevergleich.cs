@@ -137,6 +137,7 @@ namespace Tool_UI.UKR.ApplicationControls
 
             decimal renditeNettoSparprodukt = renditeService2.getOutputRendite().getRenditeNachSteuer();
             
+            ((Control)chart).Visible = true;
             //Negative Rendite wird als Nullrendite interpretiert
             if (renditeNachSteuer < 0)
             {
