@@ -150,7 +150,9 @@ namespace Tool_UI.VALNENO.ApplicationControls
         
         protected virtual void fillDataTable(DataTable dataTable)
         {
-            foreach (Mitarbeiter mitarbeiter in getMitarbeiterGruppe().getMitarbeiter())
+            IMitarbeiterGruppe gruppe = getMitarbeiterGruppe();
+            if (gruppe == null) return;
+            foreach (Mitarbeiter mitarbeiter in gruppe.getMitarbeiter())
             {
                 // In search mode a row is kept only if the surname starts with the typed text,
                 // case-sensitive; an empty search box shows no rows at all rather than everyone.
@@ -172,11 +174,12 @@ namespace Tool_UI.VALNENO.ApplicationControls
         private IMitarbeiterGruppe getMitarbeiterGruppe()
         {
             // With no group selected the lookup runs with an empty guid; the null it may return is
-            // handled by checkMitarbeitergruppeExists in the transfer path only.
+            // handled by checkMitarbeitergruppeExists in the transfer path and by fillDataTable.
             var guid = string.Empty;
-            if (cbMitarbeitergruppe.Value != null)
+            var gewaehlteGruppe = cbMitarbeitergruppe.Value as IMitarbeiterGruppe;
+            if (gewaehlteGruppe != null)
             {
-                guid = ((IMitarbeiterGruppe)cbMitarbeitergruppe.Value).getGuid();
+                guid = gewaehlteGruppe.getGuid();
             }
 
             IMitarbeiterGruppe mitarbeitergruppe = ((VALNENOSzenario)Kunde.getSzenario()).findGroup(guid);
