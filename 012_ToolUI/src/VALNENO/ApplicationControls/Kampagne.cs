@@ -182,7 +182,7 @@ namespace Tool_UI.VALNENO.ApplicationControls
                     // the workbook. The file is named like "Vorschlag_<trimmed group
                     // name>_vom_<short calculation date>.xls", and the .xls extension matches the
                     // Excel 97-2003 format set above.
-                    workbook.Save(System.IO.Path.Combine(folder, "Vorschlag_" + group.getBezeichnung().Trim() + "_vom_" + AppContextProvider.getApplicationContext().getBerechnungsdatum().toShortDateString() + ".xls"));
+                    workbook.Save(System.IO.Path.Combine(folder, "Vorschlag_" + (group.getBezeichnung() ?? String.Empty).Trim() + "_vom_" + AppContextProvider.getApplicationContext().getBerechnungsdatum().toShortDateString() + ".xls"));
                 }
             }
         }
@@ -221,7 +221,7 @@ namespace Tool_UI.VALNENO.ApplicationControls
                 }
                 else
                 {
-                    new CustomMessageBox("Auf den ausgewählten Dateipfad haben Sie keine Zugriffsrechte, bitte wählen Sie einen anderen Dateipfad aus oder wenden Sie sich an Ihren Systembetreuer.");
+                    new CustomMessageBox("Auf den ausgewählten Dateipfad haben Sie keine Zugriffsrechte, bitte wählen Sie einen anderen Dateipfad aus oder wenden Sie sich an Ihren Systembetreuer.").Show();
                 }
             }
             // Both a cancel and a rejected folder come back as an empty string, which callers
