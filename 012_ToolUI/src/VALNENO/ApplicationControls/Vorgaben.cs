@@ -410,7 +410,7 @@ namespace Tool_UI.VALNENO.ApplicationControls
             // 
             this.cbBundesland.DataSource = this.bindingBundesland;
             this.cbBundesland.DisplayMember = "Value";
-            this.cbBundesland.DropDownStyle = Infragistics.Win.DropDownStyle.DropDown;
+            this.cbBundesland.DropDownStyle = Infragistics.Win.DropDownStyle.DropDownList;
             this.cbBundesland.DropDownListWidth = 184;
             this.cbBundesland.Location = new System.Drawing.Point(279, 41);
             this.cbBundesland.Name = "cbBundesland";
