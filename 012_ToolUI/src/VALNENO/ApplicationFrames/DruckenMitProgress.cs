@@ -199,11 +199,19 @@ namespace Tool_UI.VALNENO.ApplicationFrames
         }
         private void backgroundWorker1_RunWorkerCompleted(object sender, RunWorkerCompletedEventArgs e)
         {
-            // Every path recorded in reports is deleted here, whether or not a merge took place,
-            // so with isGesamtPDF false the named single PDFs are removed as well.
-            foreach (string report in reports)
+            if (e.Error != null)
             {
-                FileUtilJN.deleteFile(report);
+                MessageBox.Show(e.Error.Message, ConfigManager.getInstance().getApplicationSettings().getApplicationName()
+                    , MessageBoxButtons.OK, MessageBoxIcon.Hand);
+            }
+            // The paths recorded in reports are deleted here only for a merged PDF; with
+            // isGesamtPDF false the named single PDFs are the output and stay.
+            if (isGesamtPDF)
+            {
+                foreach (string report in reports)
+                {
+                    FileUtilJN.deleteFile(report);
+                }
             }
             this.Close();
         }
