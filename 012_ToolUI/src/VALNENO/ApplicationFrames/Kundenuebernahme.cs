@@ -117,7 +117,7 @@ namespace Tool_UI.VALNENO.ApplicationFrames
 
                     // The overwrite prompt appears only for flagged employees, because the
                     // condition short-circuits.
-                    if (mitarbeiter.isUebertragung() && this.checkGenerateKunde(mitarbeiter))
+                    if (mitarbeiter.isUebertragung() && (bool)this.Invoke(new Func<IMitarbeiter, bool>(this.checkGenerateKunde), mitarbeiter))
                     {
                         Kunde k = Tool_Core.VALNENO.Model.Szenariodaten.VALNENOSzenario.createKunde(mitarbeiter, this.getMitarbeitergruppe().getRententyp(), true);
                         // Keeping an existing guid makes an overwrite land in the same customer
@@ -221,6 +221,10 @@ namespace Tool_UI.VALNENO.ApplicationFrames
         }
         private void backgroundWorker1_RunWorkerCompleted(object sender, System.ComponentModel.RunWorkerCompletedEventArgs e)
         {
+            if (e.Error != null)
+            {
+                MessageBox.Show(this, e.Error.Message, "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Error);
+            }
             Close();
         }
         private void btnAbbrechen_Click(object sender, EventArgs e)
