@@ -64,9 +64,9 @@ namespace Tool_UI.VER.ApplicationControls
             SteuerersparnisService steuerersparnisLogik = new SteuerersparnisService(inputSteuerersparnis);
 
             IOutputSteuerersparnis outputSteuerersparnis = steuerersparnisLogik.getOutputSteuerersparnis();
-            // Element 0 is taken as the current year's total saving, and the division by 12 shows
-            // its monthly share. For example, 2400 becomes 200.
-            naGesamtersparnisAktuellesJahr.Value =  outputSteuerersparnis.getGesamtersparnis().get(0).getBetragswert() / 12;
+            // Element 0 is taken as the current year's total saving and is shown as is.
+            // For example, 2400 stays 2400.
+            naGesamtersparnisAktuellesJahr.Value =  outputSteuerersparnis.getGesamtersparnis().get(0).getBetragswert();
 
 
             // Offers delays from 0 up to the whole years left before pension start, minus one,
