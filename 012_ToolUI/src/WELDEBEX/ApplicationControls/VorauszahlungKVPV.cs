@@ -154,6 +154,7 @@ namespace Tool_UI.WELDEBEX.ApplicationControls
             DetailsKrankenPflegeversicherungForm f = new DetailsKrankenPflegeversicherungForm();
             f.ShowDialog();
             this.suspendUpdateGUI=false;
+            this.FillUI();
         }
     }
 }
