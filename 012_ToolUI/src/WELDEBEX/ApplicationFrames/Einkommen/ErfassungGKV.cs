@@ -41,6 +41,12 @@ namespace Tool_UI.WELDEBEX.ApplicationFrames.Einkommen
         readonly bool anspruchKrankentageGeld_old;
         readonly int indexSituation;
 
+        /// <summary>
+        /// Social insurance values captured on load, used only to undo the edits on cancel.
+        /// </summary>
+        private bool? anspruchGRV_old;
+        private bool? vorversicherung_old;
+
         private IOutputKVNRService outputKvnrService;
 
         public ErfassungGKV()
@@ -94,6 +100,8 @@ namespace Tool_UI.WELDEBEX.ApplicationFrames.Einkommen
             // Nur für VS Designer...
             if (AppContextProvider.getApplicationContext() == null) return;
 
+            this.anspruchGRV_old = this.Kunde.getPerson(vipa).getSozialversicherungsdaten().isAnspruecheGesetzlicheAltersrente();
+            this.vorversicherung_old = this.Kunde.getPerson(vipa).getSozialversicherungsdaten().isErfuellungVorversicherungszeit();
             this.fillGUI();
             base.OnLoad(e);
         }
@@ -160,7 +168,7 @@ namespace Tool_UI.WELDEBEX.ApplicationFrames.Einkommen
 
         /// <summary>
         /// Any close that was not confirmed with OK, including the window's close box, writes the
-        /// values captured in the constructor back into the data object. This is needed because the
+        /// values captured in the constructor and on load back into the data objects. This is needed because the
         /// validation and radio handlers already wrote the user's edits into it while the dialog
         /// was open.
         /// </summary>
@@ -171,6 +179,10 @@ namespace Tool_UI.WELDEBEX.ApplicationFrames.Einkommen
                 this.getKVNRDaten().setBeitragGKV(beitragGKV_old);
                 this.getKVNRDaten().setZusatzBeitragGKV(zusatzbeitragGKV_old);
                 this.getKVNRDaten().setAnspruchKrankentageGeld(anspruchKrankentageGeld_old);
+                if (this.anspruchGRV_old.HasValue)
+                    this.Kunde.getPerson(vipa).getSozialversicherungsdaten().setAnspruecheGesetzlicheAltersrente(this.anspruchGRV_old.Value);
+                if (this.vorversicherung_old.HasValue)
+                    this.Kunde.getPerson(vipa).getSozialversicherungsdaten().setErfuellungVorversicherungszeit(this.vorversicherung_old.Value);
             }
         }
 
