@@ -86,6 +86,10 @@ namespace Tool_UI.WRR.ApplicationControls
             }
             else
             {
+                grpBerechnungsVorgaben.Visible = true;
+                grpWohnRiesterVorteil.Visible = true;
+                grpHinweis.Visible = false;
+
                 fillGrpBerechnungsparameter();
                 fillGrpWohnRiesterVorteil();                
             }
@@ -148,6 +152,12 @@ namespace Tool_UI.WRR.ApplicationControls
                 cbAnspardauer.Visible = false;
                 pnlRiesterRentenVertrag.Visible = false;
             }
+            else
+            {
+                lblAnsparphase.Visible = true;
+                lblJahre.Visible = true;
+                cbAnspardauer.Visible = true;
+            }
         }
 
         private void fillGrpWohnRiesterVorteil()
@@ -201,8 +211,11 @@ namespace Tool_UI.WRR.ApplicationControls
         {
             // Writes the chosen duration into the model before recalculating. DataUpdated then
             // fills every figure and column from the new duration.
-            szenario.getVersorgungsWegWohnRiester().setAnsparDauer((int)cbAnspardauer.Value);
-            DataUpdated();
+            if (cbAnspardauer.Value is int)
+            {
+                szenario.getVersorgungsWegWohnRiester().setAnsparDauer((int)cbAnspardauer.Value);
+                DataUpdated();
+            }
         }
 
         private void detailOhneWohnRiester_Click(object sender, EventArgs e)
