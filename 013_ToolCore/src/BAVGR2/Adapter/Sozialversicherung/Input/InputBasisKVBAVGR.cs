@@ -61,7 +61,7 @@ namespace Tool_Core.BAVGR2.Adapter.Sozialversicherung.Input
 			Berufsgruppe? berufsgruppe = kunde.getPerson(vipa).getBerufsgruppe();
 			// These groups are always treated as entitled; everyone else depends on the daily
 			// sickness benefit flag.
-			if (berufsgruppe == Berufsgruppe.SELBSTAENDIG || berufsgruppe == Berufsgruppe.ARBEITER
+			if (berufsgruppe == Berufsgruppe.ARBEITER
 			    || berufsgruppe == Berufsgruppe.AZUBI || berufsgruppe == Berufsgruppe.ANGESTELLTER)
 			{
 				return true;
