@@ -245,6 +245,7 @@ namespace Tool_Core.BAVGR2.Adapter.Sozialversicherung.Input
             vwTypen.add(VersorgungswegType.BAVDirektversicherung);
             vwTypen.add(VersorgungswegType.BetrieblichePensionskasse);
             vwTypen.add(VersorgungswegType.Pensionsfonds);
+            vwTypen.add(VersorgungswegType.BAVDirektversicherung40b);
 
             decimal renteBetrag = 0;
             IListJN<VersorgungswegBestand> vwsRente = getKunde().getVersorgungssituation().getVersorgungsweg(vwTypen, getVipa());
