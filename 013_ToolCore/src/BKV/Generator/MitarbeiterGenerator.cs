@@ -296,7 +296,7 @@ namespace Tool_Core.BKV.Generator
                     break;
                 case "VI":
                 case "6":
-                    aLohnsteuerklasse = Lohnsteuerklasse.V;
+                    aLohnsteuerklasse = Lohnsteuerklasse.VI;
                     break;
                 default:
                     aLohnsteuerklasse = Lohnsteuerklasse.I;
