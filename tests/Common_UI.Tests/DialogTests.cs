@@ -2,6 +2,10 @@ using System;
 using System.IO;
 using System.Windows.Forms;
 using Common_Base.Config;
+using Common_Base.Types.Chart.Enums;
+using Common_Base_Calc.Types.Enums;
+using Common_Core.Model.Kundendaten;
+using Common_Core.UserConfig;
 using Common_Print.TextGenerators;
 using Common_UI.ApplicationFrames;
 using Xunit;
@@ -61,6 +65,54 @@ namespace Common_UI.Tests
             finally
             {
                 File.Delete(pfad + "InfoTest.htm");
+            }
+        }
+
+        /// <summary>
+        /// Text typed into the editable graphics combo of the print options matches no entry: the
+        /// dialog stays open and the chosen chart colour stays.
+        /// </summary>
+        [Fact]
+        public void DruckoptionenKeepTheChartColourWhenTextIsTyped()
+        {
+            using (Druckoptionen dialog = new Druckoptionen())
+            {
+                dialog.Show();
+                System.Windows.Forms.Application.DoEvents();
+                GraphicsColor farbe = UserConfigManager.getInstance().getCustomSettings().getGrafikfarbe();
+
+                // Typing replaces the selection by the text.
+                dialog.cbDruckGrafiken.SelectedIndex = -1;
+                dialog.cbDruckGrafiken.Text = "Blau";
+
+                Assert.Equal(farbe, UserConfigManager.getInstance().getCustomSettings().getGrafikfarbe());
+            }
+        }
+
+        /// <summary>
+        /// A married couple, both employed, in classes 4/4: choosing class 3 gives the partner class 5;
+        /// cancelling puts both classes back.
+        /// </summary>
+        [Fact]
+        public void LohnsteuerdatenCancelRestoresThePartnersTaxClass()
+        {
+            Kunde kunde = fixture.NeuerKunde();
+            kunde.setVerheiratet(true);
+            kunde.getInteressent().setBerufsgruppe(Berufsgruppe.Angestellter_gesetzlich_krankenversichert);
+            kunde.getEhegatte().setBerufsgruppe(Berufsgruppe.Angestellter_gesetzlich_krankenversichert);
+            kunde.getInteressent().setLohnsteuerklasse(Lohnsteuerklasse.IV);
+            kunde.getEhegatte().setLohnsteuerklasse(Lohnsteuerklasse.IV);
+            using (ErfassungLohnsteuerdaten dialog = new ErfassungLohnsteuerdaten(VIPA.V))
+            {
+                dialog.Show();
+                System.Windows.Forms.Application.DoEvents();
+                UiFixture.Feld<Infragistics.Win.UltraWinEditors.UltraComboEditor>(dialog, "cbLohnsteuerklasse").Value = Lohnsteuerklasse.III;
+                Assert.Equal(Lohnsteuerklasse.V, kunde.getEhegatte().getLohnsteuerklasse());
+
+                UiFixture.Aufruf(dialog, "btnAbbrechen_Click", dialog, EventArgs.Empty);
+
+                Assert.Equal(Lohnsteuerklasse.IV, kunde.getInteressent().getLohnsteuerklasse());
+                Assert.Equal(Lohnsteuerklasse.IV, kunde.getEhegatte().getLohnsteuerklasse());
             }
         }
     }
