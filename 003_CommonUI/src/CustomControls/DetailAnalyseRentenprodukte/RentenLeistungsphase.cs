@@ -180,9 +180,9 @@ namespace Common_UI.CustomControls.DetailAnalyseRentenprodukte
                         {
                             // If only one spouse qualifies for BAV support, the selection is
                             // forced to that spouse and Gesamt is disabled. If neither qualifies,
-                            // both blocks run and the second one wins, leaving only Interessent
-                            // checked while every button is disabled.
-                            if (!Kunde.getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.Vorsorgeinteressent))
+                            // only the second block runs, leaving Interessent checked.
+                            if (!Kunde.getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.Vorsorgeinteressent) &&
+                                Kunde.getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.Vorsorgepartner))
                             {
                                 rdbGesamt.Enabled = false;
                                 rdbInteressent.Enabled = false;
