@@ -128,7 +128,8 @@ namespace Common_UI.CustomControls.DetailAnalyseRentenprodukte
 					lblFoerderung.Text = "SozV-Ersparnis";
 					if (Kunde.isVerheiratet())
 					{
-						if (!Kunde.getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.VI))
+						if (!Kunde.getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.VI) &&
+						    Kunde.getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.PA))
 						{
 							rdbGesamt.Enabled = false;
 							rdbInteressent.Enabled = false;
