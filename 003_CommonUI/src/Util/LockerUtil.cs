@@ -45,7 +45,7 @@ namespace Common_UI.Util
 
 				// GetResponse throws for error statuses, so those end in the catch and return
 				// null. A body is returned only for status 200.
-				HttpWebResponse response = ((HttpWebResponse) request.GetResponse());
+				using (HttpWebResponse response = ((HttpWebResponse) request.GetResponse()))
 				if (response != null)
 				{
 					if (response.StatusCode == HttpStatusCode.OK)
