@@ -33,6 +33,9 @@ namespace Common_UI.Vorsorgeaufwendungen
         /// <summary>Gibt an, ob Vorsorgeaufwendungenberechnungen fuer SER anzuzeigen sind.</summary>
         private readonly bool isSER;
 
+        /// <summary>Gibt an, ob die Jahresauswahl angezeigt wird und die Berechnung steuert.</summary>
+        private readonly bool showJahr;
+
         /// <summary>Halt den Input.</summary>
         private readonly InputVorsorgeaufwendungen inputVorsorgeaufwendungen;
 
@@ -73,6 +76,7 @@ namespace Common_UI.Vorsorgeaufwendungen
 
             this.inputVorsorgeaufwendungen = input1;
             this.sparleistungBasisrente = sparleistungBasisrente1;
+            this.showJahr = showJahr;
             this.lblBetrachtungsjahr.Visible = showJahr;
             this.cbBetrachtungsjahr.Visible = showJahr;
 
@@ -144,9 +148,9 @@ namespace Common_UI.Vorsorgeaufwendungen
         /// </summary>
         private void calculateVorsorgeaufwendungen()
         {
-            // The year and the basic-pension savings are applied only while the year combo is
-            // visible. Otherwise the input keeps whatever year it already holds.
-            if (this.cbBetrachtungsjahr.Visible)
+            // The year and the basic-pension savings are applied only when the year selection is
+            // shown. Otherwise the input keeps whatever year it already holds.
+            if (this.showJahr)
             {
                 var year = this.getAktJahr();
 
