@@ -49,6 +49,7 @@ namespace Common_UI.Vorsorgeaufwendungen
 
         private readonly bool isVER;
         private readonly bool isSER;
+        private readonly bool showJahr;
 
         private readonly InputVorsorgeaufwendungen inputVorsorgeaufwendungen;
         private readonly IListJN<Ansparphase> sparleistungBasisrente;
@@ -92,6 +93,7 @@ namespace Common_UI.Vorsorgeaufwendungen
             {
                 isSER = true;
             }
+            this.showJahr = showJahr;
             cbBetrachtungsjahr.Visible = showJahr;
             lblBetrachtungsjahr.Visible = showJahr;
             fillcbBetrachtungsjahr();
@@ -145,9 +147,9 @@ namespace Common_UI.Vorsorgeaufwendungen
         /// </summary>
         private void calculateVorsorgeaufwendungen()
         {
-            // With a hidden year combo the input keeps whatever year it already holds and only the
-            // output is rebuilt.
-            if (cbBetrachtungsjahr.Visible)
+            // Without the year selection the input keeps whatever year it already holds and only
+            // the output is rebuilt.
+            if (showJahr)
             {
                 int aktJahr = getAktJahr();
                 if (sparleistungBasisrente != null)
