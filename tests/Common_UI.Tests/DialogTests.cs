@@ -5,9 +5,11 @@ using Common_Base.Config;
 using Common_Base.Types.Chart.Enums;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Kundendaten;
+using Common_Core.Model.Personendaten.Versorgungssituation;
 using Common_Core.UserConfig;
 using Common_Print.TextGenerators;
 using Common_UI.ApplicationFrames;
+using Common_UI.CustomControls;
 using Xunit;
 
 namespace Common_UI.Tests
@@ -113,6 +115,48 @@ namespace Common_UI.Tests
 
                 Assert.Equal(Lohnsteuerklasse.IV, kunde.getInteressent().getLohnsteuerklasse());
                 Assert.Equal(Lohnsteuerklasse.IV, kunde.getEhegatte().getLohnsteuerklasse());
+            }
+        }
+
+        [Fact]
+        public void SozialversicherungStoresThePrivateContributionAfterTheSwitchToPrivate()
+        {
+            Kunde kunde = fixture.NeuerKunde();
+            using (Common_UI.DetailmaskeSozialversicherung.DetailmaskeSozialversicherung maske = new Common_UI.DetailmaskeSozialversicherung.DetailmaskeSozialversicherung())
+            {
+                maske.setData(VIPA.VI);
+                Assert.True(maske.KRV_Pflicht.Checked);
+
+                maske.KRV_Private.Checked = true;
+                maske.beitragKrankenversicherung.Value = 4800m;
+                UiFixture.Aufruf(maske, "beitragKrankenversicherung_Validated", maske, EventArgs.Empty);
+
+                Assert.Equal(Krankenversicherung.PRIVAT, kunde.getPerson(VIPA.VI).getSozialversicherungsdaten().getStatusKrankenversicherung());
+                Assert.Equal(4800m, kunde.getPerson(VIPA.VI).getSozialversicherungsdaten().getBeitragKPVPrivatEingegeben());
+            }
+        }
+
+        [Fact]
+        public void GesetzlicheRenteShowsTheSurvivorPensionOnceTheCustomerMarries()
+        {
+            Kunde kunde = fixture.NeuerKunde();
+            kunde.getVersorgungssituation().fillGesetzlicheRenten(VIPA.VI);
+            GesetzlicheRente rente = (GesetzlicheRente)kunde.getVersorgungssituation()
+                .getVersorgungsweg(VersorgungswegType.GESETZLICHE_RENTE, VIPA.VI).get(0);
+            using (Form form = new Form())
+            using (UCGesetzlicheRente panel = new UCGesetzlicheRente())
+            {
+                panel.setData(rente);
+                form.Controls.Add(panel);
+                form.Show();
+                Assert.False(UiFixture.Feld<Control>(panel, "grpHinterbliebenenRente").Visible);
+
+                kunde.setVerheiratet(true);
+                panel.setData(rente);
+
+                Assert.True(UiFixture.Feld<Control>(panel, "grpHinterbliebenenRente").Visible);
+                Assert.True(UiFixture.Feld<Control>(panel, "pnlWitwenrente").Visible);
+                Assert.False(UiFixture.Feld<Control>(panel, "pnlHalbweisenrente").Visible);
             }
         }
     }
