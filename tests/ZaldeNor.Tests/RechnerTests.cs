@@ -158,11 +158,11 @@ namespace ZaldeNor.Tests
             new CalculatorBiometrie(new Eingabe(), output).calculate();
 
             // Need 60% of 30000; partial and full reduced-earning pensions and existing covers
-            // come off stage by stage.
+            // come off stage by stage; the basic-ability cover only counts at its own stage.
             Assert.Equal(18000m, output.getBuBedarf());
             Assert.Equal(15000m, output.getLueckeBU());
             Assert.Equal(10000m, output.getLueckeTeilweiseEU());
-            Assert.Equal(5500m, output.getLueckeVolleEU());
+            Assert.Equal(6000m, output.getLueckeVolleEU());
             // Survivors: 12000 given, 0.4 of income; gap 6000 for 12 years is 72000, rounded up
             // to 80000, plus loan 50000 less cover 30000.
             Assert.Equal(0.4m, output.getHibliBedarfProzent());
