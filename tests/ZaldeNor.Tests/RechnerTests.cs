@@ -10,6 +10,7 @@ using ZaldeNor.Biometrie.Input;
 using ZaldeNor.Biometrie.Output;
 using ZaldeNor.Biometrie.Rechner;
 using ZaldeNor.Breakevenalter;
+using ZaldeNor.Calc_Financial;
 using ZaldeNor.Calc_Pflege;
 using ZaldeNor.Calc_Pflege.Input;
 using ZaldeNor.Calc_Pflege.Input.KernParameter;
@@ -206,6 +207,31 @@ namespace ZaldeNor.Tests
             public decimal getHibliKredit() => 50000m;
 
             public decimal getHibliBestehendeAbsicherung() => 30000m;
+        }
+    }
+
+    public class FinancialRechnerTests
+    {
+        [Fact]
+        public void OhneZinsWirdDasZielkapitalGleichmaessigAufDieJahreVerteilt()
+        {
+            // 10000 to be saved from 2020 through 2029 without interest: 1000 a year.
+            var zahlung = FinancialRechner.getNoetigeZahlungsreiheFuerEndkapitalBeginnJahr(new DateTimeJN(2020, 1, 1),
+                new DateTimeJN(2029, 1, 1), 10000m, 0m, 0m, true, Zahlungsweise.JAEHRLICH);
+
+            Assert.Equal(1000m, zahlung);
+        }
+
+        [Fact]
+        public void OhneZinsWirdDasKapitalUeberDieDauerVerrentet()
+        {
+            // 12000 paid out from 2020 to 2030 (a term of 10 years) without interest and without
+            // sub-annual calculation: 1200 a year, the limit of the interest formula.
+            var zahlung = FinancialRechner.getVerrentungEinesKapitalwertsBeginnJahr(new DateTimeJN(2020, 1, 1),
+                new DateTimeJN(2030, 1, 1), 12000m, 0m, 0m, false, null, true, Zahlungsweise.JAEHRLICH, false,
+                UnterjaehrigeVerzinsungsart.EXPONENTIELLEVERZINSUNG);
+
+            Assert.Equal(1200m, zahlung);
         }
     }
 
