@@ -14,6 +14,9 @@ using ZaldeNor.Calc_Financial;
 using ZaldeNor.Calc_Pflege;
 using ZaldeNor.Calc_Pflege.Input;
 using ZaldeNor.Calc_Pflege.Input.KernParameter;
+using ZaldeNor.Steuerersparnis.Input;
+using ZaldeNor.Steuerersparnis.Output;
+using ZaldeNor.Steuerersparnis.Rechner;
 using ZaldeNor.Tariffinder.Input;
 using ZaldeNor.Tariffinder.Output;
 using ZaldeNor.Tariffinder.Rechner;
@@ -232,6 +235,71 @@ namespace ZaldeNor.Tests
                 UnterjaehrigeVerzinsungsart.EXPONENTIELLEVERZINSUNG);
 
             Assert.Equal(1200m, zahlung);
+        }
+    }
+
+    public class SteuerersparnisTests
+    {
+        [Fact]
+        public void UngedeckteBelastungGKVMindertDieErsparnisAltEinkG()
+        {
+            IOutputSteuerersparnis output = new OutputSteuerersparnis();
+            new CalculatorSteuerersparnis(new Eingabe(), output).calculate();
+
+            // 2020 at a rate of 0.5: AltEinkG saving (3000 - 2000) × 0.5 = 500, KV/PV saving
+            // (3500 - 2000) × 0.5 - 500 = 250, GKV burden 1000 × 0.4 = 400. The KV/PV saving covers
+            // 250 of it; the remaining 150 comes off the AltEinkG saving, so both parts add up to
+            // the total saving of 350.
+            Assert.Equal(350m, output.getGesamtersparnisGesamt());
+            Assert.Equal(0m, output.getSteuerersparnisKVPVBeitraegeNachBelastungGKV().get(0).getBetragswert());
+            Assert.Equal(350m, output.getSteuerersparnisAlterseinkuenftegesetzNachBelastungGKV().get(0).getBetragswert());
+        }
+
+        private static IListJN<BetragDatum> Jahr2020(decimal betrag)
+        {
+            IListJN<BetragDatum> liste = new ListJN<BetragDatum>();
+            liste.add(new BetragDatum(betrag, 2020));
+            return liste;
+        }
+
+        private sealed class Eingabe : IInputSteuerersparnis
+        {
+            public IListJN<BetragDatum> getAltersVorsorgeaufwendungen() => Jahr2020(1000m);
+
+            public IListJN<BetragDatum> getVorsorgeaufwendungenAltEinkG() => Jahr2020(3000m);
+
+            public IListJN<BetragDatum> getVorsorgeaufwendungenGuenstigerpruefungAlt() => Jahr2020(2000m);
+
+            public decimal getGrenzsteuersatzGesamtHeute() => 0.5m;
+
+            public bool isBeruecksichtigungBelastungErhoehungGKV() => true;
+
+            public bool isVerheiratet() => false;
+
+            public decimal getErhoehungsfaktorGKV() => 0.4m;
+
+            public bool isBeruecksichtigungSteuerersparnisKVPVBeitraege() => true;
+
+            public IListJN<BetragDatum> getVorsorgeaufwendungenBEntlG() => Jahr2020(3500m);
+
+            public bool isBeruecksichtigungSteuerersparnisAltEinkG() => true;
+
+            public IInputPersonSteuerersparnis getPersonVI() => new Person();
+
+            public IInputPersonSteuerersparnis getPersonPA() => null;
+
+            public DateTimeJN getStartDatum() => new DateTimeJN(2020, 1, 1);
+        }
+
+        private sealed class Person : IInputPersonSteuerersparnis
+        {
+            public Krankenversicherung getStatusKrankenversicherung() => Krankenversicherung.GESETZLICH;
+
+            public DateTimeJN getRentenbeginnDatum() => new DateTimeJN(2021, 1, 1);
+
+            public IListJN<BetragDatum> getEinnahmenPflichtGesetzlichKrankenversichert() => Jahr2020(1000m);
+
+            public Betrag getGesetzlicheAltersrente() => null;
         }
     }
 
