@@ -159,20 +159,21 @@ namespace ZaldeNor.Sozialversicherung.SV2015
             output.setBruttoAG(svBeitragAnteilAG);
 
             var beitragsatzAN = getHalberBeitragsatz(beitragsatz);
-            // One rounded amount serves as both the AN and the AG share, so the two are always
-            // equal.
+            // One rounded amount serves as both the AN and the AG share; pensioners pay no AN
+            // share.
             decimal beitrag = MathUtilsJN.roundDefault(svBeitragAnteilAN * getHalberBeitragsatz(beitragsatz));
+            decimal beitragAN = beitrag;
 
             // Check if Rentner
             if (input.isIstRentner())
             {
-                beitrag = 0m;
+                beitragAN = 0m;
                 beitragsatzAN = 0m;
             }
 
-            output.setBeitragAN(beitrag);
+            output.setBeitragAN(beitragAN);
             output.setBeitragAG(beitrag);
-            output.setBeitragGesamt(beitrag + beitrag);
+            output.setBeitragGesamt(beitrag + beitragAN);
             output.setBeitragssatzAN(beitragsatzAN);
             output.setBeitragssatzAG(getHalberBeitragsatz(beitragsatz));
         }
