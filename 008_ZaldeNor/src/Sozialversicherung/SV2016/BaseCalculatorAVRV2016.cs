@@ -135,12 +135,10 @@ namespace ZaldeNor.Sozialversicherung.SV2016
                 decimal beitragAN = MathUtilsJN.roundDefault(bruttoAN * getHalberBeitragsatz(beitragsatz));
                 decimal beitragAG = MathUtilsJN.roundDefault(bruttoAG * getHalberBeitragsatz(beitragsatz));
 
-                // For pensioners in the apprentice case, both shares are zeroed, unlike
-                // berechneDefault, which keeps the employer share.
+                // Pensioners pay no employee share, while the employer still pays its half.
                 if (input.isIstRentner())
                 {
                     beitragAN = 0;
-                    beitragAG = 0;
                     beitragssatzAN = 0;
                 }
                 output.setBeitragAN(beitragAN);
