@@ -81,6 +81,7 @@ namespace ZaldeNor.Sozialversicherung.SV2016
             if (input.isIstRentner())
             {
                 beitragAN = 0;
+                output.setBeitragGesamt(beitragAG);
                 output.setBeitragssatzAN(0);
             }
             else
