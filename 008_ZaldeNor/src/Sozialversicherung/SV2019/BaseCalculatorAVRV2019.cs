@@ -80,6 +80,7 @@ namespace ZaldeNor.Sozialversicherung.SV2019
 			if (input.isIstRentner())
 			{
 				beitraegeAN = 0;
+				output.setBeitragGesamt(beitraegeAG);
 				output.setBeitragssatzAN(0);
 			} else
 			{
