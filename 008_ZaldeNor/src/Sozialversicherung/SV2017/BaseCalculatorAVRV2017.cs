@@ -129,6 +129,7 @@ namespace ZaldeNor.Sozialversicherung.SV2017
                 output.setBruttoAG(bruttoAG);
                 beitragssatzAN = getHalberBeitragsatz(beitragsatz);
                 beitragAN = MathUtilsJN.roundDefault(bruttoAN * getHalberBeitragsatz(beitragsatz));
+                decimal beitragAG = MathUtilsJN.roundDefault(bruttoAG * getHalberBeitragsatz(beitragsatz));
 
                 if (input.isIstRentner())
                 {
@@ -137,8 +138,8 @@ namespace ZaldeNor.Sozialversicherung.SV2017
                 }
 
                 output.setBeitragAN(beitragAN);
-                output.setBeitragAG(beitragAN);
-                output.setBeitragGesamt(beitragAN + beitragAN);
+                output.setBeitragAG(beitragAG);
+                output.setBeitragGesamt(beitragAG + beitragAN);
                 output.setBeitragssatzAN(beitragssatzAN);
                 output.setBeitragssatzAG(getHalberBeitragsatz(beitragsatz));
 
