@@ -136,6 +136,7 @@ namespace ZaldeNor.Sozialversicherung.SV2020
 
             Decimal beitragsatzAN = this.getHalberBeitragsatz(beitragsatz);
             Decimal beitragAN = MathUtilsJN.roundDefault(brutto_AN * this.getHalberBeitragsatz(beitragsatz));
+            Decimal beitragAG = MathUtilsJN.roundDefault(brutto_AG * this.getHalberBeitragsatz(beitragsatz));
 
             if (this.input.isIstRentner())
             {
@@ -144,10 +145,8 @@ namespace ZaldeNor.Sozialversicherung.SV2020
             }
 
             this.output.setBeitragAN(beitragAN);
-            // The employer amount is set to the employee amount, so for pensioners both become
-            // zero.
-            this.output.setBeitragAG(beitragAN);
-            this.output.setBeitragGesamt(beitragAN + beitragAN);
+            this.output.setBeitragAG(beitragAG);
+            this.output.setBeitragGesamt(beitragAG + beitragAN);
             this.output.setBeitragssatzAN(beitragsatzAN);
             this.output.setBeitragssatzAG(this.getHalberBeitragsatz(beitragsatz));
         }
