@@ -210,6 +210,7 @@ namespace ZaldeNor.Sozialversicherung.SV2015
                 }
                 output.setBeitragssatzAN(bAN);
                 output.setBeitragAN(bAN2);
+                output.setBeitragGesamt(bakBeitrag + bAN2);
             }
             else if (input.getSVBrutto() <= kernparameter.getMidijobgrenze())
             {
