@@ -168,7 +168,7 @@ namespace ZaldeNor.Sozialversicherung.SV2016
                           (input.getRenteAusland() * beitragssatzAuslandsrente));
 
                   // [4.3] Arbeitseinkommen (Stufe 1)
-                  decimal diff = input.getRenteAusland() + bemessungsgrenzeKV;
+                  decimal diff = bemessungsgrenzeKV - input.getRenteAusland();
                   if (input.getSVBrutto() > diff)
                   {
                      iboutFreiwillig.setBeitragAN(MathUtilsJN.roundDefault
