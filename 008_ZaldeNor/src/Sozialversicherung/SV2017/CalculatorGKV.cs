@@ -158,7 +158,7 @@ namespace ZaldeNor.Sozialversicherung.SV2017
                     {
                         beitraegeRente.setBeitragRenteAusland(MathUtilsJN.roundDefault(input.getRenteAusland() * beitragssatz));
 
-                        decimal restBBG = input.getRenteAusland() + input.getBBGGKV();
+                        decimal restBBG = input.getBBGGKV() - input.getRenteAusland();
                         if (input.getSVBrutto() > restBBG)
                         {
                             internalOutput.setBeitragAN(MathUtilsJN.roundDefault(restBBG * kernparameter.getBeitragssatzGKV()));
