@@ -144,7 +144,7 @@ namespace ZaldeNor.Sozialversicherung.SV2018
                     {
                         iO_Rente.setBeitragRenteAusland(EvraRia.Util.MathUtilsJN.roundDefault(input.getRenteAusland() * renteAuslandregulaer));
                         //Arbeitseinkommen
-                        diffRenterest = input.getRenteAusland() + input.getBBGGKV();
+                        diffRenterest = input.getBBGGKV() - input.getRenteAusland();
                         if(input.getSVBrutto() > diffRenterest) 
                         {
                             iO_SVB.setBeitragAN(EvraRia.Util.MathUtilsJN.roundDefault(diffRenterest * kernparameter.getBeitragssatzGKV()));
