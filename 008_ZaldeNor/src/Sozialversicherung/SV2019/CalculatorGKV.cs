@@ -136,10 +136,9 @@ namespace ZaldeNor.Sozialversicherung.SV2019
                     else {
                         bRente.setBeitragRenteAusland(MathUtilsJN.roundDefault(input.getRenteAusland() * beitragssatzGKVAuslandsrente));
 
-                        // This adds the foreign pension to the ceiling, while the other branches
-                        // subtract taken income from the ceiling. Example: ceiling 4537.50 and
-                        // foreign pension 500 give 5037.50.
-                        decimal bemessungsgrenzeDifferenz2 = input.getRenteAusland() + input.getBBGGKV();
+                        // Room left under the ceiling after the foreign pension. Example: ceiling
+                        // 4537.50 and foreign pension 500 give 4037.50.
+                        decimal bemessungsgrenzeDifferenz2 = input.getBBGGKV() - input.getRenteAusland();
 
                         if (input.getSVBrutto() > bemessungsgrenzeDifferenz2) {
                             bAN.setBeitragAN(MathUtilsJN.roundDefault(bemessungsgrenzeDifferenz2 * kernparameter.getBeitragssatzGKV()));
