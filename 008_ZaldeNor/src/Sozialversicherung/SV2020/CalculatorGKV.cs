@@ -141,7 +141,7 @@ namespace ZaldeNor.Sozialversicherung.SV2020
                         outputRente.setBeitragRenteAusland(MathUtilsJN.roundDefault(input.getRenteAusland() * beitragssatzAuslandsrente));
 
                         //ES
-                        decimal restBBG = input.getRenteAusland() + input.getBBGGKV();
+                        decimal restBBG = input.getBBGGKV() - input.getRenteAusland();
                         if (input.getSVBrutto() > restBBG)
                         {
                             outputAE.setBeitragAN(MathUtilsJN.roundDefault(restBBG * kernparameter.getBeitragssatzGKV()));
