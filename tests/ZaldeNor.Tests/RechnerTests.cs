@@ -1,3 +1,5 @@
+using System;
+using System.Collections.Generic;
 using System.Data;
 using Common_Base_Calc.Types.Enums;
 using Common_Base_Calc.Types.Finance;
@@ -17,6 +19,8 @@ using ZaldeNor.Calc_Pflege.Input.KernParameter;
 using ZaldeNor.Steuerersparnis.Input;
 using ZaldeNor.Steuerersparnis.Output;
 using ZaldeNor.Steuerersparnis.Rechner;
+using ZaldeNor.Sozialversicherung.Input;
+using ZaldeNor.Sozialversicherung.Output;
 using ZaldeNor.Tariffinder.Input;
 using ZaldeNor.Tariffinder.Output;
 using ZaldeNor.Tariffinder.Rechner;
@@ -563,6 +567,132 @@ namespace ZaldeNor.Tests
             public Rententyp getRentenArt() => Rententyp.BASISRENTE;
 
             public bool isBerechneBOLZ() => false;
+        }
+    }
+
+    public class SozialversicherungTests
+    {
+        private static readonly IDictionary<int, Func<IInputRV, IOutputSV, Action>> RechnerRV =
+            new Dictionary<int, Func<IInputRV, IOutputSV, Action>>
+            {
+                { 2014, (i, o) => new ZaldeNor.Sozialversicherung.SV2014.CalculatorRV(i, o).calculate },
+                { 2015, (i, o) => new ZaldeNor.Sozialversicherung.SV2015.CalculatorRV(i, o).calculate },
+                { 2016, (i, o) => new ZaldeNor.Sozialversicherung.SV2016.CalculatorRV(i, o).calculate },
+                { 2017, (i, o) => new ZaldeNor.Sozialversicherung.SV2017.CalculatorRV(i, o).calculate },
+                { 2018, (i, o) => new ZaldeNor.Sozialversicherung.SV2018.CalculatorRV(i, o).calculate },
+                { 2019, (i, o) => new ZaldeNor.Sozialversicherung.SV2019.CalculatorRV(i, o).calculate },
+                { 2020, (i, o) => new ZaldeNor.Sozialversicherung.SV2020.CalculatorRV(i, o).calculate },
+            };
+
+        /// <summary>
+        /// A pensioner in training earning 1,000 (above the 325 low-earner limit) pays no employee
+        /// share; the employer still pays half the pension rate (18.9 %, 18.7 %, 18.6 %).
+        /// </summary>
+        [Theory]
+        [InlineData(2014, 94.50)]
+        [InlineData(2015, 93.50)]
+        [InlineData(2016, 93.50)]
+        [InlineData(2017, 93.50)]
+        [InlineData(2018, 93.00)]
+        [InlineData(2019, 93.00)]
+        [InlineData(2020, 93.00)]
+        public void RentnerInAusbildungZahltKeinenANAnteilDerAGAnteilBleibt(int jahr, decimal beitragAG)
+        {
+            Ausgabe output = new Ausgabe();
+            RechnerRV[jahr](new EingabeRV { Brutto = 1000m, Azubi = true, Rentner = true }, output)();
+
+            Assert.Equal(0m, output.BeitragAN);
+            Assert.Equal(beitragAG, output.BeitragAG);
+            Assert.Equal(beitragAG, output.BeitragGesamt);
+        }
+
+        /// <summary>
+        /// A mini-job of 400 with top-up: the employer pays its flat 15 %, the employee the rest of
+        /// the pension rate (18.7 % or 18.6 %), and the total is both together.
+        /// </summary>
+        [Theory]
+        [InlineData(2015, 14.80)]
+        [InlineData(2016, 14.80)]
+        [InlineData(2017, 14.80)]
+        [InlineData(2018, 14.40)]
+        [InlineData(2019, 14.40)]
+        [InlineData(2020, 14.40)]
+        public void MinijobMitAufstockungTraegtAGUndANImGesamtbeitrag(int jahr, decimal beitragAN)
+        {
+            Ausgabe output = new Ausgabe();
+            RechnerRV[jahr](new EingabeRV { Brutto = 400m, Aufstockung = true }, output)();
+
+            Assert.Equal(60m, output.BeitragAG);
+            Assert.Equal(beitragAN, output.BeitragAN);
+            Assert.Equal(60m + beitragAN, output.BeitragGesamt);
+        }
+
+        /// <summary>
+        /// In Saxony the employer's care rate is half of the rate less one point: 3.05 % gives
+        /// 1.025 % for the employer and 2.025 % for the employee.
+        /// </summary>
+        [Fact]
+        public void PflegeInSachsenTraegtDerArbeitgeberEinenProzentpunktWeniger()
+        {
+            Assert.Equal(0.01025m, ZaldeNor.Sozialversicherung.SV2020.SV_Tools.getBeitragssatzPflegeAG(0.0305m, Bundesland.SACHSEN));
+            Assert.Equal(0.02025m, ZaldeNor.Sozialversicherung.SV2020.SV_Tools.getBeitragssatzPflegeAN(0.0305m, Bundesland.SACHSEN));
+        }
+
+        private sealed class EingabeRV : IInputRV
+        {
+            public decimal Brutto;
+            public bool Azubi;
+            public bool Rentner;
+            public bool Aufstockung;
+
+            public decimal getSVBrutto() => Brutto;
+
+            public void setSVBrutto(decimal brutto) => Brutto = brutto;
+
+            public bool isIstAzubi() => Azubi;
+
+            public bool isIstRentner() => Rentner;
+
+            public bool isIstAufstockung() => Aufstockung;
+
+            public bool isIstArbeitnehmer() => true;
+
+            public VersicherungsstatusAVRV getVersicherungsstatus() => VersicherungsstatusAVRV.PFLICHT;
+
+            public Pflichtversorgung? getPflichtversorgung() => null;
+
+            public bool isIstRegelbeitrag() => false;
+
+            public bool isIstBeitragsvorgabe() => false;
+
+            public decimal getBeitragVorgegeben() => 0m;
+
+            public Bundesland? getBundesland() => Bundesland.BaWue;
+
+            public decimal getBBGGKV() => 4687.50m;
+
+            public decimal getBBGGRV() => 6900m;
+
+            public decimal getBezugsgroesseAVRV() => 3185m;
+        }
+
+        private sealed class Ausgabe : IOutputSV
+        {
+            public decimal BeitragAN, BeitragAG, BeitragGesamt;
+
+            public void setBeitragAN(decimal beitragAN) => BeitragAN = beitragAN;
+
+            public void setBeitragAG(decimal beitragAG) => BeitragAG = beitragAG;
+
+            public void setBeitragGesamt(decimal beitragGesamt) => BeitragGesamt = beitragGesamt;
+
+            public void setBeitragssatzAN(decimal beitragssatzAN) { }
+
+            public void setBeitragssatzAG(decimal beitragssatzAG) { }
+
+            public void setBruttoAN(decimal brutto) { }
+
+            public void setBruttoAG(decimal brutto) { }
         }
     }
 }
