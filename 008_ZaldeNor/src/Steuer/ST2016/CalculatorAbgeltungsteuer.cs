@@ -42,7 +42,7 @@ namespace ZaldeNor.Steuer.ST2016
                 // Base minus four times the foreign tax, divided by four plus the church-tax rate;
                 // with rate 0 this is a quarter of the net income, e.g. 10000 income, 100 foreign
                 // tax gives (10000 - 400) / 4 = 2400.
-                decimal steuerAbgeltungVI = MathUtilsJN.roundDefault((iO.getSummeEinkuenfteVI() - 4 * steuerAusland) / (4 + factorTarifBeruecksichtigung));
+                decimal steuerAbgeltungVI = Math.Max(MathUtilsJN.roundDefault((iO.getSummeEinkuenfteVI() - 4 * steuerAusland) / (4 + factorTarifBeruecksichtigung)), 0);
                 decimal steuerAbgeltungKiStVI = 0;
                 if (input.getPersonVI().isKirchensteuerpflichtig())
                 {
@@ -67,7 +67,7 @@ namespace ZaldeNor.Steuer.ST2016
                     decimal steuerAuslandPA = input.getPersonPA().getKapitalSteuerAusland();
                     // Same formula as for VI, with the partner's own church-tax rate and foreign
                     // tax.
-                    steuerAbgeltungPA = MathUtilsJN.roundDefault((iO.getSummeEinkuenftePA() - 4 * steuerAuslandPA) / (4 + factorTarifBeruecksichtigungPA));
+                    steuerAbgeltungPA = Math.Max(MathUtilsJN.roundDefault((iO.getSummeEinkuenftePA() - 4 * steuerAuslandPA) / (4 + factorTarifBeruecksichtigungPA)), 0);
 
                     if (input.getPersonPA().isKirchensteuerpflichtig())
                     {
