@@ -40,7 +40,7 @@ namespace ZaldeNor.Steuer.ST2021
                 // Tax = (income − 4 × foreign tax) / (4 + church rate). This is the formula that
                 // lets church tax reduce the flat tax. Example: 10000, no foreign tax, rate 0.09
                 // gives 10000 / 4.09 = 2444.99.
-                decimal vi_gesamtSteuerAbkOhneKirche = MathUtilsJN.roundDefault((einkuenfte.getSummeEinkuenfteVI() - (4m * steuerAbAusland)) / (4.0m + kirchensteuerSatz));
+                decimal vi_gesamtSteuerAbkOhneKirche = Math.Max(MathUtilsJN.roundDefault((einkuenfte.getSummeEinkuenfteVI() - (4m * steuerAbAusland)) / (4.0m + kirchensteuerSatz)), 0);
                 decimal vi_kir = 0m;
                 if (input.getPersonVI().isKirchensteuerpflichtig() == true)
                 {
@@ -65,7 +65,7 @@ namespace ZaldeNor.Steuer.ST2021
                         kirchsteuerSatzPA = kernparameter.getKirchensteuerSatz(input.getPersonPA().getBundesland());
                     }
                     decimal steuerAbAuslandPA = input.getPersonPA().getKapitalSteuerAusland();
-                    pa_gesamtSteuerAbkOhneKirche = MathUtilsJN.roundDefault((einkuenfte.getSummeEinkuenftePA() - (4m * steuerAbAuslandPA)) / (4.0m + kirchsteuerSatzPA));
+                    pa_gesamtSteuerAbkOhneKirche = Math.Max(MathUtilsJN.roundDefault((einkuenfte.getSummeEinkuenftePA() - (4m * steuerAbAuslandPA)) / (4.0m + kirchsteuerSatzPA)), 0);
                     if (input.getPersonPA().isKirchensteuerpflichtig() == true)
                     {
                         pa_kir = MathUtilsJN.roundDefault(pa_gesamtSteuerAbkOhneKirche * kirchsteuerSatzPA);
