@@ -77,9 +77,9 @@ namespace UltraChartService.Factory.Charts.BaseCharts {
                         // so they keep the grey of their first match.
                         if(!alreadyDone.contains(i)) {
                            PaintElement element = pes.get(i);
-                           // Alpha is 0 here, so the grey keeps no opacity from the original
-                           // colour.
-                           Color c = Color.FromArgb(0, dif, dif, dif);
+                           // Alpha is 255 here, so the grey is opaque whatever the opacity of
+                           // the original colour.
+                           Color c = Color.FromArgb(255, dif, dif, dif);
                            for(int r = i+1; r < pes.size(); r++) {
                               int position = -1;
                               for(int j = r; j < pes.size(); j++) {
@@ -120,7 +120,7 @@ namespace UltraChartService.Factory.Charts.BaseCharts {
                      for(int i = 0; i < customPalette.size(); i++) {
                         if(!alreadyDone.contains(i)) {
                            Color c = customPalette.get(i);
-                           Color newColor = Color.FromArgb(0, dif, dif, dif);
+                           Color newColor = Color.FromArgb(255, dif, dif, dif);
                            for(int r = i+1; r < customPalette.size(); r++) {
                               int position = -1;
                               for(int j = r; j < customPalette.size(); j++) {
