@@ -284,14 +284,14 @@ namespace UltraChartService.Tests
             IChartRenditevergleich linear = factory.getChartRenditevergleich();
             linear.setData(rendite);
             Assert.NotEmpty(linear.getImage(false));
-            Assert.Equal(new[] { Color.FromArgb(0, 0, 0, 0), Color.FromArgb(0, 85, 85, 85), Color.FromArgb(0, 0, 0, 0) },
+            Assert.Equal(new[] { Color.FromArgb(255, 0, 0, 0), Color.FromArgb(255, 85, 85, 85), Color.FromArgb(255, 0, 0, 0) },
                 control(linear).ColorModel.CustomPalette);
 
             // Skin of two gradients: two solid greys, 0 and 255 / 2.
             IChartBAVNettoaufwand skin = factory.getChartBAVNettoaufwand();
             skin.setData(rendite);
             Assert.NotEmpty(skin.getImage(false));
-            Assert.Equal(new[] { Color.FromArgb(0, 0, 0, 0), Color.FromArgb(0, 127, 127, 127) },
+            Assert.Equal(new[] { Color.FromArgb(255, 0, 0, 0), Color.FromArgb(255, 127, 127, 127) },
                 control(skin).ColorModel.Skin.PEs.ConvertAll(pe => pe.Fill).ToArray());
             Assert.All(control(skin).ColorModel.Skin.PEs, pe => Assert.Equal(PaintElementType.SolidFill, pe.ElementType));
 
@@ -299,7 +299,7 @@ namespace UltraChartService.Tests
             IChartBreakEven breakEven = factory.getChartBreakEven();
             breakEven.setData(breakEvenData(new decimal[] { 64, 68 }, new decimal[] { 8000, 16000 }, 12000));
             Assert.NotEmpty(breakEven.getImage(false));
-            Assert.Equal(new[] { Color.FromArgb(0, 0, 0, 0), Color.FromArgb(0, 127, 127, 127) }, control(breakEven).ColorModel.CustomPalette);
+            Assert.Equal(new[] { Color.FromArgb(255, 0, 0, 0), Color.FromArgb(255, 127, 127, 127) }, control(breakEven).ColorModel.CustomPalette);
         }
 
         /// <summary>003's information screens hand year lists to the line charts; each year becomes one row.</summary>
