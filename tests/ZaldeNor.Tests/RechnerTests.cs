@@ -16,11 +16,13 @@ using ZaldeNor.Calc_Financial;
 using ZaldeNor.Calc_Pflege;
 using ZaldeNor.Calc_Pflege.Input;
 using ZaldeNor.Calc_Pflege.Input.KernParameter;
+using ZaldeNor.Sozialversicherung.Input;
+using ZaldeNor.Sozialversicherung.Output;
+using ZaldeNor.Steuer.Input;
+using ZaldeNor.Steuer.Output;
 using ZaldeNor.Steuerersparnis.Input;
 using ZaldeNor.Steuerersparnis.Output;
 using ZaldeNor.Steuerersparnis.Rechner;
-using ZaldeNor.Sozialversicherung.Input;
-using ZaldeNor.Sozialversicherung.Output;
 using ZaldeNor.Tariffinder.Input;
 using ZaldeNor.Tariffinder.Output;
 using ZaldeNor.Tariffinder.Rechner;
@@ -693,6 +695,210 @@ namespace ZaldeNor.Tests
             public void setBruttoAN(decimal brutto) { }
 
             public void setBruttoAG(decimal brutto) { }
+        }
+    }
+
+    public class SteuerTests
+    {
+        [Fact]
+        public void TarifSteuer2014AmGrundfreibetragIstNull()
+        {
+            // A taxable income of exactly 8354 lies on the basic allowance and is tax free.
+            var input = new Eingabe { ZVEBekannt = true, ZVE = 8354m };
+            var output = new Ausgabe();
+            new Steuer.ST2014.CalculatorSteuer(input, output, Abgeltungssteuertarif.REGELSTEUER, false, true).calculate();
+
+            Assert.Equal(0m, output.Jahressteuer);
+            Assert.Equal(0m, output.Grenzsteuersatz);
+        }
+
+        [Fact]
+        public void Kapitaleinkuenfte2017DesPartnersZaehlenBeimPartner()
+        {
+            // Married, regular tariff: 5801 and 1801 capital income less 801 allowance each gives
+            // 5000 for VI and 1000 for PA; less twice the 36 special-expense flat amount.
+            var input = new Eingabe { Verheiratet = true };
+            input.VI.Kapital = 5801m;
+            input.PA.Kapital = 1801m;
+            var output = new Ausgabe();
+            new Steuer.ST2017.CalculatorSteuer(input, output, Abgeltungssteuertarif.REGELSTEUER, false, true).calculate();
+
+            Assert.Equal(5000m, output.getSummeEinkuenfteVI());
+            Assert.Equal(1000m, output.getSummeEinkuenftePA());
+            Assert.Equal(5928m, output.getZVEinkommen());
+        }
+
+        [Fact]
+        public void Abgeltungsteuer2018WirdDurchAuslaendischeSteuerNichtNegativ()
+        {
+            // 1001 capital income leaves 200 after the 801 allowance; 100 foreign tax credited
+            // four times exceeds it, so no flat tax and no surcharge remain.
+            var input = new Eingabe();
+            input.VI.Kapital = 1001m;
+            input.VI.SteuerAusland = 100m;
+            var output = new AusgabeAbgeltung();
+            new Steuer.ST2018.CalculatorAbgeltungsteuer(input, output).calculate();
+
+            Assert.Equal(200m, output.getEinkommenAST());
+            Assert.Equal(0m, output.Abgeltungsteuer);
+            Assert.Equal(0m, output.Soli);
+        }
+
+        private sealed class Person : IInputSteuerPerson
+        {
+            public decimal Kapital, SteuerAusland;
+
+            public decimal getRiesterbeitrag() => 0m;
+
+            public decimal getRiesterzulage() => 0m;
+
+            public int getAlter() => 40;
+
+            public decimal getEinkuenfteSelbstaendig() => 0m;
+
+            public decimal getEinkuenfteNichtSelbstaendig() => 0m;
+
+            public decimal getEinkuenfteKapital() => Kapital;
+
+            public decimal getEinkuenfteVermietung() => 0m;
+
+            public decimal getEinkuenfteSonstige() => 0m;
+
+            public decimal getKapitalSteuerAusland() => SteuerAusland;
+
+            public bool isKirchensteuerpflichtig() => false;
+
+            public decimal getEinkunefteAltersentlastungOhneKapital() => 0m;
+
+            public int getAltersentlastungsJahr() => 2040;
+
+            public Bundesland? getBundesland() => null;
+
+            public decimal getVersorgungsbezuege() => 0m;
+
+            public decimal getSummeVersorgungsbezuege(decimal bavRente) => 0m;
+
+            public decimal getAusserordentlicheEinkuenfte() => 0m;
+        }
+
+        private sealed class Eingabe : IInputSteuer
+        {
+            public bool Verheiratet, ZVEBekannt;
+            public decimal ZVE;
+            public readonly Person VI = new Person();
+            public readonly Person PA = new Person();
+
+            public bool isVerheiratet() => Verheiratet;
+
+            public decimal getKindergeld() => 0m;
+
+            public decimal getVorsorgeaufwendungen() => 0m;
+
+            public decimal getKirchensteuer() => 0m;
+
+            public decimal getKinderfreibetrag() => 0m;
+
+            public int getJahr() => 2017;
+
+            public IInputSteuerPerson getPersonVI() => VI;
+
+            public IInputSteuerPerson getPersonPA() => PA;
+
+            public IInputSteuerPerson getPerson(VIPA vipa) => vipa == VIPA.PA ? PA : VI;
+
+            public decimal getAbgeltungsteuer() => 0m;
+
+            public bool isZVEBekannt() => ZVEBekannt;
+
+            public decimal getZVEBekanntWert() => ZVE;
+
+            public void setAbgeltungsteuer(decimal p) { }
+
+            public void setKinderfreibetrag(decimal p) { }
+
+            public IListJN<IKind> getKindergeldberechigteKinder() => new ListJN<IKind>();
+
+            public void setZVEBekannt(bool p) => ZVEBekannt = p;
+
+            public void setZVEBekanntWert(decimal p) => ZVE = p;
+
+            public void setKirchensteuer(decimal kirchensteuer) { }
+
+            public void setKindergeld(decimal p) { }
+
+            public decimal getEinkuenfteKapital() => VI.Kapital + PA.Kapital;
+
+            public bool isKirchensteuerIstSonderausgabe() => false;
+
+            public decimal getErhoehungGrundfreibetrag() => 0m;
+        }
+
+        private sealed class Ausgabe : IOutputSteuer
+        {
+            public decimal Jahressteuer, SummeVI, SummePA, ZVE, Grenzsteuersatz, Altersentlastung, Sonderausgaben, Kindergeld;
+
+            public void setJahressteuer(decimal jahressteuer) => Jahressteuer = jahressteuer;
+
+            public void setSummeEinkuenfteVI(decimal value) => SummeVI = value;
+
+            public void setSummeEinkuenftePA(decimal value) => SummePA = value;
+
+            public void setZVEinkommen(decimal zuVEinkommen) => ZVE = zuVEinkommen;
+
+            public void setGrenzsteuersatzEinkommensteuer(decimal p) => Grenzsteuersatz = p;
+
+            public decimal getZVEinkommen() => ZVE;
+
+            public decimal getJahressteuer() => Jahressteuer;
+
+            public decimal getKirchensteuer() => 0m;
+
+            public decimal getSolidaritaetszuschlag() => 0m;
+
+            public decimal getGrenzsteuersatz() => Grenzsteuersatz;
+
+            public decimal getAbgeltungsteuersatz() => 0m;
+
+            public decimal getDurschschnittSteuersatz() => 0m;
+
+            public decimal getSteuerngesamt() => Jahressteuer;
+
+            public decimal getGrenzsteuersatzEinkommensteuer() => Grenzsteuersatz;
+
+            public decimal getGrenzsteuersatzKirchensteuer() => 0m;
+
+            public decimal getGrenzsteuersatzSoli() => 0m;
+
+            public void setAltersentlastung(decimal altersentlastung1) => Altersentlastung = altersentlastung1;
+
+            public decimal getAltersentlastung() => Altersentlastung;
+
+            public void setSonderausgaben(decimal sonderausgaben) => Sonderausgaben = sonderausgaben;
+
+            public decimal getSonderausgaben() => Sonderausgaben;
+
+            public decimal getSummeEinkuenfteVI() => SummeVI;
+
+            public decimal getSummeEinkuenftePA() => SummePA;
+
+            public decimal getKindergeld() => Kindergeld;
+
+            public void setKindergeld(decimal p) => Kindergeld = p;
+        }
+
+        private sealed class AusgabeAbgeltung : IOutputAbgeltungSteuer
+        {
+            public decimal Abgeltungsteuer, Kist, Soli, Einkommen;
+
+            public void setAbgeltungsteuer(decimal value) => Abgeltungsteuer = value;
+
+            public void setAbgeltungsteuerKIST(decimal value) => Kist = value;
+
+            public void setAbgeltungsteuerSOLI(decimal value) => Soli = value;
+
+            public void setEinkommenAST(decimal value) => Einkommen = value;
+
+            public decimal getEinkommenAST() => Einkommen;
         }
     }
 }
