@@ -121,6 +121,9 @@ namespace Tool_UI.FenleBex.ApplicationControls
             else
             {
                 grpInfoKeinProduktAusgewaehlt.Visible = false;
+                grpDetailinformationen.Visible = true;
+                grpVergleich.Visible = true;
+                grpVorgaben.Visible = true;
 
                 // The earliest selectable start age is the program minimum, or the customer's age
                 // in the calculation year plus one, whichever is higher. For example, a program
