@@ -125,6 +125,9 @@ namespace DrateMex.BAVCheckCustom
             lblWertentwicklungFKP.Visible = !klRente.isIgnore() && (klRente.getProduktVariante() == Common_Base_Calc.Types.Enums.ProduktVariante.FKP 
                 && szenarioCL.getWertentwicklung().getWertentwicklungAllgemein() == 0.01M);
             grpInfoKeinProduktAusgewaehlt.Visible = false;
+            grpBerechnungsvorgaben.Visible = true;
+            grpDetailanalyse.Visible = true;
+            grpProduktauswahl.Visible = true;
 
             setGroupBoxBerechnungsVorgaben();
 
