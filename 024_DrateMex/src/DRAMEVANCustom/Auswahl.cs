@@ -106,6 +106,8 @@ namespace DrateMex.DRAMEVANCustom
             {
                 cbProduktauswahl.Value = szenario.getProduktauswahl();
                 this.grpInfoKeinProduktAusgewaehlt.Visible = false;
+                this.grpDetailanalyse.Visible = true;
+                this.grpProduktauswahl.Visible = true;
 
                 if (szenario.getBeratungsauswahl() == eBeratungsauswahl.BEDARFSDECKUNG)
                 {
