@@ -175,6 +175,9 @@ namespace DrateMex.FenleBexCustom
             else
             {
                 grpInfoKeinProduktAusgewaehlt.Visible = false;
+                utabControlNettoAufwand.Visible = true;
+                grpVorgaben.Visible = true;
+                groupBox1.Visible = true;
 
                 #endregion
 
