@@ -36,6 +36,7 @@ namespace DrateMex.BAVGRCustom
             }
             else
             {
+                ultraTabControl1.Tabs["utabVI"].Visible = true;
                 uCbAVLeistungenVI.setData(VIPA.VI);
             }
 
@@ -47,6 +48,7 @@ namespace DrateMex.BAVGRCustom
                 }
                 else
                 {
+                    ultraTabControl1.Tabs["uTabPA"].Visible = true;
                     uCbAVLeistungenPA.setData(VIPA.PA);
                 }
             }
