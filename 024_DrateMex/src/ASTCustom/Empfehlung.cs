@@ -340,9 +340,12 @@ namespace DrateMex.ASTCustom
 
         private void cbAnzahlfondswechsel_SelectedIndexChanged(object sender, EventArgs e)
         {
+            if (this.cbAnzahlfondswechsel.Value == null)
+                return;
+
             // Not guarded by updating, so it also runs while fillGUI fills the combo and writes
-            // back the same value. Value is boxed int from the items list. It does not trigger a
-            // recalculation.
+            // back the same value. Value is boxed int from the items list, or null while the list
+            // is cleared. It does not trigger a recalculation.
             this.szenario.setAnzahlFondswechsel((int)this.cbAnzahlfondswechsel.Value);
         }
 
