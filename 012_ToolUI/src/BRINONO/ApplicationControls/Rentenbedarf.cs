@@ -260,9 +260,12 @@ namespace Tool_UI.BRINONO.ApplicationControls
 
         private void cbRentenbeginn_SelectedIndexChanged(object sender, EventArgs e)
         {
+            // fillGUI clears and refills the list and sets the value; those changes are ignored.
+            if (this.updating)
+            {
+                return;
+            }
             Common_Base_Calc.Types.Personendaten.Interfaces.IGrunddaten personGD = this.Kunde.getInteressent().getGrunddaten();
-            // The cast fails if the combo box has no value, for example when its item list is
-            // empty.
             personGD.setRentenbeginnAlter((int)this.cbRentenbeginn.Value);
 
             // The spouse's start age follows the customer's age only as long as the spouse's own
