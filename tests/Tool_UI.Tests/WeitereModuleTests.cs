@@ -45,6 +45,36 @@ namespace Tool_UI.Tests
         }
 
         [Fact]
+        public void BRASANORAcceptsCompleteLoanDataWithIdenticalValues()
+        {
+            var kunde = fixture.NeuerKunde("BRASANOR");
+            fixture.Zeige(0);
+            Control finanzierung = fixture.Zeige(1);
+            BRASANORSzenario s = (BRASANORSzenario)kunde.getSzenario();
+            // Identical values for both loans, a fixed period shorter than the term and every rate
+            // given: the loan data are complete.
+            Assert.True(s.getDarlehensangaben().isIdentischeWerte());
+            Assert.NotEqual(s.getDarlehensangaben().getLaufzeit(), s.getDarlehensangaben().getAnnuitaetenDarlehen().getFestschreibungZinsSatzJahre());
+            s.getDarlehensangaben().getAnnuitaetenDarlehen().setZinssatzNominal(0.03m);
+            s.getDarlehensangaben().getAnnuitaetenDarlehen().setZinssatzNachFestschreibung(0.03m);
+            Assert.True(((Common_UI.ApplicationImplementation.Base.UIBasis)finanzierung).validateControl().IsValid());
+        }
+
+        [Fact]
+        public void BRASANORKeepsTheEditedInsuranceStart()
+        {
+            var kunde = fixture.NeuerKunde("BRASANOR");
+            fixture.Zeige(0);
+            fixture.Zeige(1);
+            Control rentenversicherung = fixture.Zeige(2);
+            var beginn = UIFixture.Feld<Infragistics.Win.UltraWinEditors.UltraDateTimeEditor>(rentenversicherung, "datumBeginn");
+            // Entering and leaving the start date stores it and shows the stored date again.
+            UIFixture.Validiere(beginn);
+            BRASANORSzenario s = (BRASANORSzenario)kunde.getSzenario();
+            Assert.Equal(s.getRentenversicherung().getBeginnRentenversicherung().getDateTime(), beginn.Value);
+        }
+
+        [Fact]
         public void ELLERELFinancesTheRunningCostsWithABasicPension()
         {
             var kunde = fixture.NeuerKunde("ELLEREL");
