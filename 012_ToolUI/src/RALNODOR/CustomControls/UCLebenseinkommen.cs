@@ -94,6 +94,11 @@ namespace Tool_UI.RALNODOR.CustomControls
                 // non-zero.
                 netto = 0;
             }
+            else
+            {
+                this.pnlGehaltssteigerung.Visible = true;
+                this.pnlNettolebenseinkommen.Visible = true;
+            }
 
             #endregion Bei Beamten nur das Lebensbruttoeinkommen Anzeigen
 
