@@ -370,6 +370,12 @@ namespace DrateMex.VALNENOCustom
         /// </summary>
         private void backgroundWorker1_RunWorkerCompleted(object sender, RunWorkerCompletedEventArgs e)
         {
+            if (e.Error != null)
+            {
+                MessageBox.Show(e.Error.Message,
+                    ConfigManager.getInstance().getApplicationSettings().getApplicationName(),
+                    MessageBoxButtons.OK, MessageBoxIcon.Error);
+            }
             if (isGesamtPDF && printReport)
             {
                 foreach (String report in reports)
