@@ -92,7 +92,7 @@ namespace DrateMex.VALNENOCustom
                 // finished before the loop stops.
                 if (backgroundWorker1.CancellationPending)
                     break;
-                if (t.isUebertragung() && checkGenerateKunde(t))
+                if (t.isUebertragung() && (bool)Invoke(new Func<Tool_Core.VALNENO.Model.Interfaces.IMitarbeiter, bool>(checkGenerateKunde), t))
                 {
                     Kunde k = EvnoTo.VALNENO.Model.Szenariodaten.VALNENOSzenarioVALBEREL.createKundeVALBEREL(t, getMitarbeitergruppe().getRententyp(), true, mitarbeitergruppe);
                     // An employee that already has a client GUID keeps it, so repeating the
