@@ -22,6 +22,8 @@ namespace Tool_UI.KVNR.ApplicationFrames.Einkommen
         private readonly decimal beitragGKV_old;
         private readonly decimal zusatzbeitragGKV_old;
         private readonly Boolean anspruchKrankentageGeld_old;
+        private readonly Boolean anspruchGRV_old;
+        private readonly Boolean vorversicherung_old;
         private readonly int indexSituation;
 
         private IOutputKVNRService outputKvnrService;
@@ -58,6 +60,8 @@ namespace Tool_UI.KVNR.ApplicationFrames.Einkommen
             this.zusatzbeitragGKV_old = getKVNRDaten().getZusatzBeitragGKV();
             this.beitragGKV_old = getKVNRDaten().getBeitragGKV();
             this.anspruchKrankentageGeld_old = getKVNRDaten().isAnspruchKrankentageGeld();
+            this.anspruchGRV_old = this.Kunde.getPerson(this.vipa).getSozialversicherungsdaten().isAnspruecheGesetzlicheAltersrente();
+            this.vorversicherung_old = this.Kunde.getPerson(this.vipa).getSozialversicherungsdaten().isErfuellungVorversicherungszeit();
         }
         #endregion
 
@@ -142,15 +146,17 @@ namespace Tool_UI.KVNR.ApplicationFrames.Einkommen
         }
 
         /// <summary>
-        /// Anything other than OK, including closing the window directly, restores the three values
+        /// Anything other than OK, including closing the window directly, restores the values
         /// captured in the constructor, because the handlers write to the model while the dialog is
-        /// still open. The pension and pre-insurance answers are not restored.
+        /// still open. The pension and pre-insurance answers are restored as well.
         /// </summary>
         protected override void OnFormClosing(FormClosingEventArgs e) {
             if (this.DialogResult != DialogResult.OK) {
                 getKVNRDaten().setBeitragGKV(beitragGKV_old);
                 getKVNRDaten().setZusatzBeitragGKV(zusatzbeitragGKV_old);
                 getKVNRDaten().setAnspruchKrankentageGeld(anspruchKrankentageGeld_old);
+                this.Kunde.getPerson(this.vipa).getSozialversicherungsdaten().setAnspruecheGesetzlicheAltersrente(anspruchGRV_old);
+                this.Kunde.getPerson(this.vipa).getSozialversicherungsdaten().setErfuellungVorversicherungszeit(vorversicherung_old);
             }
         }
 
