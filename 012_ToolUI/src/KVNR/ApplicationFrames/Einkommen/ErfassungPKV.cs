@@ -36,6 +36,8 @@ namespace Tool_UI.KVNR.ApplicationFrames.Einkommen
         private decimal beitragPrivatePVKinder_old;
         private decimal steuerlichAbzugsfaehigerSatz_old;
         private decimal steuerlichAbzugsfaehigerBeitrag_old;
+        private bool anspruchGRV_old;
+        private bool vorversicherung_old;
 
         /// <summary>
         /// Edits write straight into the shared model; the constructor snapshots every field it may
@@ -74,6 +76,8 @@ namespace Tool_UI.KVNR.ApplicationFrames.Einkommen
             this.beitragPrivatePVKinder_old = this.kvnrDaten.getBeitragPrivatePVKinder();
             this.steuerlichAbzugsfaehigerSatz_old = this.kvnrDaten.getSteuerlichAbzugsfaehigerSatz();
             this.steuerlichAbzugsfaehigerBeitrag_old = this.kvnrDaten.getSteuerlichAbzugsfaehigerBeitrag();
+            this.anspruchGRV_old = base.Kunde.getPerson(vipa).getSozialversicherungsdaten().isAnspruecheGesetzlicheAltersrente();
+            this.vorversicherung_old = base.Kunde.getPerson(vipa).getSozialversicherungsdaten().isErfuellungVorversicherungszeit();
 
             fillGUI();
         }
@@ -238,8 +242,8 @@ namespace Tool_UI.KVNR.ApplicationFrames.Einkommen
 
         /// <summary>
         /// Any close without DialogResult.OK, including the title bar X or Escape, restores the
-        /// snapshot. The two social-insurance flags set by the GRV and Vorversicherung radio
-        /// buttons are not in the snapshot and stay changed.
+        /// snapshot, including the two social-insurance flags set by the GRV and Vorversicherung
+        /// radio buttons.
         /// </summary>
         protected override void OnFormClosing(FormClosingEventArgs e)
         {
@@ -256,6 +260,8 @@ namespace Tool_UI.KVNR.ApplicationFrames.Einkommen
                 this.kvnrDaten.setBeitragPrivatePVKinder(this.beitragPrivatePVKinder_old);
                 this.kvnrDaten.setSteuerlichAbzugsfaehigerSatz(this.steuerlichAbzugsfaehigerSatz_old);
                 this.kvnrDaten.setSteuerlichAbzugsfaehigerBeitrag(this.steuerlichAbzugsfaehigerBeitrag_old);
+                base.Kunde.getPerson(vipa).getSozialversicherungsdaten().setAnspruecheGesetzlicheAltersrente(this.anspruchGRV_old);
+                base.Kunde.getPerson(vipa).getSozialversicherungsdaten().setErfuellungVorversicherungszeit(this.vorversicherung_old);
             }
         }
 
