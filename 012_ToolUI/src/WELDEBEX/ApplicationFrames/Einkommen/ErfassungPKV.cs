@@ -79,6 +79,8 @@ namespace Tool_UI.WELDEBEX.ApplicationFrames.Einkommen
         private readonly decimal beitragPrivatePVKinder_old;
         private readonly decimal steuerlichAbzugsfaehigerSatz_old;
         private readonly decimal steuerlichAbzugsfaehigerBeitrag_old;
+        private readonly bool anspruchGRV_old;
+        private readonly bool vorversicherung_old;
         private UltraPanel panel1;
         private UltraPanel panel2;
         private UltraPanel panel3;
@@ -143,6 +145,8 @@ namespace Tool_UI.WELDEBEX.ApplicationFrames.Einkommen
             this.beitragPrivatePVKinder_old = kvnrDaten.getBeitragPrivatePVKinder();
             this.steuerlichAbzugsfaehigerSatz_old = kvnrDaten.getSteuerlichAbzugsfaehigerSatz();
             this.steuerlichAbzugsfaehigerBeitrag_old = kvnrDaten.getSteuerlichAbzugsfaehigerBeitrag();
+            this.anspruchGRV_old = Kunde.getPerson(vipa).getSozialversicherungsdaten().isAnspruecheGesetzlicheAltersrente();
+            this.vorversicherung_old = Kunde.getPerson(vipa).getSozialversicherungsdaten().isErfuellungVorversicherungszeit();
 
             this.fillGUI();            
             
@@ -320,6 +324,8 @@ namespace Tool_UI.WELDEBEX.ApplicationFrames.Einkommen
                 this.kvnrDaten.setBeitragPrivatePVKinder(this.beitragPrivatePVKinder_old);
                 this.kvnrDaten.setSteuerlichAbzugsfaehigerSatz(this.steuerlichAbzugsfaehigerSatz_old);
                 this.kvnrDaten.setSteuerlichAbzugsfaehigerBeitrag(this.steuerlichAbzugsfaehigerBeitrag_old);
+                Kunde.getPerson(vipa).getSozialversicherungsdaten().setAnspruecheGesetzlicheAltersrente(this.anspruchGRV_old);
+                Kunde.getPerson(vipa).getSozialversicherungsdaten().setErfuellungVorversicherungszeit(this.vorversicherung_old);
             }
         }
 
