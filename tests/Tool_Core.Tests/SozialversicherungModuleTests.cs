@@ -1,7 +1,11 @@
 using Common_Base.Application;
 using Common_Base_Calc.Types.Enums;
+using EvraRia.Collection;
+using EvraRia.Collection.Interfaces;
 using EvraRia.Util;
 using Tool_Core.ALVOVIA.Model.SzenarioDaten;
+using Tool_Core.BKV.Generator;
+using Tool_Core.BKV.Model.Interfaces;
 using Tool_Core.BKV.Model.Szenariodaten;
 using Tool_Core.BKV.Model.Types;
 using Tool_Core.BKV.Service;
@@ -122,6 +126,24 @@ namespace Tool_Core.Tests
             Assert.InRange(normal.getSVAGAnteil(), 40m, 50m);
             Assert.Equal(240m + normal.getSVAGAnteil(), normal.getAufwandVorSteuern());
             Assert.Equal(normal.getAufwandVorSteuern() * 0.7m, normal.getAufwandNachSteuern(0.3m));
+        }
+
+        [Fact]
+        public void BKVImportTakesTaxClassSixAsRomanNumeralOrDigit()
+        {
+            fixture.Oeffne<BKVSzenario>("BKV");
+            // An imported employee table: the header row, then one employee per row.
+            IListJN<IListJN<object>> daten = new ListJN<IListJN<object>>();
+            foreach (string zelle in new[] { "Lohnsteuerklasse", "VI", "6" })
+            {
+                IListJN<object> zeile = new ListJN<object>();
+                zeile.add(zelle);
+                daten.add(zeile);
+            }
+
+            IListJN<IMitarbeiter> mitarbeiter = new MitarbeiterGenerator().generateMitarbeiter(daten);
+            Assert.Equal(Lohnsteuerklasse.VI, mitarbeiter.get(0).getLohnsteuerklasse());
+            Assert.Equal(Lohnsteuerklasse.VI, mitarbeiter.get(1).getLohnsteuerklasse());
         }
     }
 }
