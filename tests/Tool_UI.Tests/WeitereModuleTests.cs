@@ -98,6 +98,20 @@ namespace Tool_UI.Tests
         }
 
         [Fact]
+        public void ELLERELKeepsTheConsultationDateWhenTheFieldIsCleared()
+        {
+            var kunde = fixture.NeuerKunde("ELLEREL");
+            DateTime datum = kunde.getSzenario().getBeratungsDatum().getDateTime();
+            Control auswertung = fixture.Zeige(4);
+            // The user empties the date field and leaves it.
+            Infragistics.Win.UltraWinEditors.UltraDateTimeEditor beratungsdatum =
+                UIFixture.Feld<Infragistics.Win.UltraWinEditors.UltraDateTimeEditor>(auswertung, "Beratungsdatum");
+            beratungsdatum.Value = null;
+            UIFixture.Validiere(beratungsdatum);
+            Assert.Equal(datum, kunde.getSzenario().getBeratungsDatum().getDateTime());
+        }
+
+        [Fact]
         public void PVRShowsTheConsultationDate()
         {
             var kunde = fixture.NeuerKunde("PVR");
