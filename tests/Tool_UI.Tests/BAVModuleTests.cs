@@ -92,6 +92,17 @@ namespace Tool_UI.Tests
         }
 
         [Fact]
+        public void UKRKeepsTheRetirementAgeWhenTheAgeFieldIsCleared()
+        {
+            var kunde = fixture.NeuerKunde("UKR");
+            Control beitragsvorgabe = fixture.Zeige(0);
+            int alter = kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.INTERESSENT);
+            // The retirement-age combo is editable; the user clears it.
+            UIFixture.Feld<UltraComboEditor>(beitragsvorgabe, "cbRentenbeginn").Value = null;
+            Assert.Equal(alter, kunde.getGrunddatenOutputs().getRentenbeginnAlter(VIPA.INTERESSENT));
+        }
+
+        [Fact]
         public void VALNENOAdvisesOneEmployeeAndTakesTheChangesBack()
         {
             var kunde = fixture.NeuerKunde("VALNENO");
