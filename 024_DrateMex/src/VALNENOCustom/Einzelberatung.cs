@@ -72,7 +72,9 @@ namespace DrateMex.VALNENOCustom
 
         protected override void fillDataTable(DataTable dataTable)
         {
-            foreach (MitarbeiterVALBEREL m in getMitarbeiterGruppeVALBEREL().getMitarbeiter())
+            MitarbeitergruppeVALBEREL gruppe = getMitarbeiterGruppeVALBEREL();
+            if (gruppe == null) return;
+            foreach (MitarbeiterVALBEREL m in gruppe.getMitarbeiter())
             {
                 if (rdbMitarbeiterSuche.Checked)
                 {
@@ -104,9 +106,10 @@ namespace DrateMex.VALNENOCustom
             // With no group chosen an empty guid is passed on; the group lookup decides what that
             // returns.
             var mitarbeitergruppeGuid = string.Empty;
-            if (this.cbMitarbeitergruppe.Value != null)
+            var gewaehlteGruppe = this.cbMitarbeitergruppe.Value as IMitarbeiterGruppe;
+            if (gewaehlteGruppe != null)
             {
-                mitarbeitergruppeGuid = ((IMitarbeiterGruppe)this.cbMitarbeitergruppe.Value).getGuid();
+                mitarbeitergruppeGuid = gewaehlteGruppe.getGuid();
             }
 
             return ((VALNENOSzenarioVALBEREL)Kunde.getSzenario()).findGroupVALBEREL(mitarbeitergruppeGuid);
