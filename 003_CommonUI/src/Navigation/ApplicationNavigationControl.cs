@@ -171,12 +171,7 @@ namespace Common_UI.Navigation
                 if (index + 1 == int.Parse(this.btnWeiter.Tag.ToString()) && !validationResult.IsValid())
                 {
                     this.btnWeiter.Enabled = false;
-                    if (!validationResult.IsValid())
-                    {
-                        // Only an invalid result replaces the hint text; otherwise the previous
-                        // text, initially the required-fields hint, is shown unchanged.
-                        this.lblHinweis.Text = validationResult.getErrorMessage();
-                    }
+                    this.lblHinweis.Text = validationResult.getErrorMessage();
                     this.lblHinweis.Visible = true;
                 }
                 else

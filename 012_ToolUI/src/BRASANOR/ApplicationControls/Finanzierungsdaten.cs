@@ -183,11 +183,8 @@ namespace Tool_UI.BRASANOR.ApplicationControls
             else if (szenario.getDarlehensangaben().getLaufzeit() != szenario.getDarlehensangaben().getAnnuitaetenDarlehen().getFestschreibungZinsSatzJahre()
                 && szenario.getDarlehensangaben().getAnnuitaetenDarlehen().getZinssatzNachFestschreibung() <= 0)
             {
-                if (szenario.getDarlehensangaben().getAnnuitaetenDarlehen().getZinssatzNachFestschreibung() <= 0)
-                {
-                    lblHinweis.Visible = true;
-                    result.setIsValid(false);
-                }
+                lblHinweis.Visible = true;
+                result.setIsValid(false);
             }
             else if (!szenario.getDarlehensangaben().isIdentischeWerte())
             {
