@@ -190,12 +190,12 @@ namespace Tool_Core.BKV.Model.Szenariodaten
             {
                 // In percentage mode agAnteilBKV is a fraction. For example, with 55 and 0.4 the
                 // share is 55 × 0.6 = 33, rounded and never below 0.
-                Decimal beitrag = Math.Max(this.getTarif(alter, this.tariftyp, this.finanzierung).getBeitrag() + kombiPro, 0);
+                Decimal beitrag = Math.Max(this.getTarif(alter, tariftyp1, this.finanzierung).getBeitrag() + kombiPro, 0);
                 return MathUtilsJN.roundDefault(Math.Max(beitrag * (1 - this.agAnteilBKV), 0));
             }
             else
             {
-                Decimal beitrag = Math.Max(this.getTarif(alter, this.tariftyp, this.finanzierung).getBeitrag() + kombiPro, 0);
+                Decimal beitrag = Math.Max(this.getTarif(alter, tariftyp1, this.finanzierung).getBeitrag() + kombiPro, 0);
                 // In euro mode agAnteilBKV is an amount. For example, 55 − 20 = 35, with a floor
                 // of 0 when the employer pays more than the contribution.
                 return Math.Max(beitrag - this.agAnteilBKV, 0);
