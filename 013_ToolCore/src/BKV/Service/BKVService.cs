@@ -157,9 +157,9 @@ namespace Tool_Core.BKV.Service
             decimal Gesamtsummeversicherungsbeitraege = output.getSummeVersicherungsbeitraege()+output.getOutputESTG().getSVANAnteil();
 
             //Steuersatz
-            decimal nettozuschuss = Math.Ceiling(Gesamtsummeversicherungsbeitraege/ anzahlGKV / 216);
+            decimal nettozuschuss = anzahlGKV == 0 ? 0 : Math.Ceiling(Gesamtsummeversicherungsbeitraege/ anzahlGKV / 216);
             decimal nettozuschussAufAbrundend = nettozuschuss * 216;
-            decimal bruttolohnMittelwert = output.getGesamtlohnsummeOhneAG() / anzahlGKV;
+            decimal bruttolohnMittelwert = anzahlGKV == 0 ? 0 : output.getGesamtlohnsummeOhneAG() / anzahlGKV;
             decimal brutto = bruttolohnMittelwert + nettozuschussAufAbrundend;
             // Tax is computed on the mean salary as a yearly amount without employee data, so the
             // fallbacks of InputLohnsteuerBKV apply.
@@ -184,7 +184,7 @@ namespace Tool_Core.BKV.Service
 
             // Average tax increase as a percentage of the added amount, rounded to one decimal,
             // e.g. 30.0.
-            decimal steuerersparnis = MathUtilsJN.round(durchschnittAGSteuerAnteilProJahrFinanzierung / (anzahlGKV * nettozuschussAufAbrundend), 1);
+            decimal steuerersparnis = (anzahlGKV * nettozuschussAufAbrundend) == 0 ? 0 : MathUtilsJN.round(durchschnittAGSteuerAnteilProJahrFinanzierung / (anzahlGKV * nettozuschussAufAbrundend), 1);
 
             // Converts the rate on the net amount to a gross-up rate and floors it to a tenth of a
             // percent, returned as a fraction: 30 gives floor(428.57)/1000 = 0.428.
