@@ -289,8 +289,10 @@ namespace Tool_Core.BRASANOR.Model.SzenarioDaten {
             // start a nested recalculation.
             setDirty(false);
 
+            IWebServiceConnector connector = null;
+            bool berechnungGestartet = false;
+            try {
             BRASANORSzenario szenario = getSzenario();
-            IWebServiceConnector connector;
             if(fakeGesamtkapitalRentenversicherung) {
                 setZahlungsweise(szenario.getRentenversicherung().getZahlungsweise());
                 connector = getFakeGesamtkapitalWebConnector();
@@ -300,6 +302,7 @@ namespace Tool_Core.BRASANOR.Model.SzenarioDaten {
             decimal fiktiverBeitrag = getBeitragFiktiv(connector);
 
             connector.startBerechnung();
+            berechnungGestartet = true;
             connector.setData();
 
             //// Steuercheck
@@ -340,6 +343,12 @@ namespace Tool_Core.BRASANOR.Model.SzenarioDaten {
             setDirty(false);
             isBerechnungInProgress = false;
             connector.stopBerechnung();
+            } catch {
+                isBerechnungInProgress = false;
+                setDirty(true);
+                if(berechnungGestartet) connector.stopBerechnung();
+                throw;
+            }
         }
 
         /// <summary>
