@@ -384,6 +384,7 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
         /// </summary>
         public IListJN<BetragDatum> getListNebenKostenSteigerung()
         {
+            this.listNebenKostenSteigerung.clear();
             this.listNebenKostenSteigerung.add(new BetragDatum(0.00m, 1995));
             this.listNebenKostenSteigerung.add(new BetragDatum(0.0110m, 1996));
             this.listNebenKostenSteigerung.add(new BetragDatum(0.0436m, 1997));
@@ -415,6 +416,7 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
         /// </summary>
         public IListJN<BetragDatum> getListNebenkostenNettokaltmiete()
         {
+            this.listNebenKostenNettokaltmiete.clear();
             this.listNebenKostenNettokaltmiete.add(new BetragDatum(0m, 1995));
             this.listNebenKostenNettokaltmiete.add(new BetragDatum(0.0330m, 1996));
             this.listNebenKostenNettokaltmiete.add(new BetragDatum(0.0586m, 1997));
@@ -446,6 +448,7 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
         /// </summary>
         public IListJN<BetragDatum> getListNebenkostenWohnung()
         {
+            this.listNebenKostenWohnung.clear();
             this.listNebenKostenWohnung.add(new BetragDatum(0m, 1995));
             this.listNebenKostenWohnung.add(new BetragDatum(0.0434m, 1996));
             this.listNebenKostenWohnung.add(new BetragDatum(0.0896m, 1997));
@@ -477,6 +480,7 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
         /// </summary>
         public IListJN<BetragDatum> getListNebenkostenHaushaltsenergie()
         {
+            this.listNebenKostenHaushaltsenergie.clear();
             this.listNebenKostenHaushaltsenergie.add(new BetragDatum(0.0000m, 1995));
             this.listNebenKostenHaushaltsenergie.add(new BetragDatum(-0.0109m, 1996));
             this.listNebenKostenHaushaltsenergie.add(new BetragDatum(0.0145m, 1997));
