@@ -140,6 +140,7 @@ namespace Tool_Core.FPR.Model.SzenarioDaten
             if (this.renditevorgabe != value)
             {
                 this.renditevorgabe = value;
+                this.dirty = true;
                 doDataChangedEvent();
             }
         }
@@ -218,6 +219,7 @@ namespace Tool_Core.FPR.Model.SzenarioDaten
             if (this.individuelleRenditeVorSteuer != value)
             {
                 this.individuelleRenditeVorSteuer = value;
+                this.dirty = true;
                 doDataChangedEvent();
             }
         }
