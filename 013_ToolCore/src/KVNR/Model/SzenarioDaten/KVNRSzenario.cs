@@ -227,9 +227,14 @@ namespace Tool_Core.KVNR.Model.SzenarioDaten
         {
             base.addEvents();
 
-            // Only the client's data is registered here. The spouse's handler is registered in
-            // initKundePA, when that data is created or re-bound.
+            // The spouse's handler is first registered in initKundePA, when that data is created or
+            // re-bound. Existing spouse data is registered again here, without duplicates.
             personenDatenKVNR_VI.registerDataChangedEvent(doDataChangedEvent);
+            if (personenDatenKVNR_PA != null)
+            {
+                personenDatenKVNR_PA.deregisterDataChangedEvent(doDataChangedEvent);
+                personenDatenKVNR_PA.registerDataChangedEvent(doDataChangedEvent);
+            }
             AllgemeingueltigeEinstellungen.registerDataChangedEvent(doDataChangedEvent);
         }
 
