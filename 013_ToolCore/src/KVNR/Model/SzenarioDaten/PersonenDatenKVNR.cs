@@ -66,13 +66,12 @@ namespace Tool_Core.KVNR.Model.SzenarioDaten
 			public override void setKunde(Common_Core.Model.Kundendaten.Kunde k)
 			{
 			    // Entries that have no Kunde yet (for example after deserialisation) get the Kunde
-			    // and the change forwarding here. They receive the previous Kunde, because
-			    // base.setKunde runs only after the loop.
+			    // and the change forwarding here. They receive the new Kunde.
 			    foreach(KVNRDaten kvnr in this.getKVNRDaten())
 			    {
 			        if(kvnr.getKunde() == null)
 			        {
-			            kvnr.setKunde(this.getKunde());
+			            kvnr.setKunde(k);
 			            kvnr.registerDataChangedEvent(new DataChanged(this.doDataChangedEvent));
 			        }	
 			    }
@@ -367,6 +366,7 @@ namespace Tool_Core.KVNR.Model.SzenarioDaten
 			
 			    // Rows come from the results array, so kvnrDaten must have at least as many
 			    // entries as outputKvnrServices.
+			    this.cleanUp();
 			    for (int insKVNRDaten = 0; insKVNRDaten < this.outputKvnrServices.Length; insKVNRDaten++)
 			    {
 			        OutputKVNRService insOutputKVNR = this.outputKvnrServices[insKVNRDaten];
