@@ -135,9 +135,9 @@ namespace Tool_Core.VALNENO.Service.Input
 
         public decimal getZahlKinderfreibetraege()
         {
-            // Child allowances are passed on only outside tax classes IV and V; those classes get
+            // Child allowances are passed on only outside tax classes V and VI; those classes get
             // 0.
-            if (mitarbeiter.getLohnsteuerklasse() != Lohnsteuerklasse.IV
+            if (mitarbeiter.getLohnsteuerklasse() != Lohnsteuerklasse.VI
                 && mitarbeiter.getLohnsteuerklasse() != Lohnsteuerklasse.V)
             {
                 return mitarbeiter.getLohndaten().getKinderfreibetrag();
