@@ -134,6 +134,8 @@ namespace SyraNor.IpML.Handler.Products.GFV
             product.policyDuration = new Duration();
             product.policyDuration.retirementAge = quote.Input.RetirementAge;
             product.policyDuration.retirementAgeSpecified = true;
+            product.policyDuration.lifeLong = quote.Input.LifeLongCover;
+            product.policyDuration.lifeLongSpecified = true;
 
             product.calculationBasis = new CalculationBasis();
             ST_ProductCalculationBasisType calculationBasis = GetIpmlCalculationBasis(quote.Input.CalculationBasis);
