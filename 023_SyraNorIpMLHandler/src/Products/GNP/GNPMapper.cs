@@ -382,7 +382,7 @@ namespace SyraNor.IpML.Handler.Products.GNP
             {
                 return FundSelection.BothSelectedFundAPMOnly; 
             }
-            else if (quoteInput.FENTATIAFundPercentage > 0 && !CommonMapper.IsFundAPM(ipml) && quoteInput.Funds.Count() <= 0)
+            else if (quoteInput.FENTATIAFundPercentage > 0 && !CommonMapper.IsFundAPM(ipml))
             {
                 return FundSelection.FundSelectedNoAPM;
             }
@@ -394,7 +394,7 @@ namespace SyraNor.IpML.Handler.Products.GNP
             {
                 return FundSelection.AllocateFundSelection;
             }
-            else if (quoteInput.FENTATIAFundPercentage > 0 && !CommonMapper.IsFundAPM(ipml) && quoteInput.Funds.Count() > 0)
+            else if (quoteInput.FENTATIAFundPercentage == 0 && CommonMapper.IsFundAPM(ipml) && quoteInput.Funds.Count() > 0)
             {
                 return FundSelection.FundSelectionWithAPM;
             }
