@@ -212,11 +212,11 @@ namespace SyraNor.IpML.Handler.Products.SKV
                 if (!quote.Input.HasWholeOfLifeCover)
                 {
                     var policyStartDate = quote.Input.PolicyStartDate.Value;
-                    // The end date is the start date plus the whole number of PolicyTerm years.
+                    // The end date is the start date plus the whole number of calculated plan term years.
                     // For example, a 1 March start with a term of 10 ends on 1 March ten years
                     // later. By DateTime.AddYears, a 29 February start lands on 28 February in a
                     // non-leap end year. Value throws if the input carries no start date.
-                    ipml.product.policyEndDate = policyStartDate.AddYears(quote.Input.PolicyTerm);
+                    ipml.product.policyEndDate = policyStartDate.AddYears(quote.Output.PlanTermInYears);
                     ipml.product.policyEndDateSpecified = true;
                 }
             }
