@@ -59,7 +59,7 @@ namespace SyraNor.IpML.Handler.Utility
 
         public static Income GetIncome(this IpML ipml, ST_ProductIncomeType incomeType)
         {
-            return ipml.product.income.FirstOrDefault(p => incomeType.NameIs(p.type));
+            return ipml.product.income?.FirstOrDefault(p => incomeType.NameIs(p.type));
         }
 
         public static MaturityValue GetMaturityValue(this IpML ipml, ST_ProductMaturityValueType maturityValueType)
@@ -102,7 +102,7 @@ namespace SyraNor.IpML.Handler.Utility
             if (benefit is not null)
             {
                 if (benefit.benefitData is not null)
-                    ratio = (decimal)benefit.benefitData.FirstOrDefault(b => ST_BenefitDataId.Ratio.NameIs(b.id)).value;
+                    ratio = (decimal)(benefit.benefitData.FirstOrDefault(b => ST_BenefitDataId.Ratio.NameIs(b.id))?.value ?? 0m);
             }
             return ratio;
         }
