@@ -273,6 +273,8 @@ namespace DrateMex.ASTCustom
                     }
                 }
 
+                this.tChart1.Visible = true;
+
                 this.tChart1.Chart = ChartFactory.createAStVergleichChart(BasisRenten,
                 kapital.getKapitalWertVorEndSteuerabschlagAlleJahre(), kapital.getGesamtsteuerbelastung_Investmentfonds_AlleJahre(), 
                  ((VersorgungswegKlassischeRenteKapital)rente).getGesamtsteuerbelastung_Investmentfonds_AlleJahre(), rente.getProdukt(),
@@ -498,10 +500,10 @@ namespace DrateMex.ASTCustom
                     }
                     else
                     {
-                        // Unlike the flexible branch, no DataUpdated is called here, so the screen
-                        // is not refreshed by this handler.
+                        // As in the flexible branch, the screen is refreshed once the values are set.
                         szenario.setValues(((Produktlinie)this.cbProduktlinie.Value), false, false);
                     }
+                    this.DataUpdated();
                 }
             }
         }
