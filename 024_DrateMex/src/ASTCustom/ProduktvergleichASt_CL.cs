@@ -91,8 +91,7 @@ namespace DrateMex.ASTCustom
             
                 if (szenarioCl.getEmpfehlungRentenProdukteEinmalBeitrag().getVersorgungswegKlassischeRente().getProduktVariante() == ProduktVariante.Smile && szenarioCl.getWertentwicklung().getWertentwicklungAllgemein() == 0.01M)
                 {
-                    lblKlassischeRente.Text += "\r\n" + "unterstellte Wertentwicklung: 1,5%";
-                    lblKlassischeRenteKapital.Text = lblKlassischeRente.Text;
+                    lblKlassischeRenteKapital.Text += "\r\n" + "unterstellte Wertentwicklung: 1,5%";
                 }
             }
         }
