@@ -106,6 +106,7 @@ namespace DrateMex.ApplicationControls
             if (anlagewuensche.isEineFrageBeantwortet())
             {
                 schichtenDetailCtrl1.setData();
+                this.ultraTabControl1.Tabs["utabDetailauswertung"].Visible = true;
             }
             else
             {
@@ -282,6 +283,8 @@ namespace DrateMex.ApplicationControls
 
         private void chkBAV_CheckedChanged(object sender, System.EventArgs e)
         {
+            if (updating)
+                return;
             // Nur beim Abhaken von BAV einen der beiden Wege als Vorgabe ausgewählt damit es zu keiner Empfehlung kommt (cleanup())
             updating = true;
             // This runs for both checking and unchecking. If UK is not yet selected, it is marked
