@@ -117,9 +117,9 @@ namespace DrateMex.ApplicationFrames
             if (nachname.Length > 25)
                 nachname = nachname.Substring(0, 25);
 
-            if (vorname.Length > 0 && nachname.Length > 0)
+            if (vorname.Length > 0 && nachname.Length > 0 && cbAnredeVI.Value != null)
             {
-                // A null value with no salutation chosen makes this cast throw.
+                // A salutation has been chosen here, so the value is not null.
                 Anrede ausgewaehlteAnrede = (Anrede)cbAnredeVI.Value;
 
                 person.setAnreden(ausgewaehlteAnrede);
