@@ -58,10 +58,11 @@ namespace DrateMex.BAVCheckCustom
 
 
             // Details are filled only once at least one question is answered; otherwise the detail
-            // tab is hidden, and nothing here shows it again.
+            // tab is hidden until a later fill finds an answered question.
             if (anlagenwuensche.isEineFrageBeantwortet())
             {
                 this.schichtenDetailCtrl1.setData();
+                this.ultraTabControl1.Tabs["utabDetailauswertung"].Visible = true;
             }
             else
             {
