@@ -126,6 +126,10 @@ namespace DrateMex.BAVCheckCustom
 			}
 			else
 			{
+				ultraTabControl1.Visible = true;
+				chkBAVDirektversicherung.Enabled = true;
+				chkUnterstuetzungskasse.Enabled = true;
+				chkDirektzusage.Enabled = true;
 				ultraTabControl1.Tabs["utabAGF_VI"].Visible = base.Kunde.getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.VI);
 				// The partner tab only makes sense for a married client. setFoerderung also skips
 				// the partner fields when the client is unmarried.
