@@ -178,6 +178,7 @@ namespace DrateMex.BAVGRCustom
             if (this.Kunde.getInteressent().isLohnsteuerpflichtig() && this.Kunde.getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.VI))
             {
                 this.lblFehlerVI.Visible = true;
+                this.grpAusdruckVI.Visible = true;
                 this.showFehlerText(VIPA.VI);
                 this.fillProduktauswahl(VIPA.VI);
             }
