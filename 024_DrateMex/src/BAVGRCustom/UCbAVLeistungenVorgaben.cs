@@ -301,6 +301,7 @@ namespace DrateMex.BAVGRCustom
             //Rentenbeginnalter beim Versicherten holen
             if (updating) return;
             int rentenbeginnAlter = (int)cbRentenbeginnalter.Value;
+            int bisherigesRentenbeginnAlter = kunde.getPerson(vipa).getGrunddaten().getRentenbeginnAlter();
             //BU entfernen wenn rentebeginn>67 ansonsten im AngebotPDF leere Seite
             if (rentenbeginnAlter > 67)
             {
@@ -325,10 +326,9 @@ namespace DrateMex.BAVGRCustom
             {
                 Kunde.getEhegatte().getGrunddaten().setRentenbeginnGeaendert(true);
             }
-            // This compares with the age that was just written to the person's base data a few
-            // lines above. So it only fires the update when those two disagree, and an ordinary
-            // change to the combo may not trigger a recalculation.
-            if ((int)cbRentenbeginnalter.Value != kunde.getPerson(vipa).getGrunddaten().getRentenbeginnAlter())
+            // This compares with the age the person's base data held before this change, so the
+            // update fires whenever the selected retirement age differs from the previous one.
+            if ((int)cbRentenbeginnalter.Value != bisherigesRentenbeginnAlter)
             {
                 fireUpdateGUI();
             }
