@@ -547,6 +547,9 @@ namespace DrateMex.BIO.ApplicationControls
 
         private void cbRentenbeginn_SelectedIndexChanged(object sender, EventArgs e)
 		{
+			if (updating || cbRentenbeginn.Value == null)
+				return;
+
             // Changing the retirement age resets the default terms of SKV and RLS in the scenario
             // before the screen is recalculated.
             Kunde.getInteressent().getGrunddaten().setRentenbeginnAlter((int)cbRentenbeginn.Value);
