@@ -268,9 +268,14 @@ namespace DrateMex.BIO.ApplicationControls
             if (updating)
                 return;
 
-            // The unboxing cast assumes a decimal value. The editor is nullable, so leaving the
-            // field empty gives a null Value and this cast throws. The fraction is cut off by the
+            // The unboxing cast assumes a decimal value. The editor is nullable, so an empty field
+            // keeps the stored height and the refresh shows it again. The fraction is cut off by the
             // int cast, so 180.9 is stored as 180.
+            if (neKoerpergroesse.Value == null)
+            {
+                DataUpdated();
+                return;
+            }
             decimal value = (decimal)neKoerpergroesse.Value;
             getSzenario().getPunkteverteilung().getRisikofragen().setKoerpergroesse((int) value);
             DataUpdated();
@@ -281,6 +286,11 @@ namespace DrateMex.BIO.ApplicationControls
             if (updating)
                 return;
 
+            if (neGewicht.Value == null)
+            {
+                DataUpdated();
+                return;
+            }
             decimal value = (decimal)neGewicht.Value;
             getSzenario().getPunkteverteilung().getRisikofragen().setGewicht((int)value);
             DataUpdated();
