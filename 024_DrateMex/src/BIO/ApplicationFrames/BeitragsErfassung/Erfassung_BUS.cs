@@ -170,6 +170,11 @@ namespace DrateMex.BIO.ApplicationFrames.BeitragsErfassung
 		private void neVersBeginn_Validated(object sender, System.EventArgs e)
 		{
 			//in eigene Variable kopieren und mit anderem Datum arbeiten, da sonst beim Datumsvergleich der Zeitpunkt 0 Uhr von altem Datum abgegliechen wird (Berechnungsdatum von heute und neuem Datum im Zeitpunkt 0 Uhr ist gleich)
+			if (!(this.neVersBeginn.Value is DateTime))
+			{
+				neVersBeginn.Value = ((EvnoTo.BIO.Model.Szenariodaten.VALBEREL.VALBEREL)this.szenario.getBUS()).getVersicherungsbeginn().getDateTime();
+				return;
+			}
 			DateTimeJN temp = new DateTimeJN();
 			temp.setDateTime(((DateTime)this.neVersBeginn.Value));
 			// The start date must lie within three months either side of the calculation date. A
