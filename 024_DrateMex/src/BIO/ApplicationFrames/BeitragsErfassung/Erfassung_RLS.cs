@@ -125,7 +125,23 @@ namespace DrateMex.BIO.ApplicationFrames.BeitragsErfassung
                 neVersBeginn.Value = szenario.getRLS().getVersicherungsbeginn().getDateTime();
             }
             else
+            {
                 szenario.getRLS().setVersicherungsbeginn(versBeginn);
+                // The age and the term options depend on the start date, so they are rebuilt,
+                // keeping the selections made so far where they are still offered.
+                // Only inputs that were shown are kept; a hidden group was never filled.
+                bool warSichtbar = grpBeitragsErfassung.Visible;
+                int tarif = cbTarif.SelectedIndex;
+                int index = cbIndex.SelectedIndex;
+                object laufzeit = cbZiellaufzeit.Value;
+                fillGUI();
+                if (!warSichtbar)
+                    return;
+                cbTarif.SelectedIndex = tarif;
+                cbIndex.SelectedIndex = index;
+                if (laufzeit is int && (int)laufzeit <= 9 + cbZiellaufzeit.Items.Count)
+                    cbZiellaufzeit.Value = laufzeit;
+            }
         }
 
 		/// <summary>
