@@ -225,7 +225,20 @@ namespace DrateMex.BIO.ApplicationFrames.BeitragsErfassung
 
             // Rerun last because the age at the new start date can cross 1, 65 or 69 and so change
             // whether the notice is shown and whether the increase is editable.
+            bool warSichtbar = grpBeitragsErfassung.Visible;
+            int erhoehung = cbErhoehung.SelectedIndex;
+            object laufzeit = neLaufzeit.Value;
+            bool lebenslang = chkLebenslang.Checked;
             fillGUI();
+
+            // Unsaved entries are kept; fillGUI only reloads the stored scenario values.
+            if (warSichtbar && grpBeitragsErfassung.Visible)
+            {
+                chkLebenslang.Checked = lebenslang;
+                neLaufzeit.Value = laufzeit;
+                neLaufzeit.Enabled = !lebenslang;
+                cbErhoehung.SelectedIndex = erhoehung;
+            }
 
         }
 
