@@ -273,7 +273,7 @@ namespace DrateMex.BIO.ApplicationFrames
             // 
             this.AutoScaleDimensions = new System.Drawing.SizeF(6F, 13F);
             this.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font;
-            this.CancelButton = this.btnOk;
+            this.CancelButton = this.btnAbbrechen;
             this.ClientSize = new System.Drawing.Size(645, 302);
             this.Controls.Add(this.flowLayoutPanel1);
             this.Controls.Add(this.label2);
