@@ -51,9 +51,9 @@ namespace DrateMex.BIO.ApplicationFrames
             foreach (UltraGridRow Row in gridAbsicherungsbedarf.Rows)
             {
                 Row.Cells[0].Appearance.TextHAlign = Infragistics.Win.HAlign.Center;
-                // Disabled rows cannot be edited, but the row is still passed to DoubleClickRow
+                // NoEdit rows cannot be edited, but the row is still passed to DoubleClickRow
                 // and can still become ActiveRow for OK.
-                Row.Activation = Activation.Disabled;
+                Row.Activation = Activation.NoEdit;
             }
         }
         private void gridAbsicherungsbedarf_DoubleClickRow(object sender, DoubleClickRowEventArgs e)
