@@ -74,7 +74,7 @@ namespace DrateMex.BIO.ApplicationFrames
             // 
             AutoScaleDimensions = new System.Drawing.SizeF(6F, 13F);
             AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font;
-            CancelButton = btnOk;
+            CancelButton = btnAbbrechen;
             ClientSize = new System.Drawing.Size(512, 237);
             Controls.Add(label1);
             Name = "HinweisUmsetzung";

@@ -91,8 +91,8 @@ namespace DrateMex.BIO.ApplicationFrames
         }
 
         /// <summary>
-        /// "Ja" carries DialogResult.OK. This form is also its own CancelButton, so Escape closes
-        /// it with the same result as "Ja".
+        /// "Ja" carries DialogResult.OK. "Nein" is the CancelButton, so Escape closes the form
+        /// with DialogResult.Cancel, the same result as "Nein".
         /// </summary>
         private void btnOk_Click(object sender, EventArgs e)
         {
