@@ -63,9 +63,8 @@ namespace DrateMex.BIO.ApplicationFrames
                             label1.Text = String.Format("Im Falle einer schweren Krankheit besteht unter Berücksichtigung der bestehenden Absicherung aktuell eine Absicherungslücke von {0:C2}. Durch die Mindestversicherungssumme der Schweren Krankheiten Vorsorge von {1:C2} ergibt sich eine Überdeckung.\n\nMöchten Sie die Umsetzung der Mindestversicherungssumme tätigen?", BIOSzenario.getSKV().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU), BIOSzenario.getSKV().getMinLeistung());
                             break;
                         }
-                        // This message shows the maximum value in the slot that its text calls the
-                        // minimum sum insured.
-                        label1.Text = String.Format("Im Falle einer schweren Krankheit besteht unter Berücksichtigung der bestehenden Absicherung aktuell eine Absicherungslücke von {0:C2}. Durch die Mindestversicherungssumme der Schweren Krankheiten Vorsorge von {1:C2} ergibt sich eine Überdeckung.\n\nMöchten Sie die Umsetzung der Höchstversicherungssumme tätigen?", BIOSzenario.getSKV().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU), BIOSzenario.getSKV().getMaxLeistung());
+                        // This message shows the maximum value as the maximum sum insured.
+                        label1.Text = String.Format("Im Falle einer schweren Krankheit besteht unter Berücksichtigung der bestehenden Absicherung aktuell eine Absicherungslücke von {0:C2}. Mit der Höchstversicherungssumme der Schweren Krankheiten Vorsorge von {1:C2} verbleibt eine Absicherungslücke.\n\nMöchten Sie die Umsetzung der Höchstversicherungssumme tätigen?", BIOSzenario.getSKV().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU), BIOSzenario.getSKV().getMaxLeistung());
                         break;
                     case Calculator_Types.RLS:
                         // RLS uses the SKV rule: the open need without subtracting the converted
@@ -75,7 +74,7 @@ namespace DrateMex.BIO.ApplicationFrames
                             label1.Text = String.Format("Im Falle Ihres Todes besteht unter Berücksichtigung der bestehenden Absicherung aktuell eine Absicherungslücke von {0:C2}. Durch die Mindestversicherungssumme der RISIKOLEBEN von {1:C2} ergibt sich eine Überdeckung.\n\nMöchten Sie die Umsetzung der Mindestversicherungssumme tätigen?", BIOSzenario.getRLS().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU), BIOSzenario.getRLS().getMinLeistung());
                             break;
                         }
-                        label1.Text = String.Format("Im Falle Ihre Todes besteht unter Berücksichtigung der bestehenden Absicherung aktuell eine Absicherungslücke von {0:C2}. Mit der Höchstversicherungssumme der RISIKOLEBEN von {1:C2} ergibt sich eine Überdeckung.\n\nMöchten Sie die Umsetzung der Höchstversicherungssumme tätigen?", BIOSzenario.getRLS().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU), BIOSzenario.getRLS().getMaxLeistung());
+                        label1.Text = String.Format("Im Falle Ihre Todes besteht unter Berücksichtigung der bestehenden Absicherung aktuell eine Absicherungslücke von {0:C2}. Mit der Höchstversicherungssumme der RISIKOLEBEN von {1:C2} verbleibt eine Absicherungslücke.\n\nMöchten Sie die Umsetzung der Höchstversicherungssumme tätigen?", BIOSzenario.getRLS().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU), BIOSzenario.getRLS().getMaxLeistung());
                         break;
                     default:
                         break;
