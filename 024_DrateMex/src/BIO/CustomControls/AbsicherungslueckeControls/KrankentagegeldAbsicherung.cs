@@ -111,7 +111,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
 
             // This overrides the ReadOnly state that setData derived from the tax status, so the
             // scenario's flag decides in the end.
-            neNettogehaltBekannt.ReadOnly = bioSzenario.getKrankentagegeld().isEnabledNettolohnAktuellesJahr();
+            neNettogehaltBekannt.ReadOnly = !bioSzenario.getKrankentagegeld().isEnabledNettolohnAktuellesJahr();
             neNettogehaltBekannt.TabStop = !neNettogehaltBekannt.ReadOnly;
             neNettogehaltBekannt.Value = bioSzenario.getKrankentagegeld().getNettolohnBekannt();
             neBestehendeAbsicherung.Value = bioSzenario.getKrankentagegeld().getBestehendeAbsicherung();
