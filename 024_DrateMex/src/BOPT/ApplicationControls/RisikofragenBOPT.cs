@@ -24,9 +24,9 @@ namespace DrateMex.BOPT.ApplicationControls
 {
     public class RisikofragenBOPT : Risikofragen
     {
-        private readonly decimal rentenhoeheteilweiseBU;
-        private readonly decimal teilweiseErwerbsminderungsrente;
-        private readonly decimal volleErwerbsminderungsrente;
+        private decimal rentenhoeheteilweiseBU;
+        private decimal teilweiseErwerbsminderungsrente;
+        private decimal volleErwerbsminderungsrente;
         private bool updating;
         private UltraGroupBox groupBox2;
         private UltraCheckEditor chkRLS;
@@ -56,8 +56,8 @@ namespace DrateMex.BOPT.ApplicationControls
             // The end-age panel is moved into the question flow panel, so it is laid out with the
             // risk questions and not at its designer position.
             flpRisikofragen.ClientArea.Controls.Add(pnlRentenbeginn);
-            // The three pension figures are read once here, when the screen is built, and are not
-            // refreshed later. Every checkbox handler passes these same values.
+            // The three pension figures are read here, when the screen is built. Every checkbox
+            // handler reads them again before passing them on.
             IInputGRV input = new InputGRV(Kunde, VIPA.BU);
             ZaldeNor.GRV.Output.IOutputGRV output = new GRVService(input).getOutputGRV();
             volleErwerbsminderungsrente = output.getVolleErwerbsminderungsrente();
@@ -149,8 +149,8 @@ namespace DrateMex.BOPT.ApplicationControls
                         chkRLS.Enabled = true;
                     }
 
-                    // Setting Checked can raise CheckedChanged. That handler marks the product as
-                    // changed by the user and calls setzeUmsetzung again.
+                    // Setting Checked can raise CheckedChanged. The handlers ignore it while the
+                    // flag is set.
                     chkSKV.Checked = getSzenario().getSKV().isUmsetzen();
                     chkBUS.Checked = getSzenario().getBUS().isUmsetzen();
                     chkGFV.Checked = getSzenario().getGFV().isUmsetzen();
@@ -258,6 +258,8 @@ namespace DrateMex.BOPT.ApplicationControls
         /// </summary>
         private void chkSKV_CheckedChanged(object sender, EventArgs e)
         {
+            if (updating) return;
+            aktualisiereRentenwerte();
             getSzenario().getSKV().setDefaultGeandert(true);
             getSzenario().getSKV().setzeUmsetzung(chkSKV.Checked, true, true,
                                                   volleErwerbsminderungsrente,
@@ -266,6 +268,8 @@ namespace DrateMex.BOPT.ApplicationControls
 
         private void chkBUS_CheckedChanged(object sender, EventArgs e)
         {
+            if (updating) return;
+            aktualisiereRentenwerte();
             getSzenario().getBUS().setDefaultGeandert(true);
             getSzenario().getBUS().setzeUmsetzung(chkBUS.Checked, true, true,
                                                   volleErwerbsminderungsrente,
@@ -274,6 +278,8 @@ namespace DrateMex.BOPT.ApplicationControls
 
         private void chkGFV_CheckedChanged(object sender, EventArgs e)
         {
+            if (updating) return;
+            aktualisiereRentenwerte();
             getSzenario().getGFV().setDefaultGeandert(true);
             getSzenario().getGFV().setzeUmsetzung(chkGFV.Checked, true, true,
                                                   volleErwerbsminderungsrente,
@@ -282,6 +288,8 @@ namespace DrateMex.BOPT.ApplicationControls
 
         private void chkRLS_CheckedChanged(object sender, EventArgs e)
         {
+            if (updating) return;
+            aktualisiereRentenwerte();
             getSzenario().getRLS().setDefaultGeandert(true);
             getSzenario().getRLS().setzeUmsetzung(chkRLS.Checked, true, true,
                                                   volleErwerbsminderungsrente,
@@ -323,11 +331,21 @@ namespace DrateMex.BOPT.ApplicationControls
 
         #endregion
 
+        private void aktualisiereRentenwerte()
+        {
+            IInputGRV input = new InputGRV(Kunde, VIPA.BU);
+            ZaldeNor.GRV.Output.IOutputGRV output = new GRVService(input).getOutputGRV();
+            volleErwerbsminderungsrente = output.getVolleErwerbsminderungsrente();
+            teilweiseErwerbsminderungsrente = output.getTeilweiseErwerbsminderungsrente();
+            rentenhoeheteilweiseBU = output.getRentenhoeheteilweiseBU();
+        }
+
         private void cbRentenbeginn_SelectedIndexChanged(object sender, EventArgs e)
         {
-            // The cast assumes Value is an int. With the editable DropDown style, typed text or an
-            // empty value would make this cast fail.
-            Kunde.getInteressent().getGrunddaten().setRentenbeginnAlter((int)cbRentenbeginn.Value);
+            // With the editable DropDown style, Value can hold typed text or be empty, so only an
+            // int is written back.
+            if (cbRentenbeginn.Value is int)
+                Kunde.getInteressent().getGrunddaten().setRentenbeginnAlter((int)cbRentenbeginn.Value);
         }
 
         private void infoRentenbeginn_Click(object sender, EventArgs e)
