@@ -80,9 +80,11 @@ namespace DrateMex.Common
 
             if (vwBasisrente != null)
             {
-                // The static flag is set during the calculation and dialog and cleared afterwards;
-                // an exception in between leaves it set.
+                // The static flag is set during the calculation and dialog and cleared afterwards,
+                // also when an exception occurs or no report is opened.
                 VeryDirtyNotThreadSaveStuff.CalcIllustration = true;
+                try
+                {
                 // An der Empfehlung das Dirty-Flag setzen, um diese neu zu berechnen
                 vwBasisrente.setDirty(true);
 
@@ -104,7 +106,7 @@ namespace DrateMex.Common
                 }
                 else
                 {
-                    // Returning here leaves CalcIllustration set to true.
+                    // Returning here still clears CalcIllustration.
                     return;
                 }
 
@@ -118,8 +120,11 @@ namespace DrateMex.Common
                 // Bei den Reports die Checks nicht ausführen!
                 DokumentenAnsichtDOC ansicht = new DokumentenAnsichtDOC("Analyse", tGenerator, _dokumentenname, false, true);
                 ansicht.ShowDialog(owner);
-
-                VeryDirtyNotThreadSaveStuff.CalcIllustration = false;
+                }
+                finally
+                {
+                    VeryDirtyNotThreadSaveStuff.CalcIllustration = false;
+                }
             }
         }
 
