@@ -288,8 +288,11 @@ namespace DrateMex.CustomControls.Beitragserfassung
 
         private void cbBeitragsvorgabe_SelectedIndexChanged(object sender, EventArgs e)
         {
-            this.rente.setBeitragsvorgabe(this.vipa, new Beitragsvorgabe?((Beitragsvorgabe)this.cbBeitragsvorgabe.Value));
-            this.fillGUI();
+            if (!this.updating && (this.rente != null))
+            {
+                this.rente.setBeitragsvorgabe(this.vipa, new Beitragsvorgabe?((Beitragsvorgabe)this.cbBeitragsvorgabe.Value));
+                this.fillGUI();
+            }
         }
 
         private void btnInfo_Click(object sender, EventArgs e)
