@@ -313,6 +313,7 @@ namespace DrateMex.CustomControls.Beitragserfassung {
 
         private void ddlFreierFond_ValueChanged(object sender, EventArgs e)
         {
+            if (updating) return;
             // Stores the fund key, not the display text, because ValueMember is "Key".
             rente.setFendeDor( ddlFreierFond.Value.ToString() );
             fillGUI();
