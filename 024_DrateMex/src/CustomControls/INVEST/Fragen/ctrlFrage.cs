@@ -133,6 +133,10 @@ namespace DrateMex.CustomControls.INVEST.Fragen {
         private void rb_CheckedChanged(object sender, EventArgs e)
         {
             MyRadioButton rb = (MyRadioButton) sender;
+            if (!rb.Checked)
+            {
+                return;
+            }
             if (this.investmentFragen.getMyAntworten().containsKey(f.getFrageID()))
             { // die Frage wurde bereits beantwortet
                 DialogResult answer = showMessageBox(isStandalone, anzahlProdukte, investmentFragen.isDatenGeaendert());
@@ -162,7 +166,7 @@ namespace DrateMex.CustomControls.INVEST.Fragen {
             base.fillGUI();
             // -1 means Fragennummer was never set, for example on a control placed without a
             // number.
-            if (fragennummer1==-1) {
+            if (fragennummer1==-1 || (investmentFragen != null && !investmentFragen.getFragenkatalogAnlegertypbestimmung().containsKey(fragennummer1))) {
                 FrageAntwort.fillAntwort(fragenummer, investmentFragen, versicherungsbeginn, rdbAW1, rdbAW2, rdbAW3, rdbAW4, rdbAW5, rdbAW6, rdbAW7, rdbAW8);
             }
         
