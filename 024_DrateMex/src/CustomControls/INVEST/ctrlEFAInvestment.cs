@@ -299,7 +299,7 @@ namespace DrateMex.CustomControls.INVEST
                         // the FENTATIA flag is already set. In that case the hint about the 12-year
                         // minimum is shown in place of the warning. For 12 or more years nothing
                         // here changes the radios.
-                        if (anzahlGanzeJahreAnsparphase >= 10 && anzahlGanzeJahreAnsparphase < 12)
+                        if (anzahlGanzeJahreAnsparphase >= 10 && anzahlGanzeJahreAnsparphase < 12 && eintrittsAlter <= 68)
                         {
                             if (investmentData.isFENTATIAVorgabe())
                             {
