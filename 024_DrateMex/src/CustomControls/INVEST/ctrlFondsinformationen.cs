@@ -54,8 +54,8 @@ namespace DrateMex.CustomControls.INVEST
             this.isAPMXRP = isAPMXRP1;
             this.isUWPXRP = isUWPXRP1;
 
-            // Only the parent table is cleared here; the child rows tied to it are expected to go
-            // with it, since nothing clears DataTableDataChoosable directly.
+            // The link rows are cleared first, then the parent rows they are tied to.
+            this.dataSet_FendeDors.DataTableDataChoosable.Clear();
             this.dataSet_FendeDors.DataTableFondsChoosable.Clear();
 
             if (isGIR1)
