@@ -203,10 +203,13 @@ namespace DrateMex.CustomControls.INVEST
         /// <summary>
         /// Unlike the radio handlers, this one has no updating guard, so fillGUI's own assignment
         /// of cbRentenbeginn.Value fires it again. The re-entry writes back the same age and ends
-        /// when the value stops changing. A null Value here would throw on the int cast.
+        /// when the value stops changing. A null Value or typed text here is ignored.
         /// </summary>
         private void cbRentenbeginn_SelectedIndexChanged(object sender, EventArgs e)
         {
+            if (!(cbRentenbeginn.Value is int))
+                return;
+
             Kunde.getInteressent().getGrunddaten().setRentenbeginnAlter((int)cbRentenbeginn.Value);
             fillGUI();
         }
