@@ -127,7 +127,7 @@ namespace DrateMex.DRAMEVANCustom
                 // and product variant as the after-case so both runs stay comparable.
                 IInputVersorgungsluecke inputVorProdukt = new InputVersorgungsluecke(
                     Kunde,
-                    Rententyp.invaliditaetsrente,
+                    Rententyp.AltersRente,
                     avsszenario.getVersorgungsluecke().getDynamisierung(),
                     avsszenario.getVersorgungsluecke().getProduktVariante());
                 VersorgungslueckeService vorService = new VersorgungslueckeService(inputVorProdukt);
@@ -142,7 +142,7 @@ namespace DrateMex.DRAMEVANCustom
                 // what the coverage percentage compares.
                 IInputVersorgungsluecke inputNachProdukt = new InputVersorgungsluecke(
                     Kunde,
-                    Rententyp.invaliditaetsrente,
+                    Rententyp.AltersRente,
                     avsszenario.getVersorgungsluecke().getDynamisierung(),
                     avsszenario.getVersorgungsluecke().getProduktVariante(),
                     istRenten,
