@@ -161,8 +161,11 @@ namespace DrateMex.EBT.ApplicationControls
 
         private void cbRentenbeginn_SelectedIndexChanged(object sender, EventArgs e)
         {
-            // The cast expects Value to hold an int, such as the ages added to the list.
-            Kunde.getInteressent().getGrunddaten().setRentenbeginnAlterVALBEREL((int)cbRentenbeginn.Value);
+            // Value holds an int for the ages added to the list; typed text or an empty box is ignored.
+            if (cbRentenbeginn.Value is int)
+            {
+                Kunde.getInteressent().getGrunddaten().setRentenbeginnAlterVALBEREL((int)cbRentenbeginn.Value);
+            }
         }
 
         protected override void OnLoad(EventArgs e)
