@@ -133,9 +133,9 @@ namespace DrateMex.EBT.Print
             }
 
             // The paint elements are added in row order, so the skin's nth colour matches the nth
-            // product row; ApplyRowWise is false for that reason. The loop counts columns but
-            // indexes rows, so it assumes as many rows as columns (three each here).
-            for (int i = 0; i < dt.Columns.Count; i++)
+            // product row; ApplyRowWise is false for that reason. The loop runs once per
+            // product row.
+            for (int i = 0; i < dt.Rows.Count; i++)
             {
                 if (EBTProdukt.FKP == (EBTProdukt)dt.Rows[i][2]) setFarbeOhneVerlauf(chart, gelbFarbe );
                 else if (EBTProdukt.GNP == (EBTProdukt)dt.Rows[i][2]) setFarbeOhneVerlauf(chart, grauFarbe);
