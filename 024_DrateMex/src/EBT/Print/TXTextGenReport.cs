@@ -82,8 +82,8 @@ namespace DrateMex.EBT.Print
             setTxCTextIfExists("<varWertentwicklungFKP>", FormatJN.ProzentWert(szenario.getVersorgungswegCLFKP().getRendite()));
             setTxCTextIfExists("<varAngespartesKapitalFKP>", FormatJN.EUROWert(szenario.getVersorgungswegCLFKP().getKapital()));
             setTxCTextIfExists("<varFKPBruttorente/12>", FormatJN.EUROWert(szenario.getVersorgungswegCLFKP().getRente() / 12));
-            setTxCTextIfExists("<varAblaufleistungGarantieFKP>", FormatJN.EUROWert(szenario.getVersorgungswegPRIDEREN().getAblaufleistungGarantie()));
-            setTxCTextIfExists("<varFKPRenteGarantie/12>", FormatJN.EUROWert(szenario.getVersorgungswegPRIDEREN().getRenteGarantie()));
+            setTxCTextIfExists("<varAblaufleistungGarantieFKP>", FormatJN.EUROWert(szenario.getVersorgungswegCLFKP().getAblaufleistungGarantie()));
+            setTxCTextIfExists("<varFKPRenteGarantie/12>", FormatJN.EUROWert(szenario.getVersorgungswegCLFKP().getRenteGarantie()/12));
 
             setTxCTextIfExists("<varWertentwicklungGNP>", FormatJN.ProzentWert(szenario.getVersorgungswegCLGNP().getRendite()));
             setTxCTextIfExists("<varAngespartesKapitalGNP>", FormatJN.EUROWert(szenario.getVersorgungswegCLGNP().getKapital()));
