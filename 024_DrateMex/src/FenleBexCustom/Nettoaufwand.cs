@@ -456,6 +456,17 @@ namespace DrateMex.FenleBexCustom
                                         outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(),
                                         outputSteuerersparnis.getGesamtErsparnisSchnitt());
                     break;
+                default:
+                    foreach (var versorgungswegRente in szenario.getRentenprodukteAsList(gesamtErsparnisBasis, outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(),
+                                        outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetz(), outputSteuerersparnis.getGesamtErsparnisSchnitt()))
+                    {
+                        if (versorgungswegRente.getRententyp() == auswahl)
+                        {
+                            auswahlRenteProdukt = versorgungswegRente;
+                            break;
+                        }
+                    }
+                    break;
             }
 
             DokumentenAnsichtDOC dokumenAnsicht = new DokumentenAnsichtDOC(
