@@ -39,9 +39,9 @@ namespace DrateMex.INVEST.ApplicationControls {
       // Strategie_APM shows the APM result; every other Investmentwahl value, None included, falls
       // through to EFA.
       if(investSzenario.getInvestmentData().getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.APM) {
-        // The APM control is never set visible here, so it relies on its own default visibility
-        // being true.
+        // The APM control is set visible here, as an earlier update may have hidden it.
         ctrlEFAErgebnis1.Visible = false;
+        ctrlAPMErgebnis1.Visible = true;
         ctrlAPMErgebnis1.setData(investSzenario.getInvestmentData(), investSzenario.getInvestmentFragen(), true, versicherungsbeginn, true, null, false);
       } else {
         ctrlAPMErgebnis1.Visible = false;
