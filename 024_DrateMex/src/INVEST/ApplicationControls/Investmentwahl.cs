@@ -55,7 +55,7 @@ namespace DrateMex.INVEST.ApplicationControls {
     public override ValidationErgebnis validateControl() {
       bool isValid = true;
 
-      if (investSzenario.getInvestmentData().getInvestmentwahl() == EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.EFA) {
+      if (investSzenario.getInvestmentData().getInvestmentwahl() != EvnoTo.INVEST.Model.Types.Enums.Investmentwahl.APM) {
         // Shares are fractions, so 1 means 100 %; the exact comparison fails on any other sum.
         if(investSzenario.getInvestmentData().getSummeAnteileSelectedFonds() != 1) {
           lblHinweis.Text = "Bitte vergeben Sie bei den Anteilen Ihrer ausgewählten Fonds 100 %.";
