@@ -451,7 +451,7 @@ namespace DrateMex.ROPT.ApplicationControls {
                 beitragsOptimum1.Beitraege[0].AktuellerBeitrag = beitragAktionsradiusBU;
                 beitragsOptimum1.Beitraege[0].AktuelleLeistung = leistung;
                 beitragsOptimum1.Beitraege[0].Umsetzung = true;
-                szenario.getBUS().setLeistung(leistung);
+                szenario.getBUS().setLeistung(beitragAktionsradiusBU);
                 beitragsOptimum1.Beitraege[0].Locked = false;
             } else {
                 beitragsOptimum1.Beitraege[0].AktuellerBeitrag = 0;
@@ -466,7 +466,7 @@ namespace DrateMex.ROPT.ApplicationControls {
                 beitragsOptimum1.Beitraege[1].AktuellerBeitrag = beitragAktionsradiusGFV;
                 beitragsOptimum1.Beitraege[1].AktuelleLeistung = leistung;
                 beitragsOptimum1.Beitraege[1].Umsetzung = true;
-                szenario.getGFV().setLeistung(leistung);
+                szenario.getGFV().setLeistung(beitragAktionsradiusGFV);
                 beitragsOptimum1.Beitraege[1].Locked = false;
             } else {
                 beitragsOptimum1.Beitraege[1].AktuellerBeitrag = 0;
