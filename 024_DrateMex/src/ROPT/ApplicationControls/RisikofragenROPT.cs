@@ -191,6 +191,10 @@ namespace DrateMex.ROPT.ApplicationControls
         {
             // Fires on ValueChanged, including when DataUpdated sets the value, so the model
             // receives the program's current age too.
+            if (cbRentenbeginn.Value == null)
+            {
+                return;
+            }
             Kunde.getInteressent().getGrunddaten().setRentenbeginnAlter((Int32)cbRentenbeginn.Value);
         }
 
