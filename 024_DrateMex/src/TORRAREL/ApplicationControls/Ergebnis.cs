@@ -40,7 +40,7 @@ namespace DrateMex.TORRAREL.ApplicationControls
 
         /// <summary>
         /// The partner tab (index 1) is shown only if partner data exists when the screen is
-        /// constructed.
+        /// constructed or its data is updated.
         /// </summary>
         private void customInitialization()
         {
@@ -51,6 +51,7 @@ namespace DrateMex.TORRAREL.ApplicationControls
         public override void DataUpdated()
         {
             checkValidation();
+            customInitialization();
 
             ctrlErgebnis_VI.setData(Common_Base_Calc.Types.Enums.VIPA.VI);
 
