@@ -141,9 +141,10 @@ namespace DrateMex.TORRAREL.CustomControls
                 }
             }
             btnDrucken.Enabled = count > 0;
-            // chkAll follows the boxes only when all nine are ticked; any other count unticks it.
+            // chkAll is ticked when all nine are ticked, unticked when none are, indeterminate otherwise.
             // Its handler returns early because updating is still true.
-            chkAll.Checked = (count == chkBoxes.Length);
+            chkAll.CheckState = count == chkBoxes.Length ? CheckState.Checked
+                                : count == 0 ? CheckState.Unchecked : CheckState.Indeterminate;
 
             updating = false;
         }
