@@ -351,7 +351,7 @@ namespace DrateMex.VALNENOCustom
 
             int value = (int)cbRentengarantiezeit.Value;
 
-            tarifObjectValberel.setzteRentengarantiezeit(value, kunde.getGrunddatenOutputs().getRentenbeginnAlter(vipa));
+            tarifObjectValberel.setzteRentengarantiezeit(value, kunde.getGrunddatenOutputs().getRentenbeginnAlterVALBEREL(vipa));
 
             this.fireUpdateGUI();
         }
