@@ -503,15 +503,15 @@ namespace Common_Print.Components.VorsorgeHaus
 
             start.X = (int)getEbenenContainer()[4].getPathTiefe().PathPoints[(3)].X;
             start.Y = (int)getEbenenContainer()[4].getPathTiefe().PathPoints[(3)].Y;
-            ziel.X = (int)getEbenenContainer()[4].getPathTiefe().PathPoints[(4)].X;
-            ziel.Y = (int)getEbenenContainer()[4].getPathTiefe().PathPoints[(4)].Y;
+            ziel.X = (int)getEbenenContainer()[4].getPathTiefe().PathPoints[(2)].X;
+            ziel.Y = (int)getEbenenContainer()[4].getPathTiefe().PathPoints[(2)].Y;
 
             drawDashLine(g, start, ziel, false);
 
-            start.X = (int)getEbenenContainer()[4].getPathTiefe().PathPoints[(0)].X;
-            start.Y = (int)getEbenenContainer()[4].getPathTiefe().PathPoints[(0)].Y;
-            ziel.X = (int)getEbenenContainer()[4].getPathTiefe().PathPoints[(4)].X;
-            ziel.Y = (int)getEbenenContainer()[4].getPathTiefe().PathPoints[(4)].Y;
+            start.X = (int)getEbenenContainer()[4].getPathTiefe().PathPoints[(1)].X;
+            start.Y = (int)getEbenenContainer()[4].getPathTiefe().PathPoints[(1)].Y;
+            ziel.X = (int)getEbenenContainer()[4].getPathTiefe().PathPoints[(2)].X;
+            ziel.Y = (int)getEbenenContainer()[4].getPathTiefe().PathPoints[(2)].Y;
 
             drawDashLine(g, start, ziel, false);
         }
