@@ -17,7 +17,7 @@ namespace Common_Print.TextGeneratorSubKlassen
 		/// </summary>
 		public void PrintData(TXTextGenReportBasis textGenReportBasis)
 		{
-            textGenReportBasis.hideTxCTextConditional("<varLogoJaStart>", "<varLogoJaEnde>", (PrintSettings.getInstance().getDeckblattVariante() == DeckblattVariante.Anwender_Logo ? true : false));
+            textGenReportBasis.hideTxCTextConditional("<varLogoJaStart>", "<varLogoJaEnde>", (PrintSettings.getInstance().getDeckblattVariante() == DeckblattVariante.Anwender_Logo ? false : true));
 			// The settings list is walked once. Every entry is tested against every name below,
 			// with no else branch. A name that matches nothing is ignored. If a name appears
 			// twice, its block is handled twice.
