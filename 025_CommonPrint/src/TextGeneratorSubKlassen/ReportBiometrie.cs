@@ -52,9 +52,9 @@ namespace Common_Print.TextGeneratorSubKlassen {
                 outputGRV = new GRVService(inputGRV).getOutputGRV();
 
                 textGenReportBasis.setTxCTextIfExists("<varRentenhoeheteilweiseBU" + varVIPA + "/12>", FormatJN.EUROWert(outputGRV.getRentenhoeheteilweiseBU() / 12));
-                // This placeholder is always filled with the _{VI} suffix, even when the partner
-                // is being printed. It uses the long euro format, unlike the neighbouring fields.
-                textGenReportBasis.setTxCTextIfExists("<varRentenhoeheteilweiseBUCL_{VI}/12>", FormatJN.EUROWertLong(outputGRV.getRentenhoeheteilweiseBU() / 12));
+                // This placeholder takes the same suffix as the neighbouring fields.
+                // It uses the long euro format, unlike the neighbouring fields.
+                textGenReportBasis.setTxCTextIfExists("<varRentenhoeheteilweiseBUCL" + varVIPA + "/12>", FormatJN.EUROWertLong(outputGRV.getRentenhoeheteilweiseBU() / 12));
                 textGenReportBasis.setTxCTextIfExists("<varTeilweiseErwerbsminderungsrente" + varVIPA + "/12>", FormatJN.EUROWert(outputGRV.getTeilweiseErwerbsminderungsrente() / 12));
                 textGenReportBasis.setTxCTextIfExists("<varVolleErwerbsminderungsrente" + varVIPA + "/12>", FormatJN.EUROWert(outputGRV.getVolleErwerbsminderungsrente() / 12));
                 textGenReportBasis.setTxCTextIfExists("<varTextWitwenrente" + varVIPA + ">", ModulGRV.getTextWitweWitwer(iPerson, outputGRV.isGrosseWitwenrente()));
