@@ -77,8 +77,8 @@ namespace Common_Print.TextGeneratorSubKlassen
                     TariffinderService tariffinderService2 = new TariffinderService(inputTarifFinder2);
 
                     // Despite its name, this flag is true when the list is empty.
-                    bool tarifeAnzahlGroesserNull = tariffinderService.getOutputTarifFinder().getTarifListe().size() <= 0;
-                    bool tarifeAnzahlGroesserNull_BOLZ = tariffinderService2.getOutputTarifFinder().getTarifListe().size() <= 0;
+                    bool tarifeAnzahlGroesserNull = (mitBOLZ ? tariffinderService2 : tariffinderService).getOutputTarifFinder().getTarifListe().size() <= 0;
+                    bool tarifeAnzahlGroesserNull_BOLZ = (mitBOLZ ? tariffinderService : tariffinderService2).getOutputTarifFinder().getTarifListe().size() <= 0;
 
                     textGenReportBasis.hideTxCTextConditional("<varBAVratingAnzeigeStart>", "<varBAVratingAnzeigeEnde>", tarifeAnzahlGroesserNull && tarifeAnzahlGroesserNull_BOLZ);
                     textGenReportBasis.hideTxCTextConditional("<varBAV_BOLZratingAnzeigeStart>", "<varBAV_BOLZratingAnzeigeEnde>", tarifeAnzahlGroesserNull_BOLZ);
