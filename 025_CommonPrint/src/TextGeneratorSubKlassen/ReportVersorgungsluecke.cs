@@ -236,7 +236,7 @@ namespace Common_Print.TextGeneratorSubKlassen {
 
                     textGenReportBasis.setTxCTextIfExists(
                         "<varVersorgungslueckeNachUmsetzungBezugsjahrRentenphase/12>",
-                        FormatJN.EUROWert(ListUtil.getVersorgungsLueckeNachUmsetzung(tabelleVersorgungsLueckeNachUmsetzung, bezugsjahr).getVersorgungsluecke()));
+                        FormatJN.EUROWert(ListUtil.getVersorgungsLueckeNachUmsetzung(tabelleVersorgungsLueckeNachUmsetzung, bezugsjahr).getVersorgungsluecke() / 12));
 
                     textGenReportBasis.setTxCTextIfExists("<varAltersversorgungsLueckeRentenBeginnJahrNeu/12>",
                                               FormatJN.EUROWert(
