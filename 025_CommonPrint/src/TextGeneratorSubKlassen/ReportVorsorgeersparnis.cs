@@ -47,22 +47,22 @@ namespace Common_Print.TextGeneratorSubKlassen
             // Stays null for single clients. The service therefore gets no spouse input.
             IInputVorsorgeersparnis inputVorsorgeersparnisPA = null;
             // Defaults to the general old-age provision label. The statutory pension insurance
-            // label is used only when every insured person is in a Versorgungswerk, which means
-            // both spouses when married.
+            // label is used only when no insured person is in a Versorgungswerk, which means
+            // neither spouse when married.
             string boxUeberschriftVER = "gesetzl. Alterssicherung";
 
             if (kunde.isVerheiratet())
             {
                 inputVorsorgeersparnisPA = new InputVorsorgeersparnis(kunde, VIPA.PA);
-                if (kunde.getInteressent().getPflichtversorgung() == Pflichtversorgung.Versorgungswerk
-                    && kunde.getEhegatte().getPflichtversorgung() == Pflichtversorgung.Versorgungswerk)
+                if (kunde.getInteressent().getPflichtversorgung() != Pflichtversorgung.Versorgungswerk
+                    && kunde.getEhegatte().getPflichtversorgung() != Pflichtversorgung.Versorgungswerk)
                 {
                     boxUeberschriftVER = "gesetzl. Rentenversicherung";
                 }
             }
             else
             {
-                if (kunde.getInteressent().getPflichtversorgung() == Pflichtversorgung.Versorgungswerk)
+                if (kunde.getInteressent().getPflichtversorgung() != Pflichtversorgung.Versorgungswerk)
                 {
                     boxUeberschriftVER = "gesetzl. Rentenversicherung";
                 }
