@@ -96,8 +96,8 @@ namespace Common_Print.TextGenerators
         /// <summary> {@inheritDoc} </summary>
         protected override void ErsetzeTextvariablen()
         {
-            // One flag is shared by customer and spouse: once the customer has an employer
-            // subsidy, the spouse's section is also shown, whatever the spouse's own data say.
+            // One flag is shared by customer and spouse; it is reset before the spouse's own
+            // data are checked.
             var hatAGZuschuss = false;
 
             // Kundendaten
@@ -201,6 +201,7 @@ namespace Common_Print.TextGenerators
             // Arbeitgeberzuschuss sozialversicherungsfreier GGF - PA
             if (getKunde().isVerheiratet())
             {
+                hatAGZuschuss = false;
                 if ((getKunde().getSzenario().getBAVAGDatenPA().getFixerArbeitgeberZuschuss() > 0
                     || getKunde().getSzenario().getBAVAGDatenPA().getProzentualerArbeitgeberZuschussEntgeltumwandlung() > 0
                     || getKunde().getSzenario().getBAVAGDatenPA().isVLUmwandlung())
