@@ -88,7 +88,8 @@ namespace Common_Print.Util
 		public static Image ImageFromByteArray(Byte[] byteArrayIn)
 		{
 			Image image;
-			using (MemoryStream memStream = new MemoryStream(byteArrayIn))
+			// Der Stream bleibt offen, da das Image ihn fuer seine gesamte Lebensdauer benoetigt.
+			MemoryStream memStream = new MemoryStream(byteArrayIn);
 			{
 				image = System.Drawing.Image.FromStream(memStream);
 			}
