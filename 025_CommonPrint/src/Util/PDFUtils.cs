@@ -9,8 +9,7 @@ namespace Common_Print.Util
     {
         /// <summary>
         /// The first file sets the page size from its first page and is copied whole. Later files
-        /// are appended page by page. All exceptions are swallowed, so a failure leaves a partial
-        /// or missing file without any signal to the caller.
+        /// are appended page by page. Exceptions are passed on to the caller.
         /// </summary>
         public static void mergePDF(EvraRia.Collection.Interfaces.IListJN<string> sourceFiles, string destinationFile)
         {
@@ -20,8 +19,7 @@ namespace Common_Print.Util
                 int f = 0;
                 Document document = null;
                 PdfCopy copy = null;
-                // An empty list leaves document null, so Close throws, and the catch below
-                // swallows it.
+                // An empty list leaves document null, so there is nothing to close.
                 while (f < sourceFiles.size())
                 {
                     PdfReader reader = new PdfReader(sourceFiles.get(f));
@@ -54,10 +52,14 @@ namespace Common_Print.Util
                     f = f + 1;
                 }
                 // step 5: we close the document
-                document.Close();
+                if (document != null)
+                {
+                    document.Close();
+                }
             }
             catch (Exception)
             {
+                throw;
             }
         }
     }
