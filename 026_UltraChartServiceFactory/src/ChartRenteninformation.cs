@@ -54,7 +54,7 @@ namespace UltraChartService.Factory
             int[] argbRente, int[] argbRenteNachAbzuegen, int[] argbKVPV, int[] argbSteuer, int[] argbInflation
             )
         {
-            ColorModel.ModelStyle = ColorModels.CustomSkin;
+            ColorModel.ModelStyle = ColorModels.CustomLinear;
 
             // Palette order follows the column order of the table (pension, purchasing power,
             // inflation, tax, insurance), not the parameter order, so reordering columns means
