@@ -73,9 +73,8 @@ namespace Common_Base_Calc.Types.Finance {
 		}
 		
 		public override int GetHashCode() {
-			// The identity hash code, so equal instances usually get different hashes; hashed
-			// collections will not find them by value.
-			return base.GetHashCode();
+			// Built from the same fields that Equals compares, so equal instances share a hash.
+			return value.GetHashCode() ^ (datum == null ? 0 : datum.GetHashCode());
 		}
 
 		public decimal Value {
