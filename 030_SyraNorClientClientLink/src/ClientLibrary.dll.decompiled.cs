@@ -174,7 +174,7 @@ namespace SyraNor.Client.ClientLink.Configuration
 			}
 			else if (environment == Environment.PROD_CL_INTERNAL)
 			{
-				SecurityConfiguration security5 = new SecurityConfiguration("https://prod-gateway.insurer.example/2.2.0.1.0/SecurityTokenService.svc/X509CertificateLogin", Util.CertificateUtil.GetCertificate("Security.Certs.PROD.valberel_prod.p12"));
+				SecurityConfiguration security5 = new SecurityConfiguration("https://prod-gateway.insurer.example/ElveRoSecurityTokenService/2.2.0.1.0/SecurityTokenService.svc/X509CertificateLogin", Util.CertificateUtil.GetCertificate("Security.Certs.PROD.valberel_prod.p12"));
 				ClientLinkServiceConfiguration clientLinkService5 = new ClientLinkServiceConfiguration("https://prod-gateway.insurer.example/ClientLinkService/1.0.0.0.0/ClientLink.svc", "urn:getClientLink");
 				Security = security5;
 				ClientLinkService = clientLinkService5;
