@@ -99,8 +99,8 @@ namespace Common_Core.DatenKonvertierung
 
         /// <summary>
         /// Runs every converter newer than each customer's stored data version, then stamps that
-        /// version; any failure is only logged at debug level and ends the whole run, leaving the
-        /// remaining customers unconverted.
+        /// version; any failure is only logged at debug level, and a failing customer is skipped
+        /// while the remaining customers are still converted.
         /// </summary>
         public void Converter()
         {
@@ -119,6 +119,8 @@ namespace Common_Core.DatenKonvertierung
 
                 while (xpniKi.MoveNext())
                 {
+                    try
+                    {
                     string kdGuid = xpniKi.Current.SelectSingleNode("KundenGuid").Value;
 
                     // Kundendatenstand testen wenn größer dann konvertieren
@@ -150,6 +152,11 @@ namespace Common_Core.DatenKonvertierung
                     }
                     // Datenstand wird in allen abgeleiteten Objekten gesetzt.
                     // Und das Ableitungsobjekt und die Kundenklasse werden abgespeichert.
+                    }
+                    catch (Exception ex)
+                    {
+                        AppContextProvider.getApplicationContext().getLogger().debug("Fehler bei Datenkonvertierung -> Exception: ", ex);
+                    }
                 }
             }
             catch (Exception e)
