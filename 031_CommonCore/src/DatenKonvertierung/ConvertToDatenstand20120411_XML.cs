@@ -156,14 +156,14 @@ namespace Common_Core.DatenKonvertierung
 
             XPathNodeIterator i1 =
                   nav.Select("Kunden/KundenInfo/KundenInformationen/KPListe/KundenProgramme[AktuellesProgrammIdentifier='" + toolKennung + "']");
-            // When no KundenProgramme entry exists for this program, the code falls back to the
-            // client record and gives it a default Interessent VIPA marker, because no scenario
-            // exists to copy from.
+            // When no KundenProgramme entry exists for this program and no program has scenarios
+            // for this client, the code falls back to the client record and gives it a default
+            // Interessent VIPA marker, because no scenario exists to copy from.
             if (i1.Count == 0)
             {
-                i1 = nav.Select("Kunden/KundenInfo/KundenInformationen");
-                string strKunden = i1.Current.SelectSingleNode("Kunden/KundenInfo/KundenInformationen/KundenGuid").Value;
-                if (strKunden.Equals(strKundenGuid))
+                i1 = nav.Select("Kunden/KundenInfo/KundenInformationen[KundenGuid='" + strKundenGuid + "']");
+                string strKunden = i1.MoveNext() ? i1.Current.SelectSingleNode("KundenGuid").Value : string.Empty;
+                if (strKunden.Equals(strKundenGuid) && !HasGrunddatenSzenarien(i1.Current))
                 {
                     ConvertGrunddatenVIPA(kundeKlassenName, strKundenGuid, toolKennung, null, "GrunddatenInteressent", string.Empty);
                     ConvertGrunddatenVIPA(kundeKlassenName, strKundenGuid, toolKennung, null, "GrunddatenEhepartner", string.Empty);
@@ -178,8 +178,12 @@ namespace Common_Core.DatenKonvertierung
                 // program. The first program in getProgramme() order that has scenarios wins.
                 if (strpath.Equals(strKundenGuid) && !listUsedKundenGuidGrunddaten.contains(strKundenGuid))
                 {
-                    listUsedKundenGuidGrunddaten.add(strKundenGuid);
                     XPathNodeIterator iter2 = i1.Current.Select("SListe/SzenarioInformationen");
+                    if (iter2.Count == 0 && HasGrunddatenSzenarien(i1.Current.SelectSingleNode("../..")))
+                    {
+                        continue;
+                    }
+                    listUsedKundenGuidGrunddaten.add(strKundenGuid);
                     IListJN<SzenarioInfo> lstSz = new ListJN<SzenarioInfo>();
                     string kTyp = string.Empty;
                     while (iter2.MoveNext())
@@ -215,10 +219,23 @@ namespace Common_Core.DatenKonvertierung
                     // last write time descending and index 0 is the most recently written scenario
                     // file.
                     lstSz.sort(new SzComparer());
-                    ConvertGrunddatenVIPA(kundeKlassenName, strKundenGuid, toolKennung, lstSz.get(0).getSzGuid(), "GrunddatenInteressent", kTyp);
-                    ConvertGrunddatenVIPA(kundeKlassenName, strKundenGuid, toolKennung, lstSz.get(0).getSzGuid(), "GrunddatenEhepartner", kTyp);
+                    string neuestesSzGuid = lstSz.size() > 0 ? lstSz.get(0).getSzGuid() : null;
+                    ConvertGrunddatenVIPA(kundeKlassenName, strKundenGuid, toolKennung, neuestesSzGuid, "GrunddatenInteressent", kTyp);
+                    ConvertGrunddatenVIPA(kundeKlassenName, strKundenGuid, toolKennung, neuestesSzGuid, "GrunddatenEhepartner", kTyp);
                 }
             }
+        }
+
+        private bool HasGrunddatenSzenarien(XPathNavigator kunde)
+        {
+            foreach (ProgrammModul p in ConfigManager.getInstance().getApplicationDefinition().getProgramme())
+            {
+                if (kunde.Select("KPListe/KundenProgramme[AktuellesProgrammIdentifier='" + p.getProgrammIdentifier() + "']/SListe/SzenarioInformationen").Count > 0)
+                {
+                    return true;
+                }
+            }
+            return false;
         }
 
         private void ConvertGrunddatenVIPA(string kundeKlassenName, string strKundenGuid,
@@ -345,8 +362,8 @@ namespace Common_Core.DatenKonvertierung
             {
                 if (toolKennung == "AVE")
                 {
-                    i1 = nav.Select("Kunden/KundenInfo/KundenInformationen");
-                    string strKunden = i1.Current.SelectSingleNode("Kunden/KundenInfo/KundenInformationen/KundenGuid").Value;
+                    i1 = nav.Select("Kunden/KundenInfo/KundenInformationen[KundenGuid='" + strKundenGuid + "']");
+                    string strKunden = i1.MoveNext() ? i1.Current.SelectSingleNode("KundenGuid").Value : string.Empty;
                     if (strKunden.Equals(strKundenGuid) && !listUsedKundenGuidVerssorgung.contains(strKundenGuid))
                     {
                         listUsedKundenGuidVerssorgung.add(strKundenGuid);
