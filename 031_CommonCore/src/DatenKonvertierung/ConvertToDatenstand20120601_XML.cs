@@ -114,7 +114,7 @@ namespace Common_Core.DatenKonvertierung
 		}
 		
 		/// <summary>
-		/// Renames AnzahlSchulHochschuljahreUeber17 to Ausbildungsjahre in every Grunddaten node,
+		/// Renames Ausbildungsjahre to AnzahlSchulHochschuljahreUeber17 in every Grunddaten node,
 		/// including the ones under Interessent and Ehegatte after the restructuring.
 		/// </summary>
 		private void ConvertGrunddaten(string strKundenGuid)
@@ -216,9 +216,10 @@ namespace Common_Core.DatenKonvertierung
 			{
 				if(xpath.SelectChildren(XPathNodeType.Element).Count > 0)
 				{
-					if(xpath.MoveToFirstChild())
+					XPathNavigator firstChild = xpath.Clone();
+					if(firstChild.MoveToFirstChild())
 					{
-						navigator.AppendChild("<" + nodeNeu + "><Value>" + xpath.Value + "</Value></" + nodeNeu +">");
+						navigator.AppendChild("<" + nodeNeu + "><Value>" + firstChild.Value + "</Value></" + nodeNeu +">");
 					}
 				}
 				else
@@ -301,6 +302,7 @@ namespace Common_Core.DatenKonvertierung
 							if(iKinderfreibetrag > 0)
 							{
 							xpnKind.AppendChild("<KinderfreibetragFaktorP1>0.5</KinderfreibetragFaktorP1>");
+							iKinderfreibetrag -= 0.5;
 							}
 							else
 							{
@@ -310,6 +312,7 @@ namespace Common_Core.DatenKonvertierung
 							if(kinderfreibetragEhepartnerDouble > 0 )
 							{
 								xpnKind.AppendChild("<KinderfreibetragFaktorP2>0.5</KinderfreibetragFaktorP2>");
+								kinderfreibetragEhepartnerDouble -= 0.5;
 							}
 							else
 							{
@@ -1197,7 +1200,7 @@ namespace Common_Core.DatenKonvertierung
 			if(sozialvers != null)
 			{
 				XPathNavigator xpath = sozialvers.SelectSingleNode("DetaillierteErfassungKVPVBeitraege");
-				if(xpath != null)
+				if(xpath != null && xpn.SelectSingleNode(kundeKlassenName + "/DetaillierteErfassungKVPVBeitraege") == null)
 				{
 					// These two nodes are copied up to the class node. The originals disappear
 					// when SozialversicherungsDaten is deleted later.
@@ -1205,7 +1208,7 @@ namespace Common_Core.DatenKonvertierung
 				}
 				
 				xpath = sozialvers.SelectSingleNode("SozialversicherungsdatenKinder");
-				if(xpath != null)
+				if(xpath != null && xpn.SelectSingleNode(kundeKlassenName + "/SozialversicherungsdatenKinder") == null)
 				{
 					xpn.SelectSingleNode(kundeKlassenName).AppendChild(xpath);
 				}
