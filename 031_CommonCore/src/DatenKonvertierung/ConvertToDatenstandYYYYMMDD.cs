@@ -36,7 +36,7 @@ namespace Common_Core.DatenKonvertierung
 
         /// <summary>
         /// Applies UpdateKunde to the given customer's file, then UpdateSzenario to each of that
-        /// customer's scenario files for every configured program; errors are only logged.
+        /// customer's scenario files for every configured program; errors are logged and rethrown.
         /// </summary>
         protected void ReadKundendaten(string kundeKlassenName, string strKundenGuid)
         {
@@ -104,6 +104,7 @@ namespace Common_Core.DatenKonvertierung
             catch (Exception e)
             {
                 AppContextProvider.getApplicationContext().getLogger().debug("Fehler bei Datenkonvertierung ConvertToDatenstand20121015_XML -> Exception: ", e);
+                throw;
             }
         }
         /// <summary>
