@@ -534,7 +534,7 @@ namespace Common_Core.Model.Adapter.BAV
 
 		/// <summary>
 		/// PKV members pay no statutory KV/PV through the employer rate, so those rates count in
-		/// the gross-up only for them.
+		/// the gross-up only for the statutorily insured.
 		/// </summary>
 		private decimal getSatz1(IOutputBAV_NachUmwandlung outputBav)
 		{
@@ -543,7 +543,7 @@ namespace Common_Core.Model.Adapter.BAV
 			decimal satzbeitragKVAG = outputBav.getSatzKV_AG();
 			decimal satzbeitragPVAG = outputBav.getSatzPV_AG();
 
-			if (this.inputBAV.getStatusKrankenversicherung() == Krankenversicherung.PKV)
+			if (this.inputBAV.getStatusKrankenversicherung() != Krankenversicherung.PKV)
 			{
 				return satzbeitragRVAG + satzbeitragAVAG + satzbeitragKVAG + satzbeitragPVAG;
 			}
