@@ -38,12 +38,10 @@ namespace Common_Core.Model.Adapter.BruttoNetto.Sozialversicherung
                     }
                     return VersicherungsstatusAVRV.IST_PFLICHTVERSICHERT;
                 case Berufsgruppe.EMPFAENGER_MINIJOB:
-                    // For minijobbers these three choices all map to exempt, including the two
-                    // non-exempt ones; the check runs before the gross test, so they stay exempt
-                    // even with a positive gross.
-                    if (pflichtversorgung == Pflichtversorgung.IST_BEFREIT
-                        || pflichtversorgung == Pflichtversorgung.NICHT_BEFREIT_RV
-                        || pflichtversorgung == Pflichtversorgung.NICHT_BEFREIT_RV_WAHLABRECHNUNG)
+                    // For minijobbers only the exempt choice maps to exempt; the check runs before
+                    // the gross test, so an exempt minijobber stays exempt even with a positive
+                    // gross.
+                    if (pflichtversorgung == Pflichtversorgung.IST_BEFREIT)
                         return VersicherungsstatusAVRV.BEFREIT;
                     // A minijobber with zero SV gross is treated as voluntarily insured.
                     if (getSVBrutto() > 0)
@@ -63,9 +61,8 @@ namespace Common_Core.Model.Adapter.BruttoNetto.Sozialversicherung
                 case Berufsgruppe.BEZIEHER_SONSTIGER_EINKUENFTE:
                     return VersicherungsstatusAVRV.FREIWILLIG_VERSICHERT;
                 case Berufsgruppe.EMPFAENGER_ELTERNGELD:
-                    // This condition is inverted: any value other than IST_PFLICHTVERSICHERT
-                    // yields compulsory, and IST_PFLICHTVERSICHERT itself yields voluntary.
-                    if (pflichtversorgung != Pflichtversorgung.IST_PFLICHTVERSICHERT)
+                    // IST_PFLICHTVERSICHERT yields compulsory; any other value yields voluntary.
+                    if (pflichtversorgung == Pflichtversorgung.IST_PFLICHTVERSICHERT)
                         return VersicherungsstatusAVRV.IST_PFLICHTVERSICHERT;
                     return VersicherungsstatusAVRV.FREIWILLIG_VERSICHERT;
 
