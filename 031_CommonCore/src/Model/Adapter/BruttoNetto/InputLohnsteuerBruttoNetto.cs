@@ -222,6 +222,9 @@ namespace Common_Core.Model.Adapter.BruttoNetto
 
 		public decimal getZahlKinderfreibetraege()
 		{
+			// Tax classes V and VI get no child allowances, as in InputLohnsteuer.
+			if (steuerklasse == Lohnsteuerklasse.V || steuerklasse == Lohnsteuerklasse.VI)
+				return 0;
 			return kinderfreiBetrag;
 
 		}

@@ -100,6 +100,7 @@ namespace Common_Core.Model.Adapter.Lohnsteuer
                 if(AppContextProvider.getApplicationContext() !=  null) {
                     AppContextProvider.getApplicationContext().getLogger().info(e.Message);
                 }
+                throw;
             }
 
         }
