@@ -97,9 +97,9 @@ namespace Common_Core.Model.Adapter.Sozialversicherung.Input
 						return _result;
 					}
 				case Berufsgruppe.GESETZLICHE_UNFALLVERSICHERUNG :
-					// Compulsory status applies only when the compulsory scheme is not the
+					// Compulsory status applies only when the compulsory scheme is the
 					// statutory one.
-					if (this.getKunde().getPerson(this.getVipa()).getPflichtversorgung() != Pflichtversorgung.GESETZLICH)
+					if (this.getKunde().getPerson(this.getVipa()).getPflichtversorgung() == Pflichtversorgung.GESETZLICH)
 					{
 					VersicherungsstatusAVRV _result = VersicherungsstatusAVRV.PFLICHT;
 					
