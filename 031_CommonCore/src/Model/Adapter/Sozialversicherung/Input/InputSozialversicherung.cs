@@ -199,8 +199,7 @@ namespace Common_Core.Model.Adapter.Sozialversicherung.Input
 		
 		
 		/// <summary>
-		/// Forwards the gross pay to each part; inputPKV_MitPartner and inputBasisKV are not
-		/// updated.
+		/// Forwards the gross pay to each part; inputBasisKV is not updated.
 		/// </summary>
 		public void setSVBrutto(decimal brutto)
 		{
@@ -210,6 +209,7 @@ namespace Common_Core.Model.Adapter.Sozialversicherung.Input
 			this.inputGKV.setSVBrutto(brutto);
 			this.inputPV.setSVBrutto(brutto);
 			this.inputPKV.setSVBrutto(brutto);
+			this.inputPKV_MitPartner.setSVBrutto(brutto);
 			this.inputUmlage.setSVBrutto(brutto);
 		}
 		
