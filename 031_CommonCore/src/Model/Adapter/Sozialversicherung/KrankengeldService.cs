@@ -31,13 +31,14 @@ namespace Common_Core.Model.Adapter.Sozialversicherung {
 		}
 		
 		private void calculate2014() {
-			// A failure is only logged at info level, so the output keeps whatever the calculator
-			// set before throwing, possibly all zeros.
+			// A failure is logged at info level and rethrown, so partial output is never returned
+			// as if it were valid.
 			try {
 				var calculatorKrankengeld = new ZaldeNor.Sozialversicherung.SV2014.CalculatorKrankengeld(input, outputKrankengeld);
 				calculatorKrankengeld.calculate();
 			} catch (Exception ex) {
 				AppContextProvider.getApplicationContext().getLogger().info(ex.Message);
+				throw;
 			}
 		}
 		
@@ -47,6 +48,7 @@ namespace Common_Core.Model.Adapter.Sozialversicherung {
 				calculatorKrankengeld.calculate();
 			} catch (Exception ex) {
 				AppContextProvider.getApplicationContext().getLogger().info(ex.Message);
+				throw;
 			}
 		}
 		
@@ -56,6 +58,7 @@ namespace Common_Core.Model.Adapter.Sozialversicherung {
 				calculatorKrankengeld.calculate();
 			} catch (Exception ex) {
 				AppContextProvider.getApplicationContext().getLogger().info(ex.Message);
+				throw;
 			}
 		}
 	}
