@@ -326,6 +326,7 @@ namespace Common_Core.Model.Adapter.Sozialversicherung
             catch (Exception e)
             {
                 AppContextProvider.getApplicationContext().getLogger().info(e.Message);
+                throw;
             }
         }
 
@@ -372,6 +373,7 @@ namespace Common_Core.Model.Adapter.Sozialversicherung
             catch (Exception e)
             {
                 AppContextProvider.getApplicationContext().getLogger().info(e.Message);
+                throw;
             }
         }
 
@@ -418,6 +420,7 @@ namespace Common_Core.Model.Adapter.Sozialversicherung
             catch (Exception e)
             {
                 AppContextProvider.getApplicationContext().getLogger().info(e.Message);
+                throw;
             }
         }
 
@@ -464,6 +467,7 @@ namespace Common_Core.Model.Adapter.Sozialversicherung
             catch (Exception e)
             {
                 AppContextProvider.getApplicationContext().getLogger().info(e.Message);
+                throw;
             }
         }
 
@@ -510,6 +514,7 @@ namespace Common_Core.Model.Adapter.Sozialversicherung
             catch (Exception e)
             {
                 AppContextProvider.getApplicationContext().getLogger().info(e.Message);
+                throw;
             }
         }
 
@@ -560,6 +565,7 @@ namespace Common_Core.Model.Adapter.Sozialversicherung
             catch (Exception e)
             {
                 AppContextProvider.getApplicationContext().getLogger().info(e.Message);
+                throw;
             }
         }
 
@@ -619,6 +625,7 @@ namespace Common_Core.Model.Adapter.Sozialversicherung
             catch (Exception e)
             {
                 AppContextProvider.getApplicationContext().getLogger().info(e.Message);
+                throw;
             }
         }
     }
