@@ -545,6 +545,7 @@ namespace Common_Core.Model.Adapter.Steuer {
 
             if (input.isVerheiratet()) {
                 soliFB *= 2;
+                obereZuversteuerndeEinkommenSoliFreigrenze *= 2;
             }
 
             if (festzusetzendeEinkommensteuer <= soliFB) {
