@@ -293,10 +293,9 @@ namespace Common_Core.Model.Calc_Mapper
                 {
                     inputSV = new InputSozialversicherung(this.getKunde(), (VIPA)vipa, i, beitragFuerErmaessigung);
                     personendaten.getStatusGesetzlicheKrankenversicherungList().add(new StatusGKV(i, inputSV.getInputGKV().getVersicherungsstatus()));
-                    // Uses the raw rentenbeginnDatum argument, which can be the 1900 marker rather
-                    // than the resolved date set above.
+                    // Uses the resolved retirement date set above rather than the raw argument.
                     personendaten.getSummeBAVRentenBestand().add(new BetragDatum(VersorgungswegBestandHelper.getSummeBAVRentenBestand(
-                                    this.getKunde().getVersorgungssituation(), (VIPA)vipa, rentenbeginnDatum.getYear(), i), i));
+                                    this.getKunde().getVersorgungssituation(), (VIPA)vipa, personendaten.getRentenbeginnDatum().getYear(), i), i));
                     personendaten.getFreibetragKV_BAVRente().add(new BetragDatum(SozialversicherungsUtil.getFreibetragKV_BAVRente(inputSV), i));
                     personendaten.getFreigrenzePV_BAVRente().add(new BetragDatum(SozialversicherungsUtil.getFreigrenzePV_BAVRente(inputSV), i));
                 }
