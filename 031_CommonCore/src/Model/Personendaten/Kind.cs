@@ -387,9 +387,9 @@ namespace Common_Core.Model.Personendaten
 		#region Diverses
 		
 		/// <summary>
-		/// This does not override object.GetHashCode, so hash collections ignore it.
+		/// Returns the hash code of the id, or the base hash code when the id is null.
 		/// </summary>
-		public int GetHashCode()
+		public override int GetHashCode()
 		{
 			if( getId() != null )
 				return getId().GetHashCode();
@@ -397,10 +397,10 @@ namespace Common_Core.Model.Personendaten
 		}
 		
 		/// <summary>
-		/// This also hides object.Equals instead of overriding it. Objects with a null id never
+		/// Compares by id. Objects with a null id never
 		/// compare equal, except to themselves.
 		/// </summary>
-		public bool Equals(Object obj)
+		public override bool Equals(Object obj)
 		{
 			if( obj == null)
 				return false;
