@@ -62,11 +62,13 @@ namespace Common_Core.Model.Personendaten
 		}
 		
 		/// <summary>
-		/// This setter also raises no event, unlike the flag for the rate in retirement.
+		/// This setter raises a data-changed event, like the flag for the rate in retirement.
 		/// </summary>
 		public void setGrenzsteuersatzKapitalauszahlungEingegeben( bool value )
 		{
-			grenzsteuersatzKapitalauszahlungEingegeben = value;
+			bool oldValue = this.grenzsteuersatzKapitalauszahlungEingegeben;
+			this.grenzsteuersatzKapitalauszahlungEingegeben = value;
+			doDataChangedEvent( oldValue, this.grenzsteuersatzKapitalauszahlungEingegeben );
 		}
 		
 		public bool isGrenzsteuersatzKapitalauszahlungEingegeben()
@@ -88,7 +90,7 @@ namespace Common_Core.Model.Personendaten
 		
 		public void setGrenzsteuersatzGesamtImAlterEingegeben( bool value )
 		{
-			// Unlike the other two "entered" flags, this one raises a data-changed event.
+			// Unlike the flag for the current rate, this one raises a data-changed event.
 			bool oldValue = this.grenzsteuersatzGesamtImAlterEingegeben;
 			this.grenzsteuersatzGesamtImAlterEingegeben = value;
 			doDataChangedEvent( oldValue, this.grenzsteuersatzGesamtImAlterEingegeben );
