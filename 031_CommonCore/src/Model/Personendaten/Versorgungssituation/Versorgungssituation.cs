@@ -62,6 +62,9 @@ namespace Common_Core.Model.Personendaten.Versorgungssituation {
             int idx = this.versorgungswegListe.indexOf(versorgungswegOld);
             if (idx >= 0)
             {
+                versorgungswegOld.deregisterDataChangedEvent(new DataChanged(doDataChangedEvent));
+                versorgungswegNew.registerDataChangedEvent(new DataChanged(doDataChangedEvent));
+                versorgungswegNew.setKunde(this.getKunde());
                 this.versorgungswegListe.remove(idx);
                 this.versorgungswegListe.insert(idx, versorgungswegNew);
                 doDataChangedEvent();
