@@ -109,9 +109,9 @@ public class VersorgungswegBestand : AbstractBaseObject, ICloneable {
     public void setVipa(VIPA? value) {
         VIPA? oldValue = vipa;
         vipa = value;
-        // A change is recorded when exactly one side is null or the two values differ. This setter
-        // replaces the dirty flag instead of combining it with the previous state.
-        setDirty(!((oldValue == null && vipa == null) || oldValue != null && oldValue.Equals(vipa)));
+        // A change is recorded when exactly one side is null or the two values differ; a pending
+        // dirty flag is kept.
+        setDirty(!((oldValue == null && vipa == null) || oldValue != null && oldValue.Equals(vipa)) || isDirty());
         doDataChangedEvent(oldValue, vipa);
         doDataChangedEvent(oldValue, vipa);
     }
@@ -447,7 +447,7 @@ public class VersorgungswegBestand : AbstractBaseObject, ICloneable {
             }
 
 
-            setDirty(oldValue.compareDate(ansparEndDatum) != 0);
+            setDirty(oldValue.compareDate(ansparEndDatum) != 0 || isDirty());
             doDataChangedEvent(oldValue, ansparEndDatum);
             doDataChangedEvent(oldValue, ansparEndDatum);
         }
