@@ -621,9 +621,9 @@ namespace Common_Core.Model.SzenarioDaten
 
             if (rententyp == Rententyp.RIESTER) {
                 // && binds tighter than ||, so this reads as: neither partner is eligible, or the
-                // client's own retirement age is too early.
+                // retirement age that counts for the Riester check is too early.
                 if (!getKunde().getInteressent().isFoerderfaehig() && !getKunde().getSzenario().getAnlagewuensche().isEhegatteFoerderfaehig() 
-                        || getKunde().getGrunddatenOutputs().getRentenbeginnAlter(VIPA.Kunde) < getKunde().getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterRiester()) {
+                        || !this.isRiesterFoerderfaehig()) {
                     eignung = Eignung.ROT;
                 }
             }
