@@ -238,6 +238,7 @@ namespace Common_Core.Model.SzenarioDaten
 		public void setRententypenMitAGZuschuss(ListJN<Rententyp> rententypenMitAGZuschuss)
 		{
 			this.rententypenMitAGZuschuss = rententypenMitAGZuschuss;
+			rententypenMitAGZuschussIntialized = true;
 		}
 		
 		/// <summary>
@@ -287,8 +288,8 @@ namespace Common_Core.Model.SzenarioDaten
 
 		public bool BegrenzungBAVAGZuschussProzentAufMaxSVBeitrag
 		{
-			get { return begrenzungBAVAGZuschussProzentAufMaxSVBeitrag; }
-			set { begrenzungBAVAGZuschussProzentAufMaxSVBeitrag = value; }
+			get { return isBegrenzungBAVAGZuschussProzentAufMaxSVBeitrag(); }
+			set { setBegrenzungBAVAGZuschussProzentAufMaxSVBeitrag(value); }
 		}
 		
 		public bool WeitergabeAGSVErsparnis
@@ -316,9 +317,13 @@ namespace Common_Core.Model.SzenarioDaten
 		}
 		
 		
+		/// <summary>
+		/// The serializer reads the stored field, so loading fills the stored list and no defaults
+		/// are mixed in; a file without the list gets the defaults from the getter method.
+		/// </summary>
 		public ListJN<Rententyp> RententypenMitAGZuschuss
 		{
-			get { return getRententypenMitAGZuschuss(); }
+			get { return rententypenMitAGZuschuss; }
 			set { setRententypenMitAGZuschuss(value); }
 		}
 	}
