@@ -113,11 +113,12 @@ namespace Common_Core.Model.SzenarioDaten.Ruhestandsbedarf
         }
 
         /// <summary>
-        /// Only the client's detail costs are reset. The partner block is left untouched.
+        /// The detail costs of both the client and the partner are reset.
         /// </summary>
         public void reset()
         {
             kostenblockGesundheitVI.resetDetailkosten();
+            kostenblockGesundheitPA.resetDetailkosten();
         }
 
 
