@@ -1,4 +1,5 @@
 using System;
+using System.Runtime.Serialization;
 using Common_Base;
 using Common_Base.Application;
 using Common_Base.Delegates;
@@ -22,12 +23,12 @@ namespace Common_Core.Model.SzenarioDaten.Ruhestandsbedarf {
 
               /// <summary>
               /// The care data and the care parameters are excluded from serialization. After
-              /// deserialization both fields are null, because no constructor runs to rebuild them.
+              /// deserialization both fields are rebuilt empty in onDeserialized.
               /// </summary>
               [NonSerialized]
-               private readonly PflegesituationGesamt pflegesituationGesamt;
+               private PflegesituationGesamt pflegesituationGesamt;
              [NonSerialized]
-               private readonly KernParameterPflege parameterPflege;
+               private KernParameterPflege parameterPflege;
         private BelastungenGesundheit belastungenGesundheit;
         private BelastungenMobilitaet belastungenMobilitaet;
         private BelastungenVererben belastungenVererben;
@@ -50,6 +51,12 @@ namespace Common_Core.Model.SzenarioDaten.Ruhestandsbedarf {
             belastungenWohnen = new BelastungenWohnen();
             belastungenWohnen.registerDataChangedEvent(doDataChangedEvent);
 
+            pflegesituationGesamt = new PflegesituationGesamt();
+            parameterPflege = new KernParameterPflege();
+        }
+
+        [OnDeserialized]
+        private void onDeserialized(StreamingContext context) {
             pflegesituationGesamt = new PflegesituationGesamt();
             parameterPflege = new KernParameterPflege();
         }
