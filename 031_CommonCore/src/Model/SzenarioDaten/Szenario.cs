@@ -158,6 +158,7 @@ namespace Common_Core.Model.SzenarioDaten
 			wiederanlage.registerDataChangedEvent(new DataChanged(doDataChangedEvent));
 			bavAGDaten.registerDataChangedEvent(new DataChanged(doDataChangedEvent));
 			tabellen.registerDataChangedEvent(new DataChanged(doDataChangedEvent));
+			tariffinderTarife.registerDataChangedEvent(new DataChanged(doDataChangedEvent));
 			
 			if (isRegisterCustomSettings())
 			{
