@@ -523,12 +523,10 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
         /// <param name="gewichtungsfaktor"></param>
         public void setGewichtungsfaktorSicherheit(decimal gewichtungsfaktor)
         {
-                    // Only the BAV factor goes through its setter, so only a change to the BAV
-                    // value raises the dirty flag. The other three types are written straight to
-                    // their fields and do not affect it.
-                    gewichtungsfaktorSicherheit_Basisrente  = gewichtungsfaktor;
-                    gewichtungsfaktorSicherheit_Riester  = gewichtungsfaktor;
-                    gewichtungsfaktorSicherheit_PrivateRente  = gewichtungsfaktor;
+                    // Every factor goes through its setter, as in the per-type method above.
+                    setGewichtungsfaktorSicherheit_Basisrente(gewichtungsfaktor);
+                    setGewichtungsfaktorSicherheit_Riester(gewichtungsfaktor);
+                    setGewichtungsfaktorSicherheit_PrivateRente(gewichtungsfaktor);
                     setGewichtungsfaktorSicherheit_BAV(gewichtungsfaktor);
             
         }
@@ -559,12 +557,10 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
 
         public void setGewichtungsfaktorBruttorendite(decimal gewichtungsfaktor)
         {
-                    // Only the BAV factor goes through its setter, so only a BAV change raises the
-                    // dirty flag. The other three types are assigned directly and do not affect
-                    // it.
-                    gewichtungsfaktorBruttorendite_Basisrente = gewichtungsfaktor;
-                    gewichtungsfaktorBruttorendite_Riester = gewichtungsfaktor;
-                    gewichtungsfaktorBruttorendite_PrivateRente = gewichtungsfaktor;
+                    // Every factor goes through its setter, as in the per-type method above.
+                    setGewichtungsfaktorBruttorendite_Basisrente(gewichtungsfaktor);
+                    setGewichtungsfaktorBruttorendite_Riester(gewichtungsfaktor);
+                    setGewichtungsfaktorBruttorendite_PrivateRente(gewichtungsfaktor);
                     setGewichtungsfaktorBruttorendite_BAV(gewichtungsfaktor);
             
         }
@@ -594,12 +590,10 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
 
         public void setGewichtungsfaktorTransparenz(decimal gewichtungsfaktor)
         {
-                    // Only the BAV factor goes through its setter, so only a BAV change raises the
-                    // dirty flag. The other three types are assigned directly and do not affect
-                    // it.
-                    gewichtungsfaktorTransparenz_Basisrente = gewichtungsfaktor;
-                    gewichtungsfaktorTransparenz_Riester = gewichtungsfaktor;
-                    gewichtungsfaktorTransparenz_PrivateRente = gewichtungsfaktor;
+                    // Every factor goes through its setter, as in the per-type method above.
+                    setGewichtungsfaktorTransparenz_Basisrente(gewichtungsfaktor);
+                    setGewichtungsfaktorTransparenz_Riester(gewichtungsfaktor);
+                    setGewichtungsfaktorTransparenz_PrivateRente(gewichtungsfaktor);
                     setGewichtungsfaktorTransparenz_BAV(gewichtungsfaktor);
             
         }
@@ -628,11 +622,10 @@ namespace Common_Core.Model.SzenarioDaten.Tariffinder
 
         public void setGewichtungsfaktorFlexibilitaet(decimal gewichtungsfaktor)
         {
-             // Only the BAV factor goes through its setter, so only a BAV change raises the dirty
-             // flag. The other three types are assigned directly and do not affect it.
-             gewichtungsfaktorFlexibilitaet_Basisrente = gewichtungsfaktor;
-             gewichtungsfaktorFlexibilitaet_Riester = gewichtungsfaktor;
-             gewichtungsfaktorFlexibilitaet_PrivateRente = gewichtungsfaktor;
+             // Every factor goes through its setter, as in the per-type method above.
+             setGewichtungsfaktorFlexibilitaet_Basisrente(gewichtungsfaktor);
+             setGewichtungsfaktorFlexibilitaet_Riester(gewichtungsfaktor);
+             setGewichtungsfaktorFlexibilitaet_PrivateRente(gewichtungsfaktor);
              setGewichtungsfaktorFlexibilitaet_BAV(gewichtungsfaktor);
             
         }
