@@ -157,7 +157,7 @@ namespace Common_Core.Model.SzenarioDaten
                 // getter.
                 if (isHatMaximaleSparleistung() && getmSparleistungAktuellesJahr(vipa) > maximalFoerderbareSparleistung)
                 {
-                    setmSparleistungAktuellesJahr(vipa, (maximalFoerderbareSparleistung - getEinmalBeitrag(vipa)));
+                    setmSparleistungAktuellesJahr(vipa, maximalFoerderbareSparleistung);
                     setDirty(true);
                 }
             }
@@ -178,7 +178,7 @@ namespace Common_Core.Model.SzenarioDaten
                 // object is marked dirty.
                 if (isHatMaximaleSparleistung() && getmEinmalBeitrag(vipa) > maximalFoerderbarerEinmalBeitrag)
                 {
-                    setmEinmalBeitrag(vipa, (maximalFoerderbarerEinmalBeitrag - getmSparleistungAktuellesJahr(vipa)));
+                    setmEinmalBeitrag(vipa, maximalFoerderbarerEinmalBeitrag);
                     setDirty(true);
                 }
             }
