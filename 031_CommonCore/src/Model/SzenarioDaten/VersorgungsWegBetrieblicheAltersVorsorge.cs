@@ -437,7 +437,7 @@ namespace Common_Core.Model.SzenarioDaten
                     {
                         return new decimal(20000);
                     }
-                    if (this.isHatMaximaleSparleistung())
+                    if (this.isHatMaximaleSparleistung() && versorgungsWegBasisrente.getVersorgungswegBasisrente().getVersorgung(new VIPA?(VIPA.VIPA_GESAMT)).getAnsparphase().size() > 0)
                     {
                         return MathUtilsJN.round(Math.Min(versorgungsWegBasisrente.getVersorgungswegBasisrente().getVersorgung(new VIPA?(VIPA.VIPA_GESAMT)).getAnsparphase().get(0).getSparleistungMaximalFoerderbar(), alterseinkuenftegesetz), 2);
                     }
