@@ -32,7 +32,7 @@ namespace Common_Core.Model.SzenarioDaten
 
 		/// <summary>
 		/// Shared calculation mapper, created once per instance from the configured class name;
-		/// getRiesterMapper binds it to the current customer on first use.
+		/// getRiesterMapper binds it to the current customer on each use.
 		/// </summary>
 		private readonly Calc_VersorgungswegRiester_Mapper riesterMapper;
 		private Boolean kundeVerheiratet;
@@ -86,7 +86,7 @@ namespace Common_Core.Model.SzenarioDaten
 		/// <returns></returns>
 		public Calc_VersorgungswegRiester_Mapper getRiesterMapper()
 		{
-			if (riesterMapper.getKunde() == null)
+			if (riesterMapper.getKunde() != getKunde())
 			{
 				riesterMapper.setKunde(getKunde());
 			}
