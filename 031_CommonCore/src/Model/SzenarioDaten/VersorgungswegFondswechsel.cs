@@ -904,6 +904,7 @@ namespace Common_Core.Model.SzenarioDaten
 
 	    public decimal getErtraegeNachSteuernRentenbeginnJahr() 
 	    {
+	        cleanUp();
 	        if (versorgungswegeKapital.size() > 0)
 	        {
 	            // Gain = final after-tax capital minus the user's own savings, with carried-over
