@@ -574,7 +574,7 @@ namespace Common_Core.Model.SzenarioDaten
         {
             Betrag b = new Betrag(getSparleistungAktuellesJahrPA(),
                 getBeitragsDynamikPA(),
-                getVersicherungsbeginnVI().getYear(),
+                getVersicherungsbeginnPA().getYear(),
                 startdatumAnsparphaseEndjahr.getYear(),
                 0,
                 getBeitragsZahlungsdauerPA(),
