@@ -14,13 +14,6 @@ namespace Common_Core.Repository.Implementation.XML.Base
      */
     public static void persist(Object entity, String file)
     {
-      // The old file is deleted before writing, so if serialization then fails the previous data
-      // is already gone.
-      if (FileUtilJN.existsFile(file))
-      {
-        FileUtilJN.deleteFile(file);
-      }
-
       // Folders are created only when the application context allows it; otherwise the target
       // folder must already exist.
       if (AppContextProvider.CreateFolders)
@@ -28,7 +21,16 @@ namespace Common_Core.Repository.Implementation.XML.Base
         FileUtilJN.createFolder(file);
       }
 
-      XMLSerializerJN.serialize(entity, file);
+      String tempFile = file + ".tmp";
+      XMLSerializerJN.serialize(entity, tempFile);
+
+      // The old file is deleted only after the new content has been written successfully.
+      if (FileUtilJN.existsFile(file))
+      {
+        FileUtilJN.deleteFile(file);
+      }
+
+      System.IO.File.Move(tempFile, file);
     }
 
     /**
