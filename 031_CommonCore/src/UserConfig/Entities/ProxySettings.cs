@@ -168,10 +168,13 @@ namespace Common_Core.UserConfig.Entities
 
         public void deregisterDataChangedEvent(DataChanged dataChanged)
         {
-            while (!this.isDataChangedEventNULL())
+            DataChanged before;
+            do
             {
+                before = ProxySettings.dataChanged;
                 DataChangedEvent -= dataChanged;
             }
+            while (!Object.ReferenceEquals(before, ProxySettings.dataChanged));
         }
 
         /// <summary>
