@@ -70,9 +70,8 @@ namespace Common_Core.Util.Chart
 
             for (int i = 0; i < getArrayLength(); i++)
             {
-                // The label formats the pair's value as a percentage, the same value that gives
-                // the bar height.
-                result[i] = FormatJN.ProzentWert(zinsKapital.get(i).getValue());
+                // The label formats the pair's key (the interest rate) as a percentage.
+                result[i] = FormatJN.ProzentWert(zinsKapital.get(i).getKey());
             }
 
             return result;
