@@ -33,12 +33,12 @@ namespace Common_Core.Util.Chart {
                 chartDesc.getItems().add(itemErsparnisBuergerentlastungsgesetz);
             }
 
-            // Row 2 exists only when both flags are true; with showKVPV alone the matrix has two
-            // rows, so reading index 2 goes out of range.
+            // The KVPV series is always the last row: row 2 when both flags are true, row 1 when
+            // showKVPV is set alone.
             if (showKVPV)
             {
                 var itemBelastungErhoehungGKV = new ItemBar();
-                fillItemBarBelastungErhoehungGKV(itemBelastungErhoehungGKV, ArrayUtilJN.getSecondDimValues(valuesX, 2));
+                fillItemBarBelastungErhoehungGKV(itemBelastungErhoehungGKV, ArrayUtilJN.getSecondDimValues(valuesX, valuesX.GetLength(0) - 1));
                 chartDesc.getItems().add(itemBelastungErhoehungGKV);
             }
 
@@ -90,9 +90,9 @@ namespace Common_Core.Util.Chart {
                 }
                 if (showKVPV)
                 {
-                    // Writing row 2 needs three rows, which exist only when showBEntlG is also
-                    // true; otherwise this index is out of range.
-                    valuesX[2, i] = betragdatum2.get(i).getBetragswert() / 12;
+                    // This series goes into the last row, which is row 2 only when showBEntlG is
+                    // also true and row 1 otherwise.
+                    valuesX[count - 1, i] = betragdatum2.get(i).getBetragswert() / 12;
                 }
 
             }
