@@ -42,7 +42,7 @@ namespace Common_Core.Util
 		private static int ermittletUnisexAnpassungsMonateRiester(int unisexAnpassungsMonateGrundsaetzlich, DateTimeJN versicherungsStartdatum)
 		{
 			// vor 01.01.2006 hat es keinen Unisextarif gegeben
-			if (versicherungsStartdatum.compareDateWithoutYear(new DateTimeJN(2006, 1, 1)) < 0)
+			if (versicherungsStartdatum.compareDate(new DateTimeJN(2006, 1, 1)) < 0)
 				return 0;
 			return unisexAnpassungsMonateGrundsaetzlich;
 		}
