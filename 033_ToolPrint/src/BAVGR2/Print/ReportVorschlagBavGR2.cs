@@ -62,7 +62,7 @@ namespace Tool_Print.BAVGR2.Print
                                                            ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege().getProduktDefaultName(pBAVGR.getAusgewaehlterWeg2()));
                 // In the combined variant, rententyp is the route of this call's own output. The
                 // other route's type comes in through rententyp_V1.
-                rententyp = pBAVGR.getAusgewaehlterWeg2();
+                rententyp = pBAVGR.getAusgewaehlterWeg1();
             }
 
             //Brutto Bezüge - Volldenglisch aus Calc
