@@ -268,8 +268,7 @@ namespace Tool_Print.BRINONO.Print
                 }
 
                 chartDaten5.add(vw);
-                // name is not reset between products, so a name that matches none of these
-                // prefixes repeats the previous product's label, or is empty for the first one.
+                // A name that matches none of these prefixes is printed as the product's own name.
                 // The short labels with * and ** must match footnotes in the template.
                 if (vw.getName().ToLower().StartsWith("aktien"))
                 {
@@ -286,6 +285,10 @@ namespace Tool_Print.BRINONO.Print
                 else if (vw.getName().ToLower().StartsWith("leben"))
                 {
                     name = "LV **";
+                }
+                else
+                {
+                    name = vw.getName();
                 }
                 
                 produkt = produkt + i + name;
@@ -410,6 +413,10 @@ namespace Tool_Print.BRINONO.Print
                 else if (vw.getName().ToLower().StartsWith("leben"))
                 {
                     name = "Lebensversicherung";
+                }
+                else
+                {
+                    name = vw.getName();
                 }
 
                 produkt = produkt + vorneLeerzeichen + name;
