@@ -106,9 +106,9 @@ namespace Tool_Print.ELLEREL.Print
             setTxCTextIfExists(("<varSteigerungBasisrente>"), FormatJN.ProzentWert(szenario.getELLERELDaten().getSteigerungBasisrente()));
             // This repeats the line above and sets the same placeholder to the same value.
             setTxCTextIfExists(("<varSteigerungBasisrente>"), FormatJN.ProzentWert(szenario.getELLERELDaten().getSteigerungBasisrente()));
-            // Prints "vollständig" when the current yearly ancillary costs do not exceed the gross
-            // pension in the first pension year, otherwise "teilweise".
-            setTxCTextConditional(("<varDeckungNebenkostenJaNein>"), szenario.getELLERELDaten().getAktuelleNebenkosten() <= szenario.getELLERELDaten().getBruttorenteRentenBeginnJahr(), "vollständig", "teilweise");
+            // Prints "vollständig" when the yearly ancillary costs in the first pension year do not
+            // exceed the gross pension in that year, otherwise "teilweise".
+            setTxCTextConditional(("<varDeckungNebenkostenJaNein>"), szenario.getELLERELDaten().getNebenkostenRentenbeginnJahr() <= szenario.getELLERELDaten().getBruttorenteRentenBeginnJahr(), "vollständig", "teilweise");
             setTxCTextIfExists((("<varSummeSteuerersparnisBasisrente>")), FormatJN.EUROWert(szenario.getELLERELDaten().getSteuerersparnisGesamt()));
 
 
