@@ -139,7 +139,7 @@ namespace Tool_Print.FPR.Print
             setTxCTextIfExists("<varAlterRentenEndjahr>", summeNettorenten.getKey().ToString());
 
             //Neu für FPR:
-            hideTxCTextConditional("<varLaufenderBeitragStart>", "<varLaufenderBeitragEnde>", szenario.getVersorgungsWegBasisrente().getBeitragsvariante() != Beitragsvariante.EINMALEINLAGE);
+            hideTxCTextConditional("<varLaufenderBeitragStart>", "<varLaufenderBeitragEnde>", szenario.getVersorgungsWegBasisrente().getBeitragsvariante() == Beitragsvariante.EINMALEINLAGE);
             // Hides sections before numbering, so the table of contents follows the same settings.
             hideCategories();
 
