@@ -158,8 +158,8 @@ namespace Tool_Print.FenleBex.Print
                                (weg.getVersicherungsbeginnVI().getYear()).ToString());
 
             //Setzen der Boolvariablen
-            hideTxCTextConditional("<var" + varWeg + "BeitragKonstantStart>", "<var" + varWeg + "BeitragKonstantEnde>", getKunde().getBerechnungsparameter().getNettoaufwand().getNettoaufwandBerechnung() == NettoaufwandBerechnung.Konstant);
-            hideTxCTextConditional("<var" + varWeg + "BeitragDynamischStart>", "<var" + varWeg + "BeitragDynamischEnde>", getKunde().getBerechnungsparameter().getNettoaufwand().getNettoaufwandBerechnung() == NettoaufwandBerechnung.Dynamisch);
+            hideTxCTextConditional("<var" + varWeg + "BeitragKonstantStart>", "<var" + varWeg + "BeitragKonstantEnde>", getKunde().getBerechnungsparameter().getNettoaufwand().getNettoaufwandBerechnung() != NettoaufwandBerechnung.Konstant);
+            hideTxCTextConditional("<var" + varWeg + "BeitragDynamischStart>", "<var" + varWeg + "BeitragDynamischEnde>", getKunde().getBerechnungsparameter().getNettoaufwand().getNettoaufwandBerechnung() != NettoaufwandBerechnung.Dynamisch);
   
             switch (weg.getRententyp())
             {
