@@ -195,9 +195,12 @@ namespace Tool_Print.RRP.Print
         {
             generateGraphRenditevergleich();
 
-            // Called for privateRente even when it is null, unlike the text replacement above.
+            // Called for privateRente only when it is set, like the text replacement above.
             generateGraphAngespartesKapital(basisrente);
-            generateGraphAngespartesKapital(privateRente);
+            if (privateRente != null)
+            {
+                generateGraphAngespartesKapital(privateRente);
+            }
         }
 
         private void generateGraphRenditevergleich()
