@@ -369,7 +369,7 @@ namespace EvnoTo.BIO.Model.SzenarioDaten.Biometriebepunktung
 					int gfvWert = this.kriterienbepunktung[Types.Enum.EnumKriterium.AblehnungGFV][3];
 					if (!StringUtilJN.isNullOrEmpty(berufsString)) {
 						OccupationList.OccupationGFVSKV berufsRisikoKlasse = ((BIOSzenario)this.getKunde().getSzenario()).getOccupcationList().getOccupationGFVSKV(berufsString);
-						string gfvString = berufsRisikoKlasse.GFV;
+						string gfvString = berufsRisikoKlasse.GFV ?? string.Empty;
 						if (gfvString.Equals("A+")) {
 							gfvWert = this.kriterienbepunktung[Types.Enum.EnumKriterium.RisikoarmerBeruf][3];
 						} else if (gfvString.Equals("A")) {
@@ -586,18 +586,18 @@ namespace EvnoTo.BIO.Model.SzenarioDaten.Biometriebepunktung
 				case Types.Enum.EnumRisikoKategorie.BERUFSUNFAEHIGKEIT:
 					// BU and EU use the same exclusion rules, but only BU switches its scenario
 					// part to not be implemented.
-					if (this.getFamiliaereSituation() == Types.Enum.EnumKriterium.Rentner || this.getKunde().getInteressent().getAlter() <= 5 || bUClass == -1 || gfv.Equals("Schüler") || bu.Equals("Schüler/in (Sek. II/gymnasiale Oberstufe)") || bu.Equals("Schüler/in (Sonstige)") || alterDesKundenBUS < 15 || alterDesKundenBUS > altersgrenzeDesBerufes) {
+					if (this.getFamiliaereSituation() == Types.Enum.EnumKriterium.Rentner || this.getKunde().getInteressent().getAlter() <= 5 || bUClass == -1 || "Schüler".Equals(gfv) || "Schüler/in (Sek. II/gymnasiale Oberstufe)".Equals(bu) || "Schüler/in (Sonstige)".Equals(bu) || alterDesKundenBUS < 15 || alterDesKundenBUS > altersgrenzeDesBerufes) {
 						ampel = Types.Enum.Ampel.Grau;
 						sz.getBUS().setUmsetzen(false);
 					}
 					break;
 				case Types.Enum.EnumRisikoKategorie.ERWERBSUNFAEHIGKEIT:
-					if (this.getFamiliaereSituation() == Types.Enum.EnumKriterium.Rentner || this.getKunde().getInteressent().getAlter() <= 5 || bUClass == -1 || gfv.Equals("Schüler") || bu.Equals("Schüler/in (Sek. II/gymnasiale Oberstufe)") || bu.Equals("Schüler/in (Sonstige)") || alterDesKundenBUS < 15 || alterDesKundenBUS > altersgrenzeDesBerufes) {
+					if (this.getFamiliaereSituation() == Types.Enum.EnumKriterium.Rentner || this.getKunde().getInteressent().getAlter() <= 5 || bUClass == -1 || "Schüler".Equals(gfv) || "Schüler/in (Sek. II/gymnasiale Oberstufe)".Equals(bu) || "Schüler/in (Sonstige)".Equals(bu) || alterDesKundenBUS < 15 || alterDesKundenBUS > altersgrenzeDesBerufes) {
 						ampel = Types.Enum.Ampel.Grau;
 					}
 					break;
 				case Types.Enum.EnumRisikoKategorie.KRANKENTAGEGELD:
-					if (gfv == null || this.getFamiliaereSituation() == Types.Enum.EnumKriterium.Rentner || this.getKunde().getInteressent().getAlter() <= 5 || gfv.Equals("Schüler") || gfv.Equals("Student") || bu.Equals("Schüler/in (Sek. II/gymnasiale Oberstufe)") || bu.Equals("Schüler/in (Sonstige)") || sz.getBUS().getEducation() == SyraNor.Quotes.QuariNia.Contacts.Contact_Enums.EducationLevels.HighSchool_Student) {
+					if (gfv == null || this.getFamiliaereSituation() == Types.Enum.EnumKriterium.Rentner || this.getKunde().getInteressent().getAlter() <= 5 || gfv.Equals("Schüler") || gfv.Equals("Student") || "Schüler/in (Sek. II/gymnasiale Oberstufe)".Equals(bu) || "Schüler/in (Sonstige)".Equals(bu) || sz.getBUS().getEducation() == SyraNor.Quotes.QuariNia.Contacts.Contact_Enums.EducationLevels.HighSchool_Student) {
 						ampel = Types.Enum.Ampel.Grau;
 					}
 					break;
@@ -612,7 +612,7 @@ namespace EvnoTo.BIO.Model.SzenarioDaten.Biometriebepunktung
 				case Types.Enum.EnumRisikoKategorie.RLS:
 					// RLS is allowed only between ages 18 and 69 at the start of cover, and never
 					// for pensioners.
-					if (this.getFamiliaereSituation() == Types.Enum.EnumKriterium.Rentner || alterDesKundenRLS < 18 || alterDesKundenRLS > 69 || gfv.Equals("Unterwasserschweißer")) {
+					if (this.getFamiliaereSituation() == Types.Enum.EnumKriterium.Rentner || alterDesKundenRLS < 18 || alterDesKundenRLS > 69 || "Unterwasserschweißer".Equals(gfv)) {
 						ampel = Types.Enum.Ampel.Grau;
 						sz.getRLS().setUmsetzen(false);
 					}
