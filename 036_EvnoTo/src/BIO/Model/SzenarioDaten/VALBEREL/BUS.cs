@@ -595,10 +595,16 @@ namespace EvnoTo.BIO.Model.Szenariodaten.VALBEREL
             if (isDirty() && !updating)
             {
                 updating = true;
-                output = mapper.berechne(getVersicherungsbeginn(), getOfferParameter(), getProposalParameter(), getDeskWorkAllocation(), getEducation(), getLeistung(), getEndalter(), getDeferredPeriod(), getPostClaimEscalation(), getPreClaimIndexation(), getVersicherungsalter(),false);
-                updating = false;
-                // Dirty is cleared only after the quote is stored; if berechne throws, updating
-                // stays true and later calls skip the recalculation.
+                try
+                {
+                    output = mapper.berechne(getVersicherungsbeginn(), getOfferParameter(), getProposalParameter(), getDeskWorkAllocation(), getEducation(), getLeistung(), getEndalter(), getDeferredPeriod(), getPostClaimEscalation(), getPreClaimIndexation(), getVersicherungsalter(),false);
+                }
+                finally
+                {
+                    updating = false;
+                }
+                // Dirty is cleared only after the quote is stored; if berechne throws, the quote
+                // stays dirty and the next call recalculates.
                 setDirty(false);
             }
         }
