@@ -474,7 +474,8 @@ namespace EvnoTo.Calc_Mapper
                 // Sozialversicherungsersparnis
                 //--------------------------------------
                 bool isEndjahrWithSFAnKonstant = personendaten.isSparleistungFuerAlleJahreGegeben() && i == getKunde().getGrunddatenOutputs().getRentenbeginnDatum(vipa).getYear() && i == personendaten.getSparleistungAlleJahre().get(personendaten.getSparleistungAlleJahre().size() - 1).getJahr();
-                if (isEndjahrWithSFAnKonstant && sparleistungVorjahr > 0)
+                bool skaliereAusVorjahr = isEndjahrWithSFAnKonstant && sparleistungVorjahr > 0;
+                if (skaliereAusVorjahr)
                 {
                     // In the last saving year, when every year's contribution is given and that
                     // year is the retirement year, the social security saving is scaled from the
@@ -496,7 +497,7 @@ namespace EvnoTo.Calc_Mapper
 
                 // Steuerersparnis
                 //--------------------------------------
-                if (isEndjahrWithSFAnKonstant && sparleistungVorjahr > 0)
+                if (skaliereAusVorjahr)
                 {
                     // The list cannot be empty here. sparleistungVorjahr only becomes positive in
                     // the else branch, and that same iteration then adds an entry. Yearly values
