@@ -378,7 +378,7 @@ namespace EvnoTo.Calc_Mapper
                                                                           gesamtErsparnisSchnitt,
                                                                           fendeDorsCode,
                                                                           valberelCustomFonds,
-                                                                          veryDirtyHackVALBEREL);
+                                                                          false);
 
                         input_gnrFuerMaxSteigerungen.FundGrowthRate = (short)i;
 
