@@ -10,7 +10,7 @@ namespace EvnoTo.Common
     /// </summary>
     public class TarifInformationen
     {
-        private static TarifInformationen tarifinformationen = null;
+        private static volatile TarifInformationen tarifinformationen = null;
         private IMapJN<string, TarifInfo> infos;
 
         private static object lockObject = new object();
@@ -27,8 +27,8 @@ namespace EvnoTo.Common
 
 
         /// <summary>
-        /// Uses double-checked locking. The instance is assigned before initializeInformation runs,
-        /// so another thread can skip the lock and see it while infos is still null.
+        /// Uses double-checked locking. The instance is assigned only after initializeInformation has run,
+        /// so another thread that skips the lock never sees it while infos is still null.
         /// </summary>
         public static TarifInformationen getInstance()
         {
@@ -38,8 +38,9 @@ namespace EvnoTo.Common
                 {
                     if (tarifinformationen == null)
                     {
-                        tarifinformationen = new TarifInformationen();
-                        tarifinformationen.initializeInformation();
+                        TarifInformationen instance = new TarifInformationen();
+                        instance.initializeInformation();
+                        tarifinformationen = instance;
                     }
                 }
             }
