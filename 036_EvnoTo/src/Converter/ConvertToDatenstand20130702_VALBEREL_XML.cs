@@ -26,8 +26,7 @@ namespace EvnoTo.Converter
             DirectoryInfo kundeDir = new DirectoryInfo(ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() +
                 strKundenGuid);
             // The list is captured before any deletion. Once a listed folder is deleted, entries
-            // for folders inside it no longer exist, and a later Delete on one of them would
-            // throw.
+            // for folders inside it no longer exist and are skipped.
             DirectoryInfo[] dirs = kundeDir.GetDirectories("*", SearchOption.AllDirectories);
 
             foreach (DirectoryInfo item in dirs)
@@ -41,7 +40,8 @@ namespace EvnoTo.Converter
                     item.Name == "ASt" ||
                     item.Name == "BAVGR")
                 {
-                    item.Delete(true);
+                    if (Directory.Exists(item.FullName))
+                        item.Delete(true);
                 }
             }
         }
