@@ -50,7 +50,8 @@ namespace EvnoTo.Converter
                     item.Name == "INVEST" ||
                     item.Name == "EBT")
                 {
-                    item.Delete(true);
+                    if (Directory.Exists(item.FullName))
+                        item.Delete(true);
                 }
             }
         }
