@@ -122,7 +122,9 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
 
 		public void setFondauswahl(GIRFunds value)
 		{
+			GIRFunds num = this.fondsauswahl;
 			this.fondsauswahl = value;
+			base.doDataChangedEvent(num, this.fondsauswahl);
 		}
 
 		public GIRFunds getFondauswahl()
@@ -405,9 +407,9 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
 
 		public int getRentenbeginnAlter()
 		{
-			// The payment start age used for validation is never reported below 60, so a deferred
-			// start before 60 does not trip the minimum-age check here.
-			return Math.Max(this.getKunde().getPerson(this.getVipa()).getAlterExakt(this.rentenzahlungsbeginnDatum), 60);
+			// The payment start age used for validation is the exact age at the payment start date,
+			// so a deferred start before 60 trips the minimum-age check.
+			return this.getKunde().getPerson(this.getVipa()).getAlterExakt(this.rentenzahlungsbeginnDatum);
 		}
 
 		public DateTimeJN getMindestrentenzahlungsbeginn()
