@@ -72,7 +72,20 @@ namespace EvnoTo.Util
                 // Zero or a negative gap produces no quote. The method then returns (0, null).
                 if (nettomonatsbeitrag > 0)
                 {
-                    outputVALBEREL = this.berechneNoetigeSparratePrivat(kunde, nettomonatsbeitrag);
+                    switch (rententyp)
+                    {
+                        case Rententyp.BASISRENTE_2005:
+                            outputVALBEREL = this.berechneNoetigeSparrateGNR(kunde, nettomonatsbeitrag);
+                            break;
+                        case Rententyp.BETRIEBLICHE_ALTERSVERSORGUNG:
+                        case Rententyp.DIREKTZUSAGE:
+                        case Rententyp.RUECKDECKUNGSVERSICHERUNG:
+                            outputVALBEREL = this.berechneNoetigeSparrateGNB(rententyp, VIPA.VIPA0, kunde, nettomonatsbeitrag);
+                            break;
+                        default:
+                            outputVALBEREL = this.berechneNoetigeSparratePrivat(kunde, nettomonatsbeitrag);
+                            break;
+                    }
                 }
 
                 if (outputVALBEREL != null)
