@@ -39,8 +39,8 @@ namespace EvnoTo.Util
 
         public static bool BerechneDrehscheibeBasisrente
         {
-            get { return berechneFuerDrehscheibenApps; }
-            set { berechneFuerDrehscheibenApps = value; }
+            get { return berechneDrehscheibeBasisrente; }
+            set { berechneDrehscheibeBasisrente = value; }
         }
 
         public static bool CalcGNR_brutto
