@@ -146,7 +146,7 @@ namespace BriroBex.GIR
                 printOptions.OutputFileName.Insert(printOptions.OutputFileName.Length - 4, "FundsDoc"));
             // Writes "OfferFinal.pdf" for "Offer.pdf"; an existing file with that name is
             // overwritten.
-            MergePdfs(combinedFinalDocsList, printOptions.OutputPath + printOptions.OutputFileName.Insert(printOptions.OutputFileName.Length - 4, "Final"));
+            MergePdfs(combinedFinalDocsList, Path.Combine(printOptions.OutputPath, printOptions.OutputFileName.Insert(printOptions.OutputFileName.Length - 4, "Final")));
 
             // Must match the output name built in the call above, or the caller receives a path to
             // a file that was not written.
