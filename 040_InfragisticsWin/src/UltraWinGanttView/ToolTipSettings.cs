@@ -1201,6 +1201,7 @@ namespace Infragistics.Win.UltraWinGanttView
                 || this.ShouldSerializeDisplayEndDateTime()
                 || this.ShouldSerializeDisplayName()
                 || this.ShouldSerializeDisplayPercentComplete()
+                || this.ShouldSerializeDisplayCompleteThrough()
                 || this.ShouldSerializeDisplayStartDateTime()
                 || this.ShouldSerializeDisplayTitle()
                 || this.ShouldSerializeTitle()
