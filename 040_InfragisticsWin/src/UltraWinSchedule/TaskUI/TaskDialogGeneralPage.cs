@@ -80,7 +80,7 @@ namespace Infragistics.Win.UltraWinSchedule.TaskUI
             this.calendarStartDate.Value = task.StartDateTime;
             this.calendarEndDate.Value = task.EndDateTimeResolved;
 
-            this.numEditorPercentageComplete.Value = task.PercentComplete;
+            this.numEditorPercentageComplete.Value = (double)task.PercentComplete;
 
             if (includeDuration)
             {
