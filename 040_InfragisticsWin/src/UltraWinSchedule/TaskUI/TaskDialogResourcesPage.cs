@@ -93,17 +93,16 @@ namespace Infragistics.Win.UltraWinSchedule.TaskUI
                 {
                     case Activation.AllowEdit:
                         {
-                            // AllowUpdate is set to False in both editable cases, so existing rows
-                            // are not edited in place. New rows are still added through the
-                            // template row.
-                            this.gridResources.DisplayLayout.Override.AllowUpdate = DefaultableBoolean.False;
+                            // AllowUpdate is set to True here, so existing rows can be edited in
+                            // place. New rows are still added through the template row.
+                            this.gridResources.DisplayLayout.Override.AllowUpdate = DefaultableBoolean.True;
                             this.gridResources.DisplayLayout.Override.AllowAddNew = AllowAddNew.Yes;
                             break;
                         }
                     case Activation.ActivateOnly:
                         {
                             this.gridResources.DisplayLayout.Override.AllowUpdate = DefaultableBoolean.False;
-                            this.gridResources.DisplayLayout.Override.AllowAddNew = AllowAddNew.Yes;
+                            this.gridResources.DisplayLayout.Override.AllowAddNew = AllowAddNew.No;
                             this.gridResources.DisplayLayout.Override.SelectTypeCell = SelectType.None;
                             break;
                         }
