@@ -182,9 +182,9 @@ namespace Tool_Core.BAVGR2.Adapter.Lohnsteuer
 
 		public decimal getZahlKinderfreibetraege()
 		{
-			// Child allowances are passed on only outside tax classes IV and V; for those two
+			// Child allowances are passed on only outside tax classes V and VI; for those two
 			// classes the result is always 0.
-			if (kunde.getPerson(vipa).getLohnsteuerklasse() != Lohnsteuerklasse.KLASSE_IV
+			if (kunde.getPerson(vipa).getLohnsteuerklasse() != Lohnsteuerklasse.VI
 			    && kunde.getPerson(vipa).getLohnsteuerklasse() != Lohnsteuerklasse.KLASSE_V)
 			{
 				return kunde.getPerson(vipa).getLohndaten().getKinderfreibetrag();
