@@ -173,8 +173,8 @@ namespace Tool_Core.BKV.Service.Lohnsteuer
             {
                 return new decimal(0);
             }
-            // Tax class V gets no child allowances regardless of the stored count.
-            if (mitarbeiter.getLohnsteuerklasse() != Lohnsteuerklasse.V)
+            // Tax classes V and VI get no child allowances regardless of the stored count.
+            if (mitarbeiter.getLohnsteuerklasse() != Lohnsteuerklasse.V && mitarbeiter.getLohnsteuerklasse() != Lohnsteuerklasse.VI)
             {
                 return mitarbeiter.getKinderfreibetrag();
             }
