@@ -145,6 +145,26 @@ namespace Tool_Core.Tests
         }
 
         [Fact]
+        public void VALNENOCalculatesAnEmployeeInTaxClassVIWithAChildAllowance()
+        {
+            fixture.Oeffne<VALNENOSzenario>("VALNENO");
+            Mitarbeiter m = new Mitarbeiter();
+            m.setGeburtsdatum(new DateTimeJN(1980, 5, 17));
+            m.setBundesland(Bundesland.BaWue);
+            m.setLohnsteuerklasse(Lohnsteuerklasse.VI);
+            m.getLohndaten().setKinderfreibetrag(1m);
+            m.setBruttogehalt(24000m);
+            m.setKrankenversicherung(Krankenversicherung.GKV);
+            m.setRentenbeginnalter(67);
+            m.setBeitragsvorgabeV1(Beitragsvorgabe.BRUTTO_UMWANDLUNG_MONATLICH);
+            m.setEntgeltumwandlungV1(600m);
+
+            // Class VI has no child allowances, so the stored one is not passed to the wage tax.
+            IOutputVALNENO o = new VALNENOService().Calculate(m, Rententyp.DIREKTVERSICHERUNG_NACH_72, false);
+            Assert.Equal(50m, o.getOutput(BerechnungsTarget.VORSCHLAG1).getProduktbeitrag());
+        }
+
+        [Fact]
         public void UKRPaysTheSupportFundOutAsPensionOrLumpSum()
         {
             // The configuration offers the support fund route.
