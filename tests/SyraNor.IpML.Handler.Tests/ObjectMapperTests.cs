@@ -8,6 +8,7 @@ using SyraNor.IpML.Handler;
 using SyraNor.Quotes.QuariNia.Contacts;
 using SyraNor.Quotes.QuariNia.Enums;
 using SyraNor.Quotes.QuariNia.Printing;
+using SyraNor.Quotes.QuariNia.Products.GFV;
 using SyraNor.Quotes.QuariNia.Products.BUS;
 using SyraNor.Quotes.QuariNia.Products.RLS;
 using SyraNor.Quotes.QuariNia.Validation;
@@ -171,6 +172,30 @@ namespace SyraNor.IpML.Handler.Tests
             Assert.Equal(60, back.Life1LifeCoverRatio);
             Assert.Equal(40, back.Life2LifeCoverRatio);
             Assert.Equal(CommissionOptions.N_A, back.BrokerCommissionCode);
+        }
+
+        [Fact]
+        public void GfvQuote_WithLifeLongCover_MapsToIpMLAndBack()
+        {
+            var input = new GFV_Input(Calculator_Types.GFV)
+            {
+                PolicyStartDate = Start,
+                CalculationBasis = 0,
+                CalculationBasisAmount = 1000m,
+                PremiumFrequency = 0,
+                RetirementAge = 67,
+                PostClaimEscalation = "0",
+                LifeLongCover = true,
+                LifeAssured = Life("L1", "Anna", 1980, "1"),
+                PolicyOwner = Life("L1", "Anna", 1980, "1"),
+            };
+            input.LifeAssured.OccupationDetails.OccupationGroup = 1;
+
+            IpMLDocument ipml = ThroughXml(ObjectMapper.GetQuoteAsIpML(new GFV_Quote { Input = input }, null, "Berechnungssoftware", "ClientLink Service"));
+
+            Assert.True(ipml.product.policyDuration.lifeLong);
+            ipml.product.commissionID = CommissionIDType.Non;
+            Assert.True(((GFV_Input)ObjectMapper.GetQuoteInput(ipml)).LifeLongCover);
         }
 
         [Fact]
