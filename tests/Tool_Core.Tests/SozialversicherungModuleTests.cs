@@ -129,6 +129,25 @@ namespace Tool_Core.Tests
         }
 
         [Fact]
+        public void BKVCalculatesAStaffOfPrivatelyInsuredEmployeesOnly()
+        {
+            BKVSzenario s = fixture.Oeffne<BKVSzenario>("BKV");
+            Mitarbeiter ma = new Mitarbeiter();
+            ma.setGeburtsdatum(new DateTimeJN(1985, 1, 1));
+            ma.setBruttogehalt(3000m);
+            ma.setKrankenversicherung(Krankenversicherung.PRIVAT);
+            ma.setLohnsteuerklasse(Lohnsteuerklasse.I);
+            ma.setBundesland(Bundesland.BaWue);
+            s.getMitarbeiter().add(ma);
+
+            IOutputBKV o = new BKVService().Calculate(s.getMitarbeiter(), s.getTarife(), s.getTarifTyp(), s.getFinanzierung(), s.getAGAnteilBKV(),
+                AppContextProvider.getApplicationContext().getBerechnungsdatum(), !s.isKostenuebernahmeInEuro(), s.getKunde().getBundesland(), s.isKombiVorsorgePro());
+
+            // Without statutorily insured employees there is no flat-rate tax to pay.
+            Assert.Equal(0m, o.getOutput(BerechnungsTarget.ESTG).getAufwandLST());
+        }
+
+        [Fact]
         public void BKVImportTakesTaxClassSixAsRomanNumeralOrDigit()
         {
             fixture.Oeffne<BKVSzenario>("BKV");
