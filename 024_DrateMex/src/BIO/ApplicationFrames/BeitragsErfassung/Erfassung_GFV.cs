@@ -262,6 +262,11 @@ namespace DrateMex.BIO.ApplicationFrames.BeitragsErfassung
         /// <param name="e"></param>
         private void neVersBeginn_Validated(object sender, EventArgs e)
         {
+            if (!(neVersBeginn.Value is DateTime))
+            {
+                neVersBeginn.Value = szenario.getGFV().getVersicherungsbeginn().getDateTime();
+                return;
+            }
             DateTimeJN test = new DateTimeJN();
             test.setDateTime((DateTime)neVersBeginn.Value);
 
