@@ -113,6 +113,11 @@ namespace DrateMex.BIO.ApplicationFrames.BeitragsErfassung
 
         private void neVersBeginn_Validated(object sender, EventArgs e)
         {
+            if (!(neVersBeginn.Value is DateTime))
+            {
+                neVersBeginn.Value = szenario.getRLS().getVersicherungsbeginn().getDateTime();
+                return;
+            }
             DateTimeJN versBeginn = new DateTimeJN();
             versBeginn.setDateTime((DateTime)neVersBeginn.Value);
             // A start date is valid only within three months either side of the calculation date.
