@@ -200,6 +200,11 @@ namespace DrateMex.BIO.ApplicationFrames.BeitragsErfassung
 
         private void neVersBeginn_Validated(object sender, EventArgs e)
         {
+            if (!(neVersBeginn.Value is DateTime))
+            {
+                neVersBeginn.Value = szenario.getSKV().getVersicherungsbeginn().getDateTime();
+                return;
+            }
             DateTimeJN db = new DateTimeJN();
             db.setDateTime((DateTime)neVersBeginn.Value);
 
