@@ -1,6 +1,7 @@
 using System;
 using System.Reflection;
 using System.Windows.Forms;
+using DrateMex.BIO.ApplicationFrames;
 using DrateMex.BIO.ApplicationFrames.BeitragsErfassung;
 using EvnoTo.BIO.Model.SzenarioDaten;
 using Infragistics.Win.UltraWinEditors;
@@ -35,6 +36,22 @@ namespace DrateMex.Tests
                 maske.GetMethod("neVersBeginn_Validated", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(erfassung, new object[] { beginn, EventArgs.Empty });
 
                 Assert.IsType<DateTime>(beginn.Value);
+            }
+        }
+
+        /// <summary>
+        /// Escape in the occupation dialog cancels: the occupations are not marked as adjusted.
+        /// </summary>
+        [Fact]
+        public void EscapeInTheOccupationDialogSavesNothing()
+        {
+            BIOSzenario s = fixture.Oeffne<BIOSzenario>("BIO");
+            using (Berufserfassung berufe = new Berufserfassung())
+            {
+                berufe.Show();
+                typeof(Form).GetMethod("ProcessDialogKey", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(berufe, new object[] { Keys.Escape });
+
+                Assert.False(s.isBerufeAngepasst());
             }
         }
     }
