@@ -323,6 +323,8 @@ namespace DrateMex.CustomControls.Beitragserfassung
 
         private void cbBeitragsvorgabe_SelectedIndexChanged(object sender, EventArgs e)
         {
+            if (updating || this.rente == null)
+                return;
             this.rente.setBeitragsvorgabe(this.vipa, (Beitragsvorgabe)this.cbBeitragsvorgabe.Value);
             this.fillGUI();
         }
