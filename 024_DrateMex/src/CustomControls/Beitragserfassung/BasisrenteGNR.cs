@@ -422,11 +422,13 @@ namespace DrateMex.CustomControls.Beitragserfassung
 
 
         /// <summary>
-        /// This handler has no updating check. When fillGUI sets the fund value during a refresh,
-        /// the nested fillGUI call returns at its own guard.
+        /// When fillGUI sets the fund value during a refresh, the handler returns at the updating
+        /// check and writes nothing back.
         /// </summary>
         private void ddlFreierFond_ValueChanged(object sender, EventArgs e)
         {
+            if (updating)
+                return;
             rente.setFendeDor(ddlFreierFond.Value.ToString());
             fillGUI();
         }
