@@ -111,10 +111,13 @@ namespace DrateMex.CustomControls.Beitragserfassung {
 		}
 
 		/// <summary>
-		/// Also fires while fillGUI assigns ddlFreierFond.Value; the updating guard stops the
-		/// nested refresh, but the value is still written back to rente.
+		/// Also fires while fillGUI assigns ddlFreierFond.Value; then the updating guard returns
+		/// before anything is written back to rente.
 		/// </summary>
 		private void ddlFreierFond_ValueChanged(object sender, System.EventArgs e) {
+			if (updating) {
+				return;
+			}
 			this.rente.setFendeDor(ddlFreierFond.Value.ToString());
 			fillGUI();
 		}
