@@ -148,10 +148,10 @@ namespace DrateMex.CustomControls.INVEST
                             }
 
                             // This block runs after the warning block and overrides it. With a 10
-                            // or 11 year savings phase and FENTATIA already preset, the warning is
-                            // hidden, the hint is shown and both radio buttons are enabled again.
-                            // This happens even when the age check above disabled them.
-                            if (anzahlGanzeJahreAnsparphase >= 10 && anzahlGanzeJahreAnsparphase < 12 && investmentData.isFENTATIAVorgabe())
+                            // or 11 year savings phase, an entry age of at most 68 and FENTATIA
+                            // already preset, the warning is hidden, the hint is shown and both
+                            // radio buttons are enabled again.
+                            if (anzahlGanzeJahreAnsparphase >= 10 && anzahlGanzeJahreAnsparphase < 12 && alter <= 68 && investmentData.isFENTATIAVorgabe())
                             {
                                 this.lblFENTATIAWarning.Visible = false;
                                 this.lblFENTATIAHinweis.Visible = true;
