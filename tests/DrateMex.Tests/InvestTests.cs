@@ -73,6 +73,26 @@ namespace DrateMex.Tests
             }
         }
 
+        /// <summary>
+        /// Filling the fund information again, as the evaluation screen does on each refresh,
+        /// shows each link once and not beside the links of the fill before.
+        /// </summary>
+        [Fact]
+        public void FundInformationShowsEachLinkOnceAfterRefresh()
+        {
+            INVESTSzenario s = fixture.Oeffne<INVESTSzenario>("INVEST");
+            InvestmentData daten = s.getInvestmentData();
+            using (ctrlFondsinformationen info = new ctrlFondsinformationen())
+            {
+                DataSet_FendeDors tabellen = Feld<DataSet_FendeDors>(info, "dataSet_FendeDors");
+                info.setData(true, daten, daten, true, false, true, false, true, false, false, false, false);
+                int links = tabellen.DataTableDataChoosable.Rows.Count;
+                info.setData(true, daten, daten, true, false, true, false, true, false, false, false, false);
+                Assert.Equal(3, links);
+                Assert.Equal(links, tabellen.DataTableDataChoosable.Rows.Count);
+            }
+        }
+
         private static T Feld<T>(object o, string name)
         {
             return (T)o.GetType().GetField(name, BindingFlags.Instance | BindingFlags.NonPublic).GetValue(o);
