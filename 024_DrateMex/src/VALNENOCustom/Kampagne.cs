@@ -230,7 +230,7 @@ namespace DrateMex.VALNENOCustom
                 {
                     // The file name is built from the trimmed group name and the calculation date,
                     // so a second run on the same day overwrites the file.
-                    exportWorkbook.Save(Path.Combine(folderPath, "Vorschlag_" + (gruppe.getBezeichnung() ?? string.Empty).Trim() + "_vom_" + AppContextProvider.getApplicationContext().getBerechnungsdatum().toShortDateString() + ".xls"));
+                    exportWorkbook.Save(Path.Combine(folderPath, "Vorschlag_" + EvraRia.Util.StringUtilJN.replaceInvalidCharacters((gruppe.getBezeichnung() ?? string.Empty).Trim()) + "_vom_" + AppContextProvider.getApplicationContext().getBerechnungsdatum().toShortDateString() + ".xls"));
                 }                
             }
         }
