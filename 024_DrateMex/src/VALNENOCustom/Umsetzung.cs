@@ -199,7 +199,7 @@ namespace DrateMex.VALNENOCustom
                     ).ShowDialog();
                 if (protokoll || excel)
                 {
-                    wb.Save(System.IO.Path.Combine(ordner, "Analyse_" + (zielgruppe.getBezeichnung() ?? string.Empty).Trim() + "_vom_"
+                    wb.Save(System.IO.Path.Combine(ordner, "Analyse_" + StringUtilJN.replaceInvalidCharacters((zielgruppe.getBezeichnung() ?? string.Empty).Trim()) + "_vom_"
                         + AppContextProvider.getApplicationContext().getBerechnungsdatum().toShortDateString() + ".xls"));
 
                 }
