@@ -350,7 +350,7 @@ namespace DrateMex.VALNENOCustom
                 // The merged file is named after the group label, for example "Vorschlag_" plus
                 // the label plus "_vom_" plus the calculation date plus ".pdf", and goes to the
                 // chosen folder.
-                var mergedPath = Path.Combine(filePath, fileName + mitarbeitergruppe.getBezeichnung().Trim() + "_vom_" + AppContextProvider.getApplicationContext().getBerechnungsdatum().toShortDateString() + ".pdf");
+                var mergedPath = Path.Combine(filePath, fileName + StringUtilJN.replaceInvalidCharacters((mitarbeitergruppe.getBezeichnung() ?? string.Empty).Trim()) + "_vom_" + AppContextProvider.getApplicationContext().getBerechnungsdatum().toShortDateString() + ".pdf");
                 PDFUtils.mergePDF(reports, mergedPath);
             }
         }
