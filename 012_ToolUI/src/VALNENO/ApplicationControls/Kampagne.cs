@@ -182,7 +182,7 @@ namespace Tool_UI.VALNENO.ApplicationControls
                     // the workbook. The file is named like "Vorschlag_<trimmed group
                     // name>_vom_<short calculation date>.xls", and the .xls extension matches the
                     // Excel 97-2003 format set above.
-                    workbook.Save(System.IO.Path.Combine(folder, "Vorschlag_" + (group.getBezeichnung() ?? String.Empty).Trim() + "_vom_" + AppContextProvider.getApplicationContext().getBerechnungsdatum().toShortDateString() + ".xls"));
+                    workbook.Save(System.IO.Path.Combine(folder, "Vorschlag_" + EvraRia.Util.StringUtilJN.replaceInvalidCharacters((group.getBezeichnung() ?? String.Empty).Trim()) + "_vom_" + AppContextProvider.getApplicationContext().getBerechnungsdatum().toShortDateString() + ".xls"));
                 }
             }
         }
