@@ -191,7 +191,7 @@ namespace Tool_UI.VALNENO.ApplicationControls
 
                 // Excel abspeichern
                 if (printProtokoll || printExcel)
-                    workbook.Save(Path.Combine(savePath, "Analyse_" + (mitarbeiterGruppe.getBezeichnung() ?? String.Empty).Trim() + "_vom_" + AppContextProvider.getApplicationContext().getBerechnungsdatum().toShortDateString() + ".xls"));
+                    workbook.Save(Path.Combine(savePath, "Analyse_" + EvraRia.Util.StringUtilJN.replaceInvalidCharacters((mitarbeiterGruppe.getBezeichnung() ?? String.Empty).Trim()) + "_vom_" + AppContextProvider.getApplicationContext().getBerechnungsdatum().toShortDateString() + ".xls"));
             }
         }
 
