@@ -184,7 +184,7 @@ namespace Tool_UI.VALNENO.ApplicationFrames
             {
                 // The merged file is written to the temp directory, not to filePath, so it is the
                 // only output that survives the cleanup.
-                String gesamtName = Path.Combine(Path.GetTempPath(), absFilename + mitarbeitergruppe.getBezeichnung().Trim() + "_vom_"
+                String gesamtName = Path.Combine(Path.GetTempPath(), absFilename + StringUtilJN.replaceInvalidCharacters((mitarbeitergruppe.getBezeichnung() ?? String.Empty).Trim()) + "_vom_"
                         + AppContextProvider.getApplicationContext().getBerechnungsdatum().toShortDateString()
                         + ".pdf");
                 PDFUtils.mergePDF(reports, gesamtName);
