@@ -243,5 +243,21 @@ namespace DrateMex.Tests
             Assert.Contains("VertragsauskunftAnzeige", text);
             Assert.DoesNotContain("AuskunftsvollmachtAnzeige", text);
         }
+
+        /// <summary>
+        /// With some of TORRAREL's forms ticked, setting the next contract keeps the print button on.
+        /// </summary>
+        [Fact]
+        public void TorrarelPrintButtonStaysOnForSomeTickedForms()
+        {
+            fixture.Oeffne<TORRARELSzenario>("TORRAREL");
+            using (var auswertung = new DrateMex.TORRAREL.CustomControls.ctrlAuswertung())
+            {
+                var flags = System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic;
+                ((System.Windows.Forms.CheckBox)auswertung.GetType().GetField("chkVertragsauskunft", flags).GetValue(auswertung)).Checked = true;
+                auswertung.setData(VIPA.VI, 2);
+                Assert.True(((System.Windows.Forms.Control)auswertung.GetType().GetField("btnDrucken", flags).GetValue(auswertung)).Enabled);
+            }
+        }
     }
 }
