@@ -302,6 +302,17 @@ namespace UltraChartService.Tests
             Assert.Equal(new[] { Color.FromArgb(255, 0, 0, 0), Color.FromArgb(255, 127, 127, 127) }, control(breakEven).ColorModel.CustomPalette);
         }
 
+        /// <summary>The pension information chart prints in grey from its own palette.</summary>
+        [Fact]
+        public void RenteninformationChartPrintsInGrey()
+        {
+            IChartRenteninformation info = new UltraChartingFactory().getChartRenteninformation();
+            info.setData(1500m, 1000m, 150m, 120m, 230m,
+                new[] { 255, 1, 2, 3 }, new[] { 255, 4, 5, 6 }, new[] { 255, 7, 8, 9 }, new[] { 255, 10, 11, 12 }, new[] { 255, 13, 14, 15 });
+            Assert.NotEmpty(info.getImage(false));
+            Assert.Equal(Color.FromArgb(255, 51, 51, 51), control(info).ColorModel.CustomPalette[1]);
+        }
+
         /// <summary>003's information screens hand year lists to the line charts; each year becomes one row.</summary>
         [Fact]
         public void LineChartsTurnTheYearListsIntoRows()
