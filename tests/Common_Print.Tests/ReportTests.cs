@@ -8,6 +8,8 @@ using Common_Core.Model.Kundendaten;
 using Common_Core.Model.Personendaten.Versorgungssituation;
 using Common_Core.Model.SzenarioDaten;
 using Common_Print.TextGenerators;
+using Common_Print.Util;
+using EvraRia.Collection;
 using EvraRia.Util;
 using TXTextControl;
 using Xunit;
@@ -90,6 +92,14 @@ namespace Common_Print.Tests
         {
             Bitmap bild = (Bitmap)Ampeleignung.getAmpel(eignung);
             Assert.Equal(farbe, Farbe(bild));
+        }
+
+        [Fact]
+        public void MergingAMissingPdfTellsTheCaller()
+        {
+            ListJN<string> pdfs = new ListJN<string>();
+            pdfs.add(fixture.Root + "fehlt.pdf");
+            Assert.ThrowsAny<System.Exception>(() => PDFUtils.mergePDF(pdfs, fixture.Root + "Gesamt.pdf"));
         }
 
         /// <summary>The colour of the image's marks: green, yellow, red or grey.</summary>
