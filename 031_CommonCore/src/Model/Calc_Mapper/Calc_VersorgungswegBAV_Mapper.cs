@@ -267,10 +267,9 @@ namespace Common_Core.Model.Calc_Mapper
                 IInputSozialversicherung inputSVStatus = new InputSozialversicherung(this.getKunde(), vipa, i, sparleistung.getBetragswert());
                 personendaten.getStatusGesetzlicheKrankenversicherungList().add(new StatusGKV(i, inputSVStatus.getInputGKV().getVersicherungsstatus()));
 
-                // The sum of existing company pensions is taken relative to the pension start year
-                // that was passed in, not the resolved start date above. With the 1900 marker this
-                // is year 1900.
-                decimal summeBAVrenten = VersorgungswegBestandHelper.getSummeBAVRentenBestand(this.getKunde().getVersorgungssituation(), vipa, rentenbeginnjahr.getYear(), i);
+                // The sum of existing company pensions is taken relative to the resolved pension
+                // start date set above, not the raw argument.
+                decimal summeBAVrenten = VersorgungswegBestandHelper.getSummeBAVRentenBestand(this.getKunde().getVersorgungssituation(), vipa, personendaten.getRentenbeginnDatum().getYear(), i);
 
                 //Abfrage hat nur für AV Wichtigkeit
                 if (this.getKunde().getSzenario() is AVCommonSzenario)
