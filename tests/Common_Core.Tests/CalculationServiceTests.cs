@@ -178,6 +178,18 @@ namespace Common_Core.Tests
         }
 
         [Fact]
+        public void AMinijobberWhoIsNotExemptTopsUpThePension()
+        {
+            // 450 a month, not exempt from pension insurance: the employee pays the rest of
+            // 18.6 % above the employer's flat 15 %.
+            IInputBruttoNetto input = new InputBruttoNetto(new DateTimeJN(2020, 1, 1), Zahlungsweise.MONATLICH, 450m,
+                Bundesland.BaWue, 1m, false, 0m, Lohnsteuerklasse.I, 0m, 0m, new DateTimeJN(1980, 1, 1),
+                Krankenversicherung.KV, Berufsgruppe.EMPFAENGER_MINIJOB, Pflichtversorgung.NICHT_BEFREIT_RV_WAHLABRECHNUNG,
+                true, BerechnungsOptionBruttoNetto.Netto, 0m);
+            Assert.Equal(16.20m, new BruttoNettoService(input).getOutput().getRV());
+        }
+
+        [Fact]
         public void LebenserwartungServiceDatesPensionAndDeathFromTheLifeTable()
         {
             Kunde kunde = fixture.NeuerKunde();
