@@ -1,6 +1,9 @@
 using System;
 using System.Data;
 using Common_Base_Calc.Types.Enums;
+using Common_Core.Model.Adapter.BAV;
+using Common_Core.Model.Adapter.BAV.Input;
+using Common_Core.Model.Adapter.BAV.Output;
 using Common_Core.Model.Adapter.Biometrie;
 using Common_Core.Model.Adapter.Biometrie.Input;
 using Common_Core.Model.Adapter.BruttoNetto;
@@ -187,6 +190,21 @@ namespace Common_Core.Tests
                 Krankenversicherung.KV, Berufsgruppe.EMPFAENGER_MINIJOB, Pflichtversorgung.NICHT_BEFREIT_RV_WAHLABRECHNUNG,
                 true, BerechnungsOptionBruttoNetto.Netto, 0m);
             Assert.Equal(16.20m, new BruttoNettoService(input).getOutput().getRV());
+        }
+
+        [Fact]
+        public void TheEmployerSavesHealthAndCareOnAConversionOfAStatutoryMember()
+        {
+            // 200 a month converted from 4,000, well under the tax-free limit: the employer's
+            // social insurance falls by its shares of pension, unemployment, health and care, and
+            // the employer passes that saving on.
+            Kunde kunde = fixture.NeuerKunde();
+            kunde.getSzenario().getBAVAGDaten(VIPA.VI).setWeitergabeAGSVErsparnis(true);
+            IOutputBAV bav = new BAVService(new InputBAV(kunde, VIPA.VI, new DateTimeJN(2020, 1, 1),
+                Beitragsvorgabe.EntgeltumwandlungBetragsgarantie, Rententyp.BAV_dz, 200m, 0m, 0m, 0m), false).getOutputBAV();
+            decimal ersparnisAG = bav.getOutputBAV_VorUmwandlung().getSVGesamtAG() - bav.getOutputBAV_NachUmwandlung().getSVGesamtAG();
+            Assert.True(ersparnisAG > 30m);
+            Assert.Equal(ersparnisAG, bav.getAGBeitragSVErsparnis());
         }
 
         [Fact]
