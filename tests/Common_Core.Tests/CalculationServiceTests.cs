@@ -193,6 +193,22 @@ namespace Common_Core.Tests
         }
 
         [Fact]
+        public void ASecondJobInClassSixPaysItsWageTaxEvenWithChildren()
+        {
+            // The gross/net dialog lets class VI keep children; class VI has no child allowances.
+            IOutputBruttoNetto mitKind = new BruttoNettoService(new InputBruttoNetto(new DateTimeJN(2020, 1, 1), Zahlungsweise.MONATLICH, 2000m,
+                Bundesland.BaWue, 1m, false, 1m, Lohnsteuerklasse.VI, 0m, 0m, new DateTimeJN(1980, 1, 1),
+                Krankenversicherung.KV, Berufsgruppe.ARBEITNEHMER_VOLLZEIT, Pflichtversorgung.NURGESETZLICHRENTENVERSICHERT,
+                true, BerechnungsOptionBruttoNetto.Netto, 0m)).getOutput();
+            IOutputBruttoNetto ohneKind = new BruttoNettoService(new InputBruttoNetto(new DateTimeJN(2020, 1, 1), Zahlungsweise.MONATLICH, 2000m,
+                Bundesland.BaWue, 1m, false, 0m, Lohnsteuerklasse.VI, 0m, 0m, new DateTimeJN(1980, 1, 1),
+                Krankenversicherung.KV, Berufsgruppe.ARBEITNEHMER_VOLLZEIT, Pflichtversorgung.NURGESETZLICHRENTENVERSICHERT,
+                true, BerechnungsOptionBruttoNetto.Netto, 0m)).getOutput();
+            Assert.True(ohneKind.getLohnsteuer() > 0m);
+            Assert.Equal(ohneKind.getLohnsteuer(), mitKind.getLohnsteuer());
+        }
+
+        [Fact]
         public void TheEmployerSavesHealthAndCareOnAConversionOfAStatutoryMember()
         {
             // 200 a month converted from 4,000, well under the tax-free limit: the employer's
