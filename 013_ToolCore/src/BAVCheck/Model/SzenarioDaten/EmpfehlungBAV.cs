@@ -95,9 +95,9 @@ namespace Tool_Core.BAVCheck.Model.SzenarioDaten
         /// <returns></returns>
         public Calc_VersorgungswegBasisrente_Mapper getBasisrenteMapper()
         {
-            // The customer is attached lazily on first access, because the mapper is created in
-            // the constructor and has none at that point.
-            if (this.basisrenteMapper.getKunde() == null)
+            // The customer is attached on each access, because the mapper is created in
+            // the constructor and has none at that point, and the customer may change.
+            if (this.basisrenteMapper.getKunde() != this.getKunde())
             {
                 this.basisrenteMapper.setKunde(this.getKunde());
             }
