@@ -55,9 +55,9 @@ namespace Common_Core.Model.SzenarioDaten
 
         public Common_Core.Model.Calc_Mapper.Calc_VersorgungswegBasisrente_Mapper getBasisrenteMapper()
         {
-            // The customer is attached to the mapper lazily on first access, because the mapper is
-            // created in the constructor before any customer is set.
-            if (basisrenteMapper.getKunde() == null)
+            // The customer is attached to the mapper on each access, because the mapper is
+            // created in the constructor before any customer is set and the customer may change.
+            if (basisrenteMapper.getKunde() != getKunde())
             {
                 basisrenteMapper.setKunde(getKunde());
             }
