@@ -43,12 +43,12 @@ namespace Common_Core.Model.SzenarioDaten
         }
 
         /// <summary>
-        /// The customer is attached to the mapper lazily on first access. This is because the
-        /// mapper is created in the constructor, before any customer is known.
+        /// The customer is attached to the mapper on each access, because the mapper is created in
+        /// the constructor, before any customer is known, and the customer may be replaced later.
         /// </summary>
         public Calc_VersorgungswegBAV_Mapper getBAVMapper()
         {
-            if (this.bAVMapper.getKunde() == null)
+            if (this.bAVMapper.getKunde() != this.getKunde())
             {
                 this.bAVMapper.setKunde(this.getKunde());
             }
