@@ -43,9 +43,9 @@ namespace Common_Core.Model.SzenarioDaten
          */
         public Calc_Kapitalprodukte_Mapper getKapitalMapper()
         {
-            // The customer is attached lazily on first access and never replaced afterwards, so a
-            // later change of customer does not reach an existing mapper.
-            if (kapitalMapper.getKunde() == null)
+            // The customer is attached on each access, so a later change of customer also reaches
+            // an existing mapper.
+            if (kapitalMapper.getKunde() != getKunde())
             {
                 kapitalMapper.setKunde(getKunde());
             }
