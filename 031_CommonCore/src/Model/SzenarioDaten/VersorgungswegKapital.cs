@@ -365,12 +365,12 @@ namespace Common_Core.Model.SzenarioDaten
         }
 
         /// <summary>
-        /// The customer is attached lazily on first use, because the mapper is created in the
-        /// constructor before a customer is known.
+        /// The customer is attached on each use, because the mapper is created in the
+        /// constructor before a customer is known and the customer may change.
         /// </summary>
         public Calc_Kapitalprodukte_Mapper getKapitalMapper()
         {
-            if (kapitalMapper.getKunde() == null)
+            if (kapitalMapper.getKunde() != getKunde())
             {
                 kapitalMapper.setKunde(getKunde());
             }
