@@ -55,10 +55,9 @@ namespace Common_Core.Model.SzenarioDaten
         /// <returns>RV-Mapper</returns>
         public Calc_VersorgungswegKlassRV_Mapper getKlassischeRVMapper()
         {
-            // The customer is bound lazily on first access, since the mapper is created in the
-            // constructor before a customer can be known; once set, it is not replaced by a later
-            // customer.
-            if (klassischeRVMapper.getKunde() == null)
+            // The customer is bound on each access, since the mapper is created in the
+            // constructor before a customer can be known; a later customer replaces it.
+            if (klassischeRVMapper.getKunde() != getKunde())
             {
                 klassischeRVMapper.setKunde(getKunde());
             }
