@@ -40,9 +40,9 @@ namespace Common_Core.Model.SzenarioDaten
 
         public Calc_Kapitalprodukte_Mapper getKapitalMapper()
         {
-            // The customer is attached to the mapper lazily on first access, because the
-            // constructor has no customer to pass; once set, it is not replaced.
-            if (_kapitalMapper.getKunde() == null)
+            // The customer is attached to the mapper on each access, because the
+            // constructor has no customer to pass; a later customer replaces it.
+            if (_kapitalMapper.getKunde() != getKunde())
                 _kapitalMapper.setKunde(getKunde());
             
             return _kapitalMapper;
