@@ -6,6 +6,8 @@ using Common_Core.DatenKonvertierung;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.SzenarioDaten;
 using Common_Core.Repository;
+using Common_Base_Calc.Types.Enums;
+using EvraRia.Collection;
 using EvraRia.Util;
 using Xunit;
 
@@ -70,6 +72,29 @@ namespace Common_Core.Tests
             Assert.Equal(1, kundenInfo.getKundenProgrammDaten("AV").getSListe().size());
         }
     
+        [Fact]
+        public void SubsidyTypesOfTheScenarioAreLoadedAsStored()
+        {
+            Kunde kunde = fixture.NeuerKunde();
+            Kundenverwaltung verwaltung = Kundenverwaltung.getInstance();
+            SzenarioInformationen info = kunde.getSzenarioInformationen();
+            Szenario szenario = (Szenario)kunde.getSzenario();
+            ListJN<Rententyp> typen = new ListJN<Rententyp>();
+            typen.add(Rententyp.BAV);
+            szenario.getBAVAGDaten().setRententypenMitAGZuschuss(typen);
+
+            verwaltung.speichereKunde(kunde);
+            SzenarienVerwaltung liste = verwaltung.ladeSzenarienVerwaltung(kunde);
+            liste.addSzenarioInformation(info);
+            verwaltung.speicherSzenarienVerwaltung(kunde, liste);
+            verwaltung.speichereSzenario(kunde, szenario);
+
+            // The one stored type comes back alone; the five defaults are not added to it.
+            Szenario geladen = (Szenario)verwaltung.ladeSzenario(kunde, info);
+            Assert.Equal(1, geladen.getBAVAGDaten().getRententypenMitAGZuschuss().size());
+            Assert.Equal(Rententyp.BAV, geladen.getBAVAGDaten().getRententypenMitAGZuschuss().get(0));
+        }
+
         [Fact]
         public void OldCustomerFileIsConvertedToTheLatestDataState()
         {
