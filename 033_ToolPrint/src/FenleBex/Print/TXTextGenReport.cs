@@ -561,8 +561,8 @@ namespace Tool_Print.FenleBex.Print {
          }
          // The constant and dynamic contribution blocks are switched by the customer's net-cost
          // calculation mode.
-         this.hideTxCTextConditional("<var" + varWeg + "BeitragKonstantStart>", "<var" + varWeg + "BeitragKonstantEnde>", this.getKunde().getBerechnungsparameter().getNettoaufwand().getNettoaufwandBerechnung() == NettoaufwandBerechnung.Konstant);
-         this.hideTxCTextConditional("<var" + varWeg + "BeitragDynamischStart>", "<var" + varWeg + "BeitragDynamischEnde>", this.getKunde().getBerechnungsparameter().getNettoaufwand().getNettoaufwandBerechnung() == NettoaufwandBerechnung.Dynamisch);
+         this.hideTxCTextConditional("<var" + varWeg + "BeitragKonstantStart>", "<var" + varWeg + "BeitragKonstantEnde>", this.getKunde().getBerechnungsparameter().getNettoaufwand().getNettoaufwandBerechnung() != NettoaufwandBerechnung.Konstant);
+         this.hideTxCTextConditional("<var" + varWeg + "BeitragDynamischStart>", "<var" + varWeg + "BeitragDynamischEnde>", this.getKunde().getBerechnungsparameter().getNettoaufwand().getNettoaufwandBerechnung() != NettoaufwandBerechnung.Dynamisch);
          this.setTxCTextIfExists("<var" + varWeg + "Sparleistung_{Gesamt}>", FormatJN.EUROWert(weg.getBruttobeitrag()));
          // Annual amounts are divided by 12 to give monthly values. The gross and net
          // contributions are written without division.
