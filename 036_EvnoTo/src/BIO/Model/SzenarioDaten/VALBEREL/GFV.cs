@@ -444,8 +444,14 @@ namespace EvnoTo.BIO.Model.Szenariodaten.VALBEREL
 			updating = true;
 			// getEndAlter can change endAlter and defaultEndalter as a side effect while the
 			// calculation runs.
-			output = mapper.berechne(getEndAlter(), getKarenzzeit(), isLebenslang(), getErhoehungNachLeistung(), getErhoehungVorLeistung(), getLeistung(), isPremium(), getVersicherungsbeginn(), getOfferParameter(), getProposalParameter(), false);
-			updating = false;
+			try
+			{
+				output = mapper.berechne(getEndAlter(), getKarenzzeit(), isLebenslang(), getErhoehungNachLeistung(), getErhoehungVorLeistung(), getLeistung(), isPremium(), getVersicherungsbeginn(), getOfferParameter(), getProposalParameter(), false);
+			}
+			finally
+			{
+				updating = false;
+			}
 			// The dirty flag is cleared only after the quote is stored.
 			setDirty(false);
 		}
