@@ -557,52 +557,58 @@ namespace EvnoTo.BIO.Model.Szenariodaten.VALBEREL
             if (isDirty() && !updating)
             {
                 updating = true;
-                // The term must be set before the first quote because all four quotes below use
-                // it.
-                if (ziellaufzeit == -1)
+                try
                 {
-                    ziellaufzeit = getDefaultZielllaufzeit();
-                }
-                // Backward quote: from the minimum premium to the smallest sum assured, which sets
-                // minLeistung and the actual minimum premium.
-                RLS_Quote rls = mapper.berechne(getCalculatorType(), getVersicherungsbeginn(), null, null, isMotorcyclist(), getZiellaufzeit(), true, MINBEITRAG, getErhoehung());
-                if (rls != null && rls.Output != null)
-                {
-                    minLeistung = rls.Output.Life1SumAssured;
-                    setMinBeitrag(rls.Output.RegularPremium);
-                }
-                rls = mapper.berechne(getCalculatorType(), getVersicherungsbeginn(), null, null, isMotorcyclist(), getZiellaufzeit(), false, getMaxLeistung(), getErhoehung());
-                if (rls != null && rls.Output != null)
-                {
-                    maxBeitrag = rls.Output.RegularPremium;
-                }
-                // Premium for the open gap, never below the minimum premium. Without a quote, a
-                // gap at or below the minimum benefit still costs the minimum premium.
-                rls = mapper.berechne(getCalculatorType(), getVersicherungsbeginn(), null, null, isMotorcyclist(), getZiellaufzeit(), false, getOffeneAbsicherungCL(0, 0, 0), getErhoehung());
-                if (rls != null && rls.Output != null)
-                {
-                    if (rls.Output.RegularPremium < getMinBeitrag())
+                    // The term must be set before the first quote because all four quotes below use
+                    // it.
+                    if (ziellaufzeit == -1)
+                    {
+                        ziellaufzeit = getDefaultZielllaufzeit();
+                    }
+                    // Backward quote: from the minimum premium to the smallest sum assured, which sets
+                    // minLeistung and the actual minimum premium.
+                    RLS_Quote rls = mapper.berechne(getCalculatorType(), getVersicherungsbeginn(), null, null, isMotorcyclist(), getZiellaufzeit(), true, MINBEITRAG, getErhoehung());
+                    if (rls != null && rls.Output != null)
+                    {
+                        minLeistung = rls.Output.Life1SumAssured;
+                        setMinBeitrag(rls.Output.RegularPremium);
+                    }
+                    rls = mapper.berechne(getCalculatorType(), getVersicherungsbeginn(), null, null, isMotorcyclist(), getZiellaufzeit(), false, getMaxLeistung(), getErhoehung());
+                    if (rls != null && rls.Output != null)
+                    {
+                        maxBeitrag = rls.Output.RegularPremium;
+                    }
+                    // Premium for the open gap, never below the minimum premium. Without a quote, a
+                    // gap at or below the minimum benefit still costs the minimum premium.
+                    rls = mapper.berechne(getCalculatorType(), getVersicherungsbeginn(), null, null, isMotorcyclist(), getZiellaufzeit(), false, getOffeneAbsicherungCL(0, 0, 0), getErhoehung());
+                    if (rls != null && rls.Output != null)
+                    {
+                        if (rls.Output.RegularPremium < getMinBeitrag())
+                        {
+                            beitragOffeneAbsicherungCL = getMinBeitrag();
+                        }
+                        else
+                        {
+                            beitragOffeneAbsicherungCL = rls.Output.RegularPremium;
+                        }
+                    }
+                    else if (getOffeneAbsicherungCL(0, 0, 0) > 0 && getOffeneAbsicherungCL(0, 0, 0) <= minLeistung)
                     {
                         beitragOffeneAbsicherungCL = getMinBeitrag();
                     }
-                    else
+                    else 
                     {
-                        beitragOffeneAbsicherungCL = rls.Output.RegularPremium;
+                        beitragOffeneAbsicherungCL = 0M;
                     }
-                }
-                else if (getOffeneAbsicherungCL(0, 0, 0) > 0 && getOffeneAbsicherungCL(0, 0, 0) <= minLeistung)
-                {
-                    beitragOffeneAbsicherungCL = getMinBeitrag();
-                }
-                else 
-                {
-                    beitragOffeneAbsicherungCL = 0M;
-                }
 
-                // The main quote runs last, so getLeistung and the limits it reads come from the
-                // values set above.
-                output = mapper.berechne(getCalculatorType(), getVersicherungsbeginn(), getOfferParameter(), getProposalParameter(), isMotorcyclist(), getZiellaufzeit(), false, getLeistung(), getErhoehung());
-                updating = false;
+                    // The main quote runs last, so getLeistung and the limits it reads come from the
+                    // values set above.
+                    output = mapper.berechne(getCalculatorType(), getVersicherungsbeginn(), getOfferParameter(), getProposalParameter(), isMotorcyclist(), getZiellaufzeit(), false, getLeistung(), getErhoehung());
+                }
+                finally
+                {
+                    updating = false;
+                }
                 setDirty(false);
             }
         }
