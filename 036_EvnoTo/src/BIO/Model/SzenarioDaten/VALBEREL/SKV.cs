@@ -421,41 +421,60 @@ namespace EvnoTo.BIO.Model.Szenariodaten.VALBEREL
             {
                 updating = true;
 
-                // The term must be fixed before any quote, since every mapper call below uses it.
-                if (ziellaufzeit == -1)
+                try
                 {
-                    ziellaufzeit = getDefaultLaufzeit();
-                }
+                    // The term must be fixed before any quote, since every mapper call below uses it.
+                    if (ziellaufzeit == -1)
+                    {
+                        ziellaufzeit = getDefaultLaufzeit();
+                    }
 
-                // Quote the minimum premium as premium input (flag true) to learn which benefit it
-                // buys. That benefit becomes the minimum.
-                SKV_Quote basisQuote =
-                        mapper.berechne(
-                                getErhoehung(),
-                                MINBEITRAG,
-                                getZiellaufzeit(),
-                                isLebenslang(),
-                                true,
-                                getVersicherungsbeginn(),
-                                null,
-                                null
-                                );
+                    // Quote the minimum premium as premium input (flag true) to learn which benefit it
+                    // buys. That benefit becomes the minimum.
+                    SKV_Quote basisQuote =
+                            mapper.berechne(
+                                    getErhoehung(),
+                                    MINBEITRAG,
+                                    getZiellaufzeit(),
+                                    isLebenslang(),
+                                    true,
+                                    getVersicherungsbeginn(),
+                                    null,
+                                    null
+                                    );
 
-                if (basisQuote != null && basisQuote.Output != null)
-                {
-                    minLeistung = basisQuote.Output.Life1SumAssuredSeriousIllness;
-                    setMinBeitrag(basisQuote.Output.CalculatedPremium);
-                }
+                    if (basisQuote != null && basisQuote.Output != null)
+                    {
+                        minLeistung = basisQuote.Output.Life1SumAssuredSeriousIllness;
+                        setMinBeitrag(basisQuote.Output.CalculatedPremium);
+                    }
 
-                // If the minimum premium buys less than 10000, the floor wins and the premium is
-                // re-quoted for that benefit instead.
-                if (minLeistung < MINLEISTUNG)
-                {
-                    minLeistung = MINLEISTUNG;
+                    // If the minimum premium buys less than 10000, the floor wins and the premium is
+                    // re-quoted for that benefit instead.
+                    if (minLeistung < MINLEISTUNG)
+                    {
+                        minLeistung = MINLEISTUNG;
+                        basisQuote =
+                                mapper.berechne(
+                                        getErhoehung(),
+                                        minLeistung,
+                                        getZiellaufzeit(),
+                                        isLebenslang(),
+                                        false,
+                                        getVersicherungsbeginn(),
+                                        null,
+                                        null);
+
+                        if (basisQuote != null && basisQuote.Output != null)
+                        {
+                            setMinBeitrag(basisQuote.Output.CalculatedPremium);
+                        }
+                    }
+
                     basisQuote =
                             mapper.berechne(
                                     getErhoehung(),
-                                    minLeistung,
+                                    getMaxLeistung(),
                                     getZiellaufzeit(),
                                     isLebenslang(),
                                     false,
@@ -465,69 +484,56 @@ namespace EvnoTo.BIO.Model.Szenariodaten.VALBEREL
 
                     if (basisQuote != null && basisQuote.Output != null)
                     {
-                        setMinBeitrag(basisQuote.Output.CalculatedPremium);
+                        maxBeitrag = basisQuote.Output.CalculatedPremium;
                     }
-                }
 
-                basisQuote =
-                        mapper.berechne(
-                                getErhoehung(),
-                                getMaxLeistung(),
-                                getZiellaufzeit(),
-                                isLebenslang(),
-                                false,
-                                getVersicherungsbeginn(),
-                                null,
-                                null);
-
-                if (basisQuote != null && basisQuote.Output != null)
-                {
-                    maxBeitrag = basisQuote.Output.CalculatedPremium;
-                }
-
-                // The open gap is quoted with the pension inputs zeroed. They do not affect this
-                // product's existing cover anyway.
-                basisQuote =
-                        mapper.berechne(
-                                getErhoehung(),
-                                getOffeneAbsicherungCL(0, 0, 0),
-                                getZiellaufzeit(),
-                                isLebenslang(),
-                                false,
-                                getVersicherungsbeginn(),
-                                null,
-                                null);
-                if (basisQuote != null && basisQuote.Output != null)
-                {
-                    beitragOffeneAbsicherungCL = basisQuote.Output.CalculatedPremium;
-                }
-                else
-                {
-                    // Without a quote, a gap within the minimum benefit is priced at the minimum
-                    // premium, and any other gap at 0.
-                    if (getOffeneAbsicherungCL(0, 0, 0) > 0 && getOffeneAbsicherungCL(0, 0, 0) <= minLeistung)
+                    // The open gap is quoted with the pension inputs zeroed. They do not affect this
+                    // product's existing cover anyway.
+                    basisQuote =
+                            mapper.berechne(
+                                    getErhoehung(),
+                                    getOffeneAbsicherungCL(0, 0, 0),
+                                    getZiellaufzeit(),
+                                    isLebenslang(),
+                                    false,
+                                    getVersicherungsbeginn(),
+                                    null,
+                                    null);
+                    if (basisQuote != null && basisQuote.Output != null)
                     {
-                        beitragOffeneAbsicherungCL = getMinBeitrag();
+                        beitragOffeneAbsicherungCL = basisQuote.Output.CalculatedPremium;
                     }
                     else
                     {
-                        beitragOffeneAbsicherungCL = 0;
+                        // Without a quote, a gap within the minimum benefit is priced at the minimum
+                        // premium, and any other gap at 0.
+                        if (getOffeneAbsicherungCL(0, 0, 0) > 0 && getOffeneAbsicherungCL(0, 0, 0) <= minLeistung)
+                        {
+                            beitragOffeneAbsicherungCL = getMinBeitrag();
+                        }
+                        else
+                        {
+                            beitragOffeneAbsicherungCL = 0;
+                        }
                     }
-                }
 
-                // Final quote for the current benefit. It runs last so that getLeistung can rely
-                // on minLeistung already being set.
-                output =
-                        mapper.berechne(
-                                getErhoehung(),
-                                getLeistung(),
-                                getZiellaufzeit(),
-                                isLebenslang(),
-                                false,
-                                getVersicherungsbeginn(),
-                                getOfferParameter(),
-                                getProposalParameter());
-                updating = false;
+                    // Final quote for the current benefit. It runs last so that getLeistung can rely
+                    // on minLeistung already being set.
+                    output =
+                            mapper.berechne(
+                                    getErhoehung(),
+                                    getLeistung(),
+                                    getZiellaufzeit(),
+                                    isLebenslang(),
+                                    false,
+                                    getVersicherungsbeginn(),
+                                    getOfferParameter(),
+                                    getProposalParameter());
+                }
+                finally
+                {
+                    updating = false;
+                }
                 // The flag is cleared only after all quotes, so a re-entrant call during the
                 // update does not skip the work for good.
                 setDirty(false);
