@@ -117,5 +117,27 @@ namespace EvnoTo.Tests
             doc.Load(ordner + kunde.getGuid() + ".xml");
             Assert.StartsWith("2016-11-03", doc.SelectSingleNode("Kunde/DatumDatenStand").InnerText);
         }
+
+        [Fact]
+        public void ConverterRemovesModuleFoldersNestedInOneItRemoves()
+        {
+            Kunde kunde = fixture.Oeffne<RuerupSzenarioCL>("RRP").getKunde();
+            Kundenverwaltung.getInstance().speichereKunde(kunde);
+            Kunden.getInstance(false).saveKunden();
+            string ordner = ConfigManager.getInstance().getApplicationSettings().getCommonPathKundendaten() + kunde.getGuid() + Path.DirectorySeparatorChar;
+            // A listed module folder inside another: deleting the outer one takes the inner one along.
+            Directory.CreateDirectory(ordner + "BIO" + Path.DirectorySeparatorChar + "INVEST");
+            XmlDocument doc = new XmlDocument();
+            doc.Load(ordner + kunde.getGuid() + ".xml");
+            doc.SelectSingleNode("Kunde/DatumDatenStand").InnerText = "2016-04-01T00:00:00";
+            doc.Save(ordner + kunde.getGuid() + ".xml");
+
+            ((ConvertKundendaten)ClassReference.instantiate(ConfigManager.getInstance().getApplicationDefinition().getConvertKundendaten())).Converter();
+
+            // The step runs to its end and stamps its data state.
+            Assert.False(Directory.Exists(ordner + "BIO"));
+            doc.Load(ordner + kunde.getGuid() + ".xml");
+            Assert.StartsWith("2016-11-03", doc.SelectSingleNode("Kunde/DatumDatenStand").InnerText);
+        }
     }
 }
