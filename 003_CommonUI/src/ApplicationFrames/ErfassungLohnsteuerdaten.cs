@@ -33,16 +33,9 @@ namespace Common_UI.ApplicationFrames
 			// The snapshot must be taken before FillGUI runs, because FillGUI can set off handlers
 			// that already write to the model. Cancel restores these values.
 			this.oldLohnsteuerklasse				= this.Kunde.getPerson(this.vipa).getLohnsteuerklasse();
-			if (this.vipa == VIPA.V)
+			if (this.getPartner() != null)
 			{
-				if (this.Kunde.isVerheiratet())
-				{
-					this.oldPartnerLohnsteuerklasse	= this.Kunde.getEhegatte().getLohnsteuerklasse();
-				}
-			}
-			else
-			{
-				this.oldPartnerLohnsteuerklasse		= this.Kunde.getInteressent().getLohnsteuerklasse();
+				this.oldPartnerLohnsteuerklasse		= this.getPartner().getLohnsteuerklasse();
 			}
 			this.oldFaktorF							= this.Kunde.getFaktorF();
 			this.oldLohnsteuerhinzurechnungsbetrag	= this.Kunde.getPerson(this.vipa).getLohnsteuerhinzurechnungsbetrag();
@@ -207,6 +200,19 @@ namespace Common_UI.ApplicationFrames
 
 
 		/// <summary>
+		/// The other spouse, whose tax class a change of this one's can move; null for an
+		/// unmarried customer's own dialog.
+		/// </summary>
+		private Common_Core.Model.Personendaten.Person getPartner()
+		{
+			if (this.vipa == VIPA.V)
+			{
+				return this.Kunde.isVerheiratet() ? this.Kunde.getEhegatte() : null;
+			}
+			return this.Kunde.getInteressent();
+		}
+
+		/// <summary>
 		/// Any close other than OK restores the snapshot, including the window close box. It
 		/// restores the person selected by vipa, the partner's tax class and the shared factor.
 		/// </summary>
@@ -215,16 +221,9 @@ namespace Common_UI.ApplicationFrames
 			if (this.DialogResult != DialogResult.OK)
 			{
 				this.Kunde.getPerson(this.vipa).setLohnsteuerklasse(this.oldLohnsteuerklasse);
-				if (this.vipa == VIPA.V)
+				if (this.getPartner() != null)
 				{
-					if (this.Kunde.isVerheiratet())
-					{
-						this.Kunde.getEhegatte().setLohnsteuerklasse(this.oldPartnerLohnsteuerklasse);
-					}
-				}
-				else
-				{
-					this.Kunde.getInteressent().setLohnsteuerklasse(this.oldPartnerLohnsteuerklasse);
+					this.getPartner().setLohnsteuerklasse(this.oldPartnerLohnsteuerklasse);
 				}
 				this.Kunde.setFaktorF(this.oldFaktorF);
 				this.Kunde.getPerson(this.vipa).setLohnsteuerhinzurechnungsbetrag(this.oldLohnsteuerhinzurechnungsbetrag);
