@@ -56,13 +56,6 @@ namespace DrateMex.BOPT.ApplicationControls
             // The end-age panel is moved into the question flow panel, so it is laid out with the
             // risk questions and not at its designer position.
             flpRisikofragen.ClientArea.Controls.Add(pnlRentenbeginn);
-            // The three pension figures are read here, when the screen is built. Every checkbox
-            // handler reads them again before passing them on.
-            IInputGRV input = new InputGRV(Kunde, VIPA.BU);
-            ZaldeNor.GRV.Output.IOutputGRV output = new GRVService(input).getOutputGRV();
-            volleErwerbsminderungsrente = output.getVolleErwerbsminderungsrente();
-            teilweiseErwerbsminderungsrente = output.getTeilweiseErwerbsminderungsrente();
-            rentenhoeheteilweiseBU = output.getRentenhoeheteilweiseBU();
         }
 
         public override void DataUpdated()
@@ -331,6 +324,10 @@ namespace DrateMex.BOPT.ApplicationControls
 
         #endregion
 
+        /// <summary>
+        /// Reads the three pension figures that every checkbox handler passes on, so each one
+        /// uses the customer's current data.
+        /// </summary>
         private void aktualisiereRentenwerte()
         {
             IInputGRV input = new InputGRV(Kunde, VIPA.BU);
