@@ -1468,6 +1468,17 @@ namespace Common_Core.Model.SzenarioDaten
 			return this.wohnRiesterOutput.getBausparvertragMitRiester().getSummeSparleistungAnsparphase();
 		}
 
+		public decimal getSummeSparleistungAnsparphase_BausparvertragOhneRiester()
+		{
+			this.cleanUp();
+			if (null == this.wohnRiesterOutput)
+			{
+				return new decimal(0);
+			}
+
+			return this.wohnRiesterOutput.getBausparvertragOhneRiester().getSummeSparleistungAnsparphase();
+		}
+
 		public decimal getSummeSparleistungAnsparphase_RiesterRentenVertrag()
 		{
 			this.cleanUp();

@@ -277,16 +277,10 @@ namespace Tool_Core.WRR.Model.SzenarioDaten
             result.setSummeEigenbeitrag(getVersorgungsWegWohnRiester().getSummeEigenbeitragAnsparphase());
             result.setSummeSteuerersparnis(getVersorgungsWegWohnRiester().getSummeSteuerersparnisAnsparphase());
             result.setSummeNettobeitrag(getVersorgungsWegWohnRiester().getSummeNettobeitragAnsparphase());
-            // For OhneRiester the savings total is the sum of the yearly savings rows.
             switch (wohnRiesterVertragsart)
             {
                 case WohnRiesterVertragsart.OhneRiester:
-                    decimal summeSparleistungOhneRiester = 0M;
-                    for (int j = getVersorgungsWegWohnRiester().getAnsparStartJahr().getYear(); j <= getVersorgungsWegWohnRiester().getAnsparEndJahr().getYear(); j++)
-                    {
-                        summeSparleistungOhneRiester += ListHelper.getJahresWertBetragDatum(getVersorgungsWegWohnRiester().getSparleistungAnsparphaseAlleJahre_BausparvertragOhneRiester(), j);
-                    }
-                    result.setSummeSparleistung(summeSparleistungOhneRiester);
+                    result.setSummeSparleistung(getVersorgungsWegWohnRiester().getSummeSparleistungAnsparphase_BausparvertragOhneRiester());
                 break;
                 case WohnRiesterVertragsart.MitRiesterBausparvertrag:                    
                     result.setSummeSparleistung( getVersorgungsWegWohnRiester().getSummeSparleistungAnsparphase_BausparvertragMitRiester());
