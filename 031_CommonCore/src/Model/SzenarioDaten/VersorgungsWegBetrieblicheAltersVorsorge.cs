@@ -437,15 +437,16 @@ namespace Common_Core.Model.SzenarioDaten
                     {
                         return new decimal(20000);
                     }
-                    if (this.isHatMaximaleSparleistung() && versorgungsWegBasisrente.getVersorgungswegBasisrente().getVersorgung(new VIPA?(VIPA.VIPA_GESAMT)).getAnsparphase().size() > 0)
+                    EvraRia.Collection.Interfaces.IListJN<Ansparphase> ansparphase = versorgungsWegBasisrente.getVersorgungswegBasisrente().getVersorgung(new VIPA?(VIPA.VIPA_GESAMT)).getAnsparphase();
+                    if (ansparphase.size() <= 0)
                     {
-                        return MathUtilsJN.round(Math.Min(versorgungsWegBasisrente.getVersorgungswegBasisrente().getVersorgung(new VIPA?(VIPA.VIPA_GESAMT)).getAnsparphase().get(0).getSparleistungMaximalFoerderbar(), alterseinkuenftegesetz), 2);
+                        return new decimal(0);
                     }
-                    if (versorgungsWegBasisrente.getVersorgungswegBasisrente().getVersorgung(new VIPA?(VIPA.VIPA_GESAMT)).getAnsparphase().size() > 0)
+                    if (this.isHatMaximaleSparleistung())
                     {
-                        return MathUtilsJN.round(versorgungsWegBasisrente.getVersorgungswegBasisrente().getVersorgung(new VIPA?(VIPA.VIPA_GESAMT)).getAnsparphase().get(0).getSparleistungMaximalFoerderbar(), 2);
+                        return MathUtilsJN.round(Math.Min(ansparphase.get(0).getSparleistungMaximalFoerderbar(), alterseinkuenftegesetz), 2);
                     }
-                    return new decimal(0);
+                    return MathUtilsJN.round(ansparphase.get(0).getSparleistungMaximalFoerderbar(), 2);
                 }
                 else
                 {
