@@ -91,10 +91,9 @@ namespace EvraRia.IO
 			if (existsFolder(source))
 			{
 				DirectoryInfo di = new DirectoryInfo(source);
-				// createFolder takes the directory part of its argument, so this creates the
-				// parent of target, not target itself. Target is created by
-				// Directory.CreateDirectory in the parent's recursion step.
-				createFolder(target);
+				// createFolder takes the directory part of its argument, so a trailing
+				// separator is added to have it create target itself.
+				createFolder(concatenateFilePath(target, string.Empty));
 				copyFiles(source, target, overwriteExistingFiles, overwriteOnlyIfOlder);
 
 				foreach (DirectoryInfo directory in di.GetDirectories())
