@@ -59,6 +59,7 @@ Public Class Rates
                 Not AreLoaded Then
                 ' The folder and the file name are joined with a single backslash.
                 ratesConn = GetMdbConn(RatesDBPath & "\" & RatesDBName, RatesDBPassword, False)
+                Try
                 ratesConn.Open()
 
                 ' Any ProductType other than GFP loads the GFV tables.
@@ -79,7 +80,9 @@ Public Class Rates
                     ' False and the next Load re-reads both.
                     AreLoaded = True
                 End If
+                Finally
                 ratesConn.Close()
+                End Try
 
             End If
             ratesConn = Nothing
@@ -101,8 +104,10 @@ Public Class Rates
         Const SelectStatement As String = "Select * from GFV_GFP_Cobes"
 
         cmd = ratesConn.CreateCommand()
+        Using cmd
         cmd.CommandText = SelectStatement
         reader = cmd.ExecuteReader()
+        Using reader
 
         Do While (reader.Read())
             Cobe = New CoverageCobe
@@ -112,6 +117,8 @@ Public Class Rates
             Cobe.TextValue = reader("Cobe")
             CoverageCobesList.Add(Cobe)
         Loop
+        End Using
+        End Using
 
     End Sub
 
@@ -123,8 +130,10 @@ Public Class Rates
         Const SelectStatement As String = "Select * from GFV_GFP_BenefitCobes"
 
         cmd = ratesConn.CreateCommand()
+        Using cmd
         cmd.CommandText = SelectStatement
         reader = cmd.ExecuteReader()
+        Using reader
 
         Do While (reader.Read())
             Cobe = New BenefitCobe
@@ -139,6 +148,8 @@ Public Class Rates
             Cobe.CI = ReadAsString(reader("CI"))
             BenefitCobesList.Add(Cobe)
         Loop
+        End Using
+        End Using
     End Sub
 
     Friend Shared Function GetCoverageCobe(ByVal CommissionOption As CommissionOptions, _
