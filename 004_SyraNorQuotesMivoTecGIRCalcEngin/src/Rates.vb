@@ -74,7 +74,7 @@ Public Class Rates
     End Function
 
     Friend Shared Function IsGIRCobe(ByVal cobe As String) As Boolean
-        Return GetProductVersion(cobe) = -1
+        Return GetProductVersion(cobe) <> -1
     End Function
 
     Private Shared _SurrenderFactors As List(Of Double)
@@ -141,6 +141,7 @@ Public Class Rates
                 Dim objDataAccess As OleDbConnection
                 objDataAccess = Do_.OleDbUtils.GetMdbConn(Me.RatesDBPath & "\" & Me.RatesDBName, Me.RatesDBPassword, False) 'Create Data Access Object
                 objDataAccess.Open()
+                Try
                 LoadDeallocationRate(objDataAccess)
                 ' Coverage cobes must load before GetProductVersion, which reads
                 ' CoverageCobeList and LatestVersionNumber.
@@ -151,7 +152,9 @@ Public Class Rates
                 LoadFunds(objDataAccess, ProductVersion)
                 objGrowthRates.Load(objDataAccess)
                 LoadWithdrawalRates(objDataAccess)
-                objDataAccess.Close()
+                Finally
+                    objDataAccess.Close()
+                End Try
                 objDataAccess = Nothing
                 areLoaded = True
             End If
