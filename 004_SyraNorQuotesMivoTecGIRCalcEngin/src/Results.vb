@@ -396,7 +396,7 @@ Class ResultSetGroup
                 End While
 
             End If
-            _Resultset.Item(index) = New ResultSet
+            _Resultset.Item(index) = Value
 
         End Set
     End Property
