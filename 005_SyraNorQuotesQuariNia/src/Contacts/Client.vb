@@ -307,6 +307,7 @@ Public Class Client
         target.ClientId = Me.ClientId
         target.ClientReference = Me.ClientReference
         target.Addresse = Me.Addresse
+        target.AddresseText = Me.AddresseText
         target.Title = Me.Title
         target.FirstName = Me.FirstName
         target.Surname = Me.Surname
