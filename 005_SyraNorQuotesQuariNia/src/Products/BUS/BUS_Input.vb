@@ -98,9 +98,8 @@ Namespace Products.BUS
 
         Public ReadOnly Property CoverageEndDate As Date
             Get
-                ' Returns Date.MinValue when either date is missing. Needs an occupation class
-                ' other than 0, or CoverageEndAge.Value throws.
-                If LifeAssured.DateOfBirth Is Nothing OrElse PolicyStartDate Is Nothing Then Exit Property
+                ' Returns Date.MinValue when either date is missing or the occupation class is 0.
+                If LifeAssured.DateOfBirth Is Nothing OrElse PolicyStartDate Is Nothing OrElse CoverageEndAge Is Nothing Then Exit Property
                 ' Counted from the start date, not the birthday. Start 1 Mar 2025, age 40, end age
                 ' 65: 1 Mar 2050.
                 CoverageEndDate = PolicyStartDate.Value.AddYears(CoverageEndAge.Value - AgeAtCommencement)
