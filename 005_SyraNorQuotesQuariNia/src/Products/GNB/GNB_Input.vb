@@ -521,10 +521,10 @@ Namespace Products.GNB
                 Dim dtmMaturityDate As Date
                 Dim dtmDOB As Date? = Me.LifeAssured.DateOfBirth
                 If Me.DurationCode = 0 Then
-                    ' Birth year plus age, in the birth month, on the policy start day. New Date
-                    ' throws ArgumentOutOfRangeException when the start day does not exist in that
-                    ' month, e.g. day 31 in April.
-                    dtmMaturityDate = New Date(dtmDOB.Value.Year + Me.RetirementAgeOrTerm, Me.LifeAssured.DateOfBirth.Value.Month, Me.PolicyStartDate.Value.Day)
+                    ' Birth year plus age, in the birth month, on the policy start day. A start day
+                    ' that does not exist in that month becomes the month's last day, e.g. day 31
+                    ' in April becomes 30.
+                    dtmMaturityDate = New Date(dtmDOB.Value.Year + Me.RetirementAgeOrTerm, Me.LifeAssured.DateOfBirth.Value.Month, Math.Min(Me.PolicyStartDate.Value.Day, Date.DaysInMonth(dtmDOB.Value.Year + Me.RetirementAgeOrTerm, Me.LifeAssured.DateOfBirth.Value.Month)))
                     ' Moves to the next monthly anniversary after the birthday. For a birth date
                     ' of 20 Mar 1980, start day 10 and age 65, 10 Mar 2045 becomes 10 Apr 2045.
                     If Me.LifeAssured.DateOfBirth.Value.Day > Me.PolicyStartDate.Value.Day Then dtmMaturityDate = dtmMaturityDate.AddMonths(1)
@@ -634,7 +634,7 @@ Namespace Products.GNB
                 quoteInput.ShortenedPremiumPaymentTerm = Me.ShortenedPremiumPaymentTerm AndAlso _
                 quoteInput.CalculationBasis = Me.CalculationBasis AndAlso _
                 quoteInput.SinglePremium = Me.SinglePremium AndAlso _
-                quoteInput.GuaranteedPeriod = Me.GuaranteedPeriod AndAlso _
+                (quoteInput.GuaranteedPeriod = Me.GuaranteedPeriod OrElse (Me.GuaranteedPeriod = 0 AndAlso quoteInput.GuaranteedPeriod = -1)) AndAlso _
                 quoteInput.FundGrowthGroupText = Me.FundGrowthGroupText AndAlso _
                 quoteInput.FundGrowthRateText = Me.FundGrowthRateText AndAlso _
                 quoteInput.InflationRate = Me.InflationRate AndAlso _
@@ -648,10 +648,6 @@ Namespace Products.GNB
                 Not Me.PolicyStartDate.NDateChanged(quoteInput.PolicyStartDate) AndAlso _
                 quoteInput.BUBenefit.IsEqual(Me.BUBenefit) AndAlso _
                 quoteInput.WOPBenefit.IsEqual(Me.WOPBenefit) Then blnOutput = Me.BUBenefit.IsEqual(quoteInput.BUBenefit)
-
-            If blnOutput = False Then
-                If Me.GuaranteedPeriod = 0 AndAlso quoteInput.GuaranteedPeriod = -1 Then blnOutput = True
-            End If
 
             Return blnOutput
         End Function
