@@ -323,14 +323,14 @@ Namespace Products.GNP
         ''' For EndAge, the year is the birth year plus the target age, the month is the birth month
         ''' and the day is the start day; a birth day later than the start day adds a month.
         ''' Example: born 20 Mar 1980, start 10 Jun 2020, age 65 gives 10 Mar 2045, then 10 Apr
-        ''' 2045. New Date throws when the start day does not exist in the birth month, such as day
-        ''' 31 with April. Any other DurationCode returns the default Date.
+        ''' 2045. When the start day does not exist in the birth month, such as day 31 with April,
+        ''' the last day of that month is used. Any other DurationCode returns the default Date.
         ''' </summary>
         ReadOnly Property MaturityDate As Date
             Get
                 Dim MatDate As Date
                 If DurationCode = Duration_Types.EndAge Then
-                    MatDate = New Date(LifeAssured.DateOfBirth.Value.Year + RetirementAgeOrTerm, LifeAssured.DateOfBirth.Value.Month, PolicyStartDate.Value.Day)
+                    MatDate = New Date(LifeAssured.DateOfBirth.Value.Year + RetirementAgeOrTerm, 1, PolicyStartDate.Value.Day).AddMonths(LifeAssured.DateOfBirth.Value.Month - 1)
                     If (LifeAssured.DateOfBirth.Value.Day > PolicyStartDate.Value.Day) Then
                         MatDate = MatDate.AddMonths(1)
                     End If
