@@ -322,7 +322,7 @@ Public Class GNR_Input
                 ' Age-based maturity uses the birth month with the policy start day, moved one
                 ' month later when the birthday falls after that day. Example: born 20 Mar 1980,
                 ' start 10 Jun 2024, age 65 gives 10 Mar 2045, then 10 Apr 2045.
-                _MaturityDate = New Date(LifeAssured.DateOfBirth.Value.Year + RetirementAgeOrTerm, LifeAssured.DateOfBirth.Value.Month, PolicyStartDate.Value.Day)
+                _MaturityDate = RepairDate(PolicyStartDate.Value.Day, LifeAssured.DateOfBirth.Value.Month, LifeAssured.DateOfBirth.Value.Year + RetirementAgeOrTerm)
                 If LifeAssured.DateOfBirth.Value.Day > PolicyStartDate.Value.Day Then
                     _MaturityDate = _MaturityDate.AddMonths(1)
                 End If
