@@ -250,6 +250,7 @@ Public Class SKV_Input
            quoteInput.LifeAssured2.OccupationDetails.OccupationId <> Me.LifeAssured2.OccupationDetails.OccupationId OrElse _
            quoteInput.Life2LLDB <> Me.Life2LLDB OrElse _
            quoteInput.Life2CDB <> Me.Life2CDB OrElse _
+           quoteInput.Life2SumAssuredCDB <> Me.Life2SumAssuredCDB OrElse _
            quoteInput.Life1Percent <> Me.Life1Percent OrElse _
            quoteInput.Life1PerMille <> Me.Life1PerMille OrElse _
            quoteInput.Life1MillYears <> Me.Life1MillYears OrElse _
