@@ -11,7 +11,7 @@ Public Class InputTests
     Private ReadOnly _culture As CultureInfo = Thread.CurrentThread.CurrentCulture
 
     Public Sub New()
-        ' The program runs in de-DE (modMain); RepairDate parses its dd/MM/yyyy text in that culture.
+        ' The program runs in de-DE (modMain).
         Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
     End Sub
 

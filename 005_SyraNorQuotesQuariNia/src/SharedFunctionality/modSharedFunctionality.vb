@@ -78,8 +78,8 @@ Public Module modSharedFunctionality
                     End If
                 End If
         End Select
-        ' The string is converted to Date using the current culture's date format.
-        RepairDate = Right("0" & day_Renamed, 2) & "/" & Right("0" & month_Renamed, 2) & "/" & year_Renamed
+        ' The Date is built directly from its parts, independent of the current culture.
+        RepairDate = New Date(year_Renamed, month_Renamed, day_Renamed)
     End Function
 
 End Module
