@@ -826,10 +826,10 @@ Public Class [Text3D]
             ' not the count.
             If value >= 0 And value <= PictureCount Then
                 mActivePicture = value
-                ' Only pictures whose PictureCount is above 1, i.e. three or more frames, get the
+                ' Only pictures whose PictureCount is above 0, i.e. two or more frames, get the
                 ' frame switched, a repaint and PictureChanged. Otherwise only the stored index
                 ' changes.
-                If PictureCount > 1 Then
+                If PictureCount > 0 Then
                     Picture.SelectActiveFrame(fd, Me.ActivePicture)
                     RePaint()
                     Me.Invalidate()
@@ -1676,6 +1676,7 @@ Public Class [Text3D]
                 ' The text's AlphaBlending also sets the opacity of the background gradient.
                 Dim backBr As New LinearGradientBrush(rectT, Color.FromArgb(AlphaBlending, getBackGradientMainColor), Color.FromArgb(AlphaBlending, getBackGradientColor), BackGradientMode)
                 e.Graphics.FillRectangle(backBr, rectT)
+                backBr.Dispose()
             ElseIf BackStyle = eBackStyle.PathGradientColor Then
                 If UseLinearGradientInExtendedMode Then
                     ' In this branch only the outline gp is taken from GetGradientPath. It is then
@@ -1770,7 +1771,7 @@ Public Class [Text3D]
             rectO = New RectangleF(0 + FreeBorder + pdx + xFloat, 0 + FreeBorder + pdy, Me.Width - 2 * FreeBorder + pdx, Me.Height - 2 * FreeBorder + pdy)
         ElseIf Me.Width >= Me.Height Then
             rect = New RectangleF(0 + FreeBorder, 0 + FreeBorder, Me.Width - 2 * FreeBorder, Me.Height - 2 * FreeBorder)
-            rectO = New RectangleF(0 + FreeBorder + pdx, 0 + FreeBorder + pdy, Me.Width - 2 * FreeBorder + pdx, Me.Width - 2 * FreeBorder + pdy)
+            rectO = New RectangleF(0 + FreeBorder + pdx, 0 + FreeBorder + pdy, Me.Width - 2 * FreeBorder + pdx, Me.Height - 2 * FreeBorder + pdy)
         ElseIf Me.Width < Me.Height Then
             rect = New RectangleF(0 + FreeBorder, 0 + FreeBorder, Me.Height - 2 * FreeBorder, Me.Height - 2 * FreeBorder)
             rectO = New RectangleF(0 + FreeBorder + pdx, 0 + FreeBorder + pdy, Me.Height - 2 * FreeBorder + pdx, Me.Height - 2 * FreeBorder + pdy)
@@ -1968,7 +1969,10 @@ Public Class [Text3D]
                     Dim shadowbr As Brush = New SolidBrush(Color.FromArgb(AlphaBlending, ShadowColor))
                     e.Graphics.DrawString(sText, Font, shadowbr, rectO, sTalign)
                     e.Graphics.DrawString(sText, Font, ForeBr, rect, sTalign)
+                    ForeBr.Dispose()
+                    shadowbr.Dispose()
             End Select
+            gPath.Dispose()
         End If
 
         ' The gradient spans the whole control, not the text. Each glyph shows only the part of
@@ -1983,6 +1987,8 @@ Public Class [Text3D]
             Dim sBr As New LinearGradientBrush(gRect, Color.FromArgb(AlphaBlending, ShadowColor), Color.FromArgb(AlphaBlending, GradientShadowColor), GradientMode)
             e.Graphics.DrawString(sText, Font, sBr, rectO, sTalign)
             e.Graphics.DrawString(sText, Font, fBr, rect, sTalign)
+            fBr.Dispose()
+            sBr.Dispose()
         ElseIf BrushType = eBrushType.TextureBrush Then
             ' Missing textures fall back to solid colours, and these are drawn without
             ' AlphaBlending.
@@ -2007,6 +2013,8 @@ Public Class [Text3D]
             Dim sBr As New HatchBrush(ShadowHatchBrush, ShadowColor, GradientShadowColor)
             e.Graphics.DrawString(sText, Font, sBr, rectO, sTalign)
             e.Graphics.DrawString(sText, Font, fBr, rect, sTalign)
+            fBr.Dispose()
+            sBr.Dispose()
         End If
 
         e.Graphics.RotateTransform(-Me.RotationDegree)
@@ -2018,6 +2026,8 @@ Public Class [Text3D]
 
         ''Grafik Rahmen
         Me.DrawFrame(e.Graphics)
+        sTalign.Dispose()
+        gp.Dispose()
 
     End Sub
 
@@ -2431,26 +2441,26 @@ Public Class [Text3D]
             myPGB.SurroundColors = New Color() {Color.FromArgb(AlphaBlending, getBackGradientColor)}
         End If
         ' The centre point is given in control coordinates, with Center at (r.Width\2,
-        ' r.Height\2). CenterLeft and CenterRight lie on the left and right edges of r.
+        ' r.Height\2 + shiftY). CenterLeft and CenterRight lie on the left and right edges of r.
         Select Case EllipseCenterPoint
             Case eCenterpoint.TopLeft
-                myPGB.CenterPoint = New PointF(r.Width \ 4, r.Height \ 4)
+                myPGB.CenterPoint = New PointF(r.Width \ 4, r.Height \ 4 + shiftY)
             Case eCenterpoint.TopCenter
                 myPGB.CenterPoint = New PointF(r.Width \ 2, shiftY)
             Case eCenterpoint.TopRight
-                myPGB.CenterPoint = New PointF(r.Width - r.Width \ 4, r.Height \ 4)
+                myPGB.CenterPoint = New PointF(r.Width - r.Width \ 4, r.Height \ 4 + shiftY)
             Case eCenterpoint.CenterLeft
-                myPGB.CenterPoint = New PointF(0, r.Height \ 2)
+                myPGB.CenterPoint = New PointF(0, r.Height \ 2 + shiftY)
             Case eCenterpoint.Center
-                myPGB.CenterPoint = New PointF(r.Width \ 2, r.Height \ 2)
+                myPGB.CenterPoint = New PointF(r.Width \ 2, r.Height \ 2 + shiftY)
             Case eCenterpoint.CenterRight
-                myPGB.CenterPoint = New PointF(r.Width, r.Height \ 2)
+                myPGB.CenterPoint = New PointF(r.Width, r.Height \ 2 + shiftY)
             Case eCenterpoint.BottomLeft
-                myPGB.CenterPoint = New PointF(r.Width \ 4, r.Height - r.Height \ 4)
+                myPGB.CenterPoint = New PointF(r.Width \ 4, r.Height - r.Height \ 4 + shiftY)
             Case eCenterpoint.BottomCenter
-                myPGB.CenterPoint = New PointF(r.Width \ 2, r.Height)
+                myPGB.CenterPoint = New PointF(r.Width \ 2, r.Height + shiftY)
             Case eCenterpoint.BottomRight
-                myPGB.CenterPoint = New PointF(r.Width - r.Width \ 4, r.Height - r.Height \ 4)
+                myPGB.CenterPoint = New PointF(r.Width - r.Width \ 4, r.Height - r.Height \ 4 + shiftY)
         End Select
         Return myPGB
     End Function
@@ -2712,6 +2722,8 @@ Public Class [Text3D]
                         ControlPaint.DrawImageDisabled(grf, pb, DisArgs1, DisArgs2, Me.BackColor)
                     End If
             End Select
+            iAttr.Dispose()
+            pb.Dispose()
             pb = Nothing
         End If
     End Sub
@@ -2815,6 +2827,7 @@ Public Class [Text3D]
             grf.DrawImage(p, r, 0, 0, p.Width, p.Height, GraphicsUnit.Pixel, iaB)
 
         End If
+        iaB.Dispose()
     End Sub
 
     ''' <summary>
@@ -2864,6 +2877,7 @@ Public Class [Text3D]
                     grf.DrawImage(nailPic, wB - wN, 0 + FreeBorder)
                     grf.DrawImage(nailPic, wB - wN, Me.Height - 2 * hN - FreeBorder)
             End Select
+            nailPic.Dispose()
             nailPic = Nothing
         End If
     End Sub
@@ -2974,24 +2988,24 @@ Public Class [Text3D]
                 Dim rp2 As New Pen(Color.FromArgb(FrameAlphaBlending, FrameShadowColor))
                 For i = 0 To OuterFrameWidth - 1
                     ' Top and left edges use FrameShadowColor, bottom and right FrameColor, giving
-                    ' a raised look with the default white shadow colour. r.Width and r.Height
+                    ' a raised look with the default white shadow colour. r.Right and r.Bottom
                     ' serve as the right and bottom coordinates.
-                    e.DrawLine(rp2, r.X + i, r.Y + i, r.Width - i, r.Y + i)
-                    e.DrawLine(rp2, r.X + i, r.Y + i, r.X + i, r.Height - i)
+                    e.DrawLine(rp2, r.X + i, r.Y + i, r.Right - i, r.Y + i)
+                    e.DrawLine(rp2, r.X + i, r.Y + i, r.X + i, r.Bottom - i)
 
-                    e.DrawLine(rp1, r.X + i, r.Height - i, r.Width - i, r.Height - i)
-                    e.DrawLine(rp1, r.Width - i, r.Y + i, r.Width - i, r.Height - i)
+                    e.DrawLine(rp1, r.X + i, r.Bottom - i, r.Right - i, r.Bottom - i)
+                    e.DrawLine(rp1, r.Right - i, r.Y + i, r.Right - i, r.Bottom - i)
                 Next
 
             Case eFrameStyle.Double3D
                 Dim rp1 As New Pen(Color.FromArgb(FrameAlphaBlending, FrameColor))
                 Dim rp2 As New Pen(Color.FromArgb(FrameAlphaBlending, FrameShadowColor))
                 For i = 0 To OuterFrameWidth - 1
-                    e.DrawLine(rp2, r.X + i, r.Y + i, r.Width - i, r.Y + i)
-                    e.DrawLine(rp2, r.X + i, r.Y + i, r.X + i, r.Height - i)
+                    e.DrawLine(rp2, r.X + i, r.Y + i, r.Right - i, r.Y + i)
+                    e.DrawLine(rp2, r.X + i, r.Y + i, r.X + i, r.Bottom - i)
 
-                    e.DrawLine(rp1, r.X + i, r.Height - i, r.Width - i, r.Height - i)
-                    e.DrawLine(rp1, r.Width - i, r.Y + i, r.Width - i, r.Height - i)
+                    e.DrawLine(rp1, r.X + i, r.Bottom - i, r.Right - i, r.Bottom - i)
+                    e.DrawLine(rp1, r.Right - i, r.Y + i, r.Right - i, r.Bottom - i)
 
                 Next
                 Dim xDist As Integer = FrameDistance + OuterFrameWidth
@@ -2999,10 +3013,10 @@ Public Class [Text3D]
                 For i = 0 To InnerFrameWidth - 1
                     ' The inner bevel swaps the pens, so it looks sunken inside the raised outer
                     ' band.
-                    e.DrawLine(rp1, r.X + i + xDist, r.Y + i + xDist, r.Width - i - xDist, r.Y + i + xDist)
-                    e.DrawLine(rp1, r.X + i + xDist, r.Y + i + xDist, r.X + i + xDist, r.Height - i - xDist)
-                    e.DrawLine(rp2, r.X + i + xDist, r.Height - i - xDist, r.Width - i - xDist, r.Height - i - xDist)
-                    e.DrawLine(rp2, r.Width - i - xDist, r.Y + i + xDist, r.Width - i - xDist, r.Height - i - xDist)
+                    e.DrawLine(rp1, r.X + i + xDist, r.Y + i + xDist, r.Right - i - xDist, r.Y + i + xDist)
+                    e.DrawLine(rp1, r.X + i + xDist, r.Y + i + xDist, r.X + i + xDist, r.Bottom - i - xDist)
+                    e.DrawLine(rp2, r.X + i + xDist, r.Bottom - i - xDist, r.Right - i - xDist, r.Bottom - i - xDist)
+                    e.DrawLine(rp2, r.Right - i - xDist, r.Y + i + xDist, r.Right - i - xDist, r.Bottom - i - xDist)
                 Next
             Case eFrameStyle.Hexagon
                 ' Polygon frames use a pen as wide as OuterFrameWidth and are laid out on the full
@@ -3268,12 +3282,13 @@ Public Class [Text3D]
     End Sub
 
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
+        MyBase.OnResize(e)
         Me.Invalidate()
     End Sub
 
     Private Sub Text3D_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
-        Me.Parent.Invalidate()
+        If Me.Parent IsNot Nothing Then Me.Parent.Invalidate()
         Me.Invalidate()
     End Sub
 
@@ -3296,6 +3311,7 @@ Public Class [Text3D]
         ' Invalidating the parent repaints the area the control has just left, since with a
         ' transparent back colour the control shows the parent's drawing.
         If Me.Parent IsNot Nothing Then Me.Parent.Invalidate()
+        MyBase.OnMove(e)
     End Sub
 
     Protected Overrides Sub OnPaintBackground(ByVal pevent As System.Windows.Forms.PaintEventArgs)
