@@ -24,7 +24,7 @@ Friend Class ResultSetGroup
                     _Resultset.Add(New ResultSet)
                 End While
             End If
-            _Resultset(index) = New ResultSet
+            _Resultset(index) = value
         End Set
     End Property
 
