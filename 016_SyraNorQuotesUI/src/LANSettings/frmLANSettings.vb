@@ -34,16 +34,16 @@ Public Class frmLANSettings
             _proxySettings.IsProxyServer = CType(IIf(CType(_useProxy(0).InnerXml.ToUpper, String) = "TRUE", True, False), Boolean)
 
             Dim _proxyIP As XmlNodeList = _xmlDoc.GetElementsByTagName("ProxyIP")
-            _proxySettings.ProxyIP = _proxyIP(0).InnerXml
+            _proxySettings.ProxyIP = _proxyIP(0).InnerText
 
             Dim _proxyPort As XmlNodeList = _xmlDoc.GetElementsByTagName("ProxyPort")
-            _proxySettings.ProxyPort = _proxyPort(0).InnerXml
+            _proxySettings.ProxyPort = _proxyPort(0).InnerText
 
             Dim _proxyUser As XmlNodeList = _xmlDoc.GetElementsByTagName("ProxyUser")
-            _proxySettings.ProxyUser = _proxyUser(0).InnerXml
+            _proxySettings.ProxyUser = _proxyUser(0).InnerText
 
             Dim _proxyPassword As XmlNodeList = _xmlDoc.GetElementsByTagName("ProxyPassword")
-            _proxySettings.ProxyPassword = _proxyPassword(0).InnerXml
+            _proxySettings.ProxyPassword = _proxyPassword(0).InnerText
 
         End If
         Return _proxySettings
@@ -197,7 +197,7 @@ Public Class frmLANSettings
     End Sub
 
     Private Sub txtProxyPort_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtProxyPort.TextChanged
-        cmdOk.Enabled = CType(IIf(Not String.IsNullOrEmpty(txtProxyIP.Text), True, False), Boolean)
+        cmdOk.Enabled = CType(IIf(Not String.IsNullOrEmpty(txtProxyIP.Text) AndAlso Not String.IsNullOrEmpty(txtProxyPort.Text), True, False), Boolean)
 
     End Sub
 
