@@ -11,14 +11,15 @@ Partial Class MDIMain
     ''' </summary>
     Public Function SignOn() As Boolean
         SignOn = True
-        Dim signOnForm As New frmSignOn
-        signOnForm.ShowDialog()
-        If signOnForm.LastAction = DialogResult.Cancel Then
-            SignOn = False
-        Else
-            _currentBroker = signOnForm.SelectedBroker
-            DisplayBrokerName()
-        End If
+        Using signOnForm As New frmSignOn
+            signOnForm.ShowDialog()
+            If signOnForm.LastAction = DialogResult.Cancel Then
+                SignOn = False
+            Else
+                _currentBroker = signOnForm.SelectedBroker
+                DisplayBrokerName()
+            End If
+        End Using
     End Function
 
     Private WithEvents _itmUnderwritingManualGENPrivate_0 As ToolStripMenuItem
