@@ -278,7 +278,7 @@ Partial Friend Class MDIMain
                 .PolicyOwner = _currentQuoteController.PolicyOwner
                 .LifeAssured_1 = _currentQuoteController.LifeAssured_1
                 .LifeAssured_2 = _currentQuoteController.LifeAssured_2
-                .MainForm = New MDIMain()
+                .MainForm = Me
                 .ShowDialog()
             End With
         End If
@@ -685,6 +685,7 @@ Partial Friend Class MDIMain
     Private Sub lblProduktAuswahl_Click(sender As Object, e As EventArgs) Handles lblProduktAuswahl.Click
         If CloseQuote Then
             ResetMenuButtons()
+            ConfigurePDFMenu()
             ShowProductSelection()
             Me.lblProductSelected.Text = String.Empty
             mnuBrokerCommissionKBP.Checked = False
