@@ -249,6 +249,7 @@ Friend Class BUS_Controller
                     BUS_QuoteSave(quoteInput)
                     SaveQuote = True
                 End If
+                openForm.Dispose()
             Else
                 ' An unchanged quote is not written, and no overwrite question is asked.
                 If Not _quoteForm.StartInputData.IsEqual(quoteInput) Then
@@ -264,8 +265,9 @@ Friend Class BUS_Controller
             If SaveQuote = True Then
                 _quoteForm.StartInputData = quoteInput
                 _quoteForm.Text = quoteInput.QuoteName & " - " & quoteInput.QuoteDescription
+            ElseIf quoteInput.QuoteRef <> 0 AndAlso _quoteForm.StartInputData.IsEqual(quoteInput) Then
+                SaveQuote = True
             End If
-            SaveQuote = True
         Else
             ShowResult(vr, 0, 0, 1)
         End If
@@ -291,6 +293,7 @@ Friend Class BUS_Controller
                 retrieval.txtRetrieval.Text = retrievalDetails(0)
                 retrieval.txtLink.Text = retrievalDetails(1)
                 retrieval.ShowDialog()
+                retrieval.Dispose()
             End If
         End If
     End Sub
