@@ -274,6 +274,8 @@ Namespace Products.FKP
 
                     End If
 
+                    frmOpenQuote.Dispose()
+
                 Else
 
                     ' An existing quote identical to its snapshot is neither prompted for nor
@@ -285,6 +287,8 @@ Namespace Products.FKP
                             result = True
                         End If
 
+                    Else
+                        result = True
                     End If
 
                 End If
@@ -294,8 +298,6 @@ Namespace Products.FKP
                     _quoteForm.StartInputData = input
                     _quoteForm.Text = input.QuoteName & " - " & input.QuoteDescription
                 End If
-
-                result = True
 
             Else
 
