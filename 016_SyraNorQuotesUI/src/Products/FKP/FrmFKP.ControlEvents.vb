@@ -34,7 +34,7 @@ Partial Friend Class FrmFKP
         cmbTopUpYear2.Enabled = cmbTopUpMonth2.SelectedIndex > 0
         txtSinglePremiumTopUp2.Enabled = cmbTopUpYear2.SelectedIndex > 0
 
-        cmbPartialSurrYear1.Enabled = True
+        cmbPartialSurrMonth1.Enabled = True
         cmbPartialSurrYear1.Enabled = cmbPartialSurrMonth1.SelectedIndex > 0
         txtSinglePremiumPartSurrender1.Enabled = cmbPartialSurrYear1.SelectedIndex > 0
         cmbPartialSurrMonth2.Enabled = (txtSinglePremiumPartSurrender1.Text.EuroStringToDouble > 0)
