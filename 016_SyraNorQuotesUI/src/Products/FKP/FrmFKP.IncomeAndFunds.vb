@@ -544,7 +544,7 @@ Partial Friend Class FrmFKP
         _UpdatingUI_ = True
         cmbFundGrowthRate.SelectedIndex = -1
         cmbFundGrowthGroup.SelectedIndex = -1
-        _UpdatingUI_ = True
+        _UpdatingUI_ = False
         RefreshForm(False, False, True)
     End Sub
 
