@@ -699,7 +699,7 @@ Partial Class FrmGIR
         Me.optBrutto.Name = "optBrutto"
         Me.optBrutto.Size = New System.Drawing.Size(182, 30)
         Me.optBrutto.TabIndex = 43
-        Me.optBrutto.Text = "Wertentwicklung (brutto) f" & ChrW(129) & "ür Beispielrechnung"
+        Me.optBrutto.Text = "Wertentwicklung (brutto) für Beispielrechnung"
         Me.optBrutto.UseVisualStyleBackColor = True
         '
         'optNetto
