@@ -402,9 +402,9 @@ Partial Friend Class FrmGNB
                 cmbPostClaimEscalation.SelectedIndex = 0
             End If
         Else
-            ' Index 1 is Dynamic_1Percent in the non-BBG list; the saved escalation is not read
-            ' for these products.
-            cmbPostClaimEscalation.SelectedIndex = 1
+            ' The non-BBG list starts with DynamicKeine, so the saved escalation is used directly
+            ' as a list position.
+            cmbPostClaimEscalation.SelectedIndex = Convert.ToInt32(StartInputData.BUBenefit.PostClaimEscalation)
         End If
 
 
