@@ -600,10 +600,10 @@ Partial Friend Class FrmGNB
             ' txtBU_PerMilleDuration.
             quoteInput = GetQuoteInput()
 
-            ' This runs after SetBUOptions, so when WOP is chosen the group ends up enabled even
-            ' if the occupation check there failed.
+            ' This runs after SetBUOptions, so when WOP is chosen the group is enabled only if
+            ' the occupation passes validation.
             If quoteInput.WOPBenefit.HasBenefit Then
-                grpWOP.Enabled = True
+                grpWOP.Enabled = TalriLia.Products.GNB.GNB_Rules.IsValid_Occupation(quoteInput).IsValid
                 grpWOP.Visible = True
             Else
                 grpWOP.Enabled = False
