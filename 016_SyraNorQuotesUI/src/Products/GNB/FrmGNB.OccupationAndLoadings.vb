@@ -52,7 +52,7 @@ Partial Friend Class FrmGNB
 
         'Update the LastCalculationInputData
         If IsQuoteInputChanged Then
-            LastCalculationInputData = New GNB_Input(Me.ProductId)
+            LastCalculationInputData = quoteInput
         End If
 
     End Function
