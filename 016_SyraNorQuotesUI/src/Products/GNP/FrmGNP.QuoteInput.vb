@@ -263,7 +263,7 @@ Partial Class FrmGNP
                     'PERFORMANCE CODE - END
                 End If
 
-            Catch ex As Exception
+            Catch ex As IndexOutOfRangeException
                 'control nay khong tim thay trong nay (khong tim thay ten control nay trong vong lap nay)
             End Try
         Next
