@@ -369,7 +369,7 @@ Partial Friend Class FrmGNP
                 lblCI_Offer1.Visible = quote.Output.CriticalIllnessBenefit.HasBenefit
                 lblBU_Offer1.Visible = quote.Output.BUBenefit.HasBenefit
                 lblResult_CI_SA_Offer1.FormatResultField(quote.Output.CriticalIllnessBenefit.SumAssured.ToString(), True, False)
-                lblResult_BU_SA_Offer1.FormatResultField(quote.Output.BUBenefit.SumAssured.ToString(), False, False)
+                lblResult_BU_SA_Offer1.FormatResultField(quote.Output.BUBenefit.SumAssured.ToString(), True, False)
 
                 lblResult_CI_SA_Offer1.Visible = quote.Output.CriticalIllnessBenefit.HasBenefit
                 lblResult_BU_SA_Offer1.Visible = quote.Output.BUBenefit.HasBenefit
