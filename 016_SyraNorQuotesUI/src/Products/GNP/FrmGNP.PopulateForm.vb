@@ -221,6 +221,7 @@ Partial Friend Class FrmGNP
             ' Each fund type needs a ComboBox named "cb" plus the type inside grpSingleFunds;
             ' otherwise indexing the empty Find result throws.
             cmbCombo = DirectCast(grpSingleFunds.Controls.Find("cb" & objFund.type.ToString(), True)(0), ComboBox)
+            cmbCombo.Items.Clear()
             cmbCombo.Items.Add(objFund.percentage)
             cmbCombo.SelectedIndex = 0
         Next
@@ -230,6 +231,7 @@ Partial Friend Class FrmGNP
     Private Sub PopulateFunds(startInputData As GNP_Input)
         ' The FENTATIA share in a single-fund selection is 5% unless a saved FENTATIA percentage replaces it
         ' below.
+        cb_SF_FENTATIA.Items.Clear()
         cb_SF_FENTATIA.Items.Add("5") 'sf_fentatia always have 5%
         cb_SF_FENTATIA.SelectedIndex = 0
 
