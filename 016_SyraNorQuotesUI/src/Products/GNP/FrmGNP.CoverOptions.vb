@@ -645,12 +645,12 @@ Namespace Products.GNP
                 Case 0
                     cmbFundGrowthRate.Enabled = True
                 ' Basis index 2 fixes the growth rate. It checks FENTATIA and, for fund growth group 0,
-                ' picks rate index 1 when the list has items, otherwise rate index 0.
+                ' picks rate index 1 when the list has more than one item, otherwise rate index 0.
                 Case 2
                     cmbFundGrowthRate.Enabled = False
                     rbFENTATIA.Checked = True
                     If cmbFundGrowthGroup.SelectedIndex = 0 Then
-                        If (cmbFundGrowthRate.Items.Count > 0) Then
+                        If (cmbFundGrowthRate.Items.Count > 1) Then
                             cmbFundGrowthRate.SelectedIndex = 1
                         End If
                     Else
