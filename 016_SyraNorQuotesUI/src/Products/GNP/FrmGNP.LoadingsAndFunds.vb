@@ -449,9 +449,8 @@ Partial Class FrmGNP
         End If
 
         ' Selects by position CurrentValue - 5, which lands on the current value only if FillFunds
-        ' puts value v at index v - 5. A current value of 4 clears the selection, and anything
-        ' lower gives an index below -1, which ComboBox rejects with ArgumentOutOfRangeException.
-        cb_SF_FENTATIA.SelectedIndex = CurrentValue - 5
+        ' puts value v at index v - 5. A current value of 4 or lower clears the selection.
+        cb_SF_FENTATIA.SelectedIndex = Math.Max(CurrentValue - 5, -1)
 
     End Sub
 
