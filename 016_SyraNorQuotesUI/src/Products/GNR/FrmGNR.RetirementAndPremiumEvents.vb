@@ -212,14 +212,14 @@ Partial Friend Class FrmGNR
             cmbGuaranteedPeriod.Enabled = False
         ElseIf cmbGuaranteedPeriod.Items.Count = 0 Then
             cmbGuaranteedPeriod.Enabled = False
-        ElseIf cmbGuaranteedPeriod.Items.Count > 1 Then
-            ' IndexOf returns -1 when the default period lies outside the range, which leaves the
-            ' combo without a selection.
-            cmbGuaranteedPeriod.SelectedIndex = cmbGuaranteedPeriod.Items.IndexOf(DefaultGuaranteePeriod.ToString)
-        ElseIf LastSelectedIndex > 0 Then
+        ElseIf LastSelectedIndex >= 0 Then
             cmbGuaranteedPeriod.SelectedIndex = LastSelectedIndex
-        ElseIf DefaultIndex > 0 Then
+        ElseIf DefaultIndex >= 0 Then
             cmbGuaranteedPeriod.SelectedIndex = DefaultIndex
+        ElseIf cmbGuaranteedPeriod.Items.Count > 1 Then
+            ' When neither the previous nor the default period lies in the range, the first
+            ' period is selected.
+            cmbGuaranteedPeriod.SelectedIndex = 0
         End If
     End Sub
 	''''''''''''''''''''''''''''''''''''''''''''''
