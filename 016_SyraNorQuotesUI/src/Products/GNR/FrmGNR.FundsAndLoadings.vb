@@ -418,12 +418,13 @@ Partial Friend Class FrmGNR
                     .Add(1 & "%")
                     .Add(4 & "%")
                     .Add(6 & "%")
+                    cmbFundGrowthGroup.Text = 1 & "; " & 4 & "; " & 6 & "%"
                     ' The 8% scenario is offered only for the ZV_PA calculation bases.
                     If quoteinput.CalculationBasis = CalculationBasis.ZV_PA_Brutto Or quoteinput.CalculationBasis = CalculationBasis.ZV_PA_Netto Then
                         .Add(8 & "%")
+                        cmbFundGrowthGroup.Text = 1 & "; " & 4 & "; " & 6 & "; " & 8 & "%"
                     End If
 
-                    cmbFundGrowthGroup.Text = 1 & "; " & 4 & "; " & 6 & "; " & 8 & "%"
                     defaultGrowthRate = 6 & "%"
 
                 End If
@@ -479,7 +480,9 @@ Partial Friend Class FrmGNR
         End If
 
         ' Assumes the list starts at 5 and counts up by one, so a FENTATIA share of 5 is index 0.
-        cb_SF_FENTATIA.SelectedIndex = fentatiaValue - 5
+        If fentatiaValue >= 5 Then
+            cb_SF_FENTATIA.SelectedIndex = fentatiaValue - 5
+        End If
     End Sub
 
     Private Sub Name_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVorname.TextChanged, txtNachname.TextChanged
