@@ -211,6 +211,7 @@ Friend Class GNR_Controller
 
     Public Function SaveQuote(ByVal saveAsNew As Boolean) As Boolean Implements Interfaces.IQuoteController.SaveQuote
         Dim SaveOk As Boolean = False
+        Dim saveCancelled As Boolean = False
         Dim validationResult As QuariNia.Validation.ValidationResult
 
 
@@ -248,6 +249,8 @@ Friend Class GNR_Controller
                     quoteInput.QuoteDescription = quoteOpenForm.QuoteDescription
                     GNR_QuoteSave(quoteInput)
                     SaveOk = True
+                Else
+                    saveCancelled = True
                 End If
             Else
                 'existing Quote
@@ -259,6 +262,8 @@ Friend Class GNR_Controller
                     If OverwriteQuoteData() Then
                         GNR_QuoteSave(quoteInput)
                         SaveOk = True
+                    Else
+                        saveCancelled = True
                     End If
                 End If
             End If
@@ -268,10 +273,10 @@ Friend Class GNR_Controller
                 _quoteForm.StartInputData = quoteInput
                 _quoteForm.Text = quoteInput.QuoteName + " - " + quoteInput.QuoteDescription
             End If
-            ' Once the input is valid the result is True, even when the name dialog was cancelled
-            ' or nothing changed. CloseQuoteForm therefore closes the form in those cases too.
-            ' Only invalid input returns False.
-            SaveOk = True
+            ' Once the input is valid the result is True, even when nothing changed. It is False
+            ' when the name dialog was cancelled or the overwrite was declined, so CloseQuoteForm
+            ' keeps the form open in those cases.
+            SaveOk = Not saveCancelled
         Else
             ShowResult(validationResult, MessageLevel.Error, CType(0, ValidationResultType), ValidationSeverity.Error)
         End If
@@ -507,7 +512,7 @@ Friend Class GNR_Controller
         quote = Calculate(GetRatedQuoteOffer3())
 
         If quote.Input.ShowOffer3 Then
-            If quote.OutputValidationResult.IsValid Then
+            If quote.InputValidationResult.IsValid AndAlso quote.OutputValidationResult.IsValid Then
                 If DisplayMessages Then
                     ShowResult(quote.OutputValidationResult)
                 End If
@@ -515,7 +520,7 @@ Friend Class GNR_Controller
                     _quoteForm.DisplayCalculationOutputOffer3(quote)
                 End If
             Else
-                ShowResult(quote.OutputValidationResult)
+                ShowResult(If(quote.InputValidationResult.IsValid, quote.OutputValidationResult, quote.InputValidationResult))
 
                 _quoteForm.frameRatedResultsOption3.Visible = False
             End If
