@@ -229,13 +229,13 @@ Partial Friend Class FrmRLS
             Next
 
             ' A term already in the input is kept when it lies within the new range. Otherwise 20
-            ' is chosen only when it lies strictly inside the range. Any other range falls through
-            ' to the highest term: 10 to 20 gives 20, and 20 to 30 gives 30.
+            ' is chosen whenever it lies within the range, ends included. Any other range falls
+            ' through to the highest term.
             If quoteInput.PolicyTerm >= minPolicyTerm AndAlso quoteInput.PolicyTerm <= maxPolicyTerm Then
                 '* Select the (old) restored previous value from the combo.
                 cmbPolicyTerm.SelectedIndex = GetIndex(cmbPolicyTerm, quoteInput.PolicyTerm.ToString)
 
-            ElseIf minPolicyTerm < 20 And maxPolicyTerm > 20 Then
+            ElseIf minPolicyTerm <= 20 And maxPolicyTerm >= 20 Then
                 '* Default to 20 where possible.
                 cmbPolicyTerm.SelectedIndex = GetIndex(cmbPolicyTerm, CType(20, String))
                 quoteInput.PolicyTerm = 20
@@ -259,12 +259,11 @@ Partial Friend Class FrmRLS
     Private Function IsQuoteInputChanged(ByVal quoteInput As RLS_Input) As Boolean
 
         ' The input is compared with the snapshot in LastCalculationInputData. When they differ,
-        ' the snapshot is replaced by a new input for the current ProductId, not by quoteInput, so
-        ' later calls compare against that new input.
+        ' the snapshot is replaced by quoteInput, so later calls compare against it.
         Dim formDirty As Boolean = Not LastCalculationInputData.IsEqual(quoteInput)
 
         If formDirty Then
-            LastCalculationInputData = New RLS_Input(Me.ProductId)
+            LastCalculationInputData = quoteInput
         End If
 
         Return formDirty
@@ -1157,7 +1156,12 @@ Partial Friend Class FrmRLS
             Me.ProductId = Calculator_Types.Calc_RLO
         End If
 
+        Dim rloChosen As Boolean = Not optRLK.Checked
         ClearRatedCalculationOutput()
+        ' Clearing the output selects optRLK, so a choice of optRLO is applied again afterwards.
+        If rloChosen Then
+            optRLO.Checked = True
+        End If
 
     End Sub
 
