@@ -326,6 +326,7 @@ Friend Class RLS_Controller
                     modDataAccess.RLS_QuoteSave(quoteInputs)
                     methodResult = True
                 End If
+                saveForm.Dispose()
             Else
                 'Existing quote
                 If Me._quoteForm.StartInputData.IsEqual(quoteInputs) = False Then
@@ -382,6 +383,7 @@ Friend Class RLS_Controller
                 frm.txtRetrieval.Text = continueResult(0)
                 frm.txtLink.Text = continueResult(1)
                 frm.ShowDialog()
+                frm.Dispose()
             End If
         End If
     End Sub
