@@ -148,6 +148,7 @@ Partial Friend Class FrmSKV
                 txtLife2MillYears.Enabled = False
             Else
                 txtLife2MillYears.Enabled = True
+                txtLife2MillYears.ReadOnly = False
             End If
 
             If txtLife2PerMille.Text.ToInt32 = 0 Then
