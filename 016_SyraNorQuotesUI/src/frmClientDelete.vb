@@ -85,8 +85,23 @@ Friend Class frmClientDelete
 	End Sub
 
 	Private Sub lvwClient_ColumnClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ColumnClickEventArgs) Handles lvwClient.ColumnClick
+		lvwClient.ListViewItemSorter = New ListViewColumnComparer(eventArgs.Column)
 		lvwClient.Sort()
 	End Sub
+
+	Private Class ListViewColumnComparer
+		Implements System.Collections.IComparer
+
+		Private ReadOnly _column As Integer
+
+		Public Sub New(ByVal column As Integer)
+			_column = column
+		End Sub
+
+		Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements System.Collections.IComparer.Compare
+			Return String.Compare(CType(x, ListViewItem).SubItems(_column).Text, CType(y, ListViewItem).SubItems(_column).Text, StringComparison.CurrentCultureIgnoreCase)
+		End Function
+	End Class
 
 	Private Sub cmdFind_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdFind.Click
 		PopulateListView()
