@@ -182,11 +182,13 @@ Friend Class frmSignOn
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Dim frm As frmBroker
         Dim broker As Broker
+        Dim mainForm As MDIMain
 
         frm = New frmBroker
         broker = New Broker
         frm.Broker = broker
-        frm.MainForm = New MDIMain()
+        mainForm = New MDIMain()
+        frm.MainForm = mainForm
         frm.ShowDialog()
         ' On OK, the dialog returns the same Broker instance that was handed to frmBroker, without
         ' reloading the list.
@@ -195,6 +197,8 @@ Friend Class frmSignOn
             _lastAction = Windows.Forms.DialogResult.OK
             Me.Close()
         End If
+        mainForm.Dispose()
+        frm.Dispose()
 
     End Sub
 
