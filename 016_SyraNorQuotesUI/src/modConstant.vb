@@ -39,7 +39,7 @@ Friend Module modConstant
     Public Const MESSAGE_TITLE As String = "SyraNor"
 
     '' Virtual Key Codes
-    Public Const VB_CtrlV As Integer = &H17
+    Public Const VB_CtrlV As Integer = &H16
 
     '' UI Constants
     Public Const ZEROPERCENT As String = "0 %"
