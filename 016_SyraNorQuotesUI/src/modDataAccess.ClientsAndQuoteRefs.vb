@@ -82,7 +82,9 @@ Partial Friend Module modDataAccess
             End If
 
             occupation = " "
-            occupation = lifeAssured2.OccupationDetails.Occupation
+            If Not String.IsNullOrEmpty(lifeAssured2.OccupationDetails.Occupation) Then
+                occupation = lifeAssured2.OccupationDetails.Occupation
+            End If
             AddFieldValue("Occupation2", occupation, dataValues)
             AddFieldValue("NonSmoker2", lifeAssured2.IsNonSmoker, dataValues)
             AddFieldValue("Motorcyclist2", lifeAssured2.IsMotorcyclist, dataValues)
