@@ -334,6 +334,7 @@ Partial Module modDataAccess
             Loop
 
         End If
+        dr.Close()
 
         Return oFundsList
     End Function
