@@ -22,6 +22,7 @@ Partial Module modDataAccess
         ' matching row is read.
         Dim reader As OleDbDataReader = OleDbUtils.ExecuteReader(DataConn, "SELECT * FROM [GenerationBasicPlus] AS G LEFT OUTER JOIN BUBenefit B ON G.BuBenefitId = B.ID" & _
                                                                                 " WHERE QuoteRef = " & quoteId.ToString())
+        Try
         If reader.HasRows Then
             If reader.Read() Then
                 quoteInput = New QuariNia.Products.GNR.GNR_Input()
@@ -55,10 +56,12 @@ Partial Module modDataAccess
                 quoteInput.Funds = GetFunds(quoteId)
             End If
         End If
+        Finally
         ' Reached whether or not a row was found, so the reader and connection are closed on both
         ' paths.
         reader.Close()
         DataConn.Close()
+        End Try
 
         If (Not quoteInput Is Nothing) Then
             QuoteRefGet(quoteId, quoteInput)
@@ -171,6 +174,7 @@ Partial Module modDataAccess
         ' matching row is read.
         Dim reader As OleDbDataReader = OleDbUtils.ExecuteReader(DataConn, "SELECT * FROM [GENBusiness] AS G LEFT OUTER JOIN BUBenefit B ON G.BuBenefitId = B.ID" & _
                                                                                 " WHERE QuoteRef = " & quoteId.ToString())
+        Try
         If reader.HasRows Then
             If reader.Read() Then
                 quoteInput = New QuariNia.Products.GNB.GNB_Input(productId)
@@ -199,10 +203,12 @@ Partial Module modDataAccess
                 GetBUBenefit(quoteInput.BUBenefit, reader)
             End If
         End If
+        Finally
         ' Reached whether or not a row was found, so the reader and connection are closed on both
         ' paths.
         reader.Close()
         DataConn.Close()
+        End Try
 
         If (Not quoteInput Is Nothing) Then
             QuoteRefGet(quoteId, quoteInput)
