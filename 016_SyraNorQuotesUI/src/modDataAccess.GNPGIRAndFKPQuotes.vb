@@ -99,9 +99,9 @@ Partial Module modDataAccess
         OleDbUtils.AddFieldValue("FundGrowthRateType", quoteInput.FundGrowthRateType, fieldValues)
         OleDbUtils.AddFieldValue("FundSelection", quoteInput.FundSelection.Value, fieldValues)
 
-        ' With an empty fund list SaveFunds is not called, so any fund rows already stored for
-        ' this QuoteRef stay as they are.
-        If quoteInput.Funds.Count > 0 Then
+        ' On a new quote with an empty fund list SaveFunds is not called. On an existing quote it
+        ' is always called, so the stored fund rows follow the current list.
+        If quoteInput.Funds.Count > 0 OrElse Not insertNewQuote Then
             SaveFunds(quoteInput.QuoteRef, quoteInput.Funds)
         End If
 
@@ -382,7 +382,7 @@ Partial Module modDataAccess
         OleDbUtils.AddFieldValue("FundSelection", quoteInput.FundSelection.Value, fieldValues)
         OleDbUtils.AddFieldValue("FundGrowthRateType", quoteInput.FundGrowthRateType, fieldValues)
 
-        If quoteInput.Funds.Count > 0 Then
+        If quoteInput.Funds.Count > 0 OrElse Not insertNewQuote Then
             SaveFunds(quoteInput.QuoteRef, quoteInput.Funds)
         End If
 
