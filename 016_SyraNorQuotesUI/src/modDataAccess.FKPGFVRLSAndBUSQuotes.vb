@@ -141,6 +141,7 @@ Partial Module modDataAccess
     Public Function GFV_QuoteGet(quoteId As Integer, productId As Calculator_Types) As GFV_Input
 
         Dim quote As GFV_Input = Nothing
+        Dim occupationId As Short = 0
         Dim reader As OleDbDataReader = ExecuteReader(DataConn, "SELECT * FROM [Essential Ability] WHERE QuoteRef = " & quoteId.ToString())
 
         If reader.HasRows AndAlso reader.Read() Then
@@ -156,7 +157,7 @@ Partial Module modDataAccess
             quote.GFLoading = ReadAsInt32(reader("Loading"))
             ' Convert.ToInt16 throws OverflowException for a stored id outside -32768 to
             ' 32767.
-            quote.LifeAssured.OccupationDetails.OccupationId = Convert.ToInt16(ReadAsInt32(reader("OccupationId")))
+            occupationId = Convert.ToInt16(ReadAsInt32(reader("OccupationId")))
             quote.BrokerCommissionCode = ConvertCommissionNumberToCommissionType(ReadAsInt32(reader("CommissionSacrifice")))
             quote.CriticalIllnessBenefit.HasBenefit = ReadAsBoolean(reader("HasCI"))
             quote.CriticalIllnessBenefit.PercentAdd = ReadAsInt32(reader("CoverPercentageCI"))
@@ -176,6 +177,7 @@ Partial Module modDataAccess
             ' Set after the client assignment above, since that assignment replaces the
             ' LifeAssured object and the flag belongs to the new one.
             quote.LifeAssured.IsOccupationDetailsRequired = True
+            quote.LifeAssured.OccupationDetails.OccupationId = occupationId
         End If
 
         Return quote
