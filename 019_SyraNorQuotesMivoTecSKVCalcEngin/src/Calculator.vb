@@ -1864,12 +1864,12 @@ Public Class Calculator
                 ' of the SI share when the CDB flag is 1.
                 y1 = FundValue(PremLessLoading, x1 * _
                     _results.Life1.Rat, x1 * _results.Life2.Rat, x1 * _results.Life1.RatL, x1 * _
-                    _results.Life2.Rat, _quote.TermInMonths, False, x1 * _results.Life1.Rat * 0.01 * _
+                    _results.Life2.RatL, _quote.TermInMonths, False, x1 * _results.Life1.Rat * 0.01 * _
                     _quote.mvarCDB1, x1 * _results.Life2.Rat * 0.01 * _quote.mvarCDB2) - Fund_Target
 
                 y2 = FundValue(PremLessLoading, x2 * _
                     _results.Life1.Rat, x2 * _results.Life2.Rat, x2 * _results.Life1.RatL, x2 * _
-                    _results.Life2.Rat, _quote.TermInMonths, False, x2 * _results.Life1.Rat * 0.01 * _
+                    _results.Life2.RatL, _quote.TermInMonths, False, x2 * _results.Life1.Rat * 0.01 * _
                     _quote.mvarCDB1, x2 * _results.Life2.Rat * 0.01 * _quote.mvarCDB2) - Fund_Target
 
                 ' On the premium basis the tolerance is looser: a squared miss below 0.01 means
@@ -2333,6 +2333,11 @@ Public Class Calculator
             End If
 
             If FillArray And _quote.var_grate = 0.06 Then
+                If (iMon - 1) Mod Min_Term = 0 Then
+                    _results.RenewalPremCosts(iYear) = 0
+                    _results.TotalRiskDeductions(iYear) = 0
+                    _results.FundGrowthAnnual(iYear) = 0
+                End If
                 _results.InitialPremCosts(iYear) = _results.InitialPremCosts(iYear) + ActPrem1(iMon)
                 _results.RenewalPremCosts(iYear) = _results.RenewalPremCosts(iYear) + ActPrem2(iMon)
                 _results.BidOfferPremCosts(iYear) = 0
@@ -2764,6 +2769,8 @@ Public Class Calculator
                     ' each year.
                     _results.RenewalPremCosts(iYear) = 0
                     _results.FundRedInGrowth(iYear) = 0
+                    _results.TotalRiskDeductions(iYear) = 0
+                    _results.FundGrowthAnnual(iYear) = 0
                 End If
 
                 'take renewal costs out of a difference basis
@@ -3344,7 +3351,7 @@ Public Class Calculator
                 _results.Life1.SumAssCDB(yearcountVVG) = SumAssuredCDBFinal
             Else
                 If (yearcountVVG + _quote.ANB_atPolicyAnn) - 1 <= Age_Stop_CDB Then          'just to set the increases to stop at 60 for cdb
-                    _results.Life1.SumAssCDB(yearcountVVG) = _results.Life1.SumAssCDB(yearcountVVG - 1) * (1 + IndexationAmount) ^ (yearcountVVG - 1)
+                    _results.Life1.SumAssCDB(yearcountVVG) = _results.Life1.SumAssCDB(yearcountVVG - 1) * (1 + IndexationAmount)
                     _results.Life1.SumAssCDB(yearcountVVG) = SharedFunctionality.MinDouble(_results.Life1.SumAssCDB(yearcountVVG), Max_CDB_SA)
                 End If
             End If
@@ -3352,7 +3359,7 @@ Public Class Calculator
                 _results.Life2.SumAssCDB(yearcountVVG) = SumAssuredCDBFinal2
             Else
                 If (yearcountVVG + _quote.ANB2_atPolicyAnn) - 1 <= Age_Stop_CDB Then
-                    _results.Life2.SumAssCDB(yearcountVVG) = _results.Life2.SumAssCDB(yearcountVVG - 1) * (1 + IndexationAmount) ^ (yearcountVVG - 1)
+                    _results.Life2.SumAssCDB(yearcountVVG) = _results.Life2.SumAssCDB(yearcountVVG - 1) * (1 + IndexationAmount)
                     _results.Life2.SumAssCDB(yearcountVVG) = SharedFunctionality.MinDouble(_results.Life2.SumAssCDB(yearcountVVG), Max_CDB_SA)
                 End If
             End If
@@ -3423,7 +3430,7 @@ Public Class Calculator
 
         For iMonth = 1 To Min_Term * _quote.Max_Term
 
-            _quote.MillCheck = PerMillCheck(_quote.Benefit1.mvarloadlifemill, _quote.Benefit2.mvarloadlifemill, _quote.Benefit1.mvarloadlifemillyears, _quote.Benefit2.mvarloadlifemillyears, iMonth)
+            _quote.MillCheck = PerMillCheck(_quote.Benefit1.mvarloadlifemill, _quote.Benefit2.mvarloadlifemill, (_quote.Benefit1.mvarloadlifemillyears), (_quote.Benefit2.mvarloadlifemillyears), iMonth)
 
             ' The per-month premium depends on which per-mille loading period the month falls in:
             ' 1 uses NetPremium, 2 uses NetPremium2, and 0 uses PercentLoadPrem.
@@ -3522,7 +3529,7 @@ Public Class Calculator
         End If
 
         LoadedPrem = NetPremium
-        TenYearPrem = Round_Up(ExtraPrem, 2)
+        TenYearPrem = ExtraPrem
 
         Lifesa1 = SumAssuredLife
         Sisa1 = SumAssured
