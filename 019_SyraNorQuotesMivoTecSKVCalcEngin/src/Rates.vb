@@ -45,7 +45,7 @@ Friend Class Rates
     Private Sub Load()
         log.Debug("Enter: " & System.Reflection.MethodBase.GetCurrentMethod.ToString)
         Dim stpMain As Stopwatch = Stopwatch.StartNew()
-        Dim mcnn As System.Data.OleDb.OleDbConnection
+        Dim mcnn As System.Data.OleDb.OleDbConnection = Nothing
         Try
             If AreLoaded = False Then
                 log.Info(String.Format("Perfstats : LOAD_RATES_FLAG, SKV, {0}", System.Reflection.MethodBase.GetCurrentMethod.ToString))
@@ -63,6 +63,9 @@ Friend Class Rates
 
             End If
         Finally
+            If mcnn IsNot Nothing Then
+                mcnn.Close()
+            End If
             ' Timing and exit are logged even when loading throws.
             stpMain.Stop()
             log.Info(String.Format("Perfstats : LOAD_RATES, SKV, {0}, {1}", System.Reflection.MethodBase.GetCurrentMethod.ToString, stpMain.ElapsedMilliseconds))
