@@ -55,7 +55,7 @@ Class ResultSetGroup
                     Me._Resultset.Add(New ResultSet)
                 Loop
             End If
-            Me._Resultset(index) = New ResultSet
+            Me._Resultset(index) = value
         End Set
     End Property
 
