@@ -115,7 +115,7 @@ Public Class BasicMortalityRates
 
     Public ReadOnly Property AreRatesLoaded() As Boolean
         Get
-            Return (AllItems.Count > 0)
+            Return (AllItems IsNot Nothing AndAlso AllItems.Count > 0)
         End Get
     End Property
 
