@@ -61,7 +61,7 @@ Public Class QF
 
         Dim sSortExp As String = " AGE ASC"
         drRates = (dtRates.Select(sFilterExp, sSortExp))
-        ReDim m_dQrates(drRates.Count)
+        ReDim m_dQrates(drRates.Count - 1)
 
         For Each drRate As DataRow In drRates
 
