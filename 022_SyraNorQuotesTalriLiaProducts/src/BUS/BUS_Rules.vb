@@ -321,7 +321,7 @@ Namespace BUS
 			' Any frequency not listed here falls through and returns 0, the default for Short.
 			Select Case Frequency
 				Case Frequency.Fortnightly
-					Return 2
+					Return 26
 				Case Frequency.Monthly
 					Return 12
 				Case Frequency.Quarterly
