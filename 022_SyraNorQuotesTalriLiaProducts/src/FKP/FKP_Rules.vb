@@ -251,18 +251,18 @@ Namespace FKP
             End If
 
             If valres.IsValid Then
-                ' Reads PolicyStartDate.Value, so this step needs a start date; Nullable.Value
-                ' throws InvalidOperationException when it is empty.
-                If quoteInput.LifeAssured.DateOfBirth.Value > quoteInput.PolicyStartDate.Value Then
+                ' Reads PolicyStartDate.Value only when a start date is present; a missing start
+                ' date is reported by the start-date check.
+                If quoteInput.PolicyStartDate.HasValue AndAlso quoteInput.LifeAssured.DateOfBirth.Value > quoteInput.PolicyStartDate.Value Then
                     valres.IsValid = False
                     valmessage = GetText(14038)
                     valres.Messages.Add(New ValidationMessage("DateOfBirth", GenericErrorNo.FKP_DateOfBirthFuture2, valmessage, ErrorSeverity.Error))
                 End If
             End If
 
-            If valres.IsValid Then
+            If valres.IsValid AndAlso quoteInput.PolicyStartDate.HasValue Then
                 ' Replacing instead of merging drops nothing, because reaching here means no
-                ' message was added yet.
+                ' message was added yet. The age needs the start date too.
                 valres = IsValid_AgeAtCommencement(quoteInput)
             End If
 
@@ -315,15 +315,15 @@ Namespace FKP
 
             If valres.IsValid Then
                 ' Same birth-after-start rule as the birth-date check, reported under the
-                ' start-date field. DateOfBirth.Value needs a birth date.
-                If quoteInput.LifeAssured.DateOfBirth.Value > quoteInput.PolicyStartDate.Value Then
+                ' start-date field. DateOfBirth.Value is read only when a birth date is present.
+                If quoteInput.LifeAssured.DateOfBirth.HasValue AndAlso quoteInput.LifeAssured.DateOfBirth.Value > quoteInput.PolicyStartDate.Value Then
                     valres.IsValid = False
                     valmessage = GetText(14038)
                     valres.Messages.Add(New ValidationMessage("PolicyStartDate", GenericErrorNo.FKP_DateOfBirthFuture1, valmessage, ErrorSeverity.Error))
                 End If
             End If
 
-            If valres.IsValid Then
+            If valres.IsValid AndAlso quoteInput.LifeAssured.DateOfBirth.HasValue Then
                 valres = IsValid_AgeAtCommencement(quoteInput)
             End If
 
