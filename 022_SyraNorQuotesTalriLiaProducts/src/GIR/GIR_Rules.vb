@@ -372,7 +372,7 @@ Namespace GIR
                                 ' born on the 10th of month 5, with a start in year Y, gives the
                                 ' 10th of month 5 in year Y, or in Y+1 when the last birthday was
                                 ' in the commencement year.
-                                Dim tempMinRetirementDate As Date = New Date(y, m, d)
+                                Dim tempMinRetirementDate As Date = New Date(y, m, Math.Min(d, Date.DaysInMonth(y, m)))
                                 DefaultRetirementDate = tempMinRetirementDate
                                 If quoteInput.IsLastBirthdayInCommencementYear Then
                                     DefaultRetirementDate = CDate(DefaultRetirementDate).AddYears(1)
@@ -809,6 +809,9 @@ Namespace GIR
             Dim minDeferredPeriod As Integer = MinimumDeferredPeriod(quoteInput)
             Select Case quoteInput.AllowedDates
                 Case eDateSelection.SofortOnly
+                    If quoteInput.PolicyStartDate.HasValue Then
+                        defDate = quoteInput.PolicyStartDate.Value.AddMonths(1)
+                    End If
                 Case eDateSelection.QuoteRetirementDate_Sofort
                     If quoteInput.PolicyStartDate.HasValue And quoteInput.LifeAssured.DateOfBirth.HasValue Then
                         ' The 60th birthday.
