@@ -146,7 +146,7 @@ Namespace GNB
                 ' Reached only when every earlier check passed, which guarantees PolicyStartDate
                 ' and DateOfBirth have values. The maturity check reads .Value on both and would
                 ' throw on an empty date if called earlier.
-                validation = IsValid_PolicyMaturityDate(quoteInput)
+                validation.Merge(IsValid_PolicyMaturityDate(quoteInput))
             End If
             Return validation
         End Function
@@ -177,7 +177,7 @@ Namespace GNB
                 If quoteInput.BUBenefit.HasBenefit Or quoteInput.WOPBenefit.HasBenefit Then
                     validation.Merge(IsValid_Occupation(quoteInput))
                 End If
-                If quoteInput.BUBenefit.HasBenefit Or quoteInput.WOPBenefit.HasBenefit Then
+                If (quoteInput.BUBenefit.HasBenefit Or quoteInput.WOPBenefit.HasBenefit) AndAlso validation.IsValid Then
                     validation.Merge(IsValid_OccupationRetirementAge(quoteInput))
                 End If
             End If
