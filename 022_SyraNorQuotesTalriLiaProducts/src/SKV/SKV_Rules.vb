@@ -1024,9 +1024,9 @@ Namespace SKV
 
             'Must be validated at the very end
             If validationResult.IsValid Then
-                ' Age 15 itself falls in this branch, so ages 1 to 15 get a Notice but stay valid.
-                ' Only ages below 1 are an error.
-                If ageAtCommencement <= SKV_MIN_AGE_RIDERS Then
+                ' Age 15 itself does not fall in this branch, so ages 1 to 14 get a Notice but stay
+                ' valid. Only ages below 1 are an error.
+                If ageAtCommencement < SKV_MIN_AGE_RIDERS Then
                     If ageAtCommencement >= SKV_MIN_AGE Then
                         message = GetText(Translations.SumAssuredLimitReducedToXMessage)
                         validationResult.Messages.Add(New ValidationMessage("DateOfBirth",
@@ -1327,11 +1327,11 @@ Namespace SKV
         Private Shared Sub SetSKVVariables()
 
             'by default all products - These limits will be overridden
-            SKV_MAX_SUM_ASSURED_SI = 1000000
-            SKV_MAX_SUM_ASSURED_LIFE = 5000000
+            Dim maxSumAssuredSI As Integer = 1000000
+            Dim maxSumAssuredLife As Integer = 5000000
 
-            ' Both limits are reset to their defaults just above, before the high-volume check, so
-            ' each call starts from the same base. Without the reset, every call in high-volume
+            ' Both limits start from their defaults in locals just above, before the high-volume
+            ' check, so each call starts from the same base. Without the reset, every call in high-volume
             ' mode would multiply the limits again. The second call would already reach 1,000,000
             ' × 100 × 100 = 10,000,000,000 and overflow Integer.
             Dim isHighVolume As Boolean = IsHighVolumeSKV()
@@ -1341,9 +1341,12 @@ Namespace SKV
                 ' 1,000,000 × 100 = 100,000,000 for serious illness and 5,000,000 × 100 =
                 ' 500,000,000 for life cover, and both still fit in Integer. Changing
                 ' SKV_MAX_LOAD_WOP therefore changes these limits too.
-                SKV_MAX_SUM_ASSURED_SI = SKV_MAX_SUM_ASSURED_SI * SKV_MAX_LOAD_WOP
-                SKV_MAX_SUM_ASSURED_LIFE = SKV_MAX_SUM_ASSURED_LIFE * SKV_MAX_LOAD_WOP
+                maxSumAssuredSI = maxSumAssuredSI * SKV_MAX_LOAD_WOP
+                maxSumAssuredLife = maxSumAssuredLife * SKV_MAX_LOAD_WOP
             End If
+
+            SKV_MAX_SUM_ASSURED_SI = maxSumAssuredSI
+            SKV_MAX_SUM_ASSURED_LIFE = maxSumAssuredLife
 
         End Sub
 
