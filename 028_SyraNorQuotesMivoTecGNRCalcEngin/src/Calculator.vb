@@ -1893,7 +1893,7 @@ Public Class Calculator
             ' The BU sum assured is shown only while the age lies within the BU start and end
             ' ages. It is scaled by that year's premium-holiday adjustment rate.
             If _Quote.Benefits.BU_StartAge <= a And _Quote.Benefits.BU_EndAge >= a Then
-                rs.Fields("BUSumAssured").Value = _Results.res(0).BU_SumAssured_ByYear.Sum(iYear) * Convert.ToDouble(Rates.BU_PremiumHolidayAdjustmentRates(iYear))
+                rs.Fields("BUSumAssured").Value = _Results.res(0).BU_SumAssured_ByYear.Sum(iYear - 1) * Convert.ToDouble(Rates.BU_PremiumHolidayAdjustmentRates(iYear))
             Else
                 rs.Fields("BUSumAssured").Value = 0
             End If
@@ -3075,7 +3075,7 @@ Public Class Calculator
                     'This solves the double charging. */
                     If quote.Benefits.BU_PerMilleDur = YearIndex - 1 Then
                         If quote.Benefits.BU_PerMilleDur > 0 Then
-                            Result.BU_Charge_ByYear.ValueElement(YearIndex - 1) = Result.BU_Charge_ByYear.ValueElement(YearIndex - 1) - Result.BU_SumAssured_ByYear.Sum(YearIndex - 1) * (quote.Benefits.BU_PerMilleAdd * 12) / (quote.FrequencyInternal * 1000)
+                            Result.BU_Charge_ByYear.ValueElement(YearIndex - 1) = Result.BU_Charge_ByYear.ValueElement(YearIndex - 1) - Result.BU_SumAssured_ByYear.Sum(YearIndex - 2) * (quote.Benefits.BU_PerMilleAdd * 12) / (quote.FrequencyInternal * 1000)
                         End If
                     End If
                 End If

@@ -494,7 +494,7 @@ Class ResultSet
                 End If
 
             ElseIf _ValueElement.Count > 0 And _ValueElement.Count > LowerRange Then
-                Sum = _ValueElement.GetRange(LowerRange, UpperRange - LowerRange).Sum
+                Sum = _ValueElement.GetRange(LowerRange, UpperRange - LowerRange + 1).Sum
 
             End If
         End Get
