@@ -67,7 +67,7 @@ Public Class Rates
         Dim YearRemaining As Double = (quote.PolicyTermInMonths - Currentmonth) / 12
         ' SP_SurrenderFactors has slots 0 to 20, and only 0 to 15 are assigned. Slots 16 to 20
         ' keep their default of 0.
-        SurrFactor = Rates.SP_SurrenderFactors(MinInteger(DecimalCeiling(YearRemaining, 0), 40))
+        SurrFactor = Rates.SP_SurrenderFactors(MinInteger(DecimalCeiling(YearRemaining, 0), UBound(Rates.SP_SurrenderFactors)))
         Return SurrFactor
     End Function
 
