@@ -51,12 +51,14 @@ Public NotInheritable Class OleDbUtils
             CloseConnection = True
         End If
 
-        Dim Cmd As OleDbCommand = connection.CreateCommand()
-        Cmd.CommandType = CommandType.Text
-        Cmd.CommandText = sql
-        Cmd.ExecuteNonQuery()
-
-        If CloseConnection Then connection.Close()
+        Try
+            Dim Cmd As OleDbCommand = connection.CreateCommand()
+            Cmd.CommandType = CommandType.Text
+            Cmd.CommandText = sql
+            Cmd.ExecuteNonQuery()
+        Finally
+            If CloseConnection Then connection.Close()
+        End Try
 
     End Sub
 
@@ -100,13 +102,17 @@ Public NotInheritable Class OleDbUtils
             CloseConnection = True
         End If
 
-        Dim Cmd As OleDbCommand = connection.CreateCommand()
-        Cmd.CommandType = CommandType.Text
-        Cmd.CommandText = sql
+        Dim ScalarResult As Object = Nothing
+        Try
+            Using Cmd As OleDbCommand = connection.CreateCommand()
+                Cmd.CommandType = CommandType.Text
+                Cmd.CommandText = sql
 
-        Dim ScalarResult As Object = Cmd.ExecuteScalar()
-
-        If CloseConnection Then connection.Close()
+                ScalarResult = Cmd.ExecuteScalar()
+            End Using
+        Finally
+            If CloseConnection Then connection.Close()
+        End Try
 
         Return ScalarResult
 
@@ -122,16 +128,19 @@ Public NotInheritable Class OleDbUtils
             CloseConnection = True
         End If
 
-        Cmd = connection.CreateCommand()
-        Cmd.CommandType = CommandType.Text
-        Cmd.CommandText = sql
+        Try
+            Cmd = connection.CreateCommand()
+            Cmd.CommandType = CommandType.Text
+            Cmd.CommandText = sql
 
-        Dim Reader As OleDbDataReader = Cmd.ExecuteReader()
-        TblRes.Load(Reader)
-
-        If CloseConnection = True Then
-            connection.Close()
-        End If
+            Using Reader As OleDbDataReader = Cmd.ExecuteReader()
+                TblRes.Load(Reader)
+            End Using
+        Finally
+            If CloseConnection = True Then
+                connection.Close()
+            End If
+        End Try
 
         Return TblRes
 
