@@ -20,7 +20,7 @@ Namespace BUS
                                          ByVal printOptions As QuariNia.Printing.PrintOptions, _
                                          ByVal BUS_Calculator As MivoTec.BUSCalcEngine.BUSCalculator) As CrystalDecisions.CrystalReports.Engine.ReportDocument
 
-            Dim _report As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            Dim _report As CrystalDecisions.CrystalReports.Engine.ReportDocument
 
             ' Any printout type other than ShortReport produces the long report.
             If printOptions.PrintoutType = QuariNia.Printing.PrintoutType.ShortReport Then
@@ -46,7 +46,7 @@ Namespace BUS
                                                ByVal printOptions As QuariNia.Printing.PrintOptions, _
                                                ByVal BUS_Calculator As MivoTec.BUSCalcEngine.BUSCalculator) As CrystalDecisions.CrystalReports.Engine.ReportDocument
 
-            Dim crReport As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            Dim crReport As CrystalDecisions.CrystalReports.Engine.ReportDocument
 
             ' hold short report definition
             Dim oShortReport As New BelveRa.Products.BUS.Reports.BUS_Short
@@ -95,6 +95,8 @@ Namespace BUS
             crReport.SetParameterValue(oShortReport.Parameter_ReportOption.ParameterFieldName, FormatReportValue(Convert.ToString(quote.Input.CalculationOffer), True))
 
 
+            oShortReport.Dispose()
+
             Return crReport
 
         End Function
@@ -112,13 +114,13 @@ Namespace BUS
             Dim iRepTotalCount As Integer = 1
             Dim sSubRep As String = String.Empty
             Dim iSubRepCount As Integer = 1
-            Dim _report As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            Dim _report As CrystalDecisions.CrystalReports.Engine.ReportDocument
             Dim _longReport As New BelveRa.Products.BUS.Reports.BUS_Long
             Dim PremiumHolidayTable As System.Data.DataTable
             Dim strPremiumHolidayValues As String = String.Empty
             ' This table becomes the data source of the PremiumHolidayRep subreport below.
             PremiumHolidayTable = BUS_Calculator.GetPremiumHolidayTable
-            Dim crSubReportDocument As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            Dim crSubReportDocument As CrystalDecisions.CrystalReports.Engine.ReportDocument
             ' As in the short report, _longReport only supplies parameter field names, and _report
             ' is the document that is filled and returned.
             _report = New BelveRa.Products.BUS.Reports.BUS_Long
@@ -214,6 +216,7 @@ Namespace BUS
                 End Select
             Next
 
+            _longReport.Dispose()
 
             Return _report
 
