@@ -20,10 +20,12 @@ Namespace FKP
             Dim report As New ReportDocument
             If printOptions.PrintoutType = Printing.PrintoutType.ClientCopy Then
 
+                report.Dispose()
                 report = New Reports.FKP_Short
 
             ElseIf printOptions.PrintoutType = Printing.PrintoutType.AdviserCopy Then
 
+                report.Dispose()
                 report = New Reports.FKP_Long
 
             End If
