@@ -137,8 +137,8 @@ Public Class GIR_PrintEngine
                         ' A DeferralPeriod that is not a date is read as a number of years and
                         ' added to the start year, keeping the start day and month. For example,
                         ' day 15, month 3 and a deferral of 5 give 15/3 of the year five later.
-                        ' CDate parses the built string by the current culture's date settings.
-                        TempString = CDate(CStr(CDate(GIR_Calculator.DateStart).Day) & "/" & CStr(Month(GIR_Calculator.DateStart)) & "/" & (CDbl(Year(CDate(GIR_Calculator.DateStart))) + Convert.ToDouble(GIR_Calculator.DeferralPeriod)))
+                        ' CDate reads the start date by the current culture's date settings.
+                        TempString = CDate(GIR_Calculator.DateStart).AddMonths(CInt(Math.Round(Convert.ToDouble(GIR_Calculator.DeferralPeriod) * 12)))
                     Else
                         TempString = GIR_Calculator.CalculatePensionDate(GIR_Calculator.DateStart, GIR_Calculator.DeferralPeriod)
                     End If
@@ -249,7 +249,7 @@ Public Class GIR_PrintEngine
                     ' is already a date, it is printed as it stands, with no CalculatePensionDate
                     ' step.
                     If Not IsDate(GIR_Calculator.DeferralPeriod) Then
-                        TempString = CDate(CStr(CDate(GIR_Calculator.DateStart).Day) & "/" & CStr(Month(CDate(GIR_Calculator.DateStart))) & "/" & CStr((CDbl(Year(CDate(GIR_Calculator.DateStart))) + Convert.ToDouble(GIR_Calculator.DeferralPeriod))))
+                        TempString = CDate(GIR_Calculator.DateStart).AddMonths(CInt(Math.Round(Convert.ToDouble(GIR_Calculator.DeferralPeriod) * 12)))
                     Else
                         TempString = GIR_Calculator.DeferralPeriod
                     End If
