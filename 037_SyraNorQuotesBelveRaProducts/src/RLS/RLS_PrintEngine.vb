@@ -25,6 +25,8 @@ Namespace RLS
             report.SetParameterValue(annualIPIDReport.Parameter_Term.ParameterFieldName, quoteCalculator.PolicyTerm)
             report.SetParameterValue(annualIPIDReport.Parameter_AnnualPremium.ParameterFieldName, FormatReportValue(quoteCalculator.AnnualPremium.ToEuroStringFormat(), True))
             report.SetParameterValue(annualIPIDReport.Parameter_RenewalCostMonthly.ParameterFieldName, FormatReportValue(quoteCalculator.MonthlyRenewalCosts.ToEuroStringFormat(), True))
+            annualIPIDReport.Close()
+            annualIPIDReport.Dispose()
 
             ' The IPID subreport is opened in every case, but its formula fields are filled only
             ' when PIB printing is on. Otherwise they keep the text they already have.
