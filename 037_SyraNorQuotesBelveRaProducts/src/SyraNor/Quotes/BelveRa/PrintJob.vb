@@ -524,6 +524,7 @@ Namespace Global.SyraNor.Quotes.BelveRa
             ' A4 is set on every path, including printing.
             report.PrintOptions.PaperSize = PaperSize.PaperA4
 
+            Try
             Select Case printSettings.OutputType
                 Case OutputType.TextDocument
                     ' Text documents are also exported as PDF
@@ -547,13 +548,18 @@ Namespace Global.SyraNor.Quotes.BelveRa
                     End If
 
                 Case OutputType.Printer
+                    If previewPdf = False Then
+                        options.ExportFormatType = ExportFormatType.PortableDocFormat
+                        report.Export()
+                    End If
                     Try
                         report.PrintOptions.PrinterName = printSettings.SelectedPrinter
                         ' This prints one copy, uncollated, and start and end page 0 print the
-                        ' whole report. Nothing is exported, so no file exists at the output path
-                        ' afterwards.
+                        ' whole report. Unless the caller merges this file, nothing is exported,
+                        ' so no file exists at the output path afterwards.
                         report.PrintToPrinter(1, False, 0, 0)
                     Catch ex As Win32Exception
+                        Throw
                     End Try
                 ' Any other output type exports PDF, even though PrepareOptions gave its generated
                 ' name no extension.
@@ -567,10 +573,12 @@ Namespace Global.SyraNor.Quotes.BelveRa
 
             End Select
 
+            Finally
             ' The report is closed and disposed here, so the caller cannot use it after
             ' OutputReport returns.
             report.Close()
             report.Dispose()
+            End Try
         End Sub
         '### PrepareOptions -- The PrintOptions object can only have the output path or the
         '###                   output filename set, or it can have both set.  This routine
@@ -798,6 +806,8 @@ Namespace Global.SyraNor.Quotes.BelveRa
             Dim inputPdfFile As iTextSharp.text.pdf.PdfReader = Nothing
             Dim importedPage As iTextSharp.text.pdf.PdfImportedPage
 
+            Try
+
             ' Add documents in order
             For Each strFile As String In InFiles
                 ' Every source file is opened with the same password bytes, so a file protected
@@ -821,7 +831,10 @@ Namespace Global.SyraNor.Quotes.BelveRa
             ' before the file is closed.
             copy.Close()
             doc.Close()
-            workingFileStream.Close()
+            Finally
+                If inputPdfFile IsNot Nothing Then inputPdfFile.Close()
+                workingFileStream.Close()
+            End Try
             workingFileStream.Dispose()
             copy = Nothing
             workingFileStream = Nothing
