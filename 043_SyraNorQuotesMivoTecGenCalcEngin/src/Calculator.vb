@@ -13,6 +13,7 @@ Public Class Calculator
     Dim _Results As Results
     Dim _Quote As Quote
     Dim _Tests As Tests
+    Dim _AnnFactorInd10K As Double
 
     Public ReadOnly Property MaturityValue_Guaranteed_PremiumLevel() As Double
         Get
@@ -785,7 +786,7 @@ Public Class Calculator
     ' CrystalToQuote - AnnFactInd
     Public ReadOnly Property AnnFactorInd10K() As Double
         Get
-            AnnFactorInd10K = DefaultResult.AnnuityFactorLevelPer10k
+            AnnFactorInd10K = _AnnFactorInd10K
         End Get
     End Property
 
@@ -2026,6 +2027,7 @@ Public Class Calculator
         'annuity
         'the factor and final annuity are calculated both level and later
         StandardResult.res(bestfit).AnnuityFactorLevelPer10k = Rates.CalcFinalAnnuity(10000, LevelAnnuityFactor, True)
+        _AnnFactorInd10K = Rates.CalcFinalAnnuity(10000, IndexAnnuityFactor, True)
 
         'Allocate Results from Guaranteed Result to Projected and Guaranteed Results for including the Return of Premium on Death / WOP Event
         output = GrowthRates.GuaranteedGrowthRateIndex
@@ -2294,13 +2296,15 @@ Public Class Calculator
         _Results.MaximumInvoked = False
 
 
-        ' Solutions outside the bounds are clamped and flagged on _Tests.
+        ' Solutions outside the bounds are clamped and flagged on _Tests and _Results.
         If ContributionSolution < LowestContrib Then
             _Tests.IsMinimumInvoked = True
+            _Results.MinimumInvoked = True
             ContributionSolution = LowestContrib
         End If
         If ContributionSolution > HighestContrib Then
             _Tests.IsMaximumInvoked = True
+            _Results.MaximumInvoked = True
             ContributionSolution = HighestContrib
         End If
 
