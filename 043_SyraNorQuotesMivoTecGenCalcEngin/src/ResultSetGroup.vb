@@ -23,7 +23,7 @@ Friend Class ResultSetGroup
                 _Resultset.Add(New ResultSet())
             End While
 
-            _Resultset(index) = New ResultSet()
+            _Resultset(index) = value
         End Set
     End Property
 End Class
