@@ -1006,8 +1006,7 @@ Public Class Calculator
 
 #Region "isGIRCobe"
     Public Function IsGirCobe(ByVal Cobe As String) As Boolean
-        Rates.IsGIRCobe(Cobe)
-        Return Nothing
+        Return Rates.IsGIRCobe(Cobe)
     End Function
 
 #End Region
