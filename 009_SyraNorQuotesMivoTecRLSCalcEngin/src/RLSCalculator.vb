@@ -1302,6 +1302,7 @@ Public Class RLSCalculator
                 log.Info(String.Format("Perfstats : LOAD_RATES_FLAG, RLS, {0}", System.Reflection.MethodBase.GetCurrentMethod().ToString()))
                 Dim ratesDBConnection As OleDb.OleDbConnection = OleDbUtils.GetMdbConn((RatesDBPath & "\") & RatesDBName, RatesDBPassword, False)
                 ratesDBConnection.Open()
+                Try
 
                 Dim strSelect As String
                 RatesRLO100Comm = New DataTable
@@ -1316,7 +1317,9 @@ Public Class RLSCalculator
                 strSelect = "SELECT * FROM [RLK]"
                 RatesRLKComm = OleDbUtils.ExecuteTable(ratesDBConnection, strSelect)
 
-                ratesDBConnection.Close()
+                Finally
+                    ratesDBConnection.Close()
+                End Try
                 ratesDBConnection = Nothing
                 areRatesLoaded = True
             End If
