@@ -601,6 +601,7 @@ Public Class BUSCalculator
                 Dim mdbConn As OleDb.OleDbConnection
                 mdbConn = OleDbUtils.GetMdbConn(Me.RatesDBpath & "\" & Me.RatesDBName, RatesDBpassword, False)
                 mdbConn.Open()
+                Try
 
                 Rates100Comm = New DataTable()
                 Dim strSel As String = "SELECT * FROM [BUS_Comm100]"
@@ -610,7 +611,9 @@ Public Class BUSCalculator
                 strSel = "SELECT * FROM [BUS_Comm0]"
                 Rates0Comm = OleDbUtils.ExecuteTable(mdbConn, strSel)
 
-                mdbConn.Close()
+                Finally
+                    mdbConn.Close()
+                End Try
                 mdbConn = Nothing
                 areRatesLoaded = True
             End If
