@@ -56,4 +56,31 @@ Public Class SKVCalculatorTests
         Assert.Equal(100000.0, nominal)
     End Sub
 
+    <Fact>
+    Public Sub PremiumLiftedToTheMinimumCountsTheYearsCostsOnce()
+        ' As above with 20000 of life cover: the solved premium is below the minimum of 30 a
+        ' month, so it is lifted to 30 and the term re-derived by a projection of its own.
+        Dim calc As New Calculator
+        calc.RatesDBName = RatesDatabase.Name
+        calc.RatesDBPath = RatesDatabase.Folder
+        calc.RatesDBPassword = RatesDatabase.Password
+        calc.lifeind = 0
+        calc.commdate = New Date(2025, 4, 1)
+        calc.Calculationbasis = 0
+        calc.dob1 = New Date(1985, 3, 15)
+        calc.smk1 = 1
+        calc.Option1 = 1
+        calc.dob2 = New Date(1000, 1, 1)
+        calc.PolTerm = 20
+        calc.Freq = 0
+        calc.PartSurrs = "0"
+        calc.salf1 = 20000
+
+        calc.Calculate()
+
+        Assert.Equal(30.0, calc.Outprem)
+        ' Each month keeps back what the 0.95 * 0.96 allocation leaves of the premium.
+        Assert.Equal(12 * 30 * (1 - 0.95 * 0.96), calc.RenewalCosts(1), 6)
+    End Sub
+
 End Class
