@@ -248,9 +248,9 @@ Namespace GNP
                 vr.Merge(IsValid_Zusatzoptionen(quoteInput))
                 vr.Merge(CheckBenefits(quoteInput))
             End If
-            ' This runs only when everything before has passed. The result is assigned, not
-            ' merged, so only the maturity-date result is returned.
-            If vr.IsValid Then vr = IsValid_PolicyMaturityDate(quoteInput)
+            ' This runs only when everything before has passed. The result is merged, so earlier
+            ' warnings are kept.
+            If vr.IsValid Then vr.Merge(IsValid_PolicyMaturityDate(quoteInput))
 
             Return vr
         End Function
