@@ -264,7 +264,7 @@ Namespace GNR
             End If
 
 
-            If result.IsValid Then result = IsValid_PolicyMaturityDate(quoteInput)
+            If result.IsValid Then result.Merge(IsValid_PolicyMaturityDate(quoteInput))
 
 
             Return result
@@ -879,8 +879,7 @@ Namespace GNR
         End Function
 
         ''' <summary>
-        ''' Stops at the first failing stage. Each stage replaces the result rather than merging
-        ''' into it.
+        ''' Stops at the first failing stage.
         ''' </summary>
         Public Shared Function IsValid_Personal_Details(ByVal quoteInput As GNR_Input) As ValidationResult
             Dim result As New ValidationResult()
@@ -893,7 +892,7 @@ Namespace GNR
             End If
 
             If result.IsValid Then
-                result = IsValid_SinglePaymentMode(quoteInput)
+                result.Merge(IsValid_SinglePaymentMode(quoteInput))
             End If
 
             Return result
