@@ -56,6 +56,18 @@ Public Class InputTests
     End Sub
 
     <Fact>
+    Public Sub MaturityDate_StartDayMissingInTheBirthMonthGivesItsLastDay()
+        ' Born in April, start on the 31st, age 65: 31 April 2045 does not exist.
+        Assert.Equal(#4/30/2045#, NewGnr(#4/10/1980#, #5/31/2024#, 0, 65).MaturityDate)
+        Dim gnp As New GNP_Input() With {.PolicyStartDate = #5/31/2024#, .RetirementAgeOrTerm = 65}
+        gnp.LifeAssured.DateOfBirth = #4/10/1980#
+        Assert.Equal(#4/30/2045#, gnp.MaturityDate)
+        Dim gnb As New Products.GNB.GNB_Input(Enums.Calculator_Types.GNB_DV) With {.PolicyStartDate = #5/31/2024#, .RetirementAgeOrTerm = 65}
+        gnb.LifeAssured.DateOfBirth = #4/10/1980#
+        Assert.Equal(#4/30/2045#, gnb.MaturityDate)
+    End Sub
+
+    <Fact>
     Public Sub GnrPremiumPaymentEndDate_FollowsTheBranches()
         ' Age-based: 65th birthday moved onto the start day, one month on (born on the 20th, start on the 10th).
         Assert.Equal(#4/10/2045#, NewGnr(#3/20/1980#, #6/10/2024#, 0, 65).PremiumPaymentEndDate)
