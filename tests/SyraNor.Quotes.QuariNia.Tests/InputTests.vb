@@ -56,6 +56,16 @@ Public Class InputTests
     End Sub
 
     <Fact>
+    Public Sub GnbIsEqual_AnUnsetGuaranteedPeriodHidesNoOtherChange()
+        ' FrmGNB sends -1 while no guaranteed period is chosen; a new input holds 0.
+        Dim start As New Products.GNB.GNB_Input(Enums.Calculator_Types.GNB_DV)
+        Dim current As New Products.GNB.GNB_Input(Enums.Calculator_Types.GNB_DV) With {.GuaranteedPeriod = -1}
+        Assert.True(start.IsEqual(current))
+        current.RetirementAgeOrTerm = 67
+        Assert.False(start.IsEqual(current))
+    End Sub
+
+    <Fact>
     Public Sub MaturityDate_StartDayMissingInTheBirthMonthGivesItsLastDay()
         ' Born in April, start on the 31st, age 65: 31 April 2045 does not exist.
         Assert.Equal(#4/30/2045#, NewGnr(#4/10/1980#, #5/31/2024#, 0, 65).MaturityDate)
