@@ -118,6 +118,20 @@ Public Class RulesTests
     End Sub
 
     <Fact>
+    Public Sub Gir_OverSeventyWithImmediateStartPasses()
+        ' Above 70 only an immediate start is offered; FrmGIR takes its date from DefaultRetirementDate.
+        Dim input As New Q.GIR.GIR_Input()
+        input.PolicyStartDate = StartDate
+        input.LifeAssured.DateOfBirth = Born(75)
+        input.CalculationBasisAmount = 50000D
+        input.Sofort = Q.GIR.eMaturityDateOption.StartMaturityDateAfterPolicyIssueDate
+        input.AllowedDates = R.GIR.GIR_Rules.AllowedDates(input)
+        R.GIR.GIR_Rules.SetupReadOnlyProperties(input)
+        input.QuoteRetirementDate = R.GIR.GIR_Rules.DefaultRetirementDate(input)
+        AssertValid(R.GIR.GIR_Rules.IsValidQuoteInput(input, 10000, 1000000))
+    End Sub
+
+    <Fact>
     Public Sub Gnb_ValidInputPasses_AgeAboveMaximumGetsTheTextWithTheAge()
         Dim input As New Q.GNB.GNB_Input(Enums.Calculator_Types.GNB_DV)
         input.PolicyStartDate = StartDate
