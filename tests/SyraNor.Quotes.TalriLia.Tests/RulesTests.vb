@@ -187,6 +187,16 @@ Public Class RulesTests
     End Sub
 
     <Fact>
+    Public Sub Fkp_StartDateCheckedBeforeABirthDateIsEnteredPassesQuietly()
+        ' FrmFKP checks the start date when it is left, also while the birth date is still empty.
+        Dim input As New Q.FKP.FKP_Input()
+        input.PolicyStartDate = StartDate
+        Dim result As ValidationResult = R.FKP.FKP_Rules.IsValid_PolicyStartDate(input)
+        AssertValid(result)
+        Assert.Empty(result.Messages)
+    End Sub
+
+    <Fact>
     Public Sub SkvOutput_MinimumTermFlagGetsItsMessage()
         ' 006 runs IsValidQuoteOutput on the engine's result.
         Dim input As New Q.SKV.SKV_Input()
