@@ -273,9 +273,9 @@ Partial Module modDataAccess
         AddFieldValue("AnnuityType", CInt(quoteInput.AnnuityType), oProps)
 
 
-        ' SaveFunds is skipped for an empty list. Any fund rows already stored for this quote then
-        ' stay unchanged.
-        If quoteInput.Funds.Count > 0 Then
+        ' On a new quote with an empty fund list SaveFunds is not called. On an existing quote it
+        ' is always called, so the stored fund rows follow the current list.
+        If quoteInput.Funds.Count > 0 OrElse Not bNewQuote Then
             SaveFunds(quoteInput.QuoteRef, quoteInput.Funds)
         End If
 
