@@ -157,6 +157,7 @@ Partial Module modDataAccess
 
         ' When no row matches quoteId, the function returns Nothing, and the reference and client
         ' lookups below are skipped.
+        Try
         If dr.HasRows Then
             If dr.Read Then
                 quote = New GNP_Input
@@ -211,9 +212,11 @@ Partial Module modDataAccess
 
             End If
         End If
+        Finally
         ' The reader and connection are closed once the single quote row has been read.
         dr.Close()
         DataConn.Close()
+        End Try
 
         If quote IsNot Nothing Then
             ' This fills the shared quote reference fields, including the ClientId used on the
