@@ -29,6 +29,7 @@ Partial Module modDataAccess
 
         ' Only the first matching row is used; if there is none, Nothing is returned and no
         ' reference or client data is loaded.
+        Try
         If reader.HasRows AndAlso reader.Read() Then
             quote = New FKP_Input
             quote.SinglePremium = ReadAsDecimal(reader("RetCalcBasedOnValue"))
@@ -63,11 +64,12 @@ Partial Module modDataAccess
             quote.FundGrowthRateType = CType(ReadAsInt32(reader("FundGrowthRateType")), GrowthRateGroupType)
             quote.Funds = GetFunds(quoteId)
         End If
-
+        Finally
         ' The reader and connection are closed before the follow-up lookups, so no reader
         ' stays open on DataConn while they run.
         reader.Close()
         DataConn.Close()
+        End Try
 
         If quote IsNot Nothing Then
             ' QuoteRefGet must run before ClientsGet, because the client lookup is keyed on
