@@ -13,7 +13,7 @@ Namespace RLS
         ''' </summary>
         Friend Shared Function GetReport(ByVal quote As QuariNia.Products.RLS.RLS_Quote, ByVal broker As QuariNia.Contacts.Broker, ByVal printOptions As QuariNia.Printing.PrintOptions, ByVal quoteCalculator As RLSCalculator) As CrystalDecisions.CrystalReports.Engine.ReportDocument
             Dim report As CrystalDecisions.CrystalReports.Engine.ReportDocument = New Reports.RLS_Long
-            Dim IPID As CrystalDecisions.CrystalReports.Engine.ReportDocument = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            Dim IPID As CrystalDecisions.CrystalReports.Engine.ReportDocument
             Dim formulaFields As CrystalDecisions.CrystalReports.Engine.FormulaFieldDefinitions = report.DataDefinition.FormulaFields
 
             FillReportFields(report, quote, broker, printOptions, quoteCalculator)
