@@ -24,7 +24,7 @@ Public Class GIR_PrintEngine
         Dim MainReport As ReportDocument = New GIR_Long
         'open subreport 
         Dim SubReport As ReportDocument
-        Dim SubReportTemp2 As ReportDocument = New ReportDocument
+        Dim SubReportTemp2 As ReportDocument
         ' The IPID sub-report has its own formula fields. It is filled separately with the same
         ' values as the main report.
         SubReportTemp2 = MainReport.OpenSubreport(SubReportNames.IPID_GIR)
