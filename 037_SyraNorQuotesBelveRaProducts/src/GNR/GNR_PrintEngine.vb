@@ -31,10 +31,10 @@ Friend Class GNR_PrintEngine
                          ByVal GNR_Calculator As MivoTec.GNRCalcEngine.Calculator) As ReportDocument
 
         'main report doc
-        Dim report As New ReportDocument
+        Dim report As ReportDocument
 
         'subreport docs
-        Dim PIB_Report As New ReportDocument
+        Dim PIB_Report As ReportDocument
         ' Holds whichever subreport is being bound to FundTable; it is reassigned before each use.
         Dim FVReport As ReportDocument
 
@@ -144,8 +144,8 @@ Friend Class GNR_PrintEngine
 
         Next
 
-        ' PIB pages are only filled for a full printout. For DetailsOnly, PIB_Report stays the
-        ' empty document created above.
+        ' PIB pages are only filled for a full printout. For DetailsOnly, PIB_Report is not
+        ' opened.
         If printOptions.PrintoutType = PrintoutType.Full Then
             If printOptions.IsPrintingPIB Then
 
