@@ -40,6 +40,7 @@ Namespace GNB
             Select Case printOptions.PrintoutType
                 Case Printing.PrintoutType.ShortReport
 
+                    gcPrintReport.Dispose()
                     ' Only PremiumType.Rating selects the RP templates; every other premium type
                     ' gets the SP templates. The same rule drives the RP and SP flag fields below.
                     If quote.Input.PremiumType = QuariNia.Products.GNB.PremiumType.Rating Then
@@ -50,6 +51,7 @@ Namespace GNB
 
                 Case Printing.PrintoutType.LongReport ' long report
 
+                    gcPrintReport.Dispose()
                     If quote.Input.PremiumType = QuariNia.Products.GNB.PremiumType.Rating Then
                         gcPrintReport = New BelveRa.Products.GNB.Reports.GNB_RP_Long()
 
@@ -72,6 +74,7 @@ Namespace GNB
                     Next
 
                 Case Printing.PrintoutType.PUP
+                    gcPrintReport.Dispose()
                     gcPrintReport = New BelveRa.Products.GNB.Reports.GNB_PUP()
                     subReport = gcPrintReport.OpenSubreport(Resources.SubReportNames.PUPTable)
                     For Each oSubTable3 In subReport.Database.Tables
