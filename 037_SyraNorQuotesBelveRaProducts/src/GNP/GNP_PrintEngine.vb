@@ -51,11 +51,6 @@ Namespace GNP
             Dim IPIDEU As CrystalDecisions.CrystalReports.Engine.ReportDocument
 
             reportfile = New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            IPIDBU = New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            IPIDWOP = New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            IPIDLC = New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            IPIDCI = New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            IPIDEU = New CrystalDecisions.CrystalReports.Engine.ReportDocument
 
             ' Fill the Annuity and Fund tables
             AnnuityTable = GNP_Calculator.GetAnnuityTable()
@@ -66,6 +61,7 @@ Namespace GNP
             Select Case printOptions.PrintoutType
                 Case PrintoutType.Illustration
                     'Main report
+                    reportfile.Dispose()
                     If quote.Input.PremiumType = PremiumType.Regular Then
                         reportfile = New SyraNor.Quotes.BelveRa.Products.GNP.Reports.GNP_RP_Long
                     Else
@@ -94,6 +90,7 @@ Namespace GNP
                 ' subreports to bind.
                 Case PrintoutType.Confirmation
                     'Main report
+                    reportfile.Dispose()
                     If quote.Input.PremiumType = PremiumType.Regular Then
                         reportfile = New SyraNor.Quotes.BelveRa.Products.GNP.Reports.GNP_RP_Short
                     Else
