@@ -54,11 +54,15 @@ Public Class GFV_PrintEngine
 		Select Case GFV_Calculator.ProductType
 			Case mdlEnumerators.GF_Types.grp_fin_Value
 
+				LTGFreportDocument.Dispose()
+				InitialCoverGroupSubReportDocument.Dispose()
 				LTGFreportDocument = New GFV_Long
 				InitialCoverGroupSubReportDocument = LTGFreportDocument.OpenSubreport(Resources.SubReportNames.IPID_GFVP)
 
 			Case mdlEnumerators.GF_Types.grp_fin_Proceed
 
+				LTGFreportDocument.Dispose()
+				InitialCoverGroupSubReportDocument.Dispose()
 				LTGFreportDocument = New GFP_Long
 				PreIndexationSubReportDocument = LTGFreportDocument.OpenSubreport(Resources.SubReportNames.PreClaimIndexation)
 
