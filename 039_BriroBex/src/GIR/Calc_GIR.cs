@@ -352,6 +352,7 @@ namespace BriroBex.GIR
             iTextSharp.text.pdf.PdfCopy writer = new iTextSharp.text.pdf.PdfCopy(document, fs);
             document.Open();
 
+            try
             {
                 // Each input is opened with this owner password bytes value; the same value is
                 // used for every file.
@@ -373,8 +374,12 @@ namespace BriroBex.GIR
                     reader = null;
                 }
             }
-            // The writer is closed before the stream so the PDF is fully written; an exception
-            // above leaves the file open and incomplete.
+            catch
+            {
+                fs.Close();
+                throw;
+            }
+            // The writer is closed before the stream so the PDF is fully written.
             writer.Close();
             document.Close();
             fs.Close();
