@@ -13,6 +13,7 @@ namespace Common_Print.Util
         /// </summary>
         public static void mergePDF(EvraRia.Collection.Interfaces.IListJN<string> sourceFiles, string destinationFile)
         {
+            FileStream stream = null;
             try
             {
                 // we create a reader for a certain document
@@ -31,7 +32,7 @@ namespace Common_Print.Util
                         // step 1: creation of a document-object
                         document = new Document(reader.GetPageSizeWithRotation(1));
                         // step 2: we create a writer that listens to the document
-                        copy = new PdfCopy(document, new FileStream(destinationFile, FileMode.Create));
+                        copy = new PdfCopy(document, stream = new FileStream(destinationFile, FileMode.Create));
                         // step 3: we open the document
                         document.Open();
                         // step 4: we add content
@@ -59,6 +60,7 @@ namespace Common_Print.Util
             }
             catch (Exception)
             {
+                if (stream != null) stream.Close();
                 throw;
             }
         }
