@@ -143,6 +143,20 @@ Public Class QuoteJobTests
             End Sub)
     End Sub
 
+    ''' <summary>A saved FKP quote whose funds are all removed is saved and opened again without them.</summary>
+    <Fact>
+    Public Sub FkpFundsRemovedFromASavedQuoteStayRemoved()
+        QuoteProgram.Run(
+            Sub()
+                Dim input = CType(QuoteProgram.Invoke(CalculateTests.Calculate(Calculator_Types.FKP, FKPInput), "GetQuoteInput"), FKP.FKP_Input)
+                input.Funds.Add(New QuariNia.Fund(FundType.XSEDD, 100))
+                QuoteProgram.CallModule("modDataAccess", "FKP_QuoteSave", input)
+                input.Funds.Clear()
+                QuoteProgram.CallModule("modDataAccess", "FKP_QuoteSave", input)
+                Assert.Empty(CType(QuoteProgram.CallModule("modDataAccess", "FKP_QuoteGet", input.QuoteRef), FKP.FKP_Input).Funds)
+            End Sub)
+    End Sub
+
     ''' <summary>
     ''' A cover whose premium is under the minimum (RLK, non-smoker, 80.000) is raised to the cover the
     ''' minimum premium buys, and that quote is shown.
