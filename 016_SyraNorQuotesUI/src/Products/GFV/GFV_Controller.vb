@@ -200,8 +200,8 @@ Friend Class GFV_Controller
                 response = MessageBox.Show(Message, "SyraNor", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 Select Case response
                     Case Windows.Forms.DialogResult.Yes
-                        ' Once the input is valid, SaveQuote returns True even if nothing was
-                        ' written, so the form still closes.
+                        ' SaveQuote returns False when the name dialog is cancelled or the
+                        ' overwrite is declined, so the form stays open.
                         proceedWithClose = SaveQuote(False)
                     Case Windows.Forms.DialogResult.No
                         proceedWithClose = True
@@ -268,9 +268,9 @@ Friend Class GFV_Controller
                 ' description in the form title.
                 _quoteForm.StartInputData = quoteInput
                 _quoteForm.Text = quoteInput.QuoteName & " - " & quoteInput.QuoteDescription
+            ElseIf quoteInput.QuoteRef <> 0 AndAlso _quoteForm.StartInputData.IsEqual(quoteInput) Then
+                success = True
             End If
-            ' From here on a valid input returns True whether or not a save took place.
-            success = True    'bypass the validation problems
         Else
             ShowResult(result, 0, 0, 1)
         End If

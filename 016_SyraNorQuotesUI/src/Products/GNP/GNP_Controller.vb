@@ -296,11 +296,9 @@ Namespace Products.GNP
                     ' what was stored.
                     _quoteForm.StartInputData = quoteInput
                     _quoteForm.Text = quoteInput.QuoteName & " - " & quoteInput.QuoteDescription
+                ElseIf quoteInput.QuoteRef <> 0 AndAlso _quoteForm.StartInputData.IsEqual(quoteInput) Then
+                    result = True
                 End If
-
-                ' Once validation passes, the result is True even if nothing was written, for
-                ' example when the name form was left or the input was unchanged.
-                result = True
 
             Else
                 ShowResult(validationResult, 0, 0, 1)

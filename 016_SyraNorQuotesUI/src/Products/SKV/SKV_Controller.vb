@@ -303,9 +303,9 @@ Friend Class SKV_Controller
                 ' again.
                 _quoteForm.StartInputData = quoteInput
                 _quoteForm.Text = quoteInput.QuoteName & " - " & quoteInput.QuoteDescription
+            ElseIf quoteInput.QuoteRef <> 0 AndAlso _quoteForm.StartInputData.IsEqual(quoteInput) Then
+                success = True
             End If
-
-            success = True
         Else
             ShowResult(valResult, 0, 0, 1)   ' There were errors in quote input
         End If
