@@ -557,7 +557,7 @@ Partial Class FrmFKP
         Me.optBrutto.Name = "optBrutto"
         Me.optBrutto.Size = New System.Drawing.Size(182, 30)
         Me.optBrutto.TabIndex = 43
-        Me.optBrutto.Text = "Wertentwicklung (brutto) f" & Global.Microsoft.VisualBasic.ChrW(129) & "ür Beispielrechnung"
+        Me.optBrutto.Text = "Wertentwicklung (brutto) für Beispielrechnung"
         Me.optBrutto.UseVisualStyleBackColor = True
         '
         'optNetto

@@ -822,7 +822,7 @@ Partial Class FrmGNB
         'optBrutto
         '
         Me.optBrutto.Name = "optBrutto"
-        Me.optBrutto.Text = "Wertentwicklung (brutto) f" & Global.Microsoft.VisualBasic.ChrW(129) & "ür Beispielrechnung"
+        Me.optBrutto.Text = "Wertentwicklung (brutto) für Beispielrechnung"
         Me.optBrutto.UseVisualStyleBackColor = True
         Me.optBrutto.Location = New System.Drawing.Point(8, 16)
         Me.optBrutto.Size = New System.Drawing.Size(262, 20)

@@ -2040,7 +2040,7 @@ Partial Class FrmGNR
         Me.optBrutto.Location = New System.Drawing.Point(10, 44)
         Me.optBrutto.Name = "optBrutto"
         Me.optBrutto.Size = New System.Drawing.Size(182, 30)
-        Me.optBrutto.Text = "Wertentwicklung (brutto) f" & Global.Microsoft.VisualBasic.ChrW(129) & "ür Beispielrechnung"
+        Me.optBrutto.Text = "Wertentwicklung (brutto) für Beispielrechnung"
         Me.optBrutto.UseVisualStyleBackColor = True
         Me.optBrutto.TabIndex = 0
         '
