@@ -182,6 +182,11 @@ Public Class ProgramTests
                 QuoteProgram.Answer("Cancel")
                 QuoteProgram.MenuClick("mnuQuoteClose")
                 Assert.Same(form, Screen())
+                ' Yes, then No to overwriting: nothing is saved, so the quote stays open.
+                QuoteProgram.Answer("Yes")
+                QuoteProgram.Answer("No")
+                QuoteProgram.MenuClick("mnuQuoteClose")
+                Assert.Same(form, Screen())
 
                 QuoteProgram.Answer("frmOpen", Sub(dialog) SaveAs(dialog, "Familie Muster", "Variante 2"))
                 QuoteProgram.MenuClick("mnuQuoteSaveAs")
