@@ -14,6 +14,9 @@ Public Class QuoteJobTests
     Private Shared ReadOnly GNRInput As String() = {"dtPolicyStartDate", CalculateTests.NextMonth, "dtDateofBirth", "15-03-1980", "cmbGender", "#0",
                                                 "txtVorname", "Erika", "txtNachname", "Muster", "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "100",
                                                 "cmbPremiumFrequency", "#0", "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "rbFENTATIA", "x", "cmbFundGrowthRate", "#0"}
+    Private Shared ReadOnly GNBInput As String() = {"dtPolicyStartDate", CalculateTests.NextMonth, "dtDateOfBirth", "15-03-1980", "cmbGender", "#0",
+                                                "cmbCalculationBasis", "#0", "txtCalculationBasisAmount", "100", "cmbPremiumFrequency", "#0",
+                                                "cmbDurationCode", "#0", "cmbRetirementAgeOrTerm", "#0", "cmbFundGrowthRate", "#0", "cmbOccupation", "#0"}
 
     Private Shared Function Text(screen As Form, name As String) As String
         Return QuoteProgram.Find(Of Control)(screen, name).Text
@@ -120,6 +123,18 @@ Public Class QuoteJobTests
                     Assert.Equal(result, Text(screen, "lblMatVal"))
                     Assert.Empty(QuoteProgram.Dialogs)
                 Next
+            End Sub)
+    End Sub
+
+    ''' <summary>A saved GNB quote (Direktzusage) opens with the BU pension's escalation after a claim it was saved with.</summary>
+    <Fact>
+    Public Sub GnbQuoteOpensWithItsPostClaimEscalation()
+        QuoteProgram.Run(
+            Sub()
+                Dim screen = CalculateTests.Calculate(Calculator_Types.GNB_PZ, GNBInput.Concat({"cmbBU", "#1", "txtMonatsrente", "200", "cmbPostClaimEscalation", "#2"}).ToArray())
+                Assert.Equal("3%", Text(screen, "cmbPostClaimEscalation"))
+                screen = SaveCloseAndOpen("GNB Dynamik")
+                Assert.Equal("3%", Text(screen, "cmbPostClaimEscalation"))
             End Sub)
     End Sub
 
