@@ -138,6 +138,20 @@ Public Class QuoteJobTests
             End Sub)
     End Sub
 
+    ''' <summary>After an input change, the BU pension chosen stays when the amount is typed again as it was.</summary>
+    <Fact>
+    Public Sub GnbBuChoiceStaysWhenTheAmountIsTypedAgain()
+        QuoteProgram.Run(
+            Sub()
+                Dim screen = CalculateTests.Calculate(Calculator_Types.GNB_DV, GNBInput)
+                Dim edits As String() = {"txtCalculationBasisAmount", "150", "cmbBU", "#1", "txtMonatsrente", "200", "txtCalculationBasisAmount", "150,00"}
+                For i As Integer = 0 To edits.Length - 1 Step 2
+                    QuoteProgram.Enter(screen, edits(i), edits(i + 1))
+                Next
+                Assert.Equal(1, QuoteProgram.Find(Of ComboBox)(screen, "cmbBU").SelectedIndex)
+            End Sub)
+    End Sub
+
     ''' <summary>A saved FKP quote opens with its inputs, is calculated again, can be printed and takes edits.</summary>
     <Fact>
     Public Sub FkpQuoteOpensWithItsInputsAndResult()
