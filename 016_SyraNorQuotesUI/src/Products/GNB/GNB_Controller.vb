@@ -484,10 +484,10 @@ Namespace Products.GNB
             quote = CallCalculate(GetRatedQuoteOffer3())
 
             ' Offer 3 is gated on the ShowOffer3 flag of the recalculated input. The frame is
-            ' hidden when that flag is off or the output is invalid, and output errors are shown
-            ' regardless of DisplayMessages.
+            ' hidden when that flag is off or the input or output is invalid, and their errors are
+            ' shown regardless of DisplayMessages.
             If quote.Input.ShowOffer3 Then
-                If quote.OutputValidationResult.IsValid Then
+                If quote.InputValidationResult.IsValid AndAlso quote.OutputValidationResult.IsValid Then
                     If DisplayMessages Then
                         Call ShowResult(quote.OutputValidationResult)
                     End If
@@ -495,7 +495,7 @@ Namespace Products.GNB
                         _quoteForm.DisplayCalculationOutputOffer3(quote)
                     End If
                 Else
-                    ShowResult(quote.OutputValidationResult)
+                    ShowResult(If(quote.InputValidationResult.IsValid, quote.OutputValidationResult, quote.InputValidationResult))
                     _quoteForm.frameRatedResultsOption3.Visible = False
                 End If
             Else
