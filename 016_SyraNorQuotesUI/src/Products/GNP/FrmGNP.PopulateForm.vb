@@ -440,11 +440,11 @@ Partial Friend Class FrmGNP
 #Region "Extra Local functions"
 
     Private Function IsQuoteInputChanged(quoteInput As GNP_Input) As Boolean
-        ' When the input differs, the stored baseline is replaced by a fresh GNP_Input, so later
-        ' calls compare against that and not against the earlier input.
+        ' When the input differs, the stored baseline is replaced by quoteInput, so later calls
+        ' compare against it.
         Dim isChanged As Boolean = Not LastCalculationInputData.IsEqual(quoteInput)
         If isChanged Then
-            LastCalculationInputData = New GNP_Input()
+            LastCalculationInputData = quoteInput
         End If
 
         Return isChanged

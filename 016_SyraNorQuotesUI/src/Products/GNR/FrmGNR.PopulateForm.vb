@@ -414,14 +414,14 @@ Namespace Products.GNR
             End If
         End Sub
         ''' <summary>
-        ''' When the input has changed, the last-calculated data is replaced with an empty input.
-        ''' Every later comparison then reports a change until new calculation data is stored.
+        ''' When the input has changed, the last-calculated data is replaced with that input, so
+        ''' later comparisons report only further changes.
         ''' </summary>
         Private Function IsQuoteInputChanged(ByVal quoteInput As GNR_Input) As Boolean
             Dim isChanged As Boolean = Not LastCalculationInputData.IsEqual(quoteInput)
 
             If isChanged Then
-                LastCalculationInputData = New GNR_Input
+                LastCalculationInputData = quoteInput
             End If
 
             Return isChanged
