@@ -253,6 +253,7 @@ Friend Class GFV_Controller
                     GFV_QuoteSave(quoteInput)
                     success = True
                 End If
+                form.Dispose()
             Else  'it has been saved before so check if it has changed before asking if overwrite?
                 ' A saved quote that has not changed is not written again, and no overwrite prompt
                 ' appears.
@@ -300,6 +301,7 @@ Friend Class GFV_Controller
                 retrievalform.txtRetrieval.Text = result(0)
                 retrievalform.txtLink.Text = result(1)
                 retrievalform.ShowDialog()
+                retrievalform.Dispose()
             End If
         End If
 

@@ -451,6 +451,7 @@ Namespace Products.GIR
                         GIR_QuoteSave(currentInput)
                         success = True
                     End If
+                    frmQuoteSave.Dispose()
                 Else
                     'If they have not changed anything then this can be ignored
                     If Not (_quoteForm.StartInputData.IsEqual(currentInput)) Then

@@ -262,6 +262,7 @@ Namespace Products.GNB
                         modDataAccess.GNB_QuoteSave(quoteinput)
                         saveSuccessful = True
                     End If
+                    openForm.Dispose()
                 Else
                     ' An existing quote with no changes is not written, and SaveQuote returns
                     ' False.

@@ -281,6 +281,7 @@ Namespace Products.GNP
                         GNP_QuoteSave(quoteInput)
                         result = True
                     End If
+                    frmSave.Dispose()
                 Else
                     ' An existing quote is written only when it differs from StartInputData and
                     ' the user agrees to overwrite.

@@ -252,6 +252,7 @@ Friend Class GNR_Controller
                 Else
                     saveCancelled = True
                 End If
+                quoteOpenForm.Dispose()
             Else
                 'existing Quote
 

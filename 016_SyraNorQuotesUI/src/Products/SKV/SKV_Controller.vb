@@ -286,6 +286,7 @@ Friend Class SKV_Controller
                     SKV_QuoteSave(quoteInput)
                     success = True
                 End If
+                openform.Dispose()
             Else                                    'This is an existing quote
                 ' An existing quote is written only if it differs from the baseline and the user
                 ' agrees to overwrite.
@@ -337,6 +338,7 @@ Friend Class SKV_Controller
                 form.txtLink.Text = result(1)
 
                 form.ShowDialog()
+                form.Dispose()
             End If
         End If
     End Sub
