@@ -221,4 +221,19 @@ Public Class QuoteJobTests
         Next
     End Sub
 
+    ''' <summary>A changed GNR quote stays open when Yes to saving it on close is followed by cancelling the name dialog.</summary>
+    <Fact>
+    Public Sub GnrQuoteStaysOpenWhenItsSaveOnCloseIsCancelled()
+        QuoteProgram.Run(
+            Sub()
+                Dim screen = CalculateTests.Calculate(Calculator_Types.GNR, GNRInput)
+                QuoteProgram.Answer("Yes")
+                QuoteProgram.Answer("frmOpen", Sub(dialog) QuoteProgram.Click(dialog, "cmdCancel"))
+                QuoteProgram.MenuClick("mnuQuoteClose")
+                Assert.Same(screen, QuoteProgram.Main.ActiveMdiChild)
+                QuoteProgram.Answer("No")
+                QuoteProgram.MenuClick("mnuQuoteClose")
+            End Sub)
+    End Sub
+
 End Class
