@@ -236,4 +236,29 @@ Public Class QuoteJobTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A single-fund reset leaves the FENTATIA share at 0; with FENTATIA and single funds chosen next,
+    ''' the share's list opens without an error.
+    ''' </summary>
+    <Fact>
+    Public Sub GnrFentatiaShareOpensAfterASingleFundReset()
+        QuoteProgram.Run(
+            Sub()
+                Dim errors As New List(Of Exception)
+                Dim onError As Threading.ThreadExceptionEventHandler = Sub(sender, e) errors.Add(e.Exception)
+                Dim screen = CalculateTests.Calculate(Calculator_Types.GNR, GNRInput)
+                QuoteProgram.Find(Of TabControl)(screen, "SSTab1").SelectedTab = QuoteProgram.Find(Of TabPage)(screen, "_SSTab1_TabPage5")
+                QuoteProgram.Enter(screen, "rbSF", "x")
+                QuoteProgram.Click(screen, "cmdResetSingleFunds")
+                QuoteProgram.Enter(screen, "rbUWPwithSF", "x")
+                AddHandler Application.ThreadException, onError
+                Try
+                    QuoteProgram.Enter(screen, "cb_SF_FENTATIA", "#0")
+                Finally
+                    RemoveHandler Application.ThreadException, onError
+                End Try
+                Assert.Empty(errors)
+            End Sub)
+    End Sub
+
 End Class
