@@ -524,7 +524,7 @@ Namespace Products.GNB
                     ' Birth year plus age, in the birth month, on the policy start day. A start day
                     ' that does not exist in that month becomes the month's last day, e.g. day 31
                     ' in April becomes 30.
-                    dtmMaturityDate = New Date(dtmDOB.Value.Year + Me.RetirementAgeOrTerm, Me.LifeAssured.DateOfBirth.Value.Month, Math.Min(Me.PolicyStartDate.Value.Day, Date.DaysInMonth(dtmDOB.Value.Year + Me.RetirementAgeOrTerm, Me.LifeAssured.DateOfBirth.Value.Month)))
+                    dtmMaturityDate = RepairDate(Me.PolicyStartDate.Value.Day, Me.LifeAssured.DateOfBirth.Value.Month, dtmDOB.Value.Year + Me.RetirementAgeOrTerm)
                     ' Moves to the next monthly anniversary after the birthday. For a birth date
                     ' of 20 Mar 1980, start day 10 and age 65, 10 Mar 2045 becomes 10 Apr 2045.
                     If Me.LifeAssured.DateOfBirth.Value.Day > Me.PolicyStartDate.Value.Day Then dtmMaturityDate = dtmMaturityDate.AddMonths(1)

@@ -330,7 +330,7 @@ Namespace Products.GNP
             Get
                 Dim MatDate As Date
                 If DurationCode = Duration_Types.EndAge Then
-                    MatDate = New Date(LifeAssured.DateOfBirth.Value.Year + RetirementAgeOrTerm, 1, PolicyStartDate.Value.Day).AddMonths(LifeAssured.DateOfBirth.Value.Month - 1)
+                    MatDate = RepairDate(PolicyStartDate.Value.Day, LifeAssured.DateOfBirth.Value.Month, LifeAssured.DateOfBirth.Value.Year + RetirementAgeOrTerm)
                     If (LifeAssured.DateOfBirth.Value.Day > PolicyStartDate.Value.Day) Then
                         MatDate = MatDate.AddMonths(1)
                     End If
