@@ -257,16 +257,16 @@ Friend Class BUS_Controller
                         BUS_QuoteSave(quoteInput)
                         SaveQuote = True
                     End If
+                Else
+                    SaveQuote = True
                 End If
             End If
 
-            ' Only a real save updates the start data and the title, which is what the
-            ' unsaved-changes check compares against.
+            ' A save, or an unchanged quote, updates the start data and the title, which is what
+            ' the unsaved-changes check compares against.
             If SaveQuote = True Then
                 _quoteForm.StartInputData = quoteInput
                 _quoteForm.Text = quoteInput.QuoteName & " - " & quoteInput.QuoteDescription
-            ElseIf quoteInput.QuoteRef <> 0 AndAlso _quoteForm.StartInputData.IsEqual(quoteInput) Then
-                SaveQuote = True
             End If
         Else
             ShowResult(vr, 0, 0, 1)

@@ -262,6 +262,8 @@ Friend Class GFV_Controller
                         GFV_QuoteSave(quoteInput)
                         success = True
                     End If
+                Else
+                    success = True
                 End If
             End If
             If success Then
@@ -269,8 +271,6 @@ Friend Class GFV_Controller
                 ' description in the form title.
                 _quoteForm.StartInputData = quoteInput
                 _quoteForm.Text = quoteInput.QuoteName & " - " & quoteInput.QuoteDescription
-            ElseIf quoteInput.QuoteRef <> 0 AndAlso _quoteForm.StartInputData.IsEqual(quoteInput) Then
-                success = True
             End If
         Else
             ShowResult(result, 0, 0, 1)

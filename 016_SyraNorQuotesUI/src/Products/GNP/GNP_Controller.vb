@@ -290,6 +290,8 @@ Namespace Products.GNP
                             GNP_QuoteSave(quoteInput)
                             result = True
                         End If
+                    Else
+                        result = True
                     End If
                 End If
                 If result Then
@@ -297,8 +299,6 @@ Namespace Products.GNP
                     ' what was stored.
                     _quoteForm.StartInputData = quoteInput
                     _quoteForm.Text = quoteInput.QuoteName & " - " & quoteInput.QuoteDescription
-                ElseIf quoteInput.QuoteRef <> 0 AndAlso _quoteForm.StartInputData.IsEqual(quoteInput) Then
-                    result = True
                 End If
 
             Else

@@ -211,7 +211,6 @@ Friend Class GNR_Controller
 
     Public Function SaveQuote(ByVal saveAsNew As Boolean) As Boolean Implements Interfaces.IQuoteController.SaveQuote
         Dim SaveOk As Boolean = False
-        Dim saveCancelled As Boolean = False
         Dim validationResult As QuariNia.Validation.ValidationResult
 
 
@@ -249,8 +248,6 @@ Friend Class GNR_Controller
                     quoteInput.QuoteDescription = quoteOpenForm.QuoteDescription
                     GNR_QuoteSave(quoteInput)
                     SaveOk = True
-                Else
-                    saveCancelled = True
                 End If
                 quoteOpenForm.Dispose()
             Else
@@ -263,9 +260,9 @@ Friend Class GNR_Controller
                     If OverwriteQuoteData() Then
                         GNR_QuoteSave(quoteInput)
                         SaveOk = True
-                    Else
-                        saveCancelled = True
                     End If
+                Else
+                    SaveOk = True
                 End If
             End If
 
@@ -274,10 +271,6 @@ Friend Class GNR_Controller
                 _quoteForm.StartInputData = quoteInput
                 _quoteForm.Text = quoteInput.QuoteName + " - " + quoteInput.QuoteDescription
             End If
-            ' Once the input is valid the result is True, even when nothing changed. It is False
-            ' when the name dialog was cancelled or the overwrite was declined, so CloseQuoteForm
-            ' keeps the form open in those cases.
-            SaveOk = Not saveCancelled
         Else
             ShowResult(validationResult, MessageLevel.Error, CType(0, ValidationResultType), ValidationSeverity.Error)
         End If

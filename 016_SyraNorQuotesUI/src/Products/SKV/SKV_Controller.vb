@@ -295,6 +295,8 @@ Friend Class SKV_Controller
                         SKV_QuoteSave(quoteInput)
                         success = True
                     End If
+                Else
+                    success = True
                 End If
             End If
 
@@ -304,8 +306,6 @@ Friend Class SKV_Controller
                 ' again.
                 _quoteForm.StartInputData = quoteInput
                 _quoteForm.Text = quoteInput.QuoteName & " - " & quoteInput.QuoteDescription
-            ElseIf quoteInput.QuoteRef <> 0 AndAlso _quoteForm.StartInputData.IsEqual(quoteInput) Then
-                success = True
             End If
         Else
             ShowResult(valResult, 0, 0, 1)   ' There were errors in quote input
