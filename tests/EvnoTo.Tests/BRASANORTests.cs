@@ -32,7 +32,7 @@ namespace EvnoTo.Tests
                 darlehen.setZahlungsweise(Zahlungsweise.MONATLICH);
             }
 
-            // The customer's pension insurance is quoted locally by the GNP engine through 039:
+            // The customer's pension insurance is quoted locally by the GNP engine through BriroBex:
             // the premium needed for the payout that repays the loan after tax, and the capital
             // the engine projects for it.
             Rentenversicherung rv = s.getRentenversicherung();

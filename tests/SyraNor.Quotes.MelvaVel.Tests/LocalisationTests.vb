@@ -1,7 +1,7 @@
 Imports SyraNor.Quotes.MelvaVel
 
 ''' <summary>
-''' Localisation as 016 (GetLabelForTag, LoadCombo) and 022 (JaltaZo) call it.
+''' Localisation as SyraNor.Quotes.UI (GetLabelForTag, LoadCombo) and SyraNor.Quotes.TalriLia.Products (JaltaZo) call it.
 ''' </summary>
 Public Class LocalisationTests
 
@@ -9,7 +9,7 @@ Public Class LocalisationTests
     Public Sub GetText_GivesTheTextOfAnId_AndEmptyForAnUnknownOne()
         Assert.Equal("Bitte überprüfen Sie Ihre Eingaben", Localisation.GetText(GCV.IdInvalidDate))
         Assert.Equal("Voransicht", Localisation.GetText(9612))
-        ' 016's menu code cuts the id off a caption when the lookup is empty.
+        ' SyraNor.Quotes.UI's menu code cuts the id off a caption when the lookup is empty.
         Assert.Equal(String.Empty, Localisation.GetText(99999))
     End Sub
 

@@ -6,7 +6,7 @@ Imports Q = SyraNor.Quotes.QuariNia.Products
 Imports R = SyraNor.Quotes.TalriLia.Products
 
 ''' <summary>
-''' Each product's IsValidQuoteInput, as 006's handlers call it before a calculation: a valid
+''' Each product's IsValidQuoteInput, as SyraNor.Quotes.QuotationXpress.Products's handlers call it before a calculation: a valid
 ''' input passes, and an input that breaks a rule gets that rule's code and text.
 ''' </summary>
 Public Class RulesTests
@@ -15,7 +15,7 @@ Public Class RulesTests
     Private ReadOnly _culture As CultureInfo = Thread.CurrentThread.CurrentCulture
 
     Public Sub New()
-        ' The program runs in de-DE (016 modMain).
+        ' The program runs in de-DE (SyraNor.Quotes.UI modMain).
         Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
     End Sub
 
@@ -198,7 +198,7 @@ Public Class RulesTests
 
     <Fact>
     Public Sub SkvOutput_MinimumTermFlagGetsItsMessage()
-        ' 006 runs IsValidQuoteOutput on the engine's result.
+        ' SyraNor.Quotes.QuotationXpress.Products runs IsValidQuoteOutput on the engine's result.
         Dim input As New Q.SKV.SKV_Input()
         input.PolicyStartDate = StartDate
         input.LifeAssured1.DateOfBirth = Born(30)

@@ -84,13 +84,13 @@ namespace TeeChartService.Tests
         }
 
         /// <summary>
-        /// 012 BRINONO asks the TeeChart factory for its pension need chart: income, need today and need at
+        /// Tool_UI BRINONO asks the TeeChart factory for its pension need chart: income, need today and need at
         /// retirement stack in one series, coloured per point; new data replaces the series.
         /// </summary>
         [Fact]
         public void RentenbedarfChartStacksIncomeAndNeedsAndExportsPng()
         {
-            // 003's chart container loads the TeeChart factory by name.
+            // Common_UI's chart container loads the TeeChart factory by name.
             IChartingFactory factory = ChartingFactory.ChartingFactory.getInstance(ChartServiceSelection.TEECHART);
             Assert.IsType<TeeChartingFactory>(factory);
             IChartRentenbedarf chart = factory.getChartRentenbedarf();

@@ -17,7 +17,7 @@ using Xunit;
 namespace Tool_Print.Tests
 {
     /// <summary>
-    /// The VALNENO batch as the campaign and implementation screens run it (012 Kampagne/Umsetzung
+    /// The VALNENO batch as the campaign and implementation screens run it (Tool_UI Kampagne/Umsetzung
     /// with DruckenMitProgress): one PDF per employee, the merged PDF and the Excel workbook.
     /// </summary>
     [Collection("Print")]

@@ -95,7 +95,7 @@ namespace UltraChartService.Tests
             }
         }
 
-        /// <summary>033 KVNR report: the configured factory's chart drops the all-zero columns with their colours.</summary>
+        /// <summary>Tool_Print KVNR report: the configured factory's chart drops the all-zero columns with their colours.</summary>
         [Fact]
         public void KVNRChartFromTheConfiguredFactoryDropsEmptyColumnsAndTheirColours()
         {
@@ -120,7 +120,7 @@ namespace UltraChartService.Tests
             Assert.Equal(new Color[] { style().getChartColorUMGESETZTE_KapitalProdukte(), style().getChartColorBLAU(), style().getChartColorWEINROT() },
                 control(chart).ColorModel.Skin.PEs.ConvertAll(pe => pe.Fill).ToArray());
 
-            // 012's recommendation screen hands new data on every refresh: the colours follow the new columns.
+            // Tool_UI's recommendation screen hands new data on every refresh: the colours follow the new columns.
             DataTable again = kvnrData();
             again.Rows.Add("GKV + Zusatz", 0m, 20m, 350m, 25m, 350m);
             chart.setData(again);
@@ -135,7 +135,7 @@ namespace UltraChartService.Tests
             Assert.Empty(empty.getImage(true));
         }
 
-        /// <summary>The columns of 013's PersonenDatenKVNR.getChartData.</summary>
+        /// <summary>The columns of Tool_Core's PersonenDatenKVNR.getChartData.</summary>
         private static DataTable kvnrData()
         {
             DataTable data = new DataTable();
@@ -148,7 +148,7 @@ namespace UltraChartService.Tests
             return data;
         }
 
-        /// <summary>033 FPR report: columns of the net pensions, a line of the net contributions.</summary>
+        /// <summary>Tool_Print FPR report: columns of the net pensions, a line of the net contributions.</summary>
         [Fact]
         public void BreakEvenChartDrawsOneColumnLayerAndOneLineLayer()
         {
@@ -177,7 +177,7 @@ namespace UltraChartService.Tests
             Assert.Equal(new[] { 7000.0, 7000.0 }, line.Points.ConvertAll(p => p.Value).ToArray());
         }
 
-        /// <summary>The table as 013's ChartDataGenerator builds it: age, sum of net pensions, net contributions.</summary>
+        /// <summary>The table as Tool_Core's ChartDataGenerator builds it: age, sum of net pensions, net contributions.</summary>
         private static DataTable breakEvenData(decimal[] ages, decimal[] renten, decimal beitraege)
         {
             DataTable data = new DataTable();
@@ -190,7 +190,7 @@ namespace UltraChartService.Tests
         }
 
         /// <summary>
-        /// The charts bound to the caller's table (033 BAVGR2 and BKV reports, 012 Renditevergleich, 003 Darlehen):
+        /// The charts bound to the caller's table (Tool_Print BAVGR2 and BKV reports, Tool_UI Renditevergleich, Common_UI Darlehen):
         /// each draws that table as its chart type and gives a PNG of its size.
         /// </summary>
         [Fact]
@@ -313,7 +313,7 @@ namespace UltraChartService.Tests
             Assert.Equal(Color.FromArgb(255, 51, 51, 51), control(info).ColorModel.CustomPalette[1]);
         }
 
-        /// <summary>003's information screens hand year lists to the line charts; each year becomes one row.</summary>
+        /// <summary>Common_UI's information screens hand year lists to the line charts; each year becomes one row.</summary>
         [Fact]
         public void LineChartsTurnTheYearListsIntoRows()
         {
@@ -363,7 +363,7 @@ namespace UltraChartService.Tests
         {
             UltraChartingFactory factory = new UltraChartingFactory();
 
-            // 012 BRINONO: monthly income, need today and need at the start of retirement.
+            // Tool_UI BRINONO: monthly income, need today and need at the start of retirement.
             IChartRentenbedarf bedarf = factory.getChartRentenbedarf();
             bedarf.setChart();
             bedarf.setData(3000m, 2400m, 3100m, new DateTimeJN(2020, 1, 15), 2045);

@@ -42,7 +42,7 @@ namespace VorsorgePLANER.Tests
             // fixture moves to a temporary folder.
             string vorlagen = ConfigManager.getInstance().getApplicationSettings().getCommonPathTemplates();
             Directory.CreateDirectory(vorlagen);
-            foreach (string vorlage in Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "025_CommonPrint", "data", "CommonApplicationData", "Templates")))
+            foreach (string vorlage in Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "Common_Print", "data", "CommonApplicationData", "Templates")))
             {
                 File.Copy(vorlage, vorlagen + Path.GetFileName(vorlage), true);
             }
