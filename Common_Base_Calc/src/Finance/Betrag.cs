@@ -198,25 +198,25 @@ namespace Common_Base_Calc.Types.Finance
 				if (getSteigerung() != 0.0m)
 				{
 					// Growth starts only after the constant years at the start.
-					int num = startJahr + getAnzahlJahreKonstantAmAnfang();
-					int num2;
+					int ersteSteigerungsjahr = startJahr + getAnzahlJahreKonstantAmAnfang();
+					int anzahlSteigerungsjahre;
 					if (jahr <= getEndeJahr() - getAnzahlJahreKonstantAmEnde())
 					{
-						num2 = jahr - num;
+						anzahlSteigerungsjahre = jahr - ersteSteigerungsjahr;
 					}
 					else
 					{
 						// After the constant years at the end, the exponent stays at its last
 						// growth value. Example: start 2020, end 2030 with 3 years constant at the
 						// end gives 2029 exponent 7, the same as 2027.
-						num2 = getEndeJahr() - getAnzahlJahreKonstantAmEnde() - num;
+						anzahlSteigerungsjahre = getEndeJahr() - getAnzahlJahreKonstantAmEnde() - ersteSteigerungsjahr;
 					}
 					// Within the constant years at the start the exponent would be negative, so it
 					// is clamped to 0.
-					num2 = Math.Max(num2, 0);
+					anzahlSteigerungsjahre = Math.Max(anzahlSteigerungsjahre, 0);
 					// Goes through double for Math.Pow, so the result can differ slightly from
 					// exact decimal arithmetic.
-					d = getBetragswert() * (decimal)Math.Pow(1.0 + (double)getSteigerung(), num2);
+					d = getBetragswert() * (decimal)Math.Pow(1.0 + (double)getSteigerung(), anzahlSteigerungsjahre);
 				}
 				else
 				{
