@@ -43,7 +43,7 @@ namespace Common_Base.Charting.ChartUtil
             {
                 if (mitArbeitgeberfoerderung)
                 {
-                    pie.Add((Double)(Double)arbeitgeberfoerderung, labelTexte.get(3), getGruen());
+                    pie.Add((Double) arbeitgeberfoerderung, labelTexte.get(3), getGruen());
                 }
             }
             // Marks show each slice's share of the pie's total, not the value passed in. The
