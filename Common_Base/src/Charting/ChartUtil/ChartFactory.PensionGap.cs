@@ -273,15 +273,15 @@ namespace Common_Base.Charting.ChartUtil
 			{
 				//Balken anzeigen ausser showLuecke=false
 				if(showLuecke)
-				luecke.Add(((ValueDatum)lueckeAlleJahre.get(i)).getJahr(), Math.Max((double) lueckeAlleJahre.get(i).getBetragswert()/normal, (double) 0));
+				luecke.Add(lueckeAlleJahre.get(i).getJahr(), Math.Max((double) lueckeAlleJahre.get(i).getBetragswert()/normal, (double) 0));
 
 				//Balken anzeigen ausser showDeckung=false
 				if(showAltersDeckungBestehendeVersorgung)
-				bestehendeVersKK.Add(((ValueDatum)altersDeckungBestehendeVersorgungAlleJahre.get(i)).getJahr(), (double) altersDeckungBestehendeVersorgungAlleJahre.get(i).getBetragswert()/normal);
+				bestehendeVersKK.Add(altersDeckungBestehendeVersorgungAlleJahre.get(i).getJahr(), (double) altersDeckungBestehendeVersorgungAlleJahre.get(i).getBetragswert()/normal);
 
 				//Balken anzeigen ausser showUeberversorgung=false
 				if(showAltersUeberversorgungBestehendeVersorgung)
-				bestehendeUeberVersKK.Add(((ValueDatum)altersUeberversorgungBestehendeVersorgungAlleJahre.get(i)).getJahr(), (double) altersUeberversorgungBestehendeVersorgungAlleJahre.get(i).getBetragswert()/normal);
+				bestehendeUeberVersKK.Add(altersUeberversorgungBestehendeVersorgungAlleJahre.get(i).getJahr(), (double) altersUeberversorgungBestehendeVersorgungAlleJahre.get(i).getBetragswert()/normal);
 			}
 			
 			//Charttitles setzen und zeichenen
@@ -413,7 +413,7 @@ namespace Common_Base.Charting.ChartUtil
 			{
 				betragHilf = differenzGGFMitBAVVorsorgeaufwendungen.get(i);
 				
-				bar.Add(((ValueDatum)betragHilf).getJahr(), (double) betragHilf.getBetragswert()/normal);
+				bar.Add(betragHilf.getJahr(), (double) betragHilf.getBetragswert()/normal);
 				// The title is set again on every pass but always to the same text; on an empty
 				// list the title is never set.
 				bar.Title = "Differenz Vorsorgeaufwendungen" + pMOderPA;
