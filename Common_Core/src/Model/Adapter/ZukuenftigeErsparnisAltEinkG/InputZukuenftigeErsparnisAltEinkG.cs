@@ -58,7 +58,7 @@ namespace Common_Core.Model.Adapter.ZukuenftigeErsparnisAltEinkG
 			// The base year is the year before the first contribution. For example, a first entry
 			// for 2020 gives base year 2019.
 			var inputVorsorgeaufwendungen = new Model.Adapter.Vorsorgeaufwendungen.InputVorsorgeaufwendungen(kunde,
-				((ValueDatum)sparleistungenBasisrente.get(0)).getJahr() - 1,
+				sparleistungenBasisrente.get(0).getJahr() - 1,
 				Common_Base_Calc.Types.Enums.VorsorgeaufwendungenBeitraege.BEITRAG2036);
 			EvraRia.Util.DateTimeJN endeDatum = inputVorsorgeaufwendungen.getSparleistungBasisrente().getEndeDatum();
 			if (sparleistungenBasisrente.size() > 0)
@@ -82,7 +82,7 @@ namespace Common_Core.Model.Adapter.ZukuenftigeErsparnisAltEinkG
 				// A fresh input is built per year so nothing from the previous year carries over.
 				// With the increase at zero, only that year's amount counts.
 				inputVorsorgeaufwendungen = new Model.Adapter.Vorsorgeaufwendungen.InputVorsorgeaufwendungen(kunde,
-					((ValueDatum)betragDatum).getJahr(), Common_Base_Calc.Types.Enums.VorsorgeaufwendungenBeitraege.BEITRAG2036);
+					betragDatum.getJahr(), Common_Base_Calc.Types.Enums.VorsorgeaufwendungenBeitraege.BEITRAG2036);
 				inputVorsorgeaufwendungen.getSparleistungBasisrente().setBetragswert(betragDatum.getBetragswert());
 				inputVorsorgeaufwendungen.getSparleistungBasisrente().setSteigerung(0);
 				outputAbzugsfaehigeAltaufwendungen = new Adapter.Vorsorgeaufwendungen.OutputVorsorgeaufwendungen(
