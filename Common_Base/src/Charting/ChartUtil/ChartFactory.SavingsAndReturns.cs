@@ -187,7 +187,7 @@ namespace Common_Base.Charting.ChartUtil
             chart.Panel.Bevel.Outer = BevelStyles.None;
             // Alpha 0 makes the panel fully transparent, so the chart takes on the background of
             // whatever it is drawn on. The same colour is set again at the end of the method.
-            chart.Panel.Brush.Color = Color.FromArgb(((int)(((byte)(0)))), ((int)(((byte)(255)))), ((int)(((byte)(255)))), ((int)(((byte)(255)))));
+            chart.Panel.Brush.Color = Color.FromArgb(0, 255, 255, 255);
             chart.Panel.Shadow.Visible = false;
             // The pie is added only after the chart styling, and all data points are already in it
             // at this point.
@@ -224,10 +224,10 @@ namespace Common_Base.Charting.ChartUtil
             // 
             chart.Walls.Right.AutoHide = false;
             chart.Walls.Right.Shadow.Visible = false;
-            chart.Panel.Brush.Color = System.Drawing.Color.FromArgb(((int)(((byte)(0)))),
-                ((int)(((byte)(255)))),
-                ((int)(((byte)(255)))),
-                ((int)(((byte)(255)))));
+            chart.Panel.Brush.Color = System.Drawing.Color.FromArgb(0,
+                255,
+                255,
+                255);
             return chart;
         }
 
@@ -378,7 +378,7 @@ namespace Common_Base.Charting.ChartUtil
             // chart.Panel
             // 
             chart.Panel.Bevel.Outer = BevelStyles.None;
-            chart.Panel.Brush.Color = Color.FromArgb(((int)(((byte)(0)))), ((int)(((byte)(255)))), ((int)(((byte)(255)))), ((int)(((byte)(255)))));
+            chart.Panel.Brush.Color = Color.FromArgb(0, 255, 255, 255);
             chart.Panel.Shadow.Visible = false;
             #endregion
 
@@ -417,10 +417,10 @@ namespace Common_Base.Charting.ChartUtil
             // 
             chart.Walls.Right.AutoHide = false;
             chart.Walls.Right.Shadow.Visible = false;
-            chart.Panel.Brush.Color = System.Drawing.Color.FromArgb(((int)(((byte)(0)))),
-                ((int)(((byte)(255)))),
-                ((int)(((byte)(255)))),
-                ((int)(((byte)(255)))));
+            chart.Panel.Brush.Color = System.Drawing.Color.FromArgb(0,
+                255,
+                255,
+                255);
             #endregion
 
             return chart;
@@ -491,10 +491,10 @@ namespace Common_Base.Charting.ChartUtil
             chart.Axes.Left.Visible = false;
             chart.Walls.Visible = false;
             chart.Legend.Visible = false;
-            chart.Panel.Brush.Color = System.Drawing.Color.FromArgb(((int)(((byte)(0)))), 
-                ((int)(((byte)(255)))), 
-                ((int)(((byte)(255)))), 
-                ((int)(((byte)(255)))));
+            chart.Panel.Brush.Color = System.Drawing.Color.FromArgb(0, 
+                255, 
+                255, 
+                255);
             return chart;
         }
 
@@ -539,10 +539,10 @@ namespace Common_Base.Charting.ChartUtil
             chart.Axes.Left.Minimum = .5;
             chart.Walls.Visible = false;
             chart.Legend.Visible = false;
-            chart.Panel.Brush.Color = System.Drawing.Color.FromArgb(((int)(((byte)(0)))),
-                ((int)(((byte)(255)))),
-                ((int)(((byte)(255)))),
-                ((int)(((byte)(255)))));
+            chart.Panel.Brush.Color = System.Drawing.Color.FromArgb(0,
+                255,
+                255,
+                255);
             return chart;
         }
 
