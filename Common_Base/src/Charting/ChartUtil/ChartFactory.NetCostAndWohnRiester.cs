@@ -142,8 +142,8 @@ namespace Common_Base.Charting.ChartUtil
             // The alpha of 0 makes the panel fully transparent, so the chart takes on the
             // background of the report or form it is placed on. The same colour is set again
             // before returning, and every other chart method here does the same.
-            c.Panel.Brush.Color = System.Drawing.Color.FromArgb(((System.Byte)0),
-                                                ((System.Byte)255), ((System.Byte)255), ((System.Byte)255));
+            c.Panel.Brush.Color = System.Drawing.Color.FromArgb(0,
+                                                255, 255, 255);
             c.Panel.Shadow.Visible = false;
             
             
@@ -165,8 +165,8 @@ namespace Common_Base.Charting.ChartUtil
             c.Walls.Right.AutoHide = false;
             c.Walls.Right.Shadow.Visible = false;
 
-            c.Panel.Brush.Color = System.Drawing.Color.FromArgb(((System.Byte)0),
-                                                ((System.Byte)255), ((System.Byte)255), ((System.Byte)255));
+            c.Panel.Brush.Color = System.Drawing.Color.FromArgb(0,
+                                                255, 255, 255);
 
             return c;
         }
@@ -262,8 +262,8 @@ namespace Common_Base.Charting.ChartUtil
             c.Legend.Alignment = LegendAlignments.Right;
             c.Legend.LegendStyle = LegendStyles.Series;
             // Transparent panel, as in the other charts.
-            c.Panel.Brush.Color = System.Drawing.Color.FromArgb(((System.Byte)0),
-                                                ((System.Byte)255), ((System.Byte)255), ((System.Byte)255));
+            c.Panel.Brush.Color = System.Drawing.Color.FromArgb(0,
+                                                255, 255, 255);
             //2d!
             c.Aspect.View3D = false;
 
@@ -332,8 +332,8 @@ namespace Common_Base.Charting.ChartUtil
 
             c.Legend.Alignment = LegendAlignments.Right;
             c.Legend.LegendStyle = LegendStyles.Series;
-            c.Panel.Brush.Color = System.Drawing.Color.FromArgb(((System.Byte)0),
-                                                ((System.Byte)255), ((System.Byte)255), ((System.Byte)255));
+            c.Panel.Brush.Color = System.Drawing.Color.FromArgb(0,
+                                                255, 255, 255);
             
             return c;
         }
@@ -376,8 +376,8 @@ namespace Common_Base.Charting.ChartUtil
             mitriester.Marks.Visible = false;
             c.Series.Add(ohneriester);
             c.Series.Add(mitriester);
-            c.Panel.Brush.Color = System.Drawing.Color.FromArgb(((System.Byte)0),
-                                                    ((System.Byte)255), ((System.Byte)255), ((System.Byte)255));
+            c.Panel.Brush.Color = System.Drawing.Color.FromArgb(0,
+                                                    255, 255, 255);
             c.Legend.LegendStyle = LegendStyles.Series;
             return c;
         }
@@ -465,8 +465,8 @@ namespace Common_Base.Charting.ChartUtil
             c.Axes.Bottom.Increment = 1;
             c.Axes.Left.Labels.ValueFormat = "###0 €";
             c.Axes.Bottom.Labels.ValueFormat = "###0";
-            c.Panel.Brush.Color = System.Drawing.Color.FromArgb(((System.Byte)0),
-                                                ((System.Byte)255), ((System.Byte)255), ((System.Byte)255));
+            c.Panel.Brush.Color = System.Drawing.Color.FromArgb(0,
+                                                255, 255, 255);
             return c;
         }
 
@@ -518,8 +518,8 @@ namespace Common_Base.Charting.ChartUtil
             c.Legend.Transparent = true;
             c.Legend.Symbol.Squared = true;
             
-            c.Panel.Brush.Color = System.Drawing.Color.FromArgb(((System.Byte)0),
-                                    ((System.Byte)255), ((System.Byte)255), ((System.Byte)255));
+            c.Panel.Brush.Color = System.Drawing.Color.FromArgb(0,
+                                    255, 255, 255);
             c.Aspect.View3D = false;
             
             return c;
