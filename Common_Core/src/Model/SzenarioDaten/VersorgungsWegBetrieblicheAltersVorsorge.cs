@@ -86,7 +86,7 @@ namespace Common_Core.Model.SzenarioDaten
         /// </summary>
         public override bool isVersorgungswegPrinzipiellAuswaehlbar()
         {
-            return this.getKunde().getGrunddatenOutputs().getRentenbeginnAlter(new VIPA?(VIPA.VERSICHERUNGSNEHMER)) >= this.getKunde().getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBAV() && this.getKunde().getInteressent().isBAVfaehig() || this.istEhegatteBAVFoerderfaehig();
+            return this.getKunde().getGrunddatenOutputs().getRentenbeginnAlter(VIPA.VERSICHERUNGSNEHMER) >= this.getKunde().getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBAV() && this.getKunde().getInteressent().isBAVfaehig() || this.istEhegatteBAVFoerderfaehig();
         }
 
         public override bool isHatSparleistungMaximalFoerderbar()
@@ -110,7 +110,7 @@ namespace Common_Core.Model.SzenarioDaten
 
         public override decimal getSparleistungAktuellesJahr()
         {
-            if (!this.getKunde().getInteressent().isBAVfaehig() || this.getKunde().getGrunddatenOutputs().getRentenbeginnAlter(new VIPA?(VIPA.VERSICHERUNGSNEHMER)) < this.getKunde().getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBAV())
+            if (!this.getKunde().getInteressent().isBAVfaehig() || this.getKunde().getGrunddatenOutputs().getRentenbeginnAlter(VIPA.VERSICHERUNGSNEHMER) < this.getKunde().getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBAV())
             {
                 return new decimal(0);
             }
@@ -125,7 +125,7 @@ namespace Common_Core.Model.SzenarioDaten
         {
             if (this.getKunde().isVerheiratet())
             {
-                if (!this.getKunde().getEhegatte().isBAVfaehig() || this.getKunde().getGrunddatenOutputs().getRentenbeginnAlter(new VIPA?(VIPA.PARTNER)) < this.getKunde().getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBAV())
+                if (!this.getKunde().getEhegatte().isBAVfaehig() || this.getKunde().getGrunddatenOutputs().getRentenbeginnAlter(VIPA.PARTNER) < this.getKunde().getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBAV())
                 {
                     return new decimal(0);
                 }
@@ -140,11 +140,11 @@ namespace Common_Core.Model.SzenarioDaten
         /// </summary>
         private bool istInteressentBAVFoerderfaehig()
         {
-            if (this.getKunde().getGrunddatenOutputs().getRentenbeginnAlter(new VIPA?(VIPA.VERSICHERUNGSNEHMER)) - this.getKunde().getInteressent().getAlter() < ConfigManager.getInstance().getApplicationSettings().getMinLaufzeitBAV())
+            if (this.getKunde().getGrunddatenOutputs().getRentenbeginnAlter(VIPA.VERSICHERUNGSNEHMER) - this.getKunde().getInteressent().getAlter() < ConfigManager.getInstance().getApplicationSettings().getMinLaufzeitBAV())
             {
                 return false;
             }
-            return this.getKunde().getGrunddatenOutputs().getRentenbeginnAlter(new VIPA?(VIPA.VERSICHERUNGSNEHMER)) >= this.getKunde().getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBAV() && this.getKunde().getInteressent().isBAVfaehig();
+            return this.getKunde().getGrunddatenOutputs().getRentenbeginnAlter(VIPA.VERSICHERUNGSNEHMER) >= this.getKunde().getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBAV() && this.getKunde().getInteressent().isBAVfaehig();
         }
 
         /// <summary>
@@ -155,11 +155,11 @@ namespace Common_Core.Model.SzenarioDaten
         {
             if (ConfigManager.getInstance().getApplicationSettings().isHatBAVEheGattenBeratung() && this.getKunde().isVerheiratet())
             {
-                if (this.getKunde().getGrunddatenOutputs().getRentenbeginnAlter(new VIPA?(VIPA.PARTNER)) - this.getKunde().getEhegatte().getAlter() < ConfigManager.getInstance().getApplicationSettings().getMinLaufzeitBAV())
+                if (this.getKunde().getGrunddatenOutputs().getRentenbeginnAlter(VIPA.PARTNER) - this.getKunde().getEhegatte().getAlter() < ConfigManager.getInstance().getApplicationSettings().getMinLaufzeitBAV())
                 {
                     return false;
                 }
-                return this.getKunde().getGrunddatenOutputs().getRentenbeginnAlter(new VIPA?(VIPA.PARTNER)) >= this.getKunde().getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBAV() && this.getKunde().getEhegatte().isBAVfaehig();
+                return this.getKunde().getGrunddatenOutputs().getRentenbeginnAlter(VIPA.PARTNER) >= this.getKunde().getGrunddatenOutputs().getFruehestesGefoerdertesRentenbeginnAlterBAV() && this.getKunde().getEhegatte().isBAVfaehig();
             }
             return false;
         }
@@ -414,7 +414,7 @@ namespace Common_Core.Model.SzenarioDaten
             decimal alterseinkuenftegesetz = new decimal(0);
             if (this.isHatMaximaleSparleistung())
             {
-                IInputBAV inputBAV = new InputBAV(this.getKunde(), vipa, this.getVersicherungsbeginn(vipa), new Beitragsvorgabe?(Common_Base_Calc.Types.Enums.Beitragsvorgabe.MAXIMALEN_FOERDERBETRAG_AUSSCHOEPFEN), Rententyp.BAV, new decimal(0), new decimal(0), new decimal(0), new decimal(0));
+                IInputBAV inputBAV = new InputBAV(this.getKunde(), vipa, this.getVersicherungsbeginn(vipa), Common_Base_Calc.Types.Enums.Beitragsvorgabe.MAXIMALEN_FOERDERBETRAG_AUSSCHOEPFEN, Rententyp.BAV, new decimal(0), new decimal(0), new decimal(0), new decimal(0));
                 BAVService bAVService = new BAVService(inputBAV, true);
                 alterseinkuenftegesetz = bAVService.getSparleistungMaximalFoerderbar() * new decimal(12);
             }
@@ -437,7 +437,7 @@ namespace Common_Core.Model.SzenarioDaten
                     {
                         return new decimal(20000);
                     }
-                    EvraRia.Collection.Interfaces.IListJN<Ansparphase> ansparphase = versorgungsWegBasisrente.getVersorgungswegBasisrente().getVersorgung(new VIPA?(VIPA.VIPA_GESAMT)).getAnsparphase();
+                    EvraRia.Collection.Interfaces.IListJN<Ansparphase> ansparphase = versorgungsWegBasisrente.getVersorgungswegBasisrente().getVersorgung(VIPA.VIPA_GESAMT).getAnsparphase();
                     if (ansparphase.size() <= 0)
                     {
                         return new decimal(0);
