@@ -224,8 +224,8 @@ namespace Common_Core.Model.SzenarioDaten
             ZeitdatenService zeitdatenServiceVI = new ZeitdatenService(inputZeitdaten);
             inputZeitdaten = new InputZeitdaten(this.getVersicherungsbeginnPA(), this.getVersicherungsbeginnPA().addYears(1), SetzungAnsparjahre.AUS_VORJAHR, Zahlungsweise.JAHRLICH);
             ZeitdatenService zeitdatenServicePA = new ZeitdatenService(inputZeitdaten);
-            Betrag betrag = new Betrag();
-            Betrag betrag2 = new Betrag();
+            Betrag betragVI = new Betrag();
+            Betrag betragPA = new Betrag();
             bool fertig = false;
             int durchlauf = 0;
             int maxDurchlauf = 20;
@@ -240,15 +240,15 @@ namespace Common_Core.Model.SzenarioDaten
                 // contribution.
                 if (vipa == VIPA.VERSICHERUNGSNEHMER)
                 {
-                    betrag = new Betrag(input.getBetragswert(), new decimal(0, 0, 0, false, 1), getVersicherungsbeginnVI(), getVersicherungsbeginnVI().addYears(getBeitragsZahlungsdauer(vipa)));
+                    betragVI = new Betrag(input.getBetragswert(), new decimal(0, 0, 0, false, 1), getVersicherungsbeginnVI(), getVersicherungsbeginnVI().addYears(getBeitragsZahlungsdauer(vipa)));
                 }
                 else
                 {
-                    betrag2 = new Betrag(input.getBetragswert(), new decimal(0, 0, 0, false, 1), getVersicherungsbeginnPA(), getVersicherungsbeginnPA().addYears(getBeitragsZahlungsdauer(vipa)));
+                    betragPA = new Betrag(input.getBetragswert(), new decimal(0, 0, 0, false, 1), getVersicherungsbeginnPA(), getVersicherungsbeginnPA().addYears(getBeitragsZahlungsdauer(vipa)));
                 }
                 IInputSteuerersparnis inputSteuerersparnis = new InputSteuerersparnis(this.getKunde());
                 SteuerersparnisService steuerersparnisService = new SteuerersparnisService(inputSteuerersparnis);
-                VersorgungswegeOutput versorgungswegeOutput = this.getBAVMapper().berechneBetrieblicheAltersvorsorge(betrag, betrag2, this.getZinsAnsparphase(), this.getZinsLeistungsphase(), 0, this.getVersicherungsbeginnVI().addYears(1), this.getVersicherungsbeginnPA().addYears(1), true, new decimal(0), this.getVerwaltungskostenSatz(), this.getAbschlusskostenSatz(), this.getAnzahlVerteiljahre(), this.getZahlungsweise(), this.getAusgabeaufschlagSatz(), this, this.getProduktVariante(), this.getBeitragsZahlungsdauerVI(), this.getEinmalBeitrag(), this.getBeitragsZahlungsdauerPA(), this.getEinmalBeitragPA(), true, this.getVersicherungsbeginnVI(), this.getVersicherungsbeginnPA(), this.getCustomerParameterVI(), this.getCustomerParameterPA(), this.isBeitragsZahlungsdauerKuerzenVI(), this.isBeitragsZahlungsdauerKuerzenPA(), SetzungAnsparjahre.AUS_VORJAHR, zeitdatenServiceVI.getOutputZeitdaten(), zeitdatenServicePA.getOutputZeitdaten(), false, new ListJN<BetragDatum>(), false, new decimal(0), true, ListHelper.getJahresWertBetragDatum(steuerersparnisService.getOutputSteuerersparnis().getGesamtersparnis(), this.getVersicherungsbeginnVI().getYear()), steuerersparnisService.getOutputSteuerersparnis().getSteuerersparnisAlterseinkuenftegesetz(), new decimal(0), new decimal(0));
+                VersorgungswegeOutput versorgungswegeOutput = this.getBAVMapper().berechneBetrieblicheAltersvorsorge(betragVI, betragPA, this.getZinsAnsparphase(), this.getZinsLeistungsphase(), 0, this.getVersicherungsbeginnVI().addYears(1), this.getVersicherungsbeginnPA().addYears(1), true, new decimal(0), this.getVerwaltungskostenSatz(), this.getAbschlusskostenSatz(), this.getAnzahlVerteiljahre(), this.getZahlungsweise(), this.getAusgabeaufschlagSatz(), this, this.getProduktVariante(), this.getBeitragsZahlungsdauerVI(), this.getEinmalBeitrag(), this.getBeitragsZahlungsdauerPA(), this.getEinmalBeitragPA(), true, this.getVersicherungsbeginnVI(), this.getVersicherungsbeginnPA(), this.getCustomerParameterVI(), this.getCustomerParameterPA(), this.isBeitragsZahlungsdauerKuerzenVI(), this.isBeitragsZahlungsdauerKuerzenPA(), SetzungAnsparjahre.AUS_VORJAHR, zeitdatenServiceVI.getOutputZeitdaten(), zeitdatenServicePA.getOutputZeitdaten(), false, new ListJN<BetragDatum>(), false, new decimal(0), true, ListHelper.getJahresWertBetragDatum(steuerersparnisService.getOutputSteuerersparnis().getGesamtersparnis(), this.getVersicherungsbeginnVI().getYear()), steuerersparnisService.getOutputSteuerersparnis().getSteuerersparnisAlterseinkuenftegesetz(), new decimal(0), new decimal(0));
                 decimal nettobeitrag = new decimal(0);
                 decimal foerderQuote = new decimal(0);
                 // An empty saving phase leaves both the net and the funding rate at zero. That
