@@ -450,7 +450,7 @@ namespace Common_Core.Model.SzenarioDaten
                 }
                 else
                 {
-                    decimal d = new decimal(0);
+                    decimal bruttobeitrag = new decimal(0);
                     if (this.getKunde().isVerheiratet())
                     {
                         if (this.getKunde().getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.VERSICHERUNGSNEHMER) && this.getKunde().getGrunddatenOutputs().isBAVFoerderfaehig(VIPA.PARTNER))
@@ -458,23 +458,23 @@ namespace Common_Core.Model.SzenarioDaten
                             // When both spouses are eligible for company pension funding, the base
                             // pension's yearly net is split in half between them. When only this
                             // person is eligible, it takes the full amount. If neither is
-                            // eligible, d stays 0.
-                            d = this.getBruttoAusNettobeitrag(versorgungsWegBasisrente.getNettobeitrag() * new decimal(12) / new decimal(2), vipa);
+                            // eligible, bruttobeitrag stays 0.
+                            bruttobeitrag = this.getBruttoAusNettobeitrag(versorgungsWegBasisrente.getNettobeitrag() * new decimal(12) / new decimal(2), vipa);
                         }
                         else if (this.getKunde().getGrunddatenOutputs().isBAVFoerderfaehig(vipa))
                         {
-                            d = this.getBruttoAusNettobeitrag(versorgungsWegBasisrente.getNettobeitrag() * new decimal(12), vipa);
+                            bruttobeitrag = this.getBruttoAusNettobeitrag(versorgungsWegBasisrente.getNettobeitrag() * new decimal(12), vipa);
                         }
                     }
                     else
                     {
-                        d = this.getBruttoAusNettobeitrag(versorgungsWegBasisrente.getNettobeitrag() * new decimal(12), vipa);
+                        bruttobeitrag = this.getBruttoAusNettobeitrag(versorgungsWegBasisrente.getNettobeitrag() * new decimal(12), vipa);
                     }
                     if (this.isHatMaximaleSparleistung())
                     {
-                        return Math.Min(d, alterseinkuenftegesetz);
+                        return Math.Min(bruttobeitrag, alterseinkuenftegesetz);
                     }
-                    return MathUtilsJN.round(d, 2);
+                    return MathUtilsJN.round(bruttobeitrag, 2);
                 }
             }
             else
@@ -520,12 +520,12 @@ namespace Common_Core.Model.SzenarioDaten
                         // requested, the cap is applied last, so it wins over that floor.
                         return MathUtilsJN.round(Math.Min(alterseinkuenftegesetz, Math.Max(this.getBruttoAusNettobeitrag(this.getRelevanteErparnis(vipa, outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), gesamtErsparnisZuVersicherungsbeginn), vipa), new decimal(25920, 0, 0, false, 1))), 2);
                     }
-                    decimal d2 = MathUtilsJN.roundDefault(this.getBruttoAusNettobeitrag(this.getRelevanteErparnis(vipa, outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), gesamtErsparnisZuVersicherungsbeginn), vipa));
+                    decimal bruttobeitrag = MathUtilsJN.roundDefault(this.getBruttoAusNettobeitrag(this.getRelevanteErparnis(vipa, outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), gesamtErsparnisZuVersicherungsbeginn), vipa));
                     if (this.isHatMaximaleSparleistung())
                     {
-                        d2 = Math.Min(d2, alterseinkuenftegesetz);
+                        bruttobeitrag = Math.Min(bruttobeitrag, alterseinkuenftegesetz);
                     }
-                    return MathUtilsJN.round(Math.Max(d2, new decimal(25920, 0, 0, false, 1)), 2);
+                    return MathUtilsJN.round(Math.Max(bruttobeitrag, new decimal(25920, 0, 0, false, 1)), 2);
                 }
             }
         }
