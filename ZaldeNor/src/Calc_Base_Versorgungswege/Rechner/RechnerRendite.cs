@@ -85,7 +85,7 @@ namespace ZaldeNor.Calc_Base_Versorgungswege.Rechner
             else if (eingezahlterBetrag < 1 && erhaltenerBetrag < 0)
             {
                 // This evaluates to 9999 with scale 4, that is 0.9999.
-                versorgungsweg.setRendite(new Decimal(9999, 0, 0, false, 4));
+                versorgungsweg.setRendite(0.9999m);
             }
             else {
                 versorgungsweg.setRendite(FinancialRechner.getInternerZinsfuss(zahlungsreihenGesamt));
