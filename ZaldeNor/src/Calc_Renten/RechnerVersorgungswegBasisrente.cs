@@ -79,7 +79,7 @@ namespace ZaldeNor.Calc_Renten
             }
             else
             {
-                sparleistung = new decimal(0, 0, 0, false, 1);
+                sparleistung = 0.0m;
             }
 
             // A negative maximum from the input is raised to zero, so Math.Min in
@@ -110,7 +110,7 @@ namespace ZaldeNor.Calc_Renten
             // The tax-free part is fixed once from the year after the start and rounded up.
             // Example: 1000 with rate 0.8 gives a tax-free part of 200.
             decimal einnahmeJahr1 = Math.Ceiling(einnahme.getBetragJahrI(einnahme.getStartJahr() + 1) * (1 - kohortenBesteuerungsAnteil));
-            decimal nettoEinnahmejahrI = new decimal(0, 0, 0, false, 1);
+            decimal nettoEinnahmejahrI = 0.0m;
             if (jahr == einnahme.getStartJahr())
             {
                 // In the starting year the taxable amount is that year's payment times the cohort
