@@ -42,7 +42,7 @@ namespace ZaldeNor.Calc_WohnRiester.Input {
     /// is 0.4. The same default is used for the financing building-savings contract below; changing
     /// one does not change the other.
     /// </summary>
-    private decimal mindestZuteilungsQuote = new decimal(4, 0, 0, false, 1);
+    private decimal mindestZuteilungsQuote = 0.4m;
     /// <summary>
     /// Default property price of 250000 and equity of 50000 leave 200000 to be financed when
     /// nothing else is set.
@@ -52,7 +52,7 @@ namespace ZaldeNor.Calc_WohnRiester.Input {
     /// 25 with scale 4 is 0.0025. The value is stored whether or not wiederanlageSteuerersparnis is
     /// true.
     /// </summary>
-    private decimal zinsWiederanlageSteuerersparnis = new decimal(25, 0, 0, false, 4);
+    private decimal zinsWiederanlageSteuerersparnis = 0.0025m;
     /// <summary>
     /// Starts as an empty list so an input without children can be iterated without a null check.
     /// setKinder stores the caller's list itself, so later changes to that list show up here, and
@@ -72,11 +72,11 @@ namespace ZaldeNor.Calc_WohnRiester.Input {
     private bool beruecksichtigungDarlehensphase = true;
     private decimal verwaltungskostenSatzRiesterRente;
     private decimal abschlusskostenSatzRiesterRente;
-    private decimal mindestZuteilungsQuoteFinanzierungsbausparvertrag = new decimal(4, 0, 0, false, 1);
+    private decimal mindestZuteilungsQuoteFinanzierungsbausparvertrag = 0.4m;
     /// <summary>
     /// 2 with scale 2 is 0.02.
     /// </summary>
-    private decimal abzinsungsfaktorRiesterSteuer = new decimal(2, 0, 0, false, 2);
+    private decimal abzinsungsfaktorRiesterSteuer = 0.02m;
     /// <summary>
     /// Defaults to false, so tax savings are not reinvested unless this is switched on explicitly.
     /// </summary>
