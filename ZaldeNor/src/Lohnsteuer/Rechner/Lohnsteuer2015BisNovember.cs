@@ -19,7 +19,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 
 		private int af = 1;
 
-		private decimal f = new decimal(10,0,0,false,1);
+		private decimal f = 1.0M;
 
 		private decimal ENTSCH;
 
@@ -109,121 +109,121 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 		private decimal VKVSONST;
 
 		//Unterprogramm-übergreifende Hilfsvariablen
-		private decimal zveEkSt = new decimal(0,0,0,false,0);
+		private decimal zveEkSt = 0M;
 
-		private decimal zveGemeinsam = new decimal(0,0,0,false,0);
+		private decimal zveGemeinsam = 0M;
 
-		private decimal ALTE = new decimal(0,0,0,false,0);
+		private decimal ALTE = 0M;
 
-		private decimal ANP = new decimal(0,0,0,false,0);
+		private decimal ANP = 0M;
 
-		private decimal ANTEIL1 = new decimal(0,0,0,false,0);
+		private decimal ANTEIL1 = 0M;
 
-		private decimal BMG = new decimal(0,0,0,false,0);
+		private decimal BMG = 0M;
 
-		private decimal BBGKVPV = new decimal(0,0,0,false,0);
+		private decimal BBGKVPV = 0M;
 
-		private decimal BBGRV = new decimal(0,0,0,false,0);
+		private decimal BBGRV = 0M;
 
-		private decimal DIFF = new decimal(0,0,0,false,0);
+		private decimal DIFF = 0M;
 
-		private decimal EFA = new decimal(0,0,0,false,0);
+		private decimal EFA = 0M;
 
-		private decimal FVB = new decimal(0,0,0,false,0);
+		private decimal FVB = 0M;
 
-		private decimal FVBSO = new decimal(0,0,0,false,0);
+		private decimal FVBSO = 0M;
 
-		private decimal FVBZ = new decimal(0,0,0,false,0);
+		private decimal FVBZ = 0M;
 
-		private decimal FVBZSO = new decimal(0,0,0,false,0);
+		private decimal FVBZSO = 0M;
 
-		private decimal HBALTE = new decimal(0,0,0,false,0);
+		private decimal HBALTE = 0M;
 
-		private decimal HFVB = new decimal(0,0,0,false,0);
+		private decimal HFVB = 0M;
 
-		private decimal HFVBZ = new decimal(0,0,0,false,0);
+		private decimal HFVBZ = 0M;
 
-		private decimal HFVBZSO = new decimal(0,0,0,false,0);
+		private decimal HFVBZSO = 0M;
 
 		private int J;
 
-		private decimal JBMG = new decimal(0,0,0,false,0);
+		private decimal JBMG = 0M;
 
-		private decimal JLFREIB = new decimal(0,0,0,false,0);
+		private decimal JLFREIB = 0M;
 
-		private decimal JLHINZU = new decimal(0,0,0,false,0);
+		private decimal JLHINZU = 0M;
 
-		private decimal JW = new decimal(0,0,0,false,0);
+		private decimal JW = 0M;
 
 		private int K;
 
 		private int KENNVMT;
 
-		private decimal KFB = new decimal(0,0,0,false,0);
+		private decimal KFB = 0M;
 
-		private decimal KVSATZAG = new decimal(0,0,0,false,0);
+		private decimal KVSATZAG = 0M;
 
-		private decimal KVSATZAN = new decimal(0,0,0,false,0);
+		private decimal KVSATZAN = 0M;
 
 		private int KZTAB;
 
-		private decimal LSTJAHR = new decimal(0,0,0,false,0);
+		private decimal LSTJAHR = 0M;
 
-		private decimal LST1 = new decimal(0,0,0,false,0);
+		private decimal LST1 = 0M;
 
-		private decimal LST2 = new decimal(0,0,0,false,0);
+		private decimal LST2 = 0M;
 
-		private decimal LST3 = new decimal(0,0,0,false,0);
+		private decimal LST3 = 0M;
 
-		private decimal LSTOSO = new decimal(0,0,0,false,0);
+		private decimal LSTOSO = 0M;
 
-		private decimal LSTSO = new decimal(0,0,0,false,0);
+		private decimal LSTSO = 0M;
 
-		private decimal MIST = new decimal(0,0,0,false,0);
+		private decimal MIST = 0M;
 
-		private decimal PVSATZAG = new decimal(0,0,0,false,0);
+		private decimal PVSATZAG = 0M;
 
-		private decimal PVSATZAN = new decimal(0,0,0,false,0);
+		private decimal PVSATZAN = 0M;
 
-		private decimal RVSATZAN = new decimal(0,0,0,false,0);
+		private decimal RVSATZAN = 0M;
 
-		private decimal RW = new decimal(0,0,0,false,0);
+		private decimal RW = 0M;
 
-		private decimal SAP = new decimal(0,0,0,false,0);
+		private decimal SAP = 0M;
 
-		private decimal SOLZFREI = new decimal(0,0,0,false,0);
+		private decimal SOLZFREI = 0M;
 
-		private decimal SOLZJ = new decimal(0,0,0,false,0);
+		private decimal SOLZJ = 0M;
 
-		private decimal SOLZMIN = new decimal(0,0,0,false,0);
+		private decimal SOLZMIN = 0M;
 
-		private decimal ST = new decimal(0,0,0,false,0);
+		private decimal ST = 0M;
 
-		private decimal ST1 = new decimal(0,0,0,false,0);
+		private decimal ST1 = 0M;
 
-		private decimal ST2 = new decimal(0,0,0,false,0);
+		private decimal ST2 = 0M;
 
-		private decimal STOVMT = new decimal(0,0,0,false,0);
+		private decimal STOVMT = 0M;
 
-		private decimal TBSVORV = new decimal(0,0,0,false,0);
+		private decimal TBSVORV = 0M;
 
-		private decimal VBEZB = new decimal(0,0,0,false,0);
+		private decimal VBEZB = 0M;
 
-		private decimal VBEZBSO = new decimal(0,0,0,false,0);
+		private decimal VBEZBSO = 0M;
 
-		private decimal VHB = new decimal(0,0,0,false,0);
+		private decimal VHB = 0M;
 
-		private decimal VSP = new decimal(0,0,0,false,0);
+		private decimal VSP = 0M;
 
-		private decimal VSPN = new decimal(0,0,0,false,0);
+		private decimal VSPN = 0M;
 
-		private decimal VSP1 = new decimal(0,0,0,false,0);
+		private decimal VSP1 = 0M;
 
-		private decimal VSP2 = new decimal(0,0,0,false,0);
+		private decimal VSP2 = 0M;
 
-		private decimal VSP3 = new decimal(0,0,0,false,0);
+		private decimal VSP3 = 0M;
 
-		private decimal VSPKURZ = new decimal(0,0,0,false,0);
+		private decimal VSPKURZ = 0M;
 
 		private readonly decimal VSPMAX1;
 
@@ -231,76 +231,76 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 
 		private readonly decimal VSPO;
 
-		private decimal VSPREST = new decimal(0,0,0,false,0);
+		private decimal VSPREST = 0M;
 
-		private decimal VSPVOR = new decimal(0,0,0,false,0);
+		private decimal VSPVOR = 0M;
 
-		private decimal X = new decimal(0,0,0,false,0);
+		private decimal X = 0M;
 
-		private decimal Y = new decimal(0,0,0,false,0);
+		private decimal Y = 0M;
 
-		private decimal ZRE4 = new decimal(0,0,0,false,0);
+		private decimal ZRE4 = 0M;
 
-		private decimal ZRE4J = new decimal(0,0,0,false,0);
+		private decimal ZRE4J = 0M;
 
-		private decimal ZRE4VP = new decimal(0,0,0,false,0);
+		private decimal ZRE4VP = 0M;
 
-		private decimal ZTABFB = new decimal(0,0,0,false,0);
+		private decimal ZTABFB = 0M;
 
-		private decimal ZVBEZ = new decimal(0,0,0,false,0);
+		private decimal ZVBEZ = 0M;
 
-		private decimal ZVBEZJ = new decimal(0,0,0,false,0);
+		private decimal ZVBEZJ = 0M;
 
-		private decimal ZVE = new decimal(0,0,0,false,0);
+		private decimal ZVE = 0M;
 
-		private decimal ZX = new decimal(0,0,0,false,0);
+		private decimal ZX = 0M;
 
-		private decimal ZZX = new decimal(0,0,0,false,0);
+		private decimal ZZX = 0M;
 
-		private decimal HOCH = new decimal(0,0,0,false,0);
+		private decimal HOCH = 0M;
 
-		private decimal VERGL = new decimal(0,0,0,false,0);
+		private decimal VERGL = 0M;
 
-		private decimal VKV = new decimal(0,0,0,false,0);
+		private decimal VKV = 0M;
 
 		private readonly decimal[] TAB1 = new decimal[] {
-		new decimal(0,0,0,false,1),
-		new decimal(4,0,0,false,1),
-		new decimal(384,0,0,false,3),
-		new decimal(368,0,0,false,3),
-		new decimal(352,0,0,false,3),
-		new decimal(336,0,0,false,3),
-		new decimal(32,0,0,false,2),
-		new decimal(304,0,0,false,3),
-		new decimal(288,0,0,false,3),
-		new decimal(272,0,0,false,3),
-		new decimal(256,0,0,false,3),
-		new decimal(24,0,0,false,2),
-		new decimal(224,0,0,false,3),
-		new decimal(208,0,0,false,3),
-		new decimal(192,0,0,false,3),
-		new decimal(176,0,0,false,3),
-		new decimal(16,0,0,false,2),
-		new decimal(152,0,0,false,3),
-		new decimal(144,0,0,false,3),
-		new decimal(136,0,0,false,3),
-		new decimal(128,0,0,false,3),
-		new decimal(12,0,0,false,2),
-		new decimal(112,0,0,false,3),
-		new decimal(104,0,0,false,3),
-		new decimal(96,0,0,false,3),
-		new decimal(88,0,0,false,3),
-		new decimal(8,0,0,false,2),
-		new decimal(72,0,0,false,3),
-		new decimal(64,0,0,false,3),
-		new decimal(56,0,0,false,3),
-		new decimal(48,0,0,false,3),
-		new decimal(4,0,0,false,2),
-		new decimal(32,0,0,false,3),
-		new decimal(24,0,0,false,3),
-		new decimal(16,0,0,false,3),
-		new decimal(8,0,0,false,3),
-		new decimal(0,0,0,false,1)
+		0.0M,
+		0.4M,
+		0.384M,
+		0.368M,
+		0.352M,
+		0.336M,
+		0.32M,
+		0.304M,
+		0.288M,
+		0.272M,
+		0.256M,
+		0.24M,
+		0.224M,
+		0.208M,
+		0.192M,
+		0.176M,
+		0.16M,
+		0.152M,
+		0.144M,
+		0.136M,
+		0.128M,
+		0.12M,
+		0.112M,
+		0.104M,
+		0.096M,
+		0.088M,
+		0.08M,
+		0.072M,
+		0.064M,
+		0.056M,
+		0.048M,
+		0.04M,
+		0.032M,
+		0.024M,
+		0.016M,
+		0.008M,
+		0.0M
 	};
 
 		private readonly decimal[] TAB2 = new decimal[] {
@@ -384,43 +384,43 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 	};
 
 		private readonly decimal[] TAB4 = new decimal[] {
-		new decimal(0,0,0,false,1),
-		new decimal(4,0,0,false,1),
-		new decimal(384,0,0,false,3),
-		new decimal(368,0,0,false,3),
-		new decimal(352,0,0,false,3),
-		new decimal(336,0,0,false,3),
-		new decimal(32,0,0,false,2),
-		new decimal(304,0,0,false,3),
-		new decimal(288,0,0,false,3),
-		new decimal(272,0,0,false,3),
-		new decimal(256,0,0,false,3),
-		new decimal(24,0,0,false,2),
-		new decimal(224,0,0,false,3),
-		new decimal(208,0,0,false,3),
-		new decimal(192,0,0,false,3),
-		new decimal(176,0,0,false,3),
-		new decimal(16,0,0,false,2),
-		new decimal(152,0,0,false,3),
-		new decimal(144,0,0,false,3),
-		new decimal(136,0,0,false,3),
-		new decimal(128,0,0,false,3),
-		new decimal(12,0,0,false,2),
-		new decimal(112,0,0,false,3),
-		new decimal(104,0,0,false,3),
-		new decimal(96,0,0,false,3),
-		new decimal(88,0,0,false,3),
-		new decimal(8,0,0,false,2),
-		new decimal(72,0,0,false,3),
-		new decimal(64,0,0,false,3),
-		new decimal(56,0,0,false,3),
-		new decimal(48,0,0,false,3),
-		new decimal(4,0,0,false,2),
-		new decimal(32,0,0,false,3),
-		new decimal(24,0,0,false,3),
-		new decimal(16,0,0,false,3),
-		new decimal(8,0,0,false,3),
-		new decimal(0,0,0,false,1)
+		0.0M,
+		0.4M,
+		0.384M,
+		0.368M,
+		0.352M,
+		0.336M,
+		0.32M,
+		0.304M,
+		0.288M,
+		0.272M,
+		0.256M,
+		0.24M,
+		0.224M,
+		0.208M,
+		0.192M,
+		0.176M,
+		0.16M,
+		0.152M,
+		0.144M,
+		0.136M,
+		0.128M,
+		0.12M,
+		0.112M,
+		0.104M,
+		0.096M,
+		0.088M,
+		0.08M,
+		0.072M,
+		0.064M,
+		0.056M,
+		0.048M,
+		0.04M,
+		0.032M,
+		0.024M,
+		0.016M,
+		0.008M,
+		0.0M
 	};
 
 		private readonly decimal[] TAB5 = new decimal[] {
@@ -513,7 +513,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			MRE4JL();
 			// VBEZBSO and KENNVMT are reset here because MSONST and MVMT change them later. The
 			// main run must see them as 0.
-			VBEZBSO = new decimal(0,0,0,false,0);
+			VBEZBSO = 0M;
 			KENNVMT = 0;
 			MRE4();
 			MRE4ABZ();
@@ -563,25 +563,25 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 				{
 					BBGRV = new decimal(62400);
 				}
-				RVSATZAN = new decimal(935,0,0,false,4);
-				TBSVORV = new decimal(60,0,0,false,2);
+				RVSATZAN = 0.0935M;
+				TBSVORV = 0.60M;
 			}
 			BBGKVPV = new decimal(49500);
-			KVSATZAN = KVZ / ZAHL100 + new decimal(7,0,0,false,2);
-			KVSATZAG = new decimal(7,0,0,false,2);
+			KVSATZAN = KVZ / ZAHL100 + 0.07M;
+			KVSATZAG = 0.07M;
 			if (PVS == 1)
 			{
-				PVSATZAN = new decimal(1675,0,0,false,5);
-				PVSATZAG = new decimal(675,0,0,false,5);
+				PVSATZAN = 0.01675M;
+				PVSATZAG = 0.00675M;
 			}
 			else
 			{
-				PVSATZAN = new decimal(1175,0,0,false,5);
-				PVSATZAG = new decimal(1175,0,0,false,5);
+				PVSATZAN = 0.01175M;
+				PVSATZAG = 0.01175M;
 			}
 			if (PVZ == 1)
 			{
-				PVSATZAN = PVSATZAN + new decimal(25,0,0,false,4);
+				PVSATZAN = PVSATZAN + 0.0025M;
 			}
 		}
 
@@ -623,7 +623,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 
 			if (af == 0)
 			{
-				f = new decimal(1,0,0,false,0);
+				f = 1M;
 			}
 		}
 
@@ -632,10 +632,10 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			//S960
 			if (ZVBEZJ.CompareTo(ZAHL0) == 0)
 			{
-				FVBZ = new decimal(0,0,0,false,0);
-				FVB = new decimal(0,0,0,false,0);
-				FVBZSO = new decimal(0,0,0,false,0);
-				FVBSO = new decimal(0,0,0,false,0);
+				FVBZ = 0M;
+				FVB = 0M;
+				FVBZSO = 0M;
+				FVBSO = 0M;
 			}
 			else
 			{
@@ -707,7 +707,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			//S1100
 			if (ALTER1 == 0)
 			{
-				ALTE = new decimal(0,0,0,false,0);
+				ALTE = 0M;
 			}
 			else
 			{
@@ -744,7 +744,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			ZRE4 = MathUtilsJN.roundOff(ZRE4J - FVB - ALTE - JLFREIB + JLHINZU);
 			if (ZRE4.CompareTo(ZAHL0) < 0)
 			{
-				ZRE4 = new decimal(0,0,0,false,0);
+				ZRE4 = 0M;
 			}
 			ZRE4VP = ZRE4J;
 			if (KENNVMT == 2)
@@ -755,14 +755,14 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			ZVBEZ = MathUtilsJN.roundOff(ZVBEZJ - FVB);
 			if (ZVBEZ.CompareTo(ZAHL0) < 0)
 			{
-				ZVBEZ = new decimal(0,0,0,false,0);
+				ZVBEZ = 0M;
 			}
 		}
 
 		private void MZTABFB()
 		{
 			//S3000
-			ANP = new decimal(0,0,0,false,0);
+			ANP = 0M;
 			if (ZVBEZ.CompareTo(ZAHL0) >= 0)
 			{
 				if (ZVBEZ.CompareTo(FVBZ) < 0)
@@ -788,8 +788,8 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			}
 			else
 			{
-				FVBZ = new decimal(0,0,0,false,0);
-				FVBZSO = new decimal(0,0,0,false,0);
+				FVBZ = 0M;
+				FVBZSO = 0M;
 			}
 			// The employee lump sum of up to 1000 applies only to non-pension pay and is added on
 			// top of the pension lump sum of up to 102.
@@ -841,11 +841,11 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 							if (STKL == 5)
 							{
 								SAP = new decimal(36);
-								KFB = new decimal(0,0,0,false,0);
+								KFB = 0M;
 							}
 							else
 							{
-								KFB = new decimal(0,0,0,false,0);
+								KFB = 0M;
 							}
 						}
 					}
@@ -919,7 +919,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			}
 			else
 			{
-				VKV = new decimal(0,0,0,false,0);
+				VKV = 0M;
 			}
 		}
 
@@ -935,8 +935,8 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			//S3250
 			if (ZVE.CompareTo(ZAHL1) < 0)
 			{
-				ZVE = new decimal(0,0,0,false,0);
-				X = new decimal(0,0,0,false,0);
+				ZVE = 0M;
+				X = 0M;
 			}
 			else
 			{
@@ -956,7 +956,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			//S3310
 			if (KRV > 1)
 			{
-				VSP1 = new decimal(0,0,0,false,0);
+				VSP1 = 0M;
 			}
 			else
 			{
@@ -969,7 +969,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 				VSP1 = MathUtilsJN.roundOff(TBSVORV * ZRE4VP);
 				VSP1 = MathUtilsJN.roundOff(VSP1 * RVSATZAN);
 			}
-			VSP2 = MathUtilsJN.roundOff(ZRE4VP * new decimal(12,0,0,false,2));
+			VSP2 = MathUtilsJN.roundOff(ZRE4VP * 0.12M);
 			if (STKL == 3)
 			{
 				VHB = new decimal(3000);
@@ -1002,13 +1002,13 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			{
 				if (STKL == 6)
 				{
-					VSP3 = new decimal(0,0,0,false,0);
+					VSP3 = 0M;
 				}
 				else
 				{
 					// PKPV is a monthly amount in cents, so multiplying by 12 and dividing by 100
 					// gives annual euros. With PKV 2 the employer share is subtracted.
-					VSP3 = PKPV * new decimal(12,0,0,false,0) / ZAHL100;
+					VSP3 = PKPV * 12M / ZAHL100;
 					if (PKV == 2)
 					{
 						VSP3 = MathUtilsJN.roundOff(VSP3 - ZRE4VP * (KVSATZAG + PVSATZAG));
@@ -1028,10 +1028,10 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 		/// </summary>
 		private void UMVSP()
 		{
-			VSPVOR = MathUtilsJN.roundOff(VSPVOR - ZRE4VP * new decimal(16,0,0,false,2));
+			VSPVOR = MathUtilsJN.roundOff(VSPVOR - ZRE4VP * 0.16M);
 			if (VSPVOR.CompareTo(ZAHL0) < 0)
 			{
-				VSPVOR = new decimal(0,0,0,false,0);
+				VSPVOR = 0M;
 			}
 			if (VSPO.CompareTo(VSPVOR) > 0)
 			{
@@ -1074,12 +1074,12 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 					// Above 200584 the tax is built cumulatively: a fixed 73140.06 for the band
 					// from 26441 to 200584, then 45 percent of the part above 200584, added to the
 					// UP5_6 result at 26441.
-					ST = System.Math.Floor(ST + new decimal(7314006,0,0,false,2));
-					ST = System.Math.Floor(ST + (ZZX - new decimal(200584)) * new decimal(45,0,0,false,2));
+					ST = System.Math.Floor(ST + 73140.06M);
+					ST = System.Math.Floor(ST + (ZZX - new decimal(200584)) * 0.45M);
 				}
 				else
 				{
-					ST = System.Math.Floor(ST + (ZZX - new decimal(26441)) * new decimal(42,0,0,false,2));
+					ST = System.Math.Floor(ST + (ZZX - new decimal(26441)) * 0.42M);
 				}
 			}
 			else
@@ -1094,7 +1094,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 					VERGL = ST;
 					ZX = new decimal(9763);
 					UP5_6();
-					HOCH = System.Math.Floor(ST + (ZZX - new decimal(9763)) * new decimal(42,0,0,false,2));
+					HOCH = System.Math.Floor(ST + (ZZX - new decimal(9763)) * 0.42M);
 					if (HOCH.CompareTo(VERGL) < 0)
 					{
 						ST = HOCH;
@@ -1110,17 +1110,17 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 		private void UP5_6()
 		{
 			//S3480
-			X = MathUtilsJN.roundOff(ZX * new decimal(125,0,0,false,2));
+			X = MathUtilsJN.roundOff(ZX * 1.25M);
 			UPTAB14();
 			ST1 = ST;
-			X = MathUtilsJN.roundOff(ZX * new decimal(75,0,0,false,2));
+			X = MathUtilsJN.roundOff(ZX * 0.75M);
 			UPTAB14();
 			ST2 = ST;
 			// The class 5/6 tax is twice the difference between the tariff at 1.25 and at 0.75 of
 			// ZX. It never falls below MIST, which is ZX times 0.14, so the larger of the two
 			// always wins.
-			DIFF = (ST1 - ST2) * new decimal(2,0,0,false,0);
-			MIST = System.Math.Floor(ZX * new decimal(14,0,0,false,2));
+			DIFF = (ST1 - ST2) * 2M;
+			MIST = System.Math.Floor(ZX * 0.14M);
 			if (MIST.CompareTo(DIFF) > 0)
 			{
 				ST = MIST;
@@ -1134,13 +1134,13 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 		private void MSOLZ()
 		{
 			//S4110
-			SOLZFREI = (int)(new decimal(972,0,0,false,0) * KZTAB);
+			SOLZFREI = (int)(972M * KZTAB);
 			if (JBMG.CompareTo(SOLZFREI) > 0)
 			{
-				SOLZJ = MathUtilsJN.roundOff(JBMG * new decimal(55,0,0,false,1) / ZAHL100);
+				SOLZJ = MathUtilsJN.roundOff(JBMG * 5.5M / ZAHL100);
 				// The surcharge is the smaller of 5.5 percent of JBMG and 20 percent of the amount
 				// above the exemption limit, which smooths the step at the threshold.
-				SOLZMIN = MathUtilsJN.roundOff((JBMG - SOLZFREI) * new decimal(20,0,0,false,0) / ZAHL100);
+				SOLZMIN = MathUtilsJN.roundOff((JBMG - SOLZFREI) * 20M / ZAHL100);
 				if (SOLZMIN.CompareTo(SOLZJ) < 0)
 				{
 					SOLZJ = SOLZMIN;
@@ -1151,7 +1151,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			}
 			else
 			{
-				SOLZLZZ = new decimal(0,0,0,false,0);
+				SOLZLZZ = 0M;
 			}
 			if (R > 0)
 			{
@@ -1163,7 +1163,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			}
 			else
 			{
-				BK = new decimal(0,0,0,false,0);
+				BK = 0M;
 			}
 		}
 
@@ -1212,11 +1212,11 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			// once. LSTSO then stays 0, which makes MVMT compute its own baseline through MOSONST.
 			if (SONSTB.CompareTo(ZAHL0) == 0)
 			{
-				VKVSONST = new decimal(0,0,0,false,0);
-				LSTSO = new decimal(0,0,0,false,0);
-				STS = new decimal(0,0,0,false,0);
-				SOLZS = new decimal(0,0,0,false,0);
-				BKS = new decimal(0,0,0,false,0);
+				VKVSONST = 0M;
+				LSTSO = 0M;
+				STS = 0M;
+				SOLZS = 0M;
+				BKS = 0M;
 				return;
 			}
 			MOSONST();
@@ -1238,18 +1238,18 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			STS = System.Math.Floor((LSTSO - LSTOSO) * f / ZAHL100) * ZAHL100;
 			if (STS.CompareTo(ZAHL0) < 0)
 			{
-				STS = new decimal(0,0,0,false,0);
+				STS = 0M;
 			}
 			// The surcharge on one-off payments is a flat 5.5 percent with no exemption limit,
 			// unlike MSOLZ.
-			SOLZS = System.Math.Floor(STS * new decimal(55,0,0,false,1) / ZAHL100);
+			SOLZS = System.Math.Floor(STS * 5.5M / ZAHL100);
 			if (R > 0)
 			{
 				BKS = STS;
 			}
 			else
 			{
-				BKS = new decimal(0,0,0,false,0);
+				BKS = 0M;
 			}
 		}
 
@@ -1258,7 +1258,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			//S4170
 			if (VKAPA.CompareTo(ZAHL0) < 0)
 			{
-				VKAPA = new decimal(0,0,0,false,0);
+				VKAPA = 0M;
 			}
 			if ((VMT + VKAPA).CompareTo(ZAHL0) > 0)
 			{
@@ -1298,27 +1298,27 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 				}
 				if (STV.CompareTo(ZAHL0) < 0)
 				{
-					STV = new decimal(0,0,0,false,0);
+					STV = 0M;
 				}
 				else
 				{
 					STV = System.Math.Floor(STV * f / ZAHL100) * ZAHL100;
 				}
-				SOLZV = System.Math.Floor(STV * new decimal(55,0,0,false,1) / ZAHL100);
+				SOLZV = System.Math.Floor(STV * 5.5M / ZAHL100);
 				if (R > 0)
 				{
 					BKV = STV;
 				}
 				else
 				{
-					BKV = new decimal(0,0,0,false,0);
+					BKV = 0M;
 				}
 			}
 			else
 			{
-				STV = new decimal(0,0,0,false,0);
-				SOLZV = new decimal(0,0,0,false,0);
-				BKV = new decimal(0,0,0,false,0);
+				STV = 0M;
+				SOLZV = 0M;
+				BKV = 0M;
 			}
 		}
 
@@ -1357,7 +1357,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 			//S4830
 			if (X.CompareTo(new decimal(8355)) < 0)
 			{
-				ST = new decimal(0,0,0,false,0);
+				ST = 0M;
 			}
 			else
 			{
@@ -1366,7 +1366,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 					// Y is rounded to 6 places before it enters the polynomial, so the result
 					// depends on that rounding and changing the precision shifts amounts by cents.
 					Y = MathUtilsJN.roundOff((X - new decimal(8354)) / new decimal(10000), 6);
-					RW = Y * new decimal(97458,0,0,false,2);
+					RW = Y * 974.58M;
 					RW = RW + new decimal(1400);
 					ST = System.Math.Floor(RW * Y);
 				}
@@ -1375,7 +1375,7 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 					if (X.CompareTo(new decimal(52882)) < 0)
 					{
 						Y = MathUtilsJN.roundOff((X - new decimal(13469)) / new decimal(10000), 6);
-						RW = Y * new decimal(22874,0,0,false,2);
+						RW = Y * 228.74M;
 						RW = RW + new decimal(2397);
 						RW = RW * Y;
 						ST = System.Math.Floor(RW + new decimal(971));
@@ -1384,11 +1384,11 @@ namespace ZaldeNor.Lohnsteuer.Rechner
 					{
 						if (X.CompareTo(new decimal(250731)) < 0)
 						{
-							ST = System.Math.Floor(X * new decimal(42,0,0,false,2) - new decimal(8239));
+							ST = System.Math.Floor(X * 0.42M - new decimal(8239));
 						}
 						else
 						{
-							ST = System.Math.Floor(X * new decimal(45,0,0,false,2) - new decimal(15761));
+							ST = System.Math.Floor(X * 0.45M - new decimal(15761));
 						}
 					}
 				}
