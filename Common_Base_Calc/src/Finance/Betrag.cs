@@ -13,7 +13,7 @@ namespace Common_Base_Calc.Types.Finance
 		/// <summary>
 		/// Decimal with scale 1, i.e. 0.0.
 		/// </summary>
-		private decimal betragswert = new decimal(0, 0, 0, false, 1);
+		private decimal betragswert = 0.0m;
 
 		private decimal steigerung;
 
