@@ -136,7 +136,7 @@ namespace Common_Core.Model.Adapter.BAV
 					vorschlag = vorschlag + differenz;
 					success = true;
 				}
-				else if (System.Math.Abs(differenz) <= new decimal(0, 0, 0, false, 2) || anzahlVersuche > 400)
+				else if (System.Math.Abs(differenz) <= 0.00m || anzahlVersuche > 400)
 				{
 					// A negative or zero target without VL conversion ends at a conversion of 0.
 					if (this.inputBAV.isVLUmwandlung() || nettoumwandlung > 0)
@@ -150,7 +150,7 @@ namespace Common_Core.Model.Adapter.BAV
 
 					success = true;
 				}
-				else if (vorschlag < 0 && System.Math.Abs(differenz) <= new decimal(1, 0, 0, false, 1))
+				else if (vorschlag < 0 && System.Math.Abs(differenz) <= 0.1m)
 				{
 					if (this.inputBAV.isVLUmwandlung() || nettoumwandlung > 0)
 					{
@@ -353,7 +353,7 @@ namespace Common_Core.Model.Adapter.BAV
 					this.outputBAV.getOutputBAV_NachUmwandlung().getGesamtAG());
 				// Only an exact 1-cent gap is moved into the SV saving; larger gaps are left
 				// unchanged.
-				if (System.Math.Abs(diffAGGesamt) == new decimal(1, 0, 0, false, 2))
+				if (System.Math.Abs(diffAGGesamt) == 0.01m)
 				{
 					this.outputBAV.setAGBeitragSVErsparnis(
 						this.outputBAV.getAGBeitragSVErsparnis() + diffAGGesamt);
