@@ -548,7 +548,7 @@ namespace Common_Core.Model.Adapter.Steuer
             // 20% of the annual tax above that limit. For example, 1000 over the limit caps it at
             // 200.
             decimal schmutzklausel = (Math.Max(output.getJahressteuer() - freibetragsgrenze, 0))*
-                                     new decimal(2, 0, 0, false, 1);
+                                     0.2m;
 
             decimal ungemilderterSoli = output.getJahressteuer()*kernparameter.getSolidaritaetszuschlagSatz();
             // The lower of the capped amount and the full surcharge is used, so the surcharge
