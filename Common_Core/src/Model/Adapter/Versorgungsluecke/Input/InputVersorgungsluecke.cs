@@ -232,7 +232,7 @@ namespace Common_Core.Model.Adapter.Versorgungsluecke.Input
                     // A privately insured person pays no statutory contribution on this pension,
                     // so the rate is zero. This value is decimal zero with one decimal place,
                     // written as 0.0.
-                    kpvPflichtigerAnteil.add(new ValueDatum(new decimal(0, 0, 0, false, 1), i));
+                    kpvPflichtigerAnteil.add(new ValueDatum(0.0m, i));
                 }
                 else
                 {
@@ -267,7 +267,7 @@ namespace Common_Core.Model.Adapter.Versorgungsluecke.Input
                         }
                         else
                         {
-                            kpvPflichtigerAnteil.add(new ValueDatum(new decimal(0, 0, 0, false, 1), i));
+                            kpvPflichtigerAnteil.add(new ValueDatum(0.0m, i));
                         }
                     }
                 }
