@@ -675,7 +675,7 @@ namespace Common_Core.Model.Basisdaten
                 case Rententyp.FONDS4:
                     // This constructor form builds zero with one decimal place. Funds report no
                     // management-cost rate from this method even when the fund object holds one.
-                    return new decimal(0, 0, 0, false, 1);
+                    return 0.0m;
                 case Rententyp.LEBENSVERSICHERUNG:
                     if (anlagestrategie == Anlagestrategie.Konservativ
                         || anlagestrategie == Anlagestrategie.Typisch)
@@ -699,7 +699,7 @@ namespace Common_Core.Model.Basisdaten
                 case Rententyp.FONDS4:
                     // Zero with one decimal place, as in the strategy overload; fund costs are
                     // read through getRenditeNachVerwaltungskosten instead.
-                    return new decimal(0, 0, 0, false, 1);
+                    return 0.0m;
                 case Rententyp.LEBENSVERSICHERUNG:
                     if (produktvariante == ProduktVariante.Variante1)
                     {
