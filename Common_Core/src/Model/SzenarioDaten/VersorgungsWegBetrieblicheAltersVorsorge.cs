@@ -240,11 +240,11 @@ namespace Common_Core.Model.SzenarioDaten
                 // contribution.
                 if (vipa == VIPA.VERSICHERUNGSNEHMER)
                 {
-                    betragVI = new Betrag(input.getBetragswert(), new decimal(0, 0, 0, false, 1), getVersicherungsbeginnVI(), getVersicherungsbeginnVI().addYears(getBeitragsZahlungsdauer(vipa)));
+                    betragVI = new Betrag(input.getBetragswert(), 0.0m, getVersicherungsbeginnVI(), getVersicherungsbeginnVI().addYears(getBeitragsZahlungsdauer(vipa)));
                 }
                 else
                 {
-                    betragPA = new Betrag(input.getBetragswert(), new decimal(0, 0, 0, false, 1), getVersicherungsbeginnPA(), getVersicherungsbeginnPA().addYears(getBeitragsZahlungsdauer(vipa)));
+                    betragPA = new Betrag(input.getBetragswert(), 0.0m, getVersicherungsbeginnPA(), getVersicherungsbeginnPA().addYears(getBeitragsZahlungsdauer(vipa)));
                 }
                 IInputSteuerersparnis inputSteuerersparnis = new InputSteuerersparnis(this.getKunde());
                 SteuerersparnisService steuerersparnisService = new SteuerersparnisService(inputSteuerersparnis);
@@ -518,14 +518,14 @@ namespace Common_Core.Model.SzenarioDaten
                     {
                         // The result here is never below 2592.0. When the maximum contribution is
                         // requested, the cap is applied last, so it wins over that floor.
-                        return MathUtilsJN.round(Math.Min(alterseinkuenftegesetz, Math.Max(this.getBruttoAusNettobeitrag(this.getRelevanteErparnis(vipa, outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), gesamtErsparnisZuVersicherungsbeginn), vipa), new decimal(25920, 0, 0, false, 1))), 2);
+                        return MathUtilsJN.round(Math.Min(alterseinkuenftegesetz, Math.Max(this.getBruttoAusNettobeitrag(this.getRelevanteErparnis(vipa, outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), gesamtErsparnisZuVersicherungsbeginn), vipa), 2592.0m)), 2);
                     }
                     decimal bruttobeitrag = MathUtilsJN.roundDefault(this.getBruttoAusNettobeitrag(this.getRelevanteErparnis(vipa, outputSteuerersparnis.getSteuerersparnisAlterseinkuenftegesetzSchnitt(), gesamtErsparnisZuVersicherungsbeginn), vipa));
                     if (this.isHatMaximaleSparleistung())
                     {
                         bruttobeitrag = Math.Min(bruttobeitrag, alterseinkuenftegesetz);
                     }
-                    return MathUtilsJN.round(Math.Max(bruttobeitrag, new decimal(25920, 0, 0, false, 1)), 2);
+                    return MathUtilsJN.round(Math.Max(bruttobeitrag, 2592.0m), 2);
                 }
             }
         }
