@@ -195,7 +195,7 @@ namespace Common_Core.Model.SzenarioDaten
 							0,
 							false, // Wohnriester Verwendung
 							0, // Eigentümeranteil
-							new decimal(2, 0, 0, false, 2)); //festzinspaket 
+							0.02m); //festzinspaket 
 				}
 
 				// Reached only when the engine returns without an exception. On an exception the
@@ -356,7 +356,7 @@ namespace Common_Core.Model.SzenarioDaten
 				result =
 					Math.Max(
 						(new decimal(this.getAnsparDauer()) / this.getKunde().getBerechnungsparameter().getWohnRiester().getMindestZuteilungsQuote()
-							 * new decimal(95, 0, 0, false, 2)) - new decimal(this.getAnsparDauer()),
+							 * 0.95m) - new decimal(this.getAnsparDauer()),
 						new decimal(1));
 			}
 
