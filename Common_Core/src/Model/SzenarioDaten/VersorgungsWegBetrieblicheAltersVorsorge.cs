@@ -32,9 +32,9 @@ namespace Common_Core.Model.SzenarioDaten
             this.setRententyp(rententyp);
             // The mapper class is read from the application settings and created by reflection, so
             // the cast fails if the configured class is not a Calc_VersorgungswegBAV_Mapper.
-            Calc_VersorgungswegBAV_Mapper calc_VersorgungswegBAV_Mapper = (Calc_VersorgungswegBAV_Mapper)ClassReference.instantiate(ConfigManager.getInstance().getApplicationSettings().getClassCalcVersorgungswegBavMapper());
-            calc_VersorgungswegBAV_Mapper.setRententyp(rententyp);
-            this.bAVMapper = calc_VersorgungswegBAV_Mapper;
+            Calc_VersorgungswegBAV_Mapper mapper = (Calc_VersorgungswegBAV_Mapper)ClassReference.instantiate(ConfigManager.getInstance().getApplicationSettings().getClassCalcVersorgungswegBavMapper());
+            mapper.setRententyp(rententyp);
+            this.bAVMapper = mapper;
             this.setSupported(ConfigManager.getInstance().getApplicationSettings().getUiSettings().getVersorgungswege().isVersorgungswegBAVDirektversicherungSupported());
             this.getAntragstellerVI().setRententyp(rententyp);
             this.getAntragstellerVI().setVIPA(VIPA.VERSICHERUNGSNEHMER);
