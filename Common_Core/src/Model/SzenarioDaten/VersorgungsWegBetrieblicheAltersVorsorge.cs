@@ -415,8 +415,8 @@ namespace Common_Core.Model.SzenarioDaten
             if (this.isHatMaximaleSparleistung())
             {
                 IInputBAV inputBAV = new InputBAV(this.getKunde(), vipa, this.getVersicherungsbeginn(vipa), Common_Base_Calc.Types.Enums.Beitragsvorgabe.MAXIMALEN_FOERDERBETRAG_AUSSCHOEPFEN, Rententyp.BAV, new decimal(0), new decimal(0), new decimal(0), new decimal(0));
-                BAVService bAVService = new BAVService(inputBAV, true);
-                alterseinkuenftegesetz = bAVService.getSparleistungMaximalFoerderbar() * new decimal(12);
+                BAVService bavService = new BAVService(inputBAV, true);
+                alterseinkuenftegesetz = bavService.getSparleistungMaximalFoerderbar() * new decimal(12);
             }
             KernparameterSVUtil kernparameterSVUtil = new KernparameterSVUtil(this.getVersicherungsbeginn(vipa).getYear(), new decimal(0), new decimal(0), new decimal(0));
             // The tax-free allowance is taken for the insurance start year and given as a monthly
