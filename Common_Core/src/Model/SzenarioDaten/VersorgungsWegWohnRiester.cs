@@ -382,11 +382,11 @@ namespace Common_Core.Model.SzenarioDaten
 			DateTimeJN tempEndTime = this.getAnsparStartJahr().addYears(this.getAnsparDauer() + this.getDarlehensDauer());
 
 			// 62 ist hier die Rentenberechtigung, nicht der Rentenbeginn
-			DateTimeJN dateTimeJN = this.getKunde().getInteressent().getGeburtsdatum().addYears(62);
+			DateTimeJN rentenberechtigungsdatum = this.getKunde().getInteressent().getGeburtsdatum().addYears(62);
 			// compareDate returns 1 when the 62nd birthday is after the end date.
-			if (dateTimeJN.compareDate(tempEndTime) == 1)
+			if (rentenberechtigungsdatum.compareDate(tempEndTime) == 1)
 			{
-				return dateTimeJN;
+				return rentenberechtigungsdatum;
 			}
 
 			return tempEndTime;
