@@ -102,19 +102,19 @@ namespace Common_UI.ApplicationFrames
 			{
 				// Limits the field to 0 through 0.5 (50%); only the field changes here, and the
 				// client is updated on OK.
-				decimal num = (decimal)this.neGrenzsteuersatz.Value;
-				if (num < 0m)
+				decimal steuersatzKapital = (decimal)this.neGrenzsteuersatz.Value;
+				if (steuersatzKapital < 0m)
 				{
 					this.neGrenzsteuersatz.Value = 0m;
 					return;
 				}
-				if (num > 0.5m)
+				if (steuersatzKapital > 0.5m)
 				{
 					new CustomMessageBox("Der Steuersatz bei Kapital darf 50% nicht übersteigen.", "Hinweis").ShowDialog();
 					this.neGrenzsteuersatz.Value = 0.5m;
 					return;
 				}
-				this.neGrenzsteuersatz.Value = num;
+				this.neGrenzsteuersatz.Value = steuersatzKapital;
 			}
 		}
 

@@ -114,19 +114,19 @@ namespace Common_UI.ApplicationFrames
 			{
 				// Values are fractions: 0.5 means 50%. Input of 0.62 is reset to 0.5 after the
 				// notice; a negative input becomes 0.
-				decimal num = (decimal)this.neGrenzsteuersatz.Value;
-				if (num < 0m)
+				decimal steuersatzHeute = (decimal)this.neGrenzsteuersatz.Value;
+				if (steuersatzHeute < 0m)
 				{
-					num = 0m;
+					steuersatzHeute = 0m;
 				}
-				else if (num > 0.5m)
+				else if (steuersatzHeute > 0.5m)
 				{
 					new CustomMessageBox("Der Steuersatz heute darf 50% nicht übersteigen.", "Hinweis").ShowDialog();
-					num = 0.5m;
+					steuersatzHeute = 0.5m;
 				}
-				this.neGrenzsteuersatz.Value = num;
+				this.neGrenzsteuersatz.Value = steuersatzHeute;
 				// The clamped value, not the raw input, is stored on the client.
-				this.Kunde.getSteuerdatenAllgemein().setGrenzsteuersatzGesamtHeuteIndividuell(num);
+				this.Kunde.getSteuerdatenAllgemein().setGrenzsteuersatzGesamtHeuteIndividuell(steuersatzHeute);
 			}
 		}
 
