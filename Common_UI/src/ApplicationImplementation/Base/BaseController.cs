@@ -21,7 +21,7 @@ namespace Common_UI.ApplicationImplementation.Base
 
         private Common_Core.ApplicationContext.IAppContextData getAppContext()
         {
-            return (Common_Core.ApplicationContext.IAppContextData)(object)Common_Base.Application.AppContextProvider.getApplicationContext();
+            return (Common_Core.ApplicationContext.IAppContextData)Common_Base.Application.AppContextProvider.getApplicationContext();
         }
 
         private Common_Core.Model.Kundendaten.Kunde getKunde()
