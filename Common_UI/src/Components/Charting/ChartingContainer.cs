@@ -97,7 +97,7 @@ namespace Common_UI.Components.Charting
                         break;
                     }
                 }
-                AddChart((IChartBase)(object)chart);
+                AddChart((IChartBase)chart);
             }
             else
             {
