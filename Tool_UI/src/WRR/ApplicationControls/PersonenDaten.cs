@@ -27,7 +27,7 @@ namespace Tool_UI.WRR.ApplicationControls
             // leaving the field unchanged keeps the existing inputs.
             if (jn.compareDate(geburtsdatum) != 0)
             {
-                WRRSzenario szenario = (WRRSzenario)(object)this.Kunde.getSzenario();
+                WRRSzenario szenario = (WRRSzenario)this.Kunde.getSzenario();
                 // The home-ownership retirement route and the person's base data depend on the
                 // birth date, so both are re-initialised and the base data is marked dirty.
                 szenario.getVersorgungsWegWohnRiester().init();
@@ -48,7 +48,7 @@ namespace Tool_UI.WRR.ApplicationControls
             // the plan data alone; unlike that handler, this one does not call Refresh.
             if (jn1.compareDate(temp) == 0)
                 return;
-            WRRSzenario szenario = (WRRSzenario)(object)this.Kunde.getSzenario();
+            WRRSzenario szenario = (WRRSzenario)this.Kunde.getSzenario();
             szenario.getVersorgungsWegWohnRiester().init();
             this.Kunde.getEhegatte().getGrunddaten().init();
             this.Kunde.getEhegatte().getGrunddaten().setDirty(true);
