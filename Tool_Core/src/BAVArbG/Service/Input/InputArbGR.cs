@@ -213,7 +213,7 @@ namespace Tool_Core.BAVArbG.Service.Input
 
             // The cast assumes the customer's scenario is this tool's scenario type; any other
             // type throws.
-            decimal bbgGRVMidijob = ((Model.SzenarioDaten.BAVArbGSzenario)(object)kunde.getSzenario()).getSteuerBruttoGrenzeParagraph100();
+            decimal bbgGRVMidijob = ((Model.SzenarioDaten.BAVArbGSzenario)kunde.getSzenario()).getSteuerBruttoGrenzeParagraph100();
 
             inputBAVGR =  new Service.Input.BAV.InputBAV_BAVARGB(
                 kunde,
