@@ -41,11 +41,11 @@ namespace Common_UI.ApplicationFrames {
             // values in fillGUI raises ValueChanged, which writes back to the settings.
             mOldDeckblatt = UserConfigManager.getInstance().getCustomSettings().getDeckblatt();
             mOldGrafikfarbe = UserConfigManager.getInstance().getCustomSettings().getGrafikfarbe();
-            foreach (KeyValuePairJN<Enum, string> current in EnumTextPairProvider.getAvailableEnumsWithText(typeof(DeckblattVariante))) {
-                bindingDeckblatt.Add(current);
+            foreach (KeyValuePairJN<Enum, string> deckblatt in EnumTextPairProvider.getAvailableEnumsWithText(typeof(DeckblattVariante))) {
+                bindingDeckblatt.Add(deckblatt);
             }
-            foreach (KeyValuePairJN<Enum, string> current2 in EnumTextPairProvider.getAvailableEnumsWithText(typeof(GraphicsColor))) {
-                bindingGrafik.Add(current2);
+            foreach (KeyValuePairJN<Enum, string> grafikfarbe in EnumTextPairProvider.getAvailableEnumsWithText(typeof(GraphicsColor))) {
+                bindingGrafik.Add(grafikfarbe);
             }
             fillGUI();
         }
