@@ -82,9 +82,9 @@ namespace Tool_Core.KVNR.Service.Input.Sozialversicherung
       foreach (var vw in versorgungswege)
       {
         IListJN<Einkommen> einkommenVersorgungsweg = vw.getListVersorgungswegAlsEinkommen();
-        foreach (var item2 in einkommenVersorgungsweg)
+        foreach (var einkommen in einkommenVersorgungsweg)
         {
-          summeSonstige = summeSonstige + MathUtilsJN.roundDefault(MathUtilsJN.roundDefault(item2.getBetragJahrI(getYear()))/12);
+          summeSonstige = summeSonstige + MathUtilsJN.roundDefault(MathUtilsJN.roundDefault(einkommen.getBetragJahrI(getYear()))/12);
         }
       }
       return summeSonstige;
@@ -111,9 +111,9 @@ namespace Tool_Core.KVNR.Service.Input.Sozialversicherung
         {
           einkommenVersorgungsweg = vw.getListVersorgungswegAlsEinkommenDirektversicherung40bFiktiveRente();
         }
-        foreach (var item2 in einkommenVersorgungsweg)
+        foreach (var einkommen in einkommenVersorgungsweg)
         {
-          summeBAV = summeBAV + MathUtilsJN.roundDefault(MathUtilsJN.roundDefault(item2.getBetragJahrI(getYear()))/12);
+          summeBAV = summeBAV + MathUtilsJN.roundDefault(MathUtilsJN.roundDefault(einkommen.getBetragJahrI(getYear()))/12);
         }
       }
 
@@ -143,9 +143,9 @@ namespace Tool_Core.KVNR.Service.Input.Sozialversicherung
         {
           einkommenVersorgungsweg = vw.getListVersorgungswegAlsEinkommenDirektversicherung40bFiktiveRente();
         }
-        foreach (var item2 in einkommenVersorgungsweg)
+        foreach (var einkommen in einkommenVersorgungsweg)
         {
-          summeBAV = summeBAV + MathUtilsJN.roundDefault(MathUtilsJN.roundDefault(item2.getBetragJahrI(getYear()))/12);
+          summeBAV = summeBAV + MathUtilsJN.roundDefault(MathUtilsJN.roundDefault(einkommen.getBetragJahrI(getYear()))/12);
         }
       }
       return summeBAV;
