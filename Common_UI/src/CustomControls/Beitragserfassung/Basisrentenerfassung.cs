@@ -196,7 +196,7 @@ namespace Common_UI.CustomControls.Beitragserfassung
             get { return monatswerte ? 12 : 1; }
         }
 
-        public virtual void setData(VersorgungswegRente renteNeu, bool isProduktVarianteAenderbar, bool monatswerteNeu, bool showButtonSteuerersparnisNeu, bool showBeitragsvorgabeNeu, bool showProduktvarianteNeuNeu, bool showButtonHoechstbeitragNeu, string fileNameInfoBox)
+        public virtual void setData(VersorgungswegRente renteNeu, bool isProduktVarianteAenderbar, bool monatswerteNeu, bool showButtonSteuerersparnisNeu, bool showBeitragsvorgabeNeu, bool showProduktvarianteNeu, bool showButtonHoechstbeitragNeu, string fileNameInfoBox)
         {
             rente = renteNeu;
             monatswerte = monatswerteNeu;
@@ -212,7 +212,7 @@ namespace Common_UI.CustomControls.Beitragserfassung
             beitragDurchUserGeaendert = rente.isBeitragDurchUserGeaendert();
 
             cbProduktVariante.Enabled = isProduktVarianteAenderbar;
-            pnlProduktvariante.Visible = showProduktvarianteNeuNeu;
+            pnlProduktvariante.Visible = showProduktvarianteNeu;
             btnVorsorgeaufwendungen.Visible = showButtonSteuerersparnisNeu;
             pnlBeitragsvorgabe.Visible = showBeitragsvorgabeNeu;
             btnHoechstbeitrag.Visible = showButtonHoechstbeitragNeu;

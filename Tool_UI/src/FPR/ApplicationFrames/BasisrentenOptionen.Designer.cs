@@ -14,11 +14,11 @@ namespace Tool_UI.FPR.ApplicationFrames
             InitializeComponent();
         }
 
-        public BasisrentenOptionen(Common_Core.Model.SzenarioDaten.VersorgungswegRente renteNeu, bool isProduktVarianteAenderbar, bool monatswerteNeu, bool showButtonSteuerersparnisNeu, bool showBeitragsvorgabeNeu, bool showProduktvarianteNeuNeu, bool showButtonHoechstbeitragNeu, string fileNameInfoBox)
+        public BasisrentenOptionen(Common_Core.Model.SzenarioDaten.VersorgungswegRente renteNeu, bool isProduktVarianteAenderbar, bool monatswerteNeu, bool showButtonSteuerersparnisNeu, bool showBeitragsvorgabeNeu, bool showProduktvarianteNeu, bool showButtonHoechstbeitragNeu, string fileNameInfoBox)
         {
             InitializeComponent();
 
-            rrp1.setData(renteNeu, isProduktVarianteAenderbar, monatswerteNeu, showButtonSteuerersparnisNeu, showBeitragsvorgabeNeu, showProduktvarianteNeuNeu, showButtonHoechstbeitragNeu, fileNameInfoBox);
+            rrp1.setData(renteNeu, isProduktVarianteAenderbar, monatswerteNeu, showButtonSteuerersparnisNeu, showBeitragsvorgabeNeu, showProduktvarianteNeu, showButtonHoechstbeitragNeu, fileNameInfoBox);
         }
 
         /// <summary>

@@ -26,12 +26,12 @@ namespace Tool_UI.FPR.CustomControls
 			flowLayoutPanel1.Size = new System.Drawing.Size(469, 190);
 		}
 
-		public override void setData(VersorgungswegRente renteNeu, bool isProduktVarianteAenderbar, bool monatswerteNeu, bool showButtonSteuerersparnisNeu, bool showBeitragsvorgabeNeu, bool showProduktvarianteNeuNeu, bool showButtonHoechstbeitragNeu, string fileNameInfoBox)
+		public override void setData(VersorgungswegRente renteNeu, bool isProduktVarianteAenderbar, bool monatswerteNeu, bool showButtonSteuerersparnisNeu, bool showBeitragsvorgabeNeu, bool showProduktvarianteNeu, bool showButtonHoechstbeitragNeu, string fileNameInfoBox)
 		{
-			base.setData(renteNeu, isProduktVarianteAenderbar, monatswerteNeu, showButtonSteuerersparnisNeu, showBeitragsvorgabeNeu, showProduktvarianteNeuNeu, showButtonHoechstbeitragNeu, fileNameInfoBox);
+			base.setData(renteNeu, isProduktVarianteAenderbar, monatswerteNeu, showButtonSteuerersparnisNeu, showBeitragsvorgabeNeu, showProduktvarianteNeu, showButtonHoechstbeitragNeu, fileNameInfoBox);
 			// Rebuilt on every setData call with the same arguments as the base, so the dialog
 			// works on the current renteNeu.
-			optionen = new BasisrentenOptionen(renteNeu, isProduktVarianteAenderbar, monatswerteNeu, showButtonSteuerersparnisNeu, showBeitragsvorgabeNeu, showProduktvarianteNeuNeu, showButtonHoechstbeitragNeu, fileNameInfoBox);
+			optionen = new BasisrentenOptionen(renteNeu, isProduktVarianteAenderbar, monatswerteNeu, showButtonSteuerersparnisNeu, showBeitragsvorgabeNeu, showProduktvarianteNeu, showButtonHoechstbeitragNeu, fileNameInfoBox);
 		}
 
 		public override void fillGUI()
