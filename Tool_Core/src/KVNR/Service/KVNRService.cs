@@ -313,7 +313,7 @@ namespace Tool_Core.KVNR.Service
 
                     // The child option total takes the with-children or without-children figure,
                     // depending on the person's choice.
-                    if (personenKVNR.getKinderauswahl() == (int)Kinderauswahl.MITKINDEROPTION)
+                    if (personenKVNR.getKinderauswahl() == Kinderauswahl.MITKINDEROPTION)
                     {
                         output.getPKV().setGesamtBeitrag_Kinderoption(output.getPKV().getGesamtbeitrag_MitKinder());
                     }
@@ -348,7 +348,7 @@ namespace Tool_Core.KVNR.Service
 
                 output.getGKV().setGesamtbeitrag_MitPrivaterZusatz(output.getGKV().getBeitrag() + output.getGesamtbeitragPrivateZusatzversicherung());
 
-               if (personenKVNR.getKinderauswahl() == (int)Kinderauswahl.MITKINDEROPTION)
+               if (personenKVNR.getKinderauswahl() == Kinderauswahl.MITKINDEROPTION)
                {
                    output.getGKV().setGesamtBeitrag_Kinderoption(output.getGKV().getBeitrag() + output.getGesamtbeitragPrivateZusatzversicherung());
                }
