@@ -183,11 +183,11 @@ namespace Common_Print.TextGeneratorSubKlassen
 			// The summary block below is filled only when all four products have a rating other
 			// than Keine. If even one product is unrated, the whole block is hidden and the result
 			// and "daher/dennoch" fields are never set.
-			bool flag = this.getKunde().getSzenario().getAnlagewuensche().getPrivateVersorgung() != Eignung.Keine && this.getKunde().getSzenario().getAnlagewuensche().getRiesterRente() != Eignung.Keine && this.getKunde().getSzenario().getAnlagewuensche().getBetrieblichAlterversorgung() != Eignung.Keine && this.getKunde().getSzenario().getAnlagewuensche().getBasisrente() != Eignung.Keine;
-			// The flag is negated because this call takes "hide" as its argument. When all four
+			bool alleBewertet = this.getKunde().getSzenario().getAnlagewuensche().getPrivateVersorgung() != Eignung.Keine && this.getKunde().getSzenario().getAnlagewuensche().getRiesterRente() != Eignung.Keine && this.getKunde().getSzenario().getAnlagewuensche().getBetrieblichAlterversorgung() != Eignung.Keine && this.getKunde().getSzenario().getAnlagewuensche().getBasisrente() != Eignung.Keine;
+			// The value is negated because this call takes "hide" as its argument. When all four
 			// products are rated, the block stays visible.
-			textGenReportBasis.hideTxCTextConditional("<varAnlagewuenscheAusgefuelltStart>", "<varAnlagewuenscheAusgefuelltEnde>", new bool?(!flag));
-			if (flag)
+			textGenReportBasis.hideTxCTextConditional("<varAnlagewuenscheAusgefuelltStart>", "<varAnlagewuenscheAusgefuelltEnde>", new bool?(!alleBewertet));
+			if (alleBewertet)
 			{
 				textGenReportBasis.setTxCTextIfExists("<varErgebnisAnlagewuenscheBasisrente>", Common_Base.Enums.EnumTextPairProvider.getEnumTextPair(this.getKunde().getSzenario().getAnlagewuensche().getBasisrente()).getText());
 				textGenReportBasis.setTxCTextIfExists("<varErgebnisAnlagewuenscheBAV>", Common_Base.Enums.EnumTextPairProvider.getEnumTextPair(this.getKunde().getSzenario().getAnlagewuensche().getBetrieblichAlterversorgung()).getText());
