@@ -41,11 +41,11 @@ namespace Common_Print.TextGeneratorSubKlassen
 			this.kunde = textGenReportBasis.getKunde();
 			// The selection legend is hidden until all seven questions are answered. The argument
 			// means "hide", so the answered-state is negated.
-			textGenReportBasis.hideTxCTextConditional("<varAuswahlLegendeStart>", "<varAuswahlLegendeEnde>", new bool?(!this.getKunde().getSzenario().getAnlagewuensche().isAlleFragenBeantwortet()));
+			textGenReportBasis.hideTxCTextConditional("<varAuswahlLegendeStart>", "<varAuswahlLegendeEnde>", !this.getKunde().getSzenario().getAnlagewuensche().isAlleFragenBeantwortet());
 			// The detailed evaluation is shown once at least one question is answered. With no
 			// answers at all it is hidden, while the per-question texts below still fall back to
 			// the "unanswered" sentence.
-			textGenReportBasis.hideTxCTextConditional("<varAnlagewuenscheDetailauswertungAnzeigeStart>", "<varAnlagewuenscheDetailauswertungAnzeigeEnde>", new bool?(!this.getKunde().getSzenario().getAnlagewuensche().isEineFrageBeantwortet()));
+			textGenReportBasis.hideTxCTextConditional("<varAnlagewuenscheDetailauswertungAnzeigeStart>", "<varAnlagewuenscheDetailauswertungAnzeigeEnde>", !this.getKunde().getSzenario().getAnlagewuensche().isEineFrageBeantwortet());
 			switch (this.getKunde().getSzenario().getAnlagewuensche().getFrage1())
 			{
 			case STATUS.AUSZAHLUNG_IN_RENTE:
@@ -186,7 +186,7 @@ namespace Common_Print.TextGeneratorSubKlassen
 			bool alleBewertet = this.getKunde().getSzenario().getAnlagewuensche().getPrivateVersorgung() != Eignung.Keine && this.getKunde().getSzenario().getAnlagewuensche().getRiesterRente() != Eignung.Keine && this.getKunde().getSzenario().getAnlagewuensche().getBetrieblichAlterversorgung() != Eignung.Keine && this.getKunde().getSzenario().getAnlagewuensche().getBasisrente() != Eignung.Keine;
 			// The value is negated because this call takes "hide" as its argument. When all four
 			// products are rated, the block stays visible.
-			textGenReportBasis.hideTxCTextConditional("<varAnlagewuenscheAusgefuelltStart>", "<varAnlagewuenscheAusgefuelltEnde>", new bool?(!alleBewertet));
+			textGenReportBasis.hideTxCTextConditional("<varAnlagewuenscheAusgefuelltStart>", "<varAnlagewuenscheAusgefuelltEnde>", !alleBewertet);
 			if (alleBewertet)
 			{
 				textGenReportBasis.setTxCTextIfExists("<varErgebnisAnlagewuenscheBasisrente>", Common_Base.Enums.EnumTextPairProvider.getEnumTextPair(this.getKunde().getSzenario().getAnlagewuensche().getBasisrente()).getText());
@@ -195,10 +195,10 @@ namespace Common_Print.TextGeneratorSubKlassen
 				textGenReportBasis.setTxCTextIfExists("<varErgebnisAnlagewuenschePrivateRente>", Common_Base.Enums.EnumTextPairProvider.getEnumTextPair(this.getKunde().getSzenario().getAnlagewuensche().getPrivateVersorgung()).getText());
 				// Only Pro gives "daher". Neutral and Contra both give "dennoch", because the
 				// product is put in place despite a weaker fit.
-				textGenReportBasis.setTxCTextConditional("<varUmsetzungBasisrenteDaherDennoch>", new bool?(this.getKunde().getSzenario().getAnlagewuensche().getBasisrente() == Eignung.Pro), "daher", "dennoch");
-				textGenReportBasis.setTxCTextConditional("<varUmsetzungBAVDaherDennoch>", new bool?(this.getKunde().getSzenario().getAnlagewuensche().getBetrieblichAlterversorgung() == Eignung.Pro), "daher", "dennoch");
-				textGenReportBasis.setTxCTextConditional("<varUmsetzungRiesterDaherDennoch>", new bool?(this.getKunde().getSzenario().getAnlagewuensche().getRiesterRente() == Eignung.Pro), "daher", "dennoch");
-				textGenReportBasis.setTxCTextConditional("<varUmsetzungPrivateRenteDaherDennoch>", new bool?(this.getKunde().getSzenario().getAnlagewuensche().getPrivateVersorgung() == Eignung.Pro), "daher", "dennoch");
+				textGenReportBasis.setTxCTextConditional("<varUmsetzungBasisrenteDaherDennoch>", this.getKunde().getSzenario().getAnlagewuensche().getBasisrente() == Eignung.Pro, "daher", "dennoch");
+				textGenReportBasis.setTxCTextConditional("<varUmsetzungBAVDaherDennoch>", this.getKunde().getSzenario().getAnlagewuensche().getBetrieblichAlterversorgung() == Eignung.Pro, "daher", "dennoch");
+				textGenReportBasis.setTxCTextConditional("<varUmsetzungRiesterDaherDennoch>", this.getKunde().getSzenario().getAnlagewuensche().getRiesterRente() == Eignung.Pro, "daher", "dennoch");
+				textGenReportBasis.setTxCTextConditional("<varUmsetzungPrivateRenteDaherDennoch>", this.getKunde().getSzenario().getAnlagewuensche().getPrivateVersorgung() == Eignung.Pro, "daher", "dennoch");
 			}
 			// Each option box is ticked only when the stored answer equals that option. For an
 			// unanswered question every box of that question is printed unticked.
