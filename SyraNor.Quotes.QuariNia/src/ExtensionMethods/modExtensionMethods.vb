@@ -334,7 +334,7 @@ Public Module modExtensionMethods
             End If
             ' Text that is not a number after removing "%" throws FormatException. Numbers not
             ' listed below, such as "2%", give None.
-            Dim temp As Decimal = CType(PercentToDecimal(source), Decimal)
+            Dim temp As Decimal = PercentToDecimal(source)
             If temp = 0 Then
                 _returnValue = PreClaimIndexation.None
             ElseIf temp = 1 Then
@@ -367,7 +367,7 @@ Public Module modExtensionMethods
             End If
             ' Only 0, 1 and 3 map to a member. "2%" or "1.5%" give None, and non-numeric text
             ' throws.
-            Dim temp As Decimal = CType(PercentToDecimal(source), Decimal)
+            Dim temp As Decimal = PercentToDecimal(source)
 
             If temp = 0 Then
                 _returnValue = PostClaimEscalation.None

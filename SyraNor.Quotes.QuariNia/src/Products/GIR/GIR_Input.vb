@@ -89,7 +89,7 @@ Namespace Products.GIR
         Public Property ProductId As Calculator_Types Implements IQuoteInput.ProductId
             Get
                 ' Always GIR, and the setter discards the value.
-                Return CType(Enums.Calculator_Types.GIR, Enums.Calculator_Types)
+                Return Enums.Calculator_Types.GIR
             End Get
             Set(value As Calculator_Types)
                 ' This should be read only

@@ -258,9 +258,9 @@ Namespace Products.GNP
             Get
                 Dim Term As Integer = 0
                 If (DurationCode = Duration_Types.EndAge) Then
-                    Term = CInt(RetirementAgeOrTerm) - AgeAtCommencement
+                    Term = RetirementAgeOrTerm - AgeAtCommencement
                 Else
-                    Term = CInt(RetirementAgeOrTerm)
+                    Term = RetirementAgeOrTerm
                 End If
                 Return Term
             End Get
@@ -284,7 +284,7 @@ Namespace Products.GNP
                 If ShortPaymentTermCheck = ShortedTermPayment.Disable Then
                     Term = PolicyTerm
                 Else
-                    Term = CInt(ShortenedPremiumPaymentTerm)
+                    Term = ShortenedPremiumPaymentTerm
                 End If
                 Return Term
             End Get
@@ -312,9 +312,9 @@ Namespace Products.GNP
             Get
                 Dim Age As Integer
                 If DurationCode = Duration_Types.EndAge Then
-                    Age = CInt(RetirementAgeOrTerm)
+                    Age = RetirementAgeOrTerm
                 ElseIf DurationCode = Duration_Types.Term Then
-                    Age = CInt(RetirementAgeOrTerm) + AgeAtCommencement
+                    Age = RetirementAgeOrTerm + AgeAtCommencement
                 End If
                 Return Age
             End Get
@@ -356,11 +356,11 @@ Namespace Products.GNP
         ''Property to get Premium Payment End Date
         ReadOnly Property PremiumPaymentEndDate As Date
             Get
-                If (CDbl(Val(ShortenedPremiumPaymentTerm)) > 0) Then
+                If (Val(ShortenedPremiumPaymentTerm) > 0) Then
                     Return CDate(PolicyStartDate).AddYears(Me.ShortenedPremiumPaymentTerm)
-                ElseIf (CDbl(Val(ShortenedPremiumPaymentTerm)) = ShortedTermPayment.Disable And (Me.AgeAtCommencement + Me.PolicyTerm > 75)) Then
+                ElseIf (Val(ShortenedPremiumPaymentTerm) = ShortedTermPayment.Disable And (Me.AgeAtCommencement + Me.PolicyTerm > 75)) Then
                     Return CDate(PolicyStartDate).AddYears(75 - AgeAtCommencement)
-                ElseIf (CDbl(Val(ShortenedPremiumPaymentTerm)) = ShortedTermPayment.Disable And DurationCode = Duration_Types.Term) Then
+                ElseIf (Val(ShortenedPremiumPaymentTerm) = ShortedTermPayment.Disable And DurationCode = Duration_Types.Term) Then
                     Dim tmpRefPremiumPaymentEndDate As Date = CDate(PolicyStartDate).AddYears(RetirementAgeOrTerm)
                     Dim tmpPremiumPaymentEndDate As Date
                     ' Starting from January of the target year keeps New Date valid for any start
@@ -379,12 +379,12 @@ Namespace Products.GNP
                 Dim paymentEndDate As Date = LifeAssured.DateOfBirth.Value.AddYears(RetirementAgeOrTerm)
                 If (LifeAssured.DateOfBirth.Value.Day > CDate(PolicyStartDate).Day) Then
                     If Month(paymentEndDate) < 12 Then
-                        paymentEndDate = RepairDate(CInt(CDate(PolicyStartDate).Day), paymentEndDate.Month + 1, paymentEndDate.Year)
+                        paymentEndDate = RepairDate(CDate(PolicyStartDate).Day, paymentEndDate.Month + 1, paymentEndDate.Year)
                     Else
-                        paymentEndDate = RepairDate(CInt(CDate(PolicyStartDate).Day), Convert.ToInt32("01"), paymentEndDate.Year + 1)
+                        paymentEndDate = RepairDate(CDate(PolicyStartDate).Day, Convert.ToInt32("01"), paymentEndDate.Year + 1)
                     End If
                 Else
-                    paymentEndDate = RepairDate(CInt(CDate(PolicyStartDate).Day), paymentEndDate.Month, paymentEndDate.Year)
+                    paymentEndDate = RepairDate(CDate(PolicyStartDate).Day, paymentEndDate.Month, paymentEndDate.Year)
                 End If
                 Return paymentEndDate
             End Get

@@ -277,10 +277,10 @@ Public Class GNR_Input
             'Age at retirement = 
             'retirement age if duration code is age
             If DurationCode = 0 Then
-                _AgeAtRetirement = CInt(RetirementAgeOrTerm)
+                _AgeAtRetirement = RetirementAgeOrTerm
             ElseIf DurationCode = 1 Then
                 'Age at retirement = Age at commencement + term 
-                _AgeAtRetirement = CInt(RetirementAgeOrTerm) + AgeAtCommencement
+                _AgeAtRetirement = RetirementAgeOrTerm + AgeAtCommencement
             End If
 
             Return _AgeAtRetirement
@@ -293,9 +293,9 @@ Public Class GNR_Input
             ' Code 0 holds a retirement age, so the term is that age minus the age at start.
             ' Example: 67 - 40 = 27. Any other code is taken as a term in years.
             If DurationCode = 0 Then
-                _PolicyTerm = CInt(RetirementAgeOrTerm) - AgeAtCommencement
+                _PolicyTerm = RetirementAgeOrTerm - AgeAtCommencement
             Else
-                _PolicyTerm = CInt(RetirementAgeOrTerm)
+                _PolicyTerm = RetirementAgeOrTerm
             End If
             Return _PolicyTerm
         End Get
