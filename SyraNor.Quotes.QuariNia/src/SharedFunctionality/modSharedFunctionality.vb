@@ -56,30 +56,30 @@ Public Module modSharedFunctionality
     ''' The day is ByRef, so the caller's value is also capped to the month length. Months outside
     ''' 1–12 and days below 1 pass through unchanged.
     ''' </summary>
-    Friend Function RepairDate(ByRef day_Renamed As Integer, ByRef month_Renamed As Integer, ByRef year_Renamed As Integer) As Date
-        Select Case month_Renamed
+    Friend Function RepairDate(ByRef day As Integer, ByRef month As Integer, ByRef year As Integer) As Date
+        Select Case month
             Case 1, 3, 5, 7, 8, 10, 12
-                If day_Renamed > 31 Then
-                    day_Renamed = 31
+                If day > 31 Then
+                    day = 31
                 End If
             Case 4, 6, 9, 11
-                If day_Renamed > 30 Then
-                    day_Renamed = 30
+                If day > 30 Then
+                    day = 30
                 End If
             Case 2
                 ' Gregorian rule: 2000 is leap, 1900 is not.
-                If (((year_Renamed Mod 4 = 0) And (Not (year_Renamed Mod 100 = 0))) Or (year_Renamed Mod 400 = 0)) Then
-                    If day_Renamed > 29 Then
-                        day_Renamed = 29
+                If (((year Mod 4 = 0) And (Not (year Mod 100 = 0))) Or (year Mod 400 = 0)) Then
+                    If day > 29 Then
+                        day = 29
                     End If
                 Else
-                    If day_Renamed > 28 Then
-                        day_Renamed = 28
+                    If day > 28 Then
+                        day = 28
                     End If
                 End If
         End Select
         ' The Date is built directly from its parts, independent of the current culture.
-        RepairDate = New Date(year_Renamed, month_Renamed, day_Renamed)
+        RepairDate = New Date(year, month, day)
     End Function
 
 End Module
