@@ -79,7 +79,7 @@ Friend NotInheritable Class FKP_Handler
             .AgeOrTerm = quoteInput.DurationCode 'see namespace for use of shorts as enums.
             .RetAge = quoteInput.RetirementAgeOrTerm.ToString()
             .Fundgrowth = Decimal.ToDouble(quoteInput.FundGrowthRateText.PercentToDecimal)
-            .GrowthSelection = CType(quoteInput.FundGrowthGroup, Integer)
+            .GrowthSelection = quoteInput.FundGrowthGroup
             .SPremTopUp1Mth = quoteInput.SinglePremiumTopUp1Mth.ToString()
             .SPremTopUp1 = quoteInput.SinglePremiumTopUp1.ToString()
             .SPremTopUp2Mth = quoteInput.SinglePremiumTopUp2Mth.ToString()

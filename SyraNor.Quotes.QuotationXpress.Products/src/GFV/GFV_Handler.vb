@@ -99,7 +99,7 @@ Namespace GFV
             quoteCalculator.PreClaimIndexation = quoteInput.PreClaimIndexationCode
             quoteCalculator.DeferredPeriodCode = quoteInput.DeferredPeriodCode
             ' The term is in whole years: retirement age 65 and age 40 give a term of 25.
-            quoteCalculator.iPolicyTerm = CType(quoteInput.RetirementAge, Integer) - quoteInput.AgeAtCommencement
+            quoteCalculator.iPolicyTerm = quoteInput.RetirementAge - quoteInput.AgeAtCommencement
 
             ' Any product id other than GFV is set up as SHF.
             If quoteInput.ProductId = Calculator_Types.GFV Then

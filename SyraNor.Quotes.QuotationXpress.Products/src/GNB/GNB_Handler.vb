@@ -215,7 +215,7 @@ Namespace GNB
 
             ' These are read back from the calculator after the run, so the output carries the
             ' values the engine actually used.
-            quoteOutput.BUBenefit.SumAssured = CDbl(quoteCalculator.BU_SumAssured) 'set this for any recalculation. 
+            quoteOutput.BUBenefit.SumAssured = quoteCalculator.BU_SumAssured 'set this for any recalculation. 
             quoteOutput.BUBenefit.HasBenefit = quoteCalculator.HasBU
             quoteOutput.WOPBenefit.HasBenefit = quoteCalculator.Wop
             quoteOutput.MaturityValue_Guaranteed_PremiumLevel = Round(quoteCalculator.MaturityValue_Guaranteed_PremiumLevel, 2)
