@@ -262,16 +262,16 @@ Namespace GIR
         Private Shared Function PremiumRound(ByVal premium As Double) As Double
             ' The value is rounded to cents with midpoints away from zero, then the comparison is
             ' made in thousandths.
-            Dim pep As Double = Math.Round(premium, 2, MidpointRounding.AwayFromZero)
+            Dim roundedPremium As Double = Math.Round(premium, 2, MidpointRounding.AwayFromZero)
 
             'If the rounding determines a higher increment than the specified
             'decimal places (in our case this is 5), a minus 1 cent could be added
             'to correct the rule infraction
-            If ((pep * 1000) - (premium * 1000) >= 5) Then
-                pep = pep - 0.01
+            If ((roundedPremium * 1000) - (premium * 1000) >= 5) Then
+                roundedPremium = roundedPremium - 0.01
             End If
 
-            Return pep
+            Return roundedPremium
         End Function
 
 #End Region
