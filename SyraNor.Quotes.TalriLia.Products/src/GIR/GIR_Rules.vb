@@ -399,7 +399,7 @@ Namespace GIR
                     Return MinimumRetirementDate(quoteInput)
                 Case eDateSelection.QuoteRetirementDate_Sofort, eDateSelection.MinToMax
                     ' One month after the policy start. Throws if PolicyStartDate is empty.
-                    Return CDate(quoteInput.PolicyStartDate.Value).AddMonths(1)
+                    Return quoteInput.PolicyStartDate.Value.AddMonths(1)
             End Select
         End Function
 

@@ -715,13 +715,13 @@ Namespace GNB
             Dim retVal As Double = 0
             Select Case frequencyCode
                 Case 0 'monthly
-                    retVal = CDbl(12 * premium)
+                    retVal = 12 * premium
                 Case 1 'quarterly
-                    retVal = CDbl(4 * premium)
+                    retVal = 4 * premium
                 Case 2 'half-yearly
-                    retVal = CDbl(2 * premium)
+                    retVal = 2 * premium
                 Case 3 'yearly
-                    retVal = CDbl(1 * premium)
+                    retVal = 1 * premium
             End Select
             Return retVal
         End Function

@@ -887,7 +887,7 @@ Namespace GNP
             Dim vr As New ValidationResult
             Dim errorMessage As String
             vr.IsValid = True
-            Dim RetirementAge As Integer = CInt(quoteInput.RetirementAgeOrTerm)
+            Dim RetirementAge As Integer = quoteInput.RetirementAgeOrTerm
             Dim maxTermLimit, Term As Integer
             ' When DurationCode is 0, RetirementAgeOrTerm is an age and is capped at 75. Term
             ' keeps the uncapped age only when it was above 75, and is 0 otherwise.
@@ -899,7 +899,7 @@ Namespace GNP
                 maxTermLimit = RetirementAge - quoteInput.AgeAtCommencement
                 ' This message fires only when the entered age was above 75. Example: commencement
                 ' at 40 and age 80 give a limit of 35, so a shortened term of 36 fails with 1326.
-                If (CInt(quoteInput.ShortenedPremiumPaymentTerm) > maxTermLimit) And Term > GNP_AGE_RP_STOPS Then
+                If (quoteInput.ShortenedPremiumPaymentTerm > maxTermLimit) And Term > GNP_AGE_RP_STOPS Then
                     errorMessage = Utility.JaltaZo.GetText(15628)
                     vr.IsValid = False
                     vr.Messages.Add(New ValidationMessage("ShortenedPremiumPaymentTerm", 1326, errorMessage))
@@ -913,7 +913,7 @@ Namespace GNP
                 Else
                     maxTermLimit = RetirementAge
                 End If
-                If CInt(quoteInput.ShortenedPremiumPaymentTerm) > maxTermLimit And (RetirementAge + quoteInput.AgeAtCommencement) > GNP_AGE_RP_STOPS Then
+                If quoteInput.ShortenedPremiumPaymentTerm > maxTermLimit And (RetirementAge + quoteInput.AgeAtCommencement) > GNP_AGE_RP_STOPS Then
                     errorMessage = Utility.JaltaZo.GetText(15628)
                     vr.IsValid = False
                     vr.Messages.Add(New ValidationMessage("ShortenedPremiumPaymentTerm", 1327, errorMessage))
@@ -923,7 +923,7 @@ Namespace GNP
 
             ' A shortened term must be from 5 up to the limit. This also catches terms above the
             ' limit when the age-75 cap did not apply.
-            If (CInt(quoteInput.ShortenedPremiumPaymentTerm) < ShortenedPaymentTerm_MIN_TERM Or CInt(quoteInput.ShortenedPremiumPaymentTerm) > maxTermLimit) Then
+            If (quoteInput.ShortenedPremiumPaymentTerm < ShortenedPaymentTerm_MIN_TERM Or quoteInput.ShortenedPremiumPaymentTerm > maxTermLimit) Then
                 errorMessage = Utility.JaltaZo.GetText(6661)
                 vr.IsValid = False
                 vr.Messages.Add(New ValidationMessage("ShortenedPremiumPaymentTerm", 1328, errorMessage))
@@ -1445,7 +1445,7 @@ Namespace GNP
             ' When DurationCode is 0, RetirementAgeOrTerm is added to the birth date. Otherwise it
             ' is added to the policy start date.
             If quoteInput.DurationCode = 0 Then 'if durational 
-                MaturityDate = quoteInput.LifeAssured.DateOfBirth.Value.AddYears(CInt(quoteInput.RetirementAgeOrTerm))
+                MaturityDate = quoteInput.LifeAssured.DateOfBirth.Value.AddYears(quoteInput.RetirementAgeOrTerm)
                 Dim year As Integer = MaturityDate.Year
                 Dim month As Integer = MaturityDate.Month
                 ' The maturity day is taken from the policy start date, not the birth date.
@@ -1469,7 +1469,7 @@ Namespace GNP
                 End If
                 MaturityDate = New Date(year, month, day)
             Else
-                MaturityDate = quoteInput.PolicyStartDate.Value.AddYears(CInt(quoteInput.RetirementAgeOrTerm))
+                MaturityDate = quoteInput.PolicyStartDate.Value.AddYears(quoteInput.RetirementAgeOrTerm)
             End If
             Return MaturityDate
         End Function
@@ -1485,7 +1485,7 @@ Namespace GNP
             ' A shortened payment term replaces the policy term: years * 12 months. Example: 20
             ' years gives 240 months.
             If quoteInput.ShortPaymentTermCheck = True And quoteInput.ShortenedPremiumPaymentTerm > 0 Then
-                monthsDifference = CInt(quoteInput.ShortenedPremiumPaymentTerm * RP_MIN_TERM)
+                monthsDifference = quoteInput.ShortenedPremiumPaymentTerm * RP_MIN_TERM
             ElseIf quoteInput.ShortenedPremiumPaymentTerm = 0 And quoteInput.AgeAtCommencement + quoteInput.PolicyTerm > GNP_AGE_RP_STOPS Then
                 monthsDifference = (GNP_AGE_RP_STOPS - quoteInput.AgeAtCommencement) * RP_MIN_TERM
             Else
