@@ -484,13 +484,13 @@ Namespace GNP
                             ' relies on the same culture for both steps.
                             NewMaturityDate = quote.Input.LifeAssured.DateOfBirth.Value.AddYears(Convert.ToInt32(GNP_Calculator.AgeAtRetirement))
                             Dim DayFlag As Boolean = True
-                            If (CBool(DayFlag = (quote.Input.LifeAssured.DateOfBirth.Value.Day = CDate(GNP_Calculator.PolicyStartDate).Day))) Then
+                            If (DayFlag = (quote.Input.LifeAssured.DateOfBirth.Value.Day = CDate(GNP_Calculator.PolicyStartDate).Day)) Then
                                 Dim newday As Integer = (CDate(GNP_Calculator.PolicyStartDate).Day)
                                 Dim newmonth As Integer = (CDate(NewMaturityDate).Month)
                                 Dim newYear As Integer = (CDate(NewMaturityDate).Year)
                                 NewMaturityDate = RepairDate(newday, newmonth, newYear)
                             Else
-                                If (CBool(DayFlag = (quote.Input.LifeAssured.DateOfBirth.Value.Day < CDate(GNP_Calculator.PolicyStartDate).Day))) Then
+                                If (DayFlag = (quote.Input.LifeAssured.DateOfBirth.Value.Day < CDate(GNP_Calculator.PolicyStartDate).Day)) Then
                                     Dim newyear As Integer = CDate(GNP_Calculator.PolicyStartDate).Day
                                     Dim newmonth As Integer = Month(CDate(NewMaturityDate))
                                     Dim newday As Integer = Year(CDate(NewMaturityDate))
@@ -500,7 +500,7 @@ Namespace GNP
                                     ' date moves to the start day of the following month. December
                                     ' rolls into January of the next year: a 12/2050 maturity
                                     ' month with start day 5 becomes 5 January 2051.
-                                    If (CBool(DayFlag = (quote.Input.LifeAssured.DateOfBirth.Value.Day > CDate(GNP_Calculator.PolicyStartDate).Day))) Then
+                                    If (DayFlag = (quote.Input.LifeAssured.DateOfBirth.Value.Day > CDate(GNP_Calculator.PolicyStartDate).Day)) Then
                                         If Month(CDate(NewMaturityDate)) < 12 Then
                                             Dim Newday As Integer = CDate(GNP_Calculator.PolicyStartDate).Day
                                             Dim newmonth As Integer = CDate(NewMaturityDate).Month + 1

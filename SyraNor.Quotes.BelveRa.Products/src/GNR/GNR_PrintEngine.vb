@@ -918,7 +918,7 @@ Friend Class GNR_PrintEngine
                         searchField = "0,00 Euro"
                         formulaField.Text = FormatReportValue(searchField, False)
                     Else
-                        searchField = CDbl(GNR_Calculator.FundRateFENTATIAGuar(0)).ToString
+                        searchField = GNR_Calculator.FundRateFENTATIAGuar(0).ToString
                         formulaField.Text = FormatReportValue(FormatNumber(searchField, 2) & " Euro", False)
                     End If
 
