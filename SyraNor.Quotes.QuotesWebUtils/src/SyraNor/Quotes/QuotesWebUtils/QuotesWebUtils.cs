@@ -116,7 +116,6 @@ namespace SyraNor.Quotes.QuotesWebUtils
         public static string GetProxyServerName()
         {
             string name;
-            WebProxy defaultproxy = new WebProxy();
             try
             {
                 name = WebProxy.GetDefaultProxy().Address.Host;
@@ -132,7 +131,6 @@ namespace SyraNor.Quotes.QuotesWebUtils
         public static int GetProxyServerPort()
         {
             int port;
-            WebProxy defaultproxy = new WebProxy();
 
             try
             {
