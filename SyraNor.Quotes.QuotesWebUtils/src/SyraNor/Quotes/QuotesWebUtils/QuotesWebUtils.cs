@@ -134,7 +134,7 @@ namespace SyraNor.Quotes.QuotesWebUtils
 
             try
             {
-                port = Convert.ToInt32( WebProxy.GetDefaultProxy().Address.Port );
+                port = WebProxy.GetDefaultProxy().Address.Port;
             }
             catch (Exception exTag)
             {
