@@ -1627,7 +1627,7 @@ Public Class Calculator
 
     End Function
 
-    Private Function Five_YrTranch_Alloc(ByRef year_Renamed As Integer) As Double
+    Private Function Five_YrTranch_Alloc(ByRef year As Integer) As Double
 
         Select Case PartSurrs
             Case CStr(Min_Term)
@@ -1635,7 +1635,7 @@ Public Class Calculator
             Case Else
                 ' The tranche year is added after the cap at 65. So ANB 70 with year 5 gives 0.33
                 ' + 0.30 = 0.63.
-                Return 0.33 + SharedFunctionality.MaxInteger(SharedFunctionality.MinInteger(SharedFunctionality.MaxInteger(_quote.ANB_atPolicyAnn, _quote.ANB2_atPolicyAnn), Age_Stop_Indexing) + year_Renamed - 40, 0) * 0.01
+                Return 0.33 + SharedFunctionality.MaxInteger(SharedFunctionality.MinInteger(SharedFunctionality.MaxInteger(_quote.ANB_atPolicyAnn, _quote.ANB2_atPolicyAnn), Age_Stop_Indexing) + year - 40, 0) * 0.01
         End Select
 
     End Function
@@ -2029,15 +2029,15 @@ Public Class Calculator
     ''' bracket moved by less than 0.01. In the last indexed year the miss must be within 0.01.
     ''' Later years never reach here, because the solve runs only up to FIncYear.
     ''' </summary>
-    Private Function CalculateTolerance(ByRef Fund As Double, ByRef Diff As Double, ByRef year_Renamed As Integer, ByRef FIncYear As Integer) As Boolean
+    Private Function CalculateTolerance(ByRef Fund As Double, ByRef Diff As Double, ByRef year As Integer, ByRef FIncYear As Integer) As Boolean
 
         Diff = Math.Abs(Diff)
-        If year_Renamed < FIncYear Then
+        If year < FIncYear Then
             If (Fund ^ 2 < 0.99 Or Diff < 0.01) Then
                 CalculateTolerance = True
             Else : CalculateTolerance = False
             End If
-        ElseIf year_Renamed = FIncYear Then
+        ElseIf year = FIncYear Then
             If Fund ^ 2 < 0.0001 Then
                 CalculateTolerance = True
             Else : CalculateTolerance = False
@@ -2683,15 +2683,15 @@ Public Class Calculator
 
     End Function
 
-    Private Function PremiumNow(ByRef Frequency As Enumerators.PaymentFrequencyType, ByRef Month_Renamed As Integer) As Boolean
+    Private Function PremiumNow(ByRef Frequency As Enumerators.PaymentFrequencyType, ByRef Month As Integer) As Boolean
 
         If Frequency = Enumerators.PaymentFrequencyType.Monthly Then
             PremiumNow = True
-        ElseIf Frequency = Enumerators.PaymentFrequencyType.Quarterly And (Month_Renamed - 1) / 3 = Int((Month_Renamed - 1) / 3) Then
+        ElseIf Frequency = Enumerators.PaymentFrequencyType.Quarterly And (Month - 1) / 3 = Int((Month - 1) / 3) Then
             PremiumNow = True
-        ElseIf Frequency = Enumerators.PaymentFrequencyType.SixMonthly And (Month_Renamed - 1) / 6 = Int((Month_Renamed - 1) / 6) Then
+        ElseIf Frequency = Enumerators.PaymentFrequencyType.SixMonthly And (Month - 1) / 6 = Int((Month - 1) / 6) Then
             PremiumNow = True
-        ElseIf Frequency = Enumerators.PaymentFrequencyType.Annually And (Month_Renamed - 1) / 12 = Int((Month_Renamed - 1) / 12) Then
+        ElseIf Frequency = Enumerators.PaymentFrequencyType.Annually And (Month - 1) / 12 = Int((Month - 1) / 12) Then
             PremiumNow = True
         Else
             PremiumNow = False
@@ -2929,7 +2929,7 @@ Public Class Calculator
     ''' at its five-year rate for five years and at its long-term rate from its sixth year on.
     ''' Non-due months return 0.
     ''' </summary>
-    Private Function CalculateVVGAllocPremium(ByRef Month_Renamed As Integer, ByRef year_Renamed As Integer) As Double
+    Private Function CalculateVVGAllocPremium(ByRef Month As Integer, ByRef year As Integer) As Double
 
         'Works out the premium allocated to the fund in the month, tranche by tranche,
         'and keeps the initial and renewal commission figures up to date
@@ -2939,10 +2939,10 @@ Public Class Calculator
 
         Dim iYear As Integer
 
-        iYear = CInt(Int((Month_Renamed - 1) / 12) + 1)
+        iYear = CInt(Int((Month - 1) / 12) + 1)
 
         'if first iMonth of first iYear then reset things
-        If Month_Renamed = 1 And year_Renamed = 1 Then
+        If Month = 1 And year = 1 Then
             'resize the arrays as well to the max potential amount required
             ReDim _results.TrancheInfoHolder(Max_Age, 5)
             ' The tranche and commission arrays are resized only on month 1 of a year-1 run, for
@@ -2953,13 +2953,13 @@ Public Class Calculator
         End If
 
         'reset the total renewal allocation to zero
-        If Month_Renamed Mod Min_Term = 0 Or Month_Renamed = 1 Then
+        If Month Mod Min_Term = 0 Or Month = 1 Then
             _results.CumulativeRenewalIndxCases = 0
         End If
 
         CalculateVVGAllocPremium = 0
 
-        If (Month_Renamed - 1) Mod MonthsPerPeriod = 0 Then
+        If (Month - 1) Mod MonthsPerPeriod = 0 Then
 
             If iYear = 1 Then
 
@@ -3001,7 +3001,7 @@ Public Class Calculator
 
             _results.CumulativeRenewalIndxCases = _results.CumulativeRenewalIndxCases + _results.TrancheInfoHolder(iYear, 5)
 
-            _results.RenewalCommMth(Month_Renamed) = _results.CumulativeRenewalIndxCases
+            _results.RenewalCommMth(Month) = _results.CumulativeRenewalIndxCases
 
             ' The loop covers the current tranche and up to four earlier ones, so a tranche's
             ' initial part counts for five years. For years 1-4 it also reads row 0, which is
@@ -3009,7 +3009,7 @@ Public Class Calculator
             TrancheCount = SharedFunctionality.MinInteger(4, iYear)
 
             For TrancheIndex = 0 To TrancheCount
-                _results.InitialCommMth(Month_Renamed) = _results.InitialCommMth(Month_Renamed) + _results.TrancheInfoHolder(iYear - TrancheIndex, 4)
+                _results.InitialCommMth(Month) = _results.InitialCommMth(Month) + _results.TrancheInfoHolder(iYear - TrancheIndex, 4)
             Next TrancheIndex
 
             CalculateVVGAllocPremium = _results.AllocToDate(iYear)
@@ -3070,25 +3070,25 @@ Public Class Calculator
     ''' Frequency 1..4 means monthly, quarterly, six-monthly, annual. The premium counts only on due
     ''' months. Any other value pays 0.
     ''' </summary>
-    Private Function PremiumPaidInMonth(ByRef Premium As Double, ByRef Curr_Year As Integer, ByRef year_Renamed As Integer, ByRef Month_Renamed As Integer, ByRef Frequency As Integer) As Double
+    Private Function PremiumPaidInMonth(ByRef Premium As Double, ByRef Curr_Year As Integer, ByRef year As Integer, ByRef Month As Integer, ByRef Frequency As Integer) As Double
         Dim Payment As Double
         If Frequency = 1 Then
             Payment = Premium
         ElseIf Frequency = 2 Then
-            If Int((Month_Renamed - 1) / 3) = (Month_Renamed - 1) / 3 Then
+            If Int((Month - 1) / 3) = (Month - 1) / 3 Then
                 Payment = Premium
             Else
                 Payment = 0
             End If
         ElseIf Frequency = 3 Then
-            If Int((Month_Renamed - 1) / 6) = (Month_Renamed - 1) / 6 Then
+            If Int((Month - 1) / 6) = (Month - 1) / 6 Then
                 Payment = Premium
             Else
                 Payment = 0
             End If
 
         ElseIf Frequency = 4 Then
-            If Int((Month_Renamed - 1) / 12) = (Month_Renamed - 1) / 12 Then
+            If Int((Month - 1) / 12) = (Month - 1) / 12 Then
                 Payment = Premium
             Else
                 Payment = 0
@@ -3108,7 +3108,7 @@ Public Class Calculator
         'This routine sets up the monthly charge rates for the SI, life and CDB
         'cover of each life.
 
-        Dim current_age_Renamed As Integer
+        Dim current_age As Integer
         Dim current_age2 As Integer
         Dim SIRate, LFRate, ACRate, CDbRate As Double
         Dim SIRate2, LFRate2, ACRate2, CDbRate2 As Double
@@ -3118,17 +3118,17 @@ Public Class Calculator
         For iYear = 1 To Min_Term * _quote.Max_Term
 
             'get current age
-            current_age_Renamed = CInt(_quote.ANB_atPolicyAnn + Int((iYear - 1) / 12))
+            current_age = CInt(_quote.ANB_atPolicyAnn + Int((iYear - 1) / 12))
 
             ' The SI rate is taken times (1 - life rate).
-            SIRate = _rates.GetRate(Enumerators.RateType.SI, current_age_Renamed, _quote.Client1.SmokerStatus, _quote.mvarLLDB1, _quote.mvarwop, IndexationAmount, _quote.mvarloadwopper1) _
-                * (1 - _rates.GetRate(Enumerators.RateType.Life, current_age_Renamed, _quote.Client1.SmokerStatus, _quote.mvarLLDB1, _quote.mvarwop, IndexationAmount, _quote.mvarloadwopper1))
+            SIRate = _rates.GetRate(Enumerators.RateType.SI, current_age, _quote.Client1.SmokerStatus, _quote.mvarLLDB1, _quote.mvarwop, IndexationAmount, _quote.mvarloadwopper1) _
+                * (1 - _rates.GetRate(Enumerators.RateType.Life, current_age, _quote.Client1.SmokerStatus, _quote.mvarLLDB1, _quote.mvarwop, IndexationAmount, _quote.mvarloadwopper1))
 
-            LFRate = _rates.GetRate(Enumerators.RateType.Life, current_age_Renamed, _quote.Client1.SmokerStatus, _quote.mvarLLDB1, _quote.mvarwop, IndexationAmount, _quote.mvarloadwopper1)
+            LFRate = _rates.GetRate(Enumerators.RateType.Life, current_age, _quote.Client1.SmokerStatus, _quote.mvarLLDB1, _quote.mvarwop, IndexationAmount, _quote.mvarloadwopper1)
 
-            ACRate = _rates.GetRate(Enumerators.RateType.Acc, current_age_Renamed, _quote.Client1.SmokerStatus, _quote.mvarLLDB1, _quote.mvarwop, IndexationAmount, _quote.mvarloadwopper1)
+            ACRate = _rates.GetRate(Enumerators.RateType.Acc, current_age, _quote.Client1.SmokerStatus, _quote.mvarLLDB1, _quote.mvarwop, IndexationAmount, _quote.mvarloadwopper1)
 
-            CDbRate = _rates.GetRate(Enumerators.RateType.CDb, current_age_Renamed, _quote.Client1.SmokerStatus, _quote.mvarLLDB1, _quote.mvarwop, IndexationAmount, _quote.mvarloadwopper1)
+            CDbRate = _rates.GetRate(Enumerators.RateType.CDb, current_age, _quote.Client1.SmokerStatus, _quote.mvarLLDB1, _quote.mvarwop, IndexationAmount, _quote.mvarloadwopper1)
 
             msi1 = (ACRate - LFRate) * (1 + _quote.Benefit1.mvarloadsiper / 100)
             msi2 = LFRate * (1 + _quote.Benefit1.mvarloadlifeper / 100)
@@ -3659,12 +3659,12 @@ Public Class Calculator
     ''' True only for month 12 × y where y is listed in BonusYears. Month 120 qualifies, month 126
     ''' does not.
     ''' </summary>
-    Private Function IsBonusMonth(ByRef Month_Renamed As Integer) As Boolean
+    Private Function IsBonusMonth(ByRef Month As Integer) As Boolean
         Dim x As Integer
         IsBonusMonth = False
 
         For x = 0 To 18
-            If Month_Renamed / 12 = BonusYears(x) Then IsBonusMonth = True
+            If Month / 12 = BonusYears(x) Then IsBonusMonth = True
         Next x
 
     End Function
@@ -3797,12 +3797,12 @@ Public Class Calculator
     End Function
 
     ''' <summary>
-    ''' Cumulative premiums to the end of year year_Renamed. Each year adds the yearly premium grown
+    ''' Cumulative premiums to the end of year year. Each year adds the yearly premium grown
     ''' by Inflation, rounded to 2 places. The growth stops after max = age_stop - (older ANB - 1)
     ''' years. Example: 50 a month at 3% with ANBs 40 and 38 gives max = 26, and 600 + 618 = 1218
     ''' after two years.
     ''' </summary>
-    Public Function SumPremiums(ByRef Premium As Double, ByRef Frequency As Integer, ByRef year_Renamed As Integer, ByRef Inflation As Double, ByRef age1 As Integer, ByRef age2 As Integer, ByRef age_stop As Double) As Double
+    Public Function SumPremiums(ByRef Premium As Double, ByRef Frequency As Integer, ByRef year As Integer, ByRef Inflation As Double, ByRef age1 As Integer, ByRef age2 As Integer, ByRef age_stop As Double) As Double
 
         'This function calculates the sum of this years premium and all previous years (inflation inflated) premiums
 
@@ -3812,7 +3812,7 @@ Public Class Calculator
         max = CInt(age_stop - SharedFunctionality.MaxInteger(age1 - 1, age2 - 1))
         Sum = 0
 
-        For i = 1 To year_Renamed
+        For i = 1 To year
             If Frequency = 1 Then                       'Monthly Premiums
                 If i <= max Then
                     Sum = Sum + System.Math.Round(Premium * 12 * (1 + Inflation) ^ (i - 1), 2)
@@ -3849,7 +3849,7 @@ Public Class Calculator
     ''' The largest of the four sums assured, grown by Inflation to this year and frozen after the
     ''' same max years as SumPremiums.
     ''' </summary>
-    Public Function SumOutPut(ByRef sasi1 As Double, ByRef salf1 As Double, ByRef sasi2 As Double, ByRef salf2 As Double, ByRef year_Renamed As Integer, ByRef Inflation As Double, ByRef age1 As Integer, ByRef age2 As Integer, ByRef age_stop As Double) As Double
+    Public Function SumOutPut(ByRef sasi1 As Double, ByRef salf1 As Double, ByRef sasi2 As Double, ByRef salf2 As Double, ByRef year As Integer, ByRef Inflation As Double, ByRef age1 As Integer, ByRef age2 As Integer, ByRef age_stop As Double) As Double
 
         'This function calculates the sum assured of this year inflated from the largest starting sum assured
         Dim max As Integer
@@ -3860,8 +3860,8 @@ Public Class Calculator
         max_sasi = SharedFunctionality.MaxDouble(SharedFunctionality.MaxDouble(sasi1, sasi2), SharedFunctionality.MaxDouble(salf1, salf2))
         answer = 0
 
-        If year_Renamed <= max Then
-            answer = System.Math.Round(max_sasi * (1 + Inflation) ^ (year_Renamed - 1), 2)
+        If year <= max Then
+            answer = System.Math.Round(max_sasi * (1 + Inflation) ^ (year - 1), 2)
         Else
             answer = System.Math.Round(max_sasi * (1 + Inflation) ^ (max - 1), 2)
         End If
@@ -3872,7 +3872,7 @@ Public Class Calculator
     ''' <summary>
     ''' Reads the grid values that Calculate copies before PutFundAtDifferentRates runs.
     ''' </summary>
-    Public Function SumOutPutIncr(ByRef First As Double, ByRef Second_Renamed As Double, ByRef Third As Double, ByRef Fourth As Double, ByRef year_Renamed As Integer) As Double
+    Public Function SumOutPutIncr(ByRef First As Double, ByRef Second As Double, ByRef Third As Double, ByRef Fourth As Double, ByRef year As Integer) As Double
 
         'This function returns the largest sum assured of the year
         Dim answer As Double
@@ -3880,8 +3880,8 @@ Public Class Calculator
         Dim max_sasi2 As Double
 
         answer = 0
-        max_sasi1 = SharedFunctionality.MaxDouble(_results.Life1(year_Renamed), _results.Life1.GridLifeSA(year_Renamed))
-        max_sasi2 = SharedFunctionality.MaxDouble(_results.Life2(year_Renamed), _results.Life2.GridLifeSA(year_Renamed))
+        max_sasi1 = SharedFunctionality.MaxDouble(_results.Life1(year), _results.Life1.GridLifeSA(year))
+        max_sasi2 = SharedFunctionality.MaxDouble(_results.Life2(year), _results.Life2.GridLifeSA(year))
         answer = SharedFunctionality.MaxDouble(max_sasi1, max_sasi2)
         SumOutPutIncr = answer
     End Function
@@ -3992,7 +3992,7 @@ Public Class Calculator
     ''' Returns 1 while inside the shorter loading period, 2 until the longer one ends, and 0 after.
     ''' Example: years 5 and 10 give 1 in years 1-5, 2 in years 6-10, and 0 after.
     ''' </summary>
-    Public Function PerMillCheck(ByRef rate1 As Double, ByRef rate2 As Double, ByRef Years1 As Double, ByRef Years2 As Double, ByRef Month_Renamed As Integer) As Integer
+    Public Function PerMillCheck(ByRef rate1 As Double, ByRef rate2 As Double, ByRef Years1 As Double, ByRef Years2 As Double, ByRef Month As Integer) As Integer
         'splits the policy into sections depending on the loading terms
         Dim tempans As Integer
         ' Years1 and Years2 are ByRef, so the default of 100 can reach the caller's variables.
@@ -4001,10 +4001,10 @@ Public Class Calculator
 
         If (rate1 + rate2) > 0 Then            'so at least one rate is in existence
 
-            If Int((Month_Renamed - 1) / 12) < SharedFunctionality.MinDouble(Years1, Years2) Then
+            If Int((Month - 1) / 12) < SharedFunctionality.MinDouble(Years1, Years2) Then
                 tempans = 1        'first loading used rate1
 
-            ElseIf Int((Month_Renamed - 1) / 12) < SharedFunctionality.MaxDouble(Years1, Years2) Then
+            ElseIf Int((Month - 1) / 12) < SharedFunctionality.MaxDouble(Years1, Years2) Then
                 tempans = 2
             Else
                 tempans = 0        'for longer terms
@@ -4015,7 +4015,7 @@ Public Class Calculator
         ' When either rate is 0 this result replaces the one above. It gives 1 until the longer
         ' period ends, then 0.
         If rate1 * rate2 = 0 Then
-            If Int((Month_Renamed - 1) / 12) < SharedFunctionality.MaxDouble(Years1, Years2) Then
+            If Int((Month - 1) / 12) < SharedFunctionality.MaxDouble(Years1, Years2) Then
                 tempans = 1
             Else
                 tempans = 0
