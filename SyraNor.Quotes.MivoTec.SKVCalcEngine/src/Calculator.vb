@@ -3609,23 +3609,23 @@ Public Class Calculator
         Dim FundCheck As Double
         Dim ForcedSurrenderValue As Integer
         Dim RestartMonth As Integer
-        Dim Tempx As Integer
+        Dim iMonth As Integer
 
         FundCheck = FundValue(Premium, SumAssured, SumAssured2, SumAssuredLife, SumAssuredLife2, Min_Term * _quote.Max_Term, True, SumAssuredCDB, SumAssuredCDB2)
 
         ForcedSurrenderValue = 0
         RestartMonth = 0
-        For Tempx = 1 To ((_quote.Max_Term - 1) * Min_Term)
+        For iMonth = 1 To ((_quote.Max_Term - 1) * Min_Term)
             ' The scan stops once the fund has dipped below zero, recovered after month 60
             ' (Age_Stop_CDB used here as a count of months), and then fallen below minus one
             ' year's policy fee (-69.60).
-            If _results.ValueArray(Tempx) < 0 And Tempx > RestartMonth And RestartMonth <> 0 And _results.ValueArray(Tempx) < policyfee(4) * (-1) Then
+            If _results.ValueArray(iMonth) < 0 And iMonth > RestartMonth And RestartMonth <> 0 And _results.ValueArray(iMonth) < policyfee(4) * (-1) Then
                 Exit For
             End If
-            If _results.ValueArray(Tempx) > 0 Then
-                ForcedSurrenderValue = Tempx
-                If _results.ValueArray(Tempx - 1) < 0 And Tempx > Age_Stop_CDB Then
-                    RestartMonth = Tempx
+            If _results.ValueArray(iMonth) > 0 Then
+                ForcedSurrenderValue = iMonth
+                If _results.ValueArray(iMonth - 1) < 0 And iMonth > Age_Stop_CDB Then
+                    RestartMonth = iMonth
                 End If
             End If
         Next
