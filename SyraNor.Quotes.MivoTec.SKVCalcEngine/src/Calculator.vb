@@ -3994,7 +3994,7 @@ Public Class Calculator
     ''' </summary>
     Public Function PerMillCheck(ByRef rate1 As Double, ByRef rate2 As Double, ByRef Years1 As Double, ByRef Years2 As Double, ByRef Month As Integer) As Integer
         'splits the policy into sections depending on the loading terms
-        Dim tempans As Integer
+        Dim loadingPeriod As Integer
         ' Years1 and Years2 are ByRef, so the default of 100 can reach the caller's variables.
         If rate1 > 0 And Years1 = 0 Then Years1 = 100        'after default value
         If rate2 > 0 And Years2 = 0 Then Years2 = 100
@@ -4002,12 +4002,12 @@ Public Class Calculator
         If (rate1 + rate2) > 0 Then            'so at least one rate is in existence
 
             If Int((Month - 1) / 12) < SharedFunctionality.MinDouble(Years1, Years2) Then
-                tempans = 1        'first loading used rate1
+                loadingPeriod = 1        'first loading used rate1
 
             ElseIf Int((Month - 1) / 12) < SharedFunctionality.MaxDouble(Years1, Years2) Then
-                tempans = 2
+                loadingPeriod = 2
             Else
-                tempans = 0        'for longer terms
+                loadingPeriod = 0        'for longer terms
             End If
 
         End If
@@ -4016,13 +4016,13 @@ Public Class Calculator
         ' period ends, then 0.
         If rate1 * rate2 = 0 Then
             If Int((Month - 1) / 12) < SharedFunctionality.MaxDouble(Years1, Years2) Then
-                tempans = 1
+                loadingPeriod = 1
             Else
-                tempans = 0
+                loadingPeriod = 0
             End If
         End If
 
-        PerMillCheck = tempans
+        PerMillCheck = loadingPeriod
 
     End Function
 
