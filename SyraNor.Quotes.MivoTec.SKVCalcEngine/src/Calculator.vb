@@ -1932,7 +1932,7 @@ Public Class Calculator
         Dim TestToleranceCheck As Boolean
         Dim Term_Req1 As Integer
         Dim Term_Req2 As Integer
-        Dim tempold As Integer
+        Dim finalIndexedYear As Integer
 
         iCounter = 0
         x1 = 0
@@ -1940,7 +1940,7 @@ Public Class Calculator
         FundResult = 1
         Term_Req1 = CInt(_quote.TermInMonths / 12)
         Term_Req2 = TermToSixtyFive()
-        tempold = SharedFunctionality.MinInteger(Term_Req1, Term_Req2)
+        finalIndexedYear = SharedFunctionality.MinInteger(Term_Req1, Term_Req2)
 
         For iYear As Integer = 1 To Term_Req1
 
@@ -1990,7 +1990,7 @@ Public Class Calculator
                         y2 = FundValueIncr(x2, _quote.TermInMonths, False, iYear) - Fund_Target
                     End If
                     iCounter = iCounter + 1
-                    TestToleranceCheck = CalculateTolerance(FundResult, TempDiff, iYear, tempold)
+                    TestToleranceCheck = CalculateTolerance(FundResult, TempDiff, iYear, finalIndexedYear)
 
                 Loop
 
