@@ -1479,7 +1479,6 @@ Public Class Calculator
         Dim anb As Integer
         Dim anb2 As Integer
         Dim dummydate As Date
-        Dim GetVVGTerm As Integer
 
         '---------------pertinent to SKV code only
         'set up average age/term for weredoing
@@ -1533,8 +1532,7 @@ Public Class Calculator
 
         End If
 
-        GetVVGTerm = CalculateTimeFrom(Enumerators.AgeComponent.y, _quote.mvarcommdate, _quote.Enddate)
-        Return GetVVGTerm
+        Return CalculateTimeFrom(Enumerators.AgeComponent.y, _quote.mvarcommdate, _quote.Enddate)
 
     End Function
 
@@ -4028,17 +4026,13 @@ Public Class Calculator
 
     Private Function PercentLoadCalc() As Double
 
-        Dim PlaceHolder As Double
-        PlaceHolder = InterpolateFundValues(Enumerators.CalcBasisType.BasedOnSumAssured, 0, (SumAssured + SumAssured2 + SumAssuredLife + SumAssuredLife2) / 3 * MonthsPerPeriod / _quote.TermInMonths)
-        PercentLoadCalc = Round_Up(PlaceHolder, 2)
+        PercentLoadCalc = Round_Up(InterpolateFundValues(Enumerators.CalcBasisType.BasedOnSumAssured, 0, (SumAssured + SumAssured2 + SumAssuredLife + SumAssuredLife2) / 3 * MonthsPerPeriod / _quote.TermInMonths), 2)
 
     End Function
 
     Private Function PercentLoadCalcIncr() As Double
 
-        Dim PlaceHolder As Double
-        PlaceHolder = InterpolateFundValuesIncr()
-        PercentLoadCalcIncr = Round_Up(PlaceHolder, 2)
+        PercentLoadCalcIncr = Round_Up(InterpolateFundValuesIncr(), 2)
 
     End Function
 
