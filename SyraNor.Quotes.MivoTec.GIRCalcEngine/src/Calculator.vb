@@ -762,9 +762,9 @@ Public Class Calculator
         End Get
     End Property
 
-    Public ReadOnly Property SinglePremium(ByVal Year_Renamed As Short) As Double
+    Public ReadOnly Property SinglePremium(ByVal Year As Short) As Double
         Get
-            If Year_Renamed = 1 Then
+            If Year = 1 Then
                 Return _results.dSinglePrem
             End If
             Return Nothing

@@ -963,20 +963,20 @@ Public Class Calculator
         End Get
     End Property
 
-    Public ReadOnly Property FinalRegularPremium(ByVal Year_Renamed As Short) As Double
+    Public ReadOnly Property FinalRegularPremium(ByVal Year As Short) As Double
 
         Get
 
-            FinalRegularPremium = DefaultResult.YearlyPremArray.ValueElement(Year_Renamed)
+            FinalRegularPremium = DefaultResult.YearlyPremArray.ValueElement(Year)
 
             ' Year 1 also includes the single premium.
-            If Year_Renamed = 1 Then FinalRegularPremium = FinalRegularPremium + DefaultResult.SinglePremium
+            If Year = 1 Then FinalRegularPremium = FinalRegularPremium + DefaultResult.SinglePremium
 
         End Get
 
     End Property
 
-    Public ReadOnly Property FundRateFENTATIAGuar(ByVal Year_Renamed As Short) As Double
+    Public ReadOnly Property FundRateFENTATIAGuar(ByVal Year As Short) As Double
 
         Get
 
@@ -984,7 +984,7 @@ Public Class Calculator
 
             ' The index counts back from maturity: PolicyTermInMonths - 12 × year. The
             ' single-premium part counts only for year 0.
-            If _Quote.SinglePremiumValue > 0 AndAlso Year_Renamed = 0 Then
+            If _Quote.SinglePremiumValue > 0 AndAlso Year = 0 Then
 
                 FundRateFENTATIAGuar = GuaranteedResult.SP_FENTATIAGuarSV_ByMonth.ValueElement(_Quote.PolicyTermInMonths)
 
@@ -994,9 +994,9 @@ Public Class Calculator
 
                 ' The regular-premium part counts only when at least 144 months (12 years)
                 ' remain from that offset.
-                If _Quote.PolicyTermInMonths - (12 * Year_Renamed) >= 144 Then
+                If _Quote.PolicyTermInMonths - (12 * Year) >= 144 Then
 
-                    FundRateFENTATIAGuar = FundRateFENTATIAGuar + GuaranteedResult.RP_FENTATIAGuarSV_ByMonth.ValueElement(_Quote.PolicyTermInMonths - (12 * Year_Renamed))
+                    FundRateFENTATIAGuar = FundRateFENTATIAGuar + GuaranteedResult.RP_FENTATIAGuarSV_ByMonth.ValueElement(_Quote.PolicyTermInMonths - (12 * Year))
 
                 End If
 
@@ -1094,29 +1094,29 @@ Public Class Calculator
 
     End Property
 
-    Public ReadOnly Property OutputRegularSOP(ByVal Year_Renamed As Integer) As Double
+    Public ReadOnly Property OutputRegularSOP(ByVal Year As Integer) As Double
 
         Get
             ' The month index is capped at the term, and at the premium term when the premium
             ' and policy terms differ, as the comment below explains.
             If _Quote.SinglePremium > 0 Then
-                If _Quote.PolicyTermInMonths > Year_Renamed * 12 Then
-                    Return RegularSOP(Year_Renamed * 12)
+                If _Quote.PolicyTermInMonths > Year * 12 Then
+                    Return RegularSOP(Year * 12)
                 Else
                     Return RegularSOP(_Quote.PolicyTermInMonths)
                 End If
             Else
                 If _Quote.PolicyTerm = _Quote.PremiumTerm Then
-                    If _Quote.PolicyTermInMonths > Year_Renamed * 12 Then
-                        Return RegularSOP(Year_Renamed * 12)
+                    If _Quote.PolicyTermInMonths > Year * 12 Then
+                        Return RegularSOP(Year * 12)
                     Else
                         Return RegularSOP(_Quote.PolicyTermInMonths)
                     End If
 
                 Else  'Cannot do a MATH.SIGN because if Commission option 2(Full Level Commission)is chosen, the PolicyTermInMonths(CoverageTermMonths) and PremiumTermInMonths(PolicyTermMonths) are equal. But in case of other commissions the PolicyTermInMonths(CoverageTermMonths) can and will be less than or equal to PremiumTermInMonths(PolicyTermMonths) - This is done to prevent Premium payments after the coverage ends.
-                    If _Quote.PremiumTerm >= Year_Renamed Then
+                    If _Quote.PremiumTerm >= Year Then
 
-                        Return RegularSOP(Year_Renamed * 12)
+                        Return RegularSOP(Year * 12)
                     Else
                         Return RegularSOP(_Quote.PremiumTerm * 12)
                     End If
@@ -1125,15 +1125,15 @@ Public Class Calculator
         End Get
     End Property
 
-    Public ReadOnly Property OutputRegularUWPSOP(ByVal Year_Renamed As Short) As Double
+    Public ReadOnly Property OutputRegularUWPSOP(ByVal Year As Short) As Double
 
         Get
 
             ' -1 flags a year beyond the term.
-            If DefaultResult.PolicyTerm < Year_Renamed Then
+            If DefaultResult.PolicyTerm < Year Then
                 OutputRegularUWPSOP = -1
             Else
-                OutputRegularUWPSOP = RegularUWPSOP(_Quote.PolicyTermInMonths - (Year_Renamed * 12))
+                OutputRegularUWPSOP = RegularUWPSOP(_Quote.PolicyTermInMonths - (Year * 12))
             End If
 
         End Get
@@ -3421,13 +3421,13 @@ Public Class Calculator
         Return ZeroIndexationResults
     End Function
 
-    Public ReadOnly Property ZeroIndexation_RegularUWPSOP(ByVal Year_Renamed As Integer) As Double
+    Public ReadOnly Property ZeroIndexation_RegularUWPSOP(ByVal Year As Integer) As Double
         Get
-            Return DefaultResult.ZeroIndexation_RP_UWPSOP_ByMonth.ValueElement(_Quote.PolicyTermInMonths - Year_Renamed * 12)
+            Return DefaultResult.ZeroIndexation_RP_UWPSOP_ByMonth.ValueElement(_Quote.PolicyTermInMonths - Year * 12)
         End Get
     End Property
 
-    Public ReadOnly Property ZeroIndexation_FundRateFENTATIAGuar(ByVal Year_Renamed As Short) As Double
+    Public ReadOnly Property ZeroIndexation_FundRateFENTATIAGuar(ByVal Year As Short) As Double
 
         Get
 
@@ -3437,13 +3437,13 @@ Public Class Calculator
             ' months left.
             If _Quote.PremiumType = PremiumType.SinglePremium Then
 
-                If (Year_Renamed = 0) Then
+                If (Year = 0) Then
                     ZeroIndexation_FundRateFENTATIAGuar = GuaranteedResult.ZeroIndexation_SP_FENTATIAGuarSV_ByMonth.ValueElement(_Quote.PolicyTermInMonths)
                 End If
 
-            ElseIf (_Quote.PolicyTermInMonths - (12 * Year_Renamed)) >= 144 Then
+            ElseIf (_Quote.PolicyTermInMonths - (12 * Year)) >= 144 Then
 
-                ZeroIndexation_FundRateFENTATIAGuar = GuaranteedResult.ZeroIndexation_RP_FENTATIAGuarSV_ByMonth.ValueElement(_Quote.PolicyTermInMonths - (12 * Year_Renamed))
+                ZeroIndexation_FundRateFENTATIAGuar = GuaranteedResult.ZeroIndexation_RP_FENTATIAGuarSV_ByMonth.ValueElement(_Quote.PolicyTermInMonths - (12 * Year))
 
             End If
 
@@ -3452,21 +3452,21 @@ Public Class Calculator
         End Get
     End Property
 
-    Public ReadOnly Property ZeroIndexation_UWPSOP_LessBenefitChargesByYear(ByVal Year_Renamed As Short) As Double
+    Public ReadOnly Property ZeroIndexation_UWPSOP_LessBenefitChargesByYear(ByVal Year As Short) As Double
 
         Get
 
-            ZeroIndexation_UWPSOP_LessBenefitChargesByYear = GuaranteedResult.ZeroIndexation_UWPSOP_LessBenefitChargesByYear.ValueElement(_Quote.PolicyTermInMonths - (Year_Renamed * 12))
+            ZeroIndexation_UWPSOP_LessBenefitChargesByYear = GuaranteedResult.ZeroIndexation_UWPSOP_LessBenefitChargesByYear.ValueElement(_Quote.PolicyTermInMonths - (Year * 12))
 
         End Get
 
     End Property
 
-    Public ReadOnly Property UWPSOP_LessBenefitChargesByYear(ByVal Year_Renamed As Short) As Double
+    Public ReadOnly Property UWPSOP_LessBenefitChargesByYear(ByVal Year As Short) As Double
 
         Get
 
-            UWPSOP_LessBenefitChargesByYear = GuaranteedResult.UWPSOP_LessBenefitChargesByYear.ValueElement(_Quote.PolicyTermInMonths - (Year_Renamed * 12))
+            UWPSOP_LessBenefitChargesByYear = GuaranteedResult.UWPSOP_LessBenefitChargesByYear.ValueElement(_Quote.PolicyTermInMonths - (Year * 12))
 
         End Get
 

@@ -687,12 +687,12 @@ Public Class Calculator
 
     ' CrystalToQuote - FinalRegularPremium
 
-    Public ReadOnly Property FinalRegularPremium(ByVal Year_Renamed As Int16) As Double
+    Public ReadOnly Property FinalRegularPremium(ByVal Year As Int16) As Double
         Get
             ' Year 1 adds the single premium to that year's regular premium.
-            FinalRegularPremium = DefaultResult.RegularPremium_ByYearArray.ValueElement(Year_Renamed)
+            FinalRegularPremium = DefaultResult.RegularPremium_ByYearArray.ValueElement(Year)
             '****Changed for Vantage - FinalPremium is added to the SinglePremium at Year 1
-            If Year_Renamed = 1 Then
+            If Year = 1 Then
                 FinalRegularPremium = FinalRegularPremium + DefaultResult.SinglePremium
             End If
         End Get
@@ -798,32 +798,32 @@ Public Class Calculator
     End Property
 
     ' CrystalToQuote - FENTATIARegSOP
-    Public ReadOnly Property OutputRegularUWPSOP(ByVal Year_Renamed As Int16) As Double
+    Public ReadOnly Property OutputRegularUWPSOP(ByVal Year As Int16) As Double
         Get
             ' Months are counted back from maturity: for a 240-month term, year 5 is month 180
             ' and year 0 is the last month.
-            OutputRegularUWPSOP = GuaranteedResult.RegularSOP_ByMonth.ValueElement(_Quote.PolicyTermInMonths - (Year_Renamed * 12))
+            OutputRegularUWPSOP = GuaranteedResult.RegularSOP_ByMonth.ValueElement(_Quote.PolicyTermInMonths - (Year * 12))
         End Get
     End Property
 
     ' CrystalToQuote - NOMFUND (Fund Rate for FENTATIA)
     'this should probably be the guaranteed rates
-    Public ReadOnly Property FundRateFENTATIAGuar(ByVal Year_Renamed As Int16) As Double
+    Public ReadOnly Property FundRateFENTATIAGuar(ByVal Year As Int16) As Double
         Get
             ' The single premium part counts only at year 0, the maturity month. The regular
             ' part counts only when the month index is 144 or more: for a 240-month term, year
             ' 8 (month 144) counts and year 9 (month 132) gives 0.
             FundRateFENTATIAGuar = 0
             ''single premuim component 
-            If _Quote.SinglePremiumValue > 0 AndAlso Year_Renamed = 0 Then
+            If _Quote.SinglePremiumValue > 0 AndAlso Year = 0 Then
                 '******50% Minumimum Added for SinglePremium 
                 FundRateFENTATIAGuar = GuaranteedResult.SP_FENTATIAGuarSV_ByMonth.ValueElement(_Quote.PolicyTermInMonths)
 
             End If
             ''regular premium component 
             If _Quote.RegularPremium > 0 Then
-                If (_Quote.PolicyTermInMonths - (12 * Year_Renamed)) >= 144 Then 'greater than 12 Years
-                    FundRateFENTATIAGuar = FundRateFENTATIAGuar + GuaranteedResult.RP_FENTATIAGuarSV_ByMonth.ValueElement((_Quote.PolicyTermInMonths - (12 * Year_Renamed)))
+                If (_Quote.PolicyTermInMonths - (12 * Year)) >= 144 Then 'greater than 12 Years
+                    FundRateFENTATIAGuar = FundRateFENTATIAGuar + GuaranteedResult.RP_FENTATIAGuarSV_ByMonth.ValueElement((_Quote.PolicyTermInMonths - (12 * Year)))
                 End If
             End If
 
@@ -1451,7 +1451,7 @@ Public Class Calculator
     ''' Takes the Higher of the Zero Interest and Current Fund Rates for Years < 10
     ''' Takes the Higher of the Tarhet Interest ,Current Fund and Guaranteed for Years > 10
     ''' </summary>
-    ''' <param name="Year_Renamed"></param>
+    ''' <param name="Year"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function SP_AdjustNominalValue(ByVal tmpresults As Results, ByVal GrowthRateIndex As Int32, ByVal Year As Int32) As Double
@@ -2957,7 +2957,7 @@ Public Class Calculator
 
 #End Region
 
-#Region "Function FindPremMonth(Year_Renamed, Month_Renamed, Frequency, Premium)"
+#Region "Function FindPremMonth(Year, Month, Frequency, Premium)"
     ''' <summary>
     ''' Returns Premium when month (Year - 1) x 12 + Month is due for the frequency, else 0.
     ''' Frequencies other than 1, 2, 4 and 12 always give 0. A month is due when (month - 1) is
@@ -2965,12 +2965,12 @@ Public Class Calculator
     ''' dividend's sign, so a year of 0 also works: Year 0, Month 1 gives -11, and -12 Mod 12 =
     ''' 0, due.
     ''' </summary>
-    Private Function FindPremMonth(ByVal Year_Renamed As Integer, ByVal Month_Renamed As Integer, ByVal Frequency As Integer, ByVal Premium As Double) As Double
+    Private Function FindPremMonth(ByVal Year As Integer, ByVal Month As Integer, ByVal Frequency As Integer, ByVal Premium As Double) As Double
         'find the premium in a particular month. Used to extract miscellaneous premium in a particular month
 
         'find the egneric year rather than the project year
         Dim monthNumber As Integer
-        monthNumber = (((Year_Renamed - 1) * 12) + Month_Renamed)
+        monthNumber = (((Year - 1) * 12) + Month)
 
 
         If Frequency = 1 Then
@@ -3425,16 +3425,16 @@ Public Class Calculator
 
 
     ' CrystalToQuote - FENTATIARegSOP(nom) - Case 313
-    Public ReadOnly Property ZeroIndexation_RegularUWPSOP(ByVal Year_Renamed As Int32) As Double
+    Public ReadOnly Property ZeroIndexation_RegularUWPSOP(ByVal Year As Int32) As Double
         Get
             ' Month counted back from maturity, as in OutputRegularUWPSOP.
-            ZeroIndexation_RegularUWPSOP = DefaultResult.ZeroIndexation_RegularSOP_ByMonth.ValueElement(_Quote.PolicyTermInMonths - (Year_Renamed * 12))
+            ZeroIndexation_RegularUWPSOP = DefaultResult.ZeroIndexation_RegularSOP_ByMonth.ValueElement(_Quote.PolicyTermInMonths - (Year * 12))
 
         End Get
     End Property
 
     ' CrystalToQuote - NOMFUND (Fund Rate for FENTATIA Based on Growth Funnelling)
-    Public ReadOnly Property ZeroIndexation_FundRateFENTATIAGuar(ByVal Year_Renamed As Int16) As Double
+    Public ReadOnly Property ZeroIndexation_FundRateFENTATIAGuar(ByVal Year As Int16) As Double
         Get
 
             ZeroIndexation_FundRateFENTATIAGuar = 0
@@ -3442,15 +3442,15 @@ Public Class Calculator
             'single premium component, otherwise regular premium component 
             If _Quote.PremiumType = Enumerators.PremiumTypeEnum.SinglePremium Then
 
-                If Year_Renamed = 0 Then
+                If Year = 0 Then
                     '******50% Minumimum Added for SinglePremium
                     ZeroIndexation_FundRateFENTATIAGuar = GuaranteedResult.ZeroIndexation_SP_FENTATIAGuarSV_ByMonth.ValueElement(_Quote.PolicyTermInMonths)
                 End If
             Else
                 ' Same 144-month rule as FundRateFENTATIAGuar, read from the zero-indexation
                 ' copies; the result is floored at zero below.
-                If _Quote.PolicyTermInMonths - (12 * Year_Renamed) >= 144 Then
-                    ZeroIndexation_FundRateFENTATIAGuar = GuaranteedResult.ZeroIndexation_RP_FENTATIAGuarSV_ByMonth.ValueElement(_Quote.PolicyTermInMonths - (12 * Year_Renamed))
+                If _Quote.PolicyTermInMonths - (12 * Year) >= 144 Then
+                    ZeroIndexation_FundRateFENTATIAGuar = GuaranteedResult.ZeroIndexation_RP_FENTATIAGuarSV_ByMonth.ValueElement(_Quote.PolicyTermInMonths - (12 * Year))
                 End If
             End If
             ZeroIndexation_FundRateFENTATIAGuar = SharedFunctionality.MaxDouble(ZeroIndexation_FundRateFENTATIAGuar, 0)
