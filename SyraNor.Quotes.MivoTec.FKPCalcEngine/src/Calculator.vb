@@ -1800,7 +1800,7 @@ Public Class Calculator
 
 #End Region 'main calc code
 
-  Private Sub Class_Initialize_Renamed()
+  Private Sub Initialize()
     ' Results persist across runs of RunCalcCode. Each run overwrites the slots it writes but does
     ' not clear the others.
     _Results = New Results
@@ -1810,7 +1810,7 @@ Public Class Calculator
 
   Public Sub New()
     MyBase.New()
-    Class_Initialize_Renamed()
+    Initialize()
   End Sub
 
   Friend Sub CloseRatesDBConnection()

@@ -109,11 +109,11 @@ Public Class Waiver
             m_dRatesWaiver(index) = value
         End Set
     End Property
-    Private Sub Class_Initialize_Renamed()
+    Private Sub Initialize()
     End Sub
     Public Sub New()
         MyBase.New()
-        Class_Initialize_Renamed()
+        Initialize()
     End Sub
 
 End Class
