@@ -1831,7 +1831,7 @@ Public Class Calculator
 
         rs = CreateFundRecordset()
 
-        Dim JustforexcelOutPut As Integer = 0
+        Dim guaranteeMonth As Integer = 0
 
         For iYear = 1 To CInt(iNumberOfYears)
             rs.AddNew()
@@ -1869,9 +1869,9 @@ Public Class Calculator
                     ' The month index is capped at the term, so the guaranteed-value lookup
                     ' never reads past maturity.
                     If iYear * 12 > _Quote.PolicyTermInMonths Then
-                        JustforexcelOutPut = _Quote.PolicyTermInMonths
+                        guaranteeMonth = _Quote.PolicyTermInMonths
                     Else
-                        JustforexcelOutPut = iYear * 12
+                        guaranteeMonth = iYear * 12
                     End If
 
                     If _Quote.PremiumType = PremiumType.RegularPremium Then
@@ -1880,10 +1880,10 @@ Public Class Calculator
                         ' Inside the window, the nominal value is the UL fund plus the larger
                         ' of the FENTATIA fund and the guaranteed FENTATIA value at that month, floored
                         ' at 0.
-                        tempTarget = MaxDouble(TempULFundValue_I + MaxDouble(_Results.res(i).RP_FENTATIAFundValue_ByYear.ValueElement(iYear), FENTATIAGuarSV(JustforexcelOutPut)), 0#)
+                        tempTarget = MaxDouble(TempULFundValue_I + MaxDouble(_Results.res(i).RP_FENTATIAFundValue_ByYear.ValueElement(iYear), FENTATIAGuarSV(guaranteeMonth)), 0#)
 
                     Else
-                        tempTarget = MaxDouble(_Results.res(i).SP_ULFundValue_ByYear.ValueElement(iYear) + MaxDouble(_Results.res(i).SP_FENTATIAFundValue_ByYear.ValueElement(iYear), GuaranteedResult.SP_FENTATIAGuarSV_ByMonth.ValueElement(JustforexcelOutPut)), 0#)
+                        tempTarget = MaxDouble(_Results.res(i).SP_ULFundValue_ByYear.ValueElement(iYear) + MaxDouble(_Results.res(i).SP_FENTATIAFundValue_ByYear.ValueElement(iYear), GuaranteedResult.SP_FENTATIAGuarSV_ByMonth.ValueElement(guaranteeMonth)), 0#)
 
                     End If
                 End If
