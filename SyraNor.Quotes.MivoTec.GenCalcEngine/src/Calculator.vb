@@ -1825,7 +1825,7 @@ Public Class Calculator
         'Calculate These
         Dim Deallocation As Double
         Dim BUCharge As Double
-        Dim DummyOldFund As Double
+        Dim fundBeforeBUCharge As Double
         Dim Total_idash As Double
         Dim idash As Double
         Dim FundMgmtFeeFactor As Double
@@ -1907,7 +1907,7 @@ Public Class Calculator
                     ' Fund before the BU charge, used to scale the return of premium by the
                     ' share of fund the charge leaves: 10000 falling to 9950 multiplies it by
                     ' 0.995.
-                    DummyOldFund = result.SP_FENTATIAFundValue_ByYear.ValueElement(iyear)
+                    fundBeforeBUCharge = result.SP_FENTATIAFundValue_ByYear.ValueElement(iyear)
                     '*************************************************************************************/
                     '**
                     '** Changes Made:
@@ -1933,7 +1933,7 @@ Public Class Calculator
                     result.SP_FENTATIAFundValue_ByYear.ValueElement(iyear) = result.SP_FENTATIAFundValue_ByYear.ValueElement(iyear) - BUCharge
                     ' added for 2.62
                     If result.SP_FENTATIAFundValue_ByYear.ValueElement(iyear) > 0 Then
-                        result.SP_ReturnOfPremium = result.SP_ReturnOfPremium * (result.SP_FENTATIAFundValue_ByYear.ValueElement(iyear) / DummyOldFund)
+                        result.SP_ReturnOfPremium = result.SP_ReturnOfPremium * (result.SP_FENTATIAFundValue_ByYear.ValueElement(iyear) / fundBeforeBUCharge)
                     Else ' need to adjust the final premium, but cannot go lower than 0
                         result.SP_ReturnOfPremium = result.SP_ReturnOfPremium - BUCharge
                     End If
