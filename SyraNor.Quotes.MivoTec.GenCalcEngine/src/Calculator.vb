@@ -2471,7 +2471,7 @@ Public Class Calculator
 
         Dim Monthsremaining As Integer                      ' to account for part years
 
-        Dim Note As Double
+        Dim monthBonus As Double
 
         Dim Deallocation_PC As Double
         Dim DiscountFactor As Double
@@ -2790,19 +2790,19 @@ Public Class Calculator
                             End If
                         End If
                         'On going bonus at the end of year
-                        Note = BOPN(premmonth) * Rates.GetOnGoingBonus(premmonth, quote.PolicyTerm * 12, quote.FrequencyInternal, .RP_Total_ByYear.ValueElement(0))
+                        monthBonus = BOPN(premmonth) * Rates.GetOnGoingBonus(premmonth, quote.PolicyTerm * 12, quote.FrequencyInternal, .RP_Total_ByYear.ValueElement(0))
                         ' Ongoing bonus on the fund. The first 12 years also feed
                         ' Year12OnGoingBonus through BonusArray.
                         If iyear <= 12 Then
-                            BonusArray(iyear) = BonusArray(iyear) + Note
+                            BonusArray(iyear) = BonusArray(iyear) + monthBonus
                         End If
                         'MaturityyBonus at the end of term
-                        Note = Note + BOPN(premmonth) * Rates.GetMaturityBonus(premmonth, quote.PolicyTermInMonths)
+                        monthBonus = monthBonus + BOPN(premmonth) * Rates.GetMaturityBonus(premmonth, quote.PolicyTermInMonths)
 
                         ' BonusInYear is assigned, not added to, so it holds the bonus of the
                         ' last month processed in the year.
-                        .BonusInYear.ValueElement(iyear) = Note
-                        BOPN(premmonth) = BOPN(premmonth) + Note
+                        .BonusInYear.ValueElement(iyear) = monthBonus
+                        BOPN(premmonth) = BOPN(premmonth) + monthBonus
 
 
                         'place these in the arrays denoting the months, not the years since to about 12 variables
