@@ -450,28 +450,28 @@ Public Class Rates
        ''' <returns></returns>
        ''' <remarks></remarks>
        Friend Function GetRPQRate(ByVal Year As Integer) As Double
-           Dim thing1 As Double = 0
-           Dim thing2 As Double = 0
-           Dim A As ObtaTec.QF = RdRates.RatesQF
+           Dim qRate As Double = 0
+           Dim maxRate As Double = 0
+           Dim qfRates As ObtaTec.QF = RdRates.RatesQF
 
            Select Case True
                ' Year is 1-based. A year past the table, or a rate of 1 or more, returns 1. The
                ' second case also keeps 1 - q away from zero or negative.
-               Case Year > A.Count
+               Case Year > qfRates.Count
                    Return 1
-               Case A.Qrates(Year - 1) >= 1
+               Case qfRates.Qrates(Year - 1) >= 1
                    Return 1
                Case Else
                    ' Converts q to q / (1 - q), caps it at 1, then spreads it monthly. For
                    ' example, q = 0.01 gives 0.010101 and then 0.000842.
-                   thing1 = A.Qrates(Year - 1) / (1 - A.Qrates(Year - 1))
-                   thing2 = 1
-                   thing1 = MinDouble(thing1, thing2)
-                   thing1 = thing1 / 12
+                   qRate = qfRates.Qrates(Year - 1) / (1 - qfRates.Qrates(Year - 1))
+                   maxRate = 1
+                   qRate = MinDouble(qRate, maxRate)
+                   qRate = qRate / 12
 
            End Select
-           A = Nothing
-           Return thing1
+           qfRates = Nothing
+           Return qRate
        End Function
 
        ''' <summary>
@@ -481,22 +481,22 @@ Public Class Rates
        ''' <returns></returns>
        ''' <remarks></remarks>
        Friend Function GetSPQRate(ByVal Year As Integer) As Double
-           Dim thing1 As Double = 0
-           Dim thing2 As Double = 0
-           Dim A As ObtaTec.QF = RdRates.RatesQF
+           Dim qRate As Double = 0
+           Dim maxRate As Double = 0
+           Dim qfRates As ObtaTec.QF = RdRates.RatesQF
            Select Case True
-               Case Year > A.Count
+               Case Year > qfRates.Count
                    Return 1
-               Case A.Qrates(Year - 1) >= 1
+               Case qfRates.Qrates(Year - 1) >= 1
                    Return 1
                Case Else
                    ' Same conversion as GetRPQRate but annual, with no division by 12.
-                   thing1 = A.Qrates(Year - 1) / (1 - A.Qrates(Year - 1))
-                   thing2 = 1
-                   thing1 = MinDouble(thing1, thing2)
+                   qRate = qfRates.Qrates(Year - 1) / (1 - qfRates.Qrates(Year - 1))
+                   maxRate = 1
+                   qRate = MinDouble(qRate, maxRate)
            End Select
-           A = Nothing
-           Return thing1
+           qfRates = Nothing
+           Return qRate
        End Function
 
 
