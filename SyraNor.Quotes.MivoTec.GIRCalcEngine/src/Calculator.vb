@@ -103,10 +103,10 @@ Public Class Calculator
         Dim lSurrPenaltyAmt As ResultSet = New ResultSet()
         Dim dTimeline As ResultSet = New ResultSet()
         Dim dSinglePremFund As Double
-        Dim lnterimCount As Integer
+        Dim runningMonth As Integer
 
 
-        lnterimCount = 1
+        runningMonth = 1
         dMonthlyGrowthRate = _quote.NetGrowthRate
 
         'First element of the Single Premium Base array will contain the single 
@@ -249,8 +249,8 @@ Public Class Calculator
                     End If
                     ' This is the month-end fund by running month from 1. GetRIY reads the entry
                     ' at the deferral month, which is the fund at the end of deferral.
-                    lFundSum_FMC_full(lnterimCount) = lMonthlyCharge(lYear)
-                    lnterimCount = lnterimCount + 1
+                    lFundSum_FMC_full(runningMonth) = lMonthlyCharge(lYear)
+                    runningMonth = runningMonth + 1
                 Next lMonth
 
                 ' Surrender factors apply only in years 1 to 5. After that the surrender value
