@@ -371,7 +371,7 @@ Public Class Calculator
         Dim dSurrFactor As Double
         dSurrFactor = Rates.DeallotcationRate
 
-        Dim Rand_Temp As Double
+        Dim requiredPremium As Double
 
         Dim MinSinglePrem As Integer
         Dim MaxSinglePrem As Double
@@ -408,7 +408,7 @@ Public Class Calculator
         'the formula give volume printed in the document require some enhancement
         'first collecting the sum of purchase price factors separately to the next year amount
 
-        Rand_Temp = SurrFundValTemp / (0.95 * dSurrFactor * annualfactorNom)
+        requiredPremium = SurrFundValTemp / (0.95 * dSurrFactor * annualfactorNom)
         _quote.SinglePremiumValue = SurrFundValTemp / (0.95 * dSurrFactor * annualfactorNom)
 
 
@@ -423,9 +423,9 @@ Public Class Calculator
         ' Clamps the premium to between 10000 and 1000000 and records which limit applied. A zero
         ' target gives 0 here and so takes the minimum. The projection below fills a separate
         ' Results that is not kept.
-        If Rand_Temp < dMinPremium Then
+        If requiredPremium < dMinPremium Then
             _tests.MinimumInvoked = True
-            Rand_Temp = MinSinglePrem
+            requiredPremium = MinSinglePrem
             _quote.SinglePremiumValue = MinSinglePrem
             _quote.Premium = dMinPremium
             results = New Results()
@@ -435,9 +435,9 @@ Public Class Calculator
         End If
 
 
-        If Rand_Temp > dMaxPremium Then
+        If requiredPremium > dMaxPremium Then
             _tests.MaximumInvoked = True
-            Rand_Temp = MaxSinglePrem
+            requiredPremium = MaxSinglePrem
             _quote.SinglePremiumValue = MaxSinglePrem
             _quote.Premium = dMaxPremium
             results = New Results()
@@ -447,7 +447,7 @@ Public Class Calculator
         End If
 
         'Regulatory direction for SDR 2, Issue 2
-        TargetVariables = Rand_Temp
+        TargetVariables = requiredPremium
         Exit Function
 
     End Function
