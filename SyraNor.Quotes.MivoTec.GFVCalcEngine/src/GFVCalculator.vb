@@ -156,13 +156,13 @@ Public Class GFVCalculator
         Get
             Select Case iFrequency
                 Case FREQ_MONTHLY
-                    Return 4
+                    Return POLICY_FEE_MONTHLY
                 Case FREQ_QUARTERLY
-                    Return 12
+                    Return POLICY_FEE_QUARTERLY
                 Case FREQ_HALFYEARLY
-                    Return 24
+                    Return POLICY_FEE_HALFYEARLY
                 Case FREQ_YEARLY
-                    Return 48
+                    Return POLICY_FEE_YEARLY
             End Select
         End Get
     End Property
