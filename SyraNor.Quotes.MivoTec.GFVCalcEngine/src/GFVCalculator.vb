@@ -665,9 +665,9 @@ Public Class GFVCalculator
                 Case Enumerators.QuoteType.Premium
                     dRet = Me.dCalcBasedOn * 12 / iFrequency
                 Case Enumerators.QuoteType.AnnunalBenefit
-                    dRet = (Me.dCalcBasedOn * rate * 12) + 48
+                    dRet = (Me.dCalcBasedOn * rate * 12) + ANNUAL_POLICY_FEE
                 Case Enumerators.QuoteType.MonthlyBenefit
-                    dRet = (Me.dAnnualBenefit * rate * 12) + 48
+                    dRet = (Me.dAnnualBenefit * rate * 12) + ANNUAL_POLICY_FEE
             End Select
 
         Else
@@ -678,11 +678,11 @@ Public Class GFVCalculator
 
                 Case Enumerators.QuoteType.AnnunalBenefit
 
-                    dRet = ((Me.dCalcBasedOn * rate * 12) + (Me.dLTCbenefit * LTCrate * 12)) + (Me.dCIbenefit * CIrate * 12) + 48
+                    dRet = ((Me.dCalcBasedOn * rate * 12) + (Me.dLTCbenefit * LTCrate * 12)) + (Me.dCIbenefit * CIrate * 12) + ANNUAL_POLICY_FEE
 
                 Case Enumerators.QuoteType.MonthlyBenefit
 
-                    dRet = ((Me.dAnnualBenefit * rate * 12) + (Me.dLTCbenefit * LTCrate * 12)) + (Me.dCIbenefit * CIrate * 12) + 48
+                    dRet = ((Me.dAnnualBenefit * rate * 12) + (Me.dLTCbenefit * LTCrate * 12)) + (Me.dCIbenefit * CIrate * 12) + ANNUAL_POLICY_FEE
 
             End Select
         End If
@@ -765,18 +765,17 @@ Public Class GFVCalculator
 
                     dAnnnetpremium = GetNetAnnualPremium()
 
-                    ' 48 is the annual policy fee written as a literal, as in
-                    ' GetNetAnnualPremium, so changing ANNUAL_POLICY_FEE changes neither.
+                    ' The annual policy fee that GetNetAnnualPremium added is taken off again.
                     ' Example: monthly premium 54 gives 648 per year; 648 - 48 = 600, and 600
                     ' / (0.005 * 12) = 10000.
-                    dRet = (dAnnnetpremium - 48) / (rate * 12)
+                    dRet = (dAnnnetpremium - ANNUAL_POLICY_FEE) / (rate * 12)
 
                 Else
                     dAnnnetpremium = GetNetAnnualPremium()
 
                     ' All three rates are summed because the riders insure the same annual
                     ' benefit as the main cover.
-                    dRet = (dAnnnetpremium - 48) / ((rate + CIrate + LTCrate) * 12)
+                    dRet = (dAnnnetpremium - ANNUAL_POLICY_FEE) / ((rate + CIrate + LTCrate) * 12)
                 End If
             Case Enumerators.QuoteType.MonthlyBenefit
                 dRet = Me.dCalcBasedOn * 12
