@@ -14,7 +14,7 @@ Friend Class Rates
     ''' <summary>
     ''' A percentage figure, so 1.5 means 1.5%. GrowthRate and BonusRate are fractions instead.
     ''' </summary>
-    Public Const Fund_Management_PercFee As Double = 1.5 '1.5% case 759.
+    Public Const Fund_Management_PercFee As Double = 1.5 '1.5%
     Public Const GrowthRate As Double = 0.06 '6% fund growth for LifetimeClass
     Public Const DebtRate As Integer = 0
     Public Const BonusRate As Double = 0.05 '5% simple annual bonus rate
