@@ -3140,9 +3140,9 @@ Public Class Calculator
             ElseIf _quote.mvarCDBOccu1 = 2 Then
                 CDbRate = CDbRate * (1 + _quote.Benefit1.mvarloadCDBper / 100)
             ElseIf _quote.mvarCDBOccu1 = 3 Then
-                CDbRate = CDbRate * (1 + _quote.Benefit1.mvarloadCDBper / 100) * 1.5
+                CDbRate = CDbRate * (1 + _quote.Benefit1.mvarloadCDBper / 100) * Rates.CDB_OccCls3_Load
             ElseIf _quote.mvarCDBOccu1 = 4 Then
-                CDbRate = CDbRate * (1 + _quote.Benefit1.mvarloadCDBper / 100) * 2
+                CDbRate = CDbRate * (1 + _quote.Benefit1.mvarloadCDBper / 100) * Rates.CDB_OccCls4_Load
             End If
 
             ' Option 3 charges SI at (accelerated rate - life rate). Options 2 and 4 charge the
@@ -3203,9 +3203,9 @@ Public Class Calculator
             ElseIf _quote.mvarCDBOccu2 = 2 Then
                 CDbRate2 = CDbRate2 * (1 + _quote.Benefit2.mvarloadCDBper / 100)
             ElseIf _quote.mvarCDBOccu2 = 3 Then
-                CDbRate2 = CDbRate2 * 1.5 * (1 + _quote.Benefit2.mvarloadCDBper / 100)
+                CDbRate2 = CDbRate2 * Rates.CDB_OccCls3_Load * (1 + _quote.Benefit2.mvarloadCDBper / 100)
             ElseIf _quote.mvarCDBOccu2 = 4 Then
-                CDbRate2 = CDbRate2 * 2 * (1 + _quote.Benefit2.mvarloadCDBper / 100)
+                CDbRate2 = CDbRate2 * Rates.CDB_OccCls4_Load * (1 + _quote.Benefit2.mvarloadCDBper / 100)
             End If
 
             If _quote.mvarlifeind <> 0 Then
