@@ -2050,7 +2050,7 @@ Public Class Calculator
     Private Function TermToSixtyFive() As Integer
         Dim anb_inner As Integer
         anb_inner = SharedFunctionality.MaxInteger(_quote.ANB_atPolicyAnn, _quote.ANB2_atPolicyAnn)
-        TermToSixtyFive = 65 - anb_inner + 1
+        TermToSixtyFive = Age_Stop_Indexing - anb_inner + 1
     End Function
 
     Private Function InterpolateFundValuesExtra(ByRef point1 As Double, ByRef point2 As Double) As Double
