@@ -418,7 +418,7 @@ Public Class BUSCalculator
         ' 1.375 = 727.27, rounded to 727.
         _MonthlyFixBenefit = Math.Round(_MonthlyBenefitNonRounded / (1D + LoadingFactor), 0, MidpointRounding.AwayFromZero)
 
-        RidersNetPremium = (FREQ_YEARLY * (StandardRate * (12 / NoOfPayments)))
+        RidersNetPremium = (FREQ_YEARLY * (StandardRate * (FREQ_YEARLY / NoOfPayments)))
 
         Select Case CalculationMode
 
