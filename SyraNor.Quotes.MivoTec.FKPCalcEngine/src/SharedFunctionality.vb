@@ -126,7 +126,7 @@ Friend Class SharedFunctionality
 
 		If MyAgeOrTerm = 1 Then
 			' For a term the month count is simply years times twelve.
-			GetNumMonths = CType(MyRetAge * 12, Integer)
+			GetNumMonths = MyRetAge * 12
 		Else
 			'Calculating Retirement/Termination date.
 			intMonth = DOB.Month '"00"
