@@ -1196,12 +1196,7 @@ Public Class Calculator
 #End Region
 
   Public Function GetCOBE() As String
-    Dim Temp As String = ""
-
-    Temp = GetCoverageCobe(PartSurrs)
-
-
-    Return Temp
+    Return GetCoverageCobe(PartSurrs)
   End Function
 
   Friend Function GetCoverageCobe(ByVal CommissionOption As CommissionOptions) As String
