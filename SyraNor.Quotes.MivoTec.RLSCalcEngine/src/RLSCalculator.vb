@@ -546,11 +546,8 @@ Public Class RLSCalculator
     ''' <remarks>Monthly/Quarterly/Semi-Annual/Annual costs.</remarks>
     Public ReadOnly Property RenewalCosts() As Decimal
         Get
-            Dim renewalCostValue As Decimal 'Stores the Renewal costs applied for cover mix, Life mix and programme of insurance
             ' The same 30 is returned for every frequency, product and mode.
-            renewalCostValue = RENEWAL_COST
-
-            Return renewalCostValue
+            Return RENEWAL_COST
         End Get
     End Property
     ''' <summary>
@@ -561,11 +558,9 @@ Public Class RLSCalculator
     ''' <remarks>Money LaunderingFormCheck is Required if needed.</remarks>
     Public ReadOnly Property IsMoneyLaunderingFormRequired() As Boolean
         Get
-            Dim isFormRequired As Boolean
             ' Re-runs the year-by-year check on every read, at two rate lookups per policy
             ' year. Read it after Calculate, whose rates and inputs it uses.
-            isFormRequired = MoneyLaunderingFormCheck()
-            Return isFormRequired
+            Return MoneyLaunderingFormCheck()
         End Get
     End Property
 
