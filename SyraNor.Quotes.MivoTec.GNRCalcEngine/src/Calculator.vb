@@ -1410,7 +1410,6 @@ Public Class Calculator
     ''' </summary>
     Public Function CalcFinalSumOfPremiums() As Double ' SumOfPremium
 
-        Dim result As Double ' SumOfPremium
         'If part surrenders is not available then Total of regular premiums does not take the part surrender into account.
         Dim PaymentTerminMonths As Integer
 
@@ -1446,9 +1445,7 @@ Public Class Calculator
 
         REAL_PUP = ModifiedPaymentTerm * annualpremium
 
-        result = REAL_PUP
-
-        Return result
+        Return REAL_PUP
     End Function
 
     ''' <summary>
