@@ -1636,7 +1636,6 @@ Public Class Calculator
         Dim BU_Rate As String = String.Empty
         Dim WOP_Rate As String = String.Empty
         Dim Indexation As String = Dynamic
-        Dim retVal As String = String.Empty
 
 
         ' Maps the 1.75 stored for the BBG text back to that text, the reverse of the Dynamic
@@ -1670,9 +1669,8 @@ Public Class Calculator
             End If
             Coverage = Coverage & "/" & WOP_Rate
         End If
-        retVal = Coverage
 
-        Return retVal
+        Return Coverage
 
     End Function
 
