@@ -79,7 +79,6 @@ Public Class Rates
 
 	Friend Shared Function GetSurrenderPenaltySP(ByVal Year As Integer, ByVal YearsRemaining As Integer) As Double
 		Dim SPenYears As Double = 0
-		Dim ReturnVal As Double = 0
 		' With 5 or fewer years remaining, or Year outside 1 to 12, the penalty is 0. For
 		' example, Year 6 with 10 years remaining gives 0.04.
 		If YearsRemaining > 5 Then
@@ -90,8 +89,7 @@ Public Class Rates
                    Case Year >= 11 And Year <= 12 : SPenYears = 2
 			End Select
 		End If
-		ReturnVal = SPenYears / 100
-		Return ReturnVal
+		Return SPenYears / 100
 	End Function
 
 
