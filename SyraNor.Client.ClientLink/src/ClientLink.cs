@@ -105,28 +105,28 @@ namespace SyraNor.Client.ClientLink.Configuration
 
 		public ClientConfiguration()
 		{
-			String appSetting = System.Configuration.ConfigurationManager.AppSettings["SecurityTokenServiceEndpoint"];
-			String appSetting2 = System.Configuration.ConfigurationManager.AppSettings["ClientLinkServiceEndpoint"];
-			String appSetting3 = System.Configuration.ConfigurationManager.AppSettings["CertificateLocation"];
-			String text = System.Configuration.ConfigurationManager.AppSettings["ClientLinkEnvironment"];
+			String securityTokenServiceEndpoint = System.Configuration.ConfigurationManager.AppSettings["SecurityTokenServiceEndpoint"];
+			String clientLinkServiceEndpoint = System.Configuration.ConfigurationManager.AppSettings["ClientLinkServiceEndpoint"];
+			String certificateLocation = System.Configuration.ConfigurationManager.AppSettings["CertificateLocation"];
+			String environmentName = System.Configuration.ConfigurationManager.AppSettings["ClientLinkEnvironment"];
 			// All three overrides must be present together; if any one is missing or empty, the
 			// others are ignored and the environment table decides the endpoints and certificate.
-			if (!string.IsNullOrEmpty(appSetting) && !string.IsNullOrEmpty(appSetting2) && !string.IsNullOrEmpty(appSetting3))
+			if (!string.IsNullOrEmpty(securityTokenServiceEndpoint) && !string.IsNullOrEmpty(clientLinkServiceEndpoint) && !string.IsNullOrEmpty(certificateLocation))
 			{
-				ClientLinkService = new ClientLinkServiceConfiguration(appSetting2, "urn:getClientLink");
-				Security = new SecurityConfiguration(appSetting, Util.CertificateUtil.GetCertificate(appSetting3));
+				ClientLinkService = new ClientLinkServiceConfiguration(clientLinkServiceEndpoint, "urn:getClientLink");
+				Security = new SecurityConfiguration(securityTokenServiceEndpoint, Util.CertificateUtil.GetCertificate(certificateLocation));
 			}
 			else
 			{
 				// An unset ClientLinkEnvironment setting falls back to production, not a test
 				// environment.
 				Environment environment = Environment.PROD;
-				if (!string.IsNullOrEmpty(text))
+				if (!string.IsNullOrEmpty(environmentName))
 				{
 					// Enum.Parse is case-sensitive and throws ArgumentException for any name that
 					// is not an Environment member; a numeric string such as "9" parses without
 					// error but matches no branch below.
-					environment = (Environment)Enum.Parse(typeof(Environment), text.ToString());
+					environment = (Environment)Enum.Parse(typeof(Environment), environmentName);
 				}
 				// Any value outside the six handled branches leaves Security and ClientLinkService
 				// null, so Build() then throws a NullReferenceException.
