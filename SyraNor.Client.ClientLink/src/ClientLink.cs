@@ -146,38 +146,28 @@ namespace SyraNor.Client.ClientLink.Configuration
 			}
 			else if (environment == Environment.FIT_CL_INTERNAL)
 			{
-				SecurityConfiguration security = new SecurityConfiguration("http://fit-gateway.insurer.example/ElveRoSecurityTokenService/2.2.0.1.0/SecurityTokenService.svc/X509CertificateLogin", Util.CertificateUtil.GetCertificate("Security.Certs.UAT.valberel_uat.p12"));
-				ClientLinkServiceConfiguration clientLinkService = new ClientLinkServiceConfiguration("http://fit-gateway.insurer.example/ClientLinkService/1.0.0.0.0/ClientLink.svc", "urn:getClientLink");
-				Security = security;
-				ClientLinkService = clientLinkService;
+				Security = new SecurityConfiguration("http://fit-gateway.insurer.example/ElveRoSecurityTokenService/2.2.0.1.0/SecurityTokenService.svc/X509CertificateLogin", Util.CertificateUtil.GetCertificate("Security.Certs.UAT.valberel_uat.p12"));
+				ClientLinkService = new ClientLinkServiceConfiguration("http://fit-gateway.insurer.example/ClientLinkService/1.0.0.0.0/ClientLink.svc", "urn:getClientLink");
 			}
 			else if (environment == Environment.UAT_CL_INTERNAL)
 			{
-				SecurityConfiguration security2 = new SecurityConfiguration("https://uat-gateway.insurer.example/ElveRoSecurityTokenService/2.2.0.1.0/SecurityTokenService.svc/X509CertificateLogin", Util.CertificateUtil.GetCertificate("Security.Certs.UAT.valberel_uat.p12"));
-				ClientLinkServiceConfiguration clientLinkService2 = new ClientLinkServiceConfiguration("https://uat-gateway.insurer.example/ClientLinkService/1.0.0.0.0/ClientLink.svc", "urn:getClientLink");
-				Security = security2;
-				ClientLinkService = clientLinkService2;
+				Security = new SecurityConfiguration("https://uat-gateway.insurer.example/ElveRoSecurityTokenService/2.2.0.1.0/SecurityTokenService.svc/X509CertificateLogin", Util.CertificateUtil.GetCertificate("Security.Certs.UAT.valberel_uat.p12"));
+				ClientLinkService = new ClientLinkServiceConfiguration("https://uat-gateway.insurer.example/ClientLinkService/1.0.0.0.0/ClientLink.svc", "urn:getClientLink");
 			}
 			else if (environment == Environment.UAT)
 			{
-				SecurityConfiguration security3 = new SecurityConfiguration("https://elvero-uat.insurer.example/ElveRoSecurityTokenService/2.2.0.1.0/SecurityTokenService.svc/X509CertificateLogin", Util.CertificateUtil.GetCertificate("Security.Certs.UAT.valberel_uat.p12"));
-				ClientLinkServiceConfiguration clientLinkService3 = new ClientLinkServiceConfiguration("https://elvero-uat.insurer.example/ClientLinkService/1.0.0.0.0/ClientLink.svc", "urn:getClientLink");
-				Security = security3;
-				ClientLinkService = clientLinkService3;
+				Security = new SecurityConfiguration("https://elvero-uat.insurer.example/ElveRoSecurityTokenService/2.2.0.1.0/SecurityTokenService.svc/X509CertificateLogin", Util.CertificateUtil.GetCertificate("Security.Certs.UAT.valberel_uat.p12"));
+				ClientLinkService = new ClientLinkServiceConfiguration("https://elvero-uat.insurer.example/ClientLinkService/1.0.0.0.0/ClientLink.svc", "urn:getClientLink");
 			}
 			else if (environment == Environment.PROD)
 			{
-				SecurityConfiguration security4 = new SecurityConfiguration("https://elvero.insurer.example/ElveRoSecurityTokenService/2.2.0.1.0/SecurityTokenService.svc/X509CertificateLogin", Util.CertificateUtil.GetCertificate("Security.Certs.PROD.valberel_prod.p12"));
-				ClientLinkServiceConfiguration clientLinkService4 = new ClientLinkServiceConfiguration("https://elvero.insurer.example/ClientLinkService/1.0.0.0.0/ClientLink.svc", "urn:getClientLink");
-				Security = security4;
-				ClientLinkService = clientLinkService4;
+				Security = new SecurityConfiguration("https://elvero.insurer.example/ElveRoSecurityTokenService/2.2.0.1.0/SecurityTokenService.svc/X509CertificateLogin", Util.CertificateUtil.GetCertificate("Security.Certs.PROD.valberel_prod.p12"));
+				ClientLinkService = new ClientLinkServiceConfiguration("https://elvero.insurer.example/ClientLinkService/1.0.0.0.0/ClientLink.svc", "urn:getClientLink");
 			}
 			else if (environment == Environment.PROD_CL_INTERNAL)
 			{
-				SecurityConfiguration security5 = new SecurityConfiguration("https://prod-gateway.insurer.example/ElveRoSecurityTokenService/2.2.0.1.0/SecurityTokenService.svc/X509CertificateLogin", Util.CertificateUtil.GetCertificate("Security.Certs.PROD.valberel_prod.p12"));
-				ClientLinkServiceConfiguration clientLinkService5 = new ClientLinkServiceConfiguration("https://prod-gateway.insurer.example/ClientLinkService/1.0.0.0.0/ClientLink.svc", "urn:getClientLink");
-				Security = security5;
-				ClientLinkService = clientLinkService5;
+				Security = new SecurityConfiguration("https://prod-gateway.insurer.example/ElveRoSecurityTokenService/2.2.0.1.0/SecurityTokenService.svc/X509CertificateLogin", Util.CertificateUtil.GetCertificate("Security.Certs.PROD.valberel_prod.p12"));
+				ClientLinkService = new ClientLinkServiceConfiguration("https://prod-gateway.insurer.example/ClientLinkService/1.0.0.0.0/ClientLink.svc", "urn:getClientLink");
 			}
 		}
 
