@@ -54,12 +54,12 @@ namespace SyraNor.Client.ClientLink
 			ElveRoClient.ElveRoResponse elveRoResponse = this.ElveRoClient.Execute(request);
 			// Single throws InvalidOperationException if the response holds zero or several
 			// ClientLink elements; the same applies to RetrievalCode on the next line.
-			System.Xml.Linq.XElement xElement2 = System.Linq.Enumerable.Single(elveRoResponse.SoapResponse.Descendants(xNamespace + "ClientLink"));
-			System.Xml.Linq.XElement xElement3 = System.Linq.Enumerable.Single(elveRoResponse.SoapResponse.Descendants(xNamespace + "RetrievalCode"));
+			System.Xml.Linq.XElement clientLinkElement = System.Linq.Enumerable.Single(elveRoResponse.SoapResponse.Descendants(xNamespace + "ClientLink"));
+			System.Xml.Linq.XElement retrievalCodeElement = System.Linq.Enumerable.Single(elveRoResponse.SoapResponse.Descendants(xNamespace + "RetrievalCode"));
 			return new Messages.ClientLinkResponse
 			{
-				ClientLinkUrl = xElement2.Value,
-				RetrievalCode = xElement3.Value
+				ClientLinkUrl = clientLinkElement.Value,
+				RetrievalCode = retrievalCodeElement.Value
 			};
 		}
 
