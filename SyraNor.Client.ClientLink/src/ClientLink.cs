@@ -32,8 +32,8 @@ namespace SyraNor.Client.ClientLink
 		/// </summary>
 		public Messages.ClientLinkResponse GetClientLink(string initiatorId, Quotes.QuariNia.Interfaces.IQuote quote, Quotes.QuariNia.Contacts.Broker broker, IDictionary<string, IDictionary<string, object>> partnerInformation)
 		{
-			string initiatorName = "ClientLink Service";
-			IpML.Domain.IpML quoteAsIpML = IpML.Handler.ObjectMapper.GetQuoteAsIpML(quote, broker, initiatorId, initiatorName);
+			string recipientId = "ClientLink Service";
+			IpML.Domain.IpML quoteAsIpML = IpML.Handler.ObjectMapper.GetQuoteAsIpML(quote, broker, initiatorId, recipientId);
 			// A null partner map is allowed and adds no sections; each key becomes a separate
 			// application section, in dictionary order.
 			if (partnerInformation != null)
