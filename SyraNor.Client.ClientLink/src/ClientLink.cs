@@ -198,7 +198,7 @@ namespace SyraNor.Client.ClientLink.Configuration
 
 		public ClientConfiguration WithProxy(string proxy, string username, string password, string domain)
 		{
-			System.Net.WebProxy proxy2 = new System.Net.WebProxy
+			System.Net.WebProxy webProxy = new System.Net.WebProxy
 			{
 				UseDefaultCredentials = true,
 				Address = new Uri(proxy)
@@ -208,13 +208,13 @@ namespace SyraNor.Client.ClientLink.Configuration
 			// stays true.
 			if (username != null && password != null && domain != null)
 			{
-				proxy2.Credentials = new System.Net.NetworkCredential(username, password, domain);
+				webProxy.Credentials = new System.Net.NetworkCredential(username, password, domain);
 			}
 			else if (username != null && password != null)
 			{
-				proxy2.Credentials = new System.Net.NetworkCredential(username, password);
+				webProxy.Credentials = new System.Net.NetworkCredential(username, password);
 			}
-			Proxy = proxy2;
+			Proxy = webProxy;
 			// Returns the same instance so calls can chain, e.g. new
 			// ClientConfiguration(Environment.UAT).WithProxy(url).Build().
 			return this;
