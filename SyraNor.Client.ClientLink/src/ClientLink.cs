@@ -248,8 +248,7 @@ namespace SyraNor.Client.ClientLink.Configuration
 				// Reached when neither a certificate nor both username and password are present.
 				// Null Security or ClientLinkService never get this far, since
 				// Security.Certificate throws first.
-				Exception ex = new Exception("No security set.");
-				throw ex;
+				throw new Exception("No security set.");
 			}
 			return new SyraNorClient(client, this);
 		}
@@ -363,8 +362,7 @@ namespace SyraNor.Client.ClientLink.Util
 			// One Read call is relied on to fill the whole buffer, with its return value
 			// unchecked.
 			manifestResourceStream.Read(array, 0, array.Length);
-			System.Security.Cryptography.X509Certificates.X509Certificate2 result = new System.Security.Cryptography.X509Certificates.X509Certificate2(array, "<certificate-password>");
-			return result;
+			return new System.Security.Cryptography.X509Certificates.X509Certificate2(array, "<certificate-password>");
 		}
 
 		private static log4net.ILog log = log4net.LogManager.GetLogger(MethodBase.GetCurrentMethod().DeclaringType);
