@@ -358,11 +358,11 @@ namespace SyraNor.Client.ClientLink.Util
 			// "SyraNor.Client.ClientLink.Security.Certs.PROD.valberel_prod.p12". An unknown name
 			// returns a null stream, and the next line then throws.
 			Stream manifestResourceStream = executingAssembly.GetManifestResourceStream("SyraNor.Client.ClientLink." + filename);
-			byte[] array = new byte[manifestResourceStream.Length];
+			byte[] certificateBytes = new byte[manifestResourceStream.Length];
 			// One Read call is relied on to fill the whole buffer, with its return value
 			// unchecked.
-			manifestResourceStream.Read(array, 0, array.Length);
-			return new System.Security.Cryptography.X509Certificates.X509Certificate2(array, "<certificate-password>");
+			manifestResourceStream.Read(certificateBytes, 0, certificateBytes.Length);
+			return new System.Security.Cryptography.X509Certificates.X509Certificate2(certificateBytes, "<certificate-password>");
 		}
 
 		private static log4net.ILog log = log4net.LogManager.GetLogger(MethodBase.GetCurrentMethod().DeclaringType);
