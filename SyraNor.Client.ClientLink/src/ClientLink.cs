@@ -345,10 +345,6 @@ namespace SyraNor.Client.ClientLink.Util
 {
 	internal class CertificateUtil
 	{
-		public CertificateUtil()
-		{
-		}
-
 		public static System.Security.Cryptography.X509Certificates.X509Certificate2 GetCertificate(string filename)
 		{
 			log.Debug(string.Format("GetCertificate({0})", filename));
