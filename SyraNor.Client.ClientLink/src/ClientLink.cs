@@ -48,14 +48,14 @@ namespace SyraNor.Client.ClientLink
 
 		private Messages.ClientLinkResponse GetClientLinkData(System.Xml.Linq.XElement quotationData)
 		{
-			System.Xml.Linq.XNamespace xNamespace = "http://www.insurer.example/clientlink";
+			System.Xml.Linq.XNamespace clientLinkNamespace = "http://www.insurer.example/clientlink";
 			log.Debug("Running ElveRo request.");
 			ElveRoClient.ElveRoRequest request = this.CreateRequestMessage(quotationData);
 			ElveRoClient.ElveRoResponse elveRoResponse = this.ElveRoClient.Execute(request);
 			// Single throws InvalidOperationException if the response holds zero or several
 			// ClientLink elements; the same applies to RetrievalCode on the next line.
-			System.Xml.Linq.XElement clientLinkElement = System.Linq.Enumerable.Single(elveRoResponse.SoapResponse.Descendants(xNamespace + "ClientLink"));
-			System.Xml.Linq.XElement retrievalCodeElement = System.Linq.Enumerable.Single(elveRoResponse.SoapResponse.Descendants(xNamespace + "RetrievalCode"));
+			System.Xml.Linq.XElement clientLinkElement = System.Linq.Enumerable.Single(elveRoResponse.SoapResponse.Descendants(clientLinkNamespace + "ClientLink"));
+			System.Xml.Linq.XElement retrievalCodeElement = System.Linq.Enumerable.Single(elveRoResponse.SoapResponse.Descendants(clientLinkNamespace + "RetrievalCode"));
 			return new Messages.ClientLinkResponse
 			{
 				ClientLinkUrl = clientLinkElement.Value,
@@ -65,10 +65,10 @@ namespace SyraNor.Client.ClientLink
 
 		private ElveRoClient.ElveRoRequest CreateRequestMessage(System.Xml.Linq.XElement quotationData)
 		{
-			System.Xml.Linq.XNamespace xNamespace = "http://www.insurer.example/clientlink";
+			System.Xml.Linq.XNamespace clientLinkNamespace = "http://www.insurer.example/clientlink";
 			// The wrapper elements getClientLink/Request must share the namespace that
 			// GetClientLinkData reads the reply from.
-			System.Xml.Linq.XElement content = new System.Xml.Linq.XElement(xNamespace + "getClientLink", new System.Xml.Linq.XElement(xNamespace + "Request", quotationData));
+			System.Xml.Linq.XElement content = new System.Xml.Linq.XElement(clientLinkNamespace + "getClientLink", new System.Xml.Linq.XElement(clientLinkNamespace + "Request", quotationData));
 			ElveRoClient.ElveRoRequest request = new ElveRoClient.ElveRoRequest
 			{
 				Endpoint = this.Configuration.ClientLinkService.Endpoint,
