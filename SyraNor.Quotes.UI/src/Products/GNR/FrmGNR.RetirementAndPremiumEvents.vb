@@ -160,7 +160,7 @@ Partial Friend Class FrmGNR
         Dim LastSelectedIndex As Integer = -1
         Dim cntLoop As Integer
         Dim LastSelectedPeriod As String
-        Dim MinimumGuarantputPeriod As Integer
+        Dim MinimumGuaranteePeriod As Integer
         Dim MaximumGuaranteePeriod As Integer
         Dim Idx As Integer = 0
 
@@ -179,18 +179,18 @@ Partial Friend Class FrmGNR
             ' term. Example: Min_Term 5, Min_Age 70, term 20, age 40 gives Max(5, 5 + (70 - 20 -
             ' 40)) = 15. With Max_Term 20 and Max_Age 85 the upper bound is Min(20, 85 - 20 - 40)
             ' = 20, so periods 15 to 20 are offered.
-            MinimumGuarantputPeriod = Math.Max(prodRules.Min_Term_GuaranteedPeriod, prodRules.Min_Term_GuaranteedPeriod + (prodRules.Min_Age_GuaranteedPeriod - TermOrRetirementAge - CurrentAge))
+            MinimumGuaranteePeriod = Math.Max(prodRules.Min_Term_GuaranteedPeriod, prodRules.Min_Term_GuaranteedPeriod + (prodRules.Min_Age_GuaranteedPeriod - TermOrRetirementAge - CurrentAge))
             MaximumGuaranteePeriod = Math.Min(prodRules.Max_Term_GuaranteedPeriod, prodRules.Max_Age_GuaranteedPeriod - TermOrRetirementAge - CurrentAge)
         Else
             ' Here TermOrRetirementAge is an age, so CurrentAge does not enter. Example:
             ' retirement age 67 with Min_Term 5, Min_Age 70, Max_Term 20 and Max_Age 85 gives
             ' Max(5, 5 + 3) = 8 and Min(20, 85 - 67) = 18. When the lower bound exceeds the upper,
             ' the loop adds nothing and the combo ends up disabled.
-            MinimumGuarantputPeriod = Math.Max(prodRules.Min_Term_GuaranteedPeriod, prodRules.Min_Term_GuaranteedPeriod + (prodRules.Min_Age_GuaranteedPeriod - TermOrRetirementAge))
+            MinimumGuaranteePeriod = Math.Max(prodRules.Min_Term_GuaranteedPeriod, prodRules.Min_Term_GuaranteedPeriod + (prodRules.Min_Age_GuaranteedPeriod - TermOrRetirementAge))
             MaximumGuaranteePeriod = Math.Min(prodRules.Max_Term_GuaranteedPeriod, prodRules.Max_Age_GuaranteedPeriod - TermOrRetirementAge)
         End If
 
-        For SelectedPeriod = MinimumGuarantputPeriod To MaximumGuaranteePeriod
+        For SelectedPeriod = MinimumGuaranteePeriod To MaximumGuaranteePeriod
             If SelectedPeriod Mod 1 = 0 Then
                 ' The combo is enabled once the first period is added. The checks below disable it
                 ' again for zero or one entry.
