@@ -744,9 +744,9 @@ Namespace Products.GNP
         Private Sub cmbWaiverOfPremium_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles cmbWaiverOfPremium.Validating, cmbBU.Validating
             ' Cancel is captured before RefreshForm and written back afterwards. Validation of the
             ' WOP and BU combos therefore ends with the same Cancel value it started with.
-            Dim Cancel_Renamed As Boolean = eventArgs.Cancel
+            Dim cancelBeforeRefresh As Boolean = eventArgs.Cancel
             RefreshForm(True, False, False)
-            eventArgs.Cancel = Cancel_Renamed
+            eventArgs.Cancel = cancelBeforeRefresh
         End Sub
 
         Private Sub cmbIndexationRate_ClickEvent(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbIndexationRate.Click
