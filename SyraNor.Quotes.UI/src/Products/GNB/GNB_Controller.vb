@@ -303,7 +303,7 @@ Namespace Products.GNB
                 'Show BusyGIF
                 _quoteForm.MainForm.UpdateStatusBusy()
 
-                Dim printOptions2 As SyraNor.Quotes.QuariNia.Printing.PrintOptions = printOptions.GetPrintData()
+                Dim offerPrintOptions As SyraNor.Quotes.QuariNia.Printing.PrintOptions = printOptions.GetPrintData()
 
                 If printOptions.PrintStandardOffer = True Then
                     CallPrint(_quoteForm.GetQuoteInput(), broker, printOptions.GetPrintData())
@@ -311,29 +311,29 @@ Namespace Products.GNB
 
                 If printOptions.PrintOffer1 = True Then
                     ' Only the standard offer is printed with the output file name chosen in the
-                    ' dialog. Each offer print clears it on the shared printOptions2, so no offer
+                    ' dialog. Each offer print clears it on the shared offerPrintOptions, so no offer
                     ' is written to that name.
-                    If Not String.IsNullOrEmpty(printOptions2.OutputFileName) Then
-                        printOptions2.OutputFileName = String.Empty
+                    If Not String.IsNullOrEmpty(offerPrintOptions.OutputFileName) Then
+                        offerPrintOptions.OutputFileName = String.Empty
                     End If
                     ' Each rated offer input is rebuilt at print time by a new rating-free
                     ' calculation from the current form values, not taken from the displayed
                     ' results.
-                    CallPrint(GetRatedQuoteOffer1(), broker, printOptions2)
+                    CallPrint(GetRatedQuoteOffer1(), broker, offerPrintOptions)
                 End If
 
                 If printOptions.PrintOffer2 = True Then
-                    If Not String.IsNullOrEmpty(printOptions2.OutputFileName) Then
-                        printOptions2.OutputFileName = String.Empty
+                    If Not String.IsNullOrEmpty(offerPrintOptions.OutputFileName) Then
+                        offerPrintOptions.OutputFileName = String.Empty
                     End If
-                    CallPrint(GetRatedQuoteOffer2(), broker, printOptions2)
+                    CallPrint(GetRatedQuoteOffer2(), broker, offerPrintOptions)
                 End If
 
                 If printOptions.PrintOffer3 = True Then
-                    If Not String.IsNullOrEmpty(printOptions2.OutputFileName) Then
-                        printOptions2.OutputFileName = String.Empty
+                    If Not String.IsNullOrEmpty(offerPrintOptions.OutputFileName) Then
+                        offerPrintOptions.OutputFileName = String.Empty
                     End If
-                    CallPrint(GetRatedQuoteOffer3(), broker, printOptions2)
+                    CallPrint(GetRatedQuoteOffer3(), broker, offerPrintOptions)
                 End If
 
                 'Hide BusyGIF
