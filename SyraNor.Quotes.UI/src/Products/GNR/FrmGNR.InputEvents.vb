@@ -590,7 +590,7 @@ Partial Friend Class FrmGNR
         ' Rows start below 90 in steps of 30: BU sits at 120, and WOP sits at 150 with BU or at
         ' 120 without it.
         Dim initialTop As Integer = 90
-        Dim detaSpacing As Integer = 30
+        Dim rowSpacing As Integer = 30
         Dim rowMultiplier As Integer = 1
 
         'BU
@@ -609,11 +609,11 @@ Partial Friend Class FrmGNR
 
         If quoteInput.BUBenefit.HasBenefit Then
 
-            lblBURating.Top = initialTop + (detaSpacing * rowMultiplier)
-            txtBU_PercentAdd.Top = initialTop + (detaSpacing * rowMultiplier)
+            lblBURating.Top = initialTop + (rowSpacing * rowMultiplier)
+            txtBU_PercentAdd.Top = initialTop + (rowSpacing * rowMultiplier)
 
-            txtBU_PerMilleAddition.Top = initialTop + (detaSpacing * rowMultiplier)
-            txtBU_PerMilleDuration.Top = initialTop + (detaSpacing * rowMultiplier)
+            txtBU_PerMilleAddition.Top = initialTop + (rowSpacing * rowMultiplier)
+            txtBU_PerMilleDuration.Top = initialTop + (rowSpacing * rowMultiplier)
 
             txtBU_PerMilleAddition.Enabled = True
             ' The per-mille duration may be entered only once a per-mille addition has text.
@@ -631,11 +631,11 @@ Partial Friend Class FrmGNR
         End If
 
         If quoteInput.WOPBenefit.HasBenefit Then
-            _lblLoading_WOP.Top = initialTop + (detaSpacing * rowMultiplier)
-            txtWOP_PercentAdd.Top = initialTop + (detaSpacing * rowMultiplier)
+            _lblLoading_WOP.Top = initialTop + (rowSpacing * rowMultiplier)
+            txtWOP_PercentAdd.Top = initialTop + (rowSpacing * rowMultiplier)
 
-            txtWOP_PerMilleAddition.Top = initialTop + (detaSpacing * rowMultiplier)
-            txtWOP_PerMilleDuration.Top = initialTop + (detaSpacing * rowMultiplier)
+            txtWOP_PerMilleAddition.Top = initialTop + (rowSpacing * rowMultiplier)
+            txtWOP_PerMilleDuration.Top = initialTop + (rowSpacing * rowMultiplier)
 
             ' WOP per-mille fields are always shown disabled.
             txtWOP_PerMilleAddition.Enabled = False
