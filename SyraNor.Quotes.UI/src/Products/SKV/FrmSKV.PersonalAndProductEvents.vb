@@ -912,19 +912,19 @@ Partial Friend Class FrmSKV
     Private Sub txtLife1LifeCoverRatio_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtLife1LifeCoverRatio.Validating
         If SuppressEvents Then Exit Sub
 
-        Dim myInt As Integer = ToInt32(txtLife1LifeCoverRatio.Text)
+        Dim lifeCoverRatio As Integer = ToInt32(txtLife1LifeCoverRatio.Text)
 
         Dim NOK As Boolean = True
         ' The permitted life-cover ratio depends on the cover option's index. Index 3 allows 50 to
         ' 99, index 4 allows 1 to 99, and any other index checks only the upper bound of 99. The
         ' checks are ElseIf branches, so at most one error is shown.
-        If (cmbLife1CoverOption.SelectedIndex = 3) AndAlso ((myInt < 50) OrElse (myInt > 99)) Then
+        If (cmbLife1CoverOption.SelectedIndex = 3) AndAlso ((lifeCoverRatio < 50) OrElse (lifeCoverRatio > 99)) Then
             ShowError(GetLabelForTag(14109))
             NOK = False
-        ElseIf (cmbLife1CoverOption.SelectedIndex = 4) AndAlso ((myInt < 1) OrElse (myInt > 99)) Then
+        ElseIf (cmbLife1CoverOption.SelectedIndex = 4) AndAlso ((lifeCoverRatio < 1) OrElse (lifeCoverRatio > 99)) Then
             ShowError(GetLabelForTag(14108))
             NOK = False
-        ElseIf (myInt > 99) Then
+        ElseIf (lifeCoverRatio > 99) Then
             ShowError(GetLabelForTag(14091))
             NOK = False
         End If
@@ -933,7 +933,7 @@ Partial Friend Class FrmSKV
             ' The serious-illness ratio is always the remainder of 100. For example, a life-cover
             ' ratio of 70 gives 30, and 99 gives 1. Under an option with no lower bound, 0 passes
             ' and gives 100.
-            txtLife1SeriousIllnessRatio.Text = CStr(100 - myInt)
+            txtLife1SeriousIllnessRatio.Text = CStr(100 - lifeCoverRatio)
             EnableCalculation()
         Else
             ' On rejection both halves are put back to an even 50/50 split, which keeps them
@@ -970,23 +970,23 @@ Partial Friend Class FrmSKV
     Private Sub txtLife2LifeCoverRatio_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtLife2LifeCoverRatio.Validating
         If SuppressEvents Then Exit Sub
 
-        Dim myInt As Integer = ToInt32(txtLife2LifeCoverRatio.Text)
+        Dim lifeCoverRatio As Integer = ToInt32(txtLife2LifeCoverRatio.Text)
         Dim NOK As Boolean = True
         ' Same ranges as the first life, but tested against the second life's own cover option.
-        If (cmbLife2CoverOption.SelectedIndex = 3) AndAlso ((myInt < 50) OrElse (myInt > 99)) Then
+        If (cmbLife2CoverOption.SelectedIndex = 3) AndAlso ((lifeCoverRatio < 50) OrElse (lifeCoverRatio > 99)) Then
             ShowError(GetLabelForTag(14109))
             NOK = False
-        ElseIf (cmbLife2CoverOption.SelectedIndex = 4) AndAlso ((myInt < 1) OrElse (myInt > 99)) Then
+        ElseIf (cmbLife2CoverOption.SelectedIndex = 4) AndAlso ((lifeCoverRatio < 1) OrElse (lifeCoverRatio > 99)) Then
             ShowError(GetLabelForTag(14108))
             NOK = False
-        ElseIf (myInt > 99) Then
+        ElseIf (lifeCoverRatio > 99) Then
             ShowError(GetLabelForTag(14091))
             NOK = False
         End If
 
         If NOK = True Then
             ' For example, 60 gives a serious-illness ratio of 40.
-            txtLife2SeriousIllnessRatio.Text = CStr(100 - myInt)
+            txtLife2SeriousIllnessRatio.Text = CStr(100 - lifeCoverRatio)
             EnableCalculation()
         Else
             txtLife2LifeCoverRatio.Text = "50"
