@@ -914,22 +914,22 @@ Partial Friend Class FrmSKV
 
         Dim lifeCoverRatio As Integer = ToInt32(txtLife1LifeCoverRatio.Text)
 
-        Dim NOK As Boolean = True
+        Dim ratioValid As Boolean = True
         ' The permitted life-cover ratio depends on the cover option's index. Index 3 allows 50 to
         ' 99, index 4 allows 1 to 99, and any other index checks only the upper bound of 99. The
         ' checks are ElseIf branches, so at most one error is shown.
         If (cmbLife1CoverOption.SelectedIndex = 3) AndAlso ((lifeCoverRatio < 50) OrElse (lifeCoverRatio > 99)) Then
             ShowError(GetLabelForTag(14109))
-            NOK = False
+            ratioValid = False
         ElseIf (cmbLife1CoverOption.SelectedIndex = 4) AndAlso ((lifeCoverRatio < 1) OrElse (lifeCoverRatio > 99)) Then
             ShowError(GetLabelForTag(14108))
-            NOK = False
+            ratioValid = False
         ElseIf (lifeCoverRatio > 99) Then
             ShowError(GetLabelForTag(14091))
-            NOK = False
+            ratioValid = False
         End If
 
-        If NOK = True Then
+        If ratioValid = True Then
             ' The serious-illness ratio is always the remainder of 100. For example, a life-cover
             ' ratio of 70 gives 30, and 99 gives 1. Under an option with no lower bound, 0 passes
             ' and gives 100.
@@ -971,20 +971,20 @@ Partial Friend Class FrmSKV
         If SuppressEvents Then Exit Sub
 
         Dim lifeCoverRatio As Integer = ToInt32(txtLife2LifeCoverRatio.Text)
-        Dim NOK As Boolean = True
+        Dim ratioValid As Boolean = True
         ' Same ranges as the first life, but tested against the second life's own cover option.
         If (cmbLife2CoverOption.SelectedIndex = 3) AndAlso ((lifeCoverRatio < 50) OrElse (lifeCoverRatio > 99)) Then
             ShowError(GetLabelForTag(14109))
-            NOK = False
+            ratioValid = False
         ElseIf (cmbLife2CoverOption.SelectedIndex = 4) AndAlso ((lifeCoverRatio < 1) OrElse (lifeCoverRatio > 99)) Then
             ShowError(GetLabelForTag(14108))
-            NOK = False
+            ratioValid = False
         ElseIf (lifeCoverRatio > 99) Then
             ShowError(GetLabelForTag(14091))
-            NOK = False
+            ratioValid = False
         End If
 
-        If NOK = True Then
+        If ratioValid = True Then
             ' For example, 60 gives a serious-illness ratio of 40.
             txtLife2SeriousIllnessRatio.Text = CStr(100 - lifeCoverRatio)
             EnableCalculation()
