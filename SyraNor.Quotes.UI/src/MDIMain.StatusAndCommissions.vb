@@ -68,10 +68,8 @@ Partial Class MDIMain
         End If
 
         If cont Then
-            Dim cqc As IQuoteController = GetQuoteController(productId)
-
             ' Set before the label and the form are shown because both are read from this field.
-            _currentQuoteController = cqc
+            _currentQuoteController = GetQuoteController(productId)
 
             lblProductSelected.Text = _currentQuoteController.ProductDisplayName
             lblProductSelected.Visible = True
