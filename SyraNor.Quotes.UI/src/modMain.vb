@@ -47,7 +47,7 @@ Module modMain
             splash.Show()
             splash.Refresh()
 
-            'cr227 set the thread culture European, even if the user's PC is not set to this
+            'Set the thread culture European, even if the user's PC is not set to this
             Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
             ' Only this thread is affected; the UpdateFundDocs worker started below is given the
             ' same culture, as it writes and reads back its last-checked date.
