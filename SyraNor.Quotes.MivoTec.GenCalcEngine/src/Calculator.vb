@@ -3422,7 +3422,7 @@ Public Class Calculator
     End Property
 
 
-    ' CrystalToQuote - FENTATIARegSOP(nom) - Case 313
+    ' CrystalToQuote - FENTATIARegSOP(nom)
     Public ReadOnly Property ZeroIndexation_RegularUWPSOP(ByVal Year As Int32) As Double
         Get
             ' Month counted back from maturity, as in OutputRegularUWPSOP.

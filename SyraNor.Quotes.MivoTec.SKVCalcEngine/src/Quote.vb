@@ -65,7 +65,7 @@ Public Class Quote
     Friend mvarsaCDB1 As Double
     Friend mvarCDB1 As Integer
     Friend mvarCDBOccu1 As Integer 'added 20/08/2010
-    Friend mvarLLDB1 As Integer '1.2.15 Fixed Case 761
+    Friend mvarLLDB1 As Integer
 
     'Gender & Smoker Client2
     Friend mvarratiot2 As Double
@@ -77,7 +77,7 @@ Public Class Quote
     Friend mvarsaCDB2 As Double
     Friend mvarCDB2 As Integer
     Friend mvarCDBOccu2 As Integer 'added 20/08/2010
-    Friend mvarLLDB2 As Integer '1.2.15 Fixed Case 761
+    Friend mvarLLDB2 As Integer
 
     'Check for extra surrender values and bigage limit
     Friend loadcheck As Boolean

@@ -109,7 +109,7 @@ Partial Module modDataAccess
         Dim sql As String
         If insertNewQuote Then
 
-            'VALBEREL-256 Business Unit
+            'Business Unit
             If quoteInput.BUBenefit.HasBenefit Then
                 Dim newBUBenefitID As Int32
                 ' The BU benefit row is inserted first so its new ID can be stored in the quote's
@@ -199,10 +199,10 @@ Partial Module modDataAccess
                 quote.CriticalIllnessBenefit.PerMilleAdd = OleDbUtils.ReadAsInt32(dr("PerMilleCI"))
                 quote.FENTATIAFundPercentage = OleDbUtils.ReadAsInt32(dr("FENTATIAFundPercentage")) ' GNP-HAT316
 
-                quote.BUBenefit.ID = OleDbUtils.ReadAsInt32(dr("BUBenefitId")) 'VALBEREL-256
+                quote.BUBenefit.ID = OleDbUtils.ReadAsInt32(dr("BUBenefitId"))
                 ' This reads the BUBenefit columns from the joined row, so it must run while the
                 ' reader is still open.
-                GetBUBenefit(quote.BUBenefit, dr) 'VALBEREL-256
+                GetBUBenefit(quote.BUBenefit, dr)
 
                 ' FundSelection is saved as its Value and cast back to the enum here.
                 quote.FundSelection = CType(OleDbUtils.ReadAsInt32(dr("FundSelection")), QuariNia.Products.GNP.FundSelection)

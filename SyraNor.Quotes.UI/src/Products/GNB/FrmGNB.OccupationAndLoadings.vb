@@ -89,7 +89,6 @@ Partial Friend Class FrmGNB
         'product is unavailable if the person has a BU with no CoverageEndAge e.g. float
         'whilst there is no floating coverage for GNB, continue to perform these checks
         If quoteInput.BUBenefit.HasBenefit = True Then
-            'updated as part of bugfix 8050
             If Not validationResult.IsValid Then
                 ' Shows the first message with ERROR severity, clears the end age and returns
                 ' before the class label and the refresh. The label then keeps its previous value.

@@ -479,7 +479,6 @@ Namespace Products.GNR
 
             ClearOffer3Results()
 
-            'VALBEREL-541
             frameRatedResultsOption3.Visible = True
             FormatResultFieldWithDecimals(labelPremiumOffer3Value, quote.Output.RegularPremium.ToString(), True, True)
             FormatResultFieldWithDecimals(labelMaturityValueatPercentageXOffer3Value, quote.Output.MaturityValue.ToString(), True, True)

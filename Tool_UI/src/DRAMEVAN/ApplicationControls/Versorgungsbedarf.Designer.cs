@@ -434,7 +434,6 @@ namespace Tool_UI.DRAMEVAN.ApplicationControls
 
         /// <summary>
         /// Lebenserwartung
-        /// ERP-1802
         /// </summary>
         private void btnLebenserwartung_Click(object sender, EventArgs e)
         {

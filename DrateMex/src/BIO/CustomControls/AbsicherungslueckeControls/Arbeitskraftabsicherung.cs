@@ -87,7 +87,6 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
 
         public override void fillGUI()
         {
-            // Begin TASK-503
             // 03.02.2012 Not called if already initialized
             if (firstStart == true)
             {
@@ -97,7 +96,6 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
                 this.cbErwerbsminderung.DataSource = Enum.GetValues(typeof(Erwebsminderungsrente));
                 firstStart = false;
             }
-            // End TASK-503
 
             if (updating) { return; }
             // The guard stops re-entry: writing control values below (Checked, Value) raises
