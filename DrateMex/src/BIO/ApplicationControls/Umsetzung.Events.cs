@@ -265,7 +265,7 @@ namespace DrateMex.BIO.ApplicationControls
         private void chkSKV_CheckedChanged(object sender, EventArgs e)
         {
             // The calculator type is fixed for this product and handed to the notice dialog.
-            SyraNor.Quotes.QuariNia.Enums.Calculator_Types calcTyp = (SyraNor.Quotes.QuariNia.Enums.Calculator_Types)5;
+            SyraNor.Quotes.QuariNia.Enums.Calculator_Types calcTyp = SyraNor.Quotes.QuariNia.Enums.Calculator_Types.SKV;
             if (updating2)
                 return;
             if (chkSKV.Checked)
@@ -340,7 +340,7 @@ namespace DrateMex.BIO.ApplicationControls
                 var gew = szenario.getGFV().getOffeneAbsicherungCL(volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU) - szenario.getGFV().getUmgesetzteVersicherungssummeGesamt();
                 if (gew < szenario.getGFV().getMinLeistung() || gew > szenario.getGFV().getMaxLeistung())
                 {
-                    DrateMex.BIO.ApplicationFrames.HinweisUmsetzung hf = new DrateMex.BIO.ApplicationFrames.HinweisUmsetzung((SyraNor.Quotes.QuariNia.Enums.Calculator_Types)1, string.Empty, volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
+                    DrateMex.BIO.ApplicationFrames.HinweisUmsetzung hf = new DrateMex.BIO.ApplicationFrames.HinweisUmsetzung(SyraNor.Quotes.QuariNia.Enums.Calculator_Types.GFV, string.Empty, volleErwerbsminderungsrente, teilweiseErwerbsminderungsrente, rentenhoeheteilweiseBU);
                     DialogResult res = hf.ShowDialog();
                     if (res == DialogResult.Cancel)
                     {
@@ -398,7 +398,7 @@ namespace DrateMex.BIO.ApplicationControls
 
         private void chkRLS_CheckedChanged(object sender, EventArgs e)
         {
-            SyraNor.Quotes.QuariNia.Enums.Calculator_Types calcTyp = (SyraNor.Quotes.QuariNia.Enums.Calculator_Types)28;
+            SyraNor.Quotes.QuariNia.Enums.Calculator_Types calcTyp = SyraNor.Quotes.QuariNia.Enums.Calculator_Types.RLS_Optimal;
             if (updating2)
                 return;
             if (chkRLS.Checked)
@@ -474,7 +474,7 @@ namespace DrateMex.BIO.ApplicationControls
 
         private void chkBUS_CheckedChanged(object sender, EventArgs e)
         {
-            SyraNor.Quotes.QuariNia.Enums.Calculator_Types calcTyp = (SyraNor.Quotes.QuariNia.Enums.Calculator_Types)29;
+            SyraNor.Quotes.QuariNia.Enums.Calculator_Types calcTyp = SyraNor.Quotes.QuariNia.Enums.Calculator_Types.BUS;
             if (updating2)
                 return;
             if (chkBUS.Checked)
