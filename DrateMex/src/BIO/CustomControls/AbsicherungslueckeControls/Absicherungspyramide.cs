@@ -50,7 +50,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
 
             // The first care level takes index 0 of the separate care level list, passed through
             // the EnumPflegestufe overload of SetAmpel.
-            enumRisikoKategorieDreieck.SetAmpel((EnumPflegestufe) 0, bioSzenario.getAbwuenscheLuecke().getEignungPflegestufenNachBestehenderVersorgung().get(0));
+            enumRisikoKategorieDreieck.SetAmpel(EnumPflegestufe.PflegeStufeI, bioSzenario.getAbwuenscheLuecke().getEignungPflegestufenNachBestehenderVersorgung().get(0));
         }
 
         /// <summary>
@@ -70,7 +70,7 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
 
             // As in the existing coverage view, only the first care level is shown, from index 0
             // of the care level list.
-            enumRisikoKategorieDreieck.SetAmpel((EnumPflegestufe) 0, bioSzenario.getAbwuenscheLuecke().getEignungPflegestufenNachUmsetzung().get(0));
+            enumRisikoKategorieDreieck.SetAmpel(EnumPflegestufe.PflegeStufeI, bioSzenario.getAbwuenscheLuecke().getEignungPflegestufenNachUmsetzung().get(0));
         }
 
     }
