@@ -502,8 +502,8 @@ namespace DrateMex.BAVGRCustom
                 Kunde.getPerson(vipa).getBerufsgruppe(),
                 Kunde.getPerson(vipa).getNationalitaet(),
                 Kunde.getPerson(vipa).getGeburtsland(),
-                (SyraNor.Quotes.QuariNia.Contacts.Contact_Enums.DeskworkAllocation)4,
-                (SyraNor.Quotes.QuariNia.Contacts.Contact_Enums.EducationLevels)2,
+                SyraNor.Quotes.QuariNia.Contacts.Contact_Enums.DeskworkAllocation.Allocation75To100,
+                SyraNor.Quotes.QuariNia.Contacts.Contact_Enums.EducationLevels.OccupationalTraining,
                 67);
             offerParameters.setClient(insured);
 
