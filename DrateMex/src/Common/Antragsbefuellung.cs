@@ -138,7 +138,7 @@ namespace DrateMex.Common
                 // This case and "Premium Grundfähigkeitsschutz" run the same steps on the GFV
                 // contract.
                 case "Grundfähigkeitsversicherung":
-                    generateOwnerCilent(proposalParameter, szenario.getGFV().getAntragsteller());
+                    generateOwnerClient(proposalParameter, szenario.getGFV().getAntragsteller());
                     // Age is taken exactly at the contract's start date, replacing the 0 passed
                     // when the client was created.
                     proposalParameter.getClient().Age = kunde.getInteressent().getAlterExakt(szenario.getGFV().getVersicherungsbeginn());
@@ -147,14 +147,14 @@ namespace DrateMex.Common
                     szenario.getGFV().PrintOffer(null, proposalParameter);
                     break;
                 case "Premium Grundfähigkeitsschutz":
-                    generateOwnerCilent(proposalParameter, szenario.getGFV().getAntragsteller());
+                    generateOwnerClient(proposalParameter, szenario.getGFV().getAntragsteller());
                     proposalParameter.getClient().Age = kunde.getInteressent().getAlterExakt(szenario.getGFV().getVersicherungsbeginn());
                     proposalParameter.getClient().OccupationDetails.OccupationGroup = szenario.getGFV().getOccupationGroup(occupationGFVSKV.GFV);
                     proposalParameter.getClient().OccupationDetails.Occupation = occupationGFVSKV.Name;
                     szenario.getGFV().PrintOffer(null, proposalParameter);
                     break;
                 case "Schwere Krankheiten Vorsorge":
-                    generateOwnerCilent(proposalParameter, szenario.getSKV().getAntragsteller());
+                    generateOwnerClient(proposalParameter, szenario.getSKV().getAntragsteller());
                     proposalParameter.getClient().Age = kunde.getInteressent().getAlterExakt(szenario.getSKV().getVersicherungsbeginn());
                     // For SKV the occupation is set as a class from the SKV value, whereas GFV
                     // sets a group from the GFV value.
@@ -163,7 +163,7 @@ namespace DrateMex.Common
                     szenario.getSKV().PrintOffer(null, proposalParameter);
                     break;
                 case "Berufsunfähigkeitsschutz":
-                    generateOwnerCilent(proposalParameter, szenario.getBUS().getAntragsteller());
+                    generateOwnerClient(proposalParameter, szenario.getBUS().getAntragsteller());
                     proposalParameter.getClient().Age = kunde.getInteressent().getAlterExakt(szenario.getBUS().getVersicherungsbeginn());
                     // The BU case overwrites education and desk-work share, which were defaulted
                     // when the client was created, and sets the maximum retirement age from the
@@ -179,7 +179,7 @@ namespace DrateMex.Common
                 // Risk life reuses the GFV/SKV occupation name and sets no occupation group or
                 // class.
                 case "RISIKOLEBEN":
-                    generateOwnerCilent(proposalParameter, szenario.getRLS().getAntragsteller());
+                    generateOwnerClient(proposalParameter, szenario.getRLS().getAntragsteller());
                     proposalParameter.getClient().Age = kunde.getInteressent().getAlterExakt(szenario.getRLS().getVersicherungsbeginn());
                     proposalParameter.getClient().IsMotorcyclist = szenario.getRLS().isMotorcyclist();
                     proposalParameter.getClient().OccupationDetails.Occupation = occupationGFVSKV.Name;
@@ -194,7 +194,7 @@ namespace DrateMex.Common
         /// <summary>
         /// Sets the policy owner as a separate client built from the applicant.
         /// </summary>
-        private static void generateOwnerCilent(ProposalParameter proposalParameter, Antragsteller antragsteller)
+        private static void generateOwnerClient(ProposalParameter proposalParameter, Antragsteller antragsteller)
         {
             Client ownerClient = BriroBex.Common.CLHelper.generateOwnerClient(antragsteller);
 

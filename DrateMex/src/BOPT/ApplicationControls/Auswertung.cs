@@ -207,7 +207,7 @@ namespace DrateMex.BOPT.ApplicationControls {
 
                 // The owner client is set after the insured client's details, right before the
                 // offer is printed.
-                generateOwnerCilent(param, szenario.getGFV ().getAntragsteller ());
+                generateOwnerClient(param, szenario.getGFV ().getAntragsteller ());
                 szenario.getGFV ().PrintOffer (param, null);
             }
             else if (this.cbProduktauswahl.Value.ToString ().Equals ("Schwere Krankheiten Vorsorge")) {
@@ -215,7 +215,7 @@ namespace DrateMex.BOPT.ApplicationControls {
                 param.getClient().OccupationDetails.OccupationClass = occupationGFVSKV.SKV;
                 param.getClient().OccupationDetails.Occupation = occupationGFVSKV.Name;
 
-                generateOwnerCilent(param, szenario.getSKV().getAntragsteller());
+                generateOwnerClient(param, szenario.getSKV().getAntragsteller());
                 szenario.getSKV().PrintOffer(param, null);
             } else if (this.cbProduktauswahl.Value.ToString().Equals("Berufsunfähigkeitsschutz")) {
                 param.getClient().Age = base.Kunde.getInteressent().getAlterExakt(szenario.getBUS().getVersicherungsbeginn());
@@ -236,7 +236,7 @@ namespace DrateMex.BOPT.ApplicationControls {
                     param.getPrintOptions().PrintoutType = PrintoutType.Shortversion;
                 }
                 
-                generateOwnerCilent(param, szenario.getBUS().getAntragsteller());
+                generateOwnerClient(param, szenario.getBUS().getAntragsteller());
                 szenario.getBUS().PrintOffer(param, null);
             } else if (this.cbProduktauswahl.Value.ToString().Equals("RISIKOLEBEN")) {
 
@@ -244,7 +244,7 @@ namespace DrateMex.BOPT.ApplicationControls {
                 param.getClient().IsMotorcyclist = szenario.getRLS().isMotorcyclist();
                 param.getClient().OccupationDetails.Occupation = occupationGFVSKV.Name;
 
-                generateOwnerCilent(param, szenario.getRLS().getAntragsteller());
+                generateOwnerClient(param, szenario.getRLS().getAntragsteller());
                 szenario.getRLS().PrintOffer(param, null);
             } else {
                 // Reached only when the selected text matches no known product, for example if the
@@ -269,7 +269,7 @@ namespace DrateMex.BOPT.ApplicationControls {
         /// </summary>
         /// <param name="offerParameter"></param>
         /// <param name="antragsteller"></param>
-        private void generateOwnerCilent (OfferParameter offerParameter, Common_Core.Model.SzenarioDaten.Antragsteller antragsteller) {
+        private void generateOwnerClient (OfferParameter offerParameter, Common_Core.Model.SzenarioDaten.Antragsteller antragsteller) {
             // Turns the applicant of the selected product into the owner client of the offer.
             Client ownerClient = CLHelper.generateOwnerClient(antragsteller);
             offerParameter.setOwnerclient(ownerClient);

@@ -260,7 +260,7 @@ namespace DrateMex.ROPT.ApplicationControls
                 offerParameter.getClient().OccupationDetails.Occupation = occupationGFVSKV.Name;
 
                 //Antragsteller erstellen
-                generateOwnerCilent(offerParameter, szenario.getGFV().getAntragsteller());
+                generateOwnerClient(offerParameter, szenario.getGFV().getAntragsteller());
 
                 szenario.getGFV().PrintOffer(offerParameter, null);
             }
@@ -273,7 +273,7 @@ namespace DrateMex.ROPT.ApplicationControls
                 offerParameter.getClient().OccupationDetails.Occupation = occupationGFVSKV.Name;
 
                 //Antragsteller erstellen
-                generateOwnerCilent(offerParameter, szenario.getSKV().getAntragsteller());
+                generateOwnerClient(offerParameter, szenario.getSKV().getAntragsteller());
 
                 szenario.getSKV().PrintOffer(offerParameter, null);
             }
@@ -304,7 +304,7 @@ namespace DrateMex.ROPT.ApplicationControls
                 }
 
                 //Antragsteller erstellen
-                generateOwnerCilent(offerParameter, szenario.getBUS().getAntragsteller());
+                generateOwnerClient(offerParameter, szenario.getBUS().getAntragsteller());
 
                 szenario.getBUS().PrintOffer(offerParameter, null);
 			}
@@ -317,7 +317,7 @@ namespace DrateMex.ROPT.ApplicationControls
                 offerParameter.getClient().OccupationDetails.Occupation = occupationGFVSKV.Name;
     
                 //Antragsteller erstellen
-                generateOwnerCilent(offerParameter, szenario.getRLS().getAntragsteller());
+                generateOwnerClient(offerParameter, szenario.getRLS().getAntragsteller());
 
                 szenario.getRLS().PrintOffer(offerParameter, null);
             }
@@ -349,7 +349,7 @@ namespace DrateMex.ROPT.ApplicationControls
         /// <summary>
         /// Generates the client and set transient values
         /// </summary>
-        private void generateOwnerCilent(OfferParameter offerParameter, Antragsteller antragsteller)
+        private void generateOwnerClient(OfferParameter offerParameter, Antragsteller antragsteller)
         {
             // The applicant of the selected product is turned into the owner client of the offer.
             var owner = CLHelper.generateOwnerClient(antragsteller);
