@@ -157,7 +157,7 @@ namespace DrateMex.Print
 			foreach (KeyValuePairJN<Enum, string> item in availableEnumsWithText)
 			{
 				KeyValuePairJN<Enum, string> keyValuePairJN = new KeyValuePairJN<Enum, string>(item.Key, item.Value);
-				if ((Partsurrender)(object)keyValuePairJN.Key == Partsurrender.DP)
+				if ((Partsurrender)keyValuePairJN.Key == Partsurrender.DP)
 				{
 					keyValuePairJN.Value = "Gruppentarif / DP";
 					item.Value = "DP";
@@ -169,7 +169,7 @@ namespace DrateMex.Print
 			{
 				foreach (KeyValuePairJN<Enum, string> item2 in availableEnumsWithText)
 				{
-					if (partsurrender == (Partsurrender)(object)item2.Key)
+					if (partsurrender == (Partsurrender)item2.Key)
 					{
 						setTxCTextIfExists("<varBerechnungssystem_{" + vorschlag + "}>", item2.Value.Trim());
 					}
@@ -179,7 +179,7 @@ namespace DrateMex.Print
 			{
 				foreach (KeyValuePairJN<Enum, string> item3 in listJN)
 				{
-					if (partsurrender == (Partsurrender)(object)item3.Key)
+					if (partsurrender == (Partsurrender)item3.Key)
 					{
 						setTxCTextIfExists("<varBerechnungssystem_{" + vorschlag + "}>", item3.Value.Trim());
 					}
@@ -214,7 +214,7 @@ namespace DrateMex.Print
 			setTxCTextIfExists("<varbAVBUBeruf_{" + vorschlag + "}>", tarifObject.getBerufKey());
 			foreach (KeyValuePairJN<Enum, string> item4 in EnumTextPairProvider.getAvailableEnumsWithText(typeof(Contact_Enums.EducationLevels)))
 			{
-				if (tarifObject.getEducationLevel() == (Contact_Enums.EducationLevels)(object)item4.Key)
+				if (tarifObject.getEducationLevel() == (Contact_Enums.EducationLevels)item4.Key)
 				{
 					setTxCTextIfExists("<varbAVBUBildungsabschluss_{" + vorschlag + "}>", item4.Value);
 					break;
@@ -222,7 +222,7 @@ namespace DrateMex.Print
 			}
 			foreach (KeyValuePairJN<Enum, string> item5 in EnumTextPairProvider.getAvailableEnumsWithText(typeof(Contact_Enums.DeskworkAllocation)))
 			{
-				if (tarifObject.getDeskWorkAllocation() == (Contact_Enums.DeskworkAllocation)(object)item5.Key)
+				if (tarifObject.getDeskWorkAllocation() == (Contact_Enums.DeskworkAllocation)item5.Key)
 				{
 					setTxCTextIfExists("<varbAVBUAnteilBuerotaetigkeit_{" + vorschlag + "}>", item5.Value);
 					break;
