@@ -51,29 +51,29 @@ namespace DrateMex.Print
 				bool buOderBeitragsbefreiungWeg2 = false;
 				if (szenario.getPersonBAVGR(getVIPA()).getBAVGR2Variante() == BAVGR2Variante.KOMBINATION_WEG_1_UND_WEG_2)
 				{
-					TarifObjectVALBEREL tarifObjectVALBEREL = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL2();
+					TarifObjectVALBEREL tarifObject2 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL2();
 					// The disability-or-waiver section is shown if either route qualifies. The
 					// product-variant check only counts for route 2 in the combination variant,
 					// and a product variant with no value never qualifies.
-					buOderBeitragsbefreiungWeg2 = (tarifObjectVALBEREL.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObjectVALBEREL.getProduktVariante().HasValue && (tarifObjectVALBEREL.getHatBU() || tarifObjectVALBEREL.isBeitragsBefreiungBU()));
+					buOderBeitragsbefreiungWeg2 = (tarifObject2.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObject2.getProduktVariante().HasValue && (tarifObject2.getHatBU() || tarifObject2.isBeitragsBefreiungBU()));
 				}
-				TarifObjectVALBEREL tarifObjectVALBEREL2 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
-				bool buOderBeitragsbefreiung = tarifObjectVALBEREL2.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObjectVALBEREL2.getProduktVariante().HasValue && (tarifObjectVALBEREL2.getHatBU() || tarifObjectVALBEREL2.isBeitragsBefreiungBU());
+				TarifObjectVALBEREL tarifObject1 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
+				bool buOderBeitragsbefreiung = tarifObject1.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObject1.getProduktVariante().HasValue && (tarifObject1.getHatBU() || tarifObject1.isBeitragsBefreiungBU());
 				bool buOderBeitragsbefreiungGewuenscht = buOderBeitragsbefreiung || buOderBeitragsbefreiungWeg2;
 				hideTxCTextConditional("<varBURenteOderBeitragsbefreiungGewuenschtJaStart>", "<varBURenteOderBeitragsbefreiungGewuenschtJaEnde>", !buOderBeitragsbefreiungGewuenscht);
 			}
 			else
 			{
-				TarifObjectVALBEREL tarifObjectVALBEREL3 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
-				bool buOderBeitragsbefreiung = tarifObjectVALBEREL3.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObjectVALBEREL3.getProduktVariante().HasValue && (tarifObjectVALBEREL3.getHatBU() || tarifObjectVALBEREL3.isBeitragsBefreiungBU());
+				TarifObjectVALBEREL tarifObject1 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
+				bool buOderBeitragsbefreiung = tarifObject1.getProduktVariante() == ProduktVariante.SYRANOR_DaAe && tarifObject1.getProduktVariante().HasValue && (tarifObject1.getHatBU() || tarifObject1.isBeitragsBefreiungBU());
 				hideTxCTextConditional("<varBURenteOderBeitragsbefreiungGewuenschtJaStart>", "<varBURenteOderBeitragsbefreiungGewuenschtJaEnde>", !buOderBeitragsbefreiung);
 			}
 			// Proposal counts of 1, 2 and more than 2 each set the disability-pension section
 			// separately; exactly one of the three blocks below runs for any count from 1 upward.
 			if (szenario.getPersonBAVGR(getVIPA()).getAnzahlVorschlaege() > 2)
 			{
-				TarifObjectVALBEREL tarifObjectVALBEREL4 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
-				TarifObjectVALBEREL tarifObjectVALBEREL5 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL2();
+				TarifObjectVALBEREL tarifObject1 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
+				TarifObjectVALBEREL tarifObject2 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL2();
 				if (szenario.getPersonBAVGR(getVIPA()).getBAVGR2Variante() != BAVGR2Variante.KOMBINATION_WEG_1_UND_WEG_2)
 				{
 					result = szenario.calculateLeistungen(getKunde(), getVIPA(), 3);
@@ -90,23 +90,23 @@ namespace DrateMex.Print
 				// From three proposals on, the section is shown if either of the first two tarif
 				// objects includes a disability pension; a third tarif object is not consulted
 				// here.
-				bool hatBU = tarifObjectVALBEREL4.getHatBU() || tarifObjectVALBEREL5.getHatBU();
+				bool hatBU = tarifObject1.getHatBU() || tarifObject2.getHatBU();
 				hideTxCTextConditional("<varBURenteGewuenschtJaStart>", "<varBURenteGewuenschtJaEnde>", !hatBU);
 				setLeistungen("V3", result);
 				setVorgaben("V3", szenario);
 			}
 			if (szenario.getPersonBAVGR(getVIPA()).getAnzahlVorschlaege() == 2)
 			{
-				TarifObjectVALBEREL tarifObjectVALBEREL6 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
-				TarifObjectVALBEREL tarifObjectVALBEREL7 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL2();
-				bool hatBU = tarifObjectVALBEREL6.getHatBU() || tarifObjectVALBEREL7.getHatBU();
+				TarifObjectVALBEREL tarifObject1 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
+				TarifObjectVALBEREL tarifObject2 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL2();
+				bool hatBU = tarifObject1.getHatBU() || tarifObject2.getHatBU();
 				hideTxCTextConditional("<varBURenteGewuenschtJaStart>", "<varBURenteGewuenschtJaEnde>", !hatBU);
 				setVorgaben("V2", szenario);
 			}
 			if (szenario.getPersonBAVGR(getVIPA()).getAnzahlVorschlaege() == 1)
 			{
-				TarifObjectVALBEREL tarifObjectVALBEREL8 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
-				bool hatBU = tarifObjectVALBEREL8.getHatBU();
+				TarifObjectVALBEREL tarifObject1 = szenario.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL1();
+				bool hatBU = tarifObject1.getHatBU();
 				hideTxCTextConditional("<varBURenteGewuenschtJaStart>", "<varBURenteGewuenschtJaEnde>", !hatBU);
 			}
 			// Defaults to non-smoker, so a person not marked as a smoker is always printed as
@@ -203,8 +203,8 @@ namespace DrateMex.Print
 			setTxCTextConditional("<varBeitragsbefreiungBeiBU_{" + vorschlag + "}>", tarifObject.isBeitragsBefreiungBU(), "Ja", "Nein");
 			if (vorschlag == "V3")
 			{
-				TarifObjectVALBEREL tarifObjectVALBEREL = bavgrSzenarioCl.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL(3);
-				setTxCTextConditional("<varBeitragsbefreiungBU_{" + vorschlag + "}>", tarifObjectVALBEREL.isBeitragsBefreiungBU(), "ja", "nein");
+				TarifObjectVALBEREL tarifObject3 = bavgrSzenarioCl.getPersonBAVGRCL(getVIPA()).getTarifObjectVALBEREL(3);
+				setTxCTextConditional("<varBeitragsbefreiungBU_{" + vorschlag + "}>", tarifObject3.isBeitragsBefreiungBU(), "ja", "nein");
 			}
 			// This write follows the V3 block above and uses the same placeholder, so for V3 the
 			// printed value comes from tarif object 2, not tarif object 3.
