@@ -167,21 +167,21 @@ namespace DrateMex.Print
 			Partsurrender partsurrender = tarifObject.getPartsurrender();
 			if (tarifObject.getProduktVariante() == ProduktVariante.REVOLUTIONAER)
 			{
-				foreach (KeyValuePairJN<Enum, string> item2 in availableEnumsWithText)
+				foreach (KeyValuePairJN<Enum, string> berechnungssystem in availableEnumsWithText)
 				{
-					if (partsurrender == (Partsurrender)item2.Key)
+					if (partsurrender == (Partsurrender)berechnungssystem.Key)
 					{
-						setTxCTextIfExists("<varBerechnungssystem_{" + vorschlag + "}>", item2.Value.Trim());
+						setTxCTextIfExists("<varBerechnungssystem_{" + vorschlag + "}>", berechnungssystem.Value.Trim());
 					}
 				}
 			}
 			else
 			{
-				foreach (KeyValuePairJN<Enum, string> item3 in listJN)
+				foreach (KeyValuePairJN<Enum, string> berechnungssystem in listJN)
 				{
-					if (partsurrender == (Partsurrender)item3.Key)
+					if (partsurrender == (Partsurrender)berechnungssystem.Key)
 					{
-						setTxCTextIfExists("<varBerechnungssystem_{" + vorschlag + "}>", item3.Value.Trim());
+						setTxCTextIfExists("<varBerechnungssystem_{" + vorschlag + "}>", berechnungssystem.Value.Trim());
 					}
 				}
 			}
@@ -212,19 +212,19 @@ namespace DrateMex.Print
 			setTxCTextConditional("<varBURenteGewuenscht_{" + vorschlag + "}>", tarifObject.getHatBU(), "ja", "nein");
 			hideTxCTextConditional("<varBURenteGewuenschtJaStart_{" + vorschlag + "}>", "<varBURenteGewuenschtJaEnde_{" + vorschlag + "}>", !tarifObject.getHatBU());
 			setTxCTextIfExists("<varbAVBUBeruf_{" + vorschlag + "}>", tarifObject.getBerufKey());
-			foreach (KeyValuePairJN<Enum, string> item4 in EnumTextPairProvider.getAvailableEnumsWithText(typeof(Contact_Enums.EducationLevels)))
+			foreach (KeyValuePairJN<Enum, string> bildungsabschluss in EnumTextPairProvider.getAvailableEnumsWithText(typeof(Contact_Enums.EducationLevels)))
 			{
-				if (tarifObject.getEducationLevel() == (Contact_Enums.EducationLevels)item4.Key)
+				if (tarifObject.getEducationLevel() == (Contact_Enums.EducationLevels)bildungsabschluss.Key)
 				{
-					setTxCTextIfExists("<varbAVBUBildungsabschluss_{" + vorschlag + "}>", item4.Value);
+					setTxCTextIfExists("<varbAVBUBildungsabschluss_{" + vorschlag + "}>", bildungsabschluss.Value);
 					break;
 				}
 			}
-			foreach (KeyValuePairJN<Enum, string> item5 in EnumTextPairProvider.getAvailableEnumsWithText(typeof(Contact_Enums.DeskworkAllocation)))
+			foreach (KeyValuePairJN<Enum, string> bueroanteil in EnumTextPairProvider.getAvailableEnumsWithText(typeof(Contact_Enums.DeskworkAllocation)))
 			{
-				if (tarifObject.getDeskWorkAllocation() == (Contact_Enums.DeskworkAllocation)item5.Key)
+				if (tarifObject.getDeskWorkAllocation() == (Contact_Enums.DeskworkAllocation)bueroanteil.Key)
 				{
-					setTxCTextIfExists("<varbAVBUAnteilBuerotaetigkeit_{" + vorschlag + "}>", item5.Value);
+					setTxCTextIfExists("<varbAVBUAnteilBuerotaetigkeit_{" + vorschlag + "}>", bueroanteil.Value);
 					break;
 				}
 			}
