@@ -185,16 +185,13 @@ namespace DrateMex.Print
 					}
 				}
 			}
-			string variablenname = "<varRentenBeginnAlter_{" + vorschlag + "}>";
 			int rentenbeginnAlter = getKunde().getGrunddatenOutputs().getRentenbeginnAlter(getVIPA());
-			setTxCTextIfExists(variablenname, rentenbeginnAlter.ToString());
-			string variablenname2 = "<varWertentwicklung_{" + vorschlag + "}>";
+			setTxCTextIfExists("<varRentenBeginnAlter_{" + vorschlag + "}>", rentenbeginnAlter.ToString());
 			// Both the true and false texts are the same general growth rate with one decimal
 			// place, so the product-variant condition does not change the output.
-			setTxCTextConditional(variablenname2, tarifObject.getProduktVariante() == ProduktVariante.REVOLUTIONAER, FormatJN.ProzentWertN1(tarifObject.getWertentwicklung().getWertentwicklungAllgemein()), FormatJN.ProzentWertN1(tarifObject.getWertentwicklung().getWertentwicklungAllgemein()));
-			string variablenname3 = "<varRentengarantiezeit_{" + vorschlag + "}>";
+			setTxCTextConditional("<varWertentwicklung_{" + vorschlag + "}>", tarifObject.getProduktVariante() == ProduktVariante.REVOLUTIONAER, FormatJN.ProzentWertN1(tarifObject.getWertentwicklung().getWertentwicklungAllgemein()), FormatJN.ProzentWertN1(tarifObject.getWertentwicklung().getWertentwicklungAllgemein()));
 			int rentengarantiezeit = tarifObject.getValideRentengarantiezeit(getKunde().getGrunddatenOutputs().getRentenbeginnAlter(getVIPA()));
-			setTxCTextIfExists(variablenname3, rentengarantiezeit.ToString());
+			setTxCTextIfExists("<varRentengarantiezeit_{" + vorschlag + "}>", rentengarantiezeit.ToString());
 			decimal validBeitragsdynamik = tarifObject.getValideBeitragsdynamik(rententyp);
 			setTxCTextIfExists("<varBeitragsdynamik_{" + vorschlag + "}>", FormatJN.ProzentWert(validBeitragsdynamik));
 			// A contribution increase of exactly 0.0175 (1.75 %) gets the suffix " (nach BBG)";
@@ -258,12 +255,10 @@ namespace DrateMex.Print
 			// The amount is converted to double and then to decimal before it is formatted as
 			// euros.
 			setTxCTextIfExists("<varbAVBUMonatsrente_{" + vorschlag + "}>", FormatJN.EUROWertLong((decimal)tarifObject.getAmountBU()));
-			string variablenname4 = "<varbAVBULeistungsdauer_{" + vorschlag + "}>";
 			rentenbeginnAlter = getKunde().getGrunddatenOutputs().getRentenbeginnAlter(vipa);
-			setTxCTextIfExists(variablenname4, rentenbeginnAlter.ToString());
-			string variablenname5 = "<varbAVBUVersicehrugnsdauer_{" + vorschlag + "}>";
+			setTxCTextIfExists("<varbAVBULeistungsdauer_{" + vorschlag + "}>", rentenbeginnAlter.ToString());
 			int versicherungsalter = getVersicherungsalter(tarifObject);
-			setTxCTextIfExists(variablenname5, versicherungsalter.ToString());
+			setTxCTextIfExists("<varbAVBUVersicehrugnsdauer_{" + vorschlag + "}>", versicherungsalter.ToString());
 			// Starts empty, so a waiting period not listed below leaves the placeholder blank. The
 			// same holds for the two indexation switches that follow.
 			string karenzzeitText = "";
