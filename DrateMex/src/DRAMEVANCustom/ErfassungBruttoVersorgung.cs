@@ -68,32 +68,32 @@ namespace DrateMex.DRAMEVANCustom
                 return;
             this.updating = true;
             // Column order here must match the order of values in each row array below.
-            IListJN<GridColumnDescription> listJn1 = new ListJN<GridColumnDescription>();
-            listJn1.add(new GridColumnDescription("Fällig", typeof(int), 38, string.Empty, true, null, false));
-            listJn1.add(new GridColumnDescription("Art", typeof(string), 133, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
-            listJn1.add(new GridColumnDescription("Bezeichnung", typeof(string), 134, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
-            listJn1.add(new GridColumnDescription("Kapitalleistung", typeof(decimal), 99, "C2", true, null, false));
-            listJn1.add(new GridColumnDescription("Kapital zu Rentenbeginn", typeof(decimal), 139, "C2", true, null, false));
-            listJn1.add(new GridColumnDescription("Rente pro Monat", typeof(decimal), 101, "C2", true, null, false));
-            listJn1.add(new GridColumnDescription("Steigerung", typeof(decimal), 65, "P2", true, null, false));
-            listJn1.add(new GridColumnDescription("Zuordnung", typeof(string), 66, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
-            IListJN<object[]> listJn2 = new ListJN<object[]>();
+            IListJN<GridColumnDescription> spalten = new ListJN<GridColumnDescription>();
+            spalten.add(new GridColumnDescription("Fällig", typeof(int), 38, string.Empty, true, null, false));
+            spalten.add(new GridColumnDescription("Art", typeof(string), 133, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
+            spalten.add(new GridColumnDescription("Bezeichnung", typeof(string), 134, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
+            spalten.add(new GridColumnDescription("Kapitalleistung", typeof(decimal), 99, "C2", true, null, false));
+            spalten.add(new GridColumnDescription("Kapital zu Rentenbeginn", typeof(decimal), 139, "C2", true, null, false));
+            spalten.add(new GridColumnDescription("Rente pro Monat", typeof(decimal), 101, "C2", true, null, false));
+            spalten.add(new GridColumnDescription("Steigerung", typeof(decimal), 65, "P2", true, null, false));
+            spalten.add(new GridColumnDescription("Zuordnung", typeof(string), 66, string.Empty, true, GridColumnDescription.TextAlignment.Right, null, false, GridColumnDescription.TextAlignment.Right));
+            IListJN<object[]> zeilen = new ListJN<object[]>();
             // This list is the only link from a grid row back to its model object. Edit and delete
             // look entries up by ActiveRow.ListIndex, so rows must be added in this list's order,
             // one per entry.
             this.versorgungswegBestaende = ListUtil.getVersorgungswegBestandListe(base.Kunde.getVersorgungssituation().getVersorgungswegListe(), null, true);
             foreach (VersorgungswegBestand versorgungswegBestand in (IEnumerable<VersorgungswegBestand>)this.versorgungswegBestaende)
             {
-                string str = EnumTextPairProvider.getEnumTextPair(versorgungswegBestand.getVersorgungswegType()).getText();
+                string art = EnumTextPairProvider.getEnumTextPair(versorgungswegBestand.getVersorgungswegType()).getText();
                 // This type shows a fixed label instead of its enum text.
                 if (versorgungswegBestand.getVersorgungswegType() == VersorgungswegType.ARBEITGEBER_PENSIONSKASSE)
-                    str = "Unterstützungskasse, Direktzusage";
+                    art = "Unterstützungskasse, Direktzusage";
                 // The monthly figure is annual gross divided by 12 in decimal, e.g. 18000 gives
                 // 1500.00. Steigerung uses the "P2" format, which multiplies by 100, so 0.015
                 // shows as 1.50 %.
-                listJn2.add(new object[8]{ (object)versorgungswegBestand.getFaellig(), (object)str, (object)versorgungswegBestand.getBezeichnung(), (object)versorgungswegBestand.getKapitalwertAnsparEndJahrFuerMaske(), (object)versorgungswegBestand.getKapitalwertRentenStartJahrFuerMaske(), (object)(versorgungswegBestand.getBruttoeinnahmen() / 12M), (object)versorgungswegBestand.getRentensteigerung(), (object)EnumTextPairProvider.getEnumTextPair((Enum)versorgungswegBestand.getVipa()).getText() });
+                zeilen.add(new object[8]{ (object)versorgungswegBestand.getFaellig(), (object)art, (object)versorgungswegBestand.getBezeichnung(), (object)versorgungswegBestand.getKapitalwertAnsparEndJahrFuerMaske(), (object)versorgungswegBestand.getKapitalwertRentenStartJahrFuerMaske(), (object)(versorgungswegBestand.getBruttoeinnahmen() / 12M), (object)versorgungswegBestand.getRentensteigerung(), (object)EnumTextPairProvider.getEnumTextPair((Enum)versorgungswegBestand.getVipa()).getText() });
             }
-            this.fgSchichtenUebersicht.setData(listJn1, listJn2);
+            this.fgSchichtenUebersicht.setData(spalten, zeilen);
             this.fgSchichtenUebersicht.Refresh();
             this.updating = false;
         }
