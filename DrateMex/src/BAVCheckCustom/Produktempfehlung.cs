@@ -46,7 +46,7 @@ namespace DrateMex.BAVCheckCustom
             }
             this.updating = true;
 
-            BrabeTo bavCheckszenario = (BrabeTo)(object)Kunde.getSzenario();
+            BrabeTo bavCheckszenario = (BrabeTo)Kunde.getSzenario();
             // firststart is true only on the first fill, so the control can tell the initial load
             // apart from later refreshes.
             this.CtrlAnlegertypVALBEREL1.setData(bavCheckszenario.getProduktempfehlung(), this.firststart, false);
