@@ -33,10 +33,10 @@ namespace DrateMex.TORRAREL.CustomControls
         /// </summary>
         public void setData(VIPA vipa1)
         {
-            // The scenario is cast through object to TORRARELSzenario, so any other scenario type
+            // The scenario is cast to TORRARELSzenario, so any other scenario type
             // throws InvalidCastException here. The person data is fetched before fillGUI, which
             // depends on it.
-            personenDatenTORRAREL = ((TORRARELSzenario)(object)Kunde.getSzenario()).getPersonendatenTORRAREL(vipa1);
+            personenDatenTORRAREL = ((TORRARELSzenario)Kunde.getSzenario()).getPersonendatenTORRAREL(vipa1);
             vipa = vipa1;
 
             this.fillGUI();
