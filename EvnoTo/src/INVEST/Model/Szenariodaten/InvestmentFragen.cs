@@ -239,13 +239,13 @@ namespace EvnoTo.INVEST.Model.Szenariodaten
                 // directly. AWLEER (-100) marks an unanswered question and must never be counted,
                 // so isAlleFragenBeantwortet checks for it before any total is used.
                 IListJN<AntwortAnlegertyp> antworten = fragenkatalog.getAntworten();
-                foreach (AntwortAnlegertyp current2 in antworten)
+                foreach (AntwortAnlegertyp antwort in antworten)
                 {
                     // Matching is by answer ID within the question's own answer list. A stored ID
                     // that the list does not contain adds 0 points and does not raise an error.
-                    if (current2.getAntwortID() == current.Value && (fragenkatalog.getFrageVerwendung() == FrageVerwendung.BEIDE || (isAPM && fragenkatalog.getFrageVerwendung() == FrageVerwendung.APM) || (!isAPM && fragenkatalog.getFrageVerwendung() == FrageVerwendung.EFA)))
+                    if (antwort.getAntwortID() == current.Value && (fragenkatalog.getFrageVerwendung() == FrageVerwendung.BEIDE || (isAPM && fragenkatalog.getFrageVerwendung() == FrageVerwendung.APM) || (!isAPM && fragenkatalog.getFrageVerwendung() == FrageVerwendung.EFA)))
                     {
-                        summePunkte += current2.getPunktzahl();
+                        summePunkte += antwort.getPunktzahl();
                     }
                 }
             }
