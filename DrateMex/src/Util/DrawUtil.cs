@@ -111,7 +111,7 @@ namespace DrateMex.Util
         public static PointF GetLineIntersection(PointF point1Start, PointF point1End,
             PointF point2Start, PointF point2End)
         {
-            PointF result2;
+            PointF intersection;
             // calculate the distance to intersection point
             float uA = ((point2End.X - point2Start.X) * (point1Start.Y - point2Start.Y) - (point2End.Y - point2Start.Y) * (point1Start.X - point2Start.X));
             float uB = ((point1End.X - point1Start.X) * (point1Start.Y - point2Start.Y) - (point1End.Y - point1Start.Y) * (point1Start.X - point2Start.X));
@@ -128,10 +128,10 @@ namespace DrateMex.Util
             // calculate intersection point
             if (uA >= 0 && uA <= 1 && uB >= 0 && uB <= 1)
             {
-                result2 = new PointF();
-                result2.X = point1Start.X + (uA * (point1End.X - point1Start.X));
-                result2.Y = point1Start.Y + (uA * (point1End.Y - point1Start.Y));
-                return result2;
+                intersection = new PointF();
+                intersection.X = point1Start.X + (uA * (point1End.X - point1Start.X));
+                intersection.Y = point1Start.Y + (uA * (point1End.Y - point1Start.Y));
+                return intersection;
             }
             else
             {
