@@ -160,7 +160,7 @@ namespace DrateMex.BIO.ApplicationFrames.BeitragsErfassung
         /// </summary>
         private void btnAbbrechen_Click(System.Object sender, System.EventArgs e)
 		{
-			((EvnoTo.BIO.Model.Szenariodaten.VALBEREL.VALBEREL) this.szenario.getBUS()).setVersicherungsbeginn(this.oldVersicherungsbeginn);
+			this.szenario.getBUS().setVersicherungsbeginn(this.oldVersicherungsbeginn);
 			this.szenario.getBUS().setEndalter(this.oldEndalter);
 			this.Close();
 		}
@@ -172,7 +172,7 @@ namespace DrateMex.BIO.ApplicationFrames.BeitragsErfassung
 			//in eigene Variable kopieren und mit anderem Datum arbeiten, da sonst beim Datumsvergleich der Zeitpunkt 0 Uhr von altem Datum abgegliechen wird (Berechnungsdatum von heute und neuem Datum im Zeitpunkt 0 Uhr ist gleich)
 			if (!(this.neVersBeginn.Value is DateTime))
 			{
-				neVersBeginn.Value = ((EvnoTo.BIO.Model.Szenariodaten.VALBEREL.VALBEREL)this.szenario.getBUS()).getVersicherungsbeginn().getDateTime();
+				neVersBeginn.Value = this.szenario.getBUS().getVersicherungsbeginn().getDateTime();
 				return;
 			}
 			DateTimeJN temp = new DateTimeJN();
@@ -187,7 +187,7 @@ namespace DrateMex.BIO.ApplicationFrames.BeitragsErfassung
 				neVersBeginn.Value = this.szenario.getBUS().getVersicherungsbeginn().getDateTime();
 			}
 			else
-				((EvnoTo.BIO.Model.Szenariodaten.VALBEREL.VALBEREL)this.szenario.getBUS()).setVersicherungsbeginn(temp);
+				this.szenario.getBUS().setVersicherungsbeginn(temp);
 		}
 		#endregion
 
