@@ -48,7 +48,7 @@ namespace DrateMex.BAVCheckCustom
 			setVisualStyle();
 			registerKeyEventHandler(this);
 
-			((SchichtenBasis)schichtenBasis1).btnDrucken.Visible = false;
+			schichtenBasis1.btnDrucken.Visible = false;
 		}
 
 		public override void DataUpdated()
