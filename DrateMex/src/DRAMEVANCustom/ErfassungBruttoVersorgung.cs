@@ -91,7 +91,7 @@ namespace DrateMex.DRAMEVANCustom
                 // The monthly figure is annual gross divided by 12 in decimal, e.g. 18000 gives
                 // 1500.00. Steigerung uses the "P2" format, which multiplies by 100, so 0.015
                 // shows as 1.50 %.
-                zeilen.add(new object[8]{ versorgungswegBestand.getFaellig(), art, versorgungswegBestand.getBezeichnung(), versorgungswegBestand.getKapitalwertAnsparEndJahrFuerMaske(), versorgungswegBestand.getKapitalwertRentenStartJahrFuerMaske(), versorgungswegBestand.getBruttoeinnahmen() / 12M, versorgungswegBestand.getRentensteigerung(), EnumTextPairProvider.getEnumTextPair((Enum)versorgungswegBestand.getVipa()).getText() });
+                zeilen.add(new object[8]{ versorgungswegBestand.getFaellig(), art, versorgungswegBestand.getBezeichnung(), versorgungswegBestand.getKapitalwertAnsparEndJahrFuerMaske(), versorgungswegBestand.getKapitalwertRentenStartJahrFuerMaske(), versorgungswegBestand.getBruttoeinnahmen() / 12M, versorgungswegBestand.getRentensteigerung(), EnumTextPairProvider.getEnumTextPair(versorgungswegBestand.getVipa()).getText() });
             }
             this.fgSchichtenUebersicht.setData(spalten, zeilen);
             this.fgSchichtenUebersicht.Refresh();
