@@ -453,7 +453,7 @@ namespace DrateMex.DRAMEVANCustom
         /// </summary>
         private void InitializeComponent()
         {
-            this.components = (IContainer)new System.ComponentModel.Container();
+            this.components = new System.ComponentModel.Container();
             Infragistics.Win.Appearance appearance1 = new Infragistics.Win.Appearance();
             Infragistics.Win.UltraWinGrid.UltraGridBand ultraGridBand = new Infragistics.Win.UltraWinGrid.UltraGridBand("", -1);
             Infragistics.Win.Appearance appearance2 = new Infragistics.Win.Appearance();
@@ -622,18 +622,18 @@ namespace DrateMex.DRAMEVANCustom
             this.fgSchichtenUebersicht.UseOsThemes = Infragistics.Win.DefaultableBoolean.True;
             this.fgSchichtenUebersicht.UseOwnExport = false;
             this.ClientSize = new System.Drawing.Size(800, 306);
-            this.Controls.Add((Control)this.fgSchichtenUebersicht);
-            this.Controls.Add((Control)this.btnLoeschen);
-            this.Controls.Add((Control)this.btnBearbeiten);
-            this.Controls.Add((Control)this.btnNeu);
+            this.Controls.Add(this.fgSchichtenUebersicht);
+            this.Controls.Add(this.btnLoeschen);
+            this.Controls.Add(this.btnBearbeiten);
+            this.Controls.Add(this.btnNeu);
             this.Name = "ErfassungBruttoVersorgung";
-            this.Controls.SetChildIndex((Control)this.pnlHeader, 0);
-            this.Controls.SetChildIndex((Control)this.btnAbbrechen, 0);
-            this.Controls.SetChildIndex((Control)this.btnOk, 0);
-            this.Controls.SetChildIndex((Control)this.btnNeu, 0);
-            this.Controls.SetChildIndex((Control)this.btnBearbeiten, 0);
-            this.Controls.SetChildIndex((Control)this.btnLoeschen, 0);
-            this.Controls.SetChildIndex((Control)this.fgSchichtenUebersicht, 0);
+            this.Controls.SetChildIndex(this.pnlHeader, 0);
+            this.Controls.SetChildIndex(this.btnAbbrechen, 0);
+            this.Controls.SetChildIndex(this.btnOk, 0);
+            this.Controls.SetChildIndex(this.btnNeu, 0);
+            this.Controls.SetChildIndex(this.btnBearbeiten, 0);
+            this.Controls.SetChildIndex(this.btnLoeschen, 0);
+            this.Controls.SetChildIndex(this.fgSchichtenUebersicht, 0);
             this.pnlHeader.ResumeLayout(false);
             this.pnlHeader.PerformLayout();
             ((System.ComponentModel.ISupportInitialize)this.fgSchichtenUebersicht).EndInit();
