@@ -210,7 +210,7 @@ namespace DrateMex.TORRAREL.CustomControls
 
         private void InitializeComponent()
         {
-            this.components = (IContainer)new Container();
+            this.components = new Container();
             this.panel2 = new Infragistics.Win.Misc.UltraPanel();
             this.txtTitel = new Infragistics.Win.UltraWinEditors.UltraTextEditor();
             this.cbAnrede = new Infragistics.Win.UltraWinEditors.UltraComboEditor();
@@ -237,9 +237,9 @@ namespace DrateMex.TORRAREL.CustomControls
             this.panel5.SuspendLayout();
             this.deGeburtsdatumKunde.BeginInit();
             this.SuspendLayout();
-            this.panel2.ClientArea.Controls.Add((Control)this.txtTitel);
-            this.panel2.ClientArea.Controls.Add((Control)this.cbAnrede);
-            this.panel2.ClientArea.Controls.Add((Control)this.label2);
+            this.panel2.ClientArea.Controls.Add(this.txtTitel);
+            this.panel2.ClientArea.Controls.Add(this.cbAnrede);
+            this.panel2.ClientArea.Controls.Add(this.label2);
             this.panel2.Location = new Point(0, 0);
             this.panel2.Margin = new Padding(0, 0, 0, 4);
             this.panel2.Name = "panel2";
@@ -269,9 +269,9 @@ namespace DrateMex.TORRAREL.CustomControls
             this.label2.Size = new Size(121, 23);
             this.label2.TabIndex = 0;
             this.label2.Text = "Anrede, Titel";
-            this.panel3.ClientArea.Controls.Add((Control)this.exclamationMarkTitelVorname);
-            this.panel3.ClientArea.Controls.Add((Control)this.label3);
-            this.panel3.ClientArea.Controls.Add((Control)this.txtVornameKunde);
+            this.panel3.ClientArea.Controls.Add(this.exclamationMarkTitelVorname);
+            this.panel3.ClientArea.Controls.Add(this.label3);
+            this.panel3.ClientArea.Controls.Add(this.txtVornameKunde);
             this.panel3.Location = new Point(0, 27);
             this.panel3.Margin = new Padding(0, 0, 0, 4);
             this.panel3.Name = "panel3";
@@ -295,9 +295,9 @@ namespace DrateMex.TORRAREL.CustomControls
             this.txtVornameKunde.TabIndex = 2;
             this.txtVornameKunde.Tag = null;
             this.txtVornameKunde.Validated += new EventHandler(this.txtVornameKunde_Validated);
-            this.panel4.ClientArea.Controls.Add((Control)this.exclamationMarkName);
-            this.panel4.ClientArea.Controls.Add((Control)this.label4);
-            this.panel4.ClientArea.Controls.Add((Control)this.txtNameKunde);
+            this.panel4.ClientArea.Controls.Add(this.exclamationMarkName);
+            this.panel4.ClientArea.Controls.Add(this.label4);
+            this.panel4.ClientArea.Controls.Add(this.txtNameKunde);
             this.panel4.Location = new Point(0, 53);
             this.panel4.Margin = new Padding(0, 0, 0, 4);
             this.panel4.Name = "panel4";
@@ -321,8 +321,8 @@ namespace DrateMex.TORRAREL.CustomControls
             this.txtNameKunde.TabIndex = 3;
             this.txtNameKunde.Tag = null;
             this.txtNameKunde.Validated += new EventHandler(this.txtNameKunde_Validated);
-            this.panel5.ClientArea.Controls.Add((Control)this.deGeburtsdatumKunde);
-            this.panel5.ClientArea.Controls.Add((Control)this.label5);
+            this.panel5.ClientArea.Controls.Add(this.deGeburtsdatumKunde);
+            this.panel5.ClientArea.Controls.Add(this.label5);
             this.panel5.Location = new Point(0, 79);
             this.panel5.Margin = new Padding(0, 0, 0, 4);
             this.panel5.Name = "panel5";
@@ -341,10 +341,10 @@ namespace DrateMex.TORRAREL.CustomControls
             this.label5.TabIndex = 8;
             this.label5.Text = "Geburtsdatum";
             this.AutoScaleMode = AutoScaleMode.None;
-            this.Controls.Add((Control)this.panel2);
-            this.Controls.Add((Control)this.panel3);
-            this.Controls.Add((Control)this.panel4);
-            this.Controls.Add((Control)this.panel5);
+            this.Controls.Add(this.panel2);
+            this.Controls.Add(this.panel3);
+            this.Controls.Add(this.panel4);
+            this.Controls.Add(this.panel5);
             this.Name = "ctrlKundendaten";
             this.Size = new Size(374, 103);
             this.panel2.ResumeLayout(false);
