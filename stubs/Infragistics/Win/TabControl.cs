@@ -208,7 +208,7 @@ namespace Infragistics.Win.UltraWinTabControl
 
         internal List<UltraTab> VisibleTabs
         {
-            get { return ((List<UltraTab>)new List<UltraTab>(EnumerateTabs())).FindAll(t => t.Visible && t.TabPage != null); }
+            get { return new List<UltraTab>(EnumerateTabs()).FindAll(t => t.Visible && t.TabPage != null); }
         }
 
         private IEnumerable<UltraTab> EnumerateTabs()
