@@ -27,7 +27,7 @@ namespace EvnoTo.BIO.Model.SzenarioDaten
 	
         private string berufGFVSKV = String.Empty;
 		/// <summary>
-		/// Action 25: The BU Worksheet (BUSheetHelper) reads the self-chosen activity name through the 
+		/// The BU Worksheet (BUSheetHelper) reads the self-chosen activity name through the 
 		/// Model; the modifications to accommodate the self-chosen activity do not land in the Model 
 		/// because they are made directly in VALBEREL.BUSBeruf. Furthermore, placing GFV and SKV completely 
 		/// in the model brings about more problems than it solves, and makes refactoring in the few 
