@@ -13,7 +13,7 @@ Inherits System.Windows.Forms.Form
 
 	End Function
 
-	Private Sub Command_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOk.Click
+	Private Sub cmdOk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOk.Click
 		Me.Close()
 
 	End Sub
