@@ -66,9 +66,9 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
 
 		public void setAnlagebetrag(decimal value)
 		{
-			decimal num = this.anlagebetrag;
+			decimal oldValue = this.anlagebetrag;
 			this.anlagebetrag = value;
-			base.doDataChangedEvent(num, this.anlagebetrag);
+			base.doDataChangedEvent(oldValue, this.anlagebetrag);
 		}
 
 		public decimal getAnlagebetrag()
@@ -78,9 +78,9 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
 
 		public void setRendite(decimal value)
 		{
-			decimal num = this.rendite;
+			decimal oldValue = this.rendite;
 			this.rendite = value;
-			base.doDataChangedEvent(num, this.rendite);
+			base.doDataChangedEvent(oldValue, this.rendite);
 		}
 
 		public decimal getRendite()
@@ -98,9 +98,9 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
 
 		public void setSofortBeginnendeRente(bool value)
 		{
-			bool num = this.sofortBeginnendeRente;
+			bool oldValue = this.sofortBeginnendeRente;
 			this.sofortBeginnendeRente = value;
-			base.doDataChangedEvent(num, this.sofortBeginnendeRente);
+			base.doDataChangedEvent(oldValue, this.sofortBeginnendeRente);
 		}
 
 		public bool isSofortBeginnendeRente()
@@ -115,16 +115,16 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
 
 		public void setVersicherungsbeginn(DateTimeJN value)
 		{
-			DateTimeJN num = this.versicherungsbeginn;
+			DateTimeJN oldValue = this.versicherungsbeginn;
 			this.versicherungsbeginn = value;
-			base.doDataChangedEvent(num, this.versicherungsbeginn);
+			base.doDataChangedEvent(oldValue, this.versicherungsbeginn);
 		}
 
 		public void setFondauswahl(GIRFunds value)
 		{
-			GIRFunds num = this.fondsauswahl;
+			GIRFunds oldValue = this.fondsauswahl;
 			this.fondsauswahl = value;
-			base.doDataChangedEvent(num, this.fondsauswahl);
+			base.doDataChangedEvent(oldValue, this.fondsauswahl);
 		}
 
 		public GIRFunds getFondauswahl()
@@ -197,9 +197,9 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
 
 		public void setAnlagebetragAusAnderenQuellen(decimal value)
 		{
-			decimal num = this.anlagebetragAusAnderenQuellen;
+			decimal oldValue = this.anlagebetragAusAnderenQuellen;
 			this.anlagebetragAusAnderenQuellen = value;
-			base.doDataChangedEvent(num, this.anlagebetragAusAnderenQuellen);
+			base.doDataChangedEvent(oldValue, this.anlagebetragAusAnderenQuellen);
 		}
 
 		public decimal getAnlagebetragAusAnderenQuellen()
@@ -209,9 +209,9 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
 
 		public void setVorgabeRentenzahlungsbeginnDatum(bool value)
 		{
-			bool num = this.vorgabeRentenzahlungsbeginnDatum;
+			bool oldValue = this.vorgabeRentenzahlungsbeginnDatum;
 			this.vorgabeRentenzahlungsbeginnDatum = value;
-			base.doDataChangedEvent(num, this.vorgabeRentenzahlungsbeginnDatum);
+			base.doDataChangedEvent(oldValue, this.vorgabeRentenzahlungsbeginnDatum);
 		}
 
 		public bool isVorgabeRentenzahlungsbeginnDatum()
@@ -367,9 +367,9 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
 
 		public void setRentenzahlungsbeginnDatum(DateTimeJN value)
 		{
-			DateTimeJN num = this.rentenzahlungsbeginnDatum;
+			DateTimeJN oldValue = this.rentenzahlungsbeginnDatum;
 			this.rentenzahlungsbeginnDatum = value;
-			base.doDataChangedEvent(num, this.rentenzahlungsbeginnDatum);
+			base.doDataChangedEvent(oldValue, this.rentenzahlungsbeginnDatum);
 		}
 
 		public DateTimeJN getRentenzahlungsbeginnDatum()

@@ -122,9 +122,9 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
 
 		public void setVertragsablaufdatum(DateTimeJN value)
 		{
-			DateTimeJN num = this.vertragsablaufdatum;
+			DateTimeJN oldValue = this.vertragsablaufdatum;
 			this.vertragsablaufdatum = value;
-			base.doDataChangedEvent(num, this.vertragsablaufdatum);
+			base.doDataChangedEvent(oldValue, this.vertragsablaufdatum);
 		}
 
 		public DateTimeJN getVertragsablaufdatum()
@@ -134,9 +134,9 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
 
 		public void setAuszahlungssumme(decimal value)
 		{
-			decimal num = this.auszahlungssumme;
+			decimal oldValue = this.auszahlungssumme;
 			this.auszahlungssumme = value;
-			base.doDataChangedEvent(num, this.auszahlungssumme);
+			base.doDataChangedEvent(oldValue, this.auszahlungssumme);
 		}
 
 		public decimal getAuszahlungssumme()
@@ -156,11 +156,11 @@ namespace EvnoTo.TORRAREL.Model.SzenarioDaten
 
 		public void setZuordnung(VIPA? value)
 		{
-			VIPA? num = this.zuordnung;
+			VIPA? oldValue = this.zuordnung;
 			this.zuordnung = value;
 			// The nullable values are boxed to Enum for the change event, so a null assignment
 			// passes null.
-			base.doDataChangedEvent(num, zuordnung);
+			base.doDataChangedEvent(oldValue, zuordnung);
 		}
 
 		public VIPA? getZuordnung()
