@@ -357,12 +357,12 @@ namespace DrateMex.CustomControls.Beitragserfassung
                 // The nettobeitrag field holds the annual figure passed to setData. The monthly
                 // input is made annual before comparing, so any difference marks the contribution
                 // as changed by the user.
-                decimal num = this.neNettobeitrag.Value * 12M;
-                if (this.nettobeitrag != num)
+                decimal jahresbeitrag = this.neNettobeitrag.Value * 12M;
+                if (this.nettobeitrag != jahresbeitrag)
                 {
                     this.rente.setBeitragDurchUserGeaendert(true);
                 }
-                this.rente.setNettobeitrag(this.vipa, num);
+                this.rente.setNettobeitrag(this.vipa, jahresbeitrag);
                 this.ValidateMaximalbeitrag(this.rente.getSparleistungAktuellesJahr(this.vipa) / 12M);
                 this.fillGUI();
             }
