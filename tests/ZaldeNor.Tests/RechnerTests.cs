@@ -700,6 +700,17 @@ namespace ZaldeNor.Tests
 
     public class SteuerTests
     {
+        [Theory]
+        [InlineData(2014, 97)]
+        [InlineData(2020, 97)]
+        [InlineData(2020, 100)]
+        [InlineData(2021, 97)]
+        public void ErtragsanteilAb97IstEinProzent(int jahr, int alter)
+        {
+            // An annuity starting at 97 or later is taxed with the table's last share of 1%.
+            Assert.Equal(0.01m, Steuer.Input.Kernparameter.KernparameterST.getKernparameter(jahr).getErtragsanteilSatz(alter));
+        }
+
         [Fact]
         public void TarifSteuer2014AmGrundfreibetragIstNull()
         {

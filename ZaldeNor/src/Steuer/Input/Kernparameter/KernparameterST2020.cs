@@ -275,12 +275,12 @@ namespace ZaldeNor.Steuer.Input.Kernparameter
         }
 
         /// <summary>
-        /// Ages 97 and above always yield 1. Any age with no table key, such as a negative one,
-        /// yields 0 rather than throwing.
+        /// Ages 97 and above always yield 0.01, the table's last share. Any age with no table key,
+        /// such as a negative one, yields 0 rather than throwing.
         /// </summary>
         public decimal getErtragsanteilSatz(int alter)
         {
-            if (alter >= 97) return 1m;
+            if (alter >= 97) return 0.01m;
             if (ERTRAGSANTEIL.containsKey(alter)) return ERTRAGSANTEIL.get(alter);
             return 0m;
         }
