@@ -135,7 +135,7 @@ namespace ZaldeNor.Steuer.Input.Kernparameter
         }
 
         /// <summary>
-        /// A null state is unequal to both enum values, so it gets the 8% rate, as does every state
+        /// A null state is unequal to both enum values, so it gets the 9% rate, as does every state
         /// other than these two.
         /// </summary>
         public decimal getKirchensteuerSatz(Bundesland? bundesland)

@@ -136,7 +136,7 @@ namespace ZaldeNor.Steuer.Input.Kernparameter
         }
 
         /// <summary>
-        /// A null state is not equal to either named state, so it gets 0.08, like every state other
+        /// A null state is not equal to either named state, so it gets 0.09, like every state other
         /// than Bayern and Baden-Württemberg.
         /// </summary>
         public decimal getKirchensteuerSatz(Bundesland? bundesland)
