@@ -374,6 +374,83 @@ namespace ZaldeNor.Tests
         }
     }
 
+    public class GRVTests
+    {
+        /// <summary>
+        /// A known pension of 12,000 from 2027 rising by 2 % a year, death in 2031: one entry per
+        /// year up to the year before death, each raised once more than the year before.
+        /// </summary>
+        [Fact]
+        public void BekannteRenteSteigtJahrFuerJahrAbRentenbeginn()
+        {
+            var output = new ZaldeNor.GRV.Output.OutputGRV();
+            new ZaldeNor.GRV.Rechner.CalculatorGRV(new Eingabe(), output).calculate();
+
+            IListJN<BetragDatum> rente = output.getGesetzlicheAltersrente();
+            Assert.Equal(4, rente.size());
+            for (int i = 0; i < 4; i++)
+            {
+                Assert.Equal(2027 + i, rente.get(i).getJahr());
+            }
+            Assert.Equal(12000m, rente.get(0).getBetragswert());
+            Assert.Equal(12240m, rente.get(1).getBetragswert());
+            Assert.Equal(12734.496m, rente.get(3).getBetragswert());
+        }
+
+        private sealed class Eingabe : ZaldeNor.GRV.Input.IInputGRV
+        {
+            public DateTimeJN getBerechnungsdatum() => new DateTimeJN(2020, 1, 1);
+
+            public bool isBerechnungGesetzlicheRente() => true;
+
+            public Bundesland? getBundesland() => Bundesland.BaWue;
+
+            public decimal getBruttogehalt() => 40000m;
+
+            public int getAnzahlSchulHochschuljahreUeber17() => 3;
+
+            public int getAlter() => 60;
+
+            public int getRegelaltersgrenze() => 67;
+
+            public int getRentenbeginnAlter() => 67;
+
+            public int getAlterGewuenschterRenteneintrittGRV() => 67;
+
+            public decimal getSteigerungGesetzlicheRente() => 0.02m;
+
+            public VorgabeGesetzlicheRente getVorgabeGesetzlicheRente() => VorgabeGesetzlicheRente.ZAHLAUF_BEKANNT;
+
+            public int getAlterFruehestMoeglicherRenteneintrittGRV() => 63;
+
+            public DateTimeJN getGeburtsdatum() => new DateTimeJN(1960, 1, 1);
+
+            public DateTimeJN getTodesDatum() => new DateTimeJN(2031, 1, 1);
+
+            public decimal getBekannteGesetzlicheAltersrente() => 12000m;
+
+            public decimal getBekannteGesetzlicheRegelaltersrente() => 12000m;
+
+            public decimal getBekannteGesetzlicheVolleErwerbsminderungsrente() => 0m;
+
+            public decimal getBekannteGesetzlicheRentenhoeheHalbwaisenrente() => 0m;
+
+            public decimal getAnzahlWaisenrentenberechtigteKinder() => 0m;
+
+            public int getAnzahlKinder() => 0;
+
+            public bool isGeheiratetVor01012002() => false;
+
+            public bool isVerheiratet() => false;
+
+            public DateTimeJN getGeburtsdatumPA() => null;
+
+            public bool isKindUnter18() => false;
+
+            public decimal getBekannteGesetzlicheRentenhoeheWitwenrente() => 0m;
+        }
+    }
+
     public class PflegesituationTests
     {
         [Fact]

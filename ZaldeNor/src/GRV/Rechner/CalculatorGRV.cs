@@ -436,14 +436,14 @@ namespace ZaldeNor.GRV.Rechner
                     teilweiseErwerbsminderungsrente = input.getBekannteGesetzlicheAltersrente();
                 }
                 // The first entry is the unincreased amount for the start year. The loop then
-                // applies the yearly increase before each further entry.
+                // applies the yearly increase before each further year, up to the year before the
+                // death year.
                 gesetzlicheAltersrente.add(new BetragDatum(teilweiseErwerbsminderungsrente, jahr));
                 // die Altersrente wird jaehrlich um die voraussichtliche GRV-Rentenerhoehung erhoeht:
-                while (jahr < input.getTodesDatum().getYear())
+                while (++jahr < input.getTodesDatum().getYear())
                 {
                     teilweiseErwerbsminderungsrente = teilweiseErwerbsminderungsrente * (1 + input.getSteigerungGesetzlicheRente());
                     gesetzlicheAltersrente.add(new BetragDatum(teilweiseErwerbsminderungsrente, jahr));
-                    jahr++;
                 }
             }
             return gesetzlicheAltersrente;
