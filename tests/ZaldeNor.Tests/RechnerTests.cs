@@ -451,6 +451,51 @@ namespace ZaldeNor.Tests
         }
     }
 
+    public class LebenserwartungTests
+    {
+        /// <summary>
+        /// Fixed defaults 89 and 92 give a gap of 18 months each way: a man starting in 2027 dies
+        /// in 2049 and a woman in 2052, and both have the unisex date of death in July 2050.
+        /// </summary>
+        [Theory]
+        [InlineData(Geschlecht.MANN, 2049)]
+        [InlineData(Geschlecht.FRAU, 2052)]
+        public void UnisexTodesDatumLiegtInDerMitteZwischenMannUndFrau(Geschlecht geschlecht, int todesjahr)
+        {
+            var output = new ZaldeNor.Lebenserwartung.Output.OutputLebenserwartung();
+            new ZaldeNor.Lebenserwartung.Rechner.CalculatorLebenserwartung(new Eingabe(geschlecht), output).calculate();
+
+            Assert.Equal(18, output.getUnisexAnpassungsMonateGrundsaetzlich());
+            Assert.Equal(0, new DateTimeJN(todesjahr, 1, 1).compareDate(output.getTodesDatum()));
+            Assert.NotNull(output.getUnisexTodesDatum());
+            Assert.Equal(0, new DateTimeJN(2050, 7, 1).compareDate(output.getUnisexTodesDatum()));
+        }
+
+        private sealed class Eingabe : ZaldeNor.Lebenserwartung.Input.IInputLebenserwartung
+        {
+            private readonly Geschlecht geschlecht;
+
+            public Eingabe(Geschlecht geschlecht)
+            {
+                this.geschlecht = geschlecht;
+            }
+
+            public DateTimeJN getGeburtsdatum() => new DateTimeJN(1960, 1, 1);
+
+            public Geschlecht getGeschlecht() => geschlecht;
+
+            public int getRentenbeginnAlter() => 67;
+
+            public DateTimeJN getBerechnungsdatum() => new DateTimeJN(2020, 1, 1);
+
+            public bool isLebenserwartungDefaultStarr() => true;
+
+            public Common_Base_Calc.Types.Interfaces.ISterbetafel getSterbetafel() => null;
+
+            public int getLebenserwartung() => -1;
+        }
+    }
+
     public class PflegesituationTests
     {
         [Fact]

@@ -50,9 +50,10 @@ namespace ZaldeNor.Lebenserwartung.Rechner
 
                 DateTimeJN todesDatum = berechneTodesDatum(rentenbeginnDatum, statistischeLebenserwartung);
                 output.setTodesDatum(todesDatum);
-                // This shifts the date only after it has been handed to the output, so the stored
-                // date of death is the one without the shift.
-                todesDatum.addYears(-1);
+                // The unisex date of death moves by half the gap between the sexes: later for men,
+                // earlier for everyone else.
+                output.setUnisexTodesDatum(todesDatum.addMonths(input.getGeschlecht() == Geschlecht.MANN
+                    ? output.getUnisexAnpassungsMonateGrundsaetzlich() : -output.getUnisexAnpassungsMonateGrundsaetzlich()));
             }
         }
 
