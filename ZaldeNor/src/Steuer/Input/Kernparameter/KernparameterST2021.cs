@@ -130,7 +130,7 @@ namespace ZaldeNor.Steuer.Input.Kernparameter
             return 0.055m;
         }
         /// <summary>
-        /// Null or any state other than these two gets 8 percent, so an unknown state never raises
+        /// Null or any state other than these two gets 9 percent, so an unknown state never raises
         /// an error.
         /// </summary>
         public decimal getKirchensteuerSatz(Bundesland? bundesland)
