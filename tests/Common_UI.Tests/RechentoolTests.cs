@@ -106,6 +106,25 @@ namespace Common_UI.Tests
         }
 
         [Fact]
+        public void LebenserwartungCountsFromTheRetirementAgeShown()
+        {
+            using (Lebenserwartung dialog = new Lebenserwartung())
+            {
+                // Born 1960: the retirement age left from opening lies below the earliest one
+                // offered, so it is raised to next year's age.
+                UiFixture.Feld<Infragistics.Win.UltraWinEditors.UltraComboEditor>(dialog, "cbGeb").Value = 1960;
+                int rente = UiFixture.Feld<int>(dialog, "rentenbeginn");
+                int erwartung = UiFixture.Feld<int>(dialog, "lebenserwartung");
+                Assert.Equal(DateTime.Today.Year + 1 - 1960, rente);
+
+                // The same age chosen in its list gives the same figures.
+                UiFixture.Aufruf(dialog, "cbRente_SelectedIndexChanged", dialog, EventArgs.Empty);
+                Assert.Equal(rente, UiFixture.Feld<int>(dialog, "rentenbeginn"));
+                Assert.Equal(erwartung, UiFixture.Feld<int>(dialog, "lebenserwartung"));
+            }
+        }
+
+        [Fact]
         public void BruttoNettoDeductsTaxesAndContributions()
         {
             using (Brutto_Netto dialog = new Brutto_Netto())

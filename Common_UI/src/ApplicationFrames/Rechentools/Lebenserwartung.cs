@@ -115,8 +115,6 @@ namespace Common_UI.ApplicationFrames.Rechentools
             }
             cbGeb.Value = gebJahr;
 
-            BerechneLebenserwartung();
-
             // Rentenbeginn
            
             int minRente = aktDatum.addYears(1).getYear() - gebJahr;
@@ -130,8 +128,9 @@ namespace Common_UI.ApplicationFrames.Rechentools
             {
                 cbRente.Items.Add(i);
             }
-            // Clamps the stored age into the list's range so the Value set below matches an item.
-            // The initial -1 becomes minRente.
+            // Clamps the stored age into the list's range so the Value set below matches an item
+            // and the life expectancy is computed from the age shown. The initial -1 becomes
+            // minRente.
             if (80 < rentenbeginn)
             {
                 rentenbeginn = 80;
@@ -141,6 +140,7 @@ namespace Common_UI.ApplicationFrames.Rechentools
                 rentenbeginn = minRente;
             }
             cbRente.Value = rentenbeginn;
+            BerechneLebenserwartung();
             nochZuLeben = lebenserwartung - rentenbeginn;
 
             
