@@ -201,6 +201,9 @@ namespace Tool_UI.BAVGR2.CustomControls {
             } else {
                 panel1.Visible = false;
             }
+            // In its place the first-time employer VL field is shown when VL conversion is on and
+            // the person has no VL yet.
+            panelVLErstbezug.Visible = bavDaten.isVLUmwandlung() && !kundeControl.getPerson(vipa).getLohndaten().isBestehendeVL();
             chkInvestitionUmwandlungspotential.Checked = bavDaten.isInvestitionErsparnisVL();
             cbEntgeldumwandlung1.Value = beitragsvorgabe;
             switch (beitragsvorgabe) {
