@@ -83,27 +83,34 @@ namespace Tool_UI.Tests
             fixture.Zeige(0);
             ((BAVGRSzenario2)kunde.getSzenario()).getPersonBAVGR(VIPA.VI).getBAVDatenWeg1().setVLUmwandlung(true);
             var lohn = kunde.getPerson(VIPA.VI).getLohndaten();
-            lohn.setVLBeitragArbeitgeber(0m);
-            lohn.setVLBeitragArbeitnehmer(0m);
-            using (Form form = new Form())
+            // The screens for one route (with its proposals) and for two routes.
+            foreach (Common_UI.ApplicationImplementation.Base.UIBasisControl weg in new Common_UI.ApplicationImplementation.Base.UIBasisControl[] {
+                new Tool_UI.BAVGR2.CustomControls.UCEntgeldtumwandlung(), new Tool_UI.BAVGR2.CustomControls.UCEntgeldtumwandlung2() })
             {
-                var weg = new Tool_UI.BAVGR2.CustomControls.UCEntgeldtumwandlung2();
-                form.Controls.Add(weg);
-                form.Show();
-                weg.setData(VIPA.VI, null, kunde);
-                Control erstbezug = UIFixture.Privat<Control>(weg, "panelVLErstbezug");
-                Control invest = UIFixture.Privat<Control>(weg, "panel1");
-                // VL converted and none paid yet: the first-time subsidy field is shown and takes the amount.
-                Assert.True(erstbezug.Visible);
-                Assert.False(invest.Visible);
-                UIFixture.Privat<CurrencyInput>(weg, "neVLErstbezug").Value = 26m;
-                Assert.Equal(26m, lohn.getVLBeitragArbeitgeberErstbezug());
+                lohn.setVLBeitragArbeitgeber(0m);
+                lohn.setVLBeitragArbeitnehmer(0m);
+                using (Form form = new Form())
+                {
+                    form.Controls.Add(weg);
+                    form.Show();
+                    if (weg is Tool_UI.BAVGR2.CustomControls.UCEntgeldtumwandlung)
+                        ((Tool_UI.BAVGR2.CustomControls.UCEntgeldtumwandlung)weg).setData(VIPA.VI, null, kunde);
+                    else
+                        ((Tool_UI.BAVGR2.CustomControls.UCEntgeldtumwandlung2)weg).setData(VIPA.VI, null, kunde);
+                    Control erstbezug = UIFixture.Privat<Control>(weg, "panelVLErstbezug");
+                    Control invest = UIFixture.Privat<Control>(weg, "panel1");
+                    // VL converted and none paid yet: the first-time subsidy field is shown and takes the amount.
+                    Assert.True(erstbezug.Visible, weg.Name);
+                    Assert.False(invest.Visible);
+                    UIFixture.Privat<CurrencyInput>(weg, "neVLErstbezug").Value = 26m;
+                    Assert.Equal(26m, lohn.getVLBeitragArbeitgeberErstbezug());
 
-                // VL already paid: the investment option takes its place.
-                lohn.setVLBeitragArbeitgeber(20m);
-                weg.fillGUI();
-                Assert.False(erstbezug.Visible);
-                Assert.True(invest.Visible);
+                    // VL already paid: the investment option takes its place.
+                    lohn.setVLBeitragArbeitgeber(20m);
+                    weg.fillGUI();
+                    Assert.False(erstbezug.Visible);
+                    Assert.True(invest.Visible);
+                }
             }
         }
 

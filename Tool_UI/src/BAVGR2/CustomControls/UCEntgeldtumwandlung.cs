@@ -157,6 +157,9 @@ namespace Tool_UI.BAVGR2.CustomControls
             {//da Eingabe 1
                 panel1.Visible = false;
             }
+            // In its place the first-time employer VL field is shown when VL conversion is on and
+            // the person has no VL yet.
+            panelVLErstbezug.Visible = szenario.getPersonBAVGR(vipa).getBAVDatenWeg1().isVLUmwandlung() && !kundeControl.getPerson(vipa).getLohndaten().isBestehendeVL();
 
             chkInvestitionUmwandlungspotential.Checked = szenario.getPersonBAVGR(vipa).getBAVDatenWeg1().isInvestitionErsparnisVL();
             
