@@ -93,6 +93,26 @@ namespace Tool_Core.Tests
             Assert.InRange(o.getNettobeitrag(), 40m, 50m);
         }
 
+        [Theory]
+        [InlineData(Rententyp.UK_BAV, 250, 250)]
+        public void BAVGR2SecondPathCountsTheFirstPathsContributionsByItsRoute(Rententyp weg1, decimal svFrei363, decimal svFreiUKDZ)
+        {
+            // Waiving the subsidy, path 1 converts 250 into weg1 and path 2 another 250 into a
+            // direct insurance on top of it. Path 1 in a support fund leaves path 2 its SV-free
+            // room; path 1 in a direct insurance shares it, and the 4 % limit of 276 caps both.
+            BAVGRSzenario2 s = fixture.Oeffne<BAVGRSzenario2>("BAVGR2");
+            PersonBAVGR person = s.getPersonBAVGR(VIPA.VI);
+            person.setBAVGR2Variante(BAVGR2Variante.VERZICHT_AUF_BKZ);
+            Bruttoumwandlung(s, 250m);
+            person.setAusgewaehlterWeg1(weg1);
+            person.setAusgewaehlterWeg2(Rententyp.DIREKTVERSICHERUNG_NACH_72);
+            person.getBAVVorschlag(2).setBeitragsvorgabe(Beitragsvorgabe.Bruttoumwandlung);
+            person.getBAVVorschlag(2).setBruttoumwandlung(250m);
+            IOutputBAV_Umwandlung weg2 = s.berechneBAV(s.getKunde(), VIPA.VI, 2, s.berechneBAV(s.getKunde(), VIPA.VI, 1)).getOutputBAV_NachUmwandlung();
+            Assert.Equal(svFrei363, weg2.getBAVBeitrag363ANSVFrei());
+            Assert.Equal(svFreiUKDZ, weg2.getBeitragBAVUKDZANSVFrei());
+        }
+
         [Fact]
         public void VSBAddsTheSalaryIncreaseAndEmployerSubsidiesToTheConversion()
         {

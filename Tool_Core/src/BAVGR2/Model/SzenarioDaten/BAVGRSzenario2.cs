@@ -227,7 +227,7 @@ namespace Tool_Core.BAVGR2.Model.SzenarioDaten
 				{
 					rententyp = this.getPersonBAVGR(vipa).getAusgewaehlterWeg2();
 					if (this.getPersonBAVGR(vipa).getAusgewaehlterWeg1() == Rententyp.DVPK_ALTERSRENTE ||
-						this.getPersonBAVGR(vipa).getAusgewaehlterWeg1() == Rententyp.UK_BAV ||
+						this.getPersonBAVGR(vipa).getAusgewaehlterWeg1() == Rententyp.PENSIONSFONDS_NACH_72 ||
 						this.getPersonBAVGR(vipa).getAusgewaehlterWeg1() == Rententyp.DVPK_SOFORTRENTE)
 					{
 						zusatzDVAG = outputBav.getOutputBAV_NachUmwandlung().getBAVBeitragAG();
