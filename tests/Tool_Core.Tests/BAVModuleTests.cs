@@ -95,6 +95,7 @@ namespace Tool_Core.Tests
 
         [Theory]
         [InlineData(Rententyp.UK_BAV, 250, 250)]
+        [InlineData(Rententyp.DIREKTVERSICHERUNG_NACH_72, 276, 0)]
         public void BAVGR2SecondPathCountsTheFirstPathsContributionsByItsRoute(Rententyp weg1, decimal svFrei363, decimal svFreiUKDZ)
         {
             // Waiving the subsidy, path 1 converts 250 into weg1 and path 2 another 250 into a

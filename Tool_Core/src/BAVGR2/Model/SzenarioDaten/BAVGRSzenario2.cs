@@ -220,13 +220,15 @@ namespace Tool_Core.BAVGR2.Model.SzenarioDaten
 				// For path 2 under VERZICHT_AUF_BKZ, the second path is calculated on top of the
 				// first, whose after-conversion employee and employer contributions arrive in
 				// outputBav. They count as direct-insurance/pension-fund extras when path 1 is one
-				// of the three listed pension types, otherwise as support-fund extras. outputBav
+				// of the listed pension types, otherwise as support-fund extras. outputBav
 				// must not be null here, because it is dereferenced before the null check further
 				// down.
 				if (vorschlag == 2 && this.getPersonBAVGR(vipa).getBAVGR2Variante() == BAVGR2Variante.VERZICHT_AUF_BKZ)
 				{
 					rententyp = this.getPersonBAVGR(vipa).getAusgewaehlterWeg2();
 					if (this.getPersonBAVGR(vipa).getAusgewaehlterWeg1() == Rententyp.DVPK_ALTERSRENTE ||
+						this.getPersonBAVGR(vipa).getAusgewaehlterWeg1() == Rententyp.DIREKTVERSICHERUNG_NACH_72 ||
+						this.getPersonBAVGR(vipa).getAusgewaehlterWeg1() == Rententyp.PENSIONSKASSE_NACH_72 ||
 						this.getPersonBAVGR(vipa).getAusgewaehlterWeg1() == Rententyp.PENSIONSFONDS_NACH_72 ||
 						this.getPersonBAVGR(vipa).getAusgewaehlterWeg1() == Rententyp.DVPK_SOFORTRENTE)
 					{
