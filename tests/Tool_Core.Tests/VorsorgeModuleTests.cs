@@ -203,6 +203,20 @@ namespace Tool_Core.Tests
         }
 
         [Fact]
+        public void ELLERELCountsYearlyAndOneOffItemsOnceAYear()
+        {
+            ELLERELDaten d = fixture.Oeffne<ELLERELSzenario>("ELLEREL").getELLERELDaten();
+            // 150 heating a month, 240 property tax a year and a one-off 100 for the chimney.
+            d.getNebenkostenDetailliertData().get(0).setNebenkosten(150m);
+            d.getNebenkostenDetailliertData().get(0).setZahlungsweise(Zahlungsweise.MONATLICH);
+            d.getNebenkostenDetailliertData().get(4).setNebenkosten(240m);
+            d.getNebenkostenDetailliertData().get(4).setZahlungsweise(Zahlungsweise.JAEHRLICH);
+            d.getNebenkostenDetailliertData().get(6).setNebenkosten(100m);
+            d.getNebenkostenDetailliertData().get(6).setZahlungsweise(Zahlungsweise.EINMALZAHLUNG);
+            Assert.Equal(1800m + 240m + 100m, d.getNebenkostenDetailliertGesamt());
+        }
+
+        [Fact]
         public void PVRGivesTheCareGapOverTheHighRiskPeriod()
         {
             PVRSzenario s = fixture.Oeffne<PVRSzenario>("PVR");

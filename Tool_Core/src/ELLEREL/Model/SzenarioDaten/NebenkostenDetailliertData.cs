@@ -36,7 +36,7 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
 
         /// <summary>
         /// Converts the amount per payment to a yearly amount. For example, 50 quarterly gives 200,
-        /// 50 half-yearly gives 100, and one-off stays 50.
+        /// 50 half-yearly gives 100, and yearly or one-off stays 50.
         /// </summary>
         public decimal getNebenkostenNachZahlungsweise()
         {
@@ -50,13 +50,15 @@ namespace Tool_Core.ELLEREL.Model.SzenarioDaten
                 {
                     return getNebenkosten() * 4;
                 }
+                case Zahlungsweise.JAEHRLICH:
+                case Zahlungsweise.EINMALZAHLUNG:
                 case Zahlungsweise.EinmalUndSonstige:
                 {
                     return getNebenkosten();
                 }
                 // Every other frequency is treated as twelve payments a year, so 50 becomes 600.
-                // This also catches any frequency added later, including yearly. This branch reads
-                // the field directly, while the other branches go through the getter.
+                // This also catches any frequency added later. This branch reads the field
+                // directly, while the other branches go through the getter.
                 default:
                 {
                     return nebenkosten * 12;
