@@ -1,4 +1,5 @@
 using Common_Base.Application;
+using Common_Base.Delegates;
 using Common_Base_Calc.Types.Enums;
 using EvraRia.Collection;
 using EvraRia.Collection.Interfaces;
@@ -81,6 +82,22 @@ namespace Tool_Core.Tests
             Assert.Equal(9120m, aktuell.getGKV().getBeitrag());
             Assert.Equal(MathUtilsJN.roundDefault(aktuell.getAbzugsfaehigerKVPVBeitrag() * aktuell.getGrenzsteuersatz()), aktuell.getSteuervorteil());
             Assert.Equal(4620m - aktuell.getSteuervorteil(), aktuell.getEigenanteil());
+        }
+
+        [Fact]
+        public void KVNRReportsAChangedTariffNameToTheScenario()
+        {
+            KVNRSzenario s = fixture.Oeffne<KVNRSzenario>("KVNR");
+            KVNRDaten daten = s.getPersonenDatenKVNR_VI().getKVNRDaten().get(0);
+            daten.setTarifbezeichnung("Komfort");
+            int aenderungen = 0;
+            DataChanged zaehler = delegate { aenderungen++; };
+            s.registerDataChangedEvent(zaehler);
+
+            daten.setTarifbezeichnung("Komfort Plus");
+
+            s.deregisterDataChangedEvent(zaehler);
+            Assert.True(aenderungen > 0);
         }
 
         [Fact]

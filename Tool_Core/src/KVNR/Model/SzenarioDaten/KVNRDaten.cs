@@ -163,9 +163,6 @@ namespace Tool_Core.KVNR.Model.SzenarioDaten
         /// <param name="value">Die Tarifbezeichnung.</param>
         public void setTarifbezeichnung(string value)
         {
-            // The field is written before the old value is captured, so the event for this
-            // property always receives the new value as both old and new value.
-            this.tarifbezeichnung = value;
             string tempTarifbezeichnung = this.tarifbezeichnung;
             this.tarifbezeichnung = value;
             this.doDataChangedEvent(tempTarifbezeichnung, this.tarifbezeichnung);
