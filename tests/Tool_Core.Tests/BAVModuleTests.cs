@@ -1,12 +1,16 @@
 using Common_Base.Config;
 using Common_Base_Calc.Types.Enums;
+using Common_Base_Calc.Types.Finance;
 using Common_Core.Model.Adapter.ArbGR.Output;
 using Common_Core.Model.Adapter.BAV.Output;
 using Common_Core.Model.Adapter.Steuer;
+using EvraRia.Collection;
+using EvraRia.Collection.Interfaces;
 using EvraRia.Util;
 using Tool_Core.BAVArbG.Model.SzenarioDaten;
 using Tool_Core.BAVCheck.Model.SzenarioDaten;
 using Tool_Core.BAVGR2.Model.SzenarioDaten;
+using Tool_Core.UKR.Model.Adapter.BreakEven;
 using Tool_Core.UKR.Model.Adapter.KapitalAuszahlung;
 using Tool_Core.UKR.Model.Adapter.RenditeVergleich;
 using Tool_Core.UKR.Model.SzenarioDaten;
@@ -216,6 +220,28 @@ namespace Tool_Core.Tests
             {
                 wege.setVersorgungswegBAVUnterstuetzungskasseSupported(false);
             }
+        }
+
+        [Fact]
+        public void UKRBreakEvenListsTheNetPensionOfEveryPayoutYear()
+        {
+            // 1,000 net a year from 2047 for five years against 2,500 of net contributions.
+            IListJN<Leistungsphase> phasen = new ListJN<Leistungsphase>();
+            for (int jahr = 2047; jahr <= 2051; jahr++)
+            {
+                Leistungsphase phase = new Leistungsphase();
+                phase.setAuszahlungsjahr(jahr);
+                phase.setNettorente(1000m);
+                phasen.add(phase);
+            }
+            IOutputBreakEven o = new BreakEvenService(new InputBreakEven(new DateTimeJN(1980, 5, 17), phasen, 2500m, 2047)).getOutputBreakEven();
+
+            // Break-even in the third year at 69; the cumulative series still runs to 71.
+            Assert.Equal(69, o.getBreakEvenAlter());
+            Assert.Equal(3000m, o.getBreakEvenRentenSumme());
+            Assert.Equal(5, o.getNettorenten().size());
+            Assert.Equal(71, o.getNettorenten().get(4).getKey());
+            Assert.Equal(5000m, o.getNettorenten().get(4).getValue());
         }
 
         [Fact]

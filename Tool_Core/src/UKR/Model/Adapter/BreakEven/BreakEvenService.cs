@@ -31,8 +31,8 @@ namespace Tool_Core.UKR.Model.Adapter.BreakEven
         }
 
         /// <summary>
-        /// Walks the payout phases in list order, accumulates gross, charges and net, and stops at
-        /// the first phase whose net total reaches the contributions.
+        /// Walks the payout phases in list order, accumulates gross, charges and net, and takes
+        /// the break-even values from the first phase whose net total reaches the contributions.
         /// </summary>
         private void calculate()
         {
@@ -60,8 +60,9 @@ namespace Tool_Core.UKR.Model.Adapter.BreakEven
                 nettoRenten.add(new KeyValuePairJN<int, decimal>(leistungsphase.getAuszahlungsjahr() - geburtsJahr, rentenNettoSumme));
 
                 // Uses greater-or-equal, so contributions of zero are reached in the first phase;
-                // an empty phase list leaves the not-reached flag true.
-                if (rentenNettoSumme >= inputBreakEven.getNettoBeitraege())
+                // an empty phase list leaves the not-reached flag true. Only the first phase that
+                // reaches them sets the break-even values.
+                if (breakEventNichtErreicht && rentenNettoSumme >= inputBreakEven.getNettoBeitraege())
                 {
                     // wenn Ges-Renten uebersteigt Beitrag, dann ist der Break-even erreicht und aktuellen Werten
                     // zuweisen
@@ -74,9 +75,6 @@ namespace Tool_Core.UKR.Model.Adapter.BreakEven
                     breakEvenBruttoRentenSumme = rentenBruttoSumme;
                     breakEvenStererSozialversicherungsbelastungSumme = rentenSteuerSozialversicherungsbelastungSumme;
                     breakEventNichtErreicht = false;
-                    // Leaving here truncates the net pension series at the break-even year, so
-                    // later years are not listed.
-                    break;
                 }
             }
 

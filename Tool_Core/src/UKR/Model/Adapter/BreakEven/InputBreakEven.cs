@@ -17,8 +17,7 @@ namespace Tool_Core.UKR.Model.Adapter.BreakEven
         private int rentenbeginnJahr;
         /// <summary>
         /// The payout phases are expected in ascending payout-year order, because the break-even
-        /// search stops at the first year whose cumulative net pension reaches the net
-        /// contributions.
+        /// is the first year whose cumulative net pension reaches the net contributions.
         /// </summary>
         public InputBreakEven(DateTimeJN geburtsdatum1, IListJN<Leistungsphase> leistungsphase1, decimal nettobeitraege1, int rentenbeginnJahr1)
         {
