@@ -1,10 +1,13 @@
 using System;
 using System.Reflection;
 using System.Windows.Forms;
+using DrateMex.BIO.ApplicationControls;
 using DrateMex.BIO.ApplicationFrames;
 using DrateMex.BIO.ApplicationFrames.BeitragsErfassung;
 using EvnoTo.BIO.Model.SzenarioDaten;
+using EvnoTo.BIO.Types.Enum;
 using Infragistics.Win.UltraWinEditors;
+using Infragistics.Win.UltraWinTabControl;
 using Xunit;
 
 namespace DrateMex.Tests
@@ -52,6 +55,49 @@ namespace DrateMex.Tests
                 typeof(Form).GetMethod("ProcessDialogKey", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(berufe, new object[] { Keys.Escape });
 
                 Assert.False(s.isBerufeAngepasst());
+            }
+        }
+
+        /// <summary>
+        /// The overview's result tab shows a risk's amounts again once its light, grey while the risk
+        /// questions are open, turns to a colour after they are answered; a grey light still hides them.
+        /// </summary>
+        [Fact]
+        public void OverviewShowsTheAmountsOfARiskWhoseLightIsNoLongerGrey()
+        {
+            BIOSzenario s = fixture.Oeffne<BIOSzenario>("BIO");
+            using (Form form = new Form())
+            {
+                UebersichtAuswertung uebersicht = new UebersichtAuswertung();
+                form.Controls.Add(uebersicht);
+                form.Show();
+                UltraTabControl reiter = (UltraTabControl)typeof(UebersichtAuswertung).GetField("ultraTabControl1", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(uebersicht);
+                reiter.SelectedTab = reiter.Tabs[1];
+                uebersicht.DataUpdated();
+                Assert.Equal(Ampel.Grau, s.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(0));
+
+                foreach (OccupationList.OccupationBU beruf in s.getOccupcationList().getOccupationListBU())
+                {
+                    if (s.getOccupcationList().isBerufsVorhandenGFVSKV(beruf.ZielberufGFVSKV))
+                    {
+                        s.setBeruf(beruf.Name);
+                        break;
+                    }
+                }
+                s.getPunkteverteilung().getRisikofragen().setGefaehrlicheHobbys(false);
+                s.getPunkteverteilung().getRisikofragen().setImmobilienbesitz(false);
+                s.getPunkteverteilung().getRisikofragen().setKoerpergroesse(175);
+                s.getPunkteverteilung().getRisikofragen().setGewicht(70);
+                uebersicht.DataUpdated();
+
+                int[] ampel = { 0, 1, 3, 2, 7, 5, 6 };
+                string[] risiko = { "SKV", "Unfall", "BUS", "GFV", "EU", "KTG", "RLS" };
+                Assert.NotEqual(Ampel.Grau, s.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(0));
+                for (int i = 0; i < risiko.Length; i++)
+                {
+                    Control panel = (Control)typeof(UebersichtAuswertung).GetField("pnlsub_" + risiko[i], BindingFlags.Instance | BindingFlags.NonPublic).GetValue(uebersicht);
+                    Assert.Equal(s.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(ampel[i]) != Ampel.Grau, panel.Visible);
+                }
             }
         }
     }

@@ -81,9 +81,12 @@ namespace DrateMex.BIO.ApplicationControls
             if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(0) == Ampel.Grau)
             {
                 // A grey light hides only the amounts; the title and colour dot stay visible.
-                // Nothing in this class sets Visible back to true, so a row hidden by one update
-                // stays hidden on later updates.
+                // Any other colour shows them again, so a later update brings them back.
                 pnlsub_SKV.Visible = false;
+            }
+            else
+            {
+                pnlsub_SKV.Visible = true;
             }
         }
 
@@ -100,6 +103,10 @@ namespace DrateMex.BIO.ApplicationControls
             {
                 pnlsub_Unfall.Visible = false;
             }
+            else
+            {
+                pnlsub_Unfall.Visible = true;
+            }
         }
 
         private void setBUS()
@@ -113,6 +120,10 @@ namespace DrateMex.BIO.ApplicationControls
             {
                 pnlsub_BUS.Visible = false;
             }
+            else
+            {
+                pnlsub_BUS.Visible = true;
+            }
         }
 
         private void setGFV()
@@ -125,6 +136,10 @@ namespace DrateMex.BIO.ApplicationControls
             if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(2) == Ampel.Grau)
             {
                 pnlsub_GFV.Visible = false;
+            }
+            else
+            {
+                pnlsub_GFV.Visible = true;
             }
         }
 
@@ -140,6 +155,10 @@ namespace DrateMex.BIO.ApplicationControls
             if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(7) == Ampel.Grau)
             {
                 pnlsub_EU.Visible = false;
+            }
+            else
+            {
+                pnlsub_EU.Visible = true;
             }
         }
 
@@ -168,6 +187,10 @@ namespace DrateMex.BIO.ApplicationControls
             {
                 pnlsub_KTG.Visible = false;
             }
+            else
+            {
+                pnlsub_KTG.Visible = true;
+            }
         }
 
         private void setRLS()
@@ -180,6 +203,10 @@ namespace DrateMex.BIO.ApplicationControls
             if (szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(6) == Ampel.Grau)
             {
                 pnlsub_RLS.Visible = false;
+            }
+            else
+            {
+                pnlsub_RLS.Visible = true;
             }
         }
 
