@@ -285,30 +285,43 @@ Public Class ProgramTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The settings file is shared by all users of the machine: the proxy password is kept in it
+    ''' only in a form that the user who saved it reads back.
+    ''' </summary>
     <Fact>
     Public Sub LanSettingsAreSavedAndReadBack()
+        Dim file As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "SyraNor", "ProxySettings.xml")
+        ' A password saved in clear before is read as it stands.
+        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        IO.File.WriteAllText(file, "<ProxySettings><UseProxy>false</UseProxy><ProxyIP /><ProxyPort /><ProxyUser /><ProxyPassword>alt</ProxyPassword></ProxySettings>")
+        Dim saved As String = Nothing
         QuoteProgram.Run(
             Sub()
                 QuoteProgram.Answer("frmLANSettings",
                     Sub(dialog)
+                        saved = QuoteProgram.Find(Of TextBox)(dialog, "txtPassword").Text
                         QuoteProgram.Enter(dialog, "chkProxyServer", "x")
                         QuoteProgram.Enter(dialog, "txtProxyIP", "127.0.0.1")
                         QuoteProgram.Enter(dialog, "txtProxyPort", "3128")
                         QuoteProgram.Enter(dialog, "txtUsername", "proxyuser")
+                        QuoteProgram.Enter(dialog, "txtPassword", "geheim42")
                         QuoteProgram.Click(dialog, "cmdOk")
                     End Sub)
                 QuoteProgram.MenuClick("mnuLANSettings")
+                Assert.DoesNotContain("geheim42", IO.File.ReadAllText(file))
                 Dim shown As String() = Nothing
                 QuoteProgram.Answer("frmLANSettings",
                     Sub(dialog)
-                        shown = {"txtProxyIP", "txtProxyPort", "txtUsername"}.Select(Function(n) QuoteProgram.Find(Of TextBox)(dialog, n).Text).ToArray()
+                        shown = {"txtProxyIP", "txtProxyPort", "txtUsername", "txtPassword"}.Select(Function(n) QuoteProgram.Find(Of TextBox)(dialog, n).Text).ToArray()
                         Assert.True(QuoteProgram.Find(Of CheckBox)(dialog, "chkProxyServer").Checked)
                         ' No proxy again, for the other jobs on this machine.
                         QuoteProgram.Enter(dialog, "chkProxyServer", "")
                         QuoteProgram.Click(dialog, "cmdOk")
                     End Sub)
                 QuoteProgram.MenuClick("mnuLANSettings")
-                Assert.Equal({"127.0.0.1", "3128", "proxyuser"}, shown)
+                Assert.Equal({"127.0.0.1", "3128", "proxyuser", "geheim42"}, shown)
+                Assert.Equal("alt", saved)
             End Sub)
     End Sub
 

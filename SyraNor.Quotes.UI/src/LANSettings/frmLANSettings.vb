@@ -1,6 +1,8 @@
 Imports System.Xml
 Imports System.Net
 Imports System.IO
+Imports System.Security.Cryptography
+Imports System.Text
 
 Imports SyraNor.Quotes.UI.Resources
 
@@ -42,8 +44,14 @@ Public Class frmLANSettings
             Dim _proxyUser As XmlNodeList = _xmlDoc.GetElementsByTagName("ProxyUser")
             _proxySettings.ProxyUser = _proxyUser(0).InnerText
 
+            ' The password is kept protected for the Windows user who saved it. A value that does not
+            ' unprotect (saved in clear before, or by another user) is read as it stands.
             Dim _proxyPassword As XmlNodeList = _xmlDoc.GetElementsByTagName("ProxyPassword")
-            _proxySettings.ProxyPassword = _proxyPassword(0).InnerText
+            Try
+                _proxySettings.ProxyPassword = Encoding.UTF8.GetString(ProtectedData.Unprotect(Convert.FromBase64String(_proxyPassword(0).InnerText), Nothing, DataProtectionScope.CurrentUser))
+            Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is CryptographicException
+                _proxySettings.ProxyPassword = _proxyPassword(0).InnerText
+            End Try
 
         End If
         Return _proxySettings
@@ -84,7 +92,7 @@ Public Class frmLANSettings
                 .WriteElementString("ProxyIP", proxySettings.ProxyIP)
                 .WriteElementString("ProxyPort", proxySettings.ProxyPort)
                 .WriteElementString("ProxyUser", proxySettings.ProxyUser)
-                .WriteElementString("ProxyPassword", proxySettings.ProxyPassword)
+                .WriteElementString("ProxyPassword", Convert.ToBase64String(ProtectedData.Protect(Encoding.UTF8.GetBytes(proxySettings.ProxyPassword), Nothing, DataProtectionScope.CurrentUser)))
                 .WriteEndElement()
                 .WriteEndDocument()
             End With
@@ -109,7 +117,7 @@ Public Class frmLANSettings
         _proxyUser(0).InnerText = proxySettings.ProxyUser
 
         Dim _proxyPassword As XmlNodeList = _xmlDoc.GetElementsByTagName("ProxyPassword")
-        _proxyPassword(0).InnerText = proxySettings.ProxyPassword
+        _proxyPassword(0).InnerText = Convert.ToBase64String(ProtectedData.Protect(Encoding.UTF8.GetBytes(proxySettings.ProxyPassword), Nothing, DataProtectionScope.CurrentUser))
 
         _xmlDoc.Save(configXML)
     End Sub
