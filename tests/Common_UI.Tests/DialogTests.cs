@@ -6,9 +6,13 @@ using Common_Base.Types.Chart.Enums;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.Personendaten.Versorgungssituation;
+using Common_Core.Model.SzenarioDaten;
 using Common_Core.UserConfig;
 using Common_Print.TextGenerators;
 using Common_UI.ApplicationFrames;
+using Common_UI.ApplicationFrames.Beitragserfassungen;
+using Common_UI.Components.Input;
+using Common_UI.CustomControls.Beitragserfassung;
 using Common_UI.CustomControls;
 using Xunit;
 
@@ -157,6 +161,41 @@ namespace Common_UI.Tests
                 Assert.True(UiFixture.Feld<Control>(panel, "grpHinterbliebenenRente").Visible);
                 Assert.True(UiFixture.Feld<Control>(panel, "pnlWitwenrente").Visible);
                 Assert.False(UiFixture.Feld<Control>(panel, "pnlHalbweisenrente").Visible);
+            }
+        }
+
+        /// <summary>
+        /// The BAV entry dialog with the net contribution given and a target pension, shown monthly
+        /// (the monthly net has more than two decimals) and yearly: leaving the net field unchanged
+        /// keeps the target pension; a changed net resets it.
+        /// </summary>
+        [Fact]
+        public void ErfassungBAVKeepsTheTargetPensionWhenTheNetIsLeftUnchanged()
+        {
+            Kunde kunde = fixture.NeuerKunde();
+            kunde.getInteressent().setBerufsgruppe(Berufsgruppe.Angestellter_gesetzlich_krankenversichert);
+            VersorgungsWegBetrieblicheAltersVorsorge bav = ((AVCommonSzenario)kunde.getSzenario()).getEmpfehlungRentenProdukte().getVersorgungsWegBetrieblicheAltersVorsorge();
+            bav.setBeitragsvorgabe(VIPA.VI, Beitragsvorgabe.Nettobeitrag);
+            bav.setSparleistungAktuellesJahr(VIPA.VI, 1000m);
+            foreach (bool monatlich in new[] { true, false })
+            {
+                bav.setValuesVorgabeWerte(300m, 0m, true, false, 0m, VIPA.VI);
+                using (ErfassungBAV dialog = new ErfassungBAV(bav, monatlich, true))
+                {
+                    dialog.Show();
+                    BAV panel = UiFixture.Feld<BAV>(dialog, "bAVVI");
+                    CurrencyInput netto = UiFixture.Feld<CurrencyInput>(panel, "neNettobeitrag");
+
+                    UiFixture.Aufruf(panel, "neNettobeitrag_Validated", panel, EventArgs.Empty);
+                    Assert.True(bav.isRenteAnpassen());
+                    Assert.Equal(300m, bav.getBruttorenteEingegebenEdit());
+                    Assert.False(panel.VorgabeWerteReset);
+
+                    netto.Value += 10m;
+                    UiFixture.Aufruf(panel, "neNettobeitrag_Validated", panel, EventArgs.Empty);
+                    Assert.False(bav.isRenteAnpassen());
+                    Assert.True(panel.VorgabeWerteReset);
+                }
             }
         }
     }

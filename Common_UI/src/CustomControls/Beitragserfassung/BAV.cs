@@ -311,10 +311,11 @@ namespace Common_UI.CustomControls.Beitragserfassung
             if (neNettobeitrag.ReadOnly) return;
 
             // Converts the entered value to model units with the display factor. In monthly mode
-            // an entry of 100 becomes 1200.
+            // an entry of 100 becomes 1200. The starting value is the model's monthly net, so it
+            // is compared as twelve times that.
             decimal neuNettobeitrag = this.neNettobeitrag.Value * monatswerteFaktor;
 
-            if (nettobeitrag != neuNettobeitrag)
+            if (nettobeitrag * 12 != neuNettobeitrag)
             {
                 resetVorgabeWerte();
                 rente.setBeitragDurchUserGeaendert(true);
