@@ -261,4 +261,37 @@ Public Class QuoteJobTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A second life's per-mille loading (on the loadings page of the rated mode) set to 0 and then
+    ''' to 5 opens its years box again for typing, as the first life's does.
+    ''' </summary>
+    <Fact>
+    Public Sub SkvSecondLifePerMilleYearsTakeInputAfterAZeroLoading()
+        QuoteProgram.Run(
+            Sub()
+                QuoteProgram.Setting("applicationMode", "IRE01")
+                Try
+                    Dim screen = CalculateTests.Calculate(Calculator_Types.SKV, CalculateTests.SKVInput)
+                    Dim tabs = QuoteProgram.Find(Of TabControl)(screen, "SSTab1")
+                    ' The second life is entered page by page as a user goes to each: a field is checked as it is left.
+                    For Each page In {New With {.Name = "_SSTab1_TabPage0", .Input = {"chkIsDualLife", "x", "dtLifeAssured2DateOfBirth", "15-03-1982", "cmbLifeAssured2Gender", "#1", "cmbLife2Occupation", "#0"}},
+                                      New With {.Name = "_SSTab1_TabPage1", .Input = {"cmbLife2CoverOption", "#1", "txtLife2SumAssuredLifeCover", "100000"}},
+                                      New With {.Name = "_SSTab1_TabPage3", .Input = {"txtLife2PerMille", "0", "txtLife2PerMille", "5"}}}
+                        tabs.Focus()
+                        Application.DoEvents()
+                        tabs.SelectedTab = QuoteProgram.Find(Of TabPage)(screen, page.Name)
+                        For i As Integer = 0 To page.Input.Length - 1 Step 2
+                            Assert.True(QuoteProgram.Find(Of Control)(screen, page.Input(i)).Enabled, page.Input(i))
+                            QuoteProgram.Enter(screen, page.Input(i), page.Input(i + 1))
+                        Next
+                    Next
+                    Dim years = QuoteProgram.Find(Of TextBox)(screen, "txtLife2MillYears")
+                    Assert.True(years.Enabled)
+                    Assert.False(years.ReadOnly)
+                Finally
+                    QuoteProgram.Setting("applicationMode", "GER01")
+                End Try
+            End Sub)
+    End Sub
+
 End Class
