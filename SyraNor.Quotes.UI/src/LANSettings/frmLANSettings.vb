@@ -92,12 +92,17 @@ Public Class frmLANSettings
                 .WriteElementString("ProxyIP", proxySettings.ProxyIP)
                 .WriteElementString("ProxyPort", proxySettings.ProxyPort)
                 .WriteElementString("ProxyUser", proxySettings.ProxyUser)
-                .WriteElementString("ProxyPassword", Convert.ToBase64String(ProtectedData.Protect(Encoding.UTF8.GetBytes(proxySettings.ProxyPassword), Nothing, DataProtectionScope.CurrentUser)))
+                .WriteElementString("ProxyPassword", ProtectPassword(proxySettings.ProxyPassword))
                 .WriteEndElement()
                 .WriteEndDocument()
             End With
         End Using
     End Sub
+
+    ''' <summary>The password as it is stored: protected for the current Windows user, in Base64.</summary>
+    Private Shared Function ProtectPassword(ByVal password As String) As String
+        Return Convert.ToBase64String(ProtectedData.Protect(Encoding.UTF8.GetBytes(password), Nothing, DataProtectionScope.CurrentUser))
+    End Function
 
     Private Sub UpdateProxySettingsXML(ByVal proxySettings As ProxySettings)
         Dim _xmlDoc As XmlDocument = New XmlDocument
@@ -117,7 +122,7 @@ Public Class frmLANSettings
         _proxyUser(0).InnerText = proxySettings.ProxyUser
 
         Dim _proxyPassword As XmlNodeList = _xmlDoc.GetElementsByTagName("ProxyPassword")
-        _proxyPassword(0).InnerText = Convert.ToBase64String(ProtectedData.Protect(Encoding.UTF8.GetBytes(proxySettings.ProxyPassword), Nothing, DataProtectionScope.CurrentUser))
+        _proxyPassword(0).InnerText = ProtectPassword(proxySettings.ProxyPassword)
 
         _xmlDoc.Save(configXML)
     End Sub
