@@ -75,6 +75,33 @@ namespace Common_Print.Tests
             }
         }
 
+        [Fact]
+        public void OccupationalTablesLeaveOutAPartMissingFromTheSelection()
+        {
+            Kunde kunde = fixture.NeuerKunde();
+            ListJN<AuswertungDataObjekt> auswahl = new ListJN<AuswertungDataObjekt>();
+            auswahl.add(new AuswertungDataObjekt(3, AuswertungTabellenData.BAV_ANSPARPHASE, "bAV - Ansparphase I", true, true, true));
+            auswahl.add(new AuswertungDataObjekt(4, AuswertungTabellenData.BAV_LEISTUNGSPHASE, "bAV - Leistungsphase I", true, true, true));
+            kunde.getSzenario().getAuswertungTabellenData().setAnalysenEmpfohleneVorsorgeprodukte(auswahl);
+            BAVTabellen generator = new BAVTabellen();
+            using (TextControl control = new TextControl())
+            {
+                generator.setTxControl(control);
+                control.Text = "<varUKAnsparphaseAnzeigeStart>UK<varUKAnsparphaseAnzeigeEnde>";
+                generator.Init();
+                generator.Schreibe();
+                Assert.DoesNotContain("UK", control.Text);
+            }
+        }
+
+        private class BAVTabellen : TXTextGenAuswertungTabellen
+        {
+            public void Schreibe()
+            {
+                generateAnalyseBAVTabellen();
+            }
+        }
+
         private static VersorgungswegBestand Vertrag(string bezeichnung, VIPA vipa)
         {
             VersorgungswegBestand vertrag = new VersorgungswegBestand(VersorgungswegType.RiesterrenteSingle);

@@ -891,7 +891,7 @@ namespace Common_Print.TextGenerators
             if (showPhaseAnsparphase)
             {
                 // Both parts are passed on even if only one is selected. checkVersorgungsweg hides
-                // the passage of the unselected part.
+                // the passage of the unselected part; a part missing from the data writes nothing.
                 this.generateAuswertungVersorgungswegRente(analysePhaseAnsparphase1);
                 this.generateAuswertungVersorgungswegRente(analysePhaseAnsparphase2);
             }
@@ -899,11 +899,11 @@ namespace Common_Print.TextGenerators
             this.hideTxCTextConditional("<varBAVAnsparphaseStart>", "<varBAVAnsparphaseEnde>", !showPhaseAnsparphase);
             // Each product's display block needs both the selection of its part and the product
             // being chosen in the recommendation.
-            this.hideTxCTextConditional("<varBAVAnsparphaseAnzeigeStart>", "<varBAVAnsparphaseAnzeigeEnde>", !analysePhaseAnsparphase1.isSelected() || !this.getVersorgungsWegBetrieblicheAltersVorsorge().isAusgewaehlt());
-            this.hideTxCTextConditional("<varPKAnsparphaseAnzeigeStart>", "<varPKAnsparphaseAnzeigeEnde>", !analysePhaseAnsparphase1.isSelected() || !this.getVersorgungsWegBAVPensionskasse().isAusgewaehlt());
-            this.hideTxCTextConditional("<varPFAnsparphaseAnzeigeStart>", "<varPFAnsparphaseAnzeigeEnde>", !analysePhaseAnsparphase1.isSelected() || !this.getVersorgungsWegBAVPensionsfonds().isAusgewaehlt());
-            this.hideTxCTextConditional("<varUKAnsparphaseAnzeigeStart>", "<varUKAnsparphaseAnzeigeEnde>", !analysePhaseAnsparphase2.isSelected() || !this.getVersorgungsWegBAVUnterstuetzungskasse().isAusgewaehlt());
-            this.hideTxCTextConditional("<varDZAnsparphaseAnzeigeStart>", "<varDZAnsparphaseAnzeigeEnde>", !analysePhaseAnsparphase2.isSelected() || !this.getVersorgungsWegBAVDirektzusage().isAusgewaehlt());
+            this.hideTxCTextConditional("<varBAVAnsparphaseAnzeigeStart>", "<varBAVAnsparphaseAnzeigeEnde>", (analysePhaseAnsparphase1 == null) || !analysePhaseAnsparphase1.isSelected() || !this.getVersorgungsWegBetrieblicheAltersVorsorge().isAusgewaehlt());
+            this.hideTxCTextConditional("<varPKAnsparphaseAnzeigeStart>", "<varPKAnsparphaseAnzeigeEnde>", (analysePhaseAnsparphase1 == null) || !analysePhaseAnsparphase1.isSelected() || !this.getVersorgungsWegBAVPensionskasse().isAusgewaehlt());
+            this.hideTxCTextConditional("<varPFAnsparphaseAnzeigeStart>", "<varPFAnsparphaseAnzeigeEnde>", (analysePhaseAnsparphase1 == null) || !analysePhaseAnsparphase1.isSelected() || !this.getVersorgungsWegBAVPensionsfonds().isAusgewaehlt());
+            this.hideTxCTextConditional("<varUKAnsparphaseAnzeigeStart>", "<varUKAnsparphaseAnzeigeEnde>", (analysePhaseAnsparphase2 == null) || !analysePhaseAnsparphase2.isSelected() || !this.getVersorgungsWegBAVUnterstuetzungskasse().isAusgewaehlt());
+            this.hideTxCTextConditional("<varDZAnsparphaseAnzeigeStart>", "<varDZAnsparphaseAnzeigeEnde>", (analysePhaseAnsparphase2 == null) || !analysePhaseAnsparphase2.isSelected() || !this.getVersorgungsWegBAVDirektzusage().isAusgewaehlt());
 
             AuswertungDataObjekt analysePhaseLeistung1 = this.getAuswertungTabellenData().getAnalyseEmpfohleneVorsorgeProdukte("BAV_LEISTUNGSPHASE I");
             AuswertungDataObjekt analysePhaseLeistung2 = this.getAuswertungTabellenData().getAnalyseEmpfohleneVorsorgeProdukte("BAV_LEISTUNGSPHASE II");
@@ -915,20 +915,26 @@ namespace Common_Print.TextGenerators
             }
 
             this.hideTxCTextConditional("<varBAVLeistungsphaseStart>", "<varBAVLeistungsphaseEnde>", !showPhaseLeistung);
-            this.hideTxCTextConditional("<varBAVLeistungsphaseAnzeigeStart>", "<varBAVLeistungsphaseAnzeigeEnde>", !analysePhaseLeistung1.isSelected() || !this.getVersorgungsWegBetrieblicheAltersVorsorge().isAusgewaehlt());
-            this.hideTxCTextConditional("<varPKLeistungsphaseAnzeigeStart>", "<varPKLeistungsphaseAnzeigeEnde>", !analysePhaseLeistung1.isSelected() || !this.getVersorgungsWegBAVPensionskasse().isAusgewaehlt());
-            this.hideTxCTextConditional("<varPFLeistungsphaseAnzeigeStart>", "<varPFLeistungsphaseAnzeigeEnde>", !analysePhaseLeistung1.isSelected() || !this.getVersorgungsWegBAVPensionsfonds().isAusgewaehlt());
-            this.hideTxCTextConditional("<varUKLeistungsphaseAnzeigeStart>", "<varUKLeistungsphaseAnzeigeEnde>", !analysePhaseLeistung2.isSelected() || !this.getVersorgungsWegBAVUnterstuetzungskasse().isAusgewaehlt());
-            this.hideTxCTextConditional("<varDZLeistungsphaseAnzeigeStart>", "<varDZLeistungsphaseAnzeigeEnde>", !analysePhaseLeistung2.isSelected() || !this.getVersorgungsWegBAVDirektzusage().isAusgewaehlt());
+            this.hideTxCTextConditional("<varBAVLeistungsphaseAnzeigeStart>", "<varBAVLeistungsphaseAnzeigeEnde>", (analysePhaseLeistung1 == null) || !analysePhaseLeistung1.isSelected() || !this.getVersorgungsWegBetrieblicheAltersVorsorge().isAusgewaehlt());
+            this.hideTxCTextConditional("<varPKLeistungsphaseAnzeigeStart>", "<varPKLeistungsphaseAnzeigeEnde>", (analysePhaseLeistung1 == null) || !analysePhaseLeistung1.isSelected() || !this.getVersorgungsWegBAVPensionskasse().isAusgewaehlt());
+            this.hideTxCTextConditional("<varPFLeistungsphaseAnzeigeStart>", "<varPFLeistungsphaseAnzeigeEnde>", (analysePhaseLeistung1 == null) || !analysePhaseLeistung1.isSelected() || !this.getVersorgungsWegBAVPensionsfonds().isAusgewaehlt());
+            this.hideTxCTextConditional("<varUKLeistungsphaseAnzeigeStart>", "<varUKLeistungsphaseAnzeigeEnde>", (analysePhaseLeistung2 == null) || !analysePhaseLeistung2.isSelected() || !this.getVersorgungsWegBAVUnterstuetzungskasse().isAusgewaehlt());
+            this.hideTxCTextConditional("<varDZLeistungsphaseAnzeigeStart>", "<varDZLeistungsphaseAnzeigeEnde>", (analysePhaseLeistung2 == null) || !analysePhaseLeistung2.isSelected() || !this.getVersorgungsWegBAVDirektzusage().isAusgewaehlt());
         }
 
         /// <summary>
         /// Dispatches on the evaluation name. The names compared here must match the keys used in
         /// generateEmpfohleneProdukteTabellen and generateAnalyseBAVTabellen, otherwise nothing is
-        /// written for that evaluation.
+        /// written for that evaluation. An evaluation missing from the selection data (null) writes
+        /// nothing either.
         /// </summary>
         private void generateAuswertungVersorgungswegRente(AuswertungDataObjekt auswertung)
         {
+            if (auswertung == null)
+            {
+                return;
+            }
+
             if (auswertung.getName().Equals("BASISRENTE_ANSPARPHASE"))
             {
                 this.checkVersorgungsweg(auswertung, "Basisrente", "Ansparphase", this.getVersorgungsWegBasisrente());
