@@ -4,6 +4,8 @@ using Common_Base_Calc.Types.Finance;
 using Common_Core.Model.SzenarioDaten;
 using EvraRia.Util;
 using Tool_Core.ASt.Model.SzenarioDaten;
+using Tool_Core.BAVGR2.Model.SzenarioDaten;
+using Tool_Core.BAVGR2.Types;
 using Tool_Core.BRINONO.Model.SzenarioDaten;
 using Tool_Core.KVNR.Model.SzenarioDaten;
 using Tool_Core.KVNR.Service.Output;
@@ -77,6 +79,18 @@ namespace Tool_Print.Tests
             Leistungsphase erstesJahr = fonds.getVersorgungswegKapital(fonds.getAnzahlFondswechsel()).getVersorgungsweg().getVersorgungGesamt().getLeistungsphase().get(0);
             Assert.True(erstesJahr.getNettorente() > 0);
             Assert.Contains("InvestmentfondsNettorente:\t" + FormatJN.EUROWert(erstesJahr.getNettorente() / 12M), text);
+        }
+
+        [Fact]
+        public void BAVGR2ReportLabelsConvertedVLForDirectInsuranceAsSection3No63()
+        {
+            BAVGRSzenario2 szenario = fixture.Oeffne<BAVGRSzenario2>("BAVGR2");
+            PersonBAVGR person = szenario.getPersonBAVGR(VIPA.VI);
+            person.getBAVDaten(1).setVLUmwandlung(true);
+            person.setAusgewaehlterWeg1(Rententyp.DIREKTVERSICHERUNG);
+            string text = Bericht(new Tool_Print.BAVGR2.Print.TXTextGenReport(VIPA.VI, ReportArtBAVGR2.GEHALT), "BAVGR2");
+
+            Assert.Contains("VL-Arbeitgeberbeitrag für bAV nach § 3 Nr. 63 EStG", text);
         }
 
         /// <summary>

@@ -154,7 +154,7 @@ namespace Tool_Print.BAVGR2.Print
                 switch (personBAVGR.getAusgewaehlterWeg1())
                 {
                     case Rententyp.UNTERSTUETZUNGSKASSE:
-                    case Rententyp.DIREKTVERSICHERUNG:
+                    case Rententyp.DIREKTZUSAGE:
                         setTxCTextIfExists("<varTextVLAGBeitragBezeichnung>", "VL-Arbeitgeberbeitrag für bAV UK/DZ");
                         break;
                     default:
