@@ -277,9 +277,10 @@ namespace Infragistics.Win.UltraWinGanttView.Internal {
             // again, which would call back into this method and loop.
             if (isInSetRowHeight)
                 return;
-            // An unchanged height is skipped, so a value echoed back from the task or the grid
-            // stops the round trip here.
-            if (value == Task.RowHeight)
+            // An unchanged height from the grid is skipped, so a value echoed back stops the round
+            // trip here. A change raised by the task always carries its own height, so it is not
+            // compared.
+            if (value == Task.RowHeight && !(sender is UltraWinSchedule.Task))
                 return;
             try
             {
