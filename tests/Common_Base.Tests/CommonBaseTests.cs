@@ -1,4 +1,5 @@
 using System;
+using System.Data;
 using System.IO;
 using Common_Base.Application;
 using Common_Base.Application.Interfaces;
@@ -8,8 +9,10 @@ using Common_Base.Config.Entities.Types;
 using Common_Base.Config.Interfaces;
 using Common_Base.Config.Util;
 using Common_Base.Enums;
+using Common_Base.Charting.StackColumnChart;
 using Common_Base.Print;
 using Common_Base.Types.Chart.Enums;
+using Common_Base_Calc.Types.Finance;
 using EvraRia.Collection;
 using EvraRia.Logging;
 using EvraRia.Logging.Interfaces;
@@ -252,6 +255,21 @@ namespace Common_Base.Tests
             Assert.Equal(2, display.size());
             Assert.Equal("PNG-Bild", display.get(0).Value);
             Assert.Equal("JPEG-Bild", display.get(1).Value);
+        }
+    }
+
+    public class ChartTests
+    {
+        [Fact]
+        public void CashFlowChartShowsYearlyContributionsAsOutflow()
+        {
+            Ansparphase jahr = new Ansparphase(2020);
+            jahr.setNettobeitrag(1200m);
+            ListJN<Ansparphase> ansparphase = new ListJN<Ansparphase>();
+            ansparphase.add(jahr);
+            StackColumnChartAngespartesKapitalCashFlow chart = new StackColumnChartAngespartesKapitalCashFlow();
+            chart.setData(ansparphase, new ListJN<Leistungsphase>(), false);
+            Assert.Equal(-1200m, ((DataTable)chart.DataSource).Rows[0]["Nettobeitrag"]);
         }
     }
 }

@@ -36,7 +36,7 @@ namespace Common_Base.Charting.StackColumnChart
                 }
                 else
                 {
-                    table.Rows.Add(ansparphaseJahr.getEinzahlungsjahr(), ansparphaseJahr.getNettobeitrag(), 0);
+                    table.Rows.Add(ansparphaseJahr.getEinzahlungsjahr(), -ansparphaseJahr.getNettobeitrag(), 0);
                 }              
             }
 
