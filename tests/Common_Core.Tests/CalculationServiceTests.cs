@@ -76,6 +76,16 @@ namespace Common_Core.Tests
         }
 
         [Fact]
+        public void ChoosingAnOwnCurrentTaxRateReportsTheCustomerChanged()
+        {
+            Kunde kunde = fixture.NeuerKunde();
+            int meldungen = 0;
+            kunde.registerDataChangedEvent(() => meldungen++);
+            kunde.getSteuerdatenAllgemein().setGrenzsteuersatzGesamtHeuteEingegeben(true);
+            Assert.Equal(1, meldungen);
+        }
+
+        [Fact]
         public void AnEmployeePaysAllFourContributionsAndTheWageTax2020()
         {
             Kunde kunde = fixture.NeuerKunde();

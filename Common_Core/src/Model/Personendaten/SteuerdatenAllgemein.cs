@@ -32,13 +32,11 @@ namespace Common_Core.Model.Personendaten
 		{
 		}
 		
-		/// <summary>
-		/// This setter raises no data-changed event. Setting the "entered" flag alone therefore
-		/// does not mark dependent data stale.
-		/// </summary>
 		public void setGrenzsteuersatzGesamtHeuteEingegeben( bool value )
 		{
-			grenzsteuersatzGesamtHeuteEingegeben = value;
+			bool oldValue = this.grenzsteuersatzGesamtHeuteEingegeben;
+			this.grenzsteuersatzGesamtHeuteEingegeben = value;
+			doDataChangedEvent( oldValue, this.grenzsteuersatzGesamtHeuteEingegeben );
 		}
 		
 		public bool isGrenzsteuersatzGesamtHeuteEingegeben()
@@ -90,7 +88,6 @@ namespace Common_Core.Model.Personendaten
 		
 		public void setGrenzsteuersatzGesamtImAlterEingegeben( bool value )
 		{
-			// Unlike the flag for the current rate, this one raises a data-changed event.
 			bool oldValue = this.grenzsteuersatzGesamtImAlterEingegeben;
 			this.grenzsteuersatzGesamtImAlterEingegeben = value;
 			doDataChangedEvent( oldValue, this.grenzsteuersatzGesamtImAlterEingegeben );
