@@ -10,6 +10,7 @@ using Tool_Core.BAVGR2.Model.SzenarioDaten;
 using Tool_Core.UKR.Model.Adapter.RenditeVergleich;
 using Tool_Core.UKR.Model.SzenarioDaten;
 using Tool_Core.VALNENO.Model.Szenariodaten;
+using Tool_Core.VALNENO.Model.Types;
 using Tool_UI.VALNENO.ApplicationFrames;
 using Tool_UI.VALNENO.CustomControls;
 using Xunit;
@@ -178,6 +179,25 @@ namespace Tool_UI.Tests
             }
             Assert.Equal("Beispiel", m.getName());
             Assert.Equal(50000m, m.getBruttogehalt());
+        }
+
+        [Fact]
+        public void VALNENOCampaignTakesTypedTextAsNoCampaign()
+        {
+            fixture.NeuerKunde("VALNENO");
+            Mitarbeitergruppe gruppe = new Mitarbeitergruppe();
+            gruppe.setSchnellkampagne(Kampagnenauswahl.DETAILLIERTEKAMPAGNE);
+            using (Berechnungsvorgaben dialog = new Berechnungsvorgaben(gruppe, false))
+            {
+                dialog.Show();
+                dialog.cbTarifauswahl.Value = Rententyp.E;
+                // Typing replaces the selection by the text.
+                dialog.cbKampagne.SelectedIndex = -1;
+                dialog.cbKampagne.Text = "Sommer";
+                Assert.False(dialog.btnImportieren.Enabled);
+                dialog.btnOk.PerformClick();
+            }
+            Assert.Equal(Kampagnenauswahl.KEINEAUSWAHL, gruppe.getSchnellkampagne());
         }
     }
 }

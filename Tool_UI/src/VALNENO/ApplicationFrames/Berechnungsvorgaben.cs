@@ -180,7 +180,7 @@ namespace Tool_UI.VALNENO.ApplicationFrames
             // The employee list is handed to the group on OK only; importing or editing alone does
             // not change the group until the dialog is confirmed.
             this.setMitarbeiterInMitarbeitergruppe(mitarbeitergruppe);
-            this.mitarbeitergruppe.setSchnellkampagne((Kampagnenauswahl)this.cbKampagne.Value);
+            this.mitarbeitergruppe.setSchnellkampagne(this.cbKampagne.Value is Kampagnenauswahl ? (Kampagnenauswahl)this.cbKampagne.Value : Kampagnenauswahl.KEINEAUSWAHL);
             
             // A new group is added to the scenario only when not in edit mode; in edit mode the
             // group is already part of it and adding it again would duplicate it.
@@ -263,9 +263,8 @@ namespace Tool_UI.VALNENO.ApplicationFrames
 
         private void cbKampagne_SelectedValueChanged(object sender, EventArgs e)
         {
-            // Unboxing assumes the combo value is always a Kampagnenauswahl; a null or free-text
-            // value here would throw before the buttons are updated.
-            Kampagnenauswahl kampagnenauswahl = (Kampagnenauswahl)this.cbKampagne.Value;
+            // A null or free-text combo value counts as no campaign chosen.
+            Kampagnenauswahl kampagnenauswahl = this.cbKampagne.Value is Kampagnenauswahl ? (Kampagnenauswahl)this.cbKampagne.Value : Kampagnenauswahl.KEINEAUSWAHL;
             bool schnellkampagne = kampagnenauswahl == Kampagnenauswahl.SCHNELLKAMPAGNE;
             bool manuelleKampagne = kampagnenauswahl == Kampagnenauswahl.MANUELLE_KAMPAGNE;
             this.btnVorgabenSchnellkampagne.Enabled = schnellkampagne;
