@@ -199,5 +199,21 @@ namespace Tool_UI.Tests
             }
             Assert.Equal(Kampagnenauswahl.KEINEAUSWAHL, gruppe.getSchnellkampagne());
         }
+
+        [Fact]
+        public void VALNENOTariffKeepsTheGroupsTariffWhenTextIsTyped()
+        {
+            fixture.NeuerKunde("VALNENO");
+            Mitarbeitergruppe gruppe = new Mitarbeitergruppe();
+            gruppe.setRententyp(Rententyp.DKAV);
+            using (Berechnungsvorgaben dialog = new Berechnungsvorgaben(gruppe, false))
+            {
+                dialog.Show();
+                dialog.cbTarifauswahl.SelectedIndex = -1;
+                dialog.cbTarifauswahl.Text = "Sommer";
+                dialog.btnOk.PerformClick();
+            }
+            Assert.Equal(Rententyp.DKAV, gruppe.getRententyp());
+        }
     }
 }

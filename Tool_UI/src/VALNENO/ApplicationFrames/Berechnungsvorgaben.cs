@@ -176,7 +176,7 @@ namespace Tool_UI.VALNENO.ApplicationFrames
         private void btnOk_Click(object sender, EventArgs e)
         {
             this.mitarbeitergruppe.setBezeichnung(txtBezeichnung.Text);
-            this.mitarbeitergruppe.setRententyp((Rententyp)this.cbTarifauswahl.Value);
+            this.mitarbeitergruppe.setRententyp(this.cbTarifauswahl.Value is Rententyp ? (Rententyp)this.cbTarifauswahl.Value : this.mitarbeitergruppe.getRententyp());
             // The employee list is handed to the group on OK only; importing or editing alone does
             // not change the group until the dialog is confirmed.
             this.setMitarbeiterInMitarbeitergruppe(mitarbeitergruppe);
