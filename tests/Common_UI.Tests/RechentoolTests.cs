@@ -82,6 +82,25 @@ namespace Common_UI.Tests
         }
 
         [Fact]
+        public void DarlehenHidesTheScheduleWhenTextIsTypedAsInterval()
+        {
+            using (Darlehen dialog = new Darlehen())
+            {
+                dialog.Show();
+                UiFixture.Feld<CurrencyInput>(dialog, "neKapital").Value = 100000m;
+                UiFixture.Feld<IntegerInput>(dialog, "nelaufzeit").Value = 10;
+                UiFixture.Aufruf(dialog, "nelaufzeit_Validated", dialog, EventArgs.Empty);
+                Assert.True(UiFixture.Feld<Control>(dialog, "ultraTabControl1").Visible);
+
+                // Typing replaces the selection by the text.
+                Infragistics.Win.UltraWinEditors.UltraComboEditor zahlungsweise = UiFixture.Feld<Infragistics.Win.UltraWinEditors.UltraComboEditor>(dialog, "cbZahlungsweise");
+                zahlungsweise.SelectedIndex = -1;
+                zahlungsweise.Text = "zweimonatlich";
+                Assert.False(UiFixture.Feld<Control>(dialog, "ultraTabControl1").Visible);
+            }
+        }
+
+        [Fact]
         public void LebenserwartungIsLongerForWomen()
         {
             using (Lebenserwartung dialog = new Lebenserwartung())

@@ -71,9 +71,10 @@ namespace Common_UI.ApplicationFrames.Rechentools
          /// </summary>
         private void fillGUI()
         {
-            // Interest may be zero, but term and principal must be positive; otherwise the result
-            // tabs are hidden and the previous schedule in outputDarlehensrechner is kept.
-            if (Convert.ToDecimal(neZins.Value) >= 0 && Convert.ToInt32(nelaufzeit.Value) > 0 && Convert.ToDecimal(neKapital.Value) > 0)
+            // Interest may be zero, but term and principal must be positive and a payment interval
+            // chosen (not typed text); otherwise the result tabs are hidden and the previous
+            // schedule in outputDarlehensrechner is kept.
+            if (Convert.ToDecimal(neZins.Value) >= 0 && Convert.ToInt32(nelaufzeit.Value) > 0 && Convert.ToDecimal(neKapital.Value) > 0 && cbZahlungsweise.Value is Zahlungsweise)
             {
                 ultraTabControl1.Visible = true;
                 // The cast works because the combo's ValueMember is "Key" and every bound item
