@@ -114,11 +114,11 @@ namespace DrateMex.EBT.ApplicationControls
 
                 pcbInfo.Visible = fkpUsed || girUsed || gnpUsed;
 
-                // Setting Checked raises rdbGIRNein.CheckedChanged, which writes the GIR flag back
-                // and calls DataUpdated again; the second pass sees the same flag, so the
-                // recursion stops after one level.
-                this.rdbGIRNein.Checked = !szenario.isUmsetzungInvestGIR();
+                // "Ja" is set first: a change of "Nein" raises rdbGIRNein.CheckedChanged, which writes
+                // the "Ja" state back as the GIR flag and calls DataUpdated again; that state is
+                // already the flag, so the recursion stops after one level.
                 this.rdbGIRJa.Checked = szenario.isUmsetzungInvestGIR();
+                this.rdbGIRNein.Checked = !szenario.isUmsetzungInvestGIR();
                 this.btnStrategieGIR.Enabled = this.rdbGIRJa.Checked;
 
                 if (this.rdbGIRJa.Checked)
