@@ -12,7 +12,7 @@ using EvnoTo.TORRAREL.Model.SzenarioDaten;
 using System;
 namespace DrateMex.TORRAREL.CustomControls {
     public partial class ctrlBerechnung : UIBasisControl {
-        private readonly bool updating;
+        private bool updating;
         private PersonenDatenTORRAREL personenDatenTORRAREL;
         private VIPA vipa;
 
@@ -67,8 +67,11 @@ namespace DrateMex.TORRAREL.CustomControls {
 
             this.neProzent.Value = personenDatenTORRAREL.getProzentAuszahlungssumme();
             // The scroll bar holds the share as an integer between 0 and 100; a stored share of
-            // 0.75 becomes 75 here, and sbProzent_ValueChanged divides by 100 to get 0.75 back.
+            // 0.75 becomes 75 here. The updating flag keeps sbProzent_ValueChanged from storing
+            // that whole percent over a finer share such as 0.755.
+            updating = true;
             this.sbProzent.Value = (int)(personenDatenTORRAREL.getProzentAuszahlungssumme() * 100);
+            updating = false;
 
 
             this.neAnlagebetrag.Value = personenDatenTORRAREL.getVersorgungswegPRIDEREN().getAnlagebetrag();
@@ -214,6 +217,9 @@ namespace DrateMex.TORRAREL.CustomControls {
         }
 
         private void sbProzent_ValueChanged(object sender, EventArgs e) {
+            if (updating) {
+                return;
+            }
             // Converts the scroll position 0 to 100 back into the stored fraction, for example 40
             // to 0.40.
             personenDatenTORRAREL.setProzentAuszahlungssumme(sbProzent.Value / 100m);
