@@ -386,11 +386,27 @@ Public Class ProgramTests
         End Try
     End Sub
 
+    ''' <summary>A last-checked date that cannot be read ends the refresh, not the program.</summary>
+    <Fact>
+    Public Sub FundDocumentsRefreshWithAnUnreadableLastCheckedDateEndsQuietly()
+        QuoteProgram.Run(Sub() QuoteProgram.CallModule("modDataAccess", "SetQuotesDBConfigSetting", "WEBDOCSLASTCHECKED", "unbekannt"))
+        RefreshInBackground()
+    End Sub
+
     Private Shared Sub RefreshInBackground()
-        Dim worker As New Threading.Thread(Sub() QuoteProgram.CallModule("modMain", "UpdateFundDocs"))
+        Dim failure As Exception = Nothing
+        ' What escapes the worker's thread would end the program (and this run) instead.
+        Dim worker As New Threading.Thread(Sub()
+                                               Try
+                                                   QuoteProgram.CallModule("modMain", "UpdateFundDocs")
+                                               Catch ex As Exception
+                                                   failure = ex
+                                               End Try
+                                           End Sub)
         worker.CurrentCulture = New Globalization.CultureInfo("de-DE")
         worker.Start()
         worker.Join()
+        Assert.Null(failure)
     End Sub
 
     <Fact>
