@@ -343,13 +343,16 @@ Partial Module modDataAccess
 
         ' Loading is optional
         If quoteInput.LoadingPercent.HasValue Then
-            ' When a loading is Nothing its column is left out entirely: an insert then gets
-            ' the table's default, and an update leaves the earlier stored value unchanged, so
-            ' clearing a loading does not clear the column.
+            ' When a loading is Nothing its column is set to Null, so clearing a loading on a
+            ' saved quote clears the stored value too.
             AddFieldValue("LoadingPercent", quoteInput.LoadingPercent.Value, values)
+        Else
+            AddNullFieldValue("LoadingPercent", values)
         End If
         If quoteInput.LoadingPerMilleAdd.HasValue Then
             AddFieldValue("LoadingPerMilleAdd", quoteInput.LoadingPerMilleAdd.Value, values)
+        Else
+            AddNullFieldValue("LoadingPerMilleAdd", values)
         End If
 
         Dim sql As String

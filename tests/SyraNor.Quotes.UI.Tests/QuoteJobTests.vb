@@ -186,6 +186,23 @@ Public Class QuoteJobTests
             End Sub)
     End Sub
 
+    ''' <summary>The loadings cleared on a saved BUS quote are saved and opened again without them.</summary>
+    <Fact>
+    Public Sub BusLoadingsClearedOnASavedQuoteStayCleared()
+        QuoteProgram.Run(
+            Sub()
+                Dim input = CType(QuoteProgram.Invoke(CalculateTests.Calculate(Calculator_Types.BUS, CalculateTests.BUSInput), "GetQuoteInput"), BUS.BUS_Input)
+                input.LoadingPercent = 50
+                input.LoadingPerMilleAdd = 2
+                QuoteProgram.CallModule("modDataAccess", "BUS_QuoteSave", input)
+                input.LoadingPercent = Nothing
+                input.LoadingPerMilleAdd = Nothing
+                QuoteProgram.CallModule("modDataAccess", "BUS_QuoteSave", input)
+                Dim saved = CType(QuoteProgram.CallModule("modDataAccess", "BUS_QuoteGet", input.QuoteRef), BUS.BUS_Input)
+                Assert.Equal({Nothing, Nothing}, {saved.LoadingPercent, saved.LoadingPerMilleAdd})
+            End Sub)
+    End Sub
+
     ''' <summary>
     ''' A cover whose premium is under the minimum (RLK, non-smoker, 80.000) is raised to the cover the
     ''' minimum premium buys, and that quote is shown.
