@@ -1,9 +1,11 @@
 using System;
+using System.Drawing;
 using System.Reflection;
 using System.Windows.Forms;
 using DrateMex.BIO.ApplicationControls;
 using DrateMex.BIO.ApplicationFrames;
 using DrateMex.BIO.ApplicationFrames.BeitragsErfassung;
+using DrateMex.BIO.Components.BioPyramide;
 using EvnoTo.BIO.Model.SzenarioDaten;
 using EvnoTo.BIO.Types.Enum;
 using Infragistics.Win.UltraWinEditors;
@@ -98,6 +100,27 @@ namespace DrateMex.Tests
                     Control panel = (Control)typeof(UebersichtAuswertung).GetField("pnlsub_" + risiko[i], BindingFlags.Instance | BindingFlags.NonPublic).GetValue(uebersicht);
                     Assert.Equal(s.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(ampel[i]) != Ampel.Grau, panel.Visible);
                 }
+            }
+        }
+
+        /// <summary>
+        /// In the layered pyramid the occupational rating colours only its own layer: the
+        /// incapacity layer keeps its colour, also when it was rated first.
+        /// </summary>
+        [Fact]
+        public void OccupationalRatingKeepsTheIncapacityLayerColour()
+        {
+            BioPyramideDraw pyramide = new BioPyramideDraw();
+            pyramide.setModus(Modus.AMPELMODUSMEHRSCHICHTIG);
+            pyramide.SetAmpel(EnumRisikoKategorie.ERWERBSUNFAEHIGKEIT, Ampel.Rot);
+            pyramide.SetAmpel(EnumRisikoKategorie.BERUFSUNFAEHIGKEIT, Ampel.Gruen);
+
+            Element block = pyramide.getElements()[(int)EnumRisikoKategorie.BERUFSUNFAEHIGKEIT];
+            object schichten = typeof(Element).GetMethod("getElementKategorien", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(block, null);
+            for (int i = 0; i < 2; i++)
+            {
+                object schicht = schichten.GetType().GetMethod("get").Invoke(schichten, new object[] { i });
+                Assert.Equal(i == 0 ? pyramide.getColorRot() : pyramide.getColorGruen(), (Color)schicht.GetType().GetMethod("getBackColor").Invoke(schicht, null));
             }
         }
     }

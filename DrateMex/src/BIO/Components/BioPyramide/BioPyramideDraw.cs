@@ -773,14 +773,14 @@ namespace DrateMex.BIO.Components.BioPyramide
 
                 ElementKategorie elementKategorie;
                 // In the multi-layer mode the occupational block has two categories. Its own
-                // rating colours the second category, and VERTRAGSBEDINGUNG colours the first.
+                // rating colours the second category, and ERWERBSUNFAEHIGKEIT colours the first.
                 // This needs the two-entry list that InitElements creates for that mode.
                 if (modus == Modus.AMPELMODUSMEHRSCHICHTIG)
                 {
                     switch (k)
                     {
                         case EnumRisikoKategorie.BERUFSUNFAEHIGKEIT:
-                            elementKategorie = elements[(int)k].getElementKategorien().get(0);
+                            elementKategorie = elements[(int)k].getElementKategorien().get(0 + 1);
                             elements[(int)EnumRisikoKategorie.BERUFSUNFAEHIGKEIT].getElementKategorien().get(0 + 1).setBackColor(c);
                             break;
                         case EnumRisikoKategorie.ERWERBSUNFAEHIGKEIT:
