@@ -1,5 +1,8 @@
 using System.Data;
 using System.Reflection;
+using System.Windows.Forms;
+using EvnoTo.Common;
+using EvnoTo.EBT.Model.SzenarioDaten;
 using DrateMex.CustomControls.INVEST;
 using EvnoTo.INVEST.Model.Szenariodaten;
 using EvnoTo.INVEST.Model.Types.Enums;
@@ -90,6 +93,25 @@ namespace DrateMex.Tests
                 info.setData(true, daten, daten, true, false, true, false, true, false, false, false, false);
                 Assert.Equal(3, links);
                 Assert.Equal(links, tabellen.DataTableDataChoosable.Rows.Count);
+            }
+        }
+
+        /// <summary>
+        /// On the single-premium screen, which hands over only the EBT pension, the self-chosen
+        /// funds put the default fund on that pension, and no choice leaves it as it is.
+        /// </summary>
+        [Fact]
+        public void SinglePremiumFundChoiceSetsTheEbtPensionsFund()
+        {
+            EBTSzenario s = fixture.Oeffne<EBTSzenario>("EBT");
+            using (ctrlProduktauswahl auswahl = new ctrlProduktauswahl())
+            {
+                auswahl.setData(s.getInvestmentDataGNP(), "Generation private plus", s.getInvestmentFragen(), s.getVersorgungswegCLGNP().getVersicherungsbeginn(), null, s.getVersorgungswegCLGNP(), 1, true);
+                Feld<RadioButton>(auswahl, "rdbAPM").Checked = true;
+                Feld<RadioButton>(auswahl, "rdbEFA").Checked = true;
+                Feld<RadioButton>(auswahl, "rdbNone").Checked = true;
+                Assert.Equal(ValberelFund.GetDeafault(), s.getVersorgungswegCLGNP().getFendeDorsCode());
+                Assert.Equal(Investmentwahl.NICHTGEWAEHLT, s.getInvestmentDataGNP().getInvestmentwahl());
             }
         }
 

@@ -146,7 +146,14 @@ namespace DrateMex.CustomControls.INVEST
                     {
                         investmentData.setInvestmentwahl(Investmentwahl.EFA);
                     }
-                    rente.setFendeDor(ValberelFund.GetDeafault());
+                    if (rente != null)
+                    {
+                        rente.setFendeDor(ValberelFund.GetDeafault());
+                    }
+                    else if (renteEBT != null)
+                    {
+                        renteEBT.setFendeDorsCode(ValberelFund.GetDeafault());
+                    }
                 }
                 else if (rdbNone.Checked)
                 {
@@ -158,7 +165,10 @@ namespace DrateMex.CustomControls.INVEST
                     {
                         investmentData.setInvestmentwahl(Investmentwahl.NICHTGEWAEHLT);
                     }
-                    rente.getValberelCustomFondSelection().clear();
+                    if (rente != null)
+                    {
+                        rente.getValberelCustomFondSelection().clear();
+                    }
                 }
                 else if (rdb100FENTATIA.Checked)
                 {
