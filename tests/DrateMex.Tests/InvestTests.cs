@@ -1,8 +1,10 @@
+using System;
 using System.Data;
 using System.Reflection;
 using System.Windows.Forms;
 using EvnoTo.Common;
 using EvnoTo.EBT.Model.SzenarioDaten;
+using DrateMex.ApplicationFrames.INVEST;
 using DrateMex.CustomControls.INVEST;
 using EvnoTo.INVEST.Model.Szenariodaten;
 using EvnoTo.INVEST.Model.Types.Enums;
@@ -112,6 +114,23 @@ namespace DrateMex.Tests
                 Feld<RadioButton>(auswahl, "rdbNone").Checked = true;
                 Assert.Equal(ValberelFund.GetDeafault(), s.getVersorgungswegCLGNP().getFendeDorsCode());
                 Assert.Equal(Investmentwahl.NICHTGEWAEHLT, s.getInvestmentDataGNP().getInvestmentwahl());
+            }
+        }
+
+        /// <summary>
+        /// The investment strategy dialog that the single-premium screen opens, without a pension
+        /// of the plan, closes with OK.
+        /// </summary>
+        [Fact]
+        public void StrategyDialogOfTheSinglePremiumScreenClosesWithOk()
+        {
+            EBTSzenario s = fixture.Oeffne<EBTSzenario>("EBT");
+            s.getInvestmentDataGNP().setInvestmentwahlEBT(Investmentwahl.APM);
+            s.getInvestmentFragen().setAnlegertypIndividuell(Anlegertyp.SICHERHEITSORIENTIERT);
+            using (Investmentstrategie dialog = new Investmentstrategie(s.getInvestmentDataGNP(), s.getInvestmentFragen(), s.getVersorgungswegCLGNP().getVersicherungsbeginn(), null, 1, true))
+            {
+                typeof(Investmentstrategie).GetMethod("btnOk_Click", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(dialog, new object[] { null, EventArgs.Empty });
+                Assert.Equal(DialogResult.OK, dialog.DialogResult);
             }
         }
 

@@ -159,7 +159,8 @@ namespace DrateMex.ApplicationFrames.INVEST
             {
                 this.DialogResult = DialogResult.OK;
                 this.investmentFragen.setDatenGeaendert(true);
-                FendeDorSync.SyncFonds(this.investmentData, this.rente);
+                if (this.rente != null)
+                    FendeDorSync.SyncFonds(this.investmentData, this.rente);
                 this.Close();
             }
         }
