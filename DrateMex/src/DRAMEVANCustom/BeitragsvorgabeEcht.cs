@@ -56,7 +56,7 @@ namespace DrateMex.DRAMEVANCustom
                     rentenprodukt.setBeitragDurchUserGeaendert(true);
                     rentenprodukt.setBeitragsvariante(Beitragsvariante.NETTOBEITRAGSVORGABE);
                     rentenprodukt.setEinmalBeitrag(VIPA.VP, 0m);
-                    rentenprodukt.setBeitragsvorgabe(Beitragsvorgabe.NACH_ZIELENTNAHMEN);
+                    rentenprodukt.setBeitragsvorgabe(Beitragsvorgabe.ZUR_BELASTUNG_SPAREN);
                     rentenprodukt.setNettobeitrag(VIPA.VP, nettoBeitrag);
                     // For a married customer the spouse gets the same annual net amount and no
                     // single payment.
@@ -70,7 +70,7 @@ namespace DrateMex.DRAMEVANCustom
                     // the user-changed flag.
                     rentenprodukt.setBeitragsvariante(Beitragsvariante.NETTOBEITRAGSVORGABE);
                     rentenprodukt.setEinmalBeitrag(VIPA.VP, 0m);
-                    rentenprodukt.setBeitragsvorgabe(Beitragsvorgabe.ZUR_BELASTUNG_SPAREN);
+                    rentenprodukt.setBeitragsvorgabe(Beitragsvorgabe.NACH_ZIELENTNAHMEN);
                     rentenprodukt.setBeitragsZahlungsdauerKuerzen(VIPA.VP, false);
                     rentenprodukt.setBeitragsDynamik(VIPA.VP, 0);
                     rentenprodukt.setAnteilFENTATIAFonds(rentenprodukt.getAnteilFENTATIAFondsDefault());
