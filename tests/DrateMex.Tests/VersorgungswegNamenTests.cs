@@ -32,6 +32,23 @@ namespace DrateMex.Tests
             }
         }
 
+        /// <summary>Text typed into the group dialog's tariff box keeps the group's tariff, also on OK.</summary>
+        [Fact]
+        public void TheGroupDialogKeepsItsTariffWhenTextIsTyped()
+        {
+            fixture.Oeffne<VALNENOSzenarioVALBEREL>("VALNENO");
+            MitarbeitergruppeVALBEREL gruppe = new MitarbeitergruppeVALBEREL();
+            using (BerechnungsvorgabenVALBEREL dialog = new BerechnungsvorgabenVALBEREL(gruppe, false))
+            {
+                dialog.Show();
+                dialog.cbTarifauswahl.Value = Rententyp.CL_CAPITAL;
+                dialog.cbTarifauswahl.SelectedIndex = -1;
+                dialog.cbTarifauswahl.Text = "Sommer";
+                dialog.btnOk.PerformClick();
+            }
+            Assert.Equal(Rententyp.CL_CAPITAL, gruppe.getRententyp());
+        }
+
         /// <summary>FenleBex's private pension, on the variant the module sets, is named as the private pension.</summary>
         [Fact]
         public void FenleBexNamesItsPrivatePension()

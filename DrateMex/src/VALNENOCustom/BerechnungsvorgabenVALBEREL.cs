@@ -174,7 +174,7 @@ namespace DrateMex.VALNENOCustom
             if (DialogResult == DialogResult.OK)
             {
                 mitarbeitergruppeVALBEREL.setBezeichnung(txtBezeichnung.Text);
-                Rententyp value = (Rententyp)cbTarifauswahl.Value;
+                Rententyp value = cbTarifauswahl.Value is Rententyp ? (Rententyp)cbTarifauswahl.Value : mitarbeitergruppeVALBEREL.getRententyp();
                 // Moving away from the annual tariff resets every employee's contribution growth
                 // to zero. The group's old tariff is compared here, and
                 // cbTarifauswahl_ValueChanged has already updated it, so this check only fires if
@@ -291,7 +291,8 @@ namespace DrateMex.VALNENOCustom
         /// </summary>
         private void cbTarifauswahl_ValueChanged(object sender, EventArgs e)
         {
-            Rententyp value = (Rententyp)cbTarifauswahl.Value;
+            // A cleared box or typed text chooses no tariff: the group's tariff stays.
+            Rententyp value = cbTarifauswahl.Value is Rententyp ? (Rententyp)cbTarifauswahl.Value : mitarbeitergruppeVALBEREL.getRententyp();
             Rententyp vorherigerRententyp = mitarbeitergruppeVALBEREL.getRententyp();
 
             mitarbeitergruppeVALBEREL.setRententyp(value);
