@@ -109,7 +109,7 @@ namespace Common_Core.Model.Adapter.Lohnsteuer
          **/
         public decimal getLohnsteuerfreibetrag()
         {
-            // For yearly payment the stored allowance is divided by 12. For example, 1,200 becomes
+            // For monthly payment the stored yearly allowance is divided by 12. For example, 1,200 becomes
             // 100.
             return kunde.getPerson(vipa).getLohnsteuerfreibetrag() / faktor;
         }
