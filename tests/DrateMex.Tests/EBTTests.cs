@@ -29,5 +29,21 @@ namespace DrateMex.Tests
                 Assert.True(s.isUmsetzungInvestGIR());
             }
         }
+
+        /// <summary>
+        /// With a retirement age of 62 the deferral stays within GIR's 20 years, so the engine
+        /// quotes the deferred GIR for 50,000 on its fixed retirement date.
+        /// </summary>
+        [Fact]
+        public void DeferredGirIsQuotedForItsRetirementDate()
+        {
+            EBTSzenario s = fixture.Oeffne<EBTSzenario>("EBT");
+            s.getKunde().getInteressent().getGrunddaten().setRentenbeginnAlterVALBEREL(62);
+            VersorgungswegPRIDEREN gir = s.getVersorgungswegPRIDEREN();
+            gir.setAnlagebetrag(50000m);
+
+            Assert.True(gir.validate());
+            Assert.True(gir.getRente() > 0m);
+        }
     }
 }

@@ -11,7 +11,6 @@ Namespace Products.GIR
         ' Further values the callers use.
         EndMaturityDateAfterDurationInYears = 3
         FiveYearGIS = 4
-        FixierterTerminSpaeterAls4Tage = 5
         Log_in_later = 6
         SixPointFourByteDate = 8
         TwoYearGIS = 10
@@ -23,6 +22,7 @@ Namespace Products.GIR
         SpecifyTheDateOfMaturity = eAnyDate
         Custom = eAnyDate
         None = eAnyDate
+        FixierterTerminSpaeterAls4Tage = eAnyDate
         Immediate = eImmediateDate
         SofortYear = eImmediateDate
         Sofort = eImmediateDate
