@@ -49,6 +49,22 @@ namespace DrateMex.Tests
             Assert.Equal(Rententyp.CL_CAPITAL, gruppe.getRententyp());
         }
 
+        /// <summary>Opening the group dialog shows the group's tariff and leaves it as it was, also on Cancel.</summary>
+        [Fact]
+        public void TheGroupDialogKeepsItsTariffWhenOpened()
+        {
+            fixture.Oeffne<VALNENOSzenarioVALBEREL>("VALNENO");
+            MitarbeitergruppeVALBEREL gruppe = new MitarbeitergruppeVALBEREL();
+            gruppe.setRententyp(Rententyp.CL_CAPITAL);
+            using (BerechnungsvorgabenVALBEREL dialog = new BerechnungsvorgabenVALBEREL(gruppe, true))
+            {
+                dialog.Show();
+                Assert.Equal(Rententyp.CL_CAPITAL, dialog.cbTarifauswahl.Value);
+                dialog.btnAbbrechen.PerformClick();
+            }
+            Assert.Equal(Rententyp.CL_CAPITAL, gruppe.getRententyp());
+        }
+
         /// <summary>FenleBex's private pension, on the variant the module sets, is named as the private pension.</summary>
         [Fact]
         public void FenleBexNamesItsPrivatePension()

@@ -275,6 +275,14 @@ namespace Infragistics.Win.UltraWinEditors
             }
         }
 
+        /// <summary>A list that replaces the one whose item is shown raises no ValueChanged, like connecting.</summary>
+        protected override void OnDataSourceChanged(EventArgs e)
+        {
+            connecting = base.SelectedIndex >= 0;
+            try { base.OnDataSourceChanged(e); }
+            finally { connecting = false; lastValue = Value; }
+        }
+
         protected override void OnTextChanged(EventArgs e)
         {
             base.OnTextChanged(e);
