@@ -64,7 +64,7 @@ Module modMain
 
 
                 If _appMode = "IRE01" Or _appMode = "GER01" Then
-                    Dim workerThread As New Threading.Thread(AddressOf UpdateFundDocs)
+                    Dim workerThread As New Threading.Thread(AddressOf UpdateFundDocsInBackground)
                     ' A background thread does not keep the process alive, so closing the app can
                     ' cut a download short.
                     workerThread.IsBackground = True
@@ -107,65 +107,71 @@ Module modMain
 
     Friend Sub UpdateFundDocs()
 
+        Dim LocalDirectory As String = ConfigurationManager.AppSettings("FundPdfRoot")
+        Dim Portal As String = ConfigurationManager.AppSettings("WebXMLPath")
+        Dim location As String = Assembly.GetExecutingAssembly().Location
+        Dim LibraryPath As String = My.Computer.FileSystem.GetParentPath(location)
+
+
+        Dim FundList As New List(Of clsFundDoc)
+
+        Dim SourceXMLName As String = LibraryPath + "\FundDocs.xml"
+
+        ' A missing setting converts to 0, so the check runs on every start.
+        Dim interval As Int32 = Convert.ToInt32(ConfigurationManager.AppSettings("PDFDownloadInterval"))
+
+        ' Calculate time to update next
+        Dim lastUpdated As String = modDataAccess.GetQuotesDBConfigSetting("WEBDOCSLASTCHECKED")
+        Dim nextUpdate As Date
+        ' A missing setting counts as checked yesterday. With an interval of 1 the update runs
+        ' today; with an interval of 7 it waits six more days.
+        If lastUpdated = Nothing Then
+            nextUpdate = Date.Today.AddDays(-1) 'Update - initialising config
+            lastUpdated = nextUpdate.ToString()
+        End If
+
+        nextUpdate = Convert.ToDateTime(lastUpdated)
+        nextUpdate = nextUpdate.AddDays(interval)
+
+        ' Dates only; times of day play no part.
+        If Date.Today < nextUpdate Then
+            'Not yet time to update
+            Return
+        End If
+
+
+        'Add PDF files if version number has changed or no files present in the Common area
+        WebUtils.Portal = Portal
+        ' A full path: under Mono (MONO_IOMAP) the "\" joins of WebUtils name a file only in a full path.
+        WebUtils.LocalDirectory = Path.GetFullPath(LocalDirectory)
+
+        If Convert.ToInt32(ConfigurationManager.AppSettings("UseProxy")) = 1 Then
+            WebUtils.UseProxy = True
+        End If
+
+        WebUtils.SourceXMLName = WebUtils.Portal
+
+        ' Each step stops the sequence on failure, so the last-checked date advances only after a
+        ' full update, and the next start retries.
+        If Not WebUtils.DownloadXMLList() Then Return
+        If Not WebUtils.ParseXMLList() Then Return
+        If Not WebUtils.UpdateDocuments() Then Return
+
+        ' Log the last checked date
+        modDataAccess.SetQuotesDBConfigSetting("WEBDOCSLASTCHECKED", Date.Today.ToString("dd/MM/yyyy"))
+
+    End Sub
+
+    ''' <summary>
+    ''' The worker thread's start. A failure in the refresh (such as an unreadable last-checked date) ends it
+    ''' as a failed step does, the last-checked date stays and the next start retries, instead of an
+    ''' exception on this thread ending the whole program.
+    ''' </summary>
+    Friend Sub UpdateFundDocsInBackground()
         Try
-            Dim LocalDirectory As String = ConfigurationManager.AppSettings("FundPdfRoot")
-            Dim Portal As String = ConfigurationManager.AppSettings("WebXMLPath")
-            Dim location As String = Assembly.GetExecutingAssembly().Location
-            Dim LibraryPath As String = My.Computer.FileSystem.GetParentPath(location)
-
-
-            Dim FundList As New List(Of clsFundDoc)
-
-            Dim SourceXMLName As String = LibraryPath + "\FundDocs.xml"
-
-            ' A missing setting converts to 0, so the check runs on every start.
-            Dim interval As Int32 = Convert.ToInt32(ConfigurationManager.AppSettings("PDFDownloadInterval"))
-
-            ' Calculate time to update next
-            Dim lastUpdated As String = modDataAccess.GetQuotesDBConfigSetting("WEBDOCSLASTCHECKED")
-            Dim nextUpdate As Date
-            ' A missing setting counts as checked yesterday. With an interval of 1 the update runs
-            ' today; with an interval of 7 it waits six more days.
-            If lastUpdated = Nothing Then
-                nextUpdate = Date.Today.AddDays(-1) 'Update - initialising config
-                lastUpdated = nextUpdate.ToString()
-            End If
-
-            nextUpdate = Convert.ToDateTime(lastUpdated)
-            nextUpdate = nextUpdate.AddDays(interval)
-
-            ' Dates only; times of day play no part.
-            If Date.Today < nextUpdate Then
-                'Not yet time to update
-                Return
-            End If
-
-
-            'Add PDF files if version number has changed or no files present in the Common area
-            WebUtils.Portal = Portal
-            ' A full path: under Mono (MONO_IOMAP) the "\" joins of WebUtils name a file only in a full path.
-            WebUtils.LocalDirectory = Path.GetFullPath(LocalDirectory)
-
-            If Convert.ToInt32(ConfigurationManager.AppSettings("UseProxy")) = 1 Then
-                WebUtils.UseProxy = True
-            End If
-
-            WebUtils.SourceXMLName = WebUtils.Portal
-
-            ' Each step stops the sequence on failure, so the last-checked date advances only after a
-            ' full update, and the next start retries.
-            If Not WebUtils.DownloadXMLList() Then Return
-            If Not WebUtils.ParseXMLList() Then Return
-            If Not WebUtils.UpdateDocuments() Then Return
-
-            ' Log the last checked date
-            modDataAccess.SetQuotesDBConfigSetting("WEBDOCSLASTCHECKED", Date.Today.ToString("dd/MM/yyyy"))
-
+            UpdateFundDocs()
         Catch ex As Exception
-            ' An exception on this thread would end the whole program: it ends the update as a failed
-            ' step does, the last-checked date stays, and the next start retries.
         End Try
-
     End Sub
 
     ''' <summary>

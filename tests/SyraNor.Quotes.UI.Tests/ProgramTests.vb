@@ -398,7 +398,7 @@ Public Class ProgramTests
         ' What escapes the worker's thread would end the program (and this run) instead.
         Dim worker As New Threading.Thread(Sub()
                                                Try
-                                                   QuoteProgram.CallModule("modMain", "UpdateFundDocs")
+                                                   QuoteProgram.CallModule("modMain", "UpdateFundDocsInBackground")
                                                Catch ex As Exception
                                                    failure = ex
                                                End Try
