@@ -780,12 +780,10 @@ namespace DrateMex.BIO.Components.BioPyramide
                     switch (k)
                     {
                         case EnumRisikoKategorie.BERUFSUNFAEHIGKEIT:
-                            elementKategorie = elements[(int)k].getElementKategorien().get(0 + 1);
-                            elements[(int)EnumRisikoKategorie.BERUFSUNFAEHIGKEIT].getElementKategorien().get(0 + 1).setBackColor(c);
+                            elementKategorie = elements[(int)k].getElementKategorien().get(1);
                             break;
                         case EnumRisikoKategorie.ERWERBSUNFAEHIGKEIT:
                             elementKategorie = elements[(int)EnumRisikoKategorie.BERUFSUNFAEHIGKEIT].getElementKategorien().get(0);
-                            elements[(int)EnumRisikoKategorie.BERUFSUNFAEHIGKEIT].getElementKategorien().get(0).setBackColor(c);
                            break;
                         default:
                             elementKategorie = elements[(int)k].getElementKategorien().get(0);
