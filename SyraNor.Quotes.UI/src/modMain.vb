@@ -211,7 +211,7 @@ Module modMain
 
             End Using
 
-            MainForm = New MDIMain()
+            If MainForm Is Nothing Then MainForm = New MDIMain()
             MainForm.UpdateStatusNormal()
 
         Finally 'Display the error message

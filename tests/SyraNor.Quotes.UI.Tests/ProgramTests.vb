@@ -420,4 +420,18 @@ Public Class ProgramTests
             End Sub)
     End Sub
 
+    ''' <summary>After an error the main window's status is ready again.</summary>
+    <Fact>
+    Public Sub ErrorResetsTheMainWindowsStatus()
+        QuoteProgram.Run(
+            Sub()
+                QuoteProgram.Invoke(QuoteProgram.Main, "UpdateStatusNormal")
+                Dim ready As String = QuoteProgram.Item("_StatusBar_Panel1").Text
+                QuoteProgram.Invoke(QuoteProgram.Main, "UpdateStatusBusy")
+                QuoteProgram.CallModule("modMain", "ThreadlExceptionHandler", QuoteProgram.Main,
+                                        New Threading.ThreadExceptionEventArgs(New InvalidOperationException("Testfehler 4712")))
+                Assert.Equal(ready, QuoteProgram.Item("_StatusBar_Panel1").Text)
+            End Sub)
+    End Sub
+
 End Class
