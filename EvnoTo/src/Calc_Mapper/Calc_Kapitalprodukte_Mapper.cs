@@ -195,8 +195,8 @@ namespace EvnoTo.Calc_Mapper
                 }
             }
 
-            // Passes rententyp in the rententypPrivate slot as well.
-            return base.berechneKapitalprodukt(vipa, sparleistung, einmalBeitrag, zinsAnsparphase, zinsLeistungsphase, rentensteigerung, faktorSofortSteuerabschlag, basiszinsVorabpauschale, wkPauschaleBasiszins, satzTeilfreistellung, rententyp, rentenbeginnjahr, versicherungsbeginn, sparleistungallejahre, sparleistungFuerAlleJahreGegeben, thesErtragjaNein, kapitalwertRentenBeginnjahrIstBekannt, kapitalwertRentenBeginnjahrBekannt, verwaltungskostenSatz, abschlusskostenSatz, anzahlVerteiljahre, zahlungsweise, ausgabeaufschlagSatz, beitragsZahlungsdauer, produktVariante, rententyp, beitragsvariante, fentatiaAnteil, fentatiaAnteilVorhanden, beitragsZahlungsdauerKuerzen, setzungsansparjahre, zeitdatenAnsparphase, gesamtersparnis, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt, steuerersparnisAlterseinkuenftegesetzSchnitt);
+            // Passes every argument on unchanged, rententypPrivate in its own slot.
+            return base.berechneKapitalprodukt(vipa, sparleistung, einmalBeitrag, zinsAnsparphase, zinsLeistungsphase, rentensteigerung, faktorSofortSteuerabschlag, basiszinsVorabpauschale, wkPauschaleBasiszins, satzTeilfreistellung, rententyp, rentenbeginnjahr, versicherungsbeginn, sparleistungallejahre, sparleistungFuerAlleJahreGegeben, thesErtragjaNein, kapitalwertRentenBeginnjahrIstBekannt, kapitalwertRentenBeginnjahrBekannt, verwaltungskostenSatz, abschlusskostenSatz, anzahlVerteiljahre, zahlungsweise, ausgabeaufschlagSatz, beitragsZahlungsdauer, produktVariante, rententypPrivate, beitragsvariante, fentatiaAnteil, fentatiaAnteilVorhanden, beitragsZahlungsdauerKuerzen, setzungsansparjahre, zeitdatenAnsparphase, gesamtersparnis, steuerersparnisAlterseinkuenftegesetz, gesamtErsparnisSchnitt, steuerersparnisAlterseinkuenftegesetzSchnitt);
         }
 
         /// <summary>
