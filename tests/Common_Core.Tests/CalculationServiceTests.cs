@@ -268,6 +268,20 @@ namespace Common_Core.Tests
         }
 
         [Fact]
+        public void AContractPensionGrowsWithItsRateInTheYearsAfterItsStart()
+        {
+            Kunde kunde = fixture.NeuerKunde();
+            VersorgungswegBestand vertrag = new VersorgungswegBestand(VersorgungswegType.DIREKTVERSICHERUNG);
+            vertrag.setVipa(VIPA.VI);
+            kunde.getVersorgungssituation().addVersorgungsweg(vertrag);
+            vertrag.setBruttorenteStartJahr(12000m);
+            vertrag.setRentensteigerung(0.02m);
+
+            // Two years after a 2047 start: 12,000 x 1.02^2 / 12.
+            Assert.Equal(1040.40m, Math.Round(vertrag.getRenteProMonat(2047, 2049), 2));
+        }
+
+        [Fact]
         public void BiometrieserviceMeasuresTheDisabilityGapOnTheNetWage()
         {
             Kunde kunde = fixture.NeuerKunde();

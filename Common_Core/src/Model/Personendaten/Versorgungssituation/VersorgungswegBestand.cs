@@ -606,10 +606,10 @@ public class VersorgungswegBestand : AbstractBaseObject, ICloneable {
     }
 
     /// <summary>
-    /// The exponent here is rentenbeginnJahr minus jahr.
+    /// The exponent here is jahr minus rentenbeginnJahr, so the annuity grows after the start.
     /// </summary>
     public decimal getRenteProMonat(int rentenbeginnJahr, int jahr) {
-        decimal yearDiff = rentenbeginnJahr - jahr;
+        decimal yearDiff = jahr - rentenbeginnJahr;
 
         return ((getBruttoeinnahmen() *
                  (decimal) Math.Pow((double) (1 + this.getRentensteigerung()), (double) yearDiff)) / 12);
