@@ -26,6 +26,8 @@ using Common_Core.Model.Adapter.Zeitdaten;
 using Common_Core.Model.Adapter.Zeitdaten.Input;
 using Common_Core.Model.Kundendaten;
 using Common_Core.Model.Personendaten.Versorgungssituation;
+using Common_Core.Model.SzenarioDaten.Ruhestandsbedarf.Enums;
+using Common_Core.Model.SzenarioDaten.Ruhestandsbedarf.Types;
 using Common_Base.Config;
 using Common_Core.UserConfig;
 using Common_Core.Util;
@@ -279,6 +281,17 @@ namespace Common_Core.Tests
 
             // Two years after a 2047 start: 12,000 x 1.02^2 / 12.
             Assert.Equal(1040.40m, Math.Round(vertrag.getRenteProMonat(2047, 2049), 2));
+        }
+
+        [Fact]
+        public void EditingTheItemsOfACopiedCostBlockLeavesTheOriginal()
+        {
+            KostenblockWohnen original = new KostenblockWohnen();
+            Kostenblock kopie = original.clone();
+            kopie.getDetailkosten().getAusgaben().get(Ausgabenart.Strom).setBetrag(80m);
+
+            Assert.Equal(0m, original.getDetailkosten().getSummeAusgabenProMonat());
+            Assert.Equal(80m, kopie.getDetailkosten().getSummeAusgabenProMonat());
         }
 
         [Fact]

@@ -158,7 +158,9 @@ namespace Common_Core.Model.SzenarioDaten.Ruhestandsbedarf.Types {
         }
 
         public object Clone() {
-            return ObjectUtilsJN.shallowCopy(this);
+            Kostenblock clone = (Kostenblock)ObjectUtilsJN.shallowCopy(this);
+            clone.setDetailkosten(getDetailkosten().clone());
+            return clone;
         }
 
         public Kostenblock clone() {
