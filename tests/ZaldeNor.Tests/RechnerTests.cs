@@ -708,6 +708,25 @@ namespace ZaldeNor.Tests
                 { 2020, (i, o) => new ZaldeNor.Sozialversicherung.SV2020.CalculatorRV(i, o).calculate },
             };
 
+        private static readonly IDictionary<string, Func<IInputGKVPV, IOutputGKVPV, Action>> RechnerGKVPV =
+            new Dictionary<string, Func<IInputGKVPV, IOutputGKVPV, Action>>
+            {
+                { "GKV2014", (i, o) => new ZaldeNor.Sozialversicherung.SV2014.CalculatorGKV(i, o).calculate },
+                { "GKV2015", (i, o) => new ZaldeNor.Sozialversicherung.SV2015.CalculatorGKV(i, o).calculate },
+                { "GKV2016", (i, o) => new ZaldeNor.Sozialversicherung.SV2016.CalculatorGKV(i, o).calculate },
+                { "GKV2017", (i, o) => new ZaldeNor.Sozialversicherung.SV2017.CalculatorGKV(i, o).calculate },
+                { "GKV2018", (i, o) => new ZaldeNor.Sozialversicherung.SV2018.CalculatorGKV(i, o).calculate },
+                { "GKV2019", (i, o) => new ZaldeNor.Sozialversicherung.SV2019.CalculatorGKV(i, o).calculate },
+                { "GKV2020", (i, o) => new ZaldeNor.Sozialversicherung.SV2020.CalculatorGKV(i, o).calculate },
+                { "PV2014", (i, o) => new ZaldeNor.Sozialversicherung.SV2014.CalculatorPV(i, o).calculate },
+                { "PV2015", (i, o) => new ZaldeNor.Sozialversicherung.SV2015.CalculatorPV(i, o).calculate },
+                { "PV2016", (i, o) => new ZaldeNor.Sozialversicherung.SV2016.CalculatorPV(i, o).calculate },
+                { "PV2017", (i, o) => new ZaldeNor.Sozialversicherung.SV2017.CalculatorPV(i, o).calculate },
+                { "PV2018", (i, o) => new ZaldeNor.Sozialversicherung.SV2018.CalculatorPV(i, o).calculate },
+                { "PV2019", (i, o) => new ZaldeNor.Sozialversicherung.SV2019.CalculatorPV(i, o).calculate },
+                { "PV2020", (i, o) => new ZaldeNor.Sozialversicherung.SV2020.CalculatorPV(i, o).calculate },
+            };
+
         /// <summary>
         /// A pensioner in training earning 1,000 (above the 325 low-earner limit) pays no employee
         /// share; the employer still pays half the pension rate (18.9 %, 18.7 %, 18.6 %).
@@ -762,6 +781,35 @@ namespace ZaldeNor.Tests
             Assert.Equal(0.02025m, ZaldeNor.Sozialversicherung.SV2020.SV_Tools.getBeitragssatzPflegeAN(0.0305m, Bundesland.SACHSEN));
         }
 
+        /// <summary>
+        /// A voluntary pensioner above the ceiling: pay and then VBEZ fill only what the ceiling
+        /// leaves after the foreign pension (4687.50 - 1000 - 500 = 3187.50), so VBEZ of 3500 and
+        /// of 4500 cost the same.
+        /// </summary>
+        [Theory]
+        [InlineData("PV2014")]
+        [InlineData("PV2015")]
+        [InlineData("PV2016")]
+        [InlineData("PV2017")]
+        [InlineData("PV2018")]
+        [InlineData("PV2019")]
+        [InlineData("PV2020")]
+        public void FreiwilligerRentnerUeberDerGrenzeZahltVBEZNurBisZurGrenzeAbzueglichAuslandsrente(string rechner)
+        {
+            var input = new EingabeGKVPV { Brutto = 500m, Rente = 3000m, RenteAusland = 1000m, VBEZ = 3500m };
+            decimal beitrag = BeitragAN(rechner, input);
+            input.VBEZ = 4500m;
+
+            Assert.Equal(beitrag, BeitragAN(rechner, input));
+        }
+
+        private static decimal BeitragAN(string rechner, EingabeGKVPV input)
+        {
+            Ausgabe output = new Ausgabe();
+            RechnerGKVPV[rechner](input, output)();
+            return output.BeitragAN;
+        }
+
         private sealed class EingabeRV : IInputRV
         {
             public decimal Brutto;
@@ -800,7 +848,64 @@ namespace ZaldeNor.Tests
             public decimal getBezugsgroesseAVRV() => 3185m;
         }
 
-        private sealed class Ausgabe : IOutputSV
+        private sealed class EingabeGKVPV : IInputGKVPV
+        {
+            public decimal Brutto, Rente, RenteAusland, VBEZ, Arbeitseinkommen, Sonstige;
+
+            public decimal getSVBrutto() => Brutto;
+
+            public void setSVBrutto(decimal brutto) => Brutto = brutto;
+
+            public bool isIstAzubi() => false;
+
+            public Bundesland? getBundesland() => Bundesland.BaWue;
+
+            public decimal getBBGGKV() => 4687.50m;
+
+            public decimal getBezugsgroesseAVRV() => 3185m;
+
+            public decimal getBBGGRV() => 6900m;
+
+            public bool isIstAnspruchKrankengeld() => false;
+
+            public VersicherungsstatusGKVPV getVersicherungsstatus() => VersicherungsstatusGKVPV.FREIWILLIG;
+
+            public bool isIstBeitragsvorgabe() => false;
+
+            public decimal getBeitragVorgegeben() => 0m;
+
+            public Berufsgruppe? getBerufsgruppe() => Berufsgruppe.RENTNER;
+
+            public bool isIstExistenzgruender() => false;
+
+            public bool isIstBerechnungTatsaechlicherBeitrag() => false;
+
+            public decimal getArbeitseinkommen() => Arbeitseinkommen;
+
+            public decimal getRente() => Rente;
+
+            public decimal getRenteAusland() => RenteAusland;
+
+            public decimal getLAK() => 0m;
+
+            public decimal getVBEZ() => VBEZ;
+
+            public decimal getVBEZ_OhneBAV() => VBEZ;
+
+            public decimal getVBEZ_NurBAV() => 0m;
+
+            public decimal getSonstige() => Sonstige;
+
+            public bool isPflegezuschlag() => false;
+
+            public decimal getZusatzBeitrag() => 0m;
+
+            public decimal getBezugsgroesseGKVPV() => 3185m;
+
+            public bool isEinnahmenUnterhalbBezugsgroesse(decimal rente) => false;
+        }
+
+        private sealed class Ausgabe : IOutputGKVPV
         {
             public decimal BeitragAN, BeitragAG, BeitragGesamt;
 
@@ -817,6 +922,26 @@ namespace ZaldeNor.Tests
             public void setBruttoAN(decimal brutto) { }
 
             public void setBruttoAG(decimal brutto) { }
+
+            public void setBeitragArbeitseinkommen(decimal beitragArbeitseinkommen) { }
+
+            public void setBeitragRente(decimal beitragRente) { }
+
+            public void setBeitragRenteAusland(decimal beitragRenteAusland) { }
+
+            public void setBeitragVBEZ(decimal beitragVBEZ) { }
+
+            public void setBeitragLAK(decimal beitragLAK) { }
+
+            public void setBeitragArbeitsentgelt(decimal beitragArbeitsentgelt) { }
+
+            public void setBeitragSonstige(decimal beitragSonstige) { }
+
+            public void setBeitragssatzRenteAusland(decimal beitragssatzRenteAusland) { }
+
+            public void setZuschussRV(decimal zuschussRV) { }
+
+            public void setBeitragssatzLAK(decimal beitragssatzLAK) { }
         }
     }
 

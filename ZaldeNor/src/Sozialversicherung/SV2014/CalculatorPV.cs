@@ -164,10 +164,10 @@ namespace ZaldeNor.Sozialversicherung.SV2014
                     else
                     {
                         writableRente.setBeitragRenteAusland(MathUtilsJN.roundDefault(input.getRenteAusland() * beitragssatzPV));
-                        // The code adds the foreign pension to the ceiling here rather than
-                        // subtracting it. For example, a ceiling of 4000 and a foreign pension of
-                        // 500 give 4500, and the gross is capped at that.
-                        var diff = input.getRenteAusland() + input.getBBGGKV();
+                        // Room left under the ceiling after the foreign pension. For example, a
+                        // ceiling of 4000 and a foreign pension of 500 give 3500, and the gross is
+                        // capped at that.
+                        var diff = input.getBBGGKV() - input.getRenteAusland();
                         if (input.getSVBrutto() > diff)
                         {
                             writableArbeitsentgelt.setBeitragAN(MathUtilsJN.roundDefault(diff * beitragssatzPV));

@@ -205,7 +205,7 @@ namespace ZaldeNor.Sozialversicherung.SV2015
 
                         // This value becomes the remaining base for the wage and the VBEZ step
                         // below.
-                        var diff = input.getRenteAusland() + input.getBBGGKV();
+                        var diff = input.getBBGGKV() - input.getRenteAusland();
 
                         /** ArbeitsentgeltAN **/
                         if (input.getSVBrutto() > diff)

@@ -177,9 +177,9 @@ namespace ZaldeNor.Sozialversicherung.SV2016 {
                                                                                  kernparameter.getBeitragssatzPVZusatzkinderlos()));
                         }
 
-                        // This sum adds the cap to the foreign pension rather than subtracting it.
-                        // The gross pay is then capped at that value.
-                        decimal diff = input.getRenteAusland() + input.getBBGGKV();
+                        // The room left under the cap after the foreign pension. The gross pay is
+                        // then capped at that value.
+                        decimal diff = input.getBBGGKV() - input.getRenteAusland();
 
                         if (input.getSVBrutto() > diff) {
                             erg2.setBeitragAN(MathUtilsJN.roundDefault(diff * bsPflege));

@@ -159,10 +159,9 @@ namespace ZaldeNor.Sozialversicherung.SV2017 {
                             ergebnisRente.setBeitragRenteAusland(ergebnisRente.getBeitragRenteAusland() + MathUtilsJN.roundDefault(input.getRenteAusland() * kernparameter.getBeitragssatzPVZusatzkinderlos()));
                         }
 
-						// The wage cap here is foreign pension plus ceiling, so wages can be
-						// charged above the ceiling, e.g. foreign pension 500 and ceiling 4350
-						// allow up to 4850.
-						decimal restBBG = input.getRenteAusland() + input.getBBGGKV();
+						// The wage cap here is the ceiling less the foreign pension, e.g. foreign
+						// pension 500 and ceiling 4350 allow up to 3850.
+						decimal restBBG = input.getBBGGKV() - input.getRenteAusland();
                         if (input.getSVBrutto() > restBBG)
                         {	//ganzer Beitrag AN auch bei Überschreitung der BBG
                             ergebnisARAGSonstige.setBeitragAN(MathUtilsJN.roundDefault(restBBG * beitragssatzhoeheRenteTmp));

@@ -193,9 +193,9 @@ namespace ZaldeNor.Sozialversicherung.SV2018
 									+ MathUtilsJN.roundDefault(this.input.getRenteAusland() * this.kernparameter.getBeitragssatzPVZusatzkinderlos()));
 						}
 
-						// Despite the name, this is foreign pension plus the ceiling, not their
-						// difference. It becomes the cap for the SVBrutto part.
-						decimal diffRenteAuslandBBGGKV = this.input.getRenteAusland() + this.input.getBBGGKV();
+						// The ceiling less the foreign pension. It becomes the cap for the SVBrutto
+						// part.
+						decimal diffRenteAuslandBBGGKV = this.input.getBBGGKV() - this.input.getRenteAusland();
 
 						if (this.input.getSVBrutto() > diffRenteAuslandBBGGKV)
 						{

@@ -175,9 +175,9 @@ namespace ZaldeNor.Sozialversicherung.SV2019
                             rente.setBeitragRenteAusland(rente.getBeitragRenteAusland() + MathUtilsJN.roundDefault(input.getRenteAusland() * kernparameter.getBeitragssatzPVZusatzkinderlos()));
                         }
 
-                        // diff is the foreign pension plus the ceiling, not what is left under it.
+                        // diff is what is left under the ceiling after the foreign pension.
                         // It then caps SVBrutto and, after SVBrutto is subtracted, VBEZ and LAK.
-                        decimal diff = input.getRenteAusland() + input.getBBGGKV();
+                        decimal diff = input.getBBGGKV() - input.getRenteAusland();
                         if (input.getSVBrutto() > diff)
                         {
                             arbeitsentgelt.setBeitragAN(MathUtilsJN.roundDefault(diff * beitragssatz));

@@ -176,7 +176,7 @@ namespace ZaldeNor.Sozialversicherung.SV2020
                             io_RentenGesamt.setBeitragRenteAusland(io_RentenGesamt.getBeitragRenteAusland()
                                     + MathUtilsJN.roundDefault(input.getRenteAusland() * kernparameter.getBeitragssatzPVZusatzkinderlos()));
 
-                        decimal diff = input.getRenteAusland() + input.getBBGGKV();
+                        decimal diff = input.getBBGGKV() - input.getRenteAusland();
                         if (input.getSVBrutto() > diff) { // Rest aus Brutto ist
                             decimal b_AN = MathUtilsJN.roundDefault(diff * beitragssatzPflege);
                             if (input.isPflegezuschlag())
