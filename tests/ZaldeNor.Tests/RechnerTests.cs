@@ -803,6 +803,18 @@ namespace ZaldeNor.Tests
             Assert.Equal(beitrag, BeitragAN(rechner, input));
         }
 
+        /// <summary>
+        /// In 2016 a voluntary pensioner with a pension of 2000 pays on the pension: half the
+        /// health rate of 14.6 % and the whole care rate of 2.35 %.
+        /// </summary>
+        [Theory]
+        [InlineData("GKV2016", 146.00)]
+        [InlineData("PV2016", 47.00)]
+        public void FreiwilligerRentner2016ZahltAufDieRente(string rechner, decimal beitrag)
+        {
+            Assert.Equal(beitrag, BeitragAN(rechner, new EingabeGKVPV { Rente = 2000m }));
+        }
+
         private static decimal BeitragAN(string rechner, EingabeGKVPV input)
         {
             Ausgabe output = new Ausgabe();

@@ -100,7 +100,7 @@ namespace ZaldeNor.Sozialversicherung.SV2016
                   output.setBeitragssatzAN(beitraege.getBeitragssatzAN());
                   output.setBeitragssatzAG(beitraege.getBeitragssatzAG());
                   break;
-               case Berufsgruppe.RENTNER_ODER_GGF_REHAELFER:
+               case Berufsgruppe.RENTNER:
                   berechneFreiwilligRentner();
                   break;
                default:

@@ -111,7 +111,7 @@ namespace ZaldeNor.Sozialversicherung.SV2016 {
                         output.setBeitragssatzAG(erg.getBeitragssatzAG());
                         break;
 
-                    case Berufsgruppe.RENTNER_MIT_5_TELVERTRAG:
+                    case Berufsgruppe.RENTNER:
                         berechneFreiwilligRentner();
                         break;
 
