@@ -804,6 +804,22 @@ namespace ZaldeNor.Tests
         }
 
         /// <summary>
+        /// A voluntary pensioner whose whole income stays under the ceiling pays on all of it, so
+        /// VBEZ, self-employed and other income cost the same with some pay as without.
+        /// </summary>
+        [Theory]
+        [InlineData("PV2018")]
+        public void FreiwilligerRentnerUnterDerGrenzeZahltMitLohnAufAlleEinnahmen(string rechner)
+        {
+            var ohne = new EingabeGKVPV { Rente = 1200m };
+            var mit = new EingabeGKVPV { Rente = 1200m, VBEZ = 800m, Arbeitseinkommen = 400m, Sonstige = 200m };
+            decimal aufschlagOhneLohn = BeitragAN(rechner, mit) - BeitragAN(rechner, ohne);
+            ohne.Brutto = mit.Brutto = 600m;
+
+            Assert.Equal(aufschlagOhneLohn, BeitragAN(rechner, mit) - BeitragAN(rechner, ohne));
+        }
+
+        /// <summary>
         /// In 2016 a voluntary pensioner with a pension of 2000 pays on the pension: half the
         /// health rate of 14.6 % and the whole care rate of 2.35 %.
         /// </summary>

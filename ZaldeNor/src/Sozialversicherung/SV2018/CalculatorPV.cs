@@ -227,10 +227,19 @@ namespace ZaldeNor.Sozialversicherung.SV2018
 				}
 				else
 				{
-					// When the whole sum stays within the ceiling, only the pension parts are
-					// charged on this path. SVBrutto, VBEZ, earned income and other income add
-					// nothing.
+					// When the whole sum stays within the ceiling, every income fits and is
+					// charged in full: pensions, VBEZ plus LAK, SVBrutto with earned income, and
+					// other income.
 					intOutRenteSV = this.berechneBeitraegeRente();
+					intOutVBEZ = this.berechneBeitraegeVBEZ(this.input.getLAK() + this.input.getVBEZ(), this.input.getBBGGKV());
+					beitragSVBrutto = MathUtilsJN.roundDefault((this.input.getSVBrutto() + this.input.getArbeitseinkommen()) * beitragssatzGesamtAN);
+					beitragSumSonstige = MathUtilsJN.roundDefault(this.input.getSonstige() * beitragssatzGesamtAN);
+
+					if (this.input.isPflegezuschlag())
+					{
+						beitragSVBrutto += MathUtilsJN.roundDefault((this.input.getSVBrutto() + this.input.getArbeitseinkommen()) * this.kernparameter.getBeitragssatzPVZusatzkinderlos());
+						beitragSumSonstige += MathUtilsJN.roundDefault(this.input.getSonstige() * this.kernparameter.getBeitragssatzPVZusatzkinderlos());
+					}
 				}
 			}
 			else
