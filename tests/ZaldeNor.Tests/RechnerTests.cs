@@ -809,6 +809,7 @@ namespace ZaldeNor.Tests
         /// </summary>
         [Theory]
         [InlineData("PV2018")]
+        [InlineData("PV2019")]
         public void FreiwilligerRentnerUnterDerGrenzeZahltMitLohnAufAlleEinnahmen(string rechner)
         {
             var ohne = new EingabeGKVPV { Rente = 1200m };

@@ -204,9 +204,17 @@ namespace ZaldeNor.Sozialversicherung.SV2019
                 }
                 else
                 {
-                    // If the total stays under the ceiling, only pensions are charged; the other
-                    // incomes add nothing here.
+                    // If the total stays under the ceiling, every income fits and is charged in
+                    // full: pensions, VBEZ and LAK, pay with Arbeitseinkommen, and sonstige.
                     rente = berechneBeitraegeRente();
+                    vbez = berechneBeitraegeVBEZ(input.getLAK() + input.getVBEZ(), input.getBBGGKV());
+                    arbeitseinkommen = MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * beitragssatz);
+                    sonstige = MathUtilsJN.roundDefault(input.getSonstige() * beitragssatz);
+                    if (input.isPflegezuschlag())
+                    {
+                        arbeitseinkommen += MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * kernparameter.getBeitragssatzPVZusatzkinderlos());
+                        sonstige += MathUtilsJN.roundDefault(input.getSonstige() * kernparameter.getBeitragssatzPVZusatzkinderlos());
+                    }
                 }
             }
             else
