@@ -808,8 +808,20 @@ namespace ZaldeNor.Tests
         /// VBEZ, self-employed and other income cost the same with some pay as without.
         /// </summary>
         [Theory]
+        [InlineData("GKV2014")]
+        [InlineData("GKV2015")]
+        [InlineData("GKV2016")]
+        [InlineData("GKV2017")]
+        [InlineData("GKV2018")]
+        [InlineData("GKV2019")]
+        [InlineData("GKV2020")]
+        [InlineData("PV2014")]
+        [InlineData("PV2015")]
+        [InlineData("PV2016")]
+        [InlineData("PV2017")]
         [InlineData("PV2018")]
         [InlineData("PV2019")]
+        [InlineData("PV2020")]
         public void FreiwilligerRentnerUnterDerGrenzeZahltMitLohnAufAlleEinnahmen(string rechner)
         {
             var ohne = new EingabeGKVPV { Rente = 1200m };

@@ -129,8 +129,8 @@ namespace ZaldeNor.Sozialversicherung.SV2014
             InternalOutput iOBeitragVBEZ = new InternalOutput();
             InternalOutput iOBeitragAN = new InternalOutput();
 
-            // These stay zero unless the zero-gross path reaches them, so they add nothing to the
-            // final sum otherwise.
+            // These stay zero unless the zero-gross path or the path under the ceiling reaches
+            // them, so they add nothing to the final sum otherwise.
             decimal beitragArbeitseinkommen = 0, beitragSonstige = 0;
 
             if (input.getSVBrutto() > 0)
@@ -175,8 +175,11 @@ namespace ZaldeNor.Sozialversicherung.SV2014
                 else
                 {
                     // Within the ceiling the pension shares come from berechneBeitraegeRente, and
-                    // no other income is charged on this path.
+                    // every other income fits and is charged in full.
                     iOBeitragRente = berechneBeitraegeRente();
+                    iOBeitragVBEZ = berechneBeitraegeVBEZ(input.getLAK() + input.getVBEZ(), input.getBBGGKV());
+                    beitragArbeitseinkommen = MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * kernparameter.getBeitragssatzGKV());
+                    beitragSonstige = MathUtilsJN.roundDefault(input.getSonstige() * kernparameter.getBeitragssatzGKVErmaessigt());
                 }
             }
             else

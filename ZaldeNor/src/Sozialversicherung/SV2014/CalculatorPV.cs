@@ -147,9 +147,9 @@ namespace ZaldeNor.Sozialversicherung.SV2014
             //beitragssatz pflegeversicherung
             beitragssatzPV = SV_Tools.getBeitragssatzPflegeAN(kernparameter.getBeitragssatzPV(), input.getBundesland(), input.isPflegezuschlag(), kernparameter.getBeitragssatzPVZusatzkinderlos()) + SV_Tools.getBeitragssatzPflegeAG(kernparameter.getBeitragssatzPV(), input.getBundesland());
 
-            // With a positive gross, only pensions, foreign pension, gross and VBEZ/LAK are
-            // charged. Arbeitseinkommen and Sonstige count toward the total but receive no
-            // contribution on this path.
+            // With a positive gross above the ceiling, only pensions, foreign pension, gross and
+            // VBEZ/LAK are charged. Arbeitseinkommen and Sonstige count toward the total but
+            // receive no contribution there.
             if (input.getSVBrutto() > 0)
             {
                 var summeBeitragsparameter = input.getRente() + input.getRenteAusland() + input.getVBEZ() + input.getLAK() + input.getArbeitseinkommen() + input.getSVBrutto() + input.getSonstige();
@@ -183,7 +183,11 @@ namespace ZaldeNor.Sozialversicherung.SV2014
                 }
                 else
                 {
+                    // Under the ceiling every income fits and is charged in full.
                     writableRente = berechneBeitraegeRente();
+                    writableVBEZ = berechneBeitraegeVBEZ(input.getLAK() + input.getVBEZ(), input.getBBGGKV());
+                    beitragArbeitseinkommen = MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * beitragssatzPV);
+                    beitragSonstige = MathUtilsJN.roundDefault(input.getSonstige() * beitragssatzPV);
                 }
             }
             else

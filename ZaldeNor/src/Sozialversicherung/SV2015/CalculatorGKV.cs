@@ -173,7 +173,13 @@ namespace ZaldeNor.Sozialversicherung.SV2015
 				}
 				else
 				{
+					// Under the ceiling every income fits and is charged in full.
 					teilAN = berechneBeitraegeRente();
+					teil2 = berechneBeitraegeVBEZ(input.getLAK() + input.getVBEZ(), input.getBBGGKV());
+					beitragArbeitsentgelt = MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * kernparameter.getBeitragssatzGKV());
+					beitragArbeitsentgelt += MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * input.getZusatzBeitrag());
+					beitragSonstige = MathUtilsJN.roundDefault(input.getSonstige() * kernparameter.getBeitragssatzGKVErmaessigt());
+					beitragSonstige += MathUtilsJN.roundDefault(input.getSonstige() * input.getZusatzBeitrag());
 				}
 			}
 			else

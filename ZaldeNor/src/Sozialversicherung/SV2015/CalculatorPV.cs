@@ -240,7 +240,21 @@ namespace ZaldeNor.Sozialversicherung.SV2015
                     }
                 }
                 else
+                {
+                    // Under the ceiling every income fits and is charged in full.
                     rOutput = berechneBeitraegeRente();
+                    vOutput = berechneBeitraegeVBEZ(input.getLAK() + input.getVBEZ(), input.getBBGGKV());
+                    beitragArbeitseinkommen = MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * beitragssatzPV);
+                    beitragSonstige = MathUtilsJN.roundDefault(input.getSonstige() * beitragssatzPV);
+                    if (input.isPflegezuschlag())
+                    {
+                        beitragArbeitseinkommen = beitragArbeitseinkommen
+                                + MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen())
+                                        * kernparameter.getBeitragssatzPVZusatzkinderlos());
+                        beitragSonstige = beitragSonstige
+                                + MathUtilsJN.roundDefault(input.getSonstige() * kernparameter.getBeitragssatzPVZusatzkinderlos());
+                    }
+                }
             }
             else
             {

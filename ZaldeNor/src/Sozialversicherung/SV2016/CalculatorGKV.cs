@@ -199,9 +199,18 @@ namespace ZaldeNor.Sozialversicherung.SV2016
             } // end 1.Runde
             else
             {
-               // Total income within the BBG: only pensions are charged, and other income types
-               // add nothing in this branch.
+               // Total income within the BBG: every income type fits and is charged in full.
                iboutRente = berechneBeitraegeRente();
+               iboutVBEZ = berechneBeitraegeVBEZ(input.getLAK() + input.getVBEZ(),
+                       input.getBBGGKV());
+               beitragArbeitseinkommen = MathUtilsJN.roundDefault((input.getSVBrutto()
+                       + input.getArbeitseinkommen()) * kernparameter.getBeitragssatzGKV());
+               beitragArbeitseinkommen += MathUtilsJN.roundDefault((input.getSVBrutto()
+                       + input.getArbeitseinkommen()) * input.getZusatzBeitrag());
+               beitragSonstige = MathUtilsJN.roundDefault(input.getSonstige()
+                       * kernparameter.getBeitragssatzGKVErmaessigt());
+               beitragSonstige += MathUtilsJN.roundDefault(input.getSonstige()
+                       * input.getZusatzBeitrag());
             } // end else abs(1.Runde)
          } // end sv>0
          else //sv=0

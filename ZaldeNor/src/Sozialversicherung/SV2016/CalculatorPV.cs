@@ -206,7 +206,18 @@ namespace ZaldeNor.Sozialversicherung.SV2016 {
                     }
                 }
                 else {
+                    // Under the cap every income fits and is charged in full.
                     erg1 = berechneBeitraegeRente();
+                    erg3 = berechneBeitraegeVBEZ(input.getLAK() + input.getVBEZ(), input.getBBGGKV());
+                    beitArbeitseinkommen = MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * bsPflege);
+                    beitSonstige = MathUtilsJN.roundDefault(input.getSonstige() * bsPflege);
+
+                    if (input.isPflegezuschlag()) {
+                        beitArbeitseinkommen += MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) *
+                                                                         kernparameter.getBeitragssatzPVZusatzkinderlos());
+                        beitSonstige += MathUtilsJN.roundDefault(input.getSonstige() *
+                                                                  kernparameter.getBeitragssatzPVZusatzkinderlos());
+                    }
                 }
             }
             else {//Falls Brutto nicht größer als 0 ist...

@@ -179,8 +179,13 @@ namespace ZaldeNor.Sozialversicherung.SV2017
                 else
                 {
                     // Up to the ceiling, pensions are assessed in full by the shared pension
-                    // routine.
+                    // routine, and every other income fits and is charged in full as well.
                     beitraegeRente = berechneBeitraegeRente();
+                    beitraegeVBEZ = berechneBeitraegeVBEZ(input.getLAK() + input.getVBEZ(), input.getBBGGKV());
+                    beitragArbeitseinkommen = MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * kernparameter.getBeitragssatzGKV());
+                    beitragArbeitseinkommen += MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * input.getZusatzBeitrag());
+                    beitragSonstige = MathUtilsJN.roundDefault(input.getSonstige() * kernparameter.getBeitragssatzGKVErmaessigt());
+                    beitragSonstige += MathUtilsJN.roundDefault(input.getSonstige() * input.getZusatzBeitrag());
                 }
             }
             else

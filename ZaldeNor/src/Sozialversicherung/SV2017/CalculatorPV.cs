@@ -188,6 +188,15 @@ namespace ZaldeNor.Sozialversicherung.SV2017 {
                 {
 					//Rente auf jeden Fall KVDR, Beiträge bleiben wie bei KVDR
 					ergebnisRente = berechneBeitraegeRente();
+					// Under the ceiling every other income fits and is charged in full as well.
+					ergebnisVBEZLAK = berechneBeitraegeVBEZ(input.getLAK() + input.getVBEZ(), input.getBBGGKV());
+					beitragArbeitsentgelt = MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * beitragssatzhoeheRenteTmp);
+					beitragSonstige = MathUtilsJN.roundDefault(input.getSonstige() * beitragssatzhoeheRenteTmp);
+					if(input.isPflegezuschlag())
+					{
+					    beitragArbeitsentgelt += MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * kernparameter.getBeitragssatzPVZusatzkinderlos());
+					    beitragSonstige += MathUtilsJN.roundDefault(input.getSonstige() * kernparameter.getBeitragssatzPVZusatzkinderlos());
+					}
                 }
             }
             else

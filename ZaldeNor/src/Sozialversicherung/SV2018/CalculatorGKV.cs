@@ -165,6 +165,11 @@ namespace ZaldeNor.Sozialversicherung.SV2018
                 } else {
                     //Fall 2: Einnahmen im Rahmen; ganz normal durchrechnen
                     iO_Rente = berechneBeitraegeRente();
+                    iO_VBEZ_temp = berechneBeitraegeVBEZ(input.getLAK() + input.getVBEZ(), input.getBBGGKV());
+                    beitragArbeitseinkommen = EvraRia.Util.MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * kernparameter.getBeitragssatzGKV());
+                    beitragArbeitseinkommen += EvraRia.Util.MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * input.getZusatzBeitrag());
+                    beitragSonstige = EvraRia.Util.MathUtilsJN.roundDefault(input.getSonstige() * kernparameter.getBeitragssatzGKVErmaessigt());
+                    beitragSonstige += EvraRia.Util.MathUtilsJN.roundDefault(input.getSonstige() * input.getZusatzBeitrag());
                 }
 
             } else {

@@ -156,7 +156,13 @@ namespace ZaldeNor.Sozialversicherung.SV2019
                     }
                 }
                 else {
+                    // Under the ceiling every income fits and is charged in full.
                     bRente = berechneBeitraegeRente();
+                    bLAK = berechneBeitraegeVBEZ(input.getLAK() + input.getVBEZ(), input.getBBGGKV());
+                    PVMBGBeitragAN = MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * kernparameter.getBeitragssatzGKV());
+                    PVMBGBeitragAN += MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * input.getZusatzBeitrag());
+                    PVMBGBeitragAG = MathUtilsJN.roundDefault(input.getSonstige() * kernparameter.getBeitragssatzGKVErmaessigt());
+                    PVMBGBeitragAG += MathUtilsJN.roundDefault(input.getSonstige() * input.getZusatzBeitrag());
                 }
             }
             else {

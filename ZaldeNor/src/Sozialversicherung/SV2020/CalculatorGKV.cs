@@ -161,7 +161,13 @@ namespace ZaldeNor.Sozialversicherung.SV2020
                 }
                 else
                 {
+                    // Under the ceiling every income fits and is charged in full.
                     outputRente = berechneBeitraegeRente();
+                    outputVBEZ = berechneBeitraegeVBEZ(input.getLAK() + input.getVBEZ_OhneBAV(), input.getBBGGKV());
+                    outputE = MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * kernparameter.getBeitragssatzGKV());
+                    outputE += MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * input.getZusatzBeitrag());
+                    outputS = MathUtilsJN.roundDefault(input.getSonstige() * kernparameter.getBeitragssatzGKVErmaessigt());
+                    outputS += MathUtilsJN.roundDefault(input.getSonstige() * input.getZusatzBeitrag());
                 }
             } 
             else

@@ -202,7 +202,15 @@ namespace ZaldeNor.Sozialversicherung.SV2020
                 }
                 else // keine KV frei Versicherung
 	                {
+                    // Under the ceiling every income fits and is charged in full.
                     io_RentenGesamt = berechneBeitraegeRente();
+                    io_RentenDeutschland = berechneBeitraegeVBEZ(input.getLAK() + input.getVBEZ_OhneBAV(), input.getBBGGKV());
+                    beitragArbeitsentgelt = MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * beitragssatzPflege);
+                    beitragSonstige = MathUtilsJN.roundDefault(input.getSonstige() * beitragssatzPflege);
+                    if (input.isPflegezuschlag()) {
+                        beitragArbeitsentgelt += MathUtilsJN.roundDefault((input.getSVBrutto() + input.getArbeitseinkommen()) * kernparameter.getBeitragssatzPVZusatzkinderlos());
+                        beitragSonstige += MathUtilsJN.roundDefault(input.getSonstige() * kernparameter.getBeitragssatzPVZusatzkinderlos());
+                    }
                 }
             }
             else { //input.getSVBrutto() == 0
