@@ -116,6 +116,26 @@ namespace Tool_UI.Tests
         }
 
         [Fact]
+        public void BAVGR2PayDataCancelKeepsThe40bContribution()
+        {
+            var kunde = fixture.NeuerKunde("BAVGR2");
+            fixture.Zeige(0);
+            var weg = new Common_Core.Model.Personendaten.Versorgungssituation.VersorgungswegBestand(VersorgungswegType.DIREKTVERSORGUNG_ET);
+            weg.setVipa(VIPA.VI);
+            weg.setSparleistung(1200m);
+            kunde.getVersorgungssituation().addVersorgungsweg(weg);
+            using (var dialog = new Tool_UI.BAVGR2.ApplicationFrames.ErfassungLohndaten(kunde, VIPA.VI))
+            {
+                dialog.Show();
+                // Ja shows the contribution; Nein, then Abbrechen, leaves the record as it was.
+                UIFixture.Privat<RadioButton>(dialog, "rdbJa").Checked = true;
+                UIFixture.Privat<RadioButton>(dialog, "rdbNein").Checked = true;
+                dialog.btnAbbrechen.PerformClick();
+            }
+            Assert.Equal(1, kunde.getVersorgungssituation().getVersorgungsweg(VersorgungswegType.DIREKTVERSORGUNG_ET, VIPA.VI).size());
+        }
+
+        [Fact]
         public void UKRShowsTheEmployerSubsidyOfTheSupportFund()
         {
             var kunde = fixture.NeuerKunde("UKR");

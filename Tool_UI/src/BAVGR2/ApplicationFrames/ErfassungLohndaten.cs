@@ -42,6 +42,7 @@ namespace Tool_UI.BAVGR2.ApplicationFrames
         private readonly PersonBAVGR personBAVGR;
         private readonly Kunde kundeControl;
         private IOutputBAV outputBav;
+        private readonly IListJN<VersorgungswegBestand> wege40b;
 
         private readonly IListJN<object[]> valuesNettobezuegeGenerated = new ListJN<object[]>();
         
@@ -88,6 +89,7 @@ namespace Tool_UI.BAVGR2.ApplicationFrames
             // The customer's scenario must be a BAVGRSzenario2, otherwise this cast throws.
             this.szenario = (BAVGRSzenario2)this.kundeControl.getSzenario();
             this.personBAVGR = this.szenario.getPersonBAVGR(this.vipa);
+            this.wege40b = this.kundeControl.getVersorgungssituation().getVersorgungsweg(VersorgungswegTypeHelper.getBavTypes40b(), this.vipa);
 
             outputBav = this.szenario.berechneBAV(kunde1, vipa1, 0, null, false);
         }
@@ -691,6 +693,14 @@ namespace Tool_UI.BAVGR2.ApplicationFrames
 
         private void btnAbbrechen_Click(object sender, System.EventArgs e)
         {
+            // Nein removes the § 40b ways from the record at once: Abbrechen puts them back.
+            foreach (VersorgungswegBestand weg in this.wege40b)
+            {
+                if (!this.kundeControl.getVersorgungssituation().getVersorgungswegListe().contains(weg))
+                {
+                    this.kundeControl.getVersorgungssituation().addVersorgungsweg(weg);
+                }
+            }
             this.DialogResult = System.Windows.Forms.DialogResult.Cancel;
             this.Close();
         }
