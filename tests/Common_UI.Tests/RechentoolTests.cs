@@ -173,6 +173,19 @@ namespace Common_UI.Tests
         }
 
         [Fact]
+        public void BruttoNettoKeepsTheChildAllowanceInClassIV()
+        {
+            using (Brutto_Netto dialog = new Brutto_Netto())
+            {
+                UiFixture.Feld<RadioButton>(dialog, "rbKinderJa").Checked = true;
+                UiFixture.Feld<Infragistics.Win.UltraWinEditors.UltraComboEditor>(dialog, "cbSteuerk").Value = Common_Base_Calc.Types.Enums.Lohnsteuerklasse.IV;
+                UiFixture.Aufruf(dialog, "cbSteuerk_SelectedIndexChanged", dialog, EventArgs.Empty);
+                Assert.True(UiFixture.Feld<RadioButton>(dialog, "rbKinderJa").Checked);
+                Assert.True(UiFixture.Feld<Control>(dialog, "cbKinderfrei").Enabled);
+            }
+        }
+
+        [Fact]
         public void InflationsrechnerShowsTheLossOfPurchasingPower()
         {
             using (Inflationsrechner dialog = new Inflationsrechner())

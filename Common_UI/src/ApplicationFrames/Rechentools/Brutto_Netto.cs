@@ -421,10 +421,9 @@ namespace Common_UI.ApplicationFrames.Rechentools
         {
             this.steuerklasse = (Lohnsteuerklasse) this.cbSteuerk.Value;
 
-            // Classes IV and V force "no children" and lock the choice. Setting rbKinderNein
+            // Class V forces "no children" and locks the choice. Setting rbKinderNein
             // raises its own CheckedChanged, which updates checkedKinder and recalculates.
-            if (steuerklasse != Lohnsteuerklasse.Lohnsteuerklasse_IV
-                && steuerklasse != Lohnsteuerklasse.Lohnsteuerklasse_V)
+            if (steuerklasse != Lohnsteuerklasse.Lohnsteuerklasse_V)
             {
                 rbKinderJa.Enabled = true;
                 rbKinderNein.Enabled = true;
