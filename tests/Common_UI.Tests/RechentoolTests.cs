@@ -186,6 +186,21 @@ namespace Common_UI.Tests
         }
 
         [Fact]
+        public void BruttoNettoTakesTheFactorInClassIV()
+        {
+            using (Brutto_Netto dialog = new Brutto_Netto())
+            {
+                dialog.Show();
+                var steuerklasse = UiFixture.Feld<Infragistics.Win.UltraWinEditors.UltraComboEditor>(dialog, "cbSteuerk");
+                steuerklasse.Value = Common_Base_Calc.Types.Enums.Lohnsteuerklasse.IV;
+                UiFixture.Aufruf(dialog, "cbSteuerk_SelectedIndexChanged", dialog, EventArgs.Empty);
+
+                // The factor is offered in class IV.
+                Assert.True(UiFixture.Feld<Control>(dialog, "panelFaktor").Visible);
+            }
+        }
+
+        [Fact]
         public void InflationsrechnerShowsTheLossOfPurchasingPower()
         {
             using (Inflationsrechner dialog = new Inflationsrechner())

@@ -295,7 +295,7 @@ namespace Common_UI.ApplicationFrames.Rechentools
             }
 
             // The factor is read even when panelFaktor is hidden. The service therefore also
-            // receives a factor for tax classes other than III.
+            // receives a factor for tax classes other than IV.
             faktor = (decimal) this.neFaktor.Value;
             freibetrag = this.neFreibetrag.Value;
             hinzu = this.neHinzu.Value;
@@ -435,9 +435,9 @@ namespace Common_UI.ApplicationFrames.Rechentools
                 rbKinderNein.Enabled = false;
             }
 
-            // The factor input is shown only for tax class III.
+            // The factor input is shown only for tax class IV, the class of the factor method.
             this.panelFaktor.Visible = false;
-            if (steuerklasse == Lohnsteuerklasse.Lohnsteuerklasse_III)
+            if (steuerklasse == Lohnsteuerklasse.Lohnsteuerklasse_IV)
             {
                 this.panelFaktor.Visible = true;
             }
