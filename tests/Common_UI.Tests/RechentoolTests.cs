@@ -191,12 +191,18 @@ namespace Common_UI.Tests
             using (Brutto_Netto dialog = new Brutto_Netto())
             {
                 dialog.Show();
+                UiFixture.Feld<CurrencyInput>(dialog, "neBrutto").Value = 4000m;
                 var steuerklasse = UiFixture.Feld<Infragistics.Win.UltraWinEditors.UltraComboEditor>(dialog, "cbSteuerk");
+                steuerklasse.Value = Common_Base_Calc.Types.Enums.Lohnsteuerklasse.I;
+                UiFixture.Aufruf(dialog, "cbSteuerk_SelectedIndexChanged", dialog, EventArgs.Empty);
+                decimal lohnsteuerI = UiFixture.Feld<CurrencyInput>(dialog, "naLohn").Value;
                 steuerklasse.Value = Common_Base_Calc.Types.Enums.Lohnsteuerklasse.IV;
                 UiFixture.Aufruf(dialog, "cbSteuerk_SelectedIndexChanged", dialog, EventArgs.Empty);
 
-                // The factor is offered in class IV.
+                // The factor is offered in class IV; none entered, class IV is taxed as class I.
                 Assert.True(UiFixture.Feld<Control>(dialog, "panelFaktor").Visible);
+                Assert.True(lohnsteuerI > 0);
+                Assert.Equal(lohnsteuerI, UiFixture.Feld<CurrencyInput>(dialog, "naLohn").Value);
             }
         }
 

@@ -295,7 +295,8 @@ namespace Common_UI.ApplicationFrames.Rechentools
             }
 
             // The factor is read even when panelFaktor is hidden. The service therefore also
-            // receives a factor for tax classes other than IV.
+            // receives a factor for tax classes other than IV. It starts at 1, which the
+            // calculator takes as class IV without the factor method.
             faktor = (decimal) this.neFaktor.Value;
             freibetrag = this.neFreibetrag.Value;
             hinzu = this.neHinzu.Value;
@@ -953,6 +954,11 @@ namespace Common_UI.ApplicationFrames.Rechentools
             this.neFaktor.TabIndex = 16;
             this.neFaktor.TabNavigation = Infragistics.Win.UltraWinMaskedEdit.MaskedEditTabNavigation.NextControl;
             this.neFaktor.Tag = "1";
+            this.neFaktor.Value = new decimal(new int[] {
+            1,
+            0,
+            0,
+            0});
             this.neFaktor.Validated += new System.EventHandler(this.neFaktor_Validated);
             // 
             // label16
