@@ -1,7 +1,10 @@
 using System;
 using System.Data;
+using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
+using Common_UI.ApplicationFrames;
+using Infragistics.Win.UltraWinGrid;
 using EvnoTo.Common;
 using EvnoTo.EBT.Model.SzenarioDaten;
 using DrateMex.ApplicationFrames.INVEST;
@@ -53,6 +56,43 @@ namespace DrateMex.Tests
                     }
                 }
             }
+        }
+
+        /// <summary>
+        /// A fund's share cleared in the list of chosen funds and left is refused with the
+        /// message on the 5 % minimum, and the fund keeps its share.
+        /// </summary>
+        [Fact]
+        public void ClearedShareIsRefusedAsBelowTheMinimum()
+        {
+            INVESTSzenario s = fixture.Oeffne<INVESTSzenario>("INVEST");
+            InvestmentData daten = s.getInvestmentData();
+            FendeDor fonds = daten.getFondsVorhanden().First(f => !string.IsNullOrEmpty(f.getFundCode()));
+            daten.addInvestmentFond(fonds.getId());
+            string meldung = null;
+            EventHandler schliesse = delegate
+            {
+                foreach (Form dialog in System.Windows.Forms.Application.OpenForms.Cast<Form>().Where(f => f is CustomMessageBox && f.Visible).ToList())
+                {
+                    meldung = Feld<Control>(dialog, "richTextMessage").Text;
+                    dialog.DialogResult = DialogResult.OK;
+                }
+            };
+            using (Form form = new Form())
+            using (ctrlEFAInvestmentFonds liste = new ctrlEFAInvestmentFonds())
+            {
+                form.Controls.Add(liste);
+                form.Show();
+                liste.setData(daten, s.getInvestmentFragen(), fixture.Context.getBerechnungsdatum(), true, false, null, false);
+                UltraGrid grid = liste.getGrid();
+                grid.Rows.Cast<UltraGridRow>().First(z => z.Band.Key == "DataTableFonds_DataTableData").Cells["Anteil"].Activate();
+                grid.BeginEdit(true);
+                grid.EditingControl.Text = "";
+                System.Windows.Forms.Application.Idle += schliesse;
+                try { grid.EndEdit(); } finally { System.Windows.Forms.Application.Idle -= schliesse; }
+            }
+            Assert.Equal("Der Anteil muss mindestens 5% betragen.", meldung);
+            Assert.Equal(0.05m, daten.getFondsSelected().get(0).getAnteil());
         }
 
         /// <summary>

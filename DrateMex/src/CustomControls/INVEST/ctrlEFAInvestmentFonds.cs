@@ -373,7 +373,8 @@ namespace DrateMex.CustomControls.INVEST
                 // those numbers, so both have to change together.
                 decimal minValue = Convert.ToDecimal(activeCell.Column.MinValue);
                 decimal maxValue = Convert.ToDecimal(activeCell.Column.MaxValue);
-                decimal anteil = Convert.ToDecimal(activeCell.Text);
+                // A cleared cell counts as a share of 0, so it gets the message on the minimum.
+                decimal anteil = string.IsNullOrWhiteSpace(activeCell.Text) ? 0 : Convert.ToDecimal(activeCell.Text);
                 if (anteil < minValue)
                 {
                     CustomMessageBox customMessageBox = new CustomMessageBox("Der Anteil muss mindestens 5% betragen.", "Hinweis");
