@@ -323,6 +323,15 @@ namespace DrateMex.FenleBexCustom
                     nettoAufwandGrafikTabellePrivat.setData("Produktförderung priv. Rente", Rententyp.PrivateRente, outputSteuerersparnis);
                 }
             }
+            else if (utabControlNettoAufwand.Tabs["utabRiester"].Selected)
+            {
+                if (!szenario.getVersorgungsWegRiester().isIgnore())
+                {
+                    nettoAufwandRiester.setData("abzgl. Förderung (Zulagen/Steuerersparnis) durch den Beitrag p.M. in die Riester-Rente", Rententyp.Riesterrente, outputSteuerersparnis);
+
+                    nettoAufwandGrafikTabelleRiester.setData("Riesterförderung", Rententyp.Riesterrente, outputSteuerersparnis);
+                }
+            }
 
         }
 
