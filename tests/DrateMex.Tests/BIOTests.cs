@@ -2,6 +2,9 @@ using System;
 using System.Drawing;
 using System.Reflection;
 using System.Windows.Forms;
+using Common_Base_Calc.Types.Enums;
+using Common_Core.Model.Personendaten.Versorgungssituation;
+using Common_UI.Components.Input;
 using DrateMex.BIO.ApplicationControls;
 using DrateMex.BIO.ApplicationFrames;
 using DrateMex.BIO.ApplicationFrames.BeitragsErfassung;
@@ -101,6 +104,25 @@ namespace DrateMex.Tests
                     Assert.Equal(s.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(ampel[i]) != Ampel.Grau, panel.Visible);
                 }
             }
+        }
+
+        /// <summary>
+        /// The overview's existing cover follows pension data entered after it was built: a known
+        /// full reduced-earning-capacity pension of 24,000 a year adds 1,000 a month.
+        /// </summary>
+        [Fact]
+        public void OverviewRecomputesTheStatutoryPensionsOnUpdate()
+        {
+            BIOSzenario s = fixture.Oeffne<BIOSzenario>("BIO");
+            s.getKunde().getVersorgungssituation().fillGesetzlicheRenten(VIPA.VI);
+            UebersichtAuswertung uebersicht = new UebersichtAuswertung();
+            uebersicht.DataUpdated();
+            GesetzlicheRente rente = (GesetzlicheRente)s.getKunde().getVersorgungssituation().getVersorgungsweg(VersorgungswegType.GesRV, VIPA.VI).get(0);
+            rente.setVorgabeGesetzlicheRente(VorgabeGesetzlicheRente.RENTENINFORMATION);
+            rente.setBekannteGesetzlicheVolleErwerbsminderungsrente(24000m);
+            uebersicht.DataUpdated();
+
+            Assert.Equal(1000m, ((CurrencyInput)typeof(UebersichtAuswertung).GetField("neBestehendeAbsicherunggesamt_EU", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(uebersicht)).Value);
         }
 
         /// <summary>

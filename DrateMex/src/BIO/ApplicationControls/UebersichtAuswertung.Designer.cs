@@ -1623,9 +1623,9 @@ namespace DrateMex.BIO.ApplicationControls
 
         #endregion
 
-        private readonly decimal rentenhoeheteilweiseBU;
-        private readonly decimal teilweiseErwerbsminderungsrente;
-        private readonly decimal volleErwerbsminderungsrente;
+        private decimal rentenhoeheteilweiseBU;
+        private decimal teilweiseErwerbsminderungsrente;
+        private decimal volleErwerbsminderungsrente;
 
         private EvnoTo.BIO.Model.SzenarioDaten.BIOSzenario szenario;
         private Infragistics.Win.UltraWinTabControl.UltraTabControl ultraTabControl1;

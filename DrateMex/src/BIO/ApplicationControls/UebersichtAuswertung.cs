@@ -22,15 +22,6 @@ namespace DrateMex.BIO.ApplicationControls
             setVisualStyle();
             pbGrau.Appearance.Image = ResourceHelper.getResourceImage("KastenGrau.png");
             btnLegende.Appearance.Image = ResourceHelper.getResourceImage("Buch.png");
-
-            // The three statutory pension figures are computed once, from the customer known at
-            // construction. They are readonly, so later calls to DataUpdated keep reusing these
-            // values.
-            IInputGRV inputGRV = new InputGRV(base.Kunde, VIPA.VI);
-            IOutputGRV outputGRV = new GRVService(inputGRV).getOutputGRV();
-            volleErwerbsminderungsrente = outputGRV.getVolleErwerbsminderungsrente();
-            teilweiseErwerbsminderungsrente = outputGRV.getTeilweiseErwerbsminderungsrente();
-            rentenhoeheteilweiseBU = outputGRV.getRentenhoeheteilweiseBU();
         }
 
         public override void DataUpdated()
@@ -45,6 +36,13 @@ namespace DrateMex.BIO.ApplicationControls
             // The scenario must be fetched before setUebersicht, because every set method reads
             // this field.
             szenario = (BIOSzenario)base.Kunde.getSzenario();
+            // The three statutory pension figures are computed on every fill, from the customer's
+            // current data, so changed income or pension data shows up at once.
+            IInputGRV inputGRV = new InputGRV(base.Kunde, VIPA.VI);
+            IOutputGRV outputGRV = new GRVService(inputGRV).getOutputGRV();
+            volleErwerbsminderungsrente = outputGRV.getVolleErwerbsminderungsrente();
+            teilweiseErwerbsminderungsrente = outputGRV.getTeilweiseErwerbsminderungsrente();
+            rentenhoeheteilweiseBU = outputGRV.getRentenhoeheteilweiseBU();
             Absicherungspyramide.setPyramideAbsicherungsLueckeNachUmsetzung(bioPyramide1, szenario);
             setUebersicht();
         }
