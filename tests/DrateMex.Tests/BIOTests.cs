@@ -4,6 +4,7 @@ using System.Reflection;
 using System.Windows.Forms;
 using Common_Base_Calc.Types.Enums;
 using Common_Core.Model.Personendaten.Versorgungssituation;
+using Common_UI.ApplicationImplementation.Base;
 using Common_UI.Components.Input;
 using DrateMex.BIO.ApplicationControls;
 using DrateMex.BIO.ApplicationFrames;
@@ -107,22 +108,27 @@ namespace DrateMex.Tests
         }
 
         /// <summary>
-        /// The overview's existing cover follows pension data entered after it was built: a known
-        /// full reduced-earning-capacity pension of 24,000 a year adds 1,000 a month.
+        /// The overview and the implementation screen follow pension data entered after they were
+        /// built: a known full reduced-earning-capacity pension of 24,000 a year adds 1,000 a month
+        /// to the existing cover and takes it from the open gap.
         /// </summary>
-        [Fact]
-        public void OverviewRecomputesTheStatutoryPensionsOnUpdate()
+        [Theory]
+        [InlineData(typeof(UebersichtAuswertung), "neBestehendeAbsicherunggesamt_EU", 1000)]
+        [InlineData(typeof(BIO.ApplicationControls.Umsetzung), "neOffeneAbsicherung_EU", -1000)]
+        public void ScreensRecomputeTheStatutoryPensionsOnUpdate(Type maske, string feld, int aenderung)
         {
             BIOSzenario s = fixture.Oeffne<BIOSzenario>("BIO");
             s.getKunde().getVersorgungssituation().fillGesetzlicheRenten(VIPA.VI);
-            UebersichtAuswertung uebersicht = new UebersichtAuswertung();
-            uebersicht.DataUpdated();
+            UIBasis bildschirm = (UIBasis)Activator.CreateInstance(maske);
+            CurrencyInput wert = (CurrencyInput)maske.GetField(feld, BindingFlags.Instance | BindingFlags.NonPublic).GetValue(bildschirm);
+            bildschirm.DataUpdated();
+            decimal vorher = (decimal)wert.Value;
             GesetzlicheRente rente = (GesetzlicheRente)s.getKunde().getVersorgungssituation().getVersorgungsweg(VersorgungswegType.GesRV, VIPA.VI).get(0);
             rente.setVorgabeGesetzlicheRente(VorgabeGesetzlicheRente.RENTENINFORMATION);
             rente.setBekannteGesetzlicheVolleErwerbsminderungsrente(24000m);
-            uebersicht.DataUpdated();
+            bildschirm.DataUpdated();
 
-            Assert.Equal(1000m, ((CurrencyInput)typeof(UebersichtAuswertung).GetField("neBestehendeAbsicherunggesamt_EU", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(uebersicht)).Value);
+            Assert.Equal(vorher + aenderung, (decimal)wert.Value);
         }
 
         /// <summary>

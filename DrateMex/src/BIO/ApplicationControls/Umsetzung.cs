@@ -26,13 +26,13 @@ namespace DrateMex.BIO.ApplicationControls
     public partial class Umsetzung : UIBasis
     {
         /// <summary>
-        /// The three statutory pension values are fetched once in the constructor and passed into
-        /// every getOffeneAbsicherungCL call, so all areas compute their gap from the same figures
-        /// for the lifetime of this screen.
+        /// The three statutory pension values are fetched on every DataUpdated and passed into
+        /// every getOffeneAbsicherungCL call, so all areas compute their gap from the same current
+        /// figures.
         /// </summary>
-        private readonly decimal rentenhoeheteilweiseBU;
-        private readonly decimal teilweiseErwerbsminderungsrente;
-        private readonly decimal volleErwerbsminderungsrente;
+        private decimal rentenhoeheteilweiseBU;
+        private decimal teilweiseErwerbsminderungsrente;
+        private decimal volleErwerbsminderungsrente;
 
         /// <summary>
         /// Refreshed from Kunde on every DataUpdated; it is null until the first DataUpdated call,
@@ -172,8 +172,7 @@ namespace DrateMex.BIO.ApplicationControls
             setVisualStyle();
 
             // Without an application context (for example when the form designer creates the
-            // control) no customer or pension data exists, so images, tooltips and the pension
-            // figures are skipped and the three readonly values stay zero.
+            // control) no customer data exists, so images and tooltips are skipped.
             if (AppContextProvider.getApplicationContext() == null)
             {
                 return;
@@ -184,14 +183,6 @@ namespace DrateMex.BIO.ApplicationControls
 
             toolTip1.SetToolTip(this.btnRentenoptimiererGFV, "Start Renten-Optimierer");
             toolTip1.SetToolTip(this.btnRentenoptimiererBUS, "Start Renten-Optimierer");
-
-            // The pension values must be ready before the first fillGUI, because the open gaps for
-            // SKV, BUS, GFV, EU and RLS are computed from them.
-            IInputGRV inputGRV = new InputGRV(Kunde, VIPA.ILV);
-            IOutputGRV outputGRV = new Common_Core.Model.Adapter.GRV.GRVService(inputGRV).getOutputGRV();
-            volleErwerbsminderungsrente = outputGRV.getVolleErwerbsminderungsrente();
-            teilweiseErwerbsminderungsrente = outputGRV.getTeilweiseErwerbsminderungsrente();
-            rentenhoeheteilweiseBU = outputGRV.getRentenhoeheteilweiseBU();
         }
 
         public override void DataUpdated()
@@ -207,6 +198,13 @@ namespace DrateMex.BIO.ApplicationControls
             // Re-read on every update so the screen always reflects the customer's current
             // scenario rather than a cached one.
             szenario = (BIOSzenario)Kunde.getSzenario();
+            // The pension values must be ready before fillGUI, because the open gaps for SKV, BUS,
+            // GFV, EU and RLS are computed from them.
+            IInputGRV inputGRV = new InputGRV(Kunde, VIPA.ILV);
+            IOutputGRV outputGRV = new Common_Core.Model.Adapter.GRV.GRVService(inputGRV).getOutputGRV();
+            volleErwerbsminderungsrente = outputGRV.getVolleErwerbsminderungsrente();
+            teilweiseErwerbsminderungsrente = outputGRV.getTeilweiseErwerbsminderungsrente();
+            rentenhoeheteilweiseBU = outputGRV.getRentenhoeheteilweiseBU();
             fillGUI();
             checkValidation();
             updating1 = false;
