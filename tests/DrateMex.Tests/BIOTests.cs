@@ -10,6 +10,7 @@ using DrateMex.BIO.ApplicationControls;
 using DrateMex.BIO.ApplicationFrames;
 using DrateMex.BIO.ApplicationFrames.BeitragsErfassung;
 using DrateMex.BIO.Components.BioPyramide;
+using DrateMex.BIO.CustomControls.AbsicherungslueckeControls;
 using EvnoTo.BIO.Model.SzenarioDaten;
 using EvnoTo.BIO.Types.Enum;
 using Infragistics.Win.UltraWinEditors;
@@ -82,29 +83,63 @@ namespace DrateMex.Tests
                 uebersicht.DataUpdated();
                 Assert.Equal(Ampel.Grau, s.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(0));
 
-                foreach (OccupationList.OccupationBU beruf in s.getOccupcationList().getOccupationListBU())
-                {
-                    if (s.getOccupcationList().isBerufsVorhandenGFVSKV(beruf.ZielberufGFVSKV))
-                    {
-                        s.setBeruf(beruf.Name);
-                        break;
-                    }
-                }
-                s.getPunkteverteilung().getRisikofragen().setGefaehrlicheHobbys(false);
-                s.getPunkteverteilung().getRisikofragen().setImmobilienbesitz(false);
-                s.getPunkteverteilung().getRisikofragen().setKoerpergroesse(175);
-                s.getPunkteverteilung().getRisikofragen().setGewicht(70);
+                BeantworteRisikofragen(s);
                 uebersicht.DataUpdated();
 
-                int[] ampel = { 0, 1, 3, 2, 7, 5, 6 };
-                string[] risiko = { "SKV", "Unfall", "BUS", "GFV", "EU", "KTG", "RLS" };
                 Assert.NotEqual(Ampel.Grau, s.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(0));
-                for (int i = 0; i < risiko.Length; i++)
+                for (int i = 0; i < Risiko.Length; i++)
                 {
-                    Control panel = (Control)typeof(UebersichtAuswertung).GetField("pnlsub_" + risiko[i], BindingFlags.Instance | BindingFlags.NonPublic).GetValue(uebersicht);
-                    Assert.Equal(s.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(ampel[i]) != Ampel.Grau, panel.Visible);
+                    Control panel = (Control)typeof(UebersichtAuswertung).GetField("pnlsub_" + Risiko[i], BindingFlags.Instance | BindingFlags.NonPublic).GetValue(uebersicht);
+                    Assert.Equal(s.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(RisikoAmpel[i]) != Ampel.Grau, panel.Visible);
                 }
             }
+        }
+
+        /// <summary>
+        /// The risk screen's gap table, too, shows a risk's amounts again once its light is no
+        /// longer grey.
+        /// </summary>
+        [Fact]
+        public void GapTableShowsTheAmountsOfARiskWhoseLightIsNoLongerGrey()
+        {
+            BIOSzenario s = fixture.Oeffne<BIOSzenario>("BIO");
+            using (Form form = new Form())
+            {
+                TabelleAbsicherungsluecke tabelle = new TabelleAbsicherungsluecke();
+                form.Controls.Add(tabelle);
+                form.Show();
+                tabelle.setData(0m, 0m, 0m);
+                Assert.Equal(Ampel.Grau, s.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0));
+                BeantworteRisikofragen(s);
+                tabelle.setData(0m, 0m, 0m);
+
+                Assert.NotEqual(Ampel.Grau, s.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0));
+                for (int i = 0; i < Risiko.Length; i++)
+                {
+                    Control panel = (Control)typeof(TabelleAbsicherungsluecke).GetField("pnlsub_" + Risiko[i], BindingFlags.Instance | BindingFlags.NonPublic).GetValue(tabelle);
+                    Assert.Equal(s.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(RisikoAmpel[i]) != Ampel.Grau, panel.Visible);
+                }
+            }
+        }
+
+        private static readonly string[] Risiko = { "SKV", "Unfall", "BUS", "GFV", "EU", "KTG", "RLS" };
+        private static readonly int[] RisikoAmpel = { 0, 1, 3, 2, 7, 5, 6 };
+
+        /// <summary>Answers the risk questions, with an occupation the tables know.</summary>
+        private static void BeantworteRisikofragen(BIOSzenario s)
+        {
+            foreach (OccupationList.OccupationBU beruf in s.getOccupcationList().getOccupationListBU())
+            {
+                if (s.getOccupcationList().isBerufsVorhandenGFVSKV(beruf.ZielberufGFVSKV))
+                {
+                    s.setBeruf(beruf.Name);
+                    break;
+                }
+            }
+            s.getPunkteverteilung().getRisikofragen().setGefaehrlicheHobbys(false);
+            s.getPunkteverteilung().getRisikofragen().setImmobilienbesitz(false);
+            s.getPunkteverteilung().getRisikofragen().setKoerpergroesse(175);
+            s.getPunkteverteilung().getRisikofragen().setGewicht(70);
         }
 
         /// <summary>

@@ -177,10 +177,14 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             // incapacity. A wrong index shows another risk's light and hides the wrong row.
             vfSKV.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0));
             // Ampel.Grau hides only the three amount fields; the risk label and the light stay
-            // visible. This method never sets the panel visible again.
+            // visible. Any other colour shows them again, so a later fill brings them back.
             if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0) == Ampel.Grau)
             {
                 pnlsub_SKV.Visible = false;
+            }
+            else
+            {
+                pnlsub_SKV.Visible = true;
             }
         }
 
@@ -194,6 +198,10 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             {
                 pnlsub_Unfall.Visible = false;
             }
+            else
+            {
+                pnlsub_Unfall.Visible = true;
+            }
         }
 
         private void setBUS()
@@ -206,6 +214,10 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             {
                 pnlsub_BUS.Visible = false;
             }
+            else
+            {
+                pnlsub_BUS.Visible = true;
+            }
         }
 
         private void setGFV()
@@ -217,6 +229,10 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(2) == Ampel.Grau)
             {
                 pnlsub_GFV.Visible = false;
+            }
+            else
+            {
+                pnlsub_GFV.Visible = true;
             }
         }
 
@@ -231,6 +247,10 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(7) == Ampel.Grau)
             {
                 pnlsub_EU.Visible = false;
+            }
+            else
+            {
+                pnlsub_EU.Visible = true;
             }
         }
 
@@ -249,6 +269,10 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             {
                 pnlsub_PFI.Visible = false;
             }
+            else
+            {
+                pnlsub_PFI.Visible = true;
+            }
         }
 
         private void setKTG()
@@ -263,6 +287,10 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             {
                 pnlsub_KTG.Visible = false;
             }
+            else
+            {
+                pnlsub_KTG.Visible = true;
+            }
         }
 
         private void setRLS()
@@ -274,6 +302,10 @@ namespace DrateMex.BIO.CustomControls.AbsicherungslueckeControls
             if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(6) == Ampel.Grau)
             {
                 pnlsub_RLS.Visible = false;
+            }
+            else
+            {
+                pnlsub_RLS.Visible = true;
             }
         }
 
