@@ -96,27 +96,31 @@ namespace DrateMex.Tests
         }
 
         /// <summary>
-        /// The risk screen's gap table, too, shows a risk's amounts again once its light is no
-        /// longer grey.
+        /// The risk screen's gap table and the implementation screen, too, show a risk's amounts
+        /// again once its light is no longer grey.
         /// </summary>
-        [Fact]
-        public void GapTableShowsTheAmountsOfARiskWhoseLightIsNoLongerGrey()
+        [Theory]
+        [InlineData(typeof(TabelleAbsicherungsluecke))]
+        [InlineData(typeof(BIO.ApplicationControls.Umsetzung))]
+        public void GapTablesShowTheAmountsOfARiskWhoseLightIsNoLongerGrey(Type maske)
         {
             BIOSzenario s = fixture.Oeffne<BIOSzenario>("BIO");
             using (Form form = new Form())
             {
-                TabelleAbsicherungsluecke tabelle = new TabelleAbsicherungsluecke();
+                Control tabelle = (Control)Activator.CreateInstance(maske);
                 form.Controls.Add(tabelle);
                 form.Show();
-                tabelle.setData(0m, 0m, 0m);
+                (tabelle as TabelleAbsicherungsluecke)?.setData(0m, 0m, 0m);
+                (tabelle as UIBasis)?.DataUpdated();
                 Assert.Equal(Ampel.Grau, s.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0));
                 BeantworteRisikofragen(s);
-                tabelle.setData(0m, 0m, 0m);
+                (tabelle as TabelleAbsicherungsluecke)?.setData(0m, 0m, 0m);
+                (tabelle as UIBasis)?.DataUpdated();
 
                 Assert.NotEqual(Ampel.Grau, s.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(0));
                 for (int i = 0; i < Risiko.Length; i++)
                 {
-                    Control panel = (Control)typeof(TabelleAbsicherungsluecke).GetField("pnlsub_" + Risiko[i], BindingFlags.Instance | BindingFlags.NonPublic).GetValue(tabelle);
+                    Control panel = (Control)maske.GetField("pnlsub_" + Risiko[i], BindingFlags.Instance | BindingFlags.NonPublic).GetValue(tabelle);
                     Assert.Equal(s.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(RisikoAmpel[i]) != Ampel.Grau, panel.Visible);
                 }
             }

@@ -293,11 +293,16 @@ namespace DrateMex.BIO.ApplicationControls
             vfSKV.setLegendenFarbe(szenario.getAbwuenscheLuecke().getEignungLueckeNachUmsetzung().get(Bereich.SKV));
 
             // Hiding happens after filling, so the controls still hold values even though the user
-            // cannot see them.
+            // cannot see them. Any other colour shows them again, so a later fill brings them back.
             if (szenario.getAbwuenscheLuecke().getEignungLueckeNachBestehenderVersorgung().get(Bereich.SKV) == Ampel.Grau)
             {
                 pnlsub_SKV.Visible = false;
                 neOffeneAbsicherung_SKV.Visible = false;
+            }
+            else
+            {
+                pnlsub_SKV.Visible = true;
+                neOffeneAbsicherung_SKV.Visible = true;
             }
         }
         private void setUnfall()
@@ -324,6 +329,11 @@ namespace DrateMex.BIO.ApplicationControls
             {
                 pnlsub_Unfall.Visible = false;
                 neOffeneAbsicherung_Unfall.Visible = false;
+            }
+            else
+            {
+                pnlsub_Unfall.Visible = true;
+                neOffeneAbsicherung_Unfall.Visible = true;
             }
         }
 
@@ -366,6 +376,12 @@ namespace DrateMex.BIO.ApplicationControls
                 neOffeneAbsicherung_BUS.Visible = false;
                 lblBUS.Visible = false;
             }
+            else
+            {
+                pnlsub_BUS.Visible = true;
+                neOffeneAbsicherung_BUS.Visible = true;
+                lblBUS.Visible = true;
+            }
         }
 
         private void setGFV()
@@ -402,6 +418,12 @@ namespace DrateMex.BIO.ApplicationControls
                 neOffeneAbsicherung_GFV.Visible = false;
                 lblGFV.Visible = false;
             }
+            else
+            {
+                pnlsub_GFV.Visible = true;
+                neOffeneAbsicherung_GFV.Visible = true;
+                lblGFV.Visible = true;
+            }
         }
 
         private void setEU()
@@ -429,6 +451,12 @@ namespace DrateMex.BIO.ApplicationControls
                 pnlsub_EU.Visible = false;
                 neOffeneAbsicherung_EU.Visible = false;
                 lblEU.Visible = false;
+            }
+            else
+            {
+                pnlsub_EU.Visible = true;
+                neOffeneAbsicherung_EU.Visible = true;
+                lblEU.Visible = true;
             }
         }
 
@@ -473,6 +501,12 @@ namespace DrateMex.BIO.ApplicationControls
                 neOffeneAbsicherung_KTG.Visible = false;
                 lblKTG.Visible = false;
             }
+            else
+            {
+                pnlsub_KTG.Visible = true;
+                neOffeneAbsicherung_KTG.Visible = true;
+                lblKTG.Visible = true;
+            }
         }
 
         private void setRLS()
@@ -503,6 +537,11 @@ namespace DrateMex.BIO.ApplicationControls
             {
                 pnlsub_RLS.Visible = false;
                 neOffeneAbsicherung_RLS.Visible = false;
+            }
+            else
+            {
+                pnlsub_RLS.Visible = true;
+                neOffeneAbsicherung_RLS.Visible = true;
             }
         }
 
