@@ -204,7 +204,8 @@ namespace DrateMex.Tests
 
         /// <summary>
         /// ROPT's report (the evaluation screen's preview) offers a new customer without existing
-        /// cover the whole desired income protection as open cover of both products.
+        /// cover the whole desired income protection as open cover of both products, and keeps the
+        /// net-salary passage for this employee.
         /// </summary>
         [Fact]
         public void RoptReportOffersTheDesiredIncomeProtection()
@@ -216,6 +217,7 @@ namespace DrateMex.Tests
             Assert.True(gewuenscht > 0);
             Assert.Contains("OffeneAbsicherungCLGFV:\t" + gewuenscht.EUROWertLong(), text);
             Assert.Contains("OffeneAbsicherungCLBUS:\t" + gewuenscht.EUROWertLong(), text);
+            Assert.Contains("KundeMitNettogehaltSTART", text);
         }
 
         /// <summary>

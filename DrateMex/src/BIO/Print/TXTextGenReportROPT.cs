@@ -83,13 +83,13 @@ namespace DrateMex.BIO.Print
 			setTxCTextConditional("<varRaucher>", getKunde().getInteressent().isRaucher(), "ja", "nein");
 
 			#region Kunde Angestellter/Beamter
-            // Hidden for the two self-employed groups and for ANGESTELLTER, shown for every other
+            // Hidden for the two self-employed groups, shown for ANGESTELLTER and every other
             // occupation group.
             hideTxCTextConditional("<varKundeMitNettogehaltSTART>",
 								 "<varKundeMitNettogehaltENDE>",
 								 !(getKunde().getInteressent().getBerufsgruppe() != Berufsgruppe.SELBSTAENDIG_EALS_FREIBERUFLER
 								 && getKunde().getInteressent().getBerufsgruppe() != Berufsgruppe.SELBSTAENDIG_EGEWERBETREIBENDER
-								 && getKunde().getInteressent().getBerufsgruppe() != Berufsgruppe.ANGESTELLTER
+								 || getKunde().getInteressent().getBerufsgruppe() == Berufsgruppe.ANGESTELLTER
 								));
 			#endregion
 
