@@ -203,6 +203,25 @@ namespace DrateMex.Tests
         }
 
         /// <summary>
+        /// The quick overview prints the BU increase before a claim chosen as "5 %" in the BU
+        /// options.
+        /// </summary>
+        [Fact]
+        public void BavgrQuickReportPrintsTheFivePercentIncreaseBeforeAClaim()
+        {
+            BAVGRSzenarioCL s = fixture.Oeffne<BAVGRSzenarioCL>("BAVGR2");
+            s.getPersonBAVGRCL(VIPA.VI).getTarifObjectVALBEREL1().setPreClaimIndexation(SyraNor.Quotes.QuariNia.Benefits.PreClaimIndexation.FivePercent);
+            TXTextGenReportBAVGR_Schnell bericht = new TXTextGenReportBAVGR_Schnell(VIPA.VI, ReportArtBAVGR2.AetnaRI_Schnell);
+            using (TextControl control = new TextControl())
+            {
+                control.Text = "<varbAVBUErhoehungVorLeistungsfall_{V1}>";
+                bericht.setTxControl(control);
+                typeof(TXTextGenReportBAVGR_Schnell).GetMethod("setVorgaben", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(bericht, new object[] { "V1", s });
+                Assert.Equal("5 %", control.Text);
+            }
+        }
+
+        /// <summary>
         /// ROPT's report (the evaluation screen's preview) offers a new customer without existing
         /// cover the whole desired income protection as open cover of both products, and keeps the
         /// net-salary passage for this employee.

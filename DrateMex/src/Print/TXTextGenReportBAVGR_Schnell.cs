@@ -278,8 +278,8 @@ namespace DrateMex.Print
 			string preClaimIndexationText = "";
 			switch (tarifObject.getPreClaimIndexation())
 			{
-				case PreClaimIndexation.sixPercent:
-					// The enum member is named sixPercent, but the text written for it is "5 %".
+				case PreClaimIndexation.FivePercent:
+					// The "5 %" the BU options dialog offers as the highest increase.
 					preClaimIndexationText = "5 %";
 					break;
 				case PreClaimIndexation.None:
